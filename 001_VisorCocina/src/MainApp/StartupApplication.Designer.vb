@@ -1,0 +1,24 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace MainApp
+    
+    Partial Friend Class StartupApplication
+        Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
+        
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = false
+            Me.EnableVisualStyles = true
+            Me.SaveMySettingsOnExit = true
+            Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = My.Forms.v_visor
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,4 @@
+Partial Class frmConsultaFacturasVF
+    Inherits System.Windows.Forms.Form
+
+End Class

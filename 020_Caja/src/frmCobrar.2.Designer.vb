@@ -1,0 +1,53 @@
+Partial Class frmCobrar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDescuento As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnCancelarDescuento As System.Windows.Forms.Button
+    Friend WithEvents btnGuardarDescuento As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents optFactura10 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbFactura As System.Windows.Forms.RadioButton
+    Friend WithEvents optBoleta As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalVenta As System.Windows.Forms.TextBox
+    Friend WithEvents chkTicketEmail As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents frBoletaFactura As System.Windows.Forms.Panel
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lblDisponibles As System.Windows.Forms.Label
+    Friend WithEvents cmbRepDom As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTextoRecargo As System.Windows.Forms.Label
+    Friend WithEvents btnVerTicket As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtCambio As System.Windows.Forms.TextBox
+    Friend WithEvents txtEntrega As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDescuentoValor As System.Windows.Forms.TextBox
+    Friend WithEvents txtRecargoValor As System.Windows.Forms.TextBox
+    Friend WithEvents txtSubTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblImpuesto As System.Windows.Forms.Label
+    Friend WithEvents lblSubtotal As System.Windows.Forms.Label
+    Friend WithEvents txtImpuesto As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalIvaIncluido As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalIvaincluido As System.Windows.Forms.Label
+    Friend WithEvents chkImprimirFactura As System.Windows.Forms.CheckBox
+    Friend WithEvents frImprimirFactura As System.Windows.Forms.Panel
+    Friend WithEvents cmdOtro As System.Windows.Forms.Button
+    Friend WithEvents cmdDolar As System.Windows.Forms.Button
+    Friend WithEvents cmdEuro As System.Windows.Forms.Button
+    Friend WithEvents PicEspera As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents fr_Teclado As System.Windows.Forms.Panel
+    Friend WithEvents fr_separacionH2 As System.Windows.Forms.Panel
+    Friend WithEvents fr_separacionH3 As System.Windows.Forms.Panel
+    Friend WithEvents fr_separacionV1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents frObs As System.Windows.Forms.Panel
+    Friend WithEvents txtObs As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class

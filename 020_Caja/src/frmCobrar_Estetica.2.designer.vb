@@ -1,0 +1,54 @@
+Partial Class frmCobrar_Estetica
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label4 As Label
+    Friend WithEvents frInfoDinDep As Panel
+    Friend WithEvents lblNomclienteDindep As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents txtDinDep As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents cmdCancelarDinDep As Button
+    Friend WithEvents cmdAceptarDinDep As Button
+    Friend WithEvents lblNomCliente As Label
+    Friend WithEvents frObservacionesVenta As Panel
+    Friend WithEvents txtObsVenta As TextBox
+    Friend WithEvents lblCaracteresObsVenta As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents tmrParpadeoTerminarVenta As Timer
+    Friend WithEvents frPideVale As Panel
+    Friend WithEvents lblFaltaNumero As Label
+    Friend WithEvents cmdAplicaVale As Button
+    Friend WithEvents cmdCancelaVale As Button
+    Friend WithEvents frNoExisteVale As Panel
+    Friend WithEvents Label16 As Label
+    Friend WithEvents txtnumVale As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents cmdEntregarVale As Button
+    Friend WithEvents cmdapliVale As Button
+    Friend WithEvents lblInfoVale As Label
+    Friend WithEvents cmdPagoTarjetaRegalo As Button
+    Friend WithEvents lblInfoTarjetaRegalo As Label
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents lblFecha As Label
+    Friend WithEvents lblCaducidad As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents lblEmpleado As Label
+    Friend WithEvents lblFactura As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Button13 As Button
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents chkFacturaA5 As CheckBox
+    Friend WithEvents frBoletaFactura As GroupBox
+    Friend WithEvents optFactura As RadioButton
+    Friend WithEvents optBoleta As RadioButton
+    Friend WithEvents Label20 As Label
+    Friend WithEvents lblDisponibles As Label
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents chkTicketEmail As CheckBox
+    Friend WithEvents lblCliente As Label
+    Friend WithEvents lb_descripcionnum As Label
+End Class

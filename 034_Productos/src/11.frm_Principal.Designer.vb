@@ -1,0 +1,52 @@
+Partial Class frm_Principal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdPrimero As System.Windows.Forms.Button
+    Friend WithEvents cmd_Ayuda As System.Windows.Forms.Button
+    Friend WithEvents cmd_Salir As System.Windows.Forms.Button
+    Friend WithEvents ImagenTitulo As System.Windows.Forms.Button
+    Friend WithEvents Frame4 As System.Windows.Forms.Panel
+    Friend WithEvents lbIdiomas As System.Windows.Forms.ListBox
+    Friend WithEvents fr_Zoom4 As System.Windows.Forms.Button
+    Friend WithEvents fr_Zoom3 As System.Windows.Forms.Button
+    Friend WithEvents fr_Zoom2 As System.Windows.Forms.Button
+    Friend WithEvents fr_Zoom1 As System.Windows.Forms.Button
+    Friend WithEvents fr_NuevoCodigo_2 As System.Windows.Forms.Panel
+    Friend WithEvents lblProducto As System.Windows.Forms.Label
+    Friend WithEvents cmdCancelarCod As System.Windows.Forms.Button
+    Friend WithEvents grid_Codigos As System.Windows.Forms.DataGridView
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtNuevoCodigo As TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents fr_NuevoCodigo As System.Windows.Forms.Panel
+    Friend WithEvents fr_cabecera As System.Windows.Forms.Panel
+    Friend WithEvents codbarras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents fechacodbarras As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents frTPV As System.Windows.Forms.Panel
+    Friend WithEvents picColorTPV As System.Windows.Forms.Button
+    Friend WithEvents picImagenTPV As System.Windows.Forms.PictureBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents frUnidadMedida As System.Windows.Forms.Panel
+    Friend WithEvents cmbUnidad As System.Windows.Forms.ComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents lblInfoEliminando As System.Windows.Forms.Label
+    Friend WithEvents lblInfoModificando As System.Windows.Forms.Label
+    Friend WithEvents lblInfoAlta As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents CodigoCliente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Nombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Stock As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents panelCR As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbCodImpCR As System.Windows.Forms.ComboBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents cmbTipoProdCR As System.Windows.Forms.ComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents cmdQuitarImagen As System.Windows.Forms.Button
+    Friend WithEvents BotonAyuda1 As BotonAyuda.BotonAyuda
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtCodCabys As System.Windows.Forms.TextBox
+End Class

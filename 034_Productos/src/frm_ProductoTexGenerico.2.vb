@@ -1,0 +1,210 @@
+Imports Utilidades
+
+Partial Public Class frm_ProductoTexGenerico
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Every instance creates its own Principal, which opens the reports connection in both
+    ''' constructors.
+    ''' </summary>
+    Dim c99c45498711932bb5c7c17dc8ff863ae As New Principal
+    Shared c4c920c32a0a4236fcca610ec869a74c3 As frm_ProductoTexGenerico
+
+#Region "PRIVATE PROPERTIES"
+    Private c16ddb025bab8dd7bed06e7bc6ff5b905 As OleDb.OleDbConnection
+    Private c7c674758be26e93c39151a671e758909 As OleDb.OleDbConnection
+    Private c43eaf6be8e833062c6cc0ac74d442551 As String
+    Private c6c18eb4ed9f9fd842a667463ed4d3d1a As Utilidades.Idiomas
+    Private c010df4054a3440f976116b4e82a67aac As Redimensionar
+    Private cd2965f9587991264464a2c52eaa7cb7d As Utilidades.Colorear
+    Private c58d2b07892fed036f78fd1831ce8dd42 As New Utilidades.VariablesIniciales
+    Private c15b4880dfa85a9a37665ac210beea30f As String
+    Private c11f2a664e08cfb0fc71385b86c2bdddf As String
+    Private c33a8c433d046ab22a25aa443f4f16d31 As Double
+    Private c50e2dff3001f4176618c83ff9f5cab25 As Double
+    Private cfd2c65622062bdc3fe60a316b92fd346 As String
+    Private c1f0f05b2cad43004687908cb6a642499 As String
+    Private c90c9111b9432d84dfeecaec381e0accb As System.ComponentModel.IContainer
+#End Region
+
+#Region "PUBLIC PROPERTIES"
+#End Region
+
+#Region "LOCAL PROPERTIES"
+
+    Dim c5f22581ed1d2284c4df9683d766fce69 As Boolean = True
+    Dim ca7b8cba6c91d3edb9999d9623a5fcba3 As Boolean = True
+    Dim ce8187fdbbcd2c81ce3e06648ac7c43a1 As Boolean = False
+    Private cc594f769789dd1d6768374f8429d0b1c As String = ""
+    Dim ce1d0cbd4785a8585240227742e9656f1 As Integer = 2
+    ''' <summary>
+    ''' With the integer -1 assigned to a String, these fields start as the text "-1", not a number.
+    ''' </summary>
+    Dim c455a2a71dab9b47667166a992cf3ec1c As String = -1
+    Dim cd789e8370335b511fa84917859a05901 As String = -1
+    Dim c2ac3e94c3a9082d0bfc84ce123309199 As String = ""
+    Dim cf5cc08b24fcc734b55a3b6eed25b3eeb As String = ""
+    Dim c0478ff9b4d2b468be3cb50249c48456f As Long = -1
+    Dim ce90ad0f70b12ffa56399db3a0f94afa1 As New BindingSource
+    Dim c95b7dd8f4e6fc3bcd06544817115608a As New List(Of Object)
+    Dim cb3298fcc02eb800b0793c371046b98aa As New List(Of Object)
+    Dim cf9a68c8338bd2276acf7cdad3cd440dc As Boolean = True
+    Dim caa884dc026330d21d7b0f07a647f6bf3 As New List(Of c2dc1fbf44b3240927e16cfc3987cd698)
+
+#End Region
+
+
+#Region "INITIALIZE"
+    Public Sub New()
+        MyBase.New()
+
+        Me.c99c45498711932bb5c7c17dc8ff863ae.ObtenerDisco_Procesador(c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf)
+
+        cfd2c65622062bdc3fe60a316b92fd346 = c15b4880dfa85a9a37665ac210beea30f & c11f2a664e08cfb0fc71385b86c2bdddf
+
+        '---------------------------------------------------------
+        ' Abrimos conexión con la base de datos de Informes
+        '---------------------------------------------------------
+
+        Me.c7c674758be26e93c39151a671e758909 = c99c45498711932bb5c7c17dc8ff863ae.AbroConexionInformes()
+
+
+        'hacemos instancia de la conexion con la base de datos
+        Me.c16ddb025bab8dd7bed06e7bc6ff5b905 = Me.c99c45498711932bb5c7c17dc8ff863ae.ObtenerConexionManual
+
+        'Obtenemos el nombre de la base de datos que esta abierta
+        ' para posteriormentela utilizacion en el titulo del form
+        Me.c43eaf6be8e833062c6cc0ac74d442551 = c99c45498711932bb5c7c17dc8ff863ae.obtenerNombreBD(Me.c16ddb025bab8dd7bed06e7bc6ff5b905)
+
+        'Fijando las dimensiones del formulario
+        Me.c010df4054a3440f976116b4e82a67aac = New Utilidades.Redimensionar(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me.c15b4880dfa85a9a37665ac210beea30f, Me.c11f2a664e08cfb0fc71385b86c2bdddf)
+
+        ' Colouring and resizing run first, and translation runs last on the already laid-out
+        ' form.
+        lanzarPrincipal()
+        CargarIdiomaSeleccionado()
+
+    End Sub
+
+    ''' <summary>
+    ''' Used by Instance. The caller supplies the connection, disk/processor values, size helper and
+    ''' language, and only the reports connection is opened here.
+    ''' </summary>
+    Public Sub New(ByVal conexion As System.Data.OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String,
+              ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String)
+        MyBase.New()
+
+        '_____________________________________________________
+        ' PASAMOS LAS VARIABLES QUE NOS LLEGAN DEL PEDIDO
+        ' A LAS PROPIAS DE ESTE FORMULARIO
+        '_____________________________________________________
+
+        Me.c16ddb025bab8dd7bed06e7bc6ff5b905 = conexion
+        Me.c15b4880dfa85a9a37665ac210beea30f = disco
+        Me.c11f2a664e08cfb0fc71385b86c2bdddf = proc
+        ' This must not be Nothing, because lanzarPrincipal calls ObtenerDimensiones and
+        ' CambiarTamaño on it.
+        Me.c010df4054a3440f976116b4e82a67aac = tamaño
+        Me.c1f0f05b2cad43004687908cb6a642499 = idiomaTrad
+
+        '---------------------------------------------------------
+        ' Abrimos conexión con la base de datos de Informes
+        '---------------------------------------------------------
+
+        cfd2c65622062bdc3fe60a316b92fd346 = Me.c15b4880dfa85a9a37665ac210beea30f & Me.c11f2a664e08cfb0fc71385b86c2bdddf
+
+        Me.c7c674758be26e93c39151a671e758909 = c99c45498711932bb5c7c17dc8ff863ae.AbroConexionInformes()
+
+        'Obtenemos el nombre de la base de datos que esta abierta
+        ' para posteriormentela utilizacion en el titulo del form
+        Me.c43eaf6be8e833062c6cc0ac74d442551 = c99c45498711932bb5c7c17dc8ff863ae.obtenerNombreBD(Me.c16ddb025bab8dd7bed06e7bc6ff5b905)
+
+        lanzarPrincipal()
+        CargarIdiomaSeleccionado()
+
+    End Sub
+
+    'PROCEDIMIENTO PARA LANZAR EVENTOS Y DEMÁS DESDE AHÍ
+    Public Sub lanzarPrincipal()
+
+        ' This flag is held False while the call below runs and set back to True afterwards.
+        ' Translation does the same.
+        c5f22581ed1d2284c4df9683d766fce69 = False
+
+        Me.c98ace8eb0e838e49a68d3f51af55b426()
+
+        c5f22581ed1d2284c4df9683d766fce69 = True
+
+        '---------------------------
+        ' LLamada a la clase colorear
+        '---------------------------
+        Me.cd2965f9587991264464a2c52eaa7cb7d = New Utilidades.Colorear(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me.c15b4880dfa85a9a37665ac210beea30f, Me.c11f2a664e08cfb0fc71385b86c2bdddf, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & ".Formularios." & Me.GetType.ToString)
+        ' Colours are looked up with the key built just above: the assembly name, ".Formularios."
+        ' and this form's full type name.
+        Me.cd2965f9587991264464a2c52eaa7cb7d.ColorearFormulario(Me)
+
+        ' ObtenerDimensiones gets the two stored dimensions, which CambiarTamaño then uses
+        ' together with the current Width and Height.
+        Me.c010df4054a3440f976116b4e82a67aac.ObtenerDimensiones(Me.c33a8c433d046ab22a25aa443f4f16d31, Me.c50e2dff3001f4176618c83ff9f5cab25)
+        Me.c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, Me.Width, Me.Height, Me.c33a8c433d046ab22a25aa443f4f16d31, Me.c50e2dff3001f4176618c83ff9f5cab25, True)
+
+        ' After resizing, the two stored dimensions are overwritten with the form's actual size.
+        Me.c33a8c433d046ab22a25aa443f4f16d31 = Me.Width
+        Me.c50e2dff3001f4176618c83ff9f5cab25 = Me.Height
+
+    End Sub
+
+
+
+#End Region
+
+#Region "FINALIZE"
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            ' Only the designer container is released here. Both database connections are left as
+            ' they are.
+            If disposing AndAlso c90c9111b9432d84dfeecaec381e0accb IsNot Nothing Then
+                c90c9111b9432d84dfeecaec381e0accb.Dispose()
+            End If
+
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    ' Instance singleton form...
+    Public Shared ReadOnly Property Instance(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_ProductoTexGenerico
+        Get
+            ' Only the first call's arguments are used. Later calls ignore them and just bring the
+            ' existing form to the front with Activate.
+            If (c4c920c32a0a4236fcca610ec869a74c3 Is Nothing) Then
+                c4c920c32a0a4236fcca610ec869a74c3 = New frm_ProductoTexGenerico(conexion, disco, proc, tamaño, idiomaTrad)
+            Else
+                c4c920c32a0a4236fcca610ec869a74c3.Activate()
+            End If
+
+            Return c4c920c32a0a4236fcca610ec869a74c3
+        End Get
+    End Property
+
+#End Region
+
+#Region "SPECIFIC METHODS"
+
+
+    Public Sub CargarIdiomaSeleccionado()
+        ' The parameterless constructor never sets the language, and in VB Nothing compares equal
+        ' to "", so forms built that way always go through translation.
+        If c1f0f05b2cad43004687908cb6a642499 <> "IDIOMA_ESPAÑOL" Then
+            c5f22581ed1d2284c4df9683d766fce69 = False
+            Me.c6c18eb4ed9f9fd842a667463ed4d3d1a = New Utilidades.Idiomas
+            Me.c6c18eb4ed9f9fd842a667463ed4d3d1a.TraducirFormulario(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me)
+            c5f22581ed1d2284c4df9683d766fce69 = True
+        End If
+    End Sub
+
+
+#End Region
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class FrmObservacionesCocina
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button15 As Button
+    Friend WithEvents Button8 As Button
+    Friend WithEvents Button16 As Button
+    Friend WithEvents Button7 As Button
+    Friend WithEvents Button17 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Button18 As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button19 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button20 As Button
+    Friend WithEvents Button21 As Button
+    Friend WithEvents Button22 As Button
+    Friend WithEvents Button34 As Button
+    Friend WithEvents Button35 As Button
+    Friend WithEvents Button36 As Button
+    Friend WithEvents txtObservaciones As TextBox
+    Friend WithEvents txtNuevaObs As TextBox
+    Friend WithEvents PanelNuevaObs As Panel
+    Friend WithEvents txtNuevaPos As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents PanelobsPred As Panel
+    Friend WithEvents PanelEliminarObs As Panel
+    Friend WithEvents Label10 As Label
+    Friend WithEvents btnCancelarElim As Button
+    Friend WithEvents PanelTactil_observaciones As PanelTactil2017.PanelTactil
+    Public WithEvents gridObs As DataGridView
+    Friend WithEvents btnAceptarObs As Button
+    Friend WithEvents PanelFondo As Panel
+    Friend WithEvents borrar As DataGridViewImageColumn
+    Friend WithEvents comensal As DataGridViewTextBoxColumn
+    Friend WithEvents Producto_Obs As DataGridViewTextBoxColumn
+    Friend WithEvents Observacion As DataGridViewTextBoxColumn
+    Friend WithEvents cod_prod_obs As DataGridViewTextBoxColumn
+    Friend WithEvents ZonaImpresion_obs As DataGridViewTextBoxColumn
+    Friend WithEvents estado As DataGridViewTextBoxColumn
+    Friend WithEvents idenvio As DataGridViewTextBoxColumn
+    Friend WithEvents indiceobs As DataGridViewTextBoxColumn
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtPrecio As TextBox
+    Friend WithEvents Label4 As Label
+    Public WithEvents grid_Detalles As DataGridView
+    Friend WithEvents unidades_item As DataGridViewTextBoxColumn
+    Friend WithEvents nombre_item As DataGridViewTextBoxColumn
+    Friend WithEvents precio_unit_item As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmCobrar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents bt_ce As System.Windows.Forms.Button
+    Friend WithEvents bt_0 As System.Windows.Forms.Button
+    Friend WithEvents bt_7 As System.Windows.Forms.Button
+    Friend WithEvents bt_3 As System.Windows.Forms.Button
+    Friend WithEvents bt_2 As System.Windows.Forms.Button
+    Friend WithEvents bt_1 As System.Windows.Forms.Button
+    Friend WithEvents bt_4 As System.Windows.Forms.Button
+    Friend WithEvents bt_5 As System.Windows.Forms.Button
+    Friend WithEvents bt_6 As System.Windows.Forms.Button
+    Friend WithEvents bt_9 As System.Windows.Forms.Button
+    Friend WithEvents bt_8 As System.Windows.Forms.Button
+    Friend WithEvents frPagoMixto As System.Windows.Forms.Panel
+    Friend WithEvents txtMixtoCambio As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtMixtoEfectivo As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtMixtoTarjeta As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents chkImprimirTicket As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_cajetin As System.Windows.Forms.CheckBox
+    Friend WithEvents optFactura As System.Windows.Forms.RadioButton
+    Friend WithEvents optFacturaA5 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkImprimiCocina As System.Windows.Forms.CheckBox
+    Friend WithEvents lblNomFPago As System.Windows.Forms.Label
+    Friend WithEvents PanelFormasPago As PanelTactil2017.PanelTactil
+    Friend WithEvents txtRecargo As System.Windows.Forms.TextBox
+    Friend WithEvents lblRecargo As System.Windows.Forms.Label
+    Friend WithEvents txtDescuentoTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescuentoTotal As System.Windows.Forms.Label
+    Friend WithEvents txtPropina As System.Windows.Forms.TextBox
+    Friend WithEvents lblPropina As System.Windows.Forms.Label
+    Friend WithEvents btnBuscarCliente As Button
+    Friend WithEvents btnDescuento As Button
+    Friend WithEvents btnSalir As Button
+    Friend WithEvents cmdTerminarVenta As Button
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents tmrResalto As Timer
+    Friend WithEvents lblCliente As Label
+    Friend WithEvents fr_PanelDescuento As Panel
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtDescuento As TextBox
+    Friend WithEvents Label8 As Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmLupa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents Button31 As System.Windows.Forms.Button
+    Friend WithEvents Button32 As System.Windows.Forms.Button
+    Friend WithEvents Button33 As System.Windows.Forms.Button
+    Friend WithEvents PanelTeclado As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents txtCantidad As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents imgCambiarPrecio As System.Windows.Forms.Button
+    Friend WithEvents btnCambiarPrecio As System.Windows.Forms.Button
+    Friend WithEvents imgCambiarDescuento As System.Windows.Forms.Button
+    Friend WithEvents btnCambiarDescuento As System.Windows.Forms.Button
+    Friend WithEvents imgCambiarTexto As System.Windows.Forms.Button
+    Friend WithEvents btnCambiarTexto As System.Windows.Forms.Button
+    Friend WithEvents imgCambiarCantidad As System.Windows.Forms.Button
+    Friend WithEvents btnCambiarCantidad As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents txtNomProducto As System.Windows.Forms.TextBox
+    Friend WithEvents txtDescuento As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnBorrar As System.Windows.Forms.Button
+    Friend WithEvents bt_salir_lupa As System.Windows.Forms.Button
+    Friend WithEvents PanelTexto As System.Windows.Forms.Panel
+    Friend WithEvents PanelCantidad As System.Windows.Forms.Panel
+    Friend WithEvents PanelPrecio As System.Windows.Forms.Panel
+    Friend WithEvents btnAceptarCambios As System.Windows.Forms.Button
+    Friend WithEvents PanelDescuento As System.Windows.Forms.Panel
+    Friend WithEvents lblNomProducto As System.Windows.Forms.Label
+    Friend WithEvents lblDescuento As System.Windows.Forms.Label
+    Friend WithEvents lblPrecioUnit As System.Windows.Forms.Label
+    Friend WithEvents lblCantidad As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents imgborrar As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtCantPrecio As TextBox
+    Friend WithEvents txtCantDesc As TextBox
+    Friend WithEvents btnMasUdsPrecio As System.Windows.Forms.Button
+    Friend WithEvents btnMenosudsPrecio As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,50 @@
+Partial Class frm_ProdElaborado
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MainPanel2 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonsPanel As System.Windows.Forms.Panel
+    Friend WithEvents TitleLabel2 As System.Windows.Forms.Label
+    Friend WithEvents SaveButton2 As System.Windows.Forms.Button
+    Friend WithEvents ProductGrid2 As System.Windows.Forms.DataGridView
+    Friend WithEvents ProductNameColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents QuantityColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ProductLabel As System.Windows.Forms.Label
+    Friend WithEvents QuantityLabel3 As System.Windows.Forms.Label
+    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SearchLabel As System.Windows.Forms.Label
+    Friend WithEvents CategoryLabel As System.Windows.Forms.Label
+    Friend WithEvents FilterPanel As System.Windows.Forms.Panel
+    Friend WithEvents ProductListBox As System.Windows.Forms.ListBox
+    Friend WithEvents ClearButton As System.Windows.Forms.Button
+    Friend WithEvents DeleteButton As System.Windows.Forms.Button
+    Friend WithEvents EditButton As System.Windows.Forms.Button
+    Friend WithEvents PrintButton As System.Windows.Forms.Button
+    Friend WithEvents ExitButton As System.Windows.Forms.Button
+    Friend WithEvents HeaderPanel3 As System.Windows.Forms.Panel
+    Friend WithEvents FooterPanel As System.Windows.Forms.Panel
+    Friend WithEvents AddButton As System.Windows.Forms.Button
+    Friend WithEvents RemoveButton As System.Windows.Forms.Button
+    Friend WithEvents TotalLabel As System.Windows.Forms.Label
+    Friend WithEvents ApplyButton As System.Windows.Forms.Button
+    Friend WithEvents CancelButton2 As System.Windows.Forms.Button
+    Friend WithEvents RefreshButton As System.Windows.Forms.Button
+    Friend WithEvents ExportButton As System.Windows.Forms.Button
+    Friend WithEvents ImportButton As System.Windows.Forms.Button
+    Friend WithEvents ReportButton As System.Windows.Forms.Button
+    Friend WithEvents SelectAllButton As System.Windows.Forms.Button
+    Friend WithEvents UnselectAllButton As System.Windows.Forms.Button
+    Friend WithEvents NextButton As System.Windows.Forms.Button
+    Friend WithEvents PreviousButton As System.Windows.Forms.Button
+    Friend WithEvents ProductImagePictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PriceLabel As System.Windows.Forms.Label
+    Friend WithEvents DetailsPanel As System.Windows.Forms.Panel
+    Friend WithEvents UnitComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents UnitLabel2 As System.Windows.Forms.Label
+    Friend WithEvents StatusPanel As System.Windows.Forms.Panel
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents DateLabel3 As System.Windows.Forms.Label
+    Friend WithEvents CodeLabel2 As System.Windows.Forms.Label
+    Friend WithEvents DescriptionLabel2 As System.Windows.Forms.Label
+    Friend WithEvents NoteTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents QuantityTextBox2 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,49 @@
+Partial Class frm_ProductoTexTallaColor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelMain2 As Panel
+    Friend WithEvents LabelTitle As Label
+    Friend WithEvents PanelDetails As Panel
+    Friend WithEvents PanelFilters As Panel
+    Friend WithEvents LabelSize As Label
+    Friend WithEvents ButtonSave As Button
+    Friend WithEvents GridProducts As DataGridView
+    Friend WithEvents ColumnColor As DataGridViewTextBoxColumn
+    Friend WithEvents ColumnSize As DataGridViewTextBoxColumn
+    Friend WithEvents LabelColor As Label
+    Friend WithEvents LabelStock As Label
+    Friend WithEvents TextBoxQuantity As TextBox
+    Friend WithEvents LabelPrice As Label
+    Friend WithEvents LabelName As Label
+    Friend WithEvents PanelButtons As Panel
+    Friend WithEvents ListSizes As ListBox
+    Friend WithEvents ButtonCancel As Button
+    Friend WithEvents ButtonDelete As Button
+    Friend WithEvents ButtonEdit As Button
+    Friend WithEvents ButtonAdd As Button
+    Friend WithEvents ButtonClose As Button
+    Friend WithEvents PanelSearch As Panel
+    Friend WithEvents PanelActions As Panel
+    Friend WithEvents ButtonSearch As Button
+    Friend WithEvents ButtonClear As Button
+    Friend WithEvents LabelCode As Label
+    Friend WithEvents ButtonPrint As Button
+    Friend WithEvents ButtonRefresh As Button
+    Friend WithEvents ButtonBack As Button
+    Friend WithEvents ButtonNext As Button
+    Friend WithEvents ButtonPrevious As Button
+    Friend WithEvents ButtonExport As Button
+    Friend WithEvents ButtonImport As Button
+    Friend WithEvents ButtonFilter As Button
+    Friend WithEvents ButtonReset As Button
+    Friend WithEvents ButtonConfirm As Button
+    Friend WithEvents ButtonHelp As Button
+    Friend WithEvents PictureLogo As PictureBox
+    Friend WithEvents PanelHeader As Panel
+    Friend WithEvents PanelFooter As Panel
+    Friend WithEvents ButtonOk As Button
+    Friend WithEvents PanelRight As Panel
+    Friend WithEvents LabelDescription As Label
+    Friend WithEvents LabelReference As Label
+    Friend WithEvents ButtonApply As Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents cmdAlergiaAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaAlergias As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblNumAlergias As System.Windows.Forms.Label
+    Friend WithEvents cmdAlergiaSig As System.Windows.Forms.Button
+    Friend WithEvents txtAlergias As System.Windows.Forms.TextBox
+    Friend WithEvents lblNomPaciente As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents cmdProfilaxisAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaProfilaxis As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblNumProfilaxis As System.Windows.Forms.Label
+    Friend WithEvents cmdProfilaxisSig As System.Windows.Forms.Button
+    Friend WithEvents txtProfilaxis As System.Windows.Forms.TextBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents cmdSituacionAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaSituacion As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblNumSituacion As System.Windows.Forms.Label
+    Friend WithEvents cmdSituacionSig As System.Windows.Forms.Button
+    Friend WithEvents txtSituacion As System.Windows.Forms.TextBox
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents cmdExploracionAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaExploracion As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblNumExploracion As System.Windows.Forms.Label
+    Friend WithEvents cmdExploracionSig As System.Windows.Forms.Button
+    Friend WithEvents txtExploracion As System.Windows.Forms.TextBox
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents cmdObservacionesAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaObservaciones As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblNumObservaciones As System.Windows.Forms.Label
+    Friend WithEvents cmdObservacionesSig As System.Windows.Forms.Button
+    Friend WithEvents txtObservaciones As System.Windows.Forms.TextBox
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents cmdPropuestasAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaPropuestas As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents lblNumPropuestas As System.Windows.Forms.Label
+    Friend WithEvents cmdPropuestasSig As System.Windows.Forms.Button
+    Friend WithEvents txtPropuestas As System.Windows.Forms.TextBox
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents cmdInestetismosAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaInestetismos As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lblNumInestetismos As System.Windows.Forms.Label
+    Friend WithEvents cmdInestetismosSig As System.Windows.Forms.Button
+End Class

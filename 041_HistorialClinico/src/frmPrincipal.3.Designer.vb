@@ -1,0 +1,53 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtInestetismos As System.Windows.Forms.TextBox
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents cmdPruebasAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaPruebas As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblNumPruebas As System.Windows.Forms.Label
+    Friend WithEvents cmdPruebasSig As System.Windows.Forms.Button
+    Friend WithEvents txtPruebas As System.Windows.Forms.TextBox
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents cmdFechaAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaFecha As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblNumFecha As System.Windows.Forms.Label
+    Friend WithEvents cmdFechaSig As System.Windows.Forms.Button
+    Friend WithEvents txtFecha As System.Windows.Forms.TextBox
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents cmdPerimetroAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaPerimetro As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lblNumPerimetro As System.Windows.Forms.Label
+    Friend WithEvents cmdPerimetroSig As System.Windows.Forms.Button
+    Friend WithEvents txtPerimetro As System.Windows.Forms.TextBox
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents txtSubes As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtArea As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtCuadri As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtSuprai As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtTri As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtBi As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtGrasa As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtIMC As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtPeso As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtTalla As System.Windows.Forms.TextBox
+    Friend WithEvents cmdDeterminacionesAnt As System.Windows.Forms.Button
+    Friend WithEvents lblFechaDeterminaciones As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblNumDeterminaciones As System.Windows.Forms.Label
+    Friend WithEvents cmdDeterminacionesSig As System.Windows.Forms.Button
+End Class

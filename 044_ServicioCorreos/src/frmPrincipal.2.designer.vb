@@ -1,0 +1,56 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelFondo As Panel
+    Friend WithEvents SeparacionPanelInferior As Panel
+    Friend WithEvents Separacion_PanelSuperior As Panel
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents tmrIdiomas As Timer
+    Friend WithEvents btnEnvioPuntual As Button
+    Friend WithEvents btnEstadisticas As Button
+    Friend WithEvents btnPlantillas As Button
+    Friend WithEvents bt_Alta As Button
+    Friend WithEvents lb_tituloprograma As Label
+    Friend WithEvents lblEstadisticas As Button
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents lblEnviados As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents lblDisponibles As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents lblID As Label
+    Friend WithEvents btnPlantillaReservas As Button
+    Friend WithEvents bt_salir As Button
+    Friend WithEvents PanelTPV As Panel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents btnEnvioPromocion As Button
+    Friend WithEvents btnGrafico As Button
+    Friend WithEvents btnCorreosEnviados As Button
+    Friend WithEvents btnComprar As Button
+    Friend WithEvents PanelMelsaRex As Panel
+    Friend WithEvents Label15 As Label
+    Friend WithEvents lblNomComercialGS As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents lblAlta As Button
+    Friend WithEvents lblComprar As Button
+    Friend WithEvents lblEnvioPromocion As Button
+    Friend WithEvents lblPlantillaReservas As Button
+    Friend WithEvents lblPlantilas As Button
+    Friend WithEvents lblGrafico As Button
+    Friend WithEvents lblCorreosEnviados As Button
+    Friend WithEvents lblEnvioPuntual As Button
+    Friend WithEvents PanelSolver As Panel
+    Friend WithEvents Label8 As Label
+    Friend WithEvents lblNomComercialSolver As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents fr_SeparacionH1 As Panel
+    Friend WithEvents btnConf As Button
+End Class

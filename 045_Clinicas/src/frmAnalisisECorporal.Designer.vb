@@ -1,0 +1,49 @@
+Partial Class frmAnalisisECorporal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel91 As System.Windows.Forms.Panel
+    Friend WithEvents Panel92 As System.Windows.Forms.Panel
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button54 As System.Windows.Forms.Button
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox40 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel93 As System.Windows.Forms.Panel
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents Panel94 As System.Windows.Forms.Panel
+    Friend WithEvents Label174 As System.Windows.Forms.Label
+    Friend WithEvents Panel99 As System.Windows.Forms.Panel
+    Friend WithEvents Button47 As System.Windows.Forms.Button
+    Friend WithEvents Panel100 As System.Windows.Forms.Panel
+    Friend WithEvents ListBox6 As System.Windows.Forms.ListBox
+    Friend WithEvents Button48 As System.Windows.Forms.Button
+    Friend WithEvents Button49 As System.Windows.Forms.Button
+    Friend WithEvents Button44 As System.Windows.Forms.Button
+    Friend WithEvents Button36 As System.Windows.Forms.Button
+    Friend WithEvents Button37 As System.Windows.Forms.Button
+    Friend WithEvents Button35 As System.Windows.Forms.Button
+    Friend WithEvents Button50 As System.Windows.Forms.Button
+    Friend WithEvents Button55 As System.Windows.Forms.Button
+    Friend WithEvents Panel95 As System.Windows.Forms.Panel
+    Friend WithEvents Panel96 As System.Windows.Forms.Panel
+    Friend WithEvents Label179 As System.Windows.Forms.Label
+    Friend WithEvents Button52 As System.Windows.Forms.Button
+    Friend WithEvents Label180 As System.Windows.Forms.Label
+    Friend WithEvents Button42 As System.Windows.Forms.Button
+    Friend WithEvents Button53 As System.Windows.Forms.Button
+    Friend WithEvents Button41 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox36 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents Panel27 As System.Windows.Forms.Panel
+    Friend WithEvents Panel26 As System.Windows.Forms.Panel
+    Friend WithEvents Textbox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+End Class

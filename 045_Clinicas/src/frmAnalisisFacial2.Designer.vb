@@ -1,0 +1,52 @@
+Partial Class frmAnalisisFacial2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cca0fe849ea9b0ee26905a85a277d123e As System.Windows.Forms.Panel
+    Friend WithEvents c4156f8203044ecbb1cb4f5e5d7432168 As System.Windows.Forms.Panel
+    Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As System.Windows.Forms.Label
+    Friend WithEvents c76568b49972a26731a2e148c8d09a19f As System.Windows.Forms.Button
+    Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As System.Windows.Forms.Button
+    Friend WithEvents c8eb7b599ed0a59b681e166a9754ebbe4 As System.Windows.Forms.Label
+    Friend WithEvents c461a614e13f86eaad457ea9987a94aae As System.Windows.Forms.Label
+    Friend WithEvents c7b073e0598920070ee88836ecaa059e4 As System.Windows.Forms.PictureBox
+    Friend WithEvents c68d12409d10b40970e12a9403e72a63e As System.Windows.Forms.Panel
+    Friend WithEvents c70700909b43d66c76eba13f97f76cefb As System.Windows.Forms.Label
+    Friend WithEvents c4b81f2de52e7522781b7b547cfb14792 As System.Windows.Forms.Panel
+    Friend WithEvents cfc42d9a4c1a405d4370e7b95fedb43b4 As System.Windows.Forms.Panel
+    Friend WithEvents ccfe071d8f8e398f53a88f5d9255573c6 As System.Windows.Forms.Label
+    Friend WithEvents ced2fdb2f532829475b86cff3adbebe06 As System.Windows.Forms.Panel
+    Friend WithEvents cb017c58ec110be8f012259c1f287d389 As System.Windows.Forms.CheckBox
+    Friend WithEvents cbe0fe9f544667c911d7a14144be91e93 As System.Windows.Forms.CheckBox
+    Friend WithEvents cffcadfd6a3300c6a3c1aa506ec0918f0 As System.Windows.Forms.CheckBox
+    Friend WithEvents cd1925a21c446abe81b51d1ed05ead6eb As System.Windows.Forms.Label
+    Friend WithEvents c5e939c7c789662da558dcd882c04ecaf As System.Windows.Forms.Panel
+    Friend WithEvents c734fd8eba2a29c2eafe37c0909672855 As System.Windows.Forms.Label
+    Friend WithEvents c4d3c0b8965922fc1b07c8d7d47d3fd2e As System.Windows.Forms.Label
+    Friend WithEvents c7f62e8d36ef7157a0e6fca56f18f3f8b As System.Windows.Forms.Button
+    Friend WithEvents ce21d48f4629f951fe6583bec59951297 As System.Windows.Forms.Button
+    Friend WithEvents c39da03685cbf41bced28dd5684b3adbd As System.Windows.Forms.Button
+    Friend WithEvents cb3117bd28d0a42c82a1c1edad1ade231 As System.Windows.Forms.Panel
+    Friend WithEvents cdb12eea71735792adb41017fd7273a5a As System.Windows.Forms.Button
+    Friend WithEvents c102d4a97c6b5729502b10dc0a4d105e1 As System.Windows.Forms.Panel
+    Friend WithEvents ccc1cafa33c175225f7deb7b5ce84e19a As System.Windows.Forms.ListBox
+    Friend WithEvents c5950a452801aec93de7ec1e7c56e73b3 As System.Windows.Forms.Button
+    Friend WithEvents c638948d0f869a0b6073c71ca5d5379d3 As System.Windows.Forms.Button
+    Friend WithEvents ca970937ad8d4ece0e04d3853304c7902 As System.Windows.Forms.Button
+    Friend WithEvents cda764a4a2cb50071539b1def65631b1a As System.Windows.Forms.Button
+    Friend WithEvents cc4b7c6ef6c6db91c687d6e012df00afe As System.Windows.Forms.Button
+    Friend WithEvents ce29cd8034f0c354f725a51b6e3fcbd2a As System.Windows.Forms.Panel
+    Friend WithEvents c3081716428dc1c01fc87ab2638f0a2cd As System.Windows.Forms.Panel
+    Friend WithEvents cd3f784a4a28a3565cfdd9d282043c293 As System.Windows.Forms.Label
+    Friend WithEvents c44e6800efec987991e5913bbed9b867f As System.Windows.Forms.Button
+    Friend WithEvents c48020013e014ddd232a2a984177fcf7c As System.Windows.Forms.Button
+    Friend WithEvents c2a7037be3d0ec661f8bb2a3619198d97 As System.Windows.Forms.Label
+    Friend WithEvents ced307f1738025eaf3b1be6b098238766 As System.Windows.Forms.Button
+    Friend WithEvents cf06575074f3a242b5bfd8ab582a84f45 As System.Windows.Forms.Button
+    Friend WithEvents c29b5df724393d076ee6ef1d812ee6669 As System.Windows.Forms.Button
+    Friend WithEvents ca1f06399dc66a66f5ffda3ac668b6a5c As System.Windows.Forms.Button
+    Friend WithEvents c127b38847a45f7a50c8609633c141873 As System.Windows.Forms.Button
+    Friend WithEvents c0935b9112cd010c5b638ef1e4ee9f0dd As System.Windows.Forms.Button
+    Friend WithEvents c78329b967dbfea759832e04a1eee69c3 As System.Windows.Forms.Button
+    Friend WithEvents cf2990fe38254d5865cbec622966ad63c As System.Windows.Forms.PictureBox
+    Friend WithEvents c23fd6a06330e147e347faec37195bf42 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmDiagnosticos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cca0fe849ea9b0ee26905a85a277d123e As Panel
+    Friend WithEvents c4156f8203044ecbb1cb4f5e5d7432168 As Panel
+    Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As Label
+    Friend WithEvents c76568b49972a26731a2e148c8d09a19f As Button
+    Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As Button
+    Friend WithEvents c8eb7b599ed0a59b681e166a9754ebbe4 As Label
+    Friend WithEvents c461a614e13f86eaad457ea9987a94aae As Label
+    Friend WithEvents c7b073e0598920070ee88836ecaa059e4 As PictureBox
+    Friend WithEvents c68d12409d10b40970e12a9403e72a63e As Panel
+    Friend WithEvents cb3117bd28d0a42c82a1c1edad1ade231 As Panel
+    Friend WithEvents cdb12eea71735792adb41017fd7273a5a As Button
+    Friend WithEvents c102d4a97c6b5729502b10dc0a4d105e1 As Panel
+    Friend WithEvents ccc1cafa33c175225f7deb7b5ce84e19a As ListBox
+    Friend WithEvents c5950a452801aec93de7ec1e7c56e73b3 As Button
+    Friend WithEvents c638948d0f869a0b6073c71ca5d5379d3 As Button
+    Friend WithEvents ca970937ad8d4ece0e04d3853304c7902 As Button
+    Friend WithEvents cda764a4a2cb50071539b1def65631b1a As Button
+    Friend WithEvents cc4b7c6ef6c6db91c687d6e012df00afe As Button
+    Friend WithEvents ce29cd8034f0c354f725a51b6e3fcbd2a As Panel
+    Friend WithEvents c3081716428dc1c01fc87ab2638f0a2cd As Panel
+    Friend WithEvents cd3f784a4a28a3565cfdd9d282043c293 As Label
+    Friend WithEvents c44e6800efec987991e5913bbed9b867f As Button
+    Friend WithEvents c48020013e014ddd232a2a984177fcf7c As Button
+    Friend WithEvents c2a7037be3d0ec661f8bb2a3619198d97 As Label
+    Friend WithEvents ced307f1738025eaf3b1be6b098238766 As Button
+    Friend WithEvents cf06575074f3a242b5bfd8ab582a84f45 As Button
+    Friend WithEvents c29b5df724393d076ee6ef1d812ee6669 As Button
+    Friend WithEvents ca1f06399dc66a66f5ffda3ac668b6a5c As Button
+    Friend WithEvents c127b38847a45f7a50c8609633c141873 As Button
+    Friend WithEvents c0935b9112cd010c5b638ef1e4ee9f0dd As Button
+    Friend WithEvents c78329b967dbfea759832e04a1eee69c3 As Button
+    Friend WithEvents cf2990fe38254d5865cbec622966ad63c As PictureBox
+    Friend WithEvents c23fd6a06330e147e347faec37195bf42 As Label
+    Friend WithEvents c52ea42056bbf8904a30dca15ddb1febc As Panel
+    Friend WithEvents c7d8757a864e90ab82fd7d5b6cf4f0aed As TextBox
+    Friend WithEvents cb4bfc3c23de2db605aaccf16dbda87b7 As Label
+    Friend WithEvents cb3d5c77afd00bd3a2b75bec86f529cd1 As TextBox
+    Friend WithEvents c0c3ace05c5fd0f2423e20bc91f99af81 As Label
+    Friend WithEvents c8c5ded80d39c57496259e6ebd906abec As Panel
+    Friend WithEvents cccf4e05a0c796fd4aead8e04a18f7268 As Label
+    Friend WithEvents c49bda9bfc4f348c58912cf90b3e6aefc As Panel
+    Friend WithEvents c1df5d0c5571cb224d896347564c4d348 As Panel
+    Friend WithEvents c259e7dcaeecd026a1a7049f658012df3 As TextBox
+    Friend WithEvents c2ecc643dbb245324fa4b0a7814893105 As Label
+    Friend WithEvents c31baf68305be793683444973ee04d021 As TextBox
+End Class

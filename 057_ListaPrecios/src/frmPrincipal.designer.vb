@@ -1,0 +1,56 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelFondo As Panel
+    Friend WithEvents SeparacionInferior As Panel
+    Friend WithEvents SeparacionSuperior As Panel
+    Friend WithEvents tmrIdiomas As Timer
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents cmdnuevo As Button
+    Friend WithEvents bt_volverlista As Button
+    Friend WithEvents bt_cancelar As Button
+    Friend WithEvents bt_aceptar As Button
+    Friend WithEvents bt_salir As Button
+    Friend WithEvents pic_icono As PictureBox
+    Friend WithEvents lb_listaprecios As Label
+    Friend WithEvents grid_lista_precios As DataGridView
+    Friend WithEvents Label1 As Label
+    Friend WithEvents panel_listaprecios As Panel
+    Friend WithEvents stopaneles As Label
+    Friend WithEvents Panel_lista As Panel
+    Friend WithEvents Panel_productosincluidos As Panel
+    Friend WithEvents Panel_lista_producto As Panel
+    Friend WithEvents txt_nuevoprecio As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txt_precioactual As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents grid_productos As DataGridView
+    Friend WithEvents bt_anadirproductos As Button
+    Friend WithEvents grid_productosincluidos As DataGridView
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Panel_datosgenerales_lista As Panel
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents lb_codigolista As Label
+    Friend WithEvents Txt_nombrelista As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents bt_okproducto As Button
+    Friend WithEvents DateTimePicker_hasta As DateTimePicker
+    Friend WithEvents DateTimePicker_desde As DateTimePicker
+    Friend WithEvents Timer_anadirproductos As Timer
+    Friend WithEvents DateTimePicker_horadesde As TextBox
+    Friend WithEvents DateTimePicker_horahasta As TextBox
+    Friend WithEvents DataGridViewImageColumn1 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn2 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn3 As DataGridViewImageColumn
+    Friend WithEvents Producto As DataGridViewTextBoxColumn
+    Friend WithEvents PrecioOriginal As DataGridViewTextBoxColumn
+    Friend WithEvents NuevoPrecio As DataGridViewTextBoxColumn
+    Friend WithEvents CodigoProducto As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmImportacion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label4 As Label
+    Friend WithEvents picNO_ProdCBarras As PictureBox
+    Friend WithEvents picOk_ProdCBarras As PictureBox
+    Friend WithEvents cmdProd_CBarras As Button
+    Friend WithEvents picNO_ProdStock As PictureBox
+    Friend WithEvents picOk_ProdStock As PictureBox
+    Friend WithEvents cmdProd_Stock As Button
+    Friend WithEvents picNO_ProdCoste As PictureBox
+    Friend WithEvents picOk_ProdCoste As PictureBox
+    Friend WithEvents cmdProd_Coste As Button
+    Friend WithEvents picNO_ProdImpuesto As PictureBox
+    Friend WithEvents picOk_ProdImpuesto As PictureBox
+    Friend WithEvents cmdProd_Impuesto As Button
+    Friend WithEvents picNO_ProdPrecio As PictureBox
+    Friend WithEvents picOk_ProdPrecio As PictureBox
+    Friend WithEvents cmdProd_Precio As Button
+    Friend WithEvents picNo_ProdNombre As PictureBox
+    Friend WithEvents picOk_ProdNombre As PictureBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents lblTitulo As Label
+    Friend WithEvents cmdProd_Nombre As Button
+    Friend WithEvents Label1 As Label
+    Friend WithEvents progreso As ProgressBar
+    Friend WithEvents Label3 As Label
+    Friend WithEvents lbOrigen As ListBox
+    Friend WithEvents frProgreso As Panel
+    Friend WithEvents frClientes As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents PostalCodeNoIcon As PictureBox
+    Friend WithEvents PostalCodeOkIcon As PictureBox
+    Friend WithEvents cmd_Cliente_CP As Button
+    Friend WithEvents picNo_Provincia As PictureBox
+    Friend WithEvents picOK_Provincia As PictureBox
+    Friend WithEvents cmd_Cliente_Provincia As Button
+    Friend WithEvents picNo_Poblacion As PictureBox
+    Friend WithEvents picOK_Poblacion As PictureBox
+    Friend WithEvents cmd_Cliente_Poblacion As Button
+    Friend WithEvents picNo_Direccion As PictureBox
+    Friend WithEvents picOK_Direccion As PictureBox
+    Friend WithEvents cmd_Cliente_Direccion As Button
+    Friend WithEvents picNo_Email As PictureBox
+    Friend WithEvents picOK_Email As PictureBox
+    Friend WithEvents cmd_Cliente_Email As Button
+    Friend WithEvents picNo_Movil As PictureBox
+    Friend WithEvents picOK_Movil As PictureBox
+    Friend WithEvents cmd_Cliente_Movil As Button
+    Friend WithEvents picNo_Telefono As PictureBox
+    Friend WithEvents picOK_Telefono As PictureBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmPrincipalSolver
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tmrIdiomas As Timer
+    Friend WithEvents cmd_Salir As Button
+    Friend WithEvents NotifyIcon1 As NotifyIcon
+    Friend WithEvents ImagenTitulo As Button
+    Friend WithEvents lblTitulo As Label
+    Friend WithEvents Bandera As PictureBox
+    Friend WithEvents frHijo As Panel
+    Friend WithEvents fr_menu As Panel
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents lbl_Telefonos As Label
+    Friend WithEvents fr_SeparacionH3 As Panel
+    Friend WithEvents fr_SeparacionV As Panel
+    Friend WithEvents fr_SeparacionH1 As Panel
+    Friend WithEvents fr_cabecera As Panel
+    Friend WithEvents lblCopiaSeguridad As Button
+    Friend WithEvents lblImagenesServidor As Button
+    Friend WithEvents lblSqlServer As Button
+    Friend WithEvents lblImportarDatos As Button
+    Friend WithEvents lblCierreAño As Button
+    Friend WithEvents lblHorario As Button
+    Friend WithEvents lblAumentoPrecio As Button
+    Friend WithEvents lblIdioma As Button
+    Friend WithEvents lblDisenoTicket As Button
+    Friend WithEvents lblCajetin As Button
+    Friend WithEvents lblImpresoras As Button
+    Friend WithEvents lblSalones As Button
+    Friend WithEvents lblConfRegional As Button
+    Friend WithEvents lblDatosEmpresa As Button
+    Friend WithEvents btnIdioma As Button
+    Friend WithEvents btnSqlServer As Button
+    Friend WithEvents btnImagenesServidor As Button
+    Friend WithEvents btnHorario As Button
+    Friend WithEvents btnImportarDatos As Button
+    Friend WithEvents btnDisenoTicket As Button
+    Friend WithEvents btnCajetin As Button
+    Friend WithEvents btnImpresoras As Button
+    Friend WithEvents btnCierreAño As Button
+    Friend WithEvents btnSalones As Button
+    Friend WithEvents btnAumentoPrecio As Button
+    Friend WithEvents btnCopiaSeguridad As Button
+    Friend WithEvents btnConfRegional As Button
+    Friend WithEvents btnDatosEmpresa As Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class frm_CambioPWDireccion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelFondo As System.Windows.Forms.Panel
+	Friend WithEvents SeparacionPanelSuperior As System.Windows.Forms.Panel
+	Friend WithEvents Bandera As System.Windows.Forms.PictureBox
+	Friend WithEvents tmrIdiomas As System.Windows.Forms.Timer
+	Friend WithEvents Panel4 As System.Windows.Forms.Panel
+	Friend WithEvents Panel5 As System.Windows.Forms.Panel
+	Friend WithEvents txtPWRecordatorio As System.Windows.Forms.TextBox
+	Friend WithEvents Label14 As System.Windows.Forms.Label
+	Friend WithEvents Panel1 As System.Windows.Forms.Panel
+	Friend WithEvents Label4 As System.Windows.Forms.Label
+	Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+	Friend WithEvents Label3 As System.Windows.Forms.Label
+	Friend WithEvents cmdAceptar As System.Windows.Forms.Button
+	Friend WithEvents txtPwConf As System.Windows.Forms.TextBox
+	Friend WithEvents Label1 As System.Windows.Forms.Label
+	Friend WithEvents txtPwNueva As System.Windows.Forms.TextBox
+	Friend WithEvents Label2 As System.Windows.Forms.Label
+	Friend WithEvents txtPWAnt As System.Windows.Forms.TextBox
+	Friend WithEvents lblTitulo2 As System.Windows.Forms.Label
+	Friend WithEvents lblTitulo As System.Windows.Forms.Label
+	Friend WithEvents Panel2 As System.Windows.Forms.Panel
+	Friend WithEvents panelError As System.Windows.Forms.Panel
+	Friend WithEvents Button1 As System.Windows.Forms.Button
+	Friend WithEvents Label13 As System.Windows.Forms.Label
+	Friend WithEvents numAnyo As System.Windows.Forms.NumericUpDown
+	Friend WithEvents numMes As System.Windows.Forms.NumericUpDown
+	Friend WithEvents numDia As System.Windows.Forms.NumericUpDown
+	Friend WithEvents Label5 As System.Windows.Forms.Label
+	Friend WithEvents Label11 As System.Windows.Forms.Label
+	Friend WithEvents Label10 As System.Windows.Forms.Label
+	Friend WithEvents Label9 As System.Windows.Forms.Label
+	Friend WithEvents cmdCancelar2 As System.Windows.Forms.Button
+	Friend WithEvents cmdAceptarFin As System.Windows.Forms.Button
+	Friend WithEvents Label7 As System.Windows.Forms.Label
+	Friend WithEvents txtApellidoMadre As System.Windows.Forms.TextBox
+	Friend WithEvents Label8 As System.Windows.Forms.Label
+	Friend WithEvents Panel3 As System.Windows.Forms.Panel
+	Friend WithEvents Label12 As System.Windows.Forms.Label
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents SeparacionInferior As System.Windows.Forms.Panel
+	Friend WithEvents cmdRecuerdaPW As System.Windows.Forms.Button
+	Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+	Friend WithEvents bt_salir As System.Windows.Forms.Button
+	Friend WithEvents PanelTeclado As System.Windows.Forms.Panel
+	Friend WithEvents DigitEightButton As System.Windows.Forms.Button
+	Friend WithEvents Button24 As System.Windows.Forms.Button
+	Friend WithEvents DigitNineButton As System.Windows.Forms.Button
+	Friend WithEvents Button25 As System.Windows.Forms.Button
+	Friend WithEvents DigitSixButton As System.Windows.Forms.Button
+	Friend WithEvents Button26 As System.Windows.Forms.Button
+	Friend WithEvents DigitFiveButton As System.Windows.Forms.Button
+End Class

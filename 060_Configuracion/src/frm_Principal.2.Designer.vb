@@ -1,0 +1,49 @@
+Partial Class frm_Principal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lb_color7 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color2 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color3 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color4 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color6 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color8 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color5 As System.Windows.Forms.Label
+    Friend WithEvents lb_color_actual As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdProteccion As System.Windows.Forms.Button
+    Friend WithEvents txtHastaMinutos As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDesdeMinutos As System.Windows.Forms.ComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents cmdCodigoQR As System.Windows.Forms.Button
+    Friend WithEvents Lb_color15 As System.Windows.Forms.Label
+    Friend WithEvents txt_color15 As System.Windows.Forms.TextBox
+    Friend WithEvents Lb_color14 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color13 As System.Windows.Forms.Label
+    Friend WithEvents txt_color11 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_color13 As System.Windows.Forms.TextBox
+    Friend WithEvents Lb_color10 As System.Windows.Forms.Label
+    Friend WithEvents txt_color10 As System.Windows.Forms.TextBox
+    Friend WithEvents Lb_color12 As System.Windows.Forms.Label
+    Friend WithEvents txt_color12 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_color14 As System.Windows.Forms.TextBox
+    Friend WithEvents Lb_color11 As System.Windows.Forms.Label
+    Friend WithEvents Lb_color9 As System.Windows.Forms.Label
+    Friend WithEvents txt_color9 As System.Windows.Forms.TextBox
+    Friend WithEvents Lb_color16 As System.Windows.Forms.Label
+    Friend WithEvents txt_color16 As System.Windows.Forms.TextBox
+    Friend WithEvents chkTicketBai As System.Windows.Forms.CheckBox
+    Friend WithEvents BotonAyuda1 As BotonAyuda.BotonAyuda
+    Friend WithEvents BotonAyuda2 As BotonAyuda.BotonAyuda
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Label34 As Label
+    Friend WithEvents chkFacturasRect As CheckBox
+    Friend WithEvents cmdCajonInteligente As Button
+End Class

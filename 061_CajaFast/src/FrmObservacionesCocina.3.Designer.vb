@@ -1,0 +1,52 @@
+Partial Class FrmObservacionesCocina
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents Button21 As System.Windows.Forms.Button
+    Friend WithEvents Button22 As System.Windows.Forms.Button
+    Friend WithEvents Button34 As System.Windows.Forms.Button
+    Friend WithEvents Button35 As System.Windows.Forms.Button
+    Friend WithEvents Button36 As System.Windows.Forms.Button
+    Friend WithEvents txtObservaciones As System.Windows.Forms.TextBox
+    Friend WithEvents txtNuevaObs As System.Windows.Forms.TextBox
+    Friend WithEvents PanelNuevaObs As System.Windows.Forms.Panel
+    Friend WithEvents txtNuevaPos As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PanelobsPred As System.Windows.Forms.Panel
+    Friend WithEvents PanelEliminarObs As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents btnCancelarElim As System.Windows.Forms.Button
+    Friend WithEvents PanelTactil_observaciones As PanelTactil2017.PanelTactil
+    Public WithEvents gridObs As System.Windows.Forms.DataGridView
+    Friend WithEvents btnAceptarObs As System.Windows.Forms.Button
+    Friend WithEvents PanelFondo As System.Windows.Forms.Panel
+    Public WithEvents grid_Detalles As System.Windows.Forms.DataGridView
+    Friend WithEvents borrar As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents comensal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Producto_Obs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Observacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cod_prod_obs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ZonaImpresion_obs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents estado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents idenvio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents indiceObs As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents unidades_item As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents nombre_item As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents descuento_item As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents precio_unit_item As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents impuesto_item As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TotalConDescuento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Primero As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

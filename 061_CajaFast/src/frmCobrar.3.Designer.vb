@@ -1,0 +1,54 @@
+Partial Class frmCobrar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDescuento As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents btnCancelarDescuento As Button
+    Friend WithEvents btnGuardarDescuento As Button
+    Friend WithEvents Label6 As Label
+    Friend WithEvents optFactura10 As RadioButton
+    Friend WithEvents rbFactura As RadioButton
+    Friend WithEvents optBoleta As RadioButton
+    Friend WithEvents Label11 As Label
+    Friend WithEvents txtTotalVenta As TextBox
+    Friend WithEvents chkTicketEmail As CheckBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents frBoletaFactura As Panel
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents lblDisponibles As Label
+    Friend WithEvents cmbRepDom As ComboBox
+    Friend WithEvents lblTextoRecargo As Label
+    Friend WithEvents btnVerTicket As Button
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtCambio As TextBox
+    Friend WithEvents txtEntrega As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtDescuentoValor As TextBox
+    Friend WithEvents txtRecargoValor As TextBox
+    Friend WithEvents txtSubTotal As TextBox
+    Friend WithEvents lblImpuesto As Label
+    Friend WithEvents lblSubtotal As Label
+    Friend WithEvents txtImpuesto As TextBox
+    Friend WithEvents txtTotalIvaIncluido As TextBox
+    Friend WithEvents lblTotalIvaincluido As Label
+    Friend WithEvents chkImprimirFactura As CheckBox
+    Friend WithEvents frImprimirFactura As Panel
+    Friend WithEvents cmdOtro As Button
+    Friend WithEvents cmdDolar As Button
+    Friend WithEvents cmdEuro As Button
+    Friend WithEvents PicEspera As PictureBox
+    Friend WithEvents fr_Teclado As Panel
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents frEnviandoTicketBai As Panel
+    Friend WithEvents ProgressBar1 As ProgressBar
+    Friend WithEvents Label21 As Label
+    Friend WithEvents frAbonoInfo As Panel
+    Friend WithEvents Label7 As Label
+    Friend WithEvents lblGuardarRecargo As Label
+    Friend WithEvents lblGuardarPropina As Label
+    Friend WithEvents lblGuardarDescuento As Label
+End Class

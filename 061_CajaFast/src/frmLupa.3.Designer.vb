@@ -1,0 +1,4 @@
+Partial Class frmLupa
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,96 @@
+Partial Class frm_Principal
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SaveFormSize(sender As Object, e As EventArgs)
+        ' Despite their names, _scaleX and _scaleY hold the width and height in pixels.
+        _scaleX = Me.Width
+        _scaleY = Me.Height
+    End Sub
+
+    ''' <summary>
+    ''' Takes the current size before the saved one is applied, so the resizer gets both the old and
+    ''' the new dimensions and can scale the controls by their ratio.
+    ''' </summary>
+    Private Sub ScaleToSavedSize(sender As Object, e As EventArgs)
+        Dim oldWidth As Double = Me.Width
+        Dim oldHeight As Double = Me.Height
+        ' CInt rounds half to even, so a saved 640.5 becomes 640.
+        Me.Width = CInt(_scaleX)
+        Me.Height = CInt(_scaleY)
+        ' The last argument is a flag read from embedded data; any non-zero value counts as True.
+        _resizer.CambiarTamaño(Me, _scaleX, _scaleY, oldWidth, oldHeight, EmbeddedResources.EmbeddedData.ReadInt32At(1712) <> 0)
+        ' Stores the size the form ends up with, so the next resize is measured from it.
+        _scaleX = Me.Width
+        _scaleY = Me.Height
+    End Sub
+
+    Private Sub ScaleOnWindowStateChange(sender As Object, e As EventArgs)
+        ' Rescales only when the window state matches the value stored in embedded data; other
+        ' state changes leave the size alone.
+        If CInt(WindowState) = EmbeddedResources.EmbeddedData.ReadInt32At(1716) Then
+            Dim oldWidth As Double = Me.Width
+            Dim oldHeight As Double = Me.Height
+            Me.Width = CInt(_scaleX)
+            Me.Height = CInt(_scaleY)
+            _resizer.CambiarTamaño(Me, _scaleX, _scaleY, oldWidth, oldHeight, EmbeddedResources.EmbeddedData.ReadInt32At(1720) <> 0)
+            _scaleX = Me.Width
+            _scaleY = Me.Height
+        End If
+    End Sub
+
+    Private Sub OnZoom1Click(sender As Object, e As EventArgs) Handles fr_Zoom1.Click
+        _resizer.ReducirResolucion(Me)
+    End Sub
+
+    Private Sub ShowZoom1Label(sender As Object, e As MouseEventArgs) Handles fr_Zoom1.MouseMove
+        ' MouseMove fires on every movement over the button, so this is set again on each move;
+        ' visibility is whatever the embedded value says (non-zero means shown).
+        LblInfo_Zoom1.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1724) <> 0
+    End Sub
+
+    Private Sub HideZoom1Label(sender As Object, e As EventArgs) Handles fr_Zoom1.MouseLeave
+        LblInfo_Zoom1.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1728) <> 0
+    End Sub
+
+    Private Sub ShowZoom2Label(sender As Object, e As MouseEventArgs) Handles fr_Zoom2.MouseMove
+        LblInfo_Zoom2.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1732) <> 0
+    End Sub
+
+    Private Sub HideZoom2Label(sender As Object, e As EventArgs) Handles fr_Zoom2.MouseLeave
+        LblInfo_Zoom2.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1736) <> 0
+    End Sub
+
+    Private Sub ShowZoom3Label(sender As Object, e As MouseEventArgs) Handles fr_Zoom3.MouseMove
+        LblInfo_Zoom3.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1740) <> 0
+    End Sub
+
+    Private Sub HideZoom3Label(sender As Object, e As EventArgs) Handles fr_Zoom3.MouseLeave
+        LblInfo_Zoom3.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1744) <> 0
+    End Sub
+
+    Private Sub ShowZoom4Label(sender As Object, e As MouseEventArgs) Handles fr_Zoom4.MouseMove
+        LblInfo_Zoom4.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1748) <> 0
+    End Sub
+
+    Private Sub HideZoom4Label(sender As Object, e As EventArgs) Handles fr_Zoom4.MouseLeave
+        LblInfo_Zoom4.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1752) <> 0
+    End Sub
+
+    Private Sub ShowFlagLabel(sender As Object, e As MouseEventArgs) Handles Bandera.MouseMove
+        lblInfo_bandera.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1756) <> 0
+    End Sub
+
+    Private Sub HideFlagLabel(sender As Object, e As EventArgs) Handles Bandera.MouseLeave
+        lblInfo_bandera.Visible = EmbeddedResources.EmbeddedData.ReadInt32At(1760) <> 0
+    End Sub
+
+    Private Sub IncrementIndexAndColorForm(sender As Object, e As EventArgs) Handles fr_Zoom2.Click
+        ' The index goes up first, so the repaint uses the next colour scheme.
+        _colorizer.AumentarIndicecol()
+        _colorizer.ColorearFormulario(Me)
+    End Sub
+
+    Private Sub OnZoom3Click(sender As Object, e As EventArgs) Handles fr_Zoom3.Click
+    End Sub
+
+End Class

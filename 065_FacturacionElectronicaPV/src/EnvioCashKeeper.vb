@@ -1,0 +1,100 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+Imports System.Windows.Forms
+Imports System.IO
+
+Public Class EnvioCashKeeper
+    ''' <summary>
+    ''' Every instance shares this one socket, so a connection opened by one call is reused by later
+    ''' calls.
+    ''' </summary>
+    Public Shared s As New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+
+    Public Function EnviarVenta(nroTicket As String, total As Double, host As String, port As String) As Boolean
+        Dim retorno As Boolean = False
+        Try
+            ' Or evaluates both sides, so a Nothing host or port throws and the Catch returns
+            ' False.
+            If host.Length = 0 Or port.Length = 0 Then
+                Return False
+            End If
+            If s.Connected = False Then connect(host, port)
+            ' A total of 12.5 is sent as "1250" cents, giving "GSV|104|A1|4|3|1250" for ticket A1.
+            Dim valor As String = total * 100
+            Dim resultado As String() 'Declaro un arreglo de tipo cadena donde almacenaré la respuesta del servidor
+            Dim datos As String = "GSV|104|" & nroTicket & "|4|3|" & total * 100 'genear formato venta
+            Dim buffer_env As Byte() = Encoding.ASCII.GetBytes(datos)
+            Dim bytesenv As Integer = s.Send(buffer_env) 'enviar venta al cashkeeper
+            'Recibir
+            Dim buffer_rec(1023) As Byte
+            ' One Receive call reads at most 1024 bytes, and only that chunk is decoded.
+            Dim bytesrec As Integer = s.Receive(buffer_rec)
+            'Decodificar array de bytes recibidos
+            Dim arr_char As Char()
+            ReDim arr_char(bytesrec - 1)
+            Dim enc_dec As Decoder = Encoding.UTF8.GetDecoder()
+            Dim charCount As Integer = enc_dec.GetChars(buffer_rec, 0, bytesrec, arr_char, 0)
+            Dim texto_rec As New String(arr_char)
+            resultado = texto_rec.Split("|") 'resultado obtenido del servidor
+            ' True means only that the send and receive finished; the reply fields are not
+            ' checked.
+            retorno = True
+        Catch ex As Exception
+            retorno = False
+        End Try
+        Return retorno
+    End Function
+    Public Function ConsultarVenta(nroTicket As String, total As Double, host As String, port As String) As Boolean
+        Dim retorno As Boolean = False
+        Try
+            If host.Length = 0 Or port.Length = 0 Then
+                Return False
+            End If
+            ' A failed connect is swallowed inside connect, so this still tests the socket's real
+            ' state.
+            If connect(host, port) = True Then
+                Dim resultado As String() 'Declaro un arreglo de tipo cadena donde almacenaré la respuesta del servidor
+                Dim datos As String = "GST|109|" & nroTicket 'generar formato consulta
+                Dim buffer_env As Byte() = Encoding.ASCII.GetBytes(datos)
+                Dim bytesenv As Integer = s.Send(buffer_env) 'enviar busqueda al cashkeeper
+                'Recibir
+                Dim buffer_rec(1023) As Byte
+                Dim bytesrec As Integer = s.Receive(buffer_rec)
+                'Decodificar array de bytes recibidos
+                Dim arr_char As Char()
+                ReDim arr_char(bytesrec - 1)
+                Dim enc_dec As Decoder = Encoding.UTF8.GetDecoder()
+                Dim charCount As Integer = enc_dec.GetChars(buffer_rec, 0, bytesrec, arr_char, 0)
+                Dim texto_rec As New String(arr_char)
+                resultado = texto_rec.Split("|") 'resultado obtenido del servidor
+                ' A reply without a "|" makes resultado(1) throw, and the Catch then shows
+                ' nothing.
+                MessageBox.Show("Número de comprobante " & resultado(1), "Reimprimir", MessageBoxButtons.OK)
+            End If
+        Catch ex As Exception
+        End Try
+        Return retorno
+    End Function
+    Private Function connect(host As String, port As String) As Boolean
+        If (IsNumeric(port)) Then
+            ' Only a literal IP is accepted; a host name throws here, outside this method's Try.
+            Dim ip As IPAddress = IPAddress.Parse(host) 'Definiendo variable tipo IP y estableciendo el valor
+            Dim ep As New IPEndPoint(ip, Convert.ToInt32(port)) 'Definiendo variable tipo IPendpoint y estableciendo el puerto y la ip
+            Try
+                s.Connect(ep) 'Conectamos el socket al server
+            Catch ex As Exception
+            End Try
+        Else
+        End If
+        Return s.Connected
+    End Function
+    Private Shared Function IsNumeric(Port As String) As Boolean
+        Dim number As Integer
+        If Integer.TryParse(Port, number) Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+End Class
