@@ -1,0 +1,22 @@
+#!/usr/bin/env bash
+# Compila la solución y pasa todas las pruebas bajo Mono en un Xvfb; termina con la línea "N passed, N failed".
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build Suite.sln -nologo -v q -clp:ErrorsOnly
+ejecutor="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472"
+salida=resultados-pruebas
+rm -rf "$salida"; mkdir -p "$salida/ejecutor"
+cp "$ejecutor"/* "$salida/ejecutor/"
+mapfile -t pruebas < <(ls tests/*.Tests/bin/Debug/*.Tests.dll)
+export MONO_IOMAP=all
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$salida/ejecutor/xunit.console.exe" "${pruebas[@]}" \
+    -noappdomain -parallel none -xml "$salida/resultado.xml" || true
+python3 - "$salida/resultado.xml" <<'PY'
+import sys, xml.etree.ElementTree as ET
+raiz = ET.parse(sys.argv[1]).getroot()
+total = sum(int(a.get('total', 0)) for a in raiz.iter('assembly'))
+fallos = sum(int(a.get('failed', 0)) + int(a.get('errors', 0)) for a in raiz.iter('assembly'))
+saltadas = sum(int(a.get('skipped', 0)) for a in raiz.iter('assembly'))
+print(f"{total - fallos - saltadas} passed, {fallos} failed" + (f", {saltadas} skipped" if saltadas else ""))
+sys.exit(1 if fallos or total == 0 else 0)
+PY

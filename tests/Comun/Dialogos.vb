@@ -1,0 +1,23 @@
+''' <summary>
+''' Para las pruebas: los avisos modales (MsgBox, MessageBox) detendrían la prueba esperando a una persona; mientras
+''' el temporizador corre, cada ventana modal que aparece se cierra como si se pulsara su botón por defecto.
+''' </summary>
+Public Module Dialogos
+    Public Function CerrarModales() As System.Windows.Forms.Timer
+        Dim temporizador As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each ventana As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                    If ventana.Modal Then ventana.Close()
+                Next
+            End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
+    ''' <summary>Llama a un manejador de eventos privado del formulario, como lo haría el control que lo une.</summary>
+    Public Sub Pulsar(formulario As Object, manejador As String, Optional argumentos As EventArgs = Nothing)
+        Dim metodo = formulario.GetType().GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        metodo.Invoke(formulario, New Object() {formulario, If(argumentos, EventArgs.Empty)})
+    End Sub
+End Module
