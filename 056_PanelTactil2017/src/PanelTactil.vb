@@ -926,10 +926,10 @@ Public Class PanelTactil
     End Sub
 
     ''' <summary>
-    ''' Handles the control's own Resize and keeps all three pages the same size as panelMovimiento.
-    ''' The sliding offsets rely on these equal widths.
+    ''' Keeps all three pages the same size as panelMovimiento whenever it changes size (under Mono the
+    ''' control's own Resize comes before panelMovimiento is laid out). The sliding offsets rely on these equal widths.
     ''' </summary>
-    Private Sub panelMovimiento_SizeChanged(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub panelMovimiento_SizeChanged(sender As Object, e As EventArgs) Handles Me.Resize, panelMovimiento.SizeChanged
         Panel_1.Height = panelMovimiento.Height
         Panel_2.Height = panelMovimiento.Height
         Panel_3.Height = panelMovimiento.Height

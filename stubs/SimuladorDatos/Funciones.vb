@@ -1,0 +1,106 @@
+' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): las funciones de Access y T-SQL
+' que llama el SQL de las partes, registradas en SQLite, y las fechas, que se guardan como texto 'yyyy-MM-dd HH:mm:ss'.
+Imports System.Globalization
+Imports Mono.Data.Sqlite
+
+Namespace SimuladorDatos
+
+    Friend Module Fechas
+        Private ReadOnly Iso As String() = {"yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm", "yyyy-MM-dd",
+                                            "yyyy-MM-ddTHH:mm:ss.FFFFFFFK", "yyyy-MM-ddTHH:mm:ss"}
+        ''' <summary>Los literales #...# de Access: mes/día/año antes que día/mes/año, como Access.</summary>
+        Private ReadOnly DeAccess As String() = {"M/d/yyyy", "M/d/yyyy H:mm:ss", "M/d/yyyy H:mm", "M/d/yyyy h:mm:ss tt", "M/d/yy",
+                                                 "yyyy-M-d", "yyyy-M-d H:mm:ss", "yyyy/M/d", "yyyy/M/d H:mm:ss",
+                                                 "d/M/yyyy", "d/M/yyyy H:mm:ss", "d/M/yyyy H:mm", "d-M-yyyy", "d.M.yyyy"}
+
+        Function Texto(fecha As Date) As String
+            Return fecha.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
+        End Function
+
+        ''' <summary>Un valor guardado: ISO, y si no, como lo escriba la cultura del programa.</summary>
+        Function Leer(valor As String) As Date?
+            Dim fecha As Date
+            If Date.TryParseExact(valor.Trim(), Iso, CultureInfo.InvariantCulture, DateTimeStyles.None, fecha) OrElse
+               Date.TryParse(valor, CultureInfo.CurrentCulture, DateTimeStyles.None, fecha) Then Return fecha
+            Return Nothing
+        End Function
+
+        Function LeerLiteral(valor As String) As Date?
+            Dim fecha As Date
+            If Date.TryParseExact(valor.Trim(), DeAccess, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, fecha) Then Return fecha
+            Return Nothing
+        End Function
+
+        Function DeValor(valor As Object) As Date?
+            If TypeOf valor Is Date Then Return CDate(valor)
+            If TypeOf valor Is String Then Return Leer(CStr(valor))
+            Return Nothing
+        End Function
+    End Module
+
+    Friend Module FuncionesAccess
+        Private _registradas As Boolean
+
+        ''' <summary>Registra en Mono.Data.Sqlite las funciones de este ensamblado (antes de abrir la primera conexión).</summary>
+        Sub Registrar()
+            If _registradas Then Return
+            _registradas = True
+            For Each tipo In GetType(FuncionesAccess).Assembly.GetTypes()
+                If tipo.IsDefined(GetType(SqliteFunctionAttribute), False) Then SqliteFunction.RegisterFunction(tipo)
+            Next
+        End Sub
+    End Module
+
+    <SqliteFunction(Name:="Now", Arguments:=0, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionNow
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Return Fechas.Texto(Date.Now)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="GetDate", Arguments:=0, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionGetDate
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Return Fechas.Texto(Date.Now)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="GetUtcDate", Arguments:=0, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionGetUtcDate
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Return Fechas.Texto(Date.UtcNow)
+        End Function
+    End Class
+
+    ''' <summary>IsNull(x) de Access (True si x es nulo) e ISNULL(x, y) de T-SQL (y si x es nulo).</summary>
+    <SqliteFunction(Name:="EsNulo", Arguments:=-1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionEsNulo
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Dim nulo = args(0) Is Nothing OrElse TypeOf args(0) Is DBNull
+            If args.Length = 1 Then Return If(nulo, -1, 0)
+            Return If(nulo, args(1), args(0))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Month", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionMonth
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Dim fecha = Fechas.DeValor(args(0))
+            Return If(fecha.HasValue, CObj(fecha.Value.Month), DBNull.Value)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Space", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionSpace
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Return New String(" "c, Convert.ToInt32(args(0)))
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,210 @@
+' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): pasa a SQLite el SQL de Access
+' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & (unión de textos), True/False, @@IDENTITY,
+' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH).
+Imports System.Globalization
+Imports System.Text
+Imports System.Data.OleDb
+
+Namespace SimuladorDatos
+
+    Friend Class Traduccion
+        Public Texto As String
+        ''' <summary>Cuántos marcadores @p0, @p1... lleva el texto: uno por cada ? o @nombre, en orden.</summary>
+        Public Marcadores As Integer
+    End Class
+
+    Friend Module TraductorSql
+
+        Function Traducir(sql As String, conexion As OleDbConnection) As Traduccion
+            Dim sb As New StringBuilder(sql.Length + 16)
+            Dim marcadores = 0
+            Dim profundidad = 0
+            Dim limites As New List(Of KeyValuePair(Of Integer, String)) ' profundidad -> n de un TOP n pendiente
+            Dim previa = ""
+            Dim n = sql.Length
+            Dim i = 0
+            Dim cerrarLimites = Sub(hasta As Integer, separador As String)
+                                    For k = limites.Count - 1 To 0 Step -1
+                                        If limites(k).Key >= hasta Then
+                                            sb.Append(separador & "LIMIT " & limites(k).Value)
+                                            limites.RemoveAt(k)
+                                        End If
+                                    Next
+                                End Sub
+            While i < n
+                Dim ch = sql(i)
+                Dim sig = If(i + 1 < n, sql(i + 1), ChrW(0))
+                If ch = "'"c OrElse ch = """"c Then
+                    ' Texto entre comillas: tal cual (SQLite toma "x" como texto si no hay columna x).
+                    Dim j = i + 1
+                    While j < n
+                        If sql(j) = ch Then
+                            If j + 1 < n AndAlso sql(j + 1) = ch Then j += 2 : Continue While
+                            Exit While
+                        End If
+                        j += 1
+                    End While
+                    j = Math.Min(j, n - 1)
+                    sb.Append(sql, i, j - i + 1)
+                    i = j + 1
+                ElseIf ch = "-"c AndAlso sig = "-"c Then
+                    Dim j = sql.IndexOf(ControlChars.Lf, i)
+                    If j < 0 Then j = n
+                    sb.Append(sql, i, j - i)
+                    i = j
+                ElseIf ch = "/"c AndAlso sig = "*"c Then
+                    Dim j = sql.IndexOf("*/", i + 2, StringComparison.Ordinal)
+                    j = If(j < 0, n, j + 2)
+                    sb.Append(sql, i, j - i)
+                    i = j
+                ElseIf ch = "["c Then
+                    Dim j = sql.IndexOf("]"c, i)
+                    If j < 0 Then j = n - 1
+                    Dim nombre = sql.Substring(i + 1, j - i - 1)
+                    i = j + 1
+                    If Not Base(sql, i, nombre, conexion, sb) Then sb.Append("[" & nombre & "]")
+                ElseIf ch = "#"c AndAlso (i = 0 OrElse Not EsLetra(sql(i - 1))) AndAlso Literal(sql, i, sb) Then
+                    ' #fecha# ya escrita como 'yyyy-MM-dd HH:mm:ss'
+                ElseIf ch = "?"c Then
+                    sb.Append("@p" & marcadores)
+                    marcadores += 1
+                    i += 1
+                ElseIf ch = "@"c AndAlso sig = "@"c Then
+                    Dim palabra = LeerPalabra(sql, i + 2)
+                    If palabra.Equals("IDENTITY", StringComparison.OrdinalIgnoreCase) Then
+                        sb.Append("last_insert_rowid()")
+                    Else
+                        sb.Append("@@" & palabra)
+                    End If
+                    i += 2 + palabra.Length
+                ElseIf ch = "@"c AndAlso EsLetra(sig) Then
+                    sb.Append("@p" & marcadores)
+                    marcadores += 1
+                    i += 1 + LeerPalabra(sql, i + 1).Length
+                ElseIf ch = "&"c Then
+                    sb.Append("||")
+                    i += 1
+                ElseIf ch = "("c Then
+                    profundidad += 1
+                    sb.Append(ch)
+                    i += 1
+                ElseIf ch = ")"c Then
+                    cerrarLimites(profundidad, " ")
+                    profundidad -= 1
+                    sb.Append(ch)
+                    i += 1
+                ElseIf ch = ";"c Then
+                    cerrarLimites(0, " ")
+                    sb.Append(ch)
+                    i += 1
+                ElseIf Char.IsDigit(ch) Then
+                    Dim palabra = LeerPalabra(sql, i)
+                    sb.Append(palabra)
+                    i += palabra.Length
+                ElseIf EsLetra(ch) Then
+                    Dim palabra = LeerPalabra(sql, i)
+                    Dim mayus = palabra.ToUpperInvariant()
+                    i += palabra.Length
+                    Dim siguiente = SaltarBlancos(sql, i)
+                    Dim tras = If(siguiente < n, sql(siguiente), ChrW(0))
+                    Dim trasPunto = i > palabra.Length AndAlso sql(i - palabra.Length - 1) = "."c
+                    If mayus = "TOP" AndAlso (previa = "SELECT" OrElse previa = "DISTINCT" OrElse previa = "ALL") AndAlso Top(sql, i, profundidad, limites) Then
+                        ' TOP n quitado; LIMIT n al cerrar esta SELECT
+                    ElseIf (mayus = "TRUE" OrElse mayus = "FALSE") AndAlso tras <> "("c AndAlso Not trasPunto Then
+                        sb.Append(If(mayus = "FALSE", "0", If(conexion.EsAccess, "-1", "1")))
+                    ElseIf mayus = "ISNULL" AndAlso tras = "("c Then
+                        sb.Append("EsNulo")
+                    ElseIf mayus = "DBO" AndAlso i < n AndAlso sql(i) = "."c AndAlso Not trasPunto Then
+                        i += 1 ' dbo.tabla -> tabla
+                    ElseIf Not Base(sql, i, palabra, conexion, sb) Then
+                        sb.Append(palabra)
+                    End If
+                    previa = mayus
+                Else
+                    sb.Append(ch)
+                    i += 1
+                End If
+            End While
+            cerrarLimites(0, ControlChars.Lf)
+            Return New Traduccion With {.Texto = sb.ToString(), .Marcadores = marcadores}
+        End Function
+
+        Private Function EsLetra(c As Char) As Boolean
+            Return Char.IsLetterOrDigit(c) OrElse c = "_"c
+        End Function
+
+        Private Function LeerPalabra(sql As String, desde As Integer) As String
+            Dim j = desde
+            While j < sql.Length AndAlso (EsLetra(sql(j)) OrElse sql(j) = "$"c)
+                j += 1
+            End While
+            Return sql.Substring(desde, j - desde)
+        End Function
+
+        Private Function SaltarBlancos(sql As String, desde As Integer) As Integer
+            While desde < sql.Length AndAlso Char.IsWhiteSpace(sql(desde))
+                desde += 1
+            End While
+            Return desde
+        End Function
+
+        ''' <summary>Tras TOP: n o (n), y PERCENT si lo lleva (TOP 100 PERCENT es todo: no limita).</summary>
+        Private Function Top(sql As String, ByRef i As Integer, profundidad As Integer, limites As List(Of KeyValuePair(Of Integer, String))) As Boolean
+            Dim j = SaltarBlancos(sql, i)
+            Dim parentesis = j < sql.Length AndAlso sql(j) = "("c
+            If parentesis Then j = SaltarBlancos(sql, j + 1)
+            Dim numero = LeerPalabra(sql, j)
+            If numero = "" OrElse Not numero.All(AddressOf Char.IsDigit) Then Return False
+            j += numero.Length
+            If parentesis Then
+                j = SaltarBlancos(sql, j)
+                If j >= sql.Length OrElse sql(j) <> ")"c Then Return False
+                j += 1
+            End If
+            Dim k = SaltarBlancos(sql, j)
+            If LeerPalabra(sql, k).Equals("PERCENT", StringComparison.OrdinalIgnoreCase) Then
+                j = k + 7
+            Else
+                limites.Add(New KeyValuePair(Of Integer, String)(profundidad, numero))
+            End If
+            i = j
+            Return True
+        End Function
+
+        ''' <summary>#fecha# de Access (mes/día/año primero, como Access) -> 'yyyy-MM-dd HH:mm:ss'.</summary>
+        Private Function Literal(sql As String, ByRef i As Integer, sb As StringBuilder) As Boolean
+            Dim j = sql.IndexOf("#"c, i + 1)
+            If j < 0 OrElse j - i > 40 Then Return False
+            Dim fecha = Fechas.LeerLiteral(sql.Substring(i + 1, j - i - 1))
+            If Not fecha.HasValue Then Return False
+            sb.Append("'" & Fechas.Texto(fecha.Value) & "'")
+            i = j + 1
+            Return True
+        End Function
+
+        ''' <summary>Otra base delante de la tabla: [ruta de Access].tabla, o base.dbo.tabla de SQL Server. Se adjunta con
+        ''' ATTACH y se escribe su apodo; la base de la propia conexión es "main".</summary>
+        Private Function Base(sql As String, ByRef i As Integer, nombre As String, conexion As OleDbConnection, sb As StringBuilder) As Boolean
+            Dim resto = sql.Substring(i)
+            Dim conDbo = resto.StartsWith(".dbo.", StringComparison.OrdinalIgnoreCase)
+            Dim esRuta = resto.StartsWith(".") AndAlso (nombre.IndexOfAny({"\"c, "/"c, ":"c}) >= 0 OrElse
+                         {".mdb", ".accdb", ".mde", ".db"}.Any(Function(e) nombre.EndsWith(e, StringComparison.OrdinalIgnoreCase)))
+            If Not conDbo AndAlso Not esRuta Then Return False
+            Dim ruta = RutasDatos.RutaLocal(nombre)
+            Dim apodo As String = "main"
+            If ruta <> conexion.Fichero AndAlso Not conexion.Adjuntas.TryGetValue(ruta, apodo) Then
+                apodo = "bd" & (conexion.Adjuntas.Count + 1).ToString(CultureInfo.InvariantCulture)
+                Using c = conexion.Interna.CreateCommand()
+                    c.CommandText = "ATTACH DATABASE @ruta AS " & apodo
+                    c.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter("@ruta", ruta))
+                    c.ExecuteNonQuery()
+                End Using
+                conexion.Adjuntas(ruta) = apodo
+            End If
+            sb.Append(apodo)
+            If conDbo Then i += 4 ' se salta ".dbo"; queda ".tabla"
+            Return True
+        End Function
+    End Module
+
+End Namespace

@@ -1,0 +1,27 @@
+''' <summary>
+''' La base de datos de cada prueba: una carpeta temporal nueva como carpeta de datos (CARPETA_DATOS, donde el
+''' sustituto de datos lleva las rutas de Windows), y en ella una base creada desde db/esquema.sql.
+''' </summary>
+Public Module BaseDatosPrueba
+
+    ''' <summary>Crea la carpeta y la base, y devuelve la conexión abierta, con una cadena de Access como la que
+    ''' reciben las partes.</summary>
+    Public Function NuevaBase() As OleDbConnection
+        Dim nueva = Path.Combine(Path.GetTempPath(), "prueba-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(nueva)
+        Environment.SetEnvironmentVariable("CARPETA_DATOS", nueva)
+        Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(nueva, "suite.mdb"))
+        conexion.Open()
+        Dim esquema = Path.Combine(Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql")
+        Using orden As New OleDbCommand(File.ReadAllText(esquema), conexion)
+            orden.ExecuteNonQuery()
+        End Using
+        Return conexion
+    End Function
+
+    ''' <summary>La carpeta de datos de la última base creada.</summary>
+    Public Function Carpeta() As String
+        Return Environment.GetEnvironmentVariable("CARPETA_DATOS")
+    End Function
+
+End Module
