@@ -1,0 +1,38 @@
+''' <summary>
+''' El arranque del programa: abre la base de datos de sus ajustes (la crea desde esquema.sql cuando es nueva),
+''' prepara lo que reciben las partes (disco, procesador, tamaño de pantalla, idioma) y muestra la ventana de la
+''' parte que se nombra en la línea de órdenes. Las partes que abre otra parte se alcanzan desde esa parte.
+''' </summary>
+Module Inicio
+    Sub Main(argumentos As String())
+        Application.EnableVisualStyles()
+        Dim conexion As New OleDbConnection(My.Settings.CadenaConexion)
+        conexion.Open()
+        If conexion.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing).Rows.Count = 0 Then
+            Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
+                orden.ExecuteNonQuery()
+            End Using
+        End If
+
+        Dim disco As String = "", procesador As String = "", valorAzure As String = ""
+        Try
+            Dim variables As New Utilidades.VariablesIniciales
+            disco = variables.Codis()
+            procesador = variables.localizarProcesador(valorAzure)
+        Catch ex As Exception
+            ' Sin WMI ni COM (fuera de Windows) los identificadores quedan vacíos.
+        End Try
+        Dim tamaño As New Utilidades.Redimensionar(conexion, disco, procesador)
+        Dim idioma = My.Settings.Idioma
+
+        Dim ventana As Form
+        Select Case If(argumentos.Length > 0, argumentos(0), "")
+            Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
+            Case Else
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ConexionNube)")
+                Return
+        End Select
+        Application.Run(ventana)
+        conexion.Close()
+    End Sub
+End Module

@@ -1,0 +1,40 @@
+Namespace My
+    ' Los ajustes del arranque: la cadena de conexión de la base de datos y el idioma de las ventanas.
+    ' Una ruta de Windows en la cadena va a la carpeta de datos (CARPETA_DATOS, o "datos" junto al programa).
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\TPV\Empresa.mdb")>
+        Public ReadOnly Property CadenaConexion() As String
+            Get
+                Return CType(Me("CadenaConexion"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Español")>
+        Public ReadOnly Property Idioma() As String
+            Get
+                Return CType(Me("Idioma"), String)
+            End Get
+        End Property
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.Inicio.My.MySettings
+            Get
+                Return Global.Inicio.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
