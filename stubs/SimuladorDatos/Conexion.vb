@@ -90,10 +90,6 @@ Namespace System.Data.OleDb
             Try
                 Interna = New SqliteConnection("Data Source=" & Fichero & ";Version=3;")
                 Interna.Open()
-                Using c = Interna.CreateCommand()
-                    c.CommandText = "PRAGMA journal_mode=WAL; PRAGMA busy_timeout=10000;"
-                    c.ExecuteNonQuery()
-                End Using
             Catch ex As SqliteException
                 Throw New OleDbException(ex.Message, ex)
             End Try

@@ -17,12 +17,12 @@ Namespace SimuladorDatos
             Return fecha.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
         End Function
 
-        ''' <summary>Un valor guardado: ISO, y si no, como lo escriba la cultura del programa.</summary>
+        ''' <summary>Un valor guardado: ISO; si no, como lo escriba la cultura del programa; si no, como un #literal#.</summary>
         Function Leer(valor As String) As Date?
             Dim fecha As Date
             If Date.TryParseExact(valor.Trim(), Iso, CultureInfo.InvariantCulture, DateTimeStyles.None, fecha) OrElse
                Date.TryParse(valor, CultureInfo.CurrentCulture, DateTimeStyles.None, fecha) Then Return fecha
-            Return Nothing
+            Return LeerLiteral(valor)
         End Function
 
         Function LeerLiteral(valor As String) As Date?

@@ -41,7 +41,7 @@ Namespace System.Data.OleDb
             res.Esquema = If(n > 0, r.GetSchemaTable(), Nothing)
             For i = 0 To n - 1
                 res.Nombres(i) = r.GetName(i)
-                res.Declarados(i) = CStr(If(res.Esquema.Rows(i)("DataTypeName"), "")).Trim()
+                res.Declarados(i) = If(TryCast(res.Esquema.Rows(i)("DataTypeName"), String), "").Trim()
                 res.Tipos(i) = If(res.Declarados(i) = "", Nothing, r.GetFieldType(i))
                 If res.Tipos(i) Is GetType(Single) Then res.Tipos(i) = GetType(Double)
             Next
