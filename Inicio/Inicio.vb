@@ -27,9 +27,10 @@ Module Inicio
 
         Dim ventana As Form
         Select Case If(argumentos.Length > 0, argumentos(0), "")
+            Case "Genero" : ventana = Genero.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ConexionNube)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (Genero, ConexionNube)")
                 Return
         End Select
         Application.Run(ventana)

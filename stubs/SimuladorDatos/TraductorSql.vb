@@ -62,7 +62,13 @@ Namespace SimuladorDatos
                     If j < 0 Then j = n - 1
                     Dim nombre = sql.Substring(i + 1, j - i - 1)
                     i = j + 1
-                    If Not Base(sql, i, nombre, conexion, sb) Then sb.Append("[" & nombre & "]")
+                    If Base(sql, i, nombre, conexion, sb) Then
+                    ElseIf i < n AndAlso sql(i) = "."c AndAlso {"FROM", "JOIN", "INTO", "UPDATE"}.Contains(previa) Then
+                        ' Otra base de Access nombrada sin ruta ([arch_empresa].tabla): sus tablas están en la propia base.
+                        sb.Append("main")
+                    Else
+                        sb.Append("[" & nombre & "]")
+                    End If
                 ElseIf ch = "#"c AndAlso (i = 0 OrElse Not EsLetra(sql(i - 1))) AndAlso Literal(sql, i, sb) Then
                     ' #fecha# ya escrita como 'yyyy-MM-dd HH:mm:ss'
                 ElseIf ch = "?"c Then
