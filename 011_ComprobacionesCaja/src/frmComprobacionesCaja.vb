@@ -19,7 +19,7 @@ Public Class frmComprobacionesCaja
     Dim colorletra As System.Drawing.Color
     Dim colorBotones As Color
     Dim idiomaTrad As String
-    Dim MisAccesos As List(Of String)
+    Dim MisAccesos As New List(Of String)
 
     Public Sub New(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String, ByVal lista As List(Of String))
         conn_Informes = conexion
@@ -83,7 +83,8 @@ Public Class frmComprobacionesCaja
         p = 0
 
         ' Each access string in MisAccesos shows its label and button. Strings that do not match
-        ' leave the pair unchanged.
+        ' leave the pair unchanged. ComprobacionesCaja passes the names of the empty tables, so
+        ' Productos/Tarifas and Servicios show their pairs too.
         If MisAccesos.Contains("ACCESO_EMPLEADOS") Then
             lblEmpleado.Visible = True
             cmdEmpleado.Visible = True
@@ -99,12 +100,12 @@ Public Class frmComprobacionesCaja
             cmdSeccion.Visible = True
 
         End If
-        If MisAccesos.Contains("ACCESO_PRODUCTOS") Then
+        If MisAccesos.Contains("ACCESO_PRODUCTOS") Or MisAccesos.Contains("Productos") Or MisAccesos.Contains("Tarifas") Then
             lblProducto.Visible = True
             cmdProducto.Visible = True
 
         End If
-        If MisAccesos.Contains("ACCESO_SERVICIOS") Then
+        If MisAccesos.Contains("ACCESO_SERVICIOS") Or MisAccesos.Contains("Servicios") Then
             lblServicio.Visible = True
             cmdServicio.Visible = True
 
@@ -112,7 +113,7 @@ Public Class frmComprobacionesCaja
     End Sub
 
 
-    Private Sub ImagenTitulo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImagenTitulo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImagenTitulo.Click
         ' The help file is looked up in the startup folder using the title text, lower-cased, with
         ' "&9" removed and ".pdf" added. For example, a title of "Menu" gives
         ' "<startup>\menu.pdf". Nothing happens if the file is missing.
@@ -123,11 +124,11 @@ Public Class frmComprobacionesCaja
     End Sub
 
     Private Sub Bandera_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bandera.Click
-        Dim f As New ConfRegional.frm_Principal(conn_Informes, disc, proc, Redimen, idiomaTrad)
+        Dim f As New ConfiguracionRegional.frmPrincipal(conn_Informes, disc, proc, idiomaTrad)
         f.Show()
     End Sub
     Private Sub cmdEmpleado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEmpleado.Click
-        Dim f As New Empleados.frm_Principal(conn_Informes, disc, proc, Redimen, idiomaTrad)
+        Dim f As New Empleados.frmPrincipal(conn_Informes, disc, proc, idiomaTrad)
         f.Show()
         ' Each module button opens its module and then closes this menu through the same path as
         ' Salir, so _instance is cleared.
@@ -137,7 +138,7 @@ Public Class frmComprobacionesCaja
     End Sub
 
     Private Sub cmdSeccion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSeccion.Click
-        Dim f As New Secciones.frm_Principal(conn_Informes, disc, proc, Redimen, idiomaTrad)
+        Dim f As New Secciones.frmPrincipal(New ConexionBD.ConexionBD(conn_Informes))
         f.Show()
         cmd_Salir_Click(cmd_Salir, e)
 
@@ -150,7 +151,7 @@ Public Class frmComprobacionesCaja
     End Sub
 
     Private Sub cmdServicio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdServicio.Click
-        Dim f As New Servicios.frm_Principal(conn_Informes, disc, proc, Redimen, idiomaTrad)
+        Dim f As New Servicios.frmPrincipal(New ConexionBD.ConexionBD(conn_Informes), New Utilidades1(conBD, disc, proc, BDorigen, Application.StartupPath), False)
         f.Show()
         cmd_Salir_Click(cmd_Salir, e)
     End Sub
@@ -208,6 +209,14 @@ Public Class frmComprobacionesCaja
 
     End Sub
 
+
+    ''' <summary>
+    ''' Colores de letra y de fondo de los botones del esquema del usuario.
+    ''' </summary>
+    Private Sub ObtenerColoresLetraFondo()
+        colorletra = objColorear.Obtenercolorletra
+        colorBotones = objColorear.ObtenercolorFondoBoton
+    End Sub
 
 #Region "Traducción del formulario"
 

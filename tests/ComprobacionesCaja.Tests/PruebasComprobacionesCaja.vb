@@ -1,0 +1,129 @@
+Imports ComprobacionesCaja
+
+Public Class PruebasComprobacionesCaja
+
+    Private Shared Sub Ejecutar(conexion As OleDbConnection, sql As String)
+        Using orden As New OleDbCommand(sql, conexion)
+            orden.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Comprobar(conexion As OleDbConnection) As Boolean
+        Return New Global.ComprobacionesCaja.ComprobacionesCaja(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "no").Comprobar()
+    End Function
+
+    Private Shared Function Visible(f As Form, nombre As String) As Boolean
+        Return f.Controls.Find(nombre, True)(0).Visible
+    End Function
+
+    Private Shared Function Campo(f As Form, nombre As String) As Object
+        Return f.GetType().GetField(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+    End Function
+
+    Private Shared Sub Cerrar(f As Form)
+        Pulsar(f, "cmd_Salir_Click")
+    End Sub
+
+    ' J1 y J2: sin servicios la comprobación abre el lanzador con el par de Servicios, y sólo ése.
+    <Fact>
+    Public Sub ComprobarAbreElLanzadorConLasTablasVacias()
+        Dim bd = NuevaBase()
+        Ejecutar(bd, "INSERT INTO Fichas (ID, TABLA) VALUES (1, " & CInt(Eleccion.CAJA) & ")")
+        Ejecutar(bd, "INSERT INTO ModoPago (ID) VALUES (1)")
+        Assert.True(Comprobar(bd))
+        Dim f = frmComprobacionesCaja.Instance(bd, "D", "P", Nothing, "no", Nothing)
+        Try
+            Assert.True(f.Visible)
+            Assert.True(Visible(f, "cmdServicio") And Visible(f, "lblServicio"))
+            Assert.False(Visible(f, "cmdProducto") Or Visible(f, "cmdEmpleado") Or Visible(f, "cmdProveedor") Or Visible(f, "cmdSeccion"))
+        Finally
+            Cerrar(f)
+        End Try
+    End Sub
+
+    ' J1: con todo lleno no hay nada que hacer; las fichas cuentan sólo las de caja con ID distinto de 0.
+    <Fact>
+    Public Sub LasFichasCuentanSoloLasDeCajaConID()
+        Dim bd = NuevaBase()
+        Ejecutar(bd, "INSERT INTO servicios (ID) VALUES (3)")
+        Ejecutar(bd, "INSERT INTO ModoPago (ID) VALUES (1)")
+        Ejecutar(bd, "INSERT INTO Fichas (ID, TABLA) VALUES (0, " & CInt(Eleccion.CAJA) & ")")
+        Ejecutar(bd, "INSERT INTO Fichas (ID, TABLA) VALUES (2, " & CInt(Eleccion.CAJA) + 1 & ")")
+        Assert.True(Comprobar(bd))
+        Cerrar(frmComprobacionesCaja.Instance(bd, "D", "P", Nothing, "no", Nothing))
+        Ejecutar(bd, "INSERT INTO Fichas (ID, TABLA) VALUES (5, " & CInt(Eleccion.CAJA) & ")")
+        Assert.False(Comprobar(bd))
+    End Sub
+
+    ' J2: el botón de Empleados abre el mantenimiento de empleados y cierra el lanzador.
+    <Fact>
+    Public Sub ElBotonDeEmpleadosAbreSuMantenimiento()
+        Dim bd = NuevaBase()
+        Dim f As New frmComprobacionesCaja(bd, "D", "P", New Utilidades.Redimensionar(bd, "D", "P"), "no", New List(Of String) From {"ACCESO_EMPLEADOS"})
+        f.Show()
+        Assert.True(Visible(f, "cmdEmpleado"))
+        Assert.False(Visible(f, "cmdServicio"))
+        Pulsar(f, "cmdEmpleado_Click")
+        Assert.True(f.IsDisposed)
+        Dim abierto = Application.OpenForms.Cast(Of Form).Single(Function(x) x.GetType().FullName = "Empleados.frmPrincipal")
+        abierto.Close()
+    End Sub
+
+    ' J3: el icono del título abre <inicio>\<título>.pdf (aquí un guion que deja constancia de que se abrió).
+    <Fact>
+    Public Sub ElIconoDelTituloAbreLaAyudaPdf()
+        Dim bd = NuevaBase()
+        Dim f As New frmComprobacionesCaja(bd, "D", "P", New Utilidades.Redimensionar(bd, "D", "P"), "no", New List(Of String))
+        f.Show()
+        Dim pdf = Path.Combine(Application.StartupPath, "comprobaciones caja.pdf")
+        Dim marca = Path.Combine(Carpeta(), "abierto")
+        File.WriteAllText(pdf, "#!/bin/sh" & vbLf & "touch '" & marca & "'" & vbLf)
+        Process.Start("chmod", "+x '" & pdf & "'").WaitForExit()
+        Try
+            f.Controls.Find("lblTitulo", True)(0).Text = "Comprobaciones &9Caja"
+            CType(f.Controls.Find("ImagenTitulo", True)(0), Button).PerformClick()
+            Dim espera = Stopwatch.StartNew()
+            While Not File.Exists(marca) And espera.ElapsedMilliseconds < 5000
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.True(File.Exists(marca))
+        Finally
+            File.Delete(pdf)
+            Cerrar(f)
+        End Try
+    End Sub
+
+    ' J4: arranque propio: disco y procesador de la base local fija, la base elegida en el diálogo y su idioma.
+    <Fact>
+    Public Sub ElArranquePropioAbreLaBaseElegida()
+        Dim bd = NuevaBase()
+        Ejecutar(bd, "INSERT INTO Lenguage (Lenguage) VALUES ('no')")
+        Using local As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\A&9\Mic&1ca&1onMT.mdb")
+            local.Open()
+            Ejecutar(local, File.ReadAllText(Path.Combine(Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql")))
+            Ejecutar(local, "INSERT INTO Config (Disco2, Acceso) VALUES ('D9', 'P9')")
+        End Using
+        ' El diálogo de abrir fichero: se escribe la base en su casilla de nombre y se pulsa Abrir.
+        Dim reloj As New Timer With {.Interval = 300}
+        AddHandler reloj.Tick,
+            Sub()
+                Dim dialogo = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal)
+                If dialogo Is Nothing Then Return
+                reloj.Stop()
+                dialogo.Controls.OfType(Of ComboBox).Last(Function(x) x.GetType() Is GetType(ComboBox)).Text = bd.DataSource
+                dialogo.Controls.OfType(Of Button).First(Function(x) x.Text = "Open").PerformClick()
+            End Sub
+        reloj.Start()
+        Dim f As New frmComprobacionesCaja()
+        Try
+            Assert.Equal("D9", Campo(f, "disc"))
+            Assert.Equal("P9", Campo(f, "proc"))
+            Assert.Equal(bd.DataSource, CType(Campo(f, "conn_Informes"), OleDbConnection).DataSource)
+            Assert.Equal("no", Campo(f, "idiomaTrad"))
+            f.Show()
+        Finally
+            Cerrar(f)
+        End Try
+    End Sub
+
+End Class
