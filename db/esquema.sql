@@ -9,9 +9,9 @@ CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPers
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT);
+CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
-CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT);
+CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
 
 -- 015_Genero: generos, MigracionBD, TConfig_colores (la lee Colorear de 012 al abrir la ventana)
 CREATE TABLE IF NOT EXISTS generos (Codigo INTEGER, Nombre TEXT, datadeleted BIT, tienda TEXT, TIMESTAMP DATETIME);
@@ -32,3 +32,14 @@ CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Ord
 CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT);
 CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imagen_unica INTEGER, FECHA TEXT, img1 TEXT);
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
+
+-- 063_CopiaSeguridad: PARAMETROS, CABECERA_FACTURACION, CABECERA_FACTURACION_RECTIFICADA, BD_PROCESADOR, Pantallas (la lee y graba Redimensionar de 012 al abrir y redimensionar la ventana)
+CREATE TABLE IF NOT EXISTS PARAMETROS (IDFUERAINSTALACIONES TEXT);
+CREATE TABLE IF NOT EXISTS CABECERA_FACTURACION (NUMERO_FACTURACION INTEGER);
+CREATE TABLE IF NOT EXISTS CABECERA_FACTURACION_RECTIFICADA (NUMERO_RECTIFICATIVO INTEGER);
+CREATE TABLE IF NOT EXISTS BD_PROCESADOR (PROCESADOR INTEGER, DISCO TEXT, IDPROCESADOR TEXT);
+CREATE TABLE IF NOT EXISTS Pantallas (disco TEXT, ancho INTEGER, alto INTEGER);
+
+-- 012_Utilidades: Tconfig (también [arch_empresa].TConfig), Idiomas; y las que ya están arriba: Pantallas, TConfig_colores, TMCarpetas, TEstadoMCarpetas, ADN_incidencias_sin_tratar
+CREATE TABLE IF NOT EXISTS Tconfig (id_config INTEGER, Num_Max INTEGER, Programa TEXT, Imagen TEXT, Color_Padre TEXT, Color_Hijo TEXT, Color_Nieto TEXT, Color_Bisnieto TEXT, Color_Textbox TEXT, Color_Letra TEXT, Color_FondoBoton TEXT, Color_Zoom1 TEXT, Color_Zoom2 TEXT, Color_Zoom3 TEXT, Color_Zoom4 TEXT, Color_Barras TEXT, Color_Foco TEXT, Color_Resalto TEXT, Color_MarcoBoton TEXT, Color_Letra_Boton TEXT, Color_Fondo_Grid TEXT, Color_Cabecera_Grid TEXT, Color_Letra_Boton_Panel TEXT, Color_Foco_Grid TEXT, Color_Cabecera TEXT, Color_NRegistros TEXT);
+CREATE TABLE IF NOT EXISTS Idiomas (Español TEXT, Valor TEXT);

@@ -572,7 +572,7 @@ Public Class Colorear
 
             ' Any control whose Tag contains "sincolor" keeps its colours and enabled state.
             ' It is still passed to AñadirItemMenu below.
-            If obj.Tag.ToString.Contains("sincolor") Then
+            If Convert.ToString(obj.Tag).Contains("sincolor") Then
             Else
                 If TypeOf (obj) Is Panel Or TypeOf (obj) Is GroupBox Then
                     If InStr(LCase(obj.Name), "actividad") > 0 Then
@@ -765,7 +765,7 @@ Public Class Colorear
             End If
 
 
-            If obj.Tag.ToString.Contains("sincolor") Then
+            If Convert.ToString(obj.Tag).Contains("sincolor") Then
             Else
                 If TypeOf (obj) Is Panel Or TypeOf (obj) Is GroupBox Then
                     If InStr(LCase(obj.Name), "actividad") > 0 Then

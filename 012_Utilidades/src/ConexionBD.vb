@@ -196,7 +196,7 @@ Public Class ConexionBD
         sqlCampos = "("
         Dim partes() As String
 
-        partes = Split(Campos_Valores, "@#")
+        partes = Split(CamposConSeparador(Campos_Valores), "@#")
         For i = 0 To UBound(partes) - 1
             If InStr(partes(i), "='") = 0 Then
                 partes(i - 1) = partes(i - 1) & partes(i)
@@ -215,7 +215,7 @@ Public Class ConexionBD
                     sqlCampos = sqlCampos & campos(i) & ", "
                 Else
                     If tienda.Length > 0 Then
-                        sqlCampos = sqlCampos & campos(i) & ",tienda"
+                        sqlCampos = sqlCampos & campos(i) & ",tienda) "
                     Else
                         sqlCampos = sqlCampos & campos(i) & ") "
                     End If
@@ -226,7 +226,7 @@ Public Class ConexionBD
         sqlValores = GenerarValoresInsert(Tabla, campos, valores)
         If sqlValores.Length > 0 Then
             If tienda.Length > 0 Then
-                sqlValores = Mid(sqlValores, 1, Len(sqlValores) - 1)
+                sqlValores = Mid(sqlValores, 1, Len(sqlValores) - 2)
                 sqlValores = sqlValores & ",'" & Replace(tienda, "'", "''") & "') "
             End If
             Dim sql As String = "INSERT INTO " & Tabla & " " & sqlCampos & " VALUES " & sqlValores
@@ -235,13 +235,13 @@ Public Class ConexionBD
         End If
     End Sub
 
-    Public Sub Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "", Optional ByVal GeneraIncidencia As Boolean = False, Optional ByVal CodIncidencia As String = "", Optional ByVal DetalleModificacion As String = "", Optional ByVal textolibreincidencia As String = "", Optional ByVal codEmpleado_autor As Long = -1)
+    Public Function Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "", Optional ByVal GeneraIncidencia As Boolean = False, Optional ByVal CodIncidencia As String = "", Optional ByVal DetalleModificacion As String = "", Optional ByVal textolibreincidencia As String = "", Optional ByVal codEmpleado_autor As Long = -1) As Integer
         Dim sql As String
         Dim i As Integer
         Dim sqlCampos As String = ""
         sqlCampos = "("
 
-        Dim partes() As String = Split(Campos_Valores, "@#")
+        Dim partes() As String = Split(CamposConSeparador(Campos_Valores), "@#")
         For i = 0 To UBound(partes) - 1
             If InStr(partes(i), "='") = 0 Then
                 partes(i - 1) = partes(i - 1) & partes(i)
@@ -281,10 +281,10 @@ Public Class ConexionBD
             End If
             If condicion = "" Then
                 Dim tablaConFecha As String = "UPDATE  " & Tabla & " SET TIMESTAMP=GETDATE() "
-                sql = "UPDATE " & tablaConFecha & " SET " & setCampos
+                sql = tablaConFecha & ", " & setCampos
             Else
                 Dim tablaConFecha As String = "UPDATE  " & Tabla & " SET TIMESTAMP=GETDATE() "
-                sql = "UPDATE " & tablaConFecha & " SET " & setCampos
+                sql = tablaConFecha & ", " & setCampos
                 If LCase(condicion).Contains(" AND ") Then
                     Dim separadores() As String = New String() {" AND "}
                     Dim condiciones() As String = condicion.Split(separadores, StringSplitOptions.None)
@@ -303,9 +303,9 @@ Public Class ConexionBD
             End If
         End If
         If GeneraIncidencia Then Call GenerarIncidencia(Tabla, condicion, setCampos, DetalleModificacion, CodIncidencia, codEmpleado_autor, textolibreincidencia)
-        GrabacionBD(sql)
+        Update_BD_Local = GrabacionBD(sql)
         If Migracion Then GrabarMigracion(sql, tienda)
-    End Sub
+    End Function
 
     Public Sub Delete_BD_Local(ByVal Tabla As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "")
         Dim sql As String
@@ -321,6 +321,42 @@ Public Class ConexionBD
 
 #End Region
 
+
+    ''' <summary>
+    ''' Forma de dos argumentos (038, 055, 066): la sentencia entera; en Delete también solo la condición.
+    ''' </summary>
+    Public Sub Insert_BD_Local(ByVal Tabla As String, ByVal sentencia As String)
+        If EsSentencia(sentencia) Then GrabacionBD(sentencia) Else Insert_BD_Local(Tabla, sentencia, "", False)
+    End Sub
+
+    Public Function Update_BD_Local(ByVal Tabla As String, ByVal sentencia As String) As Integer
+        If EsSentencia(sentencia) Then Return GrabacionBD(sentencia)
+        Return Update_BD_Local(Tabla, sentencia, "", False)
+    End Function
+
+    Public Sub Delete_BD_Local(ByVal Tabla As String, ByVal sentencia As String)
+        If EsSentencia(sentencia) Then GrabacionBD(sentencia) Else Delete_BD_Local(Tabla, "", False, sentencia)
+    End Sub
+
+    Private Function EsSentencia(ByVal texto As String) As Boolean
+        Return Text.RegularExpressions.Regex.IsMatch(texto, "^\s*(INSERT|UPDATE|DELETE)\b", Text.RegularExpressions.RegexOptions.IgnoreCase)
+    End Function
+
+    ''' <summary>
+    ''' Los campos llegan como campo='valor@#campo2='valor2@# (la forma que leen Insert y Update) o separados por
+    ''' comas: campo='valor', campo2=5, fecha=#1/2/2020#. La segunda se pasa a la primera; el tipo de cada
+    ''' columna decide luego las comillas.
+    ''' </summary>
+    Private Function CamposConSeparador(ByVal Campos_Valores As String) As String
+        If Campos_Valores.Contains("@#") Then Return Campos_Valores
+        Dim resultado As String = ""
+        For Each parte As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Campos_Valores, "\s*([^=,\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|[^,]*)\s*,?")
+            Dim valor As String = parte.Groups(2).Value.Trim
+            If valor.Length > 1 AndAlso ((valor.StartsWith("'") AndAlso valor.EndsWith("'")) OrElse (valor.StartsWith("#") AndAlso valor.EndsWith("#"))) Then valor = Mid(valor, 2, valor.Length - 2).Replace("''", "'")
+            resultado &= parte.Groups(1).Value & "='" & valor & "@#"
+        Next
+        Return resultado
+    End Function
 
 #Region "Functiones auxliares"
     ''' <summary>
@@ -411,13 +447,13 @@ Public Class ConexionBD
                 Dim tipo As String = esquema.Tables("Esquema").Columns(campos(i)).DataType.ToString
                 Select Case tipo
                     Case "System.Int16"
-                        lista = lista & campos(i) & "='" & valores(i) & ", "
+                        lista = lista & campos(i) & "=" & valores(i) & ", "
                     Case "System.Int32"
-                        lista = lista & campos(i) & "='" & valores(i) & ", "
+                        lista = lista & campos(i) & "=" & valores(i) & ", "
                     Case "System.Int64"
-                        lista = lista & campos(i) & "='" & valores(i) & ", "
+                        lista = lista & campos(i) & "=" & valores(i) & ", "
                     Case "System.Boolean"
-                        lista = lista & campos(i) & "='" & valores(i) & ", "
+                        lista = lista & campos(i) & "=" & valores(i) & ", "
                     Case "System.Decimal"
                         Dim numero As String = valores(i)
                         If separadorDecimal = "," Then
@@ -426,9 +462,9 @@ Public Class ConexionBD
                         Else
                             numero = numero.Replace(",", "")
                         End If
-                        lista = lista & campos(i) & "='" & numero & ", "
+                        lista = lista & campos(i) & "=" & numero & ", "
                     Case "System.Double"
-                        lista = lista & campos(i) & "='" & IIf(valores(i).Length = 0, 0, valores(i)) & ", "
+                        lista = lista & campos(i) & "=" & IIf(valores(i).Length = 0, 0, valores(i)) & ", "
                     Case "System.DateTime"
                         lista = lista & campos(i) & "='" & valores(i) & "', "
                     Case "System.String"
@@ -471,13 +507,13 @@ Public Class ConexionBD
                 Dim tipo As String = esquema.Tables("Esquema").Columns(Trim(campos(i))).DataType.ToString
                 Select Case tipo
                     Case "System.Int16"
-                        lista = lista & prefijo & "." & Trim(campos(i)) & "='" & Trim(valores(i)) & ", "
+                        lista = lista & prefijo & "." & Trim(campos(i)) & "=" & Trim(valores(i)) & ", "
                     Case "System.Int32"
-                        lista = lista & prefijo & "." & Trim(campos(i)) & "='" & Trim(valores(i)) & ", "
+                        lista = lista & prefijo & "." & Trim(campos(i)) & "=" & Trim(valores(i)) & ", "
                     Case "System.Int64"
-                        lista = lista & prefijo & "." & Trim(campos(i)) & "='" & Trim(valores(i)) & ", "
+                        lista = lista & prefijo & "." & Trim(campos(i)) & "=" & Trim(valores(i)) & ", "
                     Case "System.Boolean"
-                        lista = lista & prefijo & "." & Trim(campos(i)) & "='" & Trim(valores(i)) & ", "
+                        lista = lista & prefijo & "." & Trim(campos(i)) & "=" & Trim(valores(i)) & ", "
                     Case "System.Decimal"
                         Dim numero As String = Trim(valores(i))
                         If separadorDecimal = "," Then
@@ -486,9 +522,9 @@ Public Class ConexionBD
                         Else
                             numero = numero.Replace(",", "")
                         End If
-                        lista = lista & prefijo & "." & Trim(campos(i)) & "='" & numero & ", "
+                        lista = lista & prefijo & "." & Trim(campos(i)) & "=" & numero & ", "
                     Case "System.Double"
-                        lista = lista & prefijo & "." & Trim(campos(i)) & "='" & IIf(valores(i).Length = 0, 0, Trim(valores(i))) & ", "
+                        lista = lista & prefijo & "." & Trim(campos(i)) & "=" & IIf(valores(i).Length = 0, 0, Trim(valores(i))) & ", "
                     Case "System.DateTime"
                         lista = lista & prefijo & "." & Trim(campos(i)) & "='" & Trim(valores(i)) & "', "
                     Case "System.String"
@@ -502,7 +538,7 @@ Public Class ConexionBD
         Next
 
         '// Eliminamos el ultimo separador
-        lista = Mid(lista, 1, Len(lista) - 2)
+        lista = Mid(lista, 1, Len(lista) - 2).Replace(prefijo & ".", "")
         resultado = lista
         Return resultado
     End Function
@@ -521,14 +557,14 @@ Public Class ConexionBD
 
         sql = ""
         If DetalleModificacion = "" Then
-            sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+            sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
             Dim registros As Integer = GrabacionBD(sql)
         Else
             campo1 = Split(DetalleModificacion, "@#")(0)
             campo2 = Split(DetalleModificacion, "@#")(1)
             campo3 = Split(DetalleModificacion, "@#")(2)
             If ObtenerCambiosIncidencia(Tabla, condicion, cadenaValores, campo1, anterior1, nuevo1, campo2, anterior2, nuevo2, campo3, anterior3, nuevo3) Then
-                sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & campo1 & "', '" & anterior1 & "', '" & nuevo1 & "','" & campo2 & "', '" & anterior2 & "', '" & nuevo2 & "','" & campo3 & "', '" & anterior3 & "', '" & nuevo3 & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+                sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2, DATO3, DATO4, DATO5, DATO6, DATO7, DATO8, DATO9, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & campo1 & "', '" & anterior1 & "', '" & nuevo1 & "','" & campo2 & "', '" & anterior2 & "', '" & nuevo2 & "','" & campo3 & "', '" & anterior3 & "', '" & nuevo3 & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
                 Dim registros As Integer = GrabacionBD(sql)
 
             End If
@@ -550,7 +586,7 @@ Public Class ConexionBD
 
         sql = ""
         Dim dato1 As Long = GetNextId(codigoIncidencia, condicion)
-        sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2,DATO3) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & dato1 & "', '" & Replace(dato1_anterior, "'", "''") & "', '" & Replace(dato1_nuevo, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+        sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2,DATO3, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & dato1 & "', '" & Replace(dato1_anterior, "'", "''") & "', '" & Replace(dato1_nuevo, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
         Dim registros As Integer = GrabacionBD(sql)
 
     End Sub
@@ -704,9 +740,9 @@ Public Class ConexionBD
         Dim numeroFichero As Integer = FreeFile()
         Dim fichero As String
         If tienda = "programacion" Then
-            fichero = Dir(ruta & "migprog.dat")
+            fichero = IO.Path.Combine(ruta, "migprog.dat")
         Else
-            fichero = Dir(ruta & "SFT_MFO")
+            fichero = IO.Path.Combine(ruta, "SFT_MFO")
         End If
 
         Dim escritor As New IO.StreamWriter(fichero, True)

@@ -29,5 +29,9 @@ Partial Public Class Utilidades1
         cBD = _bd
         camino = param4
     End Sub
+    ''' <summary>014 y 066 pasan la conexión abierta en lugar de su ConexionBD.</summary>
+    Public Sub New(_conexion As OleDb.OleDbConnection, param1 As String, param2 As String, param3 As String, param4 As String)
+        Me.New(New ConexionBD(_conexion), param1, param2, param3, param4)
+    End Sub
 
 End Class

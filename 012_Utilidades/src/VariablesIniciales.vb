@@ -3,6 +3,11 @@ Imports System.Reflection
 Imports Encryption
 
 Public Class VariablesIniciales
+    ''' <summary>Lo que leen 034 y 060. Sus valores no están en el repositorio: idioma y componente vacíos,
+    ''' y el tamaño se graba como hace CambiarTamaño por defecto.</summary>
+    Public Property Idioma1 As String = ""
+    Public Property stringComponente_Interno As String = ""
+    Public Property activarRedimensionar As Boolean = True
 
     Private Function obtenerCodis() As String
         Dim sComputerName As String = ""
