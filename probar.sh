@@ -6,7 +6,7 @@ dotnet build Suite.sln -nologo -v q -clp:ErrorsOnly
 ejecutor="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472"
 salida=resultados-pruebas
 rm -rf "$salida"; mkdir -p "$salida/ejecutor"
-cp "$ejecutor"/* "$salida/ejecutor/"
+find "$ejecutor" -maxdepth 1 -type f -exec cp {} "$salida/ejecutor/" \;
 mapfile -t pruebas < <(ls tests/*.Tests/bin/Debug/*.Tests.dll)
 export MONO_IOMAP=all
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$salida/ejecutor/xunit.console.exe" "${pruebas[@]}" \
