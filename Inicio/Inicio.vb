@@ -22,15 +22,26 @@ Module Inicio
         Catch ex As Exception
             ' Sin WMI ni COM (fuera de Windows) los identificadores quedan vacíos.
         End Try
+        ' Sin fila de Pantallas para este equipo las ventanas se quedarían en 0×0; con ancho y alto nulos Redimensionar
+        ' toma el área de la pantalla.
+        Using orden As New OleDbCommand("INSERT INTO Pantallas (disco) SELECT ? WHERE NOT EXISTS (SELECT * FROM Pantallas WHERE disco=?)", conexion)
+            orden.Parameters.AddWithValue("@disco", disco & procesador)
+            orden.Parameters.AddWithValue("@disco2", disco & procesador)
+            orden.ExecuteNonQuery()
+        End Using
         Dim tamaño As New Utilidades.Redimensionar(conexion, disco, procesador)
         Dim idioma = My.Settings.Idioma
 
         Dim ventana As Form
         Select Case If(argumentos.Length > 0, argumentos(0), "")
+            Case "EnvioCarta" : ventana = EnvioCarta.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "Genero" : ventana = Genero.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
+            Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (Genero, ConexionNube)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, Genero, ConexionRed, ConfiguracionRegional, ConexionNube, CopiaSeguridad)")
                 Return
         End Select
         Application.Run(ventana)

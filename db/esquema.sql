@@ -43,3 +43,7 @@ CREATE TABLE IF NOT EXISTS Pantallas (disco TEXT, ancho INTEGER, alto INTEGER);
 -- 012_Utilidades: Tconfig (también [arch_empresa].TConfig), Idiomas; y las que ya están arriba: Pantallas, TConfig_colores, TMCarpetas, TEstadoMCarpetas, ADN_incidencias_sin_tratar
 CREATE TABLE IF NOT EXISTS Tconfig (id_config INTEGER, Num_Max INTEGER, Programa TEXT, Imagen TEXT, Color_Padre TEXT, Color_Hijo TEXT, Color_Nieto TEXT, Color_Bisnieto TEXT, Color_Textbox TEXT, Color_Letra TEXT, Color_FondoBoton TEXT, Color_Zoom1 TEXT, Color_Zoom2 TEXT, Color_Zoom3 TEXT, Color_Zoom4 TEXT, Color_Barras TEXT, Color_Foco TEXT, Color_Resalto TEXT, Color_MarcoBoton TEXT, Color_Letra_Boton TEXT, Color_Fondo_Grid TEXT, Color_Cabecera_Grid TEXT, Color_Letra_Boton_Panel TEXT, Color_Foco_Grid TEXT, Color_Cabecera TEXT, Color_NRegistros TEXT);
 CREATE TABLE IF NOT EXISTS Idiomas (Español TEXT, Valor TEXT);
+
+-- 043_ConfiguracionRegional: Paises, ConfiguracionRegional (y datosconfiguracion.numerodedecimales, arriba)
+CREATE TABLE IF NOT EXISTS Paises (Pais TEXT, Moneda TEXT, Simbolo TEXT, Decimales INTEGER, IdentificacionFiscal TEXT, Impuesto REAL);
+CREATE TABLE IF NOT EXISTS ConfiguracionRegional (Pais TEXT, Moneda TEXT, Simbolo TEXT, Decimales INTEGER, FormatoHora INTEGER, IdentificacionFiscal TEXT, Impuesto REAL, CotDolar REAL, CotEuro REAL, CotBitcoin REAL, CotOtro REAL, NomMonedaOtro TEXT, SimboloOtro TEXT, ConceptoPropina TEXT, PorcentajePropina REAL, ConceptoPropinaActivo BIT, LineaPropina BIT, FormatoNumFactura TEXT, ActivarFormatoFactura BIT);

@@ -16,6 +16,7 @@ Imports System.Net
 
 
 
+Namespace Global.ServicioCorreos
 ''' <summary>
 ''' Sends one message to every address in Destinatarios, after the remote credit service reports
 ''' credits left. Instances are not reusable: sends change Mensaje, NomRemitente, RutaImagen and the
@@ -61,7 +62,7 @@ Public Class EnviarCorreo
         ' display name come from the database.
         NomUsuarioSMTP = "usuario@correo.example"
         ClaveUsuarioSMTP = "CLAVE_SMTP"
-        SmtpMail = "smtp.correo.example"
+        SmtpMail = Global.EnvioCarta.My.Settings.ServidorCorreo
         Me.listaAdjuntos = listaAdjuntos
         Me.Mensaje = mensaje
         Me.Asunto = asunto
@@ -122,7 +123,7 @@ Public Class EnviarCorreo
             NomRemitente = CorreoOrigen(bd) 'Obtenemos el correo de origen
 
             Dim sbind As New ServiceModel.BasicHttpBinding
-            Dim epa As New ServiceModel.EndpointAddress("http://servicio.example/service1.svc")
+            Dim epa As New ServiceModel.EndpointAddress(Global.EnvioCarta.My.Settings.ServicioCreditosCorreo)
             Dim cf As ServiceModel.ChannelFactory(Of IService1)
             Dim objetoWCF As ServicioCorreosWCF.IService1
             Dim currentchannel As IClientChannel
@@ -248,7 +249,7 @@ Public Class EnviarCorreo
                 '----------------------------------------------------
 
                 Dim sbind As New ServiceModel.BasicHttpBinding
-                Dim epa As New ServiceModel.EndpointAddress("http://servicio.example/service1.svc")
+                Dim epa As New ServiceModel.EndpointAddress(Global.EnvioCarta.My.Settings.ServicioCreditosCorreo)
                 Dim cf As ServiceModel.ChannelFactory(Of IService1)
                 Dim objetoWCF As ServicioCorreosWCF.IService1
                 Dim currentchannel As IClientChannel
@@ -404,7 +405,7 @@ Public Class EnviarCorreo
                 '----------------------------------------------------
 
                 Dim sbind As New ServiceModel.BasicHttpBinding
-                Dim epa As New ServiceModel.EndpointAddress("http://servicio.example/service1.svc")
+                Dim epa As New ServiceModel.EndpointAddress(Global.EnvioCarta.My.Settings.ServicioCreditosCorreo)
                 Dim cf As ServiceModel.ChannelFactory(Of IService1)
                 Dim objetoWCF As ServicioCorreosWCF.IService1
                 Dim currentchannel As IClientChannel
@@ -587,3 +588,4 @@ Public Class EnviarCorreo
     End Function
 
 End Class
+End Namespace

@@ -245,7 +245,9 @@ Public Class frmPlantillas
 
       cadena_2 = ""
 
-      cadena_2 = "INSERT INTO PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA, PLANTILLA_HTML) VALUES ('" + Replace(Me.txtNomPlantilla.Text, "'", "''") + "','" + CStr(varCF1) + "','" + Date.Now.ToShortDateString + "'"
+      ' Los valores son el nombre, imagen_unica (la columna que lee cargar_datos_modificacion), la fecha y, con imagen, img1.
+      Dim columnas As String = "NOMBRE_PLANTILLA, imagen_unica, FECHA"
+      cadena_2 = "('" + Replace(Me.txtNomPlantilla.Text, "'", "''") + "','" + CStr(varCF1) + "','" + Date.Now.ToShortDateString + "'"
 
       ' The image path is appended only when an image has been chosen. The stored path is the
       ' app's img folder plus the picked file's name, not the folder it was picked from.
@@ -254,6 +256,7 @@ Public Class frmPlantillas
         Me.procesar_imagen(Me.picImagenUnica.Tag.ToString())
         Dim nombre_imagen As String = System.IO.Path.GetFileName(Me.picImagenUnica.Tag.ToString())
         cadena_2 = cadena_2 + ",'" + Application.StartupPath + "\img" + "\" + Replace(nombre_imagen, "'", "''") + "'"
+        columnas = columnas + ", img1"
 
 
       End If
@@ -262,7 +265,7 @@ Public Class frmPlantillas
       ' The old row is deleted before the insert, so saving under an existing name replaces that
       ' template instead of adding a second row.
       Conex.Delete_BD_Local("PLANTILLAS_CONFIGURACION", "", False, "NOMBRE_PLANTILLA='" & Replace(Me.txtNomPlantilla.Text, "'", "''") & "'")
-      Conex.Insert_BD_Local("PLANTILLAS_CONFIGURACION", cadena_2, "", False, "")
+      Conex.GrabacionBD("INSERT INTO PLANTILLAS_CONFIGURACION (" + columnas + ") VALUES " + cadena_2 + ")")
 
 
       Me.lblGuardado.Visible = True
@@ -321,7 +324,8 @@ Public Class frmPlantillas
 
     Dim archivo_plantilla_previa As Process
     ' Opens the file with the program Windows associates with .txt files.
-    archivo_plantilla_previa = System.Diagnostics.Process.Start(Path)
+    ' Mono no abre un documento con Process.Start(ruta): fuera de Windows lo abre xdg-open.
+    archivo_plantilla_previa = If(Environment.OSVersion.Platform = PlatformID.Unix, System.Diagnostics.Process.Start("xdg-open", """" & Path.Replace("\", "/") & """"), System.Diagnostics.Process.Start(Path))
 
   End Sub
 #End Region
@@ -389,6 +393,13 @@ Public Class frmPlantillas
   End Sub
 #End Region
 #Region "Subs y functions"
+  ''' <summary>
+  ''' Copia la imagen elegida a la carpeta img del programa, donde la busca la plantilla guardada (si no está ya).
+  ''' </summary>
+  Private Sub procesar_imagen(ruta As String)
+    Dim destino As String = Application.StartupPath & "\img\" & System.IO.Path.GetFileName(ruta)
+    If Not System.IO.File.Exists(destino) Then System.IO.File.Copy(ruta, destino)
+  End Sub
 
   Private Sub btnBorrar_Click(sender As Object, e As EventArgs) Handles btnBorrar.Click
 

@@ -259,13 +259,14 @@ Public Class frmPrincipal
         fechas = New FrmFechas(miConexion, ancho, alto, miDisco, miProcesador)
         resultado = fechas.ShowDialog()
         If resultado = Windows.Forms.DialogResult.OK Then
-            Dim estadisticas As FrmEstadisticas = New FrmEstadisticas(miConexion, ancho, alto, miDisco, miProcesador, fechas.FechaInicio, fechas.FechaFin)
+            ' FrmEstadisticas y FrmGrafico son de 044_ServicioCorreos, que usa EnviarCorreo de esta parte: se crean por su nombre.
+            Dim estadisticas As Object = Activator.CreateInstance(Type.GetType("ServicioCorreos.FrmEstadisticas, ServicioCorreos", True), miConexion, ancho, alto, miDisco, miProcesador, fechas.FechaInicio, fechas.FechaFin)
             estadisticas.Show()
         End If
     End Sub
 
     Private Sub btnGrafico_Click(sender As Object, e As EventArgs) Handles btnGrafico.Click, lblGrafico.Click
-        Dim grafico As New FrmGrafico(miConexion, ancho, alto, miDisco, miProcesador)
+        Dim grafico As Object = Activator.CreateInstance(Type.GetType("ServicioCorreos.FrmGrafico, ServicioCorreos", True), miConexion, ancho, alto, miDisco, miProcesador)
         grafico.Show()
     End Sub
 
@@ -274,7 +275,8 @@ Public Class frmPrincipal
         If nombreBD.Contains("MELSAREX") Then
             url = "https://www.melsarex.es/carta-melsarex.html"
         End If
-        Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start(url)
+        ' Mono no abre una dirección con Process.Start(url): fuera de Windows la abre xdg-open.
+        Dim p As System.Diagnostics.Process = If(Environment.OSVersion.Platform = PlatformID.Unix, System.Diagnostics.Process.Start("xdg-open", """" & url & """"), System.Diagnostics.Process.Start(url))
     End Sub
 #End Region
 
@@ -289,7 +291,7 @@ Public Class frmPrincipal
     Private Sub btnActualizar_Click(sender As Object, e As EventArgs) Handles btnActualizar.Click
         Try
             Dim enlace As New BasicHttpBinding
-            Dim direccion As New EndpointAddress("http://www.melsarex.dns-name.es:25555/")
+            Dim direccion As New EndpointAddress(My.Settings.ServicioCreditosCorreo)
             Dim fabrica As ChannelFactory(Of IService1) = New ChannelFactory(Of IService1)(enlace, direccion)
             Dim servicio As IService1 = fabrica.CreateChannel
 
@@ -305,7 +307,7 @@ Public Class frmPrincipal
                 ' The local store is always written to configuration row 1, whatever ID was sent
                 ' to the service.
                 consulta = "UPDATE Configuracion SET [CorreosDisponibles] = " & disponibles & " WHERE ((ID_Configuracion)=1)"
-                objConexion.Update_BD_Local("Configuracion", consulta, "", False, "", False, "", "", "", -1)
+                objConexion.GrabacionBD(consulta)
                 lblDisponibles.Text = disponibles
 
 

@@ -392,8 +392,8 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub KeypadButtonClick(sender As Object, e As EventArgs) Handles bt_0.Click, bt_1.Click, bt_2.Click, bt_3.Click _
-        , bt_4.Click, bt_5.Click, bt_6.Click, bt_7.Click, bt_8.Click, bt_9.Click, bt_ce.Click, Button10.Click, Button11.Click _
+    Private Sub KeypadButtonClick(sender As Object, e As EventArgs) Handles Key0Button.Click, Key1Button.Click, Key2Button.Click, Key3Button.Click _
+        , Key4Button.Click, Key5Button.Click, Key6Button.Click, Key7Button.Click, Key8Button.Click, Key9Button.Click, ClearEntryButton.Click, Button10.Click, Button11.Click _
         , Button12.Click, Button13.Click, Button14.Click, Button15.Click, Button16.Click, Button17.Click _
         , Button18.Click, Button19.Click, Button2.Click, Button20.Click, Button21.Click, Button22.Click _
         , Button23.Click, Button24.Click, Button25.Click, Button26.Click, Button27.Click, Button28.Click _

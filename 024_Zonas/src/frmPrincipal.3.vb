@@ -39,6 +39,13 @@ Partial Public Class frmPrincipal
         End Get
     End Property
 
+    ' Forma en que lo abre 014_Mantenimiento; el idioma es el predeterminado, como en New().
+    Public Shared ReadOnly Property Instance(ByVal bd As Utilidades.ConexionBD.ConexionBD, ByVal ut As Utilidades.Utilidades1) As frmPrincipal
+        Get
+            Return Instance(bd.conexion, ut.disco_num, ut.proc, Lookup.StringPool.ReadString(1543))
+        End Get
+    End Property
+
     Public Sub lanzarPrincipal()
         'Propiedades del formulario
 

@@ -347,7 +347,7 @@ Public Class frmPrincipal
     Sub AbroConexionInformes()
 
         ' The connection is only created here; it is not opened.
-        Dim Connect As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data_Source" + Application.StartupPath + "BaseDe"
+        Dim Connect As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "BaseDe"
         con_informes = New OleDbConnection(Connect)      'Conexión con la BD
 
     End Sub
@@ -365,7 +365,7 @@ Public Class frmPrincipal
 
         Dim open As OpenFileDialog = New OpenFileDialog
         open.Title = "Seleccionar Base de Datos"
-        open.InitialDirectory = "C\"
+        open.InitialDirectory = IO.Path.GetPathRoot(Application.StartupPath)
         open.Filter = "mdb files (*.mdb)|*.mdb|All files (*.*)|*.*"
         ' FilterIndex is 1-based, so 2 preselects "All files (*.*)" rather than the mdb filter.
         open.FilterIndex = 2
@@ -379,7 +379,7 @@ Public Class frmPrincipal
                 If archivo.Length > 0 Then
 
                     'Creamos la conexión
-                    Dim connect As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data_Source" + archivo
+                    Dim connect As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + archivo
                     ' This replaces the form's con field; the previous connection object is not
                     ' closed here.
                     con = New OleDbConnection(connect)      'Conexión con la BD
@@ -409,9 +409,9 @@ Public Class frmPrincipal
     ''' </summary>
     Function obtenerNombreBD() As String
         Dim NomBD As String = ""
-        ' Keeps the part of the file name before the first "punto" and returns it upper-cased,
-        ' e.g. "datospunto.mdb" gives "DATOS". A name without "punto" is returned whole.
-        NomBD = Split(IO.Path.GetFileName(con.DataSource), "punto")(0)
+        ' Keeps the part of the file name before the first "." and returns it upper-cased,
+        ' e.g. "datos.mdb" gives "DATOS".
+        NomBD = Split(IO.Path.GetFileName(con.DataSource), ".")(0)
         Return UCase(NomBD)
     End Function
 

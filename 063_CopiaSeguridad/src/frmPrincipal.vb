@@ -380,7 +380,10 @@ Public Class frmPrincipal
         Dim Zip_actualizacion As New ZipFile(nombreArchivoZip)
         ' The empty directory argument puts each file at the archive root under its bare file
         ' name.
-        Zip_actualizacion.AddFile(cnn_principal_aplicacion.DataSource, "")
+        ' Fuera de Windows una ruta C:\... de la conexión es el fichero de ese nombre en la carpeta de datos (CARPETA_DATOS).
+        Dim baseDatos As String = cnn_principal_aplicacion.DataSource
+        If Not File.Exists(baseDatos) Then baseDatos = Path.Combine(If(Environment.GetEnvironmentVariable("CARPETA_DATOS"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datos")), Path.GetFileName(baseDatos.Replace("\", "/")))
+        Zip_actualizacion.AddFile(baseDatos, "")
 
         ' When nombreAplicacion returns "", this path is the AppData folder itself. File.Exists is
         ' False for a folder, so no executable is added.
@@ -409,9 +412,9 @@ Public Class frmPrincipal
         Select Case _BaseDatos_Nombre_Base
             Case "DA1"
                 _NombreZIp = "BMWFT.Exe"
-            Case "dasx"
+            Case "DASX"
                 _NombreZIp = "NissanFT.exe"
-            Case "basea5"
+            Case "BASEA5"
                 _NombreZIp = "Jaguar_BDS.exe"
             Case "DANMB"
                 _NombreZIp = "BMWFT.Exe"
@@ -453,9 +456,9 @@ Public Class frmPrincipal
             If System.IO.File.Exists(Application.StartupPath & "\Formularios\restaurarCopia.cmd") Then
                 ' Process.Start on a .bak path opens it with whatever program Windows associates
                 ' with that extension. It throws if the file does not exist.
-                Call Process.Start(Application.StartupPath & "\Copias_de_Seguridad\" & _BaseDatos_Nombre_Base & ".bak")
+                Call Process.Start(Path.Combine(Application.StartupPath, "Copias_de_Seguridad", _BaseDatos_Nombre_Base & ".bak"))
             Else
-                Call Process.Start(Application.StartupPath & "\..\Copias_de_Seguridad\" & _BaseDatos_Nombre_Base & ".bak")
+                Call Process.Start(Path.Combine(Application.StartupPath, "..", "Copias_de_Seguridad", _BaseDatos_Nombre_Base & ".bak"))
             End If
             'Salimos del programa y cuando entre de nuevo le cargaremos la última factura y rectificativo que teníamos para que siga por ahí
             Me.DialogResult = DialogResult.OK

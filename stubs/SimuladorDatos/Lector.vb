@@ -39,8 +39,11 @@ Namespace System.Data.OleDb
             Dim n = r.FieldCount
             ReDim res.Nombres(n - 1), res.Tipos(n - 1), res.Declarados(n - 1)
             res.Esquema = If(n > 0, r.GetSchemaTable(), Nothing)
+            Dim expresiones = 0
             For i = 0 To n - 1
                 res.Nombres(i) = r.GetName(i)
+                ' Access llama Expr1000, Expr1001... a las columnas calculadas sin alias; SQLite les da el texto de la expresión.
+                If Not Text.RegularExpressions.Regex.IsMatch(res.Nombres(i), "^[\w ]+$") Then res.Nombres(i) = "Expr" & (1000 + expresiones) : expresiones += 1
                 res.Declarados(i) = If(TryCast(res.Esquema.Rows(i)("DataTypeName"), String), "").Trim()
                 res.Tipos(i) = If(res.Declarados(i) = "", Nothing, r.GetFieldType(i))
                 If res.Tipos(i) Is GetType(Single) Then res.Tipos(i) = GetType(Double)
