@@ -6,13 +6,7 @@
 Module Inicio
     Sub Main(argumentos As String())
         Application.EnableVisualStyles()
-        Dim conexion As New OleDbConnection(My.Settings.CadenaConexion)
-        conexion.Open()
-        If conexion.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing).Rows.Count = 0 Then
-            Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
-                orden.ExecuteNonQuery()
-            End Using
-        End If
+        Dim conexion = AbrirBase(My.Settings.CadenaConexion)
 
         Dim disco As String = "", procesador As String = "", valorAzure As String = ""
         Try
@@ -36,15 +30,31 @@ Module Inicio
         Select Case If(argumentos.Length > 0, argumentos(0), "")
             Case "EnvioCarta" : ventana = EnvioCarta.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "Genero" : ventana = Genero.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "ArbolAyuda"
+                ' El árbol de ayuda lee sus tablas de parametros.mdb, junto a la base de la empresa.
+                AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=parametros.mdb").Close()
+                ventana = ArbolAyuda.frmMenuInicio.Instance(conexion, disco, procesador, New UtilidadesNet.RedimensionarNet(conexion, disco, procesador), idioma)
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, Genero, ConexionRed, ConfiguracionRegional, ConexionNube, CopiaSeguridad)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, Genero, ConexionRed, ConfiguracionRegional, ConexionNube, CopiaSeguridad)")
                 Return
         End Select
         Application.Run(ventana)
         conexion.Close()
     End Sub
+
+    ''' <summary>Abre la base de la cadena y, cuando es nueva, crea sus tablas desde esquema.sql.</summary>
+    Function AbrirBase(cadena As String) As OleDbConnection
+        Dim conexion As New OleDbConnection(cadena)
+        conexion.Open()
+        If conexion.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing).Rows.Count = 0 Then
+            Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
+                orden.ExecuteNonQuery()
+            End Using
+        End If
+        Return conexion
+    End Function
 End Module

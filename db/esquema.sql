@@ -23,13 +23,13 @@ CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
 CREATE TABLE IF NOT EXISTS Productos (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
-CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER);
+CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
 CREATE TABLE IF NOT EXISTS Lenguage (Lenguage TEXT);
 CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT);
 CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Orden INTEGER, Visible BIT);
 
 -- 006_EnvioCarta: Configuracion, PLANTILLAS_CONFIGURACION, REGISTRO_CORREOS
-CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT);
 CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imagen_unica INTEGER, FECHA TEXT, img1 TEXT);
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
 
@@ -47,3 +47,14 @@ CREATE TABLE IF NOT EXISTS Idiomas (Español TEXT, Valor TEXT);
 -- 043_ConfiguracionRegional: Paises, ConfiguracionRegional (y datosconfiguracion.numerodedecimales, arriba)
 CREATE TABLE IF NOT EXISTS Paises (Pais TEXT, Moneda TEXT, Simbolo TEXT, Decimales INTEGER, IdentificacionFiscal TEXT, Impuesto REAL);
 CREATE TABLE IF NOT EXISTS ConfiguracionRegional (Pais TEXT, Moneda TEXT, Simbolo TEXT, Decimales INTEGER, FormatoHora INTEGER, IdentificacionFiscal TEXT, Impuesto REAL, CotDolar REAL, CotEuro REAL, CotBitcoin REAL, CotOtro REAL, NomMonedaOtro TEXT, SimboloOtro TEXT, ConceptoPropina TEXT, PorcentajePropina REAL, ConceptoPropinaActivo BIT, LineaPropina BIT, FormatoNumFactura TEXT, ActivarFormatoFactura BIT);
+
+-- 002_ArbolAyuda: ArbolInventarios, ArbolClasesBalances, ArbolMenuInformes, ArbolHerramientaAuxiliarSG, ArbolMenuInvIndustria (en parametros.mdb), configuracion (en datos.mdb: disco, procesador, arriba)
+CREATE TABLE IF NOT EXISTS ArbolInventarios (IdCategoria INTEGER, IdCategoria0 INTEGER, IdCategoria1 INTEGER, IdCategoria2 INTEGER, IdCategoria3 INTEGER, IdCategoriaPadre INTEGER, Descripcion TEXT, Posicion INTEGER, idRespuesta INTEGER, IdUnidadIdioma INTEGER);
+CREATE TABLE IF NOT EXISTS ArbolClasesBalances (IdCategoria INTEGER, IdCategoria0 INTEGER, IdCategoria1 INTEGER, IdCategoria2 INTEGER, IdCategoria3 INTEGER, IdCategoriaPadre INTEGER, Descripcion TEXT, Posicion INTEGER, idRespuesta INTEGER, IdUnidadIdioma INTEGER);
+CREATE TABLE IF NOT EXISTS ArbolMenuInformes (IdCategoria INTEGER, IdCategoria0 INTEGER, IdCategoria1 INTEGER, IdCategoria2 INTEGER, IdCategoria3 INTEGER, IdCategoriaPadre INTEGER, Descripcion TEXT, Posicion INTEGER, idRespuesta INTEGER, IdUnidadIdioma INTEGER);
+CREATE TABLE IF NOT EXISTS ArbolHerramientaAuxiliarSG (IdCategoria INTEGER, IdCategoria0 INTEGER, IdCategoria1 INTEGER, IdCategoria2 INTEGER, IdCategoria3 INTEGER, IdCategoriaPadre INTEGER, Descripcion TEXT, Posicion INTEGER, idRespuesta INTEGER, IdUnidadIdioma INTEGER);
+CREATE TABLE IF NOT EXISTS ArbolMenuInvIndustria (IdCategoria INTEGER, IdCategoria0 INTEGER, IdCategoria1 INTEGER, IdCategoria2 INTEGER, IdCategoria3 INTEGER, IdCategoriaPadre INTEGER, Descripcion TEXT, Posicion INTEGER, idRespuesta INTEGER, IdUnidadIdioma INTEGER);
+
+-- 021_CondicionesUso: TBLEQUIPO (en datosApp\INFORMES.MDB), CFGDatosGestion; y Config.Empresa/Disco/Procesador (en Datos.accdb), arriba
+CREATE TABLE IF NOT EXISTS TBLEQUIPO (DISCO TEXT, PROCESADOR TEXT);
+CREATE TABLE IF NOT EXISTS CFGDatosGestion (Idioma TEXT);

@@ -1,0 +1,102 @@
+''' <summary>
+''' 002_ArbolAyuda.frmMenuInicio sobre bases de prueba: el árbol sale de parametros.mdb (en la carpeta de datos) y
+''' la tabla la elige el nombre de la base principal.
+''' </summary>
+Public Class ArbolAyudaPruebas
+    Implements IDisposable
+
+    Private ReadOnly prueba As OleDbConnection = NuevaBase()
+    Private ReadOnly abiertas As New List(Of OleDbConnection)
+    Private formulario As frmMenuInicio
+
+    ''' <summary>Una base de Access con la ruta de Windows dada (va a la carpeta de datos), creada desde el esquema.</summary>
+    Private Function Base(ruta As String, ParamArray sql As String()) As OleDbConnection
+        Dim conexion As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ruta)
+        conexion.Open()
+        abiertas.Add(conexion)
+        Dim esquema = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql")
+        For Each orden In {IO.File.ReadAllText(esquema)}.Concat(sql)
+            Using c As New OleDbCommand(orden, conexion)
+                c.ExecuteNonQuery()
+            End Using
+        Next
+        Return conexion
+    End Function
+
+    Public Sub New()
+        Base("..\parametros.mdb",
+             "INSERT INTO ArbolInventarios (IdCategoria, IdCategoriaPadre, Descripcion, Posicion, idRespuesta) VALUES (1, 0, 'Inventario', 1, 0)",
+             "INSERT INTO ArbolClasesBalances (IdCategoria, IdCategoria1, IdCategoriaPadre, Descripcion, Posicion, idRespuesta) VALUES (1, 1, 0, 'Balances', 1, 0), (2, 2, 1, 'Activo', 1, 5), (3, 3, 1, 'Pasivo', 2, 6)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If formulario IsNot Nothing Then formulario.Dispose()
+        For Each c In abiertas
+            c.Close()
+        Next
+        prueba.Close()
+    End Sub
+
+    Private Function Mostrar(conexion As OleDbConnection) As frmMenuInicio
+        formulario = New frmMenuInicio(conexion, "C", "1", New UtilidadesNet.RedimensionarNet(conexion, "C", "1"), "EspañolEspaña")
+        formulario.Show()
+        Return formulario
+    End Function
+
+    Private Function Arbol() As TreeView
+        Return CType(formulario.Controls.Find("trvEnlaces", True)(0), TreeView)
+    End Function
+
+    <Fact>
+    Public Sub J1_ElNombreDeLaBaseEligeElArbolDeParametros()
+        Mostrar(Base("C:\Contabilidad\ADDUCAN.mdb"))
+        Dim raiz = Arbol().Nodes.Cast(Of TreeNode).Single()
+        Assert.Equal("Balances", raiz.Text)
+        Assert.Equal({"Activo", "Pasivo"}, raiz.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+        Assert.Equal(6, CType(raiz.Nodes(1).Tag, frmMenuInicio.Categoria).idRespuesta)
+    End Sub
+
+    <Fact>
+    Public Sub J1_OtroNombreMuestraElArbolDeInventarios()
+        Mostrar(prueba)
+        Assert.Equal("Inventario", Arbol().Nodes.Cast(Of TreeNode).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub J2_PliegaAlIconoYVuelveAAbrirse()
+        Mostrar(prueba)
+        Dim alto = formulario.Height
+        Dim icono = formulario.Controls.Find("picDer", True)(0)
+        Pulsar(formulario, "picIzq_Click")
+        ' El icono ya viene escalado al área de la pantalla, como toda la ventana.
+        Assert.Equal(New Size(icono.Width + 8, icono.Height + 4), formulario.Size)
+        Assert.True(icono.Visible)
+        Pulsar(formulario, "picDer_Click")
+        Assert.Equal(New Size(300, alto), formulario.Size)
+        Assert.True(formulario.Controls.Find("picIzq", True)(0).Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J3_SoloLeeDiscoYProcesadorDeDatosYPideLaBase()
+        Using c As New OleDbCommand("INSERT INTO Configuracion (disco, procesador) VALUES ('D', '7')", Base("..\datos.mdb"))
+            c.ExecuteNonQuery()
+        End Using
+        Base("adducan", "INSERT INTO Pantallas (disco) VALUES ('D7')")
+        ' ConexionNet.AbrirConexion pide el nombre de la base con un InputBox: se contesta desde un temporizador.
+        Dim temporizador As New Timer With {.Interval = 200}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each v In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                    v.Controls.OfType(Of TextBox).Single().Text = "adducan"
+                    v.DialogResult = DialogResult.OK
+                Next
+            End Sub
+        temporizador.Start()
+        formulario = New frmMenuInicio()
+        temporizador.Stop()
+        Using c As New OleDbCommand("SELECT ancho FROM Pantallas WHERE disco='D7'", abiertas.Last())
+            Assert.Equal(CLng(formulario.Width), CLng(c.ExecuteScalar()))
+        End Using
+    End Sub
+
+End Class
