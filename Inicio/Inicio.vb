@@ -36,10 +36,11 @@ Module Inicio
                 ventana = ArbolAyuda.frmMenuInicio.Instance(conexion, disco, procesador, New UtilidadesNet.RedimensionarNet(conexion, disco, procesador), idioma)
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, Genero, ConexionRed, ConfiguracionRegional, ConexionNube, CopiaSeguridad)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, Genero, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
                 Return
         End Select
         Application.Run(ventana)

@@ -1,6 +1,6 @@
 Imports UtilidadesNet
 
-Public Class FrmPrincipalTpv
+Partial Public Class FrmPrincipalTpv
     Dim _conexion As OleDb.OleDbConnection
     Dim _c As ConexionNet
     Dim _disco As String
@@ -184,6 +184,8 @@ Public Class FrmPrincipalTpv
     ''' the next drag.
     ''' </summary>
     Private Sub FrmPrincipalTpv_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
+        ' Abierta por el constructor de frmPrincipalTPV.vb (sin _Redi), la ventana no se reescala, como allí.
+        If _Redi Is Nothing Then Exit Sub
         Dim w As Double
         Dim h As Double
         w = Me.Width
@@ -206,6 +208,8 @@ Public Class FrmPrincipalTpv
 
 
     Private Sub FrmPrincipalTpv_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' El constructor de frmPrincipalTPV.vb (el de 027) no usa _conexion ni crea este diseño.
+        If _conexion Is Nothing Then Exit Sub
         ' This wraps _conexion again, since CargarBD can replace it after construction.
         _c = New ConexionNet(_conexion)
         PantallaInicial()
@@ -218,8 +222,4 @@ Public Class FrmPrincipalTpv
 
     End Sub
 
-
-    Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click
-        Me.Close()
-    End Sub
 End Class

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Utilidades
 
-Public Class frmPrincipalTPV
+Partial Public Class frmPrincipalTPV
     Inherits Form
     Dim cn As OleDb.OleDbConnection
     Dim cnInformes As OleDb.OleDbConnection
@@ -39,15 +39,15 @@ Public Class frmPrincipalTPV
         _rutaTPV = Me.disco + Me.proc
 
         'Hay que abrir la conexion de los informes para la ventana de mantenimiento de informes de mantenimiento
-        AbroConexionInformes()
+        AbroConexionInformesTPV()
 
-        ' obtenerNombreBD reads conexBDInformes, so it must run after that object is built from cn
+        ' obtenerNombreBDTPV reads conexBDInformes, so it must run after that object is built from cn
         ' above.
-        _nombreEmpresa = obtenerNombreBD()
-        lanzarPrincipal()
+        _nombreEmpresa = obtenerNombreBDTPV()
+        lanzarPrincipalTPV()
     End Sub
 
-    Public Sub ObtenerDisco_Procesador(ByRef disco As String, ByRef procesador As String)
+    Public Sub ObtenerDisco_ProcesadorTPV(ByRef disco As String, ByRef procesador As String)
         disco = ""
         procesador = ""
         Dim rutaMaestra As String = "Provider=Microsoft.ACE.OLEDB.12.0;Persist Security Info=False;Data Source=" & System.IO.Directory.GetCurrentDirectory() & "\Datos.accdb"
@@ -65,7 +65,7 @@ Public Class frmPrincipalTPV
         cnMaestra.Close()
     End Sub
 
-    Public Sub lanzarPrincipal()
+    Public Sub lanzarPrincipalTPV()
 
         ' Controls are created here, not in New, so this call must come before colouring, resizing
         ' and translation, which all act on these controls.
@@ -99,7 +99,7 @@ Public Class frmPrincipalTPV
     End Sub
 
 
-    Public Sub AbroConexionInformes()
+    Public Sub AbroConexionInformesTPV()
         'abro conexion para los pdf que en este caso los tengo en el disco duro
         Dim rutaInformes As String = "Provider=Microsoft.ACE.OLEDB.12.0;Persist Security Info=False;Data Source=" & System.IO.Directory.GetCurrentDirectory() & "\Datos.accdb"
         cnInformes = New OleDb.OleDbConnection(rutaInformes)  'para los informes
@@ -134,7 +134,7 @@ Public Class frmPrincipalTPV
         End If
     End Sub
 
-    Public Function obtenerNombreBD() As String
+    Public Function obtenerNombreBDTPV() As String
         Dim nombre As String = ""
         ' The name is the file name of the data source up to its first dot, so "Tienda.accdb"
         ' gives "Tienda", returned as "TIENDA".
@@ -152,7 +152,9 @@ Public Class frmPrincipalTPV
         lblDll.Visible = True
     End Sub
 
-    Private Sub frmPrincipalTPV_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPrincipalTPV_LoadTPV(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Los constructores de FrmPrincipalTpv.2.vb no usan cn.
+        If cn Is Nothing Then Exit Sub
         ' The wrapper is rebuilt on Load around whatever connection cn holds by then.
         conexBDInformes = New Utilidades.ConexionBD(cn)
     End Sub
