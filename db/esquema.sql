@@ -75,3 +75,7 @@ CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMAR
 CREATE TABLE IF NOT EXISTS Vet_AtributoFotografico (idVet_AtributoFotografico INTEGER PRIMARY KEY, Fotografia TEXT, Fecha_Fotografia DATETIME, idVet_Clientes INTEGER, idempleado INTEGER);
 CREATE TABLE IF NOT EXISTS DeterminacionesCorporales (idObj INTEGER PRIMARY KEY, cliente INTEGER, talla TEXT, peso TEXT, imc TEXT, grasa TEXT, bi TEXT, tri TEXT, cuadri TEXT, subes TEXT, suprai TEXT, area TEXT, fecha_titulo DATETIME, autor TEXT, titulo TEXT);
 CREATE TABLE IF NOT EXISTS Determinaciones (Talla TEXT, Peso TEXT, IMC TEXT, Grasa TEXT, Bi TEXT, Tri TEXT, Cuadri TEXT, Subes TEXT, Suprai TEXT, Area TEXT, Fecha DATETIME, IdExptEntrada INTEGER, IdCliente INTEGER);
+
+-- 036_Proveedores: Proveedores, prod
+CREATE TABLE IF NOT EXISTS Proveedores (codigo INTEGER, nombre TEXT, NombreComercial TEXT, contacto TEXT, nif TEXT, pais TEXT, provincia TEXT, cp TEXT, poblacion TEXT, direccion TEXT, telefono TEXT, movil TEXT, mail TEXT, observaciones TEXT, formapago TEXT, diapago TEXT, banco TEXT, cuenta TEXT, diavisita TEXT, Marca BIT, borrado BIT);
+CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGER);

@@ -46,7 +46,7 @@ Namespace My
     End Class
 End Namespace
 
-Namespace App
+Namespace My
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

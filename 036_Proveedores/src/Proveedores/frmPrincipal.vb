@@ -61,7 +61,7 @@ Partial Public Class frmPrincipal
     ''' Shared, so every frmPrincipal instance uses this one field. Assigning it from a second form
     ''' replaces the reference to the first.
     ''' </summary>
-    Shared _currentInstance As frmPrincipal
+    Protected Shared _currentInstance As frmPrincipal
     Private _componentContainer As System.ComponentModel.IContainer
     ''' <summary>
     ''' Every control from here on is WithEvents, so its Handles-bound event code follows whatever
