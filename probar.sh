@@ -7,9 +7,10 @@ ejecutor="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472"
 salida=resultados-pruebas
 rm -rf "$salida"; mkdir -p "$salida/ejecutor"
 find "$ejecutor" -maxdepth 1 -type f -exec cp {} "$salida/ejecutor/" \;
-mapfile -t pruebas < <(ls tests/*.Tests/bin/Debug/*.Tests.dll)
+# Las pruebas de la solución: tests/X.Tests/X.Tests.vbproj -> tests/X.Tests/bin/Debug/X.Tests.dll
+mapfile -t pruebas < <(dotnet sln Suite.sln list | sed -n 's#^\(tests/.*\)/\([^/]*\.Tests\)\.vbproj$#\1/bin/Debug/\2.dll#p')
 export MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$salida/ejecutor/xunit.console.exe" "${pruebas[@]}" \
+timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$salida/ejecutor/xunit.console.exe" "${pruebas[@]}" \
     -noappdomain -parallel none -xml "$salida/resultado.xml" || true
 python3 - "$salida/resultado.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET

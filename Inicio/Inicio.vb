@@ -34,28 +34,33 @@ Module Inicio
                 ' El árbol de ayuda lee sus tablas de parametros.mdb, junto a la base de la empresa.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=parametros.mdb").Close()
                 ventana = ArbolAyuda.frmMenuInicio.Instance(conexion, disco, procesador, New UtilidadesNet.RedimensionarNet(conexion, disco, procesador), idioma)
+            Case "HistorialClinico" : ventana = HistorialClinico.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma, -1)
+            Case "Empleados" : ventana = Empleados.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "Servicios"
+                ventana = Servicios.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), False)
+            Case "ComprobacionesCaja"
+                If Not New ComprobacionesCaja.ComprobacionesCaja(conexion, disco, procesador, tamaño, idioma).Comprobar() Then Return
+                ventana = ComprobacionesCaja.frmComprobacionesCaja.Instance(conexion, disco, procesador, tamaño, idioma, Nothing)
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, Genero, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
                 Return
         End Select
         Application.Run(ventana)
         conexion.Close()
     End Sub
 
-    ''' <summary>Abre la base de la cadena y, cuando es nueva, crea sus tablas desde esquema.sql.</summary>
+    ''' <summary>Abre la base de la cadena y crea desde esquema.sql las tablas que le falten (todas, cuando es nueva).</summary>
     Function AbrirBase(cadena As String) As OleDbConnection
         Dim conexion As New OleDbConnection(cadena)
         conexion.Open()
-        If conexion.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing).Rows.Count = 0 Then
-            Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
-                orden.ExecuteNonQuery()
-            End Using
-        End If
+        Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
+            orden.ExecuteNonQuery()
+        End Using
         Return conexion
     End Function
 End Module

@@ -9,7 +9,7 @@ CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPers
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
 
@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
@@ -66,7 +66,7 @@ CREATE TABLE IF NOT EXISTS Notificaciones (ID INTEGER, disco_num TEXT, Disponibl
 CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
-CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT);
+CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
 CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
@@ -78,4 +78,14 @@ CREATE TABLE IF NOT EXISTS Determinaciones (Talla TEXT, Peso TEXT, IMC TEXT, Gra
 
 -- 036_Proveedores: Proveedores, prod
 CREATE TABLE IF NOT EXISTS Proveedores (codigo INTEGER, nombre TEXT, NombreComercial TEXT, contacto TEXT, nif TEXT, pais TEXT, provincia TEXT, cp TEXT, poblacion TEXT, direccion TEXT, telefono TEXT, movil TEXT, mail TEXT, observaciones TEXT, formapago TEXT, diapago TEXT, banco TEXT, cuenta TEXT, diavisita TEXT, Marca BIT, borrado BIT);
-CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGER);
+CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGER, codarticulo INTEGER, descripcion TEXT, imagen TEXT, esGenerico BIT, marcas INTEGER, modelo INTEGER, editoriales INTEGER, secciones INTEGER, geners INTEGER, ultpcoste REAL, portes REAL, pvp REAL, iva REAL, stock REAL, stockminimo REAL, codbarras TEXT, tipo TEXT, pesoneto REAL, cajas INTEGER, capacidad REAL, peso REAL, pventacaja REAL, Tipovino TEXT, bodega TEXT, Juvenil BIT, reserva BIT, grancreserva BIT, pventa2 REAL, margen1 REAL, margen2 REAL, Talla TEXT, Cod_inte INTEGER, Cod_seccion INTEGER, Proveedor INTEGER, Coste REAL, Ci REAL, Precio REAL, Impuesto REAL, SegundoImpuesto REAL, CodigoBarras TEXT, SinDesc INTEGER, MostrarComoRapido INTEGER, Pos TEXT, Color TEXT, TipoUnidad TEXT, UnidadMedida TEXT, PrecioUnidadMedida REAL, Brutos INTEGER, IVA_Incluido INTEGER, Fecha_Grabacion DATETIME, TIMESTAMP DATETIME);
+-- 034_Productos: Secciones, Fabricantes-Temporadas, Fab_Edi, Impuestos, Terminal_empleado, CodigoBarrasArtProd, configurador, productos_plus, MovimientosStock (y columnas en prod, Productos, DatosMigracion, empleados, arriba)
+CREATE TABLE IF NOT EXISTS Secciones (codigo INTEGER, Nombre TEXT, TextoBoton TEXT, ColorLetra TEXT, borrado BIT);
+CREATE TABLE IF NOT EXISTS [Fabricantes-Temporadas] (codigo INTEGER, nombre TEXT, esTemporada BIT);
+CREATE TABLE IF NOT EXISTS Fab_Edi (codigo INTEGER, nombre TEXT);
+CREATE TABLE IF NOT EXISTS Impuestos (Nombre TEXT, Impuesto REAL, SegundoImpuesto BIT);
+CREATE TABLE IF NOT EXISTS Terminal_empleado (cod_empleado INTEGER, terminal TEXT);
+CREATE TABLE IF NOT EXISTS CodigoBarrasArtProd (CBArtProd TEXT, codArticulo TEXT, codigo INTEGER, fechamodificacion DATETIME, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS configurador (ctl2 INTEGER);
+CREATE TABLE IF NOT EXISTS productos_plus (Codigo INTEGER, TipoProdCR TEXT, CodImpCR TEXT, CodigoCABYS TEXT, CodTarifaImpuesto TEXT);
+CREATE TABLE IF NOT EXISTS MovimientosStock (Codigo INTEGER, Nombre TEXT, Cantidad REAL, PrecioCoste REAL, Fecha DATETIME, Cod_empleado INTEGER, CI REAL, Stock_disponible REAL, TIMESTAMP DATETIME);

@@ -322,6 +322,13 @@ Public Class ConexionBD
 #End Region
 
 
+    ''' <summary>El idioma guardado en la base (CFGDatosGestion.Idioma, donde lo lee 021); "" si no hay ninguno.</summary>
+    Public Function ObtenerIdiomaBD() As String
+        Dim dr As DataTableReader = ConsultaBD_DataTableReader("SELECT Idioma FROM CFGDatosGestion")
+        If dr IsNot Nothing AndAlso dr.Read() Then Return dr("Idioma") & ""
+        Return ""
+    End Function
+
     ''' <summary>
     ''' Forma de dos argumentos (038, 055, 066): la sentencia entera; en Delete también solo la condición.
     ''' </summary>

@@ -297,7 +297,7 @@ Public Class Principal
     Public Sub cargarGridProductos(ByVal con As OleDb.OleDbConnection, ByRef grid As DataGridView, ByRef bindingsource As BindingSource, ByVal textil As Boolean, ByVal generico As Boolean, Optional ByVal Panaderia As Boolean = False, Optional ByVal Papeleria As Boolean = False, Optional ByVal eslibro As Boolean = False)
         Dim sql As String
 
-        sql = "select  codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
+        sql = "select  prod.codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
                 "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                 "proveedores, " & _
                 "editoriales,Fab_Edi.nombre as nombreeditoriales, " & _
@@ -306,10 +306,10 @@ Public Class Principal
                 "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva,prod.stock, 0 as stockinicial, prod.stockminimo, prod.codbarras,prod.nombre as descripcion2," & _
                 "tipo," & _
                 "prod.pesoneto as pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,pventa2,margen1,margen2, prod.Talla" & _
-                " from (((((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
+                " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
         If textil Then
             If generico Then
-                sql = "select  codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
+                sql = "select  prod.codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
                         "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                         "proveedores, " & _
                         "editoriales,Fab_Edi.nombre as nombreeditoriales, " & _
@@ -318,34 +318,34 @@ Public Class Principal
                         "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva,prod.stock, 0 as stockinicial, prod.stockminimo, prod.codbarras,prod.nombre as descripcion2," & _
                         "tipo," & _
                         "prod.pesoneto as pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,pventa2,margen1,margen2, prod.Talla" & _
-                        " from (((((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
+                        " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
             Else
                 ' For non-generic textile rows, producto is the name, three spaces and the size.
                 ' comparacion is the accent-stripped name followed directly by the size, e.g.
                 ' "Camisa" and "M" give "Camisa   M" and "CamisaM".
-                sql = "select  codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
+                sql = "select  prod.codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
                       "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                       "proveedores,  " & _
                       "secciones, Secciones.Nombre as nomsecciones," & _
                       "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva,prod.stock, 0 as stockinicial, prod.stockminimo, prod.codbarras, prod.nombre as descripcion2, " & _
                       "tipo," & _
                       "prod.pesoneto as pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,pventa2,margen1,margen2,prod.Talla , color.nombre as nombrecolores, color.codigo as colores, Prod.TieneSN, prod.esEquipo, prod.esObligatorioNP" & _
-                      " from ((((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join [Fabricantes-Temporadas] as color on prod.Color = color.codigo) "
+                      " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join [Fabricantes-Temporadas] as color on prod.Color = color.codigo) "
             End If
         End If
         If Panaderia Then
-            sql = "select  codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
+            sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
                   "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                   "proveedores," & _
                   "secciones,Secciones.Nombre as nomsecciones," & _
                   "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva,prod.stock, 0 as stockinicial, prod.stockminimo, prod.codbarras, prod.nombre as descripcion2, " & _
                   "tipo," & _
                   "prod.pesoneto as pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,pventa2,margen1,margen2, prod.Talla, Fab_Edi.nombre as nombreeditoriales, esBEC" & _
-                  " from (((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
+                  " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
         End If
         If Papeleria Then
             If generico Then
-                sql = "select  codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
+                sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
                   "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                   "proveedores, " & _
                "editoriales, Fab_Edi.nombre as nombreeditoriales, " & _
@@ -353,7 +353,7 @@ Public Class Principal
                       "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva, prod.stock, 0 as stockinicial, prod.stockminimo, prod.codbarras, prod.nombre as descripcion2, " & _
                       "tipo," & _
                       "prod.pesoneto as pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,pventa2,margen1,margen2, prod.Talla" & _
-                      " from ((((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
+                      " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
             Else
                 If eslibro Then
                     sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion ,prod.nombre as descripcion, Prod.esGenerico , " & _
@@ -366,16 +366,16 @@ Public Class Principal
                            "Prod.tipo, Prod.pvpct as pvpconsumo, " & _
                         "Prod.numpaginas  as numpaginas,prod.nomautores,prod.autores,prod.lenguas, Prod.Encuadernacion as encuadernacion, Prod.pventacaja as pventacaja," & _
                        "Prod.Ubicaciones as ubicaciones, prod.alto as alto,prod.ancho as ancho, prod.fondo as fondo,prod.peso as peso,prod.matvar as matvar,prod.alias as alias,prod.facturacionEnBase54 as facturacionEnBase54" & _
-                            " from (((((prod left join Secciones on Prod.secciones = Secciones.codigo) left join Fabricantes on prod.marcas = Fabricantes.codigo) left join Prod_editoriales on prod.editoriales = Prod_editoriales.codigo) "
+                            " from (((prod left join Secciones on Prod.secciones = Secciones.codigo) left join Fabricantes on prod.marcas = Fabricantes.codigo) left join Prod_editoriales on prod.editoriales = Prod_editoriales.codigo) "
                 Else
-                    sql = "select  codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
+                    sql = "select  prod.codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
                           "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                           "proveedores,  " & _
                           "secciones, Secciones.Nombre as nomsecciones," & _
                           "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva,prod.stock, 0 as stockinicial, prod.stockminimo, prod.codbarras, prod.nombre as descripcion2, " & _
                           "tipo," & _
                           "prod.pesoneto as pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,pventa2,margen1,margen2,prod.Talla , color.nombre as nombrecolores, color.codigo as colores, Prod.TieneSN, prod.esEquipo, prod.esObligatorioNP" & _
-                          " from ((((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join [Fabricantes-Temporadas] as color on prod.Color = color.codigo) "
+                          " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join [Fabricantes-Temporadas] as color on prod.Color = color.codigo) "
                 End If
             End If
         End If
@@ -434,7 +434,7 @@ Public Class Principal
     Public Sub cargarGridProductosElaboradosPanaderia(ByVal con As OleDb.OleDbConnection, ByRef grid As DataGridView, ByRef bindingsource As BindingSource)
         Dim sql As String
 
-        sql = "select  codigo, prod.nombre as comparacion , quitaracentos(prod.nombre) as comparacion, prod.nombre as producto, descripcion, descTienda, imagen, Prod.esGenerico , " & _
+        sql = "select  prod.codigo, prod.nombre as comparacion , quitaracentos(prod.nombre) as comparacion, prod.nombre as producto, descripcion, descTienda, imagen, Prod.esGenerico , " & _
                 "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                 "proveedores," & _
                 "editoriales," & _
@@ -443,7 +443,7 @@ Public Class Principal
                 "prod.ultpcoste as PCoste, prod.portes ,prod.pvp as PVP, iva, stock, 0 as stockinicial, prod.stockminimo," & _
                 "tipo," & _
                 "pneto,cajas,capacidad,peso,pventacaja,Prod.Tipovino, bodega, Juvenil, reserva, grancreserva,prod.pventa2,esBEC, prod.Talla" & _
-                " from (((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
+                " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
 
         Dim adapter As OleDb.OleDbDataAdapter
         Dim dataSet As DataSet = New DataSet

@@ -93,6 +93,7 @@ Partial Public Class frm_Principal
         ' PantallaInicial uses objConexionBD and objUtilidades, so both must exist before it runs.
         objConexionBD = New ConexionBD(conexion)
         objUtilidades = New Utilidades1(objConexionBD, DiscoPC, ProcPC, nombreBD, Application.StartupPath)
+        UnirNombres()
         PantallaInicial()
     End Sub
 

@@ -163,7 +163,7 @@ Partial Public Class frm_Principal
 
     Private Sub Bandera_Click(sender As System.Object, e As System.EventArgs) Handles Bandera.Click
         ' Opened modelessly, so this form stays usable while it is open.
-        Dim frmConfigurarBilletes As ConfRegional.frm_Principal = New ConfRegional.frm_Principal(cn, NombreCaja, OpcionUser, oConfig, GUID_Maquina)
+        Dim frmConfigurarBilletes As New ConfiguracionRegional.frmPrincipal(cn, DiscoPC, ProcPC, PantallaPC)
         frmConfigurarBilletes.Show()
     End Sub
 

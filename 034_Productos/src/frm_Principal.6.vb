@@ -19,7 +19,7 @@ Partial Public Class frm_Principal
         BD.Delete_BD_Local("Borrado = True", tablasHEPickeadas, servidorPickeado, "where p.idProductos = " & id)
 
         'actuaizar el grid 
-        Principal.cargarGridProductos(cn, grid_Productos, miConfiguracion, False, True, False, False, False)
+        objPrincp.cargarGridProductos(cn, grid_Productos, miConfiguracion, False, True, False, False, False)
         ' The product is shown again after the grid reload, so the detail fields follow the
         ' refreshed grid.
         MostrarProducto()
@@ -62,13 +62,13 @@ Partial Public Class frm_Principal
         If datos <> "nulo" Then
             ' Both section and supplier filters are passed "nulo" first, so the product can be
             ' located in the grid whatever filter was active.
-            Principal.Filtrar_DataGridView("nulo", "nulo", miConfiguracion, grid_Productos)
+            objPrincp.Filtrar_DataGridView("nulo", "nulo", miConfiguracion, grid_Productos)
 
             ' A result without ';' would make index 1 out of range.
             Dim idprod = Split(datos, ";")(0)
             Dim codprod = Split(datos, ";")(1)
 
-            Principal.BuscarEnGrid(idprod, codprod, "idProductos", "D_Productos", grid_Productos)
+            objPrincp.BuscarEnGrid(idprod, codprod, "idProductos", "D_Productos", grid_Productos)
 
             MostrarProducto()
         End If
@@ -82,7 +82,7 @@ Partial Public Class frm_Principal
         ' An expired licence opens the expiry notice instead of recovery. The dialog result is not
         ' used.
         If licencia = "Caducado" Then
-            Dim frmCad As New Avisos.frmModCaducado(cn, NombreServidor, NombreBD, mUsuarioADMin, mPassAdmin)
+            Dim frmCad As New Avisos.frmModCaducado(ConectorP, Titulo, txtInfo, redimensionar, MensajeError)
             Dim res As DialogResult = frmCad.ShowDialog
         Else
 
@@ -94,10 +94,10 @@ Partial Public Class frm_Principal
             ' that BuscarEnGrid scans.
             If datos <> "nulo" Then
                 'recargar grid
-                Principal.cargarGridProductos(cn, grid_Productos, miConfiguracion, False, True, False, False, False)
+                objPrincp.cargarGridProductos(cn, grid_Productos, miConfiguracion, False, True, False, False, False)
                 Dim idprod = Split(datos, ";")(0)
                 Dim codprod = Split(datos, ";")(1)
-                Dim pos As Boolean = Principal.BuscarEnGrid(idprod, codprod, "idProductos", "D_Productos", grid_Productos)
+                Dim pos As Boolean = objPrincp.BuscarEnGrid(idprod, codprod, "idProductos", "D_Productos", grid_Productos)
                 MostrarProducto()
             End If
         End If
@@ -288,7 +288,7 @@ Partial Public Class frm_Principal
 
         ' The first argument is the section and the second the supplier. Section is passed "nulo"
         ' here, so a supplier click never combines with a section filter.
-        Dim valor As Integer = Principal.Filtrar_DataGridView("nulo", t, miConfiguracion, grid_Productos)
+        Dim valor As Integer = objPrincp.Filtrar_DataGridView("nulo", t, miConfiguracion, grid_Productos)
 
 
     End Sub
@@ -309,7 +309,7 @@ Partial Public Class frm_Principal
         End If
 
         ' Supplier is passed "nulo" here, the mirror of the supplier handler.
-        Dim valor As Integer = Principal.Filtrar_DataGridView(t, "nulo", miConfiguracion, grid_Productos)
+        Dim valor As Integer = objPrincp.Filtrar_DataGridView(t, "nulo", miConfiguracion, grid_Productos)
 
     End Sub
 
@@ -451,14 +451,14 @@ Partial Public Class frm_Principal
             If Not (ExisteCodBarrasEnGrid(txtNuevoCodigo.Text)) Then
                 ' ExisteCodigo returns the id of the product that already owns the code, or -1
                 ' when it is free.
-                Dim idprod As Long = Principal.ExisteCodigo(BD, txtNuevoCodigo.Text, id)
+                Dim idprod As Long = objPrincp.ExisteCodigo(BD, txtNuevoCodigo.Text, id)
 
                 If idprod > -1 Then
-                    MsgBox("No se puede duplicar el código. Está asignado a: " & Principal.obtenernomProdXCodigo(BD, Str(idprod)),
+                    MsgBox("No se puede duplicar el código. Está asignado a: " & objPrincp.obtenernomProdXCodigo(BD, Str(idprod)),
                            MsgBoxStyle.Information, "Código duplicado")
 
                 Else
-                    Principal.AñadirCodigoBarras(BD, cn, txtNuevoCodigo.Text, id, grid_Codigos, tablasHEPickeadas, servidorPickeado)
+                    objPrincp.AñadirCodigoBarras(BD, cn, txtNuevoCodigo.Text, id, grid_Codigos, tablasHEPickeadas, servidorPickeado)
                     ' The field is cleared for the next code while the overlay stays open.
                     txtNuevoCodigo.Text = ""
                 End If

@@ -66,9 +66,9 @@ Public Class frm_PrincipalPanaderia
 
     Public Sub CargarIdiomaSeleccionado()
 
-        ' Translation is skipped when the language equals um.TradEs, leaving the designer text as
+        ' Translation is skipped when the language equals VarIniciales.Idioma1, leaving the designer text as
         ' is.
-        If vg_idiomaTraducido <> um.TradEs Then
+        If vg_idiomaTraducido <> VarIniciales.Idioma1 Then
 
             IniciandoPantalla = False
 
@@ -90,7 +90,7 @@ Public Class frm_PrincipalPanaderia
 
         'colorear
 
-        MiProcesador = New Utilidades.Colorear(conexion, vg_Disco, vg_Procesador, [GetType].Assembly.GetName.Name & um.TradPuntoProductos & Me.GetType.ToString)
+        MiProcesador = New Utilidades.Colorear(conexion, vg_Disco, vg_Procesador, [GetType].Assembly.GetName.Name & VarIniciales.stringComponente_Interno & Me.GetType.ToString)
         MiProcesador.ColorearFormulario(Me)
 
         'tamaño de la pantalla
@@ -143,7 +143,7 @@ Public Class frm_PrincipalPanaderia
     Private Sub Bandera_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Bandera.Click
 
         'PARA MOVERNOS A NUEVO IDIOMA
-        Dim f2 As ConfRegional.frm_Principal = ConfRegional.frm_Principal.Instance(conexion, vg_Disco, vg_Procesador, mTamaño, vg_idiomaTraducido)
+        Dim f2 As ConfiguracionRegional.frmPrincipal = ConfiguracionRegional.frmPrincipal.Instance(conexion, vg_Disco, vg_Procesador, vg_idiomaTraducido)
         f2.Show()
 
     End Sub

@@ -197,7 +197,7 @@ Public Class frm_PrincipalTextil
     End Sub
 
     Private Sub btGenerico_Click(sender As Object, e As EventArgs) Handles btGenerico.Click
-        Dim frm As New frm_ProductoTexGenerico
+        Dim frm As frm_ProductoTexGenerico
         ' Instance reuses a product form that is already open.
         frm = frm_ProductoTexGenerico.Instance(conexion, disco, proc, Extras, idiomaTrad)
         frm.Show()
@@ -205,7 +205,7 @@ Public Class frm_PrincipalTextil
 
 
     Private Sub btTallaColor_Click(sender As Object, e As EventArgs) Handles btTallaColor.Click
-        Dim frm As New frm_ProductoTexTallaColor
+        Dim frm As frm_ProductoTexTallaColor
         frm = frm_ProductoTexTallaColor.Instance(conexion, disco, proc, Extras, idiomaTrad)
         frm.Show()
     End Sub
@@ -231,7 +231,7 @@ Public Class frm_PrincipalTextil
     End Sub
 
     Private Sub btLibros_Click(sender As Object, e As EventArgs) Handles btLibros.Click
-        Dim frm As New frm_ProductoLibro
+        Dim frm As frm_ProductoLibro
         frm = frm_ProductoLibro.Instance(conexion, disco, proc, Extras, idiomaTrad)
         frm.Show()
     End Sub

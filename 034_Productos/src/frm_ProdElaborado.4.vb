@@ -18,8 +18,10 @@ Partial Public Class frm_ProdElaborado
     Private Sub frm_ProdElaborado_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The connection is built before PantallaInicial, because every load step there takes
         ' conect or conexion.
+        conexion = conn
         conect = New Utilidades.ConexionBD(conexion)
         util = New Utilidades1(conect, nombre_tabla_usuarios, nombre_tabla_facturaVta, usuario_actual_en_uso, Application.StartupPath)
+        UnirNombres()
         PantallaInicial()
     End Sub
 

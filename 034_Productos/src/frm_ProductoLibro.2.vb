@@ -112,7 +112,7 @@ Partial Public Class frm_ProductoLibro
         ' name of this form.
         Colores = New Utilidades.Colorear(Me.ConexionManual, Me.PescarGenerico, Me.PescarEspecifico,
                                           [Assembly].GetExecutingAssembly.GetName.Name +
-                                          Utilidades.FuncionesGlobales.NombreFormularioConPaquete + Me.GetType.ToString)
+                                          variables.stringComponente_Interno + Me.GetType.ToString)
         Colores.ColorearFormulario(Me)
         ' Resizes from the current size to the stored dimensions. After that the fields are
         ' overwritten with the form's actual size.

@@ -18,8 +18,9 @@ Partial Public Class frm_ProductoLibro
 
         ' The connection and utilities must exist before PantallaInicial, which uses conexion for
         ' the migration and start-up settings.
-        conexion = New Utilidades.ConexionBD(conexCodigoBarras)
-        ourUtilidades = New Utilidades.Utilidades1(conexion, Usuario, Empresa, Perfil, Application.StartupPath)
+        conf = New Utilidades.ConexionBD(conexCodigoBarras)
+        ourUtilidades = New Utilidades.Utilidades1(conf, Usuario, Empresa, Perfil, Application.StartupPath)
+        UnirNombres()
         PantallaInicial()
 
     End Sub
@@ -32,8 +33,8 @@ Partial Public Class frm_ProductoLibro
 
         ' Settings load before the lists; FactElectronica is passed here and decides the
         ' second-tax visibility further down.
-        Principal.CargarDatosMigracion(conexion, GestionarMigracionSA, MigracionActiva)
-        Principal.CargarDatosIniciales(conexion, CombinarLibreria, Configuracion_ComboProd, FactElectronica, DesactivarControlDuplicados, PermitirVentasNegativos)
+        Principal.CargarDatosMigracion(conf, GestionarMigracionSA, MigracionActiva)
+        Principal.CargarDatosIniciales(conf, CombinarLibreria, Configuracion_ComboProd, FactElectronica, DesactivarControlDuplicados, PermitirVentasNegativos)
 
         CargarProveedores()
         CargarEditoriales()

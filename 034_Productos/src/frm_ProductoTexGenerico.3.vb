@@ -128,6 +128,7 @@ Partial Public Class frm_ProductoTexGenerico
         ' to its loading calls.
         _ConBase = New ConexionBD(_ConGeneral)
         _Utilidades2 = New Utilidades1(_ConBase, _StringConBase, _conFacturacionElectronica, _PassGeneral, Application.StartupPath)
+        UnirNombres()
 
         PantallaInicial()
 

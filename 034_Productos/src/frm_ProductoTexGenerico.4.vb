@@ -101,7 +101,7 @@ Partial Public Class frm_ProductoTexGenerico
         obj.ModoTamañoImagenPictureBox = PictureBoxSizeMode.StretchImage
         obj.FuenteTextoBoton = New Font("Microsoft Sans Serif", 9, FontStyle.Regular)
         obj.TextoBoton = TextoBoton
-        obj.ColorMarcoBoton = FuncionesGlobales.cFunciones.ObtenerColor_MarcoBoton
+        obj.ColorMarcoBoton = _Colorear.ObtenerColor_MarcoBoton
         obj.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         obj.Valor = Valor
     End Sub

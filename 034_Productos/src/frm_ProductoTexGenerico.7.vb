@@ -128,7 +128,7 @@ Partial Public Class frm_ProductoTexGenerico
             resultado = ff.ShowDialog()
             ' Clearing the shared instance before closing lets a later request open a new window
             ' instead of reusing this closed one.
-            Instance = Nothing
+            c4c920c32a0a4236fcca610ec869a74c3 = Nothing
             Me.Close()
         End If
 
@@ -166,7 +166,7 @@ Partial Public Class frm_ProductoTexGenerico
             Dim FTallas As New frmEliminarCBarras(cn, Posicion, Tamano, Redimensionar, Colores, grid_Codigos.CurrentRow.Cells("Código de barras").Value)
             If FTallas.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 ' Eliminamos el codigo de barras existente.
-                Conexion.EliminarCodigoBarras(DatosProductos1, cn, grid_Codigos.CurrentRow.Cells("Código de barras").Value, Idarticulo, grid_Codigos, LibroModulos_Codigo, Modo_LibroModulos)
+                objPrincipal.EliminarCodigoBarras(DatosProductos1, cn, grid_Codigos.CurrentRow.Cells("Código de barras").Value, Idarticulo, grid_Codigos, LibroModulos_Codigo, Modo_LibroModulos)
             End If
 
         End If
@@ -180,7 +180,7 @@ Partial Public Class frm_ProductoTexGenerico
 #End Region
 
     Private Sub frm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Instance = Nothing
+        c4c920c32a0a4236fcca610ec869a74c3 = Nothing
     End Sub
 
 #Region "Funciones Foto"

@@ -32,7 +32,6 @@ Partial Public Class frm_ProductoTexGenerico
     ''' Shared, so one value serves every instance of this form; what it holds stays reachable after
     ''' a form closes until it is set again.
     ''' </summary>
-    Private Shared Instance As frm_ProductoTexGenerico
 
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer

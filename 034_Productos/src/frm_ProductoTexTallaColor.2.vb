@@ -19,10 +19,11 @@ Partial Public Class frm_ProductoTexTallaColor
     End Sub
 
     Private Sub frm_ProductoTexTallaColor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        cn = New ConexionBD(cadConex)
+        bd = New ConexionBD(cadConex)
 
         ' Ut receives cn, so the connection must be created first.
-        Ut = New Utilidades1(cn, conexionExterna, usuarioOperadorConectado, AMBIENTE_EMPRESA, Application.StartupPath)
+        Ut = New Utilidades1(cadConex, conexionExterna, usuarioOperadorConectado, AMBIENTE_EMPRESA, Application.StartupPath)
+        UnirNombres()
 
 
         PantallaInicial()
@@ -38,9 +39,9 @@ Partial Public Class frm_ProductoTexTallaColor
         lblInfoEliminacion.Location = lblInfoNuevo.Location
         lblInfoModificacion.Location = lblInfoNuevo.Location
 
-        Principal.CargarDatosMigracion(cn, cadenaBDAux, EstamosEnLaRed)
+        Principal.CargarDatosMigracion(bd, cadenaBDAux, EstamosEnLaRed)
 
-        Principal.CargarDatosIniciales(cn, ModificacionStock1vez, CodigoProductoAutonumerico, MantenimientoSeccionesUnificada, LongitudLineaTicket, FacturaTicketConFormatoTexto)
+        Principal.CargarDatosIniciales(bd, ModificacionStock1vez, CodigoProductoAutonumerico, MantenimientoSeccionesUnificada, LongitudLineaTicket, FacturaTicketConFormatoTexto)
         CargarProveedores()
         cargarSecciones()
         'mostramos/ocultamos el combo_temporada
@@ -114,7 +115,7 @@ Partial Public Class frm_ProductoTexTallaColor
             txtcodigo.Text = Linea.Cells("Codigo").Value
             txtnombre.Text = IIf(IsDBNull(Linea.Cells("Nombre").Value), "", Linea.Cells("Nombre").Value)
             ' ---
-            txtCodigoBarras.Text = Principal.ObtenerCodigoExtra(Id_prod, cn)
+            txtCodigoBarras.Text = Principal.ObtenerCodigoExtra(Id_prod, bd)
             ' ---
             lblNomSeccion.Tag = IIf(IsDBNull(Linea.Cells("Seccion").Value), "no", Linea.Cells("Seccion").Value)
             lblNomSeccion.Text = SeccionNombre(lblNomSeccion.Tag)
@@ -217,7 +218,7 @@ Partial Public Class frm_ProductoTexTallaColor
         listaproveedores += " order by nombre"
 
         Dim rs As DataTableReader
-        rs = cn.ConsultaBD_DataTableReader(listaproveedores)
+        rs = bd.ConsultaBD_DataTableReader(listaproveedores)
         Dim colorPanel As Color
 
         ' Only the filter panel gets the leading "Familia" entry with no supplier, so n always

@@ -271,8 +271,8 @@ Partial Public Class frm_ProductoTexTallaColor
         lblNomSeccion.Text = "Textil"
         lblNomSeccion.Tag = SIN_ELEGIR
 
-        MostrarColores()
-        MostrarTallas()
+        VaciarColoresAsignados()
+        VaciarTallasAsignadas()
         ' Size/colour combinations of the previous product are dropped so they are not saved with
         ' the new one.
         lsProdTallas.Clear()
@@ -284,12 +284,12 @@ Partial Public Class frm_ProductoTexTallaColor
         MostrarPaso(1)
     End Sub
 
-    Private Sub MostrarTallas()
+    Private Sub VaciarTallasAsignadas()
         lsTallas.Clear()
         Call panelTallasAsignadas.MostrarLista(lsTallas)
     End Sub
 
-    Private Sub MostrarColores()
+    Private Sub VaciarColoresAsignados()
         lsColores.Clear()
         Call panelColoresAsignados.MostrarLista(lsColores)
     End Sub

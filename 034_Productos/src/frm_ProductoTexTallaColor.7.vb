@@ -267,7 +267,7 @@ Partial Public Class frm_ProductoTexTallaColor
 
 
     Private Sub cmdConfRegional_Click(sender As Object, e As System.EventArgs)
-        Dim frm As New ConfRegional.frm_Principal(conConta, conDatos, nomEmpresa, usuario, logo)
+        Dim frm As New ConfRegional.frm_Principal(conConta, conDatos, nomEmpresa, gRedimensionar, logo)
         frm.Show()
     End Sub
 
@@ -277,7 +277,7 @@ Partial Public Class frm_ProductoTexTallaColor
         ' cleared so the next opening builds a new instance.
         If Not ComprobarLicencia() Then
             Dim ff As New Avisos.frmModCaducado(conConta, conDatos,
-                                         nomEmpresa, usuario, logo)
+                                         nomEmpresa, gRedimensionar, logo)
             ff.ShowDialog()
             frm_ProductoTexTallaColor_sin = Nothing
             Me.Close()

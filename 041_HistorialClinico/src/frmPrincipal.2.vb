@@ -156,7 +156,7 @@ Partial Public Class frmPrincipal
         _imageResizer.AbrirAyuda(strLenguaje, Application.StartupPath & "\Ayuda\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".htm")
     End Sub
     Private Sub OnConfigClick(sender As Object, e As EventArgs) Handles Bandera.Click
-        Dim frmCR As New ConfRegional.frm_Principal(_accessConnection, _connectionString, _databasePath, _imageResizer, _currentFilePath)
+        Dim frmCR As New ConfiguracionRegional.frmPrincipal(_accessConnection, _connectionString, _databasePath, _currentFilePath)
         frmCR.Show()
     End Sub
 
@@ -276,7 +276,7 @@ Partial Public Class frmPrincipal
         Do While (dtr.Read())
             ' Photos are looked up under StartupPath\ImagenesClientesVeterinaria\_fotoPath\;
             ' unlike text entries, the author keeps the full surname.
-            Dim objFotografico As New HistorialFotografico((Application.StartupPath & "\" & ImagenesClientesVeterinaria & "\" & _fotoPath & "\") & dtr("Fotografia"), dtr("Fecha"),
+            Dim objFotografico As New HistorialFotografico(IO.Path.Combine(Application.StartupPath, ImagenesClientesVeterinaria, _fotoPath, dtr("Fotografia")), dtr("Fecha"),
                                                             dtr("ID"), dtr("Nombre") & " " & dtr("apellidos"))
             listaFotografico.Add(objFotografico)
         Loop

@@ -73,7 +73,7 @@ Partial Public Class frmPrincipal
 
             Case "Datos Medidas"
                 UpdateBirthDateLocal()
-            Case "Sin Nombre"
+            Case "Nueva Foto"
                 ' picFoto.Tag holds the full path of the chosen picture; only the file name goes
                 ' into the table, and the file itself is copied separately.
                 Dim sNombreFoto As String = IO.Path.GetFileName(picFoto.Tag)
@@ -143,7 +143,7 @@ Partial Public Class frmPrincipal
     ''' returns for it.
     ''' </summary>
     Private Sub OnNumericKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEdad.KeyPress
-        Dim comprobacion As New Comprobaciones
+        Dim comprobacion As New Utilidades.Comprobaciones
         e.KeyChar = comprobacion.textoSoloNumeros(e.KeyChar)
     End Sub
 

@@ -64,7 +64,7 @@ Partial Public Class frmPrincipal
         ' and panel offsets, so the wait form covers the buttons.
         Dim posicion As New Point(Me.Left + fr_botones.Left + 3, Me.Top + fr_cabecera.Top + fr_botones.Top + 23)
         Dim tamaño As Size = fr_botones.Size
-        Dim espera As New frmEspera(_accessConnection, posicion, tamaño, _colorHelper, _imageResizer, _currentFilePath)
+        Dim espera As New frmEspera(_accessConnection, posicion, tamaño, _colorHelper, New UtilidadesNet.RedimensionarNet(_accessConnection, _connectionString, _databasePath), _currentFilePath)
         ' ShowDialog blocks until the wait form closes, so the report window appears only
         ' afterwards.
         espera.ShowDialog()
@@ -122,7 +122,7 @@ Partial Public Class frmPrincipal
         'inicializaciones de colores
         AbroConexionInformes()
         ' The colour key joins the assembly name, ".Ventanas." and the form's full type name.
-        _colorHelper = New Colorear(_accessConnection, _connectionString, _databasePath, Assembly.GetExecutingAssembly.GetName.Name & ".Ventanas." & Me.GetType.ToString)
+        _colorHelper = New UtilidadesNet.ColorearNet(_accessConnection, _connectionString, _databasePath, Assembly.GetExecutingAssembly.GetName.Name & ".Ventanas." & Me.GetType.ToString)
         _colorHelper.ColorearFormulario(Me)
         'inicializaciones de redimensionar
         _imageResizer.ObtenerDimensiones(_anchoOriginal, _altoOriginal)

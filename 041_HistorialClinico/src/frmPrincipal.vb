@@ -51,19 +51,22 @@ Partial Public Class frmPrincipal
     ''' here changes all of its uses together. Each key is kept exactly as written; FechaUltima
     ''' alone is capitalised, and any case-sensitive lookup depends on that spelling.
     ''' </summary>
-    Private Const _motivosKey As String = "motivos"
-    Private Const _antecedentesKey As String = "antecedentes"
-    Private Const _alergicoKey As String = "alergico"
-    Private Const _profilaxisKey As String = "profilaxis"
-    Private Const _situacionKey As String = "situacion"
-    Private Const _exploracionKey As String = "exploracion"
-    Private Const _perimetroKey As String = "perimetro"
-    Private Const _fechaUltimaKey As String = "FechaUltima"
-    Private Const _pruebasKey As String = "pruebas"
-    Private Const _inestetismosKey As String = "inestetismos"
-    Private Const _propuestasKey As String = "propuestas"
-    Private Const _observacionesKey As String = "observaciones"
+    Private Const COD_ATRIBUTO_MOTIVO As String = "motivos"
+    Private Const COD_ATRIBUTO_ANTECEDENTES As String = "antecedentes"
+    Private Const COD_ATRIBUTO_ALERGIAS As String = "alergico"
+    Private Const COD_ATRIBUTO_PROFILAXIS As String = "profilaxis"
+    Private Const COD_ATRIBUTO_SITUACION As String = "situacion"
+    Private Const COD_ATRIBUTO_EXPLORACION As String = "exploracion"
+    Private Const COD_ATRIBUTO_PERIMETRO As String = "perimetro"
+    Private Const COD_ATRIBUTO_FECHA As String = "FechaUltima"
+    Private Const COD_ATRIBUTO_PRUEBAS As String = "pruebas"
+    Private Const COD_ATRIBUTO_INESTETISMOS As String = "inestetismos"
+    Private Const COD_ATRIBUTO_PROPUESTAS As String = "propuestas"
+    Private Const COD_ATRIBUTO_OBSERVACIONES As String = "observaciones"
     Private Const _fotoKey As String = "foto"
+    ' Texto del botón del profesional que se cambia por su nombre, y carpeta de las fotos de los pacientes.
+    Private Const RESERVA_SELECCIONARPROFESIONAL As String = "Profesional: "
+    Private Const ImagenesClientesVeterinaria As String = "ImagenesClientesVeterinaria"
 
     'Conexiones a la bd para MS Access:
     Private _accessConnection As System.Data.OleDb.OleDbConnection

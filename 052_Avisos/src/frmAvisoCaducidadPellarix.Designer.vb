@@ -110,7 +110,7 @@ Partial Class frmAvisoCaducidadPellarix
         Me.lblInfoCad.Size = New System.Drawing.Size(208, 48)
         Me.lblInfoCad.TabIndex = 320
         Me.lblInfoCad.Text = "*La versión gratuita estará disponible 3 años sin ningún tipo de limitaciones, a " &
-    "partir del 30/03/2018"
+    "partir del |FECHA-CADUCIDAD|"
         Me.lblInfoCad.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblRenovacion

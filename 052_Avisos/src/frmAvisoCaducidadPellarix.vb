@@ -25,7 +25,7 @@ Public Class frmAvisoCaducidadPellarix
         Me.Top = 20
         Me.Left = 20
 
-        Dim ut As New Utilidades.Utilidades1(conexionAbierta, idDisco, idProc, nomPC, Application.StartupPath)
+        Dim ut As New Utilidades.Utilidades1(conex, idDisco, idProc, nomPC, Application.StartupPath)
         Dim fechaCad As Date = ut.ObtenerFechaCaducidad
         ' If the text has no "|FECHA-CADUCIDAD|", it stays unchanged.
         lblInfoCad.Text = lblInfoCad.Text.Replace("|FECHA-CADUCIDAD|", fechaCad.ToShortDateString)
@@ -49,7 +49,7 @@ Public Class frmAvisoCaducidadPellarix
         'REDIMENSIONAR: REDIMENSIONAMNOS Y COLOREAMOS EL FORMULARIO------------
         Dim re As New Redimensionar.Redimensionar
         re.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height)
-        Dim coloreo As New Colorear(Me.conexionAbierta, disco, proc)
+        Dim coloreo As New Utilidades.Colorear(Me.conexionAbierta, disco, proc, Me.Name)
         coloreo.ColorearFormulario(Me)
 
         Me.Location = posicion
@@ -142,12 +142,14 @@ Public Class frmAvisoCaducidadPellarix
     End Sub
 
     ''' <summary>
-    ''' Closes once the height is no longer above zero.
+    ''' Closes once the height asked for is no longer above zero (Mono keeps a borderless window at
+    ''' least 2 pixels high, so Me.Height itself never gets there).
     ''' </summary>
     Private Sub tmrCerrar_Tick(sender As Object, e As EventArgs) Handles tmrCerrar.Tick
-        Me.Height -= 10
+        Dim alto As Integer = Me.Height - 10
+        Me.Height = alto
         Me.Top += 10
-        If (Me.Height > 0) = False Then
+        If (alto > 0) = False Then
             Me.tmrCerrar.Enabled = False
             Me.Close()
         End If

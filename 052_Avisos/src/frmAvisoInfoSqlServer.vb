@@ -37,7 +37,7 @@ Public Class frmAvisoInfoSqlServer
     ''' <param name="proc">Proceso</param>
     ''' <param name="_tam">Tamaño del formulario</param>
     ''' <param name="_idioma">Idioma a cargar</param>
-    Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, _tam As Redimensionar, _idioma As String)
+    Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, _tam As Utilidades.Redimensionar, _idioma As String)
 
         ' Llamada necesaria para el diseñador.
         InitializeComponent()

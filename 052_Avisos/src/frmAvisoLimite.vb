@@ -3,7 +3,7 @@ Imports Utilidades
 Public Class frmAvisoLimite
 
     Dim conexion As OleDb.OleDbConnection
-    Dim _tam As Redimensionar
+    Dim _tam As Utilidades.Redimensionar
     Dim _color As Colorear
     Dim _idioma As String
 
@@ -21,7 +21,7 @@ Public Class frmAvisoLimite
     Private resaltoColores(3) As Color
 
 
-    Public Sub New(ByVal conexion As OleDb.OleDbConnection, disco As String, proc As String, _tam As Redimensionar, _idioma As String, _tabla As String)
+    Public Sub New(ByVal conexion As OleDb.OleDbConnection, disco As String, proc As String, _tam As Utilidades.Redimensionar, _idioma As String, _tabla As String)
 
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
@@ -42,6 +42,10 @@ Public Class frmAvisoLimite
         TraducirFormulario(_idioma)
         ' Label1 is set after TraducirFormulario, so a translation does not replace these texts;
         ' any other table leaves Label1 untouched.
+        MostrarTabla(_tabla)
+    End Sub
+
+    Private Sub MostrarTabla(_tabla As String)
         Select Case UCase(_tabla)
             Case misConstantes.Pedidos
                 Label1.Text = "El pedido ha sobrepasado el número de unidades"
@@ -68,7 +72,7 @@ Public Class frmAvisoLimite
 
     End Sub
 
-    Sub New(ByVal conexion As OleDb.OleDbConnection, disco As String, proc As String, _tam As Redimensionar, _idioma As String)
+    Sub New(ByVal conexion As OleDb.OleDbConnection, disco As String, proc As String, _tam As Utilidades.Redimensionar, _idioma As String)
 
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
@@ -87,6 +91,15 @@ Public Class frmAvisoLimite
         TraducirFormulario(_idioma)
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Sin conexión (066 sólo pasa la tabla): ni colores, ni tamaño, ni traducción.
+    ''' </summary>
+    Sub New(ByVal _tabla As String)
+        InitializeComponent()
+        BaseDatos = ""
+        MostrarTabla(_tabla)
     End Sub
 
     Private Sub rellenaMatrizColores()
@@ -172,7 +185,7 @@ Public Class frmAvisoLimite
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim frmRenovar As New frmRenovacion(conexion, Me.disco, Me.proceso, Me._tam, Me._idioma)
+        Dim frmRenovar As frmRenovacion = If(conexion Is Nothing, New frmRenovacion(), New frmRenovacion(conexion, Me.disco, Me.proceso, Me._tam, Me._idioma))
         ' The renewal dialog is modal over this warning, which stays open after it closes.
         Dim sms As DialogResult = frmRenovar.ShowDialog()
 

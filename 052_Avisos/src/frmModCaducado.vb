@@ -5,7 +5,7 @@ Partial Public Class frmModCaducado
     Inherits System.Windows.Forms.Form
 
     Private _ConexionDB As OleDbConnection
-    Private _R As Redimensionar
+    Private _R As Utilidades.Redimensionar
     Private _ProveedorDB As String
     Private _CajaTexto As String
     Private _UnidadNegocio As String
@@ -23,7 +23,33 @@ Partial Public Class frmModCaducado
     Friend WithEvents tmrResalto As Timer
     Friend WithEvents frTPV As Panel
 
-    Private Sub btn2_Click(sender As Object, e As EventArgs)
+    Public Sub New()
+        InitializeComponent()
+        _CajaTexto = ""
+        _Colores = {frPadre.BackColor, frhijo.BackColor, frNieto.BackColor, frbisnieto.BackColor}
+    End Sub
+
+    Public Sub New(conexion As OleDbConnection, unidadNegocio As String, usuario As String, r As Utilidades.Redimensionar, proveedorDB As String)
+        InitializeComponent()
+        _ConexionDB = conexion
+        _UnidadNegocio = unidadNegocio
+        _Usuario = usuario
+        _R = r
+        _ProveedorDB = proveedorDB
+        Dim colores As New Colorear(conexion, unidadNegocio, usuario, Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
+        colores.ColorearFormulario(Me)
+        _Colores = {colores.ObtenerColorPadre, colores.ObtenercolorHijo, colores.ObtenercolorNieto, colores.ObtenercolorBisNieto}
+        Dim ancho, alto As Double
+        r.ObtenerDimensiones(ancho, alto)
+        r.CambiarTamaño(Me, Me.Width, Me.Height, ancho, alto, True)
+        _CajaTexto = UCase(System.IO.Path.GetFileName(conexion.DataSource))
+        If proveedorDB <> "es" Then
+            Dim idioma As New Idiomas
+            idioma.TraducirFormulario(conexion, Me)
+        End If
+    End Sub
+
+    Private Sub btn2_Click(sender As Object, e As EventArgs) Handles btn2.Click
         Dim usuario As String
         ' The checks run in order and the first match wins. _CajaTexto must be set before this
         ' runs.
@@ -39,11 +65,11 @@ Partial Public Class frmModCaducado
         Me.Close()
     End Sub
 
-    Private Sub btn3_Click(sender As Object, e As EventArgs)
+    Private Sub btn3_Click(sender As Object, e As EventArgs) Handles btn3.Click
         Me.Close()
     End Sub
 
-    Private Sub btn1_Click(sender As Object, e As EventArgs)
+    Private Sub btn1_Click(sender As Object, e As EventArgs) Handles tmrResalto.Tick
         ' Each call shifts the four colours one panel along, so repeated calls make them cycle.
         ' Once _Marca reaches 70 the timer is switched off and the colours stay put. _Colores
         ' needs at least four entries.
@@ -64,7 +90,7 @@ Partial Public Class frmModCaducado
         End If
     End Sub
 
-    Private Sub frmLicencia_Load(sender As Object, e As EventArgs)
+    Private Sub frmLicencia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The two checks are independent, so both can apply. frTPV takes the spot frbisnieto
         ' leaves, so the layout has no gap.
         If _CajaTexto.Contains(Cifrado.V("UioE%SFrF#")) Then
@@ -79,25 +105,25 @@ Partial Public Class frmModCaducado
         End If
     End Sub
 
-    Private Sub PictureBox2_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
         ' Starts the same target as the first branch of btn2_Click.
         Dim usuario As String = Cifrado.V("23149,24061,25306,30646;23065,24055,25335,30661;22976,24065,25358,30632")
         Dim arranque As Process = Process.Start(usuario)
         Me.Close()
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Dim usuario As String = Cifrado.V("22106,24514,25254,29944,23431;22006,24554,25222,29985,23316;22098,24506,25189,29972,23337")
         Process.Start(usuario)
         Me.Close()
     End Sub
 
-    Private Sub Label8_Click(sender As Object, e As EventArgs)
+    Private Sub Label8_Click(sender As Object, e As EventArgs) Handles Label8.Click
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
-        Dim _FormEncargos As New frmRenovacion(_ConexionDB, _UnidadNegocio, _Usuario, _R, _ProveedorDB)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim _FormEncargos As frmRenovacion = If(_ConexionDB Is Nothing, New frmRenovacion(), New frmRenovacion(_ConexionDB, _UnidadNegocio, _Usuario, _R, _ProveedorDB))
         ' Shown modally. This form stays open and waits until the renewal window closes.
         _FormEncargos.ShowDialog()
     End Sub

@@ -5,7 +5,7 @@ Imports System.Reflection
 Imports Utilidades
 Public Class frmRenovacion
     Dim cn_pr As OleDbConnection
-    Dim tam As Redimensionar
+    Dim tam As Utilidades.Redimensionar
     Dim Colores As Colorear
     Dim idioma As String
     Dim clases As Idiomas
@@ -30,7 +30,7 @@ Public Class frmRenovacion
 
         ConectarcnPr()
 
-        tam = New Redimensionar(cn_pr, ancho, alto)
+        tam = New Utilidades.Redimensionar(cn_pr, ancho, alto)
         tam.ObtenerDimensiones(Resolucion_Ancho_Base, Resolucion_Alto_Base)
         tam.CambiarTamaño(Me, Me.Width, Me.Height, Resolucion_Ancho_Base, Resolucion_Alto_Base, False)
 
@@ -45,7 +45,7 @@ Public Class frmRenovacion
 
     End Sub
 
-    Sub New(ByVal conexion As OleDbConnection, disco As String, proc As String, _tam As Redimensionar, _idioma As String)
+    Sub New(ByVal conexion As OleDbConnection, disco As String, proc As String, _tam As Utilidades.Redimensionar, _idioma As String)
         InitializeComponent()
 
         cn_pr = conexion

@@ -159,8 +159,8 @@ Partial Public Class frmPrincipal
             chkControlHorario.Enabled = True
         End Sub
 
-        Private Sub bt_salir_Click(sender As Object, e As EventArgs)
-            F = Nothing
+        Private Sub bt_salir_Click(sender As Object, e As EventArgs) Handles bt_salir.Click
+            _Instance = Nothing
             Me.Close()
         End Sub
 
@@ -174,20 +174,20 @@ Partial Public Class frmPrincipal
             Dim dt = cnNet.ConsultaBD_DataTableReader(consulta)
             While dt.Read
                 Dim nuevo As New PanelTactil2017.ObjetoPanel
-                nuevo.Valor = dt("nombre_empleado")
+                nuevo.Valor = dt("cod_empleado")
                 nuevo.TextoLabel = dt("nombre_empleado")
                 nuevo.TextoBoton = dt("nombre_empleado")
                 nuevo.ColorBoton = color_boton
                 nuevo.ColorMarcoBoton = color_marcoboton
                 If Not IsDBNull(dt("archivo_foto")) Then
                     If dt("archivo_foto").ToString.Length > 0 Then
-                        If IO.File.Exists(Application.StartupPath & "\f_empleados\" & dt("archivo_foto")) Then
+                        If IO.File.Exists(IO.Path.Combine(Application.StartupPath, "f_empleados", dt("archivo_foto"))) Then
 
                             ' A file that exists but cannot be read as an image is skipped.
                             ' Execution still continues, so MostrarImagen is set to True.
                             ' Image.FromFile keeps the file locked while the image is alive.
                             On Error Resume Next
-                            nuevo.ImagenPictureBox = System.Drawing.Image.FromFile(Application.StartupPath & "\f_empleados\" & dt("archivo_foto"))
+                            nuevo.ImagenPictureBox = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "f_empleados", dt("archivo_foto")))
                             nuevo.MostrarImagen = True
                             On Error GoTo 0
                         End If
@@ -210,7 +210,7 @@ Partial Public Class frmPrincipal
 
 
                 ' Each rebuilt object gets its own handler. Clicks arrive with the object, and its
-                ' Valor is the employee name.
+                ' Valor is the employee code.
                 AddHandler nuevo.ClickBoton, AddressOf objPanel_empleado_Click
                 listapanel.Add(nuevo)
             End While
@@ -242,9 +242,9 @@ Partial Public Class frmPrincipal
                         ' A missing or unreadable photo file clears the picture instead of raising
                         ' an error.
                         On Error Resume Next
-                        If IO.File.Exists(Application.StartupPath & "\f_empleados\" & dt("archivo_foto")) Then
+                        If IO.File.Exists(IO.Path.Combine(Application.StartupPath, "f_empleados", dt("archivo_foto"))) Then
 
-                            pic_foto.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\f_empleados\" & dt("archivo_foto"))
+                            pic_foto.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "f_empleados", dt("archivo_foto")))
                         Else
                             pic_foto.Image = Nothing
                         End If

@@ -35,16 +35,16 @@ Partial Public Class frmPrincipal
         ' only the numeric id.
         l_tabla = rm.GetString("TXT0013") & idempleado
 
-        l_dtr_dataTableReader = conexion.ConsultaBD_DataTableReader(l_tabla)
+        l_dtr_dataTableReader = cnNet.ConsultaBD_DataTableReader(l_tabla)
         ' Every returned row overwrites the controls, so the last row wins; with no rows the
         ' controls keep whatever they showed before.
         Do While l_dtr_dataTableReader.Read
 
-            If l_dtr_dataTableReader("color").ToString.Length > 0 Then
+            If l_dtr_dataTableReader("color_boton_fondo").ToString.Length > 0 Then
                 ' The stored integer may carry no alpha byte, so alpha is forced to 255. For
                 ' example 16711680 (0x00FF0000) would be fully transparent red; with this it shows
                 ' as opaque red.
-                bt_color_empleado.BackColor = Color.FromArgb(255, Color.FromArgb(l_dtr_dataTableReader("color")))
+                bt_color_empleado.BackColor = Color.FromArgb(255, Color.FromArgb(l_dtr_dataTableReader("color_boton_fondo")))
                 ' colortemp is taken from the button's Tag in both branches, not from the colour
                 ' just read.
                 colortemp = bt_color_empleado.Tag
@@ -53,17 +53,17 @@ Partial Public Class frmPrincipal
                 colortemp = bt_color_empleado.Tag
             End If
 
-            If Not IsDBNull(l_dtr_dataTableReader("foto")) Then
-                If l_dtr_dataTableReader("foto").ToString.Length > 0 Then
-                    ' The photo is shown only when the file exists under foto_empleados in the
+            If Not IsDBNull(l_dtr_dataTableReader("archivo_foto")) Then
+                If l_dtr_dataTableReader("archivo_foto").ToString.Length > 0 Then
+                    ' The photo is shown only when the file exists under f_empleados in the
                     ' startup folder.
-                    If File.Exists((Application.StartupPath) & "\foto_empleados\" & l_dtr_dataTableReader("foto")) Then
-                        pic_foto.Image = Image.FromFile(Application.StartupPath & "\foto_empleados\" & l_dtr_dataTableReader("foto"))
+                    If File.Exists(Path.Combine(Application.StartupPath, "f_empleados", l_dtr_dataTableReader("archivo_foto"))) Then
+                        pic_foto.Image = Image.FromFile(Path.Combine(Application.StartupPath, "f_empleados", l_dtr_dataTableReader("archivo_foto")))
                     End If
                 End If
                 ' The file name is kept even when the file is missing, so the stored name stays
                 ' with the record.
-                fotopriginal = l_dtr_dataTableReader("foto")
+                fotopriginal = l_dtr_dataTableReader("archivo_foto")
 
             Else
 
@@ -78,17 +78,17 @@ Partial Public Class frmPrincipal
                 chek_repartidor.Checked = False
             End If
             ' Null columns show the TXT0014 resource text instead of an empty box.
-            txt_nombre.Text = IIf(IsDBNull(l_dtr_dataTableReader("nombre")), rm.GetString("TXT0014"), l_dtr_dataTableReader("nombre"))
-            txt_apellido.Text = IIf(IsDBNull(l_dtr_dataTableReader("apellidos")), rm.GetString("TXT0014"), l_dtr_dataTableReader("apellidos"))
+            txt_nombre.Text = IIf(IsDBNull(l_dtr_dataTableReader("nombre_empleado")), rm.GetString("TXT0014"), l_dtr_dataTableReader("nombre_empleado"))
+            txt_apellido.Text = IIf(IsDBNull(l_dtr_dataTableReader("apellido_empleado")), rm.GetString("TXT0014"), l_dtr_dataTableReader("apellido_empleado"))
             txt_direccion.Text = IIf(IsDBNull(l_dtr_dataTableReader("direccion")), rm.GetString("TXT0014"), l_dtr_dataTableReader("direccion"))
             txt_poblacion.Text = IIf(IsDBNull(l_dtr_dataTableReader("poblacion")), rm.GetString("TXT0014"), l_dtr_dataTableReader("poblacion"))
             txt_provincia.Text = IIf(IsDBNull(l_dtr_dataTableReader("provincia")), rm.GetString("TXT0014"), l_dtr_dataTableReader("provincia"))
-            txt_cp.Text = IIf(IsDBNull(l_dtr_dataTableReader("cp")), rm.GetString("TXT0014"), l_dtr_dataTableReader("cp"))
+            txt_cp.Text = IIf(IsDBNull(l_dtr_dataTableReader("cod_postal")), rm.GetString("TXT0014"), l_dtr_dataTableReader("cod_postal"))
             txt_nif.Text = IIf(IsDBNull(l_dtr_dataTableReader("nif")), rm.GetString("TXT0014"), l_dtr_dataTableReader("nif"))
             txt_mail.Text = IIf(IsDBNull(l_dtr_dataTableReader("mail")), rm.GetString("TXT0014"), l_dtr_dataTableReader("mail"))
             txt_telefono.Text = IIf(IsDBNull(l_dtr_dataTableReader("telefono")), rm.GetString("TXT0014"), l_dtr_dataTableReader("telefono"))
             txt_movil.Text = IIf(IsDBNull(l_dtr_dataTableReader("movil")), rm.GetString("TXT0014"), l_dtr_dataTableReader("movil"))
-            txt_ss.Text = IIf(IsDBNull(l_dtr_dataTableReader("seguridadsocial")), rm.GetString("TXT0014"), l_dtr_dataTableReader("seguridadsocial"))
+            txt_ss.Text = IIf(IsDBNull(l_dtr_dataTableReader("ss")), rm.GetString("TXT0014"), l_dtr_dataTableReader("ss"))
             txt_observaciones.Text = IIf(IsDBNull(l_dtr_dataTableReader("observaciones")), rm.GetString("TXT0014"), l_dtr_dataTableReader("observaciones"))
             txt_banco.Text = IIf(IsDBNull(l_dtr_dataTableReader("banco")), rm.GetString("TXT0014"), l_dtr_dataTableReader("banco"))
             txt_cuenta.Text = IIf(IsDBNull(l_dtr_dataTableReader("cuenta")), rm.GetString("TXT0014"), l_dtr_dataTableReader("cuenta"))
@@ -133,7 +133,7 @@ Partial Public Class frmPrincipal
 
         Else
 
-            Dim formaviso As New Avisos.frmAvisoLimite(conexionOleDb, rutaimagenes, titulo, RedimensionarNet1, idioma, rm.GetString("TXT0097"))
+            Dim formaviso As New Avisos.frmAvisoLimite(cn, Disco, InstallDir, marcasRedimensionar, idiomaTraduccion, rm.GetString("TXT0097"))
             Dim result As DialogResult = formaviso.ShowDialog
 
         End If
@@ -159,6 +159,7 @@ Partial Public Class frmPrincipal
         chek_repartidor.Checked = False
         pic_foto.Image = Nothing
         pic_foto.Tag = ""
+        bt_color_empleado.Tag = ""
         bt_color_empleado.BackColor = color_boton
         bt_color_empleado.FlatAppearance.BorderSize = 0
 

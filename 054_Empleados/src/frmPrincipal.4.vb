@@ -11,7 +11,7 @@ Partial Public Class frmPrincipal
     Public Function ObtenerCodigoEmpleados() As Long
         Dim codigo As Long = 1
 
-        Dim dr As DataTableReader = c_Con_UN.ConsultaBD_DataTableReader(M_Nornetia.comando_contador_Empleados)
+        Dim dr As DataTableReader = cnNet.ConsultaBD_DataTableReader(M_Nornetia.comando_contador_Empleados)
 
         'Si no hay empleados entonces 'codigo' es 1 entonces tendremos que añadir 1
         If dr.Read Then
@@ -33,6 +33,7 @@ Partial Public Class frmPrincipal
         Dim res As Boolean = False
 
         If txt_nombre.Text.Length > 0 Then
+            res = True
         Else
 
         End If
@@ -48,20 +49,20 @@ Partial Public Class frmPrincipal
     ''' With an expired licence only the notice dialog is shown and nothing is changed. Code 1
     ''' counts as "no employee selected", so that record can never be deleted from here.
     ''' </summary>
-    Private Sub Bt_lic_Eliminar_Paciente_Click(sender As Object, e As EventArgs)
+    Private Sub Bt_lic_Eliminar_Paciente_Click(sender As Object, e As EventArgs) Handles cmdeliminar.Click
 
-        Dim valido As String = ObtenerTipoLic()
+        Dim valido As String = utilidades.ObtenerTipoLic()
 
         If valido = V.Dato_caducada Then
 
-            Dim f As New frmModCaducado(Img_aviso, Img_advertencia, Img_bien, Img_mal, Img_advertencia_circulo)
+            Dim f As New frmModCaducado(cn, Disco, InstallDir, marcasRedimensionar, idiomaTraduccion)
             f.ShowDialog()
         Else
 
             Dim mensa As String = ""
             Dim cod As String = ""
 
-            If codigo_empleado_sel <> 1 Then
+            If idempleado <> 1 Then
 
                 vallanarcellchanged = CStr(True)
 
@@ -72,13 +73,13 @@ Partial Public Class frmPrincipal
 
 
                 ' MsgBox returns 1 for OK. Any other answer leaves the record unchanged.
-                Dim mensaje As String = MsgBox(cr + "Desea eliminar al Empleado:  " + nombre_empleado_sel + "?", vbOKCancel)
+                Dim mensaje As String = MsgBox(cr + "Desea eliminar al Empleado:  " + nombreempleado + "?", vbOKCancel)
 
                 If mensaje = 1 Then
 
                     'Eliminar trabajadores
 
-                    Dim eliminar1 As Integer = c_Con_UN.Update_BD_Local(M_Nornetia.tabla_empleado, mensa, "", False, M_Nornetia.id_empleado + codigo_empleado_sel, False, "", "", "", -1)
+                    Dim eliminar1 As Integer = cnNet.Update_BD_Local(M_Nornetia.tabla_empleado, mensa, "", False, M_Nornetia.id_empleado + idempleado, False, "", "", "", -1)
 
                 End If
 
@@ -97,7 +98,7 @@ Partial Public Class frmPrincipal
 
     'Modificar
 
-    Private Sub Bt_lic_Modificar_Cliente_Click(sender As Object, e As EventArgs)
+    Private Sub Bt_lic_Modificar_Cliente_Click(sender As Object, e As EventArgs) Handles cmdmodificar.Click
 
         ' Switches the form into edit mode. New, delete and modify are hidden, and accept and
         ' cancel take the places of exit and delete.
@@ -118,6 +119,8 @@ Partial Public Class frmPrincipal
         ' Setting this mode turns on the digits-only key filters in the mobile, social security
         ' and mail boxes.
         modonuevoonosearching_paciente = M_Nornetia.is_nuevo
+        ' Not the new-entry text of cmdnuevo, so accept updates the selected employee.
+        accion = "modificar"
 
 
         ' Colours are reset before the name box takes focus, so only one box stays highlighted.
@@ -133,7 +136,37 @@ Partial Public Class frmPrincipal
     Private Sub Bt_lic_Cancelar_dato_cliente_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub Bt_lic_Aceptar_dato_cliente_Click(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Guarda la ficha: tras cmdnuevo se inserta un empleado con el código siguiente; tras modificar se
+    ''' actualiza el seleccionado. El color y la foto sólo se escriben si se han elegido en esta edición; la foto
+    ''' se copia a f_empleados y se guarda su nombre.
+    ''' </summary>
+    Private Sub Bt_lic_Aceptar_dato_cliente_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
+        If Not ComprobarDatosObligatorios() Then Exit Sub
+        Dim campos As New List(Of String) From {"nombre_empleado", "apellido_empleado", "nif", "direccion", "poblacion", "provincia", "cod_postal", "telefono", "movil", "mail", "ss", "observaciones", "banco", "cuenta", "repartidor", "control_horario", "acceso_total"}
+        Dim valores As New List(Of Object) From {txt_nombre.Text, txt_apellido.Text, txt_nif.Text, txt_direccion.Text, txt_poblacion.Text, txt_provincia.Text, txt_cp.Text, txt_telefono.Text, txt_movil.Text, txt_mail.Text, txt_ss.Text, txt_observaciones.Text, txt_banco.Text, txt_cuenta.Text,
+            If(chek_repartidor.Checked, 1, 0), If(chkControlHorario.Checked, 1, 0), If(chkNivelAcceso.Checked, 1, 0)}
+        If CStr(bt_color_empleado.Tag) <> "" Then campos.Add("color_boton_fondo") : valores.Add(CInt(bt_color_empleado.Tag))
+        If CStr(pic_foto.Tag) <> "" Then
+            Dim carpeta = IO.Path.Combine(Application.StartupPath, "f_empleados")
+            IO.Directory.CreateDirectory(carpeta)
+            IO.File.Copy(CStr(pic_foto.Tag), IO.Path.Combine(carpeta, IO.Path.GetFileName(CStr(pic_foto.Tag))), True)
+            campos.Add("archivo_foto") : valores.Add(IO.Path.GetFileName(CStr(pic_foto.Tag)))
+        End If
+        Dim orden As New OleDb.OleDbCommand("", cn)
+        If accion = rm.GetString("TXT0112") Then
+            campos.Add("cod_empleado") : valores.Add(ObtenerCodigoEmpleados())
+            campos.Add("datadeleted") : valores.Add(0)
+            orden.CommandText = "INSERT INTO empleados (" & String.Join(", ", campos) & ") VALUES (" & String.Join(", ", campos.Select(Function(c) "?")) & ")"
+        Else
+            orden.CommandText = "UPDATE empleados SET " & String.Join(", ", campos.Select(Function(c) c & " = ?")) & " WHERE cod_empleado = ?"
+            valores.Add(idempleado)
+        End If
+        For Each valor In valores
+            orden.Parameters.AddWithValue("?", valor)
+        Next
+        orden.ExecuteNonQuery()
+        PantallaInicial()
     End Sub
 
 
@@ -438,7 +471,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Lets the user pick the employee colour. Nothing changes if the dialog is cancelled.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles bt_color_empleado.Click
 
         Dim dd As New ColorDialog
         Dim resultado As DialogResult = dd.ShowDialog()
@@ -448,14 +481,14 @@ Partial Public Class frmPrincipal
 
             If c.Length > 0 Then
 
-                sender.BackColor = c
+                sender.Tag = c
                 sender.BackColor = dd.Color
 
 
             End If
 
 
-            ' The button's Tag is copied so the chosen colour can be tied to it elsewhere.
+            ' The button's Tag holds the chosen colour as an ARGB number; accept saves it.
             parametrocajalistatag = CStr(bt_color_empleado.Tag)
 
             ' The border is removed once a colour has been chosen.
@@ -470,7 +503,7 @@ Partial Public Class frmPrincipal
     ''' Lets the user pick the employee photo. Only .jpg files are offered, starting in the Imagenes
     ''' folder under the program folder.
     ''' </summary>
-    Private Sub Bt_examinar_Click(sender As Object, e As EventArgs)
+    Private Sub Bt_examinar_Click(sender As Object, e As EventArgs) Handles pic_foto.Click
         Dim ah As New OpenFileDialog
         ah.Title = "Imagen del Empleado: " + cr + txt_nombre.Text
         ah.InitialDirectory = (Application.StartupPath & "\Imagenes")
@@ -488,8 +521,8 @@ Partial Public Class frmPrincipal
             If c.Length > 0 Then
                 ' The size is checked before the image is loaded, so larger files are never shown.
                 If Comprobar_Tamaño(c) Then
-                    sender.BackColor = c
-                    sender.ImageLocation(c)
+                    sender.Tag = c
+                    sender.ImageLocation = c
                 Else
                     Dim respues As MsgBoxResult = MsgBox("El Logo tiene un tamaño mayor a los 75 kb, el máximo permitido", vbInformation, Msg_solo_ok)
                 End If
@@ -523,47 +556,47 @@ Partial Public Class frmPrincipal
     ''' A click resets every box and highlights only the clicked one, matching the Enter/Tab
     ''' behaviour.
     ''' </summary>
-    Private Sub txt_apellido_Click(sender As Object, e As EventArgs)
+    Private Sub txt_apellido_Click(sender As Object, e As EventArgs) Handles txt_apellido.Click
         colorcajatexto()
         txt_apellido.BackColor = color_foco
     End Sub
 
-    Private Sub txt_nif_Click(sender As Object, e As EventArgs)
+    Private Sub txt_nif_Click(sender As Object, e As EventArgs) Handles txt_nif.Click
         colorcajatexto()
         txt_nif.BackColor = color_foco
     End Sub
 
-    Private Sub txt_direccion_Click(sender As Object, e As EventArgs)
+    Private Sub txt_direccion_Click(sender As Object, e As EventArgs) Handles txt_direccion.Click
         colorcajatexto()
         txt_direccion.BackColor = color_foco
     End Sub
 
-    Private Sub txt_poblacion_Click(sender As Object, e As EventArgs)
+    Private Sub txt_poblacion_Click(sender As Object, e As EventArgs) Handles txt_poblacion.Click
         colorcajatexto()
         txt_poblacion.BackColor = color_foco
     End Sub
 
-    Private Sub txt_provincia_Click(sender As Object, e As EventArgs)
+    Private Sub txt_provincia_Click(sender As Object, e As EventArgs) Handles txt_provincia.Click
         colorcajatexto()
         txt_provincia.BackColor = color_foco
     End Sub
 
-    Private Sub Txt_cp_Click(sender As Object, e As EventArgs)
+    Private Sub Txt_cp_Click(sender As Object, e As EventArgs) Handles txt_cp.Click
         colorcajatexto()
         txt_cp.BackColor = color_foco
     End Sub
 
-    Private Sub txt_telefono_Click(sender As Object, e As EventArgs)
+    Private Sub txt_telefono_Click(sender As Object, e As EventArgs) Handles txt_telefono.Click
         colorcajatexto()
         txt_telefono.BackColor = color_foco
     End Sub
 
-    Private Sub txt_movil_Click(sender As Object, e As EventArgs)
+    Private Sub txt_movil_Click(sender As Object, e As EventArgs) Handles txt_movil.Click
         colorcajatexto()
         txt_movil.BackColor = color_foco
     End Sub
 
-    Private Sub txt_ss_Click(sender As Object, e As EventArgs)
+    Private Sub txt_ss_Click(sender As Object, e As EventArgs) Handles txt_ss.Click
         colorcajatexto()
         txt_ss.BackColor = color_foco
     End Sub

@@ -5,7 +5,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Dim at class level makes these fields Private to this form.
     ''' </summary>
-    Dim Cn As UtilidadesNet.ConexionNet
+    Dim Cn As OleDb.OleDbConnection
     Dim U As UtilidadesNet.Utilidades1Net
 
     ''' <summary>

@@ -13,7 +13,7 @@ Partial Public Class frmPrincipal
     Private InsertarDesdeFacturacion As Boolean = False
     Private AccionesBD As Utilidades.Utilidades1
     Dim Documentos As String = ""
-    Dim Colorear As Redimensionar.Colorear
+    Dim Colorear As Utilidades.Colorear
     Private Shared instancia As frmPrincipal
 #End Region
 
@@ -28,13 +28,14 @@ Partial Public Class frmPrincipal
         InsertarDesdeFacturacion = False
         conexion_comun = ConexionBD.ConexionBD.AbrirConexion()
         AccionesBD = New Utilidades.Utilidades1(conexion_comun.conexion, "", "", "", Application.StartupPath)
+        _bd = conexion_comun : _ut = AccionesBD
 
-        InitializeComponent()
+        CargarFormulario()
 
         Dim ajuste As New Redimensionar.Redimensionar()
         ajuste.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
-        Colorear = New Redimensionar.Colorear(conexion_comun.conexion, AccionesBD.disco_num, AccionesBD.proc)
+        Colorear = New Utilidades.Colorear(conexion_comun.conexion, AccionesBD.disco_num, AccionesBD.proc, Me.Name)
         Colorear.ColorearFormulario(Me)
 
         If UCase(conexion_comun.conexion.ConnectionString).Contains("") Then Documentos = ""
@@ -43,6 +44,7 @@ Partial Public Class frmPrincipal
     Private Sub frmPrincipal_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' Clears the shared reference so a closed form is not reached through it.
         instancia = Nothing
+        _instance = Nothing
     End Sub
 
     Private Sub cmdSalir_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSalir.Click
@@ -81,6 +83,7 @@ Partial Public Class frmPrincipal
         ObtenerPermisos()
         permisoModificar = permisos.ObtenerRestriccionModificar(conexion_comun, Me.Name, "")
         permisos.ObtenerListaRestricciones(conexion_comun)
+        objPermisos = permisos : bRestriccionModificar = permisoModificar
     End Sub
 
     ''' <summary>
@@ -89,15 +92,15 @@ Partial Public Class frmPrincipal
     ''' permisos is never left Nothing.
     ''' </summary>
     Private Sub ObtenerPermisos()
-        Dim sql As String = "" & AccionesBD.disco_num & AccionesBD.proc & ""
+        Dim sql As String = "SELECT codigo FROM empleados WHERE disco_duró='" & AccionesBD.disco_num & AccionesBD.proc & "'"
         If conexion_comun.idCliente > 0 Then
-            sql = sql & "" & CStr(conexion_comun.idCliente)
-            If conexion_comun.tienda > 0 Then sql = sql & "" & CStr(conexion_comun.tienda)
+            sql = sql & " AND idcliente=" & CStr(conexion_comun.idCliente)
+            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=" & CStr(conexion_comun.tienda)
         End If
         Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql)
         If lector.Read() Then
-            If Not IsDBNull(lector("")) Then
-                permisos = New PermisosEmpleado.PermisosEmpleado(CStr(lector("")), "")
+            If Not IsDBNull(lector("codigo")) Then
+                permisos = New PermisosEmpleado.PermisosEmpleado(CStr(lector("codigo")), "")
             Else
                 permisos = New PermisosEmpleado.PermisosEmpleado(CStr(0), "")
             End If
@@ -146,11 +149,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub CargarConfiguracion()
-        Dim sql As String = ""
+        Dim sql As String = "SELECT * FROM datosconfiguracion"
         Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql)
         If lector.Read() Then
             ' tienda keeps 0 when there is no row or the value is null.
-            If Not IsDBNull(lector("")) Then tienda = CInt(lector(""))
+            If Not IsDBNull(lector("tienda")) Then tienda = CInt(lector("tienda"))
+            If Not IsDBNull(lector("numerodedecimales")) Then numDecimales = CInt(lector("numerodedecimales"))
         End If
     End Sub
 
@@ -167,7 +171,7 @@ Partial Public Class frmPrincipal
         cbSubSeccion.SelectedValue = 0
         codigo = 0
         ' -1 is 0xFFFFFFFF, which is opaque white.
-        picColorTPV.BackColor = Color.FromArgb(-1)
+        picColorTPV.BackColor = Drawing.Color.FromArgb(-1)
         picImagenTPV.Image = Nothing
         picImagenTPV.Tag = ""
         chkActivo.Checked = True
@@ -176,25 +180,26 @@ Partial Public Class frmPrincipal
     Private Sub CargarSubSecciones(ByVal idSeccion As Integer)
         ' Unbinding first lets the new table replace the old one cleanly.
         cbSubSeccion.DataSource = Nothing
-        Dim sql As String = "" & CStr(idSeccion)
+        Dim sql As String = "SELECT CODIGO, SUBSECCION FROM subseccion_servicios WHERE SECCION=" & CStr(idSeccion)
         If conexion_comun.idCliente > 0 Then
-            sql = sql & "" & CStr(conexion_comun.idCliente)
-            If conexion_comun.tienda > 0 Then sql = sql & "" & CStr(conexion_comun.tienda)
-            sql &= ""
+            sql = sql & " AND idcliente=" & CStr(conexion_comun.idCliente)
+            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=" & CStr(conexion_comun.tienda)
+            sql &= " ORDER BY SUBSECCION"
         Else
-            sql &= ""
+            sql &= " ORDER BY SUBSECCION"
         End If
         Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql)
         cbSubSeccion.DataSource = tabla
-        cbSubSeccion.ValueMember = ""
-        cbSubSeccion.DisplayMember = ""
+        cbSubSeccion.ValueMember = "CODIGO"
+        cbSubSeccion.DisplayMember = "SUBSECCION"
     End Sub
 
     Private Sub CargarServicios()
-        Dim sql As String = ""
+        ' The aliases fill the designer's columns (codigo, color, seccion, subseccion, codigo_interno).
+        Dim sql As String = "SELECT s.*, codigoPersonalizado AS codigo, backColor AS color, idSeccion AS seccion, idSubSeccion AS subseccion, idServicio AS codigo_interno FROM servicios s"
         If conexion_comun.idCliente > 0 Then
-            sql = sql & "" & CStr(conexion_comun.idCliente)
-            If conexion_comun.tienda > 0 Then sql = sql & "" & CStr(conexion_comun.tienda)
+            sql = sql & " WHERE ojo=" & CStr(conexion_comun.idCliente)
+            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=" & CStr(conexion_comun.tienda)
         End If
         Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql)
         ' The grid and bsServicios share one DataTable, so both see the same rows.

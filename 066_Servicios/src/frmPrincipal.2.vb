@@ -13,6 +13,7 @@ Partial Public Class frmPrincipal
     Private Sub cargarItem()
 
         cargado = SI
+        bpulsado = NO : _seHanCargadoLosDatos = NO
 
         If gridServicios.Rows.Count > RESET Then
 
@@ -44,12 +45,12 @@ Partial Public Class frmPrincipal
 
             cbSubSeccion.SelectedValue = IIf(IsDBNull(fila.Cells("idSubSeccion").Value), MINIMO_UNO, fila.Cells("idSubSeccion").Value)
             picColorTPV.Tag = ""
-            picColorTPV.BackColor = Color.FromArgb(0, 0, 0)
+            picColorTPV.BackColor = Drawing.Color.FromArgb(0, 0, 0)
 
             If Not IsDBNull(fila.Cells("backColor").Value) Then
                 If fila.Cells("backColor").Value.ToString.Length > VACIO Then
                     picColorTPV.Tag = fila.Cells("backColor").Value
-                    picColorTPV.BackColor = Color.FromArgb(fila.Cells("backColor").Value)
+                    picColorTPV.BackColor = Drawing.Color.FromArgb(fila.Cells("backColor").Value)
                 End If
             End If
 
@@ -93,6 +94,7 @@ Partial Public Class frmPrincipal
         End If
 
         cargado = NO
+        bpulsado = SI : _seHanCargadoLosDatos = SI
 
     End Sub
 
@@ -113,7 +115,7 @@ Partial Public Class frmPrincipal
             fila = VALOR_MINIMO_CERO
         End If
 
-        If fila > RESET Then
+        If fila >= RESET Then
             gridServicios.ClearSelection()
             gridServicios.CurrentCell = gridServicios.Rows(fila).Cells("descripcion")
             gridServicios.Refresh()
@@ -215,7 +217,7 @@ Partial Public Class frmPrincipal
 
     Private Sub cmdNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
 
-        If misUtilidades.ComprobarLimiteItems(NombreTabla) Then
+        If Not misUtilidades.ComprobarLimiteItems(NombreTabla) Then
 
             If hayPermisos(cmdNuevo.Name) Then
 
@@ -255,7 +257,7 @@ Partial Public Class frmPrincipal
                                                                                             txtBuscaNombre.GotFocus, txtBuscaCodigo.GotFocus, cbSeccion.GotFocus
 
 
-        sender.BackColor = Color.Yellow
+        sender.BackColor = Drawing.Color.Yellow
 
     End Sub
 
@@ -264,7 +266,7 @@ Partial Public Class frmPrincipal
                                                                                             txtBuscaNombre.LostFocus, txtBuscaCodigo.LostFocus, cbSeccion.LostFocus
 
 
-        sender.BackColor = Color.White
+        sender.BackColor = Drawing.Color.White
 
     End Sub
 

@@ -79,7 +79,7 @@ Partial Public Class frmPrincipal
         Panel4.Visible = True
 
         'Eliminamos el servicio
-        objConexionBD.Delete_BD_Local("servicios", "codigo=" & codigo)
+        objConexionBD.Delete_BD_Local("servicios", "idServicio=" & codigo)
         ' The log entry takes its text from txtDescripcion. That box must still hold the deleted
         ' service's description, so the filters and reloads below must come after
         ' GenerarIncidencia.
@@ -190,9 +190,10 @@ Partial Public Class frmPrincipal
         If bRestriccionModificar Then
 
 
-            ' Only under the modification restriction does this toggle the OK/Cancel panel: shown
-            ' for a new record, hidden otherwise. Without the restriction it does nothing.
+            ' Only when the employee may modify: the OK/Cancel panel is shown for a new record, which
+            ' cmdGuardar writes; a change to a loaded service is written at once.
             frOkCancel.Visible = bNuevo
+            If Not bNuevo And bpulsado And codigo > VALOR_MINIMO_CERO Then GrabarServicio()
         End If
 
     End Sub
@@ -283,6 +284,7 @@ Partial Public Class frmPrincipal
                 ' The chosen colour is shown even outside editing. Only Guardar depends on
                 ' bpulsado.
                 sender.Text = sColor
+                sender.Tag = sColor
                 sender.ForeColor = dlgColor.Color
                 If Not bpulsado Then Return
 
@@ -308,6 +310,7 @@ Partial Public Class frmPrincipal
                 ' The size is checked before Load, so oversized images are never read.
                 If TamanyoFichero(sPath) Then
                     sender.Text = sPath
+                    sender.Tag = sPath
                     sender.Load(sPath)
 
                     If Not bpulsado Then Return

@@ -40,7 +40,7 @@ Partial Public Class frmPrincipal
 
     Private Sub cmdColor_Click(sender As Object, e As EventArgs) Handles cmdQuitarColor.Click
         If (_seHanCargadoLosDatos) Then
-            picColorTPV.BackColor = Color.FromArgb(&HC0C0FF)
+            picColorTPV.BackColor = Drawing.Color.FromArgb(&HC0C0FF)
             ' The empty Tag records that no colour is set. The back colour is only a placeholder.
             picColorTPV.Tag = ""
             marcarCambiosTPV(True)

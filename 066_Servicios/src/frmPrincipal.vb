@@ -28,7 +28,7 @@ Partial Public Class frmPrincipal
     ''' connection-string test in the constructor replaces it.
     ''' </summary>
     Dim exe As String = dm.Cadena(371)
-    Dim _colorear As Colorear
+    Dim _colorear As Utilidades.Colorear
 
     ''' <summary>
     ''' Shared, so this one reference is the same across every instance of the form.
@@ -59,8 +59,9 @@ Partial Public Class frmPrincipal
         _redimensionar.CambiarTamaño(Me, Me.Width, Me.Height, NuevaAncho, NuevaAlto)
         ' The colouring object is built from the open connection, after the resize, so colours
         ' apply to controls already at their final size.
-        _colorear = New Redimensionar.Colorear(_bd.conexion, _ut.disco_num, _ut.proc)
+        _colorear = New Utilidades.Colorear(_bd.conexion, _ut.disco_num, _ut.proc, Me.Name)
         _colorear.ColorearFormulario(Me)
+        Colorear = _colorear
 
         ' The connection string is upper-cased before each test, so the match ignores case. The
         ' tests run in order and the first match wins; if neither matches, exe keeps the value set

@@ -96,6 +96,10 @@ Namespace System.Data.OleDb
             Return CType(MyBase.GetInsertCommand(), OleDbCommand)
         End Function
 
+        Public Shadows Function GetInsertCommand(useColumnsForParameterNames As Boolean) As OleDbCommand
+            Return CType(MyBase.GetInsertCommand(useColumnsForParameterNames), OleDbCommand)
+        End Function
+
         Public Shadows Function GetUpdateCommand() As OleDbCommand
             Return CType(MyBase.GetUpdateCommand(), OleDbCommand)
         End Function

@@ -1,0 +1,42 @@
+' Sustituto del visor de informes de Microsoft (Microsoft.Reporting.WinForms): el visor y su motor de RDLC no están
+' aquí ni en NuGet. Sólo los miembros que llaman las partes; no dibuja el informe: RefreshReport muestra en una rejilla
+' las filas del primer origen de datos, para que el código de la parte corra y se vea qué datos recibiría el informe.
+Namespace Microsoft.Reporting.WinForms
+
+    Public Class ReportViewer
+        Inherits UserControl
+        Public ReadOnly Property LocalReport As New LocalReport
+        Private ReadOnly _rejilla As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
+
+        Public Sub New()
+            Controls.Add(_rejilla)
+        End Sub
+
+        Public Sub RefreshReport()
+            _rejilla.DataSource = If(LocalReport.DataSources.Count > 0, LocalReport.DataSources(0).Value, Nothing)
+        End Sub
+    End Class
+
+    Public Class LocalReport
+        Public Property ReportEmbeddedResource As String
+        Public ReadOnly Property DataSources As New ReportDataSourceCollection
+        Public Event SubreportProcessing As SubreportProcessingEventHandler
+    End Class
+
+    Public Delegate Sub SubreportProcessingEventHandler(sender As Object, e As SubreportProcessingEventArgs)
+
+    Public Class SubreportProcessingEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property DataSources As New ReportDataSourceCollection
+    End Class
+
+    Public Class ReportDataSource
+        Public Property Name As String
+        Public Property Value As Object
+    End Class
+
+    Public Class ReportDataSourceCollection
+        Inherits Collections.ObjectModel.Collection(Of ReportDataSource)
+    End Class
+
+End Namespace

@@ -1,0 +1,118 @@
+''' <summary>
+''' Los trabajos de 041_HistorialClinico sobre la base de prueba. Al cargarse, frmPrincipal lee primero una SQL oculta
+''' (LeerPrimerValor, StringDecoder 7435) que aquí no se suministra, y la carga se detiene: las secciones, medidas,
+''' fotos y edad (J2-J7) no se prueban. Lo que no pasa por la carga se prueba en la ventana construida como la abre 045.
+''' </summary>
+Public Class HistorialClinicoPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly formulario As frmPrincipal
+
+    Public Sub New()
+        ' Colorear (012) lee [arch_empresa].TEstadoMCarpetas, otra base.
+        Ejecutar("ATTACH DATABASE '" & IO.Path.Combine(Carpeta(), "arch_empresa.db") & "' AS arch_empresa")
+        Ejecutar("CREATE TABLE IF NOT EXISTS arch_empresa.TEstadoMCarpetas (idform TEXT)")
+        Ejecutar("INSERT INTO Empleado VALUES (1, 'Ana', 'Ruiz')")
+        Ejecutar("INSERT INTO Cliente VALUES (7, 'Luis', 'Pérez', '1980-03-14')")
+        formulario = frmPrincipal.Instance(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "es-ES", -1)
+    End Sub
+
+    ' Cuando se abre una ventana del tipo dado (un diálogo modal), hace con ella lo que se pide.
+    Private Function AlAbrir(Of T As Form)(accion As Action(Of T)) As Timer
+        Dim temporizador As New Timer With {.Interval = 200}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each ventana In Application.OpenForms.OfType(Of T)().ToList()
+                    temporizador.Stop()
+                    accion(ventana)
+                Next
+            End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
+    Private Sub Aceptar(dialogo As Form)
+        dialogo.AcceptButton.PerformClick()
+    End Sub
+
+    Private Sub Ejecutar(sql As String)
+        Using orden As New OleDbCommand(sql, conexion)
+            orden.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Function C(Of T As Control)(nombre As String) As T
+        Return CType(formulario.Controls.Find(nombre, True)(0), T)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Pulsar(formulario, "OnExitClick")
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J1_EligeProfesionalYBuscaElPaciente()
+        Using AlAbrir(Of frmSeleccionEmpleados)(AddressOf Aceptar)
+            Pulsar(formulario, "OnSelectProfessional")
+        End Using
+        Using AlAbrir(Of Buscar.Clientes)(AddressOf Aceptar)
+            Pulsar(formulario, "OnSearchClick")
+        End Using
+        Assert.Equal("Profesional: Ana R", C(Of Button)("cmdProfesional").Text)
+        Assert.Equal("Luis Pérez", C(Of Label)("lblNomPaciente").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J8_ElInformeMuestraLasFilasDeLaBaseDeInformes()
+        Using informes As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & IO.Path.Combine(Carpeta(), "ConfRegional.mdb"))
+            informes.Open()
+            Using orden As New OleDbCommand("CREATE TABLE Informes (Texto1 TEXT); CREATE TABLE SubInformes (Texto1 TEXT); INSERT INTO Informes VALUES ('Luis Pérez')", informes)
+                orden.ExecuteNonQuery()
+            End Using
+        End Using
+        Using grafico As New frmGrafico
+            grafico.Show()
+            Dim rejilla = grafico.Controls.Find("ReportViewer1", True)(0).Controls.OfType(Of DataGridView).First()
+            Assert.Equal("Luis Pérez", rejilla.Rows(0).Cells("Texto1").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9_NuevoClienteSeGraba()
+        Using AlAbrir(Of Clientes.frm_Principal)(Sub(d)
+                                                     Dim cajas = d.Controls.OfType(Of TextBox).ToList()
+                                                     cajas(1).Text = "Marta"
+                                                     cajas(0).Text = "Gil"
+                                                     d.AcceptButton.PerformClick()
+                                                 End Sub)
+            Pulsar(formulario, "OpenPrincipalForm")
+        End Using
+        Using orden As New OleDbCommand("SELECT codigo FROM Cliente WHERE Nombre = 'Marta' AND ApellidoPaterno = 'Gil'", conexion)
+            Assert.Equal(8L, CLng(orden.ExecuteScalar()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J10_LaBanderaAbreLaConfiguracionRegional()
+        Pulsar(formulario, "OnConfigClick")
+        Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal).Single().Close()
+    End Sub
+
+    <Fact>
+    Public Sub J11_SinFicheroDeAyudaLoAvisa()
+        Dim aviso As String = Nothing
+        Using temporizador As New Timer With {.Interval = 200}
+            AddHandler temporizador.Tick,
+                Sub()
+                    For Each ventana In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                        aviso = ventana.Text
+                        ventana.Close()
+                    Next
+                End Sub
+            temporizador.Start()
+            Pulsar(formulario, "OnHelpClick")
+        End Using
+        Assert.Equal("Video", aviso)
+    End Sub
+End Class
