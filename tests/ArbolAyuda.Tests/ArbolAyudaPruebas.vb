@@ -14,11 +14,8 @@ Public Class ArbolAyudaPruebas
         Dim conexion As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ruta)
         conexion.Open()
         abiertas.Add(conexion)
-        Dim esquema = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql")
-        For Each orden In {IO.File.ReadAllText(esquema)}.Concat(sql)
-            Using c As New OleDbCommand(orden, conexion)
-                c.ExecuteNonQuery()
-            End Using
+        For Each orden In {Esquema()}.Concat(sql)
+            Ejecutar(conexion, orden)
         Next
         Return conexion
     End Function
@@ -44,7 +41,7 @@ Public Class ArbolAyudaPruebas
     End Function
 
     Private Function Arbol() As TreeView
-        Return CType(formulario.Controls.Find("trvEnlaces", True)(0), TreeView)
+        Return Control(Of TreeView)(formulario, "trvEnlaces")
     End Function
 
     <Fact>
@@ -78,9 +75,7 @@ Public Class ArbolAyudaPruebas
 
     <Fact>
     Public Sub J3_SoloLeeDiscoYProcesadorDeDatosYPideLaBase()
-        Using c As New OleDbCommand("INSERT INTO Configuracion (disco, procesador) VALUES ('D', '7')", Base("..\datos.mdb"))
-            c.ExecuteNonQuery()
-        End Using
+        Ejecutar(Base("..\datos.mdb"), "INSERT INTO Configuracion (disco, procesador) VALUES ('D', '7')")
         Base("adducan", "INSERT INTO Pantallas (disco) VALUES ('D7')")
         ' ConexionNet.AbrirConexion pide el nombre de la base con un InputBox: se contesta desde un temporizador.
         Dim temporizador As New Timer With {.Interval = 200}
@@ -94,9 +89,7 @@ Public Class ArbolAyudaPruebas
         temporizador.Start()
         formulario = New frmMenuInicio()
         temporizador.Stop()
-        Using c As New OleDbCommand("SELECT ancho FROM Pantallas WHERE disco='D7'", abiertas.Last())
-            Assert.Equal(CLng(formulario.Width), CLng(c.ExecuteScalar()))
-        End Using
+        Assert.Equal(CLng(formulario.Width), CLng(Valor(abiertas.Last(), "SELECT ancho FROM Pantallas WHERE disco='D7'")))
     End Sub
 
 End Class

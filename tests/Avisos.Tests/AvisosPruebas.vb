@@ -8,9 +8,7 @@ Public Class AvisosPruebas
         Dim conexion = NuevaBase()
         For Each sentencia In {"INSERT INTO Tconfig (id_config, Color_Padre, Color_Hijo, Color_Nieto, Color_Bisnieto) VALUES (1, '200_0_0', '0_200_0', '0_0_200', '200_200_0')",
                          "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 600, 400)"}
-            Using orden As New OleDbCommand(sentencia, conexion)
-                orden.ExecuteNonQuery()
-            End Using
+            Ejecutar(conexion, sentencia)
         Next
         Return conexion
     End Function

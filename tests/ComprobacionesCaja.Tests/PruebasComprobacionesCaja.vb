@@ -2,12 +2,6 @@ Imports ComprobacionesCaja
 
 Public Class PruebasComprobacionesCaja
 
-    Private Shared Sub Ejecutar(conexion As OleDbConnection, sql As String)
-        Using orden As New OleDbCommand(sql, conexion)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function Comprobar(conexion As OleDbConnection) As Boolean
         Return New Global.ComprobacionesCaja.ComprobacionesCaja(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "no").Comprobar()
     End Function
@@ -100,7 +94,7 @@ Public Class PruebasComprobacionesCaja
         Ejecutar(bd, "INSERT INTO Lenguage (Lenguage) VALUES ('no')")
         Using local As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\A&9\Mic&1ca&1onMT.mdb")
             local.Open()
-            Ejecutar(local, File.ReadAllText(Path.Combine(Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql")))
+            Ejecutar(local, Esquema())
             Ejecutar(local, "INSERT INTO Config (Disco2, Acceso) VALUES ('D9', 'P9')")
         End Using
         ' El diálogo de abrir fichero: se escribe la base en su casilla de nombre y se pulsa Abrir.

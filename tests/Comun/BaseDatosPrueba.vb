@@ -12,11 +12,26 @@ Public Module BaseDatosPrueba
         Environment.SetEnvironmentVariable("CARPETA_DATOS", nueva)
         Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(nueva, "suite.mdb"))
         conexion.Open()
-        Dim esquema = Path.Combine(Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql")
-        Using orden As New OleDbCommand(File.ReadAllText(esquema), conexion)
+        Ejecutar(conexion, Esquema())
+        Return conexion
+    End Function
+
+    ''' <summary>Las órdenes de db/esquema.sql, que crean todas las tablas.</summary>
+    Public Function Esquema() As String
+        Return File.ReadAllText(Path.Combine(Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql"))
+    End Function
+
+    Public Sub Ejecutar(conexion As OleDbConnection, sql As String)
+        Using orden As New OleDbCommand(sql, conexion)
             orden.ExecuteNonQuery()
         End Using
-        Return conexion
+    End Sub
+
+    ''' <summary>El primer valor que devuelve la consulta.</summary>
+    Public Function Valor(conexion As OleDbConnection, sql As String) As Object
+        Using orden As New OleDbCommand(sql, conexion)
+            Return orden.ExecuteScalar()
+        End Using
     End Function
 
     ''' <summary>La carpeta de datos de la última base creada.</summary>

@@ -20,4 +20,9 @@ Public Module Dialogos
         Dim metodo = formulario.GetType().GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
         metodo.Invoke(formulario, New Object() {formulario, If(argumentos, EventArgs.Empty)})
     End Sub
+
+    ''' <summary>El control del formulario con ese nombre (los del diseñador son Friend: se buscan por su nombre).</summary>
+    Public Function Control(Of T As System.Windows.Forms.Control)(formulario As System.Windows.Forms.Control, nombre As String) As T
+        Return CType(formulario.Controls.Find(nombre, True)(0), T)
+    End Function
 End Module

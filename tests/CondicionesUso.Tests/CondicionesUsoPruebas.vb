@@ -11,16 +11,6 @@ Public Class CondicionesUsoPruebas
         Ejecutar(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('CONDICIONES DE MANTENIMIENTO', 'MAINTENANCE TERMS'), ('CONDICIONES DE USO', 'TERMS OF USE')")
     End Sub
 
-    Private Shared Sub Ejecutar(c As OleDbConnection, sql As String)
-        Using orden As New OleDbCommand(sql, c)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Return f.Controls.Find(nombre, True)(0)
-    End Function
-
     ' Pulsa Salir (el manejador de cmd_Salir) y comprueba que la ventana se cierra.
     Private Shared Sub SalirCierra(f As Form, Optional manejador As String = "cmd_Salir_Click")
         Pulsar(f, manejador)
@@ -36,9 +26,9 @@ Public Class CondicionesUsoPruebas
         Dim f As New frmPrincipalTPV(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "ES")
         f.Show()
         Assert.Equal(640, f.Width)
-        Assert.NotNull(Control(f, "SeparacionH1"))
+        Assert.NotNull(Control(Of Control)(f, "SeparacionH1"))
         Pulsar(f, "Label1_Click")
-        Assert.Equal("CondicionesUso", Control(f, "lblDll").Text)
+        Assert.Equal("CondicionesUso", Control(Of Control)(f, "lblDll").Text)
         SalirCierra(f)
     End Sub
 
@@ -54,8 +44,8 @@ Public Class CondicionesUsoPruebas
     Public Sub J1_CondicionesTpvNet_TraduceYEsUnaSola()
         Dim f = FrmPrincipalTpv.Instance(conexion, "D", "P", "ENG")
         f.Show()
-        Assert.Equal("MAINTENANCE TERMS", Control(f, "Label32").Text)
-        Assert.StartsWith("EN EL PRECIO", Control(f, "Label28").Text)
+        Assert.Equal("MAINTENANCE TERMS", Control(Of Control)(f, "Label32").Text)
+        Assert.StartsWith("EN EL PRECIO", Control(Of Control)(f, "Label28").Text)
         Assert.Same(f, FrmPrincipalTpv.Instance(conexion, "D", "P", "ES"))
         SalirCierra(f)
     End Sub
@@ -64,7 +54,7 @@ Public Class CondicionesUsoPruebas
     Public Sub J1_CondicionesClub_EnEspañolNoSeTraducen()
         Dim f As New frmPrincipalPellarix(conexion, "D", "P", "ES")
         f.Show()
-        Assert.Equal("CONDICIONES DE USO", Control(f, "Label32").Text)
+        Assert.Equal("CONDICIONES DE USO", Control(Of Control)(f, "Label32").Text)
         SalirCierra(f)
     End Sub
 

@@ -2,10 +2,6 @@ Imports ConexionRed
 
 Public Class ConexionRedPruebas
 
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Return f.Controls.Find(nombre, True)(0)
-    End Function
-
     ''' <summary>Mientras corre, escribe la ruta en el diálogo de abrir fichero que aparezca y pulsa Abrir (cierra
     ''' cualquier otra ventana modal, así un fallo no detiene la prueba).</summary>
     Private Shared Function ElegirFichero(ruta As String) As System.Windows.Forms.Timer
@@ -28,7 +24,7 @@ Public Class ConexionRedPruebas
     Public Sub MuestraLaCarpetaDelPrograma()
         Using f = frmPrincipal.Instance(NuevaBase(), "D", "P", "Español")
             f.Show()
-            Assert.Equal(Application.StartupPath.Replace("Barra_", ""), Control(f, "lblCarpeta").Text)
+            Assert.Equal(Application.StartupPath.Replace("Barra_", ""), Control(Of Control)(f, "lblCarpeta").Text)
             Pulsar(f, "bt_salir_Click")
         End Using
     End Sub
@@ -63,15 +59,13 @@ Public Class ConexionRedPruebas
     <Fact>
     Public Sub TraduceLosTextosSoloFueraDelEspañol()
         Dim conexion = NuevaBase()
-        Using orden As New OleDbCommand("INSERT INTO Idiomas (Español, Valor) VALUES ('En la carpeta:', 'In the folder:')", conexion)
-            orden.ExecuteNonQuery()
-        End Using
+        Ejecutar(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('En la carpeta:', 'In the folder:')")
         Using f = frmPrincipal.Instance(conexion, "D", "P", "English")
-            Assert.Equal("In the folder:", Control(f, "lblDetalles").Text)
+            Assert.Equal("In the folder:", Control(Of Control)(f, "lblDetalles").Text)
             Pulsar(f, "bt_salir_Click")
         End Using
         Using f = frmPrincipal.Instance(conexion, "D", "P", "Español")
-            Assert.Equal("En la carpeta:", Control(f, "lblDetalles").Text)
+            Assert.Equal("En la carpeta:", Control(Of Control)(f, "lblDetalles").Text)
             Pulsar(f, "bt_salir_Click")
         End Using
     End Sub

@@ -9,21 +9,9 @@ Public Class CopiaSeguridadPruebas
         Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\AppData\suite.mdb")
         conexion.Open()
         For Each texto In {"INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 1024, 768)"}.Concat(ordenes)
-            Using orden As New OleDbCommand(texto, conexion)
-                orden.ExecuteNonQuery()
-            End Using
+            Ejecutar(conexion, texto)
         Next
         Return conexion
-    End Function
-
-    Private Shared Function Control(f As Form, nombre As String) As Control
-        Return f.Controls.Find(nombre, True)(0)
-    End Function
-
-    Private Shared Function Valor(conexion As OleDbConnection, consulta As String) As Object
-        Using orden As New OleDbCommand(consulta, conexion)
-            Return orden.ExecuteScalar()
-        End Using
     End Function
 
     ''' <summary>Escribe en esa ruta un programa de prueba que anota que se lanzó (un nombre sin carpeta va a una carpeta
@@ -57,8 +45,8 @@ Public Class CopiaSeguridadPruebas
                             "INSERT INTO CABECERA_FACTURACION VALUES (149)", "INSERT INTO CABECERA_FACTURACION_RECTIFICADA VALUES (7)")
         Using f As New frmPrincipal(conexion, "D", "P", "N")
             f.Show()
-            Assert.Equal("Ultimo número 150", Control(f, "lb_ultimonumero").Text)
-            Assert.Equal("Ultimo número 7", Control(f, "lblUltimoRect").Text)
+            Assert.Equal("Ultimo número 150", Control(Of Control)(f, "lb_ultimonumero").Text)
+            Assert.Equal("Ultimo número 7", Control(Of Control)(f, "lblUltimoRect").Text)
         End Using
     End Sub
 
@@ -87,10 +75,10 @@ Public Class CopiaSeguridadPruebas
             f.Show()
             Pulsar(f, "bt_restaurarcopia_Click")
             Try
-                Control(f, "txtNumFacInicial").Text = "150"
+                Control(Of Control)(f, "txtNumFacInicial").Text = "150"
                 Assert.False(Lanzado(Path.Combine(copias, "SUITE.bak"), Sub() Pulsar(f, "bt_aceptar_Click")))
                 Assert.False(File.Exists(factura))
-                Control(f, "txtNumFacInicial").Text = "151"
+                Control(Of Control)(f, "txtNumFacInicial").Text = "151"
                 Assert.True(Lanzado(Path.Combine(copias, "SUITE.bak"), Sub() Pulsar(f, "bt_aceptar_Click")))
                 Assert.Equal("151", File.ReadAllText(factura))
                 Assert.Equal(DialogResult.OK, f.DialogResult)
@@ -114,11 +102,11 @@ Public Class CopiaSeguridadPruebas
         Using f As New frmPrincipal(Base(), "D", "P", "N")
             f.Show()
             Pulsar(f, "bt_restaurarcopia_Click")
-            Assert.False(Control(f, "bt_salir").Visible)
+            Assert.False(Control(Of Control)(f, "bt_salir").Visible)
             Pulsar(f, "bt_cancelar_Click")
-            Assert.True(Control(f, "panel_copia").Visible)
-            Assert.False(Control(f, "Panel_restaurar").Visible)
-            Assert.True(Control(f, "bt_salir").Visible)
+            Assert.True(Control(Of Control)(f, "panel_copia").Visible)
+            Assert.False(Control(Of Control)(f, "Panel_restaurar").Visible)
+            Assert.True(Control(Of Control)(f, "bt_salir").Visible)
             Pulsar(f, "bt_salir_Click")
             Assert.Equal(DialogResult.Cancel, f.DialogResult)
         End Using
@@ -129,11 +117,11 @@ Public Class CopiaSeguridadPruebas
         Dim conexion = Base()
         Using f As New frmPrincipal(conexion, "D", "P", "N")
             f.Show()
-            Dim ancho = f.Width, panel = Control(f, "panel_copia").Width
+            Dim ancho = f.Width, panel = Control(Of Control)(f, "panel_copia").Width
             Pulsar(f, "frmPrincipal_ResizeBegin")
             f.Width = ancho \ 2
             Pulsar(f, "frmPrincipal_ResizeEnd")
-            Assert.InRange(Control(f, "panel_copia").Width, panel \ 2 - 1, panel \ 2 + 1)
+            Assert.InRange(Control(Of Control)(f, "panel_copia").Width, panel \ 2 - 1, panel \ 2 + 1)
             Assert.Equal(CLng(f.Width), CLng(Valor(conexion, "SELECT ancho FROM Pantallas WHERE disco = 'DP'")))
         End Using
     End Sub

@@ -7,33 +7,15 @@ Public Class EmpleadosPruebas
     Private ReadOnly conexion As OleDbConnection = NuevaBase()
     Private formulario As frmPrincipal
 
-    ' Colorear (012) lee y graba [arch_empresa].TEstadoMCarpetas, que el sustituto busca en la propia base.
     Public Sub New()
-        Ejecutar("CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT)")
-        Ejecutar("INSERT INTO empleados (cod_empleado, nombre_empleado, apellido_empleado, nif, repartidor, control_horario, acceso_total, datadeleted) VALUES " &
-                 "(1, 'Ana', 'Gil', '111A', 0, 1, 1, 0), (2, 'Luis', 'Mora', '222B', 1, 0, 1, 0)")
+        Ejecutar(conexion, "INSERT INTO empleados (cod_empleado, nombre_empleado, apellido_empleado, nif, repartidor, control_horario, acceso_total, datadeleted) VALUES " &
+                           "(1, 'Ana', 'Gil', '111A', 0, 1, 1, 0), (2, 'Luis', 'Mora', '222B', 1, 0, 1, 0)")
     End Sub
 
     Private Sub Abrir()
         formulario = frmPrincipal.Instance(conexion, "D", "P", "Spanish")
         formulario.Show()
     End Sub
-
-    Private Sub Ejecutar(sql As String)
-        Using orden As New OleDbCommand(sql, conexion)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Valor(sql As String) As Object
-        Using orden As New OleDbCommand(sql, conexion)
-            Return orden.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Function C(Of T As Control)(nombre As String) As T
-        Return CType(formulario.Controls.Find(nombre, True)(0), T)
-    End Function
 
     ''' <summary>Las fichas del panel táctil, por el nombre que muestran.</summary>
     Private Function Ficha(nombre As String) As PanelTactil2017.ObjetoPanel
@@ -57,22 +39,22 @@ Public Class EmpleadosPruebas
         Abrir()
         Assert.NotNull(Ficha("Ana"))
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
-        Assert.Equal("Mora", C(Of TextBox)("txt_apellido").Text)
-        Assert.True(C(Of CheckBox)("chek_repartidor").Checked)
-        Assert.False(C(Of CheckBox)("chkControlHorario").Checked)
+        Assert.Equal("Mora", Control(Of TextBox)(formulario, "txt_apellido").Text)
+        Assert.True(Control(Of CheckBox)(formulario, "chek_repartidor").Checked)
+        Assert.False(Control(Of CheckBox)(formulario, "chkControlHorario").Checked)
     End Sub
 
     <Fact>
     Public Sub J5_J4_ModificarYAceptarGuardaLaFicha()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
-        C(Of Button)("cmdmodificar").PerformClick()
-        Assert.True(C(Of TextBox)("txt_nombre").Enabled)
-        C(Of TextBox)("txt_nombre").Text = "Luisa"
-        C(Of CheckBox)("chkControlHorario").Checked = True
-        C(Of Button)("bt_aceptar").PerformClick()
-        Assert.Equal("Luisa", Valor("SELECT nombre_empleado FROM empleados WHERE cod_empleado = 2"))
-        Assert.Equal(1L, Valor("SELECT control_horario FROM empleados WHERE cod_empleado = 2"))
+        Control(Of Button)(formulario, "cmdmodificar").PerformClick()
+        Assert.True(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "Luisa"
+        Control(Of CheckBox)(formulario, "chkControlHorario").Checked = True
+        Control(Of Button)(formulario, "bt_aceptar").PerformClick()
+        Assert.Equal("Luisa", Valor(conexion, "SELECT nombre_empleado FROM empleados WHERE cod_empleado = 2"))
+        Assert.Equal(1L, Valor(conexion, "SELECT control_horario FROM empleados WHERE cod_empleado = 2"))
         Assert.NotNull(Ficha("Luisa"))
     End Sub
 
@@ -83,9 +65,9 @@ Public Class EmpleadosPruebas
         Abrir()
         formulario.limpiarcajas()
         formulario.habilitardatos()
-        C(Of TextBox)("txt_nombre").Text = "Eva"
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "Eva"
         Pulsar(formulario, "Bt_lic_Aceptar_dato_cliente_Click")
-        Assert.Equal("Eva", Valor("SELECT nombre_empleado FROM empleados WHERE cod_empleado = 3"))
+        Assert.Equal("Eva", Valor(conexion, "SELECT nombre_empleado FROM empleados WHERE cod_empleado = 3"))
         Assert.NotNull(Ficha("Eva"))
     End Sub
 
@@ -94,21 +76,21 @@ Public Class EmpleadosPruebas
         Abrir()
         formulario.limpiarcajas()
         Pulsar(formulario, "Bt_lic_Aceptar_dato_cliente_Click")
-        Assert.Equal(2L, Valor("SELECT COUNT(*) FROM empleados"))
+        Assert.Equal(2L, Valor(conexion, "SELECT COUNT(*) FROM empleados"))
     End Sub
 
     <Fact>
     Public Sub J6_LaBajaMarcaAlEmpleado()
         Dim bd As New UtilidadesNet.ConexionNet(conexion)
         bd.Update_BD_Local(M_Nornetia.tabla_empleado, M_Nornetia.parametro_campo & "1" & M_Nornetia.parametro_valor, "", False, M_Nornetia.id_empleado & "2", False, "", "", "", -1)
-        Assert.Equal(2L, Valor("SELECT cod_empleado FROM empleados WHERE datadeleted = 1"))
+        Assert.Equal(2L, Valor(conexion, "SELECT cod_empleado FROM empleados WHERE datadeleted = 1"))
     End Sub
 
     <Fact>
     Public Sub J7_ElColorElegidoSeGuarda()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
-        C(Of Button)("cmdmodificar").PerformClick()
+        Control(Of Button)(formulario, "cmdmodificar").PerformClick()
         ' El diálogo de color se acepta con el color que trae (negro).
         Using temporizador As New Timer With {.Interval = 300}
             AddHandler temporizador.Tick, Sub()
@@ -117,22 +99,22 @@ Public Class EmpleadosPruebas
                                               Next
                                           End Sub
             temporizador.Start()
-            C(Of Button)("bt_color_empleado").PerformClick()
+            Control(Of Button)(formulario, "bt_color_empleado").PerformClick()
         End Using
-        C(Of Button)("bt_aceptar").PerformClick()
-        Assert.Equal(CLng(Color.Black.ToArgb), Valor("SELECT color_boton_fondo FROM empleados WHERE cod_empleado = 2"))
+        Control(Of Button)(formulario, "bt_aceptar").PerformClick()
+        Assert.Equal(CLng(Color.Black.ToArgb), Valor(conexion, "SELECT color_boton_fondo FROM empleados WHERE cod_empleado = 2"))
     End Sub
 
     <Fact>
     Public Sub J8_CancelarDescartaLosCambios()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
-        C(Of Button)("cmdmodificar").PerformClick()
-        C(Of TextBox)("txt_nombre").Text = "Otro"
-        C(Of Button)("bt_cancelar").PerformClick()
-        Assert.Equal("Luis", Valor("SELECT nombre_empleado FROM empleados WHERE cod_empleado = 2"))
+        Control(Of Button)(formulario, "cmdmodificar").PerformClick()
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "Otro"
+        Control(Of Button)(formulario, "bt_cancelar").PerformClick()
+        Assert.Equal("Luis", Valor(conexion, "SELECT nombre_empleado FROM empleados WHERE cod_empleado = 2"))
         ' Vuelve a la pantalla inicial: la ficha del empleado 1, bloqueada.
-        Assert.Equal("Ana", C(Of TextBox)("txt_nombre").Text)
-        Assert.False(C(Of TextBox)("txt_nombre").Enabled)
+        Assert.Equal("Ana", Control(Of TextBox)(formulario, "txt_nombre").Text)
+        Assert.False(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
     End Sub
 End Class

@@ -9,12 +9,6 @@ Public Class EnvioCartaPruebas
 
     Private Const DireccionCreditos As String = "http://localhost:25555/"
 
-    Private Shared Function Valor(conexion As OleDbConnection, sql As String) As Object
-        Using orden As New OleDbCommand(sql, conexion)
-            Return orden.ExecuteScalar()
-        End Using
-    End Function
-
     Private Shared Function MenuContratado(Optional conexion As OleDbConnection = Nothing) As frmPrincipal
         conexion = If(conexion, BaseDatosPrueba.NuevaBase())
         Valor(conexion, "INSERT INTO Configuracion (ID_Configuracion, CorreosDisponibles, CorreosEnviados) VALUES (1, 50, 7)")

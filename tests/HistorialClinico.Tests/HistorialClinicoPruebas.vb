@@ -10,11 +10,8 @@ Public Class HistorialClinicoPruebas
     Private ReadOnly formulario As frmPrincipal
 
     Public Sub New()
-        ' Colorear (012) lee [arch_empresa].TEstadoMCarpetas, otra base.
-        Ejecutar("ATTACH DATABASE '" & IO.Path.Combine(Carpeta(), "arch_empresa.db") & "' AS arch_empresa")
-        Ejecutar("CREATE TABLE IF NOT EXISTS arch_empresa.TEstadoMCarpetas (idform TEXT)")
-        Ejecutar("INSERT INTO Empleado VALUES (1, 'Ana', 'Ruiz')")
-        Ejecutar("INSERT INTO Cliente VALUES (7, 'Luis', 'Pérez', '1980-03-14')")
+        Ejecutar(conexion, "INSERT INTO Empleado VALUES (1, 'Ana', 'Ruiz')")
+        Ejecutar(conexion, "INSERT INTO Cliente VALUES (7, 'Luis', 'Pérez', '1980-03-14')")
         formulario = frmPrincipal.Instance(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "es-ES", -1)
     End Sub
 
@@ -36,16 +33,6 @@ Public Class HistorialClinicoPruebas
         dialogo.AcceptButton.PerformClick()
     End Sub
 
-    Private Sub Ejecutar(sql As String)
-        Using orden As New OleDbCommand(sql, conexion)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function C(Of T As Control)(nombre As String) As T
-        Return CType(formulario.Controls.Find(nombre, True)(0), T)
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
         Pulsar(formulario, "OnExitClick")
         conexion.Close()
@@ -59,17 +46,15 @@ Public Class HistorialClinicoPruebas
         Using AlAbrir(Of Buscar.Clientes)(AddressOf Aceptar)
             Pulsar(formulario, "OnSearchClick")
         End Using
-        Assert.Equal("Profesional: Ana R", C(Of Button)("cmdProfesional").Text)
-        Assert.Equal("Luis Pérez", C(Of Label)("lblNomPaciente").Text)
+        Assert.Equal("Profesional: Ana R", Control(Of Button)(formulario, "cmdProfesional").Text)
+        Assert.Equal("Luis Pérez", Control(Of Label)(formulario, "lblNomPaciente").Text)
     End Sub
 
     <Fact>
     Public Sub J8_ElInformeMuestraLasFilasDeLaBaseDeInformes()
         Using informes As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & IO.Path.Combine(Carpeta(), "ConfRegional.mdb"))
             informes.Open()
-            Using orden As New OleDbCommand("CREATE TABLE Informes (Texto1 TEXT); CREATE TABLE SubInformes (Texto1 TEXT); INSERT INTO Informes VALUES ('Luis Pérez')", informes)
-                orden.ExecuteNonQuery()
-            End Using
+            Ejecutar(informes, "CREATE TABLE Informes (Texto1 TEXT); CREATE TABLE SubInformes (Texto1 TEXT); INSERT INTO Informes VALUES ('Luis Pérez')")
         End Using
         Using grafico As New frmGrafico
             grafico.Show()
@@ -88,9 +73,7 @@ Public Class HistorialClinicoPruebas
                                                  End Sub)
             Pulsar(formulario, "OpenPrincipalForm")
         End Using
-        Using orden As New OleDbCommand("SELECT codigo FROM Cliente WHERE Nombre = 'Marta' AND ApellidoPaterno = 'Gil'", conexion)
-            Assert.Equal(8L, CLng(orden.ExecuteScalar()))
-        End Using
+        Assert.Equal(8L, CLng(Valor(conexion, "SELECT codigo FROM Cliente WHERE Nombre = 'Marta' AND ApellidoPaterno = 'Gil'")))
     End Sub
 
     <Fact>

@@ -6,31 +6,15 @@ Public Class ProveedoresPruebas
     Private formulario As Global.Proveedores.frm_Principal
 
     Public Sub New()
-        Ejecutar("INSERT INTO Proveedores (codigo, nombre, nif, telefono, Marca, borrado) VALUES " &
-                 "(1, 'Acme', 'A1', '911', 0, 0), (2, 'Beta', 'B2', '922', 0, 0), (3, 'Viejo', 'C3', '', 0, 1)")
-        Ejecutar("INSERT INTO prod (codigo, nombre, proveedores) VALUES (10, 'Tornillo', 2), (11, 'Tuerca', 1)")
+        Ejecutar(conexion, "INSERT INTO Proveedores (codigo, nombre, nif, telefono, Marca, borrado) VALUES " &
+                           "(1, 'Acme', 'A1', '911', 0, 0), (2, 'Beta', 'B2', '922', 0, 0), (3, 'Viejo', 'C3', '', 0, 1)")
+        Ejecutar(conexion, "INSERT INTO prod (codigo, nombre, proveedores) VALUES (10, 'Tornillo', 2), (11, 'Tuerca', 1)")
         formulario = Global.Proveedores.frm_Principal.Instance(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "Spanish")
         formulario.Show()
     End Sub
 
-    Private Sub Ejecutar(sql As String)
-        Using orden As New OleDbCommand(sql, conexion)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Valor(sql As String) As Object
-        Using orden As New OleDbCommand(sql, conexion)
-            Return orden.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Function C(Of T As Control)(nombre As String) As T
-        Return CType(formulario.Controls.Find(nombre, True)(0), T)
-    End Function
-
     Private Sub Pulsa(nombre As String)
-        C(Of Button)(nombre).PerformClick()
+        Control(Of Button)(formulario, nombre).PerformClick()
     End Sub
 
     ''' <summary>La ficha del panel táctil con ese nombre, o Nothing.</summary>
@@ -54,10 +38,10 @@ Public Class ProveedoresPruebas
     Public Sub J1_J2_ListaLosNoBorradosYMuestraFichaYProductos()
         Assert.NotNull(Ficha("Acme"))
         Assert.Null(Ficha("Viejo"))
-        Assert.Equal("Acme", C(Of TextBox)("txt_nombre").Text)
+        Assert.Equal("Acme", Control(Of TextBox)(formulario, "txt_nombre").Text)
         formulario.objPanel_proveedor_Click(Nothing, Ficha("Beta"))
-        Assert.Equal("B2", C(Of TextBox)("txt_nif").Text)
-        Dim rejilla = C(Of DataGridView)("grid_productosproveedor")
+        Assert.Equal("B2", Control(Of TextBox)(formulario, "txt_nif").Text)
+        Dim rejilla = Control(Of DataGridView)(formulario, "grid_productosproveedor")
         Assert.Equal(1, rejilla.Rows.Count)
         Assert.Equal("Tornillo", rejilla.Rows(0).Cells("nombre").Value)
     End Sub
@@ -66,11 +50,11 @@ Public Class ProveedoresPruebas
     Public Sub J3_NuevoGrabaConElCodigoSiguienteYSinNombreNoGraba()
         Pulsa("cmdnuevo")
         Pulsa("bt_aceptar")
-        Assert.Equal(3L, Valor("SELECT count(*) FROM Proveedores"))
-        C(Of TextBox)("txt_nombre").Text = "Gamma"
-        C(Of TextBox)("txt_cuenta").Text = "ES12"
+        Assert.Equal(3L, Valor(conexion, "SELECT count(*) FROM Proveedores"))
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "Gamma"
+        Control(Of TextBox)(formulario, "txt_cuenta").Text = "ES12"
         Pulsa("bt_aceptar")
-        Assert.Equal("ES12", Valor("SELECT cuenta FROM Proveedores WHERE codigo = 4 AND nombre = 'Gamma' AND borrado = 0"))
+        Assert.Equal("ES12", Valor(conexion, "SELECT cuenta FROM Proveedores WHERE codigo = 4 AND nombre = 'Gamma' AND borrado = 0"))
         Assert.NotNull(Ficha("Gamma"))
     End Sub
 
@@ -78,24 +62,24 @@ Public Class ProveedoresPruebas
     Public Sub J3_ModificarActualizaYEliminarMarcaBorrado()
         formulario.objPanel_proveedor_Click(Nothing, Ficha("Beta"))
         Pulsa("cmdmodificar")
-        C(Of TextBox)("txt_telefono").Text = "933"
+        Control(Of TextBox)(formulario, "txt_telefono").Text = "933"
         Pulsa("bt_aceptar")
-        Assert.Equal("933", Valor("SELECT telefono FROM Proveedores WHERE codigo = 2"))
-        Assert.Equal("Beta", C(Of TextBox)("txt_nombre").Text)
+        Assert.Equal("933", Valor(conexion, "SELECT telefono FROM Proveedores WHERE codigo = 2"))
+        Assert.Equal("Beta", Control(Of TextBox)(formulario, "txt_nombre").Text)
         Pulsa("cmdeliminar")
         Pulsa("bt_aceptar")
-        Assert.True(CBool(Valor("SELECT borrado FROM Proveedores WHERE codigo = 2")))
+        Assert.True(CBool(Valor(conexion, "SELECT borrado FROM Proveedores WHERE codigo = 2")))
         Assert.Null(Ficha("Beta"))
-        Assert.Equal("Acme", C(Of TextBox)("txt_nombre").Text)
+        Assert.Equal("Acme", Control(Of TextBox)(formulario, "txt_nombre").Text)
     End Sub
 
     <Fact>
     Public Sub J4_BuscarFiltraLaListaYCancelarLaDevuelve()
         Pulsa("cmdBuscar")
-        C(Of TextBox)("txt_nombre").Text = "et"
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "et"
         Pulsa("bt_aceptar")
         Assert.Null(Ficha("Acme"))
-        Assert.Equal("B2", C(Of TextBox)("txt_nif").Text)
+        Assert.Equal("B2", Control(Of TextBox)(formulario, "txt_nif").Text)
         Pulsa("cmdBuscar")
         Pulsa("bt_cancelar")
         Assert.NotNull(Ficha("Acme"))
@@ -106,8 +90,8 @@ Public Class ProveedoresPruebas
         Pulsa("cmdnuevo")
         Pulsa("bt_4")
         Pulsa("Button24")
-        Assert.Equal("4v", C(Of TextBox)("txt_nombre").Text)
+        Assert.Equal("4v", Control(Of TextBox)(formulario, "txt_nombre").Text)
         Pulsa("bt_ce")
-        Assert.Equal("", C(Of TextBox)("txt_nombre").Text)
+        Assert.Equal("", Control(Of TextBox)(formulario, "txt_nombre").Text)
     End Sub
 End Class

@@ -13,7 +13,7 @@ Public Class ServiciosPruebas
     Private frm As Servicios.frmPrincipal
 
     Public Sub New()
-        Ejecutar("INSERT INTO seccion_servicios (CODIGO, SECCION) VALUES (1, 'Peluquería'); INSERT INTO seccion_servicios (CODIGO, SECCION) VALUES (2, 'Estética');
+        Ejecutar(conexion, "INSERT INTO seccion_servicios (CODIGO, SECCION) VALUES (1, 'Peluquería'); INSERT INTO seccion_servicios (CODIGO, SECCION) VALUES (2, 'Estética');
             INSERT INTO subseccion_servicios (CODIGO, SUBSECCION, SECCION) VALUES (1, 'Corte', 1); INSERT INTO subseccion_servicios (CODIGO, SUBSECCION, SECCION) VALUES (2, 'Tinte', 1);
             INSERT INTO servicios (idServicio, codigoPersonalizado, descripcion, precio, coste, impuesto, idSeccion, idSubSeccion, activo, backColor) VALUES (1, 'C1', 'Corte caballero', 12, 3, 21, 1, 2, 1, -65536);
             INSERT INTO servicios (idServicio, codigoPersonalizado, descripcion, precio, coste, impuesto, idSeccion, activo) VALUES (2, 'M1', 'Manicura', 15, 4, 21, 2, 1);
@@ -25,26 +25,10 @@ Public Class ServiciosPruebas
         conexion.Close()
     End Sub
 
-    Private Sub Ejecutar(sql As String)
-        Using orden As New OleDbCommand(sql, conexion)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Valor(sql As String) As Object
-        Using orden As New OleDbCommand(sql, conexion)
-            Return orden.ExecuteScalar()
-        End Using
-    End Function
-
     Private Function Abrir() As Servicios.frmPrincipal
         frm = Servicios.frmPrincipal.Instance(bd, ut, False)
         frm.Show()
         Return frm
-    End Function
-
-    Private Function Ctl(Of T As Control)(nombre As String) As T
-        Return CType(frm.Controls.Find(nombre, True)(0), T)
     End Function
 
     Private Sub Llamar(metodo As String, ParamArray argumentos() As Object)
@@ -60,7 +44,7 @@ Public Class ServiciosPruebas
     End Sub
 
     Private Function Descripciones() As String()
-        Return Ctl(Of DataGridView)("gridServicios").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("descripcion").Value)).ToArray()
+        Return Control(Of DataGridView)(frm, "gridServicios").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("descripcion").Value)).ToArray()
     End Function
 
     <Fact>
@@ -97,35 +81,35 @@ Public Class ServiciosPruebas
     Public Sub ListaLosServiciosConSuCodigo()
         Abrir()
         Assert.Equal({"Corte caballero", "Manicura"}, Descripciones())
-        Assert.Equal("C1", CStr(Ctl(Of DataGridView)("gridServicios").Rows(0).Cells("codigo_cli").Value))
+        Assert.Equal("C1", CStr(Control(Of DataGridView)(frm, "gridServicios").Rows(0).Cells("codigo_cli").Value))
     End Sub
 
     <Fact>
     Public Sub CargaSeccionesConTodosDelanteYLasSubseccionesDeCadaSeccion()
         Abrir()
-        Dim busca = Ctl(Of ComboBox)("cbSeccionBusca")
-        Assert.Equal(2, Ctl(Of ComboBox)("cbSeccion").Items.Count)
+        Dim busca = Control(Of ComboBox)(frm, "cbSeccionBusca")
+        Assert.Equal(2, Control(Of ComboBox)(frm, "cbSeccion").Items.Count)
         Assert.Equal(3, busca.Items.Count)
         Assert.Equal(100, CInt(busca.SelectedValue))
         PulsarFila(0)
-        Assert.Equal(2, Ctl(Of ComboBox)("cbSubSeccion").Items.Count)
-        Assert.Equal("Tinte", Ctl(Of ComboBox)("cbSubSeccion").Text)
+        Assert.Equal(2, Control(Of ComboBox)(frm, "cbSubSeccion").Items.Count)
+        Assert.Equal("Tinte", Control(Of ComboBox)(frm, "cbSubSeccion").Text)
         PulsarFila(1)
-        Assert.Equal(0, Ctl(Of ComboBox)("cbSubSeccion").Items.Count)
+        Assert.Equal(0, Control(Of ComboBox)(frm, "cbSubSeccion").Items.Count)
     End Sub
 
     <Fact>
     Public Sub FiltraPorNombreCodigoYSeccion()
         Abrir()
-        Ctl(Of TextBox)("txtBuscaNombre").Text = "mani"
+        Control(Of TextBox)(frm, "txtBuscaNombre").Text = "mani"
         Assert.Equal({"Manicura"}, Descripciones())
-        Ctl(Of TextBox)("txtBuscaNombre").Text = ""
-        Ctl(Of TextBox)("txtBuscaCodigo").Text = "C"
+        Control(Of TextBox)(frm, "txtBuscaNombre").Text = ""
+        Control(Of TextBox)(frm, "txtBuscaCodigo").Text = "C"
         Assert.Equal({"Corte caballero"}, Descripciones())
-        Ctl(Of TextBox)("txtBuscaCodigo").Text = ""
-        Ctl(Of ComboBox)("cbSeccionBusca").SelectedValue = 2L
+        Control(Of TextBox)(frm, "txtBuscaCodigo").Text = ""
+        Control(Of ComboBox)(frm, "cbSeccionBusca").SelectedValue = 2L
         Assert.Equal({"Manicura"}, Descripciones())
-        Ctl(Of ComboBox)("cbSeccionBusca").SelectedValue = 100L
+        Control(Of ComboBox)(frm, "cbSeccionBusca").SelectedValue = 100L
         Assert.Equal(2, Descripciones().Length)
     End Sub
 
@@ -133,13 +117,13 @@ Public Class ServiciosPruebas
     Public Sub MuestraEnElPanelElServicioPulsadoTambienElPrimero()
         Abrir()
         PulsarFila(1)
-        Assert.Equal("Manicura", Ctl(Of TextBox)("txtDescripcion").Text)
+        Assert.Equal("Manicura", Control(Of TextBox)(frm, "txtDescripcion").Text)
         PulsarFila(0)
-        Assert.Equal("Corte caballero", Ctl(Of TextBox)("txtDescripcion").Text)
-        Assert.Equal("C1", Ctl(Of TextBox)("txtCodigo").Text)
-        Assert.Equal(12, CDbl(Ctl(Of TextBox)("txtPrecio").Text))
-        Assert.Equal(1, CInt(Ctl(Of ComboBox)("cbSeccion").SelectedValue))
-        Assert.Equal(-65536, Ctl(Of Button)("picColorTPV").BackColor.ToArgb())
+        Assert.Equal("Corte caballero", Control(Of TextBox)(frm, "txtDescripcion").Text)
+        Assert.Equal("C1", Control(Of TextBox)(frm, "txtCodigo").Text)
+        Assert.Equal(12, CDbl(Control(Of TextBox)(frm, "txtPrecio").Text))
+        Assert.Equal(1, CInt(Control(Of ComboBox)(frm, "cbSeccion").SelectedValue))
+        Assert.Equal(-65536, Control(Of Button)(frm, "picColorTPV").BackColor.ToArgb())
     End Sub
 
     <Fact>
@@ -148,29 +132,29 @@ Public Class ServiciosPruebas
         ' cmdNuevo pasa antes por ComprobarLimiteItems, que descansa en textos de licencia ocultos: la prueba
         ' empieza detrás, en lo que hace después (resetearItem).
         Llamar("resetearItem")
-        Assert.True(Ctl(Of Panel)("frOkCancel").Visible)
-        Ctl(Of TextBox)("txtDescripcion").Text = "Masaje"
-        Ctl(Of TextBox)("txtPrecio").Text = "30"
-        Ctl(Of TextBox)("txtImpuesto").Text = "21"
-        Ctl(Of ComboBox)("cbSeccion").SelectedValue = 2L
+        Assert.True(Control(Of Panel)(frm, "frOkCancel").Visible)
+        Control(Of TextBox)(frm, "txtDescripcion").Text = "Masaje"
+        Control(Of TextBox)(frm, "txtPrecio").Text = "30"
+        Control(Of TextBox)(frm, "txtImpuesto").Text = "21"
+        Control(Of ComboBox)(frm, "cbSeccion").SelectedValue = 2L
         Pulsar(frm, "cmdGuardar_Click")
-        Assert.Equal("Masaje", CStr(Valor("SELECT descripcion FROM servicios WHERE idServicio = 3 AND precio = 30 AND idSeccion = 2")))
+        Assert.Equal("Masaje", CStr(Valor(conexion, "SELECT descripcion FROM servicios WHERE idServicio = 3 AND precio = 30 AND idSeccion = 2")))
         Assert.Contains("Masaje", Descripciones())
-        Assert.False(Ctl(Of Panel)("frOkCancel").Visible)
+        Assert.False(Control(Of Panel)(frm, "frOkCancel").Visible)
     End Sub
 
     <Fact>
     Public Sub UnCambioEnElServicioCargadoSeGrabaSalvoRestriccionDelEmpleado()
         Abrir()
         PulsarFila(0)
-        Ctl(Of TextBox)("txtPrecio").Text = "14"
-        Assert.Equal(14.0, CDbl(Valor("SELECT precio FROM servicios WHERE idServicio = 1")))
+        Control(Of TextBox)(frm, "txtPrecio").Text = "14"
+        Assert.Equal(14.0, CDbl(Valor(conexion, "SELECT precio FROM servicios WHERE idServicio = 1")))
         frm.Close()
-        Ejecutar("INSERT INTO permisos_empleados (codigo_empleado, formulario, permiso) VALUES ('7', 'frmPrincipal', 'Modificar')")
+        Ejecutar(conexion, "INSERT INTO permisos_empleados (codigo_empleado, formulario, permiso) VALUES ('7', 'frmPrincipal', 'Modificar')")
         Abrir()
         PulsarFila(0)
-        Ctl(Of TextBox)("txtPrecio").Text = "16"
-        Assert.Equal(14.0, CDbl(Valor("SELECT precio FROM servicios WHERE idServicio = 1")))
+        Control(Of TextBox)(frm, "txtPrecio").Text = "16"
+        Assert.Equal(14.0, CDbl(Valor(conexion, "SELECT precio FROM servicios WHERE idServicio = 1")))
     End Sub
 
     <Fact>
@@ -178,7 +162,7 @@ Public Class ServiciosPruebas
         Abrir()
         PulsarFila(0)
         Pulsar(frm, "cmdEliminarServicio_Click")
-        Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM servicios WHERE idServicio = 1")))
+        Assert.Equal(0, CInt(Valor(conexion, "SELECT COUNT(*) FROM servicios WHERE idServicio = 1")))
         Assert.Equal({"Manicura"}, Descripciones())
     End Sub
 
@@ -187,7 +171,7 @@ Public Class ServiciosPruebas
         Abrir()
         PulsarFila(0)
         Pulsar(frm, "cmdColor_Click")
-        Assert.IsType(Of DBNull)(Valor("SELECT backColor FROM servicios WHERE idServicio = 1"))
+        Assert.IsType(Of DBNull)(Valor(conexion, "SELECT backColor FROM servicios WHERE idServicio = 1"))
     End Sub
 
     <Fact>
@@ -196,16 +180,16 @@ Public Class ServiciosPruebas
         Dim ventana = Global.Secciones.frmPrincipal.Instance(bd, ut)
         ventana.Controls.OfType(Of TextBox).First().Text = "Masajes"
         Anadir(ventana)
-        Assert.Equal("Masajes", CStr(Valor("SELECT SECCION FROM seccion_servicios WHERE CODIGO = 3")))
+        Assert.Equal("Masajes", CStr(Valor(conexion, "SELECT SECCION FROM seccion_servicios WHERE CODIGO = 3")))
         Using CerrarModales()
             Pulsar(frm, "PictureBox3_Click")
         End Using
-        Assert.Equal(3, Ctl(Of ComboBox)("cbSeccion").Items.Count)
+        Assert.Equal(3, Control(Of ComboBox)(frm, "cbSeccion").Items.Count)
         Dim subventana = Global.SubSecciones.frmPrincipal.Instance(bd, ut)
         subventana.Controls.OfType(Of ComboBox).First().SelectedValue = 2L
         subventana.Controls.OfType(Of TextBox).First().Text = "Uñas"
         Anadir(subventana)
-        Assert.Equal(2, CInt(Valor("SELECT SECCION FROM subseccion_servicios WHERE SUBSECCION = 'Uñas'")))
+        Assert.Equal(2, CInt(Valor(conexion, "SELECT SECCION FROM subseccion_servicios WHERE SUBSECCION = 'Uñas'")))
         Assert.Equal(1, subventana.Controls.OfType(Of DataGridView).First().Rows.Count)
         ventana.Dispose()
         subventana.Dispose()
@@ -214,7 +198,7 @@ Public Class ServiciosPruebas
     <Fact>
     Public Sub LasTeclasDePrecioAdmitenNumerosYLosDecimalesConfigurados()
         Abrir()
-        Dim precio = Ctl(Of TextBox)("txtPrecio")
+        Dim precio = Control(Of TextBox)(frm, "txtPrecio")
         precio.Text = "12"
         precio.SelectionStart = 2
         Dim tecla As New KeyPressEventArgs("a"c)

@@ -5,12 +5,6 @@ Public Class UtilidadesPruebas
     Private ReadOnly conexion As OleDbConnection = NuevaBase()
     Private ReadOnly bd As New Global.Utilidades.ConexionBD(conexion)
 
-    Private Function Valor(sql As String) As Object
-        Using orden As New OleDbCommand(sql, conexion)
-            Return orden.ExecuteScalar()
-        End Using
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
         conexion.Close()
     End Sub
@@ -31,24 +25,24 @@ Public Class UtilidadesPruebas
     Public Sub J2_InsertaActualizaYBorraConLasFormasDeLosLlamadores()
         bd.Insert_BD_Local("generos", "Codigo='1@#Nombre='Poesía d'Annunzio@#datadeleted='0@#", "", False)
         bd.Insert_BD_Local("generos", "Codigo=2, Nombre='Ensayo', datadeleted=False", "T1", False)
-        Assert.Equal("Poesía d'Annunzio", Valor("SELECT Nombre FROM generos WHERE Codigo=1"))
-        Assert.Equal("T1", Valor("SELECT tienda FROM generos WHERE Codigo=2"))
+        Assert.Equal("Poesía d'Annunzio", Valor(conexion, "SELECT Nombre FROM generos WHERE Codigo=1"))
+        Assert.Equal("T1", Valor(conexion, "SELECT tienda FROM generos WHERE Codigo=2"))
 
         Assert.Equal(1, bd.Update_BD_Local("generos", "Nombre='Novela', datadeleted=-1", "", False, "Codigo=2"))
-        Assert.Equal("Novela", Valor("SELECT Nombre FROM generos WHERE Codigo=2"))
-        Assert.NotEqual(0L, Valor("SELECT datadeleted FROM generos WHERE Codigo=2"))
-        Assert.NotNull(Valor("SELECT TIMESTAMP FROM generos WHERE Codigo=2"))
+        Assert.Equal("Novela", Valor(conexion, "SELECT Nombre FROM generos WHERE Codigo=2"))
+        Assert.NotEqual(0L, Valor(conexion, "SELECT datadeleted FROM generos WHERE Codigo=2"))
+        Assert.NotNull(Valor(conexion, "SELECT TIMESTAMP FROM generos WHERE Codigo=2"))
         Assert.Equal(2, bd.Update_BD_Local("generos", "UPDATE generos SET datadeleted=0"))
 
         bd.Delete_BD_Local("generos", "Codigo=1")
         bd.Delete_BD_Local("generos", "", False, "Codigo=2")
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM generos"))
+        Assert.Equal(0L, Valor(conexion, "SELECT COUNT(*) FROM generos"))
     End Sub
 
     <Fact>
     Public Sub J3_GuardaLaIncidencia()
         bd.GenerarIncidencia("generos", "Codigo=1", "", "", "123", 7, "copia")
-        Assert.Equal("copia", Valor("SELECT TEXTO_LIBRE FROM ADN_incidencias_sin_tratar WHERE TIPO_INCIDENCIA='123' AND COD_EMPLEADO=7"))
+        Assert.Equal("copia", Valor(conexion, "SELECT TEXTO_LIBRE FROM ADN_incidencias_sin_tratar WHERE TIPO_INCIDENCIA='123' AND COD_EMPLEADO=7"))
     End Sub
 
     Private Shared Function Formulario(ParamArray controles As Control()) As Form
@@ -61,7 +55,7 @@ Public Class UtilidadesPruebas
 
     <Fact>
     Public Sub J4_ColoreaElFormularioYAnotaSusTextos()
-        Valor("INSERT INTO Tconfig (id_config, Color_Padre, Color_Hijo, Color_Textbox, Color_Letra, Color_FondoBoton, Color_Letra_Boton) VALUES (1, '10_20_30', '40_50_60', '70_80_90', '1_2_3', '4_5_6', '7_8_9')")
+        Valor(conexion, "INSERT INTO Tconfig (id_config, Color_Padre, Color_Hijo, Color_Textbox, Color_Letra, Color_FondoBoton, Color_Letra_Boton) VALUES (1, '10_20_30', '40_50_60', '70_80_90', '1_2_3', '4_5_6', '7_8_9')")
         Dim texto As New TextBox With {.Name = "txtNombre"}
         Dim boton As New Button With {.Name = "cmdAceptar", .Text = "Aceptar"}
         Dim f = Formulario(texto, boton)
@@ -72,13 +66,13 @@ Public Class UtilidadesPruebas
         Assert.Equal(Color.FromArgb(4, 5, 6), boton.BackColor)
         Assert.Equal(Color.FromArgb(7, 8, 9), boton.ForeColor)
         Assert.Equal(Color.FromArgb(1, 2, 3), colores.Obtenercolorletra)
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM TMCarpetas WHERE NombreCarpeta='Aceptar'"))
-        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM TEstadoMCarpetas WHERE idform='frmPrueba'"))
+        Assert.Equal(1L, Valor(conexion, "SELECT COUNT(*) FROM TMCarpetas WHERE NombreCarpeta='Aceptar'"))
+        Assert.Equal(1L, Valor(conexion, "SELECT COUNT(*) FROM TEstadoMCarpetas WHERE idform='frmPrueba'"))
     End Sub
 
     <Fact>
     Public Sub J4_ElBotonNoEditableQuedaDesactivado()
-        Valor("INSERT INTO TConfig_colores (Formulario, Componente, Programa) VALUES ('frmPrueba', 'frmPrueba', 'C1')")
+        Valor(conexion, "INSERT INTO TConfig_colores (Formulario, Componente, Programa) VALUES ('frmPrueba', 'frmPrueba', 'C1')")
         Dim boton As New Button With {.Name = "frmPrueba"}
         Dim colores As New Global.Utilidades.Colorear(conexion, "C", "1", "frmPrueba")
         colores.ColorearFormulario(Formulario(boton))
@@ -88,7 +82,7 @@ Public Class UtilidadesPruebas
 
     <Fact>
     Public Sub J5_RedimensionaYRecuerdaElTamaño()
-        Valor("INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 800, 600)")
+        Valor(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 800, 600)")
         Dim texto As New TextBox With {.Left = 100, .Width = 200}
         Dim f = Formulario(texto)
         Dim tamaño As New Global.Utilidades.Redimensionar(conexion, "C", "1")
@@ -104,7 +98,7 @@ Public Class UtilidadesPruebas
 
     <Fact>
     Public Sub J6_TraduceElFormularioDesdeIdiomas()
-        Valor("INSERT INTO Idiomas (Español, Valor) VALUES ('Aceptar', 'Accept'), ('Nombre', 'Name')")
+        Valor(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('Aceptar', 'Accept'), ('Nombre', 'Name')")
         Dim boton As New Button With {.Name = "cmdAceptar", .Text = "Aceptar"}
         Dim fijo As New Label With {.Name = "Label8", .Text = "Nombre"}
         Dim otro As New Label With {.Name = "lblOtro", .Text = "Sin traducción"}

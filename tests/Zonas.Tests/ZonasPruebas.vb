@@ -8,23 +8,10 @@ Public Class ZonasPruebas
     Private ReadOnly conexion As OleDbConnection = NuevaBase()
     Private formulario As frmPrincipal
 
-    ' Colorear (012) lee y graba [arch_empresa].TEstadoMCarpetas, otra base que ni el esquema ni el sustituto dan aún.
     Public Sub New()
-        Ejecutar("ATTACH DATABASE '" & IO.Path.Combine(Carpeta(), "arch_empresa.db") & "' AS arch_empresa")
-        Ejecutar("CREATE TABLE IF NOT EXISTS arch_empresa.TEstadoMCarpetas (idform TEXT)")
-        Ejecutar("INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 600, 400)")
-        Ejecutar("INSERT INTO Idiomas (Español, Valor) VALUES ('Nombre', 'Name')")
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 600, 400)")
+        Ejecutar(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('Nombre', 'Name')")
     End Sub
-
-    Private Sub Ejecutar(sql As String)
-        Using orden As New OleDbCommand(sql, conexion)
-            orden.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function C(Of T As Control)(nombre As String) As T
-        Return CType(formulario.Controls.Find(nombre, True)(0), T)
-    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If formulario IsNot Nothing Then Pulsar(formulario, "ExitForm")
@@ -33,19 +20,19 @@ Public Class ZonasPruebas
 
     <Fact>
     Public Sub J7_DesdeMantenimientoTomaTamañoColoresEIdiomaDelEquipo()
-        Ejecutar("INSERT INTO Tconfig (id_config, Color_Resalto, Color_FondoBoton) VALUES (1, '10_20_30', '40_50_60')")
+        Ejecutar(conexion, "INSERT INTO Tconfig (id_config, Color_Resalto, Color_FondoBoton) VALUES (1, '10_20_30', '40_50_60')")
         Dim bd As New Utilidades.ConexionBD.ConexionBD(conexion)
         formulario = frmPrincipal.Instance(bd, New Utilidades.Utilidades1(bd, "C", "1", "", ""))
         Assert.Equal(New Size(600, 400), formulario.Size)
         Assert.Equal(Color.FromArgb(10, 20, 30), formulario.color_resalto)
         Assert.Equal(Color.FromArgb(40, 50, 60), formulario.color_boton)
-        Assert.Equal("Name", C(Of Label)("lb_nombre").Text)
+        Assert.Equal("Name", Control(Of Label)(formulario, "lb_nombre").Text)
     End Sub
 
     <Fact>
     Public Sub J7_EnCastellanoNoTraduce()
         formulario = frmPrincipal.Instance(conexion, "C", "1", "CAS")
-        Assert.Equal("Nombre", C(Of Label)("lb_nombre").Text)
+        Assert.Equal("Nombre", Control(Of Label)(formulario, "lb_nombre").Text)
     End Sub
 
 End Class
