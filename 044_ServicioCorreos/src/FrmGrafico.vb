@@ -101,7 +101,7 @@ Public Class FrmGrafico
                 ' Single quotes in selec are doubled so they stay inside the SQL string literal.
                 ' fecha.Month is an integer, so month 3 appears in the pattern as "3", not "03".
                 strSQL = "select count(violacion) cuenta from consultas " &
-                         "where violacion='" & Replace(selec, "'", "''") & "'and fecha like'%" & fecha.Year & "-" & fecha.Month
+                         "where violacion='" & Replace(selec, "'", "''") & "'and fecha like'%" & fecha.Year & "-" & fecha.Month & "'"
                 ' Counters are reset for each month so every row holds only that month's values.
                 _defecto = 0
                 _pendiente = 0

@@ -164,6 +164,7 @@ Partial Public Class frmPlantillas
 
                     EditorTituloP1.BodyHtml = code_cabeceraP1
                     editorCuerpoP1.BodyHtml = code_cuerpoP1
+                    EditorPieP1.BodyHtml = code_pieP1
                 ElseIf r("PLANTILLA_DE") = 2 Then
                     rbPlantilla2.Checked = 1
                     btnPlantilla1.BackColor = colores.ObtenercolorFondoBoton
@@ -401,8 +402,8 @@ Partial Public Class frmPlantillas
         End Using
 
         ' With a file path, Process.Start opens the file in the program associated with .html. The
-        ' Using block has already closed the file by this point.
-        Process.Start(path)
+        ' Using block has already closed the file by this point. Mono no abre un documento así: fuera de Windows, xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & path.Replace("\", "/") & """") Else Process.Start(path)
 
         Exit Sub
 
