@@ -10,14 +10,6 @@ Partial Public Class frm_Principal
         PrimeraCargaForm = True
     End Sub
 
-    Private Sub CamposCR_TextChanged(sender As Object, e As EventArgs) Handles cmbCodImpCR.TextChanged, cmbCodTarifaImpuesto.TextChanged, cmbTipoProdCR.TextChanged, txtCodCabys.TextChanged
-        If PrimeraCargaForm Then
-            If modEditNuevo Then
-                ModoCambios()
-            End If
-        End If
-    End Sub
-
     ''' <summary>La unidad de medida muestra el precio por medida salvo para "Unidad", como en MostrarProducto.</summary>
     Private Sub cmbUnidad_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbUnidad.SelectedIndexChanged
         frPrecioXMedida.Visible = cmbUnidad.Text.ToLower <> "unidad"

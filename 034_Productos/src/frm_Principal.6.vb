@@ -29,7 +29,7 @@ Partial Public Class frm_Principal
     ' ==================================================================================================
     ' Evento que salta cuando cambia la seccion o proveedor ya que estos comboboxs ahora estan enlazados
     ' ==================================================================================================
-    Private Sub cbSeccion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSeccion.SelectedIndexChanged
+    Private Sub cbSeccion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSeccion.SelectedIndexChanged, cmbCodImpCR.TextChanged, cmbCodTarifaImpuesto.TextChanged, cmbTipoProdCR.TextChanged, txtCodCabys.TextChanged
         ' Changes are only flagged once the form has finished its first load and is in edit/new
         ' mode. Filling the controls while loading therefore never counts as an edit.
         If PrimeraCargaForm Then
