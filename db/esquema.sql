@@ -89,3 +89,5 @@ CREATE TABLE IF NOT EXISTS CodigoBarrasArtProd (CBArtProd TEXT, codArticulo TEXT
 CREATE TABLE IF NOT EXISTS configurador (ctl2 INTEGER);
 CREATE TABLE IF NOT EXISTS productos_plus (Codigo INTEGER, TipoProdCR TEXT, CodImpCR TEXT, CodigoCABYS TEXT, CodTarifaImpuesto TEXT);
 CREATE TABLE IF NOT EXISTS MovimientosStock (Codigo INTEGER, Nombre TEXT, Cantidad REAL, PrecioCoste REAL, Fecha DATETIME, Cod_empleado INTEGER, CI REAL, Stock_disponible REAL, TIMESTAMP DATETIME);
+-- 027_Panel1: Base de datos provincias (la lee y graba DocumentNumbering.GenerateNumber al formar el número de instalación)
+CREATE TABLE IF NOT EXISTS [Base de datos provincias] (Codigo TEXT, [Columna 11] DATETIME);
