@@ -46,7 +46,7 @@ Module Inicio
             Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
             Case "Panel1" : ventana = New Panel1.frm_Principal(conexion, disco, procesador, tamaño, idioma)
-            Case "Registro" : ventana = New Panel1.frm_Registro(conexion, disco, procesador, valorAzure, tamaño, idioma)
+            Case "Panel1Registro" : ventana = New Panel1.frm_Registro(conexion, disco, procesador, valorAzure, tamaño, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case Else
