@@ -10,8 +10,8 @@ Public Class FormularioMenu
     Protected Conex As UtilidadesNet.ConexionNet
     Protected ancho As Double, alto As Double
     Protected disco_num As String, procesador As String
-    Private ReadOnly campos As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .AutoScroll = True}
-    Private ReadOnly botones As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
+    Private ReadOnly campos As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .AutoScroll = True, .Tag = "UserControl"}
+    Private ReadOnly botones As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Tag = "UserControl"}
 
     Protected Sub New(conexion As OleDbConnection, ancho As Double, alto As Double, disco As String, proc As String)
         Cn = conexion
@@ -36,7 +36,7 @@ Public Class FormularioMenu
     End Sub
 
     Protected Function Campo(Of T As Control)(titulo As String, control As T) As T
-        campos.Controls.Add(New Label With {.Text = titulo, .AutoSize = True, .Anchor = AnchorStyles.Left})
+        campos.Controls.Add(New Label With {.Text = titulo, .AutoSize = True, .Anchor = AnchorStyles.Left Or AnchorStyles.Top})
         control.Dock = DockStyle.Fill
         campos.Controls.Add(control)
         Return control

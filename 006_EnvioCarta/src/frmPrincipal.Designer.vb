@@ -555,7 +555,7 @@ Partial Class frmPrincipal
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(88, 18)
         Me.Label9.TabIndex = 238
-        Me.Label9.Text = "Disponibles:"
+        Me.Label9.Text = "Enviados"
         Me.Label9.Visible = False
         '
         'lblEnviados
@@ -577,7 +577,7 @@ Partial Class frmPrincipal
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(60, 18)
         Me.Label7.TabIndex = 236
-        Me.Label7.Text = "Enviados"
+        Me.Label7.Text = "Disponibles:"
         Me.Label7.Visible = False
         '
         'lblDisponibles

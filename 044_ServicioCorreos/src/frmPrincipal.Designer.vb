@@ -124,9 +124,9 @@ Partial Class frmPrincipal
         Me.lblCumples.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblCumples.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCumples.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblCumples.Location = New System.Drawing.Point(808, 95)
+        Me.lblCumples.Location = New System.Drawing.Point(808, 88)
         Me.lblCumples.Name = "lblCumples"
-        Me.lblCumples.Size = New System.Drawing.Size(241, 41)
+        Me.lblCumples.Size = New System.Drawing.Size(241, 37)
         Me.lblCumples.TabIndex = 244
         Me.lblCumples.Text = "Felicitaciones Cumples"
         Me.lblCumples.UseVisualStyleBackColor = False
@@ -138,9 +138,9 @@ Partial Class frmPrincipal
         Me.cmdCumples.Font = New System.Drawing.Font("Verdana", 8.784!)
         Me.cmdCumples.Image = CType(resources.GetObject("cmdCumples.Image"), System.Drawing.Image)
         Me.cmdCumples.ImeMode = System.Windows.Forms.ImeMode.[On]
-        Me.cmdCumples.Location = New System.Drawing.Point(541, 15)
+        Me.cmdCumples.Location = New System.Drawing.Point(760, 88)
         Me.cmdCumples.Name = "cmdCumples"
-        Me.cmdCumples.Size = New System.Drawing.Size(170, 69)
+        Me.cmdCumples.Size = New System.Drawing.Size(44, 37)
         Me.cmdCumples.TabIndex = 243
         Me.cmdCumples.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdCumples.UseVisualStyleBackColor = False
@@ -397,9 +397,9 @@ Partial Class frmPrincipal
         Me.btnConf.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnConf.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnConf.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.btnConf.Location = New System.Drawing.Point(804, 298)
+        Me.btnConf.Location = New System.Drawing.Point(808, 288)
         Me.btnConf.Name = "btnConf"
-        Me.btnConf.Size = New System.Drawing.Size(258, 69)
+        Me.btnConf.Size = New System.Drawing.Size(241, 34)
         Me.btnConf.TabIndex = 1
         Me.btnConf.Text = "Configuración"
         Me.btnConf.UseVisualStyleBackColor = False
@@ -410,9 +410,9 @@ Partial Class frmPrincipal
         Me.lblConf.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblConf.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.lblConf.Image = CType(resources.GetObject("lblConf.Image"), System.Drawing.Image)
-        Me.lblConf.Location = New System.Drawing.Point(809, 367)
+        Me.lblConf.Location = New System.Drawing.Point(808, 322)
         Me.lblConf.Name = "lblConf"
-        Me.lblConf.Size = New System.Drawing.Size(253, 3)
+        Me.lblConf.Size = New System.Drawing.Size(241, 3)
         Me.lblConf.TabIndex = 238
         Me.lblConf.UseVisualStyleBackColor = False
         '
@@ -422,9 +422,9 @@ Partial Class frmPrincipal
         Me.lblComprar.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblComprar.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblComprar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblComprar.Location = New System.Drawing.Point(808, 214)
+        Me.lblComprar.Location = New System.Drawing.Point(808, 208)
         Me.lblComprar.Name = "lblComprar"
-        Me.lblComprar.Size = New System.Drawing.Size(241, 41)
+        Me.lblComprar.Size = New System.Drawing.Size(241, 37)
         Me.lblComprar.TabIndex = 226
         Me.lblComprar.Text = "Comprar Envios"
         Me.lblComprar.UseVisualStyleBackColor = False
@@ -435,9 +435,9 @@ Partial Class frmPrincipal
         Me.lblEnvioPromocion.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblEnvioPromocion.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEnvioPromocion.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblEnvioPromocion.Location = New System.Drawing.Point(808, 175)
+        Me.lblEnvioPromocion.Location = New System.Drawing.Point(808, 168)
         Me.lblEnvioPromocion.Name = "lblEnvioPromocion"
-        Me.lblEnvioPromocion.Size = New System.Drawing.Size(241, 41)
+        Me.lblEnvioPromocion.Size = New System.Drawing.Size(241, 37)
         Me.lblEnvioPromocion.TabIndex = 224
         Me.lblEnvioPromocion.Text = "Envios Promoción"
         Me.lblEnvioPromocion.UseVisualStyleBackColor = False
@@ -448,9 +448,9 @@ Partial Class frmPrincipal
         Me.lblPlantillaReservas.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblPlantillaReservas.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPlantillaReservas.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblPlantillaReservas.Location = New System.Drawing.Point(808, 486)
+        Me.lblPlantillaReservas.Location = New System.Drawing.Point(808, 448)
         Me.lblPlantillaReservas.Name = "lblPlantillaReservas"
-        Me.lblPlantillaReservas.Size = New System.Drawing.Size(241, 41)
+        Me.lblPlantillaReservas.Size = New System.Drawing.Size(241, 37)
         Me.lblPlantillaReservas.TabIndex = 234
         Me.lblPlantillaReservas.Text = "Plantilla Reservas"
         Me.lblPlantillaReservas.UseVisualStyleBackColor = False
@@ -462,9 +462,9 @@ Partial Class frmPrincipal
         Me.lblPlantilas.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblPlantilas.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblPlantilas.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblPlantilas.Location = New System.Drawing.Point(808, 407)
+        Me.lblPlantilas.Location = New System.Drawing.Point(808, 368)
         Me.lblPlantilas.Name = "lblPlantilas"
-        Me.lblPlantilas.Size = New System.Drawing.Size(241, 41)
+        Me.lblPlantilas.Size = New System.Drawing.Size(241, 37)
         Me.lblPlantilas.TabIndex = 232
         Me.lblPlantilas.Text = "Plantillas"
         Me.lblPlantilas.UseVisualStyleBackColor = False
@@ -475,9 +475,9 @@ Partial Class frmPrincipal
         Me.lblGrafico.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblGrafico.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblGrafico.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblGrafico.Location = New System.Drawing.Point(808, 525)
+        Me.lblGrafico.Location = New System.Drawing.Point(808, 488)
         Me.lblGrafico.Name = "lblGrafico"
-        Me.lblGrafico.Size = New System.Drawing.Size(241, 41)
+        Me.lblGrafico.Size = New System.Drawing.Size(241, 37)
         Me.lblGrafico.TabIndex = 228
         Me.lblGrafico.Text = "Gráfico"
         Me.lblGrafico.UseVisualStyleBackColor = False
@@ -488,9 +488,9 @@ Partial Class frmPrincipal
         Me.lblCorreosEnviados.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblCorreosEnviados.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCorreosEnviados.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblCorreosEnviados.Location = New System.Drawing.Point(807, 565)
+        Me.lblCorreosEnviados.Location = New System.Drawing.Point(808, 528)
         Me.lblCorreosEnviados.Name = "lblCorreosEnviados"
-        Me.lblCorreosEnviados.Size = New System.Drawing.Size(241, 41)
+        Me.lblCorreosEnviados.Size = New System.Drawing.Size(241, 37)
         Me.lblCorreosEnviados.TabIndex = 230
         Me.lblCorreosEnviados.Text = "Correos Enviados"
         Me.lblCorreosEnviados.UseVisualStyleBackColor = False
@@ -501,9 +501,9 @@ Partial Class frmPrincipal
         Me.lblEnvioPuntual.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblEnvioPuntual.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEnvioPuntual.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblEnvioPuntual.Location = New System.Drawing.Point(808, 446)
+        Me.lblEnvioPuntual.Location = New System.Drawing.Point(808, 408)
         Me.lblEnvioPuntual.Name = "lblEnvioPuntual"
-        Me.lblEnvioPuntual.Size = New System.Drawing.Size(241, 41)
+        Me.lblEnvioPuntual.Size = New System.Drawing.Size(241, 37)
         Me.lblEnvioPuntual.TabIndex = 229
         Me.lblEnvioPuntual.Text = "Envio Puntual"
         Me.lblEnvioPuntual.UseVisualStyleBackColor = False
@@ -514,9 +514,9 @@ Partial Class frmPrincipal
         Me.lblAlta.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblAlta.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblAlta.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblAlta.Location = New System.Drawing.Point(808, 135)
+        Me.lblAlta.Location = New System.Drawing.Point(808, 128)
         Me.lblAlta.Name = "lblAlta"
-        Me.lblAlta.Size = New System.Drawing.Size(241, 41)
+        Me.lblAlta.Size = New System.Drawing.Size(241, 37)
         Me.lblAlta.TabIndex = 236
         Me.lblAlta.Text = "Alta"
         Me.lblAlta.UseVisualStyleBackColor = False
@@ -527,9 +527,9 @@ Partial Class frmPrincipal
         Me.btnComprar.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnComprar.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnComprar.Image = CType(resources.GetObject("btnComprar.Image"), System.Drawing.Image)
-        Me.btnComprar.Location = New System.Drawing.Point(541, 287)
+        Me.btnComprar.Location = New System.Drawing.Point(760, 208)
         Me.btnComprar.Name = "btnComprar"
-        Me.btnComprar.Size = New System.Drawing.Size(256, 25)
+        Me.btnComprar.Size = New System.Drawing.Size(44, 37)
         Me.btnComprar.TabIndex = 225
         Me.btnComprar.UseVisualStyleBackColor = False
         '
@@ -539,9 +539,9 @@ Partial Class frmPrincipal
         Me.lblEstadisticas.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblEstadisticas.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEstadisticas.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.lblEstadisticas.Location = New System.Drawing.Point(804, 343)
+        Me.lblEstadisticas.Location = New System.Drawing.Point(808, 328)
         Me.lblEstadisticas.Name = "lblEstadisticas"
-        Me.lblEstadisticas.Size = New System.Drawing.Size(258, 69)
+        Me.lblEstadisticas.Size = New System.Drawing.Size(241, 37)
         Me.lblEstadisticas.TabIndex = 231
         Me.lblEstadisticas.Text = "Estadisticas y Balances"
         Me.lblEstadisticas.UseVisualStyleBackColor = False
@@ -553,9 +553,9 @@ Partial Class frmPrincipal
         Me.btnEstadisticas.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnEstadisticas.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnEstadisticas.Image = CType(resources.GetObject("btnEstadisticas.Image"), System.Drawing.Image)
-        Me.btnEstadisticas.Location = New System.Drawing.Point(541, 311)
+        Me.btnEstadisticas.Location = New System.Drawing.Point(760, 328)
         Me.btnEstadisticas.Name = "btnEstadisticas"
-        Me.btnEstadisticas.Size = New System.Drawing.Size(256, 35)
+        Me.btnEstadisticas.Size = New System.Drawing.Size(44, 37)
         Me.btnEstadisticas.TabIndex = 233
         Me.btnEstadisticas.UseVisualStyleBackColor = False
         Me.btnEstadisticas.Visible = False
@@ -567,9 +567,9 @@ Partial Class frmPrincipal
         Me.btnGrafico.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnGrafico.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnGrafico.Image = CType(resources.GetObject("btnGrafico.Image"), System.Drawing.Image)
-        Me.btnGrafico.Location = New System.Drawing.Point(541, 514)
+        Me.btnGrafico.Location = New System.Drawing.Point(760, 488)
         Me.btnGrafico.Name = "btnGrafico"
-        Me.btnGrafico.Size = New System.Drawing.Size(256, 25)
+        Me.btnGrafico.Size = New System.Drawing.Size(44, 37)
         Me.btnGrafico.TabIndex = 227
         Me.btnGrafico.UseVisualStyleBackColor = False
         '
@@ -580,9 +580,9 @@ Partial Class frmPrincipal
         Me.btnCorreosEnviados.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnCorreosEnviados.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnCorreosEnviados.Image = CType(resources.GetObject("btnCorreosEnviados.Image"), System.Drawing.Image)
-        Me.btnCorreosEnviados.Location = New System.Drawing.Point(541, 552)
+        Me.btnCorreosEnviados.Location = New System.Drawing.Point(760, 528)
         Me.btnCorreosEnviados.Name = "btnCorreosEnviados"
-        Me.btnCorreosEnviados.Size = New System.Drawing.Size(256, 25)
+        Me.btnCorreosEnviados.Size = New System.Drawing.Size(44, 37)
         Me.btnCorreosEnviados.TabIndex = 235
         Me.btnCorreosEnviados.UseVisualStyleBackColor = False
         '
@@ -592,9 +592,9 @@ Partial Class frmPrincipal
         Me.btnEnvioPromocion.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnEnvioPromocion.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnEnvioPromocion.Image = CType(resources.GetObject("btnEnvioPromocion.Image"), System.Drawing.Image)
-        Me.btnEnvioPromocion.Location = New System.Drawing.Point(541, 198)
+        Me.btnEnvioPromocion.Location = New System.Drawing.Point(760, 168)
         Me.btnEnvioPromocion.Name = "btnEnvioPromocion"
-        Me.btnEnvioPromocion.Size = New System.Drawing.Size(256, 25)
+        Me.btnEnvioPromocion.Size = New System.Drawing.Size(44, 37)
         Me.btnEnvioPromocion.TabIndex = 223
         Me.btnEnvioPromocion.UseVisualStyleBackColor = False
         '
@@ -604,9 +604,9 @@ Partial Class frmPrincipal
         Me.btnPlantillaReservas.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnPlantillaReservas.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnPlantillaReservas.Image = CType(resources.GetObject("btnPlantillaReservas.Image"), System.Drawing.Image)
-        Me.btnPlantillaReservas.Location = New System.Drawing.Point(541, 472)
+        Me.btnPlantillaReservas.Location = New System.Drawing.Point(760, 448)
         Me.btnPlantillaReservas.Name = "btnPlantillaReservas"
-        Me.btnPlantillaReservas.Size = New System.Drawing.Size(256, 25)
+        Me.btnPlantillaReservas.Size = New System.Drawing.Size(44, 37)
         Me.btnPlantillaReservas.TabIndex = 237
         Me.btnPlantillaReservas.UseVisualStyleBackColor = False
         Me.btnPlantillaReservas.Visible = False
@@ -617,9 +617,9 @@ Partial Class frmPrincipal
         Me.btnEnvioPuntual.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnEnvioPuntual.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnEnvioPuntual.Image = CType(resources.GetObject("btnEnvioPuntual.Image"), System.Drawing.Image)
-        Me.btnEnvioPuntual.Location = New System.Drawing.Point(541, 432)
+        Me.btnEnvioPuntual.Location = New System.Drawing.Point(760, 408)
         Me.btnEnvioPuntual.Name = "btnEnvioPuntual"
-        Me.btnEnvioPuntual.Size = New System.Drawing.Size(256, 25)
+        Me.btnEnvioPuntual.Size = New System.Drawing.Size(44, 37)
         Me.btnEnvioPuntual.TabIndex = 230
         Me.btnEnvioPuntual.UseVisualStyleBackColor = False
         '
@@ -629,9 +629,9 @@ Partial Class frmPrincipal
         Me.btnPlantillas.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnPlantillas.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnPlantillas.Image = CType(resources.GetObject("btnPlantillas.Image"), System.Drawing.Image)
-        Me.btnPlantillas.Location = New System.Drawing.Point(541, 393)
+        Me.btnPlantillas.Location = New System.Drawing.Point(760, 368)
         Me.btnPlantillas.Name = "btnPlantillas"
-        Me.btnPlantillas.Size = New System.Drawing.Size(256, 25)
+        Me.btnPlantillas.Size = New System.Drawing.Size(44, 37)
         Me.btnPlantillas.TabIndex = 234
         Me.btnPlantillas.UseVisualStyleBackColor = False
         '
@@ -642,9 +642,9 @@ Partial Class frmPrincipal
         Me.bt_Alta.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.bt_Alta.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.bt_Alta.Image = CType(resources.GetObject("bt_Alta.Image"), System.Drawing.Image)
-        Me.bt_Alta.Location = New System.Drawing.Point(541, 120)
+        Me.bt_Alta.Location = New System.Drawing.Point(760, 128)
         Me.bt_Alta.Name = "bt_Alta"
-        Me.bt_Alta.Size = New System.Drawing.Size(256, 25)
+        Me.bt_Alta.Size = New System.Drawing.Size(44, 37)
         Me.bt_Alta.TabIndex = 237
         Me.bt_Alta.UseVisualStyleBackColor = False
         '
@@ -751,7 +751,7 @@ Partial Class frmPrincipal
         '
         Me.Label9.AutoSize = True
         Me.Label9.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label9.Location = New System.Drawing.Point(936, 35)
+        Me.Label9.Location = New System.Drawing.Point(860, 35)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(67, 15)
         Me.Label9.TabIndex = 12
@@ -761,9 +761,9 @@ Partial Class frmPrincipal
         'lblEnviados
         '
         Me.lblEnviados.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblEnviados.Location = New System.Drawing.Point(1009, 35)
+        Me.lblEnviados.Location = New System.Drawing.Point(960, 35)
         Me.lblEnviados.Name = "lblEnviados"
-        Me.lblEnviados.Size = New System.Drawing.Size(69, 15)
+        Me.lblEnviados.Size = New System.Drawing.Size(100, 15)
         Me.lblEnviados.TabIndex = 13
         Me.lblEnviados.Text = "Label6"
         Me.lblEnviados.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -773,7 +773,7 @@ Partial Class frmPrincipal
         '
         Me.Label7.AutoSize = True
         Me.Label7.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.Location = New System.Drawing.Point(936, 13)
+        Me.Label7.Location = New System.Drawing.Point(860, 13)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(86, 15)
         Me.Label7.TabIndex = 10
@@ -783,9 +783,9 @@ Partial Class frmPrincipal
         'lblDisponibles
         '
         Me.lblDisponibles.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDisponibles.Location = New System.Drawing.Point(1007, 13)
+        Me.lblDisponibles.Location = New System.Drawing.Point(960, 13)
         Me.lblDisponibles.Name = "lblDisponibles"
-        Me.lblDisponibles.Size = New System.Drawing.Size(71, 15)
+        Me.lblDisponibles.Size = New System.Drawing.Size(100, 15)
         Me.lblDisponibles.TabIndex = 11
         Me.lblDisponibles.Text = "Label6"
         Me.lblDisponibles.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -795,7 +795,7 @@ Partial Class frmPrincipal
         '
         Me.Label5.AutoSize = True
         Me.Label5.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.Location = New System.Drawing.Point(936, 57)
+        Me.Label5.Location = New System.Drawing.Point(860, 57)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(29, 15)
         Me.Label5.TabIndex = 8
@@ -805,9 +805,9 @@ Partial Class frmPrincipal
         'lblID
         '
         Me.lblID.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblID.Location = New System.Drawing.Point(972, 57)
+        Me.lblID.Location = New System.Drawing.Point(960, 57)
         Me.lblID.Name = "lblID"
-        Me.lblID.Size = New System.Drawing.Size(104, 15)
+        Me.lblID.Size = New System.Drawing.Size(100, 15)
         Me.lblID.TabIndex = 9
         Me.lblID.Text = "Label6"
         Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -861,9 +861,9 @@ Partial Class frmPrincipal
         Me.lblActualizar.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.lblActualizar.Font = New System.Drawing.Font("Verdana", 8.784!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblActualizar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.lblActualizar.Location = New System.Drawing.Point(808, 254)
+        Me.lblActualizar.Location = New System.Drawing.Point(808, 248)
         Me.lblActualizar.Name = "lblActualizar"
-        Me.lblActualizar.Size = New System.Drawing.Size(241, 41)
+        Me.lblActualizar.Size = New System.Drawing.Size(241, 37)
         Me.lblActualizar.TabIndex = 229
         Me.lblActualizar.Text = "Actualizar"
         Me.lblActualizar.UseVisualStyleBackColor = False
@@ -875,9 +875,9 @@ Partial Class frmPrincipal
         Me.btnActualizar.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnActualizar.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.btnActualizar.Image = CType(resources.GetObject("btnActualizar.Image"), System.Drawing.Image)
-        Me.btnActualizar.Location = New System.Drawing.Point(541, 233)
+        Me.btnActualizar.Location = New System.Drawing.Point(760, 248)
         Me.btnActualizar.Name = "btnActualizar"
-        Me.btnActualizar.Size = New System.Drawing.Size(256, 25)
+        Me.btnActualizar.Size = New System.Drawing.Size(44, 37)
         Me.btnActualizar.TabIndex = 228
         Me.btnActualizar.UseVisualStyleBackColor = False
         '

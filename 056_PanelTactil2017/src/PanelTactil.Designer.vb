@@ -41,10 +41,7 @@ Partial Class PanelTactil
         '
         'panelBotonesTactil
         '
-        Me.panelBotonesTactil.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
-                Or System.Windows.Forms.AnchorStyles.Left) _
-                Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.panelBotonesTactil.AutoScroll = True
+        Me.panelBotonesTactil.Dock = System.Windows.Forms.DockStyle.Fill
         Me.panelBotonesTactil.ColumnCount = 4
         Me.panelBotonesTactil.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 40!))
         Me.panelBotonesTactil.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50!))

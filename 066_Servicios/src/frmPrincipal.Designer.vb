@@ -381,7 +381,7 @@ Partial Class frmPrincipal
         Me.txtCoste.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCoste.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.txtCoste.ForeColor = System.Drawing.Color.Black
-        Me.txtCoste.Location = New System.Drawing.Point(94, 119)
+        Me.txtCoste.Location = New System.Drawing.Point(10, 74)
         Me.txtCoste.Name = "txtCoste"
         Me.txtCoste.Size = New System.Drawing.Size(99, 21)
         Me.txtCoste.TabIndex = 175
@@ -390,9 +390,9 @@ Partial Class frmPrincipal
         '
         Me.Label3.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(94, 103)
+        Me.Label3.Location = New System.Drawing.Point(10, 58)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(99, 17)
+        Me.Label3.Size = New System.Drawing.Size(99, 15)
         Me.Label3.TabIndex = 176
         Me.Label3.Text = "Coste"
         '
@@ -405,7 +405,7 @@ Partial Class frmPrincipal
         Me.Panel6.Controls.Add(Me.Label28)
         Me.Panel6.Controls.Add(Me.Label27)
         Me.Panel6.Controls.Add(Me.picColorTPV)
-        Me.Panel6.Location = New System.Drawing.Point(193, 122)
+        Me.Panel6.Location = New System.Drawing.Point(10, 108)
         Me.Panel6.Name = "Panel6"
         Me.Panel6.Size = New System.Drawing.Size(383, 73)
         Me.Panel6.TabIndex = 228
@@ -489,7 +489,7 @@ Partial Class frmPrincipal
         'PictureBox5
         '
         Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
-        Me.PictureBox5.Location = New System.Drawing.Point(324, 97)
+        Me.PictureBox5.Location = New System.Drawing.Point(891, 75)
         Me.PictureBox5.Name = "PictureBox5"
         Me.PictureBox5.Size = New System.Drawing.Size(23, 22)
         Me.PictureBox5.TabIndex = 227
@@ -500,7 +500,7 @@ Partial Class frmPrincipal
         Me.cbSubSeccion.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cbSubSeccion.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.cbSubSeccion.FormattingEnabled = True
-        Me.cbSubSeccion.Location = New System.Drawing.Point(343, 95)
+        Me.cbSubSeccion.Location = New System.Drawing.Point(670, 74)
         Me.cbSubSeccion.Name = "cbSubSeccion"
         Me.cbSubSeccion.Size = New System.Drawing.Size(219, 24)
         Me.cbSubSeccion.TabIndex = 179
@@ -509,16 +509,16 @@ Partial Class frmPrincipal
         '
         Me.Label33.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.Color.Black
-        Me.Label33.Location = New System.Drawing.Point(318, 79)
+        Me.Label33.Location = New System.Drawing.Point(670, 58)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(248, 17)
+        Me.Label33.Size = New System.Drawing.Size(219, 15)
         Me.Label33.TabIndex = 180
         Me.Label33.Text = "SubSeccion"
         '
         'PictureBox3
         '
         Me.PictureBox3.Image = CType(resources.GetObject("PictureBox3.Image"), System.Drawing.Image)
-        Me.PictureBox3.Location = New System.Drawing.Point(566, 97)
+        Me.PictureBox3.Location = New System.Drawing.Point(637, 75)
         Me.PictureBox3.Name = "PictureBox3"
         Me.PictureBox3.Size = New System.Drawing.Size(23, 22)
         Me.PictureBox3.TabIndex = 225
@@ -529,7 +529,7 @@ Partial Class frmPrincipal
         Me.cbSeccion.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cbSeccion.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.cbSeccion.FormattingEnabled = True
-        Me.cbSeccion.Location = New System.Drawing.Point(585, 95)
+        Me.cbSeccion.Location = New System.Drawing.Point(390, 74)
         Me.cbSeccion.Name = "cbSeccion"
         Me.cbSeccion.Size = New System.Drawing.Size(245, 24)
         Me.cbSeccion.TabIndex = 177
@@ -538,9 +538,9 @@ Partial Class frmPrincipal
         '
         Me.Label15.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.Color.Black
-        Me.Label15.Location = New System.Drawing.Point(562, 79)
+        Me.Label15.Location = New System.Drawing.Point(390, 58)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(367, 17)
+        Me.Label15.Size = New System.Drawing.Size(245, 15)
         Me.Label15.TabIndex = 178
         Me.Label15.Text = "Seccion"
         '
@@ -548,9 +548,9 @@ Partial Class frmPrincipal
         '
         Me.Label1.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.Color.Black
-        Me.Label1.Location = New System.Drawing.Point(618, 432)
+        Me.Label1.Location = New System.Drawing.Point(410, 108)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(301, 18)
+        Me.Label1.Size = New System.Drawing.Size(300, 15)
         Me.Label1.TabIndex = 174
         Me.Label1.Text = "Observaciones"
         '
@@ -560,11 +560,11 @@ Partial Class frmPrincipal
         Me.txtObservaciones.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtObservaciones.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.txtObservaciones.ForeColor = System.Drawing.Color.Black
-        Me.txtObservaciones.Location = New System.Drawing.Point(618, 452)
+        Me.txtObservaciones.Location = New System.Drawing.Point(410, 124)
         Me.txtObservaciones.MaxLength = 40
         Me.txtObservaciones.Multiline = True
         Me.txtObservaciones.Name = "txtObservaciones"
-        Me.txtObservaciones.Size = New System.Drawing.Size(300, 143)
+        Me.txtObservaciones.Size = New System.Drawing.Size(500, 57)
         Me.txtObservaciones.TabIndex = 173
         '
         'txtImpuesto
@@ -573,7 +573,7 @@ Partial Class frmPrincipal
         Me.txtImpuesto.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtImpuesto.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.txtImpuesto.ForeColor = System.Drawing.Color.Black
-        Me.txtImpuesto.Location = New System.Drawing.Point(618, 494)
+        Me.txtImpuesto.Location = New System.Drawing.Point(250, 74)
         Me.txtImpuesto.Name = "txtImpuesto"
         Me.txtImpuesto.Size = New System.Drawing.Size(120, 21)
         Me.txtImpuesto.TabIndex = 171
@@ -584,7 +584,7 @@ Partial Class frmPrincipal
         Me.txtPrecio.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtPrecio.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.txtPrecio.ForeColor = System.Drawing.Color.Black
-        Me.txtPrecio.Location = New System.Drawing.Point(618, 452)
+        Me.txtPrecio.Location = New System.Drawing.Point(120, 74)
         Me.txtPrecio.Name = "txtPrecio"
         Me.txtPrecio.Size = New System.Drawing.Size(120, 21)
         Me.txtPrecio.TabIndex = 170
@@ -595,7 +595,7 @@ Partial Class frmPrincipal
         Me.txtCodigo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtCodigo.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.txtCodigo.ForeColor = System.Drawing.Color.Black
-        Me.txtCodigo.Location = New System.Drawing.Point(94, 68)
+        Me.txtCodigo.Location = New System.Drawing.Point(10, 24)
         Me.txtCodigo.MaxLength = 10
         Me.txtCodigo.Name = "txtCodigo"
         Me.txtCodigo.Size = New System.Drawing.Size(96, 21)
@@ -607,11 +607,11 @@ Partial Class frmPrincipal
         Me.txtDescripcion.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDescripcion.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.txtDescripcion.ForeColor = System.Drawing.Color.Black
-        Me.txtDescripcion.Location = New System.Drawing.Point(94, 178)
+        Me.txtDescripcion.Location = New System.Drawing.Point(120, 24)
         Me.txtDescripcion.MaxLength = 64
         Me.txtDescripcion.Multiline = True
         Me.txtDescripcion.Name = "txtDescripcion"
-        Me.txtDescripcion.Size = New System.Drawing.Size(816, 238)
+        Me.txtDescripcion.Size = New System.Drawing.Size(420, 21)
         Me.txtDescripcion.TabIndex = 168
         '
         'Panel5
@@ -724,11 +724,11 @@ Partial Class frmPrincipal
         DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.gridServicios.DefaultCellStyle = DataGridViewCellStyle14
         Me.gridServicios.GridColor = System.Drawing.Color.WhiteSmoke
-        Me.gridServicios.Location = New System.Drawing.Point(4, 510)
+        Me.gridServicios.Location = New System.Drawing.Point(4, 190)
         Me.gridServicios.Name = "gridServicios"
         Me.gridServicios.ReadOnly = True
         Me.gridServicios.RowHeadersVisible = False
-        Me.gridServicios.Size = New System.Drawing.Size(908, 117)
+        Me.gridServicios.Size = New System.Drawing.Size(908, 435)
         Me.gridServicios.TabIndex = 209
         '
         'codigo_cli
@@ -834,9 +834,9 @@ Partial Class frmPrincipal
         '
         Me.Label7.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label7.ForeColor = System.Drawing.Color.Black
-        Me.Label7.Location = New System.Drawing.Point(466, 435)
+        Me.Label7.Location = New System.Drawing.Point(250, 58)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(146, 15)
+        Me.Label7.Size = New System.Drawing.Size(120, 15)
         Me.Label7.TabIndex = 172
         Me.Label7.Text = "Impuesto %"
         '
@@ -844,9 +844,9 @@ Partial Class frmPrincipal
         '
         Me.Label6.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.Color.Black
-        Me.Label6.Location = New System.Drawing.Point(466, 393)
+        Me.Label6.Location = New System.Drawing.Point(120, 58)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(146, 15)
+        Me.Label6.Size = New System.Drawing.Size(120, 15)
         Me.Label6.TabIndex = 171
         Me.Label6.Text = "Precio"
         '
@@ -854,9 +854,9 @@ Partial Class frmPrincipal
         '
         Me.Label13.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(192, 163)
+        Me.Label13.Location = New System.Drawing.Point(120, 8)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(718, 15)
+        Me.Label13.Size = New System.Drawing.Size(420, 15)
         Me.Label13.TabIndex = 169
         Me.Label13.Text = "Descripcion"
         '
@@ -864,9 +864,9 @@ Partial Class frmPrincipal
         '
         Me.Label5.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.Black
-        Me.Label5.Location = New System.Drawing.Point(93, 53)
+        Me.Label5.Location = New System.Drawing.Point(10, 8)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(719, 15)
+        Me.Label5.Size = New System.Drawing.Size(100, 15)
         Me.Label5.TabIndex = 167
         Me.Label5.Text = "Codigo"
         '
@@ -879,6 +879,7 @@ Partial Class frmPrincipal
         Me.Label2.Size = New System.Drawing.Size(716, 15)
         Me.Label2.TabIndex = 165
         Me.Label2.Text = "Nombre"
+        Me.Label2.Visible = False
         '
         'Label4
         '
@@ -889,6 +890,7 @@ Partial Class frmPrincipal
         Me.Label4.Size = New System.Drawing.Size(721, 15)
         Me.Label4.TabIndex = 162
         Me.Label4.Text = "Precio de coste"
+        Me.Label4.Visible = False
         '
         'Label8
         '
@@ -899,12 +901,13 @@ Partial Class frmPrincipal
         Me.Label8.Size = New System.Drawing.Size(147, 15)
         Me.Label8.TabIndex = 161
         Me.Label8.Text = "Codigo Interno"
+        Me.Label8.Visible = False
         '
         'chkActivo
         '
         Me.chkActivo.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.chkActivo.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel, CType(0, Byte))
-        Me.chkActivo.Location = New System.Drawing.Point(479, 71)
+        Me.chkActivo.Location = New System.Drawing.Point(580, 26)
         Me.chkActivo.Name = "chkActivo"
         Me.chkActivo.Size = New System.Drawing.Size(140, 17)
         Me.chkActivo.TabIndex = 176

@@ -117,4 +117,28 @@ Public Class EmpleadosPruebas
         Assert.Equal("Ana", Control(Of TextBox)(formulario, "txt_nombre").Text)
         Assert.False(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
     End Sub
+    ' Con 20 empleados, en una pantalla guardada mayor que la ventana, el panel táctil pasa páginas de 2x2: cada
+    ' página se ve con sus cuatro fichas enteras y la flecha derecha, a la vista, trae la siguiente.
+    <Fact>
+    Public Sub J1_ConVeinteEmpleadosLasFlechasPasanPaginasEnteras()
+        For i = 3 To 20
+            Ejecutar(conexion, "INSERT INTO empleados (cod_empleado, nombre_empleado, repartidor, control_horario, acceso_total, datadeleted) VALUES (" & i & ", 'E" & i.ToString("00") & "', 0, 0, 1, 0)")
+        Next
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 1280, 1000)")
+        Abrir()
+        Dim tactil = Control(Of Control)(formulario, "PanelTactil_empleados")
+        Dim aLaVista = Sub(c As Control) Assert.True(tactil.RectangleToScreen(tactil.ClientRectangle).Contains(c.RectangleToScreen(c.ClientRectangle)), c.Name)
+        Dim pagina = Function() {"Panel_1", "Panel_2", "Panel_3"}.Select(Function(n) Control(Of Control)(formulario, n)).FirstOrDefault(Function(p) p.Visible AndAlso p.Left = 0)
+        Dim primera = pagina()
+        Assert.Equal(4, primera.Controls.Count)
+        For Each ficha As Control In primera.Controls : aLaVista(ficha) : Next
+        aLaVista(Control(Of Button)(formulario, "cmd_Der"))
+        Control(Of Button)(formulario, "cmd_Der").PerformClick()
+        Dim limite = Now.AddSeconds(10)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop Until (pagina() IsNot Nothing AndAlso pagina() IsNot primera) OrElse Now > limite
+        Assert.Equal("E06", CType(pagina().Controls(0), PanelTactil2017.ObjetoPanel).TextoLabel)
+    End Sub
 End Class
