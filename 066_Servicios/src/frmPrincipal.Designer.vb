@@ -446,9 +446,9 @@ Partial Class frmPrincipal
         '
         Me.picImagenTPV.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.picImagenTPV.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.picImagenTPV.Location = New System.Drawing.Point(261, 13)
+        Me.picImagenTPV.Location = New System.Drawing.Point(261, 16)
         Me.picImagenTPV.Name = "picImagenTPV"
-        Me.picImagenTPV.Size = New System.Drawing.Size(123, 19)
+        Me.picImagenTPV.Size = New System.Drawing.Size(118, 19)
         Me.picImagenTPV.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Me.picImagenTPV.TabIndex = 37
         Me.picImagenTPV.TabStop = False
@@ -457,7 +457,7 @@ Partial Class frmPrincipal
         '
         Me.Label28.Font = New System.Drawing.Font("Verdana", 8.0!)
         Me.Label28.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label28.Location = New System.Drawing.Point(268, -1)
+        Me.Label28.Location = New System.Drawing.Point(261, 0)
         Me.Label28.Name = "Label28"
         Me.Label28.Size = New System.Drawing.Size(109, 16)
         Me.Label28.TabIndex = 138
@@ -468,7 +468,7 @@ Partial Class frmPrincipal
         '
         Me.Label27.Font = New System.Drawing.Font("Verdana", 8.0!)
         Me.Label27.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label27.Location = New System.Drawing.Point(90, -4)
+        Me.Label27.Location = New System.Drawing.Point(83, 0)
         Me.Label27.Name = "Label27"
         Me.Label27.Size = New System.Drawing.Size(96, 16)
         Me.Label27.TabIndex = 136
@@ -480,7 +480,7 @@ Partial Class frmPrincipal
         Me.picColorTPV.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.picColorTPV.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.picColorTPV.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.picColorTPV.Location = New System.Drawing.Point(83, 13)
+        Me.picColorTPV.Location = New System.Drawing.Point(83, 16)
         Me.picColorTPV.Name = "picColorTPV"
         Me.picColorTPV.Size = New System.Drawing.Size(128, 19)
         Me.picColorTPV.TabIndex = 135
