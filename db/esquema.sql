@@ -59,7 +59,7 @@ CREATE TABLE IF NOT EXISTS ArbolMenuInvIndustria (IdCategoria INTEGER, IdCategor
 CREATE TABLE IF NOT EXISTS TBLEQUIPO (DISCO TEXT, PROCESADOR TEXT);
 CREATE TABLE IF NOT EXISTS CFGDatosGestion (Idioma TEXT);
 
--- 044_ServicioCorreos: PLANTILLA_HTML, Mensajes, Notificaciones (leída por posición: 0 id, 2 disponibles, 14 enviados), consultas (y Configuracion, arriba)
+-- 044_ServicioCorreos: PLANTILLA_HTML, Mensajes, Notificaciones (leída por posición: 0 id, 2 disponibles, 14 enviados), consultas (y Configuracion, arriba; Clientes, abajo)
 CREATE TABLE IF NOT EXISTS PLANTILLA_HTML (NOMBRE TEXT, PLANTILLA_DE INTEGER, ZONAIMG TEXT);
 CREATE TABLE IF NOT EXISTS Mensajes (Cliente TEXT, Remitente TEXT, Destinatario TEXT, Asunto TEXT, Mensaje TEXT, Fecha DATETIME, Hora TEXT, Estado TEXT, Promocion TEXT);
 CREATE TABLE IF NOT EXISTS Notificaciones (ID INTEGER, disco_num TEXT, Disponibles INTEGER, procesador TEXT, dato4 TEXT, dato5 TEXT, dato6 TEXT, dato7 TEXT, dato8 TEXT, dato9 TEXT, dato10 TEXT, dato11 TEXT, dato12 TEXT, dato13 TEXT, Enviados INTEGER);
@@ -68,7 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);

@@ -245,9 +245,7 @@ Public Class frmPlantillas
 
       cadena_2 = ""
 
-      ' Los valores son el nombre, imagen_unica (la columna que lee cargar_datos_modificacion), la fecha y, con imagen, img1.
-      Dim columnas As String = "NOMBRE_PLANTILLA, imagen_unica, FECHA"
-      cadena_2 = "('" + Replace(Me.txtNomPlantilla.Text, "'", "''") + "','" + CStr(varCF1) + "','" + Date.Now.ToShortDateString + "'"
+      cadena_2 = "INSERT INTO PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA, imagen_unica, FECHA, img1) VALUES ('" + Replace(Me.txtNomPlantilla.Text, "'", "''") + "','" + CStr(varCF1) + "','" + Date.Now.ToShortDateString + "'"
 
       ' The image path is appended only when an image has been chosen. The stored path is the
       ' app's img folder plus the picked file's name, not the folder it was picked from.
@@ -256,7 +254,8 @@ Public Class frmPlantillas
         Me.procesar_imagen(Me.picImagenUnica.Tag.ToString())
         Dim nombre_imagen As String = System.IO.Path.GetFileName(Me.picImagenUnica.Tag.ToString())
         cadena_2 = cadena_2 + ",'" + Application.StartupPath + "\img" + "\" + Replace(nombre_imagen, "'", "''") + "'"
-        columnas = columnas + ", img1"
+      Else
+        cadena_2 = cadena_2 + ",NULL"
 
 
       End If
@@ -265,7 +264,7 @@ Public Class frmPlantillas
       ' The old row is deleted before the insert, so saving under an existing name replaces that
       ' template instead of adding a second row.
       Conex.Delete_BD_Local("PLANTILLAS_CONFIGURACION", "", False, "NOMBRE_PLANTILLA='" & Replace(Me.txtNomPlantilla.Text, "'", "''") & "'")
-      Conex.GrabacionBD("INSERT INTO PLANTILLAS_CONFIGURACION (" + columnas + ") VALUES " + cadena_2 + ")")
+      Conex.Insert_BD_Local("PLANTILLAS_CONFIGURACION", cadena_2 + ")")
 
 
       Me.lblGuardado.Visible = True

@@ -109,7 +109,7 @@ Public Class ConexionBD
         Return lector
     End Function
 
-    Public Function ConsultaBD_DataTableReader(ByVal consulta As String) As DataTableReader
+    Public Function ConsultaBD_DataTableReader(ByVal consulta As String, ByVal ParamArray valores() As Object) As DataTableReader
         Dim lector As DataTableReader = Nothing
 
         '// Si es text hacemos un trabajo previo
@@ -123,6 +123,7 @@ Public Class ConexionBD
 
         Try
             Using adp As New Data.OleDb.OleDbDataAdapter(consulta, _conexion)
+                Parametros(adp.SelectCommand, valores)
                 Using dt As New DataTable()
                     Dim filas As Integer = adp.Fill(dt)
                     lector = dt.CreateDataReader()
@@ -138,7 +139,7 @@ Public Class ConexionBD
     End Function
 
 
-    Public Function ConsultaBD_DataTable(ByVal consulta As String) As DataTable
+    Public Function ConsultaBD_DataTable(ByVal consulta As String, ByVal ParamArray valores() As Object) As DataTable
         Dim tabla As DataTable = Nothing
 
         '// Si es text hacemos un trabajo previo
@@ -152,6 +153,7 @@ Public Class ConexionBD
 
         Try
             Dim adaptador As New Data.OleDb.OleDbDataAdapter(consulta, _conexion)
+            Parametros(adaptador.SelectCommand, valores)
             tabla = New DataTable()
             Dim filas As Integer = adaptador.Fill(tabla)
         Catch ex As OleDb.OleDbException
@@ -166,7 +168,7 @@ Public Class ConexionBD
     ''' <param name="consulta"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GrabacionBD(ByVal consulta As String) As Integer
+    Public Function GrabacionBD(ByVal consulta As String, ByVal ParamArray valores() As Object) As Integer
         Dim registros As Integer = 0
         '// Si es text hacemos un trabajo previo
         If esConexionTexto Then
@@ -180,6 +182,7 @@ Public Class ConexionBD
         Dim comando As New OleDb.OleDbCommand
         Try
             comando = New OleDb.OleDbCommand(consulta, _conexion)
+            Parametros(comando, valores)
             registros = comando.ExecuteNonQuery
         Catch ex As OleDb.OleDbException
         Catch e As Exception
@@ -187,6 +190,13 @@ Public Class ConexionBD
         If Not comando Is Nothing Then comando.Dispose()
         Return registros
     End Function
+
+    ''' <summary>Los valores de los ? de la consulta, en su orden.</summary>
+    Private Shared Sub Parametros(ByVal comando As OleDb.OleDbCommand, ByVal valores() As Object)
+        For Each valor As Object In valores
+            comando.Parameters.AddWithValue("?", valor)
+        Next
+    End Sub
 
 #End Region
 #Region "Grabación"
@@ -564,15 +574,15 @@ Public Class ConexionBD
 
         sql = ""
         If DetalleModificacion = "" Then
-            sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
-            Dim registros As Integer = GrabacionBD(sql)
+            sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', ?,'" & Tabla & "','" & Replace(condicion, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+            Dim registros As Integer = GrabacionBD(sql, codigoIncidencia)
         Else
             campo1 = Split(DetalleModificacion, "@#")(0)
             campo2 = Split(DetalleModificacion, "@#")(1)
             campo3 = Split(DetalleModificacion, "@#")(2)
             If ObtenerCambiosIncidencia(Tabla, condicion, cadenaValores, campo1, anterior1, nuevo1, campo2, anterior2, nuevo2, campo3, anterior3, nuevo3) Then
-                sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2, DATO3, DATO4, DATO5, DATO6, DATO7, DATO8, DATO9, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & campo1 & "', '" & anterior1 & "', '" & nuevo1 & "','" & campo2 & "', '" & anterior2 & "', '" & nuevo2 & "','" & campo3 & "', '" & anterior3 & "', '" & nuevo3 & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
-                Dim registros As Integer = GrabacionBD(sql)
+                sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2, DATO3, DATO4, DATO5, DATO6, DATO7, DATO8, DATO9, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', ?,'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & campo1 & "', '" & anterior1 & "', '" & nuevo1 & "','" & campo2 & "', '" & anterior2 & "', '" & nuevo2 & "','" & campo3 & "', '" & anterior3 & "', '" & nuevo3 & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+                Dim registros As Integer = GrabacionBD(sql, codigoIncidencia)
 
             End If
         End If
@@ -593,8 +603,8 @@ Public Class ConexionBD
 
         sql = ""
         Dim dato1 As Long = GetNextId(codigoIncidencia, condicion)
-        sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2,DATO3, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & dato1 & "', '" & Replace(dato1_anterior, "'", "''") & "', '" & Replace(dato1_nuevo, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
-        Dim registros As Integer = GrabacionBD(sql)
+        sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2,DATO3, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', ?,'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & dato1 & "', '" & Replace(dato1_anterior, "'", "''") & "', '" & Replace(dato1_nuevo, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+        Dim registros As Integer = GrabacionBD(sql, codigoIncidencia)
 
     End Sub
 

@@ -107,7 +107,7 @@ Public Class FrmGrafico
                 _pendiente = 0
                 Dim consulta = baseDatos.ConsultaBD_DataTableReader(strSQL)
                 While consulta.Read
-                    If IsDBNull(consulta("cuenta")) = True Then
+                    If IsDBNull(consulta("cuenta")) = False Then
                         If consulta("cuenta") = 1 Then
                             _defecto += 1
                         Else

@@ -119,6 +119,11 @@ Partial Public Class frmListadoClientes
         lblCuentaEnvios.Text = _enviados & " / " & _selectedEmails.Count
     End Sub
 
+    ''' <summary>La ayuda de la ventana, como en las demás partes: Ayuda\titulo.htm (el título en minúsculas y sin espacios).</summary>
+    Private Sub cmd_Ayuda_Click(sender As Object, e As EventArgs) Handles cmd_Ayuda.Click, cmdAyudaHtml.Click
+        Resizer.AbrirAyuda("", Application.StartupPath & "\Ayuda\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".htm")
+    End Sub
+
     Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click
         Me.Close()
     End Sub

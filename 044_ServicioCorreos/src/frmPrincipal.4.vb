@@ -120,14 +120,15 @@ Partial Public Class frmPrincipal
         grafico.Show()
     End Sub
 
-    ''' <summary>Alta en el servicio de correo; si el servicio la acepta, el menú vuelve a leer la cuenta.</summary>
-    Private Sub bt_Alta_Click(sender As Object, e As EventArgs) Handles bt_Alta.Click, lblAlta.Click
+    ''' <summary>Alta en el servicio de correo (también Configuración: los datos de la cuenta); si el servicio la acepta, el menú vuelve a leer la cuenta.</summary>
+    Private Sub bt_Alta_Click(sender As Object, e As EventArgs) Handles bt_Alta.Click, lblAlta.Click, btnConf.Click, lblConf.Click
         Dim alta As New EnvioCarta.FrmAltaServicio(_oleConnection, _scaleWidth, _scaleHeight, _diskName, _processorName)
         If alta.ShowDialog() = DialogResult.OK Then PantallaInicial()
     End Sub
 
-    Private Sub btnComprar_Click(sender As Object, e As EventArgs) Handles btnComprar.Click, lblComprar.Click
-        Dim url As String = If(_databaseName.Contains("MelsaRex"), "https://www.melsarex.es/carta-melsarex.html", "https://www.melsarex.es/carta.html")
+    ''' <summary>La página de compra; el logotipo (PictureBox2), la de su Tag.</summary>
+    Private Sub btnComprar_Click(sender As Object, e As EventArgs) Handles btnComprar.Click, lblComprar.Click, PictureBox2.Click
+        Dim url As String = If(sender Is PictureBox2, PictureBox2.Tag, If(_databaseName.Contains("MelsaRex"), "https://www.melsarex.es/carta-melsarex.html", "https://www.melsarex.es/carta.html"))
         ' Mono no abre una dirección con Process.Start(url): fuera de Windows la abre xdg-open.
         If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & url & """") Else Process.Start(url)
     End Sub
@@ -139,13 +140,29 @@ Partial Public Class frmPrincipal
             Dim servicio As EnvioCarta.ServicioCorreosWCF.IService1 = fabrica.CreateChannel
             If servicio.EstaActivo Then
                 Dim disponibles As Integer = servicio.CorreosDisponibles(lblID.Text)
-                _dbConnection.GrabacionBD("UPDATE Configuracion SET [CorreosDisponibles] = " & disponibles & " WHERE ((ID_Configuracion)=1)")
+                _dbConnection.GrabacionBD("UPDATE Configuracion SET [CorreosDisponibles] = ? WHERE ((ID_Configuracion)=1)", disponibles)
                 lblDisponibles.Text = disponibles
             End If
             CType(servicio, System.ServiceModel.IClientChannel).Close()
         Catch ex As Exception
             MsgBox("Se produjo un error recuperando los datos. Inténtelo de nuevo en unos instantes.", vbInformation, "Melsarex")
         End Try
+    End Sub
+
+    ''' <summary>El asistente ChatBot_IA.exe junto al programa, si está: cierra el que corra y lo vuelve a abrir.</summary>
+    Private Sub cmdAsistenteIA_Click(sender As Object, e As EventArgs) Handles cmdAsistenteIA.Click
+        Dim url As String = Application.StartupPath + "\ChatBot_IA.exe"
+        If File.Exists(url) Then
+            For Each pr As Process In Process.GetProcessesByName("ChatBot_IA")
+                Try
+                    pr.Kill()
+                    pr.WaitForExit()
+                Catch exp As Exception
+                End Try
+            Next
+            Threading.Thread.Sleep(1500)
+            Process.Start(url)
+        End If
     End Sub
 
     Private Sub bt_salir_Click(sender As Object, e As EventArgs) Handles bt_salir.Click
@@ -159,6 +176,11 @@ Partial Public Class frmPrincipal
     Private Sub frmPrincipal_ResizeBegin(sender As Object, e As EventArgs) Handles Me.ResizeBegin
         _scaleWidth = Me.Width
         _scaleHeight = Me.Height
+    End Sub
+
+    ''' <summary>Como en las demás ventanas de la parte, nada: se escala al soltar el borde (ResizeEnd). La ventana
+    ''' empieza maximizada, y escalar aquí cambiaría su tamaño y volvería a lanzar Resize.</summary>
+    Private Sub frmPrincipal_Resize(sender As Object, e As EventArgs) Handles Me.Resize
     End Sub
 
     ''' <summary>Al soltar el borde: vuelve al tamaño de antes y escala cada control de ese tamaño al nuevo.</summary>

@@ -58,6 +58,13 @@ Partial Public Class frmPrincipal
             Dim f As New frmModCaducado(cn, Disco, InstallDir, marcasRedimensionar, idiomaTraduccion)
             f.ShowDialog()
         Else
+            EliminarEmpleado()
+        End If
+
+    End Sub
+
+    ''' <summary>La baja del empleado elegido, tras la comprobación de la licencia.</summary>
+    Public Sub EliminarEmpleado()
 
             Dim mensa As String = ""
             Dim cod As String = ""
@@ -89,8 +96,6 @@ Partial Public Class frmPrincipal
             Else
                 MsgBox("No se ha seleccionado ningún Empleado", MsgBoxStyle.OkOnly)
             End If
-
-        End If
 
     End Sub
 

@@ -92,12 +92,12 @@ Partial Public Class frmPrincipal
     ''' permisos is never left Nothing.
     ''' </summary>
     Private Sub ObtenerPermisos()
-        Dim sql As String = "SELECT codigo FROM empleados WHERE disco_duró='" & AccionesBD.disco_num & AccionesBD.proc & "'"
+        Dim sql As String = "SELECT codigo FROM empleados WHERE disco_duró=?"
         If conexion_comun.idCliente > 0 Then
-            sql = sql & " AND idcliente=" & CStr(conexion_comun.idCliente)
-            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=" & CStr(conexion_comun.tienda)
+            sql = sql & " AND idcliente=?"
+            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=?"
         End If
-        Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql)
+        Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql, AccionesBD.disco_num & AccionesBD.proc, conexion_comun.idCliente, conexion_comun.tienda)
         If lector.Read() Then
             If Not IsDBNull(lector("codigo")) Then
                 permisos = New PermisosEmpleado.PermisosEmpleado(CStr(lector("codigo")), "")
@@ -180,15 +180,15 @@ Partial Public Class frmPrincipal
     Private Sub CargarSubSecciones(ByVal idSeccion As Integer)
         ' Unbinding first lets the new table replace the old one cleanly.
         cbSubSeccion.DataSource = Nothing
-        Dim sql As String = "SELECT CODIGO, SUBSECCION FROM subseccion_servicios WHERE SECCION=" & CStr(idSeccion)
+        Dim sql As String = "SELECT CODIGO, SUBSECCION FROM subseccion_servicios WHERE SECCION=?"
         If conexion_comun.idCliente > 0 Then
-            sql = sql & " AND idcliente=" & CStr(conexion_comun.idCliente)
-            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=" & CStr(conexion_comun.tienda)
+            sql = sql & " AND idcliente=?"
+            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=?"
             sql &= " ORDER BY SUBSECCION"
         Else
             sql &= " ORDER BY SUBSECCION"
         End If
-        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql)
+        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql, idSeccion, conexion_comun.idCliente, conexion_comun.tienda)
         cbSubSeccion.DataSource = tabla
         cbSubSeccion.ValueMember = "CODIGO"
         cbSubSeccion.DisplayMember = "SUBSECCION"
@@ -198,10 +198,10 @@ Partial Public Class frmPrincipal
         ' The aliases fill the designer's columns (codigo, color, seccion, subseccion, codigo_interno).
         Dim sql As String = "SELECT s.*, codigoPersonalizado AS codigo, backColor AS color, idSeccion AS seccion, idSubSeccion AS subseccion, idServicio AS codigo_interno FROM servicios s"
         If conexion_comun.idCliente > 0 Then
-            sql = sql & " WHERE ojo=" & CStr(conexion_comun.idCliente)
-            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=" & CStr(conexion_comun.tienda)
+            sql = sql & " WHERE ojo=?"
+            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=?"
         End If
-        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql)
+        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql, conexion_comun.idCliente, conexion_comun.tienda)
         ' The grid and bsServicios share one DataTable, so both see the same rows.
         gridServicios.DataSource = tabla
         bsServicios.DataSource = tabla

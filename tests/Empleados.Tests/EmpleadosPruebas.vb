@@ -80,11 +80,26 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_LaBajaMarcaAlEmpleado()
-        Dim bd As New UtilidadesNet.ConexionNet(conexion)
-        bd.Update_BD_Local(M_Nornetia.tabla_empleado, M_Nornetia.parametro_campo & "1" & M_Nornetia.parametro_valor, "", False, M_Nornetia.id_empleado & "2", False, "", "", "", -1)
+    Public Sub J6_LaBajaConfirmadaMarcaAlEmpleado()
+        Abrir()
+        formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
+        Using AceptarModales()
+            formulario.EliminarEmpleado()
+        End Using
         Assert.Equal(2L, Valor(conexion, "SELECT cod_empleado FROM empleados WHERE datadeleted = 1"))
     End Sub
+
+    ''' <summary>Cada ventana modal que aparece (la pregunta, el diálogo de color) se acepta con OK.</summary>
+    Private Shared Function AceptarModales() As Timer
+        Dim temporizador As New Timer With {.Interval = 300}
+        AddHandler temporizador.Tick, Sub()
+                                          For Each v In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                              v.DialogResult = DialogResult.OK
+                                          Next
+                                      End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
 
     <Fact>
     Public Sub J7_ElColorElegidoSeGuarda()
@@ -92,13 +107,7 @@ Public Class EmpleadosPruebas
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
         Control(Of Button)(formulario, "cmdmodificar").PerformClick()
         ' El diálogo de color se acepta con el color que trae (negro).
-        Using temporizador As New Timer With {.Interval = 300}
-            AddHandler temporizador.Tick, Sub()
-                                              For Each v In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                                  v.DialogResult = DialogResult.OK
-                                              Next
-                                          End Sub
-            temporizador.Start()
+        Using AceptarModales()
             Control(Of Button)(formulario, "bt_color_empleado").PerformClick()
         End Using
         Control(Of Button)(formulario, "bt_aceptar").PerformClick()

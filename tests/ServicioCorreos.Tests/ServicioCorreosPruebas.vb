@@ -47,6 +47,30 @@ Public Class ServicioCorreosPruebas
         End Try
     End Sub
 
+    ' El gráfico cuenta por mes las consultas de violacion 'Correos' cuya fecha acaba en año-mes: un mes con una
+    ' sola va a la primera serie (Pendiente), uno con otro número a la segunda (Defecto).
+    <Fact>
+    Public Sub ElGraficoMuestraLasCuentasDeCadaMes()
+        Dim conexion = BaseDatosPrueba.NuevaBase()
+        Dim anterior = Date.Now.AddMonths(-1)
+        Valor(conexion, "INSERT INTO consultas (violacion, fecha) VALUES ('Correos', '1/" & Date.Now.Year & "-" & Date.Now.Month & "'), " &
+                        "('Correos', '2/" & anterior.Year & "-" & anterior.Month & "'), ('Correos', '3/" & anterior.Year & "-" & anterior.Month & "')")
+        Dim principal = Menu(conexion)
+        Try
+            Dialogos.Pulsar(principal, "btnGrafico_Click")
+            Dim ventana = Application.OpenForms.OfType(Of FrmGrafico)().Single()
+            Dim rejilla = Dialogos.Control(Of Control)(ventana, "grafico").Controls.OfType(Of DataGridView)().Single()
+            Assert.Equal(12, rejilla.Rows.Count)
+            Dim fila = Function(n As Integer) rejilla.Rows(n).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray()
+            Assert.Equal({MonthName(anterior.Month, True), "0", "1"}, fila(10))
+            Assert.Equal({MonthName(Date.Now.Month, True), "1", "0"}, fila(11))
+        Finally
+            For Each ventana In Application.OpenForms.Cast(Of Form)().ToList()
+                ventana.Close()
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ActualizarTraeLosCreditosDelServicioQueNoEstaPagado()
         Dim servicio = ServicioCreditos.Alojar("http://localhost:25555/")

@@ -164,6 +164,7 @@ Public Class ServiciosPruebas
         Pulsar(frm, "cmdEliminarServicio_Click")
         Assert.Equal(0, CInt(Valor(conexion, "SELECT COUNT(*) FROM servicios WHERE idServicio = 1")))
         Assert.Equal({"Manicura"}, Descripciones())
+        Assert.Equal("Se ha eliminado el servicio Corte caballero", CStr(Valor(conexion, "SELECT TEXTO_LIBRE FROM ADN_incidencias_sin_tratar WHERE TIPO_INCIDENCIA = 'Eliminación de Servicio'")))
     End Sub
 
     <Fact>
