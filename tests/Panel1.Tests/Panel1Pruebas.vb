@@ -42,6 +42,20 @@ Public Class Panel1Pruebas
         Assert.Equal({GetType(Panel1.frmRecuperar)}, VentanasQueAbre(f, "cmdRecuperacion_Click"))
     End Sub
 
+    ''' <summary>La clave de licencia se escribe en cuatro bloques de cifras y un sufijo en mayúsculas (ENT, COD, TRI).</summary>
+    <Fact>
+    Public Sub J5_LaClaveSoloAdmiteCifrasYElSufijoVaEnMayusculas()
+        Dim f As New Panel1.frm_Registro(conexion, "D", "P", "", tamaño, "esp")
+        Dim tecla As New KeyPressEventArgs("a"c)
+        Pulsar(f, "soloNumeros", tecla)
+        Assert.Equal(ChrW(0), tecla.KeyChar)
+        tecla = New KeyPressEventArgs("7"c)
+        Pulsar(f, "soloNumeros", tecla)
+        Assert.Equal("7"c, tecla.KeyChar)
+        Control(Of TextBox)(f, "txt5").Text = "ent"
+        Assert.Equal("ENT", Control(Of TextBox)(f, "txt5").Text)
+    End Sub
+
     ''' <summary>El registro (frm_RegistroAZ, al que pasa frm_Registro) y la recuperación preguntan al servidor de
     ''' licencias, que aquí siempre rechaza: la ventana sigue abierta sin resultado; Salir cancela.</summary>
     <Fact>
