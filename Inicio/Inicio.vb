@@ -6,6 +6,8 @@
 Module Inicio
     Sub Main(argumentos As String())
         Application.EnableVisualStyles()
+        ' Como en .NET Framework, un error en un manejador se muestra y el programa sigue (sin esto Mono lo termina).
+        AddHandler Application.ThreadException, AddressOf MostrarError
         Dim conexion = AbrirBase(My.Settings.CadenaConexion)
 
         Dim disco As String = "", procesador As String = "", valorAzure As String = ""
@@ -45,23 +47,40 @@ Module Inicio
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
-            Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
+            Case "ConexionNube"
+                ' El acceso a la nube es un diálogo: se cierra al abrirse la conexión (DialogResult OK).
+                Using nube As New ConexionNube.frmPresentacionNube("Reparaciones")
+                    nube.ShowDialog()
+                End Using
+                Return
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case Else
                 Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
                 Return
         End Select
-        Application.Run(ventana)
+        ventana.Show()
+        ' El programa sigue mientras quede abierta alguna de sus ventanas: una parte cierra la suya al abrir otra (011).
+        AddHandler Application.Idle, Sub() If Application.OpenForms.Count = 0 Then Application.ExitThread()
+        Application.Run()
         conexion.Close()
     End Sub
 
-    ''' <summary>Abre la base de la cadena y crea desde esquema.sql las tablas que le falten (todas, cuando es nueva).</summary>
+    Private Sub MostrarError(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Using dialogo As New ThreadExceptionDialog(e.Exception)
+            If dialogo.ShowDialog() = DialogResult.Abort Then Application.Exit()
+        End Using
+    End Sub
+
+    ''' <summary>Abre la base de la cadena, crea desde esquema.sql las tablas que le falten (todas, cuando es nueva) y
+    ''' pone las filas de ajustes que aún no tenga (filas_iniciales.sql).</summary>
     Function AbrirBase(cadena As String) As OleDbConnection
         Dim conexion As New OleDbConnection(cadena)
         conexion.Open()
-        Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
-            orden.ExecuteNonQuery()
-        End Using
+        For Each fichero In {"esquema.sql", "filas_iniciales.sql"}
+            Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, fichero)), conexion)
+                orden.ExecuteNonQuery()
+            End Using
+        Next
         Return conexion
     End Function
 End Module

@@ -1,5 +1,6 @@
 Namespace My
     ' Los ajustes del arranque: la cadena de conexión de la base de datos y el idioma de las ventanas.
+    ' La base de serie es la de la sucursal, <programa>\AppData\Empresa.mdb (donde la busca 063 al restaurar una copia).
     ' Una ruta de Windows en la cadena va a la carpeta de datos (CARPETA_DATOS, o "datos" junto al programa).
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -13,7 +14,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\TPV\Empresa.mdb")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\AppData\Empresa.mdb")>
         Public ReadOnly Property CadenaConexion() As String
             Get
                 Return CType(Me("CadenaConexion"), String)

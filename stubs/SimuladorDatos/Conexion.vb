@@ -40,6 +40,8 @@ Namespace System.Data.OleDb
                 _proveedor = SimuladorDatos.RutasDatos.Valor(partes, "provider")
                 _catalogo = SimuladorDatos.RutasDatos.Valor(partes, "initial catalog", "database")
                 _origen = SimuladorDatos.RutasDatos.Valor(partes, "data source", "server", "dbq")
+                ' Como System.Data.OleDb: |DataDirectory| es la carpeta de datos del dominio ("DataDirectory"), o la del programa.
+                If _origen.StartsWith("|DataDirectory|", StringComparison.OrdinalIgnoreCase) Then _origen = CStr(If(AppDomain.CurrentDomain.GetData("DataDirectory"), AppDomain.CurrentDomain.BaseDirectory)).TrimEnd("/"c, "\"c) & _origen.Substring(15)
                 Dim p = _proveedor.ToLowerInvariant()
                 EsAccess = p.Contains("jet") OrElse p.Contains("ace") OrElse _catalogo = ""
             End Set

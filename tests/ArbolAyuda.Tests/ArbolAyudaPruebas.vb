@@ -92,4 +92,13 @@ Public Class ArbolAyudaPruebas
         Assert.Equal(CLng(formulario.Width), CLng(Valor(abiertas.Last(), "SELECT ancho FROM Pantallas WHERE disco='D7'")))
     End Sub
 
+    ' Colorear de 012 pinta la ventana con la fila de colores que trae una base nueva (db/filas_iniciales.sql).
+    <Fact>
+    Public Sub J4_LaVentanaTomaLosColoresDeLaBaseNueva()
+        Ejecutar(prueba, FilasIniciales())
+        Mostrar(prueba)
+        Dim padre = CStr(Valor(prueba, "SELECT Color_Padre FROM Tconfig WHERE id_config = 1")).Split("_"c).Select(Function(c) CInt(c)).ToArray()
+        Assert.Equal(Color.FromArgb(padre(0), padre(1), padre(2)).ToArgb(), Control(Of GroupBox)(formulario, "GroupBox1").BackColor.ToArgb())
+    End Sub
+
 End Class

@@ -18,7 +18,29 @@ Public Module BaseDatosPrueba
 
     ''' <summary>Las órdenes de db/esquema.sql, que crean todas las tablas.</summary>
     Public Function Esquema() As String
-        Return File.ReadAllText(Path.Combine(Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath), "esquema.sql"))
+        Return File.ReadAllText(Path.Combine(CarpetaPruebas(), "esquema.sql"))
+    End Function
+
+    ''' <summary>Las órdenes de db/filas_iniciales.sql, que ponen las filas de ajustes de una base nueva.</summary>
+    Public Function FilasIniciales() As String
+        Return File.ReadAllText(Path.Combine(CarpetaPruebas(), "filas_iniciales.sql"))
+    End Function
+
+    ''' <summary>Copia junto al programa (el ejecutor de las pruebas) la carpeta que la compilación deja junto a las
+    ''' pruebas que llaman, como queda junto al programa instalado; falla si la compilación no la deja.</summary>
+    <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Public Function Instalar(carpeta As String) As String
+        Dim ficheros = Directory.GetFiles(Path.Combine(Path.GetDirectoryName(New Uri(Reflection.Assembly.GetCallingAssembly().CodeBase).LocalPath), carpeta))
+        Dim destino = Path.Combine(System.Windows.Forms.Application.StartupPath, carpeta)
+        Directory.CreateDirectory(destino)
+        For Each fichero In ficheros
+            File.Copy(fichero, Path.Combine(destino, Path.GetFileName(fichero)), True)
+        Next
+        Return destino
+    End Function
+
+    Private Function CarpetaPruebas() As String
+        Return Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath)
     End Function
 
     Public Sub Ejecutar(conexion As OleDbConnection, sql As String)

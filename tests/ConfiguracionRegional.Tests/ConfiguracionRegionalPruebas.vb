@@ -7,7 +7,7 @@ Public Class ConfiguracionRegionalPruebas
 
     Public Sub New()
         Ejecutar(conexion, "INSERT INTO Paises VALUES ('España', 'Euro', '€', 2, 'NIF', 21), ('República Dominicana', 'Peso dominicano', 'RD$', 2, 'RNC', 18)")
-        Ejecutar(conexion, "INSERT INTO datosconfiguracion VALUES (0, 3)")
+        Ejecutar(conexion, FilasIniciales())
     End Sub
 
     Private Sub Abrir()
@@ -88,7 +88,7 @@ Public Class ConfiguracionRegionalPruebas
         Control(Of TextBox)(formulario, "txt_simbolo").Text = "L'€"
         Pulsar("bt_aceptar")
         Assert.True(formulario.IsDisposed)
-        Assert.Equal(0L, CLng(Valor(conexion, "SELECT numerodedecimales FROM datosconfiguracion")))
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM datosconfiguracion WHERE numerodedecimales = 0")))
         Abrir()
         Assert.Equal("L'€", Control(Of TextBox)(formulario, "txt_simbolo").Text)
         Assert.True(Control(Of RadioButton)(formulario, "rd_12").Checked)

@@ -2,11 +2,12 @@ Imports CopiaSeguridad
 
 Public Class CopiaSeguridadPruebas
 
-    ''' <summary>Base nueva vista como la base de la sucursal: Data Source = <programa>\AppData\suite.mdb, que el sustituto
-    ''' lleva a la carpeta de datos; con su fila de Pantallas y las órdenes SQL dadas.</summary>
+    ''' <summary>Base nueva vista como la base de la sucursal, con la ruta de la cadena de serie del arranque:
+    ''' |DataDirectory|\AppData\suite.mdb (<programa>\AppData\suite.mdb), que el sustituto lleva a la carpeta de datos; con su
+    ''' fila de Pantallas y las órdenes SQL dadas.</summary>
     Private Shared Function Base(ParamArray ordenes As String()) As OleDbConnection
         NuevaBase().Close()
-        Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\AppData\suite.mdb")
+        Dim conexion As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\AppData\suite.mdb")
         conexion.Open()
         For Each texto In {"INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 1024, 768)"}.Concat(ordenes)
             Ejecutar(conexion, texto)

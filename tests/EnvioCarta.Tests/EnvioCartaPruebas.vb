@@ -94,7 +94,7 @@ Public Class EnvioCartaPruebas
     <Fact>
     Public Sub LaPlantillaSeGuardaUnaVezYSeVuelveACargar()
         Dim conexion = BaseDatosPrueba.NuevaBase()
-        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "plantillas"))
+        Instalar("plantillas")
         Dim nombre = "Oferta" & Guid.NewGuid().ToString("N")
         Dim lista As New FrmAltaPlantilla(conexion, 800, 600, "D", "P")
         lista.Show()

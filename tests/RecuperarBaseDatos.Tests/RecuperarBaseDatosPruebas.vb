@@ -2,8 +2,7 @@ Public Class RecuperarBaseDatosPruebas
     <Fact>
     Public Sub ListaLasCopiasYRecuperaLaElegidaGuardandoLaActual()
         Dim carpeta = Application.StartupPath
-        Dim copias = IO.Path.Combine(carpeta, "Copias")
-        IO.Directory.CreateDirectory(copias)
+        Dim copias = Instalar("Copias")
         IO.File.WriteAllText(IO.Path.Combine(copias, "Prueba026.bak"), "copia")
         IO.File.WriteAllText(IO.Path.Combine(copias, "Prueba026pin.bak"), "fuera")
         IO.File.WriteAllText(IO.Path.Combine(carpeta, "Prueba026.bak"), "actual")
