@@ -9,7 +9,7 @@ CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPers
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT);
+CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
 
@@ -29,7 +29,7 @@ CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT);
 CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Orden INTEGER, Visible BIT);
 
 -- 006_EnvioCarta: Configuracion, PLANTILLAS_CONFIGURACION, REGISTRO_CORREOS
-CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT, nombre TEXT, valor TEXT, notas TEXT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imagen_unica INTEGER, FECHA TEXT, img1 TEXT);
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
 
@@ -89,3 +89,7 @@ CREATE TABLE IF NOT EXISTS CodigoBarrasArtProd (CBArtProd TEXT, codArticulo TEXT
 CREATE TABLE IF NOT EXISTS configurador (ctl2 INTEGER);
 CREATE TABLE IF NOT EXISTS productos_plus (Codigo INTEGER, TipoProdCR TEXT, CodImpCR TEXT, CodigoCABYS TEXT, CodTarifaImpuesto TEXT);
 CREATE TABLE IF NOT EXISTS MovimientosStock (Codigo INTEGER, Nombre TEXT, Cantidad REAL, PrecioCoste REAL, Fecha DATETIME, Cod_empleado INTEGER, CI REAL, Stock_disponible REAL, TIMESTAMP DATETIME);
+-- 058_Configuracion: Usuarios, usuario, CONFIGURACION_CORTA (y columnas en empleados y Configuracion, arriba); la tabla de parámetros de cada terminal se llama <disco><procesador>
+CREATE TABLE IF NOT EXISTS Usuarios (idUsuario INTEGER, letracocina INTEGER);
+CREATE TABLE IF NOT EXISTS usuario (nombre TEXT, CsOperario INTEGER);
+CREATE TABLE IF NOT EXISTS CONFIGURACION_CORTA (VALOR TEXT, TIMESTAMP DATETIME);

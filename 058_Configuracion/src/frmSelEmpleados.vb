@@ -269,7 +269,7 @@ Public Class frmSelEmpleados
 
     Sub Añadirterminalaempleado(ByVal empleado As String)
         Dim emp As String = empleado
-        Dim consulta As String = "update Empleados set CodigoCliente=" & Replace(emp, "'", "''") & " where Codigo=" & Replace(terminal, "'", "''") & ""
+        Dim consulta As String = "update Empleados set CodigoCliente=" & Replace(terminal, "'", "''") & " where Codigo=" & Replace(emp, "'", "''") & ""
         miConexion.GrabacionBD(consulta)
     End Sub
     Function CrearObjetoPanel(ByVal Valor As Object, ByVal TextoBoton As String, ByVal imagen As String, ByVal ColorMarcoBoton As Color, ByVal ColorLetra As Color, ByVal ColorBoton As Color, ByVal ColorFondoLabel As Color, Optional ByVal textolabel As String = "", Optional ByVal visibleLabel As Boolean = False, Optional ByVal TamañoLetraBoton As Single = 9, Optional ByVal TipoLetra As FontStyle = FontStyle.Regular, Optional ByVal ColorLabel As Boolean = False, Optional ByVal MargenBotonesMesas As Boolean = False) As ObjetoPanel

@@ -91,7 +91,7 @@ Partial Public Class frm_CambioPWDireccion
         resultado = _connection.ConsultaBD_DataTableReader(sql)
 
         If resultado.Read Then
-            _recordId = resultado("ID")
+            _recordId = resultado("CsOperario")
         End If
 
     End Sub
@@ -190,7 +190,7 @@ Partial Public Class frm_CambioPWDireccion
 
         ResultadoTablas = _connection.ConsultaBD_DataTableReader(Sql)
         If ResultadoTablas.Read Then
-            _connection.Update_BD_Local("CONFIGURACION", "SET VALOR='" & Replace(Me.txtPwNueva.Text, "'", "''") & "'", "", False, "PWDIR", False, "", "", "", -1L)
+            _connection.Update_BD_Local("CONFIGURACION", "SET VALOR='" & Replace(Me.txtPwNueva.Text, "'", "''") & "'", "", False, "nombre='PWDIR'", False, "", "", "", -1L)
         Else
             Dim Insert = _connection.GrabacionBD("INSERT INTO CONFIGURACION (nombre,valor) VALUES ('PWDIR','" & Replace(Me.txtPwNueva.Text, "'", "''") & "')")
         End If
@@ -204,7 +204,7 @@ Partial Public Class frm_CambioPWDireccion
 
         ResultadoTablas = _connection.ConsultaBD_DataTableReader(Sql)
         If ResultadoTablas.Read Then
-            _connection.Update_BD_Local("CONFIGURACION", "SET VALOR='" & Replace(VFe, "'", "''") & "|" & Replace(Madre, "'", "''") & "'", "", False, "PWDIRFECHA", False, "", "", "", -1L)
+            _connection.Update_BD_Local("CONFIGURACION", "SET VALOR='" & Replace(VFe, "'", "''") & "|" & Replace(Madre, "'", "''") & "'", "", False, "nombre='PWDIRFECHA'", False, "", "", "", -1L)
         Else
             Dim Insert = _connection.GrabacionBD("INSERT INTO CONFIGURACION (nombre,valor) VALUES ('PWDIRFECHA','" & Replace(VFe, "'", "''") & "|" & Replace(Madre, "'", "''") & "')")
         End If
@@ -229,7 +229,7 @@ Partial Public Class frm_CambioPWDireccion
         TR_Querys_Sum_EST = _connection.ConsultaBD_DataTableReader(Sql)
         If TR_Querys_Sum_EST.Read Then
 
-            If TR_Querys_Sum_EST("valor") = VFe And LCase(TR_Querys_Sum_EST("notas").ToString) = LCase(Madre) Then
+            If LCase(TR_Querys_Sum_EST("valor").ToString) = LCase(VFe & "|" & Madre) Then
                 TodoBien = True
             End If
         End If
@@ -246,7 +246,7 @@ Partial Public Class frm_CambioPWDireccion
         Me.Close()
     End Sub
 
-    Private Sub HandleKeyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DigitEightButton.Click, Button24.Click, DigitNineButton.Click, Button25.Click, DigitSixButton.Click, Button26.Click, DigitFiveButton.Click, Button27.Click, DigitFourButton.Click, Button28.Click, DigitOneButton.Click, DigitTwoButton.Click, DigitThreeButton.Click, DigitSevenButton.Click, Button32.Click, DigitZeroButton.Click, Button33.Click, ClearEntryButton.Click, Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button16.Click, Button17.Click, Button5.Click, Button2.Click, Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click, Button23.Click, Button29.Click, Button30.Click, Button31.Click, Button12.Click, Button8.Click, Button7.Click, Button6.Click, Button18.Click, Button19.Click, Button20.Click
+    Private Sub HandleKeyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_8.Click, Button24.Click, bt_9.Click, Button25.Click, bt_6.Click, Button26.Click, bt_5.Click, Button27.Click, ActionButtonFour.Click, Button28.Click, ActionButtonOne.Click, ActionButtonTwo.Click, ActionButtonThree.Click, ActionButtonSevenAlt.Click, Button32.Click, ActionButtonZero.Click, Button33.Click, ActionButtonCe.Click, Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button16.Click, Button17.Click, Button5.Click, Button2.Click, Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click, Button23.Click, Button29.Click, Button30.Click, Button31.Click, Button12.Click, Button8.Click, Button7.Click, Button6.Click, Button18.Click, Button19.Click, Button20.Click
         EscribirTeclado(sender)
 
     End Sub
