@@ -87,6 +87,16 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
+    Public Sub J4_ElTecladoEscribeEnLaCasillaConFoco()
+        Dim cambio = Mostrar(New frm_CambioPWDireccion(conexion, 1024, 768, "C", "P"))
+        Control(Of TextBox)(cambio, "txtPwNueva").Focus()
+        For Each tecla In {"bt_8", "bt_4", "bt_ce", "Button24"}
+            Control(Of Button)(cambio, tecla).PerformClick()
+        Next
+        Assert.Equal("84.K", Control(Of TextBox)(cambio, "txtPwNueva").Text)
+    End Sub
+
+    <Fact>
     Public Sub J6_AceptarDejaEnElTerminalLosEmpleadosDeLaLista()
         Ejecutar(conexion, "CREATE TABLE CPTerminales (Codigo INTEGER); INSERT INTO CPTerminales VALUES (7)")
         Ejecutar(conexion, "INSERT INTO empleados (Codigo, Nombre, Apellidos, CodigoCliente) VALUES (1, 'Ana', 'Gil', 7), (2, 'Luis', 'Mora', 0), (3, 'Eva', 'Sanz', 0)")
