@@ -56,8 +56,10 @@ Module Inicio
                 End Using
                 Return
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
+            Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver)")
                 Return
         End Select
         ventana.Show()
