@@ -47,6 +47,8 @@ Module Inicio
             Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
+            Case "PrincipalMantenimiento" : ventana = PrincipalMantenimiento.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "PrincipalMantenimientoTPV" : ventana = PrincipalMantenimiento.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
             Case Else
                 Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
                 Return

@@ -9,6 +9,29 @@ Public Class VariablesIniciales
     Public Property stringComponente_Interno As String = ""
     Public Property activarRedimensionar As Boolean = True
 
+    ' Los nombres de los módulos de mantenimiento que 035 (frm_PrincipalTPV.GetTitle) pone en su título.
+    Public Const NOMBRE_USUARIO As String = "Usuarios"
+    Public Const NOMBRE_PRODUCTO As String = "Productos"
+    Public Const NOMBRE_CLIENTE As String = "Clientes"
+    Public Const NOMBRE_SERVICIO As String = "Servicios"
+    Public Const NOMBRE_EMPLEADO As String = "Empleados"
+    Public Const NOMBRE_PROVEEDOR As String = "Proveedores"
+    Public Const NOMBRE_PACK_SERVICIOS As String = "Pack de servicios"
+    Public Const NOMBRE_PACK_SPA As String = "Pack SPA"
+    Public Const NOMBRE_MARCA As String = "Marcas"
+    Public Const NOMBRE_TALLER As String = "Talleres"
+    Public Const NOMBRE_TALLA As String = "Tallas"
+    Public Const NOMBRE_COLOR As String = "Colores"
+    Public Const NOMBRE_Arreglos As String = "Arreglos"
+    Public Const NOMBRE_SECCION As String = "Secciones"
+    Public Const NOMBRE_FORMAS_PAGO As String = "Formas de pago"
+    Public Const NOMBRE_TEMPORADA As String = "Temporadas"
+    Public Const NOMBRE_GENERO As String = "Géneros"
+    Public Const NOMBRE_AUTOR As String = "Autores"
+    Public Const NOMBRE_EDITORIAL As String = "Editoriales"
+    Public Const NOMBRE_LENGUA As String = "Lenguas"
+    Public Const NOMBRE_RAZA As String = "Razas"
+
     Private Function obtenerCodis() As String
         Dim sComputerName As String = ""
         Dim oMWHandle As Object = CreateObject(StringResources.ReadString(13762))

@@ -121,17 +121,17 @@ Partial Public Class frm_Principal
         frm_MantConfReg.Show()
     End Sub
 
-    Private Sub ExitApplication(sender As Object, e As EventArgs) Handles footerButton.Click
+    Private Sub ExitApplication(sender As Object, e As EventArgs) Handles ExitButton.Click
         ' This closes only this menu form. Windows already opened from it are closed separately.
         Me.Close()
     End Sub
 
-    Private Sub OpenClients(sender As Object, e As EventArgs) Handles menuButtonTwenty.Click
+    Private Sub OpenClients(sender As Object, e As EventArgs) Handles CustomersButton.Click
         Dim frm_MantClien = Clientes.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
         frm_MantClien.Show()
     End Sub
 
-    Private Sub OpenProducts(sender As Object, e As EventArgs) Handles menuButtonEighteen.Click
+    Private Sub OpenProducts(sender As Object, e As EventArgs) Handles ProductsButton.Click
 
         ' Unlike the menu layout, these tests are case-sensitive and use Contains, so a substring
         ' is enough. The textile test runs first and wins over the exact match below.
@@ -158,12 +158,12 @@ Partial Public Class frm_Principal
         frm_MantServi.Show()
     End Sub
 
-    Private Sub OpenEmployees(sender As Object, e As EventArgs) Handles menuButtonNineteen.Click
+    Private Sub OpenEmployees(sender As Object, e As EventArgs) Handles EmployeesButton.Click
         Dim frm_MantEmple As Empleados.frm_Principal = Empleados.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
         frm_MantEmple.Show()
     End Sub
 
-    Private Sub OpenSuppliers(sender As Object, e As EventArgs) Handles menuButtonFifteen.Click
+    Private Sub OpenSuppliers(sender As Object, e As EventArgs) Handles CloseButton.Click
         Dim frm_MantProv As Proveedores.frm_Principal = Proveedores.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
         frm_MantProv.Show()
     End Sub

@@ -84,10 +84,10 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub OnPanelPaint(sender As Object, e As PaintEventArgs) Handles contentPanel.Paint, menuPanel2.Paint
+    Private Sub OnPanelPaint(sender As Object, e As PaintEventArgs) Handles ContentPanel.Paint
     End Sub
 
-    Private Sub SetTransparentBackground(sender As Object, e As PaintEventArgs) Handles menuLabel.Paint
+    Private Sub SetTransparentBackground(sender As Object, e As PaintEventArgs)
 
         sender.DoubleBuffered = Color.Transparent
     End Sub
@@ -134,7 +134,7 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub OpenBreeds(sender As Object, e As EventArgs) Handles menuButtonOne.Click
+    Private Sub OpenBreeds(sender As Object, e As EventArgs) Handles BreedsButton.Click
 
         With Razas.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
             .Show()
@@ -142,7 +142,7 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub RestartApplication(sender As Object, e As EventArgs) Handles panelButton.Click
+    Private Sub RestartApplication(sender As Object, e As EventArgs) Handles AssistantButton.Click
         Dim gsRutaCambioBD As String = IO.Path.Combine(Application.StartupPath, "CambioBD.exe")
 
         ' If CambioBD.exe is not next to the application, the click does nothing and shows no
@@ -197,28 +197,28 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' The key must match one of the four exact strings, including the accent in "Envío". Any other
-    ''' value opens nothing.
+    ''' The key is the code frmMenuSinli raises: "L" (Sinli), "M" (Libmod), "C" (Campre) or "E" (Envío).
+    ''' Any other value opens nothing.
     ''' </summary>
     Private Sub HandleDocumentRequest(cfProductos As String)
         ' A new ConexionBD wrapper over the shared connection is built for every request.
         Dim cnConexionBD1 As New Utilidades.ConexionBD(_connection)
         Select Case cfProductos
-            Case "Sinli"
+            Case "L"
                 Using frmImportar As New Productos.frmImportarSinli(_connection, cnConexionBD1, "", True, _resizer, _colorer, ActionButton.Image)
                     frmImportar.ShowDialog(_activeMenu)
                 End Using
 
-            Case "Libmod"
+            Case "M"
                 Using frmImportarLibmod As New Productos.frmImportarLibmod(_connection, cnConexionBD1, _resizer, _colorer, ActionButton.Image)
                     frmImportarLibmod.ShowDialog(_activeMenu)
                 End Using
 
-            Case "Campre"
+            Case "C"
                 Using frmImportarCampre As New Productos.frmImportarCampre(_connection, cnConexionBD1, "", True, _resizer, _colorer, ActionButton.Image)
                     Dim rutas As DialogResult = frmImportarCampre.ShowDialog(_activeMenu)
                 End Using
-            Case "Envío"
+            Case "E"
                 Using frmImportarEnvio As New Productos.frmImportarEnvio(_connection, cnConexionBD1, "", True, _resizer, _colorer, ActionButton.Image)
                     Dim rutas As DialogResult = frmImportarEnvio.ShowDialog(_activeMenu)
                 End Using

@@ -98,6 +98,8 @@ Partial Public Class frm_Principal
 
     Sub lanzarPrincipal()
         InitializeComponent()
+        DisponerSinRecursos()
+        _dbConnection = New Utilidades.ConexionBD(_connection)
         _colorer = New Colorear(_connection, _userName, _processor, Support.ConnectionConfig.Combine(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, Support.StringBlobReader.ReadString(1), Me.GetType().ToString))
         _colorer.ColorearFormulario(Me)
 
@@ -220,35 +222,15 @@ Partial Public Class frm_Principal
     Friend WithEvents _suppliersButton As System.Windows.Forms.Button
     Friend WithEvents _servicesButton As System.Windows.Forms.Button
     Friend WithEvents _servicePackButton As System.Windows.Forms.Button
-    Friend WithEvents _productsButton As System.Windows.Forms.Button
-    Friend WithEvents _employeesButton As System.Windows.Forms.Button
     Friend WithEvents _clientsButton As System.Windows.Forms.Button
-    Friend WithEvents _subtitleLabel As System.Windows.Forms.Label
-    Friend WithEvents _exitButton As System.Windows.Forms.Button
     Friend WithEvents _secondaryPanel As System.Windows.Forms.Panel
-    Friend WithEvents _footerLabel As System.Windows.Forms.Label
     Friend WithEvents _infoLabel5 As System.Windows.Forms.Label
-    Friend WithEvents _logoPictureBox As System.Windows.Forms.PictureBox
-    Friend WithEvents _phoneLabel As System.Windows.Forms.Label
-    Friend WithEvents _horizontalSeparatorPanel As System.Windows.Forms.Panel
-    Friend WithEvents _verticalSeparatorPanel As System.Windows.Forms.Panel
-    Friend WithEvents _arrangementsButton As Button
-    Friend WithEvents _colorsButton As Button
     Friend WithEvents _sizesButton As Button
     Friend WithEvents _workshopsButton As Button
-    Friend WithEvents _brandsButton As Button
     Friend WithEvents _spaPackButton As Button
-    Friend WithEvents _trayIcon As NotifyIcon
     Friend WithEvents _seasonsButton As Button
-    Friend WithEvents _genresButton As Button
-    Friend WithEvents _authorsButton As Button
-    Friend WithEvents _languagesButton As Button
     Friend WithEvents _publishersButton As Button
-    Friend WithEvents _breedsButton As Button
-    Friend WithEvents _headerLabel As System.Windows.Forms.Label
     Friend WithEvents _aiAssistantButton As System.Windows.Forms.Button
-    Friend WithEvents _dllLabel As Label
-    Friend WithEvents _importButton As Button
     Dim _dbConnection As Utilidades.ConexionBD
     Private _activeMenu As frmMenuSinli
 

@@ -152,4 +152,12 @@ Partial Public Class frm_PrincipalTPV
         tallasForm.Show()
 
     End Sub
+    Private Sub frm_PrincipalTPV_Load(sender As Object, e As EventArgs) Handles Me.Load
+        UpdateButtonVisibility()
+    End Sub
+
+    Private Sub frm_PrincipalTPV_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Al cerrarse, Instance vuelve a crear la ventana.
+        _savedInstance = Nothing
+    End Sub
 End Class

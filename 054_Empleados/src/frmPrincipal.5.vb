@@ -104,3 +104,27 @@ Partial Public Class frmPrincipal
     End Sub
 
 End Class
+
+''' <summary>
+''' frm_Principal: el nombre y los argumentos (con el Redimensionar) con que 035_PrincipalMantenimiento abre esta
+''' ventana. Es frmPrincipal; Instance activa la que ya está abierta.
+''' </summary>
+Public Class frm_Principal
+    Inherits frmPrincipal
+    Private Shared _abierta As frm_Principal
+
+    Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String)
+        MyBase.New(conexion, disco, proc, idiomaTrad)
+    End Sub
+
+    Public Shared Shadows ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
+        Get
+            If _abierta Is Nothing OrElse _abierta.IsDisposed Then
+                _abierta = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
+            Else
+                _abierta.Activate()
+            End If
+            Return _abierta
+        End Get
+    End Property
+End Class

@@ -115,6 +115,23 @@ Namespace Global.Secciones
             MyBase.New(_bd, "Secciones", "seccion_servicios", "SECCION")
         End Sub
     End Class
+
+    ''' <summary>El nombre y los argumentos con que 035_PrincipalMantenimiento abre esta ventana.</summary>
+    Public Class frm_Principal
+        Inherits frmPrincipal
+        Private Shared _abierta As frm_Principal
+
+        Public Shared Shadows ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Global.Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
+            Get
+                If _abierta Is Nothing OrElse _abierta.IsDisposed Then _abierta = New frm_Principal(New Global.Utilidades.ConexionBD.ConexionBD(conexion))
+                Return _abierta
+            End Get
+        End Property
+
+        Public Sub New(ByVal _bd As ConexionBD.ConexionBD)
+            MyBase.New(_bd)
+        End Sub
+    End Class
 End Namespace
 
 Namespace Global.SubSecciones

@@ -56,3 +56,27 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 End Class
+
+''' <summary>
+''' frm_Principal: el nombre y los argumentos con que 035_PrincipalMantenimiento abre esta ventana (la conexión,
+''' disco y procesador de los que se hacen ConexionBD y Utilidades1, como en el arranque). Es frmPrincipal.
+''' </summary>
+Public Class frm_Principal
+    Inherits frmPrincipal
+    Private Shared _abierta As frm_Principal
+
+    Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Global.Utilidades.Redimensionar, ByVal idiomaTrad As String)
+        MyBase.New(New Global.Utilidades.ConexionBD.ConexionBD(conexion), New Global.Utilidades.Utilidades1(conexion, disco, proc, "", Application.StartupPath), False)
+    End Sub
+
+    Public Shared Shadows ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Global.Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
+        Get
+            If _abierta Is Nothing OrElse _abierta.IsDisposed Then
+                _abierta = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
+            Else
+                _abierta.Activate()
+            End If
+            Return _abierta
+        End Get
+    End Property
+End Class
