@@ -56,6 +56,8 @@ Module Inicio
                 End Using
                 Return
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
+            Case "PrincipalMantenimiento" : ventana = PrincipalMantenimiento.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "PrincipalMantenimientoTPV" : ventana = PrincipalMantenimiento.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
             Case Else
