@@ -102,3 +102,8 @@ Partial Public Class Redimensionar
         CambiarTamaño(form, anchoAnt, altoAnt, anchoNuevo, altoNuevo, grabarNuevoTamaño)
     End Sub
 End Class
+
+''' <summary>Utilidades.IdiomasTra_Globales (050): el traductor de Idiomas que comparten las ventanas de una parte.</summary>
+Public Class IdiomasTra_Globales
+    Inherits Idiomas
+End Class

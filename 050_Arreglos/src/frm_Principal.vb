@@ -63,7 +63,7 @@ Partial Public Class frm_Principal
     Private _nombrebdG As String
 
     Private _idiomaTrad As String
-    Private _idiomas As Utilidades.Idiomas
+    Private idiomas As Utilidades.Idiomas
     ''' <summary>
     ''' Shared across all instances and set only by the first constructor call.
     ''' </summary>
@@ -165,9 +165,10 @@ Partial Public Class frm_Principal
         End If
 
 
-        ' Launch arguments are read by fixed position, so the process needs at least 44 of them. A
-        ' missing index throws ArgumentOutOfRangeException, and a value CBool or CLng cannot
-        ' convert throws InvalidCastException before the form finishes building.
+        ' Launch arguments are read by fixed position when the program is launched with all 44 of
+        ' them; otherwise the defaults stay. A value CBool or CLng cannot convert throws
+        ' InvalidCastException before the form finishes building.
+        If My.Application.CommandLineArgs.Count > 43 Then
         _debug = CBool(My.Application.CommandLineArgs(3))
 
         _integrar_calendario = CBool(My.Application.CommandLineArgs(31))
@@ -181,6 +182,7 @@ Partial Public Class frm_Principal
         ' CLng rounds a decimal argument to the nearest whole number, with halves going to the
         ' even neighbour, so "2.5" gives 2.
         _testigo = CLng(My.Application.CommandLineArgs(43))
+        End If
 
 
         '######modo trabajo
