@@ -1,7 +1,68 @@
 Partial Class frm_Principal
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveFormSize(sender As Object, e As EventArgs)
+    Private _disco As String
+    Private _proc As String
+
+    Public Sub New(ByVal conexion As System.Data.OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String)
+        _dataConnection = conexion
+        _conexionBD = New Utilidades.ConexionBD(conexion)
+        _disco = disco
+        _proc = proc
+        _basePath = disco & proc
+        _resizer = tamaño
+        _colorizer = New Utilidades.Colorear(conexion, disco, proc, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name + "." + Me.GetType.ToString)
+        _languageCode = idiomaTrad
+        InitializeComponent()
+        _colorizer.ColorearFormulario(Me)
+        Dim ancho As Integer = Me.Width, alto As Integer = Me.Height
+        _resizer.ObtenerDimensiones(ancho, alto)
+        _resizer.CambiarTamaño(Me, Me.Width, Me.Height, ancho, alto, True)
+        _scaleX = Me.Width
+        _scaleY = Me.Height
+        If _languageCode <> "ENG" Then
+            _languageSettings = New Utilidades.Idiomas
+            _languageSettings.TraducirFormulario(conexion, Me)
+        End If
+    End Sub
+
+    ''' <summary>La ventana ya abierta, o una nueva.</summary>
+    Public Shared ReadOnly Property Instance(ByVal conexion As System.Data.OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
+        Get
+            If _defaultInstance Is Nothing OrElse _defaultInstance.IsDisposed Then
+                _defaultInstance = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
+            Else
+                _defaultInstance.Activate()
+            End If
+            Return _defaultInstance
+        End Get
+    End Property
+
+    Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ImagenTitulo_Click(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
+        lblDll.Text = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
+        lblDll.Visible = True
+    End Sub
+
+    Private Sub cmdCondiciones_Click(sender As Object, e As EventArgs) Handles cmdCondiciones.Click
+        Call New CondicionesUso.frmPrincipalTPV(_dataConnection, _disco, _proc, _resizer, _languageCode).Show()
+    End Sub
+
+    Private Sub cmd_Ayuda_Click(sender As Object, e As EventArgs) Handles cmd_Ayuda.Click, cmdAyudaHtml.Click
+        ' El manual lleva el nombre del título sin espacios y en minúsculas (manual\acercade.pdf).
+        If IO.File.Exists(Application.StartupPath & "\manual\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf") Then
+            Process.Start(Application.StartupPath & "\manual\" & LCase(Replace(lblTitulo.Text, " ", "")) & ".pdf")
+        End If
+    End Sub
+
+    Private Sub Bandera_Click(sender As Object, e As EventArgs) Handles Bandera.Click
+        lbIdiomas.Visible = Not lbIdiomas.Visible
+    End Sub
+
+    Private Sub SaveFormSize(sender As Object, e As EventArgs) Handles Me.ResizeBegin
         ' Despite their names, _scaleX and _scaleY hold the width and height in pixels.
         _scaleX = Me.Width
         _scaleY = Me.Height
@@ -11,7 +72,7 @@ Partial Class frm_Principal
     ''' Takes the current size before the saved one is applied, so the resizer gets both the old and
     ''' the new dimensions and can scale the controls by their ratio.
     ''' </summary>
-    Private Sub ScaleToSavedSize(sender As Object, e As EventArgs)
+    Private Sub ScaleToSavedSize(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         Dim oldWidth As Double = Me.Width
         Dim oldHeight As Double = Me.Height
         ' CInt rounds half to even, so a saved 640.5 becomes 640.
@@ -24,6 +85,8 @@ Partial Class frm_Principal
         _scaleY = Me.Height
     End Sub
 
+    ' Sin unir a Resize: el estado que espera (ReadInt32At(1716)) está oculto; con 0 (Normal) correría en cada cambio de
+    ' tamaño, también el suyo propio, y se llamaría sin fin.
     Private Sub ScaleOnWindowStateChange(sender As Object, e As EventArgs)
         ' Rescales only when the window state matches the value stored in embedded data; other
         ' state changes leave the size alone.

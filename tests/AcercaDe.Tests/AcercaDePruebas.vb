@@ -1,0 +1,57 @@
+''' <summary>Los trabajos de 064_AcercaDe.frm_Principal sobre la base de prueba, como la abre el arranque.</summary>
+Public Class AcercaDePruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly formulario As AcercaDe.frm_Principal
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 800, 500)")
+        Ejecutar(conexion, "INSERT INTO Tconfig (id_config, Num_Max, Programa) VALUES (1, 3, 'C1')")
+        formulario = AcercaDe.frm_Principal.Instance(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "ENG")
+        formulario.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Close()
+        conexion.Close()
+    End Sub
+
+    Private Sub Evento(nombre As String, argumentos As EventArgs)
+        GetType(Form).GetMethod(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, {argumentos})
+    End Sub
+
+    <Fact>
+    Public Sub J1_ReducirEncogeLaVentanaUnoPorCiento()
+        Assert.Equal(New Size(800, 500), formulario.Size)
+        Control(Of Button)(formulario, "fr_Zoom1").PerformClick()
+        Assert.Equal(New Size(792, 495), formulario.Size)
+    End Sub
+
+    <Fact>
+    Public Sub J2_ColorSiguienteGuardaElEsquemaSiguiente()
+        Control(Of Button)(formulario, "fr_Zoom2").PerformClick()
+        Assert.Equal(2L, CLng(Valor(conexion, "SELECT id_config FROM Tconfig WHERE Programa = 'C1'")))
+    End Sub
+
+    <Fact>
+    Public Sub J3_LaAyudaDelBotonSigueElValorOcultoQueNoSeDa()
+        Dim ayuda = Control(Of Label)(formulario, "LblInfo_Zoom1")
+        ayuda.Visible = True
+        Dim boton = Control(Of Button)(formulario, "fr_Zoom1")
+        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(boton, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
+        Assert.False(ayuda.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J4_AlTerminarDeArrastrarEscalaLosControlesAlTamañoNuevo()
+        Dim salir = Control(Of Button)(formulario, "cmd_Salir")
+        Dim izquierda = salir.Left
+        Evento("OnResizeBegin", EventArgs.Empty)
+        formulario.Width = 1000
+        Evento("OnResizeEnd", EventArgs.Empty)
+        Assert.Equal(1000, formulario.Width)
+        Assert.Equal(CInt(izquierda * 1.25), salir.Left)
+    End Sub
+
+End Class
