@@ -5,7 +5,7 @@ Partial Class frm_Principal
     ''' Stores the size the scaling handlers treat as the previous size, so it has to run before
     ''' either of them.
     ''' </summary>
-    Private Sub RememberFormSize(sender As Object, e As EventArgs)
+    Private Sub RememberFormSize(sender As Object, e As EventArgs) Handles Me.ResizeBegin
         _scaleX = Me.Width
         _scaleY = Me.Height
     End Sub
@@ -14,7 +14,7 @@ Partial Class frm_Principal
     ''' The form is set back to the stored size before the call, so CambiarTamaño gets the old size
     ''' and the new one; 800x600 resized to 1000x750 passes 800, 600, 1000, 750.
     ''' </summary>
-    Private Sub ScaleFormOnResize(sender As Object, e As EventArgs)
+    Private Sub ScaleFormOnResize(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         Dim currentWidth As Double = Me.Width
         Dim currentHeight As Double = Me.Height
         Me.Width = CInt(_scaleX)
@@ -25,7 +25,7 @@ Partial Class frm_Principal
         _scaleY = Me.Height
     End Sub
 
-    Private Sub ScaleFormWhenMaximized(sender As Object, e As EventArgs)
+    Private Sub ScaleFormWhenMaximized(sender As Object, e As EventArgs) Handles Me.Resize
         ' In any other window state nothing changes, so the stored size stays as it was.
         If WindowState = FormWindowState.Maximized Then
             Dim currentWidth As Double = Me.Width
