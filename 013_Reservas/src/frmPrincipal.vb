@@ -101,7 +101,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Shared, so there is a single slot for every frmPrincipal in the process, not one per form.
     ''' </summary>
-    Private Shared Instance As frmPrincipal
+    Private Shared _instance As frmPrincipal
 
     Private Components As System.ComponentModel.IContainer
     Friend WithEvents BackgroundPanel As System.Windows.Forms.Panel
