@@ -96,3 +96,5 @@ CREATE TABLE IF NOT EXISTS [Base de datos provincias] (Codigo TEXT, [Columna 11]
 CREATE TABLE IF NOT EXISTS Usuarios (idUsuario INTEGER, letracocina INTEGER);
 CREATE TABLE IF NOT EXISTS usuario (nombre TEXT, CsOperario INTEGER);
 CREATE TABLE IF NOT EXISTS CONFIGURACION_CORTA (VALOR TEXT, TIMESTAMP DATETIME);
+-- 010_Mascotas: Mascotas (su nombre en la consulta de la ficha está oculto; las columnas son las que lee la ficha)
+CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAnimal TEXT, obnenor_identificacion TEXT, obnenor_fechaNacimiento DATETIME, obnenor_especie TEXT, obnenor_raza TEXT, obnenor_peso TEXT, obnenor_alzada TEXT, obnenor_color TEXT, obnenor_sexo TEXT, obnenor_tipoPelo TEXT, obnenor_fechaAlta DATETIME, obnenor_Alergias TEXT, obnenor_sufrido TEXT, obnenor_notasVarias TEXT, obnenor_blobFoto TEXT, obnenor_blobFoto_2 TEXT, obnenor_blobFoto_3 TEXT, obnenor_blobFoto_4 TEXT, obnenor_blobFoto_5 TEXT, obnenor_blobFoto_6 TEXT);
