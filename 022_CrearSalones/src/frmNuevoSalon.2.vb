@@ -220,7 +220,7 @@ Partial Public Class frmNuevoSalon
 
 #End Region
 
-    Private Sub frmNuevoSalon_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmNuevoSalon_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         tmrIdiomas.Enabled = False
     End Sub
 

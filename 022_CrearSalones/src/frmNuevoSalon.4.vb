@@ -13,30 +13,30 @@ Partial Public Class frmNuevoSalon
     ''' MouseOverBackColor only has an effect when the button's FlatStyle is Flat. It is set again
     ''' on every entry, so a changed color_resalto is picked up on the next hover.
     ''' </summary>
-    Private Sub bt_cancelar_MouseEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub bt_cancelar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles bt_cancelar.MouseEnter
         bt_cancelar.FlatAppearance.MouseOverBackColor = color_resalto
     End Sub
 
-    Private Sub bt_aceptar_MouseEnter(sender As Object, e As MouseEventArgs)
+    Private Sub bt_aceptar_MouseEnter(sender As Object, e As EventArgs) Handles bt_aceptar.MouseEnter
         bt_aceptar.FlatAppearance.MouseOverBackColor = color_resalto
     End Sub
 
-    Private Sub bt_eliminar_MouseEnter(sender As Object, e As MouseEventArgs)
+    Private Sub bt_eliminar_MouseEnter(sender As Object, e As EventArgs) Handles bt_eliminar.MouseEnter
         bt_eliminar.FlatAppearance.MouseOverBackColor = color_resalto
     End Sub
 
-    Private Sub bt_modificar_MouseEnter(sender As Object, e As MouseEventArgs)
+    Private Sub bt_modificar_MouseEnter(sender As Object, e As EventArgs) Handles bt_modificar.MouseEnter
         bt_modificar.FlatAppearance.MouseOverBackColor = color_resalto
     End Sub
 
-    Private Sub bt_modificar_MouseLeave(sender As Object, e As MouseEventArgs)
+    Private Sub bt_modificar_MouseLeave(sender As Object, e As EventArgs) Handles bt_modificar.MouseLeave
         bt_modificar.FlatAppearance.MouseOverBackColor = color_resalto
     End Sub
 
     ''' <summary>
     ''' Just hovering over this button moves focus to the name field and highlights it.
     ''' </summary>
-    Private Sub bt_nuevo_MouseEnter(sender As Object, e As MouseEventArgs)
+    Private Sub bt_nuevo_MouseEnter(sender As Object, e As EventArgs) Handles bt_nuevo.MouseEnter
         bt_nuevo.FlatAppearance.MouseOverBackColor = color_resalto
         txt_nombre.Focus()
         txt_nombre.BackColor = color_resalto
@@ -54,7 +54,7 @@ Partial Public Class frmNuevoSalon
     ''' when the colour dialog is cancelled.
     ''' </summary>
     Dim caedd911af497ab7ef57644c8d3c0ad08 As String
-    Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor.Click
         Dim dialogD As New ColorDialog
 
         If dialogD.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -75,7 +75,7 @@ Partial Public Class frmNuevoSalon
     End Sub
 
 
-    Private Sub pic_foto_mesa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub pic_foto_mesa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pic_foto_mesa.Click
         Dim openFileDialog As New OpenFileDialog
         openFileDialog.Title = "Selecciones una imagen de producto"
         openFileDialog.InitialDirectory = Application.StartupPath
@@ -87,7 +87,7 @@ Partial Public Class frmNuevoSalon
             If str.Length > 0 Then
                 If TamanoImagenValido(str) Then
                     sender.Tag = str
-                    sender.remove(str)
+                    sender.Image = Image.FromFile(str)
                 Else
                     Dim res = MsgBox("El tamaño de la imagen supera los 75 kb, reduciendo su tamaño" + vbCrLf + "o tomando el recorte de esta este mensaje  desaparecera", MsgBoxStyle.Information, "Advertencia")
                 End If
@@ -116,7 +116,7 @@ Partial Public Class frmNuevoSalon
             If str.Length > 0 Then
                 If TamanoImagenValido(str) Then
                     sender.Tag = str
-                    sender.remove(str)
+                    sender.Image = Image.FromFile(str)
                 Else
                     Dim res = MsgBox("El tamaño de la imagen supera los 75 kb, reduciendo su tamaño" + vbCrLf + "o tomando el recorte de esta este mensaje  desaparecera", MsgBoxStyle.Information, "Advertencia")
                 End If
@@ -139,7 +139,7 @@ Partial Public Class frmNuevoSalon
 
     End Sub
 
-    Private Sub RadioBarra_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioBarra_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioBarra.CheckedChanged
 
         ' Bar mode forces zero tables and locks both the table count and the table image.
         ' Unchecking re-enables them but leaves the count at 0.
@@ -160,21 +160,20 @@ Partial Public Class frmNuevoSalon
     ''' <summary>
     ''' The button itself is passed on, not the remembered TextBox.
     ''' </summary>
-    Private Sub btn_teclado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_teclado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_8.Click, Button24.Click, bt_9.Click, Button25.Click, bt_6.Click, Button26.Click, bt_5.Click, Button27.Click, bt_4.Click, Button28.Click, bt_1.Click, bt_2.Click, bt_3.Click, bt_7.Click, Button32.Click, bt_0.Click, Button33.Click, bt_ce.Click, Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button16.Click, Button17.Click, Button5.Click, Button2.Click, Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click, Button23.Click, Button29.Click, Button30.Click, Button31.Click, Button12.Click, Button8.Click, Button7.Click, Button6.Click, Button18.Click, Button19.Click, Button20.Click
         EscribirTeclado(sender)
     End Sub
-    Private Sub TextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_nombre.GotFocus, txtNombreRecargo.GotFocus
         ' Remembers the TextBox that last received focus, replacing any earlier one.
         cd8af86adbe100c4782705471d0a09d29 = CType(sender, TextBox)
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenerColor_Foco
-        sender.MostrarOC()
+        sender.BackColor = ColorNet.ObtenerColor_Foco
 
     End Sub
     ''' <summary>
     ''' Restores the normal TextBox colour, undoing the focus colour set on GotFocus.
     ''' </summary>
-    Private Sub TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorTextBox
+    Private Sub TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_nombre.LostFocus, txtNombreRecargo.LostFocus
+        sender.BackColor = ColorNet.ObtenercolorTextBox
     End Sub
 #End Region
 

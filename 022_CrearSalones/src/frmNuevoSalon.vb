@@ -50,12 +50,6 @@ Partial Public Class frmNuevoSalon
     Public color_foco As Color
 
     ''' <summary>
-    ''' Because this field is Shared, there is one slot for the whole application, not one per form
-    ''' object. Any frmNuevoSalon can read or overwrite it.
-    ''' </summary>
-    Private Shared instance As frmNuevoSalon
-
-    ''' <summary>
     ''' Holds the designer-created components that are not controls on the form.
     ''' </summary>
     Private components As System.ComponentModel.IContainer

@@ -143,9 +143,9 @@ Partial Public Class frmNuevoSalon
     End Sub
 
 
-    Private Sub bt_salir_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub bt_salir_Click(sender As System.Object, e As System.EventArgs) Handles bt_salir.Click
 
-        platform = Nothing
+        instancia = Nothing
         Me.Close()
     End Sub
     Public Sub CargarDatosSalon(codigoSalon As Integer)
@@ -229,7 +229,7 @@ Partial Public Class frmNuevoSalon
 
 
 
-    Private Sub bt_nuevo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub bt_nuevo_Click(sender As System.Object, e As System.EventArgs) Handles bt_nuevo.Click
 
         limpiarcajas()
 
@@ -275,7 +275,7 @@ Partial Public Class frmNuevoSalon
         btnColor.BackColor = color_boton
         txtNombreRecargo.Text = ""
     End Sub
-    Private Sub bt_cancelar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub bt_cancelar_Click(sender As System.Object, e As System.EventArgs) Handles bt_cancelar.Click
         PantallaInicial()
         deshabilitardatos()
     End Sub
@@ -365,15 +365,16 @@ Partial Public Class frmNuevoSalon
         Return resultado
     End Function
 
-    Private Sub bt_eliminar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub bt_eliminar_Click(sender As System.Object, e As System.EventArgs) Handles bt_eliminar.Click
         If pk_salon > 0 Then
 
             Dim resp As String = MsgBox("Está seguro de eliminar el salón seleccionado?", MsgBoxStyle.OkCancel)
             If resp = MsgBoxResult.Ok Then
-                ' Tables and the b_tiene_salon links of the area are removed; the screen reloads
+                ' The area, its tables and its b_tiene_salon links are removed; the screen reloads
                 ' whether or not the user confirmed.
                 con.Delete_BD_Local("b_tiene_salon", "", False, "idSalon =" & pk_salon)
                 con.Delete_BD_Local("mesa", "", False, "idSalon = " & pk_salon)
+                con.Delete_BD_Local("sala", "", False, "codigo = " & pk_salon)
             End If
 
             PantallaInicial()
@@ -383,7 +384,7 @@ Partial Public Class frmNuevoSalon
 
     End Sub
 
-    Private Sub bt_modificar_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub bt_modificar_Click(sender As System.Object, e As System.EventArgs) Handles bt_modificar.Click
 
         habilitardatos()
         bt_aceptar.Visible = True
@@ -403,7 +404,7 @@ Partial Public Class frmNuevoSalon
         txt_nombre.Focus()
         txt_nombre.BackColor = color_resalto
     End Sub
-    Private Sub bt_salir_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub bt_salir_MouseMove(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles bt_salir.MouseMove
         bt_salir.FlatAppearance.MouseOverBackColor = color_resalto
     End Sub
 

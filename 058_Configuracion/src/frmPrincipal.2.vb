@@ -281,7 +281,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenCreateRooms(ByVal sender As Object, ByVal e As EventArgs) Handles btnSalones.Click, lblSalones.Click
-        Dim FrmCreaSalones As CrearSalones.frmPrincipal = CrearSalones.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle, "")
+        Dim FrmCreaSalones As CrearSalones.frmNuevoSalon = CrearSalones.frmNuevoSalon.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle, False)
         FrmCreaSalones.Show()
     End Sub
 

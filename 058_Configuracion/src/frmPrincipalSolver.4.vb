@@ -47,7 +47,7 @@ Partial Public Class frmPrincipalSolver
         End If
     End Sub
     Private Sub OpenRoomCreatorClick(sender As System.Object, e As System.EventArgs) Handles btnSalones.Click, lblSalones.Click
-        Dim Salones As New CrearSalones.frmPrincipal(_dbConnection, _diskName, _procedureName, _translationLanguage, "")
+        Dim Salones As New CrearSalones.frmNuevoSalon(_dbConnection, _diskName, _procedureName, _translationLanguage, False)
         Salones.Show()
     End Sub
 

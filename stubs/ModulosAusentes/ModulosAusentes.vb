@@ -1,5 +1,5 @@
 ' Sustituto: los módulos de ajustes que abre el menú de configuración (058) y que no están en el repositorio, o cuya
-' parte aún no compila (Impresoras 053, DisenoTicket 055, ConfiguracionCajetin 037, CrearSalones 022, Permisos 018).
+' parte aún no compila (Impresoras 053, DisenoTicket 055, ConfiguracionCajetin 037, Permisos 018).
 ' Cada uno es una ventana sencilla con el nombre del módulo y un botón para cerrarla, con las formas de crearla que
 ' llaman 058 (New e Instance); no hace el trabajo del módulo.
 
@@ -56,20 +56,6 @@ Namespace AumentoPrecio
         Public Shared ReadOnly Property Instance(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String) As frmPrincipal
             Get
                 Return New frmPrincipal(conexion, disco, proc, idiomaTrad)
-            End Get
-        End Property
-    End Class
-End Namespace
-
-Namespace CrearSalones
-    Public Class frmPrincipal
-        Inherits ModuloAusente
-        Public Sub New(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String, otro As String)
-            MyBase.New("Salones")
-        End Sub
-        Public Shared ReadOnly Property Instance(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String, otro As String) As frmPrincipal
-            Get
-                Return New frmPrincipal(conexion, disco, proc, idiomaTrad, otro)
             End Get
         End Property
     End Class

@@ -15,6 +15,19 @@ Public Module Dialogos
         Return temporizador
     End Function
 
+    ''' <summary>Como CerrarModales, pero cada ventana modal (una pregunta, el diálogo de color) se acepta con OK.</summary>
+    Public Function AceptarModales() As System.Windows.Forms.Timer
+        Dim temporizador As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each ventana As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).Where(Function(v) v.Modal).ToList()
+                    ventana.DialogResult = System.Windows.Forms.DialogResult.OK
+                Next
+            End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
     ''' <summary>Llama a un manejador de eventos privado del formulario, como lo haría el control que lo une.</summary>
     Public Sub Pulsar(formulario As Object, manejador As String, Optional argumentos As EventArgs = Nothing)
         Dim metodo = formulario.GetType().GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
