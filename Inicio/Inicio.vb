@@ -58,8 +58,22 @@ Module Inicio
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
+            Case "CodPromociones"
+                ' Los avisos de 004, sobre PostgreSQL: la promoción de fin de mes y el aviso de actualización.
+                Using pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                    pg.Open()
+                    Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                        orden.ExecuteNonQuery()
+                    End Using
+                    Dim promocion As New CodPromociones_PG.ComprobarPromocion(pg, disco, procesador, "")
+                    promocion.EsDiaPromocion(Date.Now)
+                    If promocion.HayPromocionActiva() Then promocion.MostrarPromocion(Drawing.Point.Empty, Drawing.Size.Empty)
+                    Dim actualizacion As New CodPromociones_PG.ComprobarActualizacion(pg, disco, procesador)
+                    If actualizacion.EsDiaDeActualizacion() Then actualizacion.MostrarActualizcion(New Drawing.Point(100, 100), New Drawing.Size(502, 212))
+                End Using
+                Return
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, CodPromociones)")
                 Return
         End Select
         ventana.Show()

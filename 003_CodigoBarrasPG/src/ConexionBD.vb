@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 ''' <summary>
 ''' Clase que gestiona la conexión a Base de datos PostgreSQL
 ''' </summary>
-Public Class ConexionBD
+Partial Public Class ConexionBD
     ''' <summary>
     ''' Atributo con la conexión activa NpgsqlConnection
     ''' </summary>

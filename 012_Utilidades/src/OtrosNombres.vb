@@ -98,6 +98,10 @@ Partial Public Class ConexionBD
 End Class
 
 Partial Public Class Redimensionar
+    ''' <summary>Sin conexión (004): CambiarTamaño no guarda entonces el tamaño en Pantallas.</summary>
+    Public Sub New()
+        Me.New(Nothing, "", "")
+    End Sub
     Public Sub Redimensionar(form As Form, anchoAnt As Double, altoAnt As Double, anchoNuevo As Double, altoNuevo As Double, Optional grabarNuevoTamaño As Boolean = True)
         CambiarTamaño(form, anchoAnt, altoAnt, anchoNuevo, altoNuevo, grabarNuevoTamaño)
     End Sub

@@ -21,6 +21,15 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>El servidor PostgreSQL de las partes que usan Npgsql (004): el de esta máquina.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Host=localhost;Port=5432;Database=postgres;Username=postgres;Password=postgres;Persist Security Info=true")>
+        Public ReadOnly Property CadenaConexionPostgres() As String
+            Get
+                Return CType(Me("CadenaConexionPostgres"), String)
+            End Get
+        End Property
+
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("Español")>
         Public ReadOnly Property Idioma() As String

@@ -55,24 +55,24 @@ Public Class ComprobarActualizacion
                 ' Counts 0, 1 and 2 show the notice, so it appears three times. For example, a
                 ' stored 2 becomes 3 and shows, and the next call takes the other branch.
                 If num_apar < 3 Then
-                    strUpdate = ", num_aparicion ='" & (num_apar + 1) & "'"
+                    strUpdate = "num_aparicion ='" & (num_apar + 1) & "'"
                     Dim nRegs_Update As Integer = conBD.Update_BD_Local("ACTUALIZACION", strUpdate, "")
                     resp = True 'MOSTRAMOS EL FORMULARIO
                 Else
-                    strUpdate = "fecha_apar = '" & 1 & "', num_aparicion ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
+                    strUpdate = "fecha_apar ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
                     strUpdate += ", num_aparicion ='" & 0 & "'"
                     Dim nRegs_Update As Integer = conBD.Update_BD_Local("ACTUALIZACION", strUpdate, "")
                 End If
             Else
                 'si la fecha del mensaje es la de hoy, eso significa que tiene k salir
                 If fecha_muestra = fechahoy1 Then
-                    strUpdate = "fecha_apar = '" & (importe + 1) & "', num_aparicion ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
+                    strUpdate = "num_aparicion = '" & (importe + 1) & "', fecha_apar ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
                     Dim nRegs_Update As Integer = conBD.Update_BD_Local("ACTUALIZACION", strUpdate, "")
                 End If
             End If
         Else
             ' si no hay mensaje de actualizacion metemos uno predeterminado de comlections online:
-            Dim con = conBD.GrabacionBD("INSERT INTO ACTUALIZACION (Importancia, Fecha_apar, Linea1) VALUES (" & 1 & ", '" & Date.Now.AddDays(1).ToString("dd/MM/yy") + "','Comprueba que esta instalada la última versión de Collections Online en los discos o accesos directos de acceso. Puedes ejecutar Collections Online desde cualquier equipo. Si se trabaja con servidor dual, la versión de Collections Online puede ser diferente en cada equipo'")
+            Dim con = conBD.GrabacionBD("INSERT INTO ACTUALIZACION (Importancia, Fecha_apar, Linea1) VALUES (" & 1 & ", '" & Date.Now.AddDays(1).ToString("dd/MM/yy") + "','Comprueba que esta instalada la última versión de Collections Online en los discos o accesos directos de acceso. Puedes ejecutar Collections Online desde cualquier equipo. Si se trabaja con servidor dual, la versión de Collections Online puede ser diferente en cada equipo')")
         End If
         Return resp
     End Function
