@@ -65,8 +65,22 @@ Module Inicio
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
+            Case "CodPromociones"
+                ' Los avisos de 004, sobre PostgreSQL: la promoción de fin de mes y el aviso de actualización.
+                Using pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                    pg.Open()
+                    Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                        orden.ExecuteNonQuery()
+                    End Using
+                    Dim promocion As New CodPromociones_PG.ComprobarPromocion(pg, disco, procesador, "")
+                    promocion.EsDiaPromocion(Date.Now)
+                    If promocion.HayPromocionActiva() Then promocion.MostrarPromocion(Drawing.Point.Empty, Drawing.Size.Empty)
+                    Dim actualizacion As New CodPromociones_PG.ComprobarActualizacion(pg, disco, procesador)
+                    If actualizacion.EsDiaDeActualizacion() Then actualizacion.MostrarActualizcion(New Drawing.Point(100, 100), New Drawing.Size(502, 212))
+                End Using
+                Return
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, Arreglos, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, Arreglos, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones)")
                 Return
         End Select
         ventana.Show()
