@@ -257,4 +257,27 @@ Public Class frmClientes
         End Get
     End Property
 End Class
+
+''' <summary>
+''' frm_Principal: el nombre con que 035_PrincipalMantenimiento abre esta ficha (Instance, con la conexión, el disco, el
+''' procesador, el Redimensionar y el idioma). Es frmPrincipal; con la ventana ya abierta Instance activa esa.
+''' </summary>
+Public Class frm_Principal
+    Inherits frmPrincipal
+
+    Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String)
+        MyBase.New(conexion, disco, proc, idiomaTrad)
+    End Sub
+
+    Public Shared ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
+        Get
+            If TypeOf Abierta Is frm_Principal AndAlso Not Abierta.IsDisposed Then
+                Abierta.Activate()
+            Else
+                Abierta = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
+            End If
+            Return CType(Abierta, frm_Principal)
+        End Get
+    End Property
+End Class
 End Namespace

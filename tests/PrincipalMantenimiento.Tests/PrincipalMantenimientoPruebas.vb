@@ -41,7 +41,7 @@ Public Class PrincipalMantenimientoPruebas
         Dim f = Menu()
         For Each par In {({"EmployeesButton", "Empleados.frm_Principal"}), ({"CloseButton", "Proveedores.frm_Principal"}),
                          ({"MenuButton10", "Servicios.frm_Principal"}), ({"GenresButton", "Genero.frmPrincipal"}),
-                         ({"BooksButton", "Secciones.frm_Principal"})}
+                         ({"BooksButton", "Secciones.frm_Principal"}), ({"CustomersButton", "Clientes.frm_Principal"}), ({"ArrangementsButton", "Arreglos.frm_Principal"})}
             Campo(Of Button)(f, par(0)).PerformClick()
             Assert.True(Abierta(par(1)), par(1))
         Next
