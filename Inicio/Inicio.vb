@@ -39,6 +39,8 @@ Module Inicio
             Case "Empleados" : ventana = Empleados.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "Servicios"
                 ventana = Servicios.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), False)
+            Case "Mantenimiento"
+                ventana = Mantenimiento.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), Nothing)
             Case "ComprobacionesCaja"
                 If Not New ComprobacionesCaja.ComprobacionesCaja(conexion, disco, procesador, tamaño, idioma).Comprobar() Then Return
                 ventana = ComprobacionesCaja.frmComprobacionesCaja.Instance(conexion, disco, procesador, tamaño, idioma, Nothing)

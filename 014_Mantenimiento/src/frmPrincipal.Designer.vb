@@ -68,14 +68,14 @@ Partial Class frmPrincipal
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Location = New System.Drawing.Point(10, 12)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(672, 45)
+        Me.Panel1.Size = New System.Drawing.Size(1040, 45)
         Me.Panel1.TabIndex = 19
         '
         'Bandera
         '
         Me.Bandera.Image = CType(resources.GetObject("Bandera.Image"), System.Drawing.Image)
         Me.Bandera.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Bandera.Location = New System.Drawing.Point(620, 2)
+        Me.Bandera.Location = New System.Drawing.Point(985, 2)
         Me.Bandera.Name = "Bandera"
         Me.Bandera.Size = New System.Drawing.Size(50, 40)
         Me.Bandera.TabIndex = 8
@@ -95,9 +95,9 @@ Partial Class frmPrincipal
         'Panel2
         '
         Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(33, Byte), Integer), CType(CType(56, Byte), Integer), CType(CType(120, Byte), Integer))
-        Me.Panel2.Location = New System.Drawing.Point(18, 147)
+        Me.Panel2.Location = New System.Drawing.Point(10, 540)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(638, 62)
+        Me.Panel2.Size = New System.Drawing.Size(1040, 62)
         Me.Panel2.TabIndex = 22
         '
         'Button15
@@ -109,7 +109,7 @@ Partial Class frmPrincipal
         Me.Button15.ForeColor = System.Drawing.Color.Black
         Me.Button15.Image = CType(resources.GetObject("Button15.Image"), System.Drawing.Image)
         Me.Button15.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button15.Location = New System.Drawing.Point(384, 18)
+        Me.Button15.Location = New System.Drawing.Point(905, 420)
         Me.Button15.Name = "Button15"
         Me.Button15.Size = New System.Drawing.Size(121, 34)
         Me.Button15.TabIndex = 179
@@ -123,9 +123,9 @@ Partial Class frmPrincipal
         Me.Panel3.Controls.Add(Me.frTipoProducto)
         Me.Panel3.Controls.Add(Me.Panel4)
         Me.Panel3.Controls.Add(Me.Button15)
-        Me.Panel3.Location = New System.Drawing.Point(12, 57)
+        Me.Panel3.Location = New System.Drawing.Point(10, 60)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(670, 84)
+        Me.Panel3.Size = New System.Drawing.Size(1040, 470)
         Me.Panel3.TabIndex = 21
         '
         'frTipoProducto
@@ -204,9 +204,9 @@ Partial Class frmPrincipal
         Me.Panel4.Controls.Add(Me.cmdServicios)
         Me.Panel4.Controls.Add(Me.cmdProveedores)
         Me.Panel4.Controls.Add(Me.cmdProductos)
-        Me.Panel4.Location = New System.Drawing.Point(19, 3)
+        Me.Panel4.Location = New System.Drawing.Point(10, 10)
         Me.Panel4.Name = "Panel4"
-        Me.Panel4.Size = New System.Drawing.Size(632, 78)
+        Me.Panel4.Size = New System.Drawing.Size(1020, 390)
         Me.Panel4.TabIndex = 3
         '
         'cmdRecargoEquiv
@@ -218,9 +218,9 @@ Partial Class frmPrincipal
         Me.cmdRecargoEquiv.ForeColor = System.Drawing.Color.Black
         Me.cmdRecargoEquiv.Image = CType(resources.GetObject("cmdRecargoEquiv.Image"), System.Drawing.Image)
         Me.cmdRecargoEquiv.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdRecargoEquiv.Location = New System.Drawing.Point(428, 10)
+        Me.cmdRecargoEquiv.Location = New System.Drawing.Point(390, 280)
         Me.cmdRecargoEquiv.Name = "cmdRecargoEquiv"
-        Me.cmdRecargoEquiv.Size = New System.Drawing.Size(108, 31)
+        Me.cmdRecargoEquiv.Size = New System.Drawing.Size(180, 80)
         Me.cmdRecargoEquiv.TabIndex = 184
         Me.cmdRecargoEquiv.Text = "Recargo   "
         Me.cmdRecargoEquiv.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -236,9 +236,9 @@ Partial Class frmPrincipal
         Me.cmdAgenciaTransportes.ForeColor = System.Drawing.Color.Black
         Me.cmdAgenciaTransportes.Image = CType(resources.GetObject("cmdAgenciaTransportes.Image"), System.Drawing.Image)
         Me.cmdAgenciaTransportes.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdAgenciaTransportes.Location = New System.Drawing.Point(447, 40)
+        Me.cmdAgenciaTransportes.Location = New System.Drawing.Point(580, 280)
         Me.cmdAgenciaTransportes.Name = "cmdAgenciaTransportes"
-        Me.cmdAgenciaTransportes.Size = New System.Drawing.Size(90, 31)
+        Me.cmdAgenciaTransportes.Size = New System.Drawing.Size(180, 80)
         Me.cmdAgenciaTransportes.TabIndex = 183
         Me.cmdAgenciaTransportes.Text = "Agencias "
         Me.cmdAgenciaTransportes.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -255,9 +255,9 @@ Partial Class frmPrincipal
         Me.PanelPellarix.Controls.Add(Me.Label3)
         Me.PanelPellarix.Controls.Add(Me.Label4)
         Me.PanelPellarix.Controls.Add(Me.Label9)
-        Me.PanelPellarix.Location = New System.Drawing.Point(302, 40)
+        Me.PanelPellarix.Location = New System.Drawing.Point(770, 10)
         Me.PanelPellarix.Name = "PanelPellarix"
-        Me.PanelPellarix.Size = New System.Drawing.Size(125, 30)
+        Me.PanelPellarix.Size = New System.Drawing.Size(250, 170)
         Me.PanelPellarix.TabIndex = 182
         Me.PanelPellarix.Visible = False
         '
@@ -330,9 +330,9 @@ Partial Class frmPrincipal
         Me.Panel5.Controls.Add(Me.Label7)
         Me.Panel5.Controls.Add(Me.Label8)
         Me.Panel5.Controls.Add(Me.Label6)
-        Me.Panel5.Location = New System.Drawing.Point(123, 40)
+        Me.Panel5.Location = New System.Drawing.Point(770, 10)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(125, 30)
+        Me.Panel5.Size = New System.Drawing.Size(250, 170)
         Me.Panel5.TabIndex = 181
         '
         'Label5
@@ -403,9 +403,9 @@ Partial Class frmPrincipal
         Me.cmdSubSecciones.ForeColor = System.Drawing.Color.Black
         Me.cmdSubSecciones.Image = CType(resources.GetObject("cmdSubSecciones.Image"), System.Drawing.Image)
         Me.cmdSubSecciones.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdSubSecciones.Location = New System.Drawing.Point(540, 39)
+        Me.cmdSubSecciones.Location = New System.Drawing.Point(390, 100)
         Me.cmdSubSecciones.Name = "cmdSubSecciones"
-        Me.cmdSubSecciones.Size = New System.Drawing.Size(88, 31)
+        Me.cmdSubSecciones.Size = New System.Drawing.Size(180, 80)
         Me.cmdSubSecciones.TabIndex = 17
         Me.cmdSubSecciones.Text = "Sub      "
         Me.cmdSubSecciones.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -420,9 +420,9 @@ Partial Class frmPrincipal
         Me.cmdPaises.ForeColor = System.Drawing.Color.Black
         Me.cmdPaises.Image = CType(resources.GetObject("cmdPaises.Image"), System.Drawing.Image)
         Me.cmdPaises.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdPaises.Location = New System.Drawing.Point(539, 2)
+        Me.cmdPaises.Location = New System.Drawing.Point(580, 190)
         Me.cmdPaises.Name = "cmdPaises"
-        Me.cmdPaises.Size = New System.Drawing.Size(89, 31)
+        Me.cmdPaises.Size = New System.Drawing.Size(180, 80)
         Me.cmdPaises.TabIndex = 180
         Me.cmdPaises.Text = "Paises   "
         Me.cmdPaises.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -438,9 +438,9 @@ Partial Class frmPrincipal
         Me.cmdZonas.ForeColor = System.Drawing.Color.Black
         Me.cmdZonas.Image = CType(resources.GetObject("cmdZonas.Image"), System.Drawing.Image)
         Me.cmdZonas.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdZonas.Location = New System.Drawing.Point(538, 77)
+        Me.cmdZonas.Location = New System.Drawing.Point(390, 190)
         Me.cmdZonas.Name = "cmdZonas"
-        Me.cmdZonas.Size = New System.Drawing.Size(90, 31)
+        Me.cmdZonas.Size = New System.Drawing.Size(180, 80)
         Me.cmdZonas.TabIndex = 185
         Me.cmdZonas.Text = "Zonas   "
         Me.cmdZonas.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -456,9 +456,9 @@ Partial Class frmPrincipal
         Me.cmdTipodeCliente.ForeColor = System.Drawing.Color.Black
         Me.cmdTipodeCliente.Image = CType(resources.GetObject("cmdTipodeCliente.Image"), System.Drawing.Image)
         Me.cmdTipodeCliente.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdTipodeCliente.Location = New System.Drawing.Point(484, 4)
+        Me.cmdTipodeCliente.Location = New System.Drawing.Point(200, 190)
         Me.cmdTipodeCliente.Name = "cmdTipodeCliente"
-        Me.cmdTipodeCliente.Size = New System.Drawing.Size(148, 65)
+        Me.cmdTipodeCliente.Size = New System.Drawing.Size(180, 80)
         Me.cmdTipodeCliente.TabIndex = 179
         Me.cmdTipodeCliente.Text = "Tipo de Cliente   "
         Me.cmdTipodeCliente.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -473,9 +473,9 @@ Partial Class frmPrincipal
         Me.cmdBancos.ForeColor = System.Drawing.Color.Black
         Me.cmdBancos.Image = CType(resources.GetObject("cmdBancos.Image"), System.Drawing.Image)
         Me.cmdBancos.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdBancos.Location = New System.Drawing.Point(397, 4)
+        Me.cmdBancos.Location = New System.Drawing.Point(10, 190)
         Me.cmdBancos.Name = "cmdBancos"
-        Me.cmdBancos.Size = New System.Drawing.Size(81, 65)
+        Me.cmdBancos.Size = New System.Drawing.Size(180, 80)
         Me.cmdBancos.TabIndex = 1
         Me.cmdBancos.Text = "Bancos   "
         Me.cmdBancos.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -490,9 +490,9 @@ Partial Class frmPrincipal
         Me.cmdTarifas.ForeColor = System.Drawing.Color.Black
         Me.cmdTarifas.Image = CType(resources.GetObject("cmdTarifas.Image"), System.Drawing.Image)
         Me.cmdTarifas.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdTarifas.Location = New System.Drawing.Point(308, 4)
+        Me.cmdTarifas.Location = New System.Drawing.Point(200, 280)
         Me.cmdTarifas.Name = "cmdTarifas"
-        Me.cmdTarifas.Size = New System.Drawing.Size(89, 32)
+        Me.cmdTarifas.Size = New System.Drawing.Size(180, 80)
         Me.cmdTarifas.TabIndex = 174
         Me.cmdTarifas.Text = "Tarifas  "
         Me.cmdTarifas.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -508,9 +508,9 @@ Partial Class frmPrincipal
         Me.cmdCambioPrecios.ForeColor = System.Drawing.Color.Black
         Me.cmdCambioPrecios.Image = CType(resources.GetObject("cmdCambioPrecios.Image"), System.Drawing.Image)
         Me.cmdCambioPrecios.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdCambioPrecios.Location = New System.Drawing.Point(206, 4)
+        Me.cmdCambioPrecios.Location = New System.Drawing.Point(10, 280)
         Me.cmdCambioPrecios.Name = "cmdCambioPrecios"
-        Me.cmdCambioPrecios.Size = New System.Drawing.Size(98, 65)
+        Me.cmdCambioPrecios.Size = New System.Drawing.Size(180, 80)
         Me.cmdCambioPrecios.TabIndex = 2
         Me.cmdCambioPrecios.Text = "C. Precios  "
         Me.cmdCambioPrecios.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -526,9 +526,9 @@ Partial Class frmPrincipal
         Me.cmdFPago.ForeColor = System.Drawing.Color.Black
         Me.cmdFPago.Image = CType(resources.GetObject("cmdFPago.Image"), System.Drawing.Image)
         Me.cmdFPago.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdFPago.Location = New System.Drawing.Point(121, 4)
+        Me.cmdFPago.Location = New System.Drawing.Point(580, 100)
         Me.cmdFPago.Name = "cmdFPago"
-        Me.cmdFPago.Size = New System.Drawing.Size(85, 65)
+        Me.cmdFPago.Size = New System.Drawing.Size(180, 80)
         Me.cmdFPago.TabIndex = 1
         Me.cmdFPago.Text = "F. Pago  "
         Me.cmdFPago.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -543,9 +543,9 @@ Partial Class frmPrincipal
         Me.cmdSecciones.ForeColor = System.Drawing.Color.Black
         Me.cmdSecciones.Image = CType(resources.GetObject("cmdSecciones.Image"), System.Drawing.Image)
         Me.cmdSecciones.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdSecciones.Location = New System.Drawing.Point(635, 40)
+        Me.cmdSecciones.Location = New System.Drawing.Point(200, 100)
         Me.cmdSecciones.Name = "cmdSecciones"
-        Me.cmdSecciones.Size = New System.Drawing.Size(121, 31)
+        Me.cmdSecciones.Size = New System.Drawing.Size(180, 80)
         Me.cmdSecciones.TabIndex = 16
         Me.cmdSecciones.Text = "Secciones   "
         Me.cmdSecciones.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -560,9 +560,9 @@ Partial Class frmPrincipal
         Me.cmdEmpleados.ForeColor = System.Drawing.Color.Black
         Me.cmdEmpleados.Image = CType(resources.GetObject("cmdEmpleados.Image"), System.Drawing.Image)
         Me.cmdEmpleados.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdEmpleados.Location = New System.Drawing.Point(676, 3)
+        Me.cmdEmpleados.Location = New System.Drawing.Point(580, 10)
         Me.cmdEmpleados.Name = "cmdEmpleados"
-        Me.cmdEmpleados.Size = New System.Drawing.Size(80, 65)
+        Me.cmdEmpleados.Size = New System.Drawing.Size(180, 80)
         Me.cmdEmpleados.TabIndex = 3
         Me.cmdEmpleados.Text = "Empleados  "
         Me.cmdEmpleados.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -577,9 +577,9 @@ Partial Class frmPrincipal
         Me.cmdClientes.ForeColor = System.Drawing.Color.Black
         Me.cmdClientes.Image = CType(resources.GetObject("cmdClientes.Image"), System.Drawing.Image)
         Me.cmdClientes.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdClientes.Location = New System.Drawing.Point(4, 3)
+        Me.cmdClientes.Location = New System.Drawing.Point(10, 100)
         Me.cmdClientes.Name = "cmdClientes"
-        Me.cmdClientes.Size = New System.Drawing.Size(113, 65)
+        Me.cmdClientes.Size = New System.Drawing.Size(180, 80)
         Me.cmdClientes.TabIndex = 0
         Me.cmdClientes.Text = "Clientes    "
         Me.cmdClientes.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -594,9 +594,9 @@ Partial Class frmPrincipal
         Me.cmdServicios.ForeColor = System.Drawing.Color.Black
         Me.cmdServicios.Image = CType(resources.GetObject("cmdServicios.Image"), System.Drawing.Image)
         Me.cmdServicios.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdServicios.Location = New System.Drawing.Point(742, 39)
+        Me.cmdServicios.Location = New System.Drawing.Point(200, 10)
         Me.cmdServicios.Name = "cmdServicios"
-        Me.cmdServicios.Size = New System.Drawing.Size(122, 31)
+        Me.cmdServicios.Size = New System.Drawing.Size(180, 80)
         Me.cmdServicios.TabIndex = 13
         Me.cmdServicios.Text = "Servicios   "
         Me.cmdServicios.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -611,9 +611,9 @@ Partial Class frmPrincipal
         Me.cmdProveedores.ForeColor = System.Drawing.Color.Black
         Me.cmdProveedores.Image = CType(resources.GetObject("cmdProveedores.Image"), System.Drawing.Image)
         Me.cmdProveedores.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdProveedores.Location = New System.Drawing.Point(743, 3)
+        Me.cmdProveedores.Location = New System.Drawing.Point(390, 10)
         Me.cmdProveedores.Name = "cmdProveedores"
-        Me.cmdProveedores.Size = New System.Drawing.Size(126, 31)
+        Me.cmdProveedores.Size = New System.Drawing.Size(180, 80)
         Me.cmdProveedores.TabIndex = 14
         Me.cmdProveedores.Text = "Provedores    "
         Me.cmdProveedores.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -628,9 +628,9 @@ Partial Class frmPrincipal
         Me.cmdProductos.ForeColor = System.Drawing.Color.Black
         Me.cmdProductos.Image = CType(resources.GetObject("cmdProductos.Image"), System.Drawing.Image)
         Me.cmdProductos.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdProductos.Location = New System.Drawing.Point(437, 77)
+        Me.cmdProductos.Location = New System.Drawing.Point(10, 10)
         Me.cmdProductos.Name = "cmdProductos"
-        Me.cmdProductos.Size = New System.Drawing.Size(100, 32)
+        Me.cmdProductos.Size = New System.Drawing.Size(180, 80)
         Me.cmdProductos.TabIndex = 12
         Me.cmdProductos.Text = "Productos   "
         Me.cmdProductos.TextAlign = System.Drawing.ContentAlignment.MiddleRight

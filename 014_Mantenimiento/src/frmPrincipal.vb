@@ -6,7 +6,7 @@ Public Class frmPrincipal
 
     Private bd As ConexionBD.ConexionBD
 
-    Private MyRecursos As Redimensionar.Colorear
+    Private MyRecursos As Utilidades.Colorear
     Private nombreBD_Act As String
     Private ut As Utilidades.Utilidades1
 
@@ -35,7 +35,7 @@ Public Class frmPrincipal
         mRedimensionar.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
         'SE LE ENVIA LA CONEXION AL SERVER
-        MyRecursos = New Redimensionar.Colorear(bd.conexion, ut.disco_num, ut.proc)
+        MyRecursos = New Utilidades.Colorear(bd.conexion, ut.disco_num, ut.proc, Me.Name)
         ' The colours are applied only on this constructor path.
         MyRecursos.ColorearFormulario(Me)
 
@@ -134,6 +134,19 @@ Public Class frmPrincipal
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' La cabecera con los datos de la empresa: el nombre comercial en los dos títulos y el nombre de la base junto a
+    ''' EMPRESA; las etiquetas sin dato quedan vacías en lugar de mostrar su nombre de diseño.
+    ''' </summary>
+    Private Sub inicializa_Pantalla_Completamente()
+        Label6.Text = obtenerNombreComercial()
+        Label9.Text = Label6.Text
+        Label8.Text = nombreBD_Act
+        Label4.Text = nombreBD_Act
+        Label7.Text = ""
+        Label3.Text = ""
     End Sub
 
     Public Function obtenerNombreComercial() As String

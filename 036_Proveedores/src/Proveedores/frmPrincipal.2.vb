@@ -22,6 +22,18 @@ Partial Public Class frmPrincipal
         lanzarPrincipal()
     End Sub
 
+    ''' <summary>La forma en que la abre 014_Mantenimiento; el idioma es el predeterminado.</summary>
+    Public Shared ReadOnly Property Instance(ByVal bd As Utilidades.ConexionBD, ByVal ut As Utilidades.Utilidades1, ByVal empAcceso As Object, ByVal vieneCaja As Boolean) As frmPrincipal
+        Get
+            If _currentInstance Is Nothing OrElse _currentInstance.IsDisposed Then
+                _currentInstance = New frmPrincipal(bd._conexion, ut.disco_num, ut.proc, Nothing, "Spanish")
+            Else
+                _currentInstance.Activate()
+            End If
+            Return _currentInstance
+        End Get
+    End Property
+
     ''' <summary>
     ''' Crea los controles, toma los colores del programa, ajusta la ventana al tamaño guardado y la traduce si
     ''' el idioma no es el de por defecto.

@@ -1,0 +1,112 @@
+''' <summary>
+''' Los trabajos del menú de mantenimiento, abierto como lo abre el arranque (frmPrincipal.Instance, sin empleado):
+''' cada botón abre la ventana de su parte.
+''' </summary>
+Public Class MantenimientoPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly bd As New ConexionBD.ConexionBD(conexion)
+    Private ReadOnly ut As New Utilidades1(conexion, "DISCO", "PROC", "", Application.StartupPath)
+    Private frm As Mantenimiento.frmPrincipal
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' Tras un aviso modal, Mono no cierra el menú hasta que atiende sus mensajes.
+        Application.DoEvents()
+        frm.Close()
+        For Each ventana In Application.OpenForms.Cast(Of Form).ToList()
+            ventana.Close()
+        Next
+        conexion.Close()
+    End Sub
+
+    Private Function Abrir(Optional empleado As PermisosEmpleado.PermisosEmpleado = Nothing) As Mantenimiento.frmPrincipal
+        frm = Mantenimiento.frmPrincipal.Instance(bd, ut, empleado)
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>Pulsa el botón: su manejador recibe el botón, cuyo texto es la clave del permiso.</summary>
+    Private Sub PulsarBoton(manejador As String, boton As String)
+        GetType(Mantenimiento.frmPrincipal).GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(frm, {If(boton = "", Nothing, Control(Of Button)(frm, boton)), EventArgs.Empty})
+    End Sub
+
+    Private Function Abierta(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).Single()
+    End Function
+
+    <Fact>
+    Public Sub J1_ProductosEligeElTipoYAbreLaVentanaDeProductos()
+        Abrir()
+        PulsarBoton("cmdPaises_Click", "cmdProductos")
+        Assert.True(Control(Of Panel)(frm, "frTipoProducto").Visible)
+        ' Salir con el selector a la vista solo lo esconde.
+        PulsarBoton("cmdFPago_Click_1", "")
+        Assert.False(Control(Of Panel)(frm, "frTipoProducto").Visible)
+        Assert.False(frm.IsDisposed)
+        ' La ventana de productos (034) se crea; al cargarse se detiene en su SQL oculto.
+        PulsarBoton("cmdProductoGenerico_Click", "cmdProductoGenerico")
+        Abierta(Of Productos.frmPrincipal)()
+    End Sub
+
+    <Fact>
+    Public Sub J2_Servicios()
+        Abrir()
+        PulsarBoton("cmdServicios_Click", "cmdServicios")
+        Assert.True(Abierta(Of Servicios.frmPrincipal)().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J3_Proveedores()
+        Abrir()
+        PulsarBoton("cmdProveedores_Click", "cmdProveedores")
+        Assert.True(Abierta(Of Proveedores.frmPrincipal)().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J4_Empleados()
+        Abrir()
+        PulsarBoton("cmdEmpleados_Click", "cmdEmpleados")
+        Assert.True(Abierta(Of Empleados.frmPrincipal)().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J5_SeccionesYSubsecciones()
+        Abrir()
+        PulsarBoton("cmdSecciones_Click", "cmdSecciones")
+        PulsarBoton("cmdSubSecciones_Click", "cmdSubSecciones")
+        Assert.True(Abierta(Of Secciones.frmPrincipal)().Visible)
+        Assert.True(Abierta(Of SubSecciones.frmPrincipal)().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J6_Clientes()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, apellidos) VALUES (1, 'Ana', 'Ruiz')")
+        Abrir()
+        PulsarBoton("cmdClientes_Click", "cmdClientes")
+        Assert.Equal(1, Control(Of DataGridView)(Abierta(Of Clientes.frmClientes)(), "grid_Clientes").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J8_TarifasYCambioDePreciosPasanPorLaLicencia()
+        Abrir()
+        ' El tipo de licencia se lee con SQL oculto de 012: la comprobación no pasa y no se abre nada.
+        Assert.ThrowsAny(Of Exception)(Sub() PulsarBoton("cmdTarifas_Click", "cmdTarifas"))
+        Assert.ThrowsAny(Of Exception)(Sub() PulsarBoton("cmdCambioPrecios_Click", "cmdCambioPrecios"))
+        Assert.Equal({"frmPrincipal"}, Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name))
+    End Sub
+
+    <Fact>
+    Public Sub UnBotonRestringidoAlEmpleadoNoAbreSuVentana()
+        Dim empleado As New PermisosEmpleado.PermisosEmpleado("7", "Mantenimiento") With {
+            .ListaRestricciones = New List(Of PermisosEmpleado.Permisos) From {New PermisosEmpleado.Permisos("Mantenimiento", "frmPrincipal", "Servicios   ")}}
+        Abrir(empleado)
+        Using CerrarModales()
+            PulsarBoton("cmdServicios_Click", "cmdServicios")
+        End Using
+        PulsarBoton("cmdProveedores_Click", "cmdProveedores")
+        Assert.Empty(Application.OpenForms.OfType(Of Servicios.frmPrincipal)())
+        Assert.Single(Application.OpenForms.OfType(Of Proveedores.frmPrincipal)())
+    End Sub
+End Class
