@@ -60,7 +60,6 @@ Module Inicio
             Case "PrincipalMantenimientoTPV" : ventana = PrincipalMantenimiento.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
-            Case "Arreglos" : ventana = Arreglos.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "AcercaDe" : ventana = AcercaDe.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
@@ -80,7 +79,7 @@ Module Inicio
                 End Using
                 Return
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, Arreglos, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones)")
                 Return
         End Select
         ventana.Show()

@@ -68,8 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, CODIGO INTEGER, nombre TEXT, apellidos TEXT, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);

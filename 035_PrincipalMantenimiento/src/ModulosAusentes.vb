@@ -1,5 +1,5 @@
-' Ventanas de mantenimiento que abre este menú y que no están en el repositorio (ninguna carpeta las tiene; Arreglos
-' está en 050, que aún no compila; Temporadas en 016 sólo tiene la clase Temporada). No se escriben aquí: cada nombre
+' Ventanas de mantenimiento que abre este menú y que no están en el repositorio (ninguna carpeta las tiene;
+' Temporadas en 016 sólo tiene la clase Temporada). No se escriben aquí: cada nombre
 ' es un sustituto sencillo, una ventana vacía con el nombre del módulo, para que el menú compile y sus botones
 ' respondan. El README los nombra.
 Imports System.Data.OleDb
@@ -36,9 +36,6 @@ Namespace Global.Tallas
     Public Class frm_Principal : Inherits PrincipalMantenimiento.VentanaAusente(Of frm_Principal) : End Class
 End Namespace
 Namespace Global.Colores
-    Public Class frm_Principal : Inherits PrincipalMantenimiento.VentanaAusente(Of frm_Principal) : End Class
-End Namespace
-Namespace Global.Arreglos
     Public Class frm_Principal : Inherits PrincipalMantenimiento.VentanaAusente(Of frm_Principal) : End Class
 End Namespace
 Namespace Global.FormasPago
