@@ -9,7 +9,7 @@ CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPers
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT);
+CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
 
@@ -29,7 +29,7 @@ CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT);
 CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Orden INTEGER, Visible BIT);
 
 -- 006_EnvioCarta: Configuracion, PLANTILLAS_CONFIGURACION, REGISTRO_CORREOS
-CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT, nombre TEXT, valor TEXT, notas TEXT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imagen_unica INTEGER, FECHA TEXT, img1 TEXT);
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
 
@@ -59,7 +59,7 @@ CREATE TABLE IF NOT EXISTS ArbolMenuInvIndustria (IdCategoria INTEGER, IdCategor
 CREATE TABLE IF NOT EXISTS TBLEQUIPO (DISCO TEXT, PROCESADOR TEXT);
 CREATE TABLE IF NOT EXISTS CFGDatosGestion (Idioma TEXT);
 
--- 044_ServicioCorreos: PLANTILLA_HTML, Mensajes, Notificaciones (leída por posición: 0 id, 2 disponibles, 14 enviados), consultas (y Configuracion, arriba)
+-- 044_ServicioCorreos: PLANTILLA_HTML, Mensajes, Notificaciones (leída por posición: 0 id, 2 disponibles, 14 enviados), consultas (y Configuracion, arriba; Clientes, abajo)
 CREATE TABLE IF NOT EXISTS PLANTILLA_HTML (NOMBRE TEXT, PLANTILLA_DE INTEGER, ZONAIMG TEXT);
 CREATE TABLE IF NOT EXISTS Mensajes (Cliente TEXT, Remitente TEXT, Destinatario TEXT, Asunto TEXT, Mensaje TEXT, Fecha DATETIME, Hora TEXT, Estado TEXT, Promocion TEXT);
 CREATE TABLE IF NOT EXISTS Notificaciones (ID INTEGER, disco_num TEXT, Disponibles INTEGER, procesador TEXT, dato4 TEXT, dato5 TEXT, dato6 TEXT, dato7 TEXT, dato8 TEXT, dato9 TEXT, dato10 TEXT, dato11 TEXT, dato12 TEXT, dato13 TEXT, Enviados INTEGER);
@@ -68,7 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, CODIGO INTEGER, nombre TEXT, apellidos TEXT, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);
@@ -89,3 +89,15 @@ CREATE TABLE IF NOT EXISTS CodigoBarrasArtProd (CBArtProd TEXT, codArticulo TEXT
 CREATE TABLE IF NOT EXISTS configurador (ctl2 INTEGER);
 CREATE TABLE IF NOT EXISTS productos_plus (Codigo INTEGER, TipoProdCR TEXT, CodImpCR TEXT, CodigoCABYS TEXT, CodTarifaImpuesto TEXT);
 CREATE TABLE IF NOT EXISTS MovimientosStock (Codigo INTEGER, Nombre TEXT, Cantidad REAL, PrecioCoste REAL, Fecha DATETIME, Cod_empleado INTEGER, CI REAL, Stock_disponible REAL, TIMESTAMP DATETIME);
+-- 027_Panel1: Base de datos provincias (la lee y graba DocumentNumbering.GenerateNumber al formar el número de instalación)
+CREATE TABLE IF NOT EXISTS [Base de datos provincias] (Codigo TEXT, [Columna 11] DATETIME);
+-- 058_Configuracion: Usuarios, usuario, CONFIGURACION_CORTA (y columnas en empleados y Configuracion, arriba); la tabla de parámetros de cada terminal se llama <disco><procesador>
+CREATE TABLE IF NOT EXISTS Usuarios (idUsuario INTEGER, letracocina INTEGER);
+CREATE TABLE IF NOT EXISTS usuario (nombre TEXT, CsOperario INTEGER);
+CREATE TABLE IF NOT EXISTS CONFIGURACION_CORTA (VALOR TEXT, TIMESTAMP DATETIME);
+-- 010_Mascotas: Mascotas (su nombre en la consulta de la ficha está oculto; las columnas son las que lee la ficha)
+CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAnimal TEXT, obnenor_identificacion TEXT, obnenor_fechaNacimiento DATETIME, obnenor_especie TEXT, obnenor_raza TEXT, obnenor_peso TEXT, obnenor_alzada TEXT, obnenor_color TEXT, obnenor_sexo TEXT, obnenor_tipoPelo TEXT, obnenor_fechaAlta DATETIME, obnenor_Alergias TEXT, obnenor_sufrido TEXT, obnenor_notasVarias TEXT, obnenor_blobFoto TEXT, obnenor_blobFoto_2 TEXT, obnenor_blobFoto_3 TEXT, obnenor_blobFoto_4 TEXT, obnenor_blobFoto_5 TEXT, obnenor_blobFoto_6 TEXT);
+-- 022_CrearSalones: sala, mesa, b_tiene_salon
+CREATE TABLE IF NOT EXISTS sala (codigo INTEGER, descripcion TEXT, foto_ambiente TEXT, recargo REAL, nombre_recargo TEXT, color INTEGER, orden INTEGER, numeroMetros REAL, nromesas INTEGER, ruta_foto TEXT, ruta_foto_mesa TEXT, activo BIT, tipoSalon BIT, codEmpresa INTEGER, foto_sin_recargo_efectivo BIT);
+CREATE TABLE IF NOT EXISTS mesa (codigo INTEGER, numero INTEGER, idSalon INTEGER, ruta_foto TEXT);
+CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
