@@ -58,8 +58,12 @@ Module Inicio
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
+            Case "ControlGastos"
+                ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
+                AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
+                ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, ControlGastos)")
                 Return
         End Select
         ventana.Show()

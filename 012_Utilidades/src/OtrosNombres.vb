@@ -92,8 +92,11 @@ Partial Public Class ConexionBD
     Public Function Consultar(ByVal consulta As String) As DataTableReader
         Return ConsultaBD_DataTableReader(consulta)
     End Function
+    ''' <summary>062 lee la primera fila sin llamar a Read: el lector se devuelve ya en ella.</summary>
     Public Function ejecutaConsulta(ByVal consulta As String) As DataTableReader
-        Return ConsultaBD_DataTableReader(consulta)
+        Dim lector As DataTableReader = ConsultaBD_DataTableReader(consulta)
+        lector.Read()
+        Return lector
     End Function
 End Class
 
