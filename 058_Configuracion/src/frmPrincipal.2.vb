@@ -365,7 +365,7 @@ Partial Public Class frmPrincipal
 
     Private Sub OpenPermissionOptions(ByVal sender As Object, ByVal e As EventArgs) Handles lblPermisosPrograma.Click, btnPermisosPrograma.Click
 
-        Dim FrmPermisosProgr As Permisos.frmOpciones = Permisos.frmOpciones.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmPermisosProgr As Permisos.frmPermisosAdministracion = Permisos.frmPermisosAdministracion.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
         FrmPermisosProgr.Show()
 
     End Sub

@@ -119,7 +119,7 @@ Partial Public Class frmPrincipalSolver
     End Sub
 
     Private Sub OpenPermissionOptionsClick(sender As System.Object, e As System.EventArgs) Handles btnPermisosPrograma.Click, lblPermisosPrograma.Click
-        Dim PermisosPrograma As New Permisos.frmOpciones(_dbConnection, _diskName, _procedureName, _translationLanguage)
+        Dim PermisosPrograma As New Permisos.frmPermisosAdministracion(_dbConnection, _diskName, _procedureName, _translationLanguage)
         PermisosPrograma.Show()
     End Sub
 

@@ -1,5 +1,5 @@
 ' Sustituto: los módulos de ajustes que abre el menú de configuración (058) y que no están en el repositorio, o cuya
-' parte aún no compila (Impresoras 053, DisenoTicket 055, ConfiguracionCajetin 037, Permisos 018).
+' parte aún no compila (Impresoras 053, DisenoTicket 055, ConfiguracionCajetin 037, y frmPermisosAutocobro de Permisos).
 ' Cada uno es una ventana sencilla con el nombre del módulo y un botón para cerrarla, con las formas de crearla que
 ' llaman 058 (New e Instance); no hace el trabajo del módulo.
 
@@ -139,18 +139,6 @@ Namespace PermisosUsuarios
 End Namespace
 
 Namespace Permisos
-    Public Class frmOpciones
-        Inherits ModuloAusente
-        Public Sub New(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String)
-            MyBase.New("Permisos del programa")
-        End Sub
-        Public Shared ReadOnly Property Instance(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String) As frmOpciones
-            Get
-                Return New frmOpciones(conexion, disco, proc, idiomaTrad)
-            End Get
-        End Property
-    End Class
-
     Public Class frmPermisosAutocobro
         Inherits ModuloAusente
         Public Sub New(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String)
