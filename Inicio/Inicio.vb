@@ -78,8 +78,12 @@ Module Inicio
                     If actualizacion.EsDiaDeActualizacion() Then actualizacion.MostrarActualizcion(New Drawing.Point(100, 100), New Drawing.Size(502, 212))
                 End Using
                 Return
+            Case "ControlGastos"
+                ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
+                AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
+                ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
                 Return
         End Select
         ventana.Show()
