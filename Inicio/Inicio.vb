@@ -32,23 +32,17 @@ Module Inicio
         Select Case If(argumentos.Length > 0, argumentos(0), "")
             Case "EnvioCarta" : ventana = EnvioCarta.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ServicioCorreos" : ventana = New ServicioCorreos.frmPrincipal(conexion, disco, procesador, idioma)
-            Case "Genero" : ventana = Genero.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "ArbolAyuda"
                 ' El árbol de ayuda lee sus tablas de parametros.mdb, junto a la base de la empresa.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=parametros.mdb").Close()
                 ventana = ArbolAyuda.frmMenuInicio.Instance(conexion, disco, procesador, New UtilidadesNet.RedimensionarNet(conexion, disco, procesador), idioma)
             Case "HistorialClinico" : ventana = HistorialClinico.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma, -1)
-            Case "Empleados" : ventana = Empleados.frmPrincipal.Instance(conexion, disco, procesador, idioma)
-            Case "Servicios"
-                ventana = Servicios.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), False)
             Case "Mantenimiento"
                 ventana = Mantenimiento.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), Nothing)
             Case "ComprobacionesCaja"
                 If Not New ComprobacionesCaja.ComprobacionesCaja(conexion, disco, procesador, tamaño, idioma).Comprobar() Then Return
                 ventana = ComprobacionesCaja.frmComprobacionesCaja.Instance(conexion, disco, procesador, tamaño, idioma, Nothing)
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
-            Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
-            Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
             Case "Panel1" : ventana = New Panel1.frm_Principal(conexion, disco, procesador, tamaño, idioma)
             Case "Panel1Registro" : ventana = New Panel1.frm_Registro(conexion, disco, procesador, valorAzure, tamaño, idioma)
             Case "ConexionNube"
@@ -57,7 +51,6 @@ Module Inicio
                     nube.ShowDialog()
                 End Using
                 Return
-            Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case "PrincipalMantenimiento" : ventana = PrincipalMantenimiento.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "PrincipalMantenimientoTPV" : ventana = PrincipalMantenimiento.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
@@ -85,7 +78,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
                 ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
                 Return
         End Select
         ventana.Show()
