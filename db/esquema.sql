@@ -68,7 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, CODIGO INTEGER, nombre TEXT, apellidos TEXT, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, cliente_codigo INTEGER, email TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);
@@ -101,3 +101,6 @@ CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAn
 CREATE TABLE IF NOT EXISTS sala (codigo INTEGER, descripcion TEXT, foto_ambiente TEXT, recargo REAL, nombre_recargo TEXT, color INTEGER, orden INTEGER, numeroMetros REAL, nromesas INTEGER, ruta_foto TEXT, ruta_foto_mesa TEXT, activo BIT, tipoSalon BIT, codEmpresa INTEGER, foto_sin_recargo_efectivo BIT);
 CREATE TABLE IF NOT EXISTS mesa (codigo INTEGER, numero INTEGER, idSalon INTEGER, ruta_foto TEXT);
 CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
+-- 062_ControlGastos (en su propia base, GastosCasa.mdb): categoria, datos_mensuales
+CREATE TABLE IF NOT EXISTS categoria (cod_categoria INTEGER, descripcion TEXT);
+CREATE TABLE IF NOT EXISTS datos_mensuales (cod_categoria INTEGER, importe REAL, mes DATETIME);
