@@ -58,6 +58,7 @@ Module Inicio
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
+            Case "VisorCocina" : ventana = VisorCocina.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "CodPromociones"
                 ' Los avisos de 004, sobre PostgreSQL: la promoción de fin de mes y el aviso de actualización.
                 Using pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
@@ -73,7 +74,7 @@ Module Inicio
                 End Using
                 Return
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, CodPromociones)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, CodPromociones, VisorCocina)")
                 Return
         End Select
         ventana.Show()

@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
@@ -95,3 +95,17 @@ CREATE TABLE IF NOT EXISTS [Base de datos provincias] (Codigo TEXT, [Columna 11]
 CREATE TABLE IF NOT EXISTS Usuarios (idUsuario INTEGER, letracocina INTEGER);
 CREATE TABLE IF NOT EXISTS usuario (nombre TEXT, CsOperario INTEGER);
 CREATE TABLE IF NOT EXISTS CONFIGURACION_CORTA (VALOR TEXT, TIMESTAMP DATETIME);
+-- 001 VisorCocina: salones, ventas del día, pedidos de cocina (PedidosTemp), unidades servidas (ServidosSc), ajustes del terminal.
+CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, colorSalon TEXT);
+CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER);
+CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS PuntoDeVenta (Cod_Punto INTEGER, color_fondo_Visor TEXT);
+CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER);
+CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT);
+CREATE TABLE IF NOT EXISTS OPCIONES_TERMINALES (cod_zona INTEGER, tiempo_retardo INTEGER, Cod_AmPm INTEGER, mostrar_codigo INTEGER, mostrar_utilWaiter INTEGER, cod_modulo INTEGER, cod_terminal TEXT, pedir_password_envio INTEGER);
+CREATE TABLE IF NOT EXISTS NumeracionOrdenes (NumeracionPorZona INTEGER, Fecha DATETIME);
+CREATE TABLE IF NOT EXISTS PedidosTemp (idProducto INTEGER, Cantidad INTEGER, numpedido INTEGER, idEnvio INTEGER, Observaciones TEXT, pedido TEXT);
+CREATE TABLE IF NOT EXISTS PedidosSc (numventa INTEGER, idEnvio INTEGER, fecha TEXT);
+CREATE TABLE IF NOT EXISTS ServidosSc (IdPedido INTEGER, Producto INTEGER, Indice INTEGER, hora TEXT, fecha TEXT, idEnvio INTEGER);
+CREATE TABLE IF NOT EXISTS llamar_comenta (ContadorLlamadas INTEGER, falsi INTEGER, Fecha_grabacion TEXT);
+CREATE TABLE IF NOT EXISTS OPCIONES_VISOR (tiempoRetardo INTEGER, cod_zona INTEGER, restringirEnvio INTEGER, MostrarVentasConValor INTEGER, MostrarVentasExcentas INTEGER, terminal TEXT);

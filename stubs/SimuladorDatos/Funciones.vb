@@ -8,10 +8,11 @@ Namespace SimuladorDatos
     Friend Module Fechas
         Private ReadOnly Iso As String() = {"yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm", "yyyy-MM-dd",
                                             "yyyy-MM-ddTHH:mm:ss.FFFFFFFK", "yyyy-MM-ddTHH:mm:ss"}
-        ''' <summary>Los literales #...# de Access: mes/día/año antes que día/mes/año, como Access.</summary>
+        ''' <summary>Los literales #...# de Access: mes/día/año antes que día/mes/año, como Access; también sólo la hora.</summary>
         Private ReadOnly DeAccess As String() = {"M/d/yyyy", "M/d/yyyy H:mm:ss", "M/d/yyyy H:mm", "M/d/yyyy h:mm:ss tt", "M/d/yy",
                                                  "yyyy-M-d", "yyyy-M-d H:mm:ss", "yyyy/M/d", "yyyy/M/d H:mm:ss",
-                                                 "d/M/yyyy", "d/M/yyyy H:mm:ss", "d/M/yyyy H:mm", "d-M-yyyy", "d.M.yyyy"}
+                                                 "d/M/yyyy", "d/M/yyyy H:mm:ss", "d/M/yyyy H:mm", "d-M-yyyy", "d.M.yyyy",
+                                                 "H:mm", "H:mm:ss"}
 
         Function Texto(fecha As Date) As String
             Return fecha.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
@@ -103,4 +104,16 @@ Namespace SimuladorDatos
         End Function
     End Class
 
+    ''' <summary>CONVERT(tipo, valor) de T-SQL: a Date, el día 'yyyy-MM-dd' (el texto se lee mes/día/año primero, como
+    ''' SQL Server en inglés); a otro tipo, el valor tal cual.</summary>
+    <SqliteFunction(Name:="CONVERT", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionConvert
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            If Not CStr(args(0)).StartsWith("Date", StringComparison.OrdinalIgnoreCase) Then Return args(1)
+            Dim fecha = If(TypeOf args(1) Is String, Fechas.LeerLiteral(CStr(args(1))), Fechas.DeValor(args(1)))
+            If fecha.HasValue Then Return fecha.Value.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
+            Return Nothing
+        End Function
+    End Class
 End Namespace

@@ -1,5 +1,5 @@
 ' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): pasa a SQLite el SQL de Access
-' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & (unión de textos), True/False, @@IDENTITY,
+' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & y + (unión de textos), CONVERT, True/False, @@IDENTITY,
 ' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH).
 Imports System.Globalization
 Imports System.Text
@@ -90,6 +90,10 @@ Namespace SimuladorDatos
                 ElseIf ch = "&"c Then
                     sb.Append("||")
                     i += 1
+                ElseIf ch = "+"c AndAlso (sb.ToString().TrimEnd().EndsWith("'") OrElse (SaltarBlancos(sql, i + 1) < n AndAlso sql(SaltarBlancos(sql, i + 1)) = "'"c)) Then
+                    ' + de T-SQL junto a un texto entre comillas: unión de textos
+                    sb.Append("||")
+                    i += 1
                 ElseIf ch = "("c Then
                     profundidad += 1
                     sb.Append(ch)
@@ -120,6 +124,12 @@ Namespace SimuladorDatos
                         sb.Append(If(mayus = "FALSE", "0", If(conexion.EsAccess, "-1", "1")))
                     ElseIf mayus = "ISNULL" AndAlso tras = "("c Then
                         sb.Append("EsNulo")
+                    ElseIf mayus = "CONVERT" AndAlso tras = "("c Then
+                        ' CONVERT(tipo, valor) de T-SQL: el tipo va como texto a la función CONVERT
+                        Dim tipo = LeerPalabra(sql, SaltarBlancos(sql, siguiente + 1))
+                        sb.Append("CONVERT('" & tipo & "'")
+                        profundidad += 1
+                        i = SaltarBlancos(sql, siguiente + 1) + tipo.Length
                     ElseIf mayus = "DBO" AndAlso i < n AndAlso sql(i) = "."c AndAlso Not trasPunto Then
                         i += 1 ' dbo.tabla -> tabla
                     ElseIf Not Base(sql, i, palabra, conexion, sb) Then

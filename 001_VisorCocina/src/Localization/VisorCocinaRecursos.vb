@@ -1,3 +1,5 @@
+' La tabla de textos de este accesor va cifrada en un recurso incrustado ("VisorCocina$") que no está en el
+' repositorio: sin él, ReadString devuelve "" (no se descifra ni se suple ningún texto).
 Namespace Localization
 ''' <summary>
 ''' Holds one byte table of strings, decoded once from an embedded resource. ReadString returns a
@@ -21,7 +23,7 @@ Friend Class StringResources
             resourceName = System.Text.Encoding.UTF8.GetString(nameBytes, 0, nameBytes.Length)
             Dim resourceStream As System.IO.Stream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(resourceName)
 
-            StringResources.ResourceData = ResourceDecoder.DecodeResource(97L, resourceStream)
+            If resourceStream IsNot Nothing Then StringResources.ResourceData = ResourceDecoder.DecodeResource(97L, resourceStream)
         End If
     End Sub
 
@@ -33,6 +35,7 @@ Friend Class StringResources
     ''' </summary>
     Friend Shared Function ReadString(index As Integer) As String
         Dim len As Integer = 0
+        If StringResources.ResourceData Is Nothing Then Return String.Empty
         If (StringResources.ResourceData(index) And 128) = 0 Then
             len = StringResources.ResourceData(index)
             index += 1

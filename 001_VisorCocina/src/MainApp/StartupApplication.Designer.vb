@@ -18,7 +18,7 @@ Namespace MainApp
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.v_visor
+            Me.MainForm = My.Forms.frmPrincipal
         End Sub
     End Class
 End Namespace

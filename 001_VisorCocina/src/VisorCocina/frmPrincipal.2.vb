@@ -168,7 +168,7 @@ Partial Public Class frmPrincipal
         Dim totalApertura As Double = 0
         Dim totalActual As Double = 0
         Dim sql As String = "SELECT sum(ContadorLlamadas) as total from llamar_comenta where falsi<30" _
-            & " and CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8)))) = CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
+            & " and CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8))) = CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
         Dim Data As OleDbDataReader = _conexion.ConsultaBD(sql)
         If Data.Read Then
             ' Holds the sum of today's ContadorLlamadas over rows with falsi below 30. No rows or
@@ -176,15 +176,15 @@ Partial Public Class frmPrincipal
             mediaApertura = IIf(IsDBNull(Data.Item("total")), 0, Data.Item("total"))
         End If
         Data.Close()
-        sql = "SELECT ContadorLlamadas as total from llamar_comenta where CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8)))) = CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
+        sql = "SELECT ContadorLlamadas as total from llamar_comenta where CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8))) = CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
         Data = _conexion.ConsultaBD(sql)
         If Data.Read Then
             totalApertura = IIf(IsDBNull(Data.Item("total")), 0, Data.Item("total"))
         End If
         Data.Close()
 
-        sql = "SELECT sum(ContadorLlamadas) as total from llamar_comenta where falsi<30 AND CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8)))) >= CONVERT(Date,'" & Format(Date.Now.AddDays(-30), formatoFecha) _
-            & "') AND CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8)))) <= CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
+        sql = "SELECT sum(ContadorLlamadas) as total from llamar_comenta where falsi<30 AND CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8))) >= CONVERT(Date,'" & Format(Date.Now.AddDays(-30), formatoFecha) _
+            & "') AND CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8))) <= CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
         Data = _conexion.ConsultaBD(sql)
         If Data.Read Then
             ' The 30-day sum is divided by a fixed 30, whatever days have data. For example, 600
@@ -193,8 +193,8 @@ Partial Public Class frmPrincipal
         End If
         Data.Close()
 
-        sql = "SELECT ContadorLlamadas as total from llamar_comenta where CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8)))) >= CONVERT(Date,'" & Format(Date.Now.AddDays(-30), formatoFecha) _
-            & "') AND CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8)))) <= CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
+        sql = "SELECT ContadorLlamadas as total from llamar_comenta where CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8))) >= CONVERT(Date,'" & Format(Date.Now.AddDays(-30), formatoFecha) _
+            & "') AND CONVERT(Date,(SUBSTRING(Fecha_grabacion, 4, 2) + '/' + SUBSTRING (Fecha_grabacion, 1, 2) + '/20' + SUBSTRING (Fecha_grabacion, 7, 2) + ' ' + SUBSTRING(Fecha_grabacion, 10, 8))) <= CONVERT(Date,'" & Format(Date.Now, formatoFecha) & "')"
         Data = _conexion.ConsultaBD(sql)
         If Data.Read Then
             totalActual = IIf(IsDBNull(Data.Item("total")), 0, Data.Item("total")) / 30

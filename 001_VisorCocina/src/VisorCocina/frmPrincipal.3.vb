@@ -5,10 +5,6 @@ Namespace VisorCocina
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Public Property Valor As Long
-    Public Property valorEnvio As Long
-    Public Property ValorZona As Long
-    Public Property CodigoSalon As Long
     Public WithEvents grid_Detalles As System.Windows.Forms.DataGridView
     Public WithEvents grid_detalles_hechos As System.Windows.Forms.DataGridView
 
@@ -55,14 +51,14 @@ Partial Public Class frmPrincipal
             ' Por defecto
             ValorZona = 5
 
-            ' Each setting is stored as "[name]:value|". With zone 5 the pair reads
-            ' "[cod_zona]:5|", and Booleans are written as True or False.
-            valueReder = "[tiempoRetardo]:" & _defaultLevel & "|"
-            valueReder &= "[cod_zona]:" & ValorZona & "|"
-            valueReder &= "[restringirEnvio]:" & _activeCount & "|"
-            valueReder &= "[MostrarVentasConValor]:" & True & "|"
-            valueReder &= "[MostrarVentasExcentas]:" & False & "|"
-            valueReder &= "[terminal]:" & _currentFilePath & "|"
+            ' Each setting is stored as "name=value,". With zone 5 the pair reads
+            ' "cod_zona=5,", and Booleans are written as True or False.
+            valueReder = "tiempoRetardo=" & _defaultLevel & ","
+            valueReder &= "cod_zona=" & ValorZona & ","
+            valueReder &= "restringirEnvio=" & _activeCount & ","
+            valueReder &= "MostrarVentasConValor=" & True & ","
+            valueReder &= "MostrarVentasExcentas=" & False & ","
+            valueReder &= "terminal=" & _currentFilePath & ","
 
             lblSegundos.Text = _activeCount
 

@@ -6,8 +6,6 @@ Namespace VisorCocina
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Public Property Valor As Long
-    Public Property valorEnvio As Long
 
     ''' <summary>
     ''' Fills grid with one row per unit of each product in order NumVenta, so each unit can be
@@ -20,10 +18,10 @@ Partial Public Class frmPrincipal
         ' A NumVenta of zero or less leaves the grid untouched.
         If NumVenta > 0 Then
 
-            Dim consulta As String = "Select PedidosTemp.idProducto, Producto,nombre,Sum(PedidosTemp.Cantidad) AS Cant from PedidosTemp LEFT JOIN [Productos] ON PedidosTemp.idproducto=Productos.IdProducto  where numpedido=" & NumVenta & " and idEnvio=" & idEnvio & " GROUP BY PedidosTemp.idProducto, Producto,Nombre"
+            Dim consulta As String = "Select PedidosTemp.idProducto, Producto,nombre,Sum(PedidosTemp.Cantidad) AS Cant, PedidosTemp.idEnvio, PedidosTemp.pedido from PedidosTemp LEFT JOIN [Productos] ON PedidosTemp.idproducto=Productos.IdProducto  where numpedido=" & NumVenta & " and idEnvio=" & idEnvio & " GROUP BY PedidosTemp.idProducto, Producto,Nombre, PedidosTemp.idEnvio, PedidosTemp.pedido"
             ' An idEnvio of -1 drops the shipment filter and shows all shipments of the order.
             If idEnvio = -1 Then
-                consulta = "Select PedidosTemp.idProducto, Producto,nombre,Sum(PedidosTemp.Cantidad) AS Cant from PedidosTemp LEFT JOIN [Productos] ON PedidosTemp.idproducto=Productos.IdProducto  where numpedido=" & NumVenta & " GROUP BY PedidosTemp.idProducto, Producto,Nombre"
+                consulta = "Select PedidosTemp.idProducto, Producto,nombre,Sum(PedidosTemp.Cantidad) AS Cant, PedidosTemp.idEnvio, PedidosTemp.pedido from PedidosTemp LEFT JOIN [Productos] ON PedidosTemp.idproducto=Productos.IdProducto  where numpedido=" & NumVenta & " GROUP BY PedidosTemp.idProducto, Producto,Nombre, PedidosTemp.idEnvio, PedidosTemp.pedido"
             End If
 
             Dim data As OleDbDataReader
@@ -107,7 +105,7 @@ Partial Public Class frmPrincipal
 
         If NumVenta > 0 Then
 
-            Dim consulta As String = "Select PedidosTemp.idProducto, Producto,nombre,Sum(PedidosTemp.Cantidad) AS Cant from PedidosTemp LEFT JOIN [Productos] ON PedidosTemp.idproducto=Productos.IdProducto  where numpedido=" & NumVenta & " and idEnvio=" & idEnvio & " GROUP BY PedidosTemp.idProducto, Producto,Nombre"
+            Dim consulta As String = "Select PedidosTemp.idProducto, Producto,nombre,Sum(PedidosTemp.Cantidad) AS Cant, PedidosTemp.idEnvio, PedidosTemp.pedido from PedidosTemp LEFT JOIN [Productos] ON PedidosTemp.idproducto=Productos.IdProducto  where numpedido=" & NumVenta & " and idEnvio=" & idEnvio & " GROUP BY PedidosTemp.idProducto, Producto,Nombre, PedidosTemp.idEnvio, PedidosTemp.pedido"
 
             Dim data As OleDbDataReader
             data = _conexion.ConsultaBD(consulta)
@@ -271,7 +269,7 @@ Partial Public Class frmPrincipal
     ''' Toggles the served state of one unit. Header clicks (row -1) and note rows (producto -1) are
     ''' ignored.
     ''' </summary>
-    Private Sub GridDetallesCellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub GridDetallesCellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Detalles.CellClick
         Dim fila = e.RowIndex
         If fila > -1 Then
             Dim carac As Long = CLng(grid_Detalles.Rows(fila).Cells("producto").Value)
@@ -291,13 +289,13 @@ Partial Public Class frmPrincipal
                     Dim valores As String
                     valores = ""
 
-                    valores = "You(" & codprod & ","
-                    valores = valores & carac & ","
-                    valores = valores & ind & ","
+                    valores = "IdPedido=" & codprod & ","
+                    valores = valores & "Producto=" & carac & ","
+                    valores = valores & "Indice=" & ind & ","
                     ' Time and date are stored as text in the current culture's short formats.
-                    valores = valores & "'" & Date.Now.ToShortTimeString & "',"
-                    valores = valores & "'" & Date.Now.ToShortDateString & "',"
-                    valores = valores & idEnvio & ")"
+                    valores = valores & "hora='" & Date.Now.ToShortTimeString & "',"
+                    valores = valores & "fecha='" & Date.Now.ToShortDateString & "',"
+                    valores = valores & "idEnvio=" & idEnvio
 
                     _conexion.Insert_BD_Local("ServidosSc", valores, "", False, "")
 

@@ -115,7 +115,7 @@ Partial Public Class frmPrincipal
 
     End Function
 
-    Private Sub OnChooseDatabaseClick(sender As Object, e As EventArgs)
+    Private Sub OnChooseDatabaseClick(sender As Object, e As EventArgs) Handles Button8.Click
         Dim bla As Boolean = ChooseDatabaseFile(_accessConnection)
     End Sub
 
@@ -388,7 +388,7 @@ Partial Public Class frmPrincipal
 
 #End Region
 
-    Private Sub OnTranslationTimerTick(sender As Object, e As EventArgs)
+    Private Sub OnTranslationTimerTick(sender As Object, e As EventArgs) Handles tmrIdiomas.Tick
         ' Disabling on the first tick makes this timer fire only once.
         tmrIdiomas.Enabled = False
     End Sub

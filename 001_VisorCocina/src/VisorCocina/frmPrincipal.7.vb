@@ -625,28 +625,28 @@ Partial Public Class frmPrincipal
         '
         Me.Servidos_cocina.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.Servidos_cocina.HeaderText = "Cocina"
-        Me.Servidos_cocina.Name = "Servidos_cocina"
+        Me.Servidos_cocina.Name = "colApertura"
         Me.Servidos_cocina.ReadOnly = True
         '
         'Servidos_Barra
         '
         Me.Servidos_Barra.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.Servidos_Barra.HeaderText = "Barra"
-        Me.Servidos_Barra.Name = "Servidos_Barra"
+        Me.Servidos_Barra.Name = "colapertura_total"
         Me.Servidos_Barra.ReadOnly = True
         '
         'Servidos_Cocina_30
         '
         Me.Servidos_Cocina_30.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.Servidos_Cocina_30.HeaderText = "Cocina 30"
-        Me.Servidos_Cocina_30.Name = "Servidos_Cocina_30"
+        Me.Servidos_Cocina_30.Name = "colCierre"
         Me.Servidos_Cocina_30.ReadOnly = True
         '
         'Servidos_barra_30
         '
         Me.Servidos_barra_30.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.Servidos_barra_30.HeaderText = "Barra30"
-        Me.Servidos_barra_30.Name = "Servidos_barra_30"
+        Me.Servidos_barra_30.Name = "colCierre_total"
         Me.Servidos_barra_30.ReadOnly = True
         '
         'Label11
@@ -796,7 +796,7 @@ Partial Public Class frmPrincipal
         Me.nombre_item.DataPropertyName = "nombre_item"
         Me.nombre_item.FillWeight = 125.0!
         Me.nombre_item.HeaderText = "nombre_item"
-        Me.nombre_item.Name = "nombre_item"
+        Me.nombre_item.Name = "Entregado"
         Me.nombre_item.ReadOnly = True
         '
         'Hora_servido
@@ -804,7 +804,7 @@ Partial Public Class frmPrincipal
         Me.Hora_servido.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.Hora_servido.FillWeight = 30.0!
         Me.Hora_servido.HeaderText = "Hora_servido"
-        Me.Hora_servido.Name = "Hora_servido"
+        Me.Hora_servido.Name = "Hora"
         Me.Hora_servido.ReadOnly = True
         Me.Hora_servido.Width = 60
         '
@@ -828,7 +828,7 @@ Partial Public Class frmPrincipal
         Me.unidades_item.DefaultCellStyle = DataGridViewCellStyle6
         Me.unidades_item.FillWeight = 25.0!
         Me.unidades_item.HeaderText = "unidades"
-        Me.unidades_item.Name = "unidades_item"
+        Me.unidades_item.Name = "Cantidad"
         Me.unidades_item.ReadOnly = True
         Me.unidades_item.Visible = False
         '
@@ -921,7 +921,7 @@ Partial Public Class frmPrincipal
         Me.Num_Factura.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.Num_Factura.DataPropertyName = "Num_Factura"
         Me.Num_Factura.HeaderText = "Num_Factura"
-        Me.Num_Factura.Name = "Num_Factura"
+        Me.Num_Factura.Name = "numpedido"
         Me.Num_Factura.ReadOnly = True
         Me.Num_Factura.Visible = False
         '
@@ -1014,7 +1014,7 @@ Partial Public Class frmPrincipal
         Me.indice_item.DataPropertyName = "indice_item"
         Me.indice_item.FillWeight = 10.0!
         Me.indice_item.HeaderText = "indice_item"
-        Me.indice_item.Name = "indice_item"
+        Me.indice_item.Name = "Indice"
         Me.indice_item.ReadOnly = True
         Me.indice_item.Visible = False
         '
@@ -1025,7 +1025,7 @@ Partial Public Class frmPrincipal
         Me.CodProducto.DefaultCellStyle = DataGridViewCellStyle10
         Me.CodProducto.FillWeight = 45.0!
         Me.CodProducto.HeaderText = "Cod."
-        Me.CodProducto.Name = "CodProducto"
+        Me.CodProducto.Name = "producto"
         Me.CodProducto.ReadOnly = True
         Me.CodProducto.Visible = False
         '
@@ -1033,7 +1033,7 @@ Partial Public Class frmPrincipal
         '
         Me.orden.DataPropertyName = "orden"
         Me.orden.HeaderText = "Orden"
-        Me.orden.Name = "orden"
+        Me.orden.Name = "Pedido"
         Me.orden.ReadOnly = True
         Me.orden.Visible = False
         '
@@ -1226,7 +1226,7 @@ Partial Public Class frmPrincipal
         Me.nombre_item_2.DataPropertyName = "nombre_item"
         Me.nombre_item_2.FillWeight = 125.0!
         Me.nombre_item_2.HeaderText = "nombre_item"
-        Me.nombre_item_2.Name = "nombre_item_2"
+        Me.nombre_item_2.Name = "EntregadoB"
         Me.nombre_item_2.ReadOnly = True
         '
         'Hora_servido_2
@@ -1234,7 +1234,7 @@ Partial Public Class frmPrincipal
         Me.Hora_servido_2.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
         Me.Hora_servido_2.FillWeight = 30.0!
         Me.Hora_servido_2.HeaderText = "Hora_servido"
-        Me.Hora_servido_2.Name = "Hora_servido_2"
+        Me.Hora_servido_2.Name = "HoraB"
         Me.Hora_servido_2.ReadOnly = True
         Me.Hora_servido_2.Width = 60
         '
@@ -1246,7 +1246,7 @@ Partial Public Class frmPrincipal
         Me.idEnvio_2.DefaultCellStyle = DataGridViewCellStyle13
         Me.idEnvio_2.FillWeight = 30.0!
         Me.idEnvio_2.HeaderText = "Item_nuevo"
-        Me.idEnvio_2.Name = "idEnvio_2"
+        Me.idEnvio_2.Name = "idenviob"
         Me.idEnvio_2.ReadOnly = True
         Me.idEnvio_2.Width = 60
         '
@@ -1254,7 +1254,7 @@ Partial Public Class frmPrincipal
         '
         Me.Imprimir.DataPropertyName = "Imprimir"
         Me.Imprimir.HeaderText = "Imprimir"
-        Me.Imprimir.Name = "Imprimir"
+        Me.Imprimir.Name = "PreparadoEn"
         Me.Imprimir.ReadOnly = True
         '
         'unidades_item_2
@@ -1265,7 +1265,7 @@ Partial Public Class frmPrincipal
         Me.unidades_item_2.DefaultCellStyle = DataGridViewCellStyle14
         Me.unidades_item_2.FillWeight = 25.0!
         Me.unidades_item_2.HeaderText = "unidades"
-        Me.unidades_item_2.Name = "unidades_item_2"
+        Me.unidades_item_2.Name = "cantidadB"
         Me.unidades_item_2.ReadOnly = True
         Me.unidades_item_2.Visible = False
         '
@@ -1358,7 +1358,7 @@ Partial Public Class frmPrincipal
         Me.Num_Factura_2.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.Num_Factura_2.DataPropertyName = "Num_Factura"
         Me.Num_Factura_2.HeaderText = "Num_Factura"
-        Me.Num_Factura_2.Name = "Num_Factura_2"
+        Me.Num_Factura_2.Name = "numpedidoB"
         Me.Num_Factura_2.ReadOnly = True
         Me.Num_Factura_2.Visible = False
         '
@@ -1451,7 +1451,7 @@ Partial Public Class frmPrincipal
         Me.indice_item_2.DataPropertyName = "indice_item"
         Me.indice_item_2.FillWeight = 10.0!
         Me.indice_item_2.HeaderText = "indice_item"
-        Me.indice_item_2.Name = "indice_item_2"
+        Me.indice_item_2.Name = "IndiceB"
         Me.indice_item_2.ReadOnly = True
         Me.indice_item_2.Visible = False
         '
@@ -1462,7 +1462,7 @@ Partial Public Class frmPrincipal
         Me.CodProducto_2.DefaultCellStyle = DataGridViewCellStyle18
         Me.CodProducto_2.FillWeight = 45.0!
         Me.CodProducto_2.HeaderText = "Cod."
-        Me.CodProducto_2.Name = "CodProducto_2"
+        Me.CodProducto_2.Name = "Caducidad"
         Me.CodProducto_2.ReadOnly = True
         Me.CodProducto_2.Visible = False
         '
@@ -1470,7 +1470,7 @@ Partial Public Class frmPrincipal
         '
         Me.orden_2.DataPropertyName = "orden"
         Me.orden_2.HeaderText = "Orden"
-        Me.orden_2.Name = "orden_2"
+        Me.orden_2.Name = "PedidoB"
         Me.orden_2.ReadOnly = True
         Me.orden_2.Visible = False
         '

@@ -1,0 +1,52 @@
+Imports VisorCocina
+
+''' <summary>Los trabajos de 001_VisorCocina.frmPrincipal sobre la base de prueba, creado como lo crea el arranque.</summary>
+Public Class VisorCocinaPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly formulario As frmPrincipal
+
+    Public Sub New()
+        formulario = New frmPrincipal(conexion, "D", "P", "ES")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Dispose()
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J5_LasLlamadasDeHoyYLaMediaDe30Dias()
+        Dim hoy = Date.Now.ToString("dd/MM/yy HH:mm:ss")
+        Ejecutar(conexion, "INSERT INTO llamar_comenta (ContadorLlamadas, falsi, Fecha_grabacion) VALUES (10, 5, '" & hoy & "'), (20, 40, '" & hoy & "'), " &
+                           "(50, 5, '" & Date.Now.AddDays(-3).ToString("dd/MM/yy HH:mm:ss") & "'), (99, 5, '" & Date.Now.AddDays(-40).ToString("dd/MM/yy HH:mm:ss") & "')")
+        formulario.CargarGridPlatos()
+        Dim fila = formulario.gridPlatos.Rows(0)
+        Assert.Equal(10.0, CDbl(fila.Cells("colApertura").Value))
+        Assert.Equal(FormatNumber(60 / 30, 2), fila.Cells("colCierre").Value)
+    End Sub
+
+    <Fact>
+    Public Sub J2_J3_PulsarUnaUnidadPendienteLaMarcaServidaYPasaALaOtraRejilla()
+        Ejecutar(conexion, "INSERT INTO Productos (IdProducto, Producto, nombre) VALUES (7, 7, 'Paella')")
+        Ejecutar(conexion, "INSERT INTO PedidosTemp (idProducto, Cantidad, numpedido, idEnvio, Observaciones) VALUES (7, 2, 15, 1, 'sin sal')")
+        formulario.Valor = 15
+        formulario.valorEnvio = 1
+        formulario.ObtenerDatosDetalle(15, formulario.grid_Detalles, 1, 2)
+        ' Dos unidades pendientes, cada una con su fila de observaciones debajo.
+        Assert.Equal(4, formulario.grid_Detalles.Rows.Count)
+        Assert.Equal("Paella", formulario.grid_Detalles.Rows(0).Cells("Entregado").Value)
+        Assert.Equal("sin sal", formulario.grid_Detalles.Rows(1).Cells("Entregado").Value)
+
+        Pulsar(formulario, "GridDetallesCellClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal(1L, Valor(conexion, "SELECT count(*) FROM ServidosSc WHERE IdPedido = 15 AND Producto = 7 AND Indice = 1 AND idEnvio = 1"))
+        Assert.Equal(2, formulario.grid_Detalles.Rows.Count)
+        Assert.Equal(2, formulario.grid_detalles_hechos.Rows.Count)
+        Assert.Equal("Servido", formulario.grid_detalles_hechos.Rows(0).Cells("PreparadoEn").Value)
+
+        ' Una fila de observaciones (producto -1) no cambia nada.
+        Pulsar(formulario, "GridDetallesCellClick", New DataGridViewCellEventArgs(0, 1))
+        Assert.Equal(1L, Valor(conexion, "SELECT count(*) FROM ServidosSc"))
+    End Sub
+End Class
