@@ -49,4 +49,15 @@ Public Class VisorCocinaPruebas
         Pulsar(formulario, "GridDetallesCellClick", New DataGridViewCellEventArgs(0, 1))
         Assert.Equal(1L, Valor(conexion, "SELECT count(*) FROM ServidosSc"))
     End Sub
+
+    <Fact>
+    Public Sub J10_ElVisorTomaElTamañoDeSuPantallaYSeTraduceFueraDelEspañol()
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 800, 600)")
+        Ejecutar(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('Salir', 'Exit')")
+        Using ingles As New frmPrincipal(conexion, "D", "P", "EN")
+            Assert.Equal(New Drawing.Size(800, 600), ingles.Size)
+            Assert.Equal("Exit", Control(Of Button)(ingles, "bt_salir_salones").Text)
+        End Using
+        Assert.Equal("Salir", Control(Of Button)(formulario, "bt_salir_salones").Text)
+    End Sub
 End Class

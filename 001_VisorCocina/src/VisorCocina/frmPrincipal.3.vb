@@ -17,7 +17,7 @@ Partial Public Class frmPrincipal
         ObtenerDatosOpciones_Terminal()
 
         'Consulto si existe la ZONA para el visor
-        Dim sql As String = "Select OP.cod_zona,OP.tiempo_retardo,OP.Cod_AmPm,OP.mostrar_codigo,OP.mostrar_utilWaiter from OPCIONES_TERMINALES OP inner join ZONAS Z On OP.cod_zona = Z.Cod_Zona inner join PuntoDeVenta P on Z.Cod_Punto = P.Cod_punto where Op.cod_modulo = 2 and OP.cod_terminal = '" & Replace(_currentFilePath, "'", "''") & "'"
+        Dim sql As String = "Select OP.cod_zona,OP.tiempo_retardo,OP.Cod_AmPm,OP.mostrar_codigo,OP.mostrar_utilWaiter,OP.pedir_password_envio from OPCIONES_TERMINALES OP inner join ZONAS Z On OP.cod_zona = Z.Cod_Zona inner join PuntoDeVenta P on Z.Cod_Punto = P.Cod_punto where Op.cod_modulo = 2 and OP.cod_terminal = '" & Replace(_currentFilePath, "'", "''") & "'"
 
         ' The inner joins match only terminals whose zone and point of sale exist. Any other
         ' terminal takes the Else branch and gets default values inserted.
@@ -287,7 +287,7 @@ Partial Public Class frmPrincipal
             ' The detail of the oldest pending order is loaded only once the form is initialised.
             If _isInitialized Then
 
-                Dim infoPd As PanelFactory.DishEntry = lstVentasListas.Item(0).Info
+                Dim infoPd As PanelFactory.DishEntry = lstVentasListas.Item(0).Valor
 
                 Valor = infoPd.Id
                 lblNumPedido.Text = "#Fact: " & Valor
