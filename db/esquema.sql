@@ -68,7 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);
@@ -109,3 +109,9 @@ CREATE TABLE IF NOT EXISTS PedidosSc (numventa INTEGER, idEnvio INTEGER, fecha T
 CREATE TABLE IF NOT EXISTS ServidosSc (IdPedido INTEGER, Producto INTEGER, Indice INTEGER, hora TEXT, fecha TEXT, idEnvio INTEGER);
 CREATE TABLE IF NOT EXISTS llamar_comenta (ContadorLlamadas INTEGER, falsi INTEGER, Fecha_grabacion TEXT);
 CREATE TABLE IF NOT EXISTS OPCIONES_VISOR (tiempoRetardo INTEGER, cod_zona INTEGER, restringirEnvio INTEGER, MostrarVentasConValor INTEGER, MostrarVentasExcentas INTEGER, terminal TEXT);
+-- 010_Mascotas: Mascotas (su nombre en la consulta de la ficha está oculto; las columnas son las que lee la ficha)
+CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAnimal TEXT, obnenor_identificacion TEXT, obnenor_fechaNacimiento DATETIME, obnenor_especie TEXT, obnenor_raza TEXT, obnenor_peso TEXT, obnenor_alzada TEXT, obnenor_color TEXT, obnenor_sexo TEXT, obnenor_tipoPelo TEXT, obnenor_fechaAlta DATETIME, obnenor_Alergias TEXT, obnenor_sufrido TEXT, obnenor_notasVarias TEXT, obnenor_blobFoto TEXT, obnenor_blobFoto_2 TEXT, obnenor_blobFoto_3 TEXT, obnenor_blobFoto_4 TEXT, obnenor_blobFoto_5 TEXT, obnenor_blobFoto_6 TEXT);
+-- 022_CrearSalones: sala, mesa, b_tiene_salon
+CREATE TABLE IF NOT EXISTS sala (codigo INTEGER, descripcion TEXT, foto_ambiente TEXT, recargo REAL, nombre_recargo TEXT, color INTEGER, orden INTEGER, numeroMetros REAL, nromesas INTEGER, ruta_foto TEXT, ruta_foto_mesa TEXT, activo BIT, tipoSalon BIT, codEmpresa INTEGER, foto_sin_recargo_efectivo BIT);
+CREATE TABLE IF NOT EXISTS mesa (codigo INTEGER, numero INTEGER, idSalon INTEGER, ruta_foto TEXT);
+CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
