@@ -60,4 +60,21 @@ Public Class VisorCocinaPruebas
         End Using
         Assert.Equal("Salir", Control(Of Button)(formulario, "bt_salir_salones").Text)
     End Sub
+
+    <Fact>
+    Public Sub J6_AjustesDelTerminalOLosDeSerieHastaElSQLOculto()
+        Dim cargar As Action = Sub() GetType(frmPrincipal).GetMethod("LoadTerminalSettings", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, Nothing)
+        ' Sin ajustes para el terminal se graban los de serie (zona 5); la consulta siguiente está oculta y falla.
+        Dim fallo = Assert.Throws(Of Reflection.TargetInvocationException)(cargar)
+        Assert.IsType(Of NullReferenceException)(fallo.InnerException)
+        Assert.Equal(5L, Valor(conexion, "SELECT cod_zona FROM OPCIONES_VISOR"))
+        Assert.Equal("20", Control(Of Label)(formulario, "lblSegundos").Text)
+
+        Ejecutar(conexion, "INSERT INTO terminales (disco, Caracteres) VALUES ('DP', 'T1'); INSERT INTO ZONAS (Cod_Zona, Cod_Punto) VALUES (3, 1); " &
+                           "INSERT INTO PuntoDeVenta (Cod_Punto) VALUES (1); INSERT INTO OPCIONES_TERMINALES (cod_zona, tiempo_retardo, Cod_AmPm, cod_modulo, cod_terminal, pedir_password_envio) VALUES (3, 45, 2, 2, 'T1', 1)")
+        Assert.Throws(Of Reflection.TargetInvocationException)(cargar)
+        Assert.Equal(3L, formulario.ValorZona)
+        Assert.Equal("45", Control(Of Label)(formulario, "lblSegundos").Text)
+        Assert.True(Control(Of btnOnOff)(formulario, "BtnOnOffPwd").Valor)
+    End Sub
 End Class
