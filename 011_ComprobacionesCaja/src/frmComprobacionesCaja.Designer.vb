@@ -66,23 +66,18 @@ Partial Class frmComprobacionesCaja
         Me.frHijo.Controls.Add(Me.fr_SeparacionH1)
         resources.ApplyResources(Me.frHijo, "frHijo")
         Me.frHijo.Name = "frHijo"
-        Me.frHijo.SetBounds(0, 50, 600, 370)
         '
         'lblProducto
         '
         resources.ApplyResources(Me.lblProducto, "lblProducto")
         Me.lblProducto.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblProducto.Name = "lblProducto"
-        Me.lblProducto.SetBounds(20, 200, 380, 30)
-        Me.lblProducto.Visible = False
         '
         'cmdProducto
         '
         Me.cmdProducto.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(149, Byte), Integer))
         resources.ApplyResources(Me.cmdProducto, "cmdProducto")
         Me.cmdProducto.Name = "cmdProducto"
-        Me.cmdProducto.SetBounds(420, 195, 150, 40)
-        Me.cmdProducto.Visible = False
         Me.cmdProducto.UseVisualStyleBackColor = False
         '
         'lblServicio
@@ -90,16 +85,12 @@ Partial Class frmComprobacionesCaja
         resources.ApplyResources(Me.lblServicio, "lblServicio")
         Me.lblServicio.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblServicio.Name = "lblServicio"
-        Me.lblServicio.SetBounds(20, 260, 380, 30)
-        Me.lblServicio.Visible = False
         '
         'cmdServicio
         '
         Me.cmdServicio.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(149, Byte), Integer))
         resources.ApplyResources(Me.cmdServicio, "cmdServicio")
         Me.cmdServicio.Name = "cmdServicio"
-        Me.cmdServicio.SetBounds(420, 255, 150, 40)
-        Me.cmdServicio.Visible = False
         Me.cmdServicio.UseVisualStyleBackColor = False
         '
         'lblProveedor
@@ -107,16 +98,12 @@ Partial Class frmComprobacionesCaja
         resources.ApplyResources(Me.lblProveedor, "lblProveedor")
         Me.lblProveedor.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblProveedor.Name = "lblProveedor"
-        Me.lblProveedor.SetBounds(20, 80, 380, 30)
-        Me.lblProveedor.Visible = False
         '
         'cmdProveedor
         '
         Me.cmdProveedor.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(149, Byte), Integer))
         resources.ApplyResources(Me.cmdProveedor, "cmdProveedor")
         Me.cmdProveedor.Name = "cmdProveedor"
-        Me.cmdProveedor.SetBounds(420, 75, 150, 40)
-        Me.cmdProveedor.Visible = False
         Me.cmdProveedor.UseVisualStyleBackColor = False
         '
         'lblSeccion
@@ -124,16 +111,12 @@ Partial Class frmComprobacionesCaja
         resources.ApplyResources(Me.lblSeccion, "lblSeccion")
         Me.lblSeccion.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblSeccion.Name = "lblSeccion"
-        Me.lblSeccion.SetBounds(20, 140, 380, 30)
-        Me.lblSeccion.Visible = False
         '
         'cmdSeccion
         '
         Me.cmdSeccion.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(149, Byte), Integer))
         resources.ApplyResources(Me.cmdSeccion, "cmdSeccion")
         Me.cmdSeccion.Name = "cmdSeccion"
-        Me.cmdSeccion.SetBounds(420, 135, 150, 40)
-        Me.cmdSeccion.Visible = False
         Me.cmdSeccion.UseVisualStyleBackColor = False
         '
         'lblEmpleado
@@ -141,16 +124,12 @@ Partial Class frmComprobacionesCaja
         resources.ApplyResources(Me.lblEmpleado, "lblEmpleado")
         Me.lblEmpleado.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblEmpleado.Name = "lblEmpleado"
-        Me.lblEmpleado.SetBounds(20, 20, 380, 30)
-        Me.lblEmpleado.Visible = False
         '
         'cmdEmpleado
         '
         Me.cmdEmpleado.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(149, Byte), Integer))
         resources.ApplyResources(Me.cmdEmpleado, "cmdEmpleado")
         Me.cmdEmpleado.Name = "cmdEmpleado"
-        Me.cmdEmpleado.SetBounds(420, 15, 150, 40)
-        Me.cmdEmpleado.Visible = False
         Me.cmdEmpleado.UseVisualStyleBackColor = False
         '
         'fr_SeparacionH1
@@ -158,20 +137,17 @@ Partial Class frmComprobacionesCaja
         Me.fr_SeparacionH1.BackColor = System.Drawing.Color.WhiteSmoke
         resources.ApplyResources(Me.fr_SeparacionH1, "fr_SeparacionH1")
         Me.fr_SeparacionH1.Name = "fr_SeparacionH1"
-        Me.fr_SeparacionH1.SetBounds(0, 0, 600, 2)
         '
         'lblTitulo
         '
         resources.ApplyResources(Me.lblTitulo, "lblTitulo")
         Me.lblTitulo.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.SetBounds(60, 10, 400, 30)
         '
         'Bandera
         '
         resources.ApplyResources(Me.Bandera, "Bandera")
         Me.Bandera.Name = "Bandera"
-        Me.Bandera.SetBounds(470, 8, 40, 34)
         Me.Bandera.TabStop = False
         '
         'fr_botones
@@ -180,14 +156,12 @@ Partial Class frmComprobacionesCaja
         Me.fr_botones.Controls.Add(Me.cmd_Salir)
         resources.ApplyResources(Me.fr_botones, "fr_botones")
         Me.fr_botones.Name = "fr_botones"
-        Me.fr_botones.SetBounds(520, 0, 80, 50)
         '
         'cmd_Salir
         '
         Me.cmd_Salir.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(149, Byte), Integer))
         resources.ApplyResources(Me.cmd_Salir, "cmd_Salir")
         Me.cmd_Salir.Name = "cmd_Salir"
-        Me.cmd_Salir.SetBounds(10, 8, 60, 34)
         Me.cmd_Salir.UseVisualStyleBackColor = False
         '
         'ImagenTitulo
@@ -195,7 +169,6 @@ Partial Class frmComprobacionesCaja
         Me.ImagenTitulo.BackColor = System.Drawing.Color.WhiteSmoke
         resources.ApplyResources(Me.ImagenTitulo, "ImagenTitulo")
         Me.ImagenTitulo.Name = "ImagenTitulo"
-        Me.ImagenTitulo.SetBounds(10, 8, 40, 34)
         Me.ImagenTitulo.UseVisualStyleBackColor = False
         '
         'fr_cabecera
@@ -208,7 +181,6 @@ Partial Class frmComprobacionesCaja
         Me.fr_cabecera.Controls.Add(Me.frHijo)
         resources.ApplyResources(Me.fr_cabecera, "fr_cabecera")
         Me.fr_cabecera.Name = "fr_cabecera"
-        Me.fr_cabecera.Dock = System.Windows.Forms.DockStyle.Fill
         '
         'frmComprobacionesCaja
         '
@@ -216,7 +188,6 @@ Partial Class frmComprobacionesCaja
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.fr_cabecera)
         Me.Name = "frmComprobacionesCaja"
-        Me.ClientSize = New System.Drawing.Size(600, 420)
         Me.frHijo.ResumeLayout(False)
         Me.frHijo.PerformLayout()
         CType(Me.Bandera, System.ComponentModel.ISupportInitialize).EndInit()

@@ -48,6 +48,7 @@ Partial Class frmAvisoBaseDatos
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(52, 40)
         Me.Button2.TabIndex = 6
+        Me.Button2.Text = "Salir"
         Me.Button2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Button2.UseVisualStyleBackColor = False
         '
@@ -63,7 +64,7 @@ Partial Class frmAvisoBaseDatos
         Me.cmdComprar.Name = "cmdComprar"
         Me.cmdComprar.Size = New System.Drawing.Size(200, 40)
         Me.cmdComprar.TabIndex = 5
-        Me.cmdComprar.Text = ""
+        Me.cmdComprar.Text = "Más información"
         Me.cmdComprar.UseVisualStyleBackColor = False
         '
         'Label7

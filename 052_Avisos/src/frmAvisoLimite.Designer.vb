@@ -166,7 +166,7 @@ Partial Class frmAvisoLimite
         Me.cmdComprar.Name = "cmdComprar"
         Me.cmdComprar.Size = New System.Drawing.Size(200, 55)
         Me.cmdComprar.TabIndex = 1
-        Me.cmdComprar.Text = ""
+        Me.cmdComprar.Text = "Comprar"
         Me.cmdComprar.UseVisualStyleBackColor = False
         '
         'Button2
@@ -180,6 +180,7 @@ Partial Class frmAvisoLimite
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(66, 55)
         Me.Button2.TabIndex = 3
+        Me.Button2.Text = "Salir"
         Me.Button2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.Button2.UseVisualStyleBackColor = False
         '
@@ -307,7 +308,7 @@ Partial Class frmAvisoLimite
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(200, 55)
         Me.Button5.TabIndex = 2
-        Me.Button5.Text = ""
+        Me.Button5.Text = "Renovar"
         Me.Button5.UseVisualStyleBackColor = False
         '
         'frmAvisoLimite

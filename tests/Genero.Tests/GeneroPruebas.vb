@@ -114,4 +114,21 @@ Public Class GeneroPruebas
         Control(Of Button)(formulario, "cmdAceptar").PerformClick()
         Assert.Equal("T1", Valor(conexion, "SELECT tienda FROM generos WHERE Nombre = 'Ensayo'"))
     End Sub
+
+    ' La ventana se puede usar: los botones de la barra se ven con su texto y sin taparse, y el panel de
+    ' aceptar/cancelar sólo sale al editar.
+    <Fact>
+    Public Sub LosBotonesSeVenSinTaparseYAceptarSaleAlEditar()
+        ' La fila de Pantallas que el arranque crea para el puesto: la ventana toma el tamaño de la pantalla.
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco) VALUES ('C1')")
+        Abrir()
+        Dim botones = {"cmdRecuperar", "cmdNuevo", "cmdBuscar", "cmdEliminar", "cmd_Salir"}.Select(Function(n) Control(Of Button)(formulario, n)).ToList()
+        For Each boton In botones
+            Assert.True(boton.Visible And boton.Text <> "", boton.Name)
+            Assert.False(botones.Any(Function(otro) otro IsNot boton AndAlso otro.Bounds.IntersectsWith(boton.Bounds)), boton.Name)
+        Next
+        Assert.False(Control(Of Panel)(formulario, "fm_boton").Visible)
+        Control(Of Button)(formulario, "cmdNuevo").PerformClick()
+        Assert.True(Control(Of Button)(formulario, "cmdAceptar").Visible)
+    End Sub
 End Class

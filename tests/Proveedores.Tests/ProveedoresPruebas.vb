@@ -94,4 +94,14 @@ Public Class ProveedoresPruebas
         Pulsa("bt_ce")
         Assert.Equal("", Control(Of TextBox)(formulario, "txt_nombre").Text)
     End Sub
+
+    ' Al editar, aceptar y cancelar quedan dentro de su barra, donde se ven y se pueden pulsar.
+    <Fact>
+    Public Sub J3_AceptarYCancelarQuedanDentroDeLaBarra()
+        Pulsa("cmdnuevo")
+        For Each nombre In {"bt_aceptar", "bt_cancelar"}
+            Dim boton = Control(Of Button)(formulario, nombre)
+            Assert.True(boton.Visible And boton.Parent.ClientRectangle.Contains(boton.Bounds), nombre)
+        Next
+    End Sub
 End Class

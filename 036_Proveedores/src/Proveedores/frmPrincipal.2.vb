@@ -147,6 +147,9 @@ Partial Public Class frmPrincipal
         For Each caja In cajasAbiertas
             caja.Enabled = True
         Next
+        ' Como en 054: aceptar ocupa el sitio de salir y cancelar el de eliminar, que se ocultan.
+        bt_aceptar.Bounds = cmdsalir.Bounds
+        bt_cancelar.Bounds = cmdeliminar.Bounds
         bt_aceptar.Visible = True
         bt_cancelar.Visible = True
         cmdnuevo.Visible = False

@@ -696,7 +696,7 @@ Partial Class frmPrincipal
         Me.cmdBuscar.Name = "cmdBuscar"
         Me.cmdBuscar.Size = New System.Drawing.Size(190, 57)
         Me.cmdBuscar.TabIndex = 243
-        Me.cmdBuscar.Text = "cmdBuscar"
+        Me.cmdBuscar.Text = "Buscar"
         Me.cmdBuscar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdBuscar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cmdBuscar.UseVisualStyleBackColor = False
@@ -712,7 +712,7 @@ Partial Class frmPrincipal
         Me.bt_aceptar.Name = "bt_aceptar"
         Me.bt_aceptar.Size = New System.Drawing.Size(205, 57)
         Me.bt_aceptar.TabIndex = 236
-        Me.bt_aceptar.Text = "bt_aceptar"
+        Me.bt_aceptar.Text = "Aceptar"
         Me.bt_aceptar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.bt_aceptar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.bt_aceptar.UseVisualStyleBackColor = False
@@ -729,7 +729,7 @@ Partial Class frmPrincipal
         Me.bt_cancelar.Name = "bt_cancelar"
         Me.bt_cancelar.Size = New System.Drawing.Size(205, 57)
         Me.bt_cancelar.TabIndex = 237
-        Me.bt_cancelar.Text = "bt_cancelar"
+        Me.bt_cancelar.Text = "Cancelar"
         Me.bt_cancelar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.bt_cancelar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.bt_cancelar.UseVisualStyleBackColor = False
@@ -746,7 +746,7 @@ Partial Class frmPrincipal
         Me.cmdeliminar.Name = "cmdeliminar"
         Me.cmdeliminar.Size = New System.Drawing.Size(190, 57)
         Me.cmdeliminar.TabIndex = 240
-        Me.cmdeliminar.Text = "cmdeliminar"
+        Me.cmdeliminar.Text = "Eliminar"
         Me.cmdeliminar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdeliminar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cmdeliminar.UseVisualStyleBackColor = False
@@ -762,7 +762,7 @@ Partial Class frmPrincipal
         Me.cmdmodificar.Name = "cmdmodificar"
         Me.cmdmodificar.Size = New System.Drawing.Size(190, 57)
         Me.cmdmodificar.TabIndex = 239
-        Me.cmdmodificar.Text = "cmdmodificar"
+        Me.cmdmodificar.Text = "Modificar"
         Me.cmdmodificar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdmodificar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cmdmodificar.UseVisualStyleBackColor = False
@@ -778,7 +778,7 @@ Partial Class frmPrincipal
         Me.cmdnuevo.Name = "cmdnuevo"
         Me.cmdnuevo.Size = New System.Drawing.Size(190, 57)
         Me.cmdnuevo.TabIndex = 238
-        Me.cmdnuevo.Text = "cmdnuevo"
+        Me.cmdnuevo.Text = "Nuevo"
         Me.cmdnuevo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdnuevo.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cmdnuevo.UseVisualStyleBackColor = False
@@ -793,7 +793,7 @@ Partial Class frmPrincipal
         Me.cmdsalir.Name = "cmdsalir"
         Me.cmdsalir.Size = New System.Drawing.Size(190, 57)
         Me.cmdsalir.TabIndex = 235
-        Me.cmdsalir.Text = "cmdsalir"
+        Me.cmdsalir.Text = "Salir"
         Me.cmdsalir.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdsalir.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cmdsalir.UseVisualStyleBackColor = True
