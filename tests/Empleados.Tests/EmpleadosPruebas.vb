@@ -80,11 +80,26 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_LaBajaMarcaAlEmpleado()
-        Dim bd As New UtilidadesNet.ConexionNet(conexion)
-        bd.Update_BD_Local(M_Nornetia.tabla_empleado, M_Nornetia.parametro_campo & "1" & M_Nornetia.parametro_valor, "", False, M_Nornetia.id_empleado & "2", False, "", "", "", -1)
+    Public Sub J6_LaBajaConfirmadaMarcaAlEmpleado()
+        Abrir()
+        formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
+        Using AceptarModales()
+            formulario.EliminarEmpleado()
+        End Using
         Assert.Equal(2L, Valor(conexion, "SELECT cod_empleado FROM empleados WHERE datadeleted = 1"))
     End Sub
+
+    ''' <summary>Cada ventana modal que aparece (la pregunta, el diálogo de color) se acepta con OK.</summary>
+    Private Shared Function AceptarModales() As Timer
+        Dim temporizador As New Timer With {.Interval = 300}
+        AddHandler temporizador.Tick, Sub()
+                                          For Each v In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                              v.DialogResult = DialogResult.OK
+                                          Next
+                                      End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
 
     <Fact>
     Public Sub J7_ElColorElegidoSeGuarda()
@@ -92,13 +107,7 @@ Public Class EmpleadosPruebas
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
         Control(Of Button)(formulario, "cmdmodificar").PerformClick()
         ' El diálogo de color se acepta con el color que trae (negro).
-        Using temporizador As New Timer With {.Interval = 300}
-            AddHandler temporizador.Tick, Sub()
-                                              For Each v In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                                  v.DialogResult = DialogResult.OK
-                                              Next
-                                          End Sub
-            temporizador.Start()
+        Using AceptarModales()
             Control(Of Button)(formulario, "bt_color_empleado").PerformClick()
         End Using
         Control(Of Button)(formulario, "bt_aceptar").PerformClick()
@@ -116,5 +125,29 @@ Public Class EmpleadosPruebas
         ' Vuelve a la pantalla inicial: la ficha del empleado 1, bloqueada.
         Assert.Equal("Ana", Control(Of TextBox)(formulario, "txt_nombre").Text)
         Assert.False(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
+    End Sub
+    ' Con 20 empleados, en una pantalla guardada mayor que la ventana, el panel táctil pasa páginas de 2x2: cada
+    ' página se ve con sus cuatro fichas enteras y la flecha derecha, a la vista, trae la siguiente.
+    <Fact>
+    Public Sub J1_ConVeinteEmpleadosLasFlechasPasanPaginasEnteras()
+        For i = 3 To 20
+            Ejecutar(conexion, "INSERT INTO empleados (cod_empleado, nombre_empleado, repartidor, control_horario, acceso_total, datadeleted) VALUES (" & i & ", 'E" & i.ToString("00") & "', 0, 0, 1, 0)")
+        Next
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 1280, 1000)")
+        Abrir()
+        Dim tactil = Control(Of Control)(formulario, "PanelTactil_empleados")
+        Dim aLaVista = Sub(c As Control) Assert.True(tactil.RectangleToScreen(tactil.ClientRectangle).Contains(c.RectangleToScreen(c.ClientRectangle)), c.Name)
+        Dim pagina = Function() {"Panel_1", "Panel_2", "Panel_3"}.Select(Function(n) Control(Of Control)(formulario, n)).FirstOrDefault(Function(p) p.Visible AndAlso p.Left = 0)
+        Dim primera = pagina()
+        Assert.Equal(4, primera.Controls.Count)
+        For Each ficha As Control In primera.Controls : aLaVista(ficha) : Next
+        aLaVista(Control(Of Button)(formulario, "cmd_Der"))
+        Control(Of Button)(formulario, "cmd_Der").PerformClick()
+        Dim limite = Now.AddSeconds(10)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop Until (pagina() IsNot Nothing AndAlso pagina() IsNot primera) OrElse Now > limite
+        Assert.Equal("E06", CType(pagina().Controls(0), PanelTactil2017.ObjetoPanel).TextoLabel)
     End Sub
 End Class
