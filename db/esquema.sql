@@ -104,3 +104,5 @@ CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
 -- 062_ControlGastos (en su propia base, GastosCasa.mdb): categoria, datos_mensuales
 CREATE TABLE IF NOT EXISTS categoria (cod_categoria INTEGER, descripcion TEXT);
 CREATE TABLE IF NOT EXISTS datos_mensuales (cod_categoria INTEGER, importe REAL, mes DATETIME);
+-- 025_msCounter: EWAS_Config (la fecha de la última lectura de AppHelpers; el nombre de su columna está oculto)
+CREATE TABLE IF NOT EXISTS EWAS_Config (Usuario TEXT);

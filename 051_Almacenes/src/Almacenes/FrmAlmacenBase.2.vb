@@ -11,6 +11,7 @@ Partial Public Class FrmAlmacenBase
     'Requerido por el Diseñador de Windows Forms
 
     Sub New(ByVal Tipo As Integer, ByVal ancho As Double, ByVal alto As Double, ByVal titulo As String)
+        InitializeComponent()
         ' Design-time size; lanzarPrincipal passes it as the old size for rescaling, so it must be
         ' set before that call.
         _lastWidth = ancho
@@ -71,9 +72,13 @@ Partial Public Class FrmAlmacenBase
 
     End Sub
 
-    Private Sub HandleLanguageTimerTick(sender As Object, e As EventArgs)
+    Private Sub HandleLanguageTimerTick(sender As Object, e As EventArgs) Handles TmrIdiomas.Tick
         ' Disables itself, so each enable gives one tick.
         TmrIdiomas.Enabled = False
+    End Sub
+
+    Private Sub bt_salir_Click(sender As Object, e As EventArgs) Handles bt_salir.Click
+        Me.Close()
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

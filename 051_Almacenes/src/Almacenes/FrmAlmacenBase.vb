@@ -6,10 +6,10 @@ Partial Public Class FrmAlmacenBase
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Both fields are Double because of the # suffix, so fractional sizes keep their decimals
-    ''' instead of being rounded to whole numbers.
+    ''' Double because of the # suffix, so fractional sizes keep their decimals
+    ''' instead of being rounded to whole numbers (_lastHeight is in the other part).
     ''' </summary>
-    Private _lastWidth#, _lastHeight#
+    Private _lastWidth#
     Private _colorizer As ColorearNet
     ''' <summary>
     ''' The % suffix makes this an Integer, so it starts at 0 until it is assigned.
@@ -127,11 +127,6 @@ Partial Public Class FrmAlmacenBase
     ''' them.
     ''' </summary>
     Private _connection As ConexionNet
-    ''' <summary>
-    ''' The &amp; suffix makes this a Long, so a running count can go past 2,147,483,647 without
-    ''' overflowing as an Integer would.
-    ''' </summary>
-    Private _elapsedTicks&
 
     ''' <summary>
     ''' Because these fields are WithEvents, replacing the ObjetoPanel instance also moves every
@@ -144,11 +139,6 @@ Partial Public Class FrmAlmacenBase
     Private _hiddenTextBox As TextBox
 
     Private _sharedState As Object
-    ''' <summary>
-    ''' The $ suffix makes this a String. Until it is assigned it holds Nothing, which is not the
-    ''' same as an empty string.
-    ''' </summary>
-    Private _currentFilter$
 
 
 #End Region

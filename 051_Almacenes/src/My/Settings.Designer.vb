@@ -46,7 +46,7 @@ Namespace My
     End Class
 End Namespace
 
-Namespace MyRuntimeSupport
+Namespace My
 <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
