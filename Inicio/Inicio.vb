@@ -6,6 +6,9 @@
 Module Inicio
     Sub Main(argumentos As String())
         Application.EnableVisualStyles()
+        ' Como el diálogo de excepción de Windows Forms al pulsar Continuar (Mono sin escritorio cierra el programa): un
+        ' error en un evento, p. ej. un SQL oculto de la parte, se avisa y la ventana sigue abierta.
+        AddHandler Application.ThreadException, Sub(origen, e) MessageBox.Show(e.Exception.Message, "Error")
         Dim conexion = AbrirBase(My.Settings.CadenaConexion)
 
         Dim disco As String = "", procesador As String = "", valorAzure As String = ""
@@ -47,11 +50,16 @@ Module Inicio
             Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
             Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
+            Case "Productos" : ventana = Productos.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case Else
                 Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
                 Return
         End Select
         Application.Run(ventana)
+        ' Una ventana que abre otra y se cierra (ComprobacionesCaja al abrir Productos o Servicios) no termina el programa.
+        Do While Application.OpenForms.Count > 0
+            Application.Run(Application.OpenForms(0))
+        Loop
         conexion.Close()
     End Sub
 

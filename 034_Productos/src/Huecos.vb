@@ -29,15 +29,17 @@ Friend Class resources
     Public Const desOpcion As String = Constantes.TABLA_PRODUCTOS
     Public Const mensaje11 As String = "El código ya existe en el producto: "
     Public Const msgbox_titulo As String = "Productos"
-    ''' <summary>Tipo de licencia de demostración; su valor real no está en el repositorio.</summary>
-    Public Const LicenciaDemo As String = "Demo"
+    ''' <summary>Tipo de licencia de demostración: la cadena oculta con que 040 (frmPrincipal.StockCero_Click) hace la misma
+    ''' comprobación; no se suministra.</summary>
+    Public Shared ReadOnly LicenciaDemo As String = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(1300)
 End Class
 
-''' <summary>Columnas de la rejilla de productos (las de Principal.cargarGridProductos) y tablas de la ficha.</summary>
+''' <summary>Columnas de la rejilla de productos (las de Principal.cargarGridProductos, y las de prod que añade
+''' frm_Principal.AñadirColumnasFicha) y tablas de la ficha.</summary>
 Public Module Constantes
     Public Const TABLA_PRODUCTOS As String = "prod"
     Public Const COL_PROD_ID As String = "codigo"
-    Public Const COL_PROD_CODIGO As String = "codigo"
+    Public Const COL_PROD_CODIGO As String = "codarticulo"
     Public Const COL_PROD_NOMBRE As String = "producto"
     Public Const COL_PROD_COD_BARRAS As String = "codbarras"
     Public Const COL_PROD_PRECIO As String = "PVP"

@@ -645,8 +645,8 @@ Public Class Principal
         sql = "SELECT max(codarticulo) as codigo FROM prod"
         r = bd.ConsultaBD_DataTableReader(sql)
         If r.Read Then
-            txtcodigo.Text = r("codigo") + 1
-            codigoint = r("codigo") + 1
+            txtcodigo.Text = IIf(IsDBNull(r("codigo")), 0, r("codigo")) + 1
+            codigoint = IIf(IsDBNull(r("codigo")), 0, r("codigo")) + 1
         Else
             ' The counter is read from configurador.ctl2. With the Jet 4.0 or SQL Server OLE DB
             ' provider it comes from DatosConfiguracion.codigounico instead, the same provider

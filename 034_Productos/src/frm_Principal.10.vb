@@ -60,4 +60,39 @@ Partial Public Class frm_Principal
                                                        New Point(cmdImprimirEtiqueta.Left + cmdImprimirEtiqueta.Width + 10, Height - 24 - 330), New Size(350, 330), CInt(IdProducto))
         f.ShowDialog()
     End Sub
+    Private Sub ImagenTitulo_Click(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
+        lblDll.Text = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
+        lblDll.Visible = True
+    End Sub
+
+    ''' <summary>La etiqueta del precio por medida no hace nada al pulsarla.</summary>
+    Private Sub Label35_Click(sender As Object, e As EventArgs) Handles Label35.Click
+    End Sub
+
+    ''' <summary>
+    ''' Las columnas de prod que MostrarProducto lee y la consulta de la rejilla (Principal.cargarGridProductos) no trae
+    ''' se añaden, ocultas, a la tabla de la rejilla cada vez que se carga.
+    ''' </summary>
+    Private Sub grid_Productos_DataSourceChanged(sender As Object, e As EventArgs) Handles grid_Productos.DataSourceChanged
+        Dim tabla = TryCast(grid_Productos.DataSource, DataTable)
+        If tabla Is Nothing OrElse Not tabla.Columns.Contains(COL_PROD_ID) OrElse tabla.Columns.Contains(COL_PROD_CODIGO) Then Exit Sub
+        Dim ficha As New DataTable
+        Using adaptador As New OleDbDataAdapter("SELECT codigo, codarticulo, SegundoImpuesto, Ci, MostrarComoRapido, TipoUnidad, SinDesc, Color, Pos, PrecioUnidadMedida, Entrada, Salida, GestionCNat FROM prod", conexion)
+            adaptador.Fill(ficha)
+        End Using
+        For Each columna As DataColumn In ficha.Columns
+            If Not tabla.Columns.Contains(columna.ColumnName) Then tabla.Columns.Add(columna.ColumnName, columna.DataType)
+        Next
+        For Each fila As DataRow In tabla.Rows
+            For Each datos As DataRow In ficha.Select("codigo = " & CLng(fila(COL_PROD_ID)))
+                For Each columna As DataColumn In ficha.Columns
+                    fila(columna.ColumnName) = datos(columna)
+                Next
+            Next
+        Next
+        tabla.AcceptChanges()
+        ' Enlazada de nuevo, la rejilla crea también sus columnas; cargarGridProductos oculta después las que no muestra.
+        grid_Productos.DataSource = Nothing
+        grid_Productos.DataSource = tabla
+    End Sub
 End Class

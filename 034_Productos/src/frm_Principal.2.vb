@@ -19,10 +19,6 @@ Partial Public Class frm_Principal
     Dim modificandocodigoagregado As Boolean = False
     Dim codigoAgregadoSeleccionado As String = ""
     Dim cod_ref_funcion As String = ""
-    ''' <summary>
-    ''' Replaced in PantallaInicial by the value from ObtenerRestriccionModificar.
-    ''' </summary>
-    Dim RestriccionModificaciones As Boolean = True
     Dim PrimeraVezNoTopeCeros As Boolean = True
     Dim codigo_ref_actualizacion As String = ""
     Dim modificamosproducto As String = -1

@@ -10,7 +10,6 @@ Partial Public Class frm_Principal
     Private clasesGlobales As Utilidades1
     Private miconex As ConexionBD
     Private ModoEdicion As Boolean
-    Private huboCambiosDB As Boolean
     Private contadorCodigos As Long
     Private QueEstaHaciendo As String
     Private GestionarContabilidad As Boolean
@@ -173,6 +172,7 @@ Partial Public Class frm_Principal
         Me.fm_boton.Visible = False
         Me.txtCodigoBarras.Visible = True
         Me.Label5.Visible = True
+        Me.QueEstaHaciendo = ""
         ' The selected product is shown again, which discards any unsaved edits on screen.
         Me.MostrarProducto()
     End Sub

@@ -174,11 +174,48 @@ Partial Public Class frm_Principal
     Private sGestioneCNat As String = ""
     Private usuarioSufijo As String = ""
     Private tipoProBD As String = ""
-    Private PrimeraCargaForm As Boolean
+    ''' <summary>
+    ''' El permiso de modificar que PantallaInicial lee (ObtenerRestriccionModificar) es el modo de edición que
+    ''' cmdCancelar y la grabación vuelven a leer.
+    ''' </summary>
+    Private Property RestriccionModificaciones As Boolean
+        Get
+            Return ModoEdicion
+        End Get
+        Set(value As Boolean)
+            ModoEdicion = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Los cambios de los controles cuentan como edición una vez mostrado el producto (bIrAProducto, que MostrarProducto
+    ''' pone a False mientras rellena los campos): el mismo indicador con los nombres que leen los manejadores.
+    ''' </summary>
+    Private Property PrimeraCargaForm As Boolean
+        Get
+            Return bIrAProducto
+        End Get
+        Set(value As Boolean)
+            bIrAProducto = value
+        End Set
+    End Property
+    Private ReadOnly Property huboCambiosDB As Boolean
+        Get
+            Return bIrAProducto
+        End Get
+    End Property
     Private conexionPickeada As Long = -1
     Private tratarImagenProducto As Boolean = True
     Private AnchoAnterior, AltoAnterior As Double
-    Private tbConfiguracion As DataSet
+    ''' <summary>La configuración que lee guardar_datos (AplicarDescuento): datosconfiguracion, como CargarDatosIniciales.</summary>
+    Private ReadOnly Property tbConfiguracion As DataSet
+        Get
+            Dim datos As New DataSet
+            Using adaptador As New OleDbDataAdapter("SELECT * FROM datosconfiguracion", conexion)
+                adaptador.Fill(datos)
+            End Using
+            Return datos
+        End Get
+    End Property
     ''' <summary>No hay casilla de precio por unidad de medida en el diseño: sin marcar, no se escriben esas columnas.</summary>
     Private chUnidadPrecio As New CheckBox
     Private Const tablaProductos As String = Constantes.TABLA_PRODUCTOS

@@ -103,4 +103,16 @@ Namespace SimuladorDatos
         End Function
     End Class
 
+    ''' <summary>quitaracentos(texto): la función de la base del producto con que la rejilla de productos (034
+    ''' Principal.cargarGridProductos) compara los nombres sin tildes ni diéresis.</summary>
+    <SqliteFunction(Name:="quitaracentos", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionQuitarAcentos
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            If args(0) Is Nothing OrElse TypeOf args(0) Is DBNull Then Return DBNull.Value
+            Dim descompuesto = args(0).ToString().Normalize(Text.NormalizationForm.FormD)
+            Return New String(descompuesto.Where(Function(c) CharUnicodeInfo.GetUnicodeCategory(c) <> UnicodeCategory.NonSpacingMark).ToArray()).Normalize(Text.NormalizationForm.FormC)
+        End Function
+    End Class
+
 End Namespace

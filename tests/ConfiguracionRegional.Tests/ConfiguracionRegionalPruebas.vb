@@ -7,7 +7,7 @@ Public Class ConfiguracionRegionalPruebas
 
     Public Sub New()
         Ejecutar(conexion, "INSERT INTO Paises VALUES ('España', 'Euro', '€', 2, 'NIF', 21), ('República Dominicana', 'Peso dominicano', 'RD$', 2, 'RNC', 18)")
-        Ejecutar(conexion, "INSERT INTO datosconfiguracion VALUES (0, 3)")
+        Ejecutar(conexion, "INSERT INTO datosconfiguracion (tienda, numerodedecimales) VALUES (0, 3)")
     End Sub
 
     Private Sub Abrir()

@@ -1,0 +1,135 @@
+Imports System.Reflection
+
+''' <summary>
+''' La ficha de productos (034 frm_Principal) sobre una base nueva con dos productos, abierta como la abre
+''' ComprobacionesCaja (011): New frm_Principal(conexión, disco, procesador, Redimensionar, idioma).
+''' </summary>
+Public Class ProductosPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private frm As Productos.frm_Principal
+
+    ''' <summary>La carga termina en estaEnCR, cuyo SQL está oculto: como en el arranque (Inicio), el error se avisa y la
+    ''' ficha sigue abierta con todo lo cargado antes.</summary>
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(origen, e) Console.Error.WriteLine(e.Exception.Message)
+    End Sub
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO datosconfiguracion (numerodedecimales, AplicarDescuento) VALUES (2, 'Nunca');
+            INSERT INTO Secciones (codigo, Nombre) VALUES (1, 'Bebidas'); INSERT INTO Secciones (codigo, Nombre) VALUES (2, 'Panes'); INSERT INTO Proveedores (codigo, nombre) VALUES (3, 'Aguas del Norte');
+            INSERT INTO prod (codigo, codarticulo, nombre, secciones, proveedores, pvp, iva, ultpcoste, stock, stockminimo, codbarras, MostrarComoRapido, SinDesc, TipoUnidad)
+                VALUES (7, 7, 'Agua 1L', 1, 3, 0.8, 10, 0.3, 24, 5, '8410000000017', -1, 0, 0);
+            INSERT INTO prod (codigo, codarticulo, nombre, secciones, proveedores, pvp, iva, ultpcoste, stock, stockminimo, codbarras, MostrarComoRapido, SinDesc, TipoUnidad)
+                VALUES (9, 12, 'Pan integral', 2, 3, 1.5, 4, 0.6, 10, 2, '8410000000024', 0, 2, 1)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close()
+        conexion.Close()
+    End Sub
+
+    Private Sub Abrir()
+        frm = New Productos.frm_Principal(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "")
+        frm.Show()
+        Application.DoEvents()
+    End Sub
+
+    Private Function Texto(nombre As String) As String
+        Return Control(Of TextBox)(frm, nombre).Text
+    End Function
+
+    Private Sub Escribir(nombre As String, valor As String)
+        Control(Of TextBox)(frm, nombre).Text = valor
+    End Sub
+
+    Private Sub Llamar(metodo As String)
+        GetType(Productos.frm_Principal).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(frm, Nothing)
+    End Sub
+
+    Private Sub Poner(campo As String, valor As Object)
+        GetType(Productos.frm_Principal).GetField(campo, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, valor)
+    End Sub
+
+    <Fact>
+    Public Sub J1_AbrirLaFichaMuestraElPrimerProducto()
+        Abrir()
+        Assert.Equal("Agua 1L", Texto("txtnombre"))
+        Assert.Equal("7", Texto("txtcodigo"))
+        Assert.Equal("8410000000017", Texto("txtCodigoBarras"))
+        Assert.Equal(0.8, CDbl(Texto("txtPrecio")))
+        Assert.Equal(1, CInt(Control(Of ComboBox)(frm, "cbSeccion").SelectedValue))
+        Assert.True(Control(Of CheckBox)(frm, "chMostrarEnCaja").Checked)
+    End Sub
+
+    <Fact>
+    Public Sub J2_PulsarUnaFilaYElSiguienteMuestranSuProducto()
+        Abrir()
+        Pulsar(frm, "cmdSiguiente_Click")
+        Assert.Equal("Pan integral", Texto("txtnombre"))
+        Assert.Equal("12", Texto("txtcodigo"))
+        Assert.Equal(2, CInt(Control(Of ComboBox)(frm, "cbSeccion").SelectedValue))
+        Assert.True(Control(Of RadioButton)(frm, "optPeso").Checked)
+        Assert.True(Control(Of RadioButton)(frm, "optA").Checked)
+        Pulsar(frm, "grid_Productos_CellClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal("Agua 1L", Texto("txtnombre"))
+    End Sub
+
+    <Fact>
+    Public Sub J3_ElCodigoNuevoSigueAlMayorYEmpiezaEnUno()
+        Dim principal As New Productos.Principal
+        Dim bd As New Utilidades.ConexionBD(conexion)
+        Dim codigo As Long, caja As New TextBox
+        principal.darcodigo(bd, codigo, caja)
+        Assert.Equal(10L, codigo)
+        Assert.Equal("13", caja.Text)
+        Ejecutar(conexion, "DELETE FROM prod")
+        principal.darcodigo(bd, codigo, caja)
+        Assert.Equal(1L, codigo)
+        Assert.Equal("1", caja.Text)
+    End Sub
+
+    ''' <summary>cmdNuevo pasa antes por ComprobarLimiteItems de 012, que descansa en textos de licencia ocultos: la
+    ''' prueba empieza detrás, en lo que hace después (Limpiar, darcodigo y la acción Nuevo).</summary>
+    <Fact>
+    Public Sub J4_GrabaElProductoNuevoYLoMuestra()
+        Abrir()
+        Llamar("Limpiar")
+        Llamar("GenerarCodigo")
+        Poner("ModoEdicion", True)
+        Poner("QueEstaHaciendo", "Nuevo")
+        Escribir("txtnombre", "Leche entera")
+        Escribir("txtPrecio", "2")
+        Escribir("txtCoste", "1")
+        Escribir("txtImpuesto", "4")
+        Control(Of ComboBox)(frm, "cbSeccion").SelectedValue = 1L
+        Control(Of ComboBox)(frm, "cbProveedor").SelectedValue = 3L
+        Pulsar(frm, "cmdAceptar_Click")
+        Assert.Equal("Leche entera", Valor(conexion, "SELECT nombre FROM prod WHERE codigo = 10 AND codarticulo = 13 AND secciones = 1 AND proveedores = 3 AND pvp = 2 AND ultpcoste = 1 AND iva = 4"))
+        Assert.Equal("Leche entera", Texto("txtnombre"))
+        Assert.Equal("13", Texto("txtcodigo"))
+    End Sub
+
+    <Fact>
+    Public Sub J4_GrabaElCambioDelProductoMostrado()
+        Abrir()
+        Escribir("txtPrecio", "3")
+        Assert.Equal("Modificar", GetType(Productos.frm_Principal).GetField("QueEstaHaciendo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm))
+        Pulsar(frm, "cmdAceptar_Click")
+        Assert.Equal(3.0, CDbl(Valor(conexion, "SELECT pvp FROM prod WHERE codigo = 7")))
+        Assert.Equal(2L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod")))
+    End Sub
+
+    ''' <summary>cmdEliminar mira antes el tipo de licencia (012 ObtenerTipoLic, SQL oculto): la prueba empieza detrás, en
+    ''' lo que hace después (ModoCambios y la acción Eliminar).</summary>
+    <Fact>
+    Public Sub J5_EliminaElProductoMostrado()
+        Abrir()
+        Llamar("ModoCambios")
+        Poner("QueEstaHaciendo", "Eliminar")
+        Pulsar(frm, "cmdAceptar_Click")
+        Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
+        Assert.Equal("Pan integral", Texto("txtnombre"))
+    End Sub
+End Class
