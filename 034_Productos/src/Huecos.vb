@@ -5,7 +5,7 @@ Namespace A
     ''' Cadenas ocultas del módulo (tabla del ofuscador): los datos están ocultos y no se suministran.
     ''' Devuelve "" para cada desplazamiento, solo para que el código compile.
     ''' </summary>
-    Friend Class c8bc10cb5d25b7161c1a6f181b2f5607a
+    Public Class c8bc10cb5d25b7161c1a6f181b2f5607a
         Public Shared Function c2116125bdef47f9f4bdc5304693b00c1(ByVal desplazamiento As Integer) As String
             Return ""
         End Function
