@@ -6,9 +6,8 @@
 Module Inicio
     Sub Main(argumentos As String())
         Application.EnableVisualStyles()
-        ' Como el diálogo de excepción de Windows Forms al pulsar Continuar (Mono sin escritorio cierra el programa): un
-        ' error en un evento, p. ej. un SQL oculto de la parte, se avisa y la ventana sigue abierta.
-        AddHandler Application.ThreadException, Sub(origen, e) MessageBox.Show(e.Exception.Message, "Error")
+        ' Como en .NET Framework, un error en un manejador se muestra y el programa sigue (sin esto Mono lo termina).
+        AddHandler Application.ThreadException, AddressOf MostrarError
         Dim conexion = AbrirBase(My.Settings.CadenaConexion)
 
         Dim disco As String = "", procesador As String = "", valorAzure As String = ""
@@ -33,43 +32,78 @@ Module Inicio
         Select Case If(argumentos.Length > 0, argumentos(0), "")
             Case "EnvioCarta" : ventana = EnvioCarta.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ServicioCorreos" : ventana = New ServicioCorreos.frmPrincipal(conexion, disco, procesador, idioma)
-            Case "Genero" : ventana = Genero.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "ArbolAyuda"
                 ' El árbol de ayuda lee sus tablas de parametros.mdb, junto a la base de la empresa.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=parametros.mdb").Close()
                 ventana = ArbolAyuda.frmMenuInicio.Instance(conexion, disco, procesador, New UtilidadesNet.RedimensionarNet(conexion, disco, procesador), idioma)
             Case "HistorialClinico" : ventana = HistorialClinico.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma, -1)
-            Case "Empleados" : ventana = Empleados.frmPrincipal.Instance(conexion, disco, procesador, idioma)
-            Case "Servicios"
-                ventana = Servicios.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), False)
+            Case "Mantenimiento"
+                ventana = Mantenimiento.frmPrincipal.Instance(New Utilidades.ConexionBD.ConexionBD(conexion), New Utilidades.Utilidades1(conexion, disco, procesador, "", Application.StartupPath), Nothing)
             Case "ComprobacionesCaja"
                 If Not New ComprobacionesCaja.ComprobacionesCaja(conexion, disco, procesador, tamaño, idioma).Comprobar() Then Return
                 ventana = ComprobacionesCaja.frmComprobacionesCaja.Instance(conexion, disco, procesador, tamaño, idioma, Nothing)
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
-            Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
-            Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
-            Case "ConexionNube" : ventana = New ConexionNube.frmPresentacionNube("Reparaciones")
-            Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
-            Case "Productos" : ventana = Productos.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "Panel1" : ventana = New Panel1.frm_Principal(conexion, disco, procesador, tamaño, idioma)
+            Case "Panel1Registro" : ventana = New Panel1.frm_Registro(conexion, disco, procesador, valorAzure, tamaño, idioma)
+            Case "ConexionNube"
+                ' El acceso a la nube es un diálogo: se cierra al abrirse la conexión (DialogResult OK).
+                Using nube As New ConexionNube.frmPresentacionNube("Reparaciones")
+                    nube.ShowDialog()
+                End Using
+                Return
+            Case "PrincipalMantenimiento" : ventana = PrincipalMantenimiento.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "PrincipalMantenimientoTPV" : ventana = PrincipalMantenimiento.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
+            Case "AcercaDe" : ventana = AcercaDe.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
+            Case "CodPromociones"
+                ' Los avisos de 004, sobre PostgreSQL: la promoción de fin de mes y el aviso de actualización.
+                Using pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                    pg.Open()
+                    Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                        orden.ExecuteNonQuery()
+                    End Using
+                    Dim promocion As New CodPromociones_PG.ComprobarPromocion(pg, disco, procesador, "")
+                    promocion.EsDiaPromocion(Date.Now)
+                    If promocion.HayPromocionActiva() Then promocion.MostrarPromocion(Drawing.Point.Empty, Drawing.Size.Empty)
+                    Dim actualizacion As New CodPromociones_PG.ComprobarActualizacion(pg, disco, procesador)
+                    If actualizacion.EsDiaDeActualizacion() Then actualizacion.MostrarActualizcion(New Drawing.Point(100, 100), New Drawing.Size(502, 212))
+                End Using
+                Return
+            Case "ControlGastos"
+                ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
+                AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
+                ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
                 Return
         End Select
-        Application.Run(ventana)
-        ' Una ventana que abre otra y se cierra (ComprobacionesCaja al abrir Productos o Servicios) no termina el programa.
-        Do While Application.OpenForms.Count > 0
-            Application.Run(Application.OpenForms(0))
-        Loop
+        ventana.Show()
+        ' El programa sigue mientras quede abierta alguna de sus ventanas: una parte cierra la suya al abrir otra (011).
+        AddHandler Application.Idle, Sub() If Application.OpenForms.Count = 0 Then Application.ExitThread()
+        Application.Run()
         conexion.Close()
     End Sub
 
-    ''' <summary>Abre la base de la cadena y crea desde esquema.sql las tablas que le falten (todas, cuando es nueva).</summary>
+    Private Sub MostrarError(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Using dialogo As New ThreadExceptionDialog(e.Exception)
+            If dialogo.ShowDialog() = DialogResult.Abort Then Application.Exit()
+        End Using
+    End Sub
+
+    ''' <summary>Abre la base de la cadena, crea desde esquema.sql las tablas que le falten (todas, cuando es nueva) y
+    ''' pone las filas de ajustes que aún no tenga (filas_iniciales.sql).</summary>
     Function AbrirBase(cadena As String) As OleDbConnection
         Dim conexion As New OleDbConnection(cadena)
         conexion.Open()
-        Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema.sql")), conexion)
-            orden.ExecuteNonQuery()
-        End Using
+        For Each fichero In {"esquema.sql", "filas_iniciales.sql"}
+            Using orden As New OleDbCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, fichero)), conexion)
+                orden.ExecuteNonQuery()
+            End Using
+        Next
         Return conexion
     End Function
 End Module

@@ -47,7 +47,7 @@ Partial Public Class frmPrincipalSolver
         End If
     End Sub
     Private Sub OpenRoomCreatorClick(sender As System.Object, e As System.EventArgs) Handles btnSalones.Click, lblSalones.Click
-        Dim Salones As New CrearSalones.frmPrincipal(_dbConnection, _diskName, _procedureName, _translationLanguage, "")
+        Dim Salones As New CrearSalones.frmNuevoSalon(_dbConnection, _diskName, _procedureName, _translationLanguage, False)
         Salones.Show()
     End Sub
 
@@ -119,7 +119,7 @@ Partial Public Class frmPrincipalSolver
     End Sub
 
     Private Sub OpenPermissionOptionsClick(sender As System.Object, e As System.EventArgs) Handles btnPermisosPrograma.Click, lblPermisosPrograma.Click
-        Dim PermisosPrograma As New Permisos.frmOpciones(_dbConnection, _diskName, _procedureName, _translationLanguage)
+        Dim PermisosPrograma As New Permisos.frmPermisosAdministracion(_dbConnection, _diskName, _procedureName, _translationLanguage)
         PermisosPrograma.Show()
     End Sub
 

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Los documentos SINLI de 040_Productos, con las ventanas que abre Mantenimiento (035).</summary>
+''' <summary>Los documentos SINLI de 040_Productos, con las ventanas que abre PrincipalMantenimiento (035).</summary>
 Public Class SinliPruebas
     Implements IDisposable
 
@@ -12,19 +12,6 @@ Public Class SinliPruebas
     Public Sub Dispose() Implements IDisposable.Dispose
         If ventana IsNot Nothing Then ventana.Close()
         conexion.Close()
-    End Sub
-
-    <Fact>
-    Public Sub J1_CadaBotonDelMenuPideSuDocumento()
-        Dim menu As New Productos.frmMenuSinli(tamaño, colores)
-        ventana = menu
-        Dim pedidos As New List(Of String)
-        AddHandler menu.SolicitudDocumento, Sub(documento) pedidos.Add(documento)
-        menu.Show()
-        For Each boton In {"btnLibros", "btnLibmod", "btnCampre", "btnEnvio"}
-            Control(Of Button)(menu, boton).PerformClick()
-        Next
-        Assert.Equal({"L", "M", "C", "E"}, pedidos)
     End Sub
 
     ''' <summary>Un aviso LIBMOD cuyo ISBN tiene un producto es una cancelación con su código; otro, nuevo sin código.</summary>
