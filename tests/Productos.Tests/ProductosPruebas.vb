@@ -109,6 +109,11 @@ Public Class ProductosPruebas
         Assert.Equal("Leche entera", Valor(conexion, "SELECT nombre FROM prod WHERE codigo = 10 AND codarticulo = 13 AND secciones = 1 AND proveedores = 3 AND pvp = 2 AND ultpcoste = 1 AND iva = 4"))
         Assert.Equal("Leche entera", Texto("txtnombre"))
         Assert.Equal("13", Texto("txtcodigo"))
+        ' Terminada el alta, el siguiente cambio es una modificación de ese producto, no otra alta.
+        Escribir("txtPrecio", "3")
+        Pulsar(frm, "cmdAceptar_Click")
+        Assert.Equal(3L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod")))
+        Assert.Equal(3.0, CDbl(Valor(conexion, "SELECT pvp FROM prod WHERE codigo = 10")))
     End Sub
 
     <Fact>
