@@ -474,7 +474,7 @@ Partial Public Class frm_Principal
         ExisteCodBarrasEnGrid = False
         For Each d As DataGridViewRow In grid_Codigos.Rows
 
-            If d.Cells("Codigo").Value = cod Then
+            If d.Cells("codArticulo").Value = cod Then
                 ExisteCodBarrasEnGrid = True
                 Exit For
             End If

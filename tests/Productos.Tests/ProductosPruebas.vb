@@ -137,4 +137,16 @@ Public Class ProductosPruebas
         Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
         Assert.Equal("Pan integral", Texto("txtnombre"))
     End Sub
+    <Fact>
+    Public Sub J8_AñadeUnCodigoDeBarrasAlProductoMostrado()
+        Abrir()
+        Pulsar(frm, "cmdNuevoCodigo_Click")
+        ' El segundo código entra; repetir uno que ya está en la lista no hace nada.
+        For Each codigo In {"2000000000077", "2000000000084", "2000000000077"}
+            Escribir("txtNuevoCodigo", codigo)
+            GetType(Productos.frm_Principal).GetMethod("txtNuevoCodigo_KeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Nothing, New KeyPressEventArgs(ChrW(13))})
+        Next
+        Assert.Equal(2L, CLng(Valor(conexion, "SELECT COUNT(*) FROM CodigoBarrasArtProd WHERE codigo = 7")))
+        Assert.Equal({"2000000000077", "2000000000084"}, Control(Of DataGridView)(frm, "grid_Codigos").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("codArticulo").Value)).ToArray())
+    End Sub
 End Class
