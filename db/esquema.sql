@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, scli TEXT, snombr TEXT, isbn TEXT, [isbn libmod] TEXT);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, scli TEXT, snombr TEXT, isbn TEXT, [isbn libmod] TEXT, [isbn libmod corto] TEXT);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
