@@ -73,12 +73,20 @@ Module Inicio
                     If actualizacion.EsDiaDeActualizacion() Then actualizacion.MostrarActualizcion(New Drawing.Point(100, 100), New Drawing.Size(502, 212))
                 End Using
                 Return
+            Case "CodigoBarras"
+                ' El menú de ayuda de 003 sobre el PostgreSQL de los ajustes, con sus tablas (esquema_postgres.sql).
+                Dim pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                pg.Open()
+                Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                    orden.ExecuteNonQuery()
+                End Using
+                ventana = CodigoBarras_PG.frmMenuAyuda.Instance(pg, disco, procesador, New CodigoBarras_PG.Redimensionar(pg, disco, procesador), idioma)
             Case "ControlGastos"
                 ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
                 ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, CodigoBarras, ControlGastos)")
                 Return
         End Select
         ventana.Show()

@@ -3,3 +3,11 @@ CREATE TABLE IF NOT EXISTS Promocion (codpromo integer, descripcion text, fecha_
 CREATE TABLE IF NOT EXISTS PromoDesc (codpromo integer, fecha_desde numeric, empresa text);
 CREATE TABLE IF NOT EXISTS PromoHoraInicio (id_servidor integer, fecha_desde date, empresa text, codpromo integer);
 CREATE TABLE IF NOT EXISTS ACTUALIZACION (Importancia integer, Fecha_apar text, num_aparicion integer, Linea1 text);
+-- 003 (Colorear, Idiomas y el manual de frmArbol: categorias del árbol y sus textos).
+CREATE TABLE IF NOT EXISTS colores (id integer, parametro text, campo1base text, colpadre text, colhijo text, colnieto text, colbnieto text, coltextbox text, coldbotones text, colltexto text, colz1 text, colz2 text, colz3 text, colz4 text, colbarras text, colfoco text, colresalto text, colborsel text, colltextoboton text, colfondogrid text, colcabeceragrid text, colpanelboton text, colfocogrid text, colcampo3 text, colcampo4 text);
+CREATE TABLE IF NOT EXISTS familia_botones (nombreform text, numerotipoboton integer, campo1base text, campo5base text, extractora text, caracteristicas text);
+CREATE TABLE IF NOT EXISTS formularios (id integer, idformulario text);
+CREATE TABLE IF NOT EXISTS diccionario (id integer, palabra text);
+CREATE TABLE IF NOT EXISTS idiomas (español text, valor text);
+CREATE TABLE IF NOT EXISTS categorias (idcategoria integer, idcategoriapadre integer, descripcion text, posicion integer, idrespuesta integer, idaudio integer, idtexto integer);
+CREATE TABLE IF NOT EXISTS textos (id integer, texto text);

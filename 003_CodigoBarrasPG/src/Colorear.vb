@@ -354,7 +354,7 @@ Public Class Colorear
             ' is sent as 'indicecol'. The stored parameter value and the table name built from
             ' nombreDisco & nombreProc must therefore be lower case to match.
             sql = "select campo1base from " & nombreDisco & nombreProc & " where parametro='Indicecol' order by campo1base limit 1"
-            Using conn As NpgsqlConnection = New NpgsqlConnection(conexionPG.ConnectionString & "Pooling=false")
+            Using conn As NpgsqlConnection = New NpgsqlConnection(conexionPG.ConnectionString & ";Pooling=false")
                 conn.Open()
                 Using command As NpgsqlCommand = New NpgsqlCommand(LCase(sql), conn)
                     lector = command.ExecuteReader()
@@ -382,7 +382,7 @@ Public Class Colorear
         Dim lector As NpgsqlDataReader = Nothing
         Try
             sql = "select * from colores where id=" & indice
-            Using conn = New NpgsqlConnection(conexionPG.ConnectionString & "Pooling=false")
+            Using conn = New NpgsqlConnection(conexionPG.ConnectionString & ";Pooling=false")
                 conn.Open()
                 Using command As NpgsqlCommand = New NpgsqlCommand(LCase(sql), conn)
                     lector = command.ExecuteReader()
@@ -460,7 +460,7 @@ Public Class Colorear
         & "' and campo5base='" & formulario _
         & "' and  '" & nombreDisco & nombreProc & "'= ANY (extractora::VARCHAR [])"
 
-        Using conn = New NpgsqlConnection(conexionPG.ConnectionString & "Pooling=false")
+        Using conn = New NpgsqlConnection(conexionPG.ConnectionString & ";Pooling=false")
             conn.Open()
             Using command As NpgsqlCommand = New NpgsqlCommand(LCase(sql), conn)
                 Dim lector As NpgsqlDataReader = command.ExecuteReader()
@@ -488,7 +488,7 @@ Public Class Colorear
         & "' and campo1base='" & formulario _
         & "' and  '" & nombreDisco & nombreProc & "'= ANY (extractora::VARCHAR [])"
 
-        Using conn = New NpgsqlConnection(conexionPG.ConnectionString & "Pooling=false")
+        Using conn = New NpgsqlConnection(conexionPG.ConnectionString & ";Pooling=false")
             conn.Open()
             Using command As NpgsqlCommand = New NpgsqlCommand(LCase(sql), conn)
                 lector = command.ExecuteReader()
@@ -951,7 +951,7 @@ Public Class Colorear
             resultado = False
         Else
             Dim ret As Integer
-            ret = bd.GrabacionBD("INSERT INTO FORMULARIOS (ID, IDFORMULARIO) VALUES (" & nombreLlamador & ")")
+            ret = bd.GrabacionBD("INSERT INTO FORMULARIOS (ID, IDFORMULARIO) SELECT COALESCE(MAX(ID), 0) + 1, '" & nombreLlamador & "' FROM FORMULARIOS")
         End If
         lectorTabla.Close()
         Return resultado

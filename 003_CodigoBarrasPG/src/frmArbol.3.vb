@@ -1,7 +1,7 @@
 Partial Public Class frmArbol
     Inherits System.Windows.Forms.Form
 
-    Dim strBuscar As String
+    Dim strBuscar As String = ""
     Dim intPosicion As Integer
 
     Private Sub frmArbol_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -17,8 +17,7 @@ Partial Public Class frmArbol
         txtRespuestaCliente.BackColor = Color.White
         txtBuscar.BackColor = Color.White
         txtRespuestaTexto.BackColor = Color.White
-        ' strBuscar must be set before the form loads, because a Nothing value makes ToLower throw
-        ' here. The branches are tried in order and the first match wins, so text holding both
+        ' The branches are tried in order and the first match wins, so text holding both
         ' "túnel" and "donkey" gives section 2. Contains compares ordinally, so the accented and
         ' unaccented spellings are listed separately.
         If strBuscar.ToLower.Contains("túnel") Or

@@ -97,6 +97,7 @@ Partial Public Class frmArbol
 
 
         ConexionNuevaBD = New ConexionBD(conn)
+        f_con = conn
         nombreBD = obtenerNombreBD()
         ' The settings key is the assembly name joined with the form's full type name, so colours
         ' are looked up per form type rather than per window.
@@ -132,6 +133,7 @@ Partial Public Class frmArbol
         tamaño = New Redimensionar(conn, discoMontado, carpetaBaseDatos)
         colores = New Colorear(conn, discoMontado, carpetaBaseDatos, Reflection.Assembly.GetExecutingAssembly().GetName().Name & Cadenas.Obtener(1366) & Me.GetType().ToString())
 
+        f_con = conn
         nombreBD = obtenerNombreBD()
 
         lanzarPrincipal()
