@@ -29,7 +29,8 @@ Partial Public Class ConexionBD
     ''' <returns>Conexión abierta</returns>
     ''' <remarks></remarks>
     Public Shared Function AbrirConexion() As ConexionBD
-        Dim box_servidor As String = "192.168.60.187"
+        ' El servidor sale del ajuste ServidorPostgres del programa (esta máquina si no está).
+        Dim box_servidor As String = If(System.Configuration.ConfigurationManager.AppSettings("ServidorPostgres"), "localhost")
         Dim box_pw As String = "<PASSWORD>"
         Dim box_usuario As String = "postgres"
         Dim box_bd As String = "bd_empresa"
