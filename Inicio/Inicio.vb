@@ -81,12 +81,24 @@ Module Inicio
                     orden.ExecuteNonQuery()
                 End Using
                 ventana = CodigoBarras_PG.frmMenuAyuda.Instance(pg, disco, procesador, New CodigoBarras_PG.Redimensionar(pg, disco, procesador), idioma)
+            Case "Stock", "StockInforme"
+                ' 009: su estado compartido (StockApp.Support.AppState) toma lo que el arranque ha preparado.
+                StockApp.Support.AppState.Connection = conexion
+                StockApp.Support.AppState.ListingConnection = New OleDbConnection(My.Settings.CadenaConexion)
+                StockApp.Support.AppState.Redimensionar = tamaño
+                StockApp.Support.AppState.Folder = disco : StockApp.Support.AppState.FileName = procesador
+                StockApp.Support.AppState.Language = idioma
+                StockApp.Support.AppState.ProgramName = conexion : StockApp.Support.AppState.ServerName = disco
+                StockApp.Support.AppState.DatabaseName = procesador : StockApp.Support.AppState.ConfigName = tamaño
+                StockApp.Support.AppState.ConfigKey = ""
+                StockApp.Support.AppState.Theme = New Utilidades.Colorear(conexion, disco, procesador, "Stock")
+                ventana = If(argumentos(0) = "Stock", New Stock.frmPrincipalTPV(), New Stock.frmGrafico())
             Case "ControlGastos"
                 ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
                 ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, CodigoBarras, ControlGastos)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, CodigoBarras, Stock, StockInforme, ControlGastos)")
                 Return
         End Select
         ventana.Show()

@@ -104,3 +104,7 @@ CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
 -- 062_ControlGastos (en su propia base, GastosCasa.mdb): categoria, datos_mensuales
 CREATE TABLE IF NOT EXISTS categoria (cod_categoria INTEGER, descripcion TEXT);
 CREATE TABLE IF NOT EXISTS datos_mensuales (cod_categoria INTEGER, importe REAL, mes DATETIME);
+-- 009_Stock: movimientos de la tienda móvil, líneas de gastos (exportación CSV) y el informe de frmGrafico
+CREATE TABLE IF NOT EXISTS sales_mobile (cod_sale_mobile INTEGER, order_status_ref TEXT, first_name TEXT, fecha DATETIME, precio_total DOUBLE);
+CREATE TABLE IF NOT EXISTS GastosStock (ID INTEGER, Tipo INTEGER, Proveedor TEXT, Factura TEXT, Descripcion TEXT, Referencia TEXT, Detalle TEXT, CodigoFabricante TEXT, Cantidad DOUBLE, ImporteTotal DOUBLE, PorcIva DOUBLE);
+CREATE TABLE IF NOT EXISTS Informes (Descripcion TEXT, Valor DOUBLE);

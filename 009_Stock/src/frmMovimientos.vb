@@ -49,14 +49,10 @@ Partial Public Class frmMovimientos
     Friend WithEvents _helpButton As Button
     Friend WithEvents _stockGrid As DataGridView
     Friend WithEvents _separatorPanel As Panel
-    Friend WithEvents _clearButton As Button
-    Friend WithEvents _searchButton As Button
     Friend WithEvents _label2 As Label
     Friend WithEvents _label1 As Label
     Friend WithEvents _untilDatePicker As DateTimePicker
-    Friend WithEvents _fromDatePicker As DateTimePicker
     Friend WithEvents _titleImageButton As Button
-    Friend WithEvents _titleLabel As Label
     Friend WithEvents _productNameLabel As Label
     Friend WithEvents _currentStockGrid As DataGridView
     Friend WithEvents _currentStockPanel As Panel
@@ -111,9 +107,7 @@ Partial Public Class frmMovimientos
     Friend WithEvents _searchFromDatePicker As DateTimePicker
     Friend WithEvents _codeTextBox As TextBox
     Friend WithEvents _movementNumberColumn As DataGridViewTextBoxColumn
-    Friend WithEvents _dateColumn As DataGridViewTextBoxColumn
     Friend WithEvents _productColumn As DataGridViewTextBoxColumn
-    Friend WithEvents _quantityColumn As DataGridViewTextBoxColumn
     Friend WithEvents _costColumn As DataGridViewTextBoxColumn
     Friend WithEvents _typeColumn As DataGridViewTextBoxColumn
     Friend WithEvents _generatedColumn As DataGridViewTextBoxColumn

@@ -18,7 +18,6 @@ Partial Public Class frmStockBase
     Friend WithEvents BarcodeLabel As System.Windows.Forms.Label
     Friend WithEvents _filterGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _actionsGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents _warningLabel As System.Windows.Forms.Label
 
     Public Sub New(ByVal Tipo As Integer, ByVal titulo As String)
 
@@ -55,9 +54,9 @@ Partial Public Class frmStockBase
                 Me.HeaderLabel.Visible = Numbers.GetValue(14892) <> 0
                 ' The warning label takes DescriptionLabel's slot, and DescriptionLabel's
                 ' visibility is set on the next line, so the two share one position.
-                Me._warningLabel.Location = Me.DescriptionLabel.Location
+                Me.WarningLabel.Location = Me.DescriptionLabel.Location
                 Me.DescriptionLabel.Visible = Numbers.GetValue(14896) <> 0
-                Me._warningLabel.Visible = Numbers.GetValue(14900) <> 0
+                Me.WarningLabel.Visible = Numbers.GetValue(14900) <> 0
                 Me._filterGroupBox.Location = Me._actionsGroupBox.Location
                 Me._actionsGroupBox.Visible = Numbers.GetValue(14904) <> 0
             Case 7
