@@ -68,7 +68,7 @@ Partial Public Class frmStockBase
         QuantityLabel.Visible = Numbers.GetValue(13260) <> 0
     End Sub
 
-    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles DateHintButton.Click
+    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles DateHintButton.Click, Me.Shown
 
     End Sub
 
@@ -88,7 +88,7 @@ Partial Public Class frmStockBase
         AppState.Theme.ColorearFormulario(Me)
     End Sub
 
-    Private Sub OnFormIdle(sender As Object, e As EventArgs) Handles TotalHintButton.Click
+    Private Sub OnFormIdle(sender As Object, e As EventArgs) Handles TotalHintButton.Click, Me.Load
 
     End Sub
 
