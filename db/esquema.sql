@@ -120,3 +120,7 @@ CREATE TABLE IF NOT EXISTS categoria (cod_categoria INTEGER, descripcion TEXT);
 CREATE TABLE IF NOT EXISTS datos_mensuales (cod_categoria INTEGER, importe REAL, mes DATETIME);
 -- 025_msCounter: EWAS_Config (la fecha de la última lectura de AppHelpers; el nombre de su columna está oculto)
 CREATE TABLE IF NOT EXISTS EWAS_Config (Usuario TEXT);
+-- 009_Stock: movimientos de la tienda móvil, líneas de gastos (exportación CSV) y el informe de frmGrafico
+CREATE TABLE IF NOT EXISTS sales_mobile (cod_sale_mobile INTEGER, order_status_ref TEXT, first_name TEXT, fecha DATETIME, precio_total DOUBLE);
+CREATE TABLE IF NOT EXISTS GastosStock (ID INTEGER, Tipo INTEGER, Proveedor TEXT, Factura TEXT, Descripcion TEXT, Referencia TEXT, Detalle TEXT, CodigoFabricante TEXT, Cantidad DOUBLE, ImporteTotal DOUBLE, PorcIva DOUBLE);
+CREATE TABLE IF NOT EXISTS Informes (Descripcion TEXT, Valor DOUBLE);
