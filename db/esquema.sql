@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, CodigoProducto INTEGER, PVP1 REAL, Orden INTEGER, desglose BIT, Baja BIT);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
@@ -118,3 +118,8 @@ CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
 -- 062_ControlGastos (en su propia base, GastosCasa.mdb): categoria, datos_mensuales
 CREATE TABLE IF NOT EXISTS categoria (cod_categoria INTEGER, descripcion TEXT);
 CREATE TABLE IF NOT EXISTS datos_mensuales (cod_categoria INTEGER, importe REAL, mes DATETIME);
+-- 039_Familias: los menús (Familias-Menu), sus platos (Familias-Relacion; productos.CodigoProducto, arriba) y las familias que borra EliminarFamilia
+CREATE TABLE IF NOT EXISTS [Familias-Menu] (CodigoMenu INTEGER, Nombre TEXT, descripcionnumerica REAL, Posicion INTEGER, PVP REAL, Impuesto REAL, MostrarEnCaja BIT, ColorFamilia TEXT, Imagen TEXT);
+CREATE TABLE IF NOT EXISTS [Familias-Relacion] (CodigoMenu INTEGER, CodigoProducto INTEGER, Nivel INTEGER);
+CREATE TABLE IF NOT EXISTS tbfamilia (id_familia INTEGER);
+CREATE TABLE IF NOT EXISTS tbproductosfamiliamenu (id_familia INTEGER);

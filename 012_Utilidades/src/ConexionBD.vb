@@ -367,7 +367,7 @@ Public Class ConexionBD
     Private Function CamposConSeparador(ByVal Campos_Valores As String) As String
         If Campos_Valores.Contains("@#") Then Return Campos_Valores
         Dim resultado As String = ""
-        For Each parte As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Campos_Valores, "\s*([^=,\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|[^,]*)\s*,?")
+        For Each parte As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Campos_Valores, "\s*([^=,;\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|[^,;]*)\s*[,;]?")
             Dim valor As String = parte.Groups(2).Value.Trim
             If valor.Length > 1 AndAlso ((valor.StartsWith("'") AndAlso valor.EndsWith("'")) OrElse (valor.StartsWith("#") AndAlso valor.EndsWith("#"))) Then valor = Mid(valor, 2, valor.Length - 2).Replace("''", "'")
             resultado &= parte.Groups(1).Value & "='" & valor & "@#"

@@ -134,6 +134,7 @@ Partial Public Class frmGenerica
     '**********************************
 
     Public Sub lanzarPrincipal()
+        InitializeComponent()
         ' Colours are applied before the size change and translation runs last, after the layout
         ' has been scaled.
         Call InicializaVariables()

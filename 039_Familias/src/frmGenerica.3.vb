@@ -62,7 +62,7 @@ Partial Public Class frmGenerica
         Close()
     End Sub
 
-    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs)
+    Private Sub bt_cancelar_Click(sender As Object, e As EventArgs)
         modo = idiomas.DevuelveTexto(5112)
         deshabilitardatos()
         ModoNavegacion()

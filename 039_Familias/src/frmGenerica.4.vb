@@ -20,7 +20,7 @@ Partial Public Class frmGenerica
     Dim _PermisoUsuarioLogado As String
 
     Private Shared FormularioActivo As frmGenerica
-    Dim mConexionNet As ConexionNet
+    Dim mConexionNet As UtilidadesNet.ConexionNet
     Dim mUtilidades1Net As Utilidades1Net
 
     Dim FamiliaAceptar As String

@@ -79,6 +79,7 @@ Partial Public Class frmMenu
         End Get
     End Property
     Public Sub lanzarPrincipal()
+        InitializeComponent()
         'INICIALIZAMOS LOS PARAMETROS DE CONFIGURACION GENERALES.
         Inicializar_Parametros()
         cl.ColorearFormulario(Me)

@@ -70,7 +70,7 @@ Partial Public Class frmMenu
             habilitardatos()
             ModoCambios()
         Else
-            Dim frm As New Avisos.frmAvisoLimite(limiteVersionFamilias, Restante, fechaActualiza, alias_configurarProductosFamilias, URL, "Familias")
+            Dim frm As New Avisos.frmAvisoLimite(conexion, disco, proc, redi, idiomaActual, "Familias")
             Dim resp As DialogResult = frm.ShowDialog()
         End If
 
@@ -347,7 +347,7 @@ Partial Public Class frmMenu
     ''' </summary>
     Public Function existeProducto(ByVal codFamilia As Long, ByVal codProducto As Long, ByVal nivel As Long) As Boolean
         Dim existe As Boolean = False
-        Dim consul As String = "select * from [Familias-Relacion] where CodigoMenu = " & codFamilia & "AND CodigoProducto =" & codProducto & "AND Nivel = " & nivel
+        Dim consul As String = "select * from [Familias-Relacion] where CodigoMenu = " & codFamilia & " AND CodigoProducto =" & codProducto & " AND Nivel = " & nivel
         Dim dr As DataTableReader = conex_bd.ConsultaBD_DataTableReader(consul)
 
         If dr.Read Then
@@ -378,7 +378,7 @@ Partial Public Class frmMenu
                     consultas = consultas & "Nivel=" & nivel & ";"
                     ' Insert_BD_Local takes "field=value;" pairs, for example
                     ' "CodigoMenu=5;CodigoProducto=12;Nivel=1;".
-                    conex_bd.Insert_BD_Local("Familias-Relacion", consultas, "", False, "")
+                    conex_bd.Insert_BD_Local("[Familias-Relacion]", consultas, "", False, "")
                     cargarproductosprimer(codFamiliaActual)
 
                 ElseIf nivelproducto = 2 Then
@@ -386,7 +386,7 @@ Partial Public Class frmMenu
                     consultas = "CodigoMenu=" & codFamiliaActual & ";"
                     consultas = consultas & "CodigoProducto=" & Codigoproducto & ";"
                     consultas = consultas & "Nivel=" & nivel & ";"
-                    conex_bd.Insert_BD_Local("Familias-Relacion", consultas, "", False, "")
+                    conex_bd.Insert_BD_Local("[Familias-Relacion]", consultas, "", False, "")
                     cargarproductossegundo(codFamiliaActual)
 
                 ElseIf nivelproducto = 3 Then
@@ -394,7 +394,7 @@ Partial Public Class frmMenu
                     consultas = "CodigoMenu=" & codFamiliaActual & ";"
                     consultas = consultas & "CodigoProducto=" & Codigoproducto & ";"
                     consultas = consultas & "Nivel=" & nivel & ";"
-                    conex_bd.Insert_BD_Local("Familias-Relacion", consultas, "", False, "")
+                    conex_bd.Insert_BD_Local("[Familias-Relacion]", consultas, "", False, "")
                     cargarproductospostre(codFamiliaActual)
                 End If
             End If

@@ -13,7 +13,6 @@ Partial Public Class frmMenu
     Dim miruta_bd As String
     Dim datosproducto As String
 
-    Shared instance As frmMenu
     Dim basedatos As ConexionNet
     Dim util As Utilidades1Net
     Dim PosicionFamiliaSeleccionada As String
@@ -118,8 +117,8 @@ Partial Public Class frmMenu
             MsgBox("Va proceder a borrar los productos pertencientes a la familia " & txtorden & " para borrar la misma")
             ' Products are deleted before their family, so no product row is left with an
             ' id_familia whose family no longer exists.
-            basedatos.Delete_BD_Local("tbproductosfamiliamenu", "", False, "Where id_familia = " & lblCodFamilia.Tag & "")
-            basedatos.Delete_BD_Local("tbfamilia", "", False, "Where id_familia = " & lblCodFamilia.Tag & "")
+            basedatos.Delete_BD_Local("tbproductosfamiliamenu", "", False, "id_familia = " & lblCodFamilia.Tag & "")
+            basedatos.Delete_BD_Local("tbfamilia", "", False, "id_familia = " & lblCodFamilia.Tag & "")
             PantallaInicial()
         End If
 
@@ -131,7 +130,7 @@ Partial Public Class frmMenu
         lblNuevaFamilia.Text = txt_nombre_menu.Text
         Lb_familiaseleccionada_menu.Text = txt_nombre_menu.Text
     End Sub
-    Private Sub btnNuevaFamilia_Click(sender As Object, e As EventArgs)
+    Private Sub btnNuevaFamilia_Click_1(sender As Object, e As EventArgs)
         btnNuevaFamilia.Text = txt_descripcionnumerica_menu.Text
 
     End Sub
@@ -176,7 +175,7 @@ Partial Public Class frmMenu
             Dim modcaduca As New frmModCaducado(conexion, dirbasedatosnuevodirectorio, miruta_bd, redimensionar, datosproducto)
             Dim resmodcadu As DialogResult = modcaduca.ShowDialog()
             ' The shared instance is cleared before closing so it no longer points at this form.
-            instance = Nothing
+            _Instancia = Nothing
             Me.Close()
             Exit Sub
         End If

@@ -90,6 +90,7 @@ Partial Public Class frmMenuFast
     ''' it stands at that point.
     ''' </summary>
     Public Sub lanzarPrincipal()
+        InitializeComponent()
 
         MenuGeneradorFast()
 

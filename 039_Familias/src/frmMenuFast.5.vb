@@ -14,7 +14,6 @@ Partial Public Class frmMenuFast
     Private _ncargo As String
     Private _nombreUsuario As String
     Private _idUsuario As String
-    Private Shared instance As frmMenuFast
     Private utilidades1 As Utilidades1Net
 
     Private Sub txt_descripcionnumerica_menu_TextChanged(sender As Object, e As EventArgs)
@@ -71,7 +70,7 @@ Partial Public Class frmMenuFast
             Dim resp As DialogResult = fModaEscritura.ShowDialog
             ' The shared reference is cleared before closing, so it does not keep pointing at a
             ' closed form.
-            instance = Nothing
+            _instanced = Nothing
             Me.Close()
         End If
 

@@ -1,0 +1,85 @@
+''' <summary>
+''' 039_Familias.frmMenu (los menús del día) sobre la base de prueba, creado con el constructor que usa Instance en el arranque.
+''' Nuevo menú, borrar y la entrada sin licencia pasan por la licencia de 012 (SQL oculto), que no deja pasar.
+''' </summary>
+Public Class FamiliasPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private formulario As frmMenu
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO [Familias-Menu] (CodigoMenu, Nombre, descripcionnumerica, Posicion, PVP, Impuesto) VALUES (1, 'Menú del día', 1, 1, 12, 10)")
+        Ejecutar(conexion, "INSERT INTO productos (CodigoProducto, Nombre, PVP1, Orden, desglose, Baja) VALUES (7, 'Lentejas', 5, 1, True, False)")
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 1024, 700)")
+        Ejecutar(conexion, "INSERT INTO Impuestos (Nombre, Impuesto) VALUES ('Reducido', 10)")
+        formulario = New frmMenu(conexion, "C", "1", "ESP")
+        Invocar("frmMenu_Load", formulario, EventArgs.Empty)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Dispose()
+        conexion.Close()
+    End Sub
+
+    Private Function Invocar(metodo As String, ParamArray argumentos() As Object) As Object
+        Return GetType(frmMenu).GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(formulario, argumentos)
+    End Function
+
+    Private Sub Elegir(codigo As Long)
+        Invocar("objPanel_Familias_Click", formulario, New PanelTactil2017.ObjetoPanel With {.Valor = codigo, .TextoLabel = "Menú del día"})
+    End Sub
+
+    <Fact>
+    Public Sub J1_ElMenuElegidoMuestraSusDatos()
+        Elegir(1)
+        Assert.Equal("Menú del día", Control(Of TextBox)(formulario, "txt_nombre_menu").Text)
+        Assert.Equal("12", Control(Of TextBox)(formulario, "txt_pvp").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J2_ModificarGraba()
+        Elegir(1)
+        Pulsar(formulario, "cmdmodificar_Click")
+        Control(Of TextBox)(formulario, "txt_nombre_menu").Text = "Menú de noche"
+        Control(Of TextBox)(formulario, "txt_descripcionnumerica_menu").Text = "2"
+        Control(Of TextBox)(formulario, "txt_posicionpantalla_menu").Text = "1"
+        Control(Of TextBox)(formulario, "txt_pvp").Text = "15"
+        Control(Of TextBox)(formulario, "txt_impuesto").Text = "10"
+        Pulsar(formulario, "bt_aceptar_Click")
+        Assert.Equal("Menú de noche", Valor(conexion, "SELECT Nombre FROM [Familias-Menu] WHERE CodigoMenu = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub J3_DobleClicEnLaListaAñadeElProductoAlSegundoPlato()
+        Elegir(1)
+        Pulsar(formulario, "bt_anadir_segundo_Click")
+        Control(Of DataGridView)(formulario, "grid_productos").CreateControl()
+        Invocar("cargarlistaproductos")
+        Invocar("grid_productos_CellDoubleClick", formulario, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal(2L, CLng(Valor(conexion, "SELECT Nivel FROM [Familias-Relacion] WHERE CodigoMenu = 1 AND CodigoProducto = 7")))
+    End Sub
+
+    <Fact>
+    Public Sub J5_ImagenDeMasDe50KBNoSeAcepta()
+        Dim grande As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllBytes(grande, New Byte(60 * 1024) {})
+        Assert.False(CBool(Invocar("ComprobarTamañoImagenMaxAceptado50KB", grande)))
+        IO.File.WriteAllBytes(grande, New Byte(10 * 1024) {})
+        Assert.True(CBool(Invocar("ComprobarTamañoImagenMaxAceptado50KB", grande)))
+    End Sub
+
+    <Fact>
+    Public Sub J6_ImpuestoQueNoExisteNoSeGraba()
+        Dim aviso = CerrarModales()
+        Control(Of TextBox)(formulario, "txt_impuesto").Text = "99"
+        Assert.True(CBool(Invocar("FaltanDatos")))
+        aviso.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub J9_LaLicenciaNoPasaAlMostrarse()
+        ' El tipo de licencia se lee con SQL oculto de 012: la comprobación no pasa (falla) y no se llega a la ventana.
+        Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "Caja_n_caja_Shown"))
+    End Sub
+End Class
