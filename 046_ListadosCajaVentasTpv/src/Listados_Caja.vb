@@ -556,9 +556,9 @@ Partial Public Class Listados_Caja
                 newrowTemp.Item(StringResources.Texto(4456)) = dtrTemp.Item(StringResources.Texto(8083))
 
                 Dim DescripcionIva As String = IIf(IsDBNull(dtrTemp.Item(StringResources.Texto(18642))), StringResources.Texto(18681), dtrTemp.Item(StringResources.Texto(18642)))
-                Dim Importe As Double = CDbl(NewLateBinding.LateGet(Nothing, Type.GetTypeFromHandle(MathTypeHandle.GetTypeHandle()), StringResources.Texto(18686), New Object() {Dtr1.Item(StringResources.Texto(8151))}, Nothing, Nothing, Nothing))
-                Dim Iva As Double = CDbl(NewLateBinding.LateGet(Nothing, Type.GetTypeFromHandle(MathTypeHandle.GetTypeHandle()), StringResources.Texto(18686), New Object() {Dtr1.Item(StringResources.Texto(8168))}, Nothing, Nothing, Nothing))
-                Dim ImporteTotal As Double = CDbl(NewLateBinding.LateGet(Nothing, Type.GetTypeFromHandle(MathTypeHandle.GetTypeHandle()), StringResources.Texto(18686), New Object() {Dtr1.Item(StringResources.Texto(8138))}, Nothing, Nothing, Nothing))
+                Dim Importe As Double = CDbl(NewLateBinding.LateGet(Nothing, GetType(Math), StringResources.Texto(18686), New Object() {Dtr1.Item(StringResources.Texto(8151))}, Nothing, Nothing, Nothing))
+                Dim Iva As Double = CDbl(NewLateBinding.LateGet(Nothing, GetType(Math), StringResources.Texto(18686), New Object() {Dtr1.Item(StringResources.Texto(8168))}, Nothing, Nothing, Nothing))
+                Dim ImporteTotal As Double = CDbl(NewLateBinding.LateGet(Nothing, GetType(Math), StringResources.Texto(18686), New Object() {Dtr1.Item(StringResources.Texto(8138))}, Nothing, Nothing, Nothing))
 
                 If impuestoincluido = True Then
                     If DescripcionIva = StringResources.Texto(18681) Then
