@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, CodigoProducto INTEGER, PVP1 REAL, Orden INTEGER, desglose BIT, Baja BIT);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, CodigoProducto INTEGER, PVP1 REAL, Orden INTEGER, desglose BIT, Baja BIT, cod INTEGER, PVP REAL, tipo TEXT, cod_familia INTEGER);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
@@ -100,7 +100,7 @@ CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, color
 CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER);
 CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT);
 CREATE TABLE IF NOT EXISTS PuntoDeVenta (Cod_Punto INTEGER, color_fondo_Visor TEXT);
-CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER);
+CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER, cod INTEGER, nombre TEXT);
 CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT);
 CREATE TABLE IF NOT EXISTS OPCIONES_TERMINALES (cod_zona INTEGER, tiempo_retardo INTEGER, Cod_AmPm INTEGER, mostrar_codigo INTEGER, mostrar_utilWaiter INTEGER, cod_modulo INTEGER, cod_terminal TEXT, pedir_password_envio INTEGER);
 CREATE TABLE IF NOT EXISTS NumeracionOrdenes (NumeracionPorZona INTEGER, Fecha DATETIME);
@@ -123,3 +123,7 @@ CREATE TABLE IF NOT EXISTS [Familias-Menu] (CodigoMenu INTEGER, Nombre TEXT, des
 CREATE TABLE IF NOT EXISTS [Familias-Relacion] (CodigoMenu INTEGER, CodigoProducto INTEGER, Nivel INTEGER);
 CREATE TABLE IF NOT EXISTS tbfamilia (id_familia INTEGER);
 CREATE TABLE IF NOT EXISTS tbproductosfamiliamenu (id_familia INTEGER);
+-- 039_Familias, menús fast (frmMenuFast): TbFamiliasMenu, sus productos por nivel (TbFamiliasMenuItems) y familias_menu_detalle (zonas.cod/nombre y Productos.cod/PVP/tipo, arriba)
+CREATE TABLE IF NOT EXISTS TbFamiliasMenu (CodFamiliamenu INTEGER, NumBotonera INTEGER, Nombre TEXT, desnumerica TEXT, Posicion INTEGER, PVP REAL, Impuesto REAL, Zona INTEGER, Color TEXT, Imagen TEXT, ArticulosPrimer TEXT, ArticulosSegundo TEXT, ArticulosPostre TEXT, NivelPrimer TEXT, NivelSegundo TEXT, NivelPostre TEXT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS TbFamiliasMenuItems (Botonera INTEGER, CodProducto INTEGER, NivelFamilia INTEGER, CodFamilia INTEGER);
+CREATE TABLE IF NOT EXISTS familias_menu_detalle (cod_producto INTEGER, tipo INTEGER, cod_menu INTEGER, PRIMARY KEY (cod_producto, tipo, cod_menu));

@@ -204,7 +204,7 @@ Partial Public Class frmMenuFast
 
 
         If Utilidades.ComprobarLimiteItems("Familias") Then
-            Dim avl As New Avisos.frmAvisoLimite(conServ, ip_servidor, nombreBD, usuarioApp, appPath, "Familias")
+            Dim avl As New Avisos.frmAvisoLimite(conn, disco, proc, RedimisionarNet, _idiomaTrad, "Familias")
             Dim sss = avl.ShowDialog()
         Else
             modo = "Nuevo"

@@ -93,7 +93,7 @@ Partial Public Class frmMenuFast
 
         ' Duplicate check on the numeric description; the quotes in the entered text are doubled
         ' before it goes into the SQL literal.
-        Sql = "select * From TbFamiliasMenu where desnumerica = '" & txt_descripcionnumerica_menu.Text.Replace("'", "''")
+        Sql = "select * From TbFamiliasMenu where desnumerica = '" & txt_descripcionnumerica_menu.Text.Replace("'", "''") & "'"
         Dim dr As DataTableReader
         dr = Datos.ConsultaBD_DataTableReader(Sql)
         If dr.Read Then
@@ -355,7 +355,7 @@ Partial Public Class frmMenuFast
         ' Free licences only see the notice form and never reach the delete.
         Dim TipoLic As String = Licencias.ObtenerTipoLic()
         If TipoLic = "Free" Then
-            Dim ki As New Avisos.frmModCaducado(_db, _user, _pass, _server, _conexion)
+            Dim ki As New Avisos.frmModCaducado(conn, _ncargo, _nombreUsuario, redimensionar, _idUsuario)
             Dim res = ki.ShowDialog()
         Else
 

@@ -1,7 +1,7 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmMenuFast
     Inherits System.Windows.Forms.Form
-    Private conexion As System.Data.OleDb.OleDbConnection
+    Private conexion As UtilidadesNet.ConexionNet
     Private conexionAux As System.Data.OleDb.OleDbConnection
     Private redimensionar As UtilidadesNet.RedimensionarNet
     Private colorear As UtilidadesNet.ColorearNet

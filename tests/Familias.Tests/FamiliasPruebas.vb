@@ -83,3 +83,42 @@ Public Class FamiliasPruebas
         Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "Caja_n_caja_Shown"))
     End Sub
 End Class
+
+''' <summary>039_Familias.frmMenuFast (los menús fast) sobre la base de prueba, creado con el constructor que usa Instance.</summary>
+Public Class FamiliasFastPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private formulario As frmMenuFast
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO TbFamiliasMenu (CodFamiliamenu, NumBotonera, Nombre, desnumerica, Posicion) VALUES (1, 1, 'Menú fast', '1', 1)")
+        Ejecutar(conexion, "INSERT INTO Productos (cod, nombre, PVP, tipo) VALUES (5, 'Hamburguesa', 6, 'P')")
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 1024, 700)")
+        formulario = New frmMenuFast(conexion, "C", "1", "ESP")
+        Invocar("frmMenuFast_Load", formulario, EventArgs.Empty)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Dispose()
+        conexion.Close()
+    End Sub
+
+    Private Function Invocar(metodo As String, ParamArray argumentos() As Object) As Object
+        Return GetType(frmMenuFast).GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(formulario, argumentos)
+    End Function
+
+    <Fact>
+    Public Sub J8_AñadeUnProductoAlPostreYGuardaLosNiveles()
+        Invocar("objPanel_Familias_Click", formulario, New PanelTactil2017.ObjetoPanel With {.Valor = 1L, .TextoLabel = "Menú fast"})
+        Assert.Equal("Menú fast", Control(Of TextBox)(formulario, "txt_nombre_menu").Text)
+        Pulsar(formulario, "bt_anadir_postre_Click")
+        Control(Of DataGridView)(formulario, "grid_productos").CreateControl()
+        Invocar("cargarlistaproductos")
+        Invocar("grid_productos_CellDoubleClick", formulario, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal(3L, CLng(Valor(conexion, "SELECT NivelFamilia FROM TbFamiliasMenuItems WHERE Botonera = 1 AND CodProducto = 5")))
+        Control(Of TextBox)(formulario, "txtNumProd3").Text = "2"
+        Pulsar(formulario, "btnGuardar_Click")
+        Assert.Equal("2", Valor(conexion, "SELECT ArticulosPostre FROM TbFamiliasMenu WHERE NumBotonera = 1").ToString)
+    End Sub
+End Class
