@@ -60,6 +60,7 @@ Module Inicio
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Familias" : ventana = Familias.frmMenu.Instance(conexion, disco, procesador, idioma)
             Case "FamiliasFast" : ventana = Familias.frmMenuFast.Instance(conexion, disco, procesador, idioma)
+            Case "FamiliasGenerica" : ventana = Familias.frmGenerica.Instance(conexion, disco, procesador, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
             Case "CodPromociones"

@@ -122,3 +122,32 @@ Public Class FamiliasFastPruebas
         Assert.Equal("2", Valor(conexion, "SELECT ArticulosPostre FROM TbFamiliasMenu WHERE NumBotonera = 1").ToString)
     End Sub
 End Class
+
+''' <summary>039_Familias.frmGenerica (familias de nivel 0): su tabla, sus columnas y sus textos están ocultos.</summary>
+Public Class FamiliasGenericaPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly formulario As frmGenerica
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 1024, 700)")
+        formulario = New frmGenerica(conexion, "C", "1", "ESP")
+        GetType(frmGenerica).GetMethod("Familia_Load", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, {formulario, EventArgs.Empty})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Dispose()
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J7_ModificarSeEscribeEnLaVistaPeroLaTablaOcultaNoSeGraba()
+        Dim aviso = CerrarModales()
+        Pulsar(formulario, "cmdnuevo_Click_1")
+        Control(Of TextBox)(formulario, "txt_nombrefamilia").Text = "Bebidas"
+        Assert.Equal("Bebidas", Control(Of Label)(formulario, "lblNuevaFamilia").Text)
+        Assert.False(CBool(GetType(frmGenerica).GetMethod("guardarCambios", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, Nothing)))
+        aviso.Stop()
+    End Sub
+End Class
