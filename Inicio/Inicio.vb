@@ -82,7 +82,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
                 ventana = New ControlGastos.frmPrincipal()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, Familias, FamiliasFast, FamiliasGenerica, CodPromociones, ControlGastos)")
                 Return
         End Select
         ventana.Show()

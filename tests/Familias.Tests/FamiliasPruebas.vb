@@ -78,6 +78,13 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
+    Public Sub J4_EliminarEmpiezaPorLaLicenciaQueNoPasa()
+        Ejecutar(conexion, "INSERT INTO tbfamilia (id_familia) VALUES (1)")
+        Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "EliminarFamilia"))
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM tbfamilia")))
+    End Sub
+
+    <Fact>
     Public Sub J9_LaLicenciaNoPasaAlMostrarse()
         ' El tipo de licencia se lee con SQL oculto de 012: la comprobación no pasa (falla) y no se llega a la ventana.
         Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "Caja_n_caja_Shown"))
