@@ -60,8 +60,9 @@ Module Inicio
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionCajetin" : ventana = ConfiguracionCajetin.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "ListaPrecios" : ventana = Lista_Precios.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Arreglos, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, ConfiguracionCajetin)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Arreglos, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, ConfiguracionCajetin, ListaPrecios)")
                 Return
         End Select
         ventana.Show()

@@ -93,3 +93,6 @@ CREATE TABLE IF NOT EXISTS MovimientosStock (Codigo INTEGER, Nombre TEXT, Cantid
 CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAnimal TEXT, obnenor_identificacion TEXT, obnenor_fechaNacimiento DATETIME, obnenor_especie TEXT, obnenor_raza TEXT, obnenor_peso TEXT, obnenor_alzada TEXT, obnenor_color TEXT, obnenor_sexo TEXT, obnenor_tipoPelo TEXT, obnenor_fechaAlta DATETIME, obnenor_Alergias TEXT, obnenor_sufrido TEXT, obnenor_notasVarias TEXT, obnenor_blobFoto TEXT, obnenor_blobFoto_2 TEXT, obnenor_blobFoto_3 TEXT, obnenor_blobFoto_4 TEXT, obnenor_blobFoto_5 TEXT, obnenor_blobFoto_6 TEXT);
 -- 037_ConfiguracionCajetin: configTicket (la fila del cajetín de cada equipo; la lee la caja, 038)
 CREATE TABLE IF NOT EXISTS configTicket (equipo TEXT, confcajon TEXT, puertocajon TEXT, comandoAbrirCajetin TEXT);
+-- 057_ListaPrecios: ListasPrecios y ListasPreciosProductos (columnas de sus rejillas); los productos salen de prod
+CREATE TABLE IF NOT EXISTS ListasPrecios (Id_lista INTEGER, NombreLista TEXT, TerminalLista TEXT, Fecha_alta DATETIME, Desde DATETIME, Hasta DATETIME, HorarioDesde TEXT, HorarioHasta TEXT, Activa INTEGER);
+CREATE TABLE IF NOT EXISTS ListasPreciosProductos (Id_lista INTEGER, CodigoProducto INTEGER, Producto TEXT, PrecioOriginal REAL, NuevoPrecio REAL);
