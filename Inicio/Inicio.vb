@@ -47,6 +47,8 @@ Module Inicio
             Case "ConexionRed" : ventana = ConexionRed.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionRegional" : ventana = ConfiguracionRegional.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "CondicionesUso" : ventana = New CondicionesUso.frmPrincipalTPV(conexion, disco, procesador, tamaño, idioma)
+            Case "Panel1" : ventana = New Panel1.frm_Principal(conexion, disco, procesador, tamaño, idioma)
+            Case "Panel1Registro" : ventana = New Panel1.frm_Registro(conexion, disco, procesador, valorAzure, tamaño, idioma)
             Case "ConexionNube"
                 ' El acceso a la nube es un diálogo: se cierra al abrirse la conexión (DialogResult OK).
                 Using nube As New ConexionNube.frmPresentacionNube("Reparaciones")
@@ -54,15 +56,31 @@ Module Inicio
                 End Using
                 Return
             Case "CopiaSeguridad" : ventana = New CopiaSeguridad.frmPrincipal(conexion, disco, procesador, idioma)
-            Case "Arreglos" : ventana = Arreglos.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "PrincipalMantenimiento" : ventana = PrincipalMantenimiento.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "PrincipalMantenimientoTPV" : ventana = PrincipalMantenimiento.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
             Case "AcercaDe" : ventana = AcercaDe.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
-            Case "ConfiguracionCajetin" : ventana = ConfiguracionCajetin.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ListaPrecios" : ventana = Lista_Precios.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "CodPromociones"
+                ' Los avisos de 004, sobre PostgreSQL: la promoción de fin de mes y el aviso de actualización.
+                Using pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                    pg.Open()
+                    Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                        orden.ExecuteNonQuery()
+                    End Using
+                    Dim promocion As New CodPromociones_PG.ComprobarPromocion(pg, disco, procesador, "")
+                    promocion.EsDiaPromocion(Date.Now)
+                    If promocion.HayPromocionActiva() Then promocion.MostrarPromocion(Drawing.Point.Empty, Drawing.Size.Empty)
+                    Dim actualizacion As New CodPromociones_PG.ComprobarActualizacion(pg, disco, procesador)
+                    If actualizacion.EsDiaDeActualizacion() Then actualizacion.MostrarActualizcion(New Drawing.Point(100, 100), New Drawing.Size(502, 212))
+                End Using
+                Return
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Arreglos, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, ConfiguracionCajetin, ListaPrecios)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (ArbolAyuda, EnvioCarta, ServicioCorreos, Genero, HistorialClinico, Empleados, Servicios, ComprobacionesCaja, ConexionRed, ConfiguracionRegional, CondicionesUso, ConexionNube, CopiaSeguridad, Configuracion, ConfiguracionSolver, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ListaPrecios)")
                 Return
         End Select
         ventana.Show()
