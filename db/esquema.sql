@@ -8,7 +8,7 @@
 CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPersonalizado TEXT, descripcion TEXT, precio REAL, coste REAL, impuesto REAL, observaciones TEXT, idSeccion INTEGER, idSubSeccion INTEGER, activo BIT, backColor INTEGER, imagen TEXT, ojo INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
-CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER);
+CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER, AplicarDescuento TEXT);
 CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, scli TEXT, snombr TEXT, isbn TEXT, [isbn libmod] TEXT);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT);
@@ -68,8 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, CODIGO INTEGER, nombre TEXT, apellidos TEXT, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);
@@ -79,7 +78,7 @@ CREATE TABLE IF NOT EXISTS Determinaciones (Talla TEXT, Peso TEXT, IMC TEXT, Gra
 
 -- 036_Proveedores: Proveedores, prod
 CREATE TABLE IF NOT EXISTS Proveedores (codigo INTEGER, nombre TEXT, NombreComercial TEXT, contacto TEXT, nif TEXT, pais TEXT, provincia TEXT, cp TEXT, poblacion TEXT, direccion TEXT, telefono TEXT, movil TEXT, mail TEXT, observaciones TEXT, formapago TEXT, diapago TEXT, banco TEXT, cuenta TEXT, diavisita TEXT, Marca BIT, borrado BIT);
-CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGER, codarticulo INTEGER, descripcion TEXT, imagen TEXT, esGenerico BIT, marcas INTEGER, modelo INTEGER, editoriales INTEGER, secciones INTEGER, geners INTEGER, ultpcoste REAL, portes REAL, pvp REAL, iva REAL, stock REAL, stockminimo REAL, codbarras TEXT, tipo TEXT, pesoneto REAL, cajas INTEGER, capacidad REAL, peso REAL, pventacaja REAL, Tipovino TEXT, bodega TEXT, Juvenil BIT, reserva BIT, grancreserva BIT, pventa2 REAL, margen1 REAL, margen2 REAL, Talla TEXT, Cod_inte INTEGER, Cod_seccion INTEGER, Proveedor INTEGER, Coste REAL, Ci REAL, Precio REAL, Impuesto REAL, SegundoImpuesto REAL, CodigoBarras TEXT, SinDesc INTEGER, MostrarComoRapido INTEGER, Pos TEXT, Color TEXT, TipoUnidad TEXT, UnidadMedida TEXT, PrecioUnidadMedida REAL, Brutos INTEGER, IVA_Incluido INTEGER, Fecha_Grabacion DATETIME, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGER, codarticulo INTEGER, descripcion TEXT, imagen TEXT, esGenerico BIT, marcas INTEGER, modelo INTEGER, editoriales INTEGER, secciones INTEGER, geners INTEGER, ultpcoste REAL, portes REAL, pvp REAL, iva REAL, stock REAL, stockminimo REAL, codbarras TEXT, tipo TEXT, pesoneto REAL, cajas INTEGER, capacidad REAL, peso REAL, pventacaja REAL, Tipovino TEXT, bodega TEXT, Juvenil BIT, reserva BIT, grancreserva BIT, pventa2 REAL, margen1 REAL, margen2 REAL, Talla TEXT, Cod_inte INTEGER, Cod_seccion INTEGER, Proveedor INTEGER, Coste REAL, Ci REAL, Precio REAL, Impuesto REAL, SegundoImpuesto REAL, CodigoBarras TEXT, SinDesc INTEGER, MostrarComoRapido INTEGER, Pos TEXT, Color TEXT, TipoUnidad TEXT, UnidadMedida TEXT, PrecioUnidadMedida REAL, Brutos INTEGER, IVA_Incluido INTEGER, Fecha_Grabacion DATETIME, Entrada REAL, Salida REAL, GestionCNat TEXT, Borrado INTEGER, TIMESTAMP DATETIME);
 -- 034_Productos: Secciones, Fabricantes-Temporadas, Fab_Edi, Impuestos, Terminal_empleado, CodigoBarrasArtProd, configurador, productos_plus, MovimientosStock (y columnas en prod, Productos, DatosMigracion, empleados, arriba)
 CREATE TABLE IF NOT EXISTS Secciones (codigo INTEGER, Nombre TEXT, TextoBoton TEXT, ColorLetra TEXT, borrado BIT);
 CREATE TABLE IF NOT EXISTS [Fabricantes-Temporadas] (codigo INTEGER, nombre TEXT, esTemporada BIT);
@@ -96,6 +95,20 @@ CREATE TABLE IF NOT EXISTS [Base de datos provincias] (Codigo TEXT, [Columna 11]
 CREATE TABLE IF NOT EXISTS Usuarios (idUsuario INTEGER, letracocina INTEGER);
 CREATE TABLE IF NOT EXISTS usuario (nombre TEXT, CsOperario INTEGER);
 CREATE TABLE IF NOT EXISTS CONFIGURACION_CORTA (VALOR TEXT, TIMESTAMP DATETIME);
+-- 001 VisorCocina: salones, ventas del día, pedidos de cocina (PedidosTemp), unidades servidas (ServidosSc), ajustes del terminal.
+CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, colorSalon TEXT);
+CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER);
+CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS PuntoDeVenta (Cod_Punto INTEGER, color_fondo_Visor TEXT);
+CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER);
+CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT);
+CREATE TABLE IF NOT EXISTS OPCIONES_TERMINALES (cod_zona INTEGER, tiempo_retardo INTEGER, Cod_AmPm INTEGER, mostrar_codigo INTEGER, mostrar_utilWaiter INTEGER, cod_modulo INTEGER, cod_terminal TEXT, pedir_password_envio INTEGER);
+CREATE TABLE IF NOT EXISTS NumeracionOrdenes (NumeracionPorZona INTEGER, Fecha DATETIME);
+CREATE TABLE IF NOT EXISTS PedidosTemp (idProducto INTEGER, Cantidad INTEGER, numpedido INTEGER, idEnvio INTEGER, Observaciones TEXT, pedido TEXT);
+CREATE TABLE IF NOT EXISTS PedidosSc (numventa INTEGER, idEnvio INTEGER, fecha TEXT);
+CREATE TABLE IF NOT EXISTS ServidosSc (IdPedido INTEGER, Producto INTEGER, Indice INTEGER, hora TEXT, fecha TEXT, idEnvio INTEGER);
+CREATE TABLE IF NOT EXISTS llamar_comenta (ContadorLlamadas INTEGER, falsi INTEGER, Fecha_grabacion TEXT);
+CREATE TABLE IF NOT EXISTS OPCIONES_VISOR (tiempoRetardo INTEGER, cod_zona INTEGER, restringirEnvio INTEGER, MostrarVentasConValor INTEGER, MostrarVentasExcentas INTEGER, terminal TEXT);
 -- 010_Mascotas: Mascotas (su nombre en la consulta de la ficha está oculto; las columnas son las que lee la ficha)
 CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAnimal TEXT, obnenor_identificacion TEXT, obnenor_fechaNacimiento DATETIME, obnenor_especie TEXT, obnenor_raza TEXT, obnenor_peso TEXT, obnenor_alzada TEXT, obnenor_color TEXT, obnenor_sexo TEXT, obnenor_tipoPelo TEXT, obnenor_fechaAlta DATETIME, obnenor_Alergias TEXT, obnenor_sufrido TEXT, obnenor_notasVarias TEXT, obnenor_blobFoto TEXT, obnenor_blobFoto_2 TEXT, obnenor_blobFoto_3 TEXT, obnenor_blobFoto_4 TEXT, obnenor_blobFoto_5 TEXT, obnenor_blobFoto_6 TEXT);
 -- 037_ConfiguracionCajetin: configTicket (la fila del cajetín de cada equipo; la lee la caja, 038)
@@ -107,3 +120,8 @@ CREATE TABLE IF NOT EXISTS ListasPreciosProductos (Id_lista INTEGER, CodigoProdu
 CREATE TABLE IF NOT EXISTS sala (codigo INTEGER, descripcion TEXT, foto_ambiente TEXT, recargo REAL, nombre_recargo TEXT, color INTEGER, orden INTEGER, numeroMetros REAL, nromesas INTEGER, ruta_foto TEXT, ruta_foto_mesa TEXT, activo BIT, tipoSalon BIT, codEmpresa INTEGER, foto_sin_recargo_efectivo BIT);
 CREATE TABLE IF NOT EXISTS mesa (codigo INTEGER, numero INTEGER, idSalon INTEGER, ruta_foto TEXT);
 CREATE TABLE IF NOT EXISTS b_tiene_salon (idSalon INTEGER);
+-- 062_ControlGastos (en su propia base, GastosCasa.mdb): categoria, datos_mensuales
+CREATE TABLE IF NOT EXISTS categoria (cod_categoria INTEGER, descripcion TEXT);
+CREATE TABLE IF NOT EXISTS datos_mensuales (cod_categoria INTEGER, importe REAL, mes DATETIME);
+-- 025_msCounter: EWAS_Config (la fecha de la última lectura de AppHelpers; el nombre de su columna está oculto)
+CREATE TABLE IF NOT EXISTS EWAS_Config (Usuario TEXT);

@@ -22,6 +22,18 @@ Partial Public Class frmPrincipal
         lanzarPrincipal()
     End Sub
 
+    ''' <summary>La forma en que la abre 014_Mantenimiento; el idioma es el predeterminado.</summary>
+    Public Shared ReadOnly Property Instance(ByVal bd As Utilidades.ConexionBD, ByVal ut As Utilidades.Utilidades1, ByVal empAcceso As Object, ByVal vieneCaja As Boolean) As frmPrincipal
+        Get
+            If _currentInstance Is Nothing OrElse _currentInstance.IsDisposed Then
+                _currentInstance = New frmPrincipal(bd._conexion, ut.disco_num, ut.proc, Nothing, "Spanish")
+            Else
+                _currentInstance.Activate()
+            End If
+            Return _currentInstance
+        End Get
+    End Property
+
     ''' <summary>
     ''' Crea los controles, toma los colores del programa, ajusta la ventana al tamaño guardado y la traduce si
     ''' el idioma no es el de por defecto.
@@ -147,6 +159,9 @@ Partial Public Class frmPrincipal
         For Each caja In cajasAbiertas
             caja.Enabled = True
         Next
+        ' Como en 054: aceptar ocupa el sitio de salir y cancelar el de eliminar, que se ocultan.
+        bt_aceptar.Bounds = cmdsalir.Bounds
+        bt_cancelar.Bounds = cmdeliminar.Bounds
         bt_aceptar.Visible = True
         bt_cancelar.Visible = True
         cmdnuevo.Visible = False

@@ -1,0 +1,80 @@
+Imports VisorCocina
+
+''' <summary>Los trabajos de 001_VisorCocina.frmPrincipal sobre la base de prueba, creado como lo crea el arranque.</summary>
+Public Class VisorCocinaPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly formulario As frmPrincipal
+
+    Public Sub New()
+        formulario = New frmPrincipal(conexion, "D", "P", "ES")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Dispose()
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J5_LasLlamadasDeHoyYLaMediaDe30Dias()
+        Dim hoy = Date.Now.ToString("dd/MM/yy HH:mm:ss")
+        Ejecutar(conexion, "INSERT INTO llamar_comenta (ContadorLlamadas, falsi, Fecha_grabacion) VALUES (10, 5, '" & hoy & "'), (20, 40, '" & hoy & "'), " &
+                           "(50, 5, '" & Date.Now.AddDays(-3).ToString("dd/MM/yy HH:mm:ss") & "'), (99, 5, '" & Date.Now.AddDays(-40).ToString("dd/MM/yy HH:mm:ss") & "')")
+        formulario.CargarGridPlatos()
+        Dim fila = formulario.gridPlatos.Rows(0)
+        Assert.Equal(10.0, CDbl(fila.Cells("colApertura").Value))
+        Assert.Equal(FormatNumber(60 / 30, 2), fila.Cells("colCierre").Value)
+    End Sub
+
+    <Fact>
+    Public Sub J2_J3_PulsarUnaUnidadPendienteLaMarcaServidaYPasaALaOtraRejilla()
+        Ejecutar(conexion, "INSERT INTO Productos (IdProducto, Producto, nombre) VALUES (7, 7, 'Paella')")
+        Ejecutar(conexion, "INSERT INTO PedidosTemp (idProducto, Cantidad, numpedido, idEnvio, Observaciones) VALUES (7, 2, 15, 1, 'sin sal')")
+        formulario.Valor = 15
+        formulario.valorEnvio = 1
+        formulario.ObtenerDatosDetalle(15, formulario.grid_Detalles, 1, 2)
+        ' Dos unidades pendientes, cada una con su fila de observaciones debajo.
+        Assert.Equal(4, formulario.grid_Detalles.Rows.Count)
+        Assert.Equal("Paella", formulario.grid_Detalles.Rows(0).Cells("Entregado").Value)
+        Assert.Equal("sin sal", formulario.grid_Detalles.Rows(1).Cells("Entregado").Value)
+
+        Pulsar(formulario, "GridDetallesCellClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal(1L, Valor(conexion, "SELECT count(*) FROM ServidosSc WHERE IdPedido = 15 AND Producto = 7 AND Indice = 1 AND idEnvio = 1"))
+        Assert.Equal(2, formulario.grid_Detalles.Rows.Count)
+        Assert.Equal(2, formulario.grid_detalles_hechos.Rows.Count)
+        Assert.Equal("Servido", formulario.grid_detalles_hechos.Rows(0).Cells("PreparadoEn").Value)
+
+        ' Una fila de observaciones (producto -1) no cambia nada.
+        Pulsar(formulario, "GridDetallesCellClick", New DataGridViewCellEventArgs(0, 1))
+        Assert.Equal(1L, Valor(conexion, "SELECT count(*) FROM ServidosSc"))
+    End Sub
+
+    <Fact>
+    Public Sub J10_ElVisorTomaElTamañoDeSuPantallaYSeTraduceFueraDelEspañol()
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 800, 600)")
+        Ejecutar(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('Salir', 'Exit')")
+        Using ingles As New frmPrincipal(conexion, "D", "P", "EN")
+            Assert.Equal(New Drawing.Size(800, 600), ingles.Size)
+            Assert.Equal("Exit", Control(Of Button)(ingles, "bt_salir_salones").Text)
+        End Using
+        Assert.Equal("Salir", Control(Of Button)(formulario, "bt_salir_salones").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J6_AjustesDelTerminalOLosDeSerieHastaElSQLOculto()
+        Dim cargar As Action = Sub() GetType(frmPrincipal).GetMethod("LoadTerminalSettings", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, Nothing)
+        ' Sin ajustes para el terminal se graban los de serie (zona 5); la consulta siguiente está oculta y falla.
+        Dim fallo = Assert.Throws(Of Reflection.TargetInvocationException)(cargar)
+        Assert.IsType(Of NullReferenceException)(fallo.InnerException)
+        Assert.Equal(5L, Valor(conexion, "SELECT cod_zona FROM OPCIONES_VISOR"))
+        Assert.Equal("20", Control(Of Label)(formulario, "lblSegundos").Text)
+
+        Ejecutar(conexion, "INSERT INTO terminales (disco, Caracteres) VALUES ('DP', 'T1'); INSERT INTO ZONAS (Cod_Zona, Cod_Punto) VALUES (3, 1); " &
+                           "INSERT INTO PuntoDeVenta (Cod_Punto) VALUES (1); INSERT INTO OPCIONES_TERMINALES (cod_zona, tiempo_retardo, Cod_AmPm, cod_modulo, cod_terminal, pedir_password_envio) VALUES (3, 45, 2, 2, 'T1', 1)")
+        Assert.Throws(Of Reflection.TargetInvocationException)(cargar)
+        Assert.Equal(3L, formulario.ValorZona)
+        Assert.Equal("45", Control(Of Label)(formulario, "lblSegundos").Text)
+        Assert.True(Control(Of btnOnOff)(formulario, "BtnOnOffPwd").Valor)
+    End Sub
+End Class
