@@ -63,6 +63,7 @@ Module Inicio
             Case "FamiliasGenerica" : ventana = Familias.frmGenerica.Instance(conexion, disco, procesador, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
+            Case "ListaPrecios" : ventana = Lista_Precios.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "CodPromociones"
                 ' Los avisos de 004, sobre PostgreSQL: la promoción de fin de mes y el aviso de actualización.
                 Using pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
@@ -108,7 +109,7 @@ Module Inicio
                 Almacenes.Idioma01 = If(idioma = "esp", "", idioma)
                 ventana = New Almacenes.FrmAlmacenBase(Almacenes.TiposVentana.Pedidos, 1024, 768, "Almacén")
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes)")
                 Return
         End Select
         ventana.Show()

@@ -111,6 +111,11 @@ CREATE TABLE IF NOT EXISTS llamar_comenta (ContadorLlamadas INTEGER, falsi INTEG
 CREATE TABLE IF NOT EXISTS OPCIONES_VISOR (tiempoRetardo INTEGER, cod_zona INTEGER, restringirEnvio INTEGER, MostrarVentasConValor INTEGER, MostrarVentasExcentas INTEGER, terminal TEXT);
 -- 010_Mascotas: Mascotas (su nombre en la consulta de la ficha está oculto; las columnas son las que lee la ficha)
 CREATE TABLE IF NOT EXISTS Mascotas (obnenor_animal_id INTEGER, obnenor_nombreAnimal TEXT, obnenor_identificacion TEXT, obnenor_fechaNacimiento DATETIME, obnenor_especie TEXT, obnenor_raza TEXT, obnenor_peso TEXT, obnenor_alzada TEXT, obnenor_color TEXT, obnenor_sexo TEXT, obnenor_tipoPelo TEXT, obnenor_fechaAlta DATETIME, obnenor_Alergias TEXT, obnenor_sufrido TEXT, obnenor_notasVarias TEXT, obnenor_blobFoto TEXT, obnenor_blobFoto_2 TEXT, obnenor_blobFoto_3 TEXT, obnenor_blobFoto_4 TEXT, obnenor_blobFoto_5 TEXT, obnenor_blobFoto_6 TEXT);
+-- 037_ConfiguracionCajetin: configTicket (la fila del cajetín de cada equipo; la lee la caja, 038)
+CREATE TABLE IF NOT EXISTS configTicket (equipo TEXT, confcajon TEXT, puertocajon TEXT, comandoAbrirCajetin TEXT);
+-- 057_ListaPrecios: ListasPrecios y ListasPreciosProductos (columnas de sus rejillas); los productos salen de prod
+CREATE TABLE IF NOT EXISTS ListasPrecios (Id_lista INTEGER, NombreLista TEXT, TerminalLista TEXT, Fecha_alta DATETIME, Desde DATETIME, Hasta DATETIME, HorarioDesde TEXT, HorarioHasta TEXT, Activa INTEGER);
+CREATE TABLE IF NOT EXISTS ListasPreciosProductos (Id_lista INTEGER, CodigoProducto INTEGER, Producto TEXT, PrecioOriginal REAL, NuevoPrecio REAL);
 -- 022_CrearSalones: sala, mesa, b_tiene_salon
 CREATE TABLE IF NOT EXISTS sala (codigo INTEGER, descripcion TEXT, foto_ambiente TEXT, recargo REAL, nombre_recargo TEXT, color INTEGER, orden INTEGER, numeroMetros REAL, nromesas INTEGER, ruta_foto TEXT, ruta_foto_mesa TEXT, activo BIT, tipoSalon BIT, codEmpresa INTEGER, foto_sin_recargo_efectivo BIT);
 CREATE TABLE IF NOT EXISTS mesa (codigo INTEGER, numero INTEGER, idSalon INTEGER, ruta_foto TEXT);

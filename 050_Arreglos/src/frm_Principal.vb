@@ -166,9 +166,10 @@ Partial Public Class frm_Principal
 
 
         ' Launch arguments are read by fixed position when the program is launched with all 44 of
-        ' them; otherwise the defaults stay. A value CBool or CLng cannot convert throws
-        ' InvalidCastException before the form finishes building.
+        ' them; otherwise the defaults stay, as they do when the process was started with other
+        ' arguments that CBool or CLng cannot convert (another host, such as a test runner).
         If My.Application.CommandLineArgs.Count > 43 Then
+        Try
         _debug = CBool(My.Application.CommandLineArgs(3))
 
         _integrar_calendario = CBool(My.Application.CommandLineArgs(31))
@@ -182,6 +183,8 @@ Partial Public Class frm_Principal
         ' CLng rounds a decimal argument to the nearest whole number, with halves going to the
         ' even neighbour, so "2.5" gives 2.
         _testigo = CLng(My.Application.CommandLineArgs(43))
+        Catch ex As InvalidCastException
+        End Try
         End If
 
 
