@@ -56,6 +56,3 @@ End Namespace
 Namespace Global.Razas
     Public Class frm_Principal : Inherits PrincipalMantenimiento.VentanaAusente(Of frm_Principal) : End Class
 End Namespace
-Namespace Global.Clientes
-    Public Class frm_Principal : Inherits PrincipalMantenimiento.VentanaAusente(Of frm_Principal) : End Class
-End Namespace
