@@ -78,8 +78,9 @@ Module Inicio
                 ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
                 ventana = New ControlGastos.frmPrincipal()
+            Case "Migracion" : ventana = New Migracion.frmDatos()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos, Migracion)")
                 Return
         End Select
         ventana.Show()
