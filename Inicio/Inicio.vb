@@ -79,8 +79,12 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
                 ventana = New ControlGastos.frmPrincipal()
             Case "Migracion" : ventana = New Migracion.frmDatos()
+            Case "ListadosEstadisticas"
+                ' El informe de 023 (nada crea Listados_Estadisticas): las filas de Informes de su base, Informes.accdb.
+                AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
+                ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos, Migracion)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Reservas, ReservasBuscarCliente, CodPromociones, ControlGastos, Migracion, ListadosEstadisticas)")
                 Return
         End Select
         ventana.Show()
