@@ -108,11 +108,15 @@ Module Inicio
                 Almacenes.gs = New UtilidadesNet.RedimensionarNet(conexion, disco, procesador)
                 Almacenes.Idioma01 = If(idioma = "esp", "", idioma)
                 ventana = New Almacenes.FrmAlmacenBase(Almacenes.TiposVentana.Pedidos, 1024, 768, "Almacén")
+            Case "Migracion" : ventana = New Migracion.frmDatos()
+            Case "ListadosEstadisticas"
+                ' El informe de 023 (nada crea Listados_Estadisticas): las filas de Informes de su base, Informes.accdb.
+                AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
+                ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
->>                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes)")
 =======
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes)")
 >>>>>>> pD
+>>                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
                 Return
         End Select
         ventana.Show()
