@@ -2,7 +2,7 @@
 ''' Los listados de caja de los TPV que 023 (ListadosEstadisticasStockAgendaB) pide antes de sus estadísticas:
 ''' clientes perdidos, ocupación por horas, beneficios y ventas por secciones. Sus consultas y tablas están entre los
 ''' textos ocultos de esta parte (StringResources, no suministrados): continuar queda en False (no se ha comprobado que
-''' haya un TPV del que sacar las ventas) y los listados no añaden filas. 023 compila este fichero.
+''' haya un TPV del que sacar las ventas) y los listados no añaden filas.
 ''' </summary>
 Namespace Global.Listados_Caja_Ventas_Tpv
 Public Class Listados_Estadisticas
