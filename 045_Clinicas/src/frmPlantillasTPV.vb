@@ -25,7 +25,7 @@ Partial Public Class frmPlantillasTPV
 
 
         'CONFIGURACIÓN DESIGNER----------------------------------------------
-        mColoresForm = New Utilidades.Colorear(Config.gRGB_BarrasForm, Config.gRGB_PanelSuperior, Config.gRGB_Fuente, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & Me.GetType.ToString)
+        mColoresForm = New Utilidades.Colorear(A.Conexion, A.Disco, A.Carpeta, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " - " & Me.GetType.ToString)
         mColoresForm.ColorearFormulario(Me)
         Call Config.gMyRedimensionar.ObtenerDimensiones(Config.gDimensionesAncho, Config.gDimensionesAlto)
         ' Uses the stored dimensions before the next two lines overwrite them with this form's

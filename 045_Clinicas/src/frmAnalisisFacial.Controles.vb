@@ -1,0 +1,121 @@
+' Lo que usa el código de frmAnalisisFacial y no está declarado en ninguna parte (ni su diseñador ni sus módulos están):
+' controles y campos; los métodos que faltan lanzan NotImplementedException (su lógica no está en el repositorio).
+Partial Class frmAnalisisFacial
+    Friend AnalisisFacialAnterior As Object
+    Friend Sub CargarIdioma(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub ModoLectura(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub ModoModificacion(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend Resolucion As Object
+    Friend _blnAbreNavegador As Object
+    Friend _blnCambioFila As Object
+    Friend _intNumFilaActual As Object
+    Friend WithEvents btnAnterior As Button
+    Friend WithEvents btnBuscarCliente As Button
+    Friend WithEvents btnCerrar As Button
+    Friend WithEvents btnClientes As Button
+    Friend WithEvents btnConfiguracion As Button
+    Friend WithEvents btnSiguiente As Button
+    Friend WithEvents c0487966b6e65ae555ad08afcd2a2ba78 As CheckBox
+    Friend Sub c06c9445452b68f74874245ee4bc34653(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend WithEvents c0d488eb254816b320de28075d699f24e As CheckBox
+    Friend WithEvents c12df27f1e0b91bc69981c28affa27103 As CheckBox
+    Friend WithEvents c2236ef817c2b11e4ece9eca5a83fc784 As CheckBox
+    Friend WithEvents c34290543605538e94f4c4083d395d17a As CheckBox
+    Friend WithEvents c39da03685cbf41bced28dd5684b3adbd As Button
+    Friend WithEvents c5e7b396099142ac32eabcbf9afb4ec94 As CheckBox
+    Friend WithEvents c692796096ae25bb93357da34b8f89925 As CheckBox
+    Friend WithEvents c7a1e1812cd7f0b7cac35985652f8a936 As CheckBox
+    Friend WithEvents c7a1e3fa38f61a6b44a1dec746e502cce As CheckBox
+    Friend WithEvents c7a218da4fb2903332749af22fa6aaa9a As CheckBox
+    Friend WithEvents c7f62e8d36ef7157a0e6fca56f18f3f8b As Button
+    Friend WithEvents c818f0d646f78473e2932b3d65717180f As CheckBox
+    Friend WithEvents c8566a1817d0c867fc039501950e22b3b As CheckBox
+    Friend WithEvents c971d01833c7f75e74f159ff7fd0025e3 As CheckBox
+    Friend WithEvents c9b0b6b9622a53f7a16dbe1565223c245 As CheckBox
+    Friend WithEvents ca23399a4c636c58dd42d71b5f7584de5 As CheckBox
+    Friend WithEvents ca2880049adc587df6e8c78378ab196b1 As Button
+    Friend WithEvents cab623b37df101715a2130c86a460bb2e As CheckBox
+    Friend WithEvents cc8048154e890010bece002f18418c6d8 As CheckBox
+    Friend WithEvents cca220976b96b2f0d071c515ed88695ca As CheckBox
+    Friend WithEvents ccf33b68c3164fc37967b60800e6f99f8 As CheckBox
+    Friend ccstDB As Utilidades.ConexionBD
+    Friend ccstHist As Object
+    Friend WithEvents cd1aacdd6749ddd581931dc98a930ed5a As CheckBox
+    Friend WithEvents cd663a8fb1299d27e852a735700d03f2f As CheckBox
+    Friend WithEvents cdb12eea71735792adb41017fd7273a5a As Button
+    Friend WithEvents cdd7c6409e545d8f90fff2dbd761d1bcc As CheckBox
+    Friend WithEvents ce1300083840f0b11855ffbe843ad77c5 As CheckBox
+    Friend WithEvents ce608080317c3c25e3af7834cbbb1dcd9 As CheckBox
+    Friend WithEvents cecaa25153f3f997f2008fe49f88a75cd As CheckBox
+    Friend WithEvents cef8b10bbbfb7336803804ee7b2721d08 As CheckBox
+    Friend WithEvents cf277ef33f6bb7b4c44b4bed33fa39064 As CheckBox
+    Friend WithEvents cf38277b8c373eee52f40d13cd365fc28 As CheckBox
+    Friend WithEvents cf3f5f69e8e6dad8937fcf6d95db74413 As CheckBox
+    Friend WithEvents chkAcidezEstomagoMomentos As CheckBox
+    Friend WithEvents chkAdrenales As CheckBox
+    Friend WithEvents chkAlergias As CheckBox
+    Friend WithEvents chkCaidaPelo As CheckBox
+    Friend WithEvents chkColaIzquierda As CheckBox
+    Friend WithEvents chkDermografismoRoto As CheckBox
+    Friend WithEvents chkEspejo As CheckBox
+    Friend WithEvents chkFatigaMala As CheckBox
+    Friend WithEvents chkFurunculosis As CheckBox
+    Friend WithEvents chkInflamaciones As CheckBox
+    Friend WithEvents chkIntestinoDeshidratado As CheckBox
+    Friend WithEvents chkMalestarAgrava As CheckBox
+    Friend WithEvents chkMdepresión As CheckBox
+    Friend WithEvents chkOvarios As CheckBox
+    Friend WithEvents chkPielSeca As CheckBox
+    Friend WithEvents chkPrimera As CheckBox
+    Friend WithEvents chkRaquis As CheckBox
+    Friend WithEvents chkReflejoCruzado As CheckBox
+    Friend WithEvents chkResey As CheckBox
+    Friend WithEvents chkSegunda As CheckBox
+    Friend WithEvents chkTercera As CheckBox
+    Friend WithEvents chkTiroides As CheckBox
+    Friend WithEvents chkUñasFragiles As CheckBox
+    Friend WithEvents chkVientreHincha As CheckBox
+    Friend dapcstDTP As Object
+    Friend dapcstDTPLect As Object
+    Friend datcstDTT As Object
+    Friend datcstDTTLect As Object
+    Friend Sub gCargarTablasHistorial(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend Sub gCerrarSubPantalla(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend gLngNumId As Object
+    Friend Sub gRealizarConexionHistorial(ParamArray argumentos As Object())
+        Throw New NotImplementedException()
+    End Sub
+    Friend glstrSeparador As Object
+    Friend gobjCnfDB As OleDbConnection = A.Conexion
+    Friend gstrAppPath As Object
+    Friend gstrBloqueaConfRegional As Object
+    Friend gstrClave As Object
+    Friend gstrPathDBHistorial As Object
+    Friend gstrRutaImagen As Object
+    Friend gstrUsuario As Object
+    Friend WithEvents lblNumAnagramas As Label
+    Friend WithEvents lblWeb As Label
+    Friend numPagina As Object
+    Friend parrComentarios As Object
+    Friend WithEvents pnNavegacion As Panel
+    Friend WithEvents pnPrincipal As Panel
+    Friend WithEvents txtCiliaNuclear As TextBox
+    Friend WithEvents txtNariz As TextBox
+    Friend WithEvents txtOjoDerecho As TextBox
+    Friend WithEvents txtOjoIzquierdo As TextBox
+    Friend WithEvents txtOrejas As TextBox
+    Friend WithEvents txtRodillaIzquierda As TextBox
+    Friend WithEvents txtWeb As TextBox
+End Class
