@@ -92,13 +92,25 @@ Partial Public Class ConexionBD
     Public Function Consultar(ByVal consulta As String) As DataTableReader
         Return ConsultaBD_DataTableReader(consulta)
     End Function
+    ''' <summary>062 lee la primera fila sin llamar a Read: el lector se devuelve ya en ella.</summary>
     Public Function ejecutaConsulta(ByVal consulta As String) As DataTableReader
-        Return ConsultaBD_DataTableReader(consulta)
+        Dim lector As DataTableReader = ConsultaBD_DataTableReader(consulta)
+        lector.Read()
+        Return lector
     End Function
 End Class
 
 Partial Public Class Redimensionar
+    ''' <summary>Sin conexión (004): CambiarTamaño no guarda entonces el tamaño en Pantallas.</summary>
+    Public Sub New()
+        Me.New(Nothing, "", "")
+    End Sub
     Public Sub Redimensionar(form As Form, anchoAnt As Double, altoAnt As Double, anchoNuevo As Double, altoNuevo As Double, Optional grabarNuevoTamaño As Boolean = True)
         CambiarTamaño(form, anchoAnt, altoAnt, anchoNuevo, altoNuevo, grabarNuevoTamaño)
     End Sub
+End Class
+
+''' <summary>Utilidades.IdiomasTra_Globales (050): el traductor de Idiomas que comparten las ventanas de una parte.</summary>
+Public Class IdiomasTra_Globales
+    Inherits Idiomas
 End Class
