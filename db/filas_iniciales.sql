@@ -1,8 +1,8 @@
 -- Las filas de las tablas de ajustes de una sola fila que el código lee o sólo actualiza (UPDATE), con valores
 -- sencillos. El arranque ejecuta este fichero tras esquema.sql: cada fila se pone sólo si su tabla está vacía.
 
--- datosconfiguracion: 043 guarda en ella el número de decimales (UPDATE); 034 y 066 lo leen.
-INSERT INTO datosconfiguracion (tienda, numerodedecimales) SELECT 0, 2 WHERE NOT EXISTS (SELECT * FROM datosconfiguracion);
+-- datosconfiguracion: 043 guarda en ella el número de decimales (UPDATE); 034 y 066 lo leen; 034 (guardar_datos) lee AplicarDescuento.
+INSERT INTO datosconfiguracion (tienda, numerodedecimales, AplicarDescuento) SELECT 0, 2, 'Nunca' WHERE NOT EXISTS (SELECT * FROM datosconfiguracion);
 
 -- Tconfig: los colores de las ventanas ("R_G_B"), que Colorear de 012 lee de la fila id_config = 1; Num_Max es el
 -- número de esquemas de color por los que pasa AumentarIndicecol.
