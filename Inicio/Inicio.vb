@@ -98,6 +98,7 @@ Module Inicio
                 StockApp.Support.AppState.ConfigKey = ""
                 StockApp.Support.AppState.Theme = New Utilidades.Colorear(conexion, disco, procesador, "Stock")
                 ventana = If(argumentos(0) = "Stock", New Stock.frmPrincipalTPV(), New Stock.frmGrafico())
+            Case "Clinicas" : ventana = Clinicas.frm_PrincipalTPV.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "ControlGastos"
                 ' Abre su propia base, GastosCasa.mdb junto al programa: se crea desde el esquema cuando es nueva.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\GastosCasa.mdb").Close()
@@ -114,7 +115,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
                 Return
         End Select
         ventana.Show()
