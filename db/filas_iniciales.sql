@@ -12,3 +12,6 @@ WHERE NOT EXISTS (SELECT * FROM Tconfig);
 
 -- configurador: el contador de códigos de producto de 034 (lo lee y lo actualiza, UPDATE configurador SET CTL2).
 INSERT INTO configurador (ctl2) SELECT 0 WHERE NOT EXISTS (SELECT * FROM configurador);
+-- empresa y PROPINAS0: 055 (frmPrincipal, guardar el diseño) solo les hace UPDATE.
+INSERT INTO empresa (propinae, propinateo, CPROPINA) SELECT 0, '0', '' WHERE NOT EXISTS (SELECT * FROM empresa);
+INSERT INTO PROPINAS0 (CONCEPTO, ACTIVADO) SELECT '', 0 WHERE NOT EXISTS (SELECT * FROM PROPINAS0);

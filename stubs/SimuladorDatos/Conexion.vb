@@ -115,6 +115,19 @@ Namespace System.Data.OleDb
             If abierta Then Open()
         End Sub
 
+        ''' <summary>
+        ''' Solo DataSourceInformation, que pide OleDbCommandBuilder.GetInsertCommand(True) (055): sin nombres de
+        ''' parámetro (longitud 0), así que el generador usa los ? por posición.
+        ''' </summary>
+        Public Overrides Function GetSchema(collectionName As String) As DataTable
+            Dim tabla As New DataTable(collectionName)
+            tabla.Columns.Add("ParameterMarkerFormat", GetType(String))
+            tabla.Columns.Add("ParameterNamePattern", GetType(String))
+            tabla.Columns.Add("ParameterNameMaxLength", GetType(Integer))
+            tabla.Rows.Add("?", Nothing, 0)
+            Return tabla
+        End Function
+
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
             Return BeginTransaction(isolationLevel)
         End Function
