@@ -1,6 +1,5 @@
 ' Lo que las clases de 055 usan y no estaba en el repositorio: la creación de frmPrincipal (New e Instance, que llama
 ' 058) y sus botones, ConfPropinas, los ayudantes de frmAvisoImpresora y de Imprimir, y frmSelFormaPago.
-Imports System.Data.OleDb
 
 Namespace Global.Resources
     ''' <summary>

@@ -1,5 +1,3 @@
-Imports DisenoTicket
-
 ''' <summary>
 ''' Los trabajos de 055_DisenoTicket sobre la base de prueba: el diseño del ticket como lo abre el menú de
 ''' configuración (058) y las ventanas de la venta cerrada, del aviso de impresora y de espera.
