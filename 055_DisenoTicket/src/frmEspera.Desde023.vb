@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Lo que 023 (ListadosEstadisticasStockAgendaB) llama además en esta ventana de espera: la forma con un séptimo
-''' argumento y el cierre por su nombre oculto. 023 compila los ficheros de frmEspera de esta parte.
+''' argumento y el cierre por su nombre oculto. 023 usa esta ventana.
 ''' </summary>
 Partial Public Class frmEspera
     Public Sub New(ByVal con As OleDb.OleDbConnection, ByVal posicion As Point, ByVal tamaño As Size,
@@ -9,7 +9,7 @@ Partial Public Class frmEspera
     End Sub
 
     ''' <summary>Cierra la espera (el nombre es el del código que la llama).</summary>
-    Friend Sub c207405bce0d6d2a6825a4483c10627a8()
+    Public Sub c207405bce0d6d2a6825a4483c10627a8()
         Me.Close()
     End Sub
 End Class
