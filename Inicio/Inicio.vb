@@ -60,6 +60,7 @@ Module Inicio
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Familias" : ventana = Familias.frmMenu.Instance(conexion, disco, procesador, idioma)
             Case "FamiliasFast" : ventana = Familias.frmMenuFast.Instance(conexion, disco, procesador, idioma)
+            Case "ProductosElaborados" : ventana = ProductosElaborados.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "FamiliasGenerica" : ventana = Familias.frmGenerica.Instance(conexion, disco, procesador, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
@@ -109,10 +110,7 @@ Module Inicio
                 Almacenes.Idioma01 = If(idioma = "esp", "", idioma)
                 ventana = New Almacenes.FrmAlmacenBase(Almacenes.TiposVentana.Pedidos, 1024, 768, "Almacén")
             Case Else
->>                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes)")
-=======
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes)")
->>>>>>> pD
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, ControlGastos, Almacenes, ProductosElaborados)")
                 Return
         End Select
         ventana.Show()

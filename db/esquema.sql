@@ -138,3 +138,17 @@ CREATE TABLE IF NOT EXISTS tbproductosfamiliamenu (id_familia INTEGER);
 CREATE TABLE IF NOT EXISTS TbFamiliasMenu (CodFamiliamenu INTEGER, NumBotonera INTEGER, Nombre TEXT, desnumerica TEXT, Posicion INTEGER, PVP REAL, Impuesto REAL, Zona INTEGER, Color TEXT, Imagen TEXT, ArticulosPrimer TEXT, ArticulosSegundo TEXT, ArticulosPostre TEXT, NivelPrimer TEXT, NivelSegundo TEXT, NivelPostre TEXT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS TbFamiliasMenuItems (Botonera INTEGER, CodProducto INTEGER, NivelFamilia INTEGER, CodFamilia INTEGER);
 CREATE TABLE IF NOT EXISTS familias_menu_detalle (cod_producto INTEGER, tipo INTEGER, cod_menu INTEGER, PRIMARY KEY (cod_producto, tipo, cod_menu));
+-- 042_ProductosElaborados: tablas
+CREATE TABLE IF NOT EXISTS Guia_configuraciones_generales (Decimales INTEGER);
+CREATE TABLE IF NOT EXISTS guia_productos (cod_producto INTEGER, nombre TEXT, precio_coste REAL, subfamilia INTEGER, orden_carta TEXT);
+CREATE TABLE IF NOT EXISTS guia_ingredientes (cod_ingrediente INTEGER, cod_producto INTEGER, unidades REAL, precio_coste REAL);
+CREATE TABLE IF NOT EXISTS guia_clasificacion (cod_clasificacion INTEGER, impuesto REAL);
+CREATE TABLE IF NOT EXISTS Guia_familias (codigo_fam INTEGER, familia TEXT, imagen TEXT, color TEXT, Abreviatura TEXT);
+CREATE TABLE IF NOT EXISTS Guia_zonas (codigo_zona INTEGER, zona TEXT);
+CREATE TABLE IF NOT EXISTS productos_elaborados (codigoproducto INTEGER, nombreproducto TEXT, coste REAL, impuesto REAL, pvp REAL, descripcion TEXT, posicion_pantalla INTEGER, id_zona INTEGER, tipo_producto INTEGER, mostrar_caja BIT, codigofamilia INTEGER, campo11 TEXT, campo12 TEXT, campo13 TEXT, campo14 TEXT, campo15 TEXT, color TEXT, campo17 TEXT, campo18 TEXT, imagen TEXT);
+CREATE TABLE IF NOT EXISTS familias (codigofamilia INTEGER, nombrefamilias TEXT);
+CREATE TABLE IF NOT EXISTS D_PRODUCTOS (Cod INTEGER, precio_cos REAL);
+CREATE TABLE IF NOT EXISTS D_PRODUCTOS_ELABORADOS (cod_producto INTEGER, cod_ingrediente INTEGER, cantidad_usandose REAL);
+CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER);
+CREATE TABLE IF NOT EXISTS PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO (pero_elab_auto INTEGER, CodigoIngrediente INTEGER, Cantidad REAL);
+CREATE TABLE IF NOT EXISTS FAMILIAS_ARTICULO (F7 INTEGER, F1 INTEGER, F2 INTEGER);

@@ -403,7 +403,7 @@ Public Class ConexionBD
                         valores(i) = valores(i).Replace("'", "''")
                     End If
                 End If
-                Dim tipo As String = esquema.Tables("Esquema").Columns(campos(i)).DataType.ToString
+                Dim tipo As String = esquema.Tables("Esquema").Columns(campos(i).Trim("["c, "]"c)).DataType.ToString
                 Select Case tipo
                     Case "System.Int16"
                         lista = lista & valores(i) & ", "
@@ -461,7 +461,7 @@ Public Class ConexionBD
                     End If
                 End If
 
-                Dim tipo As String = esquema.Tables("Esquema").Columns(campos(i)).DataType.ToString
+                Dim tipo As String = esquema.Tables("Esquema").Columns(campos(i).Trim("["c, "]"c)).DataType.ToString
                 Select Case tipo
                     Case "System.Int16"
                         lista = lista & campos(i) & "=" & valores(i) & ", "

@@ -7,7 +7,7 @@ Imports UtilidadesVB
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdguardar_Click(sender As Object, e As EventArgs)
+    Private Sub cmdguardar_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
         Dim NombreImagen As String = ""
         Dim controlstockdisponible As Integer
         Dim CodZona As Integer
@@ -82,6 +82,7 @@ Partial Public Class frmPrincipal
                     codigoarticuloguardado = CodigoArticulo2
                     cantidadparsear = Me.grid_ingredientes_incluidos.RowCount
                     Dim xcantidad As Double
+                    Dim cantidad As Object
                     ' contador2 is not set in this method, so it must be 0 on entry or the rows
                     ' before its current value are never written.
                     Do While contador2 < cantidadparsear

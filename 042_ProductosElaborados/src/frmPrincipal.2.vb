@@ -251,13 +251,13 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub cmdsalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdsalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_salir.Click
         ' The shared instance is cleared before closing, so it never points to a closed form.
         Instancia = Nothing
         Me.Close()
     End Sub
 
-    Private Sub cmdcancelar_Click(sender As Object, e As EventArgs)
+    Private Sub cmdcancelar_Click(sender As Object, e As EventArgs) Handles bt_cancelar.Click
         ' Reloading from the database throws away any unsaved edits before the buttons go back to
         ' browse mode.
         PantallaInicial()
@@ -301,10 +301,6 @@ Partial Public Class frmPrincipal
         Check_mostrarcaja.Enabled = True
         grid_ingredientes_incluidos.Enabled = True
         CType(PanelTactil_familias, Control).Enabled = True
-
-    End Sub
-
-    Private Sub txt_posicionpantalla_KeyPress(sender As Object, e As KeyPressEventArgs)
 
     End Sub
 
@@ -353,7 +349,7 @@ Partial Public Class frmPrincipal
 
         ' pos_productoselaborados must already hold the selected product code, because the
         ' ingredient rows are filtered by it.
-        Dim sql As String = "SELECT gi.*,gp.nombre as nombre_ingrediente FROM guia_ingredientes gi INNER JOIN guia_productos gp ON gi.cod_ingrediente= gp.cod_producto WHERE cod_producto = " & pos_productoselaborados & ";"
+        Dim sql As String = "SELECT gi.*,gp.nombre as nombre_ingrediente FROM guia_ingredientes gi INNER JOIN guia_productos gp ON gi.cod_ingrediente= gp.cod_producto WHERE gi.cod_producto = " & pos_productoselaborados & ";"
         Dim reader As DataTableReader = objConexion.ConsultaBD_DataTableReader(sql)
         While reader.Read
             id_ingrediente = reader("cod_ingrediente")

@@ -197,7 +197,7 @@ Partial Public Class frmPrincipal
         grid_ingredientes.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
     End Sub
 
-    Private Sub grid_productoselaborados_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub grid_productoselaborados_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_productoselaborados.CellClick
         ' Header clicks report RowIndex -1 and are ignored.
         If e.RowIndex > -1 Then
             ' This is cleared first so the new product's ingredients are not appended to the
@@ -223,7 +223,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bt_ver_ingredientes_Click(sender As Object, e As EventArgs)
+    Private Sub bt_ver_ingredientes_Click(sender As Object, e As EventArgs) Handles bt_ingredientes.Click
         ' This is cleared before reloading so rows are not duplicated.
         grid_ingredientes_incluidos.Rows.Clear()
         Panel_ingredientesincluidos.Visible = True
@@ -241,14 +241,14 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub bt_datos_completos_Click(sender As Object, e As EventArgs)
+    Private Sub bt_datos_completos_Click(sender As Object, e As EventArgs) Handles bt_datos_completos.Click
 
         Panel_ingredientesincluidos.Visible = False
         bt_ingredientes.Visible = True
         bt_datos_completos.Visible = False
     End Sub
 
-    Private Sub ImageButton1_Click(sender As Object, e As EventArgs)
+    Private Sub ImageButton1_Click(sender As Object, e As EventArgs) Handles cmdnuevo.Click
         limpiardatos()
 
         cmdBuscar.Visible = False
@@ -345,7 +345,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub txt_nombre_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_nombre_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_nombre.KeyPress
 
         ' Enter (13) or Tab (9) moves to the next field. colorescajatexto resets every box first,
         ' so only the focused one is highlighted.
@@ -370,7 +370,7 @@ Partial Public Class frmPrincipal
         txt_posicionpantalla.BackColor = color_cajatexto
     End Sub
 
-    Private Sub txt_coste_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_coste_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_coste.KeyPress
 
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim f = txt_impuesto.Focus
@@ -423,7 +423,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub txt_precioventa_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_precioventa_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_precioventa.KeyPress
 
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             txt_descripcion.Focus()

@@ -16,7 +16,7 @@ Partial Public Class frmPrincipal
     Dim coste_producto As String
     Dim num_decimales As Integer
 
-    Private Sub txt_precioventa_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_precioventa_KeyPressAccion(sender As Object, e As KeyPressEventArgs)
         ' Enter (13) or Tab (9) moves the highlight to this box; the key itself is still filtered
         ' below.
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
@@ -117,31 +117,31 @@ Partial Public Class frmPrincipal
     Private Sub txt_posicionpantalla_KeyDown(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub txt_posicionpantalla_Click(sender As Object, e As EventArgs)
+    Private Sub txt_posicionpantalla_Click(sender As Object, e As EventArgs) Handles txt_posicionpantalla.Click
         txt_posicionpantalla.Focus()
         colorescajatexto()
         txt_posicionpantalla.BackColor = color_foco
     End Sub
 
-    Private Sub txt_descripcion_Click(sender As Object, e As EventArgs)
+    Private Sub txt_descripcion_Click(sender As Object, e As EventArgs) Handles txt_descripcion.Click
         txt_descripcion.Focus()
         colorescajatexto()
         txt_descripcion.BackColor = color_foco
     End Sub
 
-    Private Sub txt_impuesto_Click(sender As Object, e As EventArgs)
+    Private Sub txt_impuesto_Click(sender As Object, e As EventArgs) Handles txt_impuesto.Click
         txt_impuesto.Focus()
         colorescajatexto()
         txt_impuesto.BackColor = color_foco
     End Sub
 
-    Private Sub txt_precioventa_Click(sender As Object, e As EventArgs)
+    Private Sub txt_precioventa_Click(sender As Object, e As EventArgs) Handles txt_precioventa.Click
         txt_precioventa.Focus()
         colorescajatexto()
         txt_precioventa.BackColor = color_foco
     End Sub
 
-    Private Sub txt_coste_Click(sender As Object, e As EventArgs)
+    Private Sub txt_coste_Click(sender As Object, e As EventArgs) Handles txt_coste.Click
         txt_coste.Focus()
         colorescajatexto()
         txt_coste.BackColor = color_foco
@@ -150,7 +150,7 @@ Partial Public Class frmPrincipal
     Private Sub txt_codigo_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub txt_nombre_Click(sender As Object, e As EventArgs)
+    Private Sub txt_nombre_Click(sender As Object, e As EventArgs) Handles txt_nombre.Click
         txt_nombre.Focus()
         colorescajatexto()
         txt_nombre.BackColor = color_foco
@@ -163,7 +163,7 @@ Partial Public Class frmPrincipal
         cargar_datos_ingredientes("")
     End Sub
 
-    Private Sub grid_ingredientes_incluidos_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub grid_ingredientes_incluidos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_ingredientes_incluidos.CellClick
         If e.RowIndex > -1 Then
             'Datos InputBox
             panel_cantidad_ingrediente.Visible = True
@@ -217,7 +217,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub grid_productosventa_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub grid_productosventa_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_productosventa.CellContentClick
         If e.RowIndex > -1 Then
             'Datos InputBox
             panel_cantidad_ingrediente.Visible = True
@@ -226,15 +226,15 @@ Partial Public Class frmPrincipal
             Panel_ingredientesincluidos.Visible = False
             Dim fila As Long
             fila = e.RowIndex 'guardo la fila sobre la que estoy posicionado
-            ' Row data comes from grid_ingredientes whatever row of grid_productosventa was
-            ' clicked. An index beyond its rows falls back to row 0.
-            If fila < 0 Or fila >= grid_ingredientes.Rows.Count Then
+            ' Row data comes from the clicked row of grid_productosventa. An index beyond its
+            ' rows falls back to row 0.
+            If fila < 0 Or fila >= grid_productosventa.Rows.Count Then
                 fila = 0
             End If
             Dim ingre As String
-            ingre = grid_ingredientes.Rows(fila).Cells.Item(1).Value.ToString() 'obtengo valor de la columna nombre de la fila sobre la que estoy colocado.
+            ingre = grid_productosventa.Rows(fila).Cells.Item(1).Value.ToString() 'obtengo valor de la columna nombre de la fila sobre la que estoy colocado.
             nombre_ingrediente = ingre
-            codigo_producto = grid_ingredientes.Rows(fila).Cells.Item(0).Value.ToString()
+            codigo_producto = grid_productosventa.Rows(fila).Cells.Item(0).Value.ToString()
             lb_pregunta.Text = "Cantidad del elaborado " + txt_nombre.Text + " necesaria de: " + ingre + " teniendo en cuenta la cantidad para la que esta planteada la receta y el peso asignado al ingrediente.?"
             txt_cantidad_ingrediente.Text = ""
             txt_cantidad_ingrediente.TextAlign = HorizontalAlignment.Center
@@ -245,7 +245,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub pic_imagen_Click(sender As Object, e As EventArgs)
+    Private Sub pic_imagen_Click(sender As Object, e As EventArgs) Handles pic_imagen.Click
         Dim dlg As New OpenFileDialog()
         dlg.Title = "Seleciona la imagen"
         dlg.InitialDirectory = Application.StartupPath
@@ -288,7 +288,7 @@ Partial Public Class frmPrincipal
         End If
     End Function
 
-    Private Sub Bt_color_Click(sender As Object, e As EventArgs)
+    Private Sub Bt_color_Click(sender As Object, e As EventArgs) Handles Bt_color.Click
         Dim dlg As New ColorDialog()
         If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim colorint As String
@@ -305,7 +305,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bt_aceptar_Click(sender As Object, e As EventArgs)
+    Private Sub bt_aceptar_Click(sender As Object, e As EventArgs) Handles bt_aceptarcantidad.Click
         aceptarcantidadproducto()
     End Sub
 

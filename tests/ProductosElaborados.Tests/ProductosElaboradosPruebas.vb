@@ -1,0 +1,103 @@
+''' <summary>
+''' 042_ProductosElaborados.frmPrincipal sobre la base de prueba, creado con Instance como lo abre el arranque.
+''' </summary>
+Public Class ProductosElaboradosPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private formulario As ProductosElaborados.frmPrincipal
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO guia_productos VALUES (5, 'Tarta', 10, 1, '1')")
+        Ejecutar(conexion, "INSERT INTO guia_productos VALUES (6, 'Harina', 2, 1, '---')")
+        Ejecutar(conexion, "INSERT INTO guia_ingredientes VALUES (6, 5, 4, 2)")
+        Ejecutar(conexion, "INSERT INTO Guia_zonas VALUES (1, 'Barra')")
+        Ejecutar(conexion, "INSERT INTO productos_elaborados (codigoproducto, nombreproducto, coste, impuesto, pvp, tipo_producto, mostrar_caja, codigofamilia, id_zona) VALUES (5, 'Tarta de queso', 3, 10, 6, 1, True, 2, 1)")
+        Ejecutar(conexion, "INSERT INTO D_PRODUCTOS VALUES (5, 12)")
+        formulario = ProductosElaborados.frmPrincipal.Instance(conexion, "C", "1", "esp")
+        formulario.CreateControl()
+        Pulsar(formulario, "frmPrincipal_Load")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        formulario.Dispose()
+        conexion.Close()
+    End Sub
+
+    Private Function Rejilla(nombre As String) As DataGridView
+        Dim r = Control(Of DataGridView)(formulario, nombre)
+        r.CreateControl()
+        Return r
+    End Function
+
+    Private Sub NuevoConIngrediente()
+        Pulsar(formulario, "ImageButton1_Click")
+        Rejilla("grid_productosventa")
+        formulario.GetType().GetMethod("cargarproductos").Invoke(formulario, New Object() {""})
+        Pulsar(formulario, "grid_productosventa_CellContentClick", New DataGridViewCellEventArgs(1, 0))
+        Control(Of TextBox)(formulario, "txt_cantidad_ingrediente").Text = "4"
+        Pulsar(formulario, "bt_aceptar_Click")
+    End Sub
+
+    <Fact>
+    Public Sub J1_AbrirMuestraLaListaYLosIngredientes()
+        Assert.Equal(1, Rejilla("grid_productoselaborados").Rows.Count)
+        Dim ingredientes = Rejilla("grid_ingredientes_incluidos")
+        Assert.Equal("Harina", ingredientes.Rows(0).Cells(1).Value)
+        Assert.Equal(0.5, CDbl(ingredientes.Rows(0).Cells(3).Value))
+    End Sub
+
+    <Fact>
+    Public Sub J2_ElegirUnProductoCargaSusDatos()
+        Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("Tarta de queso", Control(Of TextBox)(formulario, "txt_nombre").Text)
+        Assert.Equal(1, Rejilla("grid_ingredientes_incluidos").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J3_NuevoVaciaYHabilitaLosDatos()
+        Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
+        Pulsar(formulario, "ImageButton1_Click")
+        Assert.Equal("", Control(Of TextBox)(formulario, "txt_nombre").Text)
+        Assert.True(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub J4_IngredienteConCantidadSumaSuCoste()
+        NuevoConIngrediente()
+        Dim fila = Rejilla("grid_ingredientes_incluidos").Rows(0)
+        Assert.Equal(5L, CLng(fila.Cells(0).Value))
+        Assert.Equal(3.0, CDbl(fila.Cells(3).Value))
+    End Sub
+
+    <Fact>
+    Public Sub J5_AceptarGrabaElArticuloYSusIngredientes()
+        NuevoConIngrediente()
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "Tarta nueva"
+        Control(Of TextBox)(formulario, "txt_coste").Text = "3"
+        Control(Of TextBox)(formulario, "txt_precioventa").Text = "5"
+        Pulsar(formulario, "cmdguardar_Click")
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT [pero_elab_auto] FROM ARTICULOS WHERE [6] = 'Tarta nueva'")))
+        Assert.Equal(4.0, CDbl(Valor(conexion, "SELECT Cantidad FROM PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO WHERE pero_elab_auto = 1 AND CodigoIngrediente = 5")))
+    End Sub
+
+    <Fact>
+    Public Sub J6_ElColorElegidoQuedaEnElBoton()
+        Pulsar(formulario, "ImageButton1_Click")
+        Dim boton = Control(Of Button)(formulario, "Bt_color")
+        Using temporizador = AceptarModales()
+            formulario.GetType().GetMethod("Bt_color_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, New Object() {boton, EventArgs.Empty})
+        End Using
+        Assert.Equal(CStr(boton.BackColor.ToArgb()), CStr(boton.Tag))
+    End Sub
+
+    <Fact>
+    Public Sub J7_CancelarDescartaLoEscritoYVuelveAlProducto()
+        Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
+        Pulsar(formulario, "ImageButton1_Click")
+        Control(Of TextBox)(formulario, "txt_nombre").Text = "Otra"
+        Pulsar(formulario, "cmdcancelar_Click")
+        Assert.Equal("Tarta de queso", Control(Of TextBox)(formulario, "txt_nombre").Text)
+        Assert.False(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
+    End Sub
+End Class
