@@ -12,3 +12,6 @@ WHERE NOT EXISTS (SELECT * FROM Tconfig);
 
 -- configurador: el contador de códigos de producto de 034 (lo lee y lo actualiza, UPDATE configurador SET CTL2).
 INSERT INTO configurador (ctl2) SELECT 0 WHERE NOT EXISTS (SELECT * FROM configurador);
+
+-- Guia_configuraciones_generales: 042 (Obtenerdecimales) lee de ella el número de decimales.
+INSERT INTO Guia_configuraciones_generales (Decimales) SELECT 2 WHERE NOT EXISTS (SELECT * FROM Guia_configuraciones_generales);

@@ -71,6 +71,7 @@ Partial Public Class frmPrincipal
         ' The helper is built again on conaplicacion, replacing the one each constructor set up.
         objConexion = New UtilidadesNet.ConexionNet(conaplicacion)
         decimales = Obtenerdecimales()
+        num_decimales = decimales
         PantallaInicial()
         LineaHorizontal1.ColorLinea = color_linea
     End Sub

@@ -67,7 +67,6 @@ Partial Public Class frmPrincipal
         color_foco = objColor.ObtenerColor_Foco
         color_linea = objColor.ObtenerColor_Barras
         c = objConexion
-        num_decimales = 2
     End Sub
 
     Public Sub AbroConexionInformes()
