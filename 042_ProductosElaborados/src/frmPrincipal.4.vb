@@ -55,7 +55,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub stoderecha_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub stoderecha_KeyPress(sender As Object, e As KeyPressEventArgs) Handles stoderecha.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             txt_posicionpantalla.Focus()
             colorescajatexto()
@@ -83,7 +83,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_posicionpantalla_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txt_posicionpantalla_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_posicionpantalla.KeyPress
         ' Every key press first shows the product list in place of the elaborated-products panel
         ' and reloads it unfiltered, before the key itself is filtered.
         panel_productos.Visible = True
@@ -114,7 +114,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_posicionpantalla_KeyDown(sender As Object, e As EventArgs)
+    Private Sub txt_posicionpantalla_KeyDown(sender As Object, e As EventArgs) Handles txt_posicionpantalla.KeyDown
     End Sub
 
     Private Sub txt_posicionpantalla_Click(sender As Object, e As EventArgs) Handles txt_posicionpantalla.Click
@@ -156,7 +156,7 @@ Partial Public Class frmPrincipal
         txt_nombre.BackColor = color_foco
     End Sub
 
-    Private Sub grid_ingredientes_CellContentClick(sender As Object, e As EventArgs)
+    Private Sub grid_ingredientes_CellContentClick(sender As Object, e As EventArgs) Handles grid_ingredientes.CellContentClick
     End Sub
 
     Private Sub grid_ingredientes_CurrentCellChanged(sender As Object, e As EventArgs)
@@ -197,11 +197,11 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Every edit of the name reloads the product list with an empty filter.
     ''' </summary>
-    Private Sub txt_nombre_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txt_nombre_TextChanged(sender As Object, e As EventArgs) Handles txt_nombre.TextChanged
         cargarproductos("")
     End Sub
 
-    Private Sub grid_ingredientes_CellClick(sender As Object, e As EventArgs)
+    Private Sub grid_ingredientes_CellClick(sender As Object, e As EventArgs) Handles grid_ingredientes.CellClick
         If accion = "MODIFICACION" Then
             panel_cantidad_ingrediente.Visible = False
             bt_cancelar.Visible = True
