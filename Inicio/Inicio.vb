@@ -60,6 +60,7 @@ Module Inicio
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Familias" : ventana = Familias.frmMenu.Instance(conexion, disco, procesador, idioma)
             Case "FamiliasFast" : ventana = Familias.frmMenuFast.Instance(conexion, disco, procesador, idioma)
+            Case "ProductosElaborados" : ventana = ProductosElaborados.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "FamiliasGenerica" : ventana = Familias.frmGenerica.Instance(conexion, disco, procesador, idioma)
             Case "Reservas" : ventana = Reservas.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ReservasBuscarCliente" : ventana = Reservas.frmBuscarCliente.Instance(conexion, disco, procesador, idioma)
@@ -115,7 +116,10 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
+=======
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
+>>>>>>> pH
                 Return
         End Select
         ventana.Show()

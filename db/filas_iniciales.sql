@@ -15,3 +15,6 @@ INSERT INTO configurador (ctl2) SELECT 0 WHERE NOT EXISTS (SELECT * FROM configu
 -- empresa y PROPINAS0: 055 (frmPrincipal, guardar el diseño) solo les hace UPDATE.
 INSERT INTO empresa (propinae, propinateo, CPROPINA) SELECT 0, '0', '' WHERE NOT EXISTS (SELECT * FROM empresa);
 INSERT INTO PROPINAS0 (CONCEPTO, ACTIVADO) SELECT '', 0 WHERE NOT EXISTS (SELECT * FROM PROPINAS0);
+
+-- Guia_configuraciones_generales: 042 (Obtenerdecimales) lee de ella el número de decimales.
+INSERT INTO Guia_configuraciones_generales (Decimales) SELECT 2 WHERE NOT EXISTS (SELECT * FROM Guia_configuraciones_generales);
