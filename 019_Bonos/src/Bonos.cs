@@ -30,7 +30,7 @@ namespace Bonos {
         private Label _lblTitulo;
         
         public frmEspera(OleDbConnection con, Point posicion, Size tamaño, Redimensionar _tam, string _idioma) {
-            this.objColorear = new Colorear(con, (System.Type[  ])null, (string[  ])null, Assembly.GetExecutingAssembly().GetName().Name + "_" + this.GetType().ToString());
+            this.objColorear = new Colorear(con, (string)null, (string)null, Assembly.GetExecutingAssembly().GetName().Name + "_" + this.GetType().ToString());
             this.objTamaño = _tam;
             this.strIdioma = _idioma;
             this.lanzarPrincipal(tamaño, posicion);

@@ -1,6 +1,6 @@
 using Microsoft.VisualBasic.CompilerServices;
 using System.Windows.Forms;
-using ConfRegional;
+using ConfiguracionRegional;
 using System.Reflection;
 using Utilidades;
 using A = _4_TpvNet.InterfazMando.Aplicacion;
