@@ -73,8 +73,8 @@ Public Class frmConfirmarEnvio
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
 
-        ' Confirming returns Yes, not OK, so callers must test for Yes.
-        Me.DialogResult = System.Windows.Forms.DialogResult.Yes
+        ' Confirming returns OK, the result its callers test for.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Me.Close()
 

@@ -34,7 +34,7 @@ Partial Public Class frmListaClientesPromos
 
     Private Sub LoadCreditData()
         Dim row As DataTableReader
-        row = Me._dataSource.ObtenerReader(Campos.Parametros_SMS)
+        row = Me._dataSource.ConsultaBD_DataTableReader(Campos.Parametros_SMS)
 
         If row.Read Then
             ' Required phone length. It defaults to 12 when the parameter is null, and
@@ -88,7 +88,7 @@ Partial Public Class frmListaClientesPromos
         Me.txtEnviar.Text = Validos
     End Sub
 
-    Private Sub OnSelectTemplateClick(sender As Object, e As EventArgs)
+    Private Sub OnSelectTemplateClick(sender As Object, e As EventArgs) Handles cmdSeleccionPlantilla.Click
         Me.frMensaje.Visible = False
         Me.cmdEnviar.Visible = False
 
@@ -119,7 +119,7 @@ Partial Public Class frmListaClientesPromos
         End If
     End Sub
 
-    Private Sub OnGridCellClickToggleRow(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub OnGridCellClickToggleRow(sender As Object, e As DataGridViewCellEventArgs) Handles gridClientes.CellClick
         ' A header click gives RowIndex -1 and is ignored; only the Resp_Envio column toggles.
         If e.RowIndex > -1 And e.ColumnIndex = Me.gridClientes.Columns(Campos.Resp_Envio).Index Then
             Dim Fila As DataGridViewRow
@@ -140,7 +140,7 @@ Partial Public Class frmListaClientesPromos
         End If
     End Sub
 
-    Private Sub OnShowValidOnlyClick(sender As Object, e As EventArgs)
+    Private Sub OnShowValidOnlyClick(sender As Object, e As EventArgs) Handles cmdSoloValidos.Click
         ' The current cell is cleared first, because DataGridView throws when the row holding it
         ' is hidden.
         Me.gridClientes.ClearSelection()
@@ -158,7 +158,7 @@ Partial Public Class frmListaClientesPromos
         Me.cmdMostrarTodos.Visible = True
     End Sub
 
-    Private Sub OnShowAllClick(sender As Object, e As EventArgs)
+    Private Sub OnShowAllClick(sender As Object, e As EventArgs) Handles cmdMostrarTodos.Click
         Dim Fila As DataGridViewRow
 
         Me.gridClientes.ClearSelection()
@@ -171,7 +171,7 @@ Partial Public Class frmListaClientesPromos
         Me.cmdMostrarTodos.Visible = False
     End Sub
 
-    Private Sub OnSendClick(sender As Object, e As EventArgs)
+    Private Sub OnSendClick(sender As Object, e As EventArgs) Handles cmdEnviar.Click
         ' Sending is hidden while the check or dialog runs. It comes back only when confirmation
         ' is cancelled and stays hidden after a credit error.
         Me.cmdEnviar.Visible = False
@@ -196,13 +196,13 @@ Partial Public Class frmListaClientesPromos
         ' A confirmed send closes this form.
         If FormConfirmarEnvio.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' -->>>> Se realizó el envío
-            Me.Cerrar()
+            Me.Close()
         Else
             Me.cmdEnviar.Visible = True
         End If
     End Sub
 
-    Private Sub OnReportsClick(sender As Object, e As EventArgs)
+    Private Sub OnReportsClick(sender As Object, e As EventArgs) Handles cmdInforme.Click
         Dim posInicio As Point = New Point(Me.Left + Me.frFechas.Left + 6, Me.Top + Me.frFechas.Top + Me.fr_SeparacionH1.Height + 6)
         Dim tamaño As Size = Me.frFechas.Size
         tamaño.Height = Me.Height - Me.frFechas.Top - Me.fr_SeparacionH1.Height - 14
@@ -210,7 +210,7 @@ Partial Public Class frmListaClientesPromos
         FormInformes.Show()
     End Sub
 
-    Private Sub OnHelpClick(sender As Object, e As EventArgs)
+    Private Sub OnHelpClick(sender As Object, e As EventArgs) Handles cmd_Ayuda.Click
         If AppGlobals2.IsInternetAvailable() Then
             Process.Start("C:\Pedidos\ExpSSD_2.0\logMensaje.log")
         Else

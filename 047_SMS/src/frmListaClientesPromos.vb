@@ -195,11 +195,11 @@ Partial Public Class frmListaClientesPromos
     End Sub
 
 
-    Private Sub ApplyReducedResolution(sender As Object, e As EventArgs)
+    Private Sub ApplyReducedResolution(sender As Object, e As EventArgs) Handles fr_Zoom1.Click
         AppGlobals2.Resizer.ReducirResolucion(Me)
     End Sub
 
-    Private Sub OnColorIndexChanged(sender As Object, e As EventArgs)
+    Private Sub OnColorIndexChanged(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
 
         AppGlobals2.Colorizer.AumentarIndicecol()
         AppGlobals2.Colorizer.ColorearFormulario(Me)
@@ -207,6 +207,14 @@ Partial Public Class frmListaClientesPromos
         frLeyendaColor.BackColor = Color.LightPink
 
 
+    End Sub
+
+    Private Sub frmListaClientesPromos_Load(sender As Object, e As EventArgs) Handles Me.Load
+        gridClientes.DataSource = _clientsData.Tables(0)
+        OrdenarGrid()
+        LoadCreditData()
+        CountValidRows()
+        SumPendingAmounts()
     End Sub
 
     Private Sub OnNoOpEvent(sender As Object, e As EventArgs)

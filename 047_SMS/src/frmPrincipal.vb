@@ -511,10 +511,13 @@ Public Class frmPrincipal
     ''' <summary>
     ''' Only in Normal state, so minimising or maximising does not rescale the controls. The form is
     ''' put back to the stored size so the Resizer can scale from old to new, and the new size then
-    ''' becomes the baseline.
+    ''' becomes the baseline. Before lanzarPrincipal stores that size (l_width 0) there is none to go back to, and the resizes that
+    ''' the Resizer itself makes while scaling are not scaled again.
     ''' </summary>
     Private Sub frmPrincipal_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Normal Then
+        Static enCurso As Boolean
+        If Me.WindowState = FormWindowState.Normal AndAlso l_width > 0 AndAlso Not enCurso Then
+            enCurso = True
             Dim widthAct As Double = Me.Width
             Dim HeightAct As Double = Me.Height
 
@@ -524,6 +527,7 @@ Public Class frmPrincipal
 
             l_width = Me.Width
             l_height = Me.Height
+            enCurso = False
         End If
     End Sub
 

@@ -14,6 +14,7 @@ Module AppGlobals2
     Friend PanelFilter As String
 
     Friend Language As Utilidades.Idiomas
+    Friend gc As New ControlAccesos
 
     Friend PrimaryColor As System.Drawing.Color
     Friend SecondaryColor As System.Drawing.Color

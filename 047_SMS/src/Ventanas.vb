@@ -1,0 +1,123 @@
+' Ventanas que la parte SMS abre y que no están en el primer commit: la búsqueda de clientes (Buscar.Clientes), la
+' espera y el gráfico de envíos (frmEspera, frmGrafico; las de 055 toman otros tipos) y el nombre antiguo de la
+' configuración regional (ConfRegional.frm_Principal, que es la ventana de 043).
+
+Namespace Global.Buscar
+    ''' <summary>
+    ''' Búsqueda de clientes (tabla Clientes): filtra por nombre o apellido al escribir y devuelve "codigo|apellido nombre"
+    ''' del elegido, o "-1" si se cancela.
+    ''' </summary>
+    Public Class Clientes
+        Inherits Form
+        Friend WithEvents txtBuscar As New TextBox With {.Dock = DockStyle.Top}
+        Friend WithEvents grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
+            .RowHeadersVisible = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+        Friend WithEvents cmdAceptar As New Button With {.Text = "Aceptar", .Dock = DockStyle.Bottom}
+        Friend WithEvents cmdCancelar As New Button With {.Text = "Cancelar", .Dock = DockStyle.Bottom}
+        Private _conexion As OleDbConnection
+        Private _retorno As String = "-1"
+
+        Public Sub New()
+            Text = "Buscar cliente"
+            Size = New Size(420, 420)
+            StartPosition = FormStartPosition.CenterScreen
+            Controls.AddRange(New Control() {grid, txtBuscar, cmdAceptar, cmdCancelar})
+            AcceptButton = cmdAceptar
+            CancelButton = cmdCancelar
+        End Sub
+
+        Public Function Buscar(ByVal conexion As OleDbConnection) As String
+            _conexion = conexion
+            _retorno = "-1"
+            CargarGrid()
+            ShowDialog()
+            Return _retorno
+        End Function
+
+        Private Sub CargarGrid() Handles txtBuscar.TextChanged
+            If _conexion Is Nothing Then Exit Sub
+            Dim orden As New OleDbCommand("SELECT Codbarras, Apellido1A, NombreCli, TelefonoMovil FROM Clientes WHERE NombreCli LIKE ? OR Apellido1A LIKE ? ORDER BY Apellido1A, NombreCli", _conexion)
+            orden.Parameters.AddWithValue("?", "%" & txtBuscar.Text & "%")
+            orden.Parameters.AddWithValue("?", "%" & txtBuscar.Text & "%")
+            Dim tabla As New DataTable
+            Call New OleDbDataAdapter(orden).Fill(tabla)
+            grid.DataSource = tabla
+        End Sub
+
+        Private Sub Aceptar(sender As Object, e As EventArgs) Handles cmdAceptar.Click, grid.CellDoubleClick
+            If grid.CurrentRow Is Nothing Then Exit Sub
+            _retorno = grid.CurrentRow.Cells("Codbarras").Value.ToString & "|" & grid.CurrentRow.Cells("Apellido1A").Value.ToString & " " & grid.CurrentRow.Cells("NombreCli").Value.ToString
+            Close()
+        End Sub
+
+        Private Sub Cancelar(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+            Close()
+        End Sub
+    End Class
+End Namespace
+
+Namespace Global.ConfRegional
+    ''' <summary>El nombre antiguo de la configuración regional: es la ventana de 043.</summary>
+    Public Class frm_Principal
+        Inherits ConfiguracionRegional.frmPrincipal
+        Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String)
+            MyBase.New(conexion, disco, proc, idiomaTrad)
+        End Sub
+        Public Shared Shadows ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
+            Get
+                Return New frm_Principal(conexion, disco, proc, idiomaTrad)
+            End Get
+        End Property
+    End Class
+End Namespace
+
+''' <summary>Espera mientras se prepara el gráfico: una barra que avanza y cierra la ventana al llenarse.</summary>
+Public Class frmEspera
+    Inherits Form
+    Private WithEvents tmrEspera As New Timer With {.Interval = 10, .Enabled = True}
+    Private ReadOnly progreso As New ProgressBar With {.Dock = DockStyle.Fill}
+
+    Public Sub New(ByVal con As OleDbConnection, ByVal posicion As Point, ByVal tamaño As Size, ByVal colorear As Utilidades.Colorear,
+                   ByVal redimensionar As Utilidades.Redimensionar, ByVal idioma As String, Optional ByVal redimensionarTodo As Boolean = False)
+        FormBorderStyle = FormBorderStyle.None
+        StartPosition = FormStartPosition.Manual
+        Location = posicion
+        Size = New Size(tamaño.Width, 40)
+        ShowInTaskbar = False
+        Controls.Add(progreso)
+        colorear.ColorearFormulario(Me)
+    End Sub
+
+    Public Sub CerrarEspera()
+        tmrEspera.Enabled = False
+        Close()
+    End Sub
+
+    Private Sub tmrEspera_Tick(sender As Object, e As EventArgs) Handles tmrEspera.Tick
+        If progreso.Value = 100 Then
+            CerrarEspera()
+        Else
+            progreso.Value += 1
+        End If
+    End Sub
+End Class
+
+''' <summary>El gráfico de envíos por mes: el visor de informes con las filas de [Consultas estadísticas].</summary>
+Public Class frmGrafico
+    Inherits Form
+    Friend WithEvents ReportViewer1 As New Microsoft.Reporting.WinForms.ReportViewer With {.Dock = DockStyle.Fill}
+
+    Public Sub New()
+        Text = "Gráfico de envíos"
+        Size = New Size(800, 500)
+        StartPosition = FormStartPosition.CenterScreen
+        Controls.Add(ReportViewer1)
+    End Sub
+
+    Private Sub frmGrafico_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim tabla As New DataTable
+        Call New OleDbDataAdapter("SELECT * FROM [Consultas estadísticas]", AppGlobals.AppGlobals2.SecondaryConnection).Fill(tabla)
+        ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource With {.Name = "DataSet1", .Value = tabla})
+        ReportViewer1.RefreshReport()
+    End Sub
+End Class
