@@ -26,4 +26,26 @@ Public Class SMSPruebas
             Assert.Equal(DialogResult.OK, confirmacion.DialogResult)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ElEnvioIndividualLlegaALaPasarelaQueNoEstaPagada()
+        Dim pasarela As New PasarelaSms.PasarelaSms(Path.Combine(Path.GetTempPath(), "sms-" & Guid.NewGuid().ToString("N")))
+        pasarela.Iniciar()
+        Try
+            Menu()
+            Using envio As New SMS.frmEnvioIndividual(New Point(0, 0), New Size(800, 600))
+                Dialogos.Control(Of TextBox)(envio, "txtRemitente").Text = "Tienda"
+                Dialogos.Control(Of TextBox)(envio, "txtTelefono").Text = "600111222"
+                Dialogos.Control(Of TextBox)(envio, "txtMensaje").Text = "Hola"
+                ' El registro del envío que sigue a la respuesta lee su SQL de los textos ocultos y falla.
+                Assert.ThrowsAny(Of Exception)(Sub() envio.GetType().GetMethod("enviarSMS", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(envio, Nothing))
+                Assert.Contains("agotado", Dialogos.Control(Of Label)(envio, "lblMensajeEnvio").Text)
+            End Using
+            Dim recibido = Assert.Single(pasarela.Recibidos())
+            Assert.Contains("operacion=enviarPostRemoto", recibido)
+            Assert.Contains("600111222", recibido)
+        Finally
+            pasarela.Detener()
+        End Try
+    End Sub
 End Class
