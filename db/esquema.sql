@@ -61,14 +61,14 @@ CREATE TABLE IF NOT EXISTS CFGDatosGestion (Idioma TEXT);
 
 -- 044_ServicioCorreos: PLANTILLA_HTML, Mensajes, Notificaciones (leída por posición: 0 id, 2 disponibles, 14 enviados), consultas (y Configuracion, arriba; Clientes, abajo)
 CREATE TABLE IF NOT EXISTS PLANTILLA_HTML (NOMBRE TEXT, PLANTILLA_DE INTEGER, ZONAIMG TEXT);
-CREATE TABLE IF NOT EXISTS Mensajes (Cliente TEXT, Remitente TEXT, Destinatario TEXT, Asunto TEXT, Mensaje TEXT, Fecha DATETIME, Hora TEXT, Estado TEXT, Promocion TEXT);
+CREATE TABLE IF NOT EXISTS Mensajes (Cliente TEXT, Remitente TEXT, Destinatario TEXT, Asunto TEXT, Mensaje TEXT, Fecha DATETIME, Hora TEXT, Estado TEXT, Promocion TEXT, id INTEGER, telefono TEXT, contrato INTEGER);
 CREATE TABLE IF NOT EXISTS Notificaciones (ID INTEGER, disco_num TEXT, Disponibles INTEGER, procesador TEXT, dato4 TEXT, dato5 TEXT, dato6 TEXT, dato7 TEXT, dato8 TEXT, dato9 TEXT, dato10 TEXT, dato11 TEXT, dato12 TEXT, dato13 TEXT, Enviados INTEGER);
 CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);
@@ -162,3 +162,12 @@ CREATE TABLE IF NOT EXISTS D_PRODUCTOS_ELABORADOS (cod_producto INTEGER, cod_ing
 CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER);
 CREATE TABLE IF NOT EXISTS PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO (pero_elab_auto INTEGER, CodigoIngrediente INTEGER, Cantidad REAL);
 CREATE TABLE IF NOT EXISTS FAMILIAS_ARTICULO (F7 INTEGER, F1 INTEGER, F2 INTEGER);
+-- 047_SMS
+CREATE TABLE IF NOT EXISTS Remitente (Display TEXT, Lon INTEGER, Address TEXT, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS Descriptor_SMS (Remitente TEXT, Codcliente INTEGER);
+CREATE TABLE IF NOT EXISTS tbempresas (cif TEXT, remitente TEXT, email TEXT, tfno TEXT, creditosTotal INTEGER, nmsgEx INTEGER);
+CREATE TABLE IF NOT EXISTS Parametros_SMS (Long_TFNO_Prefijo_Pais INTEGER, CREDITOS INTEGER, Contacto TEXT, Codigo_idioma TEXT);
+CREATE TABLE IF NOT EXISTS SMS_DATOSDINAMICOS (clave TEXT, valor TEXT, PAIS_NOMBRE TEXT);
+CREATE TABLE IF NOT EXISTS SMS_RELACIONPAISES (PAIS_CODIGOPAIS TEXT, PAIS_NOMBRE TEXT, PAIS_PREFIJOPAIS TEXT, PAIS_ORDEN INTEGER);
+CREATE TABLE IF NOT EXISTS Envios (idEnvio INTEGER PRIMARY KEY, fechaHora DATETIME);
+CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
