@@ -34,7 +34,7 @@ CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imag
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
 
 -- 063_CopiaSeguridad: PARAMETROS, CABECERA_FACTURACION, CABECERA_FACTURACION_RECTIFICADA, BD_PROCESADOR, Pantallas (la lee y graba Redimensionar de 012 al abrir y redimensionar la ventana)
-CREATE TABLE IF NOT EXISTS PARAMETROS (IDFUERAINSTALACIONES TEXT);
+CREATE TABLE IF NOT EXISTS PARAMETROS (IDFUERAINSTALACIONES TEXT, Nombre TEXT, Valor TEXT, ValorN1 TEXT, Fecha TEXT, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS CABECERA_FACTURACION (NUMERO_FACTURACION INTEGER);
 CREATE TABLE IF NOT EXISTS CABECERA_FACTURACION_RECTIFICADA (NUMERO_RECTIFICATIVO INTEGER);
 CREATE TABLE IF NOT EXISTS BD_PROCESADOR (PROCESADOR INTEGER, DISCO TEXT, IDPROCESADOR TEXT);
@@ -138,3 +138,7 @@ CREATE TABLE IF NOT EXISTS tbproductosfamiliamenu (id_familia INTEGER);
 CREATE TABLE IF NOT EXISTS TbFamiliasMenu (CodFamiliamenu INTEGER, NumBotonera INTEGER, Nombre TEXT, desnumerica TEXT, Posicion INTEGER, PVP REAL, Impuesto REAL, Zona INTEGER, Color TEXT, Imagen TEXT, ArticulosPrimer TEXT, ArticulosSegundo TEXT, ArticulosPostre TEXT, NivelPrimer TEXT, NivelSegundo TEXT, NivelPostre TEXT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS TbFamiliasMenuItems (Botonera INTEGER, CodProducto INTEGER, NivelFamilia INTEGER, CodFamilia INTEGER);
 CREATE TABLE IF NOT EXISTS familias_menu_detalle (cod_producto INTEGER, tipo INTEGER, cod_menu INTEGER, PRIMARY KEY (cod_producto, tipo, cod_menu));
+-- 060_Configuracion (configuración general): datos de la empresa y modos de facturación, claves de configuración, identificación fiscal regional, contraseña y contrato
+CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
+CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
+CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);

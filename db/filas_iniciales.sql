@@ -12,3 +12,5 @@ WHERE NOT EXISTS (SELECT * FROM Tconfig);
 
 -- configurador: el contador de códigos de producto de 034 (lo lee y lo actualiza, UPDATE configurador SET CTL2).
 INSERT INTO configurador (ctl2) SELECT 0 WHERE NOT EXISTS (SELECT * FROM configurador);
+-- 060_Configuracion: la fila de datos de la empresa que lee y graba la configuración general
+INSERT INTO ConfiguracionEmpresa (DiNom, CaNume, CaFNor, CaFAlb, CaVInc, CaClav, CaEspDinDep, PolPrivacidad) SELECT '', 1, 0, 0, 1, 0, 0, 0 WHERE NOT EXISTS (SELECT * FROM ConfiguracionEmpresa);
