@@ -18,3 +18,5 @@ INSERT INTO PROPINAS0 (CONCEPTO, ACTIVADO) SELECT '', 0 WHERE NOT EXISTS (SELECT
 
 -- Guia_configuraciones_generales: 042 (Obtenerdecimales) lee de ella el número de decimales.
 INSERT INTO Guia_configuraciones_generales (Decimales) SELECT 2 WHERE NOT EXISTS (SELECT * FROM Guia_configuraciones_generales);
+-- 060_Configuracion: la fila de datos de la empresa que lee y graba la configuración general
+INSERT INTO ConfiguracionEmpresa (DiNom, CaNume, CaFNor, CaFAlb, CaVInc, CaClav, CaEspDinDep, PolPrivacidad) SELECT '', 1, 0, 0, 1, 0, 0, 0 WHERE NOT EXISTS (SELECT * FROM ConfiguracionEmpresa);
