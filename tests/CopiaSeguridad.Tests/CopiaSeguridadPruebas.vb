@@ -42,7 +42,7 @@ Public Class CopiaSeguridadPruebas
 
     <Fact>
     Public Sub AbrirFueraDeInstalacionesMuestraLosUltimosNumeros()
-        Dim conexion = Base("INSERT INTO PARAMETROS VALUES ('S')", "INSERT INTO CABECERA_FACTURACION VALUES (150)",
+        Dim conexion = Base("INSERT INTO PARAMETROS (IDFUERAINSTALACIONES) VALUES ('S')", "INSERT INTO CABECERA_FACTURACION VALUES (150)",
                             "INSERT INTO CABECERA_FACTURACION VALUES (149)", "INSERT INTO CABECERA_FACTURACION_RECTIFICADA VALUES (7)")
         Using f As New frmPrincipal(conexion, "D", "P", "N")
             f.Show()
@@ -67,7 +67,7 @@ Public Class CopiaSeguridadPruebas
 
     <Fact>
     Public Sub RestaurarExigeUnNumeroMayorLoGuardaYAbreLaCopia()
-        Dim conexion = Base("INSERT INTO PARAMETROS VALUES ('s')", "INSERT INTO CABECERA_FACTURACION VALUES (150)")
+        Dim conexion = Base("INSERT INTO PARAMETROS (IDFUERAINSTALACIONES) VALUES ('s')", "INSERT INTO CABECERA_FACTURACION VALUES (150)")
         Dim factura = Path.Combine(Application.StartupPath, "numeroFactura.txt")
         ' Sin restaurarCopia.cmd la copia se busca junto a la carpeta del programa; el programa de prueba hace de la
         ' aplicación que Windows asocia a .bak.
