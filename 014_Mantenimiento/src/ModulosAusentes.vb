@@ -1,7 +1,7 @@
 ' Sustituto: las ventanas de mantenimiento que frmPrincipal abre y que no están en ninguna carpeta del repositorio
 ' (formas de pago, bancos, tipos de cliente, países, cambio de precios, tarifas, agencia de transportes, productos con
 ' recargo de equivalencia y los clientes de la agencia de transportes). No se escriben esos módulos: cada nombre abre
-' una ventana que dice que el módulo no está instalado, con la forma de llamada que usa frmPrincipal.
+' la ventana de stubs/ModulosAusentes (ModuloAusente), con la forma de llamada que usa frmPrincipal.
 
 ''' <summary>Los tipos de licencia que devuelve Utilidades1.ObtenerTipoLic.</summary>
 Public Enum TiposLicencia
@@ -9,23 +9,9 @@ Public Enum TiposLicencia
     Crédito = 8
 End Enum
 
-''' <summary>La ventana que abre un módulo que no está en esta instalación: solo lo dice.</summary>
-Public Class frmModuloAusente
-    Inherits Form
-
-    Public Sub New(ByVal modulo As String)
-        Text = modulo
-        Name = "frmModuloAusente"
-        StartPosition = FormStartPosition.CenterScreen
-        Size = New Size(420, 160)
-        Controls.Add(New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter,
-                     .Text = "El módulo " & modulo & " no está instalado."})
-    End Sub
-End Class
-
 Namespace Global.FormasPago
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -39,7 +25,7 @@ End Namespace
 
 Namespace Global.Bancos
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -53,7 +39,7 @@ End Namespace
 
 Namespace Global.TipoCliente
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -67,7 +53,7 @@ End Namespace
 
 Namespace Global.Paises
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -81,7 +67,7 @@ End Namespace
 
 Namespace Global.ProductosRecargoEquiv
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -95,7 +81,7 @@ End Namespace
 
 Namespace Global.CambioPrecios
     Public Class frmCambioPrecios
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1) As frmCambioPrecios
             Get
                 Return New frmCambioPrecios
@@ -109,7 +95,7 @@ End Namespace
 
 Namespace Global.Tarifas
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1, ByVal _empAcceso As PermisosEmpleado.PermisosEmpleado) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -123,7 +109,7 @@ End Namespace
 
 Namespace Global.AgenciaTransportes
     Public Class frmPrincipal
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1, ByVal _empAcceso As PermisosEmpleado.PermisosEmpleado, ByVal _vieneCaja As Boolean) As frmPrincipal
             Get
                 Return New frmPrincipal
@@ -137,7 +123,7 @@ End Namespace
 
 Namespace Global.ClientesDR
     Public Class frmClientes
-        Inherits Mantenimiento.frmModuloAusente
+        Inherits Global.ModuloAusente
         Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1, ByVal _empAcceso As PermisosEmpleado.PermisosEmpleado, ByVal _pedTelefonico As Boolean, ByVal _busqueda As Integer, ByVal _texto As String) As frmClientes
             Get
                 Return New frmClientes
