@@ -209,7 +209,7 @@ Public Class NotaElectronicaPeru
 
         leyenda = New NotaPeru.Leyenda
         leyenda.codLeyenda = "1000"
-        leyenda.desLeyenda = Enletras(cTotComprobante)
+        leyenda.desLeyenda = Conversion.Enletras(cTotComprobante)
         nota.leyendas.Add(leyenda)
 
         archivoLeyendas = ""

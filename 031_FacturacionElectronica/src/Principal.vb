@@ -1,9 +1,10 @@
-Module Principal
+Public Module Principal
     Public con As OleDb.OleDbConnection 'Conexión a la BD
     Public bd As UtilidadesNet.ConexionNet
     Public tipo_programa As String = ""
     Public disco_num, procesador As String
     Public tam As UtilidadesNet.RedimensionarNet
+    Public bdGarravio As Boolean = False 'La BD es de SQL Server (065 frmDatosVF)
 
     ''' <summary>
     ''' Obtiene el nombre de la BD

@@ -24,26 +24,6 @@ Namespace ConfRegional
     End Class
 End Namespace
 
-Namespace Global.FacturacionElectronicaPV
-    ''' <summary>La conexión de 012 (UtilidadesNet.ConexionNet) con el nombre de facturación electrónica.</summary>
-    Public Class ConexionNet
-        Inherits Global.UtilidadesNet.ConexionNet
-        Public Sub New(ByVal conexion As OleDbConnection)
-            MyBase.New(conexion)
-        End Sub
-    End Class
-
-    Public Module FuncionesComunes
-        ''' <summary>VeriFactu: un impuesto está vigente si está entre los de Productos / Impuestos (tabla Impuestos).</summary>
-        Public Function ComprobarImpuesto(ByVal cnx As Global.Utilidades.ConexionBD, ByVal impuesto As Double, ByVal segundoImpuesto As Boolean) As Boolean
-            Using orden As New OleDbCommand("SELECT COUNT(*) FROM Impuestos WHERE Impuesto = ?", cnx._conexion)
-                orden.Parameters.AddWithValue("@impuesto", impuesto)
-                Return CInt(orden.ExecuteScalar()) > 0
-            End Using
-        End Function
-    End Module
-End Namespace
-
 ''' <summary>Confirma el borrado de un código de barras; se abre sobre el panel de códigos (posición y tamaño del que llama).</summary>
 Public Class frmEliminarCBarras
     Inherits Form
