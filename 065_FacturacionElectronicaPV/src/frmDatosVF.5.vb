@@ -376,7 +376,7 @@ Partial Public Class frmDatosVF
 
     End Sub
 
-    Private Sub cmdAyudaConfigurar_Click(sender As Object, e As EventArgs)
+    Private Sub cmdAyudaConfigurar_Resaltar(sender As Object, e As EventArgs)
         ' Each click toggles the button's highlight and the red text on the checkbox. It also
         ' toggles the label, but only while it shows the peninsula region. Two clicks restore the
         ' original colours.
