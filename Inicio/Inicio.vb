@@ -57,6 +57,9 @@ Module Inicio
             Case "Configuracion" : ventana = Configuracion.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionSolver" : ventana = Configuracion.frmPrincipalSolver.Instance(conexion, disco, procesador, idioma)
             Case "ConfiguracionGeneral" : ventana = New Configuracion.frm_Principal(conexion, disco, procesador, tamaño, idioma)
+            Case "DatosVeriFactu"
+                FacturacionElectronica.Principal.disco_num = disco : FacturacionElectronica.Principal.procesador = procesador
+                ventana = New FacturacionElectronicaPV.frmDatosVF(conexion)
             Case "VisorCocina" : ventana = VisorCocina.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "AcercaDe" : ventana = AcercaDe.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)

@@ -39,6 +39,10 @@ Namespace Global.UtilidadesNet
         Public Sub New(ByVal Conexion As OleDbConnection)
             MyBase.New(Conexion)
         End Sub
+        ''' <summary>La incidencia de los programas de facturación (065 frmDatosVF): la misma que GenerarIncidencia.</summary>
+        Public Sub GenerarIncidencia_Facturacion(ByVal Tabla As String, ByVal condicion As String, ByVal cadenaValores As String, ByVal DetalleModificacion As String, ByVal codigoIncidencia As String, ByVal codEmpleado_Autor As Long, Optional ByVal textolibreincidencia As String = "")
+            GenerarIncidencia(Tabla, condicion, cadenaValores, DetalleModificacion, codigoIncidencia, codEmpleado_Autor, textolibreincidencia)
+        End Sub
     End Class
 
     Public Class ColorearNet

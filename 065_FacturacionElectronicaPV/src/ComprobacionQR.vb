@@ -12,4 +12,12 @@ Namespace ComprobacionQR
             Return crc.ToString("000")
         End Function
     End Class
+
+    ''' <summary>La comprobación del CIF es la de FuncionesComunes.</summary>
+    Public Class CalculosCIFDNI
+        Public Shared Function ValidarCIF(ByVal cif As String) As Boolean
+            Return FuncionesComunes.Verificar_CIF(cif)
+        End Function
+    End Class
 End Namespace
+

@@ -72,6 +72,13 @@ Public Module Constantes
     Public Const PAIS_CURAZAO_COD As String = "CW"
     ''' <summary>Tipo de identificación fiscal del receptor sin NIF.</summary>
     Public Const NO_IDFISCAL_NO As String = "0"
+    ' La base de configuración del equipo que lee frmDatosVF.ObtenerDisco_Procesador (nada la llama) y su ayuda técnica.
+    Public Const OLEDB_Connection_Provider As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source="
+    Public Const configuracion_datos_origen As String = "\Configuracion.mdb"
+    Public Const Soporte_Tecnico_spa_cnfg_systeminfo As String = "select * from systeminfo"
+    Public Const sistema_nroserie As String = "nroserie"
+    Public Const sistema_identificador As String = "identificador"
+    Public Const acp_arch_SoporteTecnico As String = "\SoporteTecnico.exe"
 End Module
 
 ''' <summary>Valores fijos de los ficheros de texto del facturador de SUNAT (SFS) que escriben FacturaElectronicaPeru y NotaElectronicaPeru.</summary>

@@ -86,6 +86,53 @@ Partial Public Module FuncionesComunes
         dr.Close()
         Return direccion
     End Function
+
+    ''' <summary>NIE: X, Y o Z (0, 1, 2) seguidos del número y la letra del DNI.</summary>
+    Public Function Verificar_NIE(ByVal valor As String) As Boolean
+        valor = valor.ToUpper
+        If valor.Length < 2 OrElse "XYZ".IndexOf(valor(0)) < 0 Then Return False
+        Return Verificar_NIF("XYZ".IndexOf(valor(0)).ToString & valor.Substring(1))
+    End Function
+
+    ''' <summary>El código del programa (el número de su licencia en ObtenerLicenciaPrograma); "-1" si no es conocido.</summary>
+    Public Function ObtenerCodigoPorNombre(ByVal nomPrograma As String) As String
+        Dim nombre As String = "", licencia As String = "", cif As String = ""
+        ObtenerLicenciaPrograma(nomPrograma, nombre, licencia, cif, False, "")
+        Dim partes() As String = licencia.Split("_"c)
+        If partes.Length > 1 AndAlso IsNumeric(partes(1)) Then Return CInt(partes(1)).ToString
+        Return "-1"
+    End Function
+
+    ''' <summary>Alguna factura de este año ya se ha enviado a VeriFactu (FacturasGeneradas con firma).</summary>
+    Public Function ExisteAlgunaFacturaEnviadaEsteAnio(ByVal bd As Global.Utilidades.ConexionBD) As Boolean
+        Dim dr As DataTableReader = bd.ConsultaBD_DataTableReader("select Firma from FacturasGeneradas where Firma is not null and Fecha >= ?", New Date(Date.Now.Year, 1, 1))
+        Dim existe As Boolean = dr.Read
+        dr.Close()
+        Return existe
+    End Function
+
+    ''' <summary>Los tipos que pide VeriFactu según el territorio (IVA; IGIC en Canarias; IPSI en Melilla) están en Impuestos.</summary>
+    Private Function ComprobarImpuestosTerritorio(ByVal bd As Global.Utilidades.ConexionBD, ByVal canarias As Boolean, ByVal melilla As Boolean) As Boolean
+        Dim tipos() As Double = {21, 10, 4}
+        If canarias Then tipos = {7, 3, 0}
+        If melilla Then tipos = {4, 1, 0.5}
+        For Each tipo As Double In tipos
+            If Not ComprobarImpuesto(bd, tipo, False) Then Return False
+        Next
+        Return True
+    End Function
+
+    Public Function comprobarImpuestosHosteleria(ByVal bd As Global.Utilidades.ConexionBD, ByVal canarias As Boolean, ByVal melilla As Boolean) As Boolean
+        Return ComprobarImpuestosTerritorio(bd, canarias, melilla)
+    End Function
+
+    Public Function comprobarImpuestosFacturacion(ByVal bd As Global.Utilidades.ConexionBD, ByVal canarias As Boolean, ByVal melilla As Boolean) As Boolean
+        Return ComprobarImpuestosTerritorio(bd, canarias, melilla)
+    End Function
+
+    Public Function comprobarImpuestosTPV(ByVal bd As Global.Utilidades.ConexionBD, ByVal tipoPrograma As String, ByVal canarias As Boolean, ByVal melilla As Boolean) As Boolean
+        Return ComprobarImpuestosTerritorio(bd, canarias, melilla)
+    End Function
 End Module
 
 Partial Public Module FuncionesModificacionFacturas

@@ -1,4 +1,5 @@
-' Accesores de los textos ocultos de la facturación electrónica (007 y 065): Cadenas.Obtener(n) y
+' Accesores de los textos ocultos de la facturación electrónica (007 y 065): Cadenas.Obtener(n), Traducir.Textos(n),
+' Mensajes.Mensaje(n) (y ConstantesMensajes, sus números) y
 ' A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(n). Sus datos (SQL, tablas, columnas, códigos
 ' de tributo) no están en el repositorio y no se suministran: devuelven "". Nada se descifra.
 
@@ -19,3 +20,21 @@ Namespace Global.A
         End Function
     End Class
 End Namespace
+
+''' <summary>Textos ocultos de frmDatosVF (su SQL, columnas y avisos).</summary>
+Public Class Traducir
+    Public Shared Function Textos(ByVal n As Integer) As String
+        Return ""
+    End Function
+End Class
+
+''' <summary>Mensajes ocultos de frmDatosVF.</summary>
+Public Class Mensajes
+    Public Shared Function Mensaje(ByVal n As Integer) As String
+        Return ""
+    End Function
+End Class
+
+Public Class ConstantesMensajes
+    Public Const ID_MENSAJE_SELECCIONAR_FACTURA As Integer = 0
+End Class

@@ -126,6 +126,7 @@ Partial Public Class frmDatosVF
     ''' builds ColorearNet from it.
     ''' </summary>
     Sub New(ByVal _con As OleDb.OleDbConnection)
+        InitializeComponent()
 
         Principal.bd = New ConexionNet(_con)
         Principal.con = Principal.bd._conexion

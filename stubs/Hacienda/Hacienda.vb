@@ -87,3 +87,22 @@ Public Class TokenHaciendaPV
         accessToken = Guid.NewGuid().ToString("N")
     End Sub
 End Class
+
+''' <summary>
+''' El envío de una factura de prueba al servidor de pruebas de VeriFactu (AEAT), que no está aquí: la sustituta
+''' comprueba lo que comprobaría el servidor, que el certificado se abre con su clave y que hay nombre y NIF.
+''' </summary>
+Public Class VerifactuPruebas
+    Public Shared Function EnviarFacturaPrueba(ByVal certificado As String, ByVal clave As String, ByVal nombre As String, ByVal nif As String, ByVal serie As String,
+                                               ByVal usuario As String, ByVal produccion As Boolean, ByVal tipoCliente As String, ByVal rutaDestino As String, ByVal mostrar As Boolean) As Boolean
+        If String.IsNullOrEmpty(nombre) OrElse String.IsNullOrEmpty(nif) Then Return False
+        Dim ruta As String = If(IO.File.Exists(certificado), certificado, IO.Path.Combine(Application.StartupPath, certificado))
+        Try
+            Using cert As New System.Security.Cryptography.X509Certificates.X509Certificate2(ruta, clave)
+                Return cert.HasPrivateKey
+            End Using
+        Catch ex As System.Security.Cryptography.CryptographicException
+            Return False
+        End Try
+    End Function
+End Class

@@ -1,0 +1,88 @@
+Imports System.Xml
+
+''' <summary>
+''' Los trabajos de la biblioteca de facturación electrónica (007 y 065) tal como los llaman sus llamadores: ficheros
+''' del facturador de SUNAT, baja, LROE de TicketBAI, la máquina de efectivo CashKeeper y el enlace QR de TicketBAI.
+''' </summary>
+Public Class FacturacionPruebas
+    Private ReadOnly carpeta As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "fe-" & Guid.NewGuid().ToString("N"))).FullName
+    Private ReadOnly emisor As New EmisorPV("Empresa Demo", "6", "20123456789", "Av. Lima 1", "0000", "LIMA", "F001", "51", "999999999", "demo@empresa.pe")
+
+    <Fact>
+    Public Sub J1_LaFacturaDeSunatEscribeCabeceraDetalleTributoYLeyenda()
+        Dim receptor As New ReceptorPV("Cliente", "1", "12345678", "51", "", "", "", "")
+        Dim ds As New DataSet
+        Dim detalle = ds.Tables.Add("Detalle")
+        For Each columna In {"Unidad", "Cantidad", "Codigo", "Descripcion", "Precio", "ImpuestoTotal", "PorcentajeIGV", "Importe"}
+            detalle.Columns.Add(columna)
+        Next
+        detalle.Rows.Add("NIU", "2", "P1", "Tornillo", "50", "18", "18", "100")
+        Dim factura As New FacturaElectronicaPeru("01", "1", "F001", emisor, receptor, ds, "PEN", 0, 0, 100, 0, 100, 0, 118, 0, 100, 18, 118, "2026-12-18", "10:00:00", carpeta)
+        factura.GenerarDocumento()
+        Dim nombre = Path.Combine(carpeta, "20123456789-01-F001-1")
+        Assert.Contains("|12345678|Cliente|PEN|", File.ReadAllText(nombre & ".CAB"))
+        Assert.Contains("Tornillo", File.ReadAllText(nombre & ".DET"))
+        Assert.StartsWith("1000|IGV|VAT|100", File.ReadAllText(nombre & ".TRI"))
+        Assert.Contains("CIEN", File.ReadAllText(nombre & ".LEY").ToUpper())
+    End Sub
+
+    <Fact>
+    Public Sub J3_LaBajaDeSunatEscribeUnaLineaPorComprobante()
+        Dim baja As New BajaElectronicaPeru("2026-12-17", "2026-12-18", "01", "F001-1", "ERROR EN EL RUC", emisor, carpeta)
+        baja.GenerarDocumento()
+        Dim fichero = Path.Combine(carpeta, "20123456789-" & Date.Now.ToString("yyyyMMdd") & "-F001-1.txt")
+        Assert.Equal("2026-12-17|2026-12-18|01|F001-1|ERROR EN EL RUC|", File.ReadAllLines(fichero)(0))
+    End Sub
+
+    <Fact>
+    Public Sub J5_ElLroeListaLasFacturasConSuEmisor()
+        Dim ds As New DataSet
+        Dim tabla = ds.Tables.Add("tBaiHeader")
+        tabla.Columns.Add("tbh_invoice")
+        tabla.Columns.Add("tbh_cpr_company_taxpayer_id")
+        tabla.Rows.Add("TB-1", "B12345674")
+        Dim xml As XmlDocument = New EsquemaLROE(emisor, ds, "240", "1", "1.1", "A00", "1.0", "2026", False).CreaXMLFacturaElectronica()
+        Dim ns As New XmlNamespaceManager(xml.NameTable)
+        ns.AddNamespace("l", xml.DocumentElement.NamespaceURI)
+        Assert.Equal("240", xml.SelectSingleNode("//l:Cabecera/l:ModeloFactura", ns).InnerText)
+        Assert.Equal("TB-1", xml.SelectSingleNode("//l:LRFacturasEmitidas/l:IDFactura", ns).InnerText)
+        Assert.Equal("B12345674", xml.SelectSingleNode("//l:IDEmisorFactura/l:NIF/l:NIF", ns).InnerText)
+    End Sub
+
+    <Fact>
+    Public Sub J13_LaVentaLlegaAlCashKeeperEnCentimos()
+        Dim escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        escucha.Start()
+        Dim puerto = CType(escucha.LocalEndpoint, Net.IPEndPoint).Port
+        Dim recibido As String = ""
+        Dim servidor = Threading.Tasks.Task.Run(
+            Sub()
+                Using cliente = escucha.AcceptTcpClient()
+                    Dim buffer(1023) As Byte
+                    Dim n = cliente.GetStream().Read(buffer, 0, buffer.Length)
+                    recibido = Text.Encoding.ASCII.GetString(buffer, 0, n)
+                    Dim respuesta = Text.Encoding.ASCII.GetBytes("GSV|0|OK")
+                    cliente.GetStream().Write(respuesta, 0, respuesta.Length)
+                End Using
+            End Sub)
+        Assert.True(New EnvioCashKeeper().EnviarVenta("A1", 12.5, "127.0.0.1", puerto.ToString))
+        servidor.Wait(5000)
+        escucha.Stop()
+        Assert.Equal("GSV|104|A1|4|3|1250", recibido)
+    End Sub
+
+    <Fact>
+    Public Sub J8_ElEnlaceQrDeTicketBaiDependeDeLaProvinciaYLlevaSuControl()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Dim alava = FuncionesComunes.ObtenerWebQr("TBAI-1", "A", "7", 12.5D, "ALAVA", False)
+            Assert.StartsWith("https://www.batuz.eus/vealabatuz.aspx?id=TBAI-1", alava)
+            Assert.Contains("&s=A&nf=7&i=12.50", alava)
+            Assert.Matches("%26cr%3D\d{3}$", alava)
+            Assert.StartsWith("https://sarrera.gipuzkoa.eus/", FuncionesComunes.ObtenerWebQr("TBAI-1", "A", "7", 12.5D, "GIPUZKOA", False))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+End Class
