@@ -27,6 +27,24 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
+    Public Sub J2_LaNotaDeCreditoDeSunatEscribeSusFicheros()
+        Dim receptor As New ReceptorPV("Cliente", "1", "12345678", "51", "", "", "", "")
+        Dim ds As New DataSet
+        Dim lineas = ds.Tables.Add("Table")
+        For Each columna In {"TipoUnidadMedida", "Cantidad", "CodigoMercaderia", "Detalle", "PrecioUnitario", "ImpuestoNeto", "MontoTotal", "IVA"}
+            lineas.Columns.Add(columna)
+        Next
+        lineas.Rows.Add("NIU", "1", "P1", "Devolución tornillo", "50", "9", "50", "18")
+        Dim nota As New NotaElectronicaPeru("07", "3", "FC01", emisor, receptor, ds, "PEN", 0, 0, 50, 0, 50, 0, 59, 0, 50, 9, 59, "2026-12-18", "10:00:00", "01", "DEVOLUCION", "F001-1", "01", carpeta)
+        nota.GenerarDocumento()
+        Dim nombre = Path.Combine(carpeta, "20123456789-07-FC01-3")
+        Assert.Contains("F001-1", File.ReadAllText(nombre & ".NOT"))
+        Assert.Contains("Devolución tornillo", File.ReadAllText(nombre & ".NTD"))
+        Assert.True(File.Exists(nombre & ".TRI"))
+        Assert.True(File.Exists(nombre & ".LEY"))
+    End Sub
+
+    <Fact>
     Public Sub J3_LaBajaDeSunatEscribeUnaLineaPorComprobante()
         Dim baja As New BajaElectronicaPeru("2026-12-17", "2026-12-18", "01", "F001-1", "ERROR EN EL RUC", emisor, carpeta)
         baja.GenerarDocumento()

@@ -1,0 +1,29 @@
+''' <summary>
+''' Facturas rectificativas y licencia de 007 sobre la base de prueba, con la conexión que crean las cajas
+''' (FacturacionElectronicaPV.ConexionNet).
+''' </summary>
+Public Class RectificacionPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly bd As New ConexionNet(conexion)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J4_LaRectificativaCopiaLasLineasDeLaFactura()
+        Ejecutar(conexion, "INSERT INTO DETFACTURAS (NUMFACTURA, TIPOUNIDAD, TIPOPRODUCTO, TIPOPVP, CANTIDAD, PRODUCTO, CODIGO, PRECIO, NOSUMARALAVENTA, BONO, ABONO, TIPOIVA, TIPORE, FAMILIA, SUBFAMILIA) VALUES (12, 1, 1, 1, 2, 7, 7, 3.5, 0, 0, 0, 21, 0, 1, 1)")
+        FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(bd, 40, 12, 1012, False)
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM DETFACTURAS_RECT WHERE NUMFACTURA = 40 AND NUMFACTURAREAL = 1012 AND CODIGO = 7 AND IMPUESTOS = 21")))
+    End Sub
+
+    <Fact>
+    Public Sub J6_SinLicenciaVigenteDelTerminalNoHayTicketBaiNiVeriFactu()
+        Assert.False(FuncionesComunes.TieneLicenciaActiva(bd, "C1", False))
+        Ejecutar(conexion, "INSERT INTO licencias_dominios (dominio, fecha_caducidad) VALUES ('C1', '" & Hex(New Date(2020, 1, 1).Ticks) & "P30')")
+        Assert.False(FuncionesComunes.TieneLicenciaActivaVeriFactu(bd, "C1", False))
+        Assert.False(FuncionesComunes.licenciaActiva)
+    End Sub
+End Class
