@@ -24,4 +24,21 @@ Public Module Principal
         Return UCase(nombre)
     End Function
 
+    ''' <summary>
+    ''' El texto de un listado en el idioma de la base (traduccionesPT): su traducción, o el mismo texto, que se da de
+    ''' alta para traducirlo. Es el traducirTexto de GenerarListado (065), con el nombre con que lo llaman 008 y 065.
+    ''' </summary>
+    Public Function traducirTexto(ByVal bd As Utilidades.ConexionBD, ByVal origen As String) As String
+        Dim traducido As String = origen
+        Dim lector As DataTableReader = bd.ConsultaBD_DataTableReader("select id from traduccionesPT where texto = ?", origen)
+        If lector.Read Then
+            If Not IsDBNull(lector("id")) AndAlso lector("id").ToString.Length > 0 Then traducido = lector("id").ToString
+        Else
+            Dim maximo As Object = bd.ConsultaBD_DataTable("select max(id) as id from traduccionesPT").Rows(0)("id")
+            bd.GrabacionBD("insert into traduccionesPT (id, texto) values (?, ?)", If(IsDBNull(maximo), 0, CLng(maximo)) + 1, origen)
+        End If
+        lector.Close()
+        Return traducido
+    End Function
+
 End Module
