@@ -412,11 +412,11 @@ Public Module FuncionesModificacionFacturas
     End Function
 
     Public Sub PonerSemaforoVerde(ByVal bd As ConexionNet, ByVal Tipo As String)
-        Dim iestado As Integer = bd.Update_BD_Local("NUMEROS", "ESTADO=-1", "", False, "TIPO='" & Replace(Tipo, "'", "''") & "'", False, "", "", "", -1)
+        Dim iestado As Integer = bd.Update_BD_Local("SEMAFOROS", "ESTADO=-1", "", False, "TIPO='" & Replace(Tipo, "'", "''") & "'", False, "", "", "", -1)
     End Sub
 
     Public Sub PonerSemaforoRojo(ByVal bd As ConexionNet, ByVal Tipo As String)
-        Dim iestado As Integer = bd.Update_BD_Local("NUMEROS", "ESTADO=1", "", False, "TIPO='" & Replace(Tipo, "'", "''") & "'", False, "", "", "", -1)
+        Dim iestado As Integer = bd.Update_BD_Local("SEMAFOROS", "ESTADO=1", "", False, "TIPO='" & Replace(Tipo, "'", "''") & "'", False, "", "", "", -1)
     End Sub
 
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Facturas rectificativas y licencia de 007 sobre la base de prueba, con la conexión que crean las cajas
+''' Facturas rectificativas, numeración, cliente de TicketBAI y licencia de 007 sobre la base de prueba, con la conexión que crean las cajas
 ''' (FacturacionElectronicaPV.ConexionNet).
 ''' </summary>
 Public Class RectificacionPruebas
@@ -17,6 +17,23 @@ Public Class RectificacionPruebas
         Ejecutar(conexion, "INSERT INTO DETFACTURAS (NUMFACTURA, TIPOUNIDAD, TIPOPRODUCTO, TIPOPVP, CANTIDAD, PRODUCTO, CODIGO, PRECIO, NOSUMARALAVENTA, BONO, ABONO, TIPOIVA, TIPORE, FAMILIA, SUBFAMILIA) VALUES (12, 1, 1, 1, 2, 7, 7, 3.5, 0, 0, 0, 21, 0, 1, 1)")
         FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(bd, 40, 12, 1012, False)
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM DETFACTURAS_RECT WHERE NUMFACTURA = 40 AND NUMFACTURAREAL = 1012 AND CODIGO = 7 AND IMPUESTOS = 21")))
+    End Sub
+
+    <Fact>
+    Public Sub J8_ElClienteDeTicketBaiSoloSeDaConUnNifValido()
+        Ejecutar(conexion, "INSERT INTO clientes (codigo, razon, nombre, dni, cp, direccion) VALUES (1, 'Bar Pepe', 'Pepe', '12345678Z', '01001', 'Calle 1')")
+        Ejecutar(conexion, "INSERT INTO clientes (codigo, razon, nombre, dni, cp, direccion) VALUES (2, 'Bar Ana', 'Ana', '12345678A', '01002', 'Calle 2')")
+        Dim apellidos = "", dni = "", cp = "", direccion = ""
+        Assert.Equal("Bar Pepe", FuncionesComunes.ObtenerDatosTicketBaiClienteXCodigo(bd, 1, apellidos, dni, cp, direccion))
+        Assert.Equal("01001", cp)
+        Assert.Equal("", FuncionesComunes.ObtenerDatosTicketBaiClienteXCodigo(bd, 2, apellidos, dni, cp, direccion))
+    End Sub
+
+    <Fact>
+    Public Sub J9_ElNumeroDeRectificativaSigueAlMayorYaGrabado()
+        Assert.Equal(1L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
+        Ejecutar(conexion, "INSERT INTO CABFACTURAS_RECT (NUMERO) VALUES (5)")
+        Assert.Equal(6L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
     End Sub
 
     <Fact>
