@@ -30,6 +30,18 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
+    Public Sub J8_TicketBaiActivadoCargaElCertificadoYVeLosEnviosPendientes()
+        Ejecutar(conexion, "INSERT INTO empresa (TicketBai, CertificadoTicketbai, ClaveTicketbai, razon, cif, FACTURA_ELECTRONICA) VALUES ('S', 'emisor.pfx', '1234', 'Bar Pepe', 'B12345674', 'EN')")
+        Assert.True(FuncionesComunes.TieneActivadoTicketbai(bd))
+        FuncionesComunes.CargarDatosTicketBai(bd)
+        Assert.Equal("emisor.pfx", FuncionesComunes.NombrecertificadoTicketbai)
+        Assert.Equal("B12345674", FuncionesComunes.dniTicketbai)
+        Assert.False(FuncionesComunes.EnviosPendientesTicketBai(bd))
+        FuncionesComunes.GuardarFacturaElectronica(bd, False, 3, 103)
+        Assert.True(FuncionesComunes.EnviosPendientesTicketBai(bd))
+    End Sub
+
+    <Fact>
     Public Sub J9_ElNumeroDeRectificativaSigueAlMayorYaGrabado()
         Assert.Equal(1L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
         Ejecutar(conexion, "INSERT INTO CABFACTURAS_RECT (NUMERO) VALUES (5)")
