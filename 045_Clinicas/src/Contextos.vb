@@ -233,3 +233,24 @@ Public Class frmDiagnosticoPiel
         Throw New NotImplementedException()
     End Sub
 End Class
+
+''' <summary>
+''' Los datos de la clínica que lee la ventana de ciclos (cHC): la conexión con que trabaja y el correo y la cédula
+''' de la clínica, de la configuración (Config).
+''' </summary>
+Public Class DatosClinica
+    Private bd As Utilidades.ConexionBD
+
+    Public Sub AbrirConexion(cnn As Utilidades.ConexionBD)
+        bd = cnn
+    End Sub
+
+    Public Sub CargaDatosClinica(cnn As Utilidades.ConexionBD, ByRef correo As Object, ByRef cedula As Object)
+        Dim r = cnn.ConsultaBD_DataTableReader("SELECT CorreoClinica, CedulaClinica FROM Config")
+        If r.Read Then
+            correo = If(IsDBNull(r(0)), "", r(0))
+            cedula = If(IsDBNull(r(1)), "", r(1))
+        End If
+        r.Close()
+    End Sub
+End Class

@@ -4,7 +4,7 @@ Imports Utilidades
 Partial Public Class frmCiclos
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmCiclos_Load(sender As Object, e As EventArgs)
+    Private Sub frmCiclos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Both connections must exist before PantallaInicial, which loads data through them.
         ConeccionCiclos = New ConexionBD(CurrentConnection)
         ConeccionParto = New ConexionBD(CurrentConnectionHC)

@@ -2,28 +2,44 @@
 ' controles y campos; los métodos que faltan lanzan NotImplementedException (su lógica no está en el repositorio).
 Partial Class frmCiclos
     Friend AliasUsuario As Object
-    Friend Sub CargardatosGinecologia(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Sin diseñador: crea los controles declarados (Diseno) antes de que la carga los rellene.</summary>
+    Friend Sub New()
+        CrearControles(Me)
+        Colores = New Utilidades.Colorear(A.Conexion, A.Disco, A.Carpeta, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & " " & Me.GetType.ToString)
+        Colores.ColorearFormulario(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Los datos ginecológicos salen de la fila del ciclo, que CargaHC lee después: antes se desmarcan las casillas de
+    ''' las que la fila sólo marca una, para que no quede marcada la del ciclo anterior.
+    ''' </summary>
+    Friend Sub CargardatosGinecologia()
+        cboAsperma.Checked = False
+        cboSpermcito.Checked = False
+        cboConcentracion.Checked = False
+        cboFaltaConcentracion.Checked = False
+    End Sub
+
+    ''' <summary>Los estudios del ciclo sólo se pueden tocar con un paciente cargado.</summary>
+    Friend Sub HabilitarEstudiosClinicos(contenedor As Control)
+        contenedor.Enabled = NroRegCliente > -1
     End Sub
     Friend WithEvents CboMesCiclo As ComboBox
     Friend CedulaClinica As Object
     Friend CedulaUsuario As Object
-    Friend CodCiclo As Object
-    Friend Colores As Object
+    Friend WithEvents CodCiclo As TextBox
+    Friend Colores As Utilidades.Colorear
     Friend ConeccionCiclos As Utilidades.ConexionBD
     Friend ConeccionParto As Utilidades.ConexionBD
     Friend CorreoClinica As Object
     Friend CurrentConnection As OleDbConnection = A.Conexion
-    Friend CurrentConnectionHC As Object
+    Friend CurrentConnectionHC As OleDbConnection = A.Conexion
     Friend EsNuevo As Object
     Friend FilaActual As Object
-    Friend Sub HabilitarEstudiosClinicos(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
-    End Sub
     Friend NombreCompletoUsuario As Object
-    Friend NroRegCliente As Object
+    Friend NroRegCliente As Object = A.codcliente
     Friend ObtRutFotosPacientes As Object
-    Friend StaffCBOPLANC As Object
+    Friend WithEvents StaffCBOPLANC As CheckBox
     Friend StaffClinica As Object
     Friend WithEvents btnAdd As Button
     Friend WithEvents btnBorrar As Button
@@ -33,7 +49,7 @@ Partial Class frmCiclos
     Friend WithEvents btnCerrar As Button
     Friend WithEvents btnConfRegional As Button
     Friend WithEvents btnGuardar As Button
-    Friend cHC As Object
+    Friend cHC As New DatosClinica
     Friend WithEvents cboAsperma As CheckBox
     Friend WithEvents cboComoSabremosEtapa As CheckBox
     Friend WithEvents cboConcentracion As CheckBox
@@ -41,7 +57,7 @@ Partial Class frmCiclos
     Friend WithEvents cboSpermcito As CheckBox
     Friend WithEvents cbo_Especimen As CheckBox
     Friend WithEvents cbox_TRANSFPREEMBRIONDIA5 As CheckBox
-    Friend checkFurestablecimiento As Object
+    Friend WithEvents checkFurestablecimiento As CheckBox
     Friend WithEvents chk_CONGELOEMBR As CheckBox
     Friend WithEvents chk_CONGELOMAS3EMBRI As CheckBox
     Friend WithEvents chk_CONGELOMENOS3EMBRI As CheckBox

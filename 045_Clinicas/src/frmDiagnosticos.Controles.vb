@@ -1,20 +1,46 @@
 ' Lo que usa el código de frmDiagnosticos y no está declarado en ninguna parte (ni su diseñador ni sus módulos están):
-' controles y campos; los métodos que faltan lanzan NotImplementedException (su lógica no está en el repositorio).
+' controles y campos; los métodos que faltan, escritos desde sus llamadas.
 Partial Class frmDiagnosticos
-    Friend Sub CargarConfiguracion(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>La configuración de la ficha, del contexto del menú (A); aún no hay controles.</summary>
+    Friend Sub CargarConfiguracion()
+        vbEmpresa = A.Disco
+        vbUsuario = A.Carpeta
+        vbRedimensionar = A.Tamaño
     End Sub
-    Friend Sub CargarDiagnostico(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+
+    ''' <summary>Los diagnósticos del cliente del menú (tabla Diagnosticos), el primero a la vista.</summary>
+    Private Sub frmDiagnosticos_Load(sender As Object, e As EventArgs) Handles Me.Load
+        colorear = cf
+        dtDiagnosticos = New DataTable
+        Call New OleDb.OleDbDataAdapter("SELECT * FROM Diagnosticos WHERE idcliente = " & CLng(A.codcliente) & " ORDER BY Fecha, idDiagnostico", A.Conexion).Fill(dtDiagnosticos)
+        posicion = 0
+        btnAnterior.Visible = False
+        btnSiguiente.Visible = dtDiagnosticos.Rows.Count > 1
+        cargando = True
+        CargarDiagnostico()
+        cargando = False
     End Sub
-    Friend Sub InitializeComponent(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>El diagnóstico de la posición actual en los campos txtCampo1 a txtCampo19 (Campo1 a Campo19).</summary>
+    Friend Sub CargarDiagnostico()
+        If posicion >= dtDiagnosticos.Rows.Count Then Exit Sub
+        Dim fila As DataRow = dtDiagnosticos.Rows(posicion)
+        For n = 1 To 19
+            Controls.Find("txtCampo" & n, True)(0).Text = If(IsDBNull(fila("Campo" & n)), "", fila("Campo" & n).ToString)
+        Next
+        lbl_Fecha.Text = If(IsDBNull(fila("Fecha")), "", fila("Fecha").ToString)
     End Sub
-    Friend Sub ModoModificacion(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Sin diseñador: crea los controles declarados (Diseno).</summary>
+    Friend Sub InitializeComponent()
+        CrearControles(Me)
     End Sub
-    Friend Sub Traducir(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>En modificación se ven Aceptar y Cancelar (frOKCancel).</summary>
+    Friend Sub ModoModificacion()
+        If cargando Then Exit Sub
+        frOKCancel.Visible = enModificacion
+    End Sub
+    ''' <summary>Los textos de la ventana en el idioma del menú.</summary>
+    Friend Sub Traducir(formulario As Form)
+        A.CambiarIdioma(formulario)
     End Sub
     Friend WithEvents btnAyuda As Button
     Friend WithEvents txtCampo1 As TextBox
@@ -40,8 +66,8 @@ Partial Class frmDiagnosticos
     Friend vbAncho As Object
     Friend vbColorBorde As Object
     Friend vbColorLetra As Object
-    Friend vbConfig As Object
+    Friend vbConfig As OleDbConnection = A.Conexion
     Friend vbEmpresa As Object
-    Friend vbRedimensionar As Object
+    Friend vbRedimensionar As Utilidades.Redimensionar
     Friend vbUsuario As Object
 End Class

@@ -15,6 +15,15 @@ Public Class ClinicasPruebas
         menu.Show()
     End Sub
 
+    ''' <summary>Las ventanas de la parte se crean con su constructor Friend, como las crea el menú.</summary>
+    Private Shared Function Crear(Of T As Form)(ParamArray argumentos As Object()) As T
+        Return CType(Activator.CreateInstance(GetType(T), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, argumentos, Nothing), T)
+    End Function
+
+    Private Shared Function Descendientes(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Descendientes(h)))
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each ventana In Application.OpenForms.Cast(Of Form).ToList()
             ventana.Close()
@@ -59,6 +68,88 @@ Public Class ClinicasPruebas
         Using ficha As New frmEmpleados(True)
             ficha.Show()
             Assert.IsAssignableFrom(Of Empleados.frmPrincipal)(ficha)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J2_LosCiclosDelPacienteSeCarganEnOrdenDeFecha()
+        Ejecutar(conexion, "INSERT INTO ClientesHC_ClinicaCiclos (NroRegCliente, cNumCita) VALUES (7, 'C-12')")
+        Ejecutar(conexion, "INSERT INTO ClientesCICLOS_ClinicaCiclos (NroRegCliente, dFechaCiclo, cTratPlanificado, nConsecutCicloHC) VALUES (7, '2026-03-01', 'FIV', 2)")
+        Ejecutar(conexion, "INSERT INTO ClientesCICLOS_ClinicaCiclos (NroRegCliente, dFechaCiclo, cTratPlanificado, nConsecutCicloHC) VALUES (7, '2026-01-01', 'Inseminación', 1)")
+        A.codcliente = 7
+        Using ciclos = Crear(Of frmCiclos)()
+            ciclos.Show()
+            Assert.Equal("C-12", Control(Of TextBox)(ciclos, "txtNumCITA").Text)
+            Assert.Equal("Inseminación", Control(Of TextBox)(ciclos, "txtTRATAMIENTOPLAN").Text)
+            Assert.Equal("1 de 2", Control(Of Label)(ciclos, "lblTOTALLISTACiclo").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J5_ElTratamientoMuestraLosPresupuestosDelPacienteYSusLineas()
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (4, 'Ana', 'Ruiz')")
+        Ejecutar(conexion, "INSERT INTO TratamientosCabecera (titClinica, titCodPaciente, titID, titNombre) VALUES (1, 4, 1, 'Peeling')")
+        Ejecutar(conexion, "INSERT INTO TratamientosLineas (titClinica, titCodPaciente, titNumero, titLinea, titID, titNumHistoria, titFac, titDescuento, titFecha, titFecha2, titNombre, titDescrip, titppto, titPrecio) " &
+                           "VALUES (1, 4, 1, 1, 1, 'H4', 0, 10, '2026-02-01', '2026-08-01', 'Peeling', 'Tres sesiones', 'Sesión', 60)")
+        A.codcliente = 4
+        Using tratamiento = Crear(Of frmTratamiento)("Facial", "Tratamiento facial")
+            tratamiento.Show()
+            Assert.Equal("Ana Ruiz", Control(Of Label)(tratamiento, "cDatosPaciente").Text)
+            Dim lista = Control(Of DataGridView)(tratamiento, "cGrid_Lista_Presupuestos")
+            Assert.Equal(1, lista.Rows.Count - If(lista.AllowUserToAddRows, 1, 0))
+            Pulsar(tratamiento, "A_cGrid_Lista_Presupuestos_CellClick", New DataGridViewCellEventArgs(0, 0))
+            Assert.Equal("Tres sesiones", Control(Of TextBox)(tratamiento, "tTextoMult1").Text)
+            Assert.Equal("Sesión", Control(Of DataGridView)(tratamiento, "cGrid_Lineas_Presupuesto").Rows(0).Cells(0).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9_ElSeguimientoMuestraLasFotosDelPacienteYGrabaUnaNueva()
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (3, 'Eva', 'Gil')")
+        Ejecutar(conexion, "INSERT INTO clientes_fotos (idfoto, idcliente, NombreFoto, Descripcion, fecha) VALUES (1, 3, '', 'Antes', '2026-01-10')")
+        A.codcliente = 3
+        Using seguimiento = Crear(Of frmSeguimientoFotografico)()
+            seguimiento.Show()
+            Assert.Equal("Eva Gil", Control(Of Label)(seguimiento, "lblPaciente").Text)
+            Assert.Single(Descendientes(Control(Of PanelTactil.PanelTactil)(seguimiento, "PanelTactil1")).OfType(Of PanelTactil2017.ObjetoPanel))
+            Pulsar(seguimiento, "btn_new_Click")
+            Control(Of TextBox)(seguimiento, "txt_AntPersPatol").Text = "Después"
+            Control(Of TextBox)(seguimiento, "txt_InputUser").Text = "fotos\3\despues.jpg"
+            Pulsar(seguimiento, "btn_save2_Click")
+            Assert.Equal("Después", Valor(conexion, "SELECT titulo_foto FROM Fotos WHERE id_paciente = 3"))
+            Assert.Equal(1, Control(Of DataGridView)(seguimiento, "DataGridView_FOTOS_PACIENTE_CAB").Rows.Cast(Of DataGridViewRow).Count(Function(f) Not f.IsNewRow))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J3_ElAnalisisCorporalSeGrabaParaElClienteYSeVuelveAVer()
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (5, 'Luis', 'Mora')")
+        A.codcliente = 5
+        Using analisis = Crear(Of frmAnalisisECorporal)()
+            analisis.Show()
+            Assert.Equal("Luis Mora", Control(Of Label)(analisis, "lblNomCliente").Text)
+            Control(Of TextBox)(analisis, "txtPeso").Text = "71,5"
+            Control(Of CheckBox)(analisis, "ck_fruta").Checked = True
+            Pulsar(analisis, "cmdAceptar_Click")
+            Assert.Equal("71,5", Valor(conexion, "SELECT peso FROM analisi WHERE idcliente = 5 AND idanalisi = 1"))
+            Control(Of TextBox)(analisis, "txtPeso").Text = ""
+            Control(Of Button)(analisis, "c48020013e014ddd232a2a984177fcf7c").PerformClick()
+            Assert.Equal("71,5", Control(Of TextBox)(analisis, "txtPeso").Text)
+            Assert.True(Control(Of CheckBox)(analisis, "ck_fruta").Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J6_LosDiagnosticosDelClienteSeRecorren()
+        Ejecutar(conexion, "INSERT INTO Diagnosticos (idcliente, Fecha, Campo1, Campo19) VALUES (6, '2026-01-05', 'Piel seca', 'Revisión')")
+        Ejecutar(conexion, "INSERT INTO Diagnosticos (idcliente, Fecha, Campo1) VALUES (6, '2026-02-05', 'Mejoría')")
+        A.codcliente = 6
+        Using diagnosticos = Crear(Of frmDiagnosticos)()
+            diagnosticos.Show()
+            Assert.Equal("Piel seca", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
+            Assert.Equal("Revisión", Control(Of TextBox)(diagnosticos, "txtCampo19").Text)
+            Control(Of Button)(diagnosticos, "btnSiguiente").PerformClick()
+            Assert.Equal("Mejoría", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
         End Using
     End Sub
 End Class
