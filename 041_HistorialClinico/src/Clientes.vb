@@ -39,7 +39,7 @@ Namespace Global.Clientes
             .RowHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
 
         Public Sub New(conexion As OleDbConnection, disco As String, proc As String, tamaño As Utilidades.Redimensionar, idiomaTrad As String,
-                       codigoGranja As String, esGranja As Boolean, profesional As Long, paciente As Long)
+                       codigoGranja As Object, esGranja As Object, profesional As Long, paciente As Long)
             Text = "Historial"
             StartPosition = FormStartPosition.CenterScreen
             Size = New Size(640, 480)

@@ -102,14 +102,17 @@ Public Module mclsVariables
         Next
     End Sub
 
-    ''' <summary>Su lógica (la configuración de la ficha) no está en el repositorio.</summary>
+    ''' <summary>La configuración de la ficha: el usuario que trabaja es el que ha entrado en el menú.</summary>
     Public Sub CargarConfiguracion(cnn As Utilidades.ConexionBD)
-        Throw New NotImplementedException()
+        Usuario = A.UsuarioLog
     End Sub
 
-    ''' <summary>Su lógica (el nombre y la foto del cliente IdCli) no está en el repositorio.</summary>
+    ''' <summary>El nombre del cliente IdCli (tabla Cliente); la tabla no guarda foto, que queda vacía.</summary>
     Public Sub CargarDatosCliente(cnn As Utilidades.ConexionBD, foto As PictureBox, nombre As Label)
-        Throw New NotImplementedException()
+        Dim r = cnn.ConsultaBD_DataTableReader("SELECT Nombre, ApellidoPaterno FROM Cliente WHERE codigo = ?", IdCli)
+        If r.Read Then nombre.Text = Trim(r("Nombre") & " " & r("ApellidoPaterno"))
+        r.Close()
+        foto.Image = Nothing
     End Sub
 
     Public Property IdCli As Long
@@ -154,14 +157,12 @@ Namespace Global.ConfLib
         Public COLOR_LETRA As Color
         Public COLOR_FORMULARIO As Color
 
-        ''' <summary>Su lógica (los textos del idioma) no está en el repositorio.</summary>
+        ''' <summary>Los idiomas los traduce Utilidades.Idiomas (A.CambiarIdioma) al abrir cada ventana: nada que preparar.</summary>
         Public Sub inicializarIdiomas()
-            Throw New NotImplementedException()
         End Sub
 
-        ''' <summary>Su lógica no está en el repositorio.</summary>
+        ''' <summary>CambiarTamaño ya escala letras y paneles: no queda nada más que cambiar.</summary>
         Public Sub ActualizarTamaño_Inicializar(formulario As Form)
-            Throw New NotImplementedException()
         End Sub
 
         Public ReadOnly Property conexionAccess As OleDbConnection
@@ -216,21 +217,38 @@ Public Class frmEmpleados
     End Sub
 End Class
 
-''' <summary>Los documentos del cliente: la ventana no está en el repositorio ni en otra parte.</summary>
-Public Class frmDocumentos
+''' <summary>
+''' Las ventanas que abren el menú (documentos del cliente) y el análisis facial (diagnóstico de piel) no están en el
+''' repositorio ni en otra parte: cada una dice que su módulo no está, como ModuloAusente de stubs/ModulosAusentes (que
+''' no se puede referenciar aquí: su espacio ConfRegional choca con el alias de la parte).
+''' </summary>
+Public Class VentanaAusente
     Inherits Form
 
-    Public Sub New()
-        Throw New NotImplementedException()
+    Public Sub New(modulo As String)
+        Text = modulo
+        Size = New Size(480, 200)
+        StartPosition = FormStartPosition.CenterScreen
+        Controls.Add(New Label With {.Text = "El módulo " & modulo & " no está en este programa.", .Dock = DockStyle.Top, .Height = 80, .TextAlign = ContentAlignment.MiddleCenter})
+        Dim cerrar As New Button With {.Text = "Cerrar", .Dock = DockStyle.Bottom, .Height = 40, .DialogResult = DialogResult.Cancel}
+        Controls.Add(cerrar)
+        CancelButton = cerrar
     End Sub
 End Class
 
-''' <summary>El diagnóstico de piel que sigue al análisis facial: la ventana no está en el repositorio ni en otra parte.</summary>
-Public Class frmDiagnosticoPiel
-    Inherits Form
+Public Class frmDocumentos
+    Inherits VentanaAusente
 
     Public Sub New()
-        Throw New NotImplementedException()
+        MyBase.New("Documentos")
+    End Sub
+End Class
+
+Public Class frmDiagnosticoPiel
+    Inherits VentanaAusente
+
+    Public Sub New()
+        MyBase.New("Diagnóstico de piel")
     End Sub
 End Class
 

@@ -25,7 +25,14 @@ Friend Module Diseno
                     zona.Controls.Add(New Label With {.Text = p.Name, .AutoSize = True, .Margin = New Padding(8, 6, 0, 0)})
                 End If
                 p.SetValue(form, c)
-                zona.Controls.Add(c)
+                If TypeOf c Is RadioButton Then
+                    ' Sin sus paneles de grupo, cada opción va en el suyo: ninguna desmarca a las demás.
+                    Dim grupo As New FlowLayoutPanel With {.AutoSize = True}
+                    grupo.Controls.Add(c)
+                    zona.Controls.Add(grupo)
+                Else
+                    zona.Controls.Add(c)
+                End If
             ElseIf GetType(DataGridViewColumn).IsAssignableFrom(p.PropertyType) Then
                 Dim col As DataGridViewColumn = Activator.CreateInstance(p.PropertyType)
                 col.Name = p.Name : col.HeaderText = p.Name

@@ -1,20 +1,29 @@
 ' Lo que usa el código de frmAnalisisFacial y no está declarado en ninguna parte (ni su diseñador ni sus módulos están):
-' controles y campos; los métodos que faltan lanzan NotImplementedException (su lógica no está en el repositorio).
+' controles y campos; los métodos que faltan, escritos desde sus llamadas.
 Partial Class frmAnalisisFacial
-    Friend AnalisisFacialAnterior As Object
-    Friend Sub CargarIdioma(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    Friend WithEvents AnalisisFacialAnterior As Label
+    ''' <summary>Sin diseñador: crea los controles declarados (Diseno) y los traduce al idioma del menú.</summary>
+    Friend Sub CargarIdioma()
+        CrearControles(Me)
+        A.CambiarIdioma(Me)
     End Sub
-    Friend Sub ModoLectura(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Lectura de un análisis grabado: sin Aceptar ni Cancelar.</summary>
+    Friend Sub ModoLectura()
+        frOKCancel.Visible = False
     End Sub
-    Friend Sub ModoModificacion(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Con un cliente elegido se ven Aceptar y Cancelar; sin él, se busca uno. Nada mientras se carga una fila.</summary>
+    Friend Sub ModoModificacion()
+        If _blnCambioFila Then Exit Sub
+        If gLngNumId > -1 Then
+            frOKCancel.Visible = True
+        Else
+            btnBuscarCliente_Click(btnBuscarCliente, Nothing)
+        End If
     End Sub
-    Friend Resolucion As Object
+    Friend Resolucion As Utilidades.Redimensionar = A.Tamaño
     Friend _blnAbreNavegador As Object
     Friend _blnCambioFila As Object
-    Friend _intNumFilaActual As Object
+    Friend _intNumFilaActual As Integer
     Friend WithEvents btnAnterior As Button
     Friend WithEvents btnBuscarCliente As Button
     Friend WithEvents btnCerrar As Button
@@ -22,8 +31,9 @@ Partial Class frmAnalisisFacial
     Friend WithEvents btnConfiguracion As Button
     Friend WithEvents btnSiguiente As Button
     Friend WithEvents c0487966b6e65ae555ad08afcd2a2ba78 As CheckBox
-    Friend Sub c06c9445452b68f74874245ee4bc34653(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Vacía las opciones y los textos del análisis para uno nuevo.</summary>
+    Friend Sub c06c9445452b68f74874245ee4bc34653()
+        mclsVariables.LimpiarControles(Me)
     End Sub
     Friend WithEvents c0d488eb254816b320de28075d699f24e As CheckBox
     Friend WithEvents c12df27f1e0b91bc69981c28affa27103 As CheckBox
@@ -87,28 +97,34 @@ Partial Class frmAnalisisFacial
     Friend dapcstDTPLect As Object
     Friend datcstDTT As Object
     Friend datcstDTTLect As Object
-    Friend Sub gCargarTablasHistorial(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>El historial del cliente empieza vacío: lo llena CargarDatos desde su tabla.</summary>
+    Friend Sub gCargarTablasHistorial(bd As Utilidades.ConexionBD, ByRef tabla As Object, ByRef adaptador As Object)
+        tabla = New DataTable
+        adaptador = Nothing
     End Sub
-    Friend Sub gCerrarSubPantalla(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Cierra (oculta) las subpantallas que hay dentro del panel.</summary>
+    Friend Sub gCerrarSubPantalla(panel As Control)
+        For Each c As Control In panel.Controls
+            If TypeOf c Is Panel Then c.Visible = False
+        Next
     End Sub
-    Friend gLngNumId As Object
-    Friend Sub gRealizarConexionHistorial(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    Friend gLngNumId As Object = A.codcliente
+    ''' <summary>Abre la conexión del historial si está cerrada.</summary>
+    Friend Sub gRealizarConexionHistorial(bd As Utilidades.ConexionBD)
+        If gstrPathDBHistorial.State <> ConnectionState.Open Then gstrPathDBHistorial.Open()
     End Sub
-    Friend glstrSeparador As Object
+    Friend glstrSeparador As Object = "·"
     Friend gobjCnfDB As OleDbConnection = A.Conexion
     Friend gstrAppPath As Object
     Friend gstrBloqueaConfRegional As Object
     Friend gstrClave As Object
-    Friend gstrPathDBHistorial As Object
+    Friend gstrPathDBHistorial As OleDbConnection = A.Conexion
     Friend gstrRutaImagen As Object
     Friend gstrUsuario As Object
     Friend WithEvents lblNumAnagramas As Label
     Friend WithEvents lblWeb As Label
-    Friend numPagina As Object
-    Friend parrComentarios As Object
+    Friend WithEvents numPagina As Label
+    Friend WithEvents parrComentarios As Label
     Friend WithEvents pnNavegacion As Panel
     Friend WithEvents pnPrincipal As Panel
     Friend WithEvents txtCiliaNuclear As TextBox

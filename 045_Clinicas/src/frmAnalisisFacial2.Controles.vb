@@ -1,36 +1,48 @@
 ' Lo que usa el código de frmAnalisisFacial2 y no está declarado en ninguna parte (ni su diseñador ni sus módulos están):
-' controles y campos; los métodos que faltan lanzan NotImplementedException (su lógica no está en el repositorio).
+' controles y campos; los métodos que faltan, escritos desde sus llamadas.
 Partial Class frmAnalisisFacial2
-    Friend Sub AbrirConexion(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Abre la conexión de la ficha si está cerrada.</summary>
+    Friend Sub AbrirConexion()
+        If gConOdontoLog.State <> ConnectionState.Open Then gConOdontoLog.Open()
     End Sub
-    Friend Sub All_Controls(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Todos los controles de la ficha, ya coloreados, con el color de letra de su esquema.</summary>
+    Friend Sub All_Controls(padre As Control)
+        For Each c As Control In padre.Controls
+            c.ForeColor = ColorP.Obtenercolorletra
+            All_Controls(c)
+        Next
     End Sub
     Friend WithEvents BuscarUsuarioss As Button
-    Friend Sub CargarProtocoloEnPantalla(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Las tablas de protocolo del cliente, la más reciente a la vista.</summary>
+    Friend Sub CargarProtocoloEnPantalla()
+        zTablaHistoria = Dt_TablaProtocolo
+        zRegistroActual = 0
+        btAntef.Visible = False
+        CargarRadios()
     End Sub
     Friend WithEvents ClientesToolStripButton As Button
     Friend WithEvents ConfiguracionToolStripButton As Button
-    Friend Sub FiltrarUsuario(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Sin usuario con que modificar, se busca el cliente (cmd_Buscar).</summary>
+    Friend Sub FiltrarUsuario(sender As Object, e As EventArgs)
+        cmd_Buscar_Click(cmd_Buscar, Nothing)
     End Sub
-    Friend Sub IconoCabecera(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Sin diseñador: crea los controles declarados (Diseno), con el icono de la cabecera vacío.</summary>
+    Friend Sub IconoCabecera()
+        CrearControles(Me)
     End Sub
     Friend U As Object
-    Friend UsuarioActual As Object
+    Friend UsuarioActual As Object = New With {.ID = A.codcliente}
     Friend WithEvents cmd_Protocolo As Button
     Friend gAltoP As Object
     Friend gAnchoP As Object
-    Friend gAnchoR As Object
+    Friend gAnchoR As Utilidades.Redimensionar = A.Tamaño
     Friend gColorBoton As Object
     Friend gConOdontoLog As OleDbConnection = A.Conexion
-    Friend gImagenPrograma As Object
-    Friend gRutaAplicacion As Object
+    Friend gImagenPrograma As Object = A.Disco
+    Friend gRutaAplicacion As Object = A.Carpeta
     Friend gRutaCarpeta As Object
-    Friend Sub lcProcesarListado(ParamArray argumentos As Object())
-        Throw New NotImplementedException()
+    ''' <summary>Vacía los campos de la ficha para rellenar una tabla nueva.</summary>
+    Friend Sub lcProcesarListado()
+        mclsVariables.LimpiarControles(Me)
     End Sub
 End Class

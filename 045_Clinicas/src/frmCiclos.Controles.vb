@@ -1,5 +1,5 @@
 ' Lo que usa el código de frmCiclos y no está declarado en ninguna parte (ni su diseñador ni sus módulos están):
-' controles y campos; los métodos que faltan lanzan NotImplementedException (su lógica no está en el repositorio).
+' controles y campos; los métodos que faltan, escritos desde sus llamadas.
 Partial Class frmCiclos
     Friend AliasUsuario As Object
     ''' <summary>Sin diseñador: crea los controles declarados (Diseno) antes de que la carga los rellene.</summary>

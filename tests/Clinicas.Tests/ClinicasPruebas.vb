@@ -56,11 +56,13 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_LasPlantillasSeAbrenConElContextoDelMenu()
-        Dim plantillas = CType(Activator.CreateInstance(GetType(frmPlantillasTPV), True), Form)
+    Public Sub J10_LaPlantillaGrabaLasOpcionesMarcadas()
+        Dim plantillas = Crear(Of frmPlantillasTPV)()
         plantillas.Show()
-        Assert.True(plantillas.Visible)
-        Assert.Equal(A.Conexion, conexion)
+        Control(Of CheckBox)(plantillas, "chkCiclos").Checked = True
+        Control(Of Button)(plantillas, "Button1").PerformClick()
+        Assert.Equal(1L, Valor(conexion, "SELECT COUNT(*) FROM PlantillasTPV WHERE Ciclos <> 0 AND Historial = 0"))
+        Assert.False(plantillas.Visible)
     End Sub
 
     <Fact>
@@ -150,6 +152,34 @@ Public Class ClinicasPruebas
             Assert.Equal("Revisión", Control(Of TextBox)(diagnosticos, "txtCampo19").Text)
             Control(Of Button)(diagnosticos, "btnSiguiente").PerformClick()
             Assert.Equal("Mejoría", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J4_ElAnalisisFacialMuestraLaTablaDeProtocoloMasReciente()
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (8, 'Sara', 'Vidal')")
+        Ejecutar(conexion, "INSERT INTO TBL_TABLAPROTOCOLOFACIAL (ID_Cliente, FechaTablaProtocolo, FRostro1, Jnnariz5) VALUES (8, '2026-01-01', 0, 0)")
+        Ejecutar(conexion, "INSERT INTO TBL_TABLAPROTOCOLOFACIAL (ID_Cliente, FechaTablaProtocolo, FRostro1, Jnnariz5) VALUES (8, '2026-03-01', 7, 1)")
+        A.codcliente = 8
+        Using facial = Crear(Of frmAnalisisFacial2)()
+            facial.Show()
+            Assert.Equal("Sara Vidal", Control(Of Label)(facial, "lblCliente").Text)
+            Assert.True(Control(Of RadioButton)(facial, "rbOvoide").Checked)
+            Assert.True(Control(Of CheckBox)(facial, "chNariz").Checked)
+            Assert.Equal("1 de 2", Control(Of Label)(facial, "lblContadorHistorias").Text)
+            Control(Of Button)(facial, "btSgtef").PerformClick()
+            Assert.True(Control(Of RadioButton)(facial, "rbTrian").Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J7_LasObservacionesDelClienteSeAbrenConElContextoDelMenu()
+        Ejecutar(conexion, "INSERT INTO Vet_Atributo (idVet_Atributo, Nombre) VALUES (1, 'Observaciones')")
+        Ejecutar(conexion, "INSERT INTO Vet_AtributoTexto (idVet_Clientes, idVet_Atributo, Fecha_Texto, Texto) VALUES (9, 1, '2026-02-02', 'Piel sensible')")
+        A.codcliente = 9
+        Using historial As New Clientes.frmHistorial(A.Conexion, A.Disco, A.Carpeta, A.Tamaño, A.Idioma, A.Usuario, A.empresa, -1, A.codcliente)
+            historial.Show()
+            Assert.Equal("Piel sensible", historial.Controls.OfType(Of DataGridView).Single().Rows(0).Cells("Texto").Value)
         End Using
     End Sub
 End Class
