@@ -8,7 +8,9 @@ Imports System.Reflection
 ''' </summary>
 Friend Module Diseno
     Friend Sub CrearControles(form As Form)
-        Dim zona As New FlowLayoutPanel With {.Name = "Diseno", .Dock = DockStyle.Fill, .AutoScroll = True}
+        ' Con la etiqueta UserControl, Redimensionar.CambiarTamaño deja la zona y sus controles como están: la zona llena
+        ' la ventana a cualquier tamaño y los coloca de nuevo.
+        Dim zona As New FlowLayoutPanel With {.Name = "Diseno", .Dock = DockStyle.Fill, .AutoScroll = True, .Tag = "UserControl"}
         Dim columnas As New List(Of DataGridViewColumn)
         Dim rejilla As DataGridView = Nothing
         For Each p As PropertyInfo In form.GetType().GetProperties(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)

@@ -85,8 +85,8 @@ Partial Class frmAnalisisECorporal
         cd3f784a4a28a3565cfdd9d282043c293.Text = Pos + 1 & " / " & Tabla.Rows.Count
         cd3f784a4a28a3565cfdd9d282043c293.Visible = True
     End Sub
-    ''' <summary>Buscar cliente: el elegido en la búsqueda ("código·nombre") pasa a ser el de la ficha.</summary>
-    Friend Sub c57583c60e14f939520ad06edd3940582(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click
+    ''' <summary>Buscar (o cambiar) cliente: el elegido en la búsqueda ("código·nombre") pasa a ser el de la ficha.</summary>
+    Friend Sub c57583c60e14f939520ad06edd3940582(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click, c185a6382ca55ce1655560d66504d0404.Click
         Dim elegido As String = New Buscar.Clientes().Buscar(gc_Conexion)
         If Val(elegido) > 0 Then
             IdCliente = CLng(Val(elegido))
@@ -183,6 +183,123 @@ Partial Class frmAnalisisECorporal
     Friend WithEvents txtpasi As TextBox
     Friend WithEvents txttalla As TextBox
     Friend usoColores As Utilidades.Colorear
+
+    ''' <summary>El campo con el foco toma el color de foco del esquema.</summary>
+    Private Sub CampoCifrado_GotFocus(sender As Object, e As EventArgs) Handles c0da945af36933000a367ddabffc63758.GotFocus, c1242ab3f56c10efc08126e09e74ed361.GotFocus,
+            c16bd009866eaffcc438d772222472b0d.GotFocus, c1a25b4d4b45a8a819fe784a273220b58.GotFocus,
+            c1a3e3f1885cc3e06620bd8ceb1efedf0.GotFocus, c1e7aec5a1bf207b430472a2bd63511c3.GotFocus,
+            c211e6d36e62070e567b5ac3874ba0c62.GotFocus, c2205145954361ca49216a6b848df342d.GotFocus,
+            c2e8a121bccef44bacc63236556881e8c.GotFocus, c2f1becd7792a5cd310448bbc67f25fd0.GotFocus,
+            c33441c454fcaccdded0831a0275dade4.GotFocus, c4ec7a4ef41346b40dc736cb2f79d4b33.GotFocus,
+            c5802f6ee9ec951ff6bec452ed456eace.GotFocus, c5c5478a7a535892072bfcba19bcda67b.GotFocus,
+            c676a68ed0ed83d8733c4ce08234f41f6.GotFocus, c6f01cea5e59c12e37cd6d63e291c0567.GotFocus,
+            c75ab370590a478b232b9a2d2df071d43.GotFocus, c7b014877cb62381e003b0525af0cf905.GotFocus,
+            c8370c86c441dbffd21913c57aa0d25b8.GotFocus, c845e406e56e6066b3435915ad2092adf.GotFocus,
+            c9760bbda4a8d705c65df78d3d90a82c8.GotFocus, cac9ef9be5c695dafdab1e941058182e0.GotFocus,
+            cad8e187ae7b934711fdbf1041c347805.GotFocus, cae760bbcbd0e985bc8baeaea14e56192.GotFocus,
+            cafd699d0fb8721bf30dbb64be7d4f7d6.GotFocus, cb9c8ffd5103913fd1e0a8a91b219e5bd.GotFocus,
+            cbc4d5a3b05cf6fb9c6352fbe423a1218.GotFocus, cc175b23622ab114f520d3fb1be246f78.GotFocus,
+            cc1d94d38ce48315ac905066b5fe44dad.GotFocus, cc851e35ba025908c1c48fd9bd313e4b3.GotFocus,
+            cd7ea1978a08d0ff7bc7d3df470ce6f23.GotFocus, ce1678767eb748e2c5c1417d34646b76b.GotFocus,
+            ce41af8a1ffa41dbc1913ad699b0a44a5.GotFocus, ce9247d7c59d49f849df58995387ae29b.GotFocus,
+            cf2dc5d5215015b17c85c1dfc96bee159.GotFocus
+        sender.BackColor = usoColores.ObtenerColor_Foco
+    End Sub
+
+    ''' <summary>Al dejarlo, el campo vuelve al color de los cuadros de texto.</summary>
+    Private Sub CampoCifrado_LostFocus(sender As Object, e As EventArgs) Handles c0da945af36933000a367ddabffc63758.LostFocus, c1242ab3f56c10efc08126e09e74ed361.LostFocus,
+            c16bd009866eaffcc438d772222472b0d.LostFocus, c1a25b4d4b45a8a819fe784a273220b58.LostFocus,
+            c1a3e3f1885cc3e06620bd8ceb1efedf0.LostFocus, c1e7aec5a1bf207b430472a2bd63511c3.LostFocus,
+            c211e6d36e62070e567b5ac3874ba0c62.LostFocus, c2205145954361ca49216a6b848df342d.LostFocus,
+            c2e8a121bccef44bacc63236556881e8c.LostFocus, c2f1becd7792a5cd310448bbc67f25fd0.LostFocus,
+            c33441c454fcaccdded0831a0275dade4.LostFocus, c4ec7a4ef41346b40dc736cb2f79d4b33.LostFocus,
+            c5802f6ee9ec951ff6bec452ed456eace.LostFocus, c5c5478a7a535892072bfcba19bcda67b.LostFocus,
+            c676a68ed0ed83d8733c4ce08234f41f6.LostFocus, c6f01cea5e59c12e37cd6d63e291c0567.LostFocus,
+            c75ab370590a478b232b9a2d2df071d43.LostFocus, c7b014877cb62381e003b0525af0cf905.LostFocus,
+            c8370c86c441dbffd21913c57aa0d25b8.LostFocus, c845e406e56e6066b3435915ad2092adf.LostFocus,
+            c9760bbda4a8d705c65df78d3d90a82c8.LostFocus, cac9ef9be5c695dafdab1e941058182e0.LostFocus,
+            cad8e187ae7b934711fdbf1041c347805.LostFocus, cae760bbcbd0e985bc8baeaea14e56192.LostFocus,
+            cafd699d0fb8721bf30dbb64be7d4f7d6.LostFocus, cb9c8ffd5103913fd1e0a8a91b219e5bd.LostFocus,
+            cbc4d5a3b05cf6fb9c6352fbe423a1218.LostFocus, cc175b23622ab114f520d3fb1be246f78.LostFocus,
+            cc1d94d38ce48315ac905066b5fe44dad.LostFocus, cc851e35ba025908c1c48fd9bd313e4b3.LostFocus,
+            cd7ea1978a08d0ff7bc7d3df470ce6f23.LostFocus, ce1678767eb748e2c5c1417d34646b76b.LostFocus,
+            ce41af8a1ffa41dbc1913ad699b0a44a5.LostFocus, ce9247d7c59d49f849df58995387ae29b.LostFocus,
+            cf2dc5d5215015b17c85c1dfc96bee159.LostFocus
+        sender.BackColor = usoColores.ObtenercolorTextBox
+    End Sub
+
+    ''' <summary>Los campos numéricos sólo admiten números.</summary>
+    Private Sub CampoCifrado_KeyPress(sender As Object, e As KeyPressEventArgs) Handles c0da945af36933000a367ddabffc63758.KeyPress, c16bd009866eaffcc438d772222472b0d.KeyPress,
+            c1a25b4d4b45a8a819fe784a273220b58.KeyPress, c1a3e3f1885cc3e06620bd8ceb1efedf0.KeyPress,
+            c1e7aec5a1bf207b430472a2bd63511c3.KeyPress, c211e6d36e62070e567b5ac3874ba0c62.KeyPress,
+            c2205145954361ca49216a6b848df342d.KeyPress, c2e8a121bccef44bacc63236556881e8c.KeyPress,
+            c2f1becd7792a5cd310448bbc67f25fd0.KeyPress, c33441c454fcaccdded0831a0275dade4.KeyPress,
+            c4ec7a4ef41346b40dc736cb2f79d4b33.KeyPress, c5802f6ee9ec951ff6bec452ed456eace.KeyPress,
+            c676a68ed0ed83d8733c4ce08234f41f6.KeyPress, c75ab370590a478b232b9a2d2df071d43.KeyPress,
+            c7b014877cb62381e003b0525af0cf905.KeyPress, c8370c86c441dbffd21913c57aa0d25b8.KeyPress,
+            c9760bbda4a8d705c65df78d3d90a82c8.KeyPress, cad8e187ae7b934711fdbf1041c347805.KeyPress,
+            cae760bbcbd0e985bc8baeaea14e56192.KeyPress, cafd699d0fb8721bf30dbb64be7d4f7d6.KeyPress,
+            cb9c8ffd5103913fd1e0a8a91b219e5bd.KeyPress, cc175b23622ab114f520d3fb1be246f78.KeyPress,
+            cc1d94d38ce48315ac905066b5fe44dad.KeyPress, cc851e35ba025908c1c48fd9bd313e4b3.KeyPress,
+            ce1678767eb748e2c5c1417d34646b76b.KeyPress, ce41af8a1ffa41dbc1913ad699b0a44a5.KeyPress,
+            ce9247d7c59d49f849df58995387ae29b.KeyPress
+        e.KeyChar = New Utilidades.Comprobaciones().textoSoloNumeros(e.KeyChar)
+    End Sub
+
+    ''' <summary>Cambiar un campo o una opción pasa la ficha a modificación.</summary>
+    Private Sub CampoCifrado_Cambiado(sender As Object, e As EventArgs) Handles c0da945af36933000a367ddabffc63758.TextChanged, c1242ab3f56c10efc08126e09e74ed361.TextChanged,
+            c16bd009866eaffcc438d772222472b0d.TextChanged,
+            c1a25b4d4b45a8a819fe784a273220b58.TextChanged,
+            c1a3e3f1885cc3e06620bd8ceb1efedf0.TextChanged,
+            c1e7aec5a1bf207b430472a2bd63511c3.TextChanged,
+            c211e6d36e62070e567b5ac3874ba0c62.TextChanged,
+            c2205145954361ca49216a6b848df342d.TextChanged,
+            c2e8a121bccef44bacc63236556881e8c.TextChanged,
+            c2f1becd7792a5cd310448bbc67f25fd0.TextChanged,
+            c33441c454fcaccdded0831a0275dade4.TextChanged,
+            c4ec7a4ef41346b40dc736cb2f79d4b33.TextChanged,
+            c5802f6ee9ec951ff6bec452ed456eace.TextChanged,
+            c5c5478a7a535892072bfcba19bcda67b.TextChanged,
+            c676a68ed0ed83d8733c4ce08234f41f6.TextChanged,
+            c6f01cea5e59c12e37cd6d63e291c0567.TextChanged,
+            c75ab370590a478b232b9a2d2df071d43.TextChanged,
+            c7b014877cb62381e003b0525af0cf905.TextChanged,
+            c8370c86c441dbffd21913c57aa0d25b8.TextChanged,
+            c845e406e56e6066b3435915ad2092adf.TextChanged,
+            c9760bbda4a8d705c65df78d3d90a82c8.TextChanged,
+            cac9ef9be5c695dafdab1e941058182e0.TextChanged,
+            cad8e187ae7b934711fdbf1041c347805.TextChanged,
+            cae760bbcbd0e985bc8baeaea14e56192.TextChanged,
+            cafd699d0fb8721bf30dbb64be7d4f7d6.TextChanged,
+            cb9c8ffd5103913fd1e0a8a91b219e5bd.TextChanged,
+            cbc4d5a3b05cf6fb9c6352fbe423a1218.TextChanged,
+            cc175b23622ab114f520d3fb1be246f78.TextChanged,
+            cc1d94d38ce48315ac905066b5fe44dad.TextChanged,
+            cc851e35ba025908c1c48fd9bd313e4b3.TextChanged,
+            cd7ea1978a08d0ff7bc7d3df470ce6f23.TextChanged,
+            ce1678767eb748e2c5c1417d34646b76b.TextChanged,
+            ce41af8a1ffa41dbc1913ad699b0a44a5.TextChanged,
+            ce9247d7c59d49f849df58995387ae29b.TextChanged,
+            cf2dc5d5215015b17c85c1dfc96bee159.TextChanged,
+            c0ed949ad305785c020c3b511658503b5.CheckedChanged,
+            c13927f05f54cc23f4e9ebfa3d1516092.CheckedChanged,
+            c26103ebe4ef037896322fe63a38fa3c4.CheckedChanged,
+            c352b43608d35522f94cbe4d1550d0e27.CheckedChanged,
+            c38a47549de6fff51f622c24e02155848.CheckedChanged,
+            c48362b6b82a663d9a0f4c07253526fc3.CheckedChanged,
+            c5ea2f94e25a955501cf6baffe8edac0c.CheckedChanged,
+            c854763882bfdc9add2d290c34e11999e.CheckedChanged,
+            c8ef5fba1ac404a6b534bc170b806b710.CheckedChanged,
+            c94b6ab3aaa5e1a6c811072ede5af00a5.CheckedChanged,
+            ca29927b3d9a63e79b350406afc4b68f2.CheckedChanged,
+            cab623b37df101715a2130c86a460bb2e.CheckedChanged,
+            cb1dc999e166a5e6177fe723c1ee28499.CheckedChanged,
+            cbf4f35fa238d30555934f97f4824a340.CheckedChanged,
+            cca5973f8f0bc3eef091328ece311e622.CheckedChanged,
+            ccdda1d49573e5f8a956a3aa8a62eb410.CheckedChanged,
+            cd9b089abdd9a1ec5bb65f4d0ce1d0b48.CheckedChanged
+        ModoModificacion()
+    End Sub
 End Class
 
 ''' <summary>La conexión con que frmAnalisisECorporal graba: lleva el número del análisis (exploración) en curso.</summary>

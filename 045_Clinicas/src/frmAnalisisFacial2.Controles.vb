@@ -45,4 +45,10 @@ Partial Class frmAnalisisFacial2
     Friend Sub lcProcesarListado()
         mclsVariables.LimpiarControles(Me)
     End Sub
+
+    ''' <summary>Cambiar un campo o una opción pasa la ficha a modificación.</summary>
+    Private Sub CampoCifrado_Cambiado(sender As Object, e As EventArgs) Handles cb017c58ec110be8f012259c1f287d389.CheckedChanged, cbe0fe9f544667c911d7a14144be91e93.CheckedChanged,
+            cffcadfd6a3300c6a3c1aa506ec0918f0.CheckedChanged
+        ModoModificacion()
+    End Sub
 End Class

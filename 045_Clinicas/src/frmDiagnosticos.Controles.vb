@@ -70,4 +70,29 @@ Partial Class frmDiagnosticos
     Friend vbEmpresa As Object
     Friend vbRedimensionar As Utilidades.Redimensionar
     Friend vbUsuario As Object
+
+    ''' <summary>El campo con el foco toma el color de foco del esquema.</summary>
+    Private Sub CampoCifrado_GotFocus(sender As Object, e As EventArgs) Handles c259e7dcaeecd026a1a7049f658012df3.GotFocus, c31baf68305be793683444973ee04d021.GotFocus,
+            c7d8757a864e90ab82fd7d5b6cf4f0aed.GotFocus, cb3d5c77afd00bd3a2b75bec86f529cd1.GotFocus
+        sender.BackColor = colorear.ObtenerColor_Foco
+    End Sub
+
+    ''' <summary>Al dejarlo, el campo vuelve al color de los cuadros de texto.</summary>
+    Private Sub CampoCifrado_LostFocus(sender As Object, e As EventArgs) Handles c259e7dcaeecd026a1a7049f658012df3.LostFocus, c31baf68305be793683444973ee04d021.LostFocus,
+            c7d8757a864e90ab82fd7d5b6cf4f0aed.LostFocus, cb3d5c77afd00bd3a2b75bec86f529cd1.LostFocus
+        sender.BackColor = colorear.ObtenercolorTextBox
+    End Sub
+
+    ''' <summary>Los campos numéricos sólo admiten números.</summary>
+    Private Sub CampoCifrado_KeyPress(sender As Object, e As KeyPressEventArgs) Handles c259e7dcaeecd026a1a7049f658012df3.KeyPress
+        e.KeyChar = New Utilidades.Comprobaciones().textoSoloNumeros(e.KeyChar)
+    End Sub
+
+    ''' <summary>Cambiar un campo o una opción pasa la ficha a modificación.</summary>
+    Private Sub CampoCifrado_Cambiado(sender As Object, e As EventArgs) Handles c259e7dcaeecd026a1a7049f658012df3.TextChanged, c31baf68305be793683444973ee04d021.TextChanged,
+            c7d8757a864e90ab82fd7d5b6cf4f0aed.TextChanged,
+            cb3d5c77afd00bd3a2b75bec86f529cd1.TextChanged
+        enModificacion = True
+        ModoModificacion()
+    End Sub
 End Class
