@@ -169,6 +169,9 @@ Public Class ClinicasPruebas
             Assert.Equal("1 de 2", Control(Of Label)(facial, "lblContadorHistorias").Text)
             Control(Of Button)(facial, "btSgtef").PerformClick()
             Assert.True(Control(Of RadioButton)(facial, "rbTrian").Checked)
+            Control(Of Button)(facial, "btSgtef").PerformClick()
+            Assert.Equal("Ultima historia", Control(Of Label)(facial, "lblNumeroUsuario").Text)
+            Assert.False(Control(Of RadioButton)(facial, "rbTrian").Checked)
         End Using
     End Sub
 
