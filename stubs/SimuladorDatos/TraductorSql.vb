@@ -132,6 +132,9 @@ Namespace SimuladorDatos
                         i = SaltarBlancos(sql, siguiente + 1) + tipo.Length
                     ElseIf mayus = "DBO" AndAlso i < n AndAlso sql(i) = "."c AndAlso Not trasPunto Then
                         i += 1 ' dbo.tabla -> tabla
+                    ElseIf i < n AndAlso sql(i) = "#"c Then
+                        sb.Append("[" & palabra & "#]") ' nombre de Access con # al final (Envio#)
+                        i += 1
                     ElseIf Not Base(sql, i, palabra, conexion, sb) Then
                         sb.Append(palabra)
                     End If

@@ -50,7 +50,7 @@ Public Class LectorEnvioV08
     ' tomar datos de la cabecera
     Dim datos As String = lineas(1)
     ' As with the header, the fixed length is checked before any column is cut out.
-    If datos.Length <> 109 OrElse
+    If datos.Length <> 120 OrElse
        datos.Substring(88, 17) <> "00000000000000000" Then Throw New InvalidDataException("Error al procesar envio en formato SINLI: la linea de datos no cumple las especificaciones")
 
     ' crear envio
@@ -59,13 +59,13 @@ Public Class LectorEnvioV08
     r.Cliente = datos.Substring(34, 14).Trim
     r.NumeroAlbaran = datos.Substring(48, 14).Trim
     r.FechaDocumento = CrearFecha(datos.Substring(62, 8), "la fecha del documento")
-    r.TipoDocumento = datos.Substring(70, 6).ToUpperInvariant
-    r.TipoEnvio = datos.Substring(76, 8).ToUpperInvariant
-    r.Feria = datos.Substring(84, 4).ToUpperInvariant
+    r.TipoDocumento = datos.Substring(70, 6).Trim.ToUpperInvariant
+    r.TipoEnvio = datos.Substring(76, 8).Trim.ToUpperInvariant
+    r.Feria = datos.Substring(84, 4).Trim.ToUpperInvariant
     ' CrearDec reads an implied two-decimal amount, so this is already in currency units.
     r.Gastos = CrearDec(datos.Substring(92, 15), "los gastos")
-    r.Moneda = datos.Substring(107, 2).ToUpperInvariant
-    r.Buzon = datos.Substring(109, 10).Trim
+    r.Moneda = datos.Substring(107, 3).ToUpperInvariant
+    r.Buzon = datos.Substring(110, 10).Trim
 
 
     r.Lineas = New List(Of LineaEnvioSinli)
