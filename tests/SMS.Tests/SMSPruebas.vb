@@ -48,4 +48,18 @@ Public Class SMSPruebas
             pasarela.Detener()
         End Try
     End Sub
+
+    ''' <summary>J3: el nuevo remitente y su teléfono se graban en Remitente (Lon, la longitud del teléfono).</summary>
+    <Fact>
+    Public Sub J3_CambiarElRemitenteLoGraba()
+        Menu()
+        Dim conexion = CType(GetType(SMS.frmPrincipal).Assembly.GetType("AppGlobals.AppGlobals2").GetField("Connection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), OleDbConnection)
+        BaseDatosPrueba.Ejecutar(conexion, "DELETE FROM Remitente")
+        BaseDatosPrueba.Ejecutar(conexion, "INSERT INTO Remitente (Display, Address) VALUES ('Viejo', '600000000')")
+        Dim cambio = SMS.frmCambioRemitente.Instance(New Point(0, 0), New Size(600, 400))
+        Dialogos.Control(Of TextBox)(cambio, "txtNuevoRemitente").Text = "O'Neil"
+        Dialogos.Control(Of TextBox)(cambio, "txtTelefono").Text = "612345678"
+        Dialogos.Pulsar(cambio, "cmdAceptar_Click")
+        Assert.Equal("O'Neil|9|612345678", BaseDatosPrueba.Valor(conexion, "SELECT Display || '|' || Lon || '|' || Address FROM Remitente"))
+    End Sub
 End Class
