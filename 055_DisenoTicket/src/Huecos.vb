@@ -79,7 +79,6 @@ Partial Public Class frmAvisoImpresora
 End Class
 
 Partial Public Class Imprimir
-    Private _connection As UtilidadesNet.ConexionNet
 
     ''' <summary>El texto alineado a la derecha en un ancho dado; recortado por la izquierda si no cabe.</summary>
     Private Function AlignRight(ByVal texto As String, ByVal ancho As Integer) As String

@@ -1046,7 +1046,7 @@ Partial Public Class Imprimir
             iLineasPie = iLineasPie + 5
             DesplazaX = saporter.PageSettings.PrintableArea.Width / 2
             DesplazaY += 30
-            codigoBarras = ObtenerCodigoBarras(IDVenta)
+            Dim codigoBarras As String = ObtenerCodigoBarras(IDVenta)
             ' The code is wrapped in the same delimiter on both sides before being drawn in the
             ' barcode font at size 35.
             saporter.Graphics.DrawString(DecodeString(35522) & codigoBarras & DecodeString(35522), fuenteCodigo, Brushes.Black, DesplazaX, DesplazaY, formatoCodigo)

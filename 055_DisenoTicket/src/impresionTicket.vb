@@ -105,12 +105,12 @@ Public Class impresionTicket
             ' The name is passed as given, normalized to Unicode composed form, to the ANSI entry
             ' point. The raw job is marked open only when the printer, the document and the page
             ' all start; a repeat call while open keeps the existing job.
-            If OpenPrinter(p_Name.Normalize(), hPrinter, IntPtr.Zero) Then
+            If ColaImpresion.OpenPrinter(p_Name.Normalize(), hPrinter, IntPtr.Zero) Then
 
 
-                If StartDocPrinter(hPrinter, 1, di) Then
+                If ColaImpresion.StartDocPrinter(hPrinter, 1, di) Then
 
-                    If StartPagePrinter(hPrinter) Then
+                    If ColaImpresion.StartPagePrinter(hPrinter) Then
 
                         printing = True
 
@@ -164,9 +164,9 @@ Public Class impresionTicket
 
             ' The spooler expects the page, then the document, to end before the handle closes.
             ' Clearing the flag lets the next StartPrinting open a new job.
-            EndPagePrinter(hPrinter)
-            Dim Finish As Boolean = EndDocPrinter(hPrinter) ' Finish
-            ClosePrinter(hPrinter)
+            ColaImpresion.EndPagePrinter(hPrinter)
+            Dim Finish As Boolean = ColaImpresion.EndDocPrinter(hPrinter) ' Finish
+            ColaImpresion.ClosePrinter(hPrinter)
             printing = False
         End If
 
@@ -208,7 +208,7 @@ Public Class impresionTicket
             dwCount = szString.Length
 
             pBytes = Marshal.StringToCoTaskMemAnsi(szString)
-            bSuccess = WritePrinter(hPrinter, pBytes, dwCount, dwWritten)
+            bSuccess = ColaImpresion.WritePrinter(hPrinter, pBytes, dwCount, dwWritten)
             ' The unmanaged copy is freed as soon as WritePrinter returns and must not be reused.
             Marshal.FreeCoTaskMem(pBytes)
 
