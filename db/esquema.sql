@@ -100,8 +100,8 @@ CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, color
 CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER);
 CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT);
 CREATE TABLE IF NOT EXISTS PuntoDeVenta (Cod_Punto INTEGER, color_fondo_Visor TEXT);
-CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER, cod INTEGER, nombre TEXT);
-CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT);
+CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER, cod INTEGER, nombre TEXT, codigo INTEGER, zona4 TEXT, visor INTEGER, jerarquia1 INTEGER, jerarquia2 INTEGER, jerarquia3 INTEGER, jerarquia4 INTEGER, jerarquia5 INTEGER, jerarquia6 INTEGER, jerarquia7 INTEGER);
+CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT, Codigo TEXT, Impresora TEXT);
 CREATE TABLE IF NOT EXISTS OPCIONES_TERMINALES (cod_zona INTEGER, tiempo_retardo INTEGER, Cod_AmPm INTEGER, mostrar_codigo INTEGER, mostrar_utilWaiter INTEGER, cod_modulo INTEGER, cod_terminal TEXT, pedir_password_envio INTEGER);
 CREATE TABLE IF NOT EXISTS NumeracionOrdenes (NumeracionPorZona INTEGER, Fecha DATETIME);
 CREATE TABLE IF NOT EXISTS PedidosTemp (idProducto INTEGER, Cantidad INTEGER, numpedido INTEGER, idEnvio INTEGER, Observaciones TEXT, pedido TEXT);
@@ -175,3 +175,9 @@ CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
+-- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
+CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
+CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
+CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
+CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
+CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);

@@ -80,4 +80,27 @@ Public Class DisenoTicketPruebas
         End While
         Assert.True(espera.IsDisposed)
     End Sub
+    <Fact>
+    Public Sub J1_ElEscritorDelTicketMandaLineasYGavetaALaImpresora()
+        Dim archivo = IO.Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", archivo)
+        Try
+            Dim ticket As New impresionTicket
+            ticket.InicioImpresion("Tickets")
+            ticket.AlignCenter()
+            ticket.EscribirLinea("Bar Pepe")
+            ticket.EscogerDiseno(2)
+            ticket.DetalleProductos("2", "Café con leche", "1,20", "2,40")
+            ticket.AbrirGaveta()
+            ticket.FinImpresion()
+
+            Dim impreso = IO.File.ReadAllText(archivo, Text.Encoding.GetEncoding(28591))
+            Assert.StartsWith(Chr(27) & "p" & Chr(0), impreso)
+            Assert.Contains("Bar Pepe", impreso)
+            Assert.Matches("2 +Cafe con leche +1,20 +2,40", impreso)
+        Finally
+            Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", Nothing)
+            IO.File.Delete(archivo)
+        End Try
+    End Sub
 End Class
