@@ -89,6 +89,24 @@ Module Inicio
                     orden.ExecuteNonQuery()
                 End Using
                 ventana = CodigoBarras_PG.frmMenuAyuda.Instance(pg, disco, procesador, New CodigoBarras_PG.Redimensionar(pg, disco, procesador), idioma)
+            Case "FacturasVeriFactu"
+                ' 008: la consulta de facturas VeriFactu sobre el PostgreSQL de los ajustes.
+                Dim pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                pg.Open()
+                Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                    orden.ExecuteNonQuery()
+                End Using
+                FenlaZa.Principal.disco_num = disco : FenlaZa.Principal.procesador = procesador
+                FenlaZa.Principal.tam = New CodigoBarras_PG.Redimensionar(pg, disco, procesador)
+                ventana = New FenlaZa.frmConsultaFacturasVF(New CodigoBarras_PG.ConexionBD(pg))
+            Case "AvisoLimite"
+                ' 008: el aviso del límite de documentos.
+                Dim pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                pg.Open()
+                Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                    orden.ExecuteNonQuery()
+                End Using
+                ventana = FenlaZa.frmAvisoLimite.Instance(pg, disco, procesador, New CodigoBarras_PG.Redimensionar(pg, disco, procesador), idioma)
             Case "Stock", "StockInforme"
                 ' 009: su estado compartido (StockApp.Support.AppState) toma lo que el arranque ha preparado.
                 StockApp.Support.AppState.Connection = conexion
@@ -118,7 +136,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas, FacturasVeriFactu, AvisoLimite)")
                 Return
         End Select
         ventana.Show()

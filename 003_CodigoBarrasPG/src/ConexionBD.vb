@@ -336,7 +336,7 @@ Partial Public Class ConexionBD
     ''' <param name="textolibreincidencia">Cadena con información libre que se graba en la incidencia</param>
     ''' <param name="codEmpleado_autor">Codigo autor de las modificación</param>
     ''' <remarks></remarks>
-    Public Sub Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional condicion As String = "", Optional ByVal GeneraIncidencia As Boolean = False, Optional CodIncidencia As String = "", Optional DetalleModificacion As String = "", Optional ByVal textolibreincidencia As String = "", Optional ByVal codEmpleado_autor As Long = -1)
+    Public Function Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional condicion As String = "", Optional ByVal GeneraIncidencia As Boolean = False, Optional CodIncidencia As String = "", Optional DetalleModificacion As String = "", Optional ByVal textolibreincidencia As String = "", Optional ByVal codEmpleado_autor As Long = -1) As Integer
 
 
         Dim Consu As String, Campos_y_Valores() As String, Campos(), Valores() As String
@@ -423,8 +423,8 @@ Partial Public Class ConexionBD
         Dim Retorno As Integer = GrabacionBD(ConsultaSQL)
 
         If Migracion Then MigracionBD(ConsultaSQL, tienda)
-
-    End Sub
+        Return Retorno
+    End Function
 
     ''' <summary>
     ''' Borra en BD

@@ -1,6 +1,6 @@
 Imports Npgsql
 
-Public Class Listado_Ventas_VF_F
+Partial Public Class Listado_Ventas_VF_F
 
     Dim rutaCarpetaSalida As String = ""
     Dim impresoraWord As String = ""

@@ -118,6 +118,7 @@ Partial Public Class frmConsultaFacturasVF
                 id_tabla = grid_Facturas.Rows(e.RowIndex).Cells("tip_idven").Value
             End If
 
+            codigo_factura = CStr(grid_Facturas.Rows(e.RowIndex).Cells("Tipo").Value)
             ' A click on the resend column starts a resend. A click on any other cell copies that
             ' row's QR_web text.
             If e.ColumnIndex = grid_Facturas.Columns("reenvioTB").Index Then

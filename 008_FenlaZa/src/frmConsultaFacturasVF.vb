@@ -42,8 +42,10 @@ Partial Public Class frmConsultaFacturasVF
     ''' </summary>
     Public Sub New(bd As ConexionNet)
 
+        InitializeComponent()
         '------------------------------------
         Principal.con = bd._conexion
+        Principal.bd = bd
         '------------------------------------
 
         lanzarPrincipal()
@@ -55,6 +57,7 @@ Partial Public Class frmConsultaFacturasVF
         ' The settings key is made from the assembly name and this form's full type name.
         cbaColor = New ColorearNet(Principal.con, Principal.disco_num, Principal.procesador, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "." & "" & "." & Me.GetType.ToString)
         cbaColor.ColorearFormulario(Me)
+        oColorDUX = cbaColor
         ' Scales from the form's current size to the primary screen's working area, so any size
         ' set before this call is the starting point.
         Principal.tam.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height, True)

@@ -15,7 +15,17 @@ Namespace Microsoft.Reporting.WinForms
         Public Sub RefreshReport()
             _rejilla.DataSource = If(LocalReport.DataSources.Count > 0, LocalReport.DataSources(0).Value, Nothing)
         End Sub
+
+        ''' <summary>La impresora del informe y el modo de vista (008): la rejilla no cambia con ellos.</summary>
+        Public ReadOnly Property PrinterSettings As New Drawing.Printing.PrinterSettings
+        Public Sub SetDisplayMode(modo As DisplayMode)
+        End Sub
     End Class
+
+    Public Enum DisplayMode
+        Normal
+        PrintLayout
+    End Enum
 
     Public Class LocalReport
         Public Property ReportEmbeddedResource As String

@@ -1,0 +1,76 @@
+Imports Npgsql
+
+' Lo que los ficheros de 008 usan y no traían: los globales del programa que carga la parte (Principal), las constantes
+' con nombre de la facturación VeriFactu, las tablas y columnas de las facturas y la carpeta de ficheros auxiliares.
+
+''' <summary>Los globales que 008 toma del programa que lo carga: la conexión de PostgreSQL y sus ayudantes.</summary>
+Public Module Principal
+    Public con As NpgsqlConnection
+    Public bd As ConexionNet
+    Public tipo_programa As String = ""
+    Public disco_num As String = "", procesador As String = ""
+    Public tam As RedimensionarNet
+End Module
+
+''' <summary>Tipos de factura de VeriFactu, ficheros de respuesta, errores de envío y tipos de programa.</summary>
+Friend Module ConstantesVeriFactu
+    Friend Const gTipoFacturaSimplificada As String = "F2"
+    Friend Const gTipoFacturaRectificativa As String = "R1"
+    Friend Const gTipoFacturaSimplificadaRectificativa As String = "R5"
+    Friend Const gIVA_Extranjero As String = "extranjero"
+    Friend Const gOPERACION_A_EXTRANJERO As String = "Operación a extranjero"
+    Friend Const gTABLA_GENERAL_LOG As String = "log_general"
+    Friend Const sufijo_recepcion_vf_anul As String = "_anul"
+    Friend Const sufijo_recepcion_vf_R As String = "_R"
+    Friend Const sufijo_recepcion_vf_alb As String = "_alb"
+    Friend Const extension_comun As String = ".xml"
+    Friend Const gError_ReceiveTimeout As String = "Se agotó el tiempo de espera de la respuesta"
+    Friend Const gError_ClientNotOpen As String = "No se pudo abrir la conexión con el servicio"
+    Friend Const gError_HTTP_404 As String = "No se encuentra el servicio (HTTP 404)"
+    Friend Const gError_HTTP_500 As String = "Error del servidor (HTTP 500)"
+    Friend Const gError_HTTPS_500 As String = "Error del servidor seguro (HTTPS 500)"
+    Friend Const gError_WS_999 As String = "Error del servicio web (999)"
+    Friend Const gError_WS_1100 As String = "Error del servicio web (1100)"
+    Friend Const gTipoPrograma_Hosteleria As String = "hosteleria"
+    Friend Const gTipoPrograma_hostelero_ESTRELLA As String = "estrella"
+    Friend Const gTipoPrograma_hostelero_PICPOINT As String = "picpoint"
+    Friend Const gTipoPrograma_facturacion As String = "facturacion"
+    Friend Const gTipoPrograma_facturacion_lite As String = "facturacion lite"
+    Friend Const gTipoPrograma_facturacion_lite_3_1 As String = "facturacion lite 3.1"
+
+    ''' <summary>Total, impuesto y cliente de la factura rectificativa temporal (tablas CABFACTURAS_RECT y CABBOLETAS_RECT).</summary>
+    Friend Function ObtenerDatosFacturaRectificativaTemp_F(ByVal bd As ConexionNet, ByVal numero As Long, ByRef impuesto As Double, ByRef total As Double, ByRef cliente As Long, ByVal esBoleta As Boolean) As Double
+        Dim sSql As String = "select IMPUESTOS, ENTREGATOTAL, CLIENTE from " & IIf(esBoleta, "CABBOLETAS_RECT", "CABFACTURAS_RECT") & " WHERE NUMVENTA =" & numero
+        Dim lector As DataTableReader = bd.ConsultaBD_DataTableReader(sSql)
+        If lector.Read Then
+            impuesto = lector("IMPUESTOS")
+            total = lector("ENTREGATOTAL")
+            cliente = lector("CLIENTE")
+        End If
+        lector.Close()
+        Return total
+    End Function
+End Module
+
+''' <summary>Las tablas de facturas que lee el envío VeriFactu.</summary>
+Friend Class tablas
+    Friend Const facturas_ As String = "facturas"
+    Friend Const facturas_anuladas_ As String = "facturas_anuladas"
+End Class
+
+''' <summary>Las columnas de una factura que lee el envío VeriFactu.</summary>
+Friend Class DatosFactura
+    Friend Const Identificador As String = "identificador"
+    Friend Const rect_Serie As String = "rect_serie"
+    Friend Const rect_numero As String = "rect_numero"
+    Friend Const rect_Tipo As String = "rect_tipo"
+End Class
+
+''' <summary>Carpeta de los ficheros auxiliares: junto al programa.</summary>
+Friend Class Propiedades
+    Friend Shared ReadOnly Property Carpeta_Ficheros_Auxiliares As String
+        Get
+            Return Application.StartupPath & IO.Path.DirectorySeparatorChar
+        End Get
+    End Property
+End Class

@@ -1,0 +1,85 @@
+''' <summary>
+''' 008 sobre el PostgreSQL de esta máquina: cada prueba en una base nueva creada desde db/esquema_postgres.sql, con la
+''' conexión de PostgreSQL de 003 que la parte usa (ConexionNet).
+''' </summary>
+Public Class FenlaZaPruebas
+    Implements IDisposable
+
+    Private Const Servidor As String = "Host=localhost;Port=5432;Username=postgres;Password=postgres;Persist Security Info=true;Pooling=false"
+    Private ReadOnly nombre As String = "prueba_" & Guid.NewGuid().ToString("N")
+    Private ReadOnly pg As NpgsqlConnection
+
+    Public Sub New()
+        Ejecutar(Servidor & ";Database=postgres", "CREATE DATABASE " & nombre)
+        pg = New NpgsqlConnection(Servidor & ";Database=" & nombre)
+        pg.Open()
+        Sql(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(FenlaZaPruebas).Assembly.Location), "esquema_postgres.sql")))
+        Principal.tam = New CodigoBarras_PG.Redimensionar(pg, "", "")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ventana.Dispose()
+        Next
+        pg.Close()
+        Ejecutar(Servidor & ";Database=postgres", "DROP DATABASE " & nombre)
+    End Sub
+
+    Private Shared Sub Ejecutar(cadena As String, sql As String)
+        Using c As New NpgsqlConnection(cadena)
+            c.Open()
+            Using orden As New NpgsqlCommand(sql, c)
+                orden.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Sub Sql(texto As String)
+        Using orden As New NpgsqlCommand(texto, pg)
+            orden.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Celdas(rejilla As DataGridView, columna As String) As String()
+        Return rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ConsultaVeriFactuMuestraFacturasOTicketsDelPeriodoConSuEnvioYTotales()
+        Sql("INSERT INTO facturas (numero, tipofac, serie, fecha, tipo_factura, nomcliente, impuesto, total, estado_vf, qr_web) VALUES " &
+            "(1, 1, 'A', CURRENT_DATE, 'F1', 'Ana', 21, 121, 'correcto', 'TBAI-1-'), (2, 1, 'A', CURRENT_DATE, 'F1', 'Luis', 10, 60, 'incorrecto', '')," &
+            "(3, 2, 'T', CURRENT_DATE, 'F2', 'Eva', 2, 12, 'correcto', ''), (4, 1, 'A', CURRENT_DATE - 60, 'F1', 'Pepe', 5, 30, 'correcto', '');" &
+            "INSERT INTO facturas_anuladas (numero, tipofac, serie, fecha, tipo_factura, impuesto, total) VALUES (5, 1, 'A', CURRENT_DATE, 'F1', 1, 6);" &
+            "INSERT INTO z_factura_emitida_xml VALUES ('1', 'ENV-1', 'FAC-1')")
+        Dim consulta As New frmConsultaFacturasVF(New CodigoBarras_PG.ConexionBD(pg))
+        Dim rejilla = Control(Of DataGridView)(consulta, "grid_Facturas")
+
+        Pulsar(consulta, "btnFactura_Click")
+        Assert.Equal({"1", "2", "5"}, Celdas(rejilla, "Numero"))
+        Assert.Equal({"ENV-1", "", ""}, Celdas(rejilla, "clave"))
+        Assert.Equal({"correcto", "incorrecto", "anulada"}, Celdas(rejilla, "TipoEnvio"))
+        Assert.Equal(Color.LightSalmon, rejilla.Rows(1).DefaultCellStyle.BackColor)
+        Assert.Equal(Format(187.0, "0.00"), Control(Of Label)(consulta, "lblTotal").Text)
+        Assert.Equal(Format(32.0, "0.00"), Control(Of Label)(consulta, "lblTotalImpuestos").Text)
+
+        Pulsar(consulta, "btnTicket_Click")
+        Assert.Equal({"3"}, Celdas(rejilla, "Numero"))
+    End Sub
+
+    <Fact>
+    Public Sub AvisoDeLimiteGiraLosColoresDeSusMarcosYSeDetiene()
+        Dim aviso = frmAvisoLimite.Instance(pg, "", "", New CodigoBarras_PG.Redimensionar(pg, "", ""), "CASTELLANO")
+        Dim marcos = {"frPadre", "frhijo", "frNieto", "frbisnieto"}.Select(Function(n) Control(Of Panel)(aviso, n)).ToArray()
+        Pulsar(aviso, "tmrResalto_Tick")
+        Dim primera = marcos.Select(Function(m) m.BackColor).ToArray()
+        Pulsar(aviso, "tmrResalto_Tick")
+        Assert.Equal({primera(1), primera(2), primera(3), primera(0)}, marcos.Select(Function(m) m.BackColor).ToArray())
+        For i As Integer = 1 To 15
+            Pulsar(aviso, "tmrResalto_Tick")
+        Next
+        Dim temporizador = CType(aviso.GetType().GetProperty("tmrResalto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(aviso), Timer)
+        Assert.False(temporizador.Enabled)
+        ' 16 giros: cuatro vueltas completas, cada marco en su color de partida.
+        Assert.Equal({primera(3), primera(0), primera(1), primera(2)}, marcos.Select(Function(m) m.BackColor).ToArray())
+    End Sub
+End Class
