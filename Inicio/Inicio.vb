@@ -99,6 +99,16 @@ Module Inicio
                 FenlaZa.Principal.disco_num = disco : FenlaZa.Principal.procesador = procesador
                 FenlaZa.Principal.tam = New CodigoBarras_PG.Redimensionar(pg, disco, procesador)
                 ventana = New FenlaZa.frmConsultaFacturasVF(New CodigoBarras_PG.ConexionBD(pg))
+            Case "FacturaVeriFactu"
+                ' 008: la factura del número dado (Inicio.exe FacturaVeriFactu N) en el visor de informes.
+                Dim pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
+                pg.Open()
+                Using orden As New Npgsql.NpgsqlCommand(IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "esquema_postgres.sql")), pg)
+                    orden.ExecuteNonQuery()
+                End Using
+                Dim impresion As New FenlaZa.ImprimirFactura_VF_T(pg, pg, New Drawing.Point(100, 100), New Drawing.Size(400, 40), New CodigoBarras_PG.Colorear(pg, disco, procesador, "FenlaZa"), New CodigoBarras_PG.Redimensionar(pg, disco, procesador), idioma)
+                impresion.CrearFactura(If(argumentos.Length > 1, CLng(argumentos(1)), 1))
+                ventana = Application.OpenForms(Application.OpenForms.Count - 1)
             Case "AvisoLimite"
                 ' 008: el aviso del límite de documentos.
                 Dim pg As New Npgsql.NpgsqlConnection(My.Settings.CadenaConexionPostgres)
@@ -136,7 +146,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas, FacturasVeriFactu, AvisoLimite)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite)")
                 Return
         End Select
         ventana.Show()

@@ -18,3 +18,14 @@ CREATE TABLE IF NOT EXISTS facturas_anuladas (numero integer, tipofac integer, s
 CREATE TABLE IF NOT EXISTS z_factura_emitida_xml (cod_factura text, cod_envio_aeat text, cod_factura_aeat text);
 CREATE TABLE IF NOT EXISTS tbempresa (codigo integer, activadoticketbai text);
 CREATE TABLE IF NOT EXISTS loc_preferencias (activado_tbai text, licencia_esfera text, version text);
+-- 008: la impresión de facturas (ImprimirFactura_VF_T): logotipos y leyendas, parámetros de impresión, la empresa,
+-- la factura con su forma de pago y sus líneas, los campos propios y las preferencias.
+CREATE TABLE IF NOT EXISTS copyright (cop_logo text, cop_logo_at text, cop_leyenda_fact_at_1 text, cop_leyenda_fact_1 text, cop_leyenda_fact_2 text, pla_ref_cat boolean DEFAULT false, cms_ens_logodestino text, cop_logoestadofacturacion text, mostrartextofirma text, logocertificado text, copyright text, logomarcaweb text, logo_pie text);
+CREATE TABLE IF NOT EXISTS parametros_generales (opc_impresion text);
+CREATE TABLE IF NOT EXISTS miempresa (logotipo text);
+CREATE TABLE IF NOT EXISTS factura (idfactura integer, fechafactura date, porre numeric, textofactura text, tipopago integer, idformapago integer, textoqr text, codigoqr text);
+CREATE TABLE IF NOT EXISTS formapago (idformapago integer, moneda text, simbolomoneda text, ordenante text, banco text, lugarfecha text, referenciaacreedor text, transferencia text, textodevengo text, textocuota text, textodevengoalternativo text, direccionordenante1 text, direccionordenante2 text, direccionordenante3 text);
+CREATE TABLE IF NOT EXISTS factura_lin (idfactura integer, codigomonedafra text, baseimponiblelin numeric, porre numeric, poriva numeric, importenetolin numeric, importeivalin numeric, idimpuestolin integer, numdecimales integer, codigomoneda text);
+CREATE TABLE IF NOT EXISTS ordenpagolin (idfactura integer, fechavencimiento date, importe numeric, pagado integer);
+CREATE TABLE IF NOT EXISTS campospropiosmiempresa (campo text);
+CREATE TABLE IF NOT EXISTS preferencias (preferencia text, valorpreferencia text);

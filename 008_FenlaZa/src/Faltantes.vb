@@ -10,6 +10,23 @@ Public Module Principal
     Public tipo_programa As String = ""
     Public disco_num As String = "", procesador As String = ""
     Public tam As RedimensionarNet
+
+    ''' <summary>El texto en el idioma del programa (tabla idiomas: español -> valor); sin traducción, el mismo texto.</summary>
+    Public Function traducirTexto(conexion As ConexionNet, texto As String) As String
+        Using orden As New NpgsqlCommand("SELECT valor FROM idiomas WHERE español = @texto", conexion._conexion)
+            orden.Parameters.AddWithValue("texto", texto)
+            Dim valor As Object = orden.ExecuteScalar()
+            Return If(valor Is Nothing OrElse IsDBNull(valor), texto, CStr(valor))
+        End Using
+    End Function
+
+    ''' <summary>El tipo de comprobante fiscal de las facturas (preferencia COMPROBANTE_FISCAL); vacío si no hay.</summary>
+    Public Function ObtenerComprobanteFiscal(conexion As ConexionNet) As String
+        Using orden As New NpgsqlCommand("SELECT valorpreferencia FROM preferencias WHERE preferencia = 'COMPROBANTE_FISCAL'", conexion._conexion)
+            Dim valor As Object = orden.ExecuteScalar()
+            Return If(valor Is Nothing OrElse IsDBNull(valor), "", CStr(valor))
+        End Using
+    End Function
 End Module
 
 ''' <summary>Tipos de factura de VeriFactu, ficheros de respuesta, errores de envío y tipos de programa.</summary>
@@ -73,4 +90,36 @@ Friend Class Propiedades
             Return Application.StartupPath & IO.Path.DirectorySeparatorChar
         End Get
     End Property
+End Class
+
+''' <summary>Las consultas y columnas de los logotipos, leyendas y parámetros de impresión de las facturas.</summary>
+Friend Class C_Select
+    Friend Const t_CARGA_LOGO As String = "SELECT * FROM copyright"
+    Friend Const t_CARGA_COPYRIGHT As String = "SELECT * FROM copyright"
+    Friend Const t_CARGA_LOGO_MARCA_WEB As String = "SELECT * FROM copyright"
+    Friend Const t_CARGA_LOGO_PIE As String = "SELECT logo_pie AS opc_impresion FROM copyright"
+    Friend Const t_CARGA_PARAMETROS_GENERALES As String = "SELECT opc_impresion FROM parametros_generales"
+    Friend Const c_cop_logo As String = "cop_logo"
+    Friend Const c_cop_logo_at As String = "cop_logo_at"
+    Friend Const c_cop_leyenda_fact_at_1 As String = "cop_leyenda_fact_at_1"
+    Friend Const c_cop_leyenda_fact_1 As String = "cop_leyenda_fact_1"
+    Friend Const c_cop_leyenda_fact_2 As String = "cop_leyenda_fact_2"
+    Friend Const c_pla_ref_cat As String = "pla_ref_cat"
+    Friend Const c_cms_ens_logoDestino As String = "cms_ens_logodestino"
+    Friend Const c_cop_logoEstadoFacturacion As String = "cop_logoestadofacturacion"
+    Friend Const c_mostrarTextoFirma As String = "mostrartextofirma"
+    Friend Const c_logoCertificado As String = "logocertificado"
+    Friend Const c_copyright As String = "copyright"
+    Friend Const c_logoMarcaWeb As String = "logomarcaweb"
+    Friend Const c_opcImpresion As String = "opc_impresion"
+End Class
+
+''' <summary>La carpeta de imágenes de los informes (junto al programa) y el valor de sí.</summary>
+Friend Class C_Global
+    Friend Shared ReadOnly d_ImagenesInformes As String = IO.Path.DirectorySeparatorChar & "ImagenesInformes" & IO.Path.DirectorySeparatorChar
+    Friend Const v_Si As String = "SI"
+End Class
+
+Friend Class C_Insert_Update
+    Friend Const t_Inserta_Parametros As String = "INSERT INTO parametros_generales (opc_impresion) VALUES ('NO')"
 End Class

@@ -85,6 +85,7 @@ Partial Public Class ImprimirFactura_VF_T
         tamEspera = _tamEspera
         idiomaTrad = _idiomaTrad
         nombreArchivoPDF = _nomArchivoPDF
+        CompartirConexion()
 
         Dim dtrLogos As DataTableReader = genFunciones.ConsultaBD_DataTableReader(C_Select.t_CARGA_LOGO)
 

@@ -144,8 +144,13 @@ Public Class frmEspera
         Close()
     End Sub
 
+    ''' <summary>Mostrada con ShowDialog se cierra sola al llenarse la barra; con Show la barra vuelve a empezar hasta Cerrar.</summary>
     Private Sub tmrEspera_Tick(sender As Object, e As EventArgs) Handles tmrEspera.Tick
-        progreso.Value = If(progreso.Value = 100, 0, progreso.Value + 1)
+        If progreso.Value = 100 AndAlso Modal Then
+            Cerrar()
+        Else
+            progreso.Value = If(progreso.Value = 100, 0, progreso.Value + 1)
+        End If
     End Sub
 End Class
 
@@ -153,7 +158,7 @@ End Class
 Public Class frmGrafico
     Inherits Form
     Public tabla As IEnumerable
-    Friend WithEvents ReportViewer1 As New Microsoft.Reporting.WinForms.ReportViewer With {.Dock = DockStyle.Fill}
+    Friend WithEvents ReportViewer1 As New Microsoft.Reporting.WinForms.ReportViewer With {.Dock = DockStyle.Fill, .Name = "ReportViewer1"}
 
     Public Sub New()
         Text = "Listado"

@@ -30,6 +30,8 @@ Namespace Microsoft.Reporting.WinForms
     Public Class LocalReport
         Public Property ReportEmbeddedResource As String
         Public ReadOnly Property DataSources As New ReportDataSourceCollection
+        ''' <summary>Imágenes de fichero en el informe (008); la rejilla no las muestra.</summary>
+        Public Property EnableExternalImages As Boolean
         Public Event SubreportProcessing As SubreportProcessingEventHandler
     End Class
 

@@ -82,4 +82,23 @@ Public Class FenlaZaPruebas
         ' 16 giros: cuatro vueltas completas, cada marco en su color de partida.
         Assert.Equal({primera(3), primera(0), primera(1), primera(2)}, marcos.Select(Function(m) m.BackColor).ToArray())
     End Sub
+    <Fact>
+    Public Sub ImprimirFacturaSumaImpuestoPorTipoYMuestraElInformeDeLaFactura()
+        Sql("INSERT INTO factura (idfactura, fechafactura, porre, textofactura, tipopago) VALUES (7, CURRENT_DATE, 0, 'Gracias\npor su compra', 0);" &
+            "INSERT INTO factura_lin (idfactura, codigomonedafra, baseimponiblelin, porre, poriva, importenetolin, importeivalin, idimpuestolin, numdecimales, codigomoneda) VALUES " &
+            "(7, 'EUR', 100, 0, 21, 100, 21, 1, 2, 'EUR'), (7, 'EUR', 50, 0, 21, 50, 10.5, 1, 2, 'EUR'), (7, 'EUR', 10, 0, 10, 10, 1, 2, 2, 'EUR');" &
+            "INSERT INTO ordenpagolin VALUES (7, DATE '2027-01-31', 182.5, 0);" &
+            "INSERT INTO idiomas VALUES ('Total Factura', 'Total de la factura')")
+        Dim impresion As New ImprimirFactura_VF_T(pg, pg, Point.Empty, New Size(300, 40), New CodigoBarras_PG.Colorear(pg, "", "", "prueba"), Principal.tam, "esp")
+        impresion.CrearFactura(7)
+
+        Dim filas = impresion.listaResultado
+        Assert.Equal({121.0, 60.5, 11.0}, filas.Select(Function(f) f.Numerico2).ToArray())
+        Assert.Equal("Impuesto 1: 31,5" & vbNewLine & "Impuesto 2: 1" & vbNewLine, filas(0).Memo3.Replace(".", ","))
+        Assert.Equal("Gracias" & vbNewLine & "por su compra", filas(2).Texto19)
+        Assert.Equal("Total de la factura", filas(0).Texto27)
+        Assert.StartsWith("Observaciones: 31/01/2027: 182", filas(1).Memo5)
+        Dim informe = Application.OpenForms.OfType(Of frmGrafico).Single()
+        Assert.Equal("InformeFactura", Control(Of Microsoft.Reporting.WinForms.ReportViewer)(informe, "ReportViewer1").LocalReport.ReportEmbeddedResource)
+    End Sub
 End Class
