@@ -146,7 +146,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
                 Return
         End Select
         ventana.Show()
