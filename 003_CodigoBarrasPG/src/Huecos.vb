@@ -45,6 +45,12 @@ Public Class Redimensionar
     Sub New(Conexion As NpgsqlConnection, disco As String, proc As String)
         MyBase.New(Nothing, disco, proc)
     End Sub
+
+    ''' <summary>Sin la tabla Pantallas, el tamaño es el área de trabajo de la pantalla (como con ancho y alto nulos en 012).</summary>
+    Shadows Sub ObtenerDimensiones(ByRef ancho As Integer, ByRef alto As Integer)
+        ancho = Screen.PrimaryScreen.WorkingArea.Width
+        alto = Screen.PrimaryScreen.WorkingArea.Height
+    End Sub
 End Class
 
 ''' <summary>

@@ -64,6 +64,12 @@ Public Class FenlaZaPruebas
 
         Pulsar(consulta, "btnTicket_Click")
         Assert.Equal({"3"}, Celdas(rejilla, "Numero"))
+
+        ' Al pulsar la fila de un código TicketBAI sin su control (acaba en "-"), se le añade el CRC-8 y se muestra.
+        Pulsar(consulta, "btnFactura_Click")
+        Pulsar(consulta, "grid_Facturas_CellClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal(Color.Yellow, Control(Of TextBox)(consulta, "TextBox1").BackColor)
+        Assert.Equal("TBAI-1-" & FacturacionElectronicaPV.ComprobacionQR.CRC8.calculate("TBAI-1-"), Control(Of TextBox)(consulta, "TextBox1").Text)
     End Sub
 
     <Fact>
