@@ -74,7 +74,7 @@ Public Class CompruebaAzControlHorario
         Dim PrecioBasico As Double = 0
         Try
             Dim client As ServiceModel.BasicHttpBinding = New ServiceModel.BasicHttpBinding()
-            Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://licencias.example:8058/Service1.svc")
+            Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://" & ServidorLicencias & ":8058/Service1.svc")
             Dim channelFactory As ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1) = New ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1)(client, endpoint)
             Dim servicio As ActualizacionesAzure.IService1 = channelFactory.CreateChannel()
             If servicio.EstaActivo Then
@@ -132,7 +132,7 @@ Public Class CompruebaAzControlHorario
         If activo Then
             Try
                 Dim client As ServiceModel.BasicHttpBinding = New ServiceModel.BasicHttpBinding()
-                Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://licencias.example:8058/Service1.svc")
+                Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://" & ServidorLicencias & ":8058/Service1.svc")
                 Dim channelFactory As ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1) = New ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1)(client, endpoint)
                 Dim servicio As ActualizacionesAzure.IService1 = channelFactory.CreateChannel()
                 If servicio.EstaActivo Then
@@ -174,7 +174,7 @@ Public Class CompruebaAzControlHorario
         If activo Then
             Try
                 Dim client As ServiceModel.BasicHttpBinding = New ServiceModel.BasicHttpBinding()
-                Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://licencias.example:8058/Service1.svc")
+                Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://" & ServidorLicencias & ":8058/Service1.svc")
                 Dim channelFactory As ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1) = New ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1)(client, endpoint)
                 Dim servicio As ActualizacionesAzure.IService1 = channelFactory.CreateChannel()
                 If servicio.EstaActivo Then
@@ -223,7 +223,7 @@ Public Class CompruebaAzControlHorario
 
         Try
             Dim client As ServiceModel.BasicHttpBinding = New ServiceModel.BasicHttpBinding()
-            Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://licencias.example:8058/Service1.svc")
+            Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://" & ServidorLicencias & ":8058/Service1.svc")
             Dim channelFactory As ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1) = New ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1)(client, endpoint)
             Dim servicio As ActualizacionesAzure.IService1 = channelFactory.CreateChannel()
             licencia = servicio.ObtenerLicencia_X_LicenciaTemporal(otrakey, Tip)
@@ -327,7 +327,7 @@ Public Class CompruebaAzControlHorario
         Resultado.Close()
         Try
             Dim client As ServiceModel.BasicHttpBinding = New ServiceModel.BasicHttpBinding()
-            Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://licencias.example:8058/Service1.svc")
+            Dim endpoint As ServiceModel.EndpointAddress = New ServiceModel.EndpointAddress("http://" & ServidorLicencias & ":8058/Service1.svc")
             Dim channelFactory As ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1) = New ServiceModel.ChannelFactory(Of ActualizacionesAzure.IService1)(client, endpoint)
             Dim servicio As ActualizacionesAzure.IService1 = channelFactory.CreateChannel()
             If servicio.EstaActivo Then

@@ -88,7 +88,7 @@ Public Class CompruebaAzVisor
         Dim precio As Double = 0
         Try
             Dim WService As New BasicHttpBinding()
-            Dim endPoint As New EndpointAddress("http://servicio-licencias.example/Service1.svc/basicHttp")
+            Dim endPoint As New EndpointAddress("http://" & ServidorLicencias & "/Service1.svc/basicHttp")
             Dim NewChannel As ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1) = New ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1)(WService, endPoint)
             Dim WsInterface As FenlaZa.ActualizacionesAzure.IService1 = NewChannel.CreateChannel()
             If WsInterface.EstaActivo = True Then
@@ -150,7 +150,7 @@ Public Class CompruebaAzVisor
             Try
 
                 Dim WService As New BasicHttpBinding()
-                Dim endPoint As New EndpointAddress("http://servicio-licencias.example/Service1.svc/basicHttp")
+                Dim endPoint As New EndpointAddress("http://" & ServidorLicencias & "/Service1.svc/basicHttp")
                 Dim NewChannel As ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1) = New ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1)(WService, endPoint)
                 Dim WsInterface As FenlaZa.ActualizacionesAzure.IService1 = NewChannel.CreateChannel()
                 If WsInterface.EstaActivo = True Then
@@ -194,7 +194,7 @@ Public Class CompruebaAzVisor
             Try
 
                 Dim WService As New BasicHttpBinding()
-                Dim endPoint As New EndpointAddress("http://servicio-licencias.example/Service1.svc/basicHttp")
+                Dim endPoint As New EndpointAddress("http://" & ServidorLicencias & "/Service1.svc/basicHttp")
                 Dim NewChannel As ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1) = New ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1)(WService, endPoint)
                 Dim WsInterface As FenlaZa.ActualizacionesAzure.IService1 = NewChannel.CreateChannel()
                 If WsInterface.EstaActivo = True Then
@@ -247,7 +247,7 @@ Public Class CompruebaAzVisor
         Try
 
             Dim WService As New BasicHttpBinding()
-            Dim endPoint As New EndpointAddress("http://servicio-licencias.example/Service1.svc/basicHttp")
+            Dim endPoint As New EndpointAddress("http://" & ServidorLicencias & "/Service1.svc/basicHttp")
             Dim NewChannel As ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1) = New ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1)(WService, endPoint)
             Dim WsInterface As FenlaZa.ActualizacionesAzure.IService1 = NewChannel.CreateChannel()
             cadena = WsInterface.ObtenerLicencia_X_LicenciaTemporal(LicenciaTemporal, codEjecucion)
@@ -357,7 +357,7 @@ Public Class CompruebaAzVisor
         dtr.Close()
         Try
             Dim WService As New BasicHttpBinding()
-            Dim endPoint As New EndpointAddress("http://servicio-licencias.example/Service1.svc/basicHttp")
+            Dim endPoint As New EndpointAddress("http://" & ServidorLicencias & "/Service1.svc/basicHttp")
             Dim NewChannel As ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1) = New ChannelFactory(Of FenlaZa.ActualizacionesAzure.IService1)(WService, endPoint)
             Dim WsInterface As FenlaZa.ActualizacionesAzure.IService1 = NewChannel.CreateChannel()
             If WsInterface.EstaActivo = True Then

@@ -123,3 +123,15 @@ End Class
 Friend Class C_Insert_Update
     Friend Const t_Inserta_Parametros As String = "INSERT INTO parametros_generales (opc_impresion) VALUES ('NO')"
 End Class
+
+Friend Module Licencias
+    ''' <summary>
+    ''' El servidor de licencias de las comprobaciones CompruebaAz*: el de la variable SERVIDOR_LICENCIAS, o esta máquina.
+    ''' Aquí no hay servicio de licencias: la llamada no obtiene respuesta y la licencia no se concede.
+    ''' </summary>
+    Friend ReadOnly Property ServidorLicencias As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("SERVIDOR_LICENCIAS"), "localhost")
+        End Get
+    End Property
+End Module
