@@ -39,7 +39,7 @@ Partial Public Class frmConsultaFacturasVF
         Button4 = New Button With {.Visible = False}
 
         grid_Facturas = New DataGridView With {.Bounds = New Rectangle(10, 110, 950, 400), .AllowUserToAddRows = False, .ReadOnly = True,
-            .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
+            .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
         Numero = Columna("Numero", "Número")
         NumTicket = Columna("NumTicket", "Serie")
         numAbono = Columna("numAbono", "Rectifica a")
@@ -56,26 +56,27 @@ Partial Public Class frmConsultaFacturasVF
         TipoEnvio = Columna("TipoEnvio", "Estado")
         ' La columna de reenvío es la que el clic de la rejilla busca como reenvioTB.
         Reenviar = New DataGridViewImageColumn With {.Name = "reenvioTB", .HeaderText = "Reenviar"}
+        Reenviar.DefaultCellStyle.NullValue = Nothing
         grid_Facturas.Columns.AddRange(New DataGridViewColumn() {Numero, NumTicket, numAbono, Directorio, clave, RefFactura, Mensaje, FechaVenta, Tipo, NomCliente, Descuento, Impuesto, total, TipoEnvio, Reenviar})
         ' Las que lee el clic de la rejilla (identificador de la venta, cerrada y código QR).
         For Each oculta As String In {"idventasfactura", "tip_idven", "cerrado", "QR_web", "fecha"}
             grid_Facturas.Columns.Add(Columna(oculta, oculta, False))
         Next
 
-        Label1 = New Label With {.Text = "Total impuestos:", .AutoSize = True, .Location = New Point(560, 520), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
-        lblTotalImpuestos = New Label With {.Text = "0", .AutoSize = True, .Location = New Point(670, 520), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
-        Label5 = New Label With {.Text = "Total:", .AutoSize = True, .Location = New Point(760, 520), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
-        lblTotal = New Label With {.Text = "0", .AutoSize = True, .Location = New Point(810, 520), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
-        LblRehacer = New Label With {.Text = "", .Bounds = New Rectangle(10, 520, 40, 20), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
-        Label3 = New Label With {.AutoSize = True, .Location = New Point(60, 520), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
+        Label1 = New Label With {.Text = "Total impuestos:", .AutoSize = True, .Location = New Point(560, 520)}
+        lblTotalImpuestos = New Label With {.Text = "0", .AutoSize = True, .Location = New Point(670, 520)}
+        Label5 = New Label With {.Text = "Total:", .AutoSize = True, .Location = New Point(760, 520)}
+        lblTotal = New Label With {.Text = "0", .AutoSize = True, .Location = New Point(810, 520)}
+        LblRehacer = New Label With {.Text = "", .Bounds = New Rectangle(10, 520, 40, 20)}
+        Label3 = New Label With {.AutoSize = True, .Location = New Point(60, 520)}
 
-        Panel1 = New Panel With {.Bounds = New Rectangle(10, 545, 950, 40), .Visible = False, .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
+        Panel1 = New Panel With {.Bounds = New Rectangle(10, 545, 950, 40), .Visible = False}
         Label6 = New Label With {.Text = "Código TicketBAI:", .AutoSize = True, .Location = New Point(5, 12)}
         TextBox1 = New TextBox With {.Bounds = New Rectangle(120, 8, 500, 24)}
         btnComprobar = New Button With {.Text = "Comprobar", .Bounds = New Rectangle(630, 5, 110, 30)}
         Panel1.Controls.AddRange(New Control() {Label6, TextBox1, btnComprobar})
 
-        botones = New Panel With {.Bounds = New Rectangle(10, 590, 950, 50), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
+        botones = New Panel With {.Bounds = New Rectangle(10, 590, 950, 50)}
         cmdEnviarEmail = New Button With {.Text = "Listado de ventas", .Bounds = New Rectangle(0, 5, 180, 40)}
         botones.Controls.Add(cmdEnviarEmail)
 
