@@ -41,7 +41,9 @@ Public Class EnvioCartaPruebas
         Dim conexion = BaseDatosPrueba.NuevaBase()
         Dim menu = MenuContratado(conexion)
         Try
-            Dialogos.Pulsar(menu, "btnActualizar_Click")
+            Using Dialogos.CerrarModales() ' si el servicio no responde, su aviso no detiene la prueba
+                Dialogos.Pulsar(menu, "btnActualizar_Click")
+            End Using
             Assert.Equal("0", menu.lblDisponibles.Text)
             Assert.Equal(0L, Valor(conexion, "SELECT CorreosDisponibles FROM Configuracion"))
         Finally

@@ -77,7 +77,9 @@ Public Class ServicioCorreosPruebas
         Dim conexion = BaseDatosPrueba.NuevaBase()
         Dim principal = Menu(conexion)
         Try
-            Dialogos.Pulsar(principal, "btnActualizar_Click")
+            Using Dialogos.CerrarModales() ' si el servicio no responde, su aviso no detiene la prueba
+                Dialogos.Pulsar(principal, "btnActualizar_Click")
+            End Using
             Assert.Equal("0", principal.lblDisponibles.Text)
             Assert.Equal(0L, Valor(conexion, "SELECT CorreosDisponibles FROM Configuracion"))
         Finally
