@@ -116,6 +116,7 @@ Partial Public Class frmPrincipal
         ' form was opened.
         _cnn = New ConexionNet(_conexion)
         _util = New Utilidades1Net(_cnn, _disco, _procesador, _CR_BD, Application.StartupPath)
+        objUtilidades = _util
         ' The CR panel is only ever shown, never hidden, so it stays hidden unless the
         ' configuration flag is set.
         isCR = estaEnCR()
@@ -354,7 +355,7 @@ Partial Public Class frmPrincipal
             Dim objPanel_familias_items As New PanelTactil2017.ObjetoPanel
             objPanel_familias_items.Valor = tablasubca("Id")
 
-            objPanel_familias_items.TextoLabel = tablasubca("descripcion")
+            objPanel_familias_items.TextoLabel = tablasubca("Nombre físico")
             objPanel_familias_items.AlineacionTextoLabel = System.Drawing.ContentAlignment.TopCenter
             objPanel_familias_items.FuenteLabel = New System.Drawing.Font("Courier New", 8, FontStyle.Bold)
             objPanel_familias_items.FuenteTextoBoton = New System.Drawing.Font("Courier New", 15, FontStyle.Bold)

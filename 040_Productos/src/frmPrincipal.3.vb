@@ -162,7 +162,7 @@ Partial Public Class frmPrincipal
         resp = MsgBox(CodigoDato)
     End Sub
 
-    Private Sub bt_cerrar_Click(sender As Object, e As EventArgs)
+    Private Sub bt_cerrar_Click(sender As Object, e As EventArgs) Handles bt_salir.Click
         conClientes = Nothing
         Me.Close()
 
@@ -179,12 +179,12 @@ Partial Public Class frmPrincipal
         dt.Close()
     End Sub
 
-    Private Sub b_verproductos_Click(sender As Object, e As EventArgs)
+    Private Sub b_verproductos_Click(sender As Object, e As EventArgs) Handles bt_ver_venta.Click
         fr_VerProductos.Visible = True
         cargaringredientes()
     End Sub
 
-    Private Sub b_veringredientes_Click(sender As Object, e As EventArgs)
+    Private Sub b_veringredientes_Click(sender As Object, e As EventArgs) Handles bt_ver_ingredientes.Click
         fr_VerProductos.Visible = True
         cargarproductos()
     End Sub
@@ -194,7 +194,7 @@ Partial Public Class frmPrincipal
         Me.Close()
     End Sub
 
-    Private Sub grid_productosventas_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub grid_productosventas_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_productosventas.CellDoubleClick
         If e.RowIndex > -1 Then
             Dim pos As Long = e.RowIndex
             ' An index past the last row falls back to the first row.
@@ -211,7 +211,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub grid_ingredientes_cell_dobleclick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub grid_ingredientes_cell_dobleclick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_ingredientes.CellDoubleClick
         If e.RowIndex > -1 Then
             Dim pos As Long = e.RowIndex
             If pos < 0 Or pos >= grid_ingredientes.Rows.Count Then pos = 0
@@ -221,7 +221,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bt_cancelar_Click(sender As Object, e As EventArgs)
+    Private Sub bt_cancelar_Click(sender As Object, e As EventArgs) Handles bt_cancelar.Click
         bt_salir.Visible = True
         cmdnuevo.Visible = True
         cmdmodificar.Visible = True
@@ -233,7 +233,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs)
+    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs) Handles cmdnuevo.Click
 
         ' A False result means the licensed product limit has not been reached yet.
         If ControlLimite.ComprobarLimiteItems(AS_LIMITEPRODUCTOS) = False Then
@@ -262,9 +262,14 @@ Partial Public Class frmPrincipal
             rd_ingredientes.ForeColor = Color.Black
             rd_venta.ForeColor = Color.Black
             habilitardatos()
+            ' habilitardatos enables the current stock field, so it has to be disabled again after
+            ' that call. A new product cannot have its current stock typed in.
+            txt_stockactual.Enabled = False
+            ' Setting the mode to AGREGAR turns on the digit-only filters in the key handlers.
+            tipoAltaModificacion = VariablesGlobales.AGREGAR
             txt_nombre.Focus()
         Else
-            Dim avisolimite As New Avisos.frmAvisoLimite(ColorMarco_, color_panel, color_frases, ColorBoton_, color_grid, Productos.AS_LIMITEPRODUCTOS)
+            Dim avisolimite As New Avisos.frmAvisoLimite(_conexion, _disco, _procesador, _red, _idTraduccion, Productos.AS_LIMITEPRODUCTOS)
             Dim resp As DialogResult = avisolimite.ShowDialog()
         End If
 

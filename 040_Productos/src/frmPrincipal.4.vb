@@ -19,7 +19,7 @@ Partial Public Class frmPrincipal
 
     '' color de resaltar campos obligatorios cuando estan vacios.
 
-    Private Sub pic_imagen_Click(sender As Object, e As System.EventArgs)
+    Private Sub pic_imagen_Click(sender As Object, e As System.EventArgs) Handles pic_imagen.Click
 
 
         Dim openFileDialog1 As New System.Windows.Forms.OpenFileDialog
@@ -84,7 +84,7 @@ Partial Public Class frmPrincipal
 
     End Function
 
-    Private Sub Bt_color_Click(sender As Object, e As System.EventArgs)
+    Private Sub Bt_color_Click(sender As Object, e As System.EventArgs) Handles Bt_color.Click
         Dim dlgColor As New System.Windows.Forms.ColorDialog()
         If (dlgColor.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             Dim colorArgb As String = dlgColor.Color.ToArgb

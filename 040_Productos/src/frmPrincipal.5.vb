@@ -70,36 +70,6 @@ Partial Public Class frmPrincipal
         rd_ambos.Checked = True
     End Sub
 
-    Private Sub cmdnuevo_Click(sender As Object, e As EventArgs)
-        habilitardatos()
-        ' habilitardatos enables the current stock field, so it has to be disabled again after
-        ' that call. A new product cannot have its current stock typed in.
-        txt_stockactual.Enabled = False
-        bt_aceptar.Visible = True
-        bt_cancelar.Visible = True
-        cmdnuevo.Visible = False
-        cmdeliminar.Visible = False
-        cmdmodificar.Visible = False
-        cmdBuscar.Visible = False
-        bt_salir.Visible = False
-
-        ' Cancel and accept take the places of delete and exit, which are hidden just above.
-        bt_cancelar.Location = cmdeliminar.Location
-        bt_aceptar.Location = bt_salir.Location
-
-        Check_mostrarcaja.ForeColor = Color.Black
-        rd_cocina.ForeColor = Color.Black
-        rd_ambos.ForeColor = Color.Black
-        rd_barra.ForeColor = Color.Black
-        rd_ingredientes.ForeColor = Color.Black
-        rd_venta.ForeColor = Color.Black
-
-        ' Setting the mode to AGREGAR turns on the digit-only filters in the key handlers.
-        tipoAltaModificacion = VariablesGlobales.AGREGAR
-        colorcajatexto()
-        txt_nombre.Focus()
-    End Sub
-
     Private Sub txt_codigo_barras_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Call colorcajatexto()
@@ -126,7 +96,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cb_unidadesdemedia_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cb_unidadesdemedia_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cb_unidadesdemedia.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim fococodbarra As Boolean = cb_unidadesdemedia.Focus
             Call colorcajatexto()
@@ -134,7 +104,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_coste_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_coste_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_coste.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim fococodbarra As Boolean = txt_coste.Focus
             Call colorcajatexto()
@@ -142,7 +112,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_precioventa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_precioventa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_precioventa.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim fococodbarra As Boolean = txt_precioventa.Focus
             Call colorcajatexto()
@@ -153,7 +123,7 @@ Partial Public Class frmPrincipal
         e.KeyChar = objComprobaciones.textoNumericoDosDecimales(e.KeyChar, sender)
     End Sub
 
-    Private Sub txt_impuesto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_impuesto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_impuesto.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim focusimpuesto As Boolean = txt_impuesto.Focus
             Call colorcajatexto()
@@ -162,7 +132,7 @@ Partial Public Class frmPrincipal
         e.KeyChar = objComprobaciones.textoNumericoDosDecimales(e.KeyChar, sender)
     End Sub
 
-    Private Sub txt_stockminimo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_stockminimo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_stockminimo.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim focostockminimo As Boolean = txt_stockminimo.Focus
             Call colorcajatexto()
@@ -171,7 +141,7 @@ Partial Public Class frmPrincipal
         e.KeyChar = objComprobaciones.textoNumericoDosDecimales(e.KeyChar, sender)
     End Sub
 
-    Private Sub txt_stockactual_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_stockactual_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_stockactual.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             txt_stockactual.Focus()
             Call colorcajatexto()
@@ -202,7 +172,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_descripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_descripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_descripcion.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim focodescripcion As Boolean = txt_descripcion.Focus
             Call colorcajatexto()
@@ -228,7 +198,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_posicionpantalla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_posicionpantalla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_posicionpantalla.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Dim focoposicionpan As Boolean = txt_posicionpantalla.Focus
             Call colorcajatexto()
@@ -254,7 +224,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txt_codigobarras_keypress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txt_codigobarras_keypress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_codigobarras.KeyPress
         If tipoAltaModificacion = VariablesGlobales.NUMEROREFERENCIA Then
             If Char.IsDigit(e.KeyChar) Then
                 e.Handled = True
@@ -275,7 +245,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cmdBuscar_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBuscar_Click(sender As Object, e As EventArgs) Handles cmdBuscar.Click
         cargarfiltroproductos()
     End Sub
 
@@ -418,12 +388,12 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub cmdQuitarImagen_Click(sender As Object, e As EventArgs)
+    Private Sub cmdQuitarImagen_Click(sender As Object, e As EventArgs) Handles cmdQuitarImagen.Click
         fr_VerProductos.Visible = False
     End Sub
 
 
-    Private Sub tecla_click(sender As Object, e As EventArgs)
+    Private Sub tecla_click(sender As Object, e As EventArgs) Handles bt_8.Click, Button24.Click, bt_9.Click, Button25.Click, bt_6.Click, Button26.Click, bt_5.Click, Button27.Click, bt_4.Click, Button28.Click, bt_2.Click, bt_3.Click, bt_7.Click, Button32.Click, bt_0.Click, Button33.Click, bt_ce.Click, Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button16.Click, Button17.Click, Button5.Click, Button2.Click, Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click, Button23.Click, Button29.Click, Button30.Click, Button31.Click, Button12.Click, Button8.Click, Button7.Click, Button6.Click, Button18.Click, Button19.Click, Button20.Click, bt_1.Click
         EscribirTeclado(sender)
     End Sub
 

@@ -45,8 +45,10 @@ Public Class MantenimientoPruebas
         PulsarBoton("cmdFPago_Click_1", "")
         Assert.False(Control(Of Panel)(frm, "frTipoProducto").Visible)
         Assert.False(frm.IsDisposed)
-        ' La ventana de productos (034) se crea; al cargarse se detiene en su SQL oculto.
-        PulsarBoton("cmdProductoGenerico_Click", "cmdProductoGenerico")
+        ' La ficha de productos (040) se carga (lee la configuración del equipo) y al mostrarse se detiene en la
+        ' comprobación de la licencia, de SQL oculto.
+        Ejecutar(conexion, "CREATE TABLE table_configuraciones_DISCOPROC (IdFichaUsuario_asociado INTEGER, registro INTEGER)")
+        Assert.ThrowsAny(Of Exception)(Sub() PulsarBoton("cmdProductoGenerico_Click", "cmdProductoGenerico"))
         Abierta(Of Productos.frmPrincipal)()
     End Sub
 
