@@ -1,5 +1,5 @@
 ' Sustituto: los módulos de ajustes que abre el menú de configuración (058) y que no están en el repositorio, o cuya
-' parte aún no compila (Impresoras 053 y frmPermisosAutocobro de Permisos).
+' parte aún no compila (frmPermisosAutocobro de Permisos).
 ' Cada uno es una ventana sencilla con el nombre del módulo y un botón para cerrarla, con las formas de crearla que
 ' llaman 058 (New e Instance); no hace el trabajo del módulo.
 
@@ -18,20 +18,6 @@ Public Class ModuloAusente
         CancelButton = cerrar
     End Sub
 End Class
-
-Namespace Impresoras
-    Public Class frmPrincipal
-        Inherits ModuloAusente
-        Public Sub New(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String, Optional otro As Boolean = False)
-            MyBase.New("Impresoras")
-        End Sub
-        Public Shared ReadOnly Property Instance(conexion As OleDbConnection, disco As String, proc As String, idiomaTrad As String, otro As Boolean) As frmPrincipal
-            Get
-                Return New frmPrincipal(conexion, disco, proc, idiomaTrad, otro)
-            End Get
-        End Property
-    End Class
-End Namespace
 
 Namespace Horario
     Public Class frmPrincipal
