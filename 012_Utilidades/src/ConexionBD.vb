@@ -246,6 +246,8 @@ Public Class ConexionBD
     End Sub
 
     Public Function Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "", Optional ByVal GeneraIncidencia As Boolean = False, Optional ByVal CodIncidencia As String = "", Optional ByVal DetalleModificacion As String = "", Optional ByVal textolibreincidencia As String = "", Optional ByVal codEmpleado_autor As Long = -1) As Integer
+        ' 060 pasa aquí la sentencia entera (como la forma de dos argumentos): se ejecuta con su condición.
+        If EsSentencia(Campos_Valores) Then Return GrabacionBD(Campos_Valores & If(condicion = "", "", " WHERE " & condicion))
         Dim sql As String
         Dim i As Integer
         Dim sqlCampos As String = ""

@@ -1,28 +1,5 @@
-' Nombres que los formularios de producto usan para piezas que están en otras carpetas con otro nombre,
-' y el diálogo de borrar código de barras, que no está en ninguna.
-
-Namespace ConfRegional
-    ''' <summary>La configuración regional de 043 (ConfiguracionRegional.frmPrincipal) con el nombre y los argumentos que usan estos formularios.</summary>
-    Public Class frm_Principal
-        Inherits Global.ConfiguracionRegional.frmPrincipal
-        Private Shared _instancia As frm_Principal
-
-        Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String)
-            MyBase.New(conexion, disco, proc, idiomaTrad)
-        End Sub
-
-        Public Shared Shadows ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
-            Get
-                If _instancia Is Nothing OrElse _instancia.IsDisposed Then
-                    _instancia = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
-                Else
-                    _instancia.Activate()
-                End If
-                Return _instancia
-            End Get
-        End Property
-    End Class
-End Namespace
+' Nombres que los formularios de producto usan para piezas que están en otras carpetas con otro nombre (la
+' configuración regional está en 043, OtrosNombres.vb), y el diálogo de borrar código de barras, que no está en ninguna.
 
 ''' <summary>Confirma el borrado de un código de barras; se abre sobre el panel de códigos (posición y tamaño del que llama).</summary>
 Public Class frmEliminarCBarras

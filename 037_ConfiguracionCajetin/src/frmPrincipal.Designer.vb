@@ -25,9 +25,9 @@ Partial Public Class frmPrincipal
         Me.tmrIdiomas = New Timer(Me.components)
         ' Los botones y cuadros de código de las marcas (ButtonN, TextBoxN), con el nombre de su campo.
         For n = 1 To 45
-            Dim caja = Me.GetType().GetProperty("TextBox" & n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim caja = GetType(frmPrincipal).GetProperty("TextBox" & n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             If caja IsNot Nothing Then caja.SetValue(Me, New TextBox With {.Name = "TextBox" & n, .MaxLength = 3})
-            Dim boton = Me.GetType().GetProperty("Button" & n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim boton = GetType(frmPrincipal).GetProperty("Button" & n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             If boton IsNot Nothing Then boton.SetValue(Me, New Button With {.Name = "Button" & n, .Text = "Elegir"})
         Next
         Me.SeparacionSuperior = New Panel With {.Name = "SeparacionSuperior", .Dock = DockStyle.Top, .Height = 60}

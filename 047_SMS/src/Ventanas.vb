@@ -1,6 +1,6 @@
 ' Ventanas que la parte SMS abre y que no están en el primer commit: la búsqueda de clientes (Buscar.Clientes), la
-' espera y el gráfico de envíos (frmEspera, frmGrafico; las de 055 toman otros tipos) y el nombre antiguo de la
-' configuración regional (ConfRegional.frm_Principal, que es la ventana de 043).
+' espera y el gráfico de envíos (frmEspera, frmGrafico; las de 055 toman otros tipos). El nombre antiguo de la
+' configuración regional (ConfRegional.frm_Principal) está en 043 (OtrosNombres.vb).
 
 Namespace Global.Buscar
     ''' <summary>
@@ -53,21 +53,6 @@ Namespace Global.Buscar
         Private Sub Cancelar(sender As Object, e As EventArgs) Handles cmdCancelar.Click
             Close()
         End Sub
-    End Class
-End Namespace
-
-Namespace Global.ConfRegional
-    ''' <summary>El nombre antiguo de la configuración regional: es la ventana de 043.</summary>
-    Public Class frm_Principal
-        Inherits ConfiguracionRegional.frmPrincipal
-        Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String)
-            MyBase.New(conexion, disco, proc, idiomaTrad)
-        End Sub
-        Public Shared Shadows ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As frm_Principal
-            Get
-                Return New frm_Principal(conexion, disco, proc, idiomaTrad)
-            End Get
-        End Property
     End Class
 End Namespace
 

@@ -210,6 +210,11 @@ Namespace Global.Resources
 End Namespace
 
 Partial Public Class frm_Principal
+    ''' <summary>Terminada la carga, los cambios de los controles cuentan como edición (ScaleEnabled): aparece Aceptar.</summary>
+    Private Sub frm_Principal_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ScaleEnabled = True
+    End Sub
+
     Private Function ConsultaBD_DataTableReader(ByVal sql As String) As DataTableReader
         Return _database.ConsultaBD_DataTableReader(sql)
     End Function

@@ -40,7 +40,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub HandleReduceResolution(sender As Object, e As EventArgs)
+    Private Sub HandleReduceResolution(sender As Object, e As EventArgs) Handles fr_Zoom1.Click
         _resizer.ReducirResolucion(Me)
     End Sub
 
@@ -48,50 +48,50 @@ Partial Public Class frm_Principal
     ''' Each zoom button and the flag button has a show/hide pair that keeps its hint label visible
     ''' only while the pointer is over it.
     ''' </summary>
-    Private Sub ShowZoom1InfoOnEnter(sender As Object, e As MouseEventArgs)
+    Private Sub ShowZoom1InfoOnEnter(sender As Object, e As MouseEventArgs) Handles fr_Zoom1.MouseMove
         LblInfo_Zoom1.Visible = True
     End Sub
 
-    Private Sub HideZoom1InfoOnLeave(sender As Object, e As EventArgs)
+    Private Sub HideZoom1InfoOnLeave(sender As Object, e As EventArgs) Handles fr_Zoom1.MouseLeave
         LblInfo_Zoom1.Visible = False
     End Sub
 
-    Private Sub ShowZoom2InfoOnEnter(sender As Object, e As MouseEventArgs)
+    Private Sub ShowZoom2InfoOnEnter(sender As Object, e As MouseEventArgs) Handles fr_Zoom2.MouseMove
         LblInfo_Zoom2.Visible = True
     End Sub
 
-    Private Sub HideZoom2InfoOnLeave(sender As Object, e As EventArgs)
+    Private Sub HideZoom2InfoOnLeave(sender As Object, e As EventArgs) Handles fr_Zoom2.MouseLeave
         LblInfo_Zoom2.Visible = False
     End Sub
 
-    Private Sub ShowZoom3InfoOnEnter(sender As Object, e As MouseEventArgs)
+    Private Sub ShowZoom3InfoOnEnter(sender As Object, e As MouseEventArgs) Handles fr_Zoom3.MouseMove
         LblInfo_Zoom3.Visible = True
     End Sub
 
-    Private Sub HideZoom3InfoOnLeave(sender As Object, e As EventArgs)
+    Private Sub HideZoom3InfoOnLeave(sender As Object, e As EventArgs) Handles fr_Zoom3.MouseLeave
         LblInfo_Zoom3.Visible = False
     End Sub
 
-    Private Sub ShowZoom4InfoOnEnter(sender As Object, e As MouseEventArgs)
+    Private Sub ShowZoom4InfoOnEnter(sender As Object, e As MouseEventArgs) Handles fr_Zoom4.MouseMove
         LblInfo_Zoom4.Visible = True
     End Sub
 
-    Private Sub HideZoom4InfoOnLeave(sender As Object, e As EventArgs)
+    Private Sub HideZoom4InfoOnLeave(sender As Object, e As EventArgs) Handles fr_Zoom4.MouseLeave
         LblInfo_Zoom4.Visible = False
     End Sub
 
-    Private Sub HandleNoOpClick(sender As Object, e As EventArgs)
+    Private Sub HandleNoOpClick(sender As Object, e As EventArgs) Handles fr_Zoom3.Click, fr_Zoom4.Click
     End Sub
 
-    Private Sub ShowFlagInfoOnEnter(sender As Object, e As MouseEventArgs)
+    Private Sub ShowFlagInfoOnEnter(sender As Object, e As MouseEventArgs) Handles Bandera.MouseMove
         lblInfo_bandera.Visible = True
     End Sub
 
-    Private Sub HideFlagInfoOnLeave(sender As Object, e As EventArgs)
+    Private Sub HideFlagInfoOnLeave(sender As Object, e As EventArgs) Handles Bandera.MouseLeave
         lblInfo_bandera.Visible = False
     End Sub
 
-    Private Sub ColorizeFormOnLoad(sender As Object, e As EventArgs)
+    Private Sub ColorizeFormOnLoad(sender As Object, e As EventArgs) Handles fr_Zoom2.Click
         _colorizer.AumentarIndicecol()
         ' Panel4 is set to white after ColorearFormulario, so the colorizer cannot overwrite it;
         ' keep this order.
@@ -99,7 +99,7 @@ Partial Public Class frm_Principal
         Panel4.BackColor = Color.White
     End Sub
 
-    Private Sub HandleNoOpLoad(sender As Object, e As EventArgs)
+    Private Sub HandleNoOpLoad(sender As Object, e As EventArgs) Handles Me.FormClosing
     End Sub
 
     Private Sub TranslateFormFromDatabase()

@@ -27,10 +27,9 @@ Partial Public Class frm_Principal
     Dim IsLocked As Boolean = False
 
     Public Sub New(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Redimensionar, ByVal idiomaTrad As String)
-        ' Llamada necesaria para el diseñador.
+        ' El diseño lo crea lanzarPrincipal (una segunda llamada dejaría los controles visibles sin sus manejadores).
         MyBase.New()
 
-        InitializeComponent()
         InitialVariables = New VariablesIniciales()
 
         _oleConnection = conexion
@@ -64,8 +63,7 @@ Partial Public Class frm_Principal
     Public Sub New()
 
 
-        ' Llamada necesaria para el diseñador.
-        InitializeComponent()
+        ' El diseño lo crea lanzarPrincipal.
         InitialVariables = New VariablesIniciales()
         Global.Resources.DatabaseCredentials.LoadCredentials(DatabasePath, _userName)
         CompanyTaxId = DatabasePath + _userName

@@ -81,7 +81,7 @@ Partial Public Class frm_Principal
         _resizer.AbrirAyuda(TipoAyuda, Application.StartupPath & "\Ayuda\" & LCase(Replace(Me.lblTitulo.Text, "- MODIFICADA -", "")) & ".chm")
     End Sub
 
-    Private Sub OpenRegionalConfig(sender As Object, e As EventArgs)
+    Private Sub OpenRegionalConfig(sender As Object, e As EventArgs) Handles Bandera.Click
         ' Opened modeless with this screen's connection and user, so both forms stay usable at
         ' once.
         Dim Confi As New ConfRegional.frm_Principal(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
@@ -139,12 +139,12 @@ Partial Public Class frm_Principal
     ''' <summary>
     ''' The two panels are always toggled as a pair, so only one of them is visible at a time.
     ''' </summary>
-    Private Sub ShowGeneralPanel(sender As Object, e As EventArgs)
+    Private Sub ShowGeneralPanel(sender As Object, e As EventArgs) Handles cmd_Generales.Click
         Me.fr_Otros.Visible = False
         Me.fr_Generales.Visible = True
     End Sub
 
-    Private Sub ShowOthersPanel(sender As Object, e As EventArgs)
+    Private Sub ShowOthersPanel(sender As Object, e As EventArgs) Handles cmd_Otros.Click
         Me.fr_Otros.Visible = True
         Me.fr_Generales.Visible = False
     End Sub
@@ -263,7 +263,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub OnInputChangedSeven(sender As Object, e As EventArgs)
+    Private Sub OnInputChangedSeven(sender As Object, e As EventArgs) Handles txtNumCopias.TextChanged
         If ScaleEnabled = True Then
             If IsInitialized = True Then
                 ModoCambios()
@@ -276,7 +276,7 @@ Partial Public Class frm_Principal
         Confi.Show()
     End Sub
 
-    Private Sub OpenBackupDialog(sender As Object, e As EventArgs)
+    Private Sub OpenBackupDialog(sender As Object, e As EventArgs) Handles cmdCopiaSeguridad.Click
         ' Shown modal; this screen waits until the backup dialog closes.
         Dim OB_Copia As New CopiaSeguridad.frm_copiaSeguridad(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
         Dim resultado As DialogResult = OB_Copia.ShowDialog()

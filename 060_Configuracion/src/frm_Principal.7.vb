@@ -131,7 +131,7 @@ Partial Public Class frm_Principal
         Return Resultado
     End Function
 
-    Private Sub OpenPrinterSetup(sender As Object, e As EventArgs)
+    Private Sub OpenPrinterSetup(sender As Object, e As EventArgs) Handles cmdImpresoras.Click
 
         Dim mTicket As Ticket.frmAltaImpresoras
         mTicket = Ticket.frmAltaImpresoras.Instance(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
@@ -176,18 +176,18 @@ Partial Public Class frm_Principal
         txtHelp.Text = StringTable.DecodeString(34760)
     End Sub
 
-    Private Sub OpenCajetinConfig(sender As Object, e As EventArgs)
+    Private Sub OpenCajetinConfig(sender As Object, e As EventArgs) Handles cmdConfCajetin.Click
 
         Dim mCajetin As Ticket.frm_ConfCajetin = Ticket.frm_ConfCajetin.Instance(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
         mCajetin.Show()
     End Sub
 
-    Private Sub OpenLanguageSelector(sender As Object, e As EventArgs)
+    Private Sub OpenLanguageSelector(sender As Object, e As EventArgs) Handles cmdIdiomas.Click
         Dim mIdiomas As CambioIdiomas.frm_Idiomas = CambioIdiomas.frm_Idiomas.Instance(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
         mIdiomas.Show()
     End Sub
 
-    Private Sub OpenContractConfig(sender As Object, e As EventArgs)
+    Private Sub OpenContractConfig(sender As Object, e As EventArgs) Handles cmdContratro.Click
         ' Both tests must hold for the modal frmModCaducado to appear. ShowDialog blocks until it
         ' closes, and the configuration window is then not opened.
         If StrComp(SelectedLanguageName, StringTable.DecodeString(13071), If(IntLiterals.GetInt(13084) <> 0, CompareMethod.Text, CompareMethod.Binary)) = IntLiterals.GetInt(13088) And If(CurrentIndex = IntLiterals.GetInt(13092), 1, 0) = IntLiterals.GetInt(13096) Then
@@ -204,7 +204,7 @@ Partial Public Class frm_Principal
     ''' This follows the same gate as OpenContractConfig: for the matching edition and index only
     ''' the modal notice opens.
     ''' </summary>
-    Private Sub OpenIncidencias(sender As Object, e As EventArgs)
+    Private Sub OpenIncidencias(sender As Object, e As EventArgs) Handles cmdIncidencias.Click
         If StrComp(SelectedLanguageName, StringTable.DecodeString(13071), If(IntLiterals.GetInt(13100) <> 0, CompareMethod.Text, CompareMethod.Binary)) = IntLiterals.GetInt(13104) And If(CurrentIndex = IntLiterals.GetInt(13108), 1, 0) = IntLiterals.GetInt(13112) Then
             Dim mModCaducado As New Avisos.frmModCaducado(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
             Dim mResEDD As DialogResult = mModCaducado.ShowDialog()
@@ -215,7 +215,7 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub OpenRetiradas(sender As Object, e As EventArgs)
+    Private Sub OpenRetiradas(sender As Object, e As EventArgs) Handles cmdRetiradas.Click
         If StrComp(SelectedLanguageName, StringTable.DecodeString(13071), If(IntLiterals.GetInt(13116) <> 0, CompareMethod.Text, CompareMethod.Binary)) = IntLiterals.GetInt(13120) And If(CurrentIndex = IntLiterals.GetInt(13124), 1, 0) = IntLiterals.GetInt(13128) Then
             Dim mModCaducado As New Avisos.frmModCaducado(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
             Dim mResEDD As DialogResult = mModCaducado.ShowDialog()
@@ -230,7 +230,7 @@ Partial Public Class frm_Principal
     ''' The row returned by ShouldShowFacturas decides between the full invoice window and the
     ''' invoice register window.
     ''' </summary>
-    Private Sub OpenFacturas(sender As Object, e As EventArgs)
+    Private Sub OpenFacturas(sender As Object, e As EventArgs) Handles cmdFacturas.Click
         If ShouldShowFacturas() Then
             Dim mFacturas As Facturas.frm_Facturas
             mFacturas = Facturas.frm_Facturas.Instance(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
@@ -254,7 +254,7 @@ Partial Public Class frm_Principal
         End If
     End Function
 
-    Private Sub OpenPrecios(sender As Object, e As EventArgs)
+    Private Sub OpenPrecios(sender As Object, e As EventArgs) Handles cmdPrecios.Click
         ' This uses the same edition and index gate as the other Open handlers, with its own set
         ' of literal indexes.
         If StrComp(SelectedLanguageName, StringTable.DecodeString(13071), If(IntLiterals.GetInt(13136) <> 0, CompareMethod.Text, CompareMethod.Binary)) = IntLiterals.GetInt(13140) And If(CurrentIndex = IntLiterals.GetInt(13144), 1, 0) = IntLiterals.GetInt(13148) Then
@@ -266,7 +266,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub OpenCambioPassword(sender As Object, e As EventArgs)
+    Private Sub OpenCambioPassword(sender As Object, e As EventArgs) Handles cmdPWDireccion.Click
         If StrComp(SelectedLanguageName, StringTable.DecodeString(13071), If(IntLiterals.GetInt(13152) <> 0, CompareMethod.Text, CompareMethod.Binary)) = IntLiterals.GetInt(13156) And If(CurrentIndex = IntLiterals.GetInt(13160), 1, 0) = IntLiterals.GetInt(13164) Then
             Dim mModCaducado As New Avisos.frmModCaducado(_oleConnection, DatabasePath, _userName, _resizer, CompanyName)
             Dim mResEDD As DialogResult = mModCaducado.ShowDialog()

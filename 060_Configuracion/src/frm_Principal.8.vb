@@ -15,7 +15,7 @@ Partial Public Class frm_Principal
 
 #End Region
 
-    Private Sub OnOptionOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOptionOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lb_color1.Click
         PageWidth = Resources.IntLiterals.GetInt(14888)
         ' The options differ only by the number placed between two fixed pieces of text. CStr
         ' writes an Integer with no separators, so 1200 becomes 1200, not 1,200.

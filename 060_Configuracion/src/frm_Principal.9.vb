@@ -97,7 +97,7 @@ Partial Public Class frm_Principal
                     ' when TicketBai is switched on.
                     Me.IsInitialized = False
                     Me.chkVeriFactu.Checked = False
-                    Me.IsInitialized = False
+                    Me.IsInitialized = True
 
                     Dim ubic As New Point(500, 100)
                     Dim dim_vent As New Size(546, 248)
@@ -110,7 +110,7 @@ Partial Public Class frm_Principal
                     If frm.ActivarTicketbai = True Then
                         Me.IsInitialized = False
                         Me.chkTicketBai.Checked = True
-                        Me.IsInitialized = False
+                        Me.IsInitialized = True
                     End If
 
                 Else
@@ -155,7 +155,7 @@ Partial Public Class frm_Principal
                     If frm.ShowDialog = DialogResult.OK Then
                         Me.IsInitialized = False
                         Me.chkFacturasRect.Checked = True
-                        Me.IsInitialized = False
+                        Me.IsInitialized = True
                     End If
                 End If
 
@@ -164,7 +164,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub ShowTicketBaiHelp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowTicketBaiHelp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkTicketBai.MouseMove
         Me.txtHelp.Text = "ACTIVAR COMPATIBILIDAD TICKETBAI"
     End Sub
 
@@ -282,7 +282,7 @@ Partial Public Class frm_Principal
                     ' so OnTicketBaiCheckedChanged returns early and its activation dialog is not
                     ' shown.
                     Me.chkTicketBai.Checked = True
-                    Me.IsInitialized = False
+                    Me.IsInitialized = True
                 Else
                     Dim ubic As New Point(500, 100)
                     Dim dim_vent As New Size(546, 248)

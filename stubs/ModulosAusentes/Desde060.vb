@@ -1,4 +1,5 @@
-' Sustituto: los módulos que abre la configuración general (060) y que no están en el repositorio. Cada uno es la
+' Sustituto: los módulos que abre la configuración general (060) y que no están en el repositorio (la configuración
+' regional, la copia de seguridad y el cajetín son las ventanas de 043, 063 y 037). Cada uno es la
 ' ventana de ModuloAusente con las formas de crearla que llama 060 (New e Instance); no hace el trabajo del módulo.
 Imports Utilidades
 
@@ -10,16 +11,6 @@ Namespace Ticket
         End Sub
         Public Shared Function Instance(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String) As frmAltaImpresoras
             Return New frmAltaImpresoras()
-        End Function
-    End Class
-
-    Public Class frm_ConfCajetin
-        Inherits ModuloAusente
-        Public Sub New()
-            MyBase.New("Cajetín")
-        End Sub
-        Public Shared Function Instance(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String) As frm_ConfCajetin
-            Return New frm_ConfCajetin()
         End Function
     End Class
 End Namespace
@@ -79,27 +70,6 @@ Namespace Precios
         Public Shared Function Instance(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String) As frm_Precios
             Return New frm_Precios()
         End Function
-    End Class
-End Namespace
-
-Namespace ConfRegional
-    Public Class frm_Principal
-        Inherits ModuloAusente
-        Public Sub New(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String)
-            MyBase.New("Configuración regional")
-        End Sub
-        Public Shared Function Instance(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String) As frm_Principal
-            Return New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
-        End Function
-    End Class
-End Namespace
-
-Namespace CopiaSeguridad
-    Public Class frm_copiaSeguridad
-        Inherits ModuloAusente
-        Public Sub New(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String)
-            MyBase.New("Copia de seguridad")
-        End Sub
     End Class
 End Namespace
 

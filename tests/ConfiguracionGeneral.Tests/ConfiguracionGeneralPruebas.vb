@@ -1,7 +1,9 @@
 Imports Configuracion
 
 ''' <summary>
-''' Los trabajos de la configuración general (060) sobre la base de prueba: frm_Principal como lo abre el arranque.
+''' Los trabajos de la configuración general (060) sobre la base de prueba: frm_Principal como lo abre el arranque. Su
+''' carga se detiene en la comprobación de licencia (SQL oculto); las demás pruebas empiezan detrás de ella, con la
+''' conexión que la carga pone antes de la comprobación.
 ''' </summary>
 Public Class ConfiguracionGeneralPruebas
     Implements IDisposable
@@ -13,6 +15,33 @@ Public Class ConfiguracionGeneralPruebas
         conexion.Close()
     End Sub
 
+    ''' <summary>La ventana tras la comprobación de licencia; con mostrada, también tras mostrarse (Shown).</summary>
+    Private Function Cargada(Optional mostrada As Boolean = False) As frm_Principal
+        Ejecutar(conexion, FilasIniciales())
+        Dim ventana As New frm_Principal(conexion, "C", "P", New Utilidades.Redimensionar(conexion, "C", "P"), "Español")
+        GetType(frm_Principal).GetField("_database", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(ventana, New Utilidades.ConexionBD(conexion))
+        If mostrada Then Disparar(ventana, "OnShown")
+        Return ventana
+    End Function
+
+    ''' <summary>Lanza el evento del control como lo haría el usuario (Click, Shown...).</summary>
+    Private Shared Sub Disparar(control As Control, metodo As String)
+        control.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Mientras corre, cierra cada ventana modal que aparece y apunta su tipo.</summary>
+    Private Shared Function VerModales(vistas As List(Of String)) As Timer
+        Dim temporizador As New Timer With {.Interval = 300}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each ventana In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal).ToList()
+                    vistas.Add(ventana.GetType().Name) : ventana.Close()
+                Next
+            End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
     <Fact>
     Public Sub J1_AlAbrirLaLicenciaNoPasaYLaVentanaSeCierraSinCargarDatos()
         Dim ventana As New frm_Principal(conexion, "C", "P", New Utilidades.Redimensionar(conexion, "C", "P"), "Español")
@@ -20,5 +49,88 @@ Public Class ConfiguracionGeneralPruebas
         ' responde, la carga se detiene y Mono cierra la ventana.
         ventana.Show()
         Assert.True(ventana.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub J2_CargaLosDatosDeLaEmpresaYLasClavesHastaElUltimoNumeroDeFacturaOculto()
+        Dim ventana = Cargada()
+        Ejecutar(conexion, "UPDATE ConfiguracionEmpresa SET DiNom = 'Bar Sol', DiCif = 'B123', CaNume = 3, CaFNor = 1")
+        Ejecutar(conexion, "INSERT INTO ConfiguracionClaves (Clave, ValBool, ValEnt) VALUES ('C', 1, 2)")
+        ' La consulta del último número de factura es una cadena oculta: la carga se detiene ahí.
+        Assert.Throws(Of NullReferenceException)(Sub() ventana.MostrarConfiguracion())
+        Assert.Equal("Bar Sol", Control(Of TextBox)(ventana, "txtnombre").Text)
+        Assert.Equal("B123", Control(Of TextBox)(ventana, "txtCIF").Text)
+        Assert.Equal("3", Control(Of TextBox)(ventana, "txtNumCopias").Text)
+        Assert.True(Control(Of RadioButton)(ventana, "optFacturas").Checked)
+        Assert.True(Control(Of CheckBox)(ventana, "chkAnimaciones").Checked)
+    End Sub
+
+    <Fact>
+    Public Sub J3_AceptarGrabaLosDatosDeLaEmpresa()
+        Dim ventana = Cargada()
+        Control(Of TextBox)(ventana, "txtnombre").Text = "Tienda Luz"
+        Control(Of TextBox)(ventana, "txtNumCopias").Text = "2"
+        Control(Of RadioButton)(ventana, "optAlbaran").Checked = True
+        ' Tras grabar vuelve a cargar, que se detiene en el último número de factura (oculto).
+        Assert.ThrowsAny(Of Exception)(Sub() Disparar(Control(Of Button)(ventana, "cmdAceptar"), "OnClick"))
+        Assert.Equal("Tienda Luz", Valor(conexion, "SELECT DiNom FROM ConfiguracionEmpresa"))
+        Assert.Equal(2L, Valor(conexion, "SELECT CaNume FROM ConfiguracionEmpresa"))
+        Assert.Equal(1L, Valor(conexion, "SELECT CaFAlb FROM ConfiguracionEmpresa"))
+    End Sub
+
+    <Fact>
+    Public Sub J5_ActivarTicketBaiQuitaVeriFactuYPideLaActivacion_J14_QuitarloAvisa()
+        Dim ventana = Cargada(mostrada:=True)
+        Dim vistas As New List(Of String)
+        Using VerModales(vistas)
+            Control(Of CheckBox)(ventana, "chkVeriFactu").Checked = True
+            Control(Of CheckBox)(ventana, "chkTicketBai").Checked = False
+            Control(Of CheckBox)(ventana, "chkTicketBai").Checked = True
+        End Using
+        Assert.False(Control(Of CheckBox)(ventana, "chkVeriFactu").Checked)
+        Assert.Equal({"frmAvisoQuitarTB", "frmActivarTB"}, vistas.Distinct())
+    End Sub
+
+    <Fact>
+    Public Sub J6_ElCierreCiegoSeCargaDeLaTienda()
+        Ejecutar(conexion, "INSERT INTO tiendas (idtienda, ConteoCajas) VALUES (1, 'S')")
+        Dim ventana = Cargada()
+        ventana.CargarCheckConteoCierreCiego()
+        Assert.True(Control(Of CheckBox)(ventana, "chkCierreCiego").Checked)
+    End Sub
+
+    <Fact>
+    Public Sub J7_ElNuevoEan13QuitaElEan13YSeGraba()
+        Dim ventana = Cargada()
+        Control(Of CheckBox)(ventana, "check_ean13").Checked = True
+        Control(Of CheckBox)(ventana, "chk_ean13_nuevo").Checked = True
+        Assert.False(Control(Of CheckBox)(ventana, "check_ean13").Checked)
+        Assert.Equal("S", Valor(conexion, "SELECT MODO_EAN13_NUEVO FROM Configuracion"))
+    End Sub
+
+    <Fact>
+    Public Sub J8_LosBotonesAbrenCajetinRegionalYCopiaDeSeguridad()
+        Dim ventana = Cargada()
+        Dim vistas As New List(Of String)
+        Disparar(Control(Of Button)(ventana, "cmdConfCajetin"), "OnClick")
+        Disparar(Control(Of Button)(ventana, "cmdConfRegional"), "OnClick")
+        Using VerModales(vistas)
+            Disparar(Control(Of Button)(ventana, "cmdCopiaSeguridad"), "OnClick")
+        End Using
+        Assert.Single(Application.OpenForms.OfType(Of ConfiguracionCajetin.frmPrincipal))
+        Assert.Single(Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal))
+        Assert.Equal({"frm_copiaSeguridad"}, vistas)
+    End Sub
+
+    <Fact>
+    Public Sub J11_ElContratoSeCargaYSeGraba()
+        Ejecutar(conexion, "INSERT INTO ImprimirContrato (imprimirContra, Contrato_Confidencialidad) VALUES ('0', 'Texto viejo')")
+        Dim ventana = Cargada()
+        Disparar(Control(Of Button)(ventana, "cmdContratro"), "OnClick")
+        Dim contrato = Application.OpenForms.OfType(Of frm_ContratoConfi).Single()
+        Assert.Equal("Texto viejo", Control(Of TextBox)(contrato, "txtContrato").Text)
+        Control(Of TextBox)(contrato, "txtContrato").Text = "Texto nuevo"
+        Disparar(Control(Of Button)(contrato, "cmdAceptar"), "OnClick")
+        Assert.Equal("Texto nuevo", Valor(conexion, "SELECT Contrato_Confidencialidad FROM ImprimirContrato"))
     End Sub
 End Class

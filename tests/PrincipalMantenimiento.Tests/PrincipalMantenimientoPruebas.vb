@@ -46,7 +46,7 @@ Public Class PrincipalMantenimientoPruebas
             Assert.True(Abierta(par(1)), par(1))
         Next
         Pulsar(f, "OpenRegionalSettings")
-        Assert.True(Abierta("Productos.ConfRegional.frm_Principal"))
+        Assert.True(Abierta("ConfRegional.frm_Principal"))
     End Sub
 
     <Fact>
