@@ -180,6 +180,8 @@ CREATE TABLE IF NOT EXISTS ImprimirContrato (imprimirContra TEXT, Contrato_Confi
 CREATE TABLE IF NOT EXISTS semillas (passwd TEXT, TIMESTAMP DATETIME);
 CREATE VIEW IF NOT EXISTS gri_semillas AS SELECT * FROM semillas;
 CREATE TABLE IF NOT EXISTS changePW (fechaNacimiento TEXT, apellidoMadre TEXT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS Migracion (EstadoMigracion TEXT, DatoMigracion TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion_Inicial (codigo TEXT, idTipoDocumento INTEGER);
 -- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
 CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
 CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);

@@ -157,8 +157,11 @@ Public Class frm_CambioPWDireccion
     End Sub
 
 
+    ' Cambiar aquí el tamaño vuelve a lanzar Resize: sin la marca, bajo Mono se llama a sí mismo sin fin.
+    Private redimensionando As Boolean
     Private Sub Me_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Normal Then
+        If Me.WindowState = FormWindowState.Normal And Not redimensionando Then
+            redimensionando = True
             Dim Anchura As Double = Me.Width
             Dim Altura As Double = Me.Height
             Me.Width = sWidth
@@ -166,6 +169,7 @@ Public Class frm_CambioPWDireccion
             tamaño.CambiarTamaño(Me, sWidth, sHeight, Anchura, Altura, False)
             sWidth = Me.Width
             sHeight = Me.Height
+            redimensionando = False
         End If
     End Sub
 

@@ -133,4 +133,48 @@ Public Class ConfiguracionGeneralPruebas
         Disparar(Control(Of Button)(contrato, "cmdAceptar"), "OnClick")
         Assert.Equal("Texto nuevo", Valor(conexion, "SELECT Contrato_Confidencialidad FROM ImprimirContrato"))
     End Sub
+
+    <Fact>
+    Public Sub J12_CambiaLaContraseña()
+        Ejecutar(conexion, "INSERT INTO semillas (passwd) VALUES ('vieja')")
+        Dim ventana = Cargada()
+        Disparar(Control(Of Button)(ventana, "cmdPWDireccion"), "OnClick")
+        Dim cambio = Application.OpenForms.OfType(Of frm_CambioPWDireccion).Single()
+        Control(Of TextBox)(cambio, "txtPWAnt").Text = "vieja"
+        Control(Of TextBox)(cambio, "txtPwNueva").Text = "nueva"
+        Control(Of TextBox)(cambio, "txtPwConf").Text = "nueva"
+        Disparar(Control(Of Button)(cambio, "cmdAceptar"), "OnClick")
+        Control(Of NumericUpDown)(cambio, "numAnyo").Value = 1980
+        Control(Of NumericUpDown)(cambio, "numMes").Value = 5
+        Control(Of NumericUpDown)(cambio, "numDia").Value = 4
+        Control(Of TextBox)(cambio, "txtApellidoMadre").Text = "Ruiz"
+        Using CerrarModales()
+            Disparar(Control(Of Button)(cambio, "cmdAceptarFin"), "OnClick")
+        End Using
+        Assert.Equal("nueva", Valor(conexion, "SELECT passwd FROM semillas"))
+    End Sub
+
+    <Fact>
+    Public Sub J10_AlTerminarDeArrastrarElTamañoLosControlesSeReescalan()
+        Dim ventana = Cargada()
+        ' Sin el diseño del .resx los controles no traen tamaño: se le da uno al botón.
+        Dim boton = Control(Of Button)(ventana, "cmdAceptar")
+        boton.Width = 100
+        ventana.Width = 400
+        Disparar(ventana, "OnResizeBegin")
+        ventana.Width = 200
+        Disparar(ventana, "OnResizeEnd")
+        Assert.Equal(50, boton.Width)
+    End Sub
+
+    <Fact>
+    Public Sub J15_LeeLasCredencialesDeTicketBaiDeLaBaseDeDatos()
+        Using datos As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(Carpeta(), "DB_Datos.mdb"))
+            datos.Open()
+            Ejecutar(datos, "CREATE TABLE empresa (factura_tbai TEXT, factura_tbaific TEXT); INSERT INTO empresa VALUES ('usuario', 'clave')")
+        End Using
+        Dim argumentos As Object() = {"", ""}
+        GetType(frm_Principal).Assembly.GetType("Resources.DatabaseCredentials").GetMethod("LoadCredentials").Invoke(Nothing, argumentos)
+        Assert.Equal({"usuario", "clave"}, argumentos)
+    End Sub
 End Class
