@@ -127,6 +127,7 @@ Public Class frm_CambioPWDireccion
         tamaño.CambiarTamaño(Me, Me.Width, Me.Height, sWidth, sHeight, False)
         sWidth = Me.Width
         sHeight = Me.Height
+        redimensionando = False
     End Sub
 
     Public Function obtenerNombreBD() As String
@@ -157,8 +158,9 @@ Public Class frm_CambioPWDireccion
     End Sub
 
 
-    ' Cambiar aquí el tamaño vuelve a lanzar Resize: sin la marca, bajo Mono se llama a sí mismo sin fin.
-    Private redimensionando As Boolean
+    ' Cambiar aquí el tamaño vuelve a lanzar Resize: sin la marca, bajo Mono se llama a sí mismo sin fin; tampoco actúa
+    ' mientras lanzarPrincipal da a la ventana su tamaño inicial.
+    Private redimensionando As Boolean = True
     Private Sub Me_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If Me.WindowState = FormWindowState.Normal And Not redimensionando Then
             redimensionando = True
