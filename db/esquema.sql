@@ -29,7 +29,7 @@ CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT);
 CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Orden INTEGER, Visible BIT);
 
 -- 006_EnvioCarta: Configuracion, PLANTILLAS_CONFIGURACION, REGISTRO_CORREOS
-CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT, nombre TEXT, valor TEXT, notas TEXT, TIMESTAMP DATETIME, OPCION TEXT, PARAMETROS TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT, nombre TEXT, valor TEXT, notas TEXT, TIMESTAMP DATETIME, OPCION TEXT, PARAMETROS TEXT, dobleNumeracionBoleta TEXT, prefBoleta TEXT, ConteoCajas TEXT, codigodebarras TEXT, codigodebarras_ean13 TEXT, codigodebarras_code128 TEXT, MODO_EAN13_NUEVO TEXT);
 CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imagen_unica INTEGER, FECHA TEXT, img1 TEXT);
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
 
@@ -202,6 +202,13 @@ CREATE TABLE IF NOT EXISTS analisi (idanalisi INTEGER, idcliente INTEGER, peso T
 CREATE TABLE IF NOT EXISTS Diagnosticos (idDiagnostico INTEGER PRIMARY KEY AUTOINCREMENT, idcliente INTEGER, Fecha DATETIME, Campo1 TEXT, Campo2 TEXT, Campo3 TEXT, Campo4 TEXT, Campo5 TEXT, Campo6 TEXT, Campo7 TEXT, Campo8 TEXT, Campo9 TEXT, Campo10 TEXT, Campo11 TEXT, Campo12 TEXT, Campo13 TEXT, Campo14 TEXT, Campo15 TEXT, Campo16 TEXT, Campo17 TEXT, Campo18 TEXT, Campo19 TEXT);
 CREATE TABLE IF NOT EXISTS PlantillasTPV (Historial BIT, Diagnosticos BIT, TCorporal BIT, TFacial BIT, AnalisisCorporal BIT, AnalisisFacial BIT, Ciclos BIT);
 CREATE TABLE IF NOT EXISTS TBL_TABLAPROTOCOLOFACIAL (IDHistoriaClinica INTEGER PRIMARY KEY AUTOINCREMENT, ID_Cliente INTEGER, FechaTablaProtocolo DATETIME, Jjuventud4 INTEGER DEFAULT 0, Jojos4 INTEGER DEFAULT 0, JojosLeftv4 INTEGER DEFAULT 0, JojosAbreCierra4 INTEGER DEFAULT 0, JMucos21 INTEGER DEFAULT 0, FRostro1 INTEGER DEFAULT 0, Jnnariz5 BIT DEFAULT 0, Jnnariz552 BIT DEFAULT 0, Jnnariz554 BIT DEFAULT 0, Jnnariz55554 BIT DEFAULT 0, Jnnariz555 BIT DEFAULT 0, Jnnariz555543 BIT DEFAULT 0, Jnnariz54 BIT DEFAULT 0, Jnnariz52 BIT DEFAULT 0, Jnnariz53 BIT DEFAULT 0, Jnnariz55 BIT DEFAULT 0, Jnnariz5542 BIT DEFAULT 0, Jnnariz5541 BIT DEFAULT 0, Jnnariz551 BIT DEFAULT 0, Jnnariz553 BIT DEFAULT 0, Ojosbolsas4 BIT DEFAULT 0, Ojostriste4 BIT DEFAULT 0, Ojosbolsas42 BIT DEFAULT 0, JojosArriba2 BIT DEFAULT 0, OjosPiel4 BIT DEFAULT 0, OjosAbajo4 BIT DEFAULT 0, Ojossubirbajar4 BIT DEFAULT 0, Ojospromedio4 BIT DEFAULT 0);
+CREATE TABLE IF NOT EXISTS tiendas (idtienda INTEGER, ConteoCajas TEXT);
+CREATE TABLE IF NOT EXISTS ImprimirContrato (imprimirContra TEXT, Contrato_Confidencialidad TEXT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS semillas (passwd TEXT, TIMESTAMP DATETIME);
+CREATE VIEW IF NOT EXISTS gri_semillas AS SELECT * FROM semillas;
+CREATE TABLE IF NOT EXISTS changePW (fechaNacimiento TEXT, apellidoMadre TEXT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS Migracion (EstadoMigracion TEXT, DatoMigracion TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion_Inicial (codigo TEXT, idTipoDocumento INTEGER);
 -- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
 CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
 CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
