@@ -1,19 +1,7 @@
 ' Sustituto: los módulos que abre la configuración general (060) y que no están en el repositorio (la configuración
-' regional, la copia de seguridad y el cajetín son las ventanas de 043, 063 y 037). Cada uno es la
+' regional, la copia de seguridad, el cajetín y las impresoras son las ventanas de 043, 063, 037 y 053). Cada uno es la
 ' ventana de ModuloAusente con las formas de crearla que llama 060 (New e Instance); no hace el trabajo del módulo.
 Imports Utilidades
-
-Namespace Ticket
-    Public Class frmAltaImpresoras
-        Inherits ModuloAusente
-        Public Sub New()
-            MyBase.New("Impresoras")
-        End Sub
-        Public Shared Function Instance(conexion As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idiomaTrad As String) As frmAltaImpresoras
-            Return New frmAltaImpresoras()
-        End Function
-    End Class
-End Namespace
 
 Namespace Incidencias
     Public Class frm_Incidencias

@@ -117,8 +117,10 @@ Public Class ConfiguracionGeneralPruebas
         Using VerModales(vistas)
             Disparar(Control(Of Button)(ventana, "cmdCopiaSeguridad"), "OnClick")
         End Using
+        Disparar(Control(Of Button)(ventana, "cmdImpresoras"), "OnClick")
         Assert.Single(Application.OpenForms.OfType(Of ConfiguracionCajetin.frmPrincipal))
         Assert.Single(Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal))
+        Assert.Single(Application.OpenForms.OfType(Of Impresoras.frmPrincipal))
         Assert.Equal({"frm_copiaSeguridad"}, vistas)
     End Sub
 
