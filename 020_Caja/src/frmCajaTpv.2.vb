@@ -161,6 +161,7 @@ Partial Public Class frmCajaTpv
 
 
     Sub lanzarPrincipal()
+        InitializeComponent()
 
 
         '***********************************************************************************

@@ -54,11 +54,6 @@ Partial Public Class frmCajaTpv
     Public color_foco As Color 'COLOR FOCO CAJAS DE TEXTO
 #End Region
     Private rutaLeyenda As String
-    ''' <summary>
-    ''' Shared, so one reference serves the whole process. While it points at a form, that form
-    ''' stays reachable even after it is closed.
-    ''' </summary>
-    Private Shared Instance As frmCajaTpv
     '********************
     '*Objetos formulario*
     '********************

@@ -75,7 +75,7 @@ Public Class frmVentasActivas
             colorTpv = NumeroAColor(tpvZ)
             Dim texto As String
             'Nombre de la venta e importe total
-            texto = dr.Item("NumVenta") & vbCrLf & dr.Item("Intro") & vbCrLf & dr.Item("Nombre") & "" & dr.Item("")
+            texto = dr.Item("NumVenta") & vbCrLf & dr.Item("Intro") & vbCrLf & dr.Item("Nombre")
             Dim NumVentaTemp As Long = 0
             If oVentas.VentaYaCerrada(oBD, dr.Item("NumVenta"), NumVentaTemp, False) Then
                 texto = texto & vbCrLf & FormatNumber(dr.Item("baseImp"), decimalesMostrar, TriState.True, TriState.False, TriState.True) & ""

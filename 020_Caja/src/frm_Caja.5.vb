@@ -23,7 +23,7 @@ Partial Public Class frm_Caja
                     Dim Tamanyo As New Size(fr_Hijo.Width - (fr_SeparacionV.Left + fr_SeparacionV.Width), fr_Hijo.Height - (fr_SeparacionH1.Top + fr_SeparacionH1.Height))
                     Dim Visor As New FrmConsumoBono(Pos, Tamanyo, txtnomCliente.Text, Venta.ConsumirBonoJunto, Cantidad, NumLinea)
                     Dim Resultado As DialogResult = Visor.ShowDialog
-                    Continuar = (Resultado = Windows.Forms.DialogResult.OK)
+                    Continuar = (Resultado = Windows.Forms.DialogResult.Yes)
                 End If
             End If
         End If

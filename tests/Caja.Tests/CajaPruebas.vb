@@ -1,0 +1,53 @@
+''' <summary>
+''' 020_Caja sobre la base de prueba: las ventanas de la caja reciben la conexión, el disco, el procesador, el
+''' redimensionador y el idioma como se los da el programa que abre la caja (VariablesCaja.Iniciar).
+''' </summary>
+Public Class CajaPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+
+    Public Sub New()
+        VariablesCaja.Iniciar(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J13_VentasActivasBorraLasNoCobradasYDejaLasCerradas()
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 'T1')")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 'T1')")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (3, 'Mesa 3', 'Eva', 30, 'T2')")
+        Ejecutar(conexion, "INSERT INTO facturas_cabecera (Cab_NumFactura, Cab_NumVenta) VALUES (7, 2)")
+        VariablesCaja.Compartido = False
+        VariablesCaja.gblTerminal = "'T1'"
+        Using ventana As New frmVentasActivas(Point.Empty, New Size(800, 600), Nothing)
+            ventana.Show()
+            ventana.EliminarVentasNoCobradas()
+        End Using
+        ' La venta 1 (sin factura, de este terminal) se borra; la 2 tiene factura y la 3 es de otro terminal.
+        Assert.Equal("2,3", String.Join(",", New OleDbCommand("SELECT NumVenta FROM MovimAbiertos ORDER BY NumVenta", conexion).ExecuteReader().Cast(Of Data.Common.DbDataRecord).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub J15_ConsumoBonoMuestraLasSesionesQueQuedanYAceptaConSi()
+        Using ventana As New FrmConsumoBono(Point.Empty, New Size(400, 300), "Ana", "Masaje", 10, 3)
+            Assert.Equal("7", Control(Of Label)(ventana, "lblDisponibles").Text)
+            ventana.Show()
+            Pulsar(ventana, "cmdAceptar_Click")
+            Assert.Equal(DialogResult.Yes, ventana.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J15_ConfirmacionEliminacionMuestraLaVentaYDevuelveOK()
+        Using ventana As New frmConfirmacionEliminacion(Point.Empty, New Size(400, 300), "12", "01/01/2026", "10,00")
+            Assert.Equal("12", Control(Of Label)(ventana, "lblNumVenta").Text)
+            ventana.Show()
+            Pulsar(ventana, "btnEliminarVenta_Click")
+            Assert.Equal(DialogResult.OK, ventana.DialogResult)
+        End Using
+    End Sub
+End Class
