@@ -3,14 +3,14 @@
 Imports UtilidadesNet
 
 Partial Public Class Venta
-    Private bd As ConexionNet
+    Private bd As Utilidades.ConexionBD
 
-    Public Sub New(ByVal bd As ConexionNet)
+    Public Sub New(ByVal bd As Utilidades.ConexionBD)
         Me.bd = bd
     End Sub
 
     ''' <summary>True si la venta temporal ya tiene factura; numFacturayaCerrada recibe su número.</summary>
-    Public Function VentaYaCerrada(ByVal bd As ConexionNet, ByVal numVenta As Long, ByRef numFacturayaCerrada As Long, Optional ByVal esBoleta As Boolean = False) As Boolean
+    Public Function VentaYaCerrada(ByVal bd As Utilidades.ConexionBD, ByVal numVenta As Long, ByRef numFacturayaCerrada As Long, Optional ByVal esBoleta As Boolean = False) As Boolean
         Dim dt As DataTableReader = bd.ConsultaBD_DataTableReader("select * From [facturas_cabecera] where Cab_NumVenta=" & numVenta)
         VentaYaCerrada = dt.Read
         If VentaYaCerrada Then numFacturayaCerrada = dt.Item("Cab_NumFactura")
@@ -18,7 +18,7 @@ Partial Public Class Venta
     End Function
 
     ''' <summary>Quita la venta abierta sin cobrar de la lista de ventas abiertas.</summary>
-    Public Sub BorrarVentaTemporal(ByVal bd As ConexionNet, ByVal numVentaTemporal As Long, ByVal disco_num As String, Optional ByVal conReservas As Boolean = False)
+    Public Sub BorrarVentaTemporal(ByVal bd As Utilidades.ConexionBD, ByVal numVentaTemporal As Long, ByVal disco_num As String, Optional ByVal conReservas As Boolean = False)
         Dim comando As New OleDbCommand("DELETE FROM MovimAbiertos WHERE NumVenta = ?", bd._conexion)
         comando.Parameters.AddWithValue("NumVenta", numVentaTemporal)
         If bd._conexion.State <> ConnectionState.Open Then bd._conexion.Open()
@@ -26,7 +26,7 @@ Partial Public Class Venta
     End Sub
 
     ''' <summary>Las ventas abiertas (filas de MovimAbiertos).</summary>
-    Public Function ObtenerCantidadVentasActivas(ByVal bd As ConexionNet) As Integer
+    Public Function ObtenerCantidadVentasActivas(ByVal bd As Utilidades.ConexionBD) As Integer
         Dim dt As DataTableReader = bd.ConsultaBD_DataTableReader("SELECT COUNT(*) FROM MovimAbiertos")
         If dt.Read Then ObtenerCantidadVentasActivas = CInt(dt(0))
         dt.Close()
@@ -50,7 +50,7 @@ Partial Public Class Venta
     End Function
 
     ''' <summary>El stock del producto (prod.stock).</summary>
-    Public Function StockActual(ByVal bd As ConexionNet, ByVal codigo As Object) As Double
+    Public Function StockActual(ByVal bd As Utilidades.ConexionBD, ByVal codigo As Object) As Double
         Dim comando As New OleDbCommand("SELECT stock FROM prod WHERE codigo = ?", bd._conexion)
         comando.Parameters.AddWithValue("codigo", codigo)
         If bd._conexion.State <> ConnectionState.Open Then bd._conexion.Open()

@@ -156,6 +156,17 @@ Partial Public Class frm_Caja
         pintAltoInicial = Me.Width
         pintAnchoInicial = Me.Height
         instancia = Me
+        ' La caja es el programa que abre sus diálogos: les da su conexión, disco, procesador, tamaño e idioma.
+        VariablesCaja.Iniciar(cnnBD, RutaDisco, NombreProc, objRedimensionar, IdiomaTraduccion)
+    End Sub
+
+    ''' <summary>Las ventas abiertas: la elegida pasa a la pantalla.</summary>
+    Private Sub cmd_VentasActivas_Click(sender As Object, e As EventArgs) Handles cmd_VentasActivas.Click
+        Dim ventas As New frmVentasActivas(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, lbl_Empleado.Tag)
+        If ventas.ShowDialog() = DialogResult.OK Then
+            LimpiarPantalla()
+            MostrarVenta(ventas.Valor)
+        End If
     End Sub
 
     ''' <summary>La conexión de informes: datos\Datos.mdb junto al programa (se crea sin abrir).</summary>
