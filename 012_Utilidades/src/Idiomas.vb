@@ -1,6 +1,8 @@
 Imports System.Data.OleDb
 Imports System.Windows.Forms
 Public Class Idiomas
+  ''' <summary>El idioma de los textos del diseño, que no se traducen (020 frmInfoConsumos).</summary>
+  Public Const idiomaEspañol As String = "ESPAÑOL"
   Private cbd As ConexionBD
   Private cda As OleDbConnection
   Sub TraducirFormulario(Conexion As OleDbConnection, ByRef form As Form)

@@ -50,4 +50,13 @@ Public Class CajaPruebas
             Assert.Equal(DialogResult.OK, ventana.DialogResult)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub J14_InfoConsumosDeBonosMuestraElClienteYSusBonos()
+        Using ventana As New frmInfoConsumos(Point.Empty, New Size(800, 600), "Bonos", 5, "Ana", "BONOS", New DataGridView, New TextBox)
+            ventana.Show()
+            Assert.Equal("Ana", Control(Of Label)(ventana, "lblnomCliente").Text)
+            Assert.True(Control(Of Panel)(ventana, "frBonos").Visible)
+        End Using
+    End Sub
 End Class
