@@ -108,7 +108,7 @@ Public Module VariablesCaja
     Public oBD As ConexionNet
     Public oVentas As Venta
     Public Compartido As Boolean
-    Public gblTerminal As String = ""
+    Public gblTerminal As String = "0"
     Public gblNombreBD As String = ""
     Public gblColorTexto As Color = Color.Black
     Public decimalesMostrar As Integer = 2

@@ -160,9 +160,9 @@ Partial Public Class frm_Caja
         VariablesCaja.Iniciar(cnnBD, RutaDisco, NombreProc, objRedimensionar, IdiomaTraduccion)
     End Sub
 
-    ''' <summary>Las ventas abiertas: la elegida pasa a la pantalla.</summary>
+    ''' <summary>Las ventas abiertas, sobre dos tercios de la caja: la elegida pasa a la pantalla.</summary>
     Private Sub cmd_VentasActivas_Click(sender As Object, e As EventArgs) Handles cmd_VentasActivas.Click
-        Dim ventas As New frmVentasActivas(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, lbl_Empleado.Tag)
+        Dim ventas As New frmVentasActivas(New Point(Left + 40, Top + 40), New Size(Width * 2 \ 3, Height * 2 \ 3), lbl_Empleado.Tag)
         If ventas.ShowDialog() = DialogResult.OK Then
             LimpiarPantalla()
             MostrarVenta(ventas.Valor)

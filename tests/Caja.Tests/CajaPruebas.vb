@@ -17,12 +17,12 @@ Public Class CajaPruebas
 
     <Fact>
     Public Sub J13_VentasActivasBorraLasNoCobradasYDejaLasCerradas()
-        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 'T1')")
-        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 'T1')")
-        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (3, 'Mesa 3', 'Eva', 30, 'T2')")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 1)")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 1)")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (3, 'Mesa 3', 'Eva', 30, 2)")
         Ejecutar(conexion, "INSERT INTO facturas_cabecera (Cab_NumFactura, Cab_NumVenta) VALUES (7, 2)")
         VariablesCaja.Compartido = False
-        VariablesCaja.gblTerminal = "'T1'"
+        VariablesCaja.gblTerminal = "1"
         Using ventana As New frmVentasActivas(Point.Empty, New Size(800, 600), Nothing)
             ventana.Show()
             ventana.EliminarVentasNoCobradas()

@@ -58,4 +58,15 @@ Public Class CajaVentanasPruebas
             Assert.Equal("si", VariablesCaja.g_ABRIR_CAJON_TICKET)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub J13_LaCajaAbreSusVentasActivas()
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 0)")
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            Using CerrarModales()
+                Pulsar(ventana, "cmd_VentasActivas_Click")
+            End Using
+        End Using
+    End Sub
 End Class
