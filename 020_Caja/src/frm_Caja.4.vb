@@ -47,7 +47,7 @@ Partial Public Class frm_Caja
 
                     Dim Buscar As Boolean = False
                     If (Dir.Length > 0) And (Pob.Length > 0) And (CP.Length > 0) And (Mvl.Length > 0) And (Prov.Length > 0) Then
-                        Buscar = False
+                        Buscar = True
                     Else
                         ' This is the two side borders together, and halving gives one side, e.g.
                         ' Width 816 and ClientSize.Width 800 give 16 and 8. VB "/" divides as
@@ -100,7 +100,7 @@ Partial Public Class frm_Caja
 
                     Dim Buscar As Boolean = False
                     If (Dir.Length > 0) And (Pob.Length > 0) And (CP.Length > 0) Then
-                        Buscar = False
+                        Buscar = True
                     Else
                         Dim DrEF As Integer = Me.Width - Me.ClientSize.Width
                         Dim DrEfV As Integer = DrEF / 2

@@ -69,4 +69,26 @@ Public Class CajaVentanasPruebas
             End Using
         End Using
     End Sub
+
+    <Fact>
+    Public Sub J3_BuscarClienteConSusDatosCompletosLoPoneEnElTicket()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, email, razon, dni, cp, direccion) VALUES (7, 'Ana', 'ana@correo.es', 'Ana SL', '12345678Z', '28001', 'Sol 3')")
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            ' La búsqueda pide el código del cliente: se escribe 7 y se acepta.
+            Dim escribir As New Timer With {.Interval = 300}
+            AddHandler escribir.Tick,
+                Sub()
+                    For Each modal In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal).ToList()
+                        modal.Controls.OfType(Of TextBox).First().Text = "7"
+                        modal.DialogResult = DialogResult.OK
+                    Next
+                End Sub
+            escribir.Start()
+            Pulsar(ventana, "cmdBuscar_Click")
+            escribir.Dispose()
+            Assert.Equal("Ana", Control(Of TextBox)(ventana, "txtnomCliente").Text)
+            Assert.Equal("7", Control(Of TextBox)(ventana, "txtnomCliente").Tag)
+        End Using
+    End Sub
 End Class
