@@ -59,4 +59,14 @@ Public Class CajaPruebas
             Assert.True(Control(Of Panel)(ventana, "frBonos").Visible)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub J10_CajaRestauranteLeeElCajonDeSusPreferencias()
+        Ejecutar(conexion, "INSERT INTO PREFERENCIAS (FOTO_FONDO, ABRIR_CAJON_TICKET) VALUES ('', 'si')")
+        Using ventana = frmCajaTpv.Instance(conexion, "C", "1", "SPANISH")
+            ventana.Show()
+            Assert.True(VariablesCaja.g_ABRIR_CAJON)
+            Assert.Equal("si", VariablesCaja.g_ABRIR_CAJON_TICKET)
+        End Using
+    End Sub
 End Class

@@ -50,16 +50,6 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_CajaRestauranteLeeElCajonDeSusPreferencias()
-        Ejecutar(conexion, "INSERT INTO PREFERENCIAS (FOTO_FONDO, ABRIR_CAJON_TICKET) VALUES ('', 'si')")
-        Using ventana = frmCajaTpv.Instance(conexion, "C", "1", "SPANISH")
-            ventana.Show()
-            Assert.True(VariablesCaja.g_ABRIR_CAJON)
-            Assert.Equal("si", VariablesCaja.g_ABRIR_CAJON_TICKET)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub J13_LaCajaAbreSusVentasActivas()
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 0)")
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
