@@ -175,6 +175,10 @@ CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
+-- 020_Caja: ventas abiertas de la caja, cabeceras de las facturas cerradas (número de venta y de factura) y preferencias de la caja de restaurante
+CREATE TABLE IF NOT EXISTS MovimAbiertos (NumVenta INTEGER, Intro TEXT, Nombre TEXT, baseImp REAL, codAlmacen INTEGER, Venta_Multiple INTEGER, Terminal TEXT);
+CREATE TABLE IF NOT EXISTS facturas_cabecera (Cab_NumFactura INTEGER, Cab_NumVenta INTEGER, Cab_FechaFactura DATETIME);
+CREATE TABLE IF NOT EXISTS PREFERENCIAS (FOTO_FONDO TEXT, ABRIR_CAJON_TICKET TEXT);
 -- 065_FacturacionElectronicaPV (y 007): emisor VeriFactu (frmDatosVF), consentimiento, facturas enviadas, eventos, terminales
 CREATE TABLE IF NOT EXISTS bd_facturacion (id INTEGER, nombre TEXT, tipo TEXT, numero_id TEXT, serie TEXT, ID_usuario_hacienda TEXT, nombre_certificado TEXT, clave_certificado TEXT, pais TEXT, updated TEXT, Maquina INTEGER, online BIT);
 CREATE TABLE IF NOT EXISTS ConsentimientoVeriFactu (Fecha DATETIME);

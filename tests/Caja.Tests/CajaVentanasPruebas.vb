@@ -1,0 +1,84 @@
+''' <summary>
+''' Las cajas de 020 abiertas como las abre el arranque (Inicio.exe Caja y CajaTpv): la de estética (frm_Caja) y la
+''' de restaurante (frmCajaTpv).
+''' </summary>
+Public Class CajaVentanasPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        conexion.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J1_AbrirCajaEsteticaCuentaLasVentasAbiertas()
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Nombre) VALUES (1, 'Ana')")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Nombre) VALUES (2, 'Luis')")
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            Assert.Contains("(2)", Control(Of Button)(ventana, "cmd_VentasActivas").Text)
+            Assert.Equal(FormatNumber(0, 2), Control(Of TextBox)(ventana, "CajaText_Pago").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J2_CerrarLaCajaLaCierra()
+        Dim ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+        ventana.Show()
+        ventana.Close()
+        Assert.True(ventana.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub J7_LaBanderaAbreLaConfiguracionRegional()
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            Pulsar(ventana, "Bandera_Click")
+            Dim regional = Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal)().Single()
+            regional.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9_ElRelojPoneLaHora()
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            Pulsar(ventana, "tmrHora_Tick")
+            Assert.Equal(DateTime.Now.ToShortTimeString, Control(Of Label)(ventana, "lblHora").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J13_LaCajaAbreSusVentasActivas()
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 0)")
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            Using CerrarModales()
+                Pulsar(ventana, "cmd_VentasActivas_Click")
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J3_BuscarClienteConSusDatosCompletosLoPoneEnElTicket()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, email, razon, dni, cp, direccion) VALUES (7, 'Ana', 'ana@correo.es', 'Ana SL', '12345678Z', '28001', 'Sol 3')")
+        Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+            ventana.Show()
+            ' La búsqueda pide el código del cliente: se escribe 7 y se acepta.
+            Dim escribir As New Timer With {.Interval = 300}
+            AddHandler escribir.Tick,
+                Sub()
+                    For Each modal In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal).ToList()
+                        modal.Controls.OfType(Of TextBox).First().Text = "7"
+                        modal.DialogResult = DialogResult.OK
+                    Next
+                End Sub
+            escribir.Start()
+            Pulsar(ventana, "cmdBuscar_Click")
+            escribir.Dispose()
+            Assert.Equal("Ana", Control(Of TextBox)(ventana, "txtnomCliente").Text)
+            Assert.Equal("7", Control(Of TextBox)(ventana, "txtnomCliente").Tag)
+        End Using
+    End Sub
+End Class
