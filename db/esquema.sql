@@ -9,7 +9,7 @@ CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPers
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER, AplicarDescuento TEXT);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT);
+CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT, ID INTEGER);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
 
@@ -175,3 +175,14 @@ CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
+CREATE TABLE IF NOT EXISTS Factura_Temp (TIPO_DOC TEXT, SERIE_DOC TEXT, FACTURA INTEGER, LINEA INTEGER, CODIGO_EMPLEADO TEXT, TIPO_ITEM TEXT, CODIGO TEXT, RELLENO1 REAL, RELLENO2 REAL, TALLA TEXT, CANTIDAD_VENDIDA REAL, TIPO_IVA REAL, BASE REAL, PORCEN_DTO REAL, IMPORTE_DTO REAL, APLICAR_DTO TEXT, PVP_UNIDAD REAL, COSTE_UNITARIO REAL, PRECIO_FINAL REAL, PORCENTAJE_IVA REAL, PRECIO_SIN_IVA REAL, CUOTA_IVA REAL, TOTAL_TARIFA REAL, TOTAL_IVA REAL, TOTAL_SIN_IVA REAL, FECHA TEXT, HORA TEXT, ALMACEN TEXT, TIPO_TARIFA TEXT, IMPORTE_BASE REAL, PORCENTAJE_RE REAL, CUOTA_RE REAL, RELLENO3 REAL, RELLENO4 REAL, PORCENTAJE_IRPF REAL, PVP_CON_IVA_UNIDAD REAL, PRECIO_SIN_DTO REAL, CUOTA_IRPF REAL, TOTAL_CON_IVA REAL, CUENTA TEXT);
+CREATE TABLE IF NOT EXISTS T_Tallas_color (Cod_Producto INTEGER, Codigo TEXT, Talla INTEGER, Color INTEGER, FABRICANDO REAL, Stock REAL, PVU REAL, Datos_Extendidos TEXT, entregado_Almacen REAL, V_Unidades REAL);
+CREATE TABLE IF NOT EXISTS T_colores (COD_Color INTEGER, Color TEXT, Color_ole TEXT, activo INTEGER, cod_producto INTEGER);
+CREATE TABLE IF NOT EXISTS arc_gestion_compras (par_cod_empresa INTEGER, par_f_prev_llegada DATETIME, PAR_NUm_bultos REAL);
+CREATE TABLE IF NOT EXISTS FormasDePago (codigo_forma_pago INTEGER, nombre_forma_pago TEXT, descripcion TEXT, PathImagen TEXT, fuente TEXT, BackColor TEXT, activo INTEGER);
+CREATE TABLE IF NOT EXISTS Cajas (codigo_caja INTEGER, fecha_cierre_caja TEXT);
+CREATE TABLE IF NOT EXISTS Ventas_Cerradas (NumVenta INTEGER, NumFactura INTEGER, EsBoleta BIT, Fecha TEXT, FormaPago TEXT);
+CREATE TABLE IF NOT EXISTS Deudas (CodCliente INTEGER, Importe REAL, Pagado REAL);
+CREATE TABLE IF NOT EXISTS Monedas (Terminal TEXT, Simbolo TEXT, Decimales INTEGER);
+CREATE TABLE IF NOT EXISTS venta (Cerrado TEXT, Devuelto TEXT, Abono TEXT, primerEstado TEXT, Pagado INTEGER, usuarioID TEXT, Desarrollo TEXT);
+CREATE TABLE IF NOT EXISTS Promociones_Compartidas (CodEmpleado INTEGER, porcentajeComision REAL);

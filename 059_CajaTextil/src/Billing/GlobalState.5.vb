@@ -472,6 +472,13 @@ Namespace Billing
                 End Get
             End Property
 
+            ''' <summary>El nombre de la tarifa que muestra la caja.</summary>
+            Public ReadOnly Property NombreT As String
+                Get
+                    Return _label
+                End Get
+            End Property
+
             Public ReadOnly Property Size As Long
                 Get
                     Return _size

@@ -18,7 +18,7 @@ Partial Public Class Venta
     Private _operatorName As String
 
 #Region "Metodos generales"
-    Public Sub ObtenerDatosDetalle(bd As ConexionBD, NumVenta As Long, grid As DataGridView)
+    Public Sub ObtenerDatosDetalle(bd As Utilidades.ConexionBD, NumVenta As Long, grid As DataGridView)
         Dim Textema = ""
         Dim VentasAplazadas As Long
 
@@ -109,7 +109,7 @@ Partial Public Class Venta
     End Sub
 
     'Función que devuelve la cantidad de ventas no cerradas de la tienda que las llama.
-    Public Function ObtenerCantidadVentasActivas(bd As ConexionBD) As Integer
+    Public Function ObtenerCantidadVentasActivas(bd As Utilidades.ConexionBD) As Integer
         Dim CantidadVentas As Integer = 0
         Dim sqlCantidad As String = "SELECT Count(*) As Cantidad FROM venta WHERE Cerrado IS NULL"
         ' With the flag set, every shop is counted. Otherwise only the current usuario and

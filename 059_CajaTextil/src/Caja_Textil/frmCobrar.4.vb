@@ -19,68 +19,68 @@ Partial Public Class frmCobrar
             ' count check makes a missing method a no-op.
             Case Keys.F1
                 If _paymentItems.Count > 0 Then
-                    ' The list holds Object, so .Objeto is resolved by late binding at run time.
-                    With CType(_paymentItems(0).Objeto, GlobalState.Listing)
+                    ' The list holds Object, so .Valor is resolved by late binding at run time.
+                    With CType(_paymentItems(0).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F2
                 If _paymentItems.Count >= 2 Then
-                    With CType(_paymentItems(1).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(1).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F3
                 If _paymentItems.Count >= 3 Then
-                    With CType(_paymentItems(2).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(2).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F4
                 If _paymentItems.Count >= 4 Then
-                    With CType(_paymentItems(3).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(3).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F5
                 If _paymentItems.Count >= 5 Then
-                    With CType(_paymentItems(4).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(4).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F6
                 If _paymentItems.Count >= 6 Then
-                    With CType(_paymentItems(5).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(5).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F7
                 If _paymentItems.Count >= 7 Then
-                    With CType(_paymentItems(6).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(6).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F8
                 If _paymentItems.Count >= 8 Then
-                    With CType(_paymentItems(7).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(7).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F9
                 If _paymentItems.Count >= 9 Then
-                    With CType(_paymentItems(8).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(8).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F10
                 If _paymentItems.Count >= 10 Then
-                    With CType(_paymentItems(9).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(9).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
             Case Keys.F11
                 If _paymentItems.Count >= 11 Then
-                    With CType(_paymentItems(10).Objeto, GlobalState.Listing)
+                    With CType(_paymentItems(10).Valor, GlobalState.Listing)
                         SeleccionFPago(.Id, .Note)
                     End With
                 End If
