@@ -1,5 +1,4 @@
 ' Lo que el módulo compartido de la caja textil usa y no estaba en sus ficheros.
-Imports Utilidades
 
 Namespace Billing
     Partial Module GlobalState
@@ -45,7 +44,7 @@ Namespace Billing
         End Sub
 
         ''' <summary>La moneda del terminal (Monedas): su símbolo y sus decimales; sin fila, dos decimales.</summary>
-        Public Sub LoadCurrency(ByVal conexion As ConexionBD, ByVal terminal As String)
+        Public Sub LoadCurrency(ByVal conexion As Utilidades.ConexionBD, ByVal terminal As String)
             DecimalPlaces = 2
             Dim lector As DataTableReader = conexion.ConsultaBD_DataTableReader("SELECT Simbolo, Decimales FROM Monedas WHERE Terminal = ?", terminal)
             If lector.Read Then
@@ -63,7 +62,7 @@ Namespace Billing
         End Sub
 
         ''' <summary>Nombre y apellidos del cliente (Clientes); su documento queda en extra.</summary>
-        Public Function NombreCliente(ByVal conexion As ConexionBD, ByVal codigo As Long, ByRef extra As String) As String
+        Public Function NombreCliente(ByVal conexion As Utilidades.ConexionBD, ByVal codigo As Long, ByRef extra As String) As String
             Dim nombre As String = ""
             Dim lector As DataTableReader = conexion.ConsultaBD_DataTableReader("SELECT nombre, Apellidos, cif FROM Clientes WHERE CODIGO = ?", codigo)
             If lector.Read Then

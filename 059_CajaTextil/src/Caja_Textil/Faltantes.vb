@@ -1,8 +1,6 @@
 ' Clases y valores que la caja textil usa y no estaban en ninguna carpeta: el buscador de clientes, el cajón de monedas
 ' del tique, el ticket regalo, los textos de los avisos, los formatos de fecha e importe, la versión de Windows del
 ' menú de administración, las formas de llamar a ConexionBD que sus ficheros usan y el sonido de código no encontrado.
-Imports System.Runtime.CompilerServices
-Imports Utilidades
 
 Namespace Caja_Textil
 
@@ -48,14 +46,14 @@ Namespace Caja_Textil
     ''' <summary>Las formas en que la venta llama a la conexión de 012.</summary>
     Friend Module LlamadasConexion
         ''' <summary>Ejecuta la sentencia entera; la versión de Windows y la base de pruebas no cambian lo que se graba.</summary>
-        <Extension>
-        Public Function Update_BD_Local(ByVal bd As ConexionBD, ByVal sentencia As String, ByVal versionWindows As String, ByVal pruebas As Boolean) As Integer
+        <System.Runtime.CompilerServices.Extension>
+        Public Function Update_BD_Local(ByVal bd As Utilidades.ConexionBD, ByVal sentencia As String, ByVal versionWindows As String, ByVal pruebas As Boolean) As Integer
             Return bd.GrabacionBD(sentencia)
         End Function
 
         ''' <summary>Incidencia con la operación y el empleado que la hace.</summary>
-        <Extension>
-        Public Sub GenerarIncidencia(ByVal bd As ConexionBD, ByVal tipo As String, ByVal detalle As String, Optional ByVal operacion As String = "", Optional ByVal codEmpleado As Long = -1)
+        <System.Runtime.CompilerServices.Extension>
+        Public Sub GenerarIncidencia(ByVal bd As Utilidades.ConexionBD, ByVal tipo As String, ByVal detalle As String, Optional ByVal operacion As String = "", Optional ByVal codEmpleado As Long = -1)
             bd.GenerarIncidencia("Factura_Temp", detalle, "", "", tipo, codEmpleado, operacion)
         End Sub
     End Module

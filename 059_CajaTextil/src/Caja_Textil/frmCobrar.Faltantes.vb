@@ -1,8 +1,6 @@
 ' Lo que la ventana de cobro de la caja textil usa y no estaba en sus ficheros: su disposición (el diseñador no
 ' estaba: se crean todos sus controles y se muestran los del cobro en una disposición sencilla), elegir la forma de
 ' pago, terminar la venta, los trabajos de arreglo y la caja del terminal.
-Imports System.Reflection
-Imports Billing
 
 Namespace Caja_Textil
 Partial Public Class frmCobrar
@@ -11,14 +9,14 @@ Partial Public Class frmCobrar
 
     Private ReadOnly Property codigoCaja As Long
         Get
-            Return GlobalState.CashRegisterId
+            Return Billing.GlobalState.CashRegisterId
         End Get
     End Property
 
     ''' <summary>Crea los controles de la ventana y pone los del cobro: formas de pago, total, entrega, cambio y botones.</summary>
     Private Sub IncluirOrigenDestino()
         _components = New System.ComponentModel.Container()
-        For Each p As PropertyInfo In GetType(frmCobrar).GetProperties(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+        For Each p As System.Reflection.PropertyInfo In GetType(frmCobrar).GetProperties(System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.DeclaredOnly)
             If p.CanWrite AndAlso GetType(System.ComponentModel.Component).IsAssignableFrom(p.PropertyType) AndAlso p.GetIndexParameters.Length = 0 AndAlso p.GetValue(Me) Is Nothing AndAlso p.PropertyType.GetConstructor(Type.EmptyTypes) IsNot Nothing Then
                 Dim componente As Object = Activator.CreateInstance(p.PropertyType)
                 If TypeOf componente Is Control Then CType(componente, Control).Name = p.Name
@@ -69,7 +67,7 @@ Partial Public Class frmCobrar
     End Sub
 
     Private Sub botonBoton_Click(sender As Object, contenedor As PanelTactil.ObjetoPanel)
-        With CType(contenedor.Valor, GlobalState.Listing)
+        With CType(contenedor.Valor, Billing.GlobalState.Listing)
             SeleccionFPago(.Id, .Note)
         End With
     End Sub
@@ -99,18 +97,18 @@ Partial Public Class frmCobrar
         _changeDue = total
         _subtotal = entrega
         _grandTotal = Math.Round(entrega - total, 2)
-        txtCambio.Text = FormatNumber(_grandTotal, GlobalState.DecimalPlaces)
-        _voucherCount = GlobalState.MaxRecords
-        GlobalState.Connection2.GrabacionBD("INSERT INTO Ventas_Cerradas (NumVenta, NumFactura, EsBoleta, Fecha, FormaPago) VALUES (?, ?, ?, ?, ?)",
-                                            GlobalState.MaxRecords, _voucherCount, _isSaved, SaleDate.ToString("yyyy-MM-dd"), _codFormaPago)
-        If chk_Cajetin.Checked Then GlobalState.CurrentSale.AbrirCajetin(GlobalState.Connection2, GlobalState.Connection)
+        txtCambio.Text = FormatNumber(_grandTotal, Billing.GlobalState.DecimalPlaces)
+        _voucherCount = Billing.GlobalState.MaxRecords
+        Billing.GlobalState.Connection2.GrabacionBD("INSERT INTO Ventas_Cerradas (NumVenta, NumFactura, EsBoleta, Fecha, FormaPago) VALUES (?, ?, ?, ?, ?)",
+                                            Billing.GlobalState.MaxRecords, _voucherCount, _isSaved, SaleDate.ToString("yyyy-MM-dd"), _codFormaPago)
+        If chk_Cajetin.Checked Then Billing.GlobalState.CurrentSale.AbrirCajetin(Billing.GlobalState.Connection2, Billing.GlobalState.Connection)
         DialogResult = DialogResult.OK
         Close()
     End Sub
 
     ''' <summary>Los arreglos de la venta en curso (líneas de tipo ARREGLO de Factura_Temp).</summary>
     Private Function cantidadTrabajos() As Integer
-        Dim dr As DataTableReader = GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT COUNT(*) AS Trabajos FROM Factura_Temp WHERE FACTURA = ? AND TIPO_ITEM = 'ARREGLO'", GlobalState.MaxRecords)
+        Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT COUNT(*) AS Trabajos FROM Factura_Temp WHERE FACTURA = ? AND TIPO_ITEM = 'ARREGLO'", Billing.GlobalState.MaxRecords)
         Dim n As Integer = 0
         If dr.Read Then n = dr("Trabajos")
         dr.Close()

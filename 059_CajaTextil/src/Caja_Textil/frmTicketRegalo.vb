@@ -1,6 +1,5 @@
 ' El ticket regalo de una venta (no estaba en ninguna carpeta): muestra sus líneas (Factura_Temp) sin precios e
 ' Imprimir las manda a la impresora de tickets (la de la caja, o "Ticket").
-Imports Billing
 
 Namespace Caja_Textil
 Public Class frmTicketRegalo
@@ -40,7 +39,7 @@ Public Class frmTicketRegalo
     End Function
 
     Private Sub cmdImprimir_Click(sender As Object, e As EventArgs) Handles cmdImprimir.Click
-        Impresoras.RawPrinterHelper.SendStringToPrinter(If(String.IsNullOrEmpty(GlobalState.PrinterName), "Ticket", GlobalState.PrinterName), TextoTicket())
+        Impresoras.RawPrinterHelper.SendStringToPrinter(If(String.IsNullOrEmpty(Billing.GlobalState.PrinterName), "Ticket", Billing.GlobalState.PrinterName), TextoTicket())
         Close()
     End Sub
 

@@ -2,9 +2,6 @@
 ' informes, el nombre de la base, la venta de un producto por su código de barras o su código, el cliente, el empleado,
 ' la hora, los botones de la venta (nueva, empleado, ventas activas, buscar producto, terminar, opciones, cajetín) y
 ' los manejadores que nada unía.
-Imports System.Data.OleDb
-Imports Billing
-Imports Utilidades
 
 Namespace Caja_Textil
 Partial Public Class frm_Caja
@@ -19,8 +16,8 @@ Partial Public Class frm_Caja
         InitializeComponent()
         _colorizer.ColorearFormulario(Me)
         Dim ancho As Integer, alto As Integer
-        GlobalState.Resizer.ObtenerDimensiones(ancho, alto)
-        If ancho > 0 And alto > 0 Then GlobalState.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, ancho, alto, False)
+        Billing.GlobalState.Resizer.ObtenerDimensiones(ancho, alto)
+        If ancho > 0 And alto > 0 Then Billing.GlobalState.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, ancho, alto, False)
         AddHandler cmd_Salir.Click, AddressOf TryClose
         AddHandler cmd_Ayuda.Click, AddressOf OpenHelpFile
         AddHandler Bandera.Click, AddressOf ShowMainForm
@@ -31,12 +28,12 @@ Partial Public Class frm_Caja
 
     ''' <summary>La conexión de la base de informes (datos\Datos.mdb junto al programa); sólo se crea.</summary>
     Sub AbroConexionInformes()
-        GlobalState.BackupConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\datos\Datos.mdb")
+        Billing.GlobalState.BackupConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\datos\Datos.mdb")
     End Sub
 
     ''' <summary>El nombre de la base (el fichero hasta el primer punto), en mayúsculas.</summary>
     Function obtenerNombreBD() As String
-        Return UCase(Split(System.IO.Path.GetFileName(GlobalState.Connection.DataSource), ".")(0))
+        Return UCase(Split(System.IO.Path.GetFileName(Billing.GlobalState.Connection.DataSource), ".")(0))
     End Function
 
     Private Sub CargarEmpleados()
@@ -60,20 +57,20 @@ Partial Public Class frm_Caja
 
     ''' <summary>Los colores de la tienda (guardados al empezar) en la cabecera y los botones de la venta.</summary>
     Private Sub PersonalizarEntornoCaja()
-        If Not GlobalState.HeaderColor.IsEmpty Then fr_cabecera.BackColor = GlobalState.HeaderColor
-        If Not GlobalState.ButtonColor.IsEmpty Then
+        If Not Billing.GlobalState.HeaderColor.IsEmpty Then fr_cabecera.BackColor = Billing.GlobalState.HeaderColor
+        If Not Billing.GlobalState.ButtonColor.IsEmpty Then
             For Each b As Button In {cmdNuevaVenta, cmd_CambioEmpleado, cmd_VentasActivas, cmdTerminarVenta}
-                b.BackColor = GlobalState.ButtonColor
+                b.BackColor = Billing.GlobalState.ButtonColor
             Next
         End If
     End Sub
 
     ''' <summary>El producto del código de barras (prod): código, nombre, precio, stock, talla y color.</summary>
-    Private Function DatosProductos(ByVal con As OleDbConnection, ByVal codigo As String) As GlobalState.QuoteDetail
-        Dim prod As GlobalState.QuoteDetail = Nothing
-        Dim dr As DataTableReader = GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codigo, nombre, codbarras, pvp, stock, iva, Talla, Color FROM prod WHERE codbarras = ? AND (Borrado IS NULL OR Borrado = 0)", codigo)
+    Private Function DatosProductos(ByVal con As OleDbConnection, ByVal codigo As String) As Billing.GlobalState.QuoteDetail
+        Dim prod As Billing.GlobalState.QuoteDetail = Nothing
+        Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codigo, nombre, codbarras, pvp, stock, iva, Talla, Color FROM prod WHERE codbarras = ? AND (Borrado IS NULL OR Borrado = 0)", codigo)
         If dr.Read Then
-            prod = New GlobalState.QuoteDetail(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
+            prod = New Billing.GlobalState.QuoteDetail(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
                                                Val(dr("pvp") & ""), Val(dr("stock") & ""), 0, Val(dr("iva") & ""), False,
                                                dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", Val(dr("pvp") & ""), Val(dr("stock") & ""))
         End If
@@ -84,14 +81,14 @@ Partial Public Class frm_Caja
     ''' <summary>El código de barras del producto cuyo código (o código de artículo) es el tecleado.</summary>
     Private Function BuscoCodigoAlternativo(ByVal codigo As String) As String
         Dim otro As String = ""
-        Dim dr As DataTableReader = GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codbarras FROM prod WHERE CAST(codigo AS TEXT) = ? OR CAST(codarticulo AS TEXT) = ? OR CodigoBarras = ?", codigo, codigo, codigo)
+        Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codbarras FROM prod WHERE CAST(codigo AS TEXT) = ? OR CAST(codarticulo AS TEXT) = ? OR CodigoBarras = ?", codigo, codigo, codigo)
         If dr.Read Then otro = dr("codbarras") & ""
         dr.Close()
         Return otro
     End Function
 
     ''' <summary>Muestra el producto encontrado y lo vende (pide la cantidad si la caja lo pide).</summary>
-    Private Sub MostrarResultado(ByVal prod As GlobalState.QuoteDetail)
+    Private Sub MostrarResultado(ByVal prod As Billing.GlobalState.QuoteDetail)
         lblNomProd.Text = prod.Note
         lblNomProd.Tag = prod
         lblStock.Text = prod.High
@@ -104,20 +101,20 @@ Partial Public Class frm_Caja
     ''' color elegidos en la tabla de tallas y colores cuando el producto la tiene.
     ''' </summary>
     Public Sub Venta(ByVal item As Object, ByVal cantidad As Double, ByVal codigo As String, ByVal origen As String, ByVal elegirTalla As Boolean)
-        Dim prod As GlobalState.QuoteDetail = CType(item, GlobalState.QuoteDetail)
+        Dim prod As Billing.GlobalState.QuoteDetail = CType(item, Billing.GlobalState.QuoteDetail)
         If elegirTalla AndAlso TieneTallas(prod.Id) Then
             Using frm As New frmTallaColor(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, prod)
                 If frm.ShowDialog() <> DialogResult.OK OrElse frm._selectedEntry Is Nothing Then Exit Sub
-                prod = New GlobalState.QuoteDetail(prod.Id, prod.Note, prod.Symbol, "", "", frm._selectedEntry.Bid, frm._selectedEntry.Ask, 0, prod.Close, False,
+                prod = New Billing.GlobalState.QuoteDetail(prod.Id, prod.Note, prod.Symbol, "", "", frm._selectedEntry.Bid, frm._selectedEntry.Ask, 0, prod.Close, False,
                                                    frm._selectedEntry.Tag, frm._selectedEntry.Category, frm._selectedEntry.Source, frm._selectedEntry.Bid, frm._selectedEntry.Ask)
             End Using
         End If
-        Dim empleado As GlobalState.PanelItem = TryCast(lbl_Empleado.Tag, GlobalState.PanelItem)
+        Dim empleado As Billing.GlobalState.PanelItem = TryCast(lbl_Empleado.Tag, Billing.GlobalState.PanelItem)
         Dim codEmpleado As String = If(empleado Is Nothing, "0", empleado.Id)
         _lineaVenta += 1
         Dim importe As Double = Math.Round(prod.Open * cantidad, 2)
-        GlobalState.Connection2.GrabacionBD("INSERT INTO Factura_Temp (TIPO_DOC, SERIE_DOC, FACTURA, LINEA, CODIGO_EMPLEADO, TIPO_ITEM, CODIGO, TALLA, CANTIDAD_VENDIDA, PVP_UNIDAD, PRECIO_FINAL, PORCENTAJE_IVA, TOTAL_CON_IVA, CUENTA) VALUES ('TICKET', ?, ?, ?, ?, 'ARTICULO', ?, ?, ?, ?, ?, ?, ?, ?)",
-                                            GlobalState.DocumentSeries, GlobalState.MaxRecords, _lineaVenta, codEmpleado, prod.Id, prod.Tag, cantidad, prod.Open, importe, prod.Close, importe, prod.Category)
+        Billing.GlobalState.Connection2.GrabacionBD("INSERT INTO Factura_Temp (TIPO_DOC, SERIE_DOC, FACTURA, LINEA, CODIGO_EMPLEADO, TIPO_ITEM, CODIGO, TALLA, CANTIDAD_VENDIDA, PVP_UNIDAD, PRECIO_FINAL, PORCENTAJE_IVA, TOTAL_CON_IVA, CUENTA) VALUES ('TICKET', ?, ?, ?, ?, 'ARTICULO', ?, ?, ?, ?, ?, ?, ?, ?)",
+                                            Billing.GlobalState.DocumentSeries, Billing.GlobalState.MaxRecords, _lineaVenta, codEmpleado, prod.Id, prod.Tag, cantidad, prod.Open, importe, prod.Close, importe, prod.Category)
         Dim fila As Integer = grid_Detalles.Rows.Add()
         With grid_Detalles.Rows(fila)
             .Cells(codigo_item.Index).Value = prod.Id
@@ -138,7 +135,7 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Function TieneTallas(ByVal codProducto As String) As Boolean
-        Dim dr As DataTableReader = GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT Cod_Producto FROM T_Tallas_color WHERE Cod_Producto = ?", Val(codProducto))
+        Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT Cod_Producto FROM T_Tallas_color WHERE Cod_Producto = ?", Val(codProducto))
         Dim hay As Boolean = dr.Read
         dr.Close()
         Return hay
@@ -150,7 +147,7 @@ Partial Public Class frm_Caja
         For Each fila As DataGridViewRow In grid_Detalles.Rows
             total += Val(fila.Cells(Precio.Index).Value & "")
         Next
-        CajaText_Pago.Text = FormatNumber(total, GlobalState.DecimalPlaces)
+        CajaText_Pago.Text = FormatNumber(total, Billing.GlobalState.DecimalPlaces)
     End Sub
 
     ''' <summary>El cliente elegido pasa a la venta; si debe algo, la caja lo avisa (frmInfoDeuda).</summary>
@@ -158,7 +155,7 @@ Partial Public Class frm_Caja
         txtnomCliente.Tag = codCliente
         Utilidades.Utilidades.NumeroCliente = codCliente
         Dim deuda As Double = 0
-        If GlobalState.CurrentSale.TieneDeuda(GlobalState.Connection2, codCliente, deuda) Then
+        If Billing.GlobalState.CurrentSale.TieneDeuda(Billing.GlobalState.Connection2, codCliente, deuda) Then
             Using aviso As New frmInfoDeuda(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, codCliente, txtnomCliente.Text, deuda)
                 aviso.ShowDialog()
             End Using
@@ -172,21 +169,21 @@ Partial Public Class frm_Caja
 
     Private Sub MantenemosCliente(ByVal codCliente As Long)
         Dim extra As String = ""
-        txtnomCliente.Text = GlobalState.NombreCliente(GlobalState.Connection2, codCliente, extra)
+        txtnomCliente.Text = Billing.GlobalState.NombreCliente(Billing.GlobalState.Connection2, codCliente, extra)
         _currentKey = extra
         CargaCliente(codCliente)
     End Sub
 
     ''' <summary>Nueva venta: vacía las líneas de la venta en curso y toma el número siguiente.</summary>
     Private Sub pulsadoBTNnuevaVenta(sender As Object, e As EventArgs) Handles cmdNuevaVenta.Click
-        GlobalState.MaxRecords = GlobalState.CurrentSale.ObtenerUltimoNumFacReal(GlobalState.Connection2) + 1
-        GlobalState.CurrentSale.IdVenta = GlobalState.MaxRecords
+        Billing.GlobalState.MaxRecords = Billing.GlobalState.CurrentSale.ObtenerUltimoNumFacReal(Billing.GlobalState.Connection2) + 1
+        Billing.GlobalState.CurrentSale.IdVenta = Billing.GlobalState.MaxRecords
         grid_Detalles.Rows.Clear()
         _lineaVenta = 0
         CargarCliente()
         txtnomCliente.Tag = Nothing
         ActualizarTotal()
-        lblUltimaFactura.Text = GlobalState.MaxRecords - 1
+        lblUltimaFactura.Text = Billing.GlobalState.MaxRecords - 1
         DesactivaCantidad()
     End Sub
 
@@ -195,22 +192,22 @@ Partial Public Class frm_Caja
         Dim usuarioEmp As String = InputBox("Usuario", agencia)
         If usuarioEmp = "" Then Exit Sub
         Dim id As Long
-        Dim nombre As String = GlobalState.LookupWithId(GlobalState.Connection2, usuarioEmp, id)
+        Dim nombre As String = Billing.GlobalState.LookupWithId(Billing.GlobalState.Connection2, usuarioEmp, id)
         If id < 0 Then Exit Sub
         lbl_Empleado.Text = nombre
-        lbl_Empleado.Tag = New GlobalState.PanelItem(id.ToString, nombre, "", "", "", usuarioEmp, "", GlobalState.CurrentSale.obtenerComisionCompartidaXCodEmpleado(GlobalState.Connection2, id))
+        lbl_Empleado.Tag = New Billing.GlobalState.PanelItem(id.ToString, nombre, "", "", "", usuarioEmp, "", Billing.GlobalState.CurrentSale.obtenerComisionCompartidaXCodEmpleado(Billing.GlobalState.Connection2, id))
         Utilidades.Utilidades.NumeroUsuario = id
     End Sub
 
     Private Sub pulsadoBTNventasActivas(sender As Object, e As EventArgs) Handles cmd_VentasActivas.Click
-        MsgBox(GlobalState.CurrentSale.ObtenerCantidadVentasActivas(GlobalState.Connection2), MsgBoxStyle.Information, agencia)
+        MsgBox(Billing.GlobalState.CurrentSale.ObtenerCantidadVentasActivas(Billing.GlobalState.Connection2), MsgBoxStyle.Information, agencia)
     End Sub
 
     ''' <summary>Busca el producto por el código tecleado (o su código de barras) y lo vende.</summary>
     Private Sub pulsadoBTNbuscarProducto(sender As Object, e As EventArgs) Handles cmdBuscarProducto.Click
         If txtCod.Text.Length = 0 Then Exit Sub
-        Dim prod As GlobalState.QuoteDetail = DatosProductos(GlobalState.Connection, BuscoCodigoAlternativo(txtCod.Text))
-        If prod Is Nothing Then prod = DatosProductos(GlobalState.Connection, txtCod.Text)
+        Dim prod As Billing.GlobalState.QuoteDetail = DatosProductos(Billing.GlobalState.Connection, BuscoCodigoAlternativo(txtCod.Text))
+        If prod Is Nothing Then prod = DatosProductos(Billing.GlobalState.Connection, txtCod.Text)
         If prod Is Nothing Then
             lblNomProd.Text = aviso
         Else
@@ -221,14 +218,14 @@ Partial Public Class frm_Caja
     ''' <summary>Terminar la venta: el cobro y, cobrada, el aviso de la última venta.</summary>
     Private Sub pulsadoBTNterminarVenta(sender As Object, e As EventArgs) Handles cmdTerminarVenta.Click
         If grid_Detalles.Rows.Count = 0 Then Exit Sub
-        Dim cliente As Object = ValueHolder.Value
+        Dim cliente As Object = Billing.ValueHolder.Value
         If TypeOf txtnomCliente.Tag Is Long AndAlso CLng(txtnomCliente.Tag) > 0 Then
-            cliente = New GlobalState.Customer With {.id_Txt = txtnomCliente.Tag, .nombre_Apellidos_Txt = txtnomCliente.Text, .documentoIdentidad_Txt = _currentKey}
+            cliente = New Billing.GlobalState.Customer With {.id_Txt = txtnomCliente.Tag, .nombre_Apellidos_Txt = txtnomCliente.Text, .documentoIdentidad_Txt = _currentKey}
         End If
         Dim total As Double = Val(Replace(CajaText_Pago.Text, ",", ""))
         Using cobro As New frmCobrar(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, total, cliente, False, dtpFechaVenta.Value, False, lbl_Empleado.Tag)
             If cobro.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim ultima As New frmUltimaVenta(New Point(fr_Hijo.Left, fr_Hijo.Top), cobro.Total, cobro.Entrega, cobro.Devolucion, cobro.FormaPago, GlobalState.MaxRecords, New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size)
+            Dim ultima As New frmUltimaVenta(New Point(fr_Hijo.Left, fr_Hijo.Top), cobro.Total, cobro.Entrega, cobro.Devolucion, cobro.FormaPago, Billing.GlobalState.MaxRecords, New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size)
             ultima.Show()
         End Using
         pulsadoBTNnuevaVenta(cmdNuevaVenta, EventArgs.Empty)
@@ -240,7 +237,7 @@ Partial Public Class frm_Caja
             If opciones.ShowDialog() <> DialogResult.OK Then Exit Sub
             If opciones.Accion = "traer" Then
                 Using abono As New frmAbonoVenta(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, lbl_Empleado.Tag, opciones.esBoleta)
-                    abono.obj_Venta = GlobalState.CurrentSale
+                    abono.obj_Venta = Billing.GlobalState.CurrentSale
                     abono.ShowDialog()
                 End Using
             ElseIf opciones.Accion = "cliente" Then
@@ -250,7 +247,7 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Sub cmd_Cajetin_Click(sender As Object, e As EventArgs) Handles cmd_Cajetin.Click
-        GlobalState.CurrentSale.AbrirCajetin(GlobalState.Connection2, GlobalState.Connection)
+        Billing.GlobalState.CurrentSale.AbrirCajetin(Billing.GlobalState.Connection2, Billing.GlobalState.Connection)
     End Sub
 
 End Class
