@@ -8,10 +8,8 @@
 CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPersonalizado TEXT, descripcion TEXT, precio REAL, coste REAL, impuesto REAL, observaciones TEXT, idSeccion INTEGER, idSubSeccion INTEGER, activo BIT, backColor INTEGER, imagen TEXT, ojo INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
-CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER, AplicarDescuento TEXT);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT, ID INTEGER);
 CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER, AplicarDescuento TEXT, TieneActivadoVeriFactu TEXT, PendienteVeriFactu TEXT);
-CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT);
+CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT, ID INTEGER);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
 
@@ -31,7 +29,7 @@ CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT);
 CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Orden INTEGER, Visible BIT);
 
 -- 006_EnvioCarta: Configuracion, PLANTILLAS_CONFIGURACION, REGISTRO_CORREOS
-CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT, nombre TEXT, valor TEXT, notas TEXT, TIMESTAMP DATETIME, OPCION TEXT, PARAMETROS TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion (ID_Configuracion INTEGER, CorreosDisponibles INTEGER, CorreosEnviados INTEGER, tradFormularios TEXT, disco TEXT, procesador TEXT, nombre TEXT, valor TEXT, notas TEXT, TIMESTAMP DATETIME, OPCION TEXT, PARAMETROS TEXT, dobleNumeracionBoleta TEXT, prefBoleta TEXT, ConteoCajas TEXT, codigodebarras TEXT, codigodebarras_ean13 TEXT, codigodebarras_code128 TEXT, MODO_EAN13_NUEVO TEXT);
 CREATE TABLE IF NOT EXISTS PLANTILLAS_CONFIGURACION (NOMBRE_PLANTILLA TEXT, imagen_unica INTEGER, FECHA TEXT, img1 TEXT);
 CREATE TABLE IF NOT EXISTS REGISTRO_CORREOS (contador INTEGER, remitente TEXT, destinatario TEXT, asunto TEXT, mensaje TEXT, fecha TEXT, hora TEXT, estado INTEGER, cliente INTEGER, tipo TEXT);
 
@@ -70,7 +68,6 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
-CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT, razon TEXT, dni TEXT);
 CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, idfichaseg INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT, razon TEXT, dni TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
@@ -86,7 +83,7 @@ CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGE
 CREATE TABLE IF NOT EXISTS Secciones (codigo INTEGER, Nombre TEXT, TextoBoton TEXT, ColorLetra TEXT, borrado BIT);
 CREATE TABLE IF NOT EXISTS [Fabricantes-Temporadas] (codigo INTEGER, nombre TEXT, esTemporada BIT);
 CREATE TABLE IF NOT EXISTS Fab_Edi (codigo INTEGER, nombre TEXT);
-CREATE TABLE IF NOT EXISTS Impuestos (Nombre TEXT, Impuesto REAL, SegundoImpuesto BIT);
+CREATE TABLE IF NOT EXISTS Impuestos (Nombre TEXT, Impuesto REAL, SegundoImpuesto BIT, id INTEGER, SIMBOLO TEXT);
 CREATE TABLE IF NOT EXISTS Terminal_empleado (cod_empleado INTEGER, terminal TEXT);
 CREATE TABLE IF NOT EXISTS CodigoBarrasArtProd (CBArtProd TEXT, codArticulo TEXT, codigo INTEGER, fechamodificacion DATETIME, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS configurador (ctl2 INTEGER);
@@ -178,17 +175,6 @@ CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
-CREATE TABLE IF NOT EXISTS Factura_Temp (TIPO_DOC TEXT, SERIE_DOC TEXT, FACTURA INTEGER, LINEA INTEGER, CODIGO_EMPLEADO TEXT, TIPO_ITEM TEXT, CODIGO TEXT, RELLENO1 REAL, RELLENO2 REAL, TALLA TEXT, CANTIDAD_VENDIDA REAL, TIPO_IVA REAL, BASE REAL, PORCEN_DTO REAL, IMPORTE_DTO REAL, APLICAR_DTO TEXT, PVP_UNIDAD REAL, COSTE_UNITARIO REAL, PRECIO_FINAL REAL, PORCENTAJE_IVA REAL, PRECIO_SIN_IVA REAL, CUOTA_IVA REAL, TOTAL_TARIFA REAL, TOTAL_IVA REAL, TOTAL_SIN_IVA REAL, FECHA TEXT, HORA TEXT, ALMACEN TEXT, TIPO_TARIFA TEXT, IMPORTE_BASE REAL, PORCENTAJE_RE REAL, CUOTA_RE REAL, RELLENO3 REAL, RELLENO4 REAL, PORCENTAJE_IRPF REAL, PVP_CON_IVA_UNIDAD REAL, PRECIO_SIN_DTO REAL, CUOTA_IRPF REAL, TOTAL_CON_IVA REAL, CUENTA TEXT);
-CREATE TABLE IF NOT EXISTS T_Tallas_color (Cod_Producto INTEGER, Codigo TEXT, Talla INTEGER, Color INTEGER, FABRICANDO REAL, Stock REAL, PVU REAL, Datos_Extendidos TEXT, entregado_Almacen REAL, V_Unidades REAL);
-CREATE TABLE IF NOT EXISTS T_colores (COD_Color INTEGER, Color TEXT, Color_ole TEXT, activo INTEGER, cod_producto INTEGER);
-CREATE TABLE IF NOT EXISTS arc_gestion_compras (par_cod_empresa INTEGER, par_f_prev_llegada DATETIME, PAR_NUm_bultos REAL);
-CREATE TABLE IF NOT EXISTS FormasDePago (codigo_forma_pago INTEGER, nombre_forma_pago TEXT, descripcion TEXT, PathImagen TEXT, fuente TEXT, BackColor TEXT, activo INTEGER);
-CREATE TABLE IF NOT EXISTS Cajas (codigo_caja INTEGER, fecha_cierre_caja TEXT);
-CREATE TABLE IF NOT EXISTS Ventas_Cerradas (NumVenta INTEGER, NumFactura INTEGER, EsBoleta BIT, Fecha TEXT, FormaPago TEXT);
-CREATE TABLE IF NOT EXISTS Deudas (CodCliente INTEGER, Importe REAL, Pagado REAL);
-CREATE TABLE IF NOT EXISTS Monedas (Terminal TEXT, Simbolo TEXT, Decimales INTEGER);
-CREATE TABLE IF NOT EXISTS venta (Cerrado TEXT, Devuelto TEXT, Abono TEXT, primerEstado TEXT, Pagado INTEGER, usuarioID TEXT, Desarrollo TEXT);
-CREATE TABLE IF NOT EXISTS Promociones_Compartidas (CodEmpleado INTEGER, porcentajeComision REAL);
 -- 065_FacturacionElectronicaPV (y 007): emisor VeriFactu (frmDatosVF), consentimiento, facturas enviadas, eventos, terminales
 CREATE TABLE IF NOT EXISTS bd_facturacion (id INTEGER, nombre TEXT, tipo TEXT, numero_id TEXT, serie TEXT, ID_usuario_hacienda TEXT, nombre_certificado TEXT, clave_certificado TEXT, pais TEXT, updated TEXT, Maquina INTEGER, online BIT);
 CREATE TABLE IF NOT EXISTS ConsentimientoVeriFactu (Fecha DATETIME);
@@ -216,9 +202,40 @@ CREATE TABLE IF NOT EXISTS analisi (idanalisi INTEGER, idcliente INTEGER, peso T
 CREATE TABLE IF NOT EXISTS Diagnosticos (idDiagnostico INTEGER PRIMARY KEY AUTOINCREMENT, idcliente INTEGER, Fecha DATETIME, Campo1 TEXT, Campo2 TEXT, Campo3 TEXT, Campo4 TEXT, Campo5 TEXT, Campo6 TEXT, Campo7 TEXT, Campo8 TEXT, Campo9 TEXT, Campo10 TEXT, Campo11 TEXT, Campo12 TEXT, Campo13 TEXT, Campo14 TEXT, Campo15 TEXT, Campo16 TEXT, Campo17 TEXT, Campo18 TEXT, Campo19 TEXT);
 CREATE TABLE IF NOT EXISTS PlantillasTPV (Historial BIT, Diagnosticos BIT, TCorporal BIT, TFacial BIT, AnalisisCorporal BIT, AnalisisFacial BIT, Ciclos BIT);
 CREATE TABLE IF NOT EXISTS TBL_TABLAPROTOCOLOFACIAL (IDHistoriaClinica INTEGER PRIMARY KEY AUTOINCREMENT, ID_Cliente INTEGER, FechaTablaProtocolo DATETIME, Jjuventud4 INTEGER DEFAULT 0, Jojos4 INTEGER DEFAULT 0, JojosLeftv4 INTEGER DEFAULT 0, JojosAbreCierra4 INTEGER DEFAULT 0, JMucos21 INTEGER DEFAULT 0, FRostro1 INTEGER DEFAULT 0, Jnnariz5 BIT DEFAULT 0, Jnnariz552 BIT DEFAULT 0, Jnnariz554 BIT DEFAULT 0, Jnnariz55554 BIT DEFAULT 0, Jnnariz555 BIT DEFAULT 0, Jnnariz555543 BIT DEFAULT 0, Jnnariz54 BIT DEFAULT 0, Jnnariz52 BIT DEFAULT 0, Jnnariz53 BIT DEFAULT 0, Jnnariz55 BIT DEFAULT 0, Jnnariz5542 BIT DEFAULT 0, Jnnariz5541 BIT DEFAULT 0, Jnnariz551 BIT DEFAULT 0, Jnnariz553 BIT DEFAULT 0, Ojosbolsas4 BIT DEFAULT 0, Ojostriste4 BIT DEFAULT 0, Ojosbolsas42 BIT DEFAULT 0, JojosArriba2 BIT DEFAULT 0, OjosPiel4 BIT DEFAULT 0, OjosAbajo4 BIT DEFAULT 0, Ojossubirbajar4 BIT DEFAULT 0, Ojospromedio4 BIT DEFAULT 0);
+CREATE TABLE IF NOT EXISTS tiendas (idtienda INTEGER, ConteoCajas TEXT);
+CREATE TABLE IF NOT EXISTS ImprimirContrato (imprimirContra TEXT, Contrato_Confidencialidad TEXT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS semillas (passwd TEXT, TIMESTAMP DATETIME);
+CREATE VIEW IF NOT EXISTS gri_semillas AS SELECT * FROM semillas;
+CREATE TABLE IF NOT EXISTS changePW (fechaNacimiento TEXT, apellidoMadre TEXT, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS Migracion (EstadoMigracion TEXT, DatoMigracion TEXT);
+CREATE TABLE IF NOT EXISTS Configuracion_Inicial (codigo TEXT, idTipoDocumento INTEGER);
 -- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
 CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
 CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
 CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
 CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
 CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
+-- 040_Productos (la ficha de productos de restaurante, frmPrincipal): configuración, productos y familias de la lista, zonas, proveedores, ficha del producto, su tarifa y familia, datos de Costa Rica, ingredientes y la búsqueda (producto, con Impuestos arriba)
+CREATE TABLE IF NOT EXISTS table_configuraciones (TPV_Decimales INTEGER, descripcion TEXT);
+CREATE TABLE IF NOT EXISTS Pre_productos (id INTEGER, Nombre TEXT, pvp REAL, iva TEXT, stock_actual REAL, Idfamilia INTEGER);
+CREATE TABLE IF NOT EXISTS Pre_familias (id INTEGER, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS Table_zonas (Id INTEGER, Descripcion TEXT, FotoComplementaria TEXT, ColorFamilia INTEGER);
+CREATE TABLE IF NOT EXISTS pro_TrabajadorxProveedores (Id INTEGER, [Nombre físico] TEXT);
+CREATE TABLE IF NOT EXISTS T_PRODUCTOS (ID INTEGER, AS_TIPOVENTA INTEGER, ZONASDECLIENTE INTEGER, CAJAREGISTRADORA BIT, PROVEEDOR TEXT, AS_CODIGOPROVEEDOR INTEGER, Descripcion_Producto TEXT, Codigo_de_Barras TEXT, Precio_de_Coste REAL, Impuesto_Repercutido REAL, Precio_de_Venta REAL, Descripcion TEXT, Posicion_en_Pantalla INTEGER, Stock_Actual REAL, Stock_Minimo REAL, Unidades_de_Media TEXT, COLOR INTEGER, [IMAGEN PRODUCTO] TEXT);
+CREATE TABLE IF NOT EXISTS T_TARIFASDEARTICULOS (CODIGO INTEGER, COD_TARIFA_FAMILIA INTEGER, DESCRIPCION TEXT);
+CREATE TABLE IF NOT EXISTS T_TARIFASDEARTICULOS_FAMILIAS (AS_CODIGOFAMILIA INTEGER, DESCRIPCION TEXT);
+CREATE TABLE IF NOT EXISTS T_PRODUCTOS_FacturacionElectronica (AS_CODPRODUCTO INTEGER, AS_TIPOCR TEXT, AS_CODTIPOIMPUESTO TEXT, AS_CODIGOCABYS TEXT, AS_CODTARIFAIMPUESTO TEXT);
+CREATE TABLE IF NOT EXISTS pre_ingredientes (Id INTEGER, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS pre_ingredientesxcentros (idingrediente INTEGER, tv_modifica REAL, stock_actual REAL);
+CREATE TABLE IF NOT EXISTS producto (id INTEGER, nombre TEXT, termino_corto TEXT, id_impuesto INTEGER, incremento_precio REAL, ingredientes INTEGER);
+CREATE TABLE IF NOT EXISTS Factura_Temp (TIPO_DOC TEXT, SERIE_DOC TEXT, FACTURA INTEGER, LINEA INTEGER, CODIGO_EMPLEADO TEXT, TIPO_ITEM TEXT, CODIGO TEXT, RELLENO1 REAL, RELLENO2 REAL, TALLA TEXT, CANTIDAD_VENDIDA REAL, TIPO_IVA REAL, BASE REAL, PORCEN_DTO REAL, IMPORTE_DTO REAL, APLICAR_DTO TEXT, PVP_UNIDAD REAL, COSTE_UNITARIO REAL, PRECIO_FINAL REAL, PORCENTAJE_IVA REAL, PRECIO_SIN_IVA REAL, CUOTA_IVA REAL, TOTAL_TARIFA REAL, TOTAL_IVA REAL, TOTAL_SIN_IVA REAL, FECHA TEXT, HORA TEXT, ALMACEN TEXT, TIPO_TARIFA TEXT, IMPORTE_BASE REAL, PORCENTAJE_RE REAL, CUOTA_RE REAL, RELLENO3 REAL, RELLENO4 REAL, PORCENTAJE_IRPF REAL, PVP_CON_IVA_UNIDAD REAL, PRECIO_SIN_DTO REAL, CUOTA_IRPF REAL, TOTAL_CON_IVA REAL, CUENTA TEXT);
+CREATE TABLE IF NOT EXISTS T_Tallas_color (Cod_Producto INTEGER, Codigo TEXT, Talla INTEGER, Color INTEGER, FABRICANDO REAL, Stock REAL, PVU REAL, Datos_Extendidos TEXT, entregado_Almacen REAL, V_Unidades REAL);
+CREATE TABLE IF NOT EXISTS T_colores (COD_Color INTEGER, Color TEXT, Color_ole TEXT, activo INTEGER, cod_producto INTEGER);
+CREATE TABLE IF NOT EXISTS arc_gestion_compras (par_cod_empresa INTEGER, par_f_prev_llegada DATETIME, PAR_NUm_bultos REAL);
+CREATE TABLE IF NOT EXISTS FormasDePago (codigo_forma_pago INTEGER, nombre_forma_pago TEXT, descripcion TEXT, PathImagen TEXT, fuente TEXT, BackColor TEXT, activo INTEGER);
+CREATE TABLE IF NOT EXISTS Cajas (codigo_caja INTEGER, fecha_cierre_caja TEXT);
+CREATE TABLE IF NOT EXISTS Ventas_Cerradas (NumVenta INTEGER, NumFactura INTEGER, EsBoleta BIT, Fecha TEXT, FormaPago TEXT);
+CREATE TABLE IF NOT EXISTS Deudas (CodCliente INTEGER, Importe REAL, Pagado REAL);
+CREATE TABLE IF NOT EXISTS Monedas (Terminal TEXT, Simbolo TEXT, Decimales INTEGER);
+CREATE TABLE IF NOT EXISTS venta (Cerrado TEXT, Devuelto TEXT, Abono TEXT, primerEstado TEXT, Pagado INTEGER, usuarioID TEXT, Desarrollo TEXT);
+CREATE TABLE IF NOT EXISTS Promociones_Compartidas (CodEmpleado INTEGER, porcentajeComision REAL);
