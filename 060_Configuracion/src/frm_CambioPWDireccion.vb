@@ -127,6 +127,7 @@ Public Class frm_CambioPWDireccion
         tamaño.CambiarTamaño(Me, Me.Width, Me.Height, sWidth, sHeight, False)
         sWidth = Me.Width
         sHeight = Me.Height
+        redimensionando = False
     End Sub
 
     Public Function obtenerNombreBD() As String
@@ -157,8 +158,12 @@ Public Class frm_CambioPWDireccion
     End Sub
 
 
+    ' Cambiar aquí el tamaño vuelve a lanzar Resize: sin la marca, bajo Mono se llama a sí mismo sin fin; tampoco actúa
+    ' mientras lanzarPrincipal da a la ventana su tamaño inicial.
+    Private redimensionando As Boolean = True
     Private Sub Me_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Normal Then
+        If Me.WindowState = FormWindowState.Normal And Not redimensionando Then
+            redimensionando = True
             Dim Anchura As Double = Me.Width
             Dim Altura As Double = Me.Height
             Me.Width = sWidth
@@ -166,6 +171,7 @@ Public Class frm_CambioPWDireccion
             tamaño.CambiarTamaño(Me, sWidth, sHeight, Anchura, Altura, False)
             sWidth = Me.Width
             sHeight = Me.Height
+            redimensionando = False
         End If
     End Sub
 
