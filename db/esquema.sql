@@ -239,16 +239,3 @@ CREATE TABLE IF NOT EXISTS Deudas (CodCliente INTEGER, Importe REAL, Pagado REAL
 CREATE TABLE IF NOT EXISTS Monedas (Terminal TEXT, Simbolo TEXT, Decimales INTEGER);
 CREATE TABLE IF NOT EXISTS venta (Cerrado TEXT, Devuelto TEXT, Abono TEXT, primerEstado TEXT, Pagado INTEGER, usuarioID TEXT, Desarrollo TEXT);
 CREATE TABLE IF NOT EXISTS Promociones_Compartidas (CodEmpleado INTEGER, porcentajeComision REAL);
--- 040_Productos (la ficha de productos de restaurante, frmPrincipal): configuración, productos y familias de la lista, zonas, proveedores, ficha del producto, su tarifa y familia, datos de Costa Rica, ingredientes y la búsqueda (producto, con Impuestos arriba)
-CREATE TABLE IF NOT EXISTS table_configuraciones (TPV_Decimales INTEGER, descripcion TEXT);
-CREATE TABLE IF NOT EXISTS Pre_productos (id INTEGER, Nombre TEXT, pvp REAL, iva TEXT, stock_actual REAL, Idfamilia INTEGER);
-CREATE TABLE IF NOT EXISTS Pre_familias (id INTEGER, Nombre TEXT);
-CREATE TABLE IF NOT EXISTS Table_zonas (Id INTEGER, Descripcion TEXT, FotoComplementaria TEXT, ColorFamilia INTEGER);
-CREATE TABLE IF NOT EXISTS pro_TrabajadorxProveedores (Id INTEGER, [Nombre físico] TEXT);
-CREATE TABLE IF NOT EXISTS T_PRODUCTOS (ID INTEGER, AS_TIPOVENTA INTEGER, ZONASDECLIENTE INTEGER, CAJAREGISTRADORA BIT, PROVEEDOR TEXT, AS_CODIGOPROVEEDOR INTEGER, Descripcion_Producto TEXT, Codigo_de_Barras TEXT, Precio_de_Coste REAL, Impuesto_Repercutido REAL, Precio_de_Venta REAL, Descripcion TEXT, Posicion_en_Pantalla INTEGER, Stock_Actual REAL, Stock_Minimo REAL, Unidades_de_Media TEXT, COLOR INTEGER, [IMAGEN PRODUCTO] TEXT);
-CREATE TABLE IF NOT EXISTS T_TARIFASDEARTICULOS (CODIGO INTEGER, COD_TARIFA_FAMILIA INTEGER, DESCRIPCION TEXT);
-CREATE TABLE IF NOT EXISTS T_TARIFASDEARTICULOS_FAMILIAS (AS_CODIGOFAMILIA INTEGER, DESCRIPCION TEXT);
-CREATE TABLE IF NOT EXISTS T_PRODUCTOS_FacturacionElectronica (AS_CODPRODUCTO INTEGER, AS_TIPOCR TEXT, AS_CODTIPOIMPUESTO TEXT, AS_CODIGOCABYS TEXT, AS_CODTARIFAIMPUESTO TEXT);
-CREATE TABLE IF NOT EXISTS pre_ingredientes (Id INTEGER, Nombre TEXT);
-CREATE TABLE IF NOT EXISTS pre_ingredientesxcentros (idingrediente INTEGER, tv_modifica REAL, stock_actual REAL);
-CREATE TABLE IF NOT EXISTS producto (id INTEGER, nombre TEXT, termino_corto TEXT, id_impuesto INTEGER, incremento_precio REAL, ingredientes INTEGER);
