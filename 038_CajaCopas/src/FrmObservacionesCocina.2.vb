@@ -39,7 +39,7 @@ Partial Public Class FrmObservacionesCocina
 
         _colorizer.ColorearFormulario(Me)
 
-        CashDeskHelpers.FormLayout.CambiarTamaño((Me), Me.Width(), Me.Height, tamaño.Width(), tamaño.Height(), False)
+        CashDeskHelpers.Resizer.CambiarTamaño((Me), Me.Width(), Me.Height, tamaño.Width(), tamaño.Height(), False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
 

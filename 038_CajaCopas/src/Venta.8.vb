@@ -32,7 +32,7 @@ Partial Public Class Venta
 
                 Dim comandoAbrirCajetin As String = IIf(IsDBNull(dTicket("comandoAbrirCajetin")), "", dTicket("comandoAbrirCajetin"))
 
-                Dim cajaDeMonedas As New DisenoTicket.CajonMonedas
+                Dim cajaDeMonedas As New Impresoras.CajonMonedas
 
                 cajaDeMonedas.Abrir(dTicket("puertocajon"), comandoAbrirCajetin, parCajon1, parCajon2, parCajon3, parCajon4, parCajon5)
                 habilitarAbrirCajetin = False

@@ -18,7 +18,7 @@ Public Class frmActivarComandero
 
 
         ColorSettings.ColorearFormulario(Me)
-        FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
 
 
     End Sub

@@ -11,7 +11,7 @@ Partial Public Class frmBuscarCliente
 
     Sub New(ByVal posicion As Point, ByVal tamaño As Size)
 
-        _colorizer = New UtilidadesNet.ColorearNet(App.CashDeskHelpers.PrimaryColor, App.CashDeskHelpers.SecondaryColor, App.CashDeskHelpers.BackgroundColor, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".txt" & Me.GetType.ToString)
+        _colorizer = New UtilidadesNet.ColorearNet(App.CashDeskHelpers.Connection, App.CashDeskHelpers.BranchCode, App.CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".txt" & Me.GetType.ToString)
 
         ' The colorizer must exist before this call, because lanzarPrincipal uses it and would
         ' otherwise hit Nothing.
@@ -34,7 +34,7 @@ Partial Public Class frmBuscarCliente
         _colorizer.ColorearFormulario(Me)
 
         ' Scales from the designer's current Width and Height to the requested size.
-        App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
 
 
         Me.Top = posicion.Y

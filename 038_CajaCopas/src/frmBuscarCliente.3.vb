@@ -70,7 +70,7 @@ Partial Public Class frmBuscarCliente
         End If
     End Sub
 
-    Private Sub OnTecladoButtonClick(sender As Object, e As EventArgs) Handles Button23.Click, bt_8.Click, Button24.Click, bt_9.Click, Button25.Click, bt_6.Click, Button26.Click, bt_5.Click, Button27.Click, bt_4.Click, Button28.Click, bt_1.Click, Button29.Click, bt_2.Click, Button30.Click, bt_3.Click, Button31.Click, bt_7.Click, Button32.Click, bt_0.Click, Button33.Click, bt_ce.Click, Button12.Click, Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button8.Click, Button16.Click, Button7.Click, Button17.Click, Button6.Click, Button18.Click, Button5.Click, Button19.Click, Button2.Click, Button20.Click, Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click
+    Private Sub OnTecladoButtonClick(sender As Object, e As EventArgs) Handles Button23.Click, KeypadKey8.Click, Button24.Click, KeypadKey9.Click, Button25.Click, KeypadKey6.Click, Button26.Click, KeypadKey5.Click, Button27.Click, KeypadKey4.Click, Button28.Click, KeypadKey1.Click, Button29.Click, KeypadKey2.Click, Button30.Click, KeypadKey3.Click, Button31.Click, KeypadKey7.Click, Button32.Click, KeypadKey0.Click, Button33.Click, KeypadClearEntry.Click, Button12.Click, Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button8.Click, Button16.Click, Button7.Click, Button17.Click, Button6.Click, Button18.Click, Button5.Click, Button19.Click, Button2.Click, Button20.Click, Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click
         EscribirTeclado(sender)
     End Sub
 

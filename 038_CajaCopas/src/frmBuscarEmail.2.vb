@@ -167,9 +167,9 @@ Partial Public Class frmBuscarEmail
     Private Sub HandleKeypadClick(sender As Object, e As EventArgs) Handles Button32.Click, ButtonZero.Click, Button33.Click, ButtonClearEntry.Click, Button12.Click, _
         Button11.Click, Button13.Click, Button10.Click, Button14.Click, Button9.Click, Button15.Click, Button8.Click, Button16.Click, Button7.Click, _
         Button17.Click, Button6.Click, Button18.Click, Button5.Click, _
-        Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click, Button2.Click, Button20.Click, Button23.Click, bt_8.Click, _
-        Button24.Click, bt_9.Click, Button25.Click, bt_6.Click, Button26.Click, bt_5.Click, Button27.Click, bt_4.Click, Button28.Click, bt_1.Click, _
-        Button29.Click, bt_2.Click, Button30.Click, bt_3.Click, Button31.Click, Button19.Click, bt_7.Click
+        Button21.Click, Button22.Click, Button34.Click, Button35.Click, Button36.Click, Button2.Click, Button20.Click, Button23.Click, KeypadKey8.Click, _
+        Button24.Click, KeypadKey9.Click, Button25.Click, KeypadKey6.Click, Button26.Click, KeypadKey5.Click, Button27.Click, KeypadKey4.Click, Button28.Click, KeypadKey1.Click, _
+        Button29.Click, KeypadKey2.Click, Button30.Click, KeypadKey3.Click, Button31.Click, Button19.Click, KeypadKey7.Click
 
         EscribirTeclado(sender)
 

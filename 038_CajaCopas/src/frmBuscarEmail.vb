@@ -30,7 +30,7 @@ Partial Public Class frmBuscarEmail
         ' Created before lanzarPrincipal, which colours the form with it; the last argument joins
         ' the assembly name and the full type name.
         _colorer =
-         New ColorearNet(App.CashDeskHelpers.PrimaryColor, App.CashDeskHelpers.SecondaryColor, App.CashDeskHelpers.BackgroundColor, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name + Me.GetType().ToString)
+         New ColorearNet(App.CashDeskHelpers.Connection, App.CashDeskHelpers.BranchCode, App.CashDeskHelpers.LicenseSerial, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name + Me.GetType().ToString)
         lanzarPrincipal(tamaño, posicion)
     End Sub
 
@@ -43,7 +43,7 @@ Partial Public Class frmBuscarEmail
         _colorer.ColorearFormulario(Me)
 
         ' Scales from the designer's Width and Height to the requested size.
-        Call App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Call App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
 
         Me.Top = posicion.Y
         Me.Left = posicion.X

@@ -10,7 +10,7 @@ Public Class frmBuscarProductos
     ''' </summary>
     Private _Valor As Long = -1
 
-    Private ColorSettings As ColorearNet = New ColorearNet(CashDeskHelpers.PrimaryColor, CashDeskHelpers.SecondaryColor, CashDeskHelpers.BackgroundColor, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name + "A" + Me.GetType().ToString())
+    Private ColorSettings As ColorearNet = New ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name + "A" + Me.GetType().ToString())
     Private oTextoFoco As TextBox
 
     Public Sub New(posicion As Point, tamaño As Size)
@@ -45,7 +45,7 @@ Public Class frmBuscarProductos
         ' Controls must exist before they are coloured, resized and positioned.
         Me.InitializeComponent()
         ColorSettings.ColorearFormulario(Me)
-        CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         ' StartPosition is Manual, so these coordinates are kept.
         Me.Top = posicion.Y
         Me.Left = posicion.X
@@ -62,7 +62,7 @@ Public Class frmBuscarProductos
             SQL = SQL & " and nombre like '%" & Replace(txtNombre.Text, "'", "''") & "%'"
         End If
         SQL = SQL & " Order by nombre"
-        grid_Productos.DataSource = CashDeskHelpers.Database2.ConsultaBD_DataTable(SQL)
+        grid_Productos.DataSource = CashDeskHelpers.Connection2.ConsultaBD_DataTable(SQL)
     End Sub
 
     Private Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click

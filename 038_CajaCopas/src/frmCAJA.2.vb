@@ -32,7 +32,7 @@ Partial Public Class frmCaja
         CashDeskHelpers.BranchCode = disco
         CashDeskHelpers.LicenseSerial = proc
         _colorizer = New ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "." & Me.GetType.ToString)
-        CashDeskHelpers.FormLayout = New RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
+        CashDeskHelpers.Resizer = New RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
 
         _cashierName = idiomaTrad
         ' Plain concatenation, e.g. "D1" and "X9" give "D1X9".
@@ -46,11 +46,11 @@ Partial Public Class frmCaja
 
     Public Sub New()
         ' BranchCode and LicenseSerial are properties passed ByRef, so VB writes the values back
-        ' after the call. This must come before FormLayout and the colorizer, which read them.
+        ' after the call. This must come before Resizer and the colorizer, which read them.
         ObtenerDisco_Procesador(CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
         CashDeskHelpers.Connection2 = ConexionNet.AbrirConexion()
         CashDeskHelpers.Connection = CashDeskHelpers.Connection2._conexion
-        CashDeskHelpers.FormLayout = New RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
+        CashDeskHelpers.Resizer = New RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
 
         _colorizer = New ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "." & Me.GetType.ToString)
         _diskAndProcessor = CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial
@@ -94,10 +94,10 @@ Partial Public Class frmCaja
         _colorizer.ColorearFormulario(Me)
         ' ObtenerDimensiones fills both fields with the stored base size that CambiarTamaño scales
         ' from; in this class the first field holds a width despite its name.
-        CashDeskHelpers.FormLayout.ObtenerDimensiones(_amountTendered, _originalHeight)
+        CashDeskHelpers.Resizer.ObtenerDimensiones(_amountTendered, _originalHeight)
 
         'redimensionado
-        CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, _amountTendered, _originalHeight, True)
+        CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, _amountTendered, _originalHeight, True)
         ' From here on the fields hold the actual size after scaling, so any later resize starts
         ' from the current size rather than the stored one.
         _amountTendered = Me.Width

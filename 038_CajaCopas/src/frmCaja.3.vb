@@ -6,7 +6,7 @@ Partial Public Class frmCaja
 
     Public WithEvents grid_Detalles As DataGridView
 
-    Private Sub SendKitchenOrders(sender As Object, e As EventArgs)
+    Private Sub SendKitchenOrders(sender As Object, e As EventArgs) Handles bt_enviarcocina.Click
         Try
             If grid_Detalles.RowCount > 0 And CashDeskHelpers.CopyNumber > 0 Then
                 CashDeskHelpers.LoadClientAddress()
@@ -172,7 +172,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub OpenKitchenResend(sender As Object, e As EventArgs)
+    Private Sub OpenKitchenResend(sender As Object, e As EventArgs) Handles btnNroEnvios.Click
         Dim pos As New Point(panel_caja.Left, panel_caja.Top)
         Dim tam As New Size(Paneles_menu.Width, panel_caja.Height)
         Dim mreenvcoc As New FrmReenvioCocina(pos, tam, lbl_Empleado.Tag, lbl_salon.Text)
@@ -200,7 +200,7 @@ Partial Public Class frmCaja
 
         Return idEnvio
     End Function
-    Private Sub ToggleCobrarHighlight(sender As Object, e As EventArgs)
+    Private Sub ToggleCobrarHighlight(sender As Object, e As EventArgs) Handles tmrResalto.Tick
         If bt_cobrar.BackColor = _colorizer.ObtenerColor_Foco Then
             bt_cobrar.BackColor = _colorizer.ObtenercolorFondoBoton
         Else
@@ -208,7 +208,7 @@ Partial Public Class frmCaja
         End If
     End Sub
 
-    Private Sub UpdateHighlightTimer(sender As Object, e As EventArgs)
+    Private Sub UpdateHighlightTimer(sender As Object, e As EventArgs) Handles bt_cobrar.VisibleChanged
         If bt_cobrar.Visible Then
             tmrResalto.Enabled = True
         Else

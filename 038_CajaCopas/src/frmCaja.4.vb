@@ -5,7 +5,7 @@ Partial Public Class frmCaja
 
 #Region "Eventos"
 
-    Private Sub PhoneCustomerSearchClick(sender As Object, e As EventArgs)
+    Private Sub PhoneCustomerSearchClick(sender As Object, e As EventArgs) Handles btnPedidoTelefonico.Click
         ' The search dialog is given this form's position and size.
         Dim pos As New Point(Me.Left, Me.Top)
         Dim tamano As New Size(Me.Width, Me.Height)
@@ -57,7 +57,7 @@ Partial Public Class frmCaja
         lbl_mesa.Text = 1
     End Sub
 
-    Private Sub ShowTotalInPrimaryCurrency(sender As Object, e As EventArgs)
+    Private Sub ShowTotalInPrimaryCurrency(sender As Object, e As EventArgs) Handles cmdEuro.Click
 
         ' A rate of zero or less leaves the display unchanged, which also avoids dividing by zero.
         If CashDeskHelpers.tasa_euro > 0 Then
@@ -89,7 +89,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub ShowTotalInSecondaryCurrency(sender As Object, e As EventArgs)
+    Private Sub ShowTotalInSecondaryCurrency(sender As Object, e As EventArgs) Handles cmdDolar.Click
 
         If CashDeskHelpers.tasa_libra > 0 Then
 
@@ -113,7 +113,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub ShowTotalInBitcoin(sender As Object, e As EventArgs)
+    Private Sub ShowTotalInBitcoin(sender As Object, e As EventArgs) Handles cmdBitcoin.Click
         If CashDeskHelpers.tasa_bitcoin > 0 Then
 
 
@@ -140,7 +140,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub ShowTotalInCustomCurrency(sender As Object, e As EventArgs)
+    Private Sub ShowTotalInCustomCurrency(sender As Object, e As EventArgs) Handles cmdOtro.Click
 
         If CashDeskHelpers.tasa_opc > 0 Then
             txt_totalventa.Visible = True
@@ -183,7 +183,7 @@ Partial Public Class frmCaja
     ''' The setting is written to the local database first. The shared colour is updated only after
     ''' that call returns, so a throwing write leaves the running desk's colour unchanged.
     ''' </summary>
-    Private Sub SaveProductsColor(sender As Object, e As EventArgs)
+    Private Sub SaveProductsColor(sender As Object, e As EventArgs) Handles Paneltactil_productos.ColorActivadoChanged
         ' The text combines the branch code and license serial, so each branch and license stores
         ' its own value.
         Dim texto As String = App.StringTable.GetText(45778) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
@@ -192,7 +192,7 @@ Partial Public Class frmCaja
         CashDeskHelpers.ColorProductos = Paneltactil_productos.ColorActivado
     End Sub
 
-    Private Sub SaveSalonsColor(sender As Object, e As EventArgs)
+    Private Sub SaveSalonsColor(sender As Object, e As EventArgs) Handles Panel_tactil_salones.ColorActivadoChanged
         Dim texto As String = App.StringTable.GetText(45923) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
         Dim texto2 As String = App.StringTable.GetText(45877) & Panel_tactil_salones.ColorActivado & App.StringTable.GetText(4143)
         CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(45890), texto2, "", False, texto, False, "", "", "", -1)
@@ -200,7 +200,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub SaveTablesColor(sender As Object, e As EventArgs)
+    Private Sub SaveTablesColor(sender As Object, e As EventArgs) Handles PanelTactilMesas.ColorActivadoChanged
         Dim texto As String = App.StringTable.GetText(46018) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
         Dim texto2 As String = App.StringTable.GetText(45877) & PanelTactilMesas.ColorActivado & App.StringTable.GetText(4143)
         CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(45890), texto2, "", False, texto, False, "", "", "", -1)
@@ -208,7 +208,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub SaveFamiliesColor(sender As Object, e As EventArgs)
+    Private Sub SaveFamiliesColor(sender As Object, e As EventArgs) Handles paneltactil_familias.ColorActivadoChanged
         Dim texto As String = App.StringTable.GetText(46109) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
         Dim texto2 As String = App.StringTable.GetText(45877) & paneltactil_familias.ColorActivado & App.StringTable.GetText(4143)
         CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(45890), texto2, "", False, texto, False, "", "", "", -1)
@@ -216,7 +216,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub SaveFirstCourseColor(sender As Object, e As EventArgs)
+    Private Sub SaveFirstCourseColor(sender As Object, e As EventArgs) Handles PanelTactilprimerplato.ColorActivadoChanged
         Dim texto As String = App.StringTable.GetText(46206) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
         Dim texto2 As String = App.StringTable.GetText(45877) & PanelTactilprimerplato.ColorActivado & App.StringTable.GetText(4143)
         CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(45890), texto2, "", False, texto, False, "", "", "", -1)
@@ -224,14 +224,14 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub SaveSecondCourseColor(sender As Object, e As EventArgs)
+    Private Sub SaveSecondCourseColor(sender As Object, e As EventArgs) Handles PanelTactilsegundoplato.ColorActivadoChanged
         Dim texto As String = App.StringTable.GetText(46303) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
         Dim texto2 As String = App.StringTable.GetText(45877) & PanelTactilsegundoplato.ColorActivado & App.StringTable.GetText(4143)
         CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(45890), texto2, "", False, texto, False, "", "", "", -1)
         CashDeskHelpers.ColorSegundoPlato = PanelTactilsegundoplato.ColorActivado
     End Sub
 
-    Private Sub SaveThirdCourseColor(sender As Object, e As EventArgs)
+    Private Sub SaveThirdCourseColor(sender As Object, e As EventArgs) Handles PanelTactiltercerplato.ColorActivadoChanged
         Dim texto As String = App.StringTable.GetText(46400) & CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial & App.StringTable.GetText(13245)
         Dim texto2 As String = App.StringTable.GetText(45877) & PanelTactiltercerplato.ColorActivado & App.StringTable.GetText(4143)
         CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(45890), texto2, "", False, texto, False, "", "", "", -1)
@@ -243,22 +243,22 @@ Partial Public Class frmCaja
     ''' <summary>
     ''' Show is modeless, so the cash desk stays usable while the reservations window is open.
     ''' </summary>
-    Private Sub OpenMainReservations(sender As Object, e As EventArgs)
+    Private Sub OpenMainReservations(sender As Object, e As EventArgs) Handles btnReservada.Click
         With Reservas.frmPrincipal.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, _cashierName)
             .Show()
         End With
     End Sub
 
 
-    Private Sub OpenSalonCreator(sender As Object, e As EventArgs)
-        With CrearSalones.frmPrincipal.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, _cashierName, "")
+    Private Sub OpenSalonCreator(sender As Object, e As EventArgs) Handles btnVerSalones.Click
+        With CrearSalones.frmNuevoSalon.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, _cashierName, False)
             .Show()
         End With
 
     End Sub
 
-    Private Sub OpenViewer(sender As Object, e As EventArgs)
-        With Visor.frmPrincipal.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, _cashierName)
+    Private Sub OpenViewer(sender As Object, e As EventArgs) Handles bt_VisorPedidos.Click
+        With VisorCocina.frmPrincipal.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, _cashierName)
             .Show()
         End With
     End Sub
@@ -267,7 +267,7 @@ Partial Public Class frmCaja
     ''' When authorisations are on, the drawer opens only after the supervisor dialog returns OK.
     ''' Without them it opens directly.
     ''' </summary>
-    Private Sub OpenCashDrawer(sender As Object, e As EventArgs)
+    Private Sub OpenCashDrawer(sender As Object, e As EventArgs) Handles bt_cajetin.Click
         If CashDeskHelpers.autorizaciones Then
 
 
@@ -281,17 +281,17 @@ Partial Public Class frmCaja
                 ' Any error raised while opening the drawer is skipped, and the handler carries
                 ' on.
                 On Error Resume Next
-                CashDeskHelpers.ItemCatalog.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
+                CashDeskHelpers.SaleForm.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
                 On Error GoTo 0
             End If
         Else
             On Error Resume Next
-            CashDeskHelpers.ItemCatalog.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
+            CashDeskHelpers.SaleForm.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
             On Error GoTo 0
         End If
     End Sub
 
-    Private Sub OpenAndroidOrderCheck(sender As Object, e As EventArgs)
+    Private Sub OpenAndroidOrderCheck(sender As Object, e As EventArgs) Handles tmrAndroid.Tick
         ' Only the constructor is called, and the instance is not kept.
         Dim comprobarcomanda As New ConexionAndroid.ComprobarComandas(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
     End Sub

@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 Partial Public Class frmCaja
     Inherits Form
 
-    Private Sub SaveTabletOrder(sender As Object, e As EventArgs)
+    Private Sub SaveTabletOrder(sender As Object, e As EventArgs) Handles btnTablet.Click
         Try
             If _isBusy = True Then
                 ' The write runs only while _isBusy is True. Otherwise the user just gets a
@@ -21,7 +21,7 @@ Partial Public Class frmCaja
             btnTablet.Text = App.StringTable.GetText(27368)
         End Try
     End Sub
-    Private Sub OpenNewReservation(sender As Object, e As EventArgs)
+    Private Sub OpenNewReservation(sender As Object, e As EventArgs) Handles btnNuevaReserva.Click
         Dim pto As New Point(Me.Left, Me.Top)
         Dim tamano As New Size(Me.Width, Me.Height)
         Dim infoMesa As App.CashDeskHelpers.LinkRecord = lbl_mesa.Tag
@@ -94,7 +94,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub OpenReservationForInvoice(sender As Object, e As EventArgs)
+    Private Sub OpenReservationForInvoice(sender As Object, e As EventArgs) Handles btnConfirmarReserva.Click
         If _utilitiesObject.ComprobarLimiteItems(App.StringTable.GetText(42339), Date.Now) = False Then
             ' The reservation dialog opens only when an invoice number is shown and the grid has
             ' lines. Otherwise the click does nothing.
@@ -126,21 +126,21 @@ Partial Public Class frmCaja
             End If
 
         Else
-            Dim frm3 As New Avisos.frmAvisoLimite(App.CashDeskHelpers.Connection, App.CashDeskHelpers.BranchCode, App.CashDeskHelpers.LicenseSerial, App.CashDeskHelpers.FormLayout, _cashierName, App.StringTable.GetText(42339))
+            Dim frm3 As New Avisos.frmAvisoLimite(App.CashDeskHelpers.Connection, App.CashDeskHelpers.BranchCode, App.CashDeskHelpers.LicenseSerial, App.CashDeskHelpers.Resizer, _cashierName, App.StringTable.GetText(42339))
             Dim resDialogo As DialogResult = frm3.ShowDialog
         End If
     End Sub
-    Private Sub HideSubProducts(sender As Object, e As EventArgs)
+    Private Sub HideSubProducts(sender As Object, e As EventArgs) Handles frSubProductos.Click
         frSubProductos.Visible = False
     End Sub
 
     Private Sub OnCajaPlaceholderClick(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub OnCajaPlaceholderLoad(sender As Object, e As EventArgs)
+    Private Sub OnCajaPlaceholderLoad(sender As Object, e As EventArgs) Handles Me.Load
     End Sub
 
-    Private Sub OnDetallesRowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs)
+    Private Sub OnDetallesRowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles grid_Detalles.RowsAdded
         bt_cobrar.Visible = True
         ' Every row's height is reset, not just the added ones, each time rows are added.
         For Each row As DataGridViewRow In grid_Detalles.Rows
@@ -150,7 +150,7 @@ Partial Public Class frmCaja
         If App.CashDeskHelpers.IsRegistered = False Then habilitarBotones()
 
     End Sub
-    Private Sub OnDetallesRowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs)
+    Private Sub OnDetallesRowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles grid_Detalles.RowsRemoved
 
         If grid_Detalles.Rows.Count <= 0 Then
             bt_cobrar.Visible = False
@@ -191,7 +191,7 @@ Partial Public Class frmCaja
         _colorizer.AplicarRestricciones(Me)
     End Sub
 
-    Private Sub SearchProductAndShow(sender As Object, e As EventArgs)
+    Private Sub SearchProductAndShow(sender As Object, e As EventArgs) Handles PicBuscarProd.Click
 
         Dim pto As New Point(Me.Left, Me.Top)
         Dim tamano As New Size(Me.Width, Me.Height)
@@ -199,28 +199,28 @@ Partial Public Class frmCaja
         Dim res As DialogResult = newBuscarProd.ShowDialog
 
         If res = DialogResult.OK Then
-            MostrarResultado(App.CashDeskHelpers.ItemCatalog.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, CStr(newBuscarProd.Valor), -1, 0))
+            MostrarResultado(App.CashDeskHelpers.SaleForm.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, CStr(newBuscarProd.Valor), -1, 0))
         End If
 
     End Sub
-    Private Sub OnCodeKeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub OnCodeKeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_codigobarras.KeyPress
 
         If e.KeyChar = Convert.ToChar(13) Then
-            Dim cod As String = iBuscarCodInternoItem(App.CashDeskHelpers.Connection, txtEscaneo.Text)
+            Dim cod As String = iBuscarCodInternoItem(App.CashDeskHelpers.Connection, txt_codigobarras.Text)
 
             ' Any result other than the two sentinel texts is a valid internal code. Only the
             ' 28746 result gets a second try, with leading characters removed. The other sentinel
             ' has already shown its own message.
             If Not cod = App.StringTable.GetText(28746) And Not cod = App.StringTable.GetText(47079) Then
-                MostrarResultado(App.CashDeskHelpers.ItemCatalog.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
-                txtEscaneo.Text = ""
+                MostrarResultado(App.CashDeskHelpers.SaleForm.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
+                txt_codigobarras.Text = ""
             Else
                 If cod = App.StringTable.GetText(28746) Then
-                    Dim datoLimpio As String = QuitarCerosDelante(txtEscaneo.Text)
+                    Dim datoLimpio As String = QuitarCerosDelante(txt_codigobarras.Text)
                     cod = iBuscarCodInternoItem(App.CashDeskHelpers.Connection, datoLimpio)
                     If Not cod = App.StringTable.GetText(28746) Then
-                        MostrarResultado(App.CashDeskHelpers.ItemCatalog.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
-                        txtEscaneo.Text = ""
+                        MostrarResultado(App.CashDeskHelpers.SaleForm.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
+                        txt_codigobarras.Text = ""
                     Else
                         lblNomProd.Text = App.StringTable.GetText(47088)
                         ' A failure to play the sound must not abort the key handler.
@@ -291,7 +291,7 @@ Partial Public Class frmCaja
 
     End Function
 
-    Private Sub RouteNewClientByTag(sender As Object, e As EventArgs)
+    Private Sub RouteNewClientByTag(sender As Object, e As EventArgs) Handles btnNuevoCliente.Click
 
         ' Tag 100 routes to the phone order and 200 to reservations. Any other salon tag starts a
         ' bar client.
@@ -309,18 +309,18 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub OnCajaPlaceholderShown(sender As Object, e As EventArgs)
+    Private Sub OnCajaPlaceholderShown(sender As Object, e As EventArgs) Handles Me.Shown
 
 
     End Sub
 
-    Private Sub OnShowTablesClick(sender As Object, e As EventArgs)
+    Private Sub OnShowTablesClick(sender As Object, e As EventArgs) Handles btnActualizarMesas.Click
         _isActive = True
         MostrarPanelMesas()
 
     End Sub
 
-    Private Sub OnPartialPaymentClick(sender As Object, e As EventArgs)
+    Private Sub OnPartialPaymentClick(sender As Object, e As EventArgs) Handles btnCobroParcial.Click
 
         If _utilitiesObject.ComprobarLimiteItems(App.StringTable.GetText(42339), Date.Now) = False Then
             Dim resIns As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(40253))
@@ -357,7 +357,7 @@ Partial Public Class frmCaja
             End If
         Else
 
-            Dim frm3 As New Avisos.frmAvisoLimite(App.CashDeskHelpers.Connection, App.CashDeskHelpers.BranchCode, App.CashDeskHelpers.LicenseSerial, App.CashDeskHelpers.FormLayout, _cashierName, App.StringTable.GetText(42339))
+            Dim frm3 As New Avisos.frmAvisoLimite(App.CashDeskHelpers.Connection, App.CashDeskHelpers.BranchCode, App.CashDeskHelpers.LicenseSerial, App.CashDeskHelpers.Resizer, _cashierName, App.StringTable.GetText(42339))
             frm3.ShowDialog()
         End If
 

@@ -30,7 +30,7 @@ Partial Public Class frmCaja
                     Await GuardarDatos(FirebasePath & Chr(92) & "Estado_Cierre_Turno", Form.estado_cierre_turno)
 
                     Dim Json As Boolean = False
-                    Json = Await Form.FetchOrders(FirebasePath, UserKey)
+                    Json = Await Form.MonitorComandasPendientes(FirebasePath, UserKey)
                     ' Export runs only when FetchOrders reports true.
                     If Json Then Form.ExportarPedidos()
                     Await Task.Delay(100)

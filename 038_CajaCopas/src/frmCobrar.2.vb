@@ -90,7 +90,7 @@ Partial Public Class frmCobrar
         _colorizer.ColorearFormulario(Me)
         ' Scales from the designer size to the caller's size, then moves the form to the given
         ' point.
-        FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
 

@@ -68,9 +68,9 @@ Partial Public Class frmCobrar
         ' method.
         If CashDeskHelpers.PendingSaleId = -1 Then
             If CashDeskHelpers.IsRegistered Then
-                NumFactura = CLng(CashDeskHelpers.ItemCatalog.obtenerNumFacturaModificacion(CashDeskHelpers.Connection2, CStr(CashDeskHelpers.CopyNumber)))
+                NumFactura = CLng(CashDeskHelpers.SaleForm.obtenerNumFacturaModificacion(CashDeskHelpers.Connection2, CStr(CashDeskHelpers.CopyNumber)))
             Else
-                NumFactura = CashDeskHelpers.ItemCatalog.ObtenerNumFacReal(CashDeskHelpers.Connection2, TipoVentaModificar)
+                NumFactura = CashDeskHelpers.SaleForm.ObtenerNumFacReal(CashDeskHelpers.Connection2, TipoVentaModificar)
             End If
             _transactionId = NumFactura
             ' This test and the next are complements, so exactly one of them runs. An admin
@@ -78,10 +78,10 @@ Partial Public Class frmCobrar
             ' invoice with its temporary copy.
             If CashDeskHelpers.IsRegistered = False Or CashDeskHelpers.IsAdmin = False Then
                 'GUARDAMOS POR EL LOCAL
-                CashDeskHelpers.ItemCatalog.GrabarDetalle_Factura(CashDeskHelpers.Connection2, NumFactura, CashDeskHelpers.CopyNumber, _isCashPayment, _customerId, TipoVentaModificar, Descuento, PorRecargo, Recargo)
+                CashDeskHelpers.SaleForm.GrabarDetalle_Factura(CashDeskHelpers.Connection2, NumFactura, CashDeskHelpers.CopyNumber, _isCashPayment, _customerId, TipoVentaModificar, Descuento, PorRecargo, Recargo)
                 ' Resp_Imprimir is always False at this point, because it is set only further
                 ' down.
-                CashDeskHelpers.ItemCatalog.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
+                CashDeskHelpers.SaleForm.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
             End If
             If CashDeskHelpers.IsRegistered = True And CashDeskHelpers.IsAdmin = True Then
                 Dim con_eltevel As New ConexionNet(CashDeskHelpers.Connection2._conexion)
@@ -102,9 +102,9 @@ Partial Public Class frmCobrar
                 If HayDiferencia = True Then
                     Dim Identificador As Long = -1
                     CashDeskHelpers.FindNameAndId(CashDeskHelpers.CopyNumber, Identificador)
-                    CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.ItemCatalog.ObtenerNumAbono(CashDeskHelpers.Connection2)
+                    CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.SaleForm.ObtenerNumAbono(CashDeskHelpers.Connection2)
                     CashDeskHelpers.NumAbonoModificacion = CashDeskHelpers.UltimoNumAbono
-                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _database.Minuto, _database.Hora, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
+                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _database.Name, _database.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
                     FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(con_eltevel, CashDeskHelpers.CopyNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
                     ' Field lists for Update_BD_Local and Insert_BD_Local end in a comma; keep
                     ' that form when adding fields.
@@ -115,15 +115,15 @@ Partial Public Class frmCobrar
                 End If
             End If
             ' Temporary rows are removed only after the final rows have been written from them.
-            CashDeskHelpers.ItemCatalog.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, True)
-            CashDeskHelpers.ItemCatalog.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.SaleForm.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, True)
+            CashDeskHelpers.SaleForm.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
             ' With SkipKitchenCleanup set, the kitchen sends for this copy are kept.
             If CashDeskHelpers.SkipKitchenCleanup = False Then
-                CashDeskHelpers.ItemCatalog.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+                CashDeskHelpers.SaleForm.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
             End If
             ' The table is freed only on the invoice branch; the credit-note branch leaves table
             ' state alone.
-            CashDeskHelpers.ItemCatalog.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)
+            CashDeskHelpers.SaleForm.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)
             If CashDeskHelpers.Imprimir_Cocina Then
                 CashDeskHelpers.AppendNextRecord(NumFactura)
             End If
@@ -131,14 +131,14 @@ Partial Public Class frmCobrar
             ' invoices as well as new ones. Resp_Imprimir becomes True only on this path, and for
             ' the rest of the method it marks the sale as a modification.
             If CashDeskHelpers.IsRegistered Then
-                CashDeskHelpers.ItemCatalog.EliminarReferencia_Modificacion(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+                CashDeskHelpers.SaleForm.EliminarReferencia_Modificacion(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
                 CashDeskHelpers.IsRegistered = False
                 Resp_Imprimir = True
             End If
         Else
-            NumAbono = CashDeskHelpers.ItemCatalog.ObtenerNumAbono(CashDeskHelpers.Connection2)
-            CashDeskHelpers.ItemCatalog.GrabarDetalle_Abono(CashDeskHelpers.Connection2, NumAbono, CashDeskHelpers.CopyNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
-            CashDeskHelpers.ItemCatalog.GrabarCabecera_Abono(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumAbono, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
+            NumAbono = CashDeskHelpers.SaleForm.ObtenerNumAbono(CashDeskHelpers.Connection2)
+            CashDeskHelpers.SaleForm.GrabarDetalle_Abono(CashDeskHelpers.Connection2, NumAbono, CashDeskHelpers.CopyNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
+            CashDeskHelpers.SaleForm.GrabarCabecera_Abono(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumAbono, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
             If CashDeskHelpers.AcceptsCard Or CashDeskHelpers.AcceptsCash Then
                 Dim Con_Eltevel4 As New ConexionNet(CashDeskHelpers.Connection2._conexion)
                 ' The rectification and its detail are saved under the same number as the credit
@@ -149,8 +149,8 @@ Partial Public Class frmCobrar
                 Dim codigo_Fpago As String = "Efectivo"
                 CashDeskHelpers.Connection2.Update_BD_Local(Tabla_NumFacAbonoTemp, "NumFacAboR = " & CashDeskHelpers.NumAbonoModificacion + 1 & ",", "", False, "CodFPago = " & codigo_Fpago & "", False, "", "", "", -1)
             End If
-            CashDeskHelpers.ItemCatalog.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, False)
-            CashDeskHelpers.ItemCatalog.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.SaleForm.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, False)
+            CashDeskHelpers.SaleForm.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
         End If
         ' A tip of zero or less is not recorded. A non-numeric tip makes CDbl throw.
         If Len(txtPropina.Text) > 0 Then
@@ -162,8 +162,8 @@ Partial Public Class frmCobrar
                 ConsultaInsertar = "NumFac = " & NumFactura & ","
                 ConsultaInsertar = ConsultaInsertar & "CantPropina = " & txtPropina.Text & ","
                 ConsultaInsertar = ConsultaInsertar & "Fecha = " & Date.Now.ToShortDateString & ","
-                ConsultaInsertar = ConsultaInsertar & "HoraBD = " & _database.Hora & ","
-                ConsultaInsertar = ConsultaInsertar & "MinBD = " & _database.Minuto & ","
+                ConsultaInsertar = ConsultaInsertar & "HoraBD = " & _database.Code & ","
+                ConsultaInsertar = ConsultaInsertar & "MinBD = " & _database.Name & ","
                 ' Deleting before inserting keeps one pending tip row per invoice number.
                 ' Finishing the same invoice twice replaces its tip instead of adding a second
                 ' row.
@@ -447,7 +447,7 @@ Partial Public Class frmCobrar
             End If
         End If
         If chk_cajetin.Checked Then
-            CashDeskHelpers.ItemCatalog.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
+            CashDeskHelpers.SaleForm.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
         End If
         ' The printer class follows the electronic system: ImprimirFactura_R with AcceptsCard,
         ' ImprimirFacturaVF_R with AcceptsCash, and DisenoTicket otherwise. An admin modification
@@ -459,41 +459,41 @@ Partial Public Class frmCobrar
                 Dim Size As New Size(800, 200)
                 ' crFacturaP is opened before each print and closed after it; keep new print calls
                 ' between the two.
-                CashDeskHelpers.crFacturaP.Open()
+                CashDeskHelpers.ReportsConnection.Open()
                 Dim Colorear As New ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".CobrarP.vb" & Me.GetType.ToString)
                 Dim Redimensionar As New RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
-                Dim PrintFact As New ImprimirFactura_R(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
+                Dim PrintFact As New ImprimirFactura_R(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
                 If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                     PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVM")
                 Else
                     PrintFact.CrearFactura(NumFactura, TipoVentaModificar)
                 End If
-                CashDeskHelpers.crFacturaP.Close()
+                CashDeskHelpers.ReportsConnection.Close()
             Else
                 If CashDeskHelpers.AcceptsCash Then
                     Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                     Dim Size As New Size(800, 200)
-                    CashDeskHelpers.crFacturaP.Open()
+                    CashDeskHelpers.ReportsConnection.Open()
                     Dim Colorear As New ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".CobrarP.vb" & Me.GetType.ToString)
                     Dim Redimensionar As New RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
-                    Dim PrintFact As New ImprimirFacturaVF_R(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
+                    Dim PrintFact As New ImprimirFacturaVF_R(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
                     If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                         PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVM")
                     Else
                         PrintFact.CrearFactura(NumFactura, TipoVentaModificar)
                     End If
-                    CashDeskHelpers.crFacturaP.Close()
+                    CashDeskHelpers.ReportsConnection.Close()
                 Else
                     Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                     Dim Size As New Size(800, 200)
-                    CashDeskHelpers.crFacturaP.Open()
-                    Dim PrintFact As New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, _colorizer, CashDeskHelpers.FormLayout, CashDeskHelpers.ImpLocalPorDefecto, "")
+                    CashDeskHelpers.ReportsConnection.Open()
+                    Dim PrintFact As New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, _colorizer, CashDeskHelpers.Resizer, CashDeskHelpers.ImpLocalPorDefecto, "")
                     If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                         PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVM")
                     Else
                         PrintFact.CrearFactura(NumFactura, TipoVentaModificar)
                     End If
-                    CashDeskHelpers.crFacturaP.Close()
+                    CashDeskHelpers.ReportsConnection.Close()
                 End If
             End If
         End If
@@ -503,41 +503,41 @@ Partial Public Class frmCobrar
             If CashDeskHelpers.AcceptsCard Then
                 Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                 Dim Size As New Size(800, 200)
-                CashDeskHelpers.crFacturaP.Open()
+                CashDeskHelpers.ReportsConnection.Open()
                 Dim Colorear As New FacturacionElectronicaPV.ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".CobrarP.vb" & Me.GetType.ToString)
                 Dim Redimensionar As New FacturacionElectronicaPV.RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
-                Dim PrintFact As New ImprimirFactura_R(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
+                Dim PrintFact As New ImprimirFactura_R(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
                 If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                     PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVMA5")
                 Else
                     PrintFact.CrearFacturaA5(NumFactura, TipoVentaModificar)
                 End If
-                CashDeskHelpers.crFacturaP.Close()
+                CashDeskHelpers.ReportsConnection.Close()
             Else
                 If CashDeskHelpers.AcceptsCash Then
                     Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                     Dim Size As New Size(800, 200)
-                    CashDeskHelpers.crFacturaP.Open()
+                    CashDeskHelpers.ReportsConnection.Open()
                     Dim Colorear As New FacturacionElectronicaPV.ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".CobrarP.vb" & Me.GetType.ToString)
                     Dim Redimensionar As New FacturacionElectronicaPV.RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
-                    Dim PrintFact As New ImprimirFacturaVF_R(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
+                    Dim PrintFact As New ImprimirFacturaVF_R(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
                     If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                         PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVMA5")
                     Else
                         PrintFact.CrearFacturaA5(NumFactura, TipoVentaModificar)
                     End If
-                    CashDeskHelpers.crFacturaP.Close()
+                    CashDeskHelpers.ReportsConnection.Close()
                 Else
                     Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                     Dim Size As New Size(800, 200)
-                    CashDeskHelpers.crFacturaP.Open()
-                    Dim PrintFact As New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, _colorizer, CashDeskHelpers.FormLayout, CashDeskHelpers.ImpLocalPorDefecto, "")
+                    CashDeskHelpers.ReportsConnection.Open()
+                    Dim PrintFact As New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, _colorizer, CashDeskHelpers.Resizer, CashDeskHelpers.ImpLocalPorDefecto, "")
                     If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                         PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVMA5")
                     Else
                         PrintFact.CrearFacturaA5(NumFactura, TipoVentaModificar)
                     End If
-                    CashDeskHelpers.crFacturaP.Close()
+                    CashDeskHelpers.ReportsConnection.Close()
                 End If
             End If
         End If
@@ -546,41 +546,41 @@ Partial Public Class frmCobrar
             If CashDeskHelpers.AcceptsCard Then
                 Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                 Dim Size As New Size(800, 200)
-                CashDeskHelpers.crFacturaP.Open()
+                CashDeskHelpers.ReportsConnection.Open()
                 Dim Colorear As New FacturacionElectronicaPV.ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".CobrarP.vb" & Me.GetType.ToString)
                 Dim Redimensionar As New FacturacionElectronicaPV.RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
-                Dim PrintFact As New ImprimirFactura_R(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
+                Dim PrintFact As New ImprimirFactura_R(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
                 If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                     PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVMA5.5")
                 Else
                     PrintFact.CrearFactura10(NumFactura, TipoVentaModificar)
                 End If
-                CashDeskHelpers.crFacturaP.Close()
+                CashDeskHelpers.ReportsConnection.Close()
             Else
                 If CashDeskHelpers.AcceptsCash Then
                     Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                     Dim Size As New Size(800, 200)
-                    CashDeskHelpers.crFacturaP.Open()
+                    CashDeskHelpers.ReportsConnection.Open()
                     Dim Colorear As New FacturacionElectronicaPV.ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, Reflection.Assembly.GetExecutingAssembly.GetName.Name & ".CobrarP.vb" & Me.GetType.ToString)
                     Dim Redimensionar As New FacturacionElectronicaPV.RedimensionarNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial)
-                    Dim PrintFact As New ImprimirFacturaVF_R(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
+                    Dim PrintFact As New ImprimirFacturaVF_R(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, Colorear, Redimensionar, CashDeskHelpers.ImpLocalPorDefecto, "")
                     If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                         PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVMA5.5")
                     Else
                         PrintFact.CrearFactura10(NumFactura, TipoVentaModificar)
                     End If
-                    CashDeskHelpers.crFacturaP.Close()
+                    CashDeskHelpers.ReportsConnection.Close()
                 Else
                     Dim Xf As New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                     Dim Size As New Size(800, 200)
-                    CashDeskHelpers.crFacturaP.Open()
-                    Dim PrintFact As New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.crFacturaP, Xf, Size, _colorizer, CashDeskHelpers.FormLayout, CashDeskHelpers.ImpLocalPorDefecto, "")
+                    CashDeskHelpers.ReportsConnection.Open()
+                    Dim PrintFact As New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, Xf, Size, _colorizer, CashDeskHelpers.Resizer, CashDeskHelpers.ImpLocalPorDefecto, "")
                     If Resp_Imprimir And HayDiferencia And CashDeskHelpers.IsAdmin Then
                         PrintFact.CrearAbonoModificacion(CashDeskHelpers.UltimoNumAbono, "PVMA5")
                     Else
                         PrintFact.CrearFactura10(NumFactura, TipoVentaModificar)
                     End If
-                    CashDeskHelpers.crFacturaP.Close()
+                    CashDeskHelpers.ReportsConnection.Close()
                 End If
             End If
         End If

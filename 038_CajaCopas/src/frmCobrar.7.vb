@@ -27,7 +27,7 @@ Partial Public Class frmCobrar
                 Dim pto As Point = New Point(Me.Width / 2 - 400, Me.Height / 2 - 100)
                 Dim sizeVisor As Size = New Size(800, 200)
 
-                CashDeskHelpers.PrintConnection.Open()
+                CashDeskHelpers.ReportsConnection.Open()
 
                 Dim esTipoTarjeta As Boolean = False
                 ' Only the exact text "TARJETA" marks the ticket as a card sale.
@@ -36,11 +36,11 @@ Partial Public Class frmCobrar
                 End If
 
                 'Creamos la Factura resumen 
-                Dim facturacion As DisenoTicket.ImprimirFactura = New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.PrintConnection, pto, sizeVisor,
-                                                                                                   _colorizer, CashDeskHelpers.FormLayout, CashDeskHelpers.ConexTerminales, rutaPDF)
+                Dim facturacion As DisenoTicket.ImprimirFactura = New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, pto, sizeVisor,
+                                                                                                   _colorizer, CashDeskHelpers.Resizer, CashDeskHelpers.ConexTerminales, rutaPDF)
                 facturacion.CrearTicket(numeroVenta, esTipoTarjeta)
 
-                CashDeskHelpers.PrintConnection.Close()
+                CashDeskHelpers.ReportsConnection.Close()
 
                 ' Polls up to 5000 times for the PDF to appear; if it is still missing, no email
                 ' is sent and nothing is shown.

@@ -57,7 +57,7 @@ Partial Public Class frmCobroParcial
         _colorizer.ColorearFormulario(Me)
 
         'Redimensionamos el Formulario Principal.
-        App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y 'Esto es para que aparezca debajo de la Ayuda.
         Me.Left = posicion.X
 

@@ -81,7 +81,7 @@ Public Class frmCobroTemp
         InitializeComponent()
 
         ColorSettings.ColorearFormulario(Me)
-        CashDeskHelpers.FormLayout.CambiarTamaño(Me,
+        CashDeskHelpers.Resizer.CambiarTamaño(Me,
                 Me.Width,
                 Me.Height,
                 tamaño.Width, tamaño.Height, False)

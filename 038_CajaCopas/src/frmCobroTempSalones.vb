@@ -51,7 +51,7 @@ Public Class frmCobroTempSalones
         ColorForm.ColorearFormulario(Me)
 
         ' Scales the designer's 1024 x 41 layout to the requested size.
-        App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
         App.CashDeskHelpers.ColorFoco = ColorForm.ObtenerColor_Foco

@@ -43,7 +43,7 @@ Public Class frmCombinarMesa
         InitializeComponent()
         obj_colores.ColorearFormulario(Me)
         ' Scales the form from its designed size to the size supplied by the caller.
-        FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
         color_foco = obj_colores.ObtenerColor_Foco
@@ -368,7 +368,7 @@ Public Class frmCombinarMesa
 
             ' State 0 means the destination has no open sale, so one is created and its number is
             ' read back from CopyNumber.
-            Call ItemCatalog.NuevaVenta(Connection2, 0, nom_empleado, numEmpleado, mesaDestinoName, salon)
+            Call SaleForm.NuevaVenta(Connection2, 0, nom_empleado, numEmpleado, mesaDestinoName, salon)
 
             NumVentaAbierta_Destino = CopyNumber
 

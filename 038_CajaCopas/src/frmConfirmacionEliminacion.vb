@@ -39,7 +39,7 @@ Public Class frmConfirmacionEliminacion
         InitializeComponent()
         clrF.ColorearFormulario(Me)
 
-        CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
 
         ' StartPosition is Manual, so these coordinates are kept when the form is shown.
         Me.Top = posicion.Y

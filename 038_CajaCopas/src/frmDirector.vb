@@ -48,7 +48,7 @@ Public Class frmDirector
         InitializeComponent()
         ColorSettings.ColorearFormulario(Me)
 
-        App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
 

@@ -17,7 +17,7 @@ Public Class frmDiseñoSalones
         _Salon = salon
         ' If the connection string contains either text, a different source path is used and the
         ' flag is set.
-        If LCase(App.CashDeskHelpers.Database2._conexion.ConnectionString).Contains(App.StringTable.GetText(14627)) Or LCase(App.CashDeskHelpers.Database2._conexion.ConnectionString).Contains(App.StringTable.GetText(14636)) Then
+        If LCase(App.CashDeskHelpers.Connection2._conexion.ConnectionString).Contains(App.StringTable.GetText(14627)) Or LCase(App.CashDeskHelpers.Connection2._conexion.ConnectionString).Contains(App.StringTable.GetText(14636)) Then
             _RutaOrigenPintarla_Existe = True
             _RutaOrigen = App.StringTable.GetText(14649)
         End If
@@ -42,7 +42,7 @@ Public Class frmDiseñoSalones
 
         ' Scales from the current designer size (871 x 537) to the requested size before the form
         ' is placed.
-        App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
 
         Me.Top = posicion.Y
         Me.Left = posicion.X
@@ -51,7 +51,7 @@ Public Class frmDiseñoSalones
     Public Sub CargarDiseño(ByVal salon As Long)
 
         Dim SQL As String = App.StringTable.GetText(41522) & salon & App.StringTable.GetText(68306)
-        Dim Table As DataTableReader = App.CashDeskHelpers.Database2.ConsultaBD_DataTableReader(SQL)
+        Dim Table As DataTableReader = App.CashDeskHelpers.Connection2.ConsultaBD_DataTableReader(SQL)
         ' Cleared first so reloading a room does not add its buttons a second time.
         PanelSuelo.Controls.Clear()
 

@@ -30,7 +30,7 @@ Partial Public Class frmLupa
         'Colores
         _colorizer.ColorearFormulario(Me)
         'formulario grande
-        App.CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        App.CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
 
 
         Me.Top = posicion.Y

@@ -33,7 +33,7 @@ Public Class frmNombreMesa
         InitializeComponent()
 
         objDiseno.ColorearFormulario(Me)
-        FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
 

@@ -38,7 +38,7 @@ Public Class frmOpcionesCaja
     Public Sub lanzarPrincipal(ByVal tamaño As Size, ByVal posicion As Point)
         InitializeComponent()
         ColorSettings.ColorearFormulario(Me)
-        FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
     End Sub
@@ -188,7 +188,7 @@ Public Class frmOpcionesCaja
                         FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conex, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
                         FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conex, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
                     End If
-                    CashDeskHelpers.ItemCatalog.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
+                    CashDeskHelpers.SaleForm.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
                     Accion = StringTable.GetText(39954)
                     ' The caller receives whatever DevolverVenta leaves in numventa. If it is not
                     ' set there, the value stays -1.
@@ -215,7 +215,7 @@ Public Class frmOpcionesCaja
                     FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(cx, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
                     FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(cx, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
                 End If
-                CashDeskHelpers.ItemCatalog.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
+                CashDeskHelpers.SaleForm.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
 
                 Accion = StringTable.GetText(39954)
                 VentaModificar = numventa
@@ -400,7 +400,7 @@ Public Class frmOpcionesCaja
             Dim frm As New Avisos.frmModCaducado(CashDeskHelpers.Connection,
                                                  CashDeskHelpers.BranchCode,
                                                  CashDeskHelpers.LicenseSerial,
-                                                 CashDeskHelpers.FormLayout,
+                                                 CashDeskHelpers.Resizer,
                                                  CashDeskHelpers.CurrentLanguage)
             Dim res As DialogResult = frm.ShowDialog
             Return False
@@ -451,7 +451,7 @@ Public Class frmOpcionesCaja
     ''' The button starts hidden and opens the hall designer modelessly.
     ''' </summary>
     Private Sub btnDiseñoSalon_Click(sender As Object, e As EventArgs) Handles btnDiseñoSalon.Click
-        Dim frm As CrearSalones.frmPrincipal = CrearSalones.frmPrincipal.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.CurrentLanguage, StringTable.GetText(81))
+        Dim frm As CrearSalones.frmNuevoSalon = CrearSalones.frmNuevoSalon.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.CurrentLanguage, False)
         frm.Show()
     End Sub
 

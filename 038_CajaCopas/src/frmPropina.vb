@@ -69,7 +69,7 @@ Public Class frmPropina
         '***********************************************************************
 
         '*********************************Tamaño********************************
-        FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
         '***********************************************************************

@@ -1,7 +1,7 @@
 Imports UtilidadesNet
 Imports App
 Public Class frmPunto
-    Private objColor As New ColorearNet(CashDeskHelpers.PrimaryColor, CashDeskHelpers.SecondaryColor, CashDeskHelpers.BackgroundColor, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType.ToString)
+    Private objColor As New ColorearNet(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType.ToString)
 
     Public Sub New(ByVal posicion As Point, ByVal tamaño As Size)
 
@@ -40,7 +40,7 @@ Public Class frmPunto
         ' creates.
         objColor.ColorearFormulario(Me)
 
-        Call CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        Call CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         CashDeskHelpers.Foco = objColor.ObtenerColor_Foco
 
     End Sub

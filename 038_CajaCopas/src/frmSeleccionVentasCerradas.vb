@@ -40,7 +40,7 @@ Public Class frmSeleccionVentasCerradas
 
         ' Scales from the designer size to the requested size, then places the form at the
         ' requested position.
-        CashDeskHelpers.FormLayout.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
+        CashDeskHelpers.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, False)
         Me.Top = posicion.Y
         Me.Left = posicion.X
     End Sub
@@ -315,7 +315,7 @@ Public Class frmSeleccionVentasCerradas
         ' 112 = 171.
         Dim location As New Point(Me.Left, (Me.Height / 2) - 112)
         Dim tamano As New Size(Me.Width, 224)
-        Dim modificacion As New frmModificar(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.FormLayout, location, tamano, stringExplicativo, numTicketAModificar)
+        Dim modificacion As New frmModificar(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.Resizer, location, tamano, stringExplicativo, numTicketAModificar)
 
         ' Returns True only when the dialog closes with OK and ModificarProducto is set.
         If modificacion.ShowDialog() = Windows.Forms.DialogResult.OK Then

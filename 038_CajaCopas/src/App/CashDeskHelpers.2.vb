@@ -14,7 +14,7 @@ Partial Module CashDeskHelpers
         Dim ConsultaDT2 As Data.DataTableReader
         ' The query key is BranchCode and LicenseSerial joined together, so settings saved under
         ' another branch or licence are never read here.
-        ConsultaDT2 = DataAccess.ConsultaBD_DataTableReader(StringTable.GetText(91047) & BranchCode & LicenseSerial & StringTable.GetText(13245))
+        ConsultaDT2 = Connection2.ConsultaBD_DataTableReader(StringTable.GetText(91047) & BranchCode & LicenseSerial & StringTable.GetText(13245))
         ' Defaults are written only when the group has no rows at all. If some rows exist but one
         ' setting's row is missing, nothing is inserted for it.
         If ConsultaDT2.HasRows = True Then
@@ -73,52 +73,52 @@ Partial Module CashDeskHelpers
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
             ' Each insert carries the same branch and licence key the query above filters on. That
             ' is what lets the next start read these rows back instead of defaulting again.
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission2 = autorizado
             cadena = StringTable.GetText(91828)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission3 = autorizado
             cadena = StringTable.GetText(91897)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission4 = autorizado
             cadena = StringTable.GetText(91962)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission5 = autorizado
             cadena = StringTable.GetText(92027)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission6 = autorizado
             cadena = StringTable.GetText(92098)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission7 = autorizado
             cadena = StringTable.GetText(92169)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission8 = autorizado
             cadena = StringTable.GetText(92240)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission9 = autorizado
             cadena = StringTable.GetText(92305)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission10 = autorizado
             cadena = StringTable.GetText(92380)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
 
         End If
         ' The reader is closed before the variable is reused for the second group's query. Without
@@ -127,7 +127,7 @@ Partial Module CashDeskHelpers
 
         ' The second group follows the same rules as the first: it uses the same name and flag
         ' columns and the same -1 test, but its own query and keys.
-        ConsultaDT2 = DataAccess.ConsultaBD_DataTableReader(StringTable.GetText(92453) & BranchCode & LicenseSerial & StringTable.GetText(13245))
+        ConsultaDT2 = Connection2.ConsultaBD_DataTableReader(StringTable.GetText(92453) & BranchCode & LicenseSerial & StringTable.GetText(13245))
         If ConsultaDT2.HasRows = True Then
             Do While ConsultaDT2.Read = True
 
@@ -174,52 +174,52 @@ Partial Module CashDeskHelpers
             Dim cadena As String = StringTable.GetText(93117)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission12 = autorizado
             cadena = StringTable.GetText(93186)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission13 = autorizado
             cadena = StringTable.GetText(93251)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission14 = autorizado
             cadena = StringTable.GetText(93312)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission15 = autorizado
             cadena = StringTable.GetText(93373)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission16 = autorizado
             cadena = StringTable.GetText(93440)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission17 = autorizado
             cadena = StringTable.GetText(93507)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission18 = autorizado
             cadena = StringTable.GetText(93574)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission19 = autorizado
             cadena = StringTable.GetText(93635)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
             Permission20 = autorizado
             cadena = StringTable.GetText(93706)
             cadena &= StringTable.GetText(45877) & CStr(auto) & StringTable.GetText(4143)
             cadena &= StringTable.GetText(90937) & BranchCode & LicenseSerial & StringTable.GetText(4143)
-            DataAccess.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
+            Connection2.Insert_BD_Local(StringTable.GetText(45890), cadena, "", False, "")
 
         End If
         ConsultaDT2.Close()

@@ -245,8 +245,8 @@ Partial Module CashDeskHelpers
 
         ' Checking for a network first skips the ping when no adapter is connected; the ping can
         ' wait up to 1000 ms, blocking the calling thread.
-        If My.Computer.Network.IsAvailable = True Then
-            If My.Computer.Network.Ping("www.google.com", 1000) = True Then
+        If Global.Caja_Copas.My.Computer.Network.IsAvailable = True Then
+            If Global.Caja_Copas.My.Computer.Network.Ping("www.google.com", 1000) = True Then
                 IsInternetAvailable = True
             End If
         End If

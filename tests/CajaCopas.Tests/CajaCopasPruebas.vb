@@ -1,0 +1,100 @@
+''' <summary>
+''' 038_CajaCopas sobre la base de prueba, abierta como la abre el arranque: frmCaja.Instance con la conexión, el disco,
+''' el procesador y el idioma. Las demás ventanas se abren como las abre la caja.
+''' </summary>
+Public Class CajaCopasPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly caja As frmCaja
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO Salones (ID, valor, tipoCta, color, descripcion, disponible, Visible, orden) VALUES (1, 'T', 0, '', 'Terraza', 1, True, 1)")
+        Ejecutar(conexion, "INSERT INTO Salones (ID, valor, tipoCta, color, descripcion, disponible, Visible, orden) VALUES (2, 'O', 0, '', 'Oculto', 1, False, 2)")
+        Ejecutar(conexion, "INSERT INTO numeros (num, nombre, codigo, color, numcomensales, Salon) VALUES (1, 'Mesa 1', 7, 0, 2, 1)")
+        Ejecutar(conexion, "INSERT INTO numeros (num, nombre, codigo, color, numcomensales, Salon) VALUES (2, 'Mesa 2', 8, 0, 2, 1)")
+        Ejecutar(conexion, "INSERT INTO numeros (num, nombre, codigo, color, numcomensales, Salon) VALUES (1, 'Barra', 9, 0, 2, 2)")
+        Ejecutar(conexion, "INSERT INTO Temporal_Ventas (NumFactura, Tecla, Nombre, Cantidad, PVPIva) VALUES (7, '1', 'Caña', 2, 1.5)")
+        caja = frmCaja.Instance(conexion, "C", "1", "CAS")
+        caja.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ventana.Close()
+        Next
+        conexion.Close()
+    End Sub
+
+    Private Shared Function Mosaicos(panel As Control) As List(Of PanelTactil2017.ObjetoPanel)
+        Dim lista As New List(Of PanelTactil2017.ObjetoPanel)
+        Dim pendientes As New Stack(Of Control)({panel})
+        While pendientes.Count > 0
+            For Each hijo As Control In pendientes.Pop().Controls
+                If TypeOf hijo Is PanelTactil2017.ObjetoPanel Then lista.Add(hijo) Else pendientes.Push(hijo)
+            Next
+        End While
+        Return lista
+    End Function
+
+    ''' <summary>Pulsa un salón y después una mesa, como el camarero.</summary>
+    Private Sub UsarMesa(salon As String, mesa As String)
+        Dim mosaicoSalon = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First(Function(o) o.TextoLabel = salon)
+        Control(Of Button)(mosaicoSalon, "cmdBoton").PerformClick()
+        Dim mosaicoMesa = Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).First(Function(o) o.TextoBoton = mesa)
+        Control(Of Button)(mosaicoMesa, "cmdBoton").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub J1_LaCajaMuestraLosSalonesSusMesasYLaCuentaDeLaMesa()
+        Assert.Equal({"Terraza"}, Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).Select(Function(o) o.TextoLabel))
+        Dim terraza = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First()
+        Control(Of Button)(terraza, "cmdBoton").PerformClick()
+        Assert.Equal({"Mesa 1", "Mesa 2"}, Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).Select(Function(o) o.TextoBoton).OrderBy(Function(t) t))
+        UsarMesa("Terraza", "Mesa 1")
+        Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles")
+        Assert.Equal(1, lineas.Rows.Count)
+        Assert.Equal("Caña", lineas.Rows(0).Cells("nombre_item").Value)
+        Assert.Equal(3.0, Val(Control(Of TextBox)(caja, "txt_totalventa").Text))
+        Assert.Equal("Mesa 1", Control(Of Label)(caja, "lbl_mesa").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J10_BuscaProductosPorSuNombre()
+        Ejecutar(conexion, "INSERT INTO ARTICULOS (Codigo, nombre) VALUES (1, 'Café solo')")
+        Ejecutar(conexion, "INSERT INTO ARTICULOS (Codigo, nombre) VALUES (2, 'Té')")
+        Dim busqueda As New frmBuscarProductos(New Point(0, 0), New Size(800, 600))
+        busqueda.Show()
+        Control(Of TextBox)(busqueda, "txtNombre").Text = "caf"
+        Control(Of Button)(busqueda, "btnBuscar").PerformClick()
+        Dim filas = Control(Of DataGridView)(busqueda, "grid_Productos").Rows
+        Assert.Equal(1, filas.Count)
+        Assert.Equal(1L, CLng(filas(0).Cells("Codigo").Value))
+    End Sub
+
+    <Fact>
+    Public Sub J19_ElNombreDeUnaMesaSeSugiereYSeGuarda()
+        Ejecutar(conexion, "INSERT INTO Nombres_Mesas (NOMBRE) VALUES ('Terraza Sol')")
+        UsarMesa("Terraza", "Mesa 2")
+        Dim nombre As New frmNombreMesa(New Point(0, 0), New Size(800, 600), Nothing, Control(Of Label)(caja, "lbl_mesa").Tag)
+        nombre.Show()
+        Control(Of TextBox)(nombre, "txtNombreMesa").Text = "sol"
+        Assert.Equal({"Terraza Sol"}, Control(Of ListBox)(nombre, "listNombres").Items.Cast(Of String))
+        Control(Of TextBox)(nombre, "txtNombreMesa").Text = "Ventana"
+        Control(Of Button)(nombre, "btnAceptar").PerformClick()
+        Assert.Equal(1L, Valor(conexion, "SELECT COUNT(*) FROM Nombres_Mesas WHERE NOMBRE = 'Ventana'"))
+    End Sub
+
+    <Fact>
+    Public Sub J24_BuscaClientesActivosPorNombre()
+        Ejecutar(conexion, "INSERT INTO Clientes (cliente_codigo, nombre, Apellidos, telefono, estado) VALUES (5, 'Ana', 'Gil', '600', 1)")
+        Ejecutar(conexion, "INSERT INTO Clientes (cliente_codigo, nombre, Apellidos, telefono, estado) VALUES (6, 'Anabel', 'Ruiz', '601', 0)")
+        Dim busqueda As New frmBuscarCliente(New Point(0, 0), New Size(1000, 600))
+        busqueda.Show()
+        Control(Of TextBox)(busqueda, "txtNombre").Text = "Ana"
+        Control(Of Button)(busqueda, "btnBuscar").PerformClick()
+        Dim filas = Control(Of DataGridView)(busqueda, "grid_Clientes").Rows
+        Assert.Equal(1, filas.Count)
+        Assert.Equal(5L, CLng(filas(0).Cells("cliente_codigo").Value))
+    End Sub
+End Class
