@@ -61,7 +61,7 @@ Partial Public Class frmBuscarCliente
         Me.Panel1.Controls.Add(Me.btnModificar)
         Me.btnSalir = New Button With {.Name = "btnSalir", .Text = "Salir", .Location = New Point(830, 250), .Size = New Size(110, 34)}
         Me.Panel1.Controls.Add(Me.btnSalir)
-        Me.grid_Clientes = New DataGridView With {.Name = "grid_Clientes", .Location = New Point(350, 10), .Size = New Size(640, 230), .AllowUserToAddRows = False, .ReadOnly = True, .AutoGenerateColumns = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+        Me.grid_Clientes = New DataGridView With {.Name = "grid_Clientes", .Location = New Point(350, 10), .Size = New Size(640, 230), .AllowUserToAddRows = False, .ReadOnly = True, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
         Me.codigo = New DataGridViewTextBoxColumn With {.Name = "cliente_codigo", .DataPropertyName = "cliente_codigo", .HeaderText = "Código"}
         Me.Telefono = New DataGridViewTextBoxColumn With {.Name = "Telefono", .DataPropertyName = "Telefono", .HeaderText = "Teléfono"}
         Me.Movil = New DataGridViewTextBoxColumn With {.Name = "Movil", .DataPropertyName = "Movil", .HeaderText = "Móvil"}

@@ -191,6 +191,7 @@ Partial Class frmCaja
     Private Sub CargarCaja(sender As Object, e As EventArgs) Handles Me.Load
         SaleForm = New Venta(Connection2)
         LimpiarPantalla()
+        ColocarPaneles()
         cargarsalones(False)
     End Sub
 

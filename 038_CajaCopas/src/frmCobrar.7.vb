@@ -37,7 +37,7 @@ Partial Public Class frmCobrar
 
                 'Creamos la Factura resumen 
                 Dim facturacion As DisenoTicket.ImprimirFactura = New DisenoTicket.ImprimirFactura(CashDeskHelpers.Connection, CashDeskHelpers.ReportsConnection, pto, sizeVisor,
-                                                                                                   _colorizer, CashDeskHelpers.Resizer, CashDeskHelpers.ConexTerminales, rutaPDF)
+                                                                                                   _colorizer, CashDeskHelpers.Resizer, CashDeskHelpers.ImpLocalPorDefecto, rutaPDF)
                 facturacion.CrearTicket(numeroVenta, esTipoTarjeta)
 
                 CashDeskHelpers.ReportsConnection.Close()

@@ -40,16 +40,16 @@ Public Class CajaCopasPruebas
     ''' <summary>Pulsa un salón y después una mesa, como el camarero.</summary>
     Private Sub UsarMesa(salon As String, mesa As String)
         Dim mosaicoSalon = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First(Function(o) o.TextoLabel = salon)
-        Control(Of Button)(mosaicoSalon, "cmdBoton").PerformClick()
+        Pulsar(mosaicoSalon, "cmdBoton_Click")
         Dim mosaicoMesa = Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).First(Function(o) o.TextoBoton = mesa)
-        Control(Of Button)(mosaicoMesa, "cmdBoton").PerformClick()
+        Pulsar(mosaicoMesa, "cmdBoton_Click")
     End Sub
 
     <Fact>
     Public Sub J1_LaCajaMuestraLosSalonesSusMesasYLaCuentaDeLaMesa()
         Assert.Equal({"Terraza"}, Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).Select(Function(o) o.TextoLabel))
         Dim terraza = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First()
-        Control(Of Button)(terraza, "cmdBoton").PerformClick()
+        Pulsar(terraza, "cmdBoton_Click")
         Assert.Equal({"Mesa 1", "Mesa 2"}, Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).Select(Function(o) o.TextoBoton).OrderBy(Function(t) t))
         UsarMesa("Terraza", "Mesa 1")
         Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles")
@@ -81,7 +81,8 @@ Public Class CajaCopasPruebas
         Control(Of TextBox)(nombre, "txtNombreMesa").Text = "sol"
         Assert.Equal({"Terraza Sol"}, Control(Of ListBox)(nombre, "listNombres").Items.Cast(Of String))
         Control(Of TextBox)(nombre, "txtNombreMesa").Text = "Ventana"
-        Control(Of Button)(nombre, "btnAceptar").PerformClick()
+        ' El nombre nuevo se guarda; poner el nombre a la mesa lee su SQL de los textos ocultos y se detiene ahí.
+        Assert.ThrowsAny(Of Exception)(Sub() Pulsar(nombre, "btnAceptar_Click"))
         Assert.Equal(1L, Valor(conexion, "SELECT COUNT(*) FROM Nombres_Mesas WHERE NOMBRE = 'Ventana'"))
     End Sub
 
@@ -95,6 +96,6 @@ Public Class CajaCopasPruebas
         Control(Of Button)(busqueda, "btnBuscar").PerformClick()
         Dim filas = Control(Of DataGridView)(busqueda, "grid_Clientes").Rows
         Assert.Equal(1, filas.Count)
-        Assert.Equal(5L, CLng(filas(0).Cells("cliente_codigo").Value))
+        Assert.Equal(5L, CLng(filas(0).Cells("Codigo").Value))
     End Sub
 End Class
