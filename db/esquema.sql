@@ -100,8 +100,8 @@ CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, color
 CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER, numVenta INTEGER, numfactura INTEGER, base REAL, iva REAL, sesion_abierta INTEGER, numerodemesa INTEGER, pax INTEGER, salidas INTEGER, extras INTEGER);
 CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT, ID INTEGER, udscocina REAL DEFAULT 0, pendienteEnviar REAL DEFAULT 0, idventa INTEGER);
 CREATE TABLE IF NOT EXISTS PuntoDeVenta (Cod_Punto INTEGER, color_fondo_Visor TEXT);
-CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER, cod INTEGER, nombre TEXT);
-CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT);
+CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER, cod INTEGER, nombre TEXT, codigo INTEGER, zona4 TEXT, visor INTEGER, jerarquia1 INTEGER, jerarquia2 INTEGER, jerarquia3 INTEGER, jerarquia4 INTEGER, jerarquia5 INTEGER, jerarquia6 INTEGER, jerarquia7 INTEGER);
+CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT, Codigo TEXT, Impresora TEXT);
 CREATE TABLE IF NOT EXISTS OPCIONES_TERMINALES (cod_zona INTEGER, tiempo_retardo INTEGER, Cod_AmPm INTEGER, mostrar_codigo INTEGER, mostrar_utilWaiter INTEGER, cod_modulo INTEGER, cod_terminal TEXT, pedir_password_envio INTEGER);
 CREATE TABLE IF NOT EXISTS NumeracionOrdenes (NumeracionPorZona INTEGER, Fecha DATETIME);
 CREATE TABLE IF NOT EXISTS PedidosTemp (idProducto INTEGER, Cantidad INTEGER, numpedido INTEGER, idEnvio INTEGER, Observaciones TEXT, pedido TEXT);
@@ -160,16 +160,17 @@ CREATE TABLE IF NOT EXISTS familias (codigofamilia INTEGER, nombrefamilias TEXT)
 CREATE TABLE IF NOT EXISTS D_PRODUCTOS (Cod INTEGER, precio_cos REAL);
 CREATE TABLE IF NOT EXISTS D_PRODUCTOS_ELABORADOS (cod_producto INTEGER, cod_ingrediente INTEGER, cantidad_usandose REAL);
 CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER, Codigo INTEGER, nombre TEXT, referencia INTEGER);
+CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, Codigo TEXT, Ean TEXT, Isbn TEXT, Stock REAL, Pres_siva REAL, Pres_civa REAL, PVP REAL, Porc_IVA REAL, Marca TEXT, Modelo TEXT, Referencia TEXT, Tipo INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER);
 CREATE TABLE IF NOT EXISTS PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO (pero_elab_auto INTEGER, CodigoIngrediente INTEGER, Cantidad REAL);
 CREATE TABLE IF NOT EXISTS FAMILIAS_ARTICULO (F7 INTEGER, F1 INTEGER, F2 INTEGER);
 -- 047_SMS
-CREATE TABLE IF NOT EXISTS Remitente (Display TEXT, Lon INTEGER, Address TEXT, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS Remitente (Display TEXT, Lon INTEGER, Address TEXT, Nombre TEXT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS Descriptor_SMS (Remitente TEXT, Codcliente INTEGER);
 CREATE TABLE IF NOT EXISTS tbempresas (cif TEXT, remitente TEXT, email TEXT, tfno TEXT, creditosTotal INTEGER, nmsgEx INTEGER);
 CREATE TABLE IF NOT EXISTS Parametros_SMS (Long_TFNO_Prefijo_Pais INTEGER, CREDITOS INTEGER, Contacto TEXT, Codigo_idioma TEXT);
 CREATE TABLE IF NOT EXISTS SMS_DATOSDINAMICOS (clave TEXT, valor TEXT, PAIS_NOMBRE TEXT);
 CREATE TABLE IF NOT EXISTS SMS_RELACIONPAISES (PAIS_CODIGOPAIS TEXT, PAIS_NOMBRE TEXT, PAIS_PREFIJOPAIS TEXT, PAIS_ORDEN INTEGER);
-CREATE TABLE IF NOT EXISTS Envios (idEnvio INTEGER PRIMARY KEY, fechaHora DATETIME);
+CREATE TABLE IF NOT EXISTS Envios (idEnvio INTEGER PRIMARY KEY, fechaHora DATETIME, Id INTEGER, [Envio#] TEXT, Nombre TEXT, Cantidad REAL, Pres_siva REAL, Observaciones TEXT, Fecha_env DATETIME);
 CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 -- 060_Configuracion (configuración general): datos de la empresa y modos de facturación, claves de configuración, identificación fiscal regional, contraseña y contrato
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
@@ -182,3 +183,9 @@ CREATE TABLE IF NOT EXISTS Nombres_Mesas (NOMBRE TEXT);
 CREATE TABLE IF NOT EXISTS clientes_direcciones (cliente_direccion_codigo INTEGER, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT);
 CREATE TABLE IF NOT EXISTS envios_cocina (numventa INTEGER, idEnvio INTEGER, enviado INTEGER);
 CREATE TABLE IF NOT EXISTS ACCESSOS_APPS (USUARIO TEXT, RELACION_IDTIPO_APP INTEGER, SIN_ACCESO_APP INTEGER, NO_TIENE_ACCESO_CAJA_ENTRADA TEXT, FECHA_RESERVA DATETIME, Fecha_Grabacion DATETIME);
+-- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
+CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
+CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
+CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
+CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
+CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
