@@ -159,8 +159,7 @@ CREATE TABLE IF NOT EXISTS productos_elaborados (codigoproducto INTEGER, nombrep
 CREATE TABLE IF NOT EXISTS familias (codigofamilia INTEGER, nombrefamilias TEXT);
 CREATE TABLE IF NOT EXISTS D_PRODUCTOS (Cod INTEGER, precio_cos REAL);
 CREATE TABLE IF NOT EXISTS D_PRODUCTOS_ELABORADOS (cod_producto INTEGER, cod_ingrediente INTEGER, cantidad_usandose REAL);
-CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER, Codigo INTEGER, nombre TEXT, referencia INTEGER);
-CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, Codigo TEXT, Ean TEXT, Isbn TEXT, Stock REAL, Pres_siva REAL, Pres_civa REAL, PVP REAL, Porc_IVA REAL, Marca TEXT, Modelo TEXT, Referencia TEXT, Tipo INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER);
+CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, Codigo TEXT, Ean TEXT, Isbn TEXT, Stock REAL, Pres_siva REAL, Pres_civa REAL, PVP REAL, Porc_IVA REAL, Marca TEXT, Modelo TEXT, Referencia TEXT, Tipo INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER, nombre TEXT);
 CREATE TABLE IF NOT EXISTS PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO (pero_elab_auto INTEGER, CodigoIngrediente INTEGER, Cantidad REAL);
 CREATE TABLE IF NOT EXISTS FAMILIAS_ARTICULO (F7 INTEGER, F1 INTEGER, F2 INTEGER);
 -- 047_SMS
@@ -176,12 +175,11 @@ CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
--- 038_CajaCopas: mesas de cada salón (numeros), líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, envíos a cocina, acceso de las aplicaciones
+-- 038_CajaCopas: mesas de cada salón (numeros), líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones
 CREATE TABLE IF NOT EXISTS numeros (num INTEGER, nombre TEXT, codigo INTEGER, cuenta TEXT, color INTEGER, numcomensales INTEGER, Salon INTEGER);
 CREATE TABLE IF NOT EXISTS Temporal_Ventas (ID INTEGER PRIMARY KEY, NumFactura INTEGER, Tecla TEXT, Referencia TEXT, Nombre TEXT, Cantidad REAL, Unidades REAL, PVPBase REAL, PVPIva REAL, Descuento REAL, Estado INTEGER, Posicion INTEGER, Posicion_P INTEGER, Seccion TEXT, TipoIva REAL, TotalB REAL, TotalL REAL, baseI REAL, ivaI REAL, iva REAL, comensal INTEGER, tarifa INTEGER);
 CREATE TABLE IF NOT EXISTS Nombres_Mesas (NOMBRE TEXT);
 CREATE TABLE IF NOT EXISTS clientes_direcciones (cliente_direccion_codigo INTEGER, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT);
-CREATE TABLE IF NOT EXISTS envios_cocina (numventa INTEGER, idEnvio INTEGER, enviado INTEGER);
 CREATE TABLE IF NOT EXISTS ACCESSOS_APPS (USUARIO TEXT, RELACION_IDTIPO_APP INTEGER, SIN_ACCESO_APP INTEGER, NO_TIENE_ACCESO_CAJA_ENTRADA TEXT, FECHA_RESERVA DATETIME, Fecha_Grabacion DATETIME);
 -- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
 CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);

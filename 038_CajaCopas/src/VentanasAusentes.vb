@@ -72,7 +72,7 @@ Public Class frmVerTicket
     End Sub
 End Class
 
-''' <summary>Reenvío a cocina: lista los envíos de la venta en curso y marca el elegido para volver a lanzarse.</summary>
+''' <summary>Reenvío a cocina: lista los envíos de la venta en curso (envios_cocina) y deja el elegido sin imprimir.</summary>
 Public Class FrmReenvioCocina
     Inherits Form
 
@@ -83,10 +83,10 @@ Public Class FrmReenvioCocina
         Location = posicion
         Size = tamaño
         Text = salon
-        Dim lector As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT idEnvio FROM envios_cocina WHERE numventa = " & CopyNumber & " ORDER BY idEnvio")
+        Dim lector As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT id FROM envios_cocina WHERE idventa = " & CopyNumber & " ORDER BY id")
         If lector IsNot Nothing Then
             While lector.Read
-                _envios.Items.Add(lector("idEnvio"))
+                _envios.Items.Add(lector("id"))
             End While
             lector.Close()
         End If
@@ -101,7 +101,7 @@ Public Class FrmReenvioCocina
 
     Private Sub Reenviar_Click(sender As Object, e As EventArgs)
         If _envios.SelectedItem Is Nothing Then Exit Sub
-        Using orden As New OleDb.OleDbCommand("UPDATE envios_cocina SET enviado = 0 WHERE numventa = ? AND idEnvio = ?", Connection)
+        Using orden As New OleDb.OleDbCommand("UPDATE envios_cocina SET impreso = 0 WHERE idventa = ? AND id = ?", Connection)
             orden.Parameters.AddWithValue("@venta", CopyNumber)
             orden.Parameters.AddWithValue("@envio", _envios.SelectedItem)
             orden.ExecuteNonQuery()

@@ -250,7 +250,7 @@ Partial Public Class frmCaja
     End Sub
 
 
-    Private Sub OpenSalonCreator(sender As Object, e As EventArgs) Handles btnVerSalones.Click
+    Private Sub OpenSalonCreator(sender As Object, e As EventArgs) Handles lb_nombresalon.DoubleClick
         With CrearSalones.frmNuevoSalon.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, _cashierName, False)
             .Show()
         End With

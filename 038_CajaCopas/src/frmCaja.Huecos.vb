@@ -55,6 +55,7 @@ Partial Class frmCaja
         txt_totalventa.Text = FormatNumber(0, RoundingDigits)
         lbl_mesa.Text = ""
         lbl_mesa.Tag = Nothing
+        txt_totalventa.Tag = 0
         lblCliTelefonico.Visible = False
         CopyNumber = -1
     End Sub
@@ -134,6 +135,7 @@ Partial Class frmCaja
             dt.Close()
         End If
         CopyNumber = CLng(Val(numVenta))
+        txt_totalventa.Tag = total
         txt_totalventa.Text = FormatNumber(total, RoundingDigits)
     End Sub
 
@@ -146,7 +148,8 @@ Partial Class frmCaja
         grid_Detalles.Rows(fila).Cells("nombre_item").Value = item.Remark
         grid_Detalles.Rows(fila).Cells("precio_unit_item").Value = item.Minimum
         grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = item.Minimum
-        txt_totalventa.Text = FormatNumber(Val(CStr(txt_totalventa.Text).Replace(",", ".")) + item.Minimum, RoundingDigits)
+        txt_totalventa.Tag = Val(CStr(txt_totalventa.Tag)) + item.Minimum
+        txt_totalventa.Text = FormatNumber(txt_totalventa.Tag, RoundingDigits)
     End Sub
 
     ''' <summary>Cliente de barra: una cuenta nueva en el salón dado, que queda en uso.</summary>
@@ -160,9 +163,11 @@ Partial Class frmCaja
         If _lastUpdateTicks > 0 Then MostrarVenta(_lastUpdateTicks)
     End Sub
 
-    ''' <summary>Coloca los paneles de la caja: salones arriba, mesas debajo.</summary>
+    ''' <summary>Coloca el panel de salones y mesas (diseñado fuera de la ventana) sobre el de productos.</summary>
     Public Sub ColocarPaneles()
+        panel_salones.Location = New Point(0, Paneles_menu.Bottom - panel_salones.Height)
         panel_salones.Visible = True
+        panel_salones.BringToFront()
         PanelTactilMesas.Visible = True
     End Sub
 
@@ -187,7 +192,7 @@ End Class
 Partial Class frmCaja
     ' Botones de la caja que abren las demás ventanas de la parte, con la forma en que cada una se crea.
 
-    ''' <summary>Al cargarse, la caja crea su venta y muestra los salones.</summary>
+
     Private Sub CargarCaja(sender As Object, e As EventArgs) Handles Me.Load
         SaleForm = New Venta(Connection2)
         LimpiarPantalla()
@@ -195,12 +200,22 @@ Partial Class frmCaja
         cargarsalones(False)
     End Sub
 
+    ''' <summary>Ya a la vista, la caja carga su configuración: negocio, series, permisos y licencia.</summary>
+    Private Sub CargarConfiguracion(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Mono lanza Shown dentro de Show, fuera del bucle de mensajes: el error va, como en .NET, al manejador del programa.
+        Try
+            LoadConfiguration(Connection2, BranchCode & LicenseSerial)
+        Catch ex As Exception
+            Application.OnThreadException(ex)
+        End Try
+    End Sub
+
     Private Sub bt_salir_caja_Click(sender As Object, e As EventArgs) Handles bt_salir_caja.Click
         Close()
     End Sub
 
     Private Sub bt_cobrar_Click(sender As Object, e As EventArgs) Handles bt_cobrar.Click
-        Dim cobro As New frmCobrar(New Point(Left, Top), New Size(Width, Height), Val(CStr(txt_totalventa.Text).Replace(",", ".")), lbl_Empleado.Tag)
+        Dim cobro As New frmCobrar(New Point(Left, Top), New Size(Width, Height), Val(CStr(txt_totalventa.Tag)), lbl_Empleado.Tag)
         If cobro.ShowDialog() = DialogResult.OK Then LimpiarPantalla()
     End Sub
 
@@ -232,5 +247,13 @@ Partial Class frmCaja
         If lbl_mesa.Tag Is Nothing Then Exit Sub
         Dim nombre As New frmNombreMesa(New Point(Left, Top), New Size(Width, Height), lbl_Empleado.Tag, lbl_mesa.Tag)
         If nombre.ShowDialog() = DialogResult.OK Then MostrarPanelMesas()
+    End Sub
+End Class
+
+Partial Class frmCaja
+    ''' <summary>SALONES vuelve a mostrar el panel de salones, recargado.</summary>
+    Private Sub btnVerSalones_Click(sender As Object, e As EventArgs) Handles btnVerSalones.Click
+        ColocarPaneles()
+        cargarsalones(True)
     End Sub
 End Class

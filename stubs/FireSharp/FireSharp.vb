@@ -1,6 +1,7 @@
 ' Sustituto del cliente de Firebase (FireSharp, que no sirve ningún registro de paquetes): la base en tiempo real de
-' Firebase es un servicio externo que aquí no existe. Solo los miembros que llaman las cajas (038, 020). Sin equipo al
-' que preguntar, la lectura responde sin datos ("null", como Firebase para una ruta vacía) y la escucha no recibe nada.
+' Firebase es un servicio externo que aquí no existe. Solo los miembros que llaman las cajas (038, 020) y las funciones
+' de Firebase de 005. Sin equipo al que preguntar, la lectura responde sin datos ("null", como Firebase para una ruta
+' vacía), grabar y borrar no guardan nada y la escucha no recibe nada.
 Imports System.Threading.Tasks
 
 Namespace FireSharp.Response
@@ -46,6 +47,8 @@ End Namespace
 Namespace FireSharp.Interfaces
     Public Interface IFirebaseClient
         Function GetAsync(ByVal ruta As String) As Task(Of FireSharp.Response.FirebaseResponse)
+        Function SetAsync(ByVal ruta As String, ByVal datos As Object) As Task(Of FireSharp.Response.FirebaseResponse)
+        Function DeleteAsync(ByVal ruta As String) As Task(Of FireSharp.Response.FirebaseResponse)
         Function OnAsync(ByVal ruta As String, ByVal added As FireSharp.EventStreaming.ValueAddedEventHandler,
                          ByVal changed As FireSharp.EventStreaming.ValueChangedEventHandler,
                          ByVal removed As FireSharp.EventStreaming.ValueRemovedEventHandler,
@@ -60,6 +63,12 @@ Namespace FireSharp
         Public Sub New(ByVal config As FireSharp.Config.FirebaseConfig)
         End Sub
         Public Function GetAsync(ByVal ruta As String) As Task(Of FireSharp.Response.FirebaseResponse) Implements FireSharp.Interfaces.IFirebaseClient.GetAsync
+            Return Task.FromResult(New FireSharp.Response.FirebaseResponse("null"))
+        End Function
+        Public Function SetAsync(ByVal ruta As String, ByVal datos As Object) As Task(Of FireSharp.Response.FirebaseResponse) Implements FireSharp.Interfaces.IFirebaseClient.SetAsync
+            Return Task.FromResult(New FireSharp.Response.FirebaseResponse("null"))
+        End Function
+        Public Function DeleteAsync(ByVal ruta As String) As Task(Of FireSharp.Response.FirebaseResponse) Implements FireSharp.Interfaces.IFirebaseClient.DeleteAsync
             Return Task.FromResult(New FireSharp.Response.FirebaseResponse("null"))
         End Function
         Public Function OnAsync(ByVal ruta As String, ByVal added As FireSharp.EventStreaming.ValueAddedEventHandler,

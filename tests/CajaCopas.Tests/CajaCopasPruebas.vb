@@ -7,6 +7,7 @@ Public Class CajaCopasPruebas
 
     Private ReadOnly conexion As OleDbConnection = NuevaBase()
     Private ReadOnly caja As frmCaja
+    Private errorDeCarga As Exception
 
     Public Sub New()
         Ejecutar(conexion, "INSERT INTO Salones (ID, valor, tipoCta, color, descripcion, disponible, Visible, orden) VALUES (1, 'T', 0, '', 'Terraza', 1, True, 1)")
@@ -16,7 +17,10 @@ Public Class CajaCopasPruebas
         Ejecutar(conexion, "INSERT INTO numeros (num, nombre, codigo, color, numcomensales, Salon) VALUES (1, 'Barra', 9, 0, 2, 2)")
         Ejecutar(conexion, "INSERT INTO Temporal_Ventas (NumFactura, Tecla, Nombre, Cantidad, PVPIva) VALUES (7, '1', 'Caña', 2, 1.5)")
         caja = frmCaja.Instance(conexion, "C", "1", "CAS")
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
+        AddHandler Application.ThreadException, manejador
         caja.Show()
+        RemoveHandler Application.ThreadException, manejador
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -57,6 +61,29 @@ Public Class CajaCopasPruebas
         Assert.Equal("Caña", lineas.Rows(0).Cells("nombre_item").Value)
         Assert.Equal(3.0, Val(Control(Of TextBox)(caja, "txt_totalventa").Text))
         Assert.Equal("Mesa 1", Control(Of Label)(caja, "lbl_mesa").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J2_LaConfiguracionDeLaCajaSeDetieneEnSuConsultaOculta()
+        ' LoadConfiguration, que la caja lanza al mostrarse, lee los datos del negocio, las series y la licencia con
+        ' SQL de los textos ocultos: se detiene y el error llega al manejador del programa (el arranque lo muestra).
+        Assert.IsType(Of NullReferenceException)(errorDeCarga)
+        Assert.NotEmpty(Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")))
+    End Sub
+
+    <Fact>
+    Public Sub J7_AbreLasReservasDesdeLaCaja()
+        Pulsar(caja, "OpenMainReservations")
+        Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Reservas.frmPrincipal)
+    End Sub
+
+    <Fact>
+    Public Sub J8_AbreElCajonConLosCodigosDeSuConfiguracion()
+        Dim archivo = IO.Path.Combine(Carpeta(), "impresora.txt")
+        Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", archivo)
+        Ejecutar(conexion, "INSERT INTO configTicket (equipo, confcajon, puertocajon) VALUES ('', '27;112;48;56;121', 'CAJON')")
+        Pulsar(caja, "OpenCashDrawer")
+        Assert.Equal({27, 112, 48, 56, 121}, IO.File.ReadAllBytes(archivo).Select(Function(b) CInt(b)))
     End Sub
 
     <Fact>
