@@ -74,7 +74,7 @@ Partial Public Class frmLupa
         End If
     End Sub
 
-    Private Sub DecrementDiscountQuantity(sender As Object, e As EventArgs)
+    Private Sub DecrementDiscountQuantity(sender As Object, e As EventArgs) Handles btnMenosUdsDesc.Click
         If txtCantDesc.Text.Length > 0 Then
             txtCantDesc.Text = txtCantDesc.Text - 1
             If txtCantDesc.Text <= 0 Then
@@ -83,7 +83,7 @@ Partial Public Class frmLupa
         End If
     End Sub
 
-    Private Sub IncrementDiscountQuantity(sender As Object, e As EventArgs)
+    Private Sub IncrementDiscountQuantity(sender As Object, e As EventArgs) Handles btnMasUdsDesc.Click
         If txtCantDesc.Text.Length > 0 Then
             txtCantDesc.Text = txtCantDesc.Text + 1
             If CDbl(txtCantDesc.Text) >= CDbl(txtCantidad.Text) Then
