@@ -8,7 +8,7 @@
 CREATE TABLE IF NOT EXISTS servicios (ID INTEGER, idServicio INTEGER, codigoPersonalizado TEXT, descripcion TEXT, precio REAL, coste REAL, impuesto REAL, observaciones TEXT, idSeccion INTEGER, idSubSeccion INTEGER, activo BIT, backColor INTEGER, imagen TEXT, ojo INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS seccion_servicios (CODIGO INTEGER, SECCION TEXT, idcliente INTEGER, tienda INTEGER);
 CREATE TABLE IF NOT EXISTS subseccion_servicios (CODIGO INTEGER, SUBSECCION TEXT, SECCION INTEGER, idcliente INTEGER, tienda INTEGER);
-CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER, AplicarDescuento TEXT);
+CREATE TABLE IF NOT EXISTS datosconfiguracion (tienda INTEGER, numerodedecimales INTEGER, AplicarDescuento TEXT, TieneActivadoVeriFactu TEXT, PendienteVeriFactu TEXT);
 CREATE TABLE IF NOT EXISTS empleados (codigo INTEGER, disco_duró TEXT, idcliente INTEGER, tienda INTEGER, cod_empleado INTEGER, nombre_empleado TEXT, apellido_empleado TEXT, nif TEXT, direccion TEXT, poblacion TEXT, provincia TEXT, cod_postal TEXT, telefono TEXT, movil TEXT, mail TEXT, ss TEXT, observaciones TEXT, banco TEXT, cuenta TEXT, archivo_foto TEXT, color_boton_fondo INTEGER, repartidor INTEGER, control_horario INTEGER, acceso_total INTEGER, datadeleted BIT, TIMESTAMP DATETIME, Usuario TEXT, Nombre TEXT, Apellidos TEXT, CodigoCliente INTEGER, Color TEXT, Foto TEXT, Clave TEXT);
 CREATE TABLE IF NOT EXISTS permisos_empleados (codigo_empleado TEXT, modulo TEXT, formulario TEXT, permiso TEXT);
 CREATE TABLE IF NOT EXISTS ADN_incidencias_sin_tratar (FECHA TEXT, HORA TEXT, TIPO_INCIDENCIA TEXT, TABLA TEXT, CONDICION TEXT, DATO1 TEXT, DATO2 TEXT, DATO3 TEXT, DATO4 TEXT, DATO5 TEXT, DATO6 TEXT, DATO7 TEXT, DATO8 TEXT, DATO9 TEXT, TEXTO_LIBRE TEXT, COD_EMPLEADO INTEGER);
@@ -69,6 +69,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
 CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT, dni TEXT, estado INTEGER, cliente_direccion_codigo INTEGER);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT, razon TEXT, dni TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
 CREATE TABLE IF NOT EXISTS Vet_AtributoTexto (idVet_AtributoTexto INTEGER PRIMARY KEY, Texto TEXT, Fecha_Texto DATETIME, idVet_Clientes INTEGER, idEmpleado INTEGER, idVet_Atributo INTEGER);
@@ -146,7 +147,7 @@ CREATE TABLE IF NOT EXISTS GastosIngresos (ID INTEGER, IngresosEnEfectivo TEXT, 
 -- 055_DisenoTicket: TEMAS (el diseño del ticket; las líneas de la cabecera van en sus primeras columnas), empresa (y sus
 -- columnas forma, impuestos y gracias, que añade al guardar), PROPINAS0 (y Configuracion.OPCION/PARAMETROS, arriba)
 CREATE TABLE IF NOT EXISTS TEMAS (LINEA1 TEXT, LINEA2 TEXT, LINEA3 TEXT, LINEA4 TEXT, LINEA5 TEXT, LINEA6 TEXT, LINEA7 TEXT, LINEA8 TEXT, NOMTICKET TEXT, EMPLEADO TEXT, CLIENTE TEXT, DNI TEXT, TELEFONO TEXT, DIRECCION TEXT, POBLACION TEXT, PRECIOUNIDAD BIT, TOTTALNEFENS BIT, FORMAP TEXT, IMPUESTOSINCLUIDOS TEXT, GRACIAS TEXT, COMENTARIOFINAL TEXT, UDS TEXT, DESCRIPCION TEXT, PUNIT TEXT, TOTAL TEXT, TOTALFINAL TEXT, ENTREGA TEXT, CAMBIO TEXT, NOMIMPUESTO TEXT, BASE TEXT, CUOTA TEXT, NGENERAL TEXT, ACTIVADO BIT, DESGLOSE BIT, SUBTOTAL BIT, BARRASDESC BIT, VARIAS BIT, RECOMENDADOR1 TEXT, RECOMENDADOR2 TEXT, RECOMENDADOR3 TEXT);
-CREATE TABLE IF NOT EXISTS empresa (propinae INTEGER, propinateo TEXT, CPROPINA TEXT);
+CREATE TABLE IF NOT EXISTS empresa (propinae INTEGER, propinateo TEXT, CPROPINA TEXT, TicketBai TEXT, CertificadoTicketbai TEXT, ClaveTicketbai TEXT, razon TEXT, cif TEXT, CLI_PROVINCIA TEXT, CLI_POBLACI TEXT, CLI_TELEFONO TEXT, serielocal TEXT, FACTURA_ELECTRONICA TEXT, TEJECUCION TEXT, provincia TEXT);
 CREATE TABLE IF NOT EXISTS PROPINAS0 (CONCEPTO TEXT, ACTIVADO BIT);
 -- 042_ProductosElaborados: tablas
 CREATE TABLE IF NOT EXISTS Guia_configuraciones_generales (Decimales INTEGER);
@@ -187,3 +188,18 @@ CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codartic
 CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
 CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
 CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
+-- 065_FacturacionElectronicaPV (y 007): emisor VeriFactu (frmDatosVF), consentimiento, facturas enviadas, eventos, terminales
+CREATE TABLE IF NOT EXISTS bd_facturacion (id INTEGER, nombre TEXT, tipo TEXT, numero_id TEXT, serie TEXT, ID_usuario_hacienda TEXT, nombre_certificado TEXT, clave_certificado TEXT, pais TEXT, updated TEXT, Maquina INTEGER, online BIT);
+CREATE TABLE IF NOT EXISTS ConsentimientoVeriFactu (Fecha DATETIME);
+CREATE TABLE IF NOT EXISTS FacturasGeneradas (RUC TEXT, Firma TEXT, Verifactu_Consentimiento TEXT, Terminal INTEGER, Fecha DATETIME);
+CREATE TABLE IF NOT EXISTS EventosVF (Tipo TEXT, Fecha DATETIME, Programa TEXT, Terminal TEXT);
+CREATE TABLE IF NOT EXISTS Z_Licencia_Terminales (DiscoDuro TEXT, Terminal INTEGER);
+CREATE TABLE IF NOT EXISTS licencias_dominios (dominio TEXT, fecha_caducidad TEXT);
+CREATE TABLE IF NOT EXISTS DETFACTURAS (NUMFACTURA INTEGER, TIPOUNIDAD INTEGER, TIPOPRODUCTO INTEGER, TIPOPVP INTEGER, CANTIDAD REAL, PRODUCTO INTEGER, CODIGO INTEGER, PRECIO REAL, NOSUMARALAVENTA INTEGER, BONO INTEGER, ABONO INTEGER, IMAGEN TEXT, TIPOIVA REAL, TIPORE REAL, FAMILIA INTEGER, SUBFAMILIA INTEGER);
+CREATE TABLE IF NOT EXISTS DETFACTURAS_RECT (NUMFACTURAREAL INTEGER, NUMFACTURA INTEGER, TIPOUNIDAD INTEGER, TIPOPRODUCTO INTEGER, TIPOPVP INTEGER, CANTIDAD REAL, PRODUCTO INTEGER, CODIGO INTEGER, PRECIO REAL, NOSUMARALAVENTA INTEGER, BONO INTEGER, ABONO INTEGER, IMAGEN TEXT, IMPUESTOS REAL, TIPORE REAL, FAMILIA INTEGER, SUBFAMILIA INTEGER, REMARK TEXT);
+CREATE TABLE IF NOT EXISTS traduccionesPT (id INTEGER, texto TEXT);
+CREATE TABLE IF NOT EXISTS NUMEROS (TABLA TEXT, IDENTIFICADOR INTEGER);
+CREATE TABLE IF NOT EXISTS SEMAFOROS (TIPO TEXT, ESTADO INTEGER);
+CREATE TABLE IF NOT EXISTS CABFACTURAS_RECT (NUMERO INTEGER, NUMFACTURA INTEGER, FECHA DATETIME, CLIENTE INTEGER, DESCUENTO REAL, RECARGO REAL, NUMTICKET INTEGER, ENTREGACHEQUE REAL, ENTREGATOTAL REAL, ENTREGACREDITO REAL, ENTREGA REAL, NUMVENTA INTEGER, CODVENDEDOR INTEGER, ENTREGATARJETA REAL, IMPUESTOS REAL, BASEIMPONIBLE REAL, NOFISCAL INTEGER, TARJETACREDITO TEXT, CLIENTEEVENTUAL TEXT, COBRADA INTEGER, ABONADA INTEGER, FACTURARECTIFICATIVA INTEGER, identificador_TPV TEXT);
+CREATE TABLE IF NOT EXISTS facturas_electronicas (numrel INTEGER, numfactu INTEGER, tipofactu INTEGER, estado TEXT, idfactura INTEGER, codigo_qr TEXT, url_qr TEXT);
+CREATE TABLE IF NOT EXISTS anuladas_electronicas (numfacutu INTEGER, estado TEXT, estadorec TEXT);
