@@ -250,7 +250,7 @@ Partial Public Class frmCaja
 
     End Sub
 
-    Private Sub HandleTimerTick(sender As Object, e As System.EventArgs)
+    Private Sub HandleTimerTick(sender As Object, e As System.EventArgs) Handles tmrIdiomas.Tick
         ' Disabling the timer on its first tick makes each enable fire only once.
         tmrIdiomas.Enabled = False
     End Sub
