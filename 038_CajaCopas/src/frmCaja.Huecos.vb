@@ -96,7 +96,7 @@ Partial Class frmCaja
             Dim cuenta As String = IIf(IsDBNull(dt("cuenta")), ClientAddress, dt("cuenta").ToString)
             Dim colorMesa As Color = If(cuenta <> "" AndAlso cuenta <> ClientAddress, Color.LightBlue, Color.LightGreen)
             Dim mesa As New LinkRecord(dt("codigo").ToString, dt("nombre").ToString, "", CInt(Val(dt("color").ToString)), cuenta)
-            objPanel_mesas = CreateLabeledPanel(mesa, dt("nombre").ToString, "", color_marcoboton, LetterColor, colorMesa, Color.Transparent, dt("nombre").ToString, False, 14, FontStyle.Bold, True)
+            objPanel_mesas = CreateLabeledPanel(mesa, dt("num").ToString, "", color_marcoboton, LetterColor, colorMesa, Color.Transparent, dt("nombre").ToString, True, 14, FontStyle.Bold)
             AddHandler objPanel_mesas.ClickBoton, AddressOf MesaElegida
             lista.Add(objPanel_mesas)
         End While
@@ -169,6 +169,7 @@ Partial Class frmCaja
         panel_salones.Visible = True
         panel_salones.BringToFront()
         PanelTactilMesas.Visible = True
+        PanelTactilMesas.BringToFront()
     End Sub
 
     ''' <summary>Pasa al salón de reservas.</summary>

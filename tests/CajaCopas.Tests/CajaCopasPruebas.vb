@@ -45,7 +45,7 @@ Public Class CajaCopasPruebas
     Private Sub UsarMesa(salon As String, mesa As String)
         Dim mosaicoSalon = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First(Function(o) o.TextoLabel = salon)
         Pulsar(mosaicoSalon, "cmdBoton_Click")
-        Dim mosaicoMesa = Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).First(Function(o) o.TextoBoton = mesa)
+        Dim mosaicoMesa = Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).First(Function(o) o.TextoLabel = mesa)
         Pulsar(mosaicoMesa, "cmdBoton_Click")
     End Sub
 
@@ -54,7 +54,7 @@ Public Class CajaCopasPruebas
         Assert.Equal({"Terraza"}, Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).Select(Function(o) o.TextoLabel))
         Dim terraza = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First()
         Pulsar(terraza, "cmdBoton_Click")
-        Assert.Equal({"Mesa 1", "Mesa 2"}, Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).Select(Function(o) o.TextoBoton).OrderBy(Function(t) t))
+        Assert.Equal({"Mesa 1", "Mesa 2"}, Mosaicos(Control(Of Control)(caja, "PanelTactilMesas")).Select(Function(o) o.TextoLabel).OrderBy(Function(t) t))
         UsarMesa("Terraza", "Mesa 1")
         Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles")
         Assert.Equal(1, lineas.Rows.Count)
