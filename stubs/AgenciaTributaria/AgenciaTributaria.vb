@@ -1,7 +1,8 @@
 ' Sustituto de los servicios de la Agencia Tributaria (VeriFactu) que llama 008: el envío de altas, modificaciones,
 ' abonos, anulaciones y subsanaciones, y la consulta de una factura. Ese servicio (y su certificado) no está aquí:
 ' cada envío termina con ErrorServidor (el servidor no responde), así el envío automático se detiene sin marcar la
-' factura como enviada; la consulta arma la petición y responde sin estado (el servicio no la ha recibido).
+' factura como enviada. La consulta de una factura arma aquí su petición (ConsultaGuiPV); la comunicación es la de la
+' hacienda sustituta de stubs/Hacienda (ComunicacionPV.ConsultaDatosWR).
 
 ''' <summary>El envío de un registro de facturación a la Agencia Tributaria.</summary>
 Public MustInherit Class EnvioVeriFactu
@@ -128,21 +129,5 @@ Public Class ConsultaGuiPV
         Next
         documento.AppendChild(raiz)
         Return documento
-    End Function
-End Class
-
-''' <summary>El comprobante que se manda a la Agencia.</summary>
-Public Class RecepcionPV
-    Public Property comprobanteXml As String
-End Class
-
-''' <summary>La comunicación con la Agencia: no está aquí, la respuesta no trae estado.</summary>
-Public Class ComunicacionPV
-    Public Property xmlRespuesta As XmlDocument
-
-    Public Function ConsultaDatosWR(carpeta As String, certificado As String, recepcion As RecepcionPV, pruebas As Boolean, provincia As String) As XmlDocument
-        xmlRespuesta = New XmlDocument
-        xmlRespuesta.LoadXml("<RespuestaConsultaFactuSistemaFacturacion/>")
-        Return xmlRespuesta
     End Function
 End Class

@@ -65,6 +65,14 @@ Public Class ComunicacionPV
         xmlRespuesta = HaciendaSustituta.Responder(recepcion.comprobanteXml, "Anulación")
         jsonRespuesta = xmlRespuesta.OuterXml
     End Sub
+
+    ''' <summary>Consulta de una factura ya enviada (008, VeriFactu): la respuesta queda también en xmlRespuesta.</summary>
+    Public Function ConsultaDatosWR(ByVal carpeta As String, ByVal certificado As String, ByVal recepcion As RecepcionPV, ByVal pruebas As Boolean, ByVal provincia As String) As XmlDocument
+        jsonEnvio = recepcion.comprobanteXml
+        xmlRespuesta = HaciendaSustituta.Responder(recepcion.comprobanteXml, "Consulta")
+        jsonRespuesta = xmlRespuesta.OuterXml
+        Return xmlRespuesta
+    End Function
 End Class
 
 ''' <summary>Envío del LROE (modelo 240/140) de Bizkaia.</summary>
