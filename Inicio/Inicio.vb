@@ -61,6 +61,7 @@ Module Inicio
                 FacturacionElectronica.Principal.disco_num = disco : FacturacionElectronica.Principal.procesador = procesador
                 ventana = New FacturacionElectronicaPV.frmDatosVF(conexion)
             Case "VisorCocina" : ventana = VisorCocina.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "CajaCopas" : ventana = Caja_Copas.frmCaja.Instance(conexion, disco, procesador, idioma)
             Case "AcercaDe" : ventana = AcercaDe.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Familias" : ventana = Familias.frmMenu.Instance(conexion, disco, procesador, idioma)
