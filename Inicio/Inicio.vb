@@ -61,6 +61,7 @@ Module Inicio
                 FacturacionElectronica.Principal.disco_num = disco : FacturacionElectronica.Principal.procesador = procesador
                 ventana = New FacturacionElectronicaPV.frmDatosVF(conexion)
             Case "VisorCocina" : ventana = VisorCocina.frmPrincipal.Instance(conexion, disco, procesador, idioma)
+            Case "CajaCopas" : ventana = Caja_Copas.frmCaja.Instance(conexion, disco, procesador, idioma)
             Case "AcercaDe" : ventana = AcercaDe.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Mascotas" : ventana = Mascotas.frm_Principal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "Familias" : ventana = Familias.frmMenu.Instance(conexion, disco, procesador, idioma)
@@ -151,7 +152,7 @@ Module Inicio
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case "CajaTpv" : ventana = Caja.frmCajaTpv.Instance(conexion, disco, procesador, idioma)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, DatosVeriFactu, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, CajaTextil, ListadosEstadisticas, CajaTpv)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, DatosVeriFactu, VisorCocina, CajaCopas, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, CajaTextil, ListadosEstadisticas, CajaTpv)")
                 Return
         End Select
         ventana.Show()
