@@ -104,7 +104,7 @@ Partial Public Class frmCobrar
                     ' facturaNum now holds the credit note number. The electronic steps and
                     ' printing below use it.
                     facturaNum = _De_Abono_NumAbono
-                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(Conex, _De_Abono_NumAbono, NumFactura, 0, _employee.Nombre_Empleado, _employee.Codigo_Empleado, TaxIncluded, _conexion, Me.codMesaCobrar, nummodificacion)
+                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(Conex, _De_Abono_NumAbono, NumFactura, 0, _employee.Title, _employee.Id, TaxIncluded, _conexion, Me.codMesaCobrar, nummodificacion)
                     FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(Conex, PeriodId, _De_Abono_NumAbono, NumFactura, TaxIncluded, EsFacturaNormal, False)
                     Connection.Update_BD_Local(StringTable.GetString(62908), StringTable.GetString(62937) & lblNomFPago.Tag & StringTable.GetString(4104), "", False, StringTable.GetString(42708) & _De_Abono_NumAbono, False, "", "", "", -1)
                     FuncionesHistorialModificacioes.ModificarTotalesCabeceraAbono(Conex, _De_Abono_NumAbono, TaxIncluded)
@@ -163,8 +163,8 @@ Partial Public Class frmCobrar
                 ' ToShortDateString follows the current culture, so the stored date format depends
                 ' on the regional settings.
                 pequerypedidos = pequerypedidos & StringTable.GetString(36877) & Date.Now.ToShortDateString & StringTable.GetString(4104)
-                pequerypedidos = pequerypedidos & StringTable.GetString(63058) & _employee.Codigo_Empleado & StringTable.GetString(4104)
-                pequerypedidos = pequerypedidos & StringTable.GetString(63083) & _employee.Nombre_Empleado & StringTable.GetString(4104)
+                pequerypedidos = pequerypedidos & StringTable.GetString(63058) & _employee.Id & StringTable.GetString(4104)
+                pequerypedidos = pequerypedidos & StringTable.GetString(63083) & _employee.Title & StringTable.GetString(4104)
                 ' The delete by invoice number runs before the insert, so each invoice keeps at
                 ' most one tip row. Finishing the same invoice again replaces its tip.
                 Connection.Delete_BD_Local(StringTable.GetString(63108), "", False, StringTable.GetString(63022) & NumFactura)

@@ -5,7 +5,7 @@ Partial Public Class frmCobrar
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub LoadDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQuitarRecargo.Click
         If txtRecargoValor.Text.Length > 0 Then
             'Restamos el recargo anterior si lo hubiese
             txtTotalVenta.Text = FormatNumber(txtTotalVenta.Text - txtRecargoValor.Text, LookupQueries.NumberFormat)
@@ -20,7 +20,7 @@ Partial Public Class frmCobrar
     End Sub
 
 
-    Private Sub EnableDiscountEditing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EnableDiscountEditing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPonerDescuento.Click
         ' Showing the save label lets staff apply the amount. Clicking it runs ApplyDiscount.
         lblGuardarDescuento.Visible = True
         txtDescuentoValor.ReadOnly = False
@@ -29,7 +29,7 @@ Partial Public Class frmCobrar
     End Sub
 
 
-    Private Sub EnableSurchargeEditing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EnableSurchargeEditing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPonerRecargo.Click
         lblGuardarRecargo.Visible = True
         txtRecargoValor.ReadOnly = False
         txtRecargoValor.BackColor = _colorizer.ObtenerColor_Foco
@@ -37,7 +37,7 @@ Partial Public Class frmCobrar
     End Sub
 
 
-    Private Sub EnableTipEditing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EnableTipEditing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPonerPropina.Click
         lblGuardarPropina.Visible = True
         txtPropina.ReadOnly = False
         txtPropina.BackColor = _colorizer.ObtenerColor_Foco
@@ -174,7 +174,7 @@ Partial Public Class frmCobrar
     End Sub
 
 
-    Private Sub ShowClientHistory(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowClientHistory(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistorico.Click
         Dim Cliente As String = LookupQueries.obtenerClienteXTicket(LookupQueries.Connection, _saleId)
 
         ' The history window opens to the right of Panel4, with the same top and size.
@@ -192,7 +192,7 @@ Partial Public Class frmCobrar
     End Sub
 
 
-    Private Sub ApplyBonoDenda(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyBonoDenda(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBonoDenda.Click
         Dim posicion As New Point(Panel4.Left + Panel4.Width, Panel4.Top)
         Dim tmHistoria As New Size(Panel4.Width, Panel4.Height)
 

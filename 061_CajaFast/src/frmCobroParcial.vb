@@ -83,7 +83,7 @@ Partial Public Class frmCobroParcial
     ''' <summary>
     ''' The original grid's columns do not all pair with the Two columns by dropping a single
     ''' suffix. IndiceMenu2 and ZonaImpresion2 pair with IndiceMenuTwo and ZonaImpresionTwo, and
-    ''' CodFamiliaItem pairs with CodFamiliaTwo. Code that maps one grid's columns to the other's by
+    ''' codfamilia_item pairs with CodFamiliaTwo. Code that maps one grid's columns to the other's by
     ''' name has to handle these cases explicitly.
     ''' </summary>
     Friend WithEvents UnidadesItem As DataGridViewTextBoxColumn
@@ -92,24 +92,24 @@ Partial Public Class frmCobroParcial
     Friend WithEvents Primero As DataGridViewTextBoxColumn
     Friend WithEvents Segundo As DataGridViewTextBoxColumn
     Friend WithEvents Postre As DataGridViewTextBoxColumn
-    Friend WithEvents CodigoItem As DataGridViewTextBoxColumn
-    Friend WithEvents NombreItem As DataGridViewTextBoxColumn
-    Friend WithEvents PrecioUnitItem As DataGridViewTextBoxColumn
-    Friend WithEvents DescuentoItem As DataGridViewTextBoxColumn
-    Friend WithEvents NomEmpleadoItem As DataGridViewTextBoxColumn
+    Friend WithEvents codigo_item As DataGridViewTextBoxColumn
+    Friend WithEvents nombre_item As DataGridViewTextBoxColumn
+    Friend WithEvents precio_unit_item As DataGridViewTextBoxColumn
+    Friend WithEvents descuento_item As DataGridViewTextBoxColumn
+    Friend WithEvents nomempleado_item As DataGridViewTextBoxColumn
     Friend WithEvents Precio As DataGridViewTextBoxColumn
     Friend WithEvents TotalConDescuento As DataGridViewTextBoxColumn
-    Friend WithEvents NumFactura As DataGridViewTextBoxColumn
-    Friend WithEvents RecargoItem As DataGridViewTextBoxColumn
+    Friend WithEvents Num_Factura As DataGridViewTextBoxColumn
+    Friend WithEvents recargo_item As DataGridViewTextBoxColumn
     Friend WithEvents ProductoDeMenu As DataGridViewCheckBoxColumn
-    Friend WithEvents MenuItem As DataGridViewCheckBoxColumn
-    Friend WithEvents CodMenuItem As DataGridViewTextBoxColumn
-    Friend WithEvents ImpuestoItem As DataGridViewTextBoxColumn
+    Friend WithEvents Menu_item As DataGridViewCheckBoxColumn
+    Friend WithEvents CodMenu_item As DataGridViewTextBoxColumn
+    Friend WithEvents impuesto_item As DataGridViewTextBoxColumn
     Friend WithEvents Servido As DataGridViewCheckBoxColumn
-    Friend WithEvents TipoImpuestoItem As DataGridViewTextBoxColumn
-    Friend WithEvents CodEmpleadoItem As DataGridViewTextBoxColumn
-    Friend WithEvents CodFamiliaItem As DataGridViewTextBoxColumn
-    Friend WithEvents IndiceItem As DataGridViewTextBoxColumn
+    Friend WithEvents tipoimpuesto_item As DataGridViewTextBoxColumn
+    Friend WithEvents codempleado_item As DataGridViewTextBoxColumn
+    Friend WithEvents codfamilia_item As DataGridViewTextBoxColumn
+    Friend WithEvents indice_item As DataGridViewTextBoxColumn
     Friend WithEvents Orden As DataGridViewTextBoxColumn
     Friend WithEvents PrimeroSegundo As DataGridViewTextBoxColumn
 

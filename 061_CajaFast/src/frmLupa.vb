@@ -39,7 +39,7 @@ Partial Public Class frmLupa
 
     End Sub
     Private Sub TranslateForm()
-        If Language <> texto(111) Then
+        If Language <> StringTable.GetString(111) Then
             Translator = New IdiomasNet
             Translator.TraducirFormulario(Connection2, Me)
 

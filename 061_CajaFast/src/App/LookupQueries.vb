@@ -572,10 +572,6 @@ Partial Module LookupQueries
             _itemCount = pItemCount
         End Sub
 
-        ''' <summary>
-        ''' Email, Address and FourthText read the fields declared below, not these constructor
-        ''' fields.
-        ''' </summary>
         Private _firstText, _email, _address, _fourthText As String
         Private _isPaid As Boolean
         Private _subtotal, _tax As Double
@@ -583,25 +579,6 @@ Partial Module LookupQueries
         Private _year, _month, _day As Integer
         Private _customerName, _notes, _currency As String
         Private _itemCount As Integer
-        Private _emailValue, _addressValue, _fourthTextValue As String
-
-        Public ReadOnly Property Email As String
-            Get
-                Return _emailValue
-            End Get
-        End Property
-
-        Public ReadOnly Property Address As String
-            Get
-                Return _addressValue
-            End Get
-        End Property
-
-        Public ReadOnly Property FourthText As String
-            Get
-                Return _fourthTextValue
-            End Get
-        End Property
 
 
         Public ReadOnly Property CustomerName As String

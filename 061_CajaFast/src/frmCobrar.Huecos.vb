@@ -1,0 +1,133 @@
+' Los métodos del cobro que el primer commit llama y no trae, y los manejadores de sus botones (el de terminar la
+' venta une FinalizarVenta y la ventana del cambio, frmCobroTemp).
+Imports App
+Imports UtilidadesNet
+
+Partial Public Class frmCobrar
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cmdTerminarVenta_Click(sender As Object, e As EventArgs) Handles cmdTerminarVenta.Click
+        ' El botón se oculta al pulsarlo: la venta se termina una sola vez.
+        If Not cmdTerminarVenta.Visible Then Exit Sub
+        cmdTerminarVenta.Visible = False
+        PicEspera.Visible = True
+        FinalizarVenta()
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+        ' El cambio (entregado, devolución) que FinalizarVenta deja en los campos de la venta.
+        frmCobroTemp.Instance(New Point(Me.Left + Me.Width \ 2 - 126, Me.Top + Me.Height \ 2 - 143), New Size(252, 287), _employee,
+                              _lastSaleNumber, _discountAmount, _tipAmount, _surchargeAmount).Show()
+    End Sub
+
+    Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
+        Me.DialogResult = DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub btnDescuento_Click(sender As Object, e As EventArgs) Handles btnDescuento.Click
+        fr_SeparacionPanelDescuento.Visible = True
+        txtDescuento.Focus()
+    End Sub
+
+    Private Sub btnCancelarDescuento_Click(sender As Object, e As EventArgs) Handles btnCancelarDescuento.Click
+        fr_SeparacionPanelDescuento.Visible = False
+    End Sub
+
+    Private Sub FiltrarImporte(sender As Object, e As KeyPressEventArgs) Handles txtEntrega.KeyPress, txtMixtoEfectivo.KeyPress, txtMixtoTarjeta.KeyPress, txtDescuento.KeyPress
+        e.KeyChar = New ComprobacionesNet().textoNumerico(e.KeyChar, sender, LookupQueries.NumberFormat)
+    End Sub
+
+    ''' <summary>Vuelve a calcular lo que se cobra: la base (con impuesto), menos el descuento, más el recargo y la propina.</summary>
+    Private Sub RecalcularTotal()
+        Dim base As Double
+        If LookupQueries.TaxIncluded Then
+            base = Val(txtTotalIvaIncluido.Text)
+        Else
+            base = Val(txtSubTotal.Text) + Val(txtImpuesto.Text)
+        End If
+        Dim total As Double = base - Math.Abs(Val(txtDescuentoValor.Text)) + Val(txtRecargoValor.Text) + Val(txtPropina.Text)
+        txtTotalVenta.Text = FormatNumber(total, LookupQueries.NumberFormat)
+        txtEntrega.Text = txtTotalVenta.Text
+        txtCambio.Text = FormatNumber(0, LookupQueries.NumberFormat)
+    End Sub
+
+    Private Sub recalcularDescuento(ByVal porcentaje As Double)
+        lblDescuentoTotal.Visible = True
+        txtDescuentoTotal.Visible = True
+        RecalcularTotal()
+    End Sub
+
+    Private Sub RecalcularRecargoxSalonIvaIncluido()
+        ' FinalizarVenta lee el porcentaje del Tag.
+        txtRecargo.Tag = txtRecargo.Text
+        lblRecargo.Visible = True
+        txtRecargo.Visible = True
+        RecalcularTotal()
+    End Sub
+
+    Private Sub RecalcularRecargoxSalonIvaNoIncluido()
+        ' Sin el impuesto en los precios, el recargo lleva el impuesto de la venta.
+        If Val(txtSubTotal.Text) <> 0 Then
+            txtImpuesto.Text = FormatNumber(Val(txtImpuesto.Text) * (1 + Val(txtRecargoValor.Text) / Val(txtSubTotal.Text)), LookupQueries.NumberFormat)
+        End If
+        RecalcularRecargoxSalonIvaIncluido()
+    End Sub
+
+    Private Sub recalcularPropina()
+        lblPropina.Visible = True
+        txtPropina.Visible = True
+        txtPorcentajePropina.Visible = True
+        RecalcularTotal()
+    End Sub
+
+    Private Sub ObtenerNumModificacion(ByVal numVenta As Long, ByRef numModificacion As Long)
+        Dim precio As Double = 0
+        numModificacion = LookupQueries.TotalCalculator.ObtenerNumUltimaModificacion(LookupQueries.Connection, numVenta, precio)
+    End Sub
+
+    Private Function MailCorrecto(ByVal correo As String) As Boolean
+        Dim arroba As Integer = correo.IndexOf("@")
+        Return arroba > 0 AndAlso correo.IndexOf(".", arroba) > arroba + 1 AndAlso Not correo.EndsWith(".")
+    End Function
+
+    ''' <summary>Manda por correo el ticket de la venta en PDF (el mismo que imprime la factura de DisenoTicket).</summary>
+    Private Sub EnviarEmail(ByVal numeroVenta As Long, ByVal correo As String)
+        Dim rutaPDF As String = IO.Path.Combine(Application.StartupPath, "Ticket_" & numeroVenta & ".pdf")
+        If IO.File.Exists(rutaPDF) Then IO.File.Delete(rutaPDF)
+        LookupQueries.var_f.Open()
+        Dim facturacion As New DisenoTicket.ImprimirFactura(LookupQueries.Connection2, LookupQueries.var_f, New Point(Me.Width \ 2 - 400, Me.Height \ 2 - 100),
+                                                            New Size(800, 200), _colorizer, LookupQueries.FormResizer, LookupQueries.Language, rutaPDF)
+        facturacion.CrearTicket(numeroVenta, _isCardPayment)
+        LookupQueries.var_f.Close()
+        If IO.File.Exists(rutaPDF) Then
+            Dim correoTicket As New ServicioCorreos.EnviarCorreo(LookupQueries.Connection, _customerId, "CAJA", "", correo, New List(Of String) From {rutaPDF})
+            correoTicket.EnviarTicket()
+        End If
+    End Sub
+
+    ''' <summary>La copia no fiscal de la venta: el ticket de la venta, impreso sin pasar por la facturación electrónica.</summary>
+    Private Sub Imprimir_ventas_sin_fiscal(ByVal numFactura As Long)
+        Dim IMP As New DisenoTicket.Imprimir(LookupQueries.Connection, LookupQueries.Session & LookupQueries.ColorScheme, LookupQueries.NumberFormat, LookupQueries.PeriodId, 1, False)
+        IMP.ImprimirTicket(LookupQueries.PathCertificadoFile, LookupQueries.PathCertificadoFichero, numFactura, txtEntrega.Text, txtCambio.Text, LookupQueries.egfp, LookupQueries.eMix, False, False, False)
+    End Sub
+
+    ''' <summary>Manda a cocina lo que queda por enviar de la venta abierta.</summary>
+    Private Sub ImprimirComandasCocinaRestaurante()
+        Dim IMP As New DisenoTicket.Imprimir(LookupQueries.Connection, LookupQueries.Session & LookupQueries.ColorScheme, LookupQueries.NumberFormat, LookupQueries.PeriodId, 1, False)
+        IMP.imprimirEnvioCocina(_discountType, LookupQueries.PeriodId, LookupQueries.NumberFormat, codMesaCobrar, _roomName, "", -1, "", "", _employee.Title, False, -1, -1)
+    End Sub
+
+    ''' <summary>
+    ''' El pedido temporal de la venta antes de guardar la propina de su factura. Su tabla está entre las cadenas ocultas
+    ''' de la parte (no se suministran): no guarda nada.
+    ''' </summary>
+    Private Sub GrabarPedido_Temporal()
+    End Sub
+
+    ''' <summary>El nombre del cliente elegido, en la cabecera de la venta cerrada (tabla de la cabecera que se pasa).</summary>
+    Private Sub GrabarNomCliente(ByVal tablaCabecera As String, ByVal numFactura As Long)
+        If _customerName.Length = 0 Then Exit Sub
+        LookupQueries.Connection.Update_BD_Local(tablaCabecera, "nombrecliente = '" & _customerName.Replace("'", "''") & "',", "", False,
+                                                 StringTable.GetString(42708) & numFactura, False, "", "", "", -1)
+    End Sub
+End Class
