@@ -6,6 +6,84 @@ Imports UtilidadesNet
 Partial Public Class frmCobrar
     Inherits System.Windows.Forms.Form
 
+    Private Sub frmCobrar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        lblNomFPago.Text = ""
+        lblNomFPago.Tag = -1
+        CargarFormasPago()
+    End Sub
+
+    ''' <summary>Un botón por forma de pago activa (FORMAS_PAGO, clave FPAGO; FPAGO2 al cobrar un abono).</summary>
+    Private Sub CargarFormasPago()
+        _paymentItems = New List(Of Object)
+        Dim clave As String = If(LookupQueries._De_Abono_NumFactura > 0, "FPAGO2", "FPAGO")
+        Dim formas As DataTableReader = LookupQueries.Connection.ConsultaBD_DataTableReader("SELECT VALOR, DESCRIPCION, NOMBRE, COLOR, ESTARJETA FROM FORMAS_PAGO WHERE ESTADO = 1 AND clave = ? ORDER BY NUMERO_ORDEN", clave)
+        While formas.Read
+            Dim esTarjeta As Boolean = Not IsDBNull(formas("ESTARJETA")) AndAlso CBool(formas("ESTARJETA"))
+            objFPago = New PanelTactil2017.ObjetoPanel
+            objFPago.Valor = New LookupQueries.NotificationInfo(formas("VALOR").ToString, formas("DESCRIPCION").ToString, formas("NOMBRE").ToString, formas("NOMBRE").ToString, formas("DESCRIPCION").ToString, esTarjeta)
+            objFPago.TextoBoton = formas("NOMBRE").ToString
+            objFPago.ColorBoton = If(formas("COLOR").ToString.Length > 0, Color.FromArgb(255, Color.FromArgb(CInt(formas("COLOR")))), _colorizer.ObtenercolorFondoBoton)
+            objFPago.ColorMarcoBoton = _colorizer.ObtenerColor_MarcoBoton
+            AddHandler objFPago.ClickBoton, AddressOf SeleccionarFormaPago
+            _paymentItems.Add(objFPago)
+        End While
+        formas.Close()
+        PanelFormasPago.MostrarLista(_paymentItems)
+    End Sub
+
+    ''' <summary>La forma de pago elegida: 1 es el pago mixto (efectivo y tarjeta), 2 el ticket regalo; una tarjeta cobra el total justo.</summary>
+    Private Sub SeleccionarFormaPago(ByVal sender As Object, ByVal boton As PanelTactil2017.ObjetoPanel)
+        Dim forma As LookupQueries.NotificationInfo = boton.Valor
+        frPagoMixto.Visible = False
+        lblNomFPago.Tag = forma.Id
+        lblNomFPago.Text = forma.Code
+        lblNomFPago.Visible = True
+        _isCardPayment = forma.IsActive
+        _lastPaymentText = forma.Code
+        If forma.Id = "1" Then
+            frPagoMixto.Top = Label2.Top - 20
+            frPagoMixto.Left = Label2.Left
+            frPagoMixto.Visible = True
+            txtEntrega.Text = FormatNumber(0, LookupQueries.NumberFormat)
+            txtMixtoTarjeta.Focus()
+        ElseIf forma.Id = "2" Then
+            txtEntrega.Text = txtTotalVenta.Text
+            cmdTerminarVenta.Visible = True
+        Else
+            If forma.IsActive Then txtEntrega.Text = txtTotalVenta.Text
+            ActualizarCambio()
+            If Not cmdTerminarVenta.Visible Then txtEntrega.Focus()
+        End If
+    End Sub
+
+    Private Sub txtEntrega_TextChanged(sender As Object, e As EventArgs) Handles txtEntrega.TextChanged, txtMixtoEfectivo.TextChanged, txtMixtoTarjeta.TextChanged
+        ActualizarCambio()
+    End Sub
+
+    ''' <summary>El cambio de lo entregado (en el pago mixto, efectivo más tarjeta); con forma de pago y entrega suficiente se puede cobrar.</summary>
+    Private Sub ActualizarCambio()
+        If txtTotalVenta.Text.Length = 0 Then Exit Sub
+        Dim entrega As Double = If(frPagoMixto.Visible, Val(txtMixtoEfectivo.Text) + Val(txtMixtoTarjeta.Text), Val(txtEntrega.Text))
+        Dim total As Double = CDbl(txtTotalVenta.Text)
+        If entrega >= total Then
+            txtCambio.Text = FormatNumber(entrega - total, LookupQueries.NumberFormat)
+            If frPagoMixto.Visible Then txtMixtoCambio.Text = txtCambio.Text
+            If CStr(lblNomFPago.Tag) <> "-1" Then cmdTerminarVenta.Visible = True
+        Else
+            txtCambio.Text = FormatNumber(0, LookupQueries.NumberFormat)
+            cmdTerminarVenta.Visible = False
+        End If
+    End Sub
+
+    Private Sub cmdTerminarVenta_VisibleChanged(sender As Object, e As EventArgs) Handles cmdTerminarVenta.VisibleChanged
+        ' El botón de cobrar parpadea mientras se ve.
+        tmrResalto.Enabled = cmdTerminarVenta.Visible
+    End Sub
+
+    Private Sub tmrResalto_Tick(sender As Object, e As EventArgs) Handles tmrResalto.Tick
+        cmdTerminarVenta.BackColor = If(cmdTerminarVenta.BackColor = _colorizer.ObtenerColor_Foco, _colorizer.ObtenercolorFondoBoton, _colorizer.ObtenerColor_Foco)
+    End Sub
+
     Private Sub cmdTerminarVenta_Click(sender As Object, e As EventArgs) Handles cmdTerminarVenta.Click
         ' El botón se oculta al pulsarlo: la venta se termina una sola vez.
         If Not cmdTerminarVenta.Visible Then Exit Sub

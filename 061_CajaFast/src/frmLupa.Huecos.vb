@@ -1,4 +1,4 @@
-' El método de frmLupa que su constructor llama y que el primer commit no trae.
+' El método de frmLupa que su constructor llama y que el primer commit no trae, y su botón de salir.
 Partial Public Class frmLupa
     Inherits Form
 
@@ -9,6 +9,10 @@ Partial Public Class frmLupa
         txtDescuento.Text = ValorCelda(filaGrid, "descuento_item")
         txtTotal.Text = ValorCelda(filaGrid, "precio")
         _quantityCount = CInt(Val(txtCantidad.Text))
+    End Sub
+
+    Private Sub bt_salir_lupa_Click(sender As Object, e As EventArgs) Handles bt_salir_lupa.Click
+        Me.Close()
     End Sub
 
     Private Shared Function ValorCelda(ByVal fila As DataGridViewRow, ByVal columna As String) As String
