@@ -111,6 +111,17 @@ Partial Public Class frmCobrar
         fr_SeparacionPanelDescuento.Visible = False
     End Sub
 
+    ''' <summary>El descuento en porcentaje del panel de descuento: su importe sale del total antes de descuentos.</summary>
+    Private Sub btnGuardarDescuento_Click(sender As Object, e As EventArgs) Handles btnGuardarDescuento.Click
+        If txtDescuento.Text.Length = 0 Then Exit Sub
+        If LookupQueries.CompruebaTextoEn_txtDescuento(_employee, Me.Size, False) = False Then Exit Sub
+        Dim porcentaje As Double = CDbl(txtDescuento.Text)
+        txtDescuentoValor.Text = FormatNumber(CDbl(txtTotalVenta.Tag) * porcentaje / 100, LookupQueries.NumberFormat)
+        txtDescuentoTotal.Text = FormatNumber(porcentaje, 4)
+        recalcularDescuento(porcentaje)
+        fr_SeparacionPanelDescuento.Visible = False
+    End Sub
+
     Private Sub FiltrarImporte(sender As Object, e As KeyPressEventArgs) Handles txtEntrega.KeyPress, txtMixtoEfectivo.KeyPress, txtMixtoTarjeta.KeyPress, txtDescuento.KeyPress
         e.KeyChar = New ComprobacionesNet().textoNumerico(e.KeyChar, sender, LookupQueries.NumberFormat)
     End Sub

@@ -57,6 +57,15 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
+    Public Sub J2_ElDescuentoEnPorcentajeSaleDelTotal()
+        Pulsar(cobro, "btnDescuento_Click")
+        Caja("txtDescuento").Text = "15"
+        Pulsar(cobro, "btnGuardarDescuento_Click")
+        Assert.Equal(15.0, CDbl(Caja("txtDescuentoValor").Text))
+        Assert.Equal(85.0, CDbl(Caja("txtTotalVenta").Text))
+    End Sub
+
+    <Fact>
     Public Sub J3_ElRecargoSeSumaAlTotalYQuitarloLoResta()
         Pulsar(cobro, "EnableSurchargeEditing")
         Caja("txtRecargoValor").Text = "5"
@@ -85,8 +94,8 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElClienteDelTicketSaleDeSuVenta()
-        Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, nombrecliente) VALUES (12, 'Luis')")
+    Public Sub J5_ElClienteDelTicketSaleDeSuCodigo()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (12, 'Luis')")
         Assert.Equal("Luis", App.LookupQueries.obtenerClienteXTicket(App.LookupQueries.Connection, 12))
         Assert.Equal("", App.LookupQueries.obtenerClienteXTicket(App.LookupQueries.Connection, 13))
     End Sub

@@ -86,10 +86,10 @@ Partial Module LookupQueries
         Return CStr(TaxRate)
     End Function
 
-    ''' <summary>El nombre del cliente de una venta (tabla Ventas), o "" si no lo tiene.</summary>
-    Public Function obtenerClienteXTicket(ByVal conn As ConexionNet, ByVal numVenta As Long) As String
-        Using orden As New OleDbCommand("SELECT nombrecliente FROM Ventas WHERE codigoVenta = ?", conn._conexion)
-            orden.Parameters.AddWithValue("?", numVenta)
+    ''' <summary>El nombre del cliente del ticket (por su código, el que el cobro guarda al elegirlo), o "" si no está.</summary>
+    Public Function obtenerClienteXTicket(ByVal conn As ConexionNet, ByVal codCliente As Long) As String
+        Using orden As New OleDbCommand("SELECT nombre FROM Clientes WHERE CODIGO = ?", conn._conexion)
+            orden.Parameters.AddWithValue("?", codCliente)
             Dim nombre As Object = orden.ExecuteScalar()
             Return If(nombre Is Nothing OrElse IsDBNull(nombre), "", CStr(nombre))
         End Using
