@@ -19,7 +19,7 @@ Partial Public Class frmCobrar
         Dim formas As DataTableReader = LookupQueries.Connection.ConsultaBD_DataTableReader("SELECT VALOR, DESCRIPCION, NOMBRE, COLOR, ESTARJETA FROM FORMAS_PAGO WHERE ESTADO = 1 AND clave = ? ORDER BY NUMERO_ORDEN", clave)
         While formas.Read
             Dim esTarjeta As Boolean = Not IsDBNull(formas("ESTARJETA")) AndAlso CBool(formas("ESTARJETA"))
-            objFPago = New PanelTactil2017.ObjetoPanel
+            objFPago = New PanelTactil2017.ObjetoPanel With {.VisibleLabel = False, .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Bottom Or AnchorStyles.Right}
             objFPago.Valor = New LookupQueries.NotificationInfo(formas("VALOR").ToString, formas("DESCRIPCION").ToString, formas("NOMBRE").ToString, formas("NOMBRE").ToString, formas("DESCRIPCION").ToString, esTarjeta)
             objFPago.TextoBoton = formas("NOMBRE").ToString
             objFPago.ColorBoton = If(formas("COLOR").ToString.Length > 0, Color.FromArgb(255, Color.FromArgb(CInt(formas("COLOR")))), _colorizer.ObtenercolorFondoBoton)
