@@ -94,10 +94,26 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElClienteDelTicketSaleDeSuCodigo()
+    Public Sub J5_ElHistorialMuestraLasVentasDelClienteElegido()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (12, 'Luis')")
-        Assert.Equal("Luis", App.LookupQueries.obtenerClienteXTicket(App.LookupQueries.Connection, 12))
-        Assert.Equal("", App.LookupQueries.obtenerClienteXTicket(App.LookupQueries.Connection, 13))
+        Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, codigoCliente) VALUES (5, 12)")
+        Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, codigoCliente) VALUES (6, 40)")
+        GetType(frmCobrar).GetField("_saleId", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(cobro, 12L)
+        Dim titulo As String = Nothing, filas As Integer = -1
+        Dim temporizador As New Timer With {.Interval = 300}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each historial In Application.OpenForms.OfType(Of Clientes.frmHistorial)().ToList()
+                    titulo = historial.Text
+                    filas = historial.Controls.OfType(Of DataGridView)().First().Rows.Count
+                    historial.Close()
+                Next
+            End Sub
+        temporizador.Start()
+        Pulsar(cobro, "ShowClientHistory")
+        temporizador.Stop()
+        Assert.Equal("Luis", titulo)
+        Assert.Equal(1, filas)
     End Sub
 
     <Fact>
