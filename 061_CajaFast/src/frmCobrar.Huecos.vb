@@ -203,7 +203,8 @@ Partial Public Class frmCobrar
     ''' <summary>Manda a cocina lo que queda por enviar de la venta abierta.</summary>
     Private Sub ImprimirComandasCocinaRestaurante()
         Dim IMP As New DisenoTicket.Imprimir(LookupQueries.Connection, LookupQueries.Session & LookupQueries.ColorScheme, LookupQueries.NumberFormat, LookupQueries.PeriodId, 1, False)
-        IMP.imprimirEnvioCocina(_discountType, LookupQueries.PeriodId, LookupQueries.NumberFormat, codMesaCobrar, _roomName, "", -1, "", "", _employee.Title, False, -1, -1)
+        ' _discountType y _roomName guardan la mesa y el salón con que se abrió el cobro.
+        IMP.imprimirEnvioCocina("", LookupQueries.PeriodId, LookupQueries.NumberFormat, "", "", "", codMesaCobrar, _discountType, _roomName, _employee.Title, False, -1, -1)
     End Sub
 
     ''' <summary>
