@@ -209,3 +209,4 @@ CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codartic
 CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
 CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
 CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
+CREATE TABLE IF NOT EXISTS HISTORIALMODIFICACIONES (numVenta INTEGER, numModificacion INTEGER, NUMFACTRECTIFICATIVA INTEGER, ENTREGATOTAL REAL, ESTADO INTEGER, esBoleta BIT, nomEmpleado TEXT, codEmpleado TEXT, terminal TEXT, codMesa TEXT, fecha DATETIME);
