@@ -68,6 +68,7 @@ CREATE TABLE IF NOT EXISTS consultas (violacion TEXT, fecha TEXT);
 -- 041_HistorialClinico: DatosMigracion, Cliente, Clientes, Empleado, Vet_Atributo, Vet_AtributoTexto, Vet_AtributoFotografico, DeterminacionesCorporales, Determinaciones
 CREATE TABLE IF NOT EXISTS DatosMigracion (TipoAplicacion TEXT, codigogranja TEXT, tiendaprincipal TEXT, NombreTienda TEXT);
 CREATE TABLE IF NOT EXISTS Cliente (codigo INTEGER, Nombre TEXT, ApellidoPaterno TEXT, NacimientoCliente DATETIME);
+CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT, razon TEXT, dni TEXT, estado INTEGER, cliente_direccion_codigo INTEGER);
 CREATE TABLE IF NOT EXISTS Clientes (IdCliente INTEGER, idfichaseg INTEGER, FechaNacCliente DATETIME, lblNombre TEXT, Incid TEXT, DispMed TEXT, cliente_codigo INTEGER, nombre TEXT, Apellidos TEXT, email TEXT, CODIGO INTEGER, cif TEXT, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT, telefono TEXT, movil TEXT, mail TEXT, descuento REAL, observaciones TEXT, Codbarras INTEGER, TelefonoMovil TEXT, Apellido1A TEXT, NombreCli TEXT, razon TEXT, dni TEXT);
 CREATE TABLE IF NOT EXISTS Empleado (codigo INTEGER, Nombre TEXT, apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Vet_Atributo (idVet_Atributo INTEGER, Nombre TEXT, Codigo TEXT);
@@ -96,9 +97,9 @@ CREATE TABLE IF NOT EXISTS Usuarios (idUsuario INTEGER, letracocina INTEGER);
 CREATE TABLE IF NOT EXISTS usuario (nombre TEXT, CsOperario INTEGER);
 CREATE TABLE IF NOT EXISTS CONFIGURACION_CORTA (VALOR TEXT, TIMESTAMP DATETIME);
 -- 001 VisorCocina: salones, ventas del día, pedidos de cocina (PedidosTemp), unidades servidas (ServidosSc), ajustes del terminal.
-CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, colorSalon TEXT);
-CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER);
-CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT);
+CREATE TABLE IF NOT EXISTS salones (codigoSalon INTEGER, nombresalon TEXT, colorSalon TEXT, ID INTEGER, valor TEXT, tipoCta INTEGER, color TEXT, descripcion TEXT, disponible INTEGER, Visible INTEGER, orden INTEGER, Nombre TEXT, Alias TEXT, Imagen TEXT, Tpv TEXT, Posicion REAL);
+CREATE TABLE IF NOT EXISTS Ventas (codigoVenta INTEGER, codigoCliente INTEGER, nombrecliente TEXT, horaSystema DATETIME, fechaVenta DATETIME, codigoSalon INTEGER, codigoMesa INTEGER, numVenta INTEGER, numfactura INTEGER, base REAL, iva REAL, sesion_abierta INTEGER, numerodemesa INTEGER, pax INTEGER, salidas INTEGER, extras INTEGER);
+CREATE TABLE IF NOT EXISTS Mesas (Codigo INTEGER, Num_Mesa INTEGER, Nombre TEXT, ID INTEGER, udscocina REAL DEFAULT 0, pendienteEnviar REAL DEFAULT 0, idventa INTEGER);
 CREATE TABLE IF NOT EXISTS PuntoDeVenta (Cod_Punto INTEGER, color_fondo_Visor TEXT);
 CREATE TABLE IF NOT EXISTS ZONAS (Cod_Zona INTEGER, Cod_Punto INTEGER, cod INTEGER, nombre TEXT, codigo INTEGER, zona4 TEXT, visor INTEGER, jerarquia1 INTEGER, jerarquia2 INTEGER, jerarquia3 INTEGER, jerarquia4 INTEGER, jerarquia5 INTEGER, jerarquia6 INTEGER, jerarquia7 INTEGER);
 CREATE TABLE IF NOT EXISTS terminales (disco TEXT, Caracteres TEXT, Codigo TEXT, Impresora TEXT);
@@ -159,7 +160,7 @@ CREATE TABLE IF NOT EXISTS productos_elaborados (codigoproducto INTEGER, nombrep
 CREATE TABLE IF NOT EXISTS familias (codigofamilia INTEGER, nombrefamilias TEXT);
 CREATE TABLE IF NOT EXISTS D_PRODUCTOS (Cod INTEGER, precio_cos REAL);
 CREATE TABLE IF NOT EXISTS D_PRODUCTOS_ELABORADOS (cod_producto INTEGER, cod_ingrediente INTEGER, cantidad_usandose REAL);
-CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, Codigo TEXT, Ean TEXT, Isbn TEXT, Stock REAL, Pres_siva REAL, Pres_civa REAL, PVP REAL, Porc_IVA REAL, Marca TEXT, Modelo TEXT, Referencia TEXT, Tipo INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER);
+CREATE TABLE IF NOT EXISTS ARTICULOS ([pero_elab_auto] INTEGER, Codigo TEXT, Ean TEXT, Isbn TEXT, Stock REAL, Pres_siva REAL, Pres_civa REAL, PVP REAL, Porc_IVA REAL, Marca TEXT, Modelo TEXT, Referencia TEXT, Tipo INTEGER, [6] TEXT, [9] REAL, [12] REAL, [13] REAL, [14] REAL, [15] TEXT, [16] TEXT, [32] INTEGER, [36] INTEGER, [37] TEXT, [38] TEXT, [41] TEXT, [47] INTEGER, [48] TEXT, [65] TEXT, [66] TEXT, [69] TEXT, [73] TEXT, [74] TEXT, [75] INTEGER, [306] INTEGER, nombre TEXT);
 CREATE TABLE IF NOT EXISTS PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO (pero_elab_auto INTEGER, CodigoIngrediente INTEGER, Cantidad REAL);
 CREATE TABLE IF NOT EXISTS FAMILIAS_ARTICULO (F7 INTEGER, F1 INTEGER, F2 INTEGER);
 -- 047_SMS
@@ -176,6 +177,17 @@ CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob T
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
 CREATE TABLE IF NOT EXISTS FORMAS_PAGO (ID INTEGER, NUMERO_ORDEN INTEGER, VALOR INTEGER, DESCRIPCION TEXT, FVENCIMIENTO DATETIME, ESTADO INTEGER, NOMBRE TEXT, ESTONACIONAL BIT, COLOR INTEGER, ESTARJETA BIT, clave TEXT);
+-- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones
+CREATE TABLE IF NOT EXISTS Temporal_Ventas (ID INTEGER PRIMARY KEY, NumFactura INTEGER, Tecla TEXT, Referencia TEXT, Nombre TEXT, Cantidad REAL, Unidades REAL, PVPBase REAL, PVPIva REAL, Descuento REAL, Estado INTEGER, Posicion INTEGER, Posicion_P INTEGER, Seccion TEXT, TipoIva REAL, TotalB REAL, TotalL REAL, baseI REAL, ivaI REAL, iva REAL, comensal INTEGER, tarifa INTEGER);
+CREATE TABLE IF NOT EXISTS Nombres_Mesas (NOMBRE TEXT);
+CREATE TABLE IF NOT EXISTS clientes_direcciones (cliente_direccion_codigo INTEGER, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT);
+CREATE TABLE IF NOT EXISTS ACCESSOS_APPS (USUARIO TEXT, RELACION_IDTIPO_APP INTEGER, SIN_ACCESO_APP INTEGER, NO_TIENE_ACCESO_CAJA_ENTRADA TEXT, FECHA_RESERVA DATETIME, Fecha_Grabacion DATETIME);
+-- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
+CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
+CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
+CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
+CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
+CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
 -- 065_FacturacionElectronicaPV (y 007): emisor VeriFactu (frmDatosVF), consentimiento, facturas enviadas, eventos, terminales
 CREATE TABLE IF NOT EXISTS bd_facturacion (id INTEGER, nombre TEXT, tipo TEXT, numero_id TEXT, serie TEXT, ID_usuario_hacienda TEXT, nombre_certificado TEXT, clave_certificado TEXT, pais TEXT, updated TEXT, Maquina INTEGER, online BIT);
 CREATE TABLE IF NOT EXISTS ConsentimientoVeriFactu (Fecha DATETIME);
@@ -186,7 +198,7 @@ CREATE TABLE IF NOT EXISTS licencias_dominios (dominio TEXT, fecha_caducidad TEX
 CREATE TABLE IF NOT EXISTS DETFACTURAS (NUMFACTURA INTEGER, TIPOUNIDAD INTEGER, TIPOPRODUCTO INTEGER, TIPOPVP INTEGER, CANTIDAD REAL, PRODUCTO INTEGER, CODIGO INTEGER, PRECIO REAL, NOSUMARALAVENTA INTEGER, BONO INTEGER, ABONO INTEGER, IMAGEN TEXT, TIPOIVA REAL, TIPORE REAL, FAMILIA INTEGER, SUBFAMILIA INTEGER);
 CREATE TABLE IF NOT EXISTS DETFACTURAS_RECT (NUMFACTURAREAL INTEGER, NUMFACTURA INTEGER, TIPOUNIDAD INTEGER, TIPOPRODUCTO INTEGER, TIPOPVP INTEGER, CANTIDAD REAL, PRODUCTO INTEGER, CODIGO INTEGER, PRECIO REAL, NOSUMARALAVENTA INTEGER, BONO INTEGER, ABONO INTEGER, IMAGEN TEXT, IMPUESTOS REAL, TIPORE REAL, FAMILIA INTEGER, SUBFAMILIA INTEGER, REMARK TEXT);
 CREATE TABLE IF NOT EXISTS traduccionesPT (id INTEGER, texto TEXT);
-CREATE TABLE IF NOT EXISTS NUMEROS (TABLA TEXT, IDENTIFICADOR INTEGER);
+CREATE TABLE IF NOT EXISTS NUMEROS (TABLA TEXT, IDENTIFICADOR INTEGER, num INTEGER, nombre TEXT, codigo INTEGER, cuenta TEXT, color INTEGER, numcomensales INTEGER, Salon INTEGER);
 CREATE TABLE IF NOT EXISTS SEMAFOROS (TIPO TEXT, ESTADO INTEGER);
 CREATE TABLE IF NOT EXISTS CABFACTURAS_RECT (NUMERO INTEGER, NUMFACTURA INTEGER, FECHA DATETIME, CLIENTE INTEGER, DESCUENTO REAL, RECARGO REAL, NUMTICKET INTEGER, ENTREGACHEQUE REAL, ENTREGATOTAL REAL, ENTREGACREDITO REAL, ENTREGA REAL, NUMVENTA INTEGER, CODVENDEDOR INTEGER, ENTREGATARJETA REAL, IMPUESTOS REAL, BASEIMPONIBLE REAL, NOFISCAL INTEGER, TARJETACREDITO TEXT, CLIENTEEVENTUAL TEXT, COBRADA INTEGER, ABONADA INTEGER, FACTURARECTIFICATIVA INTEGER, identificador_TPV TEXT);
 CREATE TABLE IF NOT EXISTS facturas_electronicas (numrel INTEGER, numfactu INTEGER, tipofactu INTEGER, estado TEXT, idfactura INTEGER, codigo_qr TEXT, url_qr TEXT);
