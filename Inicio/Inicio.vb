@@ -149,8 +149,21 @@ Module Inicio
                 ' El informe de 023 (nada crea Listados_Estadisticas): las filas de Informes de su base, Informes.accdb.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
+            Case "CajaFast"
+                ' 061: nada compilado abre su caja (frmCaja y frmCajaTpv sólo traen campos): el arranque abre su cobro, sin
+                ' venta abierta (PeriodId -1), con el estado de caja que leen sus ventanas y el primer empleado.
+                App.LookupQueries.Connection = New UtilidadesNet.ConexionNet(conexion) : App.LookupQueries.Connection2 = conexion
+                App.LookupQueries.Session = disco : App.LookupQueries.ColorScheme = procesador : App.LookupQueries.Language = idioma
+                App.LookupQueries.FormResizer = New UtilidadesNet.RedimensionarNet(conexion, disco, procesador)
+                App.LookupQueries.var_f = New OleDbConnection(My.Settings.CadenaConexion) : App.LookupQueries.PeriodId = -1
+                App.LookupQueries.TotalCalculator = New Caja_Copas.Venta(App.LookupQueries.Connection)
+                Dim empleado As New App.LookupQueries.RecordDetails("", "", "", "", "", "")
+                Using orden As New OleDbCommand("SELECT cod_empleado, nombre_empleado FROM empleados ORDER BY cod_empleado", conexion), fila = orden.ExecuteReader()
+                    If fila.Read() Then empleado = New App.LookupQueries.RecordDetails(fila(0).ToString, fila(1).ToString, "", "", "", "")
+                End Using
+                ventana = New Caja_Fast.frmCobrar(New Drawing.Point(0, 0), New Drawing.Size(1008, 768), 0, empleado)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, VisorCocina, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, ListadosEstadisticas, CajaFast)")
                 Return
         End Select
         ventana.Show()

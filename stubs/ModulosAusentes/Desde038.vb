@@ -1,6 +1,6 @@
 ' Sustituto: los módulos que abre la caja de copas (038) y que no están en el repositorio: gastos y retiradas de caja,
-' conteo y cierre de caja, activar listas de precios, listados de caja, la variante Solver del correo y el historial del
-' cliente. Cada uno es la ventana de ModuloAusente con las formas de crearla que llama 038 (New e Instance); no hace el
+' conteo y cierre de caja, activar listas de precios, listados de caja y la variante Solver del correo (el historial del
+' cliente es el de 030, Clientes.frmHistorial). Cada uno es la ventana de ModuloAusente con las formas de crearla que llama 038 (New e Instance); no hace el
 ' trabajo del módulo.
 Imports System.Data.OleDb
 
@@ -58,15 +58,6 @@ Namespace ServicioCorreos
         Inherits ModuloAusente
         Public Sub New(conexion As OleDbConnection, disco As String, proc As String, servidor As String)
             MyBase.New("Servicio de correos")
-        End Sub
-    End Class
-End Namespace
-
-Namespace Clientes
-    Public Class frmHistorial
-        Inherits ModuloAusente
-        Public Sub New(conexion As OleDbConnection, disco As String, proc As String, configuracion As Object, posicion As Point, tamaño As Size, izquierda As Integer, codCliente As Object, nombre As String)
-            MyBase.New("Historial del cliente")
         End Sub
     End Class
 End Namespace
