@@ -179,6 +179,18 @@ CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
 CREATE TABLE IF NOT EXISTS MovimAbiertos (NumVenta INTEGER, Intro TEXT, Nombre TEXT, baseImp REAL, codAlmacen INTEGER, Venta_Multiple INTEGER, Terminal TEXT);
 CREATE TABLE IF NOT EXISTS facturas_cabecera (Cab_NumFactura INTEGER, Cab_NumVenta INTEGER, Cab_FechaFactura DATETIME);
 CREATE TABLE IF NOT EXISTS PREFERENCIAS (FOTO_FONDO TEXT, ABRIR_CAJON_TICKET TEXT);
+CREATE TABLE IF NOT EXISTS FORMAS_PAGO (ID INTEGER, NUMERO_ORDEN INTEGER, VALOR INTEGER, DESCRIPCION TEXT, FVENCIMIENTO DATETIME, ESTADO INTEGER, NOMBRE TEXT, ESTONACIONAL BIT, COLOR INTEGER, ESTARJETA BIT, clave TEXT);
+-- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones
+CREATE TABLE IF NOT EXISTS Temporal_Ventas (ID INTEGER PRIMARY KEY, NumFactura INTEGER, Tecla TEXT, Referencia TEXT, Nombre TEXT, Cantidad REAL, Unidades REAL, PVPBase REAL, PVPIva REAL, Descuento REAL, Estado INTEGER, Posicion INTEGER, Posicion_P INTEGER, Seccion TEXT, TipoIva REAL, TotalB REAL, TotalL REAL, baseI REAL, ivaI REAL, iva REAL, comensal INTEGER, tarifa INTEGER);
+CREATE TABLE IF NOT EXISTS Nombres_Mesas (NOMBRE TEXT);
+CREATE TABLE IF NOT EXISTS clientes_direcciones (cliente_direccion_codigo INTEGER, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT);
+CREATE TABLE IF NOT EXISTS ACCESSOS_APPS (USUARIO TEXT, RELACION_IDTIPO_APP INTEGER, SIN_ACCESO_APP INTEGER, NO_TIENE_ACCESO_CAJA_ENTRADA TEXT, FECHA_RESERVA DATETIME, Fecha_Grabacion DATETIME);
+-- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
+CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
+CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
+CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
+CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
+CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
 -- 065_FacturacionElectronicaPV (y 007): emisor VeriFactu (frmDatosVF), consentimiento, facturas enviadas, eventos, terminales
 CREATE TABLE IF NOT EXISTS bd_facturacion (id INTEGER, nombre TEXT, tipo TEXT, numero_id TEXT, serie TEXT, ID_usuario_hacienda TEXT, nombre_certificado TEXT, clave_certificado TEXT, pais TEXT, updated TEXT, Maquina INTEGER, online BIT);
 CREATE TABLE IF NOT EXISTS ConsentimientoVeriFactu (Fecha DATETIME);
@@ -214,11 +226,6 @@ CREATE TABLE IF NOT EXISTS changePW (fechaNacimiento TEXT, apellidoMadre TEXT, T
 CREATE TABLE IF NOT EXISTS Migracion (EstadoMigracion TEXT, DatoMigracion TEXT);
 CREATE TABLE IF NOT EXISTS Configuracion_Inicial (codigo TEXT, idTipoDocumento INTEGER);
 -- 005_ConexionAndroid (comandas de cocina y barra): zonas de cada terminal, líneas del pedido, copias y envíos al visor de cocina
-CREATE TABLE IF NOT EXISTS terminales_ls (codigo TEXT, codzona INTEGER, zona5 TEXT, cantzona5 INTEGER, servirys5 INTEGER, apunte TEXT);
-CREATE TABLE IF NOT EXISTS pedidos (numpedido INTEGER, codzona INTEGER, codarticulo TEXT, cantidad REAL, cantenviada REAL, enviada INTEGER);
-CREATE TABLE IF NOT EXISTS cocinas (copiaspedido INTEGER, copiasbarra INTEGER);
-CREATE TABLE IF NOT EXISTS envios_cocina (id INTEGER, idventa INTEGER, nomcamarero TEXT, hora TEXT, empleado TEXT, fechahora TEXT, idmesacamarero INTEGER, nomzona TEXT, teclas INTEGER, indice INTEGER, impreso INTEGER, tecla1 TEXT, tecla2 TEXT);
-CREATE TABLE IF NOT EXISTS lineas_envios_cocina (idenvio INTEGER, codigo TEXT, nomzona TEXT, unidades REAL, idventa INTEGER, idlinea INTEGER, idzona INTEGER, tipo_iva INTEGER);
 -- 040_Productos (la ficha de productos de restaurante, frmPrincipal): configuración, productos y familias de la lista, zonas, proveedores, ficha del producto, su tarifa y familia, datos de Costa Rica, ingredientes y la búsqueda (producto, con Impuestos arriba)
 CREATE TABLE IF NOT EXISTS table_configuraciones (TPV_Decimales INTEGER, descripcion TEXT);
 CREATE TABLE IF NOT EXISTS Pre_productos (id INTEGER, Nombre TEXT, pvp REAL, iva TEXT, stock_actual REAL, Idfamilia INTEGER);
@@ -244,7 +251,3 @@ CREATE TABLE IF NOT EXISTS Monedas (Terminal TEXT, Simbolo TEXT, Decimales INTEG
 CREATE TABLE IF NOT EXISTS venta (Cerrado TEXT, Devuelto TEXT, Abono TEXT, primerEstado TEXT, Pagado INTEGER, usuarioID TEXT, Desarrollo TEXT);
 CREATE TABLE IF NOT EXISTS Promociones_Compartidas (CodEmpleado INTEGER, porcentajeComision REAL);
 -- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones
-CREATE TABLE IF NOT EXISTS Temporal_Ventas (ID INTEGER PRIMARY KEY, NumFactura INTEGER, Tecla TEXT, Referencia TEXT, Nombre TEXT, Cantidad REAL, Unidades REAL, PVPBase REAL, PVPIva REAL, Descuento REAL, Estado INTEGER, Posicion INTEGER, Posicion_P INTEGER, Seccion TEXT, TipoIva REAL, TotalB REAL, TotalL REAL, baseI REAL, ivaI REAL, iva REAL, comensal INTEGER, tarifa INTEGER);
-CREATE TABLE IF NOT EXISTS Nombres_Mesas (NOMBRE TEXT);
-CREATE TABLE IF NOT EXISTS clientes_direcciones (cliente_direccion_codigo INTEGER, direccion TEXT, numero TEXT, piso TEXT, puerta TEXT, cp TEXT, poblacion TEXT, provincia TEXT);
-CREATE TABLE IF NOT EXISTS ACCESSOS_APPS (USUARIO TEXT, RELACION_IDTIPO_APP INTEGER, SIN_ACCESO_APP INTEGER, NO_TIENE_ACCESO_CAJA_ENTRADA TEXT, FECHA_RESERVA DATETIME, Fecha_Grabacion DATETIME);
