@@ -151,6 +151,7 @@ Module Inicio
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=|DataDirectory|\Informes.accdb").Close()
                 ventana = New Listados_Estadisticas_Stock_Agenda_Bonos.frmGrafico()
             Case "CajaTpv" : ventana = Caja.frmCajaTpv.Instance(conexion, disco, procesador, idioma)
+            Case "Caja" : ventana = New Caja.frm_Caja(conexion, disco, procesador, tamaño, idioma)
             Case "CajaFast"
                 ' 061: nada compilado abre su caja (frmCaja y frmCajaTpv sólo traen campos): el arranque abre su cobro, sin
                 ' venta abierta (PeriodId -1), con el estado de caja que leen sus ventanas y el primer empleado.
@@ -165,7 +166,7 @@ Module Inicio
                 End Using
                 ventana = New Caja_Fast.frmCobrar(New Drawing.Point(0, 0), New Drawing.Size(1008, 768), 0, empleado)
             Case Else
-                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, DatosVeriFactu, VisorCocina, CajaCopas, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, CajaTextil, ListadosEstadisticas, CajaTpv, CajaFast)")
+                Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, DatosVeriFactu, VisorCocina, CajaCopas, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, CajaTextil, ListadosEstadisticas, CajaTpv, Caja, CajaFast)")
                 Return
         End Select
         ventana.Show()
