@@ -217,27 +217,10 @@ Public Class frmEmpleados
     End Sub
 End Class
 
-''' <summary>
-''' Las ventanas que abren el menú (documentos del cliente) y el análisis facial (diagnóstico de piel) no están en el
-''' repositorio ni en otra parte: cada una dice que su módulo no está, como ModuloAusente de stubs/ModulosAusentes (que
-''' no se puede referenciar aquí: su espacio ConfRegional choca con el alias de la parte).
-''' </summary>
-Public Class VentanaAusente
-    Inherits Form
-
-    Public Sub New(modulo As String)
-        Text = modulo
-        Size = New Size(480, 200)
-        StartPosition = FormStartPosition.CenterScreen
-        Controls.Add(New Label With {.Text = "El módulo " & modulo & " no está en este programa.", .Dock = DockStyle.Top, .Height = 80, .TextAlign = ContentAlignment.MiddleCenter})
-        Dim cerrar As New Button With {.Text = "Cerrar", .Dock = DockStyle.Bottom, .Height = 40, .DialogResult = DialogResult.Cancel}
-        Controls.Add(cerrar)
-        CancelButton = cerrar
-    End Sub
-End Class
-
+''' <summary>Las ventanas que abren el menú (documentos del cliente) y el análisis facial (diagnóstico de piel) no están en
+''' el repositorio ni en otra parte: cada una es la ventana de módulo ausente de stubs/ModulosAusentes.</summary>
 Public Class frmDocumentos
-    Inherits VentanaAusente
+    Inherits Global.ModuloAusente
 
     Public Sub New()
         MyBase.New("Documentos")
@@ -245,7 +228,7 @@ Public Class frmDocumentos
 End Class
 
 Public Class frmDiagnosticoPiel
-    Inherits VentanaAusente
+    Inherits Global.ModuloAusente
 
     Public Sub New()
         MyBase.New("Diagnóstico de piel")
