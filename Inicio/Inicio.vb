@@ -169,7 +169,12 @@ Module Inicio
                 Console.Error.WriteLine("Uso: Inicio.exe PARTE   (EnvioCarta, ServicioCorreos, SMS, ArbolAyuda, HistorialClinico, Mantenimiento, ComprobacionesCaja, ConexionRed, Panel1, Panel1Registro, ConexionNube, PrincipalMantenimiento, PrincipalMantenimientoTPV, Configuracion, ConfiguracionSolver, ConfiguracionGeneral, DatosVeriFactu, VisorCocina, CajaCopas, AcercaDe, Mascotas, Familias, FamiliasFast, ProductosElaborados, FamiliasGenerica, Reservas, ReservasBuscarCliente, ListaPrecios, CodPromociones, CodigoBarras, FacturasVeriFactu, FacturaVeriFactu, AvisoLimite, Stock, Clinicas, ControlGastos, Almacenes, Migracion, CajaTextil, ListadosEstadisticas, CajaTpv, Caja, CajaFast)")
                 Return
         End Select
-        ventana.Show()
+        Try
+            ventana.Show()
+        Catch ex As Exception
+            ' Mono da Shown dentro de Show, antes del bucle de mensajes: su error va al mismo diálogo que el de un manejador.
+            Application.OnThreadException(ex)
+        End Try
         ' El programa sigue mientras quede abierta alguna de sus ventanas: una parte cierra la suya al abrir otra (011).
         AddHandler Application.Idle, Sub() If Application.OpenForms.Count = 0 Then Application.ExitThread()
         Application.Run()

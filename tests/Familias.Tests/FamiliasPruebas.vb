@@ -89,6 +89,17 @@ Public Class FamiliasPruebas
         ' El tipo de licencia se lee con SQL oculto de 012: la comprobación no pasa (falla) y no se llega a la ventana.
         Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "Caja_n_caja_Shown"))
     End Sub
+
+    <Fact>
+    Public Sub J9_DesdeElArranqueElFalloDeLaLicenciaSeMuestraYLaVentanaSigue()
+        ' Inicio.exe Familias: el fallo de la licencia al mostrarse va al diálogo de error del arranque; antes terminaba el programa.
+        Dim inicio = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(FamiliasPruebas).Assembly.CodeBase).LocalPath), "..", "..", "..", "..", "Inicio", "bin", "Debug", "Inicio.exe")
+        Using programa = Process.Start(New ProcessStartInfo("mono", """" & inicio & """ Familias") With {.UseShellExecute = False})
+            Dim termino = programa.WaitForExit(15000)
+            If Not termino Then programa.Kill()
+            Assert.False(termino)
+        End Using
+    End Sub
 End Class
 
 ''' <summary>039_Familias.frmMenuFast (los menús fast) sobre la base de prueba, creado con el constructor que usa Instance.</summary>
