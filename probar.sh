@@ -9,7 +9,7 @@ rm -rf "$salida"; mkdir -p "$salida/ejecutor"
 find "$ejecutor" -maxdepth 1 -type f -exec cp {} "$salida/ejecutor/" \;
 # Las pruebas de la solución: tests/X.Tests/X.Tests.vbproj -> tests/X.Tests/bin/Debug/X.Tests.dll
 mapfile -t pruebas < <(dotnet sln Suite.sln list | sed -n 's#^\(tests/.*\)/\([^/]*\.Tests\)\.vbproj$#\1/bin/Debug/\2.dll#p')
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=es_ES.UTF-8
 timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$salida/ejecutor/xunit.console.exe" "${pruebas[@]}" \
     -noappdomain -parallel none -xml "$salida/resultado.xml" || true
 python3 - "$salida/resultado.xml" <<'PY'

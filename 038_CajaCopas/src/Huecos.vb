@@ -112,7 +112,7 @@ Partial Class frmLupa
         txtCantidad.Text = CStr(filaGrid.Cells("unidades_item").Value)
         txtTotal.Text = CStr(filaGrid.Cells("precio_unit_item").Value)
         lblPrecioUnit.Text = CStr(filaGrid.Cells("precio_unit_item").Value)
-        _discountTotal = Val(CStr(filaGrid.Cells("unidades_item").Value))
+        _discountTotal = CDbl(filaGrid.Cells("unidades_item").Value)
     End Sub
 
     ''' <summary>Borrar una línea pide la clave del encargado (frmDirector).</summary>
@@ -130,7 +130,7 @@ Partial Class frmLupa
     Private Sub Calcular_Totales_Que_Falten()
         Dim total As Double = 0
         For Each fila As DataGridViewRow In SelectedRow.DataGridView.Rows
-            total += Val(CStr(fila.Cells("unidades_item").Value)) * Val(CStr(fila.Cells("precio_unit_item").Value))
+            total += CDbl(fila.Cells("unidades_item").Value) * CDbl(fila.Cells("precio_unit_item").Value)
         Next
         If SearchTextBox IsNot Nothing Then SearchTextBox.Text = FormatNumber(total, RoundingDigits)
     End Sub

@@ -128,9 +128,9 @@ Partial Class frmCaja
                 grid_Detalles.Rows(fila).Cells("unidades_item").Value = dt("Cantidad")
                 grid_Detalles.Rows(fila).Cells("nombre_item").Value = dt("Nombre")
                 grid_Detalles.Rows(fila).Cells("precio_unit_item").Value = dt("PVPIva")
-                grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = Val(dt("Cantidad").ToString) * Val(dt("PVPIva").ToString)
+                grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = CDbl(dt("Cantidad")) * CDbl(dt("PVPIva"))
                 grid_Detalles.Rows(fila).Cells("codigo_item").Value = dt("Tecla")
-                total += Val(dt("Cantidad").ToString) * Val(dt("PVPIva").ToString)
+                total += CDbl(dt("Cantidad")) * CDbl(dt("PVPIva"))
             End While
             dt.Close()
         End If
@@ -148,7 +148,7 @@ Partial Class frmCaja
         grid_Detalles.Rows(fila).Cells("nombre_item").Value = item.Remark
         grid_Detalles.Rows(fila).Cells("precio_unit_item").Value = item.Minimum
         grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = item.Minimum
-        txt_totalventa.Tag = Val(CStr(txt_totalventa.Tag)) + item.Minimum
+        txt_totalventa.Tag = CDbl(txt_totalventa.Tag) + item.Minimum
         txt_totalventa.Text = FormatNumber(txt_totalventa.Tag, RoundingDigits)
     End Sub
 
@@ -216,7 +216,7 @@ Partial Class frmCaja
     End Sub
 
     Private Sub bt_cobrar_Click(sender As Object, e As EventArgs) Handles bt_cobrar.Click
-        Dim cobro As New frmCobrar(New Point(Left, Top), New Size(Width, Height), Val(CStr(txt_totalventa.Tag)), lbl_Empleado.Tag)
+        Dim cobro As New frmCobrar(New Point(Left, Top), New Size(Width, Height), CDbl(txt_totalventa.Tag), lbl_Empleado.Tag)
         If cobro.ShowDialog() = DialogResult.OK Then LimpiarPantalla()
     End Sub
 

@@ -20,9 +20,10 @@ Public Class FacturacionPruebas
         Dim factura As New FacturaElectronicaPeru("01", "1", "F001", emisor, receptor, ds, "PEN", 0, 0, 100, 0, 100, 0, 118, 0, 100, 18, 118, "2026-12-18", "10:00:00", carpeta)
         factura.GenerarDocumento()
         Dim nombre = Path.Combine(carpeta, "20123456789-01-F001-1")
-        Assert.Contains("|12345678|Cliente|PEN|", File.ReadAllText(nombre & ".CAB"))
+        ' Importes como los escribe la cultura española (para la que está hecho el código): 18,00 -> 1800.
+        Assert.Equal({"0101|2026-12-18|10:00:00|-|0000|1|12345678|Cliente|PEN|1800|10000|10000|000|0.00|0.00|10000|2.1|2.0|"}, File.ReadAllLines(nombre & ".CAB"))
         Assert.Contains("Tornillo", File.ReadAllText(nombre & ".DET"))
-        Assert.StartsWith("1000|IGV|VAT|100", File.ReadAllText(nombre & ".TRI"))
+        Assert.Equal({"1000|IGV|VAT|10000|1800|"}, File.ReadAllLines(nombre & ".TRI"))
         Assert.Contains("CIEN", File.ReadAllText(nombre & ".LEY").ToUpper())
     End Sub
 

@@ -88,8 +88,9 @@ Partial Public Class frmCobrar
             MsgBox("Elija la forma de pago", MsgBoxStyle.Exclamation, Text)
             Exit Sub
         End If
-        Dim total As Double = Val(Replace(txtTotal.Text, ",", ""))
-        Dim entrega As Double = Val(Replace(txtEntrega.Text, ",", ""))
+        Dim total As Double, entrega As Double
+        Double.TryParse(txtTotal.Text, total)
+        Double.TryParse(txtEntrega.Text, entrega)
         If entrega < total Then
             MsgBox("La entrega no cubre el total", MsgBoxStyle.Exclamation, Text)
             Exit Sub

@@ -69,10 +69,11 @@ Partial Public Class frm_Caja
     Private Function DatosProductos(ByVal con As OleDbConnection, ByVal codigo As String) As Billing.GlobalState.QuoteDetail
         Dim prod As Billing.GlobalState.QuoteDetail = Nothing
         Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codigo, nombre, codbarras, pvp, stock, iva, Talla, Color FROM prod WHERE codbarras = ? AND (Borrado IS NULL OR Borrado = 0)", codigo)
+        Dim numero = Function(campo As String) If(IsDBNull(dr(campo)), 0, CDbl(dr(campo)))
         If dr.Read Then
             prod = New Billing.GlobalState.QuoteDetail(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
-                                               Val(dr("pvp") & ""), Val(dr("stock") & ""), 0, Val(dr("iva") & ""), False,
-                                               dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", Val(dr("pvp") & ""), Val(dr("stock") & ""))
+                                               numero("pvp"), numero("stock"), 0, numero("iva"), False,
+                                               dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", numero("pvp"), numero("stock"))
         End If
         dr.Close()
         Return prod
@@ -145,7 +146,7 @@ Partial Public Class frm_Caja
     Private Sub ActualizarTotal()
         Dim total As Double = 0
         For Each fila As DataGridViewRow In grid_Detalles.Rows
-            total += Val(fila.Cells(Precio.Index).Value & "")
+            total += CDbl(fila.Cells(Precio.Index).Value)
         Next
         CajaText_Pago.Text = FormatNumber(total, Billing.GlobalState.DecimalPlaces)
     End Sub
@@ -222,7 +223,8 @@ Partial Public Class frm_Caja
         If TypeOf txtnomCliente.Tag Is Long AndAlso CLng(txtnomCliente.Tag) > 0 Then
             cliente = New Billing.GlobalState.Customer With {.id_Txt = txtnomCliente.Tag, .nombre_Apellidos_Txt = txtnomCliente.Text, .documentoIdentidad_Txt = _currentKey}
         End If
-        Dim total As Double = Val(Replace(CajaText_Pago.Text, ",", ""))
+        Dim total As Double
+        Double.TryParse(CajaText_Pago.Text, total)
         Using cobro As New frmCobrar(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, total, cliente, False, dtpFechaVenta.Value, False, lbl_Empleado.Tag)
             If cobro.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim ultima As New frmUltimaVenta(New Point(fr_Hijo.Left, fr_Hijo.Top), cobro.Total, cobro.Entrega, cobro.Devolucion, cobro.FormaPago, Billing.GlobalState.MaxRecords, New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size)
