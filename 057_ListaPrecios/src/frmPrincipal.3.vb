@@ -138,9 +138,9 @@ Partial Public Class frmPrincipal
                                  valores.Concat({terminal, Date.Today}).ToArray())
         End If
         conexion.GrabacionBD("DELETE FROM ListasPreciosProductos WHERE Id_lista = ?", idLista)
-        For Each producto As DataGridViewRow In grid_productosincluidos.Rows
+        For Each incluido As DataGridViewRow In grid_productosincluidos.Rows
             conexion.GrabacionBD("INSERT INTO ListasPreciosProductos (Id_lista, CodigoProducto, Producto, PrecioOriginal, NuevoPrecio) VALUES (?, ?, ?, ?, ?)",
-                                 idLista, producto.Cells(CodigoProducto.Index).Value, producto.Cells(Producto.Index).Value, producto.Cells(PrecioOriginal.Index).Value, producto.Cells(NuevoPrecio.Index).Value)
+                                 idLista, incluido.Cells(CodigoProducto.Index).Value, incluido.Cells(Producto.Index).Value, incluido.Cells(PrecioOriginal.Index).Value, incluido.Cells(NuevoPrecio.Index).Value)
         Next
         CargarListas()
     End Sub

@@ -28,7 +28,7 @@ Public Class ListaPreciosPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_J3_J4_NuevaListaConUnProductoYSuPrecioTecleado()
+    Public Sub J2_J3_J4_NuevaListaConDosProductosYSuPrecioTecleado()
         Ejecutar(conexion, "INSERT INTO prod (codigo, nombre, pvp) VALUES (10, 'Caña', 2.5), (11, 'Vermut', 3)")
         Abrir()
         Control(Of Button)(formulario, "cmdnuevo").PerformClick()
@@ -39,9 +39,13 @@ Public Class ListaPreciosPruebas
             Control(Of Button)(formulario, tecla).PerformClick()
         Next
         Control(Of Button)(formulario, "bt_okproducto").PerformClick()
+        Pulsar(formulario, "grid_productos_CellClick", New DataGridViewCellEventArgs(0, 1))
+        Control(Of Button)(formulario, "bt_3").PerformClick()
+        Control(Of Button)(formulario, "bt_okproducto").PerformClick()
         Control(Of Button)(formulario, "bt_aceptar").PerformClick()
         Assert.Equal("C1", Valor(conexion, "SELECT TerminalLista FROM ListasPrecios WHERE Id_lista = 1 AND NombreLista = 'Happy hour'"))
         Assert.Equal(1.0, CDbl(Valor(conexion, "SELECT NuevoPrecio FROM ListasPreciosProductos WHERE Id_lista = 1 AND CodigoProducto = 10")))
+        Assert.Equal("Vermut", Valor(conexion, "SELECT Producto FROM ListasPreciosProductos WHERE Id_lista = 1 AND CodigoProducto = 11"))
         Assert.Equal(1, Rejilla("grid_lista_precios").Rows.Count)
     End Sub
 
