@@ -17,6 +17,17 @@ Public Class VisorCocinaPruebas
     End Sub
 
     <Fact>
+    Public Sub J1_LosSalonesSonLosQueMuestraLaCaja()
+        ' Un salón como lo guarda y lo muestra la caja (038): sólo ID, valor, descripcion, color...
+        Ejecutar(conexion, "INSERT INTO Salones (ID, valor, tipoCta, color, descripcion, disponible, Visible, orden) VALUES (4, 'T', 0, '', 'Terraza', 1, True, 1)")
+        Dim privado = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        GetType(frmPrincipal).GetMethod("cargarsalones", privado).Invoke(formulario, {False})
+        Dim salon = CType(GetType(frmPrincipal).GetProperty("objPanel_salones", privado).GetValue(formulario), PanelTactil2017.ObjetoPanel)
+        Assert.Equal(4L, salon.Valor)
+        Assert.Equal("Terraza", salon.TextoBoton)
+    End Sub
+
+    <Fact>
     Public Sub J5_LasLlamadasDeHoyYLaMediaDe30Dias()
         Dim hoy = Date.Now.ToString("dd/MM/yy HH:mm:ss")
         Ejecutar(conexion, "INSERT INTO llamar_comenta (ContadorLlamadas, falsi, Fecha_grabacion) VALUES (10, 5, '" & hoy & "'), (20, 40, '" & hoy & "'), " &

@@ -5,16 +5,16 @@ Namespace VisorCocina
 Partial Public Class frmPrincipal
 
     ''' <summary>
-    ''' Llena el panel de salones con un botón por salón (salones, con su color); al pulsar uno, las ventas que se
-    ''' muestran son las de ese salón. Con recargar, vuelve a cargar la pantalla.
+    ''' Llena el panel de salones con un botón por salón (los de la caja, 038: Salones visibles, con su color); al
+    ''' pulsar uno, las ventas que se muestran son las de ese salón. Con recargar, vuelve a cargar la pantalla.
     ''' </summary>
     Private Sub cargarsalones(ByVal recargar As Boolean)
         Dim lista As New List(Of Object)
-        Dim dr As OleDbDataReader = _conexion.ConsultaBD("select codigoSalon, nombresalon, colorSalon from salones order by codigoSalon")
+        Dim dr As OleDbDataReader = _conexion.ConsultaBD("select ID, descripcion, color from Salones where Visible=True order by orden")
         While dr IsNot Nothing AndAlso dr.Read
             Dim colorSalon As Color = Color.Yellow
-            If dr!colorSalon.ToString.Length > 0 Then colorSalon = Color.FromArgb(255, Color.FromArgb(CInt(dr!colorSalon)))
-            objPanel_salones = PanelFactory.CreatePanel(CLng(dr!codigoSalon), dr!nombresalon & "", "", _buttonBorderColor, _colorBarInactive, colorSalon, Color.Empty)
+            If dr!color.ToString.Length > 0 Then colorSalon = Color.FromArgb(255, Color.FromArgb(CInt(dr!color)))
+            objPanel_salones = PanelFactory.CreatePanel(CLng(dr!ID), dr!descripcion & "", "", _buttonBorderColor, _colorBarInactive, colorSalon, Color.Empty)
             AddHandler objPanel_salones.ClickBoton, AddressOf SeleccionarSalon
             lista.Add(objPanel_salones)
         End While
