@@ -10,8 +10,11 @@ Partial Public Class ConexionBD
     End Sub
 
     Public Function Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String) As Integer
-        If tienda.Length > 0 Then Campos_Valores = Campos_Valores & ", tienda='" & Replace(tienda, "'", "''") & "'"
-        Return GrabacionBD("update " & Tabla & " set " & Campos_Valores)
+        If tienda.Length = 0 Then Return GrabacionBD("update " & Tabla & " set " & Campos_Valores)
+        Using orden As New NpgsqlCommand("update " & Tabla & " set " & Campos_Valores & ", tienda = @tienda", _conexion)
+            orden.Parameters.AddWithValue("tienda", tienda)
+            Return orden.ExecuteNonQuery()
+        End Using
     End Function
 End Class
 
@@ -28,8 +31,11 @@ Public Class Idiomas
         For Each hijo As Control In c.Controls
             If hijo.HasChildren Then TraducirHijos(hijo)
             If hijo.Text.Length > 0 Then
-                Dim dr As DataTableReader = cbd.ConsultaBD_DataTableReader("select valor from idiomas where español='" & Replace(hijo.Text, "'", "''") & "'")
-                If dr IsNot Nothing AndAlso dr.Read Then hijo.Text = dr("valor")
+                Using orden As New NpgsqlCommand("select valor from idiomas where español = @texto", cbd._conexion)
+                    orden.Parameters.AddWithValue("texto", hijo.Text)
+                    Dim valor As Object = orden.ExecuteScalar()
+                    If valor IsNot Nothing AndAlso Not IsDBNull(valor) Then hijo.Text = valor
+                End Using
             End If
         Next
     End Sub

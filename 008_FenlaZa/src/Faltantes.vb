@@ -57,8 +57,12 @@ Friend Module ConstantesVeriFactu
 
     ''' <summary>Total, impuesto y cliente de la factura rectificativa temporal (tablas CABFACTURAS_RECT y CABBOLETAS_RECT).</summary>
     Friend Function ObtenerDatosFacturaRectificativaTemp_F(ByVal bd As ConexionNet, ByVal numero As Long, ByRef impuesto As Double, ByRef total As Double, ByRef cliente As Long, ByVal esBoleta As Boolean) As Double
-        Dim sSql As String = "select IMPUESTOS, ENTREGATOTAL, CLIENTE from " & IIf(esBoleta, "CABBOLETAS_RECT", "CABFACTURAS_RECT") & " WHERE NUMVENTA =" & numero
-        Dim lector As DataTableReader = bd.ConsultaBD_DataTableReader(sSql)
+        Dim filas As New DataTable
+        Using orden As New NpgsqlCommand("select IMPUESTOS, ENTREGATOTAL, CLIENTE from " & IIf(esBoleta, "CABBOLETAS_RECT", "CABFACTURAS_RECT") & " WHERE NUMVENTA = @numero", bd._conexion)
+            orden.Parameters.AddWithValue("numero", numero)
+            Call New NpgsqlDataAdapter(orden).Fill(filas)
+        End Using
+        Dim lector As DataTableReader = filas.CreateDataReader()
         If lector.Read Then
             impuesto = lector("IMPUESTOS")
             total = lector("ENTREGATOTAL")

@@ -39,8 +39,12 @@ Partial Public Class ImprimirFactura_VF_T
     ''' <summary>Los vencimientos pendientes de la factura en la tabla de líneas dada (fecha e importe, uno por línea).</summary>
     Private Function ObtenerVencimientosFacturaPendiente(numero As Long, tabla As String) As String
         Dim texto As String = ""
-        Dim lector As DataTableReader = cnn.ConsultaBD_DataTableReader("SELECT FechaVencimiento, Importe FROM " & tabla & " WHERE idFactura=" & numero & " AND Pagado=0 ORDER BY FechaVencimiento")
-        If lector Is Nothing Then Return ""
+        Dim filas As New DataTable
+        Using orden As New Npgsql.NpgsqlCommand("SELECT FechaVencimiento, Importe FROM " & tabla & " WHERE idFactura = @numero AND Pagado=0 ORDER BY FechaVencimiento", cnn._conexion)
+            orden.Parameters.AddWithValue("numero", numero)
+            Call New Npgsql.NpgsqlDataAdapter(orden).Fill(filas)
+        End Using
+        Dim lector As DataTableReader = filas.CreateDataReader()
         While lector.Read
             texto &= Format(lector("FechaVencimiento"), "dd/MM/yyyy") & ": " & Format(lector("Importe"), "#,##0.00") & vbNewLine
         End While

@@ -11,7 +11,7 @@ Partial Public Class Venta
 
     ''' <summary>True si la venta temporal ya tiene factura; numFacturayaCerrada recibe su número.</summary>
     Public Function VentaYaCerrada(ByVal bd As Utilidades.ConexionBD, ByVal numVenta As Long, ByRef numFacturayaCerrada As Long, Optional ByVal esBoleta As Boolean = False) As Boolean
-        Dim dt As DataTableReader = bd.ConsultaBD_DataTableReader("select * From [facturas_cabecera] where Cab_NumVenta=" & numVenta)
+        Dim dt As DataTableReader = bd.ConsultaBD_DataTableReader("select * From [facturas_cabecera] where Cab_NumVenta = ?", numVenta)
         VentaYaCerrada = dt.Read
         If VentaYaCerrada Then numFacturayaCerrada = dt.Item("Cab_NumFactura")
         dt.Close()

@@ -374,7 +374,7 @@ Partial Public Class frmNuevoSalon
                 ' whether or not the user confirmed.
                 con.Delete_BD_Local("b_tiene_salon", "", False, "idSalon =" & pk_salon)
                 con.Delete_BD_Local("mesa", "", False, "idSalon = " & pk_salon)
-                con.Delete_BD_Local("sala", "", False, "codigo = " & pk_salon)
+                con.GrabacionBD("DELETE FROM sala WHERE codigo = ?", pk_salon)
             End If
 
             PantallaInicial()

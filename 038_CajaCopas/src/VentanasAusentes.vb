@@ -83,7 +83,7 @@ Public Class FrmReenvioCocina
         Location = posicion
         Size = tamaño
         Text = salon
-        Dim lector As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT id FROM envios_cocina WHERE idventa = " & CopyNumber & " ORDER BY id")
+        Dim lector As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT id FROM envios_cocina WHERE idventa = ? ORDER BY id", CopyNumber)
         If lector IsNot Nothing Then
             While lector.Read
                 _envios.Items.Add(lector("id"))

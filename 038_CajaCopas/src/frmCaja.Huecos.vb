@@ -89,9 +89,13 @@ Partial Class frmCaja
     Public Sub MostrarPanelMesas()
         Dim lista As New List(Of Object)
         Dim sql As String = "Select num,nombre,codigo,cuenta,color,numcomensales from numeros"
-        If lbl_salon.Tag IsNot Nothing AndAlso CStr(lbl_salon.Tag) <> "0" Then sql &= " where Salon=" & Val(lbl_salon.Tag)
+        Dim valores As New List(Of Object)
+        If lbl_salon.Tag IsNot Nothing AndAlso CStr(lbl_salon.Tag) <> "0" Then
+            sql &= " where Salon = ?"
+            valores.Add(Val(lbl_salon.Tag))
+        End If
         sql &= " Order by num asc"
-        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader(sql)
+        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader(sql, valores.ToArray)
         While dt.Read
             Dim cuenta As String = IIf(IsDBNull(dt("cuenta")), ClientAddress, dt("cuenta").ToString)
             Dim colorMesa As Color = If(cuenta <> "" AndAlso cuenta <> ClientAddress, Color.LightBlue, Color.LightGreen)
@@ -121,7 +125,7 @@ Partial Class frmCaja
     Public Sub MostrarVenta(ByVal numVenta As Object)
         grid_Detalles.Rows.Clear()
         Dim total As Double = 0
-        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select * from Temporal_Ventas where NumFactura=" & Val(numVenta) & " Order By ID")
+        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select * from Temporal_Ventas where NumFactura = ? Order By ID", Val(numVenta))
         If dt IsNot Nothing Then
             While dt.Read
                 Dim fila As Integer = grid_Detalles.Rows.Add()

@@ -113,7 +113,7 @@ Partial Public Class frmGenerica
     End Sub
 
     Sub MostrarDatosFamilia(ByVal codigo As Long)
-        Dim dt As DataTable = BD.ConsultaBD_DataTable("SELECT * FROM " & gCNTablaFamilias & " WHERE " & gCxmlcodigoFamiliaSql & codigo)
+        Dim dt As DataTable = BD.ConsultaBD_DataTable("SELECT * FROM " & gCNTablaFamilias & " WHERE " & gCxmlcodigoFamiliaSql & "?", codigo)
         If dt.Rows.Count > 0 Then
             txt_nombrefamilia.Text = dt.Rows(0)(1) & ""
             NombreFamiliaAceptar = txt_nombrefamilia.Text
@@ -134,7 +134,7 @@ Partial Public Class frmGenerica
 
     Private Function guardarCambios() As Boolean
         If comprobardatos() Then Return False
-        Return BD.GrabacionBD("UPDATE " & gCNTablaFamilias & " SET " & gCxmlDescripcion & " = ? WHERE " & gCxmlcodigoFamiliaSql & CLng(lblCodFamilia.Tag), txt_nombrefamilia.Text) > 0
+        Return BD.GrabacionBD("UPDATE " & gCNTablaFamilias & " SET " & gCxmlDescripcion & " = ? WHERE " & gCxmlcodigoFamiliaSql & "?", txt_nombrefamilia.Text, CLng(lblCodFamilia.Tag)) > 0
     End Function
 
     Private Sub bt_salir_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -6,7 +6,8 @@ Partial Class frmAnalisisECorporal
     ''' la ficha queda en el análisis nuevo, que toma el número siguiente (cn_trans.Exploracion) y el cliente.
     ''' </summary>
     Friend Sub CargarDatos()
-        dataAdapter = New OleDbDataAdapter("SELECT * FROM analisi WHERE idcliente = " & CLng(IdCliente) & " ORDER BY idanalisi", gc_Conexion)
+        dataAdapter = New OleDbDataAdapter("SELECT * FROM analisi WHERE idcliente = ? ORDER BY idanalisi", gc_Conexion)
+        dataAdapter.SelectCommand.Parameters.AddWithValue("idcliente", CLng(IdCliente))
         dataAdapter.InsertCommand = New OleDbCommandBuilder(dataAdapter).GetInsertCommand(True)
         Tabla = New DataTable
         dataAdapter.Fill(Tabla)

@@ -12,7 +12,9 @@ Partial Class frmDiagnosticos
     Private Sub frmDiagnosticos_Load(sender As Object, e As EventArgs) Handles Me.Load
         colorear = cf
         dtDiagnosticos = New DataTable
-        Call New OleDb.OleDbDataAdapter("SELECT * FROM Diagnosticos WHERE idcliente = " & CLng(A.codcliente) & " ORDER BY Fecha, idDiagnostico", A.Conexion).Fill(dtDiagnosticos)
+        Dim adaptador As New OleDb.OleDbDataAdapter("SELECT * FROM Diagnosticos WHERE idcliente = ? ORDER BY Fecha, idDiagnostico", A.Conexion)
+        adaptador.SelectCommand.Parameters.AddWithValue("idcliente", CLng(A.codcliente))
+        adaptador.Fill(dtDiagnosticos)
         posicion = 0
         btnAnterior.Visible = False
         btnSiguiente.Visible = dtDiagnosticos.Rows.Count > 1

@@ -86,7 +86,7 @@ Public Module ModCargarConfiguracion
     Public Const C_CargaConfiguracionClave1 As String = ""
     ' Seguido de "'clave',valor,'descripción'".
     Public Const C_GrabarConfiguracionClave As String = "INSERT INTO ConfiguracionClaves (Clave, ValBool, Descripcion) SELECT "
-    Public Const C_ExisteTabla As String = "SELECT COUNT(*) FROM sqlite_master WHERE type = 'table' AND name = "
+    Public Const C_ExisteTabla As String = "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = "
     Public Const C_CargaConfiguracionGeneral As String = "SELECT Valor FROM configuration_general"
     ' Parámetros: C_CargaParametros & "'nombre'".
     Public Const C_CargaParametros As String = "SELECT Valor FROM parametros WHERE Nombre = "
@@ -215,8 +215,8 @@ Partial Public Class frm_Principal
         ScaleEnabled = True
     End Sub
 
-    Private Function ConsultaBD_DataTableReader(ByVal sql As String) As DataTableReader
-        Return _database.ConsultaBD_DataTableReader(sql)
+    Private Function ConsultaBD_DataTableReader(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTableReader
+        Return _database.ConsultaBD_DataTableReader(sql, valores)
     End Function
 
     Private Function GrabacionBD(ByVal sql As String) As Integer
@@ -225,7 +225,7 @@ Partial Public Class frm_Principal
 
     ''' <summary>El valor de una variable de la tabla configuracion; "" si no está.</summary>
     Private Function getVariableConfig(ByVal nombre As String) As String
-        Dim fila As DataTableReader = ConsultaBD_DataTableReader(queryVariableConfig(nombre))
+        Dim fila As DataTableReader = ConsultaBD_DataTableReader("SELECT valor FROM configuracion WHERE nombre = ?", nombre)
         If fila.Read AndAlso Not IsDBNull(fila("valor")) Then Return fila("valor").ToString
         Return ""
     End Function

@@ -217,7 +217,6 @@ Partial Public Class frmCobrar
     ''' <summary>El nombre del cliente elegido, en la cabecera de la venta cerrada (tabla de la cabecera que se pasa).</summary>
     Private Sub GrabarNomCliente(ByVal tablaCabecera As String, ByVal numFactura As Long)
         If _customerName.Length = 0 Then Exit Sub
-        LookupQueries.Connection.Update_BD_Local(tablaCabecera, "nombrecliente = '" & _customerName.Replace("'", "''") & "',", "", False,
-                                                 StringTable.GetString(42708) & numFactura, False, "", "", "", -1)
+        LookupQueries.Connection.GrabacionBD("UPDATE " & tablaCabecera & " SET nombrecliente = ? WHERE " & StringTable.GetString(42708) & "?", _customerName, numFactura)
     End Sub
 End Class

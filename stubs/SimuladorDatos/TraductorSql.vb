@@ -1,6 +1,7 @@
 ' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): pasa a SQLite el SQL de Access
 ' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & y + (unión de textos), CONVERT, True/False, @@IDENTITY,
-' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH).
+' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH),
+' INFORMATION_SCHEMA.TABLES.
 Imports System.Globalization
 Imports System.Text
 Imports System.Data.OleDb
@@ -130,6 +131,10 @@ Namespace SimuladorDatos
                         sb.Append("CONVERT('" & tipo & "'")
                         profundidad += 1
                         i = SaltarBlancos(sql, siguiente + 1) + tipo.Length
+                    ElseIf mayus = "INFORMATION_SCHEMA" AndAlso String.Compare(sql, i, ".TABLES", 0, 7, StringComparison.OrdinalIgnoreCase) = 0 Then
+                        ' La vista de las tablas de SQL Server (la que da a OleDb su esquema de tablas), sobre sqlite_master.
+                        sb.Append("(SELECT name COLLATE NOCASE AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type = 'table')")
+                        i += 7
                     ElseIf mayus = "DBO" AndAlso i < n AndAlso sql(i) = "."c AndAlso Not trasPunto Then
                         i += 1 ' dbo.tabla -> tabla
                     ElseIf i < n AndAlso sql(i) = "#"c Then

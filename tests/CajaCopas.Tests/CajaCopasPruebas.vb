@@ -72,6 +72,19 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
+    Public Sub J3_ElReenvioACocinaListaLosEnviosDeLaCuentaYDejaElElegidoSinImprimir()
+        Ejecutar(conexion, "INSERT INTO envios_cocina (id, idventa, impreso) VALUES (1, 7, 1), (2, 7, 1), (3, 8, 1)")
+        UsarMesa("Terraza", "Mesa 1")
+        Dim reenvio As New FrmReenvioCocina(Point.Empty, New Size(400, 300), Nothing, "Terraza")
+        reenvio.Show()
+        Dim envios = Control(Of ListBox)(reenvio, "lstEnvios")
+        Assert.Equal({1L, 2L}, envios.Items.Cast(Of Object).Select(Function(v) CLng(v)))
+        envios.SelectedIndex = 1
+        Control(Of Button)(reenvio, "btnReenviar").PerformClick()
+        Assert.Equal(0L, Valor(conexion, "SELECT impreso FROM envios_cocina WHERE id = 2"))
+    End Sub
+
+    <Fact>
     Public Sub J7_AbreLasReservasDesdeLaCaja()
         Pulsar(caja, "OpenMainReservations")
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Reservas.frmPrincipal)

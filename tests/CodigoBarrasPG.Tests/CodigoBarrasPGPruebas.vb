@@ -54,6 +54,14 @@ Public Class CodigoBarrasPGPruebas
     End Sub
 
     <Fact>
+    Public Sub MenuDeAyudaSeTraduceConLaTablaDeIdiomas()
+        Sql("INSERT INTO idiomas VALUES ('Manual de Usuario', 'User''s manual')")
+        Dim menu As New frmMenuAyuda(pg, "d1", "p1", New Redimensionar(pg, "d1", "p1"), "Español")
+        Assert.Equal("User's manual", Control(Of Button)(menu, "cmdManual").Text)
+        Assert.Equal("Guía Online", Control(Of Button)(menu, "cmdOnline").Text)
+    End Sub
+
+    <Fact>
     Public Sub ManualBuscaConElTecladoResaltaYMuestraElTexto()
         Sql("INSERT INTO categorias VALUES (1, 0, 'Instalación', 1, 0, 0, 1), (2, 1, 'Lector de códigos', 1, 0, 0, 2); INSERT INTO textos VALUES (1, 'Cómo instalar'), (2, 'Conecte el lector USB')")
         Dim manual = frmArbol.Instance(pg, "d1", "p1", New Redimensionar(pg, "d1", "p1"), "Inglés")

@@ -56,6 +56,7 @@ Public Class ConfiguracionGeneralPruebas
         Dim ventana = Cargada()
         Ejecutar(conexion, "UPDATE ConfiguracionEmpresa SET DiNom = 'Bar Sol', DiCif = 'B123', CaNume = 3, CaFNor = 1")
         Ejecutar(conexion, "INSERT INTO ConfiguracionClaves (Clave, ValBool, ValEnt) VALUES ('C', 1, 2)")
+        Ejecutar(conexion, "CREATE TABLE Configuration_General (Valor TEXT); INSERT INTO Configuration_General VALUES ('SI')")
         ' La consulta del último número de factura es una cadena oculta: la carga se detiene ahí.
         Assert.Throws(Of NullReferenceException)(Sub() ventana.MostrarConfiguracion())
         Assert.Equal("Bar Sol", Control(Of TextBox)(ventana, "txtnombre").Text)
@@ -63,6 +64,7 @@ Public Class ConfiguracionGeneralPruebas
         Assert.Equal("3", Control(Of TextBox)(ventana, "txtNumCopias").Text)
         Assert.True(Control(Of RadioButton)(ventana, "optFacturas").Checked)
         Assert.True(Control(Of CheckBox)(ventana, "chkAnimaciones").Checked)
+        Assert.True(Control(Of CheckBox)(ventana, "chkActivarFiltroTerminal").Checked)
     End Sub
 
     <Fact>

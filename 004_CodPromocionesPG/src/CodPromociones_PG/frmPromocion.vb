@@ -24,15 +24,23 @@ Namespace CodPromociones_PG
             AcceptButton = cmdAceptar
             CancelButton = cmdCerrar
 
-            Dim bd As New ConexionBD(con, -1, -1)
-            Dim clave As String = "'" & (empresa & articulo).Replace("'", "''") & "'"
-            Dim dr As DataTableReader = bd.ConsultaBD_DataTableReader("select * from PromoDesc where empresa = " & clave)
-            If dr IsNot Nothing AndAlso dr.Read Then lblPrecio.Text = "Precio: " & dr("fecha_desde")
-            dr = bd.ConsultaBD_DataTableReader("select * from PromoHoraInicio where empresa = " & clave)
-            If dr IsNot Nothing AndAlso dr.Read Then lblFecha.Text = "Hasta: " & CDate(dr("fecha_desde")).ToShortDateString & " (" & dr("codpromo") & " h)"
+            ' La clave se graba con el SQL que 003 pasa a minúsculas.
+            Dim dr As DataTableReader = Promocion(con, "select * from PromoDesc where empresa = @clave", LCase(empresa & articulo))
+            If dr.Read Then lblPrecio.Text = "Precio: " & dr("fecha_desde")
+            dr = Promocion(con, "select * from PromoHoraInicio where empresa = @clave", LCase(empresa & articulo))
+            If dr.Read Then lblFecha.Text = "Hasta: " & CDate(dr("fecha_desde")).ToShortDateString & " (" & dr("codpromo") & " h)"
 
             fc.CambiarTamaño(Me, Width, Height, tamaño.Width, tamaño.Height, False)
             Location = pos
         End Sub
+
+        Private Shared Function Promocion(con As NpgsqlConnection, consulta As String, clave As String) As DataTableReader
+            Dim filas As New DataTable
+            Using orden As New NpgsqlCommand(consulta, con)
+                orden.Parameters.AddWithValue("clave", clave)
+                Call New NpgsqlDataAdapter(orden).Fill(filas)
+            End Using
+            Return filas.CreateDataReader()
+        End Function
     End Class
 End Namespace
