@@ -145,6 +145,7 @@ Public Module ModVariables
         Return Val(valor.ToString) <> 0
     End Function
 
+    ''' <summary>La consulta entera, que frm_Principal pasa sola a ConsultaBD_DataTableReader: el nombre es la clave fija que escribe el código.</summary>
     Public Function queryVariableConfig(ByVal nombre As String) As String
         Return "SELECT valor FROM configuracion WHERE nombre = '" & nombre & "'"
     End Function
