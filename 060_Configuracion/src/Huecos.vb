@@ -145,9 +145,9 @@ Public Module ModVariables
         Return Val(valor.ToString) <> 0
     End Function
 
-    ''' <summary>La consulta entera, que frm_Principal pasa sola a ConsultaBD_DataTableReader: el nombre es la clave fija que escribe el código.</summary>
+    ''' <summary>La consulta de la variable de configuración: frm_Principal pasa su nombre como parámetro a ConsultaBD_DataTableReader.</summary>
     Public Function queryVariableConfig(ByVal nombre As String) As String
-        Return "SELECT valor FROM configuracion WHERE nombre = '" & nombre & "'"
+        Return "SELECT valor FROM configuracion WHERE nombre = ?"
     End Function
 
 End Module

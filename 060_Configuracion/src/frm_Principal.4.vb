@@ -37,7 +37,7 @@ Partial Public Class frm_Principal
         chkFacturasRect.Checked = numToBoolean(getVariableConfig("SELECT_IMPRIMIR_FACTURA_RECT"))
 
         'Cargamos si imprimimos factura simplificada o completa
-        Dim dtr As DataTableReader = _database.ConsultaBD_DataTableReader(queryVariableConfig("FACTURA_SIMPLIFICADA"))
+        Dim dtr As DataTableReader = _database.ConsultaBD_DataTableReader(queryVariableConfig("FACTURA_SIMPLIFICADA"), "FACTURA_SIMPLIFICADA")
 
         ' With no stored row, the box keeps the value set from SELECT_IMPRIMIR_FACTURA_RECT.
         If dtr.Read Then
@@ -62,7 +62,7 @@ Partial Public Class frm_Principal
         Dim consulta As String
         consulta = queryVariableConfig("BALANZA_ACTIVAR")
         venderConBalanza = numToBoolean(getVariableConfig("BALANZA_ACTIVAR"))
-        Dim dtr As DataTableReader = _database.ConsultaBD_DataTableReader(queryVariableConfig("BALANZA_ACTIVAR"))
+        Dim dtr As DataTableReader = _database.ConsultaBD_DataTableReader(queryVariableConfig("BALANZA_ACTIVAR"), "BALANZA_ACTIVAR")
 
         ' A stored row replaces the flag from getVariableConfig; with no row, that earlier value
         ' stands.
@@ -87,7 +87,7 @@ Partial Public Class frm_Principal
 
         consulta = queryVariableConfig("EAN13")
         codigoean13 = numToBoolean(getVariableConfig("EAN13"))
-        dtr = _database.ConsultaBD_DataTableReader(consulta)
+        dtr = _database.ConsultaBD_DataTableReader(consulta, "EAN13")
 
         If dtr.Read Then
             If dtr.Item("valor") = stringToCodigo("si") Then
@@ -101,7 +101,7 @@ Partial Public Class frm_Principal
 
         consulta = queryVariableConfig("EAN13_NUEVO")
         codigoean13_nuevo = numToBoolean(getVariableConfig("EAN13_NUEVO"))
-        dtr = _database.ConsultaBD_DataTableReader(consulta)
+        dtr = _database.ConsultaBD_DataTableReader(consulta, "EAN13_NUEVO")
 
         ' A "si" for the new EAN-13 turns on all three barcode flags.
         If dtr.Read Then

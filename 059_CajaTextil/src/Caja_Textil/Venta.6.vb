@@ -102,7 +102,7 @@ Partial Public Class Venta
                 bd.Update_BD_Local(sql, frmMenuAdmin.Version_de_Windows, frmMenuAdmin.ConTest)
 
             Else
-                tr = bd.ConsultaBD_DataTableReader(F2326_Invdet_SQLSELECT(bd, numFacturaReal, CStr(dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo))))
+                tr = bd.ConsultaBD_DataTableReader(F2326_Invdet_SQLSELECT(bd, numFacturaReal, CStr(dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo))), CStr(dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo)))
                 If tr.Read Then
                     sql = "   update invent set Stock=Stock-" & dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CantVendida)
                     sql = sql & " where Codart='" & dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo) & "' and flag='S' and tipoBD='L' "

@@ -122,9 +122,9 @@ Partial Public Class Venta
         Return consecutivo + 1
     End Function
 
-    ''' <summary>La consulta del inventario de un artículo vendido en la factura (invent).</summary>
+    ''' <summary>La consulta del inventario de un artículo vendido en la factura (invent): el código del artículo va como parámetro.</summary>
     Public Function F2326_Invdet_SQLSELECT(ByVal bd As Utilidades.ConexionBD, ByVal numFacturaReal As Long, ByVal codArt As String) As String
-        Return "SELECT * FROM invent WHERE Codart = '" & Replace(codArt, "'", "''") & "' AND flag = 'S' AND tipoBD = 'L'"
+        Return "SELECT * FROM invent WHERE Codart = ? AND flag = 'S' AND tipoBD = 'L'"
     End Function
 
     ''' <summary>Pone al día el total de las entradas de la venta aún no cerradas (orden_entrada_vtas) con el abono.</summary>
