@@ -83,15 +83,58 @@ Partial Public Class frm_Principal
     End Sub
 
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click
-        _pendingAction = Global.Resources.ResourceStrings.ReadString(835)
+        _pendingAction = ResourceStrings.ReadString(835)
         _petId = 0
-        For Each caja In frHijo.Controls.OfType(Of TextBox).Concat(TabControl1.TabPages.Cast(Of TabPage).SelectMany(Function(p) p.Controls.OfType(Of TextBox)))
-            caja.Text = ""
-        Next
+        LimpiarFicha(frHijo)
         frHijo.Enabled = True
         fm_boton.Visible = True
         BotonesCompraVenta(False)
         txtcodigo.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Vacía la ficha entera para una mascota nueva: textos, raza y sexo, las fechas (hoy, como carga una mascota sin
+    ''' fecha), las fotos y los datos del dueño, en todos los paneles y pestañas.
+    ''' </summary>
+    Private Sub LimpiarFicha(ByVal contenedor As Control)
+        For Each control As Control In contenedor.Controls
+            If TypeOf control Is TextBox Then
+                control.Text = ""
+            ElseIf TypeOf control Is ComboBox Then
+                CType(control, ComboBox).SelectedIndex = -1
+                control.Text = ""
+            ElseIf TypeOf control Is DateTimePicker Then
+                CType(control, DateTimePicker).Value = Date.Today
+            ElseIf TypeOf control Is PictureBox Then
+                CType(control, PictureBox).Image = Nothing
+                control.Tag = ""
+            End If
+            LimpiarFicha(control)
+        Next
+    End Sub
+
+    ''' <summary>El histórico clínico de la mascota: la historia de 041 (HistorialClinico), con la mascota como paciente.</summary>
+    Private Sub cmdHistorico_Click(sender As Object, e As EventArgs) Handles cmdHistorico.Click
+        HistorialClinico.frmPrincipal.Instance(_dbConnection, _disco, _proc, _resizer, _languageCode, _petId).Show()
+    End Sub
+
+    ''' <summary>
+    ''' Pulsar la foto elige una del disco y la pone como foto principal y primera miniatura, con las marcas que pone la
+    ''' carga (Tag). Guardarla con la mascota es la orden de grabar, que está entre los textos ocultos (SaveRecord).
+    ''' </summary>
+    Private Sub picFoto_Click(sender As Object, e As EventArgs) Handles picFoto.Click
+        Using dialogo As New OpenFileDialog With {.Filter = "Imágenes|*.jpg;*.jpeg;*.png;*.bmp;*.gif"}
+            If dialogo.ShowDialog = DialogResult.OK Then
+                picFoto.Load(dialogo.FileName)
+                picFoto.Tag = 1
+                PetPhoto1.Load(dialogo.FileName)
+                PetPhoto1.Tag = dialogo.FileName
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>Label27 no tiene texto ni otro uso en el código: pulsarla no hace nada (como Label1_Click de 029).</summary>
+    Private Sub Label27_Click(sender As Object, e As EventArgs) Handles Label27.Click
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click

@@ -62,4 +62,26 @@ Public Class MascotasPruebas
         Assert.Equal(1000L, CLng(Valor(conexion, "SELECT ancho FROM Pantallas WHERE disco = 'C1'")))
     End Sub
 
+    <Fact>
+    Public Sub J5_NuevoVaciaLaFichaEntera()
+        NuevaMascota("7", "Tobi")
+        Control(Of ComboBox)(formulario, "cbSexo").Text = "Macho"
+        Control(Of DateTimePicker)(formulario, "dpNacimiento").Value = New Date(2020, 5, 1)
+        Control(Of TextBox)(formulario, "txtCliente_Nombre").Text = "Ana"
+        Control(Of Button)(formulario, "cmdNuevo").PerformClick()
+        Assert.Equal("", Control(Of ComboBox)(formulario, "cbRaza").Text)
+        Assert.Equal("", Control(Of ComboBox)(formulario, "cbSexo").Text)
+        Assert.Equal(Date.Today, Control(Of DateTimePicker)(formulario, "dpNacimiento").Value)
+        Assert.Equal("", Control(Of TextBox)(formulario, "txtCliente_Nombre").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J6_HistoricoAbreLaHistoriaClinicaDeLaMascota()
+        NuevaMascota("7", "Tobi")
+        Control(Of Button)(formulario, "cmdHistorico").PerformClick()
+        Dim historia = Application.OpenForms.OfType(Of HistorialClinico.frmPrincipal).Single()
+        Assert.Equal(7L, historia.GetType().GetField("_patientId", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(historia))
+        historia.Close()
+    End Sub
+
 End Class
