@@ -58,6 +58,22 @@ Partial Class frm_Principal
         End If
     End Sub
 
+    ''' <summary>Registro abre el registro de la licencia (027), como su botón Registrar; HaRegistrado dice si se registró.</summary>
+    Private Sub cmdRegistro_Click(sender As Object, e As EventArgs) Handles cmdRegistro.Click
+        HaRegistrado = New Panel1.frm_Registro(_dataConnection, _disco, _proc, "", _resizer, _languageCode).ShowDialog() = DialogResult.OK
+    End Sub
+
+    ''' <summary>Escribir por WhatsApp al número que muestra la etiqueta (sólo sus cifras), como el menú de ayuda de 003.</summary>
+    Private Sub lblWhatsApp_Click(sender As Object, e As EventArgs) Handles lblWhatsApp.Click
+        Process.Start("https://api.whatsapp.com/send?phone=" & System.Text.RegularExpressions.Regex.Replace(lblWhatsApp.Text, "\D", String.Empty))
+    End Sub
+
+    ' Las etiquetas e imágenes de las marcas (sus textos e imágenes estaban en el .resx que falta) no dicen qué hacen al
+    ' pulsarlas: no hacen nada, como fr_Zoom3 (OnZoom3Click).
+    Private Sub OnBrandClick(sender As Object, e As EventArgs) Handles Label10.Click, Label21.Click, Label23.Click, PictureBox1.Click,
+            PictureBox2.Click, PictureBox4.Click, PictureBox5.Click, PictureBox6.Click
+    End Sub
+
     Private Sub Bandera_Click(sender As Object, e As EventArgs) Handles Bandera.Click
         lbIdiomas.Visible = Not lbIdiomas.Visible
     End Sub
