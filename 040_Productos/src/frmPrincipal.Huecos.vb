@@ -117,6 +117,10 @@ Partial Public Class frmPrincipal
         If sender Is bt_ce Then caja.Text = "" Else caja.Text &= sender.Text
     End Sub
 
+    ' Los iconos PictureBox2, PictureBox4 y PictureBox13 del diseño están ocultos y nada los muestra ni dice qué hacen:
+    ' pulsarlos no hace nada, como los iconos ocultos de la ficha de menús de 039 (PictureBox3_Click, PictureBox5_Click).
+    Private Sub IconoOculto_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click, PictureBox4.Click, PictureBox13.Click
+    End Sub
 End Class
 
 ''' <summary>Los modos de la ficha y la consulta del último producto (ObtenerCodigoProducto).</summary>
