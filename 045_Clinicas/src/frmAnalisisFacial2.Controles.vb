@@ -23,7 +23,7 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents ClientesToolStripButton As Button
     Friend WithEvents ConfiguracionToolStripButton As Button
     ''' <summary>Sin usuario con que modificar, se busca el cliente (cmd_Buscar).</summary>
-    Friend Sub FiltrarUsuario(sender As Object, e As EventArgs)
+    Friend Sub FiltrarUsuario(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click
         cmd_Buscar_Click(cmd_Buscar, Nothing)
     End Sub
     ''' <summary>Sin diseñador: crea los controles declarados (Diseno), con el icono de la cabecera vacío.</summary>
@@ -50,5 +50,21 @@ Partial Class frmAnalisisFacial2
     Private Sub CampoCifrado_Cambiado(sender As Object, e As EventArgs) Handles cb017c58ec110be8f012259c1f287d389.CheckedChanged, cbe0fe9f544667c911d7a14144be91e93.CheckedChanged,
             cffcadfd6a3300c6a3c1aa506ec0918f0.CheckedChanged
         ModoModificacion()
+    End Sub
+    ''' <summary>Diagnóstico: como el mismo botón del análisis facial, abre el diagnóstico de la piel y vuelve aquí.</summary>
+    Private Sub Diagnostico_Click(sender As Object, e As EventArgs) Handles c7f62e8d36ef7157a0e6fca56f18f3f8b.Click
+        Me.Hide()
+        Dim fDiagnosisNext As New frmDiagnosticoPiel
+        fDiagnosisNext.ShowDialog()
+        Me.Show()
+    End Sub
+
+    ''' <summary>Como el mismo botón del análisis facial (Abrir_Click): lanza un programa cuya ruta no está en el código.</summary>
+    Private Sub Abrir_Click(sender As Object, e As EventArgs) Handles cdb12eea71735792adb41017fd7273a5a.Click
+        Dim proceso As Process = Process.Start("")
+    End Sub
+
+    ''' <summary>Como el mismo botón del análisis facial (Guardar_Click), no hace nada.</summary>
+    Private Sub Guardar_Click(sender As Object, e As EventArgs) Handles c39da03685cbf41bced28dd5684b3adbd.Click
     End Sub
 End Class

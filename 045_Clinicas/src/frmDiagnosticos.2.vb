@@ -29,11 +29,11 @@ Partial Class frmDiagnosticos
         e.KeyChar = comprobaciones.textoSoloNumeros(e.KeyChar)
     End Sub
 
-    Private Sub btnAyuda_Click(sender As Object, e As System.EventArgs) Handles btnAyuda.Click
+    Private Sub btnAyuda_Click(sender As Object, e As System.EventArgs) Handles btnAyuda.Click, cdb12eea71735792adb41017fd7273a5a.Click
         Dim proceso As Process = Process.Start("")
     End Sub
 
-    Private Sub btnSiguiente_Click(sender As Object, e As System.EventArgs) Handles btnSiguiente.Click
+    Private Sub btnSiguiente_Click(sender As Object, e As System.EventArgs) Handles btnSiguiente.Click, c44e6800efec987991e5913bbed9b867f.Click
         btnAnterior.Visible = True
         posicion = posicion + 1
         ' The shown position is one-based: going from the first row makes posicion 1, so the label

@@ -95,4 +95,28 @@ Partial Class frmDiagnosticos
         enModificacion = True
         ModoModificacion()
     End Sub
+    ''' <summary>Un diagnóstico atrás, como el mismo botón del análisis corporal; en el primero no hay anterior.</summary>
+    Private Sub DiagnosticoAnterior_Click(sender As Object, e As EventArgs) Handles c48020013e014ddd232a2a984177fcf7c.Click
+        If posicion = 0 Then Exit Sub
+        posicion -= 1
+        cargando = True
+        CargarDiagnostico()
+        cargando = False
+    End Sub
+
+    ''' <summary>Cancelar la modificación, como el mismo botón del análisis corporal: sin Aceptar ni Cancelar y los diagnósticos otra vez.</summary>
+    Private Sub CancelarModificacion_Click(sender As Object, e As EventArgs) Handles c0f9b39c4c980d49e7a5745fd8e66316d.Click
+        enModificacion = False
+        frOKCancel.Visible = False
+        frmDiagnosticos_Load(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Buscar cliente, como el mismo botón del análisis corporal: el elegido pasa a ser el del menú y se ven sus diagnósticos.</summary>
+    Private Sub BuscarCliente_Click(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click
+        Dim elegido As String = New Buscar.Clientes().Buscar(A.Conexion)
+        If Val(elegido) > 0 Then
+            A.codcliente = CLng(Val(elegido))
+            frmDiagnosticos_Load(Me, EventArgs.Empty)
+        End If
+    End Sub
 End Class

@@ -152,6 +152,9 @@ Public Class ClinicasPruebas
             Assert.Equal("Revisión", Control(Of TextBox)(diagnosticos, "txtCampo19").Text)
             Control(Of Button)(diagnosticos, "btnSiguiente").PerformClick()
             Assert.Equal("Mejoría", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
+            ' El botón atrás de nombre cifrado (el mismo del análisis corporal) vuelve al primero.
+            Control(Of Button)(diagnosticos, "c48020013e014ddd232a2a984177fcf7c").PerformClick()
+            Assert.Equal("Piel seca", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
         End Using
     End Sub
 
