@@ -113,12 +113,14 @@ Namespace Global.StockApp.Support
 End Namespace
 
 ''' <summary>
-''' Los datos del informe de frmGrafico: la tabla Informes de la base de Stock (AppState.Connection). El DataSet tipado
-''' no está en los ficheros; la tabla toma sus columnas al llenarse.
+''' Los datos del informe de frmGrafico (el de Stock y el de la factura de 055, que toma este mismo): las tablas Informes
+''' y SubInformes de la base de Stock (AppState.Connection). El DataSet tipado no está en los ficheros; cada tabla toma
+''' sus columnas al llenarse.
 ''' </summary>
 Public Class InformesDataSet
     Inherits DataSet
     Public ReadOnly Property Informes As DataTable = Tables.Add("Informes")
+    Public ReadOnly Property SubInformes As DataTable = Tables.Add("SubInformes")
 End Class
 
 Namespace InformesDataSetTableAdapters
@@ -126,10 +128,17 @@ Namespace InformesDataSetTableAdapters
         Inherits System.ComponentModel.Component
         Public Property ClearBeforeFill As Boolean = True
 
+        Protected Overridable ReadOnly Property Consulta As String = "SELECT * FROM Informes"
+
         Public Function Fill(ByVal dataTable As DataTable) As Integer
             If ClearBeforeFill Then dataTable.Clear()
-            Return New OleDbDataAdapter("SELECT * FROM Informes", StockApp.Support.AppState.Connection).Fill(dataTable)
+            Return New OleDbDataAdapter(Consulta, StockApp.Support.AppState.Connection).Fill(dataTable)
         End Function
+    End Class
+
+    Public Class SubInformesTableAdapter
+        Inherits InformesTableAdapter
+        Protected Overrides ReadOnly Property Consulta As String = "SELECT * FROM SubInformes"
     End Class
 
     Public Class TableAdapterManager

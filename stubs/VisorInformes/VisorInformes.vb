@@ -33,6 +33,16 @@ Namespace Microsoft.Reporting.WinForms
         ''' <summary>Imágenes de fichero en el informe (008); la rejilla no las muestra.</summary>
         Public Property EnableExternalImages As Boolean
         Public Event SubreportProcessing As SubreportProcessingEventHandler
+
+        ''' <summary>Exportar el informe (055: a PDF) es trabajo del motor de RDLC, que no está: no se exporta nada.</summary>
+        Public Function Render(format As String, deviceInfo As String, ByRef mimeType As String, ByRef encoding As String,
+                               ByRef fileNameExtension As String, ByRef streams As String(), ByRef warnings As Warning()) As Byte()
+            Throw New NotSupportedException("El visor de informes sustituto no dibuja informes: no exporta a " & format & ".")
+        End Function
+    End Class
+
+    ''' <summary>Los avisos de Render (055 los recibe; Render no llega a darlos).</summary>
+    Public Class Warning
     End Class
 
     Public Delegate Sub SubreportProcessingEventHandler(sender As Object, e As SubreportProcessingEventArgs)

@@ -103,4 +103,16 @@ Public Class DisenoTicketPruebas
             IO.File.Delete(archivo)
         End Try
     End Sub
+    ''' <summary>El informe de la factura (frmGrafico) muestra las filas de Informes con el DataSet del informe de 009.</summary>
+    <Fact>
+    Public Sub J8_ElInformeDeLaFacturaMuestraLasFilasDeInformes()
+        Ejecutar(conexion, "INSERT INTO Informes (Descripcion, Valor) VALUES ('Factura 12', 30)")
+        StockApp.Support.AppState.Connection = conexion
+        Using informe As New frmGrafico With {.nomArchivo = ""}
+            informe.Show()
+            Dim filas = Control(Of Control)(informe, "ReportViewer1").Controls.OfType(Of DataGridView).Single().Rows
+            Assert.Equal("Factura 12", filas(0).Cells("Descripcion").Value)
+        End Using
+    End Sub
+
 End Class
