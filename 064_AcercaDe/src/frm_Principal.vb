@@ -70,8 +70,7 @@ Partial Class frm_Principal
 
     ' Las etiquetas e imágenes de las marcas (sus textos e imágenes estaban en el .resx que falta) no dicen qué hacen al
     ' pulsarlas: no hacen nada, como fr_Zoom3 (OnZoom3Click).
-    Private Sub OnBrandClick(sender As Object, e As EventArgs) Handles Label10.Click, Label21.Click, Label23.Click, PictureBox1.Click,
-            PictureBox2.Click, PictureBox4.Click, PictureBox5.Click, PictureBox6.Click
+    Private Sub OnBrandClick(sender As Object, e As EventArgs) Handles Label10.Click, Label21.Click, Label23.Click, PictureBox1.Click, PictureBox2.Click, PictureBox4.Click, PictureBox5.Click, PictureBox6.Click
     End Sub
 
     Private Sub Bandera_Click(sender As Object, e As EventArgs) Handles Bandera.Click
