@@ -582,7 +582,7 @@ Public Class Colorear
                     End If
                 Else
                     If TypeOf (obj) Is TextBox Or TypeOf (obj) Is ComboBox Or TypeOf (obj) Is ProgressBar Or TypeOf (obj) Is MaskedTextBox _
-                        Or TypeOf (obj) Is NumericUpDown Then
+                        Or TypeOf (obj) Is NumericUpDown Or TypeOf (obj) Is TreeView Then
                         matrizColor = Split(c_colorTextBox, Chr(95))
                     Else
                         If TypeOf (obj) Is ListBox Then
@@ -775,7 +775,7 @@ Public Class Colorear
                     End If
                 Else
                     If TypeOf (obj) Is TextBox Or TypeOf (obj) Is ComboBox Or TypeOf (obj) Is ProgressBar Or TypeOf (obj) Is MaskedTextBox _
-                        Or TypeOf (obj) Is NumericUpDown Then
+                        Or TypeOf (obj) Is NumericUpDown Or TypeOf (obj) Is TreeView Then
                         matrizColor = Split(c_colorTextBox, Chr(95))
                     Else
                         If TypeOf (obj) Is ListBox Then

@@ -92,13 +92,18 @@ Public Class ArbolAyudaPruebas
         Assert.Equal(CLng(formulario.Width), CLng(Valor(abiertas.Last(), "SELECT ancho FROM Pantallas WHERE disco='D7'")))
     End Sub
 
-    ' Colorear de 012 pinta la ventana con la fila de colores que trae una base nueva (db/filas_iniciales.sql).
+    ' Colorear de 012 pinta la ventana con la fila de colores que trae una base nueva (db/filas_iniciales.sql); el árbol,
+    ' con el color de los cuadros de texto (no negro: su texto es negro).
     <Fact>
     Public Sub J4_LaVentanaTomaLosColoresDeLaBaseNueva()
         Ejecutar(prueba, FilasIniciales())
         Mostrar(prueba)
-        Dim padre = CStr(Valor(prueba, "SELECT Color_Padre FROM Tconfig WHERE id_config = 1")).Split("_"c).Select(Function(c) CInt(c)).ToArray()
-        Assert.Equal(Color.FromArgb(padre(0), padre(1), padre(2)).ToArgb(), Control(Of GroupBox)(formulario, "GroupBox1").BackColor.ToArgb())
+        Dim ColorDe = Function(rgb As Object)
+                          Dim c = CStr(rgb).Split("_"c).Select(Function(x) CInt(x)).ToArray()
+                          Return Color.FromArgb(c(0), c(1), c(2)).ToArgb()
+                      End Function
+        Assert.Equal(ColorDe(Valor(prueba, "SELECT Color_Padre FROM Tconfig WHERE id_config = 1")), Control(Of GroupBox)(formulario, "GroupBox1").BackColor.ToArgb())
+        Assert.Equal(ColorDe(Valor(prueba, "SELECT Color_Textbox FROM Tconfig WHERE id_config = 1")), Arbol().BackColor.ToArgb())
     End Sub
 
 End Class
