@@ -280,7 +280,7 @@ Partial Class frmImportarEnvio
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.CloseButton
-        Me.ClientSize = New System.Drawing.Size(2106, 1113)
+        Me.ClientSize = New System.Drawing.Size(963, 373)
         Me.Controls.Add(Me.MainPanel)
         Me.Font = New System.Drawing.Font("Calibri", 12.0!)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None

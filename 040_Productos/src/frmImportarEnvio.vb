@@ -28,6 +28,7 @@ Public Partial Class frmImportarEnvio
 
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
+        ColocarControles()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         conexion = conexionActual

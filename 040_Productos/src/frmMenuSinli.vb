@@ -23,6 +23,7 @@ Public Class frmMenuSinli
     Public Sub New(redimensionarActual As Redimensionar, colorearActual As Colorear)
 
         InitializeComponent()
+        ColocarBotones()
 
         'Cargar Redimensionar
         _redimensionar = redimensionarActual

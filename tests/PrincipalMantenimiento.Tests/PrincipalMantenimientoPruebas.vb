@@ -53,12 +53,15 @@ Public Class PrincipalMantenimientoPruebas
     Public Sub J2_ElMenuSinliAbreLaImportacionDelDocumentoElegido()
         Dim f = Menu()
         Dim vistas As New List(Of String)
+        Dim cancelarCabe As Boolean
         Dim temporizador As New Timer With {.Interval = 300}
         AddHandler temporizador.Tick,
             Sub()
                 Dim arriba = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(v) v.Modal)
                 If arriba Is Nothing Then Return
                 vistas.Add(arriba.GetType().Name)
+                Dim cancelar = arriba.Controls.Find("btnCancelar", True).FirstOrDefault()
+                If vistas.Count = 1 Then cancelarCabe = cancelar.Bottom <= cancelar.Parent.ClientSize.Height
                 ' Mono no vuelve a llamar al temporizador mientras corre su Tick: la pulsación va después.
                 If vistas.Count = 1 Then arriba.BeginInvoke(Sub() Control(Of Button)(arriba, "btnEnvio").PerformClick()) Else arriba.Close()
             End Sub
@@ -66,6 +69,7 @@ Public Class PrincipalMantenimientoPruebas
         Campo(Of Button)(f, "ImportButton").PerformClick()
         temporizador.Stop()
         Assert.Equal({"frmMenuSinli", "frmImportarEnvio", "frmMenuSinli"}, vistas)
+        Assert.True(cancelarCabe, "Cancelar fuera del panel de opciones")
     End Sub
 
     <Fact>

@@ -49,6 +49,8 @@ Public Class SinliPruebas
         Dim lector As New Productos.frmImportarEnvio(conexion, New Utilidades.ConexionBD(conexion), "", False, tamaño, colores, Nothing)
         ventana = lector
         lector.Show()
+        Dim leer = Control(Of Button)(lector, "btnLeer")
+        Assert.True(leer.Right <= leer.Parent.ClientSize.Width, "Leer fuera de su panel")
         Control(Of TextBox)(lector, "txtRuta").Text = fichero
         Pulsar(lector, "ReadButton_Click")
         Dim filas = Control(Of DataGridView)(lector, "dgvEnvio").Rows
