@@ -34,6 +34,7 @@ Public Class frmEnvioIndividual
     End Property
     Sub lanzarPrincipal(ByVal posicion As Point, ByVal tamaño As Size)
         InitializeComponent()
+        ColocarTelefono()
         AppGlobals2.Colorizer = New Utilidades.Colorear(AppGlobals2.Connection, AppGlobals2.MailHost, AppGlobals2.MailUser, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
         AppGlobals2.Colorizer.ColorearFormulario(Me)
         AppGlobals2.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, RESIZE_FORM)
@@ -61,13 +62,13 @@ Public Class frmEnvioIndividual
 
     Private Sub txtRemitente_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMensaje.GotFocus, txtTelefono.GotFocus, txtRemitente.GotFocus
 
-        sender.ForeColor = AppGlobals2.Colorizer.ObtenerColor_Foco
+        sender.BackColor = AppGlobals2.Colorizer.ObtenerColor_Foco
 
 
     End Sub
     Private Sub txtRemitente_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMensaje.LostFocus, txtTelefono.LostFocus, txtRemitente.LostFocus
 
-        sender.ForeColor = AppGlobals2.Colorizer.ObtenercolorTextBox
+        sender.BackColor = AppGlobals2.Colorizer.ObtenercolorTextBox
     End Sub
 
     Private Sub txtTelefono_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtTelefono.KeyPress

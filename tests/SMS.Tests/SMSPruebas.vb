@@ -35,8 +35,11 @@ Public Class SMSPruebas
             Menu()
             Using envio As New SMS.frmEnvioIndividual(New Point(0, 0), New Size(800, 600))
                 Dialogos.Control(Of TextBox)(envio, "txtRemitente").Text = "Tienda"
-                Dialogos.Control(Of TextBox)(envio, "txtTelefono").Text = "600111222"
-                Dialogos.Control(Of TextBox)(envio, "txtMensaje").Text = "Hola"
+                Dim telefono = Dialogos.Control(Of TextBox)(envio, "txtTelefono")
+                Dim mensaje = Dialogos.Control(Of TextBox)(envio, "txtMensaje")
+                Assert.False(telefono.Bounds.IntersectsWith(mensaje.Bounds), "El mensaje tapa el teléfono")
+                telefono.Text = "600111222"
+                mensaje.Text = "Hola"
                 ' El registro del envío que sigue a la respuesta lee su SQL de los textos ocultos y falla.
                 Assert.ThrowsAny(Of Exception)(Sub() envio.GetType().GetMethod("enviarSMS", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(envio, Nothing))
                 Assert.Contains("agotado", Dialogos.Control(Of Label)(envio, "lblMensajeEnvio").Text)
