@@ -1,6 +1,6 @@
-' Diseñador de frmPrincipal: no estaba en el repositorio. Disposición sencilla: los botones arriba y cada control
-' del diseño en una rejilla con su nombre al lado; los paneles de sección, imágenes y etiquetas numeradas se crean
-' sin mostrarse (sus textos e imágenes estaban en el .resx que falta).
+' Diseñador de frmPrincipal: no estaba en el repositorio. Disposición sencilla: los botones arriba, en dos filas, y
+' cada control del diseño en una rejilla con su nombre al lado, todo en el ancho de la pantalla; los paneles de sección,
+' imágenes y etiquetas numeradas se crean sin mostrarse (sus textos e imágenes estaban en el .resx que falta).
 Partial Public Class frmPrincipal
 
     <System.Diagnostics.DebuggerStepThrough()>
@@ -254,551 +254,551 @@ Partial Public Class frmPrincipal
         Me.cmdGuardarDiseño.Name = "cmdGuardarDiseño"
         Me.cmdGuardarDiseño.Text = "GuardarDiseño"
         Me.cmdGuardarDiseño.Location = New Point(10, 10)
-        Me.cmdGuardarDiseño.Size = New Size(90, 30)
+        Me.cmdGuardarDiseño.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdGuardarDiseño)
         Me.bt_salir.Name = "bt_salir"
         Me.bt_salir.Text = "salir"
-        Me.bt_salir.Location = New Point(105, 10)
-        Me.bt_salir.Size = New Size(90, 30)
+        Me.bt_salir.Location = New Point(185, 10)
+        Me.bt_salir.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.bt_salir)
         Me.cmdPie.Name = "cmdPie"
         Me.cmdPie.Text = "Pie"
-        Me.cmdPie.Location = New Point(200, 10)
-        Me.cmdPie.Size = New Size(90, 30)
+        Me.cmdPie.Location = New Point(360, 10)
+        Me.cmdPie.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdPie)
         Me.cmdDetalles.Name = "cmdDetalles"
         Me.cmdDetalles.Text = "Detalles"
-        Me.cmdDetalles.Location = New Point(295, 10)
-        Me.cmdDetalles.Size = New Size(90, 30)
+        Me.cmdDetalles.Location = New Point(535, 10)
+        Me.cmdDetalles.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdDetalles)
         Me.cmdDatosCliente.Name = "cmdDatosCliente"
         Me.cmdDatosCliente.Text = "DatosCliente"
-        Me.cmdDatosCliente.Location = New Point(390, 10)
-        Me.cmdDatosCliente.Size = New Size(90, 30)
+        Me.cmdDatosCliente.Location = New Point(710, 10)
+        Me.cmdDatosCliente.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdDatosCliente)
         Me.cmdCabecera.Name = "cmdCabecera"
         Me.cmdCabecera.Text = "Cabecera"
-        Me.cmdCabecera.Location = New Point(485, 10)
-        Me.cmdCabecera.Size = New Size(90, 30)
+        Me.cmdCabecera.Location = New Point(885, 10)
+        Me.cmdCabecera.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdCabecera)
         Me.cmdPruebaConImagen.Name = "cmdPruebaConImagen"
         Me.cmdPruebaConImagen.Text = "PruebaConImagen"
-        Me.cmdPruebaConImagen.Location = New Point(580, 10)
-        Me.cmdPruebaConImagen.Size = New Size(90, 30)
+        Me.cmdPruebaConImagen.Location = New Point(1060, 10)
+        Me.cmdPruebaConImagen.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdPruebaConImagen)
         Me.cmdImprimirPrueba.Name = "cmdImprimirPrueba"
         Me.cmdImprimirPrueba.Text = "ImprimirPrueba"
-        Me.cmdImprimirPrueba.Location = New Point(675, 10)
-        Me.cmdImprimirPrueba.Size = New Size(90, 30)
+        Me.cmdImprimirPrueba.Location = New Point(10, 45)
+        Me.cmdImprimirPrueba.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdImprimirPrueba)
         Me.cmdconfiguracion.Name = "cmdconfiguracion"
         Me.cmdconfiguracion.Text = "configuracion"
-        Me.cmdconfiguracion.Location = New Point(770, 10)
-        Me.cmdconfiguracion.Size = New Size(90, 30)
+        Me.cmdconfiguracion.Location = New Point(185, 45)
+        Me.cmdconfiguracion.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdconfiguracion)
         Me.btnVerPropina.Name = "btnVerPropina"
         Me.btnVerPropina.Text = "VerPropina"
-        Me.btnVerPropina.Location = New Point(865, 10)
-        Me.btnVerPropina.Size = New Size(90, 30)
+        Me.btnVerPropina.Location = New Point(360, 45)
+        Me.btnVerPropina.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.btnVerPropina)
         Me.Button1.Name = "Button1"
         Me.Button1.Text = "Button1"
-        Me.Button1.Location = New Point(960, 10)
-        Me.Button1.Size = New Size(90, 30)
+        Me.Button1.Location = New Point(535, 45)
+        Me.Button1.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.Button1)
         Me.cmdTam3.Name = "cmdTam3"
         Me.cmdTam3.Text = "Tam3"
-        Me.cmdTam3.Location = New Point(1055, 10)
-        Me.cmdTam3.Size = New Size(90, 30)
+        Me.cmdTam3.Location = New Point(710, 45)
+        Me.cmdTam3.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdTam3)
         Me.cmdTam2.Name = "cmdTam2"
         Me.cmdTam2.Text = "Tam2"
-        Me.cmdTam2.Location = New Point(1150, 10)
-        Me.cmdTam2.Size = New Size(90, 30)
+        Me.cmdTam2.Location = New Point(885, 45)
+        Me.cmdTam2.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdTam2)
         Me.cmdTam1.Name = "cmdTam1"
         Me.cmdTam1.Text = "Tam1"
-        Me.cmdTam1.Location = New Point(1245, 10)
-        Me.cmdTam1.Size = New Size(90, 30)
+        Me.cmdTam1.Location = New Point(1060, 45)
+        Me.cmdTam1.Size = New Size(170, 30)
         Me.PanelFondo.Controls.Add(Me.cmdTam1)
         Me.ListaCabecera.Name = "ListaCabecera"
-        Me.ListaCabecera.Location = New Point(140, 50)
-        Me.ListaCabecera.Size = New Size(180, 64)
+        Me.ListaCabecera.Location = New Point(140, 85)
+        Me.ListaCabecera.Size = New Size(170, 64)
         Me.PanelFondo.Controls.Add(Me.ListaCabecera)
         Me.txtLinea_8.Name = "txtLinea_8"
-        Me.txtLinea_8.Location = New Point(460, 50)
-        Me.txtLinea_8.Size = New Size(180, 28)
+        Me.txtLinea_8.Location = New Point(450, 85)
+        Me.txtLinea_8.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_8)
         Me.txtLinea_7.Name = "txtLinea_7"
-        Me.txtLinea_7.Location = New Point(780, 50)
-        Me.txtLinea_7.Size = New Size(180, 28)
+        Me.txtLinea_7.Location = New Point(760, 85)
+        Me.txtLinea_7.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_7)
         Me.txtLinea_6.Name = "txtLinea_6"
-        Me.txtLinea_6.Location = New Point(1100, 50)
-        Me.txtLinea_6.Size = New Size(180, 28)
+        Me.txtLinea_6.Location = New Point(1070, 85)
+        Me.txtLinea_6.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_6)
         Me.txtLinea_5.Name = "txtLinea_5"
-        Me.txtLinea_5.Location = New Point(140, 84)
-        Me.txtLinea_5.Size = New Size(180, 28)
+        Me.txtLinea_5.Location = New Point(140, 119)
+        Me.txtLinea_5.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_5)
         Me.txtCodBarras.Name = "txtCodBarras"
-        Me.txtCodBarras.Location = New Point(460, 84)
-        Me.txtCodBarras.Size = New Size(180, 28)
+        Me.txtCodBarras.Location = New Point(450, 119)
+        Me.txtCodBarras.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtCodBarras)
         Me.txtLinea_4.Name = "txtLinea_4"
-        Me.txtLinea_4.Location = New Point(780, 84)
-        Me.txtLinea_4.Size = New Size(180, 28)
+        Me.txtLinea_4.Location = New Point(760, 119)
+        Me.txtLinea_4.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_4)
         Me.txtLinea_3.Name = "txtLinea_3"
-        Me.txtLinea_3.Location = New Point(1100, 84)
-        Me.txtLinea_3.Size = New Size(180, 28)
+        Me.txtLinea_3.Location = New Point(1070, 119)
+        Me.txtLinea_3.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_3)
         Me.txtLinea_2.Name = "txtLinea_2"
-        Me.txtLinea_2.Location = New Point(140, 118)
-        Me.txtLinea_2.Size = New Size(180, 28)
+        Me.txtLinea_2.Location = New Point(140, 153)
+        Me.txtLinea_2.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_2)
         Me.txtLinea_1.Name = "txtLinea_1"
-        Me.txtLinea_1.Location = New Point(460, 118)
-        Me.txtLinea_1.Size = New Size(180, 28)
+        Me.txtLinea_1.Location = New Point(450, 153)
+        Me.txtLinea_1.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtLinea_1)
         Me.lbl_txtComentarioFinal.Name = "lbl_txtComentarioFinal"
-        Me.lbl_txtComentarioFinal.Location = New Point(780, 118)
-        Me.lbl_txtComentarioFinal.Size = New Size(180, 28)
+        Me.lbl_txtComentarioFinal.Location = New Point(760, 153)
+        Me.lbl_txtComentarioFinal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtComentarioFinal)
         Me.lbl_txtGracias.Name = "lbl_txtGracias"
-        Me.lbl_txtGracias.Location = New Point(1100, 118)
-        Me.lbl_txtGracias.Size = New Size(180, 28)
+        Me.lbl_txtGracias.Location = New Point(1070, 153)
+        Me.lbl_txtGracias.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtGracias)
         Me.lbl_txtImpuestosIncluidos.Name = "lbl_txtImpuestosIncluidos"
-        Me.lbl_txtImpuestosIncluidos.Location = New Point(140, 152)
-        Me.lbl_txtImpuestosIncluidos.Size = New Size(180, 28)
+        Me.lbl_txtImpuestosIncluidos.Location = New Point(140, 187)
+        Me.lbl_txtImpuestosIncluidos.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtImpuestosIncluidos)
         Me.lbl_txtFormaPago.Name = "lbl_txtFormaPago"
-        Me.lbl_txtFormaPago.Location = New Point(460, 152)
-        Me.lbl_txtFormaPago.Size = New Size(180, 28)
+        Me.lbl_txtFormaPago.Location = New Point(450, 187)
+        Me.lbl_txtFormaPago.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtFormaPago)
         Me.lblSubtotal.Name = "lblSubtotal"
-        Me.lblSubtotal.Location = New Point(780, 152)
-        Me.lblSubtotal.Size = New Size(180, 28)
+        Me.lblSubtotal.Location = New Point(760, 187)
+        Me.lblSubtotal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblSubtotal)
         Me.lblValSubTotal.Name = "lblValSubTotal"
         Me.lblValSubTotal.Text = "ValSubTotal"
-        Me.lblValSubTotal.Location = New Point(1100, 152)
-        Me.lblValSubTotal.Size = New Size(180, 28)
+        Me.lblValSubTotal.Location = New Point(1070, 187)
+        Me.lblValSubTotal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblValSubTotal)
         Me.lblTottalneFens.Name = "lblTottalneFens"
         Me.lblTottalneFens.Text = "TottalneFens"
-        Me.lblTottalneFens.Location = New Point(140, 186)
-        Me.lblTottalneFens.Size = New Size(180, 28)
+        Me.lblTottalneFens.Location = New Point(140, 221)
+        Me.lblTottalneFens.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTottalneFens)
         Me.lbl_txtCuota.Name = "lbl_txtCuota"
-        Me.lbl_txtCuota.Location = New Point(460, 186)
-        Me.lbl_txtCuota.Size = New Size(180, 28)
+        Me.lbl_txtCuota.Location = New Point(450, 221)
+        Me.lbl_txtCuota.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtCuota)
         Me.lbl_txtBase.Name = "lbl_txtBase"
-        Me.lbl_txtBase.Location = New Point(780, 186)
-        Me.lbl_txtBase.Size = New Size(180, 28)
+        Me.lbl_txtBase.Location = New Point(760, 221)
+        Me.lbl_txtBase.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtBase)
         Me.lbl_txtNomImpuesto.Name = "lbl_txtNomImpuesto"
-        Me.lbl_txtNomImpuesto.Location = New Point(1100, 186)
-        Me.lbl_txtNomImpuesto.Size = New Size(180, 28)
+        Me.lbl_txtNomImpuesto.Location = New Point(1070, 221)
+        Me.lbl_txtNomImpuesto.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtNomImpuesto)
         Me.lbl_txtCambio.Name = "lbl_txtCambio"
-        Me.lbl_txtCambio.Location = New Point(140, 220)
-        Me.lbl_txtCambio.Size = New Size(180, 28)
+        Me.lbl_txtCambio.Location = New Point(140, 255)
+        Me.lbl_txtCambio.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtCambio)
         Me.lbl_txtEntrega.Name = "lbl_txtEntrega"
-        Me.lbl_txtEntrega.Location = New Point(460, 220)
-        Me.lbl_txtEntrega.Size = New Size(180, 28)
+        Me.lbl_txtEntrega.Location = New Point(450, 255)
+        Me.lbl_txtEntrega.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtEntrega)
         Me.lbl_txtTotalFinal.Name = "lbl_txtTotalFinal"
-        Me.lbl_txtTotalFinal.Location = New Point(780, 220)
-        Me.lbl_txtTotalFinal.Size = New Size(180, 28)
+        Me.lbl_txtTotalFinal.Location = New Point(760, 255)
+        Me.lbl_txtTotalFinal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtTotalFinal)
         Me.lbl_txtTotal.Name = "lbl_txtTotal"
-        Me.lbl_txtTotal.Location = New Point(1100, 220)
-        Me.lbl_txtTotal.Size = New Size(180, 28)
+        Me.lbl_txtTotal.Location = New Point(1070, 255)
+        Me.lbl_txtTotal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtTotal)
         Me.lbl_txtPUnit.Name = "lbl_txtPUnit"
-        Me.lbl_txtPUnit.Location = New Point(140, 254)
-        Me.lbl_txtPUnit.Size = New Size(180, 28)
+        Me.lbl_txtPUnit.Location = New Point(140, 289)
+        Me.lbl_txtPUnit.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtPUnit)
         Me.lbl_txtDescripcion.Name = "lbl_txtDescripcion"
-        Me.lbl_txtDescripcion.Location = New Point(460, 254)
-        Me.lbl_txtDescripcion.Size = New Size(180, 28)
+        Me.lbl_txtDescripcion.Location = New Point(450, 289)
+        Me.lbl_txtDescripcion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtDescripcion)
         Me.lbl_txtUds.Name = "lbl_txtUds"
-        Me.lbl_txtUds.Location = New Point(780, 254)
-        Me.lbl_txtUds.Size = New Size(180, 28)
+        Me.lbl_txtUds.Location = New Point(760, 289)
+        Me.lbl_txtUds.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtUds)
         Me.lbl_txtPoblacion.Name = "lbl_txtPoblacion"
-        Me.lbl_txtPoblacion.Location = New Point(1100, 254)
-        Me.lbl_txtPoblacion.Size = New Size(180, 28)
+        Me.lbl_txtPoblacion.Location = New Point(1070, 289)
+        Me.lbl_txtPoblacion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtPoblacion)
         Me.lbl_txtDireccion.Name = "lbl_txtDireccion"
-        Me.lbl_txtDireccion.Location = New Point(140, 288)
-        Me.lbl_txtDireccion.Size = New Size(180, 28)
+        Me.lbl_txtDireccion.Location = New Point(140, 323)
+        Me.lbl_txtDireccion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtDireccion)
         Me.lbl_txtTelefono.Name = "lbl_txtTelefono"
-        Me.lbl_txtTelefono.Location = New Point(460, 288)
-        Me.lbl_txtTelefono.Size = New Size(180, 28)
+        Me.lbl_txtTelefono.Location = New Point(450, 323)
+        Me.lbl_txtTelefono.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtTelefono)
         Me.lbl_txtDNI.Name = "lbl_txtDNI"
-        Me.lbl_txtDNI.Location = New Point(780, 288)
-        Me.lbl_txtDNI.Size = New Size(180, 28)
+        Me.lbl_txtDNI.Location = New Point(760, 323)
+        Me.lbl_txtDNI.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtDNI)
         Me.lbl_txtCliente.Name = "lbl_txtCliente"
-        Me.lbl_txtCliente.Location = New Point(1100, 288)
-        Me.lbl_txtCliente.Size = New Size(180, 28)
+        Me.lbl_txtCliente.Location = New Point(1070, 323)
+        Me.lbl_txtCliente.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtCliente)
         Me.lbl_txtEmpleado.Name = "lbl_txtEmpleado"
-        Me.lbl_txtEmpleado.Location = New Point(140, 322)
-        Me.lbl_txtEmpleado.Size = New Size(180, 28)
+        Me.lbl_txtEmpleado.Location = New Point(140, 357)
+        Me.lbl_txtEmpleado.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtEmpleado)
         Me.lbl_txtNomTicket.Name = "lbl_txtNomTicket"
-        Me.lbl_txtNomTicket.Location = New Point(460, 322)
-        Me.lbl_txtNomTicket.Size = New Size(180, 28)
+        Me.lbl_txtNomTicket.Location = New Point(450, 357)
+        Me.lbl_txtNomTicket.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtNomTicket)
         Me.lblNumDecimales.Name = "lblNumDecimales"
         Me.lblNumDecimales.Text = "NumDecimales"
-        Me.lblNumDecimales.Location = New Point(780, 322)
-        Me.lblNumDecimales.Size = New Size(180, 28)
+        Me.lblNumDecimales.Location = New Point(760, 357)
+        Me.lblNumDecimales.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblNumDecimales)
         Me.lblNumCaracteres.Name = "lblNumCaracteres"
         Me.lblNumCaracteres.Text = "NumCaracteres"
-        Me.lblNumCaracteres.Location = New Point(1100, 322)
-        Me.lblNumCaracteres.Size = New Size(180, 28)
+        Me.lblNumCaracteres.Location = New Point(1070, 357)
+        Me.lblNumCaracteres.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblNumCaracteres)
         Me.lblCaracteres.Name = "lblCaracteres"
         Me.lblCaracteres.Text = "Caracteres"
-        Me.lblCaracteres.Location = New Point(140, 356)
-        Me.lblCaracteres.Size = New Size(180, 28)
+        Me.lblCaracteres.Location = New Point(140, 391)
+        Me.lblCaracteres.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblCaracteres)
         Me.lblNumLineas.Name = "lblNumLineas"
         Me.lblNumLineas.Text = "NumLineas"
-        Me.lblNumLineas.Location = New Point(460, 356)
-        Me.lblNumLineas.Size = New Size(180, 28)
+        Me.lblNumLineas.Location = New Point(450, 391)
+        Me.lblNumLineas.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblNumLineas)
         Me.txtComentarioFinal.Name = "txtComentarioFinal"
-        Me.txtComentarioFinal.Location = New Point(780, 356)
-        Me.txtComentarioFinal.Size = New Size(180, 28)
+        Me.txtComentarioFinal.Location = New Point(760, 391)
+        Me.txtComentarioFinal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtComentarioFinal)
         Me.txtGracias.Name = "txtGracias"
-        Me.txtGracias.Location = New Point(1100, 356)
-        Me.txtGracias.Size = New Size(180, 28)
+        Me.txtGracias.Location = New Point(1070, 391)
+        Me.txtGracias.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtGracias)
         Me.txtImpuestosIncluidos.Name = "txtImpuestosIncluidos"
-        Me.txtImpuestosIncluidos.Location = New Point(140, 390)
-        Me.txtImpuestosIncluidos.Size = New Size(180, 28)
+        Me.txtImpuestosIncluidos.Location = New Point(140, 425)
+        Me.txtImpuestosIncluidos.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtImpuestosIncluidos)
         Me.txtFormaPago.Name = "txtFormaPago"
-        Me.txtFormaPago.Location = New Point(460, 390)
-        Me.txtFormaPago.Size = New Size(180, 28)
+        Me.txtFormaPago.Location = New Point(450, 425)
+        Me.txtFormaPago.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtFormaPago)
         Me.BtnOnOffVariasLineasDesc.Name = "BtnOnOffVariasLineasDesc"
-        Me.BtnOnOffVariasLineasDesc.Location = New Point(780, 390)
-        Me.BtnOnOffVariasLineasDesc.Size = New Size(180, 28)
+        Me.BtnOnOffVariasLineasDesc.Location = New Point(760, 425)
+        Me.BtnOnOffVariasLineasDesc.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.BtnOnOffVariasLineasDesc)
         Me.btnOnOffCodBarrasDesc.Name = "btnOnOffCodBarrasDesc"
-        Me.btnOnOffCodBarrasDesc.Location = New Point(1100, 390)
-        Me.btnOnOffCodBarrasDesc.Size = New Size(180, 28)
+        Me.btnOnOffCodBarrasDesc.Location = New Point(1070, 425)
+        Me.btnOnOffCodBarrasDesc.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffCodBarrasDesc)
         Me.btnSubTotal.Name = "btnSubTotal"
-        Me.btnSubTotal.Location = New Point(140, 424)
-        Me.btnSubTotal.Size = New Size(180, 28)
+        Me.btnSubTotal.Location = New Point(140, 459)
+        Me.btnSubTotal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnSubTotal)
         Me.btnOnOffTottalneFens.Name = "btnOnOffTottalneFens"
-        Me.btnOnOffTottalneFens.Location = New Point(460, 424)
-        Me.btnOnOffTottalneFens.Size = New Size(180, 28)
+        Me.btnOnOffTottalneFens.Location = New Point(450, 459)
+        Me.btnOnOffTottalneFens.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffTottalneFens)
         Me.btnOnOffDesglose.Name = "btnOnOffDesglose"
-        Me.btnOnOffDesglose.Location = New Point(780, 424)
-        Me.btnOnOffDesglose.Size = New Size(180, 28)
+        Me.btnOnOffDesglose.Location = New Point(760, 459)
+        Me.btnOnOffDesglose.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffDesglose)
         Me.btnOnOffPUnitario.Name = "btnOnOffPUnitario"
-        Me.btnOnOffPUnitario.Location = New Point(1100, 424)
-        Me.btnOnOffPUnitario.Size = New Size(180, 28)
+        Me.btnOnOffPUnitario.Location = New Point(1070, 459)
+        Me.btnOnOffPUnitario.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffPUnitario)
         Me.txtCuota.Name = "txtCuota"
-        Me.txtCuota.Location = New Point(140, 458)
-        Me.txtCuota.Size = New Size(180, 28)
+        Me.txtCuota.Location = New Point(140, 493)
+        Me.txtCuota.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtCuota)
         Me.txtBase.Name = "txtBase"
-        Me.txtBase.Location = New Point(460, 458)
-        Me.txtBase.Size = New Size(180, 28)
+        Me.txtBase.Location = New Point(450, 493)
+        Me.txtBase.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtBase)
         Me.txtNomImpuesto.Name = "txtNomImpuesto"
-        Me.txtNomImpuesto.Location = New Point(780, 458)
-        Me.txtNomImpuesto.Size = New Size(180, 28)
+        Me.txtNomImpuesto.Location = New Point(760, 493)
+        Me.txtNomImpuesto.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtNomImpuesto)
         Me.txtCambio.Name = "txtCambio"
-        Me.txtCambio.Location = New Point(1100, 458)
-        Me.txtCambio.Size = New Size(180, 28)
+        Me.txtCambio.Location = New Point(1070, 493)
+        Me.txtCambio.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtCambio)
         Me.txtEntrega.Name = "txtEntrega"
-        Me.txtEntrega.Location = New Point(140, 492)
-        Me.txtEntrega.Size = New Size(180, 28)
+        Me.txtEntrega.Location = New Point(140, 527)
+        Me.txtEntrega.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtEntrega)
         Me.txtTotalFinal.Name = "txtTotalFinal"
-        Me.txtTotalFinal.Location = New Point(460, 492)
-        Me.txtTotalFinal.Size = New Size(180, 28)
+        Me.txtTotalFinal.Location = New Point(450, 527)
+        Me.txtTotalFinal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtTotalFinal)
         Me.txtTotal.Name = "txtTotal"
-        Me.txtTotal.Location = New Point(780, 492)
-        Me.txtTotal.Size = New Size(180, 28)
+        Me.txtTotal.Location = New Point(760, 527)
+        Me.txtTotal.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtTotal)
         Me.txtPUnit.Name = "txtPUnit"
-        Me.txtPUnit.Location = New Point(1100, 492)
-        Me.txtPUnit.Size = New Size(180, 28)
+        Me.txtPUnit.Location = New Point(1070, 527)
+        Me.txtPUnit.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtPUnit)
         Me.txtDescripcion.Name = "txtDescripcion"
-        Me.txtDescripcion.Location = New Point(140, 526)
-        Me.txtDescripcion.Size = New Size(180, 28)
+        Me.txtDescripcion.Location = New Point(140, 561)
+        Me.txtDescripcion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtDescripcion)
         Me.txtUds.Name = "txtUds"
-        Me.txtUds.Location = New Point(460, 526)
-        Me.txtUds.Size = New Size(180, 28)
+        Me.txtUds.Location = New Point(450, 561)
+        Me.txtUds.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtUds)
         Me.btnOnOffNombre.Name = "btnOnOffNombre"
-        Me.btnOnOffNombre.Location = New Point(780, 526)
-        Me.btnOnOffNombre.Size = New Size(180, 28)
+        Me.btnOnOffNombre.Location = New Point(760, 561)
+        Me.btnOnOffNombre.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffNombre)
         Me.btnOnOffEmail.Name = "btnOnOffEmail"
-        Me.btnOnOffEmail.Location = New Point(1100, 526)
-        Me.btnOnOffEmail.Size = New Size(180, 28)
+        Me.btnOnOffEmail.Location = New Point(1070, 561)
+        Me.btnOnOffEmail.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffEmail)
         Me.btnOnOffTelefono.Name = "btnOnOffTelefono"
-        Me.btnOnOffTelefono.Location = New Point(140, 560)
-        Me.btnOnOffTelefono.Size = New Size(180, 28)
+        Me.btnOnOffTelefono.Location = New Point(140, 595)
+        Me.btnOnOffTelefono.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffTelefono)
         Me.btnOnOffWeb.Name = "btnOnOffWeb"
-        Me.btnOnOffWeb.Location = New Point(460, 560)
-        Me.btnOnOffWeb.Size = New Size(180, 28)
+        Me.btnOnOffWeb.Location = New Point(450, 595)
+        Me.btnOnOffWeb.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffWeb)
         Me.btnOnOffCIF.Name = "btnOnOffCIF"
-        Me.btnOnOffCIF.Location = New Point(780, 560)
-        Me.btnOnOffCIF.Size = New Size(180, 28)
+        Me.btnOnOffCIF.Location = New Point(760, 595)
+        Me.btnOnOffCIF.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffCIF)
         Me.btnOnOffProvincia.Name = "btnOnOffProvincia"
-        Me.btnOnOffProvincia.Location = New Point(1100, 560)
-        Me.btnOnOffProvincia.Size = New Size(180, 28)
+        Me.btnOnOffProvincia.Location = New Point(1070, 595)
+        Me.btnOnOffProvincia.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffProvincia)
         Me.btnOnOffPoblacion.Name = "btnOnOffPoblacion"
-        Me.btnOnOffPoblacion.Location = New Point(140, 594)
-        Me.btnOnOffPoblacion.Size = New Size(180, 28)
+        Me.btnOnOffPoblacion.Location = New Point(140, 629)
+        Me.btnOnOffPoblacion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffPoblacion)
         Me.btnOnOffDireccion.Name = "btnOnOffDireccion"
-        Me.btnOnOffDireccion.Location = New Point(460, 594)
-        Me.btnOnOffDireccion.Size = New Size(180, 28)
+        Me.btnOnOffDireccion.Location = New Point(450, 629)
+        Me.btnOnOffDireccion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffDireccion)
         Me.btnOnOffImagen.Name = "btnOnOffImagen"
-        Me.btnOnOffImagen.Location = New Point(780, 594)
-        Me.btnOnOffImagen.Size = New Size(180, 28)
+        Me.btnOnOffImagen.Location = New Point(760, 629)
+        Me.btnOnOffImagen.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffImagen)
         Me.txtEditar.Name = "txtEditar"
-        Me.txtEditar.Location = New Point(1100, 594)
-        Me.txtEditar.Size = New Size(180, 28)
+        Me.txtEditar.Location = New Point(1070, 629)
+        Me.txtEditar.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtEditar)
         Me.lblTituloCabecera.Name = "lblTituloCabecera"
         Me.lblTituloCabecera.Text = "TituloCabecera"
-        Me.lblTituloCabecera.Location = New Point(140, 628)
-        Me.lblTituloCabecera.Size = New Size(180, 28)
+        Me.lblTituloCabecera.Location = New Point(140, 663)
+        Me.lblTituloCabecera.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTituloCabecera)
         Me.btnOnOffCodBarras.Name = "btnOnOffCodBarras"
-        Me.btnOnOffCodBarras.Location = New Point(460, 628)
-        Me.btnOnOffCodBarras.Size = New Size(180, 28)
+        Me.btnOnOffCodBarras.Location = New Point(450, 663)
+        Me.btnOnOffCodBarras.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnOnOffCodBarras)
         Me.txtPoblacion.Name = "txtPoblacion"
-        Me.txtPoblacion.Location = New Point(780, 628)
-        Me.txtPoblacion.Size = New Size(180, 28)
+        Me.txtPoblacion.Location = New Point(760, 663)
+        Me.txtPoblacion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtPoblacion)
         Me.txtDireccion.Name = "txtDireccion"
-        Me.txtDireccion.Location = New Point(1100, 628)
-        Me.txtDireccion.Size = New Size(180, 28)
+        Me.txtDireccion.Location = New Point(1070, 663)
+        Me.txtDireccion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtDireccion)
         Me.txtTelefono.Name = "txtTelefono"
-        Me.txtTelefono.Location = New Point(140, 662)
-        Me.txtTelefono.Size = New Size(180, 28)
+        Me.txtTelefono.Location = New Point(140, 697)
+        Me.txtTelefono.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtTelefono)
         Me.txtDNI.Name = "txtDNI"
-        Me.txtDNI.Location = New Point(460, 662)
-        Me.txtDNI.Size = New Size(180, 28)
+        Me.txtDNI.Location = New Point(450, 697)
+        Me.txtDNI.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtDNI)
         Me.txtCliente.Name = "txtCliente"
-        Me.txtCliente.Location = New Point(780, 662)
-        Me.txtCliente.Size = New Size(180, 28)
+        Me.txtCliente.Location = New Point(760, 697)
+        Me.txtCliente.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtCliente)
         Me.txtEmpleado.Name = "txtEmpleado"
-        Me.txtEmpleado.Location = New Point(1100, 662)
-        Me.txtEmpleado.Size = New Size(180, 28)
+        Me.txtEmpleado.Location = New Point(1070, 697)
+        Me.txtEmpleado.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtEmpleado)
         Me.txtNomTicket.Name = "txtNomTicket"
-        Me.txtNomTicket.Location = New Point(140, 696)
-        Me.txtNomTicket.Size = New Size(180, 28)
+        Me.txtNomTicket.Location = New Point(140, 731)
+        Me.txtNomTicket.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtNomTicket)
         Me.lb_stopie.Name = "lb_stopie"
         Me.lb_stopie.Text = "stopie"
-        Me.lb_stopie.Location = New Point(460, 696)
-        Me.lb_stopie.Size = New Size(180, 28)
+        Me.lb_stopie.Location = New Point(450, 731)
+        Me.lb_stopie.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lb_stopie)
         Me.lb_stodetallesticket.Name = "lb_stodetallesticket"
         Me.lb_stodetallesticket.Text = "stodetallesticket"
-        Me.lb_stodetallesticket.Location = New Point(780, 696)
-        Me.lb_stodetallesticket.Size = New Size(180, 28)
+        Me.lb_stodetallesticket.Location = New Point(760, 731)
+        Me.lb_stodetallesticket.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lb_stodetallesticket)
         Me.lb_stodatoscliente.Name = "lb_stodatoscliente"
         Me.lb_stodatoscliente.Text = "stodatoscliente"
-        Me.lb_stodatoscliente.Location = New Point(1100, 696)
-        Me.lb_stodatoscliente.Size = New Size(180, 28)
+        Me.lb_stodatoscliente.Location = New Point(1070, 731)
+        Me.lb_stodatoscliente.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lb_stodatoscliente)
         Me.lb_stocabecera.Name = "lb_stocabecera"
         Me.lb_stocabecera.Text = "stocabecera"
-        Me.lb_stocabecera.Location = New Point(140, 730)
-        Me.lb_stocabecera.Size = New Size(180, 28)
+        Me.lb_stocabecera.Location = New Point(140, 765)
+        Me.lb_stocabecera.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lb_stocabecera)
         Me.lblTipoLetra.Name = "lblTipoLetra"
         Me.lblTipoLetra.Text = "TipoLetra"
-        Me.lblTipoLetra.Location = New Point(460, 730)
-        Me.lblTipoLetra.Size = New Size(180, 28)
+        Me.lblTipoLetra.Location = New Point(450, 765)
+        Me.lblTipoLetra.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTipoLetra)
         Me.lblTamLetraCuerpo.Name = "lblTamLetraCuerpo"
         Me.lblTamLetraCuerpo.Text = "TamLetraCuerpo"
-        Me.lblTamLetraCuerpo.Location = New Point(780, 730)
-        Me.lblTamLetraCuerpo.Size = New Size(180, 28)
+        Me.lblTamLetraCuerpo.Location = New Point(760, 765)
+        Me.lblTamLetraCuerpo.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTamLetraCuerpo)
         Me.lblTamLetraTitulo.Name = "lblTamLetraTitulo"
         Me.lblTamLetraTitulo.Text = "TamLetraTitulo"
-        Me.lblTamLetraTitulo.Location = New Point(1100, 730)
-        Me.lblTamLetraTitulo.Size = New Size(180, 28)
+        Me.lblTamLetraTitulo.Location = New Point(1070, 765)
+        Me.lblTamLetraTitulo.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTamLetraTitulo)
         Me.SelectorTamCuerpo.Name = "SelectorTamCuerpo"
-        Me.SelectorTamCuerpo.Location = New Point(140, 764)
-        Me.SelectorTamCuerpo.Size = New Size(180, 28)
+        Me.SelectorTamCuerpo.Location = New Point(140, 799)
+        Me.SelectorTamCuerpo.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.SelectorTamCuerpo)
         Me.SelectorTamTitulo.Name = "SelectorTamTitulo"
-        Me.SelectorTamTitulo.Location = New Point(460, 764)
-        Me.SelectorTamTitulo.Size = New Size(180, 28)
+        Me.SelectorTamTitulo.Location = New Point(450, 799)
+        Me.SelectorTamTitulo.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.SelectorTamTitulo)
         Me.ListTipoFuente.Name = "ListTipoFuente"
-        Me.ListTipoFuente.Location = New Point(780, 764)
-        Me.ListTipoFuente.Size = New Size(180, 64)
+        Me.ListTipoFuente.Location = New Point(760, 799)
+        Me.ListTipoFuente.Size = New Size(170, 64)
         Me.PanelFondo.Controls.Add(Me.ListTipoFuente)
         Me.lblTituloConfiguracion.Name = "lblTituloConfiguracion"
         Me.lblTituloConfiguracion.Text = "TituloConfiguracion"
-        Me.lblTituloConfiguracion.Location = New Point(1100, 764)
-        Me.lblTituloConfiguracion.Size = New Size(180, 28)
+        Me.lblTituloConfiguracion.Location = New Point(1070, 799)
+        Me.lblTituloConfiguracion.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTituloConfiguracion)
         Me.lblPosImagen.Name = "lblPosImagen"
         Me.lblPosImagen.Text = "PosImagen"
-        Me.lblPosImagen.Location = New Point(140, 798)
-        Me.lblPosImagen.Size = New Size(180, 28)
+        Me.lblPosImagen.Location = New Point(140, 833)
+        Me.lblPosImagen.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblPosImagen)
         Me.lblTamLetraCocina.Name = "lblTamLetraCocina"
         Me.lblTamLetraCocina.Text = "TamLetraCocina"
-        Me.lblTamLetraCocina.Location = New Point(460, 798)
-        Me.lblTamLetraCocina.Size = New Size(180, 28)
+        Me.lblTamLetraCocina.Location = New Point(450, 833)
+        Me.lblTamLetraCocina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTamLetraCocina)
         Me.SelectorTamCocina.Name = "SelectorTamCocina"
-        Me.SelectorTamCocina.Location = New Point(780, 798)
-        Me.SelectorTamCocina.Size = New Size(180, 28)
+        Me.SelectorTamCocina.Location = New Point(760, 833)
+        Me.SelectorTamCocina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.SelectorTamCocina)
         Me.btnDiseñoEcuador.Name = "btnDiseñoEcuador"
-        Me.btnDiseñoEcuador.Location = New Point(1100, 798)
-        Me.btnDiseñoEcuador.Size = New Size(180, 28)
+        Me.btnDiseñoEcuador.Location = New Point(1070, 833)
+        Me.btnDiseñoEcuador.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnDiseñoEcuador)
         Me.BtnOnOffCodQR.Name = "BtnOnOffCodQR"
-        Me.BtnOnOffCodQR.Location = New Point(140, 832)
-        Me.BtnOnOffCodQR.Size = New Size(180, 28)
+        Me.BtnOnOffCodQR.Location = New Point(140, 867)
+        Me.BtnOnOffCodQR.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.BtnOnOffCodQR)
         Me.BotonAyuda1.Name = "BotonAyuda1"
-        Me.BotonAyuda1.Location = New Point(460, 832)
-        Me.BotonAyuda1.Size = New Size(180, 28)
+        Me.BotonAyuda1.Location = New Point(450, 867)
+        Me.BotonAyuda1.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.BotonAyuda1)
         Me.chkGraciasCentrado.Name = "chkGraciasCentrado"
         Me.chkGraciasCentrado.Text = "GraciasCentrado"
-        Me.chkGraciasCentrado.Location = New Point(780, 832)
-        Me.chkGraciasCentrado.Size = New Size(180, 28)
+        Me.chkGraciasCentrado.Location = New Point(760, 867)
+        Me.chkGraciasCentrado.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.chkGraciasCentrado)
         Me.chkImpuestosCentrado.Name = "chkImpuestosCentrado"
         Me.chkImpuestosCentrado.Text = "ImpuestosCentrado"
-        Me.chkImpuestosCentrado.Location = New Point(1100, 832)
-        Me.chkImpuestosCentrado.Size = New Size(180, 28)
+        Me.chkImpuestosCentrado.Location = New Point(1070, 867)
+        Me.chkImpuestosCentrado.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.chkImpuestosCentrado)
         Me.chkFPagoCentrado.Name = "chkFPagoCentrado"
         Me.chkFPagoCentrado.Text = "FPagoCentrado"
-        Me.chkFPagoCentrado.Location = New Point(140, 866)
-        Me.chkFPagoCentrado.Size = New Size(180, 28)
+        Me.chkFPagoCentrado.Location = New Point(140, 901)
+        Me.chkFPagoCentrado.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.chkFPagoCentrado)
         Me.btnActivarPropina.Name = "btnActivarPropina"
-        Me.btnActivarPropina.Location = New Point(460, 866)
-        Me.btnActivarPropina.Size = New Size(180, 28)
+        Me.btnActivarPropina.Location = New Point(450, 901)
+        Me.btnActivarPropina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.btnActivarPropina)
         Me.BtnOnOffPropinaPreticket.Name = "BtnOnOffPropinaPreticket"
-        Me.BtnOnOffPropinaPreticket.Location = New Point(780, 866)
-        Me.BtnOnOffPropinaPreticket.Size = New Size(180, 28)
+        Me.BtnOnOffPropinaPreticket.Location = New Point(760, 901)
+        Me.BtnOnOffPropinaPreticket.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.BtnOnOffPropinaPreticket)
         Me.BtnOnOffConceptoPropina.Name = "BtnOnOffConceptoPropina"
-        Me.BtnOnOffConceptoPropina.Location = New Point(1100, 866)
-        Me.BtnOnOffConceptoPropina.Size = New Size(180, 28)
+        Me.BtnOnOffConceptoPropina.Location = New Point(1070, 901)
+        Me.BtnOnOffConceptoPropina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.BtnOnOffConceptoPropina)
         Me.txtConcepto.Name = "txtConcepto"
-        Me.txtConcepto.Location = New Point(140, 900)
-        Me.txtConcepto.Size = New Size(180, 28)
+        Me.txtConcepto.Location = New Point(140, 935)
+        Me.txtConcepto.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtConcepto)
         Me.txtPorcentajeRecargo.Name = "txtPorcentajeRecargo"
-        Me.txtPorcentajeRecargo.Location = New Point(460, 900)
-        Me.txtPorcentajeRecargo.Size = New Size(180, 28)
+        Me.txtPorcentajeRecargo.Location = New Point(450, 935)
+        Me.txtPorcentajeRecargo.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtPorcentajeRecargo)
         Me.lblRecargoProbina.Name = "lblRecargoProbina"
         Me.lblRecargoProbina.Text = "RecargoProbina"
-        Me.lblRecargoProbina.Location = New Point(780, 900)
-        Me.lblRecargoProbina.Size = New Size(180, 28)
+        Me.lblRecargoProbina.Location = New Point(760, 935)
+        Me.lblRecargoProbina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblRecargoProbina)
         Me.lbl_txtConceptoPropina.Name = "lbl_txtConceptoPropina"
-        Me.lbl_txtConceptoPropina.Location = New Point(1100, 900)
-        Me.lbl_txtConceptoPropina.Size = New Size(180, 28)
+        Me.lbl_txtConceptoPropina.Location = New Point(1070, 935)
+        Me.lbl_txtConceptoPropina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lbl_txtConceptoPropina)
         Me.lblTituloPropina.Name = "lblTituloPropina"
         Me.lblTituloPropina.Text = "TituloPropina"
-        Me.lblTituloPropina.Location = New Point(140, 934)
-        Me.lblTituloPropina.Size = New Size(180, 28)
+        Me.lblTituloPropina.Location = New Point(140, 969)
+        Me.lblTituloPropina.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTituloPropina)
         Me.lblTituloDatosclientes.Name = "lblTituloDatosclientes"
         Me.lblTituloDatosclientes.Text = "TituloDatosclientes"
-        Me.lblTituloDatosclientes.Location = New Point(460, 934)
-        Me.lblTituloDatosclientes.Size = New Size(180, 28)
+        Me.lblTituloDatosclientes.Location = New Point(450, 969)
+        Me.lblTituloDatosclientes.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTituloDatosclientes)
         Me.lblTituloPie.Name = "lblTituloPie"
         Me.lblTituloPie.Text = "TituloPie"
-        Me.lblTituloPie.Location = New Point(780, 934)
-        Me.lblTituloPie.Size = New Size(180, 28)
+        Me.lblTituloPie.Location = New Point(760, 969)
+        Me.lblTituloPie.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTituloPie)
         Me.lblTituloDetalles.Name = "lblTituloDetalles"
         Me.lblTituloDetalles.Text = "TituloDetalles"
-        Me.lblTituloDetalles.Location = New Point(1100, 934)
-        Me.lblTituloDetalles.Size = New Size(180, 28)
+        Me.lblTituloDetalles.Location = New Point(1070, 969)
+        Me.lblTituloDetalles.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.lblTituloDetalles)
         Me.txtOpc1.Name = "txtOpc1"
-        Me.txtOpc1.Location = New Point(140, 968)
-        Me.txtOpc1.Size = New Size(180, 28)
+        Me.txtOpc1.Location = New Point(140, 1003)
+        Me.txtOpc1.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtOpc1)
         Me.BtnSugerencia.Name = "BtnSugerencia"
-        Me.BtnSugerencia.Location = New Point(460, 968)
-        Me.BtnSugerencia.Size = New Size(180, 28)
+        Me.BtnSugerencia.Location = New Point(450, 1003)
+        Me.BtnSugerencia.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.BtnSugerencia)
         Me.txtOpc3.Name = "txtOpc3"
-        Me.txtOpc3.Location = New Point(780, 968)
-        Me.txtOpc3.Size = New Size(180, 28)
+        Me.txtOpc3.Location = New Point(760, 1003)
+        Me.txtOpc3.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtOpc3)
         Me.txtOpc2.Name = "txtOpc2"
-        Me.txtOpc2.Location = New Point(1100, 968)
-        Me.txtOpc2.Size = New Size(180, 28)
+        Me.txtOpc2.Location = New Point(1070, 1003)
+        Me.txtOpc2.Size = New Size(170, 28)
         Me.PanelFondo.Controls.Add(Me.txtOpc2)
         Me.SelectorTamCuerpo.Maximum = 30
         Me.SelectorTamTitulo.Maximum = 30
         Me.SelectorTamCocina.Maximum = 30
         Me.Controls.Add(Me.PanelFondo)
-        Me.ClientSize = New Size(1300, 760)
+        Me.ClientSize = New Size(1260, 760)
         Me.Name = "frmPrincipal"
         Me.Text = "Diseño de ticket"
         Me.StartPosition = FormStartPosition.CenterScreen
@@ -806,11 +806,28 @@ Partial Public Class frmPrincipal
         PonerNombres()
     End Sub
 
-    ''' <summary>El nombre de cada control, a su izquierda, en lugar de los textos del .resx que falta.</summary>
+    ''' <summary>
+    ''' A la izquierda de cada control, en lugar de los textos del .resx que falta, el texto con que el código lo nombra
+    ''' al guardar el diseño (SaveTicket: su columna de TEMAS o de empresa; Concepto, el de su aviso) o, si no lo nombra,
+    ''' el nombre del control.
+    ''' </summary>
     Private Sub PonerNombres()
+        Dim textos As New Dictionary(Of String, String) From {
+            {"txtNomTicket", "NOMTICKET"}, {"txtEmpleado", "EMPLEADO"}, {"txtCliente", "CLIENTE"}, {"txtDNI", "DNI"},
+            {"txtTelefono", "TELEFONO"}, {"txtDireccion", "DIRECCION"}, {"txtPoblacion", "POBLACION"},
+            {"btnOnOffPUnitario", "PRECIOUNIDAD"}, {"btnOnOffTottalneFens", "TOTTALNEFENS"}, {"txtFormaPago", "FORMAP"},
+            {"txtImpuestosIncluidos", "IMPUESTOSINCLUIDOS"}, {"txtGracias", "GRACIAS"}, {"lbl_txtComentarioFinal", "COMENTARIOFINAL"},
+            {"txtUds", "UDS"}, {"txtDescripcion", "DESCRIPCION"}, {"txtPUnit", "PUNIT"}, {"txtTotal", "TOTAL"},
+            {"txtTotalFinal", "TOTALFINAL"}, {"txtEntrega", "ENTREGA"}, {"txtCambio", "CAMBIO"}, {"txtNomImpuesto", "NOMIMPUESTO"},
+            {"txtBase", "BASE"}, {"txtCuota", "CUOTA"}, {"btnOnOffDesglose", "DESGLOSE"}, {"btnSubTotal", "SUBTOTAL"},
+            {"btnOnOffCodBarrasDesc", "BARRASDESC"}, {"BtnOnOffVariasLineasDesc", "VARIAS"}, {"txtConcepto", "Concepto"},
+            {"txtPorcentajeRecargo", "propinateo"}, {"btnActivarPropina", "propinae"},
+            {"txtOpc1", "RECOMENDADOR1"}, {"txtOpc2", "RECOMENDADOR2"}, {"txtOpc3", "RECOMENDADOR3"}}
         For Each control As Control In PanelFondo.Controls.Cast(Of Control).ToList()
             If TypeOf control Is Button OrElse TypeOf control Is Label OrElse TypeOf control Is CheckBox Then Continue For
-            PanelFondo.Controls.Add(New Label With {.Text = control.Name, .Location = New Point(control.Left - 125, control.Top), .Size = New Size(120, 24)})
+            Dim texto As String = Nothing
+            If Not textos.TryGetValue(control.Name, texto) Then texto = control.Name
+            PanelFondo.Controls.Add(New Label With {.Text = texto, .Location = New Point(control.Left - 135, control.Top), .Size = New Size(130, 24)})
         Next
     End Sub
 End Class
