@@ -70,7 +70,6 @@ Partial Public Class frmPrincipalTPV
         ' Controls are created here, not in New, so this call must come before colouring, resizing
         ' and translation, which all act on these controls.
         InicializaComponentesSinMaestroTPV()       '  <==== esta función hay que crearla obligatoriamente en el formulario inicial
-        PonerTextosTPV()
 
         col.ColorearFormulario(Me)
         redimensionar.ObtenerDimensiones(Me.ancho, Me.alto)

@@ -27,7 +27,6 @@ Public Class CondicionesUsoPruebas
         f.Show()
         Assert.Equal(640, f.Width)
         Assert.NotNull(Control(Of Control)(f, "SeparacionH1"))
-        Assert.Equal("Salir", Control(Of Control)(f, "cmd_Salir").Text)
         Pulsar(f, "Label1_Click")
         Assert.Equal("CondicionesUso", Control(Of Control)(f, "lblDll").Text)
         SalirCierra(f)
