@@ -350,10 +350,10 @@ Public Class frm_ContratoConfi
         fr.Show()
     End Sub
     Private Sub txtContrato_GotFocus(sender As Object, e As EventArgs) Handles txtContrato.GotFocus
-        sender.ForeColor = Colorees.ObtenerColor_Foco
+        sender.BackColor = Colorees.ObtenerColor_Foco
     End Sub
     Private Sub txtContrato_LostFocus(sender As Object, e As EventArgs) Handles txtContrato.LostFocus
-        sender.ForeColor = Colorees.ObtenercolorTextBox
+        sender.BackColor = Colorees.ObtenercolorTextBox
     End Sub
     Private Sub txtContrato_TextChanged(sender As Object, e As EventArgs) Handles txtContrato.TextChanged
         If Carga Then

@@ -132,8 +132,12 @@ Public Class ConfiguracionGeneralPruebas
         Dim ventana = Cargada()
         Disparar(Control(Of Button)(ventana, "cmdContratro"), "OnClick")
         Dim contrato = Application.OpenForms.OfType(Of frm_ContratoConfi).Single()
-        Assert.Equal("Texto viejo", Control(Of TextBox)(contrato, "txtContrato").Text)
-        Control(Of TextBox)(contrato, "txtContrato").Text = "Texto nuevo"
+        Dim texto = Control(Of TextBox)(contrato, "txtContrato")
+        Assert.Equal("Texto viejo", texto.Text)
+        ' El foco pinta el fondo del cuadro: la letra no se vuelve del color del fondo (blanco sobre blanco).
+        Disparar(texto, "OnGotFocus") : Disparar(texto, "OnLostFocus")
+        Assert.NotEqual(texto.BackColor.ToArgb(), texto.ForeColor.ToArgb())
+        texto.Text = "Texto nuevo"
         Disparar(Control(Of Button)(contrato, "cmdAceptar"), "OnClick")
         Assert.Equal("Texto nuevo", Valor(conexion, "SELECT Contrato_Confidencialidad FROM ImprimirContrato"))
     End Sub
