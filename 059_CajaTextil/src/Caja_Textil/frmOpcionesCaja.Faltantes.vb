@@ -1,6 +1,8 @@
 ' El menú de opciones de la caja textil: su diseñador no estaba. Sus controles en una disposición sencilla y lo que hace
 ' cada botón: deja en Accion lo que la caja debe hacer al cerrarse (devolver una venta, modificarla, cambiar el
-' cliente, abrir un presupuesto).
+' cliente, abrir un presupuesto, borrar la venta en curso) o abre su módulo.
+Imports Billing
+
 Namespace Caja_Textil
 Partial Public Class frmOpcionesCaja
 
@@ -65,6 +67,43 @@ Partial Public Class frmOpcionesCaja
 
     Private Sub cmdPresupuesto_Click(sender As Object, e As EventArgs) Handles cmdPresupuesto.Click
         Elegir("presupuesto")
+    End Sub
+
+    Private Sub cmdBorrar_Click(sender As Object, e As EventArgs) Handles cmdBorrar.Click
+        Elegir("borrar")
+    End Sub
+
+    ''' <summary>Los días de caducidad, de tarjeta regalo y de devolución, en sus etiquetas.</summary>
+    Private Sub frmOpcionesCaja_Load(sender As Object, e As EventArgs) Handles Me.Load
+        lbldiasCad.Text = CStr(slDiasCad.Value)
+        lblDiasTarjetaRegalo.Text = CStr(slCadTarjetaRegalo.Value)
+        lblDiasDevolucion.Text = CStr(slDiasDevolucion.Value)
+    End Sub
+
+    ''' <summary>Gastos y conteo de cierre son los módulos de caja que abre también la caja de copas (038): no están aquí.</summary>
+    Private Sub cmdGastos_Click(sender As Object, e As EventArgs) Handles cmdGastos.Click
+        Using frm As New GastosRetiradas.frmGastos(GlobalState.Connection, GlobalState.DocumentSeries, GlobalState.DocumentNumber, GlobalState.ReceiptType)
+            frm.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub cmdConteoCierre_Click(sender As Object, e As EventArgs) Handles cmdConteoCierre.Click
+        Using frm As New ConteoCierreCaja.frmPrincipal(GlobalState.Connection, GlobalState.DocumentSeries, GlobalState.DocumentNumber, GlobalState.ReceiptType)
+            frm.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>Caja inicial, observaciones, arreglos pendientes, vales descuento y tarjetas regalo: sus módulos no están en el repositorio.</summary>
+    Private Sub ModuloNoIncluido(sender As Object, e As EventArgs) Handles cmdCajaInicial.Click, cmdObservaciones.Click, cmdArreglosPendientes.Click, cmdValeDescuento.Click, cmdTarjetasRegalo.Click
+        Using frm As New ModuloAusente(CType(sender, Button).Text)
+            frm.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>El manual, como la ayuda de la caja (su nombre es un texto oculto).</summary>
+    Private Sub cmd_Ayuda_Click(sender As Object, e As EventArgs) Handles cmd_Ayuda.Click
+        Dim manual As String = Application.StartupPath & StringTable.GetText(68852)
+        If IO.File.Exists(manual) Then Process.Start(manual)
     End Sub
 
     Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click

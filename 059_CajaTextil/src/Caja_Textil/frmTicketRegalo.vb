@@ -29,12 +29,13 @@ Public Class frmTicketRegalo
         gridLineas.DataSource = lineas
     End Sub
 
-    ''' <summary>El texto del ticket: el número de la venta y cada línea con sus unidades, talla y color, sin precios.</summary>
+    ''' <summary>El texto del ticket: el número de la venta, cada línea con sus unidades, talla y color, sin precios, y el pie.</summary>
     Public Function TextoTicket() As String
         Dim texto As New Text.StringBuilder("TICKET REGALO" & vbLf & "Venta " & _numFactura & vbLf)
         For Each fila As DataRow In CType(gridLineas.DataSource, DataTable).Rows
             texto.Append(fila("CANTIDAD_VENDIDA") & " x " & fila("CODIGO") & " " & fila("TALLA") & " " & fila("COLOR") & vbLf)
         Next
+        If Billing.GlobalState.ReportFooter.Length > 0 Then texto.Append(Billing.GlobalState.ReportFooter & vbLf)
         Return texto.ToString
     End Function
 

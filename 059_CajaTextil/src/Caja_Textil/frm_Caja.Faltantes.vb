@@ -231,7 +231,7 @@ Partial Public Class frm_Caja
         pulsadoBTNnuevaVenta(cmdNuevaVenta, EventArgs.Empty)
     End Sub
 
-    ''' <summary>El menú de opciones de la caja; Devolución abre el abono de una venta.</summary>
+    ''' <summary>El menú de opciones de la caja; Devolución abre el abono de una venta, Borrar anula la venta en curso.</summary>
     Private Sub cmdOpcionesCaja_Click(sender As Object, e As EventArgs) Handles cmdOpcionesCaja.Click
         Using opciones As New frmOpcionesCaja(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, lbl_Empleado.Tag)
             If opciones.ShowDialog() <> DialogResult.OK Then Exit Sub
@@ -242,6 +242,9 @@ Partial Public Class frm_Caja
                 End Using
             ElseIf opciones.Accion = "cliente" Then
                 OpenClientSearch(cmdBuscarCliente, EventArgs.Empty)
+            ElseIf opciones.Accion = "borrar" Then
+                Billing.GlobalState.Connection2.GrabacionBD("DELETE FROM Factura_Temp WHERE FACTURA = ?", Billing.GlobalState.MaxRecords)
+                pulsadoBTNnuevaVenta(cmdNuevaVenta, EventArgs.Empty)
             End If
         End Using
     End Sub
