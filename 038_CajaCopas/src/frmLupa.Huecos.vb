@@ -2,11 +2,7 @@
 ' el teclado táctil escribe en la caja activa, cada botón Cambiar muestra su panel, las cajas marcan el foco, filtran
 ' las teclas numéricas y rehacen el total de la línea; Salir cierra. Como los teclados de frmBuscarCliente y frmPropina.
 Partial Public Class frmLupa
-    Private Sub EscribirTeclado(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click,
-        Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click, Button11.Click, Button12.Click, Button13.Click, Button14.Click,
-        Button15.Click, Button16.Click, Button17.Click, Button18.Click, Button19.Click, Button20.Click, Button21.Click, Button22.Click, Button23.Click,
-        Button24.Click, Button25.Click, Button26.Click, Button27.Click, Button28.Click, Button29.Click, Button30.Click, Button31.Click, Button32.Click,
-        Button33.Click, bt_0.Click, bt_1.Click, bt_2.Click, bt_3.Click, bt_4.Click, bt_5.Click, bt_6.Click, bt_7.Click, bt_8.Click, bt_9.Click, bt_ce.Click
+    Private Sub EscribirTeclado(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click, Button11.Click, Button12.Click, Button13.Click, Button14.Click, Button15.Click, Button16.Click, Button17.Click, Button18.Click, Button19.Click, Button20.Click, Button21.Click, Button22.Click, Button23.Click, Button24.Click, Button25.Click, Button26.Click, Button27.Click, Button28.Click, Button29.Click, Button30.Click, Button31.Click, Button32.Click, Button33.Click, bt_0.Click, bt_1.Click, bt_2.Click, bt_3.Click, bt_4.Click, bt_5.Click, bt_6.Click, bt_7.Click, bt_8.Click, bt_9.Click, bt_ce.Click
         If _activeTextBox Is Nothing OrElse _activeTextBox.ReadOnly Then Exit Sub
         ' Con todo el texto elegido (tras tomar el foco), la tecla lo sustituye.
         If _activeTextBox.SelectionLength > 0 AndAlso _activeTextBox.SelectionLength = _activeTextBox.Text.Length Then _activeTextBox.Text = ""

@@ -9,6 +9,8 @@ Partial Public Class frmCobrar
     Private Sub frmCobrar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblNomFPago.Text = ""
         lblNomFPago.Tag = -1
+        ' El panel que acompaña a la vista del ticket ocupa el ancho de la ventana, como en el cobro de la caja de copas.
+        Panel3.Left = 0
         CargarFormasPago()
     End Sub
 

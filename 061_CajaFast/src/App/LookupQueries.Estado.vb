@@ -17,6 +17,8 @@ Public Partial Module LookupQueries
     Public FocusColor As Color
     Public TaxIncluded As Boolean = True
     Public TaxRate As Double
+    ''' <summary>Los cambios de moneda del cobro (dólar, euro, otra): la configuración de la caja que los da se lee con SQL oculto; 0 sin ella.</summary>
+    Public CambioDolar As Double, CambioEuro As Double, CambioOtro As Double
     Public TotalCalculator As Caja_Copas.Venta
     ''' <summary>La conexión de los informes de factura (A4, A5, "10").</summary>
     Public var_f As OleDbConnection
