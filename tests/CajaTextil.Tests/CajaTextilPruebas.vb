@@ -200,6 +200,57 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
+    Public Sub J13_ElAbonoSeVeEnteroYDevuelveLasUnidadesTecleadas()
+        Dim caja = AbrirCaja()
+        Dim dentro As Boolean, panelUnidades As Boolean, abonadas As Object = Nothing, quedan As Object = Nothing
+        Using AlAparecer(Of frmOpcionesCaja)(Sub(o) o.cmdDevolucion.PerformClick())
+            Using AlAparecer(Of frmAbonoVenta)(
+                Sub(a)
+                    dentro = {"grid_Detalles", "grid_Detalles_abono", "cmdAceptar", "cmdCancelar"}.All(
+                        Function(n) a.ClientRectangle.Contains(a.RectangleToClient(Control(Of Control)(a, n).RectangleToScreen(Control(Of Control)(a, n).ClientRectangle))))
+                    Dim venta = Control(Of DataGridView)(a, "grid_Detalles")
+                    venta.Rows.Add()
+                    venta.Rows(0).Cells("UNIDADES").Value = 3
+                    Pulsar(a, "DetallesCellClick", New DataGridViewCellEventArgs(0, 0))
+                    panelUnidades = Control(Of Panel)(a, "frUnidadesDevolucion").Visible
+                    Dim unidades = Control(Of TextBox)(a, "txtUnidades")
+                    unidades.Text = "2"
+                    Teclear(unidades, "txtUnidades_KeyPress", a)
+                    abonadas = Control(Of DataGridView)(a, "grid_Detalles_abono").Rows(0).Cells("Unidades").Value
+                    quedan = venta.Rows(0).Cells("UNIDADES").Value
+                    a.Close()
+                End Sub)
+                Control(Of Button)(caja, "cmdOpcionesCaja").PerformClick()
+            End Using
+        End Using
+        Assert.True(dentro)
+        Assert.True(panelUnidades)
+        Assert.Equal(2.0, CDbl(abonadas))
+        Assert.Equal(1.0, CDbl(quedan))
+    End Sub
+
+    <Fact>
+    Public Sub J14_BorrarEnLasOpcionesAnulaLaVentaEnCurso()
+        Dim caja = AbrirCaja()
+        Control(Of TextBox)(caja, "txtCodBarras").Text = "8410001"
+        Teclear(Control(Of TextBox)(caja, "txtCodBarras"), "OnBarcodeKeyPress", caja)
+        Using AlAparecer(Of frmOpcionesCaja)(Sub(o) o.cmdBorrar.PerformClick())
+            Control(Of Button)(caja, "cmdOpcionesCaja").PerformClick()
+        End Using
+        Assert.Equal(0L, Valor(conexion, "SELECT COUNT(*) FROM Factura_Temp"))
+        Assert.Equal(0, Control(Of DataGridView)(caja, "grid_Detalles").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J4_ElCodigoTecleadoConEnterVendeElProducto()
+        Dim caja = AbrirCaja()
+        Dim codigo = Control(Of TextBox)(caja, "txtCod")
+        codigo.Text = "10"
+        Teclear(codigo, "txtCod_KeyPress", caja)
+        Assert.Equal(12.5, Valor(conexion, "SELECT TOTAL_CON_IVA FROM Factura_Temp WHERE CODIGO = '10'"))
+    End Sub
+
+    <Fact>
     Public Sub J17_CuentaLasVentasActivasDelUsuario()
         Ejecutar(conexion, "INSERT INTO venta (Cerrado, Devuelto, Abono, primerEstado, Pagado, usuarioID, Desarrollo) VALUES (NULL, 'False', 'False', 'FINALIZAR', 0, '', ''), (NULL, 'False', 'False', 'FINALIZAR', 1, '', ''), ('S', 'False', 'False', 'FINALIZAR', 0, '', '')")
         AbrirCaja()

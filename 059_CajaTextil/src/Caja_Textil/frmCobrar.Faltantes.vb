@@ -88,8 +88,8 @@ Partial Public Class frmCobrar
             MsgBox("Elija la forma de pago", MsgBoxStyle.Exclamation, Text)
             Exit Sub
         End If
-        Dim total As Double = Val(Replace(txtTotal.Text, ",", ""))
-        Dim entrega As Double = Val(Replace(txtEntrega.Text, ",", ""))
+        Dim total As Double = If(IsNumeric(txtTotal.Text), CDbl(txtTotal.Text), 0)
+        Dim entrega As Double = If(IsNumeric(txtEntrega.Text), CDbl(txtEntrega.Text), 0)
         If entrega < total Then
             MsgBox("La entrega no cubre el total", MsgBoxStyle.Exclamation, Text)
             Exit Sub

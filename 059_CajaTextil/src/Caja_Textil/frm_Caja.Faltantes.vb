@@ -71,11 +71,16 @@ Partial Public Class frm_Caja
         Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codigo, nombre, codbarras, pvp, stock, iva, Talla, Color FROM prod WHERE codbarras = ? AND (Borrado IS NULL OR Borrado = 0)", codigo)
         If dr.Read Then
             prod = New Billing.GlobalState.QuoteDetail(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
-                                               Val(dr("pvp") & ""), Val(dr("stock") & ""), 0, Val(dr("iva") & ""), False,
-                                               dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", Val(dr("pvp") & ""), Val(dr("stock") & ""))
+                                               Numero(dr("pvp")), Numero(dr("stock")), 0, Numero(dr("iva")), False,
+                                               dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", Numero(dr("pvp")), Numero(dr("stock")))
         End If
         dr.Close()
         Return prod
+    End Function
+
+    ''' <summary>Un número de la base (0 si es nulo), sin pasar por texto: Val no lee la coma decimal de la cultura.</summary>
+    Private Shared Function Numero(ByVal valor As Object) As Double
+        Return If(IsDBNull(valor), 0, CDbl(valor))
     End Function
 
     ''' <summary>El código de barras del producto cuyo código (o código de artículo) es el tecleado.</summary>
@@ -145,7 +150,7 @@ Partial Public Class frm_Caja
     Private Sub ActualizarTotal()
         Dim total As Double = 0
         For Each fila As DataGridViewRow In grid_Detalles.Rows
-            total += Val(fila.Cells(Precio.Index).Value & "")
+            total += Numero(If(fila.Cells(Precio.Index).Value, 0))
         Next
         CajaText_Pago.Text = FormatNumber(total, Billing.GlobalState.DecimalPlaces)
     End Sub
@@ -222,7 +227,7 @@ Partial Public Class frm_Caja
         If TypeOf txtnomCliente.Tag Is Long AndAlso CLng(txtnomCliente.Tag) > 0 Then
             cliente = New Billing.GlobalState.Customer With {.id_Txt = txtnomCliente.Tag, .nombre_Apellidos_Txt = txtnomCliente.Text, .documentoIdentidad_Txt = _currentKey}
         End If
-        Dim total As Double = Val(Replace(CajaText_Pago.Text, ",", ""))
+        Dim total As Double = If(IsNumeric(CajaText_Pago.Text), CDbl(CajaText_Pago.Text), 0)
         Using cobro As New frmCobrar(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, total, cliente, False, dtpFechaVenta.Value, False, lbl_Empleado.Tag)
             If cobro.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim ultima As New frmUltimaVenta(New Point(fr_Hijo.Left, fr_Hijo.Top), cobro.Total, cobro.Entrega, cobro.Devolucion, cobro.FormaPago, Billing.GlobalState.MaxRecords, New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size)
