@@ -9,8 +9,10 @@ Partial Public Class frmCobrar
     Private Sub frmCobrar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblNomFPago.Text = ""
         lblNomFPago.Tag = -1
-        ' El panel que acompaña a la vista del ticket ocupa el ancho de la ventana, como en el cobro de la caja de copas.
+        ' El panel que acompaña a la vista del ticket empieza a la izquierda, como en el cobro de la caja de copas, y no pasa
+        ' del ancho de la ventana.
         Panel3.Left = 0
+        Panel3.Width = Math.Min(Panel3.Width, ClientSize.Width)
         CargarFormasPago()
     End Sub
 

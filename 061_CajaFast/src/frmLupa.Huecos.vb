@@ -63,12 +63,13 @@ Partial Public Class frmLupa
         e.KeyChar = _checks.textoNumerico(e.KeyChar, sender, App.LookupQueries.NumberFormat)
     End Sub
 
-    ''' <summary>Cada botón Cambiar (o su imagen) muestra su panel y pone el foco en su caja.</summary>
+    ''' <summary>Cada botón Cambiar (o su imagen) muestra su panel y Aceptar, y pone el foco en su caja.</summary>
     Private Sub MostrarPanelCambio(sender As Object, e As EventArgs) Handles btnCambiarCantidad.Click, imgCambiarCantidad.Click, btnCambiarPrecio.Click, imgCambiarPrecio.Click, btnCambiarDescuento.Click, imgCambiarDescuento.Click, btnCambiarTexto.Click, imgCambiarTexto.Click
         PanelCantidad.Visible = sender Is btnCambiarCantidad OrElse sender Is imgCambiarCantidad
         PanelPrecio.Visible = sender Is btnCambiarPrecio OrElse sender Is imgCambiarPrecio
         PanelDescuento.Visible = sender Is btnCambiarDescuento OrElse sender Is imgCambiarDescuento
         PanelTexto.Visible = sender Is btnCambiarTexto OrElse sender Is imgCambiarTexto
+        btnAceptarCambios.Visible = True
         If PanelCantidad.Visible Then txtCantidad.Focus()
         If PanelPrecio.Visible Then txtTotal.Focus()
         If PanelDescuento.Visible Then txtDescuento.Focus()

@@ -72,6 +72,19 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
+    Public Sub J12_ElTecladoDeLaLupaEscribeLaCantidad()
+        UsarMesa("Terraza", "Mesa 1")
+        ' La lupa se cierra al cargarse (su SQL oculto): se crea como la crea la caja, sin mostrarla.
+        Using lupa As New frmLupa(New Point(0, 0), caja.Size, Control(Of DataGridView)(caja, "grid_Detalles").Rows(0), Control(Of TextBox)(caja, "txt_totalventa"))
+            Dim cantidad = Control(Of TextBox)(lupa, "txtCantidad")
+            GetType(frmLupa).GetMethod("CajaConFoco", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lupa, {cantidad, EventArgs.Empty})
+            Dim cinco = Control(Of Button)(lupa, "bt_5")
+            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(cinco, {EventArgs.Empty})
+            Assert.Equal("5", cantidad.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J7_AbreLasReservasDesdeLaCaja()
         Pulsar(caja, "OpenMainReservations")
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Reservas.frmPrincipal)

@@ -140,6 +140,114 @@ Public Class CajaFastPruebas
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J1_ElTecladoEscribeLaEntrega()
+        cobro.Show()
+        Caja("txtEntrega").SelectAll()
+        For Each tecla In {"bt_1", "bt_2", "bt_0"}
+            Control(Of Button)(cobro, tecla).PerformClick()
+        Next
+        Assert.Equal("120", Caja("txtEntrega").Text)
+        Assert.Equal(20.0, CDbl(Caja("txtCambio").Text))
+    End Sub
+
+    <Fact>
+    Public Sub J8_LaVistaDelTicketSeMuestraConSuPanelDentroDeLaVentana()
+        cobro.Show()
+        Dim panel = Control(Of Panel)(cobro, "Panel3")
+        Dim visto As Boolean, total As String = Nothing
+        Using Cerrar(Of Caja_Copas.frmVerTicket)(Sub(v)
+                                         visto = panel.Visible
+                                         total = CStr(v.Controls.OfType(Of ListBox)().First().Items(4))
+                                     End Sub)
+            Clic(Control(Of Button)(cobro, "btnVerTicket"))
+        End Using
+        Assert.Equal(0, panel.Left)
+        Assert.True(visto)
+        Assert.InRange(panel.Right, 0, cobro.ClientSize.Width + 1)
+        Assert.Contains("100", total)
+        Assert.False(panel.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J9_LaLupaCambiaLaCantidadDeLaLinea()
+        Dim rejilla As New DataGridView
+        rejilla.Columns.Add("nombre_item", "") : rejilla.Columns.Add("unidades_item", "")
+        rejilla.Columns.Add("descuento_item", "") : rejilla.Columns.Add("precio", "")
+        rejilla.Rows.Add("Café", "2", "0", "2.40")
+        Using lupa As New frmLupa(New Point(0, 0), New Size(800, 600), rejilla.Rows(0), New TextBox)
+            lupa.Show()
+            Control(Of Button)(lupa, "btnCambiarCantidad").PerformClick()
+            Dim cantidad = Control(Of TextBox)(lupa, "txtCantidad")
+            GetType(frmLupa).GetMethod("CajaConFoco", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lupa, {cantidad, EventArgs.Empty})
+            Control(Of Button)(lupa, "bt_5").PerformClick()
+            Control(Of Button)(lupa, "btnAceptarCambios").PerformClick()
+            Assert.Equal(DialogResult.OK, lupa.DialogResult)
+        End Using
+        Assert.Equal("5", rejilla.Rows(0).Cells("unidades_item").Value)
+    End Sub
+
+    <Fact>
+    Public Sub J10_LaObservacionTecleadaVaALaLineaElegida()
+        Using observaciones As New FrmObservacionesCocina(New Point(0, 0), New Size(1008, 768), "3", "Sala", "7", "Ana", New TextBox)
+            Dim errorCarga As Exception = Nothing
+            Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorCarga = e.Exception
+            AddHandler Application.ThreadException, manejador
+            observaciones.Show()
+            RemoveHandler Application.ThreadException, manejador
+            ' Las líneas de la venta se leen con SQL oculto (la Venta de 038): la carga se detiene ahí.
+            Assert.NotNull(errorCarga)
+            Dim lineas = Control(Of DataGridView)(observaciones, "grid_Detalles")
+            lineas.Rows.Add()
+            lineas.Rows(0).Cells("nombre_item").Value = "Café"
+            lineas.CurrentCell = lineas.Rows(0).Cells("nombre_item")
+            For Each tecla In {"bt_1", "bt_2"}
+                Control(Of Button)(observaciones, tecla).PerformClick()
+            Next
+            Control(Of Button)(observaciones, "btnAceptarObs").PerformClick()
+            Dim obs = Control(Of DataGridView)(observaciones, "gridObs")
+            Assert.Equal("Café", obs.Rows(0).Cells("Producto_Obs").Value)
+            Assert.Equal("12", obs.Rows(0).Cells("Observacion").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J11_ElCobroParcialCobraLasLineasPasadas()
+        Using parcial As New frmCobroParcial(New Point(0, 0), New Size(1008, 768), "Sala", "7", "Ana", empleado)
+            ' Los nombres de sus controles son textos ocultos: se toman por sus campos.
+            Dim pasadas = CType(Campo(parcial, "grid_Detalles_2"), DataGridView)
+            pasadas.Rows.Add()
+            pasadas.Rows(0).Cells(CType(Campo(parcial, "TotalConDescuento_2"), DataGridViewColumn).Index).Value = "4.5"
+            Dim total As String = Nothing
+            Using Cerrar(Of frmCobrar)(Sub(c) total = Control(Of TextBox)(c, "txtTotalVenta").Text)
+                Clic(CType(Campo(parcial, "bt_cobrar"), Button))
+            End Using
+            Assert.Equal(FormatNumber(4.5, 2), total)
+        End Using
+    End Sub
+
+    Private Shared Function Campo(formulario As Object, nombre As String) As Object
+        Return formulario.GetType().GetProperty(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(formulario)
+    End Function
+
+    ''' <summary>El clic de un botón, como el del ratón (también en una ventana que no se ha mostrado).</summary>
+    Private Shared Sub Clic(boton As Button)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(boton, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Mientras corre, cada ventana modal del tipo que aparece pasa por la acción y se cierra.</summary>
+    Private Shared Function Cerrar(Of T As Form)(accion As Action(Of T)) As Timer
+        Dim temporizador As New Timer With {.Interval = 300}
+        AddHandler temporizador.Tick, Sub()
+                                          For Each v In Application.OpenForms.OfType(Of T).Where(Function(f) f.Modal).ToList()
+                                              accion(v)
+                                              v.Close()
+                                          Next
+                                      End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
     Private Shared Sub Invocar(formulario As Object, metodo As String, argumento As Object)
         formulario.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, New Object() {formulario, argumento})
     End Sub
