@@ -69,14 +69,18 @@ Partial Public Class frm_Caja
     Private Function DatosProductos(ByVal con As OleDbConnection, ByVal codigo As String) As Billing.GlobalState.QuoteDetail
         Dim prod As Billing.GlobalState.QuoteDetail = Nothing
         Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codigo, nombre, codbarras, pvp, stock, iva, Talla, Color FROM prod WHERE codbarras = ? AND (Borrado IS NULL OR Borrado = 0)", codigo)
-        Dim numero = Function(campo As String) If(IsDBNull(dr(campo)), 0, CDbl(dr(campo)))
         If dr.Read Then
             prod = New Billing.GlobalState.QuoteDetail(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
-                                               numero("pvp"), numero("stock"), 0, numero("iva"), False,
-                                               dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", numero("pvp"), numero("stock"))
+                                               Numero(dr("pvp")), Numero(dr("stock")), 0, Numero(dr("iva")), False,
+                                               dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", Numero(dr("pvp")), Numero(dr("stock")))
         End If
         dr.Close()
         Return prod
+    End Function
+
+    ''' <summary>Un número de la base (0 si es nulo), sin pasar por texto: Val no lee la coma decimal de la cultura.</summary>
+    Private Shared Function Numero(ByVal valor As Object) As Double
+        Return If(IsDBNull(valor), 0, CDbl(valor))
     End Function
 
     ''' <summary>El código de barras del producto cuyo código (o código de artículo) es el tecleado.</summary>
@@ -146,7 +150,7 @@ Partial Public Class frm_Caja
     Private Sub ActualizarTotal()
         Dim total As Double = 0
         For Each fila As DataGridViewRow In grid_Detalles.Rows
-            total += CDbl(fila.Cells(Precio.Index).Value)
+            total += Numero(If(fila.Cells(Precio.Index).Value, 0))
         Next
         CajaText_Pago.Text = FormatNumber(total, Billing.GlobalState.DecimalPlaces)
     End Sub
@@ -223,8 +227,7 @@ Partial Public Class frm_Caja
         If TypeOf txtnomCliente.Tag Is Long AndAlso CLng(txtnomCliente.Tag) > 0 Then
             cliente = New Billing.GlobalState.Customer With {.id_Txt = txtnomCliente.Tag, .nombre_Apellidos_Txt = txtnomCliente.Text, .documentoIdentidad_Txt = _currentKey}
         End If
-        Dim total As Double
-        Double.TryParse(CajaText_Pago.Text, total)
+        Dim total As Double = If(IsNumeric(CajaText_Pago.Text), CDbl(CajaText_Pago.Text), 0)
         Using cobro As New frmCobrar(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, total, cliente, False, dtpFechaVenta.Value, False, lbl_Empleado.Tag)
             If cobro.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim ultima As New frmUltimaVenta(New Point(fr_Hijo.Left, fr_Hijo.Top), cobro.Total, cobro.Entrega, cobro.Devolucion, cobro.FormaPago, Billing.GlobalState.MaxRecords, New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size)
@@ -233,7 +236,7 @@ Partial Public Class frm_Caja
         pulsadoBTNnuevaVenta(cmdNuevaVenta, EventArgs.Empty)
     End Sub
 
-    ''' <summary>El menú de opciones de la caja; Devolución abre el abono de una venta.</summary>
+    ''' <summary>El menú de opciones de la caja; Devolución abre el abono de una venta, Borrar anula la venta en curso.</summary>
     Private Sub cmdOpcionesCaja_Click(sender As Object, e As EventArgs) Handles cmdOpcionesCaja.Click
         Using opciones As New frmOpcionesCaja(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, lbl_Empleado.Tag)
             If opciones.ShowDialog() <> DialogResult.OK Then Exit Sub
@@ -244,6 +247,9 @@ Partial Public Class frm_Caja
                 End Using
             ElseIf opciones.Accion = "cliente" Then
                 OpenClientSearch(cmdBuscarCliente, EventArgs.Empty)
+            ElseIf opciones.Accion = "borrar" Then
+                Billing.GlobalState.Connection2.GrabacionBD("DELETE FROM Factura_Temp WHERE FACTURA = ?", Billing.GlobalState.MaxRecords)
+                pulsadoBTNnuevaVenta(cmdNuevaVenta, EventArgs.Empty)
             End If
         End Using
     End Sub
