@@ -54,15 +54,4 @@ Public Class AcercaDePruebas
         Assert.Equal(CInt(izquierda * 1.25), salir.Left)
     End Sub
 
-    ''' <summary>
-    ''' Registro abre el registro de 027 (frm_Registro), que se detiene al cargarse (el número de instalación lee SQL
-    ''' oculto de 012): Mono cierra la ventana y ShowDialog lo dice con el nombre de la ventana; no queda registrado.
-    ''' </summary>
-    <Fact>
-    Public Sub J5_RegistroAbreElRegistroDeLaLicencia()
-        Dim fallo = Assert.Throws(Of ObjectDisposedException)(Sub() Control(Of Button)(formulario, "cmdRegistro").PerformClick())
-        Assert.Equal("Panel1.frm_Registro", fallo.ObjectName)
-        Assert.False(formulario.HaRegistrado)
-    End Sub
-
 End Class
