@@ -23,7 +23,7 @@ CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
 CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, scli TEXT, snombr TEXT, isbn TEXT, [isbn libmod] TEXT, [isbn libmod corto] TEXT, CodigoProducto INTEGER, PVP1 REAL, Orden INTEGER, desglose BIT, Baja BIT, cod INTEGER, PVP REAL, tipo TEXT, cod_familia INTEGER);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
-CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT, CorreoClinica TEXT, CedulaClinica TEXT);
+CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT, CorreoClinica TEXT, CedulaClinica TEXT, tieneTactil INTEGER);
 CREATE TABLE IF NOT EXISTS Lenguage (Lenguage TEXT);
 CREATE TABLE IF NOT EXISTS TEstadoMCarpetas (idform TEXT);
 CREATE TABLE IF NOT EXISTS TMCarpetas (cod_mcbm INTEGER, NombreCarpeta TEXT, Orden INTEGER, Visible BIT);
@@ -177,7 +177,7 @@ CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, Val
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
 -- 020_Caja: ventas abiertas de la caja, cabeceras de las facturas cerradas (número de venta y de factura) y preferencias de la caja de restaurante
 CREATE TABLE IF NOT EXISTS MovimAbiertos (NumVenta INTEGER, Intro TEXT, Nombre TEXT, baseImp REAL, codAlmacen INTEGER, Venta_Multiple INTEGER, Terminal TEXT);
-CREATE TABLE IF NOT EXISTS facturas_cabecera (Cab_NumFactura INTEGER, Cab_NumVenta INTEGER, Cab_FechaFactura DATETIME);
+CREATE TABLE IF NOT EXISTS facturas_cabecera (Cab_NumFactura INTEGER, Cab_NumVenta INTEGER, Cab_FechaFactura DATETIME, Cab_CodCliente INTEGER, Cab_FormaPago TEXT);
 CREATE TABLE IF NOT EXISTS PREFERENCIAS (FOTO_FONDO TEXT, ABRIR_CAJON_TICKET TEXT);
 CREATE TABLE IF NOT EXISTS FORMAS_PAGO (ID INTEGER, NUMERO_ORDEN INTEGER, VALOR INTEGER, DESCRIPCION TEXT, FVENCIMIENTO DATETIME, ESTADO INTEGER, NOMBRE TEXT, ESTONACIONAL BIT, COLOR INTEGER, ESTARJETA BIT, clave TEXT);
 -- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones

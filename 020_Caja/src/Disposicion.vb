@@ -13,7 +13,7 @@ Friend Module Disposicion
         ventana.SuspendLayout()
         For Each p As PropertyInfo In ventana.GetType().GetProperties(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
             Dim t As Type = p.PropertyType
-            If Not p.CanWrite OrElse p.GetIndexParameters().Length > 0 OrElse Not GetType(Component).IsAssignableFrom(t) Then Continue For
+            If Not p.CanWrite OrElse p.GetIndexParameters().Length > 0 OrElse Not GetType(IComponent).IsAssignableFrom(t) Then Continue For
             If t.IsAbstract OrElse GetType(Form).IsAssignableFrom(t) OrElse t.GetConstructor(Type.EmptyTypes) Is Nothing Then Continue For
             If p.GetValue(ventana, Nothing) IsNot Nothing Then Continue For
             Dim objeto As Object = Activator.CreateInstance(t)
@@ -27,11 +27,23 @@ Friend Module Disposicion
                 If TypeOf control Is DataGridView Then control.Size = New Size(600, 200)
                 flujo.Controls.Add(control)
             Else
+                If TypeOf objeto Is DataGridViewColumn Then DirectCast(objeto, DataGridViewColumn).Name = p.Name
                 components.Add(DirectCast(objeto, IComponent))
             End If
         Next
         ventana.Controls.Add(flujo)
         If ventana.Width < 800 Then ventana.Size = New Size(1024, 768)
         ventana.ResumeLayout(False)
+    End Sub
+
+    ''' <summary>Pone en el marco, en fila, los controles que lleva (el marco los muestra u oculta con él).</summary>
+    Friend Sub Agrupar(ByVal marco As Control, ByVal ParamArray controles() As Control)
+        Dim x As Integer = 4
+        For Each c As Control In controles
+            c.Location = New Point(x, 4)
+            marco.Controls.Add(c)
+            x += c.Width + 4
+        Next
+        marco.Size = New Size(x, controles.Max(Function(c) c.Height) + 8)
     End Sub
 End Module

@@ -114,6 +114,9 @@ Public Module VariablesCaja
     Public decimalesMostrar As Integer = 2
     Public sTextoTitulo As String = ""
 
+    ' frmCobrar_Estetica
+    Public idiomaCaja As String = ""
+
     ''' <summary>
     ''' Lo que hace el programa que abre la caja: da a cada nombre la conexión, el disco, el procesador, el
     ''' redimensionador y el idioma con que se abre.
@@ -128,6 +131,7 @@ Public Module VariablesCaja
         cn = conexion : cadConBDConsulta = disco : rutaInforme = proc
         conn = conexion : idEmp = disco : idTpv = proc : oResolucion = redimensionar : oBD = g_conexionLocal : oVentas = New Venta(g_conexionLocal)
         gblNombreBD = conexion.Database
+        idiomaCaja = idiomaTrad
     End Sub
 
     ''' <summary>El botón táctil de una venta abierta (frmVentasActivas): valor, texto y colores.</summary>
@@ -193,8 +197,16 @@ Public Class btnOnOff
 End Class
 
 Namespace BD
-    ''' <summary>El empleado que el programa pasa a la lista de ventas abiertas (solo se guarda).</summary>
-    Public Class Empleados
+    ''' <summary>
+    ''' El empleado de la venta (lbl_Empleado.Tag de la caja): la lista de ventas abiertas lo guarda como BD.Empleados, la
+    ''' caja (Dependiente) y el cobro (Empleado) con su nombre, y las ventanas de 059 que abre la caja como su empleado
+    ''' (Billing.GlobalState.PanelItem): es ese mismo empleado.
+    ''' </summary>
+    Friend Class Empleados
+        Inherits Billing.GlobalState.PanelItem
+        Friend Sub New(ByVal id As Long, ByVal nombre As String, ByVal usuario As String)
+            MyBase.New(id.ToString, nombre, "", "", "", usuario, "", 0)
+        End Sub
     End Class
 End Namespace
 
@@ -211,10 +223,6 @@ Public Class Cliente
     Public Property Id As Long
     Public Property Nombre As String = ""
     Public Property Apellido As String = ""
-End Class
-
-''' <summary>El empleado que la caja pasa al cobro de estética (solo se guarda).</summary>
-Public Class Empleado
 End Class
 
 ''' <summary>Una impresora elegida para el ticket del cobro de estética (la lista se declara y no se llena).</summary>

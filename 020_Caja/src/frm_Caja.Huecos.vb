@@ -17,53 +17,54 @@ Partial Public Class frm_Caja
     Private objVenta As Venta
     Private conexInformes As OleDbConnection
 
-    ' Opciones de la caja que pone el programa que la abre (valores de serie).
-    Private EmpresaActual As Integer = 1
-    Private Sucursal As Integer = 1
-    Private MONEDA_DECIMALES As Integer = 2
-    Private codigoCliente As String = "#"
+    ' Opciones de la caja que pone el programa que la abre: sus valores están en los ajustes ocultos de la caja y no se
+    ' suministran (empiezan con el valor por defecto de su tipo); los decimales son los de la configuración regional.
+    Private EmpresaActual As Integer
+    Private Sucursal As Integer
+    Private MONEDA_DECIMALES As Integer
+    Private codigoCliente As String = "#"     ' el hueco del texto de Ventas activas que deja ConfiguraBotones
     Private FORMSDEVENTAS As Integer
     Private ModuloTactil As Boolean
     Private ModuloTactil_Panel As String = ""
     Private ModuloTactil_MSGTamBoton As String = ""
     Private LISTACAJAS As String = ""
-    Private AGENDA As String = "AGENDA"
-    Private ENTRADASENCAJA As String = "ENTRADASENCAJA"
-    Private ENTRADASENCAJASERVICIOS As String = "ENTRADASENCAJASERVICIOS"
-    Private ENTRADASENCAJACREACION As String = "ENTRADASENCAJACREACION"
+    Private AGENDA As String = ""
+    Private ENTRADASENCAJA As String = ""
+    Private ENTRADASENCAJASERVICIOS As String = ""
+    Private ENTRADASENCAJACREACION As String = ""
     Private CAJASVALORINICIAL As Boolean
     Private NOIMPORTAR As String = ""
     Private AGENDA_BOTONAYUDAHTML As Boolean
-    Private BOTONAYUDA As Boolean = True
+    Private BOTONAYUDA As Boolean
     Private VistaAparcados As Boolean
     Private VENTAMULTITPV As Integer
     Private VENTAMULTITPV_NUMERO As Integer
     Private NUEVATARJETAREGALO As Boolean
-    Private datosVenta As Boolean = True
-    Private CAMBIAFECHA As Boolean = True
-    Private CAJAANCHODIF As Integer = 4
+    Private datosVenta As Boolean
+    Private CAMBIAFECHA As Boolean
+    Private CAJAANCHODIF As Integer
     Private CAJATALLAJE As Boolean
-    Private FECHAVENTA As Boolean = True
+    Private FECHAVENTA As Boolean
     Private FECHAVENTABLOQUEADA As Boolean
-    Private LICENCIAPROF As Integer = 2
+    Private LICENCIAPROF As Integer
     Private AgendaPDF As String = ""
-    Private APAY As String = "\Ayuda\"
+    Private APAY As String = ""
     Private UsaTicketbai As Boolean
     Private UsaFacturaElectronica As Boolean
     Private UsaVisor As Boolean
     Private PuertoVisor As String = ""
     Private PerfilUsuario As String = ""
-    Private BaseDeDatosLocal As Boolean = True
+    Private BaseDeDatosLocal As Boolean
     Private BaseDeDatosMysql As Boolean
     Private NombreServidor As String = ""
     Private NombreBaseDatos As String = ""
     Private UsuarioBaseDatos As String = ""
     Private PasswordBaseDatos As String = ""
-    Private playSound As Boolean = True
+    Private playSound As Boolean
     Private tarjeta_precio As Double
     Private VentaModificar As Object
     Private NroVenta As Long
-    Private g_blnMantenerProporcionAjusteForm As Boolean = True
+    Private g_blnMantenerProporcionAjusteForm As Boolean
     Private pintAltoInicial As Double
     Private pintAnchoInicial As Double
 
@@ -146,6 +147,7 @@ Partial Public Class frm_Caja
     ''' <summary>Crea los controles, colorea y ajusta la ventana al tamaño de la pantalla.</summary>
     Private Sub lanzarPrincipal()
         InitializeComponent()
+        DisponerCaja()
         colorPantalla = objcolorear
         objcolorear.ColorearFormulario(Me)
         If objRedimensionar IsNot Nothing Then
@@ -158,6 +160,14 @@ Partial Public Class frm_Caja
         instancia = Me
         ' La caja es el programa que abre sus diálogos: les da su conexión, disco, procesador, tamaño e idioma.
         VariablesCaja.Iniciar(cnnBD, RutaDisco, NombreProc, objRedimensionar, IdiomaTraduccion)
+        ' Las ventanas de 059 que abre (opciones, abono, última venta, aviso de TicketBAI) leen lo mismo del estado de su
+        ' caja (Billing.GlobalState): se lo da como lo hace la caja textil al abrirse.
+        Billing.GlobalState.Connection = cnnBD
+        Billing.GlobalState.Connection2 = ConexBD
+        Billing.GlobalState.DocumentSeries = RutaDisco
+        Billing.GlobalState.DocumentNumber = NombreProc
+        Billing.GlobalState.Resizer = objRedimensionar
+        Billing.GlobalState.ReceiptType = IdiomaTraduccion
     End Sub
 
     ''' <summary>Las ventas abiertas, sobre dos tercios de la caja: la elegida pasa a la pantalla.</summary>
@@ -172,6 +182,7 @@ Partial Public Class frm_Caja
     ''' <summary>La conexión de informes: datos\Datos.mdb junto al programa (se crea sin abrir).</summary>
     Private Sub AbroConexionInformes()
         conexInformes = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & Application.StartupPath & "\datos\Datos.mdb")
+        VariablesCaja.conexInf = conexInformes
     End Sub
 
     ''' <summary>El nombre del fichero de la base, sin extensión y en mayúsculas.</summary>
@@ -210,7 +221,12 @@ Partial Public Class frm_Caja
     Private Sub CrearTipoCambio(ByVal empresa As Integer)
     End Sub
 
+    ''' <summary>Los decimales de los importes: los de la configuración regional (043, la bandera de la caja).</summary>
     Private Sub CrearParametros(ByVal empresa As Integer, ByVal sucursal As Integer)
+        Dim lector As DataTableReader = ConexBD.ConsultaBD_DataTableReader("SELECT Decimales FROM ConfiguracionRegional")
+        If lector.Read AndAlso Not IsDBNull(lector("Decimales")) Then MONEDA_DECIMALES = CInt(lector("Decimales"))
+        lector.Close()
+        VariablesCaja.decimalesMostrar = MONEDA_DECIMALES
     End Sub
 
     Private Sub ConfigurarTeclas()
@@ -240,10 +256,12 @@ Partial Public Class frm_Caja
 
     Private Sub ModificarVentaCerrada()
         frModificandoCerrada.Visible = True
+        tmrModificarVenta.Start()
     End Sub
 
     Private Sub LimpiarProcesoCobro(ByVal boton As Button, ByVal margen As Integer)
         frModificandoCerrada.Visible = False
+        tmrModificarVenta.Stop()
         LimpiarPantalla()
     End Sub
 
@@ -263,8 +281,11 @@ Partial Public Class frm_Caja
         Return If(valor Is Nothing OrElse IsDBNull(valor), "", valor.ToString)
     End Function
 
+    ''' <summary>El cliente del ticket: su deuda se avisa y su consumo se carga enseguida (tmrHistorialConsumo).</summary>
     Private Sub AsignarClienteAlTicket(ByVal codigo As String)
         txtnomCliente.Tag = codigo
+        AvisarDeuda(codigo)
+        tmrHistorialConsumo.Start()
     End Sub
 
     Private Sub CargarComboEmpleado()
@@ -308,10 +329,6 @@ End Class
 ''' <summary>El usuario de la caja: su modo vacío deja los textos del diseño.</summary>
 Friend Class UsuarioCaja
     Friend Mode As String = ""
-End Class
-
-''' <summary>El empleado de la etiqueta de la caja.</summary>
-Public Class Dependiente
 End Class
 
 Friend Class ConfVenta

@@ -15,6 +15,7 @@ Public Class CajaVentanasPruebas
     Public Sub J1_AbrirCajaEsteticaCuentaLasVentasAbiertas()
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Nombre) VALUES (1, 'Ana')")
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Nombre) VALUES (2, 'Luis')")
+        Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()
             Assert.Contains("(2)", Control(Of Button)(ventana, "cmd_VentasActivas").Text)

@@ -1,0 +1,89 @@
+''' <summary>
+''' La venta en la caja de estética (Inicio.exe Caja): los artículos pasan a la venta desde sus botones, el cobro de
+''' estética la cobra y la caja la graba; las opciones de la caja (ventana de 059) se abren con el estado que leen.
+''' </summary>
+Public Class CajaVentaPruebas
+    Implements IDisposable
+
+    Private ReadOnly conexion As OleDbConnection = NuevaBase()
+    Private ReadOnly caja As frm_Caja
+
+    Public Sub New()
+        Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
+        Ejecutar(conexion, "INSERT INTO servicios (idServicio, descripcion, precio, impuesto, coste, activo) VALUES (1, 'Corte', 12.5, 21, 0, 1)")
+        Ejecutar(conexion, "INSERT INTO servicios (idServicio, descripcion, precio, impuesto, coste, activo) VALUES (2, 'Tinte', 30, 21, 0, 1)")
+        caja = New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
+        caja.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        caja.Dispose()
+        conexion.Close()
+    End Sub
+
+    ''' <summary>Pulsa en el panel táctil de la caja el botón del artículo con ese texto.</summary>
+    Private Sub PulsarArticulo(texto As String)
+        Dim boton = Control(Of PanelTactil2017.PanelTactil)(caja, "PanelItems").Controls.Find("cmdBoton", True).Cast(Of Button).First(Function(b) b.Text.StartsWith(texto))
+        boton.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub J17_LosServiciosPulsadosSonLineasDeLaVenta()
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        PulsarArticulo("Tinte")
+        Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles").Rows
+        Assert.Equal(2, lineas.Count)
+        Assert.Equal(FormatNumber(42.5, 2), Control(Of TextBox)(caja, "CajaText_Pago").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J12_ElCobroDeEsteticaCobraLaVentaYLaCajaLaGraba()
+        Ejecutar(conexion, "INSERT INTO FormasDePago (codigo_forma_pago, nombre_forma_pago, activo) VALUES (1, 'Efectivo', 1)")
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        PulsarArticulo("Tinte")
+        ' En el cobro se entregan 50 con su teclado y se termina la venta.
+        Dim cambio As String = ""
+        Dim cobrar As New Timer With {.Interval = 300}
+        AddHandler cobrar.Tick,
+            Sub()
+                For Each cobro In Application.OpenForms.OfType(Of frmCobrar_Estetica)().ToList()
+                    cobrar.Stop()
+                    For Each tecla In {"Button5", "Button10"}
+                        Control(Of Button)(cobro, tecla).PerformClick()
+                    Next
+                    cambio = Control(Of TextBox)(cobro, "txtCambio").Text
+                    Control(Of Button)(cobro, "cmdTerminarVenta").PerformClick()
+                Next
+            End Sub
+        cobrar.Start()
+        Pulsar(caja, "cmdTerminarVenta_Click")
+        cobrar.Dispose()
+        Assert.Equal(FormatNumber(7.5, 2), cambio)
+        Assert.Equal("1|Efectivo", String.Join("|", Valor(conexion, "SELECT Cab_NumFactura FROM facturas_cabecera"), Valor(conexion, "SELECT Cab_FormaPago FROM facturas_cabecera")))
+        Assert.Equal(42.5, Valor(conexion, "SELECT SUM(CANTIDAD * PRECIO) FROM DETFACTURAS WHERE NUMFACTURA = 1"))
+        ' La caja empieza otra venta.
+        Assert.Equal(0, Control(Of DataGridView)(caja, "grid_Detalles").Rows.Count)
+        For Each ultima In Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().ToList()
+            ultima.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub J4_LasOpcionesDeLaCajaSeAbrenConSuConexion()
+        Dim abierta As String = ""
+        Dim mirar As New Timer With {.Interval = 300}
+        AddHandler mirar.Tick,
+            Sub()
+                For Each opciones In Application.OpenForms.OfType(Of Caja_Textil.frmOpcionesCaja)().ToList()
+                    abierta = opciones.Text
+                    opciones.Close()
+                Next
+            End Sub
+        mirar.Start()
+        Pulsar(caja, "cmdOpcionesCaja_Click")
+        mirar.Dispose()
+        Assert.Equal("Opciones de caja", abierta)
+    End Sub
+End Class
