@@ -175,9 +175,10 @@ CREATE TABLE IF NOT EXISTS citas (IdCita INTEGER PRIMARY KEY);
 CREATE TABLE IF NOT EXISTS ConfiguracionEmpresa (DiNom TEXT, DiDir TEXT, DiPob TEXT, DiPro TEXT, DiCP TEXT, DiCif TEXT, DiTel TEXT, DiEmail TEXT, EmpLogo TEXT, CaNume INTEGER, CaFNor INTEGER, CaFAlb INTEGER, CaVInc INTEGER, CaClav INTEGER, CaEspDinDep INTEGER, PolPrivacidad INTEGER);
 CREATE TABLE IF NOT EXISTS ConfiguracionClaves (Clave TEXT, ValBool INTEGER, ValEnt INTEGER, ValEnt1 INTEGER, Descripcion TEXT);
 CREATE TABLE IF NOT EXISTS IdentificacionFiscal (nomId TEXT, regimen TEXT);
--- 020_Caja: ventas abiertas de la caja, cabeceras de las facturas cerradas (número de venta y de factura) y preferencias de la caja de restaurante
+-- 020_Caja: ventas abiertas de la caja, cabeceras de las facturas cerradas (número de venta y de factura, cliente y forma de pago), observaciones de cocina predefinidas y preferencias de la caja de restaurante
 CREATE TABLE IF NOT EXISTS MovimAbiertos (NumVenta INTEGER, Intro TEXT, Nombre TEXT, baseImp REAL, codAlmacen INTEGER, Venta_Multiple INTEGER, Terminal TEXT);
 CREATE TABLE IF NOT EXISTS facturas_cabecera (Cab_NumFactura INTEGER, Cab_NumVenta INTEGER, Cab_FechaFactura DATETIME, Cab_CodCliente INTEGER, Cab_FormaPago TEXT);
+CREATE TABLE IF NOT EXISTS ObservacionesVenta (indice_observacionVta INTEGER, descobja_observacionVta TEXT, indice_descuento_importe REAL);
 CREATE TABLE IF NOT EXISTS PREFERENCIAS (FOTO_FONDO TEXT, ABRIR_CAJON_TICKET TEXT);
 CREATE TABLE IF NOT EXISTS FORMAS_PAGO (ID INTEGER, NUMERO_ORDEN INTEGER, VALOR INTEGER, DESCRIPCION TEXT, FVENCIMIENTO DATETIME, ESTADO INTEGER, NOMBRE TEXT, ESTONACIONAL BIT, COLOR INTEGER, ESTARJETA BIT, clave TEXT);
 -- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones

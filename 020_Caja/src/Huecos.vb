@@ -171,10 +171,10 @@ Partial Public Class frmLupa
         For Each celda As DataGridViewCell In fila.Cells
             Dim valor As String = If(celda.Value Is Nothing OrElse IsDBNull(celda.Value), "", celda.Value.ToString)
             Select Case LCase(celda.OwningColumn.Name)
-                Case "descripcion", "nombre", "producto" : txtNomProducto.Text = valor
-                Case "cantidad", "unidades" : txtCantidad.Text = valor
-                Case "descuento", "dto" : txtDescuento.Text = valor
-                Case "total", "importe" : txtTotal.Text = valor
+                Case "descripcion", "nombre", "producto", "nombre_item" : txtNomProducto.Text = valor
+                Case "cantidad", "unidades", "unidades_item" : txtCantidad.Text = valor
+                Case "descuento", "dto", "descuento_item" : txtDescuento.Text = valor
+                Case "total", "importe", "precio" : txtTotal.Text = valor
             End Select
         Next
     End Sub
@@ -210,8 +210,25 @@ Namespace BD
     End Class
 End Namespace
 
-''' <summary>El teclado numérico del cobro (frmCobrar lo declara y no lo usa).</summary>
+''' <summary>
+''' El teclado en pantalla de las ventanas de la caja (frmCobrar lo declara): cada tecla escribe su letra o cifra (la de
+''' su nombre en bt_0 a bt_9, la de su Tag en las demás) en la caja de texto; C.E la vacía y BORRAR quita la última.
+''' </summary>
 Public Class Teclado
+    Public Shared Sub Escribir(ByVal caja As TextBox, ByVal tecla As Button)
+        If caja Is Nothing OrElse caja.ReadOnly Then Exit Sub
+        Dim valor As String = If(tecla.Name Like "bt_#", tecla.Name.Substring(3), CStr(tecla.Tag))
+        Select Case valor
+            Case "C.E"
+                caja.Text = ""
+            Case "BORRAR"
+                If caja.TextLength > 0 Then caja.Text = caja.Text.Substring(0, caja.TextLength - 1)
+            Case Else
+                If valor.Length <> 1 Then Exit Sub
+                If caja.SelectionLength > 0 AndAlso caja.SelectionLength = caja.TextLength Then caja.Text = ""
+                caja.Text &= valor
+        End Select
+    End Sub
 End Class
 
 ''' <summary>La configuración del cobro (frmCobrar la declara y no la usa).</summary>

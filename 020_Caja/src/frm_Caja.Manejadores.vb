@@ -26,7 +26,9 @@ Partial Public Class frm_Caja
         Columnas(gridTops, True, {unidadesTop, "unidades"}, {nombretop, "nombre"}, {codigotop, "codigo"})
         Columnas(gridConsumo, True, {numFac, "numFac"}, {fechaConsumo, "fechaConsumo"}, {unidades, "unidades"}, {itemconsumo, "itemconsumo"},
                  {precioconsumo, "precioconsumo"}, {pago, "pago"})
-        grid_Detalles.AllowUserToAddRows = False
+        For Each rejilla As DataGridView In {grid_Detalles, gridItems, gridTops, gridConsumo}
+            rejilla.AllowUserToAddRows = False
+        Next
         ' Los tiempos de los avisos, los del diseño de la caja gemela (059).
         tmrTop.Interval = 7390 : tmrTopBaja.Interval = 2600 : tmrfinDeuda.Interval = 3000 : tmrModificarVenta.Interval = 700 : tmr_Promo_1.Interval = 3000
         gridItems.Visible = False

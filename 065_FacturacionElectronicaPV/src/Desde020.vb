@@ -35,3 +35,18 @@ End Class
 
 Public Class linPedido
 End Class
+
+''' <summary>
+''' Los lotes de los productos de una venta (su elección en la venta temporal y su paso a la factura): sus tablas no están
+''' en el repositorio, así que no hay lotes que guardar ni limpiar.
+''' </summary>
+Public Module FuncionesProductosLotes
+    Public Sub Comprobacion_Guardar_Lotes_Modificacion(ByVal bd As ConexionNet, ByVal numVenta As Long, ByVal numFactura As Long, ByVal esPresupuesto As Boolean)
+    End Sub
+
+    Public Sub GuardarLotesFacturaDesdeTemp(ByVal bd As ConexionNet, ByVal numFactura As Long, ByVal numVenta As Long)
+    End Sub
+
+    Public Sub LimpiarLotesTemporales(ByVal bd As ConexionNet, ByVal numVenta As Long)
+    End Sub
+End Module

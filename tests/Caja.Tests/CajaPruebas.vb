@@ -69,4 +69,36 @@ Public Class CajaPruebas
             Assert.Equal("si", VariablesCaja.g_ABRIR_CAJON_TICKET)
         End Using
     End Sub
+    <Fact>
+    Public Sub J15_ObservacionesDeCocinaNuevaPredefinidaYAceptada()
+        Using ventana As New FrmObservacionesCocina(Point.Empty, New Size(1000, 700), "4", "Terraza", "12", "Eva", New TextBox)
+            ventana.Show()
+            ' Una observación predefinida nueva, escrita con el teclado de la ventana.
+            Pulsar(ventana, "btnNuevaObs_Click")
+            For Each tecla In {"Button32", "Button16", "Button28", "Button13"}
+                Control(Of Button)(ventana, tecla).PerformClick()
+            Next
+            Pulsar(ventana, "btnGuardarObs_Click")
+            Assert.Equal("SA", Valor(conexion, "SELECT descobja_observacionVta FROM ObservacionesVenta"))
+            ' Su botón la añade a la observación, que pasa a la rejilla al aceptarla.
+            Control(Of PanelTactil2017.PanelTactil)(ventana, "PanelTactil_observaciones").Controls.Find("cmdBoton", True).Cast(Of Button).Single().PerformClick()
+            Pulsar(ventana, "btnAceptarObs_Click")
+            Assert.Equal("SA", Control(Of DataGridView)(ventana, "gridObs").Rows(0).Cells("Observacion").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J11_ElDescuentoDelCobroDeRestauranteSaleDelTotal()
+        Using cobro As New frmCobrar()
+            cobro.Show()
+            Control(Of TextBox)(cobro, "txtTotalVenta").Text = FormatNumber(80, 2)
+            Control(Of TextBox)(cobro, "txtDescuento").Text = "5%"
+            Pulsar(cobro, "btnGuardarDescuento_Click")
+            Assert.Equal(FormatNumber(76, 2), Control(Of TextBox)(cobro, "txtTotalVenta").Text)
+            ' FinalizarVenta lee el porcentaje como número.
+            Assert.Equal("5", Control(Of TextBox)(cobro, "txtDescuento").Text)
+            Pulsar(cobro, "btnCancelarDescuento_Click")
+            Assert.Equal(FormatNumber(80, 2), Control(Of TextBox)(cobro, "txtTotalVenta").Text)
+        End Using
+    End Sub
 End Class

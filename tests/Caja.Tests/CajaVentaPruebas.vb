@@ -86,4 +86,108 @@ Public Class CajaVentaPruebas
         mirar.Dispose()
         Assert.Equal("Opciones de caja", abierta)
     End Sub
+    ''' <summary>Cobra la venta en el cobro de estética como lo haría quien lo usa: entrega con su teclado y termina.</summary>
+    Private Sub Cobrar(ByVal ParamArray teclas() As String)
+        Dim cobrar As New Timer With {.Interval = 300}
+        AddHandler cobrar.Tick,
+            Sub()
+                For Each cobro In Application.OpenForms.OfType(Of frmCobrar_Estetica)().ToList()
+                    cobrar.Stop()
+                    For Each tecla In teclas
+                        Control(Of Button)(cobro, tecla).PerformClick()
+                    Next
+                    Control(Of Button)(cobro, "cmdTerminarVenta").PerformClick()
+                Next
+            End Sub
+        cobrar.Start()
+        Pulsar(caja, "cmdTerminarVenta_Click")
+        cobrar.Dispose()
+        For Each ultima In Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().ToList()
+            ultima.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub J18_BorrarQuitaLasLineasMarcadas()
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        PulsarArticulo("Tinte")
+        Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles")
+        ' Pulsar la casilla Borrar de la primera línea la marca.
+        Pulsar(caja, "grid_Detalles_CellClick", New DataGridViewCellEventArgs(lineas.Columns("borrar_item").Index, 0))
+        Pulsar(caja, "cmd_Borrar_Click")
+        Assert.Equal("Tinte", lineas.Rows.Cast(Of DataGridViewRow).Single().Cells("nombre_item").Value)
+        Assert.Equal(FormatNumber(30, 2), Control(Of TextBox)(caja, "CajaText_Pago").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J19_ElTopDeServiciosCuentaLoVendido()
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Tinte")
+        PulsarArticulo("Corte")
+        PulsarArticulo("Tinte")
+        Cobrar("Button1", "Button10", "Button10")
+        Pulsar(caja, "cmd_TopServicios_Click")
+        Dim top = Control(Of DataGridView)(caja, "gridTops")
+        Assert.True(Control(Of Panel)(caja, "frTop").Visible)
+        Assert.Equal("2 Tinte|1 Corte", String.Join("|", top.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("unidadesTop").Value & " " & f.Cells("nombretop").Value)))
+    End Sub
+
+    <Fact>
+    Public Sub J20_ElClienteConDeudaSeAvisaAlPonerloEnElTicket()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
+        Ejecutar(conexion, "INSERT INTO Deudas (CodCliente, Importe, Pagado) VALUES (7, 50, 20)")
+        Dim nombre = Control(Of TextBox)(caja, "txtnomCliente")
+        nombre.Text = "Ana"
+        Pulsar(caja, "txtnomCliente_KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Assert.Equal("Ana López", nombre.Text)
+        Assert.True(Control(Of Panel)(caja, "frDeuda").Visible)
+        Assert.Equal(FormatNumber(30, 2), Control(Of TextBox)(caja, "txtImporteDeuda").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J21_ElDepositoACuentaSeCobraYQuedaPagado()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
+        Dim nombre = Control(Of TextBox)(caja, "txtnomCliente")
+        nombre.Text = "Ana"
+        Pulsar(caja, "txtnomCliente_KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Pulsar(caja, "cmdAddNuevoDeposito_Click")
+        Control(Of TextBox)(caja, "txtValDinDep").Text = "20"
+        Dim cobrar As New Timer With {.Interval = 300}
+        AddHandler cobrar.Tick,
+            Sub()
+                For Each cobro In Application.OpenForms.OfType(Of frmCobrar_Estetica)().ToList()
+                    cobrar.Stop()
+                    Control(Of TextBox)(cobro, "txtEntrega").Text = "20"
+                    Control(Of Button)(cobro, "cmdTerminarVenta").PerformClick()
+                Next
+            End Sub
+        cobrar.Start()
+        Pulsar(caja, "Button4_Click")
+        cobrar.Dispose()
+        For Each ultima In Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().ToList()
+            ultima.Close()
+        Next
+        Assert.Equal(-20.0, Valor(conexion, "SELECT SUM(Importe - Pagado) FROM Deudas WHERE CodCliente = 7"))
+        Assert.Null(Valor(conexion, "SELECT Cab_NumFactura FROM facturas_cabecera"))
+    End Sub
+
+    <Fact>
+    Public Sub J22_CambioDeEmpleadoPoneElEmpleadoEnLaVenta()
+        Ejecutar(conexion, "INSERT INTO empleados (ID, Nombre, Apellidos, Usuario) VALUES (3, 'Eva', 'Ruiz', 'eva')")
+        Dim escribir As New Timer With {.Interval = 300}
+        AddHandler escribir.Tick,
+            Sub()
+                For Each modal In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal).ToList()
+                    modal.Controls.OfType(Of TextBox).First().Text = "eva"
+                    modal.DialogResult = DialogResult.OK
+                Next
+            End Sub
+        escribir.Start()
+        Pulsar(caja, "cmd_CambioEmpleado_Click")
+        escribir.Dispose()
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        Assert.Equal("Eva Ruiz", Control(Of DataGridView)(caja, "grid_Detalles").Rows(0).Cells("nomempleado_item").Value)
+    End Sub
 End Class
