@@ -36,6 +36,11 @@ Partial Public Class frm_Caja
         Agrupar(frDeuda, lblNomClienteDeuda, txtImporteDeuda, cmdClientesDeuda, Button2)
         Agrupar(frDindep, lblNomCliDinDep, txtValDinDep, Button4)
         Agrupar(frPromoAzure, lblDescPromoAzure, lblHoras, cmdComprarPromo, Label33)
+        ' Los marcos de la disposición (ocultos) llevan su medida: con ellos colocan y miden sus ventanas las opciones, el
+        ' abono y los avisos de la caja (la zona de trabajo, a la derecha de la separación vertical y bajo la horizontal).
+        fr_Hijo.SetBounds(0, 0, ClientSize.Width, ClientSize.Height)
+        fr_SeparacionV.SetBounds(ClientSize.Width \ 3, 0, 4, ClientSize.Height)
+        fr_SeparacionH1.SetBounds(0, 60, ClientSize.Width, 4)
         PanelItems.Size = New Size(600, 300)
         panelSecciones.Size = New Size(600, 120)
     End Sub
@@ -193,7 +198,7 @@ Partial Public Class frm_Caja
         Dim cliente As Cliente = Nothing
         If Val(txtnomCliente.Tag & "") > 0 Then cliente = New Cliente With {.Id = Val(txtnomCliente.Tag & ""), .Nombre = txtnomCliente.Text}
         Global.A.ModuloCobro.RecibeObjeto_AB_Ini = New Global.A.ModuloCobro.DatosCobro(ConexBD, NroVenta, objVenta, MONEDA_DECIMALES, lbl_Empleado.Text)
-        Dim posicion As New Point(fr_Hijo.Left + Left, fr_Hijo.Top + Top)
+        Dim posicion As Point = Location
         Using cobro As New frmCobrar_Estetica(posicion, Size, total, cliente, ingresandoDeposito, dtpFechaVenta.Value, lbl_Empleado.Tag)
             If cobro.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim numFactura As Long = If(ingresandoDeposito, 0, GrabarVenta(cobro.FormaPago))

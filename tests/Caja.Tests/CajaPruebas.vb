@@ -89,6 +89,8 @@ Public Class CajaPruebas
 
     <Fact>
     Public Sub J11_ElDescuentoDelCobroDeRestauranteSaleDelTotal()
+        ' Los decimales de los importes, que pone la caja al abrirse.
+        VariablesCaja.decimalesMostrar = 2
         Using cobro As New frmCobrar()
             cobro.Show()
             Control(Of TextBox)(cobro, "txtTotalVenta").Text = FormatNumber(80, 2)
