@@ -114,6 +114,9 @@ Public Module VariablesCaja
     Public decimalesMostrar As Integer = 2
     Public sTextoTitulo As String = ""
 
+    ' frmCobrar_Estetica
+    Public idiomaCaja As String = ""
+
     ''' <summary>
     ''' Lo que hace el programa que abre la caja: da a cada nombre la conexión, el disco, el procesador, el
     ''' redimensionador y el idioma con que se abre.
@@ -128,6 +131,7 @@ Public Module VariablesCaja
         cn = conexion : cadConBDConsulta = disco : rutaInforme = proc
         conn = conexion : idEmp = disco : idTpv = proc : oResolucion = redimensionar : oBD = g_conexionLocal : oVentas = New Venta(g_conexionLocal)
         gblNombreBD = conexion.Database
+        idiomaCaja = idiomaTrad
     End Sub
 
     ''' <summary>El botón táctil de una venta abierta (frmVentasActivas): valor, texto y colores.</summary>
@@ -167,10 +171,10 @@ Partial Public Class frmLupa
         For Each celda As DataGridViewCell In fila.Cells
             Dim valor As String = If(celda.Value Is Nothing OrElse IsDBNull(celda.Value), "", celda.Value.ToString)
             Select Case LCase(celda.OwningColumn.Name)
-                Case "descripcion", "nombre", "producto" : txtNomProducto.Text = valor
-                Case "cantidad", "unidades" : txtCantidad.Text = valor
-                Case "descuento", "dto" : txtDescuento.Text = valor
-                Case "total", "importe" : txtTotal.Text = valor
+                Case "descripcion", "nombre", "producto", "nombre_item" : txtNomProducto.Text = valor
+                Case "cantidad", "unidades", "unidades_item" : txtCantidad.Text = valor
+                Case "descuento", "dto", "descuento_item" : txtDescuento.Text = valor
+                Case "total", "importe", "precio" : txtTotal.Text = valor
             End Select
         Next
     End Sub
@@ -193,13 +197,38 @@ Public Class btnOnOff
 End Class
 
 Namespace BD
-    ''' <summary>El empleado que el programa pasa a la lista de ventas abiertas (solo se guarda).</summary>
-    Public Class Empleados
+    ''' <summary>
+    ''' El empleado de la venta (lbl_Empleado.Tag de la caja): la lista de ventas abiertas lo guarda como BD.Empleados, la
+    ''' caja (Dependiente) y el cobro (Empleado) con su nombre, y las ventanas de 059 que abre la caja como su empleado
+    ''' (Billing.GlobalState.PanelItem): es ese mismo empleado.
+    ''' </summary>
+    Friend Class Empleados
+        Inherits Billing.GlobalState.PanelItem
+        Friend Sub New(ByVal id As Long, ByVal nombre As String, ByVal usuario As String)
+            MyBase.New(id.ToString, nombre, "", "", "", usuario, "", 0)
+        End Sub
     End Class
 End Namespace
 
-''' <summary>El teclado numérico del cobro (frmCobrar lo declara y no lo usa).</summary>
+''' <summary>
+''' El teclado en pantalla de las ventanas de la caja (frmCobrar lo declara): cada tecla escribe su letra o cifra (la de
+''' su nombre en bt_0 a bt_9, la de su Tag en las demás) en la caja de texto; C.E la vacía y BORRAR quita la última.
+''' </summary>
 Public Class Teclado
+    Public Shared Sub Escribir(ByVal caja As TextBox, ByVal tecla As Button)
+        If caja Is Nothing OrElse caja.ReadOnly Then Exit Sub
+        Dim valor As String = If(tecla.Name Like "bt_#", tecla.Name.Substring(3), CStr(tecla.Tag))
+        Select Case valor
+            Case "C.E"
+                caja.Text = ""
+            Case "BORRAR"
+                If caja.TextLength > 0 Then caja.Text = caja.Text.Substring(0, caja.TextLength - 1)
+            Case Else
+                If valor.Length <> 1 Then Exit Sub
+                If caja.SelectionLength > 0 AndAlso caja.SelectionLength = caja.TextLength Then caja.Text = ""
+                caja.Text &= valor
+        End Select
+    End Sub
 End Class
 
 ''' <summary>La configuración del cobro (frmCobrar la declara y no la usa).</summary>
@@ -211,10 +240,6 @@ Public Class Cliente
     Public Property Id As Long
     Public Property Nombre As String = ""
     Public Property Apellido As String = ""
-End Class
-
-''' <summary>El empleado que la caja pasa al cobro de estética (solo se guarda).</summary>
-Public Class Empleado
 End Class
 
 ''' <summary>Una impresora elegida para el ticket del cobro de estética (la lista se declara y no se llena).</summary>
