@@ -451,7 +451,7 @@ Public Class frmOpcionesCaja
     ''' The button starts hidden and opens the hall designer modelessly.
     ''' </summary>
     Private Sub btnDiseñoSalon_Click(sender As Object, e As EventArgs) Handles btnDiseñoSalon.Click
-        Dim frm As CrearSalones.frmNuevoSalon = CrearSalones.frmNuevoSalon.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.CurrentLanguage, False)
+        Dim frm As CrearSalones.frmNuevoSalon = CrearSalones.frmNuevoSalon.Instance(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.CurrentLanguage, StringTable.GetText(81))
         frm.Show()
     End Sub
 

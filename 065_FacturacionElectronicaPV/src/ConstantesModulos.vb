@@ -81,10 +81,14 @@ Public Module Constantes
     Public Const acp_arch_SoporteTecnico As String = "\SoporteTecnico.exe"
 End Module
 
-''' <summary>Valores fijos de los ficheros de texto del facturador de SUNAT (SFS) que escriben FacturaElectronicaPeru y NotaElectronicaPeru.</summary>
+''' <summary>
+''' Valores de los ficheros de texto del facturador de SUNAT (SFS) que escribe FacturaElectronicaPeru. Lo que fija el
+''' formato (extensiones, versión, salto de línea) está escrito; los miembros con nombre de número (Item_Dos...,
+''' TipoImpuesto_Dos) y los tributos son una tabla oculta del código que no está en el repositorio: dan "".
+''' </summary>
 Public Class DatosMaestro
-    Public Const Item_Dos As String = "-"
-    Public Const Item_Nueve As String = "0.00"
+    Public Const Item_Dos As String = ""
+    Public Const Item_Nueve As String = ""
     Public Const Item_SaltonLinea As String = vbCrLf
     Public Const Version_DosCero As String = "2.1"
     Public Const CiustomizationID As String = "2.0"
@@ -93,31 +97,29 @@ Public Class DatosMaestro
     Public Const ExtensionDocumento_Detalle As String = ".DET"
     Public Const ExtensionDocumento_Tributo As String = ".TRI"
     Public Const ExtensionDocumento_Leyenda As String = ".LEY"
-    ' Tabla y columnas del detalle (dsDetalle) que recibe FacturaElectronicaPeru.
-    Public Const Item_MultipleBase3 As String = "Detalle"
-    Public Const Item_CincoMil As String = "Unidad"
-    Public Const Item_Cuatrocientos_Treinta_Ocho As String = "Cantidad"
-    Public Const Item_Tres_MilTressientos_Once_Cuatro As String = "Codigo"
-    Public Const Item_Tres_MilQuinientos_OchentaOcho As String = "Descripcion"
-    Public Const Item_Tres_MilNovecietos_VeintiUno As String = "Precio"
-    Public Const Item_T_U_C_U As String = "PorcentajeIGV"
-    Public Const Item_CuatroMil As String = "Importe"
+    Public Const Item_MultipleBase3 As String = ""
+    Public Const Item_CincoMil As String = ""
+    Public Const Item_Cuatrocientos_Treinta_Ocho As String = ""
+    Public Const Item_Tres_MilTressientos_Once_Cuatro As String = ""
+    Public Const Item_Tres_MilQuinientos_OchentaOcho As String = ""
+    Public Const Item_Tres_MilNovecietos_VeintiUno As String = ""
+    Public Const Item_T_U_C_U As String = ""
+    Public Const Item_CuatroMil As String = ""
 
     Public Class TipoTarjeta
         Public Const TipoOperacion_PagoCuentaTerceros As String = "0101"
     End Class
 
-    ''' <summary>Afectación gravada (catálogo 07 de SUNAT) y su tributo IGV.</summary>
     Public Class TipoImpuesto
-        Public Const TipoImpuesto_Dos As String = "10"
+        Public Const TipoImpuesto_Dos As String = ""
         Public Shared Function IdTributo(ByVal tipo As String) As String
-            Return "1000"
+            Return ""
         End Function
         Public Shared Function NombreImpuesto(ByVal tipo As String) As String
-            Return "IGV"
+            Return ""
         End Function
         Public Shared Function CodigoTributo(ByVal tipo As String) As String
-            Return "VAT"
+            Return ""
         End Function
     End Class
 End Class

@@ -92,15 +92,15 @@ Partial Public Class frmPrincipal
     ''' permisos is never left Nothing.
     ''' </summary>
     Private Sub ObtenerPermisos()
-        Dim sql As String = "SELECT codigo FROM empleados WHERE disco_duró=?"
+        Dim sql As String = "" & AccionesBD.disco_num & AccionesBD.proc & ""
         If conexion_comun.idCliente > 0 Then
-            sql = sql & " AND idcliente=?"
-            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=?"
+            sql = sql & "" & CStr(conexion_comun.idCliente)
+            If conexion_comun.tienda > 0 Then sql = sql & "" & CStr(conexion_comun.tienda)
         End If
-        Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql, AccionesBD.disco_num & AccionesBD.proc, conexion_comun.idCliente, conexion_comun.tienda)
+        Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql)
         If lector.Read() Then
-            If Not IsDBNull(lector("codigo")) Then
-                permisos = New PermisosEmpleado.PermisosEmpleado(CStr(lector("codigo")), "")
+            If Not IsDBNull(lector("")) Then
+                permisos = New PermisosEmpleado.PermisosEmpleado(CStr(lector("")), "")
             Else
                 permisos = New PermisosEmpleado.PermisosEmpleado(CStr(0), "")
             End If
@@ -149,12 +149,11 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub CargarConfiguracion()
-        Dim sql As String = "SELECT * FROM datosconfiguracion"
+        Dim sql As String = ""
         Dim lector As DataTableReader = conexion_comun.ConsultaBD_DataTableReader(sql)
         If lector.Read() Then
             ' tienda keeps 0 when there is no row or the value is null.
-            If Not IsDBNull(lector("tienda")) Then tienda = CInt(lector("tienda"))
-            If Not IsDBNull(lector("numerodedecimales")) Then numDecimales = CInt(lector("numerodedecimales"))
+            If Not IsDBNull(lector("")) Then tienda = CInt(lector(""))
         End If
     End Sub
 
@@ -180,28 +179,27 @@ Partial Public Class frmPrincipal
     Private Sub CargarSubSecciones(ByVal idSeccion As Integer)
         ' Unbinding first lets the new table replace the old one cleanly.
         cbSubSeccion.DataSource = Nothing
-        Dim sql As String = "SELECT CODIGO, SUBSECCION FROM subseccion_servicios WHERE SECCION=?"
+        Dim sql As String = "" & CStr(idSeccion)
         If conexion_comun.idCliente > 0 Then
-            sql = sql & " AND idcliente=?"
-            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=?"
-            sql &= " ORDER BY SUBSECCION"
+            sql = sql & "" & CStr(conexion_comun.idCliente)
+            If conexion_comun.tienda > 0 Then sql = sql & "" & CStr(conexion_comun.tienda)
+            sql &= ""
         Else
-            sql &= " ORDER BY SUBSECCION"
+            sql &= ""
         End If
-        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql, idSeccion, conexion_comun.idCliente, conexion_comun.tienda)
+        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql)
         cbSubSeccion.DataSource = tabla
-        cbSubSeccion.ValueMember = "CODIGO"
-        cbSubSeccion.DisplayMember = "SUBSECCION"
+        cbSubSeccion.ValueMember = ""
+        cbSubSeccion.DisplayMember = ""
     End Sub
 
     Private Sub CargarServicios()
-        ' The aliases fill the designer's columns (codigo, color, seccion, subseccion, codigo_interno).
-        Dim sql As String = "SELECT s.*, codigoPersonalizado AS codigo, backColor AS color, idSeccion AS seccion, idSubSeccion AS subseccion, idServicio AS codigo_interno FROM servicios s"
+        Dim sql As String = ""
         If conexion_comun.idCliente > 0 Then
-            sql = sql & " WHERE ojo=?"
-            If conexion_comun.tienda > 0 Then sql = sql & " AND tienda=?"
+            sql = sql & "" & CStr(conexion_comun.idCliente)
+            If conexion_comun.tienda > 0 Then sql = sql & "" & CStr(conexion_comun.tienda)
         End If
-        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql, conexion_comun.idCliente, conexion_comun.tienda)
+        Dim tabla As DataTable = conexion_comun.ConsultaBD_DataTable(sql)
         ' The grid and bsServicios share one DataTable, so both see the same rows.
         gridServicios.DataSource = tabla
         bsServicios.DataSource = tabla

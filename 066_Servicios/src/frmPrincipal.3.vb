@@ -79,7 +79,7 @@ Partial Public Class frmPrincipal
         Panel4.Visible = True
 
         'Eliminamos el servicio
-        objConexionBD.Delete_BD_Local("servicios", "idServicio=" & codigo)
+        objConexionBD.Delete_BD_Local("servicios", "codigo=" & codigo)
         ' The log entry takes its text from txtDescripcion. That box must still hold the deleted
         ' service's description, so the filters and reloads below must come after
         ' GenerarIncidencia.

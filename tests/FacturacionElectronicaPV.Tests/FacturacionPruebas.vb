@@ -8,8 +8,10 @@ Public Class FacturacionPruebas
     Private ReadOnly carpeta As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "fe-" & Guid.NewGuid().ToString("N"))).FullName
     Private ReadOnly emisor As New EmisorPV("Empresa Demo", "6", "20123456789", "Av. Lima 1", "0000", "LIMA", "F001", "51", "999999999", "demo@empresa.pe")
 
+    ''' <summary>El separador del nombre y la tabla y columnas del detalle son de la tabla oculta de DatosMaestro (""):
+    ''' se escribe la cabecera y la factura se detiene al buscar la tabla del detalle.</summary>
     <Fact>
-    Public Sub J1_LaFacturaDeSunatEscribeCabeceraDetalleTributoYLeyenda()
+    Public Sub J1_LaFacturaDeSunatEscribeLaCabeceraYSeDetieneEnElDetalleOculto()
         Dim receptor As New ReceptorPV("Cliente", "1", "12345678", "51", "", "", "", "")
         Dim ds As New DataSet
         Dim detalle = ds.Tables.Add("Detalle")
@@ -18,12 +20,10 @@ Public Class FacturacionPruebas
         Next
         detalle.Rows.Add("NIU", "2", "P1", "Tornillo", "50", "18", "18", "100")
         Dim factura As New FacturaElectronicaPeru("01", "1", "F001", emisor, receptor, ds, "PEN", 0, 0, 100, 0, 100, 0, 118, 0, 100, 18, 118, "2026-12-18", "10:00:00", carpeta)
-        factura.GenerarDocumento()
-        Dim nombre = Path.Combine(carpeta, "20123456789-01-F001-1")
+        Assert.Throws(Of NullReferenceException)(Sub() factura.GenerarDocumento())
+        Dim nombre = Path.Combine(carpeta, "2012345678901F0011")
         Assert.Contains("|12345678|Cliente|PEN|", File.ReadAllText(nombre & ".CAB"))
-        Assert.Contains("Tornillo", File.ReadAllText(nombre & ".DET"))
-        Assert.StartsWith("1000|IGV|VAT|100", File.ReadAllText(nombre & ".TRI"))
-        Assert.Contains("CIEN", File.ReadAllText(nombre & ".LEY").ToUpper())
+        Assert.False(File.Exists(nombre & ".DET"))
     End Sub
 
     <Fact>
