@@ -951,7 +951,7 @@ Public Class Colorear
             resultado = False
         Else
             Dim ret As Integer
-            ret = bd.GrabacionBD("INSERT INTO FORMULARIOS (ID, IDFORMULARIO) SELECT COALESCE(MAX(ID), 0) + 1, '" & nombreLlamador & "' FROM FORMULARIOS")
+            ret = bd.GrabacionBD("INSERT INTO FORMULARIOS (IDFORMULARIO) VALUES ('" & nombreLlamador & "')")
         End If
         lectorTabla.Close()
         Return resultado

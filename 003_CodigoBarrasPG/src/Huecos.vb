@@ -2,7 +2,8 @@ Imports Npgsql
 
 ''' <summary>
 ''' Lo que 003 (y 004, que la usa) pide a la ConexionBD de PostgreSQL y no estaba: el constructor de tres argumentos y
-''' Update_BD_Local de tres, que devuelve los registros cambiados. Campos_Valores es ya la lista SET.
+''' Update_BD_Local de tres, que devuelve los registros cambiados. Campos_Valores es ya la lista SET (004 la empieza a
+''' veces con una coma).
 ''' </summary>
 Partial Public Class ConexionBD
     Public Sub New(ByVal Conexion As NpgsqlConnection, ByVal idCliente As Long, ByVal tienda As Integer)
@@ -10,6 +11,7 @@ Partial Public Class ConexionBD
     End Sub
 
     Public Function Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String) As Integer
+        Campos_Valores = Campos_Valores.TrimStart(" "c, ","c)
         If tienda.Length > 0 Then Campos_Valores = Campos_Valores & ", tienda='" & Replace(tienda, "'", "''") & "'"
         Return GrabacionBD("update " & Tabla & " set " & Campos_Valores)
     End Function

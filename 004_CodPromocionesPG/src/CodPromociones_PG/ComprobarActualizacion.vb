@@ -55,11 +55,11 @@ Public Class ComprobarActualizacion
                 ' Counts 0, 1 and 2 show the notice, so it appears three times. For example, a
                 ' stored 2 becomes 3 and shows, and the next call takes the other branch.
                 If num_apar < 3 Then
-                    strUpdate = "num_aparicion ='" & (num_apar + 1) & "'"
+                    strUpdate = ", num_aparicion ='" & (num_apar + 1) & "'"
                     Dim nRegs_Update As Integer = conBD.Update_BD_Local("ACTUALIZACION", strUpdate, "")
                     resp = True 'MOSTRAMOS EL FORMULARIO
                 Else
-                    strUpdate = "fecha_apar ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
+                    strUpdate = "fecha_apar = '" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
                     strUpdate += ", num_aparicion ='" & 0 & "'"
                     Dim nRegs_Update As Integer = conBD.Update_BD_Local("ACTUALIZACION", strUpdate, "")
                 End If
