@@ -201,6 +201,8 @@ Public Class ConexionBD
 #End Region
 #Region "Grabación"
     Public Sub Insert_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "")
+        ' 006 y 040 pasan aquí la sentencia entera, como a la forma de dos argumentos.
+        If EsSentencia(Campos_Valores) Then GrabacionBD(Campos_Valores) : Exit Sub
         Dim i As Integer
         Dim sqlCampos As String = ""
         sqlCampos = "("
@@ -246,6 +248,7 @@ Public Class ConexionBD
     End Sub
 
     Public Function Update_BD_Local(ByVal Tabla As String, ByVal Campos_Valores As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "", Optional ByVal GeneraIncidencia As Boolean = False, Optional ByVal CodIncidencia As String = "", Optional ByVal DetalleModificacion As String = "", Optional ByVal textolibreincidencia As String = "", Optional ByVal codEmpleado_autor As Long = -1) As Integer
+        condicion = SinWhere(condicion)
         ' 060 pasa aquí la sentencia entera (como la forma de dos argumentos): se ejecuta con su condición.
         If EsSentencia(Campos_Valores) Then Return GrabacionBD(Campos_Valores & If(condicion = "", "", " WHERE " & condicion))
         Dim sql As String
@@ -321,6 +324,7 @@ Public Class ConexionBD
 
     Public Sub Delete_BD_Local(ByVal Tabla As String, ByVal tienda As String, ByVal Migracion As Boolean, Optional ByVal condicion As String = "")
         Dim sql As String
+        condicion = SinWhere(condicion)
 
         If condicion = "" Then
             sql = "DELETE FROM " & Tabla
@@ -361,15 +365,22 @@ Public Class ConexionBD
         Return Text.RegularExpressions.Regex.IsMatch(texto, "^\s*(INSERT|UPDATE|DELETE)\b", Text.RegularExpressions.RegexOptions.IgnoreCase)
     End Function
 
+    ''' <summary>La condición sin el WHERE con que la escriben algunas partes (034, 039, 040): Update y Delete lo ponen.</summary>
+    Private Function SinWhere(ByVal condicion As String) As String
+        Return Text.RegularExpressions.Regex.Replace(condicion, "^\s*WHERE\s+", "", Text.RegularExpressions.RegexOptions.IgnoreCase)
+    End Function
+
     ''' <summary>
-    ''' Los campos llegan como campo='valor@#campo2='valor2@# (la forma que leen Insert y Update) o separados por
-    ''' comas: campo='valor', campo2=5, fecha=#1/2/2020#. La segunda se pasa a la primera; el tipo de cada
-    ''' columna decide luego las comillas.
+    ''' Los campos llegan como campo='valor@#campo2='valor2@# (la forma que leen Insert y Update), separados por
+    ''' comas: campo='valor', campo2=5, fecha=#1/2/2020#, o como [campo]:valor|[campo2]:valor2| (001). Las otras se
+    ''' pasan a la primera; el tipo de cada columna decide luego las comillas.
     ''' </summary>
     Private Function CamposConSeparador(ByVal Campos_Valores As String) As String
         If Campos_Valores.Contains("@#") Then Return Campos_Valores
         Dim resultado As String = ""
-        For Each parte As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Campos_Valores, "\s*([^=,;\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|[^,;]*)\s*[,;]?")
+        Dim patron As String = "\s*([^=,;\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|[^,;]*)\s*[,;]?"
+        If Text.RegularExpressions.Regex.IsMatch(Campos_Valores, "^\s*\[?\w+\]?\s*:") Then patron = "\s*([^:|\s]+)\s*:([^|]*)\|?"
+        For Each parte As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Campos_Valores, patron)
             Dim valor As String = parte.Groups(2).Value.Trim
             If valor.Length > 1 AndAlso ((valor.StartsWith("'") AndAlso valor.EndsWith("'")) OrElse (valor.StartsWith("#") AndAlso valor.EndsWith("#"))) Then valor = Mid(valor, 2, valor.Length - 2).Replace("''", "'")
             resultado &= parte.Groups(1).Value & "='" & valor & "@#"
@@ -576,15 +587,15 @@ Public Class ConexionBD
 
         sql = ""
         If DetalleModificacion = "" Then
-            sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', ?,'" & Tabla & "','" & Replace(condicion, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
-            Dim registros As Integer = GrabacionBD(sql, codigoIncidencia)
+            sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+            Dim registros As Integer = GrabacionBD(sql)
         Else
             campo1 = Split(DetalleModificacion, "@#")(0)
             campo2 = Split(DetalleModificacion, "@#")(1)
             campo3 = Split(DetalleModificacion, "@#")(2)
             If ObtenerCambiosIncidencia(Tabla, condicion, cadenaValores, campo1, anterior1, nuevo1, campo2, anterior2, nuevo2, campo3, anterior3, nuevo3) Then
-                sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2, DATO3, DATO4, DATO5, DATO6, DATO7, DATO8, DATO9, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', ?,'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & campo1 & "', '" & anterior1 & "', '" & nuevo1 & "','" & campo2 & "', '" & anterior2 & "', '" & nuevo2 & "','" & campo3 & "', '" & anterior3 & "', '" & nuevo3 & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
-                Dim registros As Integer = GrabacionBD(sql, codigoIncidencia)
+                sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2, DATO3, DATO4, DATO5, DATO6, DATO7, DATO8, DATO9, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & campo1 & "', '" & anterior1 & "', '" & nuevo1 & "','" & campo2 & "', '" & anterior2 & "', '" & nuevo2 & "','" & campo3 & "', '" & anterior3 & "', '" & nuevo3 & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+                Dim registros As Integer = GrabacionBD(sql)
 
             End If
         End If
@@ -605,8 +616,8 @@ Public Class ConexionBD
 
         sql = ""
         Dim dato1 As Long = GetNextId(codigoIncidencia, condicion)
-        sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2,DATO3, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', ?,'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & dato1 & "', '" & Replace(dato1_anterior, "'", "''") & "', '" & Replace(dato1_nuevo, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
-        Dim registros As Integer = GrabacionBD(sql, codigoIncidencia)
+        sql = "INSERT INTO ADN_incidencias_sin_tratar (FECHA, HORA, TIPO_INCIDENCIA, TABLA, CONDICION, DATO1, DATO2,DATO3, TEXTO_LIBRE, COD_EMPLEADO) VALUES(" & "'" & Date.Now.ToShortDateString & "','" & Date.Now.ToShortTimeString & "', " & codigoIncidencia & ",'" & Tabla & "','" & Replace(condicion, "'", "''") & "','" & dato1 & "', '" & Replace(dato1_anterior, "'", "''") & "', '" & Replace(dato1_nuevo, "'", "''") & "', '" & Replace(textolibreincidencia, "'", "''") & "', " & codEmpleado_Autor & ") "
+        Dim registros As Integer = GrabacionBD(sql)
 
     End Sub
 

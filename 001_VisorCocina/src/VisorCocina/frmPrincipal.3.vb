@@ -51,14 +51,14 @@ Partial Public Class frmPrincipal
             ' Por defecto
             ValorZona = 5
 
-            ' Each setting is stored as "name=value,". With zone 5 the pair reads
-            ' "cod_zona=5,", and Booleans are written as True or False.
-            valueReder = "tiempoRetardo=" & _defaultLevel & ","
-            valueReder &= "cod_zona=" & ValorZona & ","
-            valueReder &= "restringirEnvio=" & _activeCount & ","
-            valueReder &= "MostrarVentasConValor=" & True & ","
-            valueReder &= "MostrarVentasExcentas=" & False & ","
-            valueReder &= "terminal=" & _currentFilePath & ","
+            ' Each setting is stored as "[name]:value|". With zone 5 the pair reads
+            ' "[cod_zona]:5|", and Booleans are written as True or False.
+            valueReder = "[tiempoRetardo]:" & _defaultLevel & "|"
+            valueReder &= "[cod_zona]:" & ValorZona & "|"
+            valueReder &= "[restringirEnvio]:" & _activeCount & "|"
+            valueReder &= "[MostrarVentasConValor]:" & True & "|"
+            valueReder &= "[MostrarVentasExcentas]:" & False & "|"
+            valueReder &= "[terminal]:" & _currentFilePath & "|"
 
             lblSegundos.Text = _activeCount
 

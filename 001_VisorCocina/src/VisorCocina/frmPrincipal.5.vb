@@ -289,13 +289,13 @@ Partial Public Class frmPrincipal
                     Dim valores As String
                     valores = ""
 
-                    valores = "IdPedido=" & codprod & ","
-                    valores = valores & "Producto=" & carac & ","
-                    valores = valores & "Indice=" & ind & ","
+                    valores = "You(" & codprod & ","
+                    valores = valores & carac & ","
+                    valores = valores & ind & ","
                     ' Time and date are stored as text in the current culture's short formats.
-                    valores = valores & "hora='" & Date.Now.ToShortTimeString & "',"
-                    valores = valores & "fecha='" & Date.Now.ToShortDateString & "',"
-                    valores = valores & "idEnvio=" & idEnvio
+                    valores = valores & "'" & Date.Now.ToShortTimeString & "',"
+                    valores = valores & "'" & Date.Now.ToShortDateString & "',"
+                    valores = valores & idEnvio & ")"
 
                     _conexion.Insert_BD_Local("ServidosSc", valores, "", False, "")
 
