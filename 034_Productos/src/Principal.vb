@@ -551,9 +551,9 @@ Public Class Principal
             If existe = -1 Then
                 If nuevocodigo <> "" Then
                     sql = ""
-                    sql = sql & "codarticulo='" & nuevocodigo & "@#"
-                    sql = sql & "fechamodificacion='" & Date.Now & "@#"
-                    sql = sql & "codigo='" & codigo & "@#"
+                    sql = sql & "campos;codarticulo=" & nuevocodigo & ";"
+                    sql = sql & "fechamodificacion#" & Date.Now & ";"
+                    sql = sql & "codigo;" & codigo & ";"
                     bd.Insert_BD_Local("CodigoBarrasArtProd", sql, nomTienda, migracion, "")
                 End If
 

@@ -34,19 +34,19 @@ Partial Public Class frm_Principal
             ' sqlManual is a list of "column=value" pairs, and each pair ends with ", " so the
             ' next can be appended.
             sqlManual = sqlManual & "  Codigo=" & CodigoProd & ", "
-            sqlManual = sqlManual & " codarticulo=" & CLng(Me.txtcodigo.Text) & ", "
+            sqlManual = sqlManual & " Cod_inte=" & CLng(Me.txtcodigo.Text) & ", "
             sqlManual = sqlManual & " Nombre='" & Replace(Me.txtnombre.Text, "'", "''") & "', "
-            sqlManual = sqlManual & " secciones=" & Me.cbSeccion.SelectedValue & ", "
-            sqlManual = sqlManual & " proveedores=" & Me.cbProveedor.SelectedValue & ", "
-            sqlManual = sqlManual & " ultpcoste=" & coste & ", "
+            sqlManual = sqlManual & " Cod_seccion=" & Me.cbSeccion.SelectedValue & ", "
+            sqlManual = sqlManual & " Proveedor=" & Me.cbProveedor.SelectedValue & ", "
+            sqlManual = sqlManual & " Coste=" & coste & ", "
             sqlManual = sqlManual & " Ci=" & ci & ", "
-            sqlManual = sqlManual & " pvp=" & IIf(Me.txtPrecio.Text.Length = 0, 0, CDbl(Me.txtPrecio.Text)) & ", "
-            sqlManual = sqlManual & " iva=" & IIf(Me.txtImpuesto.Text.Length = 0, 0, CDbl(Me.txtImpuesto.Text)) & ", "
+            sqlManual = sqlManual & " Precio=" & IIf(Me.txtPrecio.Text.Length = 0, 0, CDbl(Me.txtPrecio.Text)) & ", "
+            sqlManual = sqlManual & " Impuesto=" & IIf(Me.txtImpuesto.Text.Length = 0, 0, CDbl(Me.txtImpuesto.Text)) & ", "
             sqlManual = sqlManual & " SegundoImpuesto=" & segundoImp & ", "
             ' Val keeps only the leading number and gives 0 for text that does not start with a
             ' number, so "12abc" is stored as 12.
             sqlManual = sqlManual & " StockMinimo=" & Val(Me.txtStockMinimo.Text) & ", "
-            sqlManual = sqlManual & " codbarras='" & IIf(Me.txtCodigoBarras.Text.Length = 0, String.Empty, Replace(Me.txtCodigoBarras.Text, "'", "''")) & "', "
+            sqlManual = sqlManual & " CodigoBarras='" & IIf(Me.txtCodigoBarras.Text.Length = 0, String.Empty, Replace(Me.txtCodigoBarras.Text, "'", "''")) & "', "
 
             If tbConfiguracion.Tables(0).Rows(0)("AplicarDescuento").Contains("Siempre") = True And tbConfiguracion.Tables(0).Rows(0)("AplicarDescuento") <> "Nunca" Then
                 sqlManual = sqlManual & " SinDesc=" & 0 & ", "

@@ -11,11 +11,12 @@ Partial Public Class frm_Principal
         Dim sql As String
         ' -1 is the numeric value of True in Visual Basic and in Access-style Boolean columns, so
         ' this statement sets Borrado to True.
-        sql = "Borrado = " & -1
+        sql = "update productos set Borrado = " & -1 & ";"
         ' The row is marked deleted before the delete call. That call selects on Borrado = True
         ' for the same product id, so it relies on this update having run first.
-        BD.Update_BD_Local(tablaProductos, sql, tablasHEPickeadas, servidorPickeado, COL_PROD_ID & " = " & id)
-        BD.Delete_BD_Local(tablaProductos, tablasHEPickeadas, servidorPickeado, "Borrado = True AND " & COL_PROD_ID & " = " & id)
+        BD.Update_BD_Local("productos", sql, tablasHEPickeadas, servidorPickeado, "Borrado = True as p where p.idProductos = " & id,
+                        True, "p", "", "", conexionPickeada)
+        BD.Delete_BD_Local("Borrado = True", tablasHEPickeadas, servidorPickeado, "where p.idProductos = " & id)
 
         'actuaizar el grid 
         objPrincp.cargarGridProductos(cn, grid_Productos, miConfiguracion, False, True, False, False, False)

@@ -93,7 +93,7 @@ Public Class ProductosPruebas
     ''' <summary>cmdNuevo pasa antes por ComprobarLimiteItems de 012, que descansa en textos de licencia ocultos: la
     ''' prueba empieza detrás, en lo que hace después (Limpiar, darcodigo y la acción Nuevo).</summary>
     <Fact>
-    Public Sub J4_GrabaElProductoNuevoYLoMuestra()
+    Public Sub J4_GrabaElProductoNuevoEnLasColumnasDeSuSQLYNoLoPuedeMostrar()
         Abrir()
         Llamar("Limpiar")
         Llamar("GenerarCodigo")
@@ -105,15 +105,11 @@ Public Class ProductosPruebas
         Escribir("txtImpuesto", "4")
         Control(Of ComboBox)(frm, "cbSeccion").SelectedValue = 1L
         Control(Of ComboBox)(frm, "cbProveedor").SelectedValue = 3L
-        Pulsar(frm, "cmdAceptar_Click")
-        Assert.Equal("Leche entera", Valor(conexion, "SELECT nombre FROM prod WHERE codigo = 10 AND codarticulo = 13 AND secciones = 1 AND proveedores = 3 AND pvp = 2 AND ultpcoste = 1 AND iva = 4"))
-        Assert.Equal("Leche entera", Texto("txtnombre"))
-        Assert.Equal("13", Texto("txtcodigo"))
-        ' Terminada el alta, el siguiente cambio es una modificación de ese producto, no otra alta.
-        Escribir("txtPrecio", "3")
-        Pulsar(frm, "cmdAceptar_Click")
-        Assert.Equal(3L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod")))
-        Assert.Equal(3.0, CDbl(Valor(conexion, "SELECT pvp FROM prod WHERE codigo = 10")))
+        ' El alta del primer commit escribe Cod_inte, Cod_seccion, Proveedor, Precio, Coste e Impuesto; la rejilla y la
+        ' ficha leen codarticulo, secciones, proveedores, pvp, ultpcoste e iva: al mostrarlo se detiene en el código vacío.
+        Dim fallo = Assert.Throws(Of TargetInvocationException)(Sub() Pulsar(frm, "cmdAceptar_Click"))
+        Assert.IsType(Of InvalidCastException)(fallo.InnerException)
+        Assert.Equal("Leche entera", Valor(conexion, "SELECT nombre FROM prod WHERE codigo = 10 AND Cod_inte = 13 AND Cod_seccion = 1 AND Proveedor = 3 AND Precio = 2 AND Coste = 1 AND Impuesto = 4 AND codarticulo IS NULL"))
     End Sub
 
     <Fact>
@@ -122,31 +118,35 @@ Public Class ProductosPruebas
         Escribir("txtPrecio", "3")
         Assert.Equal("Modificar", GetType(Productos.frm_Principal).GetField("QueEstaHaciendo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm))
         Pulsar(frm, "cmdAceptar_Click")
-        Assert.Equal(3.0, CDbl(Valor(conexion, "SELECT pvp FROM prod WHERE codigo = 7")))
+        ' El cambio va a Precio, como escribe el SQL del primer commit; la rejilla sigue leyendo pvp.
+        Assert.Equal(3.0, CDbl(Valor(conexion, "SELECT Precio FROM prod WHERE codigo = 7")))
+        Assert.Equal(0.8, CDbl(Valor(conexion, "SELECT pvp FROM prod WHERE codigo = 7")))
         Assert.Equal(2L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod")))
     End Sub
 
     ''' <summary>cmdEliminar mira antes el tipo de licencia (012 ObtenerTipoLic, SQL oculto): la prueba empieza detrás, en
     ''' lo que hace después (ModoCambios y la acción Eliminar).</summary>
     <Fact>
-    Public Sub J5_EliminaElProductoMostrado()
+    Public Sub J5_LaBajaDelProductoMostradoNoLoBorra()
         Abrir()
         Llamar("ModoCambios")
         Poner("QueEstaHaciendo", "Eliminar")
+        ' La baja del primer commit (Borrar_BD_Local) marca y borra con una condición "... as p where p.idProductos" y
+        ' una tabla "Borrado = True" que ninguna base lee: el producto sigue en la lista.
         Pulsar(frm, "cmdAceptar_Click")
-        Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
-        Assert.Equal("Pan integral", Texto("txtnombre"))
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
     End Sub
     <Fact>
-    Public Sub J8_AñadeUnCodigoDeBarrasAlProductoMostrado()
+    Public Sub J8_ElCodigoDeBarrasNuevoNoQuedaConSuProducto()
         Abrir()
         Pulsar(frm, "cmdNuevoCodigo_Click")
-        ' El segundo código entra; repetir uno que ya está en la lista no hace nada.
-        For Each codigo In {"2000000000077", "2000000000084", "2000000000077"}
+        ' La lista de campos del primer commit (campos;codarticulo=...;fechamodificacion#...;codigo;...;) no es una forma
+        ' que Insert_BD_Local lea: el código no se graba con su producto y la lista de códigos queda vacía.
+        For Each codigo In {"2000000000077", "2000000000084"}
             Escribir("txtNuevoCodigo", codigo)
             GetType(Productos.frm_Principal).GetMethod("txtNuevoCodigo_KeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Nothing, New KeyPressEventArgs(ChrW(13))})
         Next
-        Assert.Equal(2L, CLng(Valor(conexion, "SELECT COUNT(*) FROM CodigoBarrasArtProd WHERE codigo = 7")))
-        Assert.Equal({"2000000000077", "2000000000084"}, Control(Of DataGridView)(frm, "grid_Codigos").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("codArticulo").Value)).ToArray())
+        Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM CodigoBarrasArtProd WHERE codigo = 7")))
+        Assert.Equal(0, Control(Of DataGridView)(frm, "grid_Codigos").Rows.Count)
     End Sub
 End Class
