@@ -264,7 +264,7 @@ Public Class frmPlantillas
       ' The old row is deleted before the insert, so saving under an existing name replaces that
       ' template instead of adding a second row.
       Conex.Delete_BD_Local("PLANTILLAS_CONFIGURACION", "", False, "NOMBRE_PLANTILLA='" & Replace(Me.txtNomPlantilla.Text, "'", "''") & "'")
-      Conex.Insert_BD_Local("PLANTILLAS_CONFIGURACION", cadena_2 + ")")
+      Conex.Insert_BD_Local("PLANTILLAS_CONFIGURACION", cadena_2 + ")", "", False, "")
 
 
       Me.lblGuardado.Visible = True

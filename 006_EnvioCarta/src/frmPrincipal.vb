@@ -307,7 +307,7 @@ Public Class frmPrincipal
                 ' The local store is always written to configuration row 1, whatever ID was sent
                 ' to the service.
                 consulta = "UPDATE Configuracion SET [CorreosDisponibles] = " & disponibles & " WHERE ((ID_Configuracion)=1)"
-                objConexion.GrabacionBD(consulta)
+                objConexion.Update_BD_Local("Configuracion", consulta, "", False, "", False, "", "", "", -1)
                 lblDisponibles.Text = disponibles
 
 

@@ -302,7 +302,7 @@ Public Class frmPrincipal
     Private Sub borrar_datos()
         ' The row stays in the table and datadeleted is set to -1, the Access value for True,
         ' so the record can be restored later.
-        Dim sUpdate As String = "datadeleted=" & -1
+        Dim sUpdate As String = "set datadeleted=" & -1
         CConexionBD.Update_BD_Local("generos", sUpdate, cDestino, bEsMigracion, "codigo=" & veces, False, "", "", "", -1)
         ' After deleting, the screen returns to the first row of the reloaded list.
         indice = 0

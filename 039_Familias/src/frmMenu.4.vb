@@ -347,7 +347,7 @@ Partial Public Class frmMenu
     ''' </summary>
     Public Function existeProducto(ByVal codFamilia As Long, ByVal codProducto As Long, ByVal nivel As Long) As Boolean
         Dim existe As Boolean = False
-        Dim consul As String = "select * from [Familias-Relacion] where CodigoMenu = " & codFamilia & " AND CodigoProducto =" & codProducto & " AND Nivel = " & nivel
+        Dim consul As String = "select * from [Familias-Relacion] where CodigoMenu = " & codFamilia & "AND CodigoProducto =" & codProducto & "AND Nivel = " & nivel
         Dim dr As DataTableReader = conex_bd.ConsultaBD_DataTableReader(consul)
 
         If dr.Read Then

@@ -117,8 +117,8 @@ Partial Public Class frmMenu
             MsgBox("Va proceder a borrar los productos pertencientes a la familia " & txtorden & " para borrar la misma")
             ' Products are deleted before their family, so no product row is left with an
             ' id_familia whose family no longer exists.
-            basedatos.Delete_BD_Local("tbproductosfamiliamenu", "", False, "id_familia = " & lblCodFamilia.Tag & "")
-            basedatos.Delete_BD_Local("tbfamilia", "", False, "id_familia = " & lblCodFamilia.Tag & "")
+            basedatos.Delete_BD_Local("tbproductosfamiliamenu", "", False, "Where id_familia = " & lblCodFamilia.Tag & "")
+            basedatos.Delete_BD_Local("tbfamilia", "", False, "Where id_familia = " & lblCodFamilia.Tag & "")
             PantallaInicial()
         End If
 

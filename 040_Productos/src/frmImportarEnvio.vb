@@ -388,7 +388,7 @@ Public Partial Class frmImportarEnvio
                 comandoNuevaLinea = comandoNuevaLinea & ", '" & nuevoPresSinIva.ToString(CultureInfo.CurrentCulture) & "'"
                 comandoNuevaLinea = comandoNuevaLinea & ", '" & EscaparTexto(observaciones) & "'"
                 comandoNuevaLinea = comandoNuevaLinea & ", '" & envio.FechaDocumento.ToShortDateString() & "')"
-                baseDatos.Insert_BD_Local("Envios", comandoNuevaLinea)
+                baseDatos.Insert_BD_Local("Envios", comandoNuevaLinea, codigoTienda, esMigracion, "")
                 error10 = "No ha guardado el envio " & libreXlinea.Code & " desde " & linea.NumeroLinea.ToString()
 
                 Dim nuevaCantidad As Decimal = libreXlinea.Quantity + linea.Cantidad
@@ -400,7 +400,9 @@ Public Partial Class frmImportarEnvio
                 If linea.TipoPrecio = "Normal" OrElse linea.TipoPrecio = "Oferta" AndAlso linea.TipoPrecioLibre = "SI" Then
                     stock = stock & ", PVP = '" & linea.PrecioConIva.ToString(CultureInfo.CurrentCulture) & "', Porc_IVA = '" & linea.PorcentajeIva.ToString(CultureInfo.CurrentCulture) & "'"
                 End If
-                baseDatos.Update_BD_Local("Articulos", stock & " WHERE Articulos.Codigo = " & libreXlinea.Code)
+                baseDatos.Update_BD_Local("Articulos", stock, codigoTienda, esMigracion,
+                                          "WHERE Articulos.Codigo = " & libreXlinea.Code,
+                                          False, 0, "", "", 0)
 
                 libreXlinea.Quantity = nuevaCantidad
                 libreXlinea.Stock = nuevoStock

@@ -83,7 +83,7 @@ Public Class frmCambioRemitente
 
         ' Quotes are doubled so a name such as O'Neil stays inside the SQL literal; Lon holds the
         ' phone's length, e.g. "612345678" gives '9'.
-        Sql = "Display='" & txtNuevoRemitente.Text.Replace("'", "''") & "'"
+        Sql = "Update Remitente Set Display='" & txtNuevoRemitente.Text.Replace("'", "''") & "'"
         Sql += ",Lon='" & CStr(txtTelefono.Text.Length) & "'"
         Sql += ",Address='" & txtTelefono.Text.Replace("'", "''") & "'"
         ConexionBD.Update_BD_Local("Remitente", Sql, "", True, "", True, "", "", "", iResolucion)

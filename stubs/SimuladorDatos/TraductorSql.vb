@@ -1,6 +1,7 @@
 ' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): pasa a SQLite el SQL de Access
 ' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & y + (unión de textos), CONVERT, True/False, @@IDENTITY,
-' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH).
+' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH), y el número
+' pegado a la palabra siguiente (5AND).
 Imports System.Globalization
 Imports System.Text
 Imports System.Data.OleDb
@@ -109,7 +110,14 @@ Namespace SimuladorDatos
                     i += 1
                 ElseIf Char.IsDigit(ch) Then
                     Dim palabra = LeerPalabra(sql, i)
-                    sb.Append(palabra)
+                    ' Un número pegado a la palabra que le sigue (5AND), que Access y SQL Server separan y SQLite no.
+                    Dim pegada = RegularExpressions.Regex.Match(palabra, "^(\d+)[A-Za-z_]")
+                    If pegada.Success AndAlso Not RegularExpressions.Regex.IsMatch(palabra, "^\d+[eE]\d+$|^0[xX]") Then
+                        palabra = pegada.Groups(1).Value
+                        sb.Append(palabra & " ")
+                    Else
+                        sb.Append(palabra)
+                    End If
                     i += palabra.Length
                 ElseIf EsLetra(ch) Then
                     Dim palabra = LeerPalabra(sql, i)
