@@ -22,7 +22,8 @@ Public Class FacturacionPruebas
         Dim factura As New FacturaElectronicaPeru("01", "1", "F001", emisor, receptor, ds, "PEN", 0, 0, 100, 0, 100, 0, 118, 0, 100, 18, 118, "2026-12-18", "10:00:00", carpeta)
         Assert.Throws(Of NullReferenceException)(Sub() factura.GenerarDocumento())
         Dim nombre = Path.Combine(carpeta, "2012345678901F0011")
-        Assert.Contains("|12345678|Cliente|PEN|", File.ReadAllText(nombre & ".CAB"))
+        ' Importes como los escribe la cultura española (para la que está hecho el código): 18,00 -> 1800.
+        Assert.Equal({"0101|2026-12-18|10:00:00||0000|1|12345678|Cliente|PEN|1800|10000|10000|000|||10000|2.1|2.0|"}, File.ReadAllLines(nombre & ".CAB"))
         Assert.False(File.Exists(nombre & ".DET"))
     End Sub
 
