@@ -53,10 +53,17 @@ Public Class MantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_Servicios()
+    Public Sub J2_ServiciosSeDetieneAlCargarse()
         Abrir()
+        ' La ventana de servicios lee su configuración con SQL quitado en el primer commit (""): se abre y su carga se
+        ' detiene ahí (el error va al manejador, como en el arranque).
+        Dim errorDeCarga As Exception = Nothing
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
+        AddHandler Application.ThreadException, manejador
         PulsarBoton("cmdServicios_Click", "cmdServicios")
+        RemoveHandler Application.ThreadException, manejador
         Assert.True(Abierta(Of Servicios.frmPrincipal)().Visible)
+        Assert.Contains("CargarConfiguracion", errorDeCarga.StackTrace)
     End Sub
 
     <Fact>

@@ -42,7 +42,7 @@ Public Class ServiciosPruebas
 
     ''' <summary>
     ''' La consulta de la configuración, como las de los servicios, las subsecciones y los permisos, es una cadena quitada
-    ''' en el primer commit (""): la carga se detiene en ella (el arranque muestra el error) y la ventana queda sin
+    ''' en el primer commit (""): la carga se detiene en ella (se muestra el error) y la ventana queda sin
     ''' servicios. La lista, el filtro, el panel, grabar, eliminar y el color del TPV no llegan a usarse.
     ''' </summary>
     <Fact>
