@@ -136,8 +136,8 @@ Partial Public Class frmPrincipal
     ''' <summary>Los créditos que quedan, preguntados al servicio de créditos de correo y guardados en Configuracion.</summary>
     Private Sub btnActualizar_Click(sender As Object, e As EventArgs) Handles btnActualizar.Click, lblActualizar.Click
         Try
-            Dim fabrica As New System.ServiceModel.ChannelFactory(Of EnvioCarta.ServicioCorreosWCF.IService1)(New System.ServiceModel.BasicHttpBinding, New System.ServiceModel.EndpointAddress(My.Settings.ServicioCreditosCorreo))
-            Dim servicio As EnvioCarta.ServicioCorreosWCF.IService1 = fabrica.CreateChannel
+            Dim fabrica As New System.ServiceModel.ChannelFactory(Of ServicioCorreosWCF.IService1)(New System.ServiceModel.BasicHttpBinding, New System.ServiceModel.EndpointAddress(My.Settings.ServicioCreditosCorreo))
+            Dim servicio As ServicioCorreosWCF.IService1 = fabrica.CreateChannel
             If servicio.EstaActivo Then
                 Dim disponibles As Integer = servicio.CorreosDisponibles(lblID.Text)
                 _dbConnection.GrabacionBD("UPDATE Configuracion SET [CorreosDisponibles] = ? WHERE ((ID_Configuracion)=1)", disponibles)

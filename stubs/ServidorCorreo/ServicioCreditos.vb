@@ -1,7 +1,7 @@
-Imports EnvioCarta.ServicioCorreosWCF
+Imports ServicioCorreos.ServicioCorreosWCF
 
 ''' <summary>
-''' Sustituto del servicio web de créditos de correo (contrato IService1 de 006_EnvioCarta y 044_ServicioCorreos).
+''' Sustituto del servicio web de créditos de correo (contrato IService1 de 044_ServicioCorreos, que usa 006_EnvioCarta).
 ''' El servicio es de pago y aquí no está pagado: contesta que está activo, pero sin créditos (CorreosDisponibles = 0),
 ''' no descuenta ninguno (ActualizarCreditos = 0) y no da altas (AltaCliente = False).
 ''' Se aloja en esta máquina con BasicHttpBinding, en la dirección a la que apunta el ajuste de 006 (ServicioCreditosCorreo).
