@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports FacturacionElectronicaPV.FuncionesComunes
+Imports FacturacionElectronicaPeru.FuncionesComunes
 Imports PanelTactil.ObjetoPanel
 Partial Public Class frm_Caja
     Inherits System.Windows.Forms.Form
@@ -110,7 +110,7 @@ Partial Public Class frm_Caja
         If UsaTicketbai Then
             ' Or evaluates every field. A single length equal to its configured value is enough to
             ' show the warning.
-            If FacturacionElectronicaPV.FuncionesComunes.claveCertificadoTicketbai.Length = ObtenerConfiguracionRegistro(39864) Or FacturacionElectronicaPV.FuncionesComunes.NombrecertificadoTicketbai.Length = ObtenerConfiguracionRegistro(39868) Or FacturacionElectronicaPV.FuncionesComunes.dniTicketbai.Length = ObtenerConfiguracionRegistro(39872) Or FacturacionElectronicaPV.FuncionesComunes.tlfTicketbai.Length = ObtenerConfiguracionRegistro(39876) Or FacturacionElectronicaPV.FuncionesComunes.RazonTicketbai.Length = ObtenerConfiguracionRegistro(39880) Or FacturacionElectronicaPV.FuncionesComunes.CiudadTicketbai.Length = ObtenerConfiguracionRegistro(39884) Or FacturacionElectronicaPV.FuncionesComunes.ProvinciaTicketbai.Length = ObtenerConfiguracionRegistro(39888) Then
+            If FacturacionElectronicaPeru.FuncionesComunes.claveCertificadoTicketbai.Length = ObtenerConfiguracionRegistro(39864) Or FacturacionElectronicaPeru.FuncionesComunes.NombrecertificadoTicketbai.Length = ObtenerConfiguracionRegistro(39868) Or FacturacionElectronicaPeru.FuncionesComunes.dniTicketbai.Length = ObtenerConfiguracionRegistro(39872) Or FacturacionElectronicaPeru.FuncionesComunes.tlfTicketbai.Length = ObtenerConfiguracionRegistro(39876) Or FacturacionElectronicaPeru.FuncionesComunes.RazonTicketbai.Length = ObtenerConfiguracionRegistro(39880) Or FacturacionElectronicaPeru.FuncionesComunes.CiudadTicketbai.Length = ObtenerConfiguracionRegistro(39884) Or FacturacionElectronicaPeru.FuncionesComunes.ProvinciaTicketbai.Length = ObtenerConfiguracionRegistro(39888) Then
                 Dim posicion As New System.Drawing.Point(ObtenerConfiguracionRegistro(39892), ObtenerConfiguracionRegistro(39896))
                 Dim tamanoAviso As New System.Drawing.Size(ObtenerConfiguracionRegistro(39900), ObtenerConfiguracionRegistro(39904))
                 Dim frmAviso As New frmAvisoTicketbai(posicion, tamanoAviso)
@@ -122,7 +122,7 @@ Partial Public Class frm_Caja
             ' number.
             If If(HayConexionInternet(), 1, 0) = ObtenerConfiguracionRegistro(39912) Then
                 Dim conexionNet As New FacturacionElectronicaPV.ConexionNet(ConexBD._conexion)
-                FacturacionElectronicaPV.FuncionesComunes.PonerEstadoPendiente(conexionNet)
+                FacturacionElectronicaPeru.FuncionesComunes.PonerEstadoPendiente(conexionNet)
                 frSinConexion.Top = cmd_TopProductos.Top
                 frSinConexion.Left = cmd_Ayuda.Left
                 frSinConexion.Visible = CBool(ObtenerConfiguracionRegistro(39916))

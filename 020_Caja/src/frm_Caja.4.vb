@@ -43,7 +43,7 @@ Partial Public Class frm_Caja
 
                     ' The check below reads Pob, CP, Mvl and Prov after this call, so it relies on
                     ' the call filling them.
-                    Dir = FacturacionElectronicaPV.FuncionesComunes.ObtenerDatosTicketBaiClienteXCodigo(conexion, laTG, Pob, CP, Mvl, Prov)
+                    Dir = FacturacionElectronicaPeru.FuncionesComunes.ObtenerDatosTicketBaiClienteXCodigo(conexion, laTG, Pob, CP, Mvl, Prov)
 
                     Dim Buscar As Boolean = False
                     If (Dir.Length > 0) And (Pob.Length > 0) And (CP.Length > 0) And (Mvl.Length > 0) And (Prov.Length > 0) Then
@@ -96,7 +96,7 @@ Partial Public Class frm_Caja
                     Dim Prov As String = ""
 
                     ' This branch checks only address, town and postcode, not Mvl or Prov.
-                    Dir = FacturacionElectronicaPV.FuncionesComunes.ObtenerDatosVeriFactuClienteXCodigo(conexion, laTG, Pob, CP, Mvl, Prov)
+                    Dir = FacturacionElectronicaPeru.FuncionesComunes.ObtenerDatosVeriFactuClienteXCodigo(conexion, laTG, Pob, CP, Mvl, Prov)
 
                     Dim Buscar As Boolean = False
                     If (Dir.Length > 0) And (Pob.Length > 0) And (CP.Length > 0) Then

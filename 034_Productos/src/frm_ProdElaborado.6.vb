@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 
-Imports FacturacionElectronicaPV.FuncionesComunes
+Imports FacturacionElectronicaPeru.FuncionesComunes
 
 Partial Public Class frm_ProdElaborado
     Inherits System.Windows.Forms.Form

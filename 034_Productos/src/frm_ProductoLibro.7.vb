@@ -49,7 +49,7 @@ Partial Public Class frm_ProductoLibro
             If (objPrincipal.TieneActivadoVeriFactu(BD_Local) AndAlso objPrincipal.ExisteConsentimientoVeriFactu(BD_Local)) Then
                 Dim conInternet As New FacturacionElectronicaPV.ConexionNet(BD_Local._conexion)
 
-                If (Not FacturacionElectronicaPV.FuncionesComunes.ComprobarImpuesto(conInternet, Me.txtImpuesto.Text, False)) Then
+                If (Not FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(conInternet, Me.txtImpuesto.Text, False)) Then
                     Dim a As MsgBoxResult = MsgBox("El tipo de impuesto " & Me.txtImpuesto.Text & " no existe en el programa. Debe de crear el ipuesto antes de guardar el producto.", MsgBoxStyle.Information, "Atención!!")
 
                     Me.txtImpuesto.Focus()

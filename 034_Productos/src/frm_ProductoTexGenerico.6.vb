@@ -152,7 +152,7 @@ Partial Public Class frm_ProductoTexGenerico
             ' numeric.
             If oPrincipal.TieneActivadoVeriFactu(Me.cConexion) AndAlso oPrincipal.ExisteConsentimientoVeriFactu(Me.cConexion) Then
                 Dim ConexionFE As New FacturacionElectronicaPV.ConexionNet(Me.cConexion._conexion)
-                If Not FacturacionElectronicaPV.FuncionesComunes.ComprobarImpuesto(ConexionFE, CDbl(txtImpuesto.Text), False) Then
+                If Not FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(ConexionFE, CDbl(txtImpuesto.Text), False) Then
                     MsgBox("El impuesto " & txtImpuesto.Text & " no es válido para la facturación electrónica.", MsgBoxStyle.Information, "VeriFactu")
                     txtImpuesto.Focus()
                     Return False

@@ -64,7 +64,7 @@ Partial Public Class Venta
         ' (number above 0). Otherwise the payments come from the copy tables.
         If App.CashDeskHelpers.IsAdmin = True Then
             Dim bdfacturas As New FacturacionElectronicaPV.ConexionNet(bd._conexion)
-            Dim numModificacion As Long = FacturacionElectronicaPV.FuncionesHistorialModificacioes.ObtenerNumUltimaModificacion(bdfacturas, numVenta, esBoleta)
+            Dim numModificacion As Long = FacturacionElectronicaPeru.FuncionesHistorialModificacioes.ObtenerNumUltimaModificacion(bdfacturas, numVenta, esBoleta)
             If numModificacion > 0 Then consulta = "SELECT Pagos.* FROM Pagos WHERE NumVentaTactil=" & numVenta & " AND NumModificacion=" & numModificacion
         End If
         Dim readre As DataTableReader = bd.ConsultaBD_DataTableReader(consulta)

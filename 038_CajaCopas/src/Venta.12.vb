@@ -14,7 +14,7 @@ Partial Public Class Venta
             ' modification.
             Dim DB_servidor As New FacturacionElectronicaPV.ConexionNet(bd._conexion)
             Dim Num_Ultima_Modificacion As Long =
-                    FacturacionElectronicaPV.FuncionesHistorialModificacioes.ObtenerNumUltimaModificacion(
+                    FacturacionElectronicaPeru.FuncionesHistorialModificacioes.ObtenerNumUltimaModificacion(
                         DB_servidor, numventa, esBoleta)
             If Num_Ultima_Modificacion > 0 Then
                 sqlCobros = App.StringTable.GetText(120501) & numventa &

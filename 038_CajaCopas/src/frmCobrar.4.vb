@@ -102,10 +102,10 @@ Partial Public Class frmCobrar
         If CashDeskHelpers.IsRegistered And CashDeskHelpers.IsAdmin Then
             Dim _conexion As New FacturacionElectronicaPV.ConexionNet(CashDeskHelpers.Connection2._conexion)
             Dim _sumaIvaSalon As Double = 0
-            Dim _total_venta As Double = FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerDatosFactura(_conexion, CashDeskHelpers.OwnerEmail, _sumaIvaSalon, _total_venta, False)
+            Dim _total_venta As Double = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerDatosFactura(_conexion, CashDeskHelpers.OwnerEmail, _sumaIvaSalon, _total_venta, False)
             Dim _propina_temp As Double = 0
             Dim _recargo_temp As Double = 0
-            Dim _total_venta_temp As Double = FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(_conexion, CashDeskHelpers.CopyNumber, _propina_temp, _total_venta_temp, _recargo_temp)
+            Dim _total_venta_temp As Double = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(_conexion, CashDeskHelpers.CopyNumber, _propina_temp, _total_venta_temp, _recargo_temp)
             ' When the invoiced figures and the temporary ones differ, the screen shows only the
             ' difference. For example, 50 invoiced and 65 temporary gives 15.
             If _total_venta <> _total_venta_temp Or _sumaIvaSalon <> _propina_temp Then

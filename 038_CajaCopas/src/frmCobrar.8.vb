@@ -1,4 +1,4 @@
-Imports FacturacionElectronicaPV.FuncionesComunes
+Imports FacturacionElectronicaPeru.FuncionesComunes
 
 
 Partial Public Class frmCobrar

@@ -184,9 +184,9 @@ Public Class frmOpcionesCaja
                         Dim conex As New FacturacionElectronicaPV.ConexionNet(CashDeskHelpers.Connection)
                         ' This branch numbers with ObtenerNumAbonoHosteleria, whereas the
                         ' closed-register branch uses ObtenerNumFactRetificativa.
-                        CashDeskHelpers.RectifyingNumber = FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerNumAbonoHosteleria(conex)
-                        FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conex, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
-                        FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conex, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
+                        CashDeskHelpers.RectifyingNumber = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerNumAbonoHosteleria(conex)
+                        FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conex, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
+                        FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conex, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
                     End If
                     CashDeskHelpers.SaleForm.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
                     Accion = StringTable.GetText(39954)
@@ -211,9 +211,9 @@ Public Class frmOpcionesCaja
                 CashDeskHelpers.OwnerEmail = CStr(frm.Valor)
                 If CashDeskHelpers.AcceptsCard OrElse CashDeskHelpers.AcceptsCash Then
                     Dim cx As New FacturacionElectronicaPV.ConexionNet(CashDeskHelpers.Connection)
-                    CashDeskHelpers.RectifyingNumber = FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerNumFactRetificativa(cx, False)
-                    FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(cx, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
-                    FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(cx, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
+                    CashDeskHelpers.RectifyingNumber = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerNumFactRetificativa(cx, False)
+                    FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(cx, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
+                    FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(cx, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
                 End If
                 CashDeskHelpers.SaleForm.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
 

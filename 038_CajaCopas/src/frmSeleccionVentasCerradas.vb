@@ -69,7 +69,7 @@ Public Class frmSeleccionVentasCerradas
                 If CashDeskHelpers.IsAdmin Then
                     Dim conexionHistorial As New FacturacionElectronicaPV.ConexionNet(CashDeskHelpers.Connection2._conexion)
                     Dim precio As Double = 0
-                    Dim numUltimaModificacion As Long = FacturacionElectronicaPV.FuncionesHistorialModificacioes.ObtenerNumUltimaModificacionYPrecio(conexionHistorial, .Rows(i).Cells(Numero.Index).Value, precio)
+                    Dim numUltimaModificacion As Long = FacturacionElectronicaPeru.FuncionesHistorialModificacioes.ObtenerNumUltimaModificacionYPrecio(conexionHistorial, .Rows(i).Cells(Numero.Index).Value, precio)
 
                     ' For modified sales, the last modification price replaces the tax-adjusted
                     ' total and the row turns yellow. This runs once per row and only for admins.

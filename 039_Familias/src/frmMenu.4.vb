@@ -275,7 +275,7 @@ Partial Public Class frmMenu
         If txt_impuesto.Text.Length > 0 Then
             If ConexionAbierta(conex_bd) AndAlso ImpuestosActivos(conex_bd) Then
                 Dim conex As New FacturacionElectronicaPV.ConexionNet(conex_bd._conexion)
-                Dim MsgRes As Boolean = FacturacionElectronicaPV.FuncionesComunes.ComprobarImpuesto(conex, CDbl(txt_impuesto.Text), False)
+                Dim MsgRes As Boolean = FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(conex, CDbl(txt_impuesto.Text), False)
                 If MsgRes = False Then
                     Dim resp As MsgBoxResult = MsgBox("No se ha encontrado el valor de impuesto " & txt_impuesto.Text & "." & vbCrLf & "Cree un producto nuevo con el valor de impuesto para poder asignarlo a la familia.", MsgBoxStyle.Information, "Aviso")
                     Dim ok4 As Boolean = txt_impuesto.Focus()

@@ -232,7 +232,7 @@ Partial Public Class frmPrincipal
                     Dim ConP As New FacturacionElectronicaPV.ConexionNet(Me.c8c325b12392febcfa2a4701dd2b933cf._conexion)
                     ' An invalid tax returns True at once, skipping the required-field checks and
                     ' the highlight colour.
-                    If FacturacionElectronicaPV.FuncionesComunes.ComprobarImpuesto(ConP, txt_impuesto.Text, False) = False Then
+                    If FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(ConP, txt_impuesto.Text, False) = False Then
 
 
                         Dim answer As MsgBoxResult

@@ -305,7 +305,7 @@ Partial Public Class frmCobrar
                             ProgressBar1.PerformStep()
                             If Not EnvioDiferidoTicketBai And HayConexionInternet() And FuncionesComunes.claveCertificadoTicketbai.Length > 0 And FuncionesComunes.NombrecertificadoTicketbai.Length > 0 Then
                                 ProgressBar1.PerformStep()
-                                Dim envioModificacion As New FacturacionElectronicaPV.ModificacionFacturaPV_R(Conex, PathCertificadoFile, PathCertificadoFichero, NumFacturaReal, facturaNum, Me.txtEntrega.Text, ImporteCambio, egfp, eMix, NumberFormat, paisFactura, EsFacturaNormal, NumCopiasTicket, ImprimirTicketActivo)
+                                Dim envioModificacion As New FacturacionElectronicaPeru.ModificacionFacturaPV_R(Conex, PathCertificadoFile, PathCertificadoFichero, NumFacturaReal, facturaNum, Me.txtEntrega.Text, ImporteCambio, egfp, eMix, NumberFormat, paisFactura, EsFacturaNormal, NumCopiasTicket, ImprimirTicketActivo)
                                 ProgressBar1.PerformStep()
                                 envioModificacion.Enviar()
                                 ProgressBar1.PerformStep()

@@ -1,5 +1,5 @@
 Imports System.Security.Cryptography.X509Certificates
-Imports FacturacionElectronicaPV.FuncionesComunes
+Imports FacturacionElectronicaPeru.FuncionesComunes
 
 Partial Public Class frmDatosVF
     Inherits System.Windows.Forms.Form

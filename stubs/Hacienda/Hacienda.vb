@@ -3,7 +3,7 @@
 ' servicios no están aquí: estas clases no llaman a ninguna dirección. Reciben el comprobante como lo recibiría la
 ' hacienda, comprueban su firma XML y contestan con un documento de respuesta (Aceptado o Rechazado, con su
 ' identificador y mensaje), que el código de 007 guarda y lee como la respuesta del servicio.
-' Se compilan dentro de FacturacionElectronicaPV (065_FacturacionElectronicaPV/src/FacturacionElectronicaPV.vbproj).
+' Se compilan dentro de FacturacionElectronicaPeru (007_FacturacionElectronicaPeru/src/FacturacionElectronicaPeru.vbproj).
 Imports System.Security.Cryptography.Xml
 Imports System.Xml
 

@@ -69,7 +69,7 @@ Public Class FenlaZaPruebas
         Pulsar(consulta, "btnFactura_Click")
         Pulsar(consulta, "grid_Facturas_CellClick", New DataGridViewCellEventArgs(0, 0))
         Assert.Equal(Color.Yellow, Control(Of TextBox)(consulta, "TextBox1").BackColor)
-        Assert.Equal("TBAI-1-" & FacturacionElectronicaPV.ComprobacionQR.CRC8.calculate("TBAI-1-"), Control(Of TextBox)(consulta, "TextBox1").Text)
+        Assert.Equal("TBAI-1-" & FacturacionElectronicaPeru.ComprobacionQR.CRC8.calculate("TBAI-1-"), Control(Of TextBox)(consulta, "TextBox1").Text)
     End Sub
 
     <Fact>

@@ -274,22 +274,22 @@ Partial Module CashDeskHelpers
         '***********************************
         'Cogemos si tiene Ticketbai ACTIVADO
         Dim cConexion = New FacturacionElectronicaPV.ConexionNet(Connection)
-        TicketBaiEnabled = FacturacionElectronicaPV.FuncionesComunes.TieneActivadoTicketbai(cConexion)
+        TicketBaiEnabled = FacturacionElectronicaPeru.FuncionesComunes.TieneActivadoTicketbai(cConexion)
         ' Data and pending sends are loaded only when the feature is active. Otherwise
         ' TicketBaiPendingSends keeps whatever value it already had.
         If TicketBaiEnabled Then
-            FacturacionElectronicaPV.FuncionesComunes.CargarDatosTicketBai(cConexion)
-            TicketBaiPendingSends = FacturacionElectronicaPV.FuncionesComunes.EnviosPendientesTicketBai(cConexion)
+            FacturacionElectronicaPeru.FuncionesComunes.CargarDatosTicketBai(cConexion)
+            TicketBaiPendingSends = FacturacionElectronicaPeru.FuncionesComunes.EnviosPendientesTicketBai(cConexion)
         End If
 
         '***********************************
         'Cogemos si tiene Verifactu ACTIVADO
-        VeriFactuEnabled = FacturacionElectronicaPV.FuncionesComunes.TieneActivadoVeriFactu(cConexion)
+        VeriFactuEnabled = FacturacionElectronicaPeru.FuncionesComunes.TieneActivadoVeriFactu(cConexion)
         ' Same rule as TicketBai: VeriFactuPendingSends is refreshed only when VeriFactu is
         ' active.
         If VeriFactuEnabled Then
-            FacturacionElectronicaPV.FuncionesComunes.CargarDatosVeriFactu(cConexion)
-            VeriFactuPendingSends = FacturacionElectronicaPV.FuncionesComunes.EnviosPendientesVeriFactu(cConexion)
+            FacturacionElectronicaPeru.FuncionesComunes.CargarDatosVeriFactu(cConexion)
+            VeriFactuPendingSends = FacturacionElectronicaPeru.FuncionesComunes.EnviosPendientesVeriFactu(cConexion)
         End If
 
         LoadPendingUpdateFlag()

@@ -113,7 +113,7 @@ Partial Public Class frm_Caja
                     Dim numvia As String = ""
                     Dim masdatos As String = ""
 
-                    nombre = FacturacionElectronicaPV.FuncionesComunes.ObtenerDatosTicketBaiClienteXCodigo(conexionFacturas, idcli, tipovia, via, numvia, masdatos)
+                    nombre = FacturacionElectronicaPeru.FuncionesComunes.ObtenerDatosTicketBaiClienteXCodigo(conexionFacturas, idcli, tipovia, via, numvia, masdatos)
 
                     Dim entro As Boolean = False
                     ' TicketBAI data counts as complete only when all five fields are non-empty;
@@ -154,7 +154,7 @@ Partial Public Class frm_Caja
                     Dim numvia As String = ""
                     Dim masdatos As String = ""
 
-                    nombre = FacturacionElectronicaPV.FuncionesComunes.ObtenerDatosVeriFactuClienteXCodigo(conexionFacturas, idcli, tipovia, via, numvia, masdatos)
+                    nombre = FacturacionElectronicaPeru.FuncionesComunes.ObtenerDatosVeriFactuClienteXCodigo(conexionFacturas, idcli, tipovia, via, numvia, masdatos)
 
                     Dim entro As Boolean = False
                     ' The VeriFactu check requires only name, street type and street. Unlike the
