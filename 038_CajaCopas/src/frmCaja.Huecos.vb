@@ -89,9 +89,13 @@ Partial Class frmCaja
     Public Sub MostrarPanelMesas()
         Dim lista As New List(Of Object)
         Dim sql As String = "Select num,nombre,codigo,cuenta,color,numcomensales from numeros"
-        If lbl_salon.Tag IsNot Nothing AndAlso CStr(lbl_salon.Tag) <> "0" Then sql &= " where Salon=" & Val(lbl_salon.Tag)
+        Dim valores As New List(Of Object)
+        If lbl_salon.Tag IsNot Nothing AndAlso CStr(lbl_salon.Tag) <> "0" Then
+            sql &= " where Salon = ?"
+            valores.Add(Val(lbl_salon.Tag))
+        End If
         sql &= " Order by num asc"
-        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader(sql)
+        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader(sql, valores.ToArray)
         While dt.Read
             Dim cuenta As String = IIf(IsDBNull(dt("cuenta")), ClientAddress, dt("cuenta").ToString)
             Dim colorMesa As Color = If(cuenta <> "" AndAlso cuenta <> ClientAddress, Color.LightBlue, Color.LightGreen)
@@ -121,16 +125,16 @@ Partial Class frmCaja
     Public Sub MostrarVenta(ByVal numVenta As Object)
         grid_Detalles.Rows.Clear()
         Dim total As Double = 0
-        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select * from Temporal_Ventas where NumFactura=" & Val(numVenta) & " Order By ID")
+        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select * from Temporal_Ventas where NumFactura = ? Order By ID", Val(numVenta))
         If dt IsNot Nothing Then
             While dt.Read
                 Dim fila As Integer = grid_Detalles.Rows.Add()
                 grid_Detalles.Rows(fila).Cells("unidades_item").Value = dt("Cantidad")
                 grid_Detalles.Rows(fila).Cells("nombre_item").Value = dt("Nombre")
                 grid_Detalles.Rows(fila).Cells("precio_unit_item").Value = dt("PVPIva")
-                grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = Val(dt("Cantidad").ToString) * Val(dt("PVPIva").ToString)
+                grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = CDbl(dt("Cantidad")) * CDbl(dt("PVPIva"))
                 grid_Detalles.Rows(fila).Cells("codigo_item").Value = dt("Tecla")
-                total += Val(dt("Cantidad").ToString) * Val(dt("PVPIva").ToString)
+                total += CDbl(dt("Cantidad")) * CDbl(dt("PVPIva"))
             End While
             dt.Close()
         End If
@@ -148,7 +152,7 @@ Partial Class frmCaja
         grid_Detalles.Rows(fila).Cells("nombre_item").Value = item.Remark
         grid_Detalles.Rows(fila).Cells("precio_unit_item").Value = item.Minimum
         grid_Detalles.Rows(fila).Cells("TotalConDescuento").Value = item.Minimum
-        txt_totalventa.Tag = Val(CStr(txt_totalventa.Tag)) + item.Minimum
+        txt_totalventa.Tag = CDbl(txt_totalventa.Tag) + item.Minimum
         txt_totalventa.Text = FormatNumber(txt_totalventa.Tag, RoundingDigits)
     End Sub
 
@@ -216,7 +220,7 @@ Partial Class frmCaja
     End Sub
 
     Private Sub bt_cobrar_Click(sender As Object, e As EventArgs) Handles bt_cobrar.Click
-        Dim cobro As New frmCobrar(New Point(Left, Top), New Size(Width, Height), Val(CStr(txt_totalventa.Tag)), lbl_Empleado.Tag)
+        Dim cobro As New frmCobrar(New Point(Left, Top), New Size(Width, Height), CDbl(txt_totalventa.Tag), lbl_Empleado.Tag)
         If cobro.ShowDialog() = DialogResult.OK Then LimpiarPantalla()
     End Sub
 

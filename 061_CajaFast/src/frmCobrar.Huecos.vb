@@ -9,6 +9,10 @@ Partial Public Class frmCobrar
     Private Sub frmCobrar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblNomFPago.Text = ""
         lblNomFPago.Tag = -1
+        ' El panel que acompaña a la vista del ticket empieza a la izquierda, como en el cobro de la caja de copas, y no pasa
+        ' del ancho de la ventana.
+        Panel3.Left = 0
+        Panel3.Width = Math.Min(Panel3.Width, ClientSize.Width)
         CargarFormasPago()
     End Sub
 
@@ -217,7 +221,6 @@ Partial Public Class frmCobrar
     ''' <summary>El nombre del cliente elegido, en la cabecera de la venta cerrada (tabla de la cabecera que se pasa).</summary>
     Private Sub GrabarNomCliente(ByVal tablaCabecera As String, ByVal numFactura As Long)
         If _customerName.Length = 0 Then Exit Sub
-        LookupQueries.Connection.Update_BD_Local(tablaCabecera, "nombrecliente = '" & _customerName.Replace("'", "''") & "',", "", False,
-                                                 StringTable.GetString(42708) & numFactura, False, "", "", "", -1)
+        LookupQueries.Connection.GrabacionBD("UPDATE " & tablaCabecera & " SET nombrecliente = ? WHERE " & StringTable.GetString(42708) & "?", _customerName, numFactura)
     End Sub
 End Class
