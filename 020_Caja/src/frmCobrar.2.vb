@@ -214,8 +214,8 @@ Partial Public Class frmCobrar
             If enviar_tickeBai Or enviar_verifactu Then
                 Dim conNuevo As New FacturacionElectronicaPV.ConexionNet(conGlobal._conexion)
                 NumeroFacRefModificacion = num_Abono
-                FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conNuevo, CStr(num_Abono), NumeroFacRefModificacion, NumMesa, -1, 0, NumFac, Pres, True)
-                FacturacionElectronicaPV.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conNuevo, NumeroFacRefModificacion, NumMesa, NumFac, Pres, num_Abono, True)
+                FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conNuevo, CStr(num_Abono), NumeroFacRefModificacion, NumMesa, -1, 0, NumFac, Pres, True)
+                FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conNuevo, NumeroFacRefModificacion, NumMesa, NumFac, Pres, num_Abono, True)
                 Dim CausaRechazo = "Abono factura recibida "
                 conGlobal.Update_BD_Local("facturas_electronicas_pv", "CausaRechazo= " & CStr(NumeroFacRefModificacion + 1) & " ", "", False, "CausaRechazo='" & CausaRechazo & "'", False, "", "", "", -1)
 
@@ -283,7 +283,7 @@ Partial Public Class frmCobrar
             ' is deleted. Otherwise it is renumbered and flagged for sending.
             If Modificacion Then
                 Dim con As New FacturacionElectronicaPV.ConexionNet(conexion_BD)
-                If FacturacionElectronicaPV.FuncionesComunes.ExisteNumfacturaElectronica(con, CStr(num), Pres) Then
+                If FuncionesComunes.ExisteNumfacturaElectronica(con, CStr(num), Pres) Then
                     Dim res As Double = 0
                     Dim resultado As Double
 
@@ -448,7 +448,7 @@ Partial Public Class frmCobrar
 
                             If Not emitidasPendientesEnviarTickeBai And HayLicGeneral() And FuncionesComunes.claveCertificadoTicketbai.Length > 0 And FuncionesComunes.NombrecertificadoTicketbai.Length > 0 Then
                                 ProgressBar1.PerformStep()
-                                Dim nuevafact As New FacturacionElectronicaPV.ModificacionFacturaPV_R(con2, NomEmpleado, Semana, NumFacturaReal, CStr(NumeroFacRefModificacion), txtEntrega.Text, txtC2, Moneda, Cmp_Nit, conDispensador_M, CodEmpleado, Pres, NumImpTickets, enviar_ticket_conBin)
+                                Dim nuevafact As New ModificacionFacturaPV_R(con2, NomEmpleado, Semana, NumFacturaReal, CStr(NumeroFacRefModificacion), txtEntrega.Text, txtC2, Moneda, Cmp_Nit, conDispensador_M, CodEmpleado, Pres, NumImpTickets, enviar_ticket_conBin)
                                 ProgressBar1.PerformStep()
 
                                 nuevafact.Enviar()

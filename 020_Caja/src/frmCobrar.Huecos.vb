@@ -230,6 +230,6 @@ Friend Class VentaRestaurante
 
     ''' <summary>El número consecutivo de la factura electrónica (NUMEROS), el de FuncionesModificacionFacturas.</summary>
     Friend Function ObtenerNumFacConsecutivo(ByVal bd As UtilidadesNet.ConexionNet) As Long
-        Return FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerNumFacConsecutivo(New FacturacionElectronicaPV.ConexionNet(bd._conexion))
+        Return FuncionesModificacionFacturas.ObtenerNumFacConsecutivo(New FacturacionElectronicaPV.ConexionNet(bd._conexion))
     End Function
 End Class

@@ -117,13 +117,13 @@ Partial Public Class frmCobrar_Estetica
             conn = New FacturacionElectronicaPV.ConexionNet(RecibeObjeto_AB_Ini.OperadorActual._conexion)
             Dim totalPagarControl As Double
             con = 0
-            totalPagarControl = FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerDatosFactura(conn, numventa, con, totalPagarControl, comprobarTemp)
+            totalPagarControl = FuncionesModificacionFacturas.ObtenerDatosFactura(conn, numventa, con, totalPagarControl, comprobarTemp)
             Dim folio_ven As Double
             Dim totalPagarTemp As Double
 
             folio_ven = 0
             con1 = 0
-            totalPagarTemp = FacturacionElectronicaPV.FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(conn, RecibeObjeto_AB_Ini.TerminalActual, folio_ven, totalPagarTemp, con1)
+            totalPagarTemp = FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(conn, RecibeObjeto_AB_Ini.TerminalActual, folio_ven, totalPagarTemp, con1)
             ' Only when the stored and temporary totals agree, or the folio numbers match, is the
             ' still-due amount shown. Otherwise txtTotal keeps its earlier value.
             If totalPagarControl = totalPagarTemp Or con = folio_ven Then
