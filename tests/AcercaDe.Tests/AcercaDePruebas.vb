@@ -54,4 +54,21 @@ Public Class AcercaDePruebas
         Assert.Equal(CInt(izquierda * 1.25), salir.Left)
     End Sub
 
+    ''' <summary>
+    ''' Registro abre el registro de 027 (frm_Registro), cuya carga se detiene en el número de instalación (SQL oculto de 012;
+    ''' el error va al manejador, como en el arranque): la ventana se cierra y no queda registrado.
+    ''' </summary>
+    <Fact>
+    Public Sub J5_RegistroAbreElRegistroDeLaLicencia()
+        Dim errorDeCarga As Exception = Nothing
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
+        AddHandler Application.ThreadException, manejador
+        Dim modales = CerrarModales()
+        Control(Of Button)(formulario, "cmdRegistro").PerformClick()
+        modales.Stop()
+        RemoveHandler Application.ThreadException, manejador
+        Assert.Contains("Panel1.frm_Registro", errorDeCarga.StackTrace)
+        Assert.False(formulario.HaRegistrado)
+    End Sub
+
 End Class

@@ -39,8 +39,17 @@ Public Class PrincipalMantenimientoPruebas
     <Fact>
     Public Sub J1_CadaBotonAbreSuMantenimiento()
         Dim f = Menu()
+        ' Servicios se abre y su carga se detiene en su SQL quitado del primer commit (el error va al manejador, como en el
+        ' arranque).
+        Dim errorDeCarga As Exception = Nothing
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
+        AddHandler Application.ThreadException, manejador
+        Campo(Of Button)(f, "MenuButton10").PerformClick()
+        RemoveHandler Application.ThreadException, manejador
+        Assert.True(Abierta("Servicios.frm_Principal"))
+        Assert.Contains("CargarConfiguracion", errorDeCarga.StackTrace)
         For Each par In {({"EmployeesButton", "Empleados.frm_Principal"}), ({"CloseButton", "Proveedores.frm_Principal"}),
-                         ({"MenuButton10", "Servicios.frm_Principal"}), ({"GenresButton", "Genero.frmPrincipal"}),
+                         ({"GenresButton", "Genero.frmPrincipal"}),
                          ({"BooksButton", "Secciones.frm_Principal"}), ({"CustomersButton", "Clientes.frm_Principal"}), ({"ArrangementsButton", "Arreglos.frm_Principal"})}
             Campo(Of Button)(f, par(0)).PerformClick()
             Assert.True(Abierta(par(1)), par(1))
