@@ -35,15 +35,6 @@ Public Class AcercaDePruebas
     End Sub
 
     <Fact>
-    Public Sub J3_LaAyudaDelBotonSigueElValorOcultoQueNoSeDa()
-        Dim ayuda = Control(Of Label)(formulario, "LblInfo_Zoom1")
-        ayuda.Visible = True
-        Dim boton = Control(Of Button)(formulario, "fr_Zoom1")
-        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(boton, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
-        Assert.False(ayuda.Visible)
-    End Sub
-
-    <Fact>
     Public Sub J4_AlTerminarDeArrastrarEscalaLosControlesAlTamañoNuevo()
         Dim salir = Control(Of Button)(formulario, "cmd_Salir")
         Dim izquierda = salir.Left

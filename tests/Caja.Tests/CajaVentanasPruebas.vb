@@ -51,13 +51,31 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_LaCajaAbreSusVentasActivas()
+    Public Sub J13_LaCajaMuestraSusVentasActivasYTraeLaElegida()
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 0)")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 5)")
+        Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
+        VariablesCaja.Compartido = False : VariablesCaja.gblTerminal = "0" ' como los deja el arranque
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()
-            Using CerrarModales()
-                Pulsar(ventana, "cmd_VentasActivas_Click")
-            End Using
+            Control(Of TextBox)(ventana, "txtnomCliente").Text = "Eva"
+            ' En la lista (solo las ventas de este terminal) se pulsa la primera venta.
+            Dim ventas As New List(Of String)
+            Dim elegir As New Timer With {.Interval = 300}
+            AddHandler elegir.Tick,
+                Sub()
+                    For Each lista In Application.OpenForms.OfType(Of frmVentasActivas).ToList()
+                        Dim botones = lista.Controls.Find("cmdBoton", True).Cast(Of Button).ToList()
+                        ventas.AddRange(botones.Select(Function(b) b.Text))
+                        If botones.Any Then botones(0).PerformClick()
+                        If lista.Visible Then lista.Close()
+                    Next
+                End Sub
+            elegir.Start()
+            Pulsar(ventana, "cmd_VentasActivas_Click")
+            elegir.Dispose()
+            Assert.Equal({"1" & vbCrLf & "Mesa 1" & vbCrLf & "Ana" & vbCrLf & "10,00"}, ventas)
+            Assert.Equal("", Control(Of TextBox)(ventana, "txtnomCliente").Text)
         End Using
     End Sub
 

@@ -2,16 +2,19 @@ Imports Migracion
 
 Public Class MigracionPruebas
 
+    ''' <summary>
+    ''' La ventana de datos de la empresa como la abre el arranque (Inicio.exe Migracion): su primer commit sólo trae el
+    ''' diseño (sin carga, grabación ni teclado), así que su trabajo es abrirse con los diez datos a la vista.
+    ''' </summary>
     <Fact>
-    Public Sub LaVentanaDeDatosDeLaEmpresaAbreYRecogeLosDatos()
+    Public Sub J1_LaVentanaDeDatosDeLaEmpresaAbreConSusDatosALaVista()
         Using f As New frmDatos()
             f.Show()
-            Dim nombre = Control(Of TextBox)(f, "txt_nombre")
-            nombre.Text = "Bar Pepe"
-            Control(Of TextBox)(f, "txt_nif").Text = "B12345678"
-            Assert.True(nombre.Visible AndAlso nombre.Enabled)
-            Assert.Equal("Bar Pepe", Control(Of TextBox)(f, "txt_nombre").Text)
-            Assert.Equal("B12345678", Control(Of TextBox)(f, "txt_nif").Text)
+            For Each dato In {"nombre", "nif", "direccion", "poblacion", "provincia", "cp", "pais", "telefono", "mail", "web"}
+                Dim caja = Control(Of TextBox)(f, "txt_" & dato)
+                Assert.True(caja.Visible AndAlso caja.Enabled, dato)
+                Assert.True(f.ClientRectangle.Contains(f.RectangleToClient(caja.RectangleToScreen(caja.ClientRectangle))), dato)
+            Next
         End Using
     End Sub
 End Class

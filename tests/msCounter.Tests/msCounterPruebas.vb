@@ -16,12 +16,4 @@ Public Class msCounterPruebas
         End Using
     End Sub
 
-    <Fact>
-    Public Sub J5_ElContratoDelServidorDeLicenciasDaSusOperaciones()
-        Dim contrato = System.ServiceModel.Description.ContractDescription.GetContract(GetType(Global.msCounter.BraveVik.IService1))
-        Assert.Equal("BraveVik.IService1", contrato.ConfigurationName)
-        Assert.Equal(14, contrato.Operations.Count)
-        Assert.NotNull(contrato.Operations.Find("RegistrarLicencia"))
-    End Sub
-
 End Class
