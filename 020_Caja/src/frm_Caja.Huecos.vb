@@ -68,12 +68,17 @@ Partial Public Class frm_Caja
     Private pintAltoInicial As Double
     Private pintAnchoInicial As Double
 
-    Private ayu As New AyudaCaja
     Private ut As New MensajesCaja
-    Private objVisor As New VisorCliente
+    Private objVisor As New Visor.utVisor
     Private g_Usuario As New UsuarioCaja
 
-    ' Lo que pasa a la configuración regional: la conexión, el disco, el procesador y el idioma de la caja.
+    ' Lo que pasa a la configuración regional: la conexión, el disco, el procesador, el Redimensionar (que abre también
+    ' la ayuda) y el idioma de la caja.
+    Private ReadOnly Property ayu As Utilidades.Redimensionar
+        Get
+            Return New Utilidades.Redimensionar(cnnBD, RutaDisco, NombreProc)
+        End Get
+    End Property
     Private ReadOnly Property pfTP As OleDbConnection
         Get
             Return cnnBD
@@ -303,26 +308,11 @@ Partial Public Class frm_Caja
     End Sub
 End Class
 
-''' <summary>Abre la ayuda de la caja (un PDF o HTML junto al programa) con el programa del sistema.</summary>
-Friend Class AyudaCaja
-    Friend Sub AbrirAyuda(ByVal fichero As String, ByVal ruta As String)
-        Dim camino As String = IO.Path.Combine(ruta.Replace("\", IO.Path.DirectorySeparatorChar), fichero)
-        If IO.File.Exists(camino) Then Process.Start(camino) Else MsgBox("No está la ayuda: " & camino, MsgBoxStyle.Information)
-    End Sub
-End Class
-
 ''' <summary>Los avisos de la caja táctil.</summary>
 Friend Class MensajesCaja
     Friend Function MostrarTexto(ByVal titulo As String, ByVal texto As String) As Boolean
         MsgBox(texto, MsgBoxStyle.Information, titulo)
         Return True
-    End Function
-End Class
-
-''' <summary>Sustituto del visor de cliente (un dispositivo en el puerto serie, que aquí no hay): no muestra nada.</summary>
-Friend Class VisorCliente
-    Friend Function MostrarTexto(ByVal puerto As String, ByVal texto As String) As Boolean
-        Return False
     End Function
 End Class
 
@@ -368,19 +358,6 @@ Namespace Buscar
             comando.Parameters.AddWithValue("CODIGO", codigo)
             Dim correo As Object = comando.ExecuteScalar()
             Return codigo & "@" & If(correo Is Nothing OrElse IsDBNull(correo), "", correo.ToString)
-        End Function
-    End Class
-End Namespace
-
-Namespace ConfRegional
-    ''' <summary>La configuración regional (043) con la forma en que la abre la caja.</summary>
-    Public Class frm_Principal
-        Inherits ConfiguracionRegional.frmPrincipal
-        Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String)
-            MyBase.New(conexion, disco, proc, idiomaTrad)
-        End Sub
-        Public Shared Function Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal ayuda As Object, ByVal idiomaTrad As String) As frm_Principal
-            Return New frm_Principal(conexion, disco, proc, idiomaTrad)
         End Function
     End Class
 End Namespace
