@@ -1,6 +1,7 @@
-' El historial de compras de un cliente que abren los cobros de las cajas (061 frmCobrar.ShowClientHistory, 038
-' frmCobrar.ShowPurchaseHistory): sus ventas (tabla Ventas), a la derecha del panel del cobro y de su mismo tamaño.
-' El primer commit no la trae; su diseño es el más sencillo: la rejilla de ventas y un botón para volver.
+' El historial de un cliente. Los cobros de las cajas (061 frmCobrar.ShowClientHistory, 038 frmCobrar.ShowPurchaseHistory)
+' lo abren con sus ventas (tabla Ventas), a la derecha del panel del cobro y de su mismo tamaño; la historia clínica (041)
+' y las clínicas (045) con el Redimensionar y el paciente, y ven todos sus textos (Vet_AtributoTexto) por fecha.
+' El primer commit no la trae; su diseño es el más sencillo: la rejilla y un botón para volver.
 Imports System.Data.OleDb
 
 Namespace Clientes
@@ -26,6 +27,26 @@ Namespace Clientes
             Call New Utilidades.Colorear(conexion, disco, proc, "Clientes_frmHistorial").ColorearFormulario(Me)
             Using orden As New OleDbCommand("SELECT codigoVenta AS Venta, fechaVenta AS Fecha FROM Ventas WHERE codigoCliente = ? ORDER BY fechaVenta DESC, codigoVenta DESC", conexion)
                 orden.Parameters.AddWithValue("?", codCliente)
+                Dim tabla As New DataTable
+                Call New OleDbDataAdapter(orden).Fill(tabla)
+                gridVentas.DataSource = tabla
+            End Using
+        End Sub
+
+        ''' <summary>
+        ''' Todo el historial de texto del paciente, de todas las secciones, por fecha (041 y 045, que lo abren con el
+        ''' Redimensionar, el idioma, la granja, el profesional y el paciente). Sólo el paciente cambia lo que se muestra.
+        ''' Los argumentos van sin tipo: 045 pasa campos Object, y así esta forma no se confunde con la de los cobros.
+        ''' </summary>
+        Public Sub New(conexion As OleDbConnection, disco As Object, proc As Object, tamaño As Object, idiomaTrad As Object,
+                       codigoGranja As Object, esGranja As Object, profesional As Object, paciente As Object)
+            Text = "Historial"
+            StartPosition = FormStartPosition.CenterScreen
+            Size = New Size(640, 480)
+            Controls.AddRange(New Control() {gridVentas, cmdSalir})
+            Using orden As New OleDbCommand("SELECT Vet_Atributo.Nombre AS Seccion, Fecha_Texto AS Fecha, Texto FROM Vet_AtributoTexto, Vet_Atributo " &
+                                            "WHERE idVet_Clientes=? AND Vet_AtributoTexto.idVet_Atributo=Vet_Atributo.idVet_Atributo ORDER BY Fecha_Texto", conexion)
+                orden.Parameters.AddWithValue("?", paciente)
                 Dim tabla As New DataTable
                 Call New OleDbDataAdapter(orden).Fill(tabla)
                 gridVentas.DataSource = tabla

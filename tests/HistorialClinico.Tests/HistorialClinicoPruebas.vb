@@ -64,16 +64,19 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_NuevoClienteSeGraba()
+    Public Sub J9_NuevoClienteSeGrabaEnLaFichaDeClientes()
+        ' Los manejadores son de Clientes.frmPrincipal (030), la clase base de la ficha que abre cmdNuevo.
+        Dim ficha As Action(Of Form, String) = Sub(d, m) GetType(Clientes.frmPrincipal).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, {d, EventArgs.Empty})
         Using AlAbrir(Of Clientes.frm_Principal)(Sub(d)
-                                                     Dim cajas = d.Controls.OfType(Of TextBox).ToList()
-                                                     cajas(1).Text = "Marta"
-                                                     cajas(0).Text = "Gil"
-                                                     d.AcceptButton.PerformClick()
+                                                     ficha(d, "cmdnuevo_Click")
+                                                     Control(Of TextBox)(d, "txt_nombre").Text = "Marta"
+                                                     Control(Of TextBox)(d, "txt_apellidos").Text = "Gil"
+                                                     ficha(d, "bt_aceptar_Click")
+                                                     d.Close()
                                                  End Sub)
             Pulsar(formulario, "OpenPrincipalForm")
         End Using
-        Assert.Equal(8L, CLng(Valor(conexion, "SELECT codigo FROM Cliente WHERE Nombre = 'Marta' AND ApellidoPaterno = 'Gil'")))
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM Clientes WHERE nombre = 'Marta' AND apellidos = 'Gil'")))
     End Sub
 
     <Fact>
