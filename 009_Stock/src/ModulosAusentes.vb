@@ -1,17 +1,14 @@
 ' Sustituto: el módulo de listados (Listados_Principal) que abre el menú de Stock no está en ninguna carpeta del
-' repositorio. No se escribe: su ventana de orden dice que el módulo no está instalado y se cierra sin listado.
+' repositorio. No se escribe: su ventana de orden es la de ModuloAusente (stubs/ModulosAusentes), que dice que el módulo
+' no está y se cierra sin listado.
 
 Namespace Global.Listados_Principal
     Public Class frmOrdenListado
-        Inherits Form
+        Inherits ModuloAusente
         Public orden As String = ""
 
         Public Sub New(titulo As String, conexion As Object, servidor As Object, baseDatos As Object, configuracion As Object)
-            Text = titulo
-            Name = "frmOrdenListado"
-            StartPosition = FormStartPosition.CenterScreen
-            Size = New Size(420, 160)
-            Controls.Add(New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Text = "El módulo de listados no está instalado."})
+            MyBase.New("Listados")
         End Sub
     End Class
 

@@ -1,15 +1,15 @@
 ' Ventanas de mantenimiento que abre este menú y que no están en el repositorio (ninguna carpeta las tiene;
-' Temporadas en 016 sólo tiene la clase Temporada). No se escriben aquí: cada nombre
-' es un sustituto sencillo, una ventana vacía con el nombre del módulo, para que el menú compile y sus botones
-' respondan. El README los nombra.
+' Temporadas en 016 sólo tiene la clase Temporada). No se escriben aquí: cada nombre es la ventana de ModuloAusente
+' (stubs/ModulosAusentes) con el nombre del módulo y la forma de abrirla que llama el menú (Instance), para que el menú
+' compile y sus botones respondan. El README los nombra.
 Imports System.Data.OleDb
 
 Public Class VentanaAusente(Of T As {VentanaAusente(Of T), New})
-    Inherits Form
+    Inherits ModuloAusente
     Private Shared _abierta As T
 
     Public Sub New()
-        Text = [GetType]().Namespace
+        MyBase.New(GetType(T).Namespace)
     End Sub
 
     Public Shared ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String) As T
