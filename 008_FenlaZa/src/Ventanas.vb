@@ -1,8 +1,6 @@
-Imports Npgsql
-
 ' Las ventanas que 008 abre y que no están en sus ficheros: las fechas del listado de ventas, la lista de errores de
-' envío, el reenvío de un ticket, la espera, el visor del listado (sobre el sustituto de stubs/VisorInformes) y el
-' aviso de que no hay datos. Disposición sencilla en código.
+' envío, el reenvío de un ticket, el visor del listado (sobre el sustituto de stubs/VisorInformes) y el aviso de que no
+' hay datos. Disposición sencilla en código. La espera es la de 055 (frmEspera, importada en el .vbproj).
 
 ''' <summary>Las fechas y los clientes de un listado: Aceptar cierra con OK.</summary>
 Public Class frmFechas
@@ -119,37 +117,6 @@ Public Class frmReenvioTB
             MsgBox("El servidor de la Agencia Tributaria no responde. Vuelva a intentarlo más tarde.", MsgBoxStyle.Information, "Reenvío")
         Else
             DialogResult = DialogResult.OK
-        End If
-    End Sub
-End Class
-
-''' <summary>La espera mientras se prepara un listado: una barra que avanza hasta que se cierra.</summary>
-Public Class frmEspera
-    Inherits Form
-    Private WithEvents tmrEspera As New Timer With {.Interval = 10, .Enabled = True}
-    Private ReadOnly progreso As New ProgressBar With {.Dock = DockStyle.Fill}
-
-    Public Sub New(con As NpgsqlConnection, posicion As Point, tamaño As Size, colorear As ColorearNet, redimensionar As RedimensionarNet, idioma As String)
-        FormBorderStyle = FormBorderStyle.None
-        StartPosition = FormStartPosition.Manual
-        Location = posicion
-        Size = New Size(Math.Max(tamaño.Width, 200), 40)
-        ShowInTaskbar = False
-        Controls.Add(progreso)
-        If colorear IsNot Nothing Then colorear.ColorearFormulario(Me)
-    End Sub
-
-    Public Sub Cerrar()
-        tmrEspera.Enabled = False
-        Close()
-    End Sub
-
-    ''' <summary>Mostrada con ShowDialog se cierra sola al llenarse la barra; con Show la barra vuelve a empezar hasta Cerrar.</summary>
-    Private Sub tmrEspera_Tick(sender As Object, e As EventArgs) Handles tmrEspera.Tick
-        If progreso.Value = 100 AndAlso Modal Then
-            Cerrar()
-        Else
-            progreso.Value = If(progreso.Value = 100, 0, progreso.Value + 1)
         End If
     End Sub
 End Class

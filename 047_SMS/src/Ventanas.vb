@@ -1,5 +1,5 @@
-' Ventanas que la parte SMS abre y que no están en el primer commit: la búsqueda de clientes (Buscar.Clientes), la
-' espera y el gráfico de envíos (frmEspera, frmGrafico; las de 055 toman otros tipos). El nombre antiguo de la
+' Ventanas que la parte SMS abre y que no están en el primer commit: la búsqueda de clientes (Buscar.Clientes) y el
+' gráfico de envíos (frmGrafico). La espera es la de 055 (frmEspera, importada en el .vbproj); el nombre antiguo de la
 ' configuración regional (ConfRegional.frm_Principal) está en 043 (OtrosNombres.vb).
 
 Namespace Global.Buscar
@@ -55,37 +55,6 @@ Namespace Global.Buscar
         End Sub
     End Class
 End Namespace
-
-''' <summary>Espera mientras se prepara el gráfico: una barra que avanza y cierra la ventana al llenarse.</summary>
-Public Class frmEspera
-    Inherits Form
-    Private WithEvents tmrEspera As New Timer With {.Interval = 10, .Enabled = True}
-    Private ReadOnly progreso As New ProgressBar With {.Dock = DockStyle.Fill}
-
-    Public Sub New(ByVal con As OleDbConnection, ByVal posicion As Point, ByVal tamaño As Size, ByVal colorear As Utilidades.Colorear,
-                   ByVal redimensionar As Utilidades.Redimensionar, ByVal idioma As String, Optional ByVal redimensionarTodo As Boolean = False)
-        FormBorderStyle = FormBorderStyle.None
-        StartPosition = FormStartPosition.Manual
-        Location = posicion
-        Size = New Size(tamaño.Width, 40)
-        ShowInTaskbar = False
-        Controls.Add(progreso)
-        colorear.ColorearFormulario(Me)
-    End Sub
-
-    Public Sub CerrarEspera()
-        tmrEspera.Enabled = False
-        Close()
-    End Sub
-
-    Private Sub tmrEspera_Tick(sender As Object, e As EventArgs) Handles tmrEspera.Tick
-        If progreso.Value = 100 Then
-            CerrarEspera()
-        Else
-            progreso.Value += 1
-        End If
-    End Sub
-End Class
 
 ''' <summary>El gráfico de envíos por mes: el visor de informes con las filas de [Consultas estadísticas].</summary>
 Public Class frmGrafico

@@ -3,8 +3,9 @@
 ''' one second or longer.
 ''' </summary>
 Public Class frmEspera
-    Private _colorear As UtilidadesNet.ColorearNet
-    Private _redim As UtilidadesNet.RedimensionarNet
+    ' Los que llaman colorean y miden con clases de otros nombres (frmEspera.Desde023.vb): se llaman por su nombre.
+    Private _colorear As Object
+    Private _redim As Object
     Private _idioma As String
 
     ''' <summary>
