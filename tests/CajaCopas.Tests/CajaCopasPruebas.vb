@@ -85,6 +85,26 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
+    Public Sub J11_LaCajaEscuchaElPedidoDeLaNubeLoProcesaYLoBorra()
+        ' Nada en la parte crea el cliente de Firebase ni abre la escucha (su configuración no está): se hace como la
+        ' caja. La clave del usuario en la ruta es un texto oculto (""), así que los trabajos van bajo imprimir/Local1.
+        Dim miembros = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim nube As New FireSharp.FirebaseClient(New FireSharp.Config.FirebaseConfig())
+        GetType(frmCaja).GetField("_firebaseClient", miembros).SetValue(caja, nube)
+        GetType(frmCaja).GetMethod("OnAsyncine", miembros).Invoke(caja, {"Local1"})
+
+        ConexionAndroid.FuncionesFirebase.GuardarDatos("imprimir\Local1\-N1", New With {.datos = "Mesa 1: 2 cañas", .ts = 1}).Wait()
+        Dim limite = Date.Now.AddSeconds(10)
+        While CInt(GetType(frmCaja).GetField("_counter", miembros).GetValue(caja)) = 1 AndAlso Date.Now < limite
+            Application.DoEvents()
+        End While
+
+        Assert.IsType(Of Date)(Control(Of Button)(caja, "btnTablet").Tag)
+        Assert.Equal("null", nube.GetAsync("imprimir/Local1").Result.Body)
+        Assert.Equal("""C1""", nube.GetAsync("Local1/Identificador_Caja").Result.Body)
+    End Sub
+
+    <Fact>
     Public Sub J12_ElTecladoDeLaLupaEscribeLaCantidad()
         UsarMesa("Terraza", "Mesa 1")
         ' La lupa se cierra al cargarse (su SQL oculto): se crea como la crea la caja, sin mostrarla.
