@@ -13,7 +13,7 @@ CREATE TABLE IF NOT EXISTS categorias (idcategoria integer, idcategoriapadre int
 CREATE TABLE IF NOT EXISTS textos (id integer, texto text);
 -- 008 (FenlaZa): las facturas y tickets con el estado de su envío a VeriFactu, las anuladas, los códigos de envío de
 -- la Agencia y las marcas de TicketBAI que leen las comprobaciones de licencia.
-CREATE TABLE IF NOT EXISTS facturas (numero integer, tipofac integer, serie text, fecha date, tipo_factura text, nomcliente text, descuento numeric, impuesto numeric, total numeric, estado_vf text, mensaje_vf text, qr_web text, identificador text, rect_serie text, rect_numero text, rect_tipo text);
+CREATE TABLE IF NOT EXISTS facturas (numero integer, tipofac integer, serie text, fecha date, tipo_factura text, nomcliente text, descuento numeric, impuesto numeric, total numeric, estado_vf text, mensaje_vf text, qr_web text, identificador text, rect_serie text, rect_numero text, rect_tipo text, cifcliente text, baseimpo numeric);
 CREATE TABLE IF NOT EXISTS facturas_anuladas (numero integer, tipofac integer, serie text, fecha date, tipo_factura text, nomcliente text, descuento numeric, impuesto numeric, total numeric, estado_vf text, mensaje_vf text, qr_web text, identificador text, rect_serie text, rect_numero text, rect_tipo text);
 CREATE TABLE IF NOT EXISTS z_factura_emitida_xml (cod_factura text, cod_envio_aeat text, cod_factura_aeat text);
 CREATE TABLE IF NOT EXISTS tbempresa (codigo integer, activadoticketbai text);

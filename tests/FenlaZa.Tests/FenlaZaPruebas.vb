@@ -107,4 +107,50 @@ Public Class FenlaZaPruebas
         Dim informe = Application.OpenForms.OfType(Of frmGrafico).Single()
         Assert.Equal("InformeFactura", Control(Of Microsoft.Reporting.WinForms.ReportViewer)(informe, "ReportViewer1").LocalReport.ReportEmbeddedResource)
     End Sub
+    <Fact>
+    Public Sub ReenvioDeFacturasLasMarcaAceptadasConSuCsvORechazadasPorSuNif()
+        ' Tres simplificadas que la Agencia rechazó: dos ya corregidas (una sin NIF) y una con la letra del NIF mal.
+        Sql("INSERT INTO facturas (numero, tipofac, serie, fecha, tipo_factura, nomcliente, cifcliente, baseimpo, impuesto, total, estado_vf) VALUES " &
+            "(11, 1, 'A', CURRENT_DATE, 'F2', 'Ana', '12345678Z', 100, 21, 121, 'incorrecto'), (12, 1, 'A', CURRENT_DATE, 'F2', 'Luis', '12345678A', 50, 10.5, 60.5, 'incorrecto')," &
+            "(13, 1, 'A', CURRENT_DATE, 'F2', '', NULL, 10, 1, 11, 'incorrecto')")
+        Dim mensajes = {11, 12, 13}.Select(Function(n) Application.StartupPath & "\Mensaje_Envio_venta_" & n & ".xml").ToArray()
+        For Each mensaje In mensajes
+            IO.File.WriteAllText(mensaje, "<RegistroAlta/>")
+        Next
+        Dim consulta As New frmConsultaFacturasVF(New CodigoBarras_PG.ConexionBD(pg))
+        Dim rejilla = Control(Of DataGridView)(consulta, "grid_Facturas")
+        ' En la ventana de reenvío se pulsa Reenviar una vez (fuera del tic, que sigue cerrando avisos); lo demás se cierra.
+        Dim pulsadas As New HashSet(Of Form)
+        Dim temporizador As New Timer With {.Interval = 200}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each ventana In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal).ToList()
+                    If TypeOf ventana Is frmReenvioTB AndAlso pulsadas.Add(ventana) Then
+                        ventana.BeginInvoke(New MethodInvoker(AddressOf ventana.Controls.OfType(Of Button).First(Function(b) b.Text = "Reenviar").PerformClick))
+                    Else
+                        ventana.Close()
+                    End If
+                Next
+            End Sub
+        temporizador.Start()
+        Try
+            Pulsar(consulta, "btnFactura_Click")
+            For Each n In {11, 12, 13}
+                Dim fila = rejilla.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("Numero").Value) = n)
+                Pulsar(consulta, "grid_Facturas_CellClick", New DataGridViewCellEventArgs(rejilla.Columns("reenvioTB").Index, fila.Index))
+            Next
+        Finally
+            temporizador.Stop()
+            For Each mensaje In mensajes
+                IO.File.Delete(mensaje)
+            Next
+        End Try
+
+        Dim filas = rejilla.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CInt(r.Cells("Numero").Value))
+        Assert.Equal({"correcto", "incorrecto", "correcto"}, {11, 12, 13}.Select(Function(n) CStr(filas(n).Cells("TipoEnvio").Value)))
+        Assert.Matches("^[0-9A-F]{16}$", CStr(filas(11).Cells("clave").Value))
+        Assert.NotEqual(filas(11).Cells("clave").Value, filas(13).Cells("clave").Value)
+        Assert.Equal("", filas(12).Cells("clave").Value)
+        Assert.Contains("NIF", CStr(filas(12).Cells("Mensaje").Value))
+    End Sub
 End Class
