@@ -20,7 +20,7 @@ CREATE TABLE IF NOT EXISTS TConfig_colores (Formulario TEXT, Componente TEXT, Pr
 
 -- 011_ComprobacionesCaja: Fichas, Productos, Tarifas, ModoPago, Config, Lenguage, TEstadoMCarpetas y TMCarpetas (las de [arch_empresa] que usa Colorear de 012 al abrir la ventana; y servicios.ID, arriba)
 CREATE TABLE IF NOT EXISTS Fichas (ID INTEGER, TABLA INTEGER);
-CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, scli TEXT, snombr TEXT, isbn TEXT, [isbn libmod] TEXT, [isbn libmod corto] TEXT, CodigoProducto INTEGER, PVP1 REAL, Orden INTEGER, desglose BIT, Baja BIT, cod INTEGER, PVP REAL, tipo TEXT, cod_familia INTEGER);
+CREATE TABLE IF NOT EXISTS Productos (ID INTEGER, idProductos INTEGER, D_Productos TEXT, Borrado INTEGER, IdProducto INTEGER, Producto INTEGER, nombre TEXT, scli TEXT, snombr TEXT, isbn TEXT, [isbn libmod] TEXT, [isbn libmod corto] TEXT, CodigoProducto INTEGER, PVP1 REAL, Orden INTEGER, desglose BIT, Baja BIT, cod INTEGER, PVP REAL, tipo TEXT, cod_familia INTEGER, codigo INTEGER, ean TEXT, referencia TEXT, [Referencia proveedor] TEXT, [Precio sin Iva] REAL, [Precio con Iva] REAL, iva REAL, modificado BIT, TIMESTAMP DATETIME);
 CREATE TABLE IF NOT EXISTS Tarifas (ID INTEGER);
 CREATE TABLE IF NOT EXISTS ModoPago (ID INTEGER);
 CREATE TABLE IF NOT EXISTS Config (Disco2 TEXT, Acceso TEXT, Resolucion_Ancho_Actual INTEGER, Resolucion_Alto_Actual INTEGER, Empresa TEXT, Disco TEXT, Procesador TEXT, CorreoClinica TEXT, CedulaClinica TEXT, tieneTactil INTEGER);
@@ -77,10 +77,10 @@ CREATE TABLE IF NOT EXISTS DeterminacionesCorporales (idObj INTEGER PRIMARY KEY,
 CREATE TABLE IF NOT EXISTS Determinaciones (Talla TEXT, Peso TEXT, IMC TEXT, Grasa TEXT, Bi TEXT, Tri TEXT, Cuadri TEXT, Subes TEXT, Suprai TEXT, Area TEXT, Fecha DATETIME, IdExptEntrada INTEGER, IdCliente INTEGER);
 
 -- 036_Proveedores: Proveedores, prod
-CREATE TABLE IF NOT EXISTS Proveedores (codigo INTEGER, nombre TEXT, NombreComercial TEXT, contacto TEXT, nif TEXT, pais TEXT, provincia TEXT, cp TEXT, poblacion TEXT, direccion TEXT, telefono TEXT, movil TEXT, mail TEXT, observaciones TEXT, formapago TEXT, diapago TEXT, banco TEXT, cuenta TEXT, diavisita TEXT, Marca BIT, borrado BIT);
+CREATE TABLE IF NOT EXISTS Proveedores (codigo INTEGER, nombre TEXT, NombreComercial TEXT, contacto TEXT, nif TEXT, pais TEXT, provincia TEXT, cp TEXT, poblacion TEXT, direccion TEXT, telefono TEXT, movil TEXT, mail TEXT, observaciones TEXT, formapago TEXT, diapago TEXT, banco TEXT, cuenta TEXT, diavisita TEXT, Marca BIT, borrado BIT, ComboBox TEXT);
 CREATE TABLE IF NOT EXISTS prod (codigo INTEGER, nombre TEXT, proveedores INTEGER, codarticulo INTEGER, descripcion TEXT, imagen TEXT, esGenerico BIT, marcas INTEGER, modelo INTEGER, editoriales INTEGER, secciones INTEGER, geners INTEGER, ultpcoste REAL, portes REAL, pvp REAL, iva REAL, stock REAL, stockminimo REAL, codbarras TEXT, tipo TEXT, pesoneto REAL, cajas INTEGER, capacidad REAL, peso REAL, pventacaja REAL, Tipovino TEXT, bodega TEXT, Juvenil BIT, reserva BIT, grancreserva BIT, pventa2 REAL, margen1 REAL, margen2 REAL, Talla TEXT, Cod_inte INTEGER, Cod_seccion INTEGER, Proveedor INTEGER, Coste REAL, Ci REAL, Precio REAL, Impuesto REAL, SegundoImpuesto REAL, CodigoBarras TEXT, SinDesc INTEGER, MostrarComoRapido INTEGER, Pos TEXT, Color TEXT, TipoUnidad TEXT, UnidadMedida TEXT, PrecioUnidadMedida REAL, Brutos INTEGER, IVA_Incluido INTEGER, Fecha_Grabacion DATETIME, Entrada REAL, Salida REAL, GestionCNat TEXT, Borrado INTEGER, TIMESTAMP DATETIME);
 -- 034_Productos: Secciones, Fabricantes-Temporadas, Fab_Edi, Impuestos, Terminal_empleado, CodigoBarrasArtProd, configurador, productos_plus, MovimientosStock (y columnas en prod, Productos, DatosMigracion, empleados, arriba)
-CREATE TABLE IF NOT EXISTS Secciones (codigo INTEGER, Nombre TEXT, TextoBoton TEXT, ColorLetra TEXT, borrado BIT);
+CREATE TABLE IF NOT EXISTS Secciones (codigo INTEGER, Nombre TEXT, TextoBoton TEXT, ColorLetra TEXT, borrado BIT, Seccion TEXT, ComboBox TEXT);
 CREATE TABLE IF NOT EXISTS [Fabricantes-Temporadas] (codigo INTEGER, nombre TEXT, esTemporada BIT);
 CREATE TABLE IF NOT EXISTS Fab_Edi (codigo INTEGER, nombre TEXT);
 CREATE TABLE IF NOT EXISTS Impuestos (Nombre TEXT, Impuesto REAL, SegundoImpuesto BIT, id INTEGER, SIMBOLO TEXT);
@@ -254,4 +254,8 @@ CREATE TABLE IF NOT EXISTS Deudas (CodCliente INTEGER, Importe REAL, Pagado REAL
 CREATE TABLE IF NOT EXISTS Monedas (Terminal TEXT, Simbolo TEXT, Decimales INTEGER);
 CREATE TABLE IF NOT EXISTS venta (Cerrado TEXT, Devuelto TEXT, Abono TEXT, primerEstado TEXT, Pagado INTEGER, usuarioID TEXT, Desarrollo TEXT);
 CREATE TABLE IF NOT EXISTS Promociones_Compartidas (CodEmpleado INTEGER, porcentajeComision REAL);
+-- 040_Productos (importación SINLI, catálogo LIBROS): los libros, sus autores y sus editoriales (los cambios de precio CAMPRE van a Productos, arriba)
+CREATE TABLE IF NOT EXISTS Libros (Codigo INTEGER, Isbn10 TEXT, Isbn13 TEXT, Ean TEXT, Titulo TEXT, Seccion INTEGER, Proveedor INTEGER, Pvp REAL, Iva REAL, Tipo TEXT, FechaPublicacion DATETIME, Referencia TEXT, NumPaginas INTEGER, Encuadernacion TEXT, Sinopsis TEXT, Autor INTEGER, Editorial INTEGER, Eliminado BIT, FechaInstalacion DATETIME, TIMESTAMP DATETIME);
+CREATE TABLE IF NOT EXISTS Autores (Codigo INTEGER, Nombre TEXT, Apellidos TEXT);
+CREATE TABLE IF NOT EXISTS Editoriales (Codigo INTEGER, Nombre TEXT);
 -- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones

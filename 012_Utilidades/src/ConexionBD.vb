@@ -372,17 +372,28 @@ Public Class ConexionBD
 
     ''' <summary>
     ''' Los campos llegan como campo='valor@#campo2='valor2@# (la forma que leen Insert y Update), separados por
-    ''' comas: campo='valor', campo2=5, fecha=#1/2/2020#, o como [campo]:valor|[campo2]:valor2| (001). Las otras se
-    ''' pasan a la primera; el tipo de cada columna decide luego las comillas.
+    ''' comas: campo='valor', campo2=5, fecha=#1/2/2020#, [Precio sin Iva] = 12,5 (034, 040 CAMPRE: el número sin
+    ''' comillas con coma decimal es un valor, que pasa con punto), como Campo=valor|Campo2=valor2| (040 LIBROS, con las
+    ''' comillas ya dobladas) o como [campo]:valor|[campo2]:valor2| (001). Las otras se pasan a la primera; el tipo de
+    ''' cada columna decide luego las comillas.
     ''' </summary>
     Private Function CamposConSeparador(ByVal Campos_Valores As String) As String
         If Campos_Valores.Contains("@#") Then Return Campos_Valores
         Dim resultado As String = ""
-        Dim patron As String = "\s*([^=,;\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|[^,;]*)\s*[,;]?"
-        If Text.RegularExpressions.Regex.IsMatch(Campos_Valores, "^\s*\[?\w+\]?\s*:") Then patron = "\s*([^:|\s]+)\s*:([^|]*)\|?"
+        Dim patron As String = "\s*(\[[^\]]+\]|[^=,;\s]+)\s*=\s*('(?:[^']|'')*'|#[^#]*#|-?\d+,\d+(?=\s*(?:[,;]|$))|[^,;]*)\s*[,;]?"
+        Dim forma As String = ","
+        If Text.RegularExpressions.Regex.IsMatch(Campos_Valores, "^\s*\[?\w+\]?\s*:") Then
+            patron = "\s*([^:|\s]+)\s*:([^|]*)\|?"
+            forma = ":"
+        ElseIf Campos_Valores.TrimEnd().EndsWith("|") Then
+            patron = "\s*([^=|]+?)\s*=([^|]*)\|"
+            forma = "|"
+        End If
         For Each parte As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Campos_Valores, patron)
             Dim valor As String = parte.Groups(2).Value.Trim
+            If forma = "," AndAlso Text.RegularExpressions.Regex.IsMatch(valor, "^-?\d+,\d+$") Then valor = valor.Replace(",", ".")
             If valor.Length > 1 AndAlso ((valor.StartsWith("'") AndAlso valor.EndsWith("'")) OrElse (valor.StartsWith("#") AndAlso valor.EndsWith("#"))) Then valor = Mid(valor, 2, valor.Length - 2).Replace("''", "'")
+            If forma = "|" Then valor = valor.Replace("''", "'")
             resultado &= parte.Groups(1).Value & "='" & valor & "@#"
         Next
         Return resultado
@@ -534,7 +545,7 @@ Public Class ConexionBD
                     End If
                 End If
 
-                Dim tipo As String = esquema.Tables("Esquema").Columns(Trim(campos(i))).DataType.ToString
+                Dim tipo As String = esquema.Tables("Esquema").Columns(Trim(campos(i)).Trim("["c, "]"c)).DataType.ToString
                 Select Case tipo
                     Case "System.Int16"
                         lista = lista & prefijo & "." & Trim(campos(i)) & "=" & Trim(valores(i)) & ", "

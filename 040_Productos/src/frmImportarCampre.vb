@@ -387,7 +387,7 @@ Public Class frmImportarCampre
                 ' product's code.
                 Dim codigo As String = Me.ChangesGrid.Rows.Item(fila).Cells.Item("colCodigo").Value.ToString
                 Dim precioNuevo As Decimal = If(cambio.TipoPrecio = "IVA" = True, cambio.PrecioConIva, cambio.PrecioSinIva)
-                Dim columnaPrecio As String = If(cambio.TipoPrecio = "IVA" = True, "Precio con Iva", "Precio sin Iva")
+                Dim columnaPrecio As String = If(cambio.TipoPrecio = "IVA" = True, "[Precio con Iva]", "[Precio sin Iva]")
                 ' Both numbers are written using the current culture's decimal separator.
                 Dim valores As String = columnaPrecio & " = " & precioNuevo.ToString(CultureInfo.CurrentCulture) & ", iva = " & cambio.PorcentajeIva.ToString(CultureInfo.CurrentCulture) & ", modificado = True"
                 Me.baseDatos.Update_BD_Local("productos", valores, codigoTienda, esMigracion, "codigo=" & codigo, False, CStr(0), "Importar precios", "", 0)

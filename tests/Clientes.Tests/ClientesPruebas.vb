@@ -57,4 +57,20 @@ Public Class ClientesPruebas
         Assert.Equal(2L, Valor(conexion, "SELECT COUNT(*) FROM Clientes"))
         Assert.True(Control(Of Button)(frm, "bt_aceptar").Enabled)
     End Sub
+
+    ''' <summary>El historial de compras (frmHistorial, como lo abren los cobros de 038 y 061): las ventas del cliente, la
+    ''' más reciente primero, sin las de otro cliente; Volver lo cierra.</summary>
+    <Fact>
+    Public Sub J2_ElHistorialMuestraLasVentasDelClienteDeLaMasReciente()
+        Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, codigoCliente, fechaVenta) VALUES (5, 1, '2024-01-10 00:00:00');
+            INSERT INTO Ventas (codigoVenta, codigoCliente, fechaVenta) VALUES (6, 1, '2024-03-02 00:00:00');
+            INSERT INTO Ventas (codigoVenta, codigoCliente, fechaVenta) VALUES (9, 2, '2024-04-01 00:00:00')")
+        Using historial As New Clientes.frmHistorial(conexion, "DISCO", "PROC", Nothing, New Drawing.Point(0, 0), New Drawing.Size(400, 300), 0, 1, "Ana Ruiz")
+            historial.Show()
+            Dim filas = historial.Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow)
+            Assert.Equal({"6 02/03/2024", "5 10/01/2024"}, filas.Select(Function(f) f.Cells(0).Value.ToString() & " " & CDate(f.Cells(1).Value).ToString("dd/MM/yyyy")))
+            historial.Controls.OfType(Of Button)().Single().PerformClick()
+            Assert.False(historial.Visible)
+        End Using
+    End Sub
 End Class

@@ -61,4 +61,58 @@ Public Class SinliPruebas
         Assert.Equal("Registrado", CStr(filas(0).Cells(0).Value))
         Assert.Equal("Distribuidora#A-1#20180110#3#CARG#V", CStr(Valor(conexion, "SELECT Observaciones FROM Envios WHERE [Envio#] = '7'")).Replace("[NUM ALB PROV]", ""))
     End Sub
+
+    ''' <summary>Un catálogo LIBROS v10 con un libro que ya está en Libros y otro nuevo: el primero se actualiza y el
+    ''' segundo se da de alta con el código siguiente, su autor y su editorial.</summary>
+    <Fact>
+    Public Sub J2_ImportarUnCatalogoLibrosActualizaYAñade()
+        Ejecutar(conexion, "INSERT INTO Proveedores (codigo, NombreComercial, ComboBox) VALUES (3, 'Distribuidora', 'Distribuidora');
+            INSERT INTO Secciones (codigo, Seccion, ComboBox) VALUES (2, 'Narrativa', 'Narrativa');
+            INSERT INTO Libros (Codigo, Isbn13, Titulo, Pvp, Eliminado) VALUES (4, '9788420412146', 'El Quijote', 10, 0)")
+        Dim libro = Function(isbn As String, titulo As String, autores As String, editorial As String, pvp As String)
+                        Dim l = New String(" "c, 3718).ToCharArray()
+                        For Each campo In {(2, isbn), (18, isbn), (48, titulo), (348, autores), (518, editorial), (611, "20180315"), (1144, pvp), (1158, "000400")}
+                            campo.Item2.CopyTo(0, l, campo.Item1, campo.Item2.Length)
+                        Next
+                        Return New String(l)
+                    End Function
+        Dim fichero = IO.Path.Combine(Carpeta(), "libros.txt")
+        IO.File.WriteAllLines(fichero, {New String(" "c, 16) & "1100", (New String(" "c, 16) & "3000 DIST").PadRight(180),
+            libro("9788420412146", "El Quijote", "", "", "00002080"), libro("9780306406157", "Nuevo libro", "Cervantes Miguel", "Alfaguara", "00001995"), "", ""})
+        Dim lector As New Productos.frmImportarSinli(conexion, New Utilidades.ConexionBD(conexion), "", True, tamaño, colores, Nothing)
+        ventana = lector
+        lector.Show()
+        Control(Of TextBox)(lector, "txtRuta").Text = fichero
+        Pulsar(lector, "LeerButton_Click")
+        Dim filas = Control(Of DataGridView)(lector, "dgvLibros").Rows
+        Assert.Equal({"Encontrado: será actualizado", "Preparado para Cysafen"}, filas.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(0).Value)))
+        Using CerrarModales()
+            Pulsar(lector, "ImportarButton_Click")
+        End Using
+        Assert.Equal(20.8, CDbl(Valor(conexion, "SELECT Pvp FROM Libros WHERE Codigo = 4")))
+        Assert.Equal("Nuevo libro", Valor(conexion, "SELECT Titulo FROM Libros WHERE Codigo = 5 AND Isbn10 = '0306406157' AND Pvp = 19.95 AND Iva = 4 AND Seccion = 2 AND Proveedor = 3"))
+        Assert.Equal("Cervantes/Alfaguara", Valor(conexion, "SELECT a.Apellidos & '/' & e.Nombre FROM (Libros l INNER JOIN Autores a ON a.Codigo = l.Autor) INNER JOIN Editoriales e ON e.Codigo = l.Editorial WHERE l.Codigo = 5"))
+    End Sub
+
+    ''' <summary>Un fichero CAMPRE v03 con el cambio de precio de un producto (por su ISBN) y de otro que no está: solo el
+    ''' primero se ajusta, y al aplicar su precio sin IVA y su IVA quedan en Productos.</summary>
+    <Fact>
+    Public Sub J4_AplicarUnCambioDePrecioCampre()
+        Ejecutar(conexion, "INSERT INTO productos (codigo, nombre, isbn, [Precio sin Iva]) VALUES (7, 'El Quijote', '8420412147', 10)")
+        Dim detalle = Function(isbn As String, precio As String) ("d" & isbn.PadRight(13) & New String(" "c, 13 + 25) & precio.PadLeft(15, "0"c) &
+                          New String("0"c, 15) & "0000400" & "Libro".PadRight(25) & "FCE").PadRight(127)
+        Dim fichero = IO.Path.Combine(Carpeta(), "campre.txt")
+        IO.File.WriteAllLines(fichero, {"coCAMPRE03".PadRight(50), "ipDIS20180110EUR".PadRight(50), detalle("8420412147", "1250"), detalle("8400000000", "900")})
+        Dim lector As New Productos.frmImportarCampre(conexion, New Utilidades.ConexionBD(conexion), "", True, tamaño, colores, Nothing)
+        ventana = lector
+        lector.Show()
+        Control(Of TextBox)(lector, "txtRuta").Text = fichero
+        Pulsar(lector, "btnLeer_Click")
+        Dim filas = Control(Of DataGridView)(lector, "dgvCambios").Rows
+        Assert.Equal({"PRECIO AJUSTADO", "NO ENCONTRADO"}, filas.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(0).Value)))
+        Assert.Equal("7", CStr(filas(0).Cells("colCodigo").Value))
+        Pulsar(lector, "btnAplicar_Click")
+        Assert.Equal("AJUSTE APLICADO", CStr(filas(0).Cells(0).Value))
+        Assert.Equal(12.5, CDbl(Valor(conexion, "SELECT [Precio sin Iva] FROM productos WHERE codigo = 7 AND iva = 4 AND modificado <> 0")))
+    End Sub
 End Class
