@@ -25,12 +25,7 @@ Namespace Clientes
             Text = nombreCliente
             Controls.AddRange(New Control() {gridVentas, cmdSalir})
             Call New Utilidades.Colorear(conexion, disco, proc, "Clientes_frmHistorial").ColorearFormulario(Me)
-            Using orden As New OleDbCommand("SELECT codigoVenta AS Venta, fechaVenta AS Fecha FROM Ventas WHERE codigoCliente = ? ORDER BY fechaVenta DESC, codigoVenta DESC", conexion)
-                orden.Parameters.AddWithValue("?", codCliente)
-                Dim tabla As New DataTable
-                Call New OleDbDataAdapter(orden).Fill(tabla)
-                gridVentas.DataSource = tabla
-            End Using
+            Mostrar(conexion, "SELECT codigoVenta AS Venta, fechaVenta AS Fecha FROM Ventas WHERE codigoCliente = ? ORDER BY fechaVenta DESC, codigoVenta DESC", codCliente)
         End Sub
 
         ''' <summary>
@@ -44,9 +39,14 @@ Namespace Clientes
             StartPosition = FormStartPosition.CenterScreen
             Size = New Size(640, 480)
             Controls.AddRange(New Control() {gridVentas, cmdSalir})
-            Using orden As New OleDbCommand("SELECT Vet_Atributo.Nombre AS Seccion, Fecha_Texto AS Fecha, Texto FROM Vet_AtributoTexto, Vet_Atributo " &
-                                            "WHERE idVet_Clientes=? AND Vet_AtributoTexto.idVet_Atributo=Vet_Atributo.idVet_Atributo ORDER BY Fecha_Texto", conexion)
-                orden.Parameters.AddWithValue("?", paciente)
+            Mostrar(conexion, "SELECT Vet_Atributo.Nombre AS Seccion, Fecha_Texto AS Fecha, Texto FROM Vet_AtributoTexto, Vet_Atributo " &
+                    "WHERE idVet_Clientes=? AND Vet_AtributoTexto.idVet_Atributo=Vet_Atributo.idVet_Atributo ORDER BY Fecha_Texto", paciente)
+        End Sub
+
+        ''' <summary>Llena la rejilla con la consulta y su único parámetro.</summary>
+        Private Sub Mostrar(conexion As OleDbConnection, consulta As String, valor As Object)
+            Using orden As New OleDbCommand(consulta, conexion)
+                orden.Parameters.AddWithValue("?", valor)
                 Dim tabla As New DataTable
                 Call New OleDbDataAdapter(orden).Fill(tabla)
                 gridVentas.DataSource = tabla
