@@ -20,6 +20,7 @@ Public Class frmImportarCampre
 
         ' Llamada necesaria para el Diseñador.
         InitializeComponent()
+        ColocarControles()
 
         conexion = conexionActual
         baseDatos = baseDatosActual

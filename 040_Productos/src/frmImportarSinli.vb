@@ -31,6 +31,7 @@ Public Class frmImportarSinli
     Public Sub New(conexionActual As OleDb.OleDbConnection, baseDatosActual As Utilidades.ConexionBD, tienda As String, migracion As Boolean, redimensionarActual As Utilidades.Redimensionar, colorearActual As Utilidades.Colorear, imagenTituloActual As Image)
 
         InitializeComponent()
+        ColocarControles()
 
         conexion = conexionActual
         baseDatos = baseDatosActual

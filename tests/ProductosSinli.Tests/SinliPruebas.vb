@@ -68,7 +68,8 @@ Public Class SinliPruebas
     Public Sub J2_ImportarUnCatalogoLibrosActualizaYAñade()
         Ejecutar(conexion, "INSERT INTO Proveedores (codigo, NombreComercial, ComboBox) VALUES (3, 'Distribuidora', 'Distribuidora');
             INSERT INTO Secciones (codigo, Seccion, ComboBox) VALUES (2, 'Narrativa', 'Narrativa');
-            INSERT INTO Libros (Codigo, Isbn13, Titulo, Pvp, Eliminado) VALUES (4, '9788420412146', 'El Quijote', 10, 0)")
+            INSERT INTO Libros (Codigo, Isbn13, Titulo, Pvp, Eliminado) VALUES (4, '9788420412146', 'El Quijote', 10, 0);
+            INSERT INTO Pantallas (disco) VALUES ('C1')")
         Dim libro = Function(isbn As String, titulo As String, autores As String, editorial As String, pvp As String)
                         Dim l = New String(" "c, 3718).ToCharArray()
                         For Each campo In {(2, isbn), (18, isbn), (48, titulo), (348, autores), (518, editorial), (611, "20180315"), (1144, pvp), (1158, "000400")}
@@ -82,6 +83,8 @@ Public Class SinliPruebas
         Dim lector As New Productos.frmImportarSinli(conexion, New Utilidades.ConexionBD(conexion), "", True, tamaño, colores, Nothing)
         ventana = lector
         lector.Show()
+        Assert.Equal(lector.ClientRectangle, Control(Of Panel)(lector, "pnlFondo").Bounds)
+        Assert.True(Control(Of Label)(lector, "lblRuta").Left >= 0 AndAlso Control(Of Label)(lector, "lblTitulo").Left >= Control(Of Button)(lector, "btnMarca").Right, "Etiquetas fuera de su sitio")
         Control(Of TextBox)(lector, "txtRuta").Text = fichero
         Pulsar(lector, "LeerButton_Click")
         Dim filas = Control(Of DataGridView)(lector, "dgvLibros").Rows
@@ -98,7 +101,7 @@ Public Class SinliPruebas
     ''' primero se ajusta, y al aplicar su precio sin IVA y su IVA quedan en Productos.</summary>
     <Fact>
     Public Sub J4_AplicarUnCambioDePrecioCampre()
-        Ejecutar(conexion, "INSERT INTO productos (codigo, nombre, isbn, [Precio sin Iva]) VALUES (7, 'El Quijote', '8420412147', 10)")
+        Ejecutar(conexion, "INSERT INTO productos (codigo, nombre, isbn, [Precio sin Iva]) VALUES (7, 'El Quijote', '8420412147', 10); INSERT INTO Pantallas (disco) VALUES ('C1')")
         Dim detalle = Function(isbn As String, precio As String) ("d" & isbn.PadRight(13) & New String(" "c, 13 + 25) & precio.PadLeft(15, "0"c) &
                           New String("0"c, 15) & "0000400" & "Libro".PadRight(25) & "FCE").PadRight(127)
         Dim fichero = IO.Path.Combine(Carpeta(), "campre.txt")
@@ -111,6 +114,10 @@ Public Class SinliPruebas
         Dim filas = Control(Of DataGridView)(lector, "dgvCambios").Rows
         Assert.Equal({"PRECIO AJUSTADO", "NO ENCONTRADO"}, filas.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(0).Value)))
         Assert.Equal("7", CStr(filas(0).Cells("colCodigo").Value))
+        Dim resumen = Control(Of Label)(lector, "lblResumen")
+        Dim cerrar = Control(Of Button)(lector, "btnCerrar")
+        Assert.True(resumen.GetPreferredSize(New Drawing.Size(resumen.Width, 0)).Height <= resumen.Height AndAlso Not resumen.Bounds.IntersectsWith(cerrar.Bounds), resumen.Text)
+        Assert.True(Control(Of Button)(lector, "btnAplicar").GetPreferredSize(Drawing.Size.Empty).Width <= cerrar.Width, "Aplicar encogido")
         Pulsar(lector, "btnAplicar_Click")
         Assert.Equal("AJUSTE APLICADO", CStr(filas(0).Cells(0).Value))
         Assert.Equal(12.5, CDbl(Valor(conexion, "SELECT [Precio sin Iva] FROM productos WHERE codigo = 7 AND iva = 4 AND modificado <> 0")))
