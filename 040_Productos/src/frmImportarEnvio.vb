@@ -394,7 +394,7 @@ Public Partial Class frmImportarEnvio
 
                 Dim nuevaCantidad As Decimal = libreXlinea.Quantity + linea.Cantidad
                 Dim nuevoStock As Decimal = libreXlinea.Stock + linea.Cantidad
-                Dim stock As String = "UPDATE Articulos SET Stock = '" & nuevoStock.ToString(CultureInfo.CurrentCulture) & "', Pres_civa = '" & nuevaCantidad.ToString(CultureInfo.CurrentCulture) & "'"
+                Dim stock As String = "UPDATE Articulos SET Stock = '" & nuevaCantidad.ToString(CultureInfo.CurrentCulture) & "', Pres_civa = '" & nuevoStock.ToString(CultureInfo.CurrentCulture) & "'"
                 If envio.TipoEnvio <> "Pedido cliente" Then
                     stock = stock & ", Pres_siva = '" & nuevoPresSinIva.ToString(CultureInfo.CurrentCulture) & "'"
                 End If

@@ -1,7 +1,8 @@
 ' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): pasa a SQLite el SQL de Access
 ' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & y + (unión de textos), CONVERT, True/False, @@IDENTITY,
 ' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH),
-' INFORMATION_SCHEMA.TABLES y el número pegado a la palabra siguiente (5AND).
+' INFORMATION_SCHEMA.TABLES, el número pegado a la palabra siguiente (5AND) y el número con coma decimal entre comillas
+' que va a una columna numérica ('7,2' -> 7.2).
 Imports System.Globalization
 Imports System.Text
 Imports System.Data.OleDb
@@ -17,6 +18,7 @@ Namespace SimuladorDatos
     Friend Module TraductorSql
 
         Function Traducir(sql As String, conexion As OleDbConnection) As Traduccion
+            sql = ComaDecimal(sql, conexion)
             Dim sb As New StringBuilder(sql.Length + 16)
             Dim marcadores = 0
             Dim profundidad = 0
@@ -177,6 +179,33 @@ Namespace SimuladorDatos
                 desde += 1
             End While
             Return desde
+        End Function
+
+        ''' <summary>Un número con coma decimal entre comillas ('7,2': los decimales en la cultura española) que va a una
+        ''' columna de afinidad numérica de la tabla de un INSERT o UPDATE, en columna = '7,2' o en el mismo sitio de
+        ''' (columnas) VALUES (...): Access con la configuración española guarda el número 7.2; SQLite guardaría el texto.</summary>
+        Private Function ComaDecimal(sql As String, conexion As OleDbConnection) As String
+            Dim tabla = RegularExpressions.Regex.Match(sql, "^\s*(?:INSERT\s+INTO|UPDATE)\s+(?:(?:\[[^\]]*\]|\w+)\.)*\[?([^\]\s(]+)", RegularExpressions.RegexOptions.IgnoreCase).Groups(1).Value
+            If tabla = "" OrElse Not RegularExpressions.Regex.IsMatch(sql, "'-?\d+,\d+'") Then Return sql
+            Dim lista = RegularExpressions.Regex.Match(sql, "\(([^)]*)\)\s*VALUES\s*\(", RegularExpressions.RegexOptions.IgnoreCase)
+            Dim columnas = lista.Groups(1).Value.Split(","c)
+            Dim valores = If(lista.Success, lista.Index + lista.Length, sql.Length)
+            Dim k = 0
+            Return RegularExpressions.Regex.Replace(sql, "(?:(\[[^\]]+\]|[\w#]+)(\s*=\s*))?'(-?\d+),(\d+)'|'(?:[^']|'')*'|,",
+                Function(m)
+                    If m.Value = "," AndAlso m.Index >= valores Then k += 1
+                    If Not m.Groups(3).Success Then Return m.Value
+                    Dim columna = If(m.Groups(1).Success, m.Groups(1).Value, If(m.Index >= valores AndAlso k < columnas.Length, columnas(k), ""))
+                    Using c = conexion.Interna.CreateCommand()
+                        c.CommandText = "SELECT upper(type) FROM pragma_table_info(@tabla) WHERE name = @columna COLLATE NOCASE"
+                        c.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter("@tabla", tabla))
+                        c.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter("@columna", columna.Trim().Trim("["c, "]"c)))
+                        Dim tipo = CStr(If(c.ExecuteScalar(), ""))
+                        ' Afinidad de SQLite: INT, o un tipo declarado que no es de texto ni BLOB.
+                        If tipo.Contains("INT") OrElse Not RegularExpressions.Regex.IsMatch(tipo, "^$|CHAR|CLOB|TEXT|BLOB") Then Return m.Groups(1).Value & m.Groups(2).Value & m.Groups(3).Value & "." & m.Groups(4).Value
+                    End Using
+                    Return m.Value
+                End Function)
         End Function
 
         ''' <summary>Tras TOP: n o (n), y PERCENT si lo lleva (TOP 100 PERCENT es todo: no limita).</summary>

@@ -34,12 +34,13 @@ Public Class SinliPruebas
         Assert.Equal("Nuevo sin código ni posibles", CStr(filas(1).Cells(0).Value))
     End Sub
 
-    ''' <summary>Un albarán ENVIO v08 se lee (su línea con un libro de Articulos queda pendiente) y se registra en Envios.</summary>
+    ''' <summary>Un albarán ENVIO v08 se lee (su línea con un libro de Articulos queda pendiente) y se registra en Envios:
+    ''' el Stock suma las unidades y el precio con su descuento (8 - 10 %) queda como número en Envios y en Articulos.</summary>
     <Fact>
     Public Sub J5_LeerYRegistrarUnEnvioDeUnLibroConocido()
         Ejecutar(conexion, "INSERT INTO Articulos (Codigo, Isbn, Tipo, Stock, Pres_siva) VALUES ('7', '9788420412146', 1, 2, 10)")
         Dim linea = ("LI" & New String(" "c, 8) & "9788420412146".PadRight(15) & New String(" "c, 13 + 15) & "El Quijote".PadRight(35) &
-                     "00003" & "00000001000" & "00000001040" & "0000" & "0400" & "V" & "NET").PadRight(325)
+                     "00003" & "00000000800" & "00000000832" & "1000" & "0400" & "V" & "NET").PadRight(325)
         Dim fichero = IO.Path.Combine(Carpeta(), "envio.snl")
         IO.File.WriteAllLines(fichero, {
             New String(" "c, 10) & "EDICONDIST".PadRight(35) & "SINL" & "8",
@@ -60,6 +61,8 @@ Public Class SinliPruebas
         Pulsar(lector, "ImportButton_Click")
         Assert.Equal("Registrado", CStr(filas(0).Cells(0).Value))
         Assert.Equal("Distribuidora#A-1#20180110#3#CARG#V", CStr(Valor(conexion, "SELECT Observaciones FROM Envios WHERE [Envio#] = '7'")).Replace("[NUM ALB PROV]", ""))
+        Assert.Equal(5.0, CDbl(Valor(conexion, "SELECT Stock FROM Articulos WHERE Codigo = '7'")))
+        Assert.Equal(14.4, CDbl(Valor(conexion, "SELECT a.Pres_siva + e.Pres_siva FROM Articulos a, Envios e")))
     End Sub
 
     ''' <summary>Un catálogo LIBROS v10 con un libro que ya está en Libros y otro nuevo: el primero se actualiza y el
