@@ -179,12 +179,12 @@ Partial Public Class frmMenu
         If accionmenu = addnewFamilia Then
             Dim codigo As Long = ObtenerCodigo()
             conex_bd.GrabacionBD("INSERT INTO [Familias-Menu] (CodigoMenu, Nombre, descripcionnumerica, Posicion, PVP, Impuesto, MostrarEnCaja, ColorFamilia, Imagen) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                                 codigo, txt_nombre_menu.Text, Val(txt_descripcionnumerica_menu.Text), Val(txt_posicionpantalla_menu.Text), Val(txt_pvp.Text), Val(txt_impuesto.Text), Check_mostrarencaja_si_menu.Checked, cod_colorfondoboton_actual, imagenMenu)
+                                 codigo, txt_nombre_menu.Text, Val(txt_descripcionnumerica_menu.Text), Val(txt_posicionpantalla_menu.Text), If(IsNumeric(txt_pvp.Text), CDbl(txt_pvp.Text), 0), If(IsNumeric(txt_impuesto.Text), CDbl(txt_impuesto.Text), 0), Check_mostrarencaja_si_menu.Checked, cod_colorfondoboton_actual, imagenMenu)
             lblCodFamilia.Tag = codigo
             accionmenu = mod_menu
         Else
             conex_bd.GrabacionBD("UPDATE [Familias-Menu] SET Nombre = ?, descripcionnumerica = ?, Posicion = ?, PVP = ?, Impuesto = ?, MostrarEnCaja = ?, ColorFamilia = ?, Imagen = ? WHERE CodigoMenu = ?",
-                                 txt_nombre_menu.Text, Val(txt_descripcionnumerica_menu.Text), Val(txt_posicionpantalla_menu.Text), Val(txt_pvp.Text), Val(txt_impuesto.Text), Check_mostrarencaja_si_menu.Checked, cod_colorfondoboton_actual, imagenMenu, CLng(lblCodFamilia.Tag))
+                                 txt_nombre_menu.Text, Val(txt_descripcionnumerica_menu.Text), Val(txt_posicionpantalla_menu.Text), If(IsNumeric(txt_pvp.Text), CDbl(txt_pvp.Text), 0), If(IsNumeric(txt_impuesto.Text), CDbl(txt_impuesto.Text), 0), Check_mostrarencaja_si_menu.Checked, cod_colorfondoboton_actual, imagenMenu, CLng(lblCodFamilia.Tag))
         End If
         codFamiliaActual = CLng(lblCodFamilia.Tag)
         Return True

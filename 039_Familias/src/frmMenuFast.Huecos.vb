@@ -157,12 +157,12 @@ Partial Public Class frmMenuFast
         If modo = "Nuevo" Then
             Dim codigo As Long = ObtenerCodigo()
             Datos.GrabacionBD("INSERT INTO TbFamiliasMenu (CodFamiliamenu, NumBotonera, Nombre, desnumerica, Posicion, PVP, Impuesto, Zona, Color, Imagen) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                              codigo, codigo, txt_nombre_menu.Text, txt_descripcionnumerica_menu.Text, Val(txt_posicionpantalla_menu.Text), Val(txt_pvp.Text), Val(txt_impuesto.Text), zona, rutacolorseleccionado, picimagenfamiliamenu.Tag & "")
+                              codigo, codigo, txt_nombre_menu.Text, txt_descripcionnumerica_menu.Text, Val(txt_posicionpantalla_menu.Text), If(IsNumeric(txt_pvp.Text), CDbl(txt_pvp.Text), 0), If(IsNumeric(txt_impuesto.Text), CDbl(txt_impuesto.Text), 0), zona, rutacolorseleccionado, picimagenfamiliamenu.Tag & "")
             lblCodFamilia.Tag = codigo
             modo = "Modificar"
         Else
             Datos.GrabacionBD("UPDATE TbFamiliasMenu SET Nombre = ?, desnumerica = ?, Posicion = ?, PVP = ?, Impuesto = ?, Zona = ?, Color = ?, Imagen = ? WHERE NumBotonera = ?",
-                              txt_nombre_menu.Text, txt_descripcionnumerica_menu.Text, Val(txt_posicionpantalla_menu.Text), Val(txt_pvp.Text), Val(txt_impuesto.Text), zona, rutacolorseleccionado, picimagenfamiliamenu.Tag & "", CLng(lblCodFamilia.Tag))
+                              txt_nombre_menu.Text, txt_descripcionnumerica_menu.Text, Val(txt_posicionpantalla_menu.Text), If(IsNumeric(txt_pvp.Text), CDbl(txt_pvp.Text), 0), If(IsNumeric(txt_impuesto.Text), CDbl(txt_impuesto.Text), 0), zona, rutacolorseleccionado, picimagenfamiliamenu.Tag & "", CLng(lblCodFamilia.Tag))
         End If
         IDBotonera = CLng(lblCodFamilia.Tag)
         GuardarNiveles()

@@ -118,9 +118,9 @@ Partial Public Class frmPrincipal
         Dim producto = grid_productos.Rows(fila)
         Dim incluido = grid_productosincluidos.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(CodigoProducto.Index).Value) = CStr(producto.Cells("codigo").Value))
         If incluido Is Nothing Then
-            grid_productosincluidos.Rows.Add(producto.Cells("nombre").Value, producto.Cells("pvp").Value, Val(txt_nuevoprecio.Text), producto.Cells("codigo").Value)
+            grid_productosincluidos.Rows.Add(producto.Cells("nombre").Value, producto.Cells("pvp").Value, If(IsNumeric(txt_nuevoprecio.Text), CDbl(txt_nuevoprecio.Text), 0), producto.Cells("codigo").Value)
         Else
-            incluido.Cells(NuevoPrecio.Index).Value = Val(txt_nuevoprecio.Text)
+            incluido.Cells(NuevoPrecio.Index).Value = If(IsNumeric(txt_nuevoprecio.Text), CDbl(txt_nuevoprecio.Text), 0)
         End If
     End Sub
 

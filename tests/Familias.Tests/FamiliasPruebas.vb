@@ -44,10 +44,12 @@ Public Class FamiliasPruebas
         Control(Of TextBox)(formulario, "txt_nombre_menu").Text = "Menú de noche"
         Control(Of TextBox)(formulario, "txt_descripcionnumerica_menu").Text = "2"
         Control(Of TextBox)(formulario, "txt_posicionpantalla_menu").Text = "1"
-        Control(Of TextBox)(formulario, "txt_pvp").Text = "15"
+        Control(Of TextBox)(formulario, "txt_pvp").Text = CStr(9.5)
         Control(Of TextBox)(formulario, "txt_impuesto").Text = "10"
         Pulsar(formulario, "bt_aceptar_Click")
         Assert.Equal("Menú de noche", Valor(conexion, "SELECT Nombre FROM [Familias-Menu] WHERE CodigoMenu = 1"))
+        ' El PVP se lee con la coma decimal de la cultura (con Val, "9,5" se grababa 9).
+        Assert.Equal(9.5, CDbl(Valor(conexion, "SELECT PVP FROM [Familias-Menu] WHERE CodigoMenu = 1")))
     End Sub
 
     <Fact>
@@ -138,6 +140,10 @@ Public Class FamiliasFastPruebas
         Control(Of TextBox)(formulario, "txtNumProd3").Text = "2"
         Pulsar(formulario, "btnGuardar_Click")
         Assert.Equal("2", Valor(conexion, "SELECT ArticulosPostre FROM TbFamiliasMenu WHERE NumBotonera = 1").ToString)
+        ' Añadir graba el menú con su PVP en la cultura ("8,5").
+        Control(Of TextBox)(formulario, "txt_pvp").Text = CStr(8.5)
+        Pulsar(formulario, "btnAñadir_Click")
+        Assert.Equal(8.5, CDbl(Valor(conexion, "SELECT PVP FROM TbFamiliasMenu WHERE NumBotonera = 1")))
     End Sub
 End Class
 

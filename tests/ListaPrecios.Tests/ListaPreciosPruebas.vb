@@ -40,12 +40,14 @@ Public Class ListaPreciosPruebas
         Next
         Control(Of Button)(formulario, "bt_okproducto").PerformClick()
         Pulsar(formulario, "grid_productos_CellClick", New DataGridViewCellEventArgs(0, 1))
-        Control(Of Button)(formulario, "bt_3").PerformClick()
+        Control(Of TextBox)(formulario, "txt_nuevoprecio").Text = CStr(0.9)
         Control(Of Button)(formulario, "bt_okproducto").PerformClick()
         Control(Of Button)(formulario, "bt_aceptar").PerformClick()
         Assert.Equal("C1", Valor(conexion, "SELECT TerminalLista FROM ListasPrecios WHERE Id_lista = 1 AND NombreLista = 'Happy hour'"))
         Assert.Equal(1.0, CDbl(Valor(conexion, "SELECT NuevoPrecio FROM ListasPreciosProductos WHERE Id_lista = 1 AND CodigoProducto = 10")))
         Assert.Equal("Vermut", Valor(conexion, "SELECT Producto FROM ListasPreciosProductos WHERE Id_lista = 1 AND CodigoProducto = 11"))
+        ' El precio escrito con la coma decimal de la cultura ("0,9") se graba entero.
+        Assert.Equal(0.9, CDbl(Valor(conexion, "SELECT NuevoPrecio FROM ListasPreciosProductos WHERE Id_lista = 1 AND CodigoProducto = 11")))
         Assert.Equal(1, Rejilla("grid_lista_precios").Rows.Count)
     End Sub
 
