@@ -232,6 +232,7 @@ Partial Public Class frm_Caja
         If lector.Read AndAlso Not IsDBNull(lector("Decimales")) Then MONEDA_DECIMALES = CInt(lector("Decimales"))
         lector.Close()
         VariablesCaja.decimalesMostrar = MONEDA_DECIMALES
+        Billing.GlobalState.DecimalPlaces = MONEDA_DECIMALES
     End Sub
 
     Private Sub ConfigurarTeclas()

@@ -65,9 +65,10 @@ Public Class CajaVentaPruebas
         Assert.Equal(42.5, Valor(conexion, "SELECT SUM(CANTIDAD * PRECIO) FROM DETFACTURAS WHERE NUMFACTURA = 1"))
         ' La caja empieza otra venta.
         Assert.Equal(0, Control(Of DataGridView)(caja, "grid_Detalles").Rows.Count)
-        For Each ultima In Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().ToList()
-            ultima.Close()
-        Next
+        ' La última venta (ventana de 059) muestra los importes con los decimales de la caja.
+        Dim ultima = Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().Single()
+        Assert.Equal(String.Join("|", FormatNumber(42.5, 2), FormatNumber(50, 2), FormatNumber(7.5, 2)), String.Join("|", Control(Of TextBox)(ultima, "txtTotal").Text, Control(Of TextBox)(ultima, "txtEntrega").Text, Control(Of TextBox)(ultima, "txtCambio").Text))
+        ultima.Close()
     End Sub
 
     <Fact>
