@@ -1,6 +1,7 @@
-' Clases y valores que la caja textil usa y no estaban en ninguna carpeta: el buscador de clientes, el cajón de monedas
-' del tique, el ticket regalo, los textos de los avisos, los formatos de fecha e importe, la versión de Windows del
-' menú de administración, las formas de llamar a ConexionBD que sus ficheros usan y el sonido de código no encontrado.
+' Clases y valores que la caja textil usa y no estaban en ninguna carpeta: el cajón de monedas del tique, el ticket
+' regalo, los textos de los avisos, los formatos de fecha e importe, la versión de Windows del menú de administración,
+' las formas de llamar a ConexionBD que sus ficheros usan y el sonido de código no encontrado. El buscador de clientes
+' (Buscar.Clientes) es el de 041 (compilado en Controles).
 
 Namespace Caja_Textil
 
@@ -65,30 +66,6 @@ Namespace Global.Utilidades
     Public NotInheritable Class Utilidades
         Public Shared Property NumeroUsuario As Long
         Public Shared Property NumeroCliente As Long
-    End Class
-End Namespace
-
-Namespace Buscar
-    ''' <summary>Elige un cliente de la lista (Clientes): devuelve "código;documento", o "" si no se elige ninguno.</summary>
-    Public Class Clientes
-        Public Function Buscar(ByVal cn As OleDbConnection) As String
-            Dim tabla As New DataTable
-            Using adaptador As New OleDbDataAdapter("SELECT CODIGO, nombre, Apellidos, cif FROM Clientes ORDER BY nombre", cn)
-                adaptador.Fill(tabla)
-            End Using
-            Using f As New Form With {.Text = "Buscar cliente", .Width = 500, .Height = 400, .StartPosition = FormStartPosition.CenterParent}
-                Dim rejilla As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = tabla, .ReadOnly = True, .AllowUserToAddRows = False,
-                                                      .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
-                Dim aceptar As New Button With {.Text = "Aceptar", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
-                f.Controls.Add(rejilla)
-                f.Controls.Add(aceptar)
-                f.AcceptButton = aceptar
-                If f.ShowDialog() = DialogResult.OK AndAlso rejilla.CurrentRow IsNot Nothing Then
-                    Return rejilla.CurrentRow.Cells(0).Value.ToString & ";" & rejilla.CurrentRow.Cells(3).Value.ToString
-                End If
-            End Using
-            Return ""
-        End Function
     End Class
 End Namespace
 
