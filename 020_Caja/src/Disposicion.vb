@@ -9,7 +9,7 @@ Imports System.Reflection
 Friend Module Disposicion
     Friend Sub CrearControles(ByVal ventana As Form, ByRef components As IContainer)
         If components Is Nothing Then components = New Container()
-        Dim flujo As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        Dim flujo As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
         ventana.SuspendLayout()
         For Each p As PropertyInfo In ventana.GetType().GetProperties(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
             Dim t As Type = p.PropertyType
@@ -31,19 +31,22 @@ Friend Module Disposicion
                 components.Add(DirectCast(objeto, IComponent))
             End If
         Next
-        ventana.Controls.Add(flujo)
+        Dim marco As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        marco.Controls.Add(flujo)
+        ventana.Controls.Add(marco)
         If ventana.Width < 800 Then ventana.Size = New Size(1024, 768)
         ventana.ResumeLayout(False)
     End Sub
 
-    ''' <summary>Pone en el marco, en fila, los controles que lleva (el marco los muestra u oculta con él).</summary>
+    ''' <summary>Pone en el marco, en filas del ancho de la ventana, los controles que lleva (el marco los muestra u oculta con él).</summary>
     Friend Sub Agrupar(ByVal marco As Control, ByVal ParamArray controles() As Control)
-        Dim x As Integer = 4
+        Dim x As Integer = 4, y As Integer = 4
         For Each c As Control In controles
-            c.Location = New Point(x, 4)
+            If x > 4 AndAlso x + c.Width > marco.FindForm().ClientSize.Width - 8 Then x = 4 : y = marco.Controls.Cast(Of Control).Max(Function(h) h.Bottom) + 4
             marco.Controls.Add(c)
+            c.Location = New Point(x, y)
             x += c.Width + 4
         Next
-        marco.Size = New Size(x, controles.Max(Function(c) c.Height) + 8)
+        marco.Size = New Size(controles.Max(Function(c) c.Right) + 4, controles.Max(Function(c) c.Bottom) + 4)
     End Sub
 End Module

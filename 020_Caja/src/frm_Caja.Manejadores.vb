@@ -43,6 +43,11 @@ Partial Public Class frm_Caja
         fr_SeparacionH1.SetBounds(0, 60, ClientSize.Width, 4)
         PanelItems.Size = New Size(600, 300)
         panelSecciones.Size = New Size(600, 120)
+        ' Lo de la venta va al principio del flujo, a la vista sin desplazar: el ticket, sus botones, las familias y los artículos.
+        Dim venta() As Control = {grid_Detalles, cmdFamilias, cmdServicios, cmdProductos, cmdPack, CajaText_Pago, cmdTerminarVenta, panelSecciones, PanelItems}
+        For i As Integer = 0 To venta.Length - 1
+            grid_Detalles.Parent.Controls.SetChildIndex(venta(i), i)
+        Next
     End Sub
 
     ''' <summary>Pone en la rejilla las columnas dadas ({columna, texto}); sin texto, la columna va oculta. En una rejilla

@@ -12,6 +12,8 @@ Public Class CajaVentaPruebas
         Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
         Ejecutar(conexion, "INSERT INTO servicios (idServicio, descripcion, precio, impuesto, coste, activo) VALUES (1, 'Corte', 12.5, 21, 0, 1)")
         Ejecutar(conexion, "INSERT INTO servicios (idServicio, descripcion, precio, impuesto, coste, activo) VALUES (2, 'Tinte', 30, 21, 0, 1)")
+        ' Como el arranque: la fila de Pantallas del equipo, sin medidas, da a la caja el tamaño de la pantalla.
+        Ejecutar(conexion, "INSERT INTO Pantallas (disco) VALUES ('C1')")
         caja = New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
         caja.Show()
     End Sub
@@ -171,6 +173,22 @@ Public Class CajaVentaPruebas
         Next
         Assert.Equal(-20.0, Valor(conexion, "SELECT SUM(Importe - Pagado) FROM Deudas WHERE CodCliente = 7"))
         Assert.Null(Valor(conexion, "SELECT Cab_NumFactura FROM facturas_cabecera"))
+    End Sub
+
+    <Fact>
+    Public Sub J23_LaVentaSeVeSinDesplazarDentroDeLaVentanaYSigueEnSuSitioTrasCobrar()
+        Pulsar(caja, "cmdFamilias_Click")
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        Dim venta = {"grid_Detalles", "cmdFamilias", "cmdServicios", "cmdTerminarVenta", "panelSecciones", "PanelItems"}.Select(Function(n) Control(Of Control)(caja, n)).ToList()
+        Assert.All(venta, Sub(c) Assert.True(caja.ClientRectangle.Contains(c.Bounds), c.Name & " " & c.Bounds.ToString))
+        Assert.All(venta(0).Parent.Controls.Cast(Of Control).Where(Function(c) c.Visible), Sub(c) Assert.True(c.Right <= caja.ClientSize.Width, c.Name & " " & c.Bounds.ToString))
+        Dim sitio = String.Join(" ", venta.Select(Function(c) c.Bounds))
+        ' Desplazada la caja, se cobra: la disposición sigue igual.
+        DirectCast(venta(0).Parent.Parent, Panel).AutoScrollPosition = New Point(0, 600)
+        Cobrar("Button5", "Button10")
+        DirectCast(venta(0).Parent.Parent, Panel).AutoScrollPosition = Point.Empty
+        Assert.Equal(sitio, String.Join(" ", venta.Select(Function(c) c.Bounds)))
     End Sub
 
     <Fact>
