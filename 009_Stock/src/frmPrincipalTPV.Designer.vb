@@ -204,7 +204,7 @@ Partial Class frmPrincipalTPV
         Me.ContentPanel.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ContentPanel.Location = New System.Drawing.Point(0, 0)
         Me.ContentPanel.Name = "ContentPanel"
-        Me.ContentPanel.Size = New System.Drawing.Size(344, 89)
+        Me.ContentPanel.Size = New System.Drawing.Size(344, 105)
         Me.ContentPanel.TabIndex = 537
         '
         'PanelSidebar
@@ -379,11 +379,11 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonRemoveItem.BackColor = System.Drawing.Color.White
         Me.ButtonRemoveItem.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonRemoveItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!)
+        Me.ButtonRemoveItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
         Me.ButtonRemoveItem.Image = CType(resources.GetObject("ButtonRemoveItem.Image"), System.Drawing.Image)
         Me.ButtonRemoveItem.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonRemoveItem.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonRemoveItem.Location = New System.Drawing.Point(170, 29)
+        Me.ButtonRemoveItem.Location = New System.Drawing.Point(170, 53)
         Me.ButtonRemoveItem.Name = "ButtonRemoveItem"
         Me.ButtonRemoveItem.Size = New System.Drawing.Size(75, 50)
         Me.ButtonRemoveItem.TabIndex = 694
@@ -395,11 +395,11 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonSearch.BackColor = System.Drawing.Color.White
         Me.ButtonSearch.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonSearch.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonSearch.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonSearch.Image = CType(resources.GetObject("ButtonSearch.Image"), System.Drawing.Image)
         Me.ButtonSearch.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonSearch.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonSearch.Location = New System.Drawing.Point(251, 29)
+        Me.ButtonSearch.Location = New System.Drawing.Point(251, 53)
         Me.ButtonSearch.Name = "ButtonSearch"
         Me.ButtonSearch.Size = New System.Drawing.Size(78, 50)
         Me.ButtonSearch.TabIndex = 695
@@ -411,11 +411,11 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonPrint.BackColor = System.Drawing.Color.White
         Me.ButtonPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonPrint.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonPrint.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonPrint.Image = CType(resources.GetObject("ButtonPrint.Image"), System.Drawing.Image)
         Me.ButtonPrint.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonPrint.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonPrint.Location = New System.Drawing.Point(6, 29)
+        Me.ButtonPrint.Location = New System.Drawing.Point(6, 53)
         Me.ButtonPrint.Name = "ButtonPrint"
         Me.ButtonPrint.Size = New System.Drawing.Size(75, 50)
         Me.ButtonPrint.TabIndex = 81
@@ -427,7 +427,7 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonPay.BackColor = System.Drawing.Color.White
         Me.ButtonPay.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonPay.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonPay.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonPay.Image = CType(resources.GetObject("ButtonPay.Image"), System.Drawing.Image)
         Me.ButtonPay.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonPay.ImeMode = System.Windows.Forms.ImeMode.NoControl
@@ -443,7 +443,7 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonCancel.BackColor = System.Drawing.Color.White
         Me.ButtonCancel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonCancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonCancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonCancel.Image = CType(resources.GetObject("ButtonCancel.Image"), System.Drawing.Image)
         Me.ButtonCancel.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonCancel.ImeMode = System.Windows.Forms.ImeMode.NoControl
@@ -459,11 +459,11 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonClear.BackColor = System.Drawing.Color.White
         Me.ButtonClear.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonClear.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonClear.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonClear.Image = CType(resources.GetObject("ButtonClear.Image"), System.Drawing.Image)
         Me.ButtonClear.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonClear.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonClear.Location = New System.Drawing.Point(87, 29)
+        Me.ButtonClear.Location = New System.Drawing.Point(87, 53)
         Me.ButtonClear.Name = "ButtonClear"
         Me.ButtonClear.Size = New System.Drawing.Size(75, 50)
         Me.ButtonClear.TabIndex = 83
@@ -475,7 +475,7 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonAddItem.BackColor = System.Drawing.Color.White
         Me.ButtonAddItem.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonAddItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonAddItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonAddItem.Image = CType(resources.GetObject("ButtonAddItem.Image"), System.Drawing.Image)
         Me.ButtonAddItem.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonAddItem.ImeMode = System.Windows.Forms.ImeMode.NoControl
@@ -491,7 +491,7 @@ Partial Class frmPrincipalTPV
         '
         Me.AdminButton.BackColor = System.Drawing.Color.White
         Me.AdminButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.AdminButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AdminButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AdminButton.Image = CType(resources.GetObject("AdminButton.Image"), System.Drawing.Image)
         Me.AdminButton.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.AdminButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
@@ -508,11 +508,11 @@ Partial Class frmPrincipalTPV
         '
         Me.ButtonReturn.BackColor = System.Drawing.Color.White
         Me.ButtonReturn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButtonReturn.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonReturn.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonReturn.Image = CType(resources.GetObject("ButtonReturn.Image"), System.Drawing.Image)
         Me.ButtonReturn.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonReturn.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonReturn.Location = New System.Drawing.Point(251, 29)
+        Me.ButtonReturn.Location = New System.Drawing.Point(251, 53)
         Me.ButtonReturn.Name = "ButtonReturn"
         Me.ButtonReturn.Size = New System.Drawing.Size(78, 50)
         Me.ButtonReturn.TabIndex = 86

@@ -35,6 +35,8 @@ Public Class Redimensionar
 
     form.Width = form.Width * proporcionAncho
     form.Height = form.Height * proporcionAlto
+    ' A form as large as the working area goes to its corner, so none of it is off the screen.
+    If form.Size = Screen.PrimaryScreen.WorkingArea.Size Then form.StartPosition = FormStartPosition.Manual : form.Location = Screen.PrimaryScreen.WorkingArea.Location
 
     For Each c As Control In form.Controls
       ' Fonts use the mean of both ratios capped at 1, so they shrink but never grow: 1.25 and 0.9

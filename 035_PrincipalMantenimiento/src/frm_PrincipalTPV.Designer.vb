@@ -678,7 +678,7 @@ Partial Class frm_PrincipalTPV
         Me.ButtonReports.Image = CType(resources.GetObject("ButtonReports.Image"), System.Drawing.Image)
         Me.ButtonReports.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonReports.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonReports.Location = New System.Drawing.Point(1209, 30)
+        Me.ButtonReports.Location = New System.Drawing.Point(1169, 30)
         Me.ButtonReports.Name = "ButtonReports"
         Me.ButtonReports.Size = New System.Drawing.Size(100, 78)
         Me.ButtonReports.TabIndex = 97
@@ -694,7 +694,7 @@ Partial Class frm_PrincipalTPV
         Me.ButtonSettings.Image = CType(resources.GetObject("ButtonSettings.Image"), System.Drawing.Image)
         Me.ButtonSettings.ImageAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ButtonSettings.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ButtonSettings.Location = New System.Drawing.Point(1209, 130)
+        Me.ButtonSettings.Location = New System.Drawing.Point(1169, 130)
         Me.ButtonSettings.Name = "ButtonSettings"
         Me.ButtonSettings.Size = New System.Drawing.Size(100, 78)
         Me.ButtonSettings.TabIndex = 98

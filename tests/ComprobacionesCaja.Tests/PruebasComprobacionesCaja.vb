@@ -63,6 +63,17 @@ Public Class PruebasComprobacionesCaja
         abierto.Close()
     End Sub
 
+    ' Sin ancho ni alto guardados el lanzador toma el área de trabajo y se abre en su esquina: entero en la pantalla.
+    <Fact>
+    Public Sub ElLanzadorDelTamañoDeLaPantallaQuedaDentro()
+        Dim bd = NuevaBase()
+        Ejecutar(bd, "INSERT INTO Pantallas (disco) VALUES ('DP')")
+        Dim f As New frmComprobacionesCaja(bd, "D", "P", New Utilidades.Redimensionar(bd, "D", "P"), "no", New List(Of String))
+        f.Show()
+        Assert.Equal(Screen.PrimaryScreen.WorkingArea, f.Bounds)
+        Cerrar(f)
+    End Sub
+
     ' J3: el icono del título abre <inicio>\<título>.pdf (aquí un guion que deja constancia de que se abrió).
     <Fact>
     Public Sub ElIconoDelTituloAbreLaAyudaPdf()
