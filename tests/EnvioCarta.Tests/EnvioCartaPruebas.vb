@@ -69,26 +69,13 @@ Public Class EnvioCartaPruebas
         Next
     End Sub
 
-    ' El sistema abre la página con xdg-open: uno de prueba, primero en el PATH, apunta lo que recibe.
+    ' El sistema abre la página con xdg-open (Navegador.PaginaAbierta apunta lo que recibe).
     <Fact>
     Public Sub ComprarAbreLaPaginaDeCompra()
-        Dim carpeta = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(carpeta)
-        Dim abierto = Path.Combine(carpeta, "abierto.txt")
-        File.WriteAllText(Path.Combine(carpeta, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & abierto & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(carpeta, "xdg-open")).WaitForExit()
-        Dim rutas = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", carpeta & ":" & rutas)
         Dim menu = MenuContratado()
         Try
-            Dialogos.Pulsar(menu, "btnComprar_Click")
-            Dim espera = Stopwatch.StartNew()
-            While Not File.Exists(abierto) AndAlso espera.ElapsedMilliseconds < 5000
-                Threading.Thread.Sleep(50)
-            End While
-            Assert.Equal("https://www.melsarex.es/carta.html", File.ReadAllText(abierto).Trim())
+            Assert.Equal("https://www.melsarex.es/carta.html", PaginaAbierta(Sub() Dialogos.Pulsar(menu, "btnComprar_Click")))
         Finally
-            Environment.SetEnvironmentVariable("PATH", rutas)
             menu.Close()
         End Try
     End Sub

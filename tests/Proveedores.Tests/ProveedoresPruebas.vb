@@ -105,25 +105,9 @@ Public Class ProveedoresPruebas
         Next
     End Sub
 
-    ' J7: la ayuda se abre con xdg-open; uno de prueba, primero en el PATH, apunta la página que recibe.
+    ' J7: la ayuda se abre con xdg-open (Navegador.PaginaAbierta apunta la página que recibe).
     <Fact>
     Public Sub J7_LaAyudaAbreLaPaginaDeProveedores()
-        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-        IO.Directory.CreateDirectory(carpeta)
-        Dim abierto = IO.Path.Combine(carpeta, "abierto.txt")
-        IO.File.WriteAllText(IO.Path.Combine(carpeta, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & abierto & vbLf)
-        Process.Start("chmod", "+x " & IO.Path.Combine(carpeta, "xdg-open")).WaitForExit()
-        Dim rutas = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", carpeta & ":" & rutas)
-        Try
-            Pulsa("BotonAyuda1")
-            Dim espera = Stopwatch.StartNew()
-            While Not IO.File.Exists(abierto) AndAlso espera.ElapsedMilliseconds < 5000
-                Threading.Thread.Sleep(50)
-            End While
-            Assert.Equal("https://ayuda.example/proveedores", IO.File.ReadAllText(abierto).Trim())
-        Finally
-            Environment.SetEnvironmentVariable("PATH", rutas)
-        End Try
+        Assert.Equal("https://ayuda.example/proveedores", PaginaAbierta(Sub() Pulsa("BotonAyuda1")))
     End Sub
 End Class
