@@ -1,7 +1,7 @@
 ' Disposición sencilla para las ventanas de 020 cuyo diseñador (InitializeComponent) no está en el repositorio
 ' (frmCajaTpv, frm_Caja, frmCobrar_Estetica, frmInfoConsumos): crea cada control que la ventana declara con
 ' WithEvents (así se unen sus manejadores Handles) y los pone en fila, con su nombre por texto donde no llevan otro;
-' los paneles de sección y las imágenes, que estaban vacíos sin el diseño, se crean sin mostrarse.
+' los paneles de sección y las imágenes, que estaban vacíos sin el diseño, se crean sin mostrarse (salvo la imagen que se pulsa).
 ' Las posiciones, tamaños, textos e imágenes estaban en el diseño y el .resx que faltan.
 Imports System.ComponentModel
 Imports System.Reflection
@@ -24,6 +24,8 @@ Friend Module Disposicion
                 If (TypeOf control Is ButtonBase OrElse TypeOf control Is Label) AndAlso control.Text = "" Then control.Text = p.Name
                 If TypeOf control Is Label Then control.AutoSize = True
                 If TypeOf control Is Panel OrElse TypeOf control Is GroupBox OrElse TypeOf control Is PictureBox OrElse TypeOf control Is UserControl Then control.Visible = False
+                ' Una imagen que se pulsa (su manejador X_Click) se ve, con su borde: sin imagen del diseño no se vería.
+                If TypeOf control Is PictureBox AndAlso ventana.GetType().GetMethod(p.Name & "_Click", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public) IsNot Nothing Then control.Visible = True : DirectCast(control, PictureBox).BorderStyle = BorderStyle.FixedSingle
                 If TypeOf control Is DataGridView Then control.Size = New Size(600, 200)
                 flujo.Controls.Add(control)
             Else

@@ -164,17 +164,18 @@ End Module
 Partial Public Class frmLupa
     Private filaLupa As DataGridViewRow
 
-    ''' <summary>Pasa la línea de la venta elegida a las cajas de la lupa.</summary>
+    ''' <summary>Pasa la línea de la venta elegida a las cajas de la lupa y a las etiquetas que la muestran.</summary>
     Private Sub TragetGrid(ByVal fila As DataGridViewRow)
         filaLupa = fila
         If fila Is Nothing Then Return
         For Each celda As DataGridViewCell In fila.Cells
             Dim valor As String = If(celda.Value Is Nothing OrElse IsDBNull(celda.Value), "", celda.Value.ToString)
             Select Case LCase(celda.OwningColumn.Name)
-                Case "descripcion", "nombre", "producto", "nombre_item" : txtNomProducto.Text = valor
-                Case "cantidad", "unidades", "unidades_item" : txtCantidad.Text = valor
+                Case "descripcion", "nombre", "producto", "nombre_item" : txtNomProducto.Text = valor : lblNomProducto.Text = valor
+                Case "cantidad", "unidades", "unidades_item" : txtCantidad.Text = valor : lblCantidad.Text = valor
                 Case "descuento", "dto", "descuento_item" : txtDescuento.Text = valor
-                Case "total", "importe", "precio" : txtTotal.Text = valor
+                Case "precio_unit_item" : lblPrecioUnit.Text = valor
+                Case "total", "importe", "precio" : txtTotal.Text = valor : lblTotal.Text = valor
             End Select
         Next
     End Sub

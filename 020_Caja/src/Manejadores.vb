@@ -20,6 +20,8 @@ Partial Public Class frmLupa
         For Each etiqueta As Label In {lblCantidad, lblNomProducto, lblPrecioUnit, lblTotal}
             etiqueta.BackColor = colorear.ObtenerColor_Resalto
         Next
+        ' CERRAR (o Escape) cierra la lupa y la caja sigue.
+        CancelButton = bt_salir_lupa
     End Sub
 End Class
 

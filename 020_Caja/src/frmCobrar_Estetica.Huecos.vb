@@ -174,6 +174,8 @@ Partial Public Class frmCobrar_Estetica
 #Region "Diseño"
     Private Sub InitializeComponent()
         Disposicion.CrearControles(Me, components)
+        ' Venta a deber: el texto del botón es el nombre de la forma de pago que graba (el diseño que lo daba no está).
+        cmdDeuda.Text = "Deuda"
         Disposicion.Agrupar(frPagoMixto, Label12, txtMixtoEfectivo, Label13, txtMixtoTarjeta, Label14, txtMixtoCambio)
         Disposicion.Agrupar(frInfoDinDep, lblNomclienteDindep, txtDinDep, cmdAceptarDinDep, cmdCancelarDinDep)
         Disposicion.Agrupar(frNoExisteVale, Label16, cmdEntregarVale)

@@ -254,7 +254,19 @@ Partial Public Class frm_Caja
         CajaText_Pago.Text = FormatNumber(0, MONEDA_DECIMALES)
     End Sub
 
+    ''' <summary>La venta abierta elegida pasa a la caja sin las líneas de antes: su número, su cliente y su importe
+    ''' (MovimAbiertos no guarda sus líneas).</summary>
     Private Sub MostrarVenta(ByVal venta As Object)
+        grid_Detalles.Rows.Clear()
+        lineaVenta = 0
+        Dim lector As DataTableReader = ConexBD.ConsultaBD_DataTableReader("SELECT NumVenta, Nombre, baseImp FROM MovimAbiertos WHERE NumVenta = ?", venta)
+        If lector.Read Then
+            NroVenta = CLng(lector("NumVenta"))
+            txtnomCliente.Text = lector("Nombre") & ""
+            CajaText_Pago.Tag = Num(lector("baseImp"))
+            CajaText_Pago.Text = FormatNumber(CajaText_Pago.Tag, MONEDA_DECIMALES)
+        End If
+        lector.Close()
     End Sub
 
     Private Sub HayTarjetaRegalo(ByVal empleado As Object, ByRef precio As Double)
@@ -297,8 +309,9 @@ Partial Public Class frm_Caja
     Private Sub CargarComboEmpleado()
     End Sub
 
+    ''' <summary>El número de la venta nueva: el siguiente al de las ventas que la caja ha grabado (facturas_cabecera).</summary>
     Private Function DevolverNumVenta(ByVal bd As Utilidades.ConexionBD) As Long
-        Dim lector As DataTableReader = bd.ConsultaBD_DataTableReader("SELECT MAX(NumVenta) FROM MovimAbiertos")
+        Dim lector As DataTableReader = bd.ConsultaBD_DataTableReader("SELECT MAX(Cab_NumVenta) FROM facturas_cabecera")
         If lector.Read AndAlso Not IsDBNull(lector(0)) Then DevolverNumVenta = CLng(lector(0))
         lector.Close()
         Return DevolverNumVenta + 1

@@ -74,6 +74,64 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
+    Public Sub J15_LaLupaMuestraLaLineaPulsadaYCerrarLaCierra()
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        Dim vista As String = "", seguiaAbierta As Boolean
+        Dim mirar As New Timer With {.Interval = 300}
+        AddHandler mirar.Tick,
+            Sub()
+                For Each lupa In Application.OpenForms.OfType(Of frmLupa)().ToList()
+                    ' Si CERRAR no la cerró, la prueba la cierra y falla.
+                    If vista <> "" Then seguiaAbierta = True : lupa.Dispose() : Continue For
+                    vista = String.Join("|", {"lblCantidad", "lblNomProducto", "lblPrecioUnit", "lblTotal"}.Select(Function(n) Control(Of Label)(lupa, n).Text))
+                    Control(Of Button)(lupa, "bt_salir_lupa").PerformClick()
+                Next
+            End Sub
+        mirar.Start()
+        Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles")
+        Pulsar(caja, "grid_Detalles_CellClick", New DataGridViewCellEventArgs(lineas.Columns("nombre_item").Index, 0))
+        mirar.Dispose()
+        Assert.Equal("1|Corte|" & CStr(12.5) & "|" & CStr(12.5), vista)
+        Assert.False(seguiaAbierta)
+    End Sub
+
+    <Fact>
+    Public Sub J12_LaVentaADeberSeGrabaConLaFormaDePagoDeuda()
+        Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
+        Control(Of TextBox)(caja, "txtnomCliente").Text = "Ana"
+        Pulsar(caja, "txtnomCliente_KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        Dim deber As New Timer With {.Interval = 300}
+        AddHandler deber.Tick,
+            Sub()
+                For Each cobro In Application.OpenForms.OfType(Of frmCobrar_Estetica)().ToList()
+                    deber.Stop()
+                    Control(Of Button)(cobro, "cmdDeuda").PerformClick()
+                Next
+            End Sub
+        deber.Start()
+        Pulsar(caja, "cmdTerminarVenta_Click")
+        deber.Dispose()
+        Dim ultima = Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().Single()
+        Dim mostrada As String = Control(Of Label)(ultima, "lblFormaPago").Text
+        ultima.Close()
+        Assert.Equal("Deuda", Valor(conexion, "SELECT Cab_FormaPago FROM facturas_cabecera"))
+        Assert.EndsWith("Deuda", mostrada)
+    End Sub
+
+    <Fact>
+    Public Sub J12_CadaVentaGrabadaLlevaElNumeroSiguiente()
+        For Each servicio In {"Corte", "Tinte"}
+            Pulsar(caja, "cmdServicios_Click")
+            PulsarArticulo(servicio)
+            Cobrar("Button5", "Button10")
+        Next
+        Assert.Equal("1,2", String.Join(",", New OleDbCommand("SELECT Cab_NumVenta FROM facturas_cabecera ORDER BY Cab_NumVenta", conexion).ExecuteReader().Cast(Of Data.Common.DbDataRecord).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
     Public Sub J4_LasOpcionesDeLaCajaSeAbrenConSuConexion()
         Dim abierta As String = ""
         Dim mirar As New Timer With {.Interval = 300}

@@ -35,6 +35,9 @@ Public Class CajaVentanasPruebas
     Public Sub J7_LaBanderaAbreLaConfiguracionRegional()
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()
+            ' La bandera se ve para pulsarla; una imagen sin manejador sigue oculta.
+            Assert.True(Control(Of PictureBox)(ventana, "Bandera").Visible)
+            Assert.False(Control(Of PictureBox)(ventana, "PictureBox1").Visible)
             Pulsar(ventana, "Bandera_Click")
             Dim regional = Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal)().Single()
             regional.Close()
@@ -52,13 +55,14 @@ Public Class CajaVentanasPruebas
 
     <Fact>
     Public Sub J13_LaCajaMuestraSusVentasActivasYTraeLaElegida()
-        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 0)")
+        Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (4, 'Mesa 1', 'Ana', 10, 0)")
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 5)")
         Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
         VariablesCaja.Compartido = False : VariablesCaja.gblTerminal = "0" ' como los deja el arranque
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()
             Control(Of TextBox)(ventana, "txtnomCliente").Text = "Eva"
+            Control(Of DataGridView)(ventana, "grid_Detalles").Rows.Add()
             ' En la lista (solo las ventas de este terminal) se pulsa la primera venta.
             Dim ventas As New List(Of String)
             Dim elegir As New Timer With {.Interval = 300}
@@ -74,8 +78,10 @@ Public Class CajaVentanasPruebas
             elegir.Start()
             Pulsar(ventana, "cmd_VentasActivas_Click")
             elegir.Dispose()
-            Assert.Equal({"1" & vbCrLf & "Mesa 1" & vbCrLf & "Ana" & vbCrLf & "10,00"}, ventas)
-            Assert.Equal("", Control(Of TextBox)(ventana, "txtnomCliente").Text)
+            Assert.Equal({"4" & vbCrLf & "Mesa 1" & vbCrLf & "Ana" & vbCrLf & "10,00"}, ventas)
+            ' La elegida pasa a la caja, sin las líneas de antes: su número, su cliente y su importe.
+            Assert.Equal("4|Ana|" & FormatNumber(10, 2) & "|0", String.Join("|", ventana.GetType().GetField("NroVenta", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(ventana),
+                         Control(Of TextBox)(ventana, "txtnomCliente").Text, Control(Of TextBox)(ventana, "CajaText_Pago").Text, Control(Of DataGridView)(ventana, "grid_Detalles").Rows.Count))
         End Using
     End Sub
 
