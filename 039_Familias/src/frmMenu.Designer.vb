@@ -31,7 +31,7 @@ Partial Public Class frmMenu
         Me.Label5 = New Label()
         Me.lb_tipofamilia_1 = New Label()
         Me.picimagenfamiliamenu = New PictureBox()
-        Me.bt_colorfamilia_menu = New Button()
+        Me.bt_colorfamilia_menu = New BotonColor()
         Me.Label21 = New Label()
         Me.Label22 = New Label()
         Me.Check_mostrarencaja_si_menu = New CheckBox()

@@ -209,3 +209,9 @@ Partial Public Class frmMenu
     End Sub
 
 End Class
+
+''' <summary>El botón del color del menú: bt_colorfamilia_menu_Click le pone en SkinColor el color elegido (su ARGB en texto).</summary>
+Public Class BotonColor
+    Inherits Button
+    Public Property SkinColor As String
+End Class

@@ -356,6 +356,8 @@ Partial Public Class frmMenuFast
         Me.Controls.Add(Me.Label13)
         Me.grid_productos.Name = "grid_productos"
         Me.grid_productos.SetBounds(10, 45, 480, 310)
+        Me.grid_productos.ReadOnly = True
+        Me.grid_productos.AllowUserToAddRows = False
         Me.Panel_lista_producto.Controls.Add(Me.grid_productos)
         Me.txtNivel1.Name = "txtNivel1"
         Me.txtNivel1.SetBounds(170, 178, 40, 22)

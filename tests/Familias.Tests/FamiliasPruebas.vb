@@ -63,6 +63,17 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
+    Public Sub J5_ElColorElegidoSeGuardaConElMenu()
+        Elegir(1)
+        Pulsar(formulario, "cmdmodificar_Click")
+        Dim aviso = AceptarModales()
+        Invocar("bt_colorfamilia_menu_Click", Control(Of Button)(formulario, "bt_colorfamilia_menu"), EventArgs.Empty)
+        aviso.Stop()
+        Pulsar(formulario, "bt_aceptar_Click")
+        Assert.Equal(CStr(Color.Black.ToArgb), Valor(conexion, "SELECT ColorFamilia FROM [Familias-Menu] WHERE CodigoMenu = 1"))
+    End Sub
+
+    <Fact>
     Public Sub J5_ImagenDeMasDe50KBNoSeAcepta()
         Dim grande As String = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(grande, New Byte(60 * 1024) {})
@@ -133,8 +144,12 @@ Public Class FamiliasFastPruebas
         Invocar("objPanel_Familias_Click", formulario, New PanelTactil2017.ObjetoPanel With {.Valor = 1L, .TextoLabel = "Menú fast"})
         Assert.Equal("Menú fast", Control(Of TextBox)(formulario, "txt_nombre_menu").Text)
         Pulsar(formulario, "bt_anadir_postre_Click")
-        Control(Of DataGridView)(formulario, "grid_productos").CreateControl()
+        Dim lista = Control(Of DataGridView)(formulario, "grid_productos")
+        lista.CreateControl()
         Invocar("cargarlistaproductos")
+        ' La fila elegida al cargar no abre un editor al pulsarla (el doble clic llega a la lista) y no hay fila vacía que pulsar.
+        Assert.False(lista.BeginEdit(False))
+        Assert.Equal(1, lista.Rows.Count)
         Invocar("grid_productos_CellDoubleClick", formulario, New DataGridViewCellEventArgs(1, 0))
         Assert.Equal(3L, CLng(Valor(conexion, "SELECT NivelFamilia FROM TbFamiliasMenuItems WHERE Botonera = 1 AND CodProducto = 5")))
         Control(Of TextBox)(formulario, "txtNumProd3").Text = "2"
