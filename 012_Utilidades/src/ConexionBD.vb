@@ -447,7 +447,8 @@ Public Class ConexionBD
                         End If
                         lista = lista & numero & ", "
                     Case "System.Double"
-                        lista = lista & IIf(valores(i).Length = 0, 0, valores(i)) & ", "
+                        ' Un decimal escrito con coma ("2,5", entre comillas: CamposConSeparador sólo cambia la de los números sin ellas) va con punto.
+                        lista = lista & IIf(valores(i).Length = 0, 0, Replace(valores(i), ",", ".")) & ", "
                     Case "System.DateTime"
                         lista = lista & "'" & valores(i) & "', "
                     Case "System.String"

@@ -14,7 +14,8 @@ Partial Public Class frmPrincipal
         Dim sqlstring = "select * " +
                             " from productos_elaborados " +
                             " where codigoproducto= " & iddatosgrid
-        Dim id_zona As Integer
+        ' Long, como los valores de List_zonas (el sustituto de datos da Int64 de una columna INTEGER): SelectedValue no casa un Integer con un Int64.
+        Dim id_zona As Long
 
 
         Dim reader2 As DataTableReader

@@ -51,6 +51,7 @@ Public Class ProductosElaboradosPruebas
     Public Sub J2_ElegirUnProductoCargaSusDatos()
         Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
         Assert.Equal("Tarta de queso", Control(Of TextBox)(formulario, "txt_nombre").Text)
+        Assert.Equal("Barra", Control(Of ComboBox)(formulario, "List_zonas").Text)
         Assert.Equal(1, Rejilla("grid_ingredientes_incluidos").Rows.Count)
     End Sub
 
@@ -74,10 +75,16 @@ Public Class ProductosElaboradosPruebas
     Public Sub J5_AceptarGrabaElArticuloYSusIngredientes()
         NuevoConIngrediente()
         Control(Of TextBox)(formulario, "txt_nombre").Text = "Tarta nueva"
-        Control(Of TextBox)(formulario, "txt_coste").Text = "3"
+        Control(Of TextBox)(formulario, "txt_coste").Text = "2,5"
         Control(Of TextBox)(formulario, "txt_precioventa").Text = "5"
+        ' La imagen elegida se copia a Imagenes, la carpeta que sale con la compilación junto al programa.
+        Dim imagenes = Instalar("Imagenes")
+        Dim imagen = IO.Path.GetTempFileName()
+        Control(Of PictureBox)(formulario, "pic_imagen").Tag = imagen
         Pulsar(formulario, "cmdguardar_Click")
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT [pero_elab_auto] FROM ARTICULOS WHERE [6] = 'Tarta nueva'")))
+        Assert.Equal(2.5, CDbl(Valor(conexion, "SELECT [9] FROM ARTICULOS WHERE [6] = 'Tarta nueva'")))
+        Assert.True(IO.File.Exists(IO.Path.Combine(imagenes, IO.Path.GetFileName(imagen))))
         Assert.Equal(4.0, CDbl(Valor(conexion, "SELECT Cantidad FROM PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO WHERE pero_elab_auto = 1 AND CodigoIngrediente = 5")))
     End Sub
 
