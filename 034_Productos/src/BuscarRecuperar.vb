@@ -1,10 +1,11 @@
 ' Buscar.Productos y Recuperar.Productos: los diálogos que abren los botones Buscar y Recuperar de la ficha
-' (no están en ninguna carpeta). Devuelven "id;código" del producto elegido, o "nulo".
+' (no están en ninguna carpeta). Leen los productos de la rejilla de la ficha (prod) y devuelven "código;nombre" del
+' elegido, o "nulo".
 
 Namespace Buscar
     Public Class Productos
         Public Function Buscar(ByVal cn As OleDbConnection) As String
-            Return ListaProductos.Elegir(cn, "SELECT idProductos, D_Productos FROM productos WHERE Borrado = 0 ORDER BY D_Productos", "Buscar producto")
+            Return ListaProductos.Elegir(cn, "SELECT codigo, nombre FROM prod ORDER BY nombre", "Buscar producto")
         End Function
     End Class
 
@@ -27,9 +28,9 @@ Namespace Recuperar
     Public Class Productos
         ''' <summary>Lista los productos borrados; el elegido vuelve a quedar sin borrar.</summary>
         Public Function Recuperar(ByVal cn As OleDbConnection) As String
-            Dim datos = ListaProductos.Elegir(cn, "SELECT idProductos, D_Productos FROM productos WHERE Borrado <> 0 ORDER BY D_Productos", "Recuperar producto")
+            Dim datos = ListaProductos.Elegir(cn, "SELECT codigo, nombre FROM prod WHERE Borrado <> 0 ORDER BY nombre", "Recuperar producto")
             If datos <> "nulo" Then
-                Using orden As New OleDbCommand("UPDATE productos SET Borrado = 0 WHERE idProductos = ?", cn)
+                Using orden As New OleDbCommand("UPDATE prod SET Borrado = 0 WHERE codigo = ?", cn)
                     orden.Parameters.AddWithValue("@id", Split(datos, ";")(0))
                     orden.ExecuteNonQuery()
                 End Using

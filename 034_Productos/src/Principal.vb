@@ -100,14 +100,14 @@ Public Class Principal
 
         Try
             Dim Filtros As String = String.Empty
-            ' "Todas" means no filter on that field. The value goes into the filter expression
+            ' "nulo" means no filter on that field. The value goes into the filter expression
             ' unquoted, so it must be a literal the column accepts, e.g. seccion "12" gives "
             ' secciones = 12".
-            If (seccion <> "Todas") Then
+            If (seccion <> "nulo") Then
                 Filtros = " secciones = " & seccion
             End If
 
-            If (proveedor <> "Todas") Then
+            If (proveedor <> "nulo") Then
                 Filtros = " proveedores = " & proveedor
             End If
 
@@ -136,7 +136,7 @@ Public Class Principal
             If (editorial <> "Todas") Then
                 Filtros = " editoriales = " & editorial
             End If
-            If (proveedor <> "Todas") Then
+            If (proveedor <> "nulo") Then
                 Filtros = " proveedores = " & proveedor
             End If
             BindingSource.Filter = Filtros

@@ -68,7 +68,7 @@ Partial Public Class frm_Principal
             Dim idprod = Split(datos, ";")(0)
             Dim codprod = Split(datos, ";")(1)
 
-            objPrincp.BuscarEnGrid(idprod, codprod, "idProductos", "D_Productos", grid_Productos)
+            objPrincp.BuscarEnGrid(idprod, codprod, "codigo", "producto", grid_Productos)
 
             MostrarProducto()
         End If
@@ -97,7 +97,7 @@ Partial Public Class frm_Principal
                 objPrincp.cargarGridProductos(cn, grid_Productos, miConfiguracion, False, True, False, False, False)
                 Dim idprod = Split(datos, ";")(0)
                 Dim codprod = Split(datos, ";")(1)
-                Dim pos As Boolean = objPrincp.BuscarEnGrid(idprod, codprod, "idProductos", "D_Productos", grid_Productos)
+                Dim pos As Boolean = objPrincp.BuscarEnGrid(idprod, codprod, "codigo", "producto", grid_Productos)
                 MostrarProducto()
             End If
         End If

@@ -136,6 +136,34 @@ Public Class ProductosPruebas
         Pulsar(frm, "cmdAceptar_Click")
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
     End Sub
+
+    ''' <summary>Con la rejilla filtrada por la sección del primero, Buscar lista los productos de la ficha y el elegido
+    ''' (el segundo) se muestra: "nulo" quita el filtro. Recuperar se detiene en su comprobación de licencia.</summary>
+    <Fact>
+    Public Sub J6_BuscarMuestraElProductoElegidoYRecuperarPideLaLicencia()
+        Abrir()
+        DirectCast(GetType(Productos.frm_Principal).GetProperty("miConfiguracion", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), BindingSource).Filter = "secciones = 1"
+        Dim lista As Integer
+        Dim elegir As New Timer With {.Interval = 300}
+        AddHandler elegir.Tick,
+            Sub()
+                Dim dialogo = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(v) v.Modal)
+                If dialogo Is Nothing Then Return
+                elegir.Stop()
+                Dim rejilla = dialogo.Controls.OfType(Of DataGridView).First()
+                lista = rejilla.Rows.Count
+                rejilla.CurrentCell = rejilla.Rows(1).Cells(0)
+                dialogo.DialogResult = DialogResult.OK
+            End Sub
+        elegir.Start()
+        Pulsar(frm, "cmdBuscar_Click")
+        Assert.Equal(2, lista)
+        Assert.Equal("Pan integral", Texto("txtnombre"))
+        Assert.Equal(2, Control(Of DataGridView)(frm, "grid_Productos").Rows.Count)
+        Dim fallo = Assert.Throws(Of TargetInvocationException)(Sub() Pulsar(frm, "cmdRecuperar_Click"))
+        Assert.Contains("ObtenerTipoLic", fallo.InnerException.StackTrace)
+    End Sub
+
     <Fact>
     Public Sub J8_ElCodigoDeBarrasNuevoNoQuedaConSuProducto()
         Abrir()
