@@ -297,7 +297,7 @@ Public Class Principal
     Public Sub cargarGridProductos(ByVal con As OleDb.OleDbConnection, ByRef grid As DataGridView, ByRef bindingsource As BindingSource, ByVal textil As Boolean, ByVal generico As Boolean, Optional ByVal Panaderia As Boolean = False, Optional ByVal Papeleria As Boolean = False, Optional ByVal eslibro As Boolean = False)
         Dim sql As String
 
-        sql = "select  prod.codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
+        sql = "select  prod.codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,prod.imagen, Prod.esGenerico , " & _
                 "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                 "proveedores, " & _
                 "editoriales,Fab_Edi.nombre as nombreeditoriales, " & _
@@ -309,7 +309,7 @@ Public Class Principal
                 " from ((((prod left join Secciones on prod.secciones = Secciones.codigo) left join [Fabricantes-Temporadas] as FB1 on prod.marcas = FB1.codigo) left join [Fabricantes-Temporadas] as fb2 on prod.modelo = fb2.codigo) left join Fab_Edi on prod.editoriales = Fab_Edi.codigo) "
         If textil Then
             If generico Then
-                sql = "select  prod.codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
+                sql = "select  prod.codigo, prod.nombre as producto, quitaracentos(prod.nombre) as comparacion, prod.nombre as descripcion ,prod.imagen, Prod.esGenerico , " & _
                         "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                         "proveedores, " & _
                         "editoriales,Fab_Edi.nombre as nombreeditoriales, " & _
@@ -323,7 +323,7 @@ Public Class Principal
                 ' For non-generic textile rows, producto is the name, three spaces and the size.
                 ' comparacion is the accent-stripped name followed directly by the size, e.g.
                 ' "Camisa" and "M" give "Camisa   M" and "CamisaM".
-                sql = "select  prod.codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
+                sql = "select  prod.codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, prod.imagen, Prod.esGenerico , " & _
                       "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                       "proveedores,  " & _
                       "secciones, Secciones.Nombre as nomsecciones," & _
@@ -334,7 +334,7 @@ Public Class Principal
             End If
         End If
         If Panaderia Then
-            sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
+            sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.descripcion as descripcion, prod.imagen, Prod.esGenerico , " & _
                   "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                   "proveedores," & _
                   "secciones,Secciones.Nombre as nomsecciones," & _
@@ -345,7 +345,7 @@ Public Class Principal
         End If
         If Papeleria Then
             If generico Then
-                sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.nombre as descripcion ,imagen, Prod.esGenerico , " & _
+                sql = "select  prod.codigo, prod.nombre as producto,quitaracentos(prod.nombre) as comparacion , prod.nombre as descripcion ,prod.imagen, Prod.esGenerico , " & _
                   "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                   "proveedores, " & _
                "editoriales, Fab_Edi.nombre as nombreeditoriales, " & _
@@ -368,7 +368,7 @@ Public Class Principal
                        "Prod.Ubicaciones as ubicaciones, prod.alto as alto,prod.ancho as ancho, prod.fondo as fondo,prod.peso as peso,prod.matvar as matvar,prod.alias as alias,prod.facturacionEnBase54 as facturacionEnBase54" & _
                             " from (((prod left join Secciones on Prod.secciones = Secciones.codigo) left join Fabricantes on prod.marcas = Fabricantes.codigo) left join Prod_editoriales on prod.editoriales = Prod_editoriales.codigo) "
                 Else
-                    sql = "select  prod.codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, imagen, Prod.esGenerico , " & _
+                    sql = "select  prod.codigo, CONCAT(CONCAT(CONCAT(CONCAT(prod.nombre,chr(32)),chr(32)),chr(32)),Talla) as producto,CONCAT(quitaracentos(prod.nombre),Talla) as comparacion , prod.descripcion as descripcion, prod.imagen, Prod.esGenerico , " & _
                           "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                           "proveedores,  " & _
                           "secciones, Secciones.Nombre as nomsecciones," & _
@@ -434,7 +434,7 @@ Public Class Principal
     Public Sub cargarGridProductosElaboradosPanaderia(ByVal con As OleDb.OleDbConnection, ByRef grid As DataGridView, ByRef bindingsource As BindingSource)
         Dim sql As String
 
-        sql = "select  prod.codigo, prod.nombre as comparacion , quitaracentos(prod.nombre) as comparacion, prod.nombre as producto, descripcion, descTienda, imagen, Prod.esGenerico , " & _
+        sql = "select  prod.codigo, prod.nombre as comparacion , quitaracentos(prod.nombre) as comparacion, prod.nombre as producto, descripcion, descTienda, prod.imagen, Prod.esGenerico , " & _
                 "FB1.codigo as marcas, FB1.nombre as nombremarcas, FB2.codigo as modelo, FB2.nombre as nombremodelos, " & _
                 "proveedores," & _
                 "editoriales," & _

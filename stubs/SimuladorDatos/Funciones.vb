@@ -129,4 +129,22 @@ Namespace SimuladorDatos
         End Function
     End Class
 
+    ''' <summary>CONCAT(a, b, ...) y chr(n), con que la rejilla textil de 034 (Principal.cargarGridProductos) forma el nombre
+    ''' con su talla: CONCAT une los textos y toma un nulo como texto vacío; chr(n), el carácter de código n.</summary>
+    <SqliteFunction(Name:="CONCAT", Arguments:=-1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionConcat
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Return String.Concat(args.Select(Function(a) If(TypeOf a Is DBNull, "", Convert.ToString(a, CultureInfo.CurrentCulture))))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="chr", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionChr
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Return CStr(ChrW(Convert.ToInt32(args(0))))
+        End Function
+    End Class
+
 End Namespace

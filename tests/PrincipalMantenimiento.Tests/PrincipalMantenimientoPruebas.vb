@@ -124,4 +124,26 @@ Public Class PrincipalMantenimientoPruebas
         Campo(Of Button)(f, "ButtonHelp").PerformClick()
         Assert.True(Abierta("Tallas.frm_Principal"))
     End Sub
+
+    ''' <summary>Productos abre el menú textil (los nombres de edición de 035 están ocultos) y Talla/Color su ventana: carga
+    ''' secciones, marcas (Fabricantes) y la rejilla textil (CONCAT y chr; sin talla, el nombre y tres espacios). Mostrar el
+    ''' primero lee columnas que esa rejilla no trae (id_prod) y al mostrarse se detiene en la licencia.</summary>
+    <Fact>
+    Public Sub J1_ProductosTallaColor_CargaSeccionesMarcasYProductosYSeDetieneEnLaLicencia()
+        Ejecutar(conexion, "INSERT INTO Secciones (codigo, Nombre) VALUES (1, 'Camisas'); INSERT INTO Fabricantes (codigo, Nombre) VALUES (5, 'Lino');
+            INSERT INTO prod (codigo, nombre, secciones, Talla) VALUES (7, 'Camisa', 1, 'M'); INSERT INTO prod (codigo, nombre, secciones) VALUES (8, 'Pañuelo', 1)")
+        Dim errorDeCarga As Exception = Nothing
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
+        AddHandler Application.ThreadException, manejador
+        Campo(Of Button)(Menu(), "ProductsButton").PerformClick()
+        Dim textil = Application.OpenForms.Cast(Of Form).Single(Function(v) v.GetType().FullName = "Productos.frm_PrincipalTextil")
+        Dim licencia = Assert.ThrowsAny(Of Exception)(Sub() Control(Of Button)(textil, "btTallaColor").PerformClick())
+        RemoveHandler Application.ThreadException, manejador
+        Assert.Contains("ObtenerTipoLic", licencia.StackTrace)
+        Assert.Contains("id_prod", errorDeCarga.Message)
+        Dim ventana = Application.OpenForms.Cast(Of Form).Single(Function(v) v.GetType().FullName = "Productos.frm_ProductoTexTallaColor")
+        Assert.Equal(1, Control(Of ComboBox)(ventana, "cbMarca").Items.Count)
+        Dim productos = Control(Of DataGridView)(ventana, "grid_Productos").Rows.Cast(Of DataGridViewRow)
+        Assert.Equal({"Camisa   M", "Pañuelo   "}, productos.Select(Function(r) r.Cells("producto").Value.ToString()))
+    End Sub
 End Class
