@@ -136,7 +136,7 @@ Public Class Principal
             If (editorial <> "Todas") Then
                 Filtros = " editoriales = " & editorial
             End If
-            If (proveedor <> "nulo") Then
+            If (proveedor <> "Todas") Then
                 Filtros = " proveedores = " & proveedor
             End If
             BindingSource.Filter = Filtros
