@@ -44,9 +44,9 @@ Partial Public Class frmPrincipal
                     ' -1 is the integer form of True.
                     If Check_mostrarcaja.Checked = True Then normal = -1 Else normal = 0
                     CodZona = List_zonas.SelectedValue
-                    ' Val reads only the leading number and always takes a period as the decimal
-                    ' point: price "12.50" and cost "8" give 4.5, while "12,50" reads as 12.
-                    Beneficio = Val(txt_precioventa.Text) - Val(txt_coste.Text)
+                    ' Price and cost are read with the current culture's decimal separator: "12,50" and "8"
+                    ' give 4.5; a box that is not a number counts as 0.
+                    Beneficio = If(IsNumeric(txt_precioventa.Text), CDbl(txt_precioventa.Text), 0) - If(IsNumeric(txt_coste.Text), CDbl(txt_coste.Text), 0)
                     controlstockdisponible = 1
                     ' The new code is the largest existing code plus one, so 41 gives 42 and an
                     ' empty table gives 1.
@@ -144,7 +144,7 @@ Partial Public Class frmPrincipal
                 ColorFondoBoton = Bt_color.Tag
                 If Check_mostrarcaja.Checked = True Then normal = -1 Else normal = 0
                 CodZona = List_zonas.SelectedValue
-                Beneficio = Val(txt_precioventa.Text) - Val(txt_coste.Text)
+                Beneficio = If(IsNumeric(txt_precioventa.Text), CDbl(txt_precioventa.Text), 0) - If(IsNumeric(txt_coste.Text), CDbl(txt_coste.Text), 0)
                 controlstockdisponible = 1
                 txt_nombre.Text = IIf(IsDBNull(txt_nombre.Text), "'", txt_nombre.Text)
                 txt_coste.Text = IIf(IsDBNull(txt_coste.Text), "'", txt_coste.Text)

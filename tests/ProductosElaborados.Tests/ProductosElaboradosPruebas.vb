@@ -84,6 +84,7 @@ Public Class ProductosElaboradosPruebas
         Pulsar(formulario, "cmdguardar_Click")
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT [pero_elab_auto] FROM ARTICULOS WHERE [6] = 'Tarta nueva'")))
         Assert.Equal(2.5, CDbl(Valor(conexion, "SELECT [9] FROM ARTICULOS WHERE [6] = 'Tarta nueva'")))
+        Assert.Equal(2.5, CDbl(Valor(conexion, "SELECT [12] FROM ARTICULOS WHERE [6] = 'Tarta nueva'")))
         Assert.True(IO.File.Exists(IO.Path.Combine(imagenes, IO.Path.GetFileName(imagen))))
         Assert.Equal(4.0, CDbl(Valor(conexion, "SELECT Cantidad FROM PRO_ELA_DEFAULT_INGREDIENTES_ARTICULO WHERE pero_elab_auto = 1 AND CodigoIngrediente = 5")))
     End Sub
