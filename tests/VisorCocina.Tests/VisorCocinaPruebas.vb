@@ -87,4 +87,22 @@ Public Class VisorCocinaPruebas
         Assert.Equal("45", Control(Of Label)(formulario, "lblSegundos").Text)
         Assert.True(Control(Of btnOnOff)(formulario, "BtnOnOffPwd").Valor)
     End Sub
+
+    <Fact>
+    Public Sub J10_SalirCierraElVisorQueAbreLaCaja()
+        ' Como lo abre la caja de copas (038, PEDIDOS TPV): Instance y Show. Su carga se detiene en el SQL oculto de los
+        ' ajustes del terminal (J6) y el error va al manejador del programa; la ventana queda abierta.
+        Dim visor = frmPrincipal.Instance(conexion, "D", "P", "ES")
+        Dim errorDeCarga As Exception = Nothing
+        Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
+        AddHandler Application.ThreadException, manejador
+        visor.Show()
+        RemoveHandler Application.ThreadException, manejador
+        Assert.IsType(Of NullReferenceException)(errorDeCarga)
+        Control(Of Button)(visor, "bt_salir_salones").PerformClick()
+        Assert.True(visor.IsDisposed)
+        Using otro = frmPrincipal.Instance(conexion, "D", "P", "ES")
+            Assert.NotSame(visor, otro)
+        End Using
+    End Sub
 End Class

@@ -541,7 +541,7 @@ Partial Public Class frmPrincipal
     End Sub
 
 
-    Private Sub CerrarFormulario(sender As Object, e As EventArgs)
+    Private Sub CerrarFormulario(sender As Object, e As EventArgs) Handles bt_salir_salones.Click
         ' The shared instance reference is cleared before closing, so it never points at a closed
         ' form.
         _instance = Nothing
