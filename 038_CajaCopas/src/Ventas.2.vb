@@ -66,7 +66,7 @@ Partial Public Class Venta
     Public Function ObtenerItemXCodigo(ByVal bd As ConexionNet, ByVal codigo As String, Optional ByVal promo As Integer = -1, Optional ByVal porcentajaDesc As Double = 0) As Object
         Dim sql As String
         Dim Item As ReadingRecord = Nothing
-        sql = "Select * from Productos Where CodBarras='" & Replace(codigo, "'", "''")
+        sql = "Select * from Productos Where CodBarras='" & Replace(codigo, "'", "''") & "'"
 
         Dim dt As DataTableReader = bd.ConsultaBD_DataTableReader(sql)
         If dt.Read Then

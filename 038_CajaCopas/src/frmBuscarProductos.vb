@@ -62,6 +62,8 @@ Public Class frmBuscarProductos
             SQL = SQL & " and nombre like '%" & Replace(txtNombre.Text, "'", "''") & "%'"
         End If
         SQL = SQL & " Order by nombre"
+        ' Only the designer's columns: the other columns of articulos would squeeze the name out of sight.
+        grid_Productos.AutoGenerateColumns = False
         grid_Productos.DataSource = CashDeskHelpers.Connection2.ConsultaBD_DataTable(SQL)
     End Sub
 

@@ -203,6 +203,8 @@ Partial Class frmCaja
         LimpiarPantalla()
         ColocarPaneles()
         cargarsalones(False)
+        Dim empleados As List(Of Object) = PanelesEmpleados()
+        If empleados.Count > 0 Then EmpleadoElegido(Me, empleados(0))
     End Sub
 
     ''' <summary>Ya a la vista, la caja carga su configuración: negocio, series, permisos y licencia.</summary>
@@ -259,6 +261,39 @@ Partial Class frmCaja
     ''' <summary>SALONES vuelve a mostrar el panel de salones, recargado.</summary>
     Private Sub btnVerSalones_Click(sender As Object, e As EventArgs) Handles btnVerSalones.Click
         ColocarPaneles()
+        cargarsalones(True)
+    End Sub
+End Class
+
+Partial Class frmCaja
+    ''' <summary>Los empleados (Empleados), uno por mosaico, en el orden de su código.</summary>
+    Private Function PanelesEmpleados() As List(Of Object)
+        Dim lista As New List(Of Object)
+        Dim dt As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select Codigo, Nombre from Empleados order by Codigo")
+        While dt.Read
+            objPanel_empleados = CreateLabeledPanel(dt("Codigo"), "", "", color_marcoboton, LetterColor, Color.White, Color.Transparent, dt("Nombre").ToString, True, 14, FontStyle.Bold)
+            AddHandler objPanel_empleados.ClickBoton, AddressOf EmpleadoElegido
+            lista.Add(objPanel_empleados)
+        End While
+        dt.Close()
+        Return lista
+    End Function
+
+    ''' <summary>EMPLEADOS muestra los empleados en el panel de los salones.</summary>
+    Private Sub btnVerEmpleados_Click(sender As Object, e As EventArgs) Handles btnVerEmpleados.Click
+        ColocarPaneles()
+        Panel_tactil_salones.MostrarLista(PanelesEmpleados())
+    End Sub
+
+    ''' <summary>
+    ''' El empleado pulsado (al cargarse, el primero) pasa a ser el de la caja: sus datos en lbl_Empleado.Tag, los que
+    ''' la caja da a sus ventanas; después vuelven los salones.
+    ''' </summary>
+    Private Sub EmpleadoElegido(ByVal sender As Object, ByVal contenedor As ObjetoPanel)
+        Dim empleado As ItemDetails = SaleForm.ObtenerEmpleadoXCodigo(Connection2, CLng(contenedor.Valor))
+        lb_codigoempleado.Text = empleado.Code
+        lbl_Empleado.Text = empleado.Name
+        lbl_Empleado.Tag = empleado
         cargarsalones(True)
     End Sub
 End Class

@@ -16,6 +16,7 @@ Public Class CajaCopasPruebas
         Ejecutar(conexion, "INSERT INTO numeros (num, nombre, codigo, color, numcomensales, Salon) VALUES (2, 'Mesa 2', 8, 0, 2, 1)")
         Ejecutar(conexion, "INSERT INTO numeros (num, nombre, codigo, color, numcomensales, Salon) VALUES (1, 'Barra', 9, 0, 2, 2)")
         Ejecutar(conexion, "INSERT INTO Temporal_Ventas (NumFactura, Tecla, Nombre, Cantidad, PVPIva) VALUES (7, '1', 'Caña', 2, 1.5)")
+        Ejecutar(conexion, "INSERT INTO Empleados (Codigo, Nombre, Apellido1) VALUES (5, 'Ana', 'Ruiz'), (3, 'Luis', 'Gil')")
         caja = frmCaja.Instance(conexion, "C", "1", "CAS")
         Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
         AddHandler Application.ThreadException, manejador
@@ -133,16 +134,52 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_BuscaProductosPorSuNombre()
-        Ejecutar(conexion, "INSERT INTO ARTICULOS (Codigo, nombre) VALUES (1, 'Café solo')")
-        Ejecutar(conexion, "INSERT INTO ARTICULOS (Codigo, nombre) VALUES (2, 'Té')")
-        Dim busqueda As New frmBuscarProductos(New Point(0, 0), New Size(800, 600))
-        busqueda.Show()
-        Control(Of TextBox)(busqueda, "txtNombre").Text = "caf"
-        Control(Of Button)(busqueda, "btnBuscar").PerformClick()
-        Dim filas = Control(Of DataGridView)(busqueda, "grid_Productos").Rows
-        Assert.Equal(1, filas.Count)
-        Assert.Equal(1L, CLng(filas(0).Cells("Codigo").Value))
+    Public Sub J10_BuscaProductosPorSuNombreYElElegidoPasaALaCuentaDeLaMesa()
+        Ejecutar(conexion, "INSERT INTO ARTICULOS (Codigo, nombre, pvp_iva) VALUES ('84001', 'Cerveza caña', 2.5), ('84002', 'Cerveza tostada', 3), ('2', 'Té', 1)")
+        Ejecutar(conexion, "INSERT INTO Productos (CodBarras, Nomart, Precio, CodCarta, TipoProducto, Tipo) VALUES ('84001', 'Cerveza caña', 2.5, '1', 0, 1)")
+        UsarMesa("Terraza", "Mesa 1")
+        ' La lupa junto al código abre la búsqueda (modal): se busca "cerv" y se pulsa la primera fila.
+        Dim columnas, nombres, precios As Object()
+        Dim temporizador As New Timer With {.Interval = 200}
+        AddHandler temporizador.Tick,
+            Sub()
+                For Each busqueda In Application.OpenForms.OfType(Of frmBuscarProductos).ToList()
+                    temporizador.Stop()
+                    Control(Of TextBox)(busqueda, "txtNombre").Text = "cerv"
+                    Control(Of Button)(busqueda, "btnBuscar").PerformClick()
+                    Dim rejilla = Control(Of DataGridView)(busqueda, "grid_Productos")
+                    columnas = rejilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray()
+                    nombres = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("nombre").Value).ToArray()
+                    precios = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("Precio").Value).ToArray()
+                    Pulsar(busqueda, "grid_Productos_CellClick", New DataGridViewCellEventArgs(1, 0))
+                Next
+            End Sub
+        temporizador.Start()
+        Pulsar(caja, "SearchProductAndShow")
+        Assert.Equal({"Nombre", "Precio"}, columnas)
+        Assert.Equal({"Cerveza caña", "Cerveza tostada"}, nombres)
+        Assert.Equal({2.5, 3.0}, precios.Select(Function(p) CDbl(p)))
+        Dim lineas = Control(Of DataGridView)(caja, "grid_Detalles")
+        Assert.Equal({"Caña", "Cerveza caña"}, lineas.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("nombre_item").Value))
+        Assert.Equal(2.5, lineas.Rows(1).Cells("precio_unit_item").Value)
+        Assert.Equal(5.5, CDbl(Control(Of TextBox)(caja, "txt_totalventa").Tag))
+    End Sub
+
+    <Fact>
+    Public Sub J18_JuntarMesasLlevaElEmpleadoDeLaCajaYSeDetieneEnLaDireccionOculta()
+        ' Al cargarse la caja toma el empleado de código menor; EMPLEADOS los muestra y el pulsado pasa a ser el suyo.
+        Assert.Equal("Luis", Control(Of Label)(caja, "lbl_Empleado").Text)
+        Pulsar(caja, "btnVerEmpleados_Click")
+        Dim ana = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First(Function(o) o.TextoLabel = "Ana")
+        Pulsar(ana, "cmdBoton_Click")
+        Assert.Equal("5", Control(Of Label)(caja, "lb_codigoempleado").Text)
+        UsarMesa("Terraza", "Mesa 1")
+        ' JUNTAR MESAS se crea con lo que le da la caja; al cargarse lee la dirección del terminal con SQL oculto.
+        Using combinar As New frmCombinarMesa(New Point(0, 0), caja.Size, Control(Of Label)(caja, "lbl_Empleado").Tag, Control(Of Label)(caja, "lbl_mesa").Tag, "Terraza")
+            Assert.Equal("Ana - Ruiz", Control(Of Label)(combinar, "lbl_empleado").Text)
+            Dim fallo = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Pulsar(combinar, "frmCombinarMesa_Load"))
+            Assert.IsType(Of NullReferenceException)(fallo.InnerException)
+        End Using
     End Sub
 
     <Fact>
