@@ -1,6 +1,6 @@
 Namespace Global.Buscar
     ''' <summary>
-    ''' Búsqueda de pacientes (tabla Cliente) que abren frmPrincipal y las partes 045, 047 y 059: filtra por nombre o
+    ''' Búsqueda de pacientes (tabla Cliente) que abren frmPrincipal y las partes 045 y 059: filtra por nombre o
     ''' apellido al escribir y devuelve "codigo·apellidos nombre" del elegido, "-1" si se pide uno nuevo y "0" si se cancela.
     ''' </summary>
     Public Class Clientes

@@ -98,7 +98,11 @@ Public Class frmListados
     Private Sub frmListados_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Only a Normal window rescales, so minimising or maximising leaves the baseline
         ' unchanged.
-        If Me.WindowState = FormWindowState.Normal Then
+        ' Before lanzarPrincipal stores that size (AnchoInicial 0) there is none to go back to, and the resizes
+        ' that this handler and the Resizer make while scaling are not scaled again.
+        Static enCurso As Boolean
+        If Me.WindowState = FormWindowState.Normal AndAlso AnchoInicial > 0 AndAlso Not enCurso Then
+            enCurso = True
             Dim ancho As Double = Me.Width
             Dim alto As Double = Me.Height
             Me.Width = AnchoInicial
@@ -106,6 +110,7 @@ Public Class frmListados
             AppGlobals2.Resizer.CambiarTamaño(Me, AnchoInicial, AltoInicial, ancho, alto, esPanelTactil)
             AnchoInicial = Me.Width
             AltoInicial = Me.Height
+            enCurso = False
         End If
     End Sub
 
@@ -277,9 +282,9 @@ Public Class frmListados
         resultadoSelect = xform.Buscar(AppGlobals2.Connection)
 
         If resultadoSelect <> NO_HAY_DATOS Then
-            ' resultadoSelect has the form "id/%/name". The id becomes the contract filter.
-            ultimoId = Split(resultadoSelect, "/%/")(0)
-            Dim nombreCliente As String = Split(resultadoSelect, "/%/")(1)
+            ' resultadoSelect has the form "id|name". The id becomes the contract filter.
+            ultimoId = Split(resultadoSelect, "|")(0)
+            Dim nombreCliente As String = Split(resultadoSelect, "|")(1)
             Return True
         End If
 
