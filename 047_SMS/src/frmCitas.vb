@@ -154,7 +154,11 @@ Partial Public Class frmCitas
         ' Changing the window state (for example maximising) does not raise ResizeBegin or
         ' ResizeEnd. So the state selected by the setting is handled here, using the same
         ' restore-then-scale steps as OnResizeEnd.
-        If Me.WindowState = IntTable.GetInt(2148) Then
+        ' Before lanzarPrincipal stores the size (_lastWidth 0) there is none to go back to, and the resizes
+        ' that this handler and the Resizer make while scaling are not scaled again.
+        Static enCurso As Boolean
+        If Me.WindowState = IntTable.GetInt(2148) AndAlso _lastWidth > 0 AndAlso Not enCurso Then
+            enCurso = True
             Dim ancho As Double = Me.Width
             Dim Alto As Double = Me.Height
             Me.Width = _lastWidth
@@ -162,6 +166,7 @@ Partial Public Class frmCitas
             AppGlobals2.Resizer.CambiarTamaño(Me, _lastWidth, _lastHeight, ancho, Alto, IntTable.GetInt(2152) <> 0)
             _lastWidth = Me.Width
             _lastHeight = Me.Height
+            enCurso = False
         End If
     End Sub
     Private Sub ReduceResolution(ByVal sender As Object, ByVal e As System.EventArgs)
