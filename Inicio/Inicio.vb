@@ -32,7 +32,10 @@ Module Inicio
         Select Case If(argumentos.Length > 0, argumentos(0), "")
             Case "EnvioCarta" : ventana = EnvioCarta.frmPrincipal.Instance(conexion, disco, procesador, idioma)
             Case "ServicioCorreos" : ventana = New ServicioCorreos.frmPrincipal(conexion, disco, procesador, idioma)
-            Case "SMS" : ventana = SMS.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
+            Case "SMS"
+                ' El gráfico de envíos de 047 graba en Configuracion.mdb, junto al programa: se crea desde el esquema.
+                AbrirBase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Configuracion.mdb").Close()
+                ventana = SMS.frmPrincipal.Instance(conexion, disco, procesador, tamaño, idioma)
             Case "ArbolAyuda"
                 ' El árbol de ayuda lee sus tablas de parametros.mdb, junto a la base de la empresa.
                 AbrirBase("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=parametros.mdb").Close()

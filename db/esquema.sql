@@ -259,3 +259,16 @@ CREATE TABLE IF NOT EXISTS Libros (Codigo INTEGER, Isbn10 TEXT, Isbn13 TEXT, Ean
 CREATE TABLE IF NOT EXISTS Autores (Codigo INTEGER, Nombre TEXT, Apellidos TEXT);
 CREATE TABLE IF NOT EXISTS Editoriales (Codigo INTEGER, Nombre TEXT);
 -- 038_CajaCopas (sus mesas de cada salón son filas de NUMEROS, con sus columnas añadidas): líneas de la cuenta de una mesa (Temporal_Ventas), nombres de mesa, direcciones de clientes, acceso de las aplicaciones
+-- 047_SMS (listas de clientes y gráfico de envíos): deudas y genéricos (F_WEB_CLTES_DDP), bonos que caducan (F_WEB_Bonos,
+-- T_Datos; F_RMDM_Ult_Dias es una función del sustituto de datos), promociones (Parámetros, Seguimiento_Clientes y las
+-- tablas de sus filtros), con las columnas que lee la lista de clientes (telefono1, nombre, apellidos); la tabla del
+-- gráfico, [Consultas estadísticas], va en Configuracion.mdb
+CREATE TABLE IF NOT EXISTS F_WEB_CLTES_DDP (clnt_codi INTEGER, clnt_nomb TEXT, clnt_mail1 TEXT, clnt_mail2 TEXT, tcon_nomb TEXT, ficha_pre TEXT, Compras REAL, telefono1 TEXT);
+CREATE TABLE IF NOT EXISTS F_WEB_Bonos (clnt_codi INTEGER, FECH_CADU DATETIME, Activo BIT);
+CREATE TABLE IF NOT EXISTS T_Datos (lenguaje TEXT, fecha_visita_precupa_des DATETIME, FECH_CADU DATETIME, ficha_pre TEXT);
+CREATE TABLE IF NOT EXISTS Parámetros (NumDigitosCodPostal INTEGER);
+CREATE TABLE IF NOT EXISTS Seguimiento_Clientes (clientId INTEGER, Código_Postal TEXT, nombre TEXT, apellidos TEXT, telefono1 TEXT);
+CREATE TABLE IF NOT EXISTS SeguimientoClientes_PromosClientes (clientId INTEGER);
+CREATE TABLE IF NOT EXISTS Albaranes (clientId INTEGER, FechaAlbaran DATETIME, totalPedido REAL);
+CREATE TABLE IF NOT EXISTS Seguimiento_Actividades (clientId INTEGER, fecha DATETIME);
+CREATE TABLE IF NOT EXISTS [Consultas estadísticas] (Id INTEGER PRIMARY KEY, Mes TEXT, [Número de sms] INTEGER, titulo TEXT);

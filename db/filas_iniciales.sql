@@ -20,3 +20,6 @@ INSERT INTO PROPINAS0 (CONCEPTO, ACTIVADO) SELECT '', 0 WHERE NOT EXISTS (SELECT
 INSERT INTO Guia_configuraciones_generales (Decimales) SELECT 2 WHERE NOT EXISTS (SELECT * FROM Guia_configuraciones_generales);
 -- 060_Configuracion: la fila de datos de la empresa que lee y graba la configuración general
 INSERT INTO ConfiguracionEmpresa (DiNom, CaNume, CaFNor, CaFAlb, CaVInc, CaClav, CaEspDinDep, PolPrivacidad) SELECT '', 1, 0, 0, 1, 0, 0, 0 WHERE NOT EXISTS (SELECT * FROM ConfiguracionEmpresa);
+
+-- T_Datos: los datos de la tienda; 047 lee de ella el idioma (vacío: castellano) y la une a los bonos que caducan.
+INSERT INTO T_Datos (lenguaje) SELECT NULL WHERE NOT EXISTS (SELECT * FROM T_Datos);

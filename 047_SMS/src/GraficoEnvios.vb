@@ -18,7 +18,7 @@ Public Class GraficoEnvios
     End Sub
 
     Sub CrearGrafico()
-        Dim consultaSQL As String = "SELECT MONTH(Envios.fechaHora) AS Mes, Count(Envios.idEnvio) AS [Número de Sms] FROM Envios Where MONTH(Envios.fechaHora)<=" & anyo & "/12/2021 GROUP BY MONTH(Envios.fechaHora);"
+        Dim consultaSQL As String = "SELECT MONTH(Envios.fechaHora) AS Mes, Count(Envios.idEnvio) AS [Número de Sms] FROM Envios Where YEAR(Envios.fechaHora)=" & anyo & " GROUP BY MONTH(Envios.fechaHora);"
         Dim i As Integer
 
         Dim dr As DataTableReader

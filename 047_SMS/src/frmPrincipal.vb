@@ -334,7 +334,7 @@ Public Class frmPrincipal
         ' reads date literals: MM/dd/yyyy by default, dd/MM/yyyy for textos.mdb and solver.mdb.
         ' Customers that F_RMDM_Ult_Dias returns for the date 90 days ahead are dropped by the
         ' LEFT JOIN with IS NULL. Only active vouchers with FECH_CADU up to today are kept.
-        Dim midsds = {"SELECT T_Datos.fecha_visita_precupa_des,A.CLNT_NOMB,A.CLNT_CODI,A.TCON_NOMB,T_Datos.FECH_CADU, F_RMDM_Ult_Dias('", Format(Now.Date, formatoFecha), "',F_WEB_Bonos.FECH_CADU) AS dias_ultimacita,A.Compras, T_Datos.ficha_pre FROM F_WEB_Bonos, (select * from F_WEB_cltes_ddp LEFT JOIN F_RMDM_Ult_Dias('", Format(Now.Date.AddDays(90), formatoFecha), "') B ON F_WEB_cltes_ddp.clnt_codi=B.clnt_codi WHERE B.clnt_codi IS NULL) A, T_Datos WHERE F_WEB_Bonos.FECH_CADU<='", Format(Now.Date, formatoFecha), "' AND F_WEB_Bonos.clnt_codi=A.clnt_codi AND [F_WEB_Bonos].[Activo]=True AND [F_WEB_Bonos].[fech_cadu]>F_RMDM_Ult_Dias('", Format(Now.Date, formatoFecha), "',F_WEB_Bonos.FECH_CADU)-90 GROUP BY T_Datos.fecha_visita_precupa_des, A.CLNT_NOMB, A.CLNT_CODI,A.TCON_NOMB, T_Datos.FECH_CADU, F_RMDM_Ult_Dias('", Format(Now.Date, formatoFecha), "',F_WEB_Bonos.FECH_CADU), A.Compras, T_Datos.ficha_pre ORDER BY A.CLNT_CODI;"}
+        Dim midsds = {"SELECT T_Datos.fecha_visita_precupa_des,A.CLNT_NOMB,A.CLNT_CODI,A.TCON_NOMB,T_Datos.FECH_CADU, F_RMDM_Ult_Dias('", Format(Now.Date, formatoFecha), "',F_WEB_Bonos.FECH_CADU) AS dias_ultimacita,A.Compras, T_Datos.ficha_pre, A.telefono1 FROM F_WEB_Bonos, (select * from F_WEB_cltes_ddp LEFT JOIN F_RMDM_Ult_Dias('", Format(Now.Date.AddDays(90), formatoFecha), "') B ON F_WEB_cltes_ddp.clnt_codi=B.clnt_codi WHERE B.clnt_codi IS NULL) A, T_Datos WHERE F_WEB_Bonos.FECH_CADU<='", Format(Now.Date, formatoFecha), "' AND F_WEB_Bonos.clnt_codi=A.clnt_codi AND [F_WEB_Bonos].[Activo]=True AND [F_WEB_Bonos].[fech_cadu]>F_RMDM_Ult_Dias('", Format(Now.Date, formatoFecha), "',F_WEB_Bonos.FECH_CADU)-90 GROUP BY T_Datos.fecha_visita_precupa_des, A.CLNT_NOMB, A.CLNT_CODI,A.TCON_NOMB, T_Datos.FECH_CADU, F_RMDM_Ult_Dias('", Format(Now.Date, formatoFecha), "',F_WEB_Bonos.FECH_CADU), A.Compras, T_Datos.ficha_pre, A.telefono1 ORDER BY A.CLNT_CODI;"}
         Dim miConsultaCadBonos As String = String.Concat(midsds)
 
         Dim dtaClientesCadBonos As New OleDb.OleDbDataAdapter(miConsultaCadBonos, AppGlobals2.Connection)
@@ -346,7 +346,7 @@ Public Class frmPrincipal
     Private Sub cmdGenericos_Click(sender As Object, e As EventArgs) Handles cmdGenericos.Click
         Dim dtsCadGenericos As New DataSet
 
-        Dim miConsultaGenericos As String = "SELECT a.ficha_pre, a.clnt_nomb, a.clnt_mail1, a.tcon_nomb, a.clnt_codi, a.clnt_mail2 " &
+        Dim miConsultaGenericos As String = "SELECT a.ficha_pre, a.clnt_nomb, a.clnt_mail1, a.tcon_nomb, a.clnt_codi, a.clnt_mail2, a.telefono1 " &
         "FROM F_WEB_cltes_ddp a;"
 
         Dim dtaClientesGenericos As New OleDb.OleDbDataAdapter(miConsultaGenericos, AppGlobals2.Connection)

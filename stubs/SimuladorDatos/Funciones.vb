@@ -96,6 +96,15 @@ Namespace SimuladorDatos
         End Function
     End Class
 
+    <SqliteFunction(Name:="Year", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionYear
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Dim fecha = Fechas.DeValor(args(0))
+            Return If(fecha.HasValue, CObj(fecha.Value.Year), DBNull.Value)
+        End Function
+    End Class
+
     <SqliteFunction(Name:="Space", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class FuncionSpace
         Inherits SqliteFunction
@@ -126,6 +135,21 @@ Namespace SimuladorDatos
             If args(0) Is Nothing OrElse TypeOf args(0) Is DBNull Then Return DBNull.Value
             Dim descompuesto = args(0).ToString().Normalize(Text.NormalizationForm.FormD)
             Return New String(descompuesto.Where(Function(c) CharUnicodeInfo.GetUnicodeCategory(c) <> UnicodeCategory.NonSpacingMark).ToArray()).Normalize(Text.NormalizationForm.FormC)
+        End Function
+    End Class
+
+    ''' <summary>F_RMDM_Ult_Dias(fecha, caducidad): la función de la base de la tienda con que 047 (cmdCadBonos_Click) lista
+    ''' los bonos que caducan: los días que van de la caducidad del bono a la fecha (dias_ultimacita; negativos si aún no
+    ''' ha caducado). Las fechas entre comillas se leen como los literales de Access (mes/día/año primero). Su forma de
+    ''' tabla, F_RMDM_Ult_Dias(fecha), la escribe TraductorSql con ésta: los clientes con un bono activo que dura hasta
+    ''' esa fecha o más.</summary>
+    <SqliteFunction(Name:="F_RMDM_Ult_Dias", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionUltDias
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args As Object()) As Object
+            Dim leidas = args.Select(Function(a) If(TypeOf a Is String, If(Fechas.LeerLiteral(CStr(a)), Fechas.Leer(CStr(a))), Fechas.DeValor(a))).ToArray()
+            If Not leidas(0).HasValue OrElse Not leidas(1).HasValue Then Return DBNull.Value
+            Return CLng((leidas(0).Value.Date - leidas(1).Value.Date).TotalDays)
         End Function
     End Class
 

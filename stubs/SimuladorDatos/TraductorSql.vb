@@ -1,8 +1,9 @@
 ' Sustituto de System.Data.OleDb sobre SQLite (Access y SQL Server no están aquí): pasa a SQLite el SQL de Access
 ' y T-SQL que mandan las partes, sólo donde difieren: #fecha#, TOP n, & y + (unión de textos), CONVERT, True/False, @@IDENTITY,
 ' parámetros ? y @nombre (por posición), IsNull/ISNULL, [ruta de otra base].tabla y base.dbo.tabla (ATTACH),
-' INFORMATION_SCHEMA.TABLES, el número pegado a la palabra siguiente (5AND) y el número con coma decimal entre comillas
-' que va a una columna numérica ('7,2' -> 7.2).
+' INFORMATION_SCHEMA.TABLES, el número pegado a la palabra siguiente (5AND), el número con coma decimal entre comillas
+' que va a una columna numérica ('7,2' -> 7.2), DELETE *, la fecha entre comillas en una comparación y la función de
+' tabla F_RMDM_Ult_Dias(fecha).
 Imports System.Globalization
 Imports System.Text
 Imports System.Data.OleDb
@@ -48,7 +49,15 @@ Namespace SimuladorDatos
                         j += 1
                     End While
                     j = Math.Min(j, n - 1)
-                    sb.Append(sql, i, j - i + 1)
+                    ' Una fecha entre comillas comparada (<, <=, >, >=) con una columna: Access la lee como fecha.
+                    Dim comparada = ch = "'"c AndAlso sql.IndexOf("/"c, i, j - i) > 0 AndAlso
+                                    RegularExpressions.Regex.IsMatch(sb.ToString(), "(?<!<)>\s*$|<=?\s*$|>=\s*$")
+                    Dim fecha = If(comparada, Fechas.LeerLiteral(sql.Substring(i + 1, j - i - 1)), Nothing)
+                    If fecha.HasValue Then
+                        sb.Append("'" & Fechas.Texto(fecha.Value) & "'")
+                    Else
+                        sb.Append(sql, i, j - i + 1)
+                    End If
                     i = j + 1
                 ElseIf ch = "-"c AndAlso sig = "-"c Then
                     Dim j = sql.IndexOf(ControlChars.Lf, i)
@@ -144,6 +153,15 @@ Namespace SimuladorDatos
                         ' La vista de las tablas de SQL Server (la que da a OleDb su esquema de tablas), sobre sqlite_master.
                         sb.Append("(SELECT name COLLATE NOCASE AS TABLE_NAME, 'BASE TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type = 'table')")
                         i += 7
+                    ElseIf mayus = "DELETE" AndAlso tras = "*"c Then
+                        sb.Append(palabra) ' DELETE * FROM de Access
+                        i = siguiente + 1
+                    ElseIf mayus = "F_RMDM_ULT_DIAS" AndAlso tras = "("c AndAlso (previa = "FROM" OrElse previa = "JOIN") Then
+                        ' La función de tabla de la base de la tienda (047): los clientes con un bono activo que dura
+                        ' hasta la fecha o más, con su forma de valor (Funciones.vb).
+                        Dim cierre = sql.IndexOf(")"c, siguiente)
+                        sb.Append("(SELECT clnt_codi FROM F_WEB_Bonos WHERE Activo <> 0 AND F_RMDM_Ult_Dias(" & sql.Substring(siguiente + 1, cierre - siguiente - 1) & ", FECH_CADU) <= 0)")
+                        i = cierre + 1
                     ElseIf mayus = "DBO" AndAlso i < n AndAlso sql(i) = "."c AndAlso Not trasPunto Then
                         i += 1 ' dbo.tabla -> tabla
                     ElseIf i < n AndAlso sql(i) = "#"c Then
