@@ -11,6 +11,59 @@ Public Class SMSPruebas
         Return SMS.frmPrincipal.Instance(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "esp")
     End Function
 
+    ''' <summary>La conexión del menú: es uno solo, así que es la de la base de la primera prueba que lo creó.</summary>
+    Private Shared Function Conexion() As OleDbConnection
+        Return CType(GetType(SMS.frmPrincipal).Assembly.GetType("AppGlobals.AppGlobals2").GetField("Connection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), OleDbConnection)
+    End Function
+
+    Private Shared Sub Ejecutar(sql As String, ParamArray valores As Object())
+        Using orden As New OleDbCommand(sql, Conexion())
+            For Each dato As Object In valores
+                orden.Parameters.AddWithValue("?", dato)
+            Next
+            orden.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Cuando se abra la ventana modal de ese tipo (la búsqueda, una lista, el año), le hace la acción.</summary>
+    Private Shared Function AlAbrirse(tipo As String, accion As Action(Of Form)) As Timer
+        Dim temporizador As New Timer With {.Interval = 200}
+        AddHandler temporizador.Tick,
+            Sub()
+                Dim ventana = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(v) v.GetType().Name = tipo AndAlso v.Modal)
+                If ventana Is Nothing Then Return
+                temporizador.Stop()
+                accion(ventana)
+            End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
+    ''' <summary>En la búsqueda de clientes de 047 elige al de ese apellido y acepta (sin apellido, cancela).</summary>
+    Private Shared Sub ElegirCliente(apellido As String)
+        AlAbrirse("Clientes",
+            Sub(busqueda)
+                Dim rejilla = busqueda.Controls.OfType(Of DataGridView).Single()
+                If apellido = "" Then Dialogos.Pulsar(busqueda, "Cancelar") : Return
+                rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).Single(Function(f) f.Cells("Apellido1A").Value.ToString() = apellido).Cells(0)
+                Dialogos.Pulsar(busqueda, "Aceptar")
+            End Sub)
+    End Sub
+
+    ''' <summary>Dos clientes (1 García, 2 López) en cada tabla de clientes y sus mensajes: 1 y 3 de García, 2 de López sin
+    ''' destinatario, 4 fuera de las fechas de los listados.</summary>
+    Private Shared Sub Sembrar()
+        For Each tabla In {"Clientes", "Mensajes", "F_WEB_CLTES_DDP", "F_WEB_Bonos", "T_Datos", "Seguimiento_Clientes", "SeguimientoClientes_PromosClientes", "Albaranes"}
+            Ejecutar("DELETE FROM " & tabla)
+        Next
+        Ejecutar("INSERT INTO Clientes (Codbarras, Apellido1A, NombreCli, TelefonoMovil) VALUES (1, 'García', 'Ana', '600111222'), (2, 'López', 'Luis', '600333444')")
+        Ejecutar("INSERT INTO Mensajes (id, Fecha, Hora, Destinatario, telefono, Mensaje, Estado, contrato) VALUES (1, '2026-12-05', '10:00', 'Ana', '6001', 'a', '2', 1), (2, '2026-12-10', '11:00', '', '6003', 'b', '4', 2), (3, '2026-12-12', '12:00', 'Ana', '6001', 'c', '5', 1), (4, '2026-11-01', '9:00', 'Luis', '6003', 'd', '2', 2)")
+        Ejecutar("INSERT INTO F_WEB_CLTES_DDP (clnt_codi, clnt_nomb, telefono1) VALUES (1, 'Ana García', '600111222'), (2, 'Luis López', '600333444')")
+        Ejecutar("INSERT INTO Seguimiento_Clientes (clientId, Código_Postal, nombre, telefono1) VALUES (1, '46001', 'Ana', '600111222'), (2, '28001', 'Luis', '600333444')")
+        Ejecutar("INSERT INTO SeguimientoClientes_PromosClientes (clientId) VALUES (1), (2)")
+        Ejecutar("INSERT INTO T_Datos (lenguaje) VALUES (NULL)")
+    End Sub
+
     <Fact>
     Public Sub ElMenuSeCreaConSusBotones()
         Dim principal = Menu()
@@ -56,7 +109,7 @@ Public Class SMSPruebas
     <Fact>
     Public Sub J3_CambiarElRemitenteLoGraba()
         Menu()
-        Dim conexion = CType(GetType(SMS.frmPrincipal).Assembly.GetType("AppGlobals.AppGlobals2").GetField("Connection", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), OleDbConnection)
+        Dim conexion = SMSPruebas.Conexion()
         BaseDatosPrueba.Ejecutar(conexion, "DELETE FROM Remitente")
         BaseDatosPrueba.Ejecutar(conexion, "INSERT INTO Remitente (Display, Address) VALUES ('Viejo', '600000000')")
         Dim cambio = SMS.frmCambioRemitente.Instance(New Point(0, 0), New Size(600, 400))
@@ -64,5 +117,141 @@ Public Class SMSPruebas
         Dialogos.Control(Of TextBox)(cambio, "txtTelefono").Text = "612345678"
         Dialogos.Pulsar(cambio, "cmdAceptar_Click")
         Assert.Equal("O'Neil|9|612345678", BaseDatosPrueba.Valor(conexion, "SELECT Display || '|' || Lon || '|' || Address FROM Remitente"))
+    End Sub
+
+    ''' <summary>J4: Buscar lista los clientes de 047 y el elegido vuelve a la ventana del envío; Cancelar la deja sin cliente.</summary>
+    <Fact>
+    Public Sub J4_BuscarDevuelveElClienteElegido()
+        Menu()
+        Sembrar()
+        Using envio As New SMS.frmEnvioIndividual(New Point(0, 0), New Size(800, 600))
+            ElegirCliente("")
+            Dialogos.Pulsar(envio, "cmdBuscarCliente_Click")
+            Assert.Equal("", Dialogos.Control(Of TextBox)(envio, "txtTelefono").Text)
+            ElegirCliente("López")
+            Dialogos.Pulsar(envio, "cmdBuscarCliente_Click")
+            Assert.Equal("600333444", Dialogos.Control(Of TextBox)(envio, "txtTelefono").Text)
+            Assert.Equal("López, Luis", Dialogos.Control(Of Label)(envio, "lblNomCliente").Text)
+        End Using
+    End Sub
+
+    ''' <summary>Las filas (id, destinatario, estado) del listado que abre ese botón de Informes, del 1 al 19/12/2026.</summary>
+    Private Shared Function Listado(boton As String) As String()
+        Using informes As New SMS.frmInformes(New Point(0, 0), New Size(800, 600))
+            Dialogos.Pulsar(informes, boton)
+        End Using
+        Dim listados = Application.OpenForms.OfType(Of SMS.frmListados)().Single()
+        Try
+            Dialogos.Control(Of MonthCalendar)(listados, "mcDesde").SetDate(New Date(2026, 12, 1))
+            Dialogos.Control(Of MonthCalendar)(listados, "mcHasta").SetDate(New Date(2026, 12, 19))
+            Dialogos.Pulsar(listados, "cmdContinuar_Click")
+            Return Dialogos.Control(Of DataGridView)(listados, "gridInformes").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("id").Value & " " & f.Cells("destinatario").Value & " " & f.Cells("estado").Value)).ToArray()
+        Finally
+            listados.Close()
+        End Try
+    End Function
+
+    ''' <summary>J10: el histórico muestra los mensajes entre las fechas, con el texto del estado y "Desconocido" sin
+    ''' destinatario; los envíos por cliente, los del cliente elegido en la búsqueda.</summary>
+    <Fact>
+    Public Sub J10_LosListadosMuestranSusMensajes()
+        Menu()
+        Sembrar()
+        Assert.Equal({"1 Ana Enviado", "2 Desconocido No_enviado", "3 Ana Recibido"}, Listado("cmdHistEnvios_Click"))
+        ElegirCliente("García")
+        Assert.Equal({"1 Ana Enviado", "3 Ana Recibido"}, Listado("cmdEnviosXCliente_Click"))
+    End Sub
+
+    ''' <summary>J10: la gráfica de envíos, para el año elegido, muestra una fila por mes con los envíos de ese año.</summary>
+    <Fact>
+    Public Sub J10_LaGraficaCuentaLosEnviosDelAño()
+        Menu()
+        Using configuracion As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Configuracion.mdb")
+            configuracion.Open()
+            BaseDatosPrueba.Ejecutar(configuracion, BaseDatosPrueba.Esquema())
+            ' Lo de un gráfico anterior se borra antes de contar (DELETE * de Access).
+            BaseDatosPrueba.Ejecutar(configuracion, "INSERT INTO [Consultas estadísticas] (Mes, [Número de sms], titulo) VALUES ('ene.', 5, 'Anterior')")
+        End Using
+        Ejecutar("DELETE FROM Envios")
+        Ejecutar("INSERT INTO Envios (fechaHora) VALUES ('2025-03-04 10:00:00'), ('2025-03-20 10:00:00'), ('2025-07-01 10:00:00'), ('2024-03-01 10:00:00')")
+        AlAbrirse("frmSelAño",
+            Sub(año)
+                Dialogos.Control(Of ComboBox)(año, "ComboBox1").Text = "2025"
+                Dialogos.Pulsar(año, "cmdAceptar_Click")
+            End Sub)
+        Using informes As New SMS.frmInformes(New Point(0, 0), New Size(800, 600))
+            Dialogos.Pulsar(informes, "cmdGrafica_Click")
+        End Using
+        Dim grafico = Application.OpenForms.OfType(Of SMS.frmGrafico)().Single()
+        Dim filas = grafico.Controls(0).Controls.OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells("Mes").Value & " " & f.Cells("Número de sms").Value)).ToArray()
+        grafico.Close()
+        Assert.Equal(12, filas.Length)
+        Assert.Equal({MonthName(3, True) & " 2", MonthName(7, True) & " 1"}, filas.Where(Function(f) Not f.EndsWith(" 0")))
+    End Sub
+
+    ''' <summary>La columna de las filas de la lista de clientes que abre ese botón (Nothing si no se abre).</summary>
+    Private Shared Function ListaClientes(ventana As Form, boton As String, columna As String) As String()
+        Dim filas As String() = Nothing
+        Dim temporizador = AlAbrirse("frmListaClientesPromos",
+            Sub(lista)
+                filas = Dialogos.Control(Of DataGridView)(lista, "gridClientes").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToArray()
+                lista.Close()
+            End Sub)
+        Try
+            Dialogos.Pulsar(ventana, boton)
+        Finally
+            temporizador.Stop()
+        End Try
+        Return filas
+    End Function
+
+    ''' <summary>J7: Deudas, Genéricos y Bonos que caducan abren la lista de clientes con los suyos.</summary>
+    <Fact>
+    Public Sub J7_LasListasDelMenuMuestranSusClientes()
+        Dim principal = Menu()
+        Sembrar()
+        Ejecutar("INSERT INTO F_WEB_Bonos (clnt_codi, FECH_CADU, Activo) VALUES (1, ?, True), (2, ?, True), (2, ?, True)", Date.Today.AddDays(-10), Date.Today.AddDays(-10), Date.Today.AddDays(200))
+        Assert.Equal({"600111222", "600333444"}, ListaClientes(principal, "cmdDeudas_Click", "telefono"))
+        Assert.Equal({"Ana García", "Luis López"}, ListaClientes(principal, "cmdGenericos_Click", "clnt_nomb"))
+        ' Luis tiene otro bono que dura más de 90 días: F_RMDM_Ult_Dias lo da para esa fecha y la lista lo deja fuera.
+        Assert.Equal({"Ana García"}, ListaClientes(principal, "cmdCadBonos_Click", "CLNT_NOMB"))
+    End Sub
+
+    ''' <summary>J6: las búsquedas de Promociones (todos, código postal, importe del último año) listan sus clientes; un
+    ''' código postal de menos de 5 dígitos no se busca.</summary>
+    <Fact>
+    Public Sub J6_LasPromocionesListanSusClientes()
+        Menu()
+        Sembrar()
+        Ejecutar("INSERT INTO Albaranes (clientId, FechaAlbaran, totalPedido) VALUES (1, ?, 150), (2, ?, 40)", Date.Today.AddMonths(-2), Date.Today.AddMonths(-2))
+        Using promociones As New SMS.frmPromociones()
+            promociones.Show()
+            Assert.Equal({"Ana", "Luis"}, ListaClientes(promociones, "btnOKTodos_Click", "nombre"))
+            Dialogos.Control(Of TextBox)(promociones, "txtCodPostal").Text = "460"
+            Dim aviso = ""
+            AlAbrirse("MessageBoxForm",
+                Sub(mensaje)
+                    aviso = mensaje.Text
+                    mensaje.Close()
+                End Sub)
+            Assert.Null(ListaClientes(promociones, "btnOKCodPostal_Click", "nombre"))
+            Assert.Equal("Sólo puede escribir números", aviso)
+            Dialogos.Control(Of TextBox)(promociones, "txtCodPostal").Text = "46001"
+            Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKCodPostal_Click", "nombre"))
+            Dialogos.Control(Of TextBox)(promociones, "txtConsumoDesde").Text = "100"
+            Dialogos.Control(Of TextBox)(promociones, "txtConsumoHasta").Text = "200"
+            Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKConsumo_Click", "nombre"))
+        End Using
+    End Sub
+
+    ''' <summary>J9: Citas se crea y cambia de tamaño (su cambio de tamaño ya no se llama a sí mismo sin fin); al cargarse
+    ''' lee sus créditos con SQL oculto y no pasa de ahí.</summary>
+    <Fact>
+    Public Sub J9_CitasCambiaDeTamaño()
+        Menu()
+        Using citas As New SMS.frmCitas()
+            citas.Size = New Size(900, 600)
+            Assert.Equal(New Size(900, 600), citas.Size)
+        End Using
     End Sub
 End Class
