@@ -109,16 +109,11 @@ Public Class PruebasComprobacionesCaja
             Ejecutar(local, "INSERT INTO Config (Disco2, Acceso) VALUES ('D9', 'P9')")
         End Using
         ' El diálogo de abrir fichero: se escribe la base en su casilla de nombre y se pulsa Abrir.
-        Dim reloj As New Timer With {.Interval = 300}
-        AddHandler reloj.Tick,
-            Sub()
-                Dim dialogo = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal)
-                If dialogo Is Nothing Then Return
-                reloj.Stop()
+        Dialogos.AlAbrirse(
+            Sub(dialogo)
                 dialogo.Controls.OfType(Of ComboBox).Last(Function(x) x.GetType() Is GetType(ComboBox)).Text = bd.DataSource
                 dialogo.Controls.OfType(Of Button).First(Function(x) x.Text = "Open").PerformClick()
-            End Sub
-        reloj.Start()
+            End Sub)
         Dim f As New frmComprobacionesCaja()
         Try
             Assert.Equal("D9", Campo(f, "disc"))

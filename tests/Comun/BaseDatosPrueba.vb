@@ -43,8 +43,11 @@ Public Module BaseDatosPrueba
         Return Path.GetDirectoryName(New Uri(GetType(BaseDatosPrueba).Assembly.CodeBase).LocalPath)
     End Function
 
-    Public Sub Ejecutar(conexion As OleDbConnection, sql As String)
+    Public Sub Ejecutar(conexion As OleDbConnection, sql As String, ParamArray valores As Object())
         Using orden As New OleDbCommand(sql, conexion)
+            For Each dato As Object In valores
+                orden.Parameters.AddWithValue("?", dato)
+            Next
             orden.ExecuteNonQuery()
         End Using
     End Sub

@@ -28,6 +28,20 @@ Public Module Dialogos
         Return temporizador
     End Function
 
+    ''' <summary>Cuando se abra una ventana modal (de ese tipo, si se da), le hace la acción una vez.</summary>
+    Public Function AlAbrirse(accion As Action(Of System.Windows.Forms.Form), Optional tipo As String = Nothing) As System.Windows.Forms.Timer
+        Dim temporizador As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler temporizador.Tick,
+            Sub()
+                Dim ventana = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).FirstOrDefault(Function(v) v.Modal AndAlso (tipo Is Nothing OrElse v.GetType().Name = tipo))
+                If ventana Is Nothing Then Return
+                temporizador.Stop()
+                accion(ventana)
+            End Sub
+        temporizador.Start()
+        Return temporizador
+    End Function
+
     ''' <summary>Llama a un manejador de eventos privado del formulario, como lo haría el control que lo une.</summary>
     Public Sub Pulsar(formulario As Object, manejador As String, Optional argumentos As EventArgs = Nothing)
         Dim metodo = formulario.GetType().GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)

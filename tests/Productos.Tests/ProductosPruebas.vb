@@ -144,18 +144,13 @@ Public Class ProductosPruebas
         Abrir()
         DirectCast(GetType(Productos.frm_Principal).GetProperty("miConfiguracion", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), BindingSource).Filter = "secciones = 1"
         Dim lista As Integer
-        Dim elegir As New Timer With {.Interval = 300}
-        AddHandler elegir.Tick,
-            Sub()
-                Dim dialogo = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(v) v.Modal)
-                If dialogo Is Nothing Then Return
-                elegir.Stop()
+        AlAbrirse(
+            Sub(dialogo)
                 Dim rejilla = dialogo.Controls.OfType(Of DataGridView).First()
                 lista = rejilla.Rows.Count
                 rejilla.CurrentCell = rejilla.Rows(1).Cells(0)
                 dialogo.DialogResult = DialogResult.OK
-            End Sub
-        elegir.Start()
+            End Sub)
         Pulsar(frm, "cmdBuscar_Click")
         Assert.Equal(2, lista)
         Assert.Equal("Pan integral", Texto("txtnombre"))

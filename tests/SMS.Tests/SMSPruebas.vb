@@ -17,37 +17,18 @@ Public Class SMSPruebas
     End Function
 
     Private Shared Sub Ejecutar(sql As String, ParamArray valores As Object())
-        Using orden As New OleDbCommand(sql, Conexion())
-            For Each dato As Object In valores
-                orden.Parameters.AddWithValue("?", dato)
-            Next
-            orden.ExecuteNonQuery()
-        End Using
+        BaseDatosPrueba.Ejecutar(Conexion(), sql, valores)
     End Sub
-
-    ''' <summary>Cuando se abra la ventana modal de ese tipo (la búsqueda, una lista, el año), le hace la acción.</summary>
-    Private Shared Function AlAbrirse(tipo As String, accion As Action(Of Form)) As Timer
-        Dim temporizador As New Timer With {.Interval = 200}
-        AddHandler temporizador.Tick,
-            Sub()
-                Dim ventana = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(v) v.GetType().Name = tipo AndAlso v.Modal)
-                If ventana Is Nothing Then Return
-                temporizador.Stop()
-                accion(ventana)
-            End Sub
-        temporizador.Start()
-        Return temporizador
-    End Function
 
     ''' <summary>En la búsqueda de clientes de 047 elige al de ese apellido y acepta (sin apellido, cancela).</summary>
     Private Shared Sub ElegirCliente(apellido As String)
-        AlAbrirse("Clientes",
+        Dialogos.AlAbrirse(
             Sub(busqueda)
                 Dim rejilla = busqueda.Controls.OfType(Of DataGridView).Single()
                 If apellido = "" Then Dialogos.Pulsar(busqueda, "Cancelar") : Return
                 rejilla.CurrentCell = rejilla.Rows.Cast(Of DataGridViewRow).Single(Function(f) f.Cells("Apellido1A").Value.ToString() = apellido).Cells(0)
                 Dialogos.Pulsar(busqueda, "Aceptar")
-            End Sub)
+            End Sub, "Clientes")
     End Sub
 
     ''' <summary>Dos clientes (1 García, 2 López) en cada tabla de clientes y sus mensajes: 1 y 3 de García, 2 de López sin
@@ -174,11 +155,11 @@ Public Class SMSPruebas
         End Using
         Ejecutar("DELETE FROM Envios")
         Ejecutar("INSERT INTO Envios (fechaHora) VALUES ('2025-03-04 10:00:00'), ('2025-03-20 10:00:00'), ('2025-07-01 10:00:00'), ('2024-03-01 10:00:00')")
-        AlAbrirse("frmSelAño",
+        Dialogos.AlAbrirse(
             Sub(año)
                 Dialogos.Control(Of ComboBox)(año, "ComboBox1").Text = "2025"
                 Dialogos.Pulsar(año, "cmdAceptar_Click")
-            End Sub)
+            End Sub, "frmSelAño")
         Using informes As New SMS.frmInformes(New Point(0, 0), New Size(800, 600))
             Dialogos.Pulsar(informes, "cmdGrafica_Click")
         End Using
@@ -192,11 +173,11 @@ Public Class SMSPruebas
     ''' <summary>La columna de las filas de la lista de clientes que abre ese botón (Nothing si no se abre).</summary>
     Private Shared Function ListaClientes(ventana As Form, boton As String, columna As String) As String()
         Dim filas As String() = Nothing
-        Dim temporizador = AlAbrirse("frmListaClientesPromos",
+        Dim temporizador = Dialogos.AlAbrirse(
             Sub(lista)
                 filas = Dialogos.Control(Of DataGridView)(lista, "gridClientes").Rows.Cast(Of DataGridViewRow).Select(Function(f) CStr(f.Cells(columna).Value)).ToArray()
                 lista.Close()
-            End Sub)
+            End Sub, "frmListaClientesPromos")
         Try
             Dialogos.Pulsar(ventana, boton)
         Finally
@@ -229,11 +210,11 @@ Public Class SMSPruebas
             Assert.Equal({"Ana", "Luis"}, ListaClientes(promociones, "btnOKTodos_Click", "nombre"))
             Dialogos.Control(Of TextBox)(promociones, "txtCodPostal").Text = "460"
             Dim aviso = ""
-            AlAbrirse("MessageBoxForm",
+            Dialogos.AlAbrirse(
                 Sub(mensaje)
                     aviso = mensaje.Text
                     mensaje.Close()
-                End Sub)
+                End Sub, "MessageBoxForm")
             Assert.Null(ListaClientes(promociones, "btnOKCodPostal_Click", "nombre"))
             Assert.Equal("Sólo puede escribir números", aviso)
             Dialogos.Control(Of TextBox)(promociones, "txtCodPostal").Text = "46001"
