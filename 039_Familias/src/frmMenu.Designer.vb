@@ -312,6 +312,8 @@ Partial Public Class frmMenu
         Me.Controls.Add(Me.Label13)
         Me.grid_productos.Name = "grid_productos"
         Me.grid_productos.SetBounds(10, 45, 480, 295)
+        Me.grid_productos.ReadOnly = True
+        Me.grid_productos.AllowUserToAddRows = False
         Me.Panel_lista_producto.Controls.Add(Me.grid_productos)
         Me.btnAñadir.Name = "btnAñadir"
         Me.btnAñadir.SetBounds(10, 290, 200, 45)

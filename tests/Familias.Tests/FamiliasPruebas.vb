@@ -56,8 +56,12 @@ Public Class FamiliasPruebas
     Public Sub J3_DobleClicEnLaListaAñadeElProductoAlSegundoPlato()
         Elegir(1)
         Pulsar(formulario, "bt_anadir_segundo_Click")
-        Control(Of DataGridView)(formulario, "grid_productos").CreateControl()
+        Dim lista = Control(Of DataGridView)(formulario, "grid_productos")
+        lista.CreateControl()
         Invocar("cargarlistaproductos")
+        ' La primera fila (la elegida al cargar) no abre un editor y no hay fila vacía que pulsar.
+        Assert.False(lista.BeginEdit(False))
+        Assert.Equal(1, lista.Rows.Count)
         Invocar("grid_productos_CellDoubleClick", formulario, New DataGridViewCellEventArgs(1, 0))
         Assert.Equal(2L, CLng(Valor(conexion, "SELECT Nivel FROM [Familias-Relacion] WHERE CodigoMenu = 1 AND CodigoProducto = 7")))
     End Sub
