@@ -203,8 +203,9 @@ Partial Class frmCaja
         LimpiarPantalla()
         ColocarPaneles()
         cargarsalones(False)
-        Dim empleados As List(Of Object) = PanelesEmpleados()
-        If empleados.Count > 0 Then EmpleadoElegido(Me, empleados(0))
+        Dim primero As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select Min(Codigo) from Empleados")
+        If primero.Read AndAlso Not IsDBNull(primero(0)) Then ElegirEmpleado(CLng(primero(0)))
+        primero.Close()
     End Sub
 
     ''' <summary>Ya a la vista, la caja carga su configuración: negocio, series, permisos y licencia.</summary>
@@ -285,12 +286,16 @@ Partial Class frmCaja
         Panel_tactil_salones.MostrarLista(PanelesEmpleados())
     End Sub
 
-    ''' <summary>
-    ''' El empleado pulsado (al cargarse, el primero) pasa a ser el de la caja: sus datos en lbl_Empleado.Tag, los que
-    ''' la caja da a sus ventanas; después vuelven los salones.
-    ''' </summary>
     Private Sub EmpleadoElegido(ByVal sender As Object, ByVal contenedor As ObjetoPanel)
-        Dim empleado As ItemDetails = SaleForm.ObtenerEmpleadoXCodigo(Connection2, CLng(contenedor.Valor))
+        ElegirEmpleado(CLng(contenedor.Valor))
+    End Sub
+
+    ''' <summary>
+    ''' El empleado pulsado (al cargarse, el de código más bajo) pasa a ser el de la caja: sus datos en lbl_Empleado.Tag,
+    ''' los que la caja da a sus ventanas; después vuelven los salones.
+    ''' </summary>
+    Private Sub ElegirEmpleado(ByVal codigo As Long)
+        Dim empleado As ItemDetails = SaleForm.ObtenerEmpleadoXCodigo(Connection2, codigo)
         lb_codigoempleado.Text = empleado.Code
         lbl_Empleado.Text = empleado.Name
         lbl_Empleado.Tag = empleado

@@ -103,15 +103,7 @@ Public Class CajaVentaPruebas
         Pulsar(caja, "txtnomCliente_KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
-        Dim deber As New Timer With {.Interval = 300}
-        AddHandler deber.Tick,
-            Sub()
-                For Each cobro In Application.OpenForms.OfType(Of frmCobrar_Estetica)().ToList()
-                    deber.Stop()
-                    Control(Of Button)(cobro, "cmdDeuda").PerformClick()
-                Next
-            End Sub
-        deber.Start()
+        Dim deber = AlAbrirse(Sub(cobro) Control(Of Button)(cobro, "cmdDeuda").PerformClick(), NameOf(frmCobrar_Estetica))
         Pulsar(caja, "cmdTerminarVenta_Click")
         deber.Dispose()
         Dim ultima = Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().Single()

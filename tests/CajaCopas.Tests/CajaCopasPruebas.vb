@@ -140,21 +140,16 @@ Public Class CajaCopasPruebas
         UsarMesa("Terraza", "Mesa 1")
         ' La lupa junto al código abre la búsqueda (modal): se busca "cerv" y se pulsa la primera fila.
         Dim columnas, nombres, precios As Object()
-        Dim temporizador As New Timer With {.Interval = 200}
-        AddHandler temporizador.Tick,
-            Sub()
-                For Each busqueda In Application.OpenForms.OfType(Of frmBuscarProductos).ToList()
-                    temporizador.Stop()
-                    Control(Of TextBox)(busqueda, "txtNombre").Text = "cerv"
-                    Control(Of Button)(busqueda, "btnBuscar").PerformClick()
-                    Dim rejilla = Control(Of DataGridView)(busqueda, "grid_Productos")
-                    columnas = rejilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray()
-                    nombres = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("nombre").Value).ToArray()
-                    precios = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("Precio").Value).ToArray()
-                    Pulsar(busqueda, "grid_Productos_CellClick", New DataGridViewCellEventArgs(1, 0))
-                Next
-            End Sub
-        temporizador.Start()
+        Dim temporizador = AlAbrirse(
+            Sub(busqueda)
+                Control(Of TextBox)(busqueda, "txtNombre").Text = "cerv"
+                Control(Of Button)(busqueda, "btnBuscar").PerformClick()
+                Dim rejilla = Control(Of DataGridView)(busqueda, "grid_Productos")
+                columnas = rejilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray()
+                nombres = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("nombre").Value).ToArray()
+                precios = rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(f) f.Cells("Precio").Value).ToArray()
+                Pulsar(busqueda, "grid_Productos_CellClick", New DataGridViewCellEventArgs(1, 0))
+            End Sub, NameOf(frmBuscarProductos))
         Pulsar(caja, "SearchProductAndShow")
         Assert.Equal({"Nombre", "Precio"}, columnas)
         Assert.Equal({"Cerveza caña", "Cerveza tostada"}, nombres)
