@@ -152,7 +152,7 @@ Public Class RawPrinterHelper
 
         ' Open File for binary input 
 
-        Dim fs As New FileStream(szFileName, FileMode.Open)
+        Dim fs As New FileStream(szFileName, FileMode.Open, FileAccess.Read)
 
         ' Create BinaryReader buffer to the file and 
         ' a Byte array to store before send to printer
@@ -220,6 +220,8 @@ Public Class RawPrinterHelper
         ' free the memory
 
         Marshal.FreeCoTaskMem(pBytes)
+
+        Return bSuccess
 
     End Function
 
