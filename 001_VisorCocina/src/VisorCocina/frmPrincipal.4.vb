@@ -13,7 +13,7 @@ Partial Public Class frmPrincipal
         Dim indiceColor As Integer
         ' The # delimiters wrap a date literal formatted with _statusText, so only orders whose
         ' fechaVenta is today are listed.
-        Dim salon As String = "select  codigoVenta,codigoVenta , codigoCliente,  nombrecliente ,horaSystema,fechaVenta, codigosalon from Ventas where fechaVenta = #" & Format(Date.Now, _statusText) & "#"
+        Dim salon As String = "select  codigoVenta,codigoVenta , codigoCliente,  nombrecliente ,horaSystema,fechaVenta, codigosalon, codigoMesa from Ventas where fechaVenta = #" & Format(Date.Now, _statusText) & "#"
 
         If CodigoSalon <> -2 Then
             salon = salon & " and codigoSalon = " & CodigoSalon
@@ -21,6 +21,7 @@ Partial Public Class frmPrincipal
         salon = salon & " order by codigoVenta"
 
         Dim dtSalon As OleDbDataReader = _conexion.ConsultaBD(salon)
+        Try
         Dim ConsecutivoActual As Long = -1
         While dtSalon.Read
             ' Rows with a null value in this column produce no panel and no unit queries.
@@ -99,7 +100,9 @@ Partial Public Class frmPrincipal
                 End If
             End If
         End While
+        Finally
         dtSalon.Close()
+        End Try
         ' When no sale qualifies, MostrarLista is not called, so the list shown is not replaced.
         If lstPaneles.Count > 0 Then
             PanelSinVentas.MostrarLista(lstPaneles)
@@ -203,8 +206,8 @@ Partial Public Class frmPrincipal
         Dim tiempoEspera As Integer = 0
         Dim colorFondo As Color = Color.Transparent
         Dim fechaHoraPedido As DateTime = fecha.ToShortDateString & " " & Format(hora, "HH:mm:ss")
-        Dim HoraFinAux As Date = Format(Date.Now, "dd/MM/yyyy HH:mm:ss")
-        Dim FechaSistema As DateTime = Format(fechaHoraPedido, "dd/MM/yyyy HH:mm:ss")
+        Dim HoraFinAux As Date = Date.Now
+        Dim FechaSistema As DateTime = fechaHoraPedido
 
         ' DateDiff counts minute boundaries crossed, so 12:40:59 to 12:41:00 already counts as 1.
         Dim difminutos As Long = DateDiff(DateInterval.Minute, FechaSistema, HoraFinAux)
