@@ -34,13 +34,13 @@ Partial Public Class frmPrincipal
         ' Up to five comma-separated codes are read and any after the fifth are ignored. Missing
         ' fields stay "", and Val("") is 0, so five characters are always sent. For example,
         ' "29,86,66,0" sends Chr(29) Chr(86) Chr(66) Chr(0) Chr(0).
-        If UBound(Split(secuencia, ",")) > 0 Then s1 = Split(secuencia, ",")(0)
+        If UBound(Split(secuencia, ",")) >= 0 Then s1 = Split(secuencia, ",")(0)
 
-        If UBound(Split(secuencia, ",")) > 1 Then s2 = Split(secuencia, ",")(1)
+        If UBound(Split(secuencia, ",")) >= 1 Then s2 = Split(secuencia, ",")(1)
 
-        If UBound(Split(secuencia, ",")) > 2 Then s3 = Split(secuencia, ",")(2)
+        If UBound(Split(secuencia, ",")) >= 2 Then s3 = Split(secuencia, ",")(2)
 
-        If UBound(Split(secuencia, ",")) > 3 Then s4 = Split(secuencia, ",")(3)
+        If UBound(Split(secuencia, ",")) >= 3 Then s4 = Split(secuencia, ",")(3)
 
         If UBound(Split(secuencia, ",")) >= 4 Then s5 = Split(secuencia, ",")(4)
 
@@ -252,7 +252,7 @@ Partial Public Class frmPrincipal
 #Region "Seleccion Conexion Informes"
 
     Sub AbroConexionInformes()
-        Dim direc_selec As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "IntermedaInformesA.mdb"
+        Dim direc_selec As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + IO.Path.Combine(Application.StartupPath, "IntermedaInformesA.mdb")
         ' The connection is created but not opened here.
         _backupConnection = New OleDbConnection(direc_selec)
     End Sub
@@ -344,19 +344,22 @@ Partial Public Class frmPrincipal
         ' first row is read.
         disco = ""
         procesador = ""
-        direc_selec = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "IntermedaInformesA.mdb"
+        direc_selec = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + IO.Path.Combine(Application.StartupPath, "IntermedaInformesA.mdb")
         conOLE = New OleDbConnection(direc_selec)
 
         conOLE.Open()
-        sentencia = New ConexionNet(conOLE)
-        resul = sentencia.ConsultaBD("select * from empresa")
-        If resul.Read Then
-            disco = resul("discoDuro")
-            procesador = resul("procesador")
-        End If
-
-        resul.Close()
-        conOLE.Close()
+        resul = Nothing
+        Try
+            sentencia = New ConexionNet(conOLE)
+            resul = sentencia.ConsultaBD("select * from empresa")
+            If resul.Read Then
+                disco = resul("discoDuro")
+                procesador = resul("procesador")
+            End If
+        Finally
+            If resul IsNot Nothing Then resul.Close()
+            conOLE.Close()
+        End Try
 
     End Sub
 
