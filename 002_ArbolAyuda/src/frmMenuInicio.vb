@@ -114,16 +114,18 @@ Public Class frmMenuInicio
     Sub ObtenerDisco_Procesador(ByRef disco As String, ByRef procesador As String)
         disco = ""
         procesador = ""
-        Dim conn As String = "provider=Microsoft.Jet.OLEDB.4.0; data source=" & Application.StartupPath & "..\datos.mdb"
+        Dim conn As String = "provider=Microsoft.Jet.OLEDB.4.0; data source=" & Application.StartupPath & "\..\datos.mdb"
+        Dim conexion As OleDbConnection = Nothing
+        Dim resultado As OleDbDataReader = Nothing
 
         Try
 
-            Dim conexion As New OleDbConnection(conn)
+            conexion = New OleDbConnection(conn)
             conexion.Open()
 
             Dim cls_conexion As New ConexionNet(conexion)
 
-            Dim resultado As OleDbDataReader = cls_conexion.ConsultaBD("SELECT disco, procesador FROM configuracion")
+            resultado = cls_conexion.ConsultaBD("SELECT disco, procesador FROM configuracion")
 
             If resultado.Read Then
                 disco = resultado.Item("disco")
@@ -137,6 +139,9 @@ Public Class frmMenuInicio
             ' On any failure, disco and procesador stay empty and the form goes on building with
             ' them.
             Process.Start(Application.StartupPath + "\aplicacion.exe")
+        Finally
+            If resultado IsNot Nothing Then resultado.Close()
+            If conexion IsNot Nothing Then conexion.Close()
         End Try
 
 
@@ -146,9 +151,9 @@ Public Class frmMenuInicio
     Function obtenerNombreBD() As String
         Dim nombre_bd As String = ""
 
-        ' GetFileName keeps the extension, so a data source ending in "inventario.mdb" gives
-        ' "INVENTARIO.MDB". SQL Server providers use the database name instead.
-        nombre_bd = Split(System.IO.Path.GetFileName(_conexion.DataSource), "\")(0)
+        ' The extension is dropped, so a data source ending in "inventario.mdb" gives
+        ' "INVENTARIO". SQL Server providers use the database name instead.
+        nombre_bd = Split(System.IO.Path.GetFileNameWithoutExtension(_conexion.DataSource), "\")(0)
 
 
         If LCase(_conexion.ConnectionString).Contains("sqlclient") Or LCase(_conexion.ConnectionString).Contains("sqloledb") Then
@@ -243,7 +248,7 @@ Public Class frmMenuInicio
 
         CargarTreeView()
 
-        CargarMenu(0, Nothing)
+        If dataSetArbol IsNot Nothing Then CargarMenu(0, Nothing)
     End Sub
 
 
@@ -306,6 +311,7 @@ Public Class frmMenuInicio
             dataSetArbol.Reset()
             ' Relleno del dataSet con los datos de la consulta
             Dim NumFilasArbol = Datos_AdapterArbol.Fill(dataSetArbol, "Procedimientos")
+            Conexion.Close()
         End If
 
     End Sub
@@ -338,10 +344,10 @@ Public Class frmMenuInicio
             NodoMenu.Text = FilaArbol("Descripcion").ToString().Trim()
             NodoMenu.Name = FilaArbol("Descripcion").ToString().Trim()
 
-            ' Every row must hold integer text in IdCategoria, IdCategoriaPadre, Posicion and
-            ' idRespuesta. Only idRespuesta and IdUnidadIdioma are null-checked above, and only
-            ' for IdAudio and IdTexto.
-            NodoMenu.Tag = New Categoria(Integer.Parse(FilaArbol("IdCategoria").ToString()), Integer.Parse(FilaArbol("IdCategoriaPadre").ToString()), FilaArbol("Descripcion").ToString().Trim(), Integer.Parse(FilaArbol("Posicion").ToString()), Integer.Parse(FilaArbol("idRespuesta").ToString()), IdAudio, IdTexto)
+            ' Every row must hold integer text in IdCategoria, IdCategoriaPadre and Posicion.
+            ' Only idRespuesta and IdUnidadIdioma are null-checked above, and idRespuesta takes
+            ' the IdAudio value.
+            NodoMenu.Tag = New Categoria(Integer.Parse(FilaArbol("IdCategoria").ToString()), Integer.Parse(FilaArbol("IdCategoriaPadre").ToString()), FilaArbol("Descripcion").ToString().Trim(), Integer.Parse(FilaArbol("Posicion").ToString()), IdAudio, IdAudio, IdTexto)
 
             If parent Is Nothing Then
                 trvEnlaces.Nodes.Add(NodoMenu)
@@ -395,17 +401,20 @@ Public Class frmMenuInicio
 
             Dim selec As New OleDbCommand(sql, Conexion)
             ' Crear objeto para almacenar datos
-            Dim datos As OleDbDataReader
+            Dim datos As OleDbDataReader = Nothing
 
-            datos = selec.ExecuteReader
+            Try
+                datos = selec.ExecuteReader
 
-            While datos.Read()
-                ' All matching values are joined with no separator. The result is empty if nothing
-                ' matches or the database does not open.
-                seleccion = seleccion & datos("Tabla")
-            End While
-
-            datos.Close()
+                While datos.Read()
+                    ' All matching values are joined with no separator. The result is empty if nothing
+                    ' matches or the database does not open.
+                    seleccion = seleccion & datos("Tabla")
+                End While
+            Finally
+                If datos IsNot Nothing Then datos.Close()
+                Conexion.Close()
+            End Try
 
         End If
 

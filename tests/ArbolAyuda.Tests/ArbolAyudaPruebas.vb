@@ -60,6 +60,14 @@ Public Class ArbolAyudaPruebas
     End Sub
 
     <Fact>
+    Public Sub J1_UnaCategoriaSinRespuestaTambienSeMuestra()
+        Ejecutar(abiertas(0), "INSERT INTO ArbolInventarios (IdCategoria, IdCategoriaPadre, Descripcion, Posicion) VALUES (2, 0, 'Contacto', 2)")
+        Mostrar(prueba)
+        Dim nodo = Arbol().Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Contacto")
+        Assert.Equal(-1, CType(nodo.Tag, frmMenuInicio.Categoria).idRespuesta)
+    End Sub
+
+    <Fact>
     Public Sub J2_PliegaAlIconoYVuelveAAbrirse()
         Mostrar(prueba)
         Dim alto = formulario.Height
