@@ -46,10 +46,10 @@ Partial Public Class frmArbol
     ''' and otherwise unchanged.
     ''' </summary>
     Friend Function SeleccionarArbol() As String
-        ' The text is uppercased before the comparisons in the Select Case.
+        ' The text is uppercased as the default result; the Select Case compares the original text.
         Dim Retorno As String = UCase(strBuscar)
 
-        Select Case Retorno
+        Select Case strBuscar
             Case "Abrote Compacto"
                 Retorno = "EspeciesAbrote"
             Case "Acacia Pretty's Pride"
