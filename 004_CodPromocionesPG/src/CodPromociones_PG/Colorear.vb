@@ -403,8 +403,7 @@ Public Class Colorear
         ListaclrBorde = Split(Me.cad_ObtenerColor_MarcoBoton, ",")
         If Not IsNothing(Me.cad_ObtenerColor_Barras) Then
             If Me.cad_ObtenerColor_Barras.Length > 0 Then
-                Listaclr = Split(Me.cad_ObtenerColor_Barras, ",")
-                form.BackColor = Color.FromArgb(Listaclr(0), Listaclr(1), Listaclr(2))
+                form.BackColor = Me.ObtenerColor_Barras
             End If
         End If
         Dim ctrl As System.Windows.Forms.Control
@@ -724,7 +723,12 @@ Public Class Colorear
                 If Not dr.Read Then
 
                     dr.Close()
-                    idiomas.GrabacionBD("Update idioma_sistema set codigo_ingles='" + CStr(Total) + Chr(39) + Replace$(str, Chr(39), " ") + "') ")
+                    ' Stored lower-cased, as the lookup above is (ConsultaBD lower-cases its SQL).
+                    Dim alta As New NpgsqlCommand("insert into idioma_sistema (id, codigo_ingles) values (@id, @texto)", Me._conexion)
+                    alta.Parameters.AddWithValue("id", Total)
+                    alta.Parameters.AddWithValue("texto", LCase(Replace$(str, Chr(39), " ")))
+                    alta.ExecuteNonQuery()
+                    alta.Dispose()
                     ' Total advances only for texts not already found in idioma_sistema.
                     Total = Total + 1
                 End If
