@@ -74,6 +74,9 @@ Public Class Envio
             ' The box blocks until dismissed, before False is returned.
             MsgBox(My.Resources.Cadenas.ErrorEnviando, MsgBoxStyle.Information, My.Resources.Cadenas.Caption)
             resultado = False
+        Finally
+            mail.Attachments.Dispose()
+            mail.Dispose()
         End Try
         Return resultado
     End Function

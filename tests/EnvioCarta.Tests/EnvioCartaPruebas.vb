@@ -150,4 +150,22 @@ Public Class EnvioCartaPruebas
             correo.Detener()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TrasEnviarElAdjuntoQuedaLibre()
+        Dim correo As New ServidorSmtp(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
+        correo.Iniciar()
+        Dim validacion = Net.ServicePointManager.ServerCertificateValidationCallback
+        Net.ServicePointManager.ServerCertificateValidationCallback = Function(a, b, c, d) True
+        Dim adjunto = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".txt")
+        File.WriteAllText(adjunto, "carta")
+        Try
+            Assert.True(New Envio("Tienda", "tienda@correo.es", "clave", "localhost", "Oferta", "<p>Hola</p>", "ana@correo.es", New List(Of String) From {adjunto}).Enviar())
+            File.WriteAllText(adjunto, "otra carta")
+        Finally
+            Net.ServicePointManager.ServerCertificateValidationCallback = validacion
+            correo.Detener()
+            File.Delete(adjunto)
+        End Try
+    End Sub
 End Class
