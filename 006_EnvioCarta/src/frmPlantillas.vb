@@ -157,9 +157,9 @@ Public Class frmPlantillas
       Me.txtNomPlantilla.Text = Me.nombre_plantilla
 
 
-      ' Loading needs both the wrapped file and imagen_unica = 1. Otherwise the editor and the
-      ' image stay as they are.
-      If (System.IO.File.Exists(Application.StartupPath & "\plantillas\" & Me.nombre_plantilla & ".txt")) Then
+      ' Loading needs the wrapped file, the single-image body file and imagen_unica = 1. Otherwise
+      ' the editor and the image stay as they are.
+      If (System.IO.File.Exists(Application.StartupPath & "\plantillas\" & Me.nombre_plantilla & ".txt") AndAlso System.IO.File.Exists(Application.StartupPath & "\plantillas\" & Me.nombre_plantilla & "_offline_imagen_unica" & ".txt")) Then
         If (dt.Item("imagen_unica") = 1) Then
           devuelve = Application.StartupPath & "\plantillas\" & Me.nombre_plantilla & "_offline" & ".txt"
           devuelve = Application.StartupPath & "\plantillas\" & Me.nombre_plantilla & "_offline_imagen_unica" & ".txt"
@@ -193,7 +193,7 @@ Public Class frmPlantillas
   End Sub
   Private Sub bt_aceptar_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
     'Se controlara el existir la plantilla previamente o guardar directamente el archivo en la BD para su posterior consulta
-    If Me.txtNomPlantilla.Text.Length > 1 Then
+    If Me.txtNomPlantilla.Text.Length > 0 Then
       Dim Path As String
       Path = Application.StartupPath & "\plantillas\" + Me.txtNomPlantilla.Text + ".txt"
 

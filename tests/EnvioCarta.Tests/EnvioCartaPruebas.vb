@@ -109,6 +109,22 @@ Public Class EnvioCartaPruebas
         Next
     End Sub
 
+    <Fact>
+    Public Sub UnaPlantillaConNombreDeUnaLetraSeGuarda()
+        Dim conexion = BaseDatosPrueba.NuevaBase()
+        Dim carpeta = Instalar("plantillas")
+        Dim editor As New frmPlantillas(conexion, 800, 600, "D", "P")
+        editor.Show()
+        editor.txtNomPlantilla.Text = "Z"
+        Using Dialogos.CerrarModales() ' sin nombre válido avisa con un mensaje
+            Dialogos.Pulsar(editor, "bt_aceptar_Click")
+        End Using
+        editor.Close()
+        Assert.Equal(1L, Valor(conexion, "SELECT COUNT(*) FROM PLANTILLAS_CONFIGURACION WHERE NOMBRE_PLANTILLA = 'Z'"))
+        File.Delete(Path.Combine(carpeta, "Z.txt"))
+        File.Delete(Path.Combine(carpeta, "Z_offline_imagen_unica.txt"))
+    End Sub
+
     ' La consulta de los datos de la empresa (y las demás de EnviarCorreo) está oculta en el código ("SQL_DATOS_EMPRESA"):
     ' el ticket y la campaña se quedan ahí, sin pedir créditos, sin mandar nada y sin apuntarlo.
     <Fact>
