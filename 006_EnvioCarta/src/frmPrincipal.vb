@@ -289,10 +289,11 @@ Public Class frmPrincipal
     End Sub
 
     Private Sub btnActualizar_Click(sender As Object, e As EventArgs) Handles btnActualizar.Click
+        Dim fabrica As ChannelFactory(Of IService1) = Nothing
         Try
             Dim enlace As New BasicHttpBinding
             Dim direccion As New EndpointAddress(My.Settings.ServicioCreditosCorreo)
-            Dim fabrica As ChannelFactory(Of IService1) = New ChannelFactory(Of IService1)(enlace, direccion)
+            fabrica = New ChannelFactory(Of IService1)(enlace, direccion)
             Dim servicio As IService1 = fabrica.CreateChannel
 
             ' The account ID is taken from the label that CargarDatos filled. The button stays
@@ -316,6 +317,8 @@ Public Class frmPrincipal
 
         Catch ex As Exception
             MsgBox("Se produjo un error recuperando los datos. Inténtelo de nuevo en unos instantes.", vbInformation, "Melsarex")
+        Finally
+            If fabrica IsNot Nothing Then fabrica.Abort()
         End Try
     End Sub
 
