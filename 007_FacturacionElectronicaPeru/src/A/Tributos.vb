@@ -39,8 +39,8 @@ Module Tributos
                 resultado = 18 'IGV
             Case Cadenas.Obtener(1905)
                 resultado = 18 'IGV
-            ' Only these three codes give a zero rate; every other code, known or not, gets 18.
-            Case Cadenas.Obtener(64256), Cadenas.Obtener(64261), Cadenas.Obtener(64266)
+            ' Only these codes give a zero rate; every other code, known or not, gets 18.
+            Case Cadenas.Obtener(64256), Cadenas.Obtener(64261), Cadenas.Obtener(64266), Cadenas.Obtener(64271), Cadenas.Obtener(64276), Cadenas.Obtener(64281), Cadenas.Obtener(64286), Cadenas.Obtener(64291), Cadenas.Obtener(64296)
                 resultado = 0.00D
             Case Else
                 resultado = 18 'IGV
