@@ -130,7 +130,7 @@ Public Class AnulacionFacturaPV_F
             extra = "trans_ventapos"
         End If
         Dim montoRecibido As Double = 0
-        Dim cad As String = "select num_factura,fecha_factura,((no_grabadas+ grabadas)-descuento) as total,codigo_cli  from " & extra & " where id_venta=" & num_venta
+        Dim cad As String = "select num_factura,fecha_factura,((no_grabadas+ grabadas)-descuento) as total,codigo_cli,Impuesto,recibido,id_moneda  from " & extra & " where id_venta=" & num_venta
         Dim rs As OleDb.OleDbDataReader = Principal.bd.ConsultaBD(cad)
         If rs.Read Then
             ' A sale without an issue date is treated as issued now.
@@ -138,7 +138,7 @@ Public Class AnulacionFacturaPV_F
 
             ' idDatosCliente is later used by ObtenerDatosReceptor to find the billing data. It is
             ' 0 when the column is null.
-            idDatosCliente = IIf(IsDBNull(rs("num_factura")), 0, rs("num_factura"))
+            idDatosCliente = IIf(IsDBNull(rs("codigo_cli")), 0, rs("codigo_cli"))
 
 
             ImpuestoIncluido = IIf(rs("Impuesto") = 0, False, True)
@@ -152,7 +152,7 @@ Public Class AnulacionFacturaPV_F
 
         If anulacionBoleta > 0 Then
             ' codigo_mov is 1 for invoices and 2 for tickets.
-            cad = "select id_venta,cod_producto,nom_producto,precio_pv,entradas,no_grabadas,renta,grabadas,costo,descuento,efectivo,tarjeta,cheque,vales, (grabadas+exentas+no_grabadas+renta) as total from trans_ventapos where id_venta=" & anulacionBoleta & " and codigo_mov=" & IIf(Not EsTicket, 1, 2)
+            cad = "select id_venta,cod_producto,nom_producto,precio_pv,entradas,no_grabadas,renta,grabadas,costo,descuento,efectivo,tarjeta,cheque,vales, (grabadas+exentas+no_grabadas+renta) as total,h_detalle,factura_pie,codigo_metodo_pago from trans_ventapos where id_venta=" & anulacionBoleta & " and codigo_mov=" & IIf(Not EsTicket, 1, 2)
             rs = Principal.bd.ConsultaBD(cad)
             If rs.Read Then
                 cabeceraItem = IIf(IsDBNull(rs("h_detalle")), "", rs("h_detalle"))
@@ -169,13 +169,13 @@ Public Class AnulacionFacturaPV_F
 
         Dim rs As OleDb.OleDbDataReader = Principal.bd.ConsultaBD("SELECT max(" & campo & ") FROM trans_factura")
         If rs.Read Then
-            num_fac = rs.Item(0)
+            num_fac = IIf(IsDBNull(rs.Item(0)), 0, rs.Item(0))
         Else
         End If
         rs.Close()
 
-        ' Returns the highest invoice number minus one, e.g. 120 gives 119.
-        num_fac -= 1
+        ' Returns the highest invoice number plus one, e.g. 120 gives 121.
+        num_fac += 1
 
         Return num_fac
     End Function
@@ -194,8 +194,8 @@ Public Class AnulacionFacturaPV_F
     End Function
 
     ''' <summary>
-    ''' CrearTicket catches its own exceptions and shows them, so for tickets the record is still
-    ''' written after a failure. An exception in CrearFactura propagates and skips GuardarRegistro.
+    ''' CrearTicket catches its own exceptions, shows them and rethrows them. An exception in
+    ''' CrearTicket or CrearFactura propagates and skips GuardarRegistro.
     ''' </summary>
     Public Sub Enviar()
         If EsTicket = False Then
@@ -212,7 +212,7 @@ Public Class AnulacionFacturaPV_F
         Dim sql As String = ""
         sql = "create table if not exists trans_facturas_electronicas(num_venta integer);"
         sql &= "insert into trans_facturas_electronicas(num_venta,tipo,estado,fecha) values("
-        sql = sql & ",1,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "');"
+        sql = sql & num_venta & "," & IIf(Not EsTicket, 1, 2) & ",1,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "');"
         ' tipo is 1 for an invoice and 2 for a ticket. Procesa builds the same condition, so both
         ' must keep this mapping.
         Dim cond As String = " num_venta=" & num_venta & " and tipo=" & IIf(Not EsTicket, 1, 2)
@@ -260,6 +260,7 @@ Public Class AnulacionFacturaPV_F
 
         Catch ex As Exception
             Dim rpta = MsgBox(ex.Message)
+            Throw
         End Try
 
     End Sub
@@ -346,8 +347,9 @@ Public Class AnulacionFacturaPV_F
                 Dim msg As String = ""
                 msg = "create table if not exists trans_facturas_electronicas(num_venta integer);"
                 msg &= "insert into trans_facturas_electronicas(num_venta,tipo,estado,fecha) values("
-                msg = msg & "UPDATE respuestaSunat_pv SET mensaje='" & mensaje & "')"
-                msg = msg & ",1,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "')"
+                msg = msg & num_venta & "," & IIf(EsTicket, 2, 1)
+                msg = msg & ",1,'" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "');"
+                msg = msg & "UPDATE respuestaSunat_pv SET mensaje='" & mensaje & "'"
                 Dim cond As String = " num_venta=" & num_venta & " and tipo=" & IIf(EsTicket, 2, 1)
                 Dim i As Integer = Principal.bd.Update_BD_Local("trans_facturas_electronicas", msg, "", False, cond)
                 Dim i2 As Integer = Principal.bd.GrabacionBD("ArchivoRespuestaNoRecibido")
@@ -361,10 +363,9 @@ Public Class AnulacionFacturaPV_F
                     If IO.Directory.Exists(System.Windows.Forms.Application.StartupPath & "\BaseRespuesta") = False Then
                         My.Computer.FileSystem.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\BaseRespuesta")
                     End If
-                    ' CopyFile does not overwrite by default, so an existing CDR with the same
-                    ' name in BaseRespuesta makes this throw.
-                    My.Computer.FileSystem.CopyFile(dirComp & archivo & "-CDR.xml", System.Windows.Forms.Application.StartupPath & "\BaseRespuesta\" & archivo & "-CDR.xml")
-                    msg = "UPDATE respuestaSunat_pv SET mensaje='" & mensaje & "',r_firmacomprobante='" & comprobante_sunat & "')"
+                    ' CopyFile overwrites an existing CDR with the same name in BaseRespuesta.
+                    My.Computer.FileSystem.CopyFile(dirComp & archivo & "-CDR.xml", System.Windows.Forms.Application.StartupPath & "\BaseRespuesta\" & archivo & "-CDR.xml", True)
+                    msg = "UPDATE respuestaSunat_pv SET mensaje='" & mensaje & "',r_firmacomprobante='" & comprobante_sunat & "'"
                     Principal.bd.Update_BD_Local("trans_facturas_electronicas", msg, "", False, cond)
                 End If
 
