@@ -158,7 +158,7 @@ Public Class AnulacionFacturaPV_T
         ' The seller lookup runs only for positive codes. With zero or negative codes the seller
         ' fields stay empty.
         If _vendedorCod > 0 Then
-            sql = "SELECT VEN_NOMBRE  from  Usuario WHERE VEN_CODIGO=" & _vendedorCod
+            sql = "SELECT VEN_NOMBRE, PROD_IMPUESTO  from  Usuario WHERE VEN_CODIGO=" & _vendedorCod
             dr = bd.ConsultaBD(sql)
             If dr.Read Then
                 _vendedor = IIf(IsDBNull(dr("VEN_NOMBRE")), "", dr("VEN_NOMBRE"))
@@ -192,14 +192,14 @@ Public Class AnulacionFacturaPV_T
         Dim cod_ult As Long = -1
         Dim dr_estado As OleDbDataReader = bd.ConsultaBD("SELECT TOP 1 FAC_NUMERO FROM FACTURA ORDER BY FAC_NUMERO DESC")
         If dr_estado.Read Then
-            cod_ult = IIf(IsDBNull(dr_estado("contador")), -1, dr_estado("contador"))
+            cod_ult = IIf(IsDBNull(dr_estado("FAC_NUMERO")), -1, dr_estado("FAC_NUMERO"))
         End If
         dr_estado.Close()
         Return cod_ult
     End Function
     ''' <summary>
-    ''' GuardarRegistro runs after either branch. It also runs when CrearTicket has caught an
-    ''' exception and only shown its message.
+    ''' GuardarRegistro runs after either branch. It does not run when CrearTicket has shown an
+    ''' error, because the exception is rethrown to the caller.
     ''' </summary>
     Public Sub Enviar()
         If Not esBoleta Then CrearFactura() Else CrearTicket()
@@ -247,8 +247,9 @@ Public Class AnulacionFacturaPV_T
             Dim bajaPV As New BajaElectronicaPeru(_fechaEmision.ToString("yyyy-MM-dd"), DateTime.Now.ToString("yyyy-MM-dd"), "BAJA", _numFac, "", emisor, motivoAnulacion)
             bajaPV.GenerarDocumento()
         Catch ex As Exception
-            ' The error is shown and swallowed, so the caller cannot tell that generation failed.
+            ' The error is shown and rethrown, so the caller can tell that generation failed.
             Dim dato As MsgBoxResult = MsgBox(ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -332,7 +333,7 @@ Public Class AnulacionFacturaPV_T
                 sql += ""
                 sql = sql + "" + mensaje + "'"
                 sql = sql + ",FEC_XMLFECHAMODIFICACION='" + DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "'"
-                Dim complemento As String = "FECCodigo=" & _clie_numero
+                Dim complemento As String = "FECCodigo=" & _clie_numero & " and FEC_TIPO=" & IIf(Not esBoleta, 1, 2)
                 bd.Update_BD_Local(TABLA_FACTURA_ELECTRONICA, sql, "", False, complemento, False, "", "", "", -1)
                 Dim resultEnvio As Integer = bd.GrabacionBD("")
 
@@ -614,7 +615,7 @@ Public Class AnulacionFacturaPV_T
     ''' </summary>
     Public Function ObtenerCodigoImpuesto(cod As Long) As String
         Dim sqlImpuesto As String = "NO"
-        Dim sql As String = "select PROD_UNI_MED from producto WHERE PROD_CODIGO=" & cod
+        Dim sql As String = "select PROD_IMPUESTO from producto WHERE PROD_CODIGO=" & cod
         Dim dr As OleDbDataReader = bd.ConsultaBD(sql)
         If dr.Read Then
             sqlImpuesto = IIf(IsDBNull(dr("PROD_IMPUESTO")), "NO", dr("PROD_IMPUESTO"))
