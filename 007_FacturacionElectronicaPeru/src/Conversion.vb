@@ -17,12 +17,12 @@ Public Class Conversion
 
         Dim res_decimal As String
         If dec > 0 Then
-            res_decimal = String.Format("CON {0}/100 SOLES", dec)
+            res_decimal = String.Format("CON {0:00}/100 SOLES", dec)
         Else
             res_decimal = "CON 00/100 SOLES"
         End If
 
-        Dim res As String = Letras(v_num_temporal) & res_decimal
+        Dim res As String = Letras(v_num_temporal) & " " & res_decimal
         Return res
     End Function
 
@@ -124,7 +124,7 @@ Public Class Conversion
         ElseIf num < 2000000 Then
             res = "UN MILLON " & Letras(num Mod 1000000)
         ElseIf num < 1000000000000 Then
-            res = Letras(System.Math.Truncate(num / 1000000)) & " MILLONES "
+            res = Letras(System.Math.Truncate(num / 1000000)) & " MILLONES"
             If (num - System.Math.Truncate(num / 1000000) * 1000000) > 0 Then
                 res = res & " " & Letras(num - System.Math.Truncate(num / 1000000) * 1000000)
             End If

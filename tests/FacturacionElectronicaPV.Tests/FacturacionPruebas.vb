@@ -91,6 +91,12 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
+    Public Sub J2_LaLeyendaDeLaNotaDaElImporteEnLetras()
+        Assert.Equal("CIENTO VEINTICINCO CON 05/100 SOLES", FacturacionElectronicaPeru.Conversion.Enletras(125.05D))
+        Assert.Equal("DOS MILLONES UNO CON 00/100 SOLES", FacturacionElectronicaPeru.Conversion.Enletras(2000001D))
+    End Sub
+
+    <Fact>
     Public Sub J8_ElEnlaceQrDeTicketBaiDependeDeLaProvinciaYLlevaSuControl()
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
