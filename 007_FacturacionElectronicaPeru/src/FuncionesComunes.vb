@@ -565,7 +565,7 @@ Public Module FuncionesComunes
         If rs.Read() Then
             ' The comparison is against an exact "S". The result is also stored in the module
             ' field TicketbaiActivado.
-            If rs("TicketBai") = "S" Then
+            If Not IsDBNull(rs("TicketBai")) AndAlso rs("TicketBai") = "S" Then
                 TicketbaiActivado = True
             Else
                 TicketbaiActivado = False
@@ -654,7 +654,7 @@ Public Module FuncionesComunes
             ' The loop stops at the first matching table name or at the end of the rows.
             Do Until contador >= .Rows.Count Or existe
                 With .Rows(contador)
-                    If .Item("TABLE_NAME").ToString = "empresa" Then
+                    If .Item("TABLE_NAME").ToString.ToUpper = "FE_DOCUMENTOS_CORRECTOS" Then
                         existe = True
                     End If
                 End With
@@ -677,7 +677,9 @@ Public Module FuncionesComunes
         ' within 1000 ms.
         On Error Resume Next
         If My.Computer.Network.IsAvailable Then
-            If My.Computer.Network.Ping("facturacion.example", 1000) Then
+            Dim respondePing As Boolean = False
+            respondePing = My.Computer.Network.Ping("facturacion.example", 1000)
+            If respondePing Then
 
                 res = True
             End If
@@ -897,7 +899,7 @@ Public Module FuncionesComunes
         lm_StrCIF = Mid(valor, 2, 7)
         lm_StrLetraCIF = Mid(valor, 9)
 
-        If InStr(LoCadenaDeLetrasProhibidas, lm_Letra) = 0 Then
+        If InStr(LoCadenaDeLetrasProhibidas, lm_Letra) > 0 Then
             Return False
         End If
 
@@ -923,6 +925,7 @@ Public Module FuncionesComunes
             Case "A", "P", "Q", "S"
                 ' Adding 64 maps the control digit to a letter, so 1 becomes "A" and 4 becomes
                 ' "D".
+                If lm_IntSuma = 0 Then lm_IntSuma = 10
                 lm_IntSuma = lm_IntSuma + 64
                 lm_StrNumCIF = Chr(lm_IntSuma)
             Case "B"

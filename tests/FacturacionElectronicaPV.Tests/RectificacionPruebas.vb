@@ -42,6 +42,21 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
+    Public Sub J8_TicketBaiSinValorNoEstaActivadoYAlActivarseCreaSuTabla()
+        Ejecutar(conexion, "INSERT INTO empresa (razon) VALUES ('Bar Pepe')")
+        Assert.False(FuncionesComunes.TieneActivadoTicketbai(bd))
+        Ejecutar(conexion, "UPDATE empresa SET TicketBai = 'S'")
+        Assert.True(FuncionesComunes.TieneActivadoTicketbai(bd))
+        Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM FE_DOCUMENTOS_CORRECTOS")))
+    End Sub
+
+    <Fact>
+    Public Sub J8_ElCifDeUnaSociedadPasaLaComprobacion()
+        Assert.True(FuncionesComunes.Verificar_CIF("S1234567D"))
+        Assert.True(FuncionesComunes.Verificar_CIF("S2800004J"))
+    End Sub
+
+    <Fact>
     Public Sub J9_ElNumeroDeRectificativaSigueAlMayorYaGrabado()
         Assert.Equal(1L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
         Ejecutar(conexion, "INSERT INTO CABFACTURAS_RECT (NUMERO) VALUES (5)")
