@@ -135,12 +135,11 @@ Public Class GenerarLROE
             Loop While IO.File.Exists(path_factura)
         End If
 
-        ' The saved file keeps the XML exactly as built. Only the text sent below is altered.
+        ' The saved file keeps the XML exactly as built.
         xmlFactura.Save(path_factura)
         Dim comprobanteXml As New RecepcionPV
-        ' Every '&' is removed from the text that is sent, including the one that opens an entity
-        ' such as &amp;.
-        comprobanteXml.comprobanteXml = xmlFactura.OuterXml.Trim.Replace("&", "")
+        ' The text that is sent is the document's markup with surrounding whitespace trimmed.
+        comprobanteXml.comprobanteXml = xmlFactura.OuterXml.Trim
         xmlFactura = Nothing
         Dim codigoErrorEnvio As String = ""
 
@@ -223,7 +222,7 @@ Public Class GenerarLROE
 
         Dim comprobanteXml As New RecepcionPV
 
-        comprobanteXml.comprobanteXml = xmlFactura.OuterXml.Trim.Replace("&", "")
+        comprobanteXml.comprobanteXml = xmlFactura.OuterXml.Trim
         xmlFactura = Nothing
         Dim codigoErrorEnvio As String = ""
 
@@ -296,7 +295,7 @@ Public Class GenerarLROE
 
         Dim comprobanteXml As New RecepcionPV
 
-        comprobanteXml.comprobanteXml = xmlFactura.OuterXml.Trim.Replace("&", "")
+        comprobanteXml.comprobanteXml = xmlFactura.OuterXml.Trim
         xmlFactura = Nothing
         Dim codigoErrorEnvio As String = ""
 
