@@ -427,6 +427,7 @@ Partial Public Class GenerarListado
         ' This suffix goes on both query variants.
         CadenaSQL = CadenaSQL & CampoNombre(24441)
 
+        MiConsultaCabecera.Close()
         MiConsultaCabecera = ConexionBD.ConsultaBD(CadenaSQL)
 
         While MiConsultaCabecera.Read
