@@ -159,7 +159,7 @@ Partial Public Class GenerarListado
 
                     ' This query runs once for every row of the main list, because it sits inside
                     ' the loop over lista.
-                    Dim sSQL_datosContacto As String = "select top 1 telefono1vc as TLFUNOCONTACTO,telefono2vc as TLFDOSCONTACTO, persona1vc as PERSONAUNO,persona2vc as PERSONADOS ,mailvc as EMAILCONTACTO,faxvc as FAXCONTACTO, movilvc As MOVILCONTACTO  FROM NFACTUVCX where numventanuc = " & NumeroVentaImprimir & " "
+                    Dim sSQL_datosContacto As String = "select top 1 telefono1vc as TLFUNOCONTACTO,telefono2vc as TLFDOSCONTACTO, persona1vc as PERSONAUNO,persona2vc as PERSONADOS ,mailvc as EMAILCONTACTO,faxvc as FAXCONTACTO, movilvc As MOVILCONTACTO, telefonovc as TELEFONOVC  FROM NFACTUVCX where numventanuc = " & NumeroVentaImprimir & " "
 
                     Dim read_datosContacto As OleDbDataReader = Conexion.ConsultaBD(sSQL_datosContacto)
 
@@ -207,21 +207,21 @@ Partial Public Class GenerarListado
                         renglon.Texto13 = IIf(IsDBNull(read_datoEnvio("FAXENVIO")), "", read_datoEnvio("FAXENVIO"))
                         renglon.Texto14 = IIf(IsDBNull(read_datoEnvio("EMAILENVIO")), "", read_datoEnvio("EMAILENVIO"))
                         renglon.Texto15 = IIf(IsDBNull(read_datoEnvio("PERSONAENVIO")), "", read_datoEnvio("PERSONAENVIO"))
-                        renglon.Texto40 = IIf(IsDBNull(read_datoEnvio("DIRENVIO")), "", read_datoEnvio("VCXLIDIR2"))
+                        renglon.Texto40 = IIf(IsDBNull(read_datoEnvio("DIRENVIO")), "", read_datoEnvio("DIRENVIO"))
                         renglon.Texto41 = IIf(IsDBNull(read_datoEnvio("TELEFONO1ENVIO")), "", read_datoEnvio("TELEFONO1ENVIO"))
                         renglon.Texto42 = IIf(IsDBNull(read_datoEnvio("TELEFONO2ENVIO")), "", read_datoEnvio("TELEFONO2ENVIO"))
 
                         Dim textoPersona As String = IIf(IsDBNull(read_datoEnvio("VCXLI91")), "", read_datoEnvio("VCXLI91"))
                         Dim textoMovil As String = IIf(IsDBNull(read_datoEnvio("VCXLI8")), "", read_datoEnvio("VCXLI8"))
 
-                        ' A non-empty VCXLI91 or VCXLI8 replaces the value just put in Texto8 or
-                        ' Texto11; an empty one leaves it.
+                        ' A non-empty VCXLI91 or VCXLI8 replaces the value just put in Texto11 or
+                        ' Texto8; an empty one leaves it.
                         If textoPersona.Length > 0 Then
-                            renglon.Texto8 = textoPersona
+                            renglon.Texto11 = textoPersona
                         End If
 
                         If textoMovil.Length > 0 Then
-                            renglon.Texto11 = textoMovil
+                            renglon.Texto8 = textoMovil
                         End If
                     Else
                         renglon.Texto10 = IIf(IsDBNull(read_datoEnvio("Movil")), "", read_datoEnvio("Movil"))
@@ -229,7 +229,7 @@ Partial Public Class GenerarListado
                         renglon.Texto13 = IIf(IsDBNull(read_datoEnvio("FAXVC")), "", read_datoEnvio("FAXVC"))
                         renglon.Texto14 = IIf(IsDBNull(read_datoEnvio("MAILVC")), "", read_datoEnvio("MAILVC"))
                         renglon.Texto15 = IIf(IsDBNull(read_datoEnvio("personavc")), "", read_datoEnvio("personavc"))
-                        renglon.Texto40 = IIf(IsDBNull(read_datoEnvio("DIRVC")), "", read_datoEnvio("DIRECCIONVC"))
+                        renglon.Texto40 = IIf(IsDBNull(read_datoEnvio("DIRVC")), "", read_datoEnvio("DIRVC"))
                         renglon.Texto41 = IIf(IsDBNull(read_datoEnvio("TELEFONO1VC")), "", read_datoEnvio("TELEFONO1VC"))
                         renglon.Texto42 = IIf(IsDBNull(read_datoEnvio("TELEFONO2VC")), "", read_datoEnvio("TELEFONO2VC"))
                     End If
@@ -273,7 +273,7 @@ Partial Public Class GenerarListado
                 TextoDireccion &= IIf(IsDBNull(read_datoEnvio("CMLNombreMunicipio")), "", " " & read_datoEnvio("CMLNombreMunicipio"))
                 TextoDireccion &= IIf(IsDBNull(read_datoEnvio("CMLNombreProvincia")), "", " " & read_datoEnvio("CMLNombreProvincia"))
                 TextoDireccion &= " - "
-                TextoDireccion &= IIf(IsDBNull(read_datoEnvio("CMLNombrePais")), read_datoEnvio("FECHA"), read_datoEnvio("CMLNombrePais"))
+                TextoDireccion &= IIf(IsDBNull(read_datoEnvio("CMLNombrePais")), "", read_datoEnvio("CMLNombrePais"))
             Next
         End If
 
@@ -307,9 +307,8 @@ Partial Public Class GenerarListado
         CerrarConexionBD()
 
         Dim ok = False
-        ' lista(0) throws when the first query returned no rows, so an empty sale stops here
-        ' before any result list is set.
-        Dim totalNota As Double = lista(0).Numerico11
+        ' lista(0) is read only when the first query returned rows; an empty sale gives 0.
+        Dim totalNota As Double = If(lista.Count > 0, lista(0).Numerico11, 0)
         Dim ListadoFijo As Boolean = False
 
         For Each renglon As DatosListados In lista
