@@ -156,17 +156,17 @@ Partial Public Class GenerarListado
 
             Dim nombreAseguradora As String = obtnerNombreAseguradora(IIf(IsDBNull(miReader(I18("27365"))), -1, miReader(I18("27365"))))
 
-            Dim aParticular As Boolean = IIf(IsDBNull(miReader(I18("27388"))), "", miReader(I18("27388")))
+            Dim aParticular As Boolean = IIf(IsDBNull(miReader(I18("27388"))), False, miReader(I18("27388")))
             Dim TituloAseg = If(aParticular = I18("27397"), I18("483"), I18("10820"))
 
 
-            Dim conservacion As Boolean = IIf(IsDBNull(miReader(I18("27406"))), "", miReader(I18("27406")))
+            Dim conservacion As Boolean = IIf(IsDBNull(miReader(I18("27406"))), False, miReader(I18("27406")))
             Dim totTasaDuplicado As String = If(conservacion = True, I18("483"), I18("10820"))
 
-            Dim tPermiso As Boolean = IIf(IsDBNull(miReader(I18("27441"))), "", miReader(I18("27441")))
+            Dim tPermiso As Boolean = IIf(IsDBNull(miReader(I18("27441"))), False, miReader(I18("27441")))
             Dim tPermisoTitulo As String = If(tPermiso = True, I18("483"), I18("10820"))
 
-            Dim tHacienda As Boolean = IIf(IsDBNull(miReader(I18("27441"))), "", miReader(I18("27441")))
+            Dim tHacienda As Boolean = IIf(IsDBNull(miReader(I18("27441"))), False, miReader(I18("27441")))
             Dim HacSociedad As String = If(tHacienda = True, I18("483"), I18("10820"))
 
             ' Header values are copied onto every row gathered so far, including the summary row
@@ -285,6 +285,7 @@ Partial Public Class GenerarListado
                 End If
             Next
         End If
+        miReader.Close()
         Dim listadoClausula As New List(Of DatosListados)
 
         ' The clause query depends on esRecambio. Its rows go to the sub-report, each with the
@@ -306,6 +307,7 @@ Partial Public Class GenerarListado
             lineaVeh.Numerico30 = NumeroDecimales
             listadoClausula.Add(lineaVeh)
         Loop
+        miReader.Close()
         cargarMasDatosCliente()
 
         Dim encontroStock As Boolean = False
@@ -326,6 +328,7 @@ Partial Public Class GenerarListado
                     encontroStock = True
                 End If
             End If
+            miReader.Close()
             If encontroValidacion = True Then
                 'Es excepcionar Prestamo Vehiculo
                 Dim builder As Boolean = True
