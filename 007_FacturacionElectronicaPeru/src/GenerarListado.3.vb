@@ -42,7 +42,7 @@ Partial Public Class GenerarListado
         ' This must be set before the line query is read, because it decides how line amounts and
         ' totals are built.
         esFacturaAnteriorEsTicket = esVentaConTipoComprobante(TextoTablaPrincipal, NumeroVentaImprimir)
-        Dim sql = "Select " + TextoTablaLineas + ".NumeroVenta
+        Dim sql = "Select " + TextoTablaLineas + ".*
 ,(Select " + TextoTablaLineas + "_asiento.Numerico5 from " + TextoTablaLineas + "_asiento where " + TextoTablaLineas + "_asiento.NumeroVenta=" + TextoTablaLineas + ".NumeroVenta AND " + TextoTablaLineas + ".id=" + TextoTablaLineas + "_asiento.id) as Facturasanteriores
 from " + TextoTablaLineas + " "
         If Not esPresupuesto Then
@@ -106,10 +106,10 @@ from " + TextoTablaLineas + " "
             listaVentaProductos.Add(lineaDatos)
         End While
         tablaResultado.Close()
-        Dim rutalogo = Application.StartupPath + "\DocumentosUsuario"
+        Dim rutaLogoDocumento = Application.StartupPath + "\DocumentosUsuario"
         If IsDBNull(RutaLogo) Or RutaLogo.Length > 0 Then
             If File.Exists(Application.StartupPath + "\DocumentosUsuario\" + RutaLogo) Then
-                rutalogo = Application.StartupPath + "\DocumentosUsuario\" + RutaLogo
+                rutaLogoDocumento = Application.StartupPath + "\DocumentosUsuario\" + RutaLogo
             End If
         End If
         ' DatosEnvio and FacturaBD depend on opposite conditions, so exactly one of them follows
@@ -273,7 +273,7 @@ from " + TextoTablaLineas + " "
                 VentaProducto.Texto27 = IIf(EstadoPagado.Length = 0, "", EstadoPagado)
 
                 VentaProducto.Texto34 = TextoAvisoPositivo
-                VentaProducto.Texto35 = rutalogo
+                VentaProducto.Texto35 = rutaLogoDocumento
                 VentaProducto.Texto36 = TextoCliente
                 VentaProducto.Texto17 = IIf(ConMostrarAnoDocumento, Year(tablaResultado("texto18")) & "/", "")
                 If Not esPresupuesto Then
@@ -296,7 +296,7 @@ from " + TextoTablaLineas + " "
 
                 If Not IsDBNull(tablaResultado("FacturaBD")) Then
                     If tablaResultado("FacturaBD") = -1 Then
-                        TextoFacturaBD = ""
+                        TextoFacturaBD = "Rectificada"
                     End If
                 End If
                 If Not esPresupuesto Then
@@ -349,7 +349,7 @@ from " + TextoTablaLineas + " "
         If Not esPresupuesto Then
             ' listaVentaProductos(0) throws when the sale has no lines, so this block relies on at
             ' least one line being read.
-            Dim TotalBaseImponible = listaVentaProductos(0).Numerico11
+            Dim TotalBaseImponible = listaVentaProductos(0).Numerico7
             Dim hayasiento = False
             ' A count of zero means no row blocks the listing, so payments are shown. Any nonzero
             ' count sets the flag that suppresses the observations below.
@@ -362,6 +362,7 @@ from " + TextoTablaLineas + " "
                     tieneNoPermitidoFacturaAnteriores = True
                 End If
             End If
+            tablaResultado.Close()
             If hayasiento Then
                 Dim mostrarMarca = True
                 If TextoTablaPrincipal = WellTicket_tablaPrincipal Then
@@ -454,11 +455,12 @@ from " + TextoTablaLineas + " "
                         ' Any encoding or save error is swallowed. Texto33 then stays unset, and
                         ' the document prints without the QR image.
                         Try
-                            Dim imagenQR As Image = codificadorQR.Encode(TextoQR, Encoding.UTF8)
-                            AltoQR = imagenQR.Height
-                            ' The same file name is used every time, so each print overwrites the
-                            ' previous QR image.
-                            imagenQR.Save(Application.StartupPath + "\QRTicketbai.png", ImageFormat.Png)
+                            Using imagenQR As Image = codificadorQR.Encode(TextoQR, Encoding.UTF8)
+                                AltoQR = imagenQR.Height
+                                ' The same file name is used every time, so each print overwrites the
+                                ' previous QR image.
+                                imagenQR.Save(Application.StartupPath + "\QRTicketbai.png", ImageFormat.Png)
+                            End Using
                             For Each lineaVenta As DatosListados In listaVentaProductos
                                 lineaVenta.Texto33 = Application.StartupPath + "\QRTicketbai.png"
                             Next
