@@ -9,7 +9,7 @@ Partial Public Class GenerarListado
     Public Function traducirTexto(ByVal bd As ConexionNet, ByVal origen As String) As String
         Dim devolver As String = origen
 
-        Dim leer As OleDb.OleDbDataReader = bd.ConsultaBD("SELECT * FROM c8a6e605ebe0b43c0ea8fbf43c5f78ba4 WHERE c98191379e8b647782ab7457dc5c2790a4 = '" & Replace(origen, Chr(39), "‘") & "'")
+        Dim leer As OleDb.OleDbDataReader = bd.ConsultaBD("SELECT * FROM c8a6e605ebe0b43c0ea8fbf43c5f78ba4 WHERE c01635775100c5e1c9d5af756a3cd74b3 = '" & Replace(origen, Chr(39), "‘") & "'")
         If leer.Read() Then
             If Not IsDBNull(leer("c44337209ad4cd77e9dbffaa8f1a6fabb")) Then
                 ' An empty or null translation falls back to the original text.
