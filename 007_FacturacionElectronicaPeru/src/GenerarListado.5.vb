@@ -302,6 +302,7 @@ Partial Public Class GenerarListado
             Next
 
         End If
+        drAux.Close()
 
         'Desglose de impuestos para el subinforme
         Dim vListadoSubInforme As New List(Of DatosListados)
@@ -328,6 +329,7 @@ Partial Public Class GenerarListado
             vIva.Numerico30 = NumeroDecimales
             vListadoSubInforme.Add(vIva)
         End While
+        drAux.Close()
 
         ' Runs before any note is added to listaObservaciones below.
         LimpiarObservaciones()
@@ -336,7 +338,7 @@ Partial Public Class GenerarListado
         If esPresupuesto = False Then
             ' The pending balance starts from the stored total, which was copied onto every
             ' line record, so the first record holds it.
-            Dim vPendiente As Double = vListado(0).Numerico11
+            Dim vPendiente As Double = If(vListado.Count > 0, vListado(0).Numerico11, 0.0)
             Dim vMostrarPagos As Boolean = False
             mSQL = "SELECT Contado FROM FormasPagoVenta WHERE IdFactura = " & NumeroVentaImprimir
             drAux = cConexion.ConsultaBD(mSQL)
@@ -350,6 +352,7 @@ Partial Public Class GenerarListado
                     vPagosMostrados = True
                 End If
             End If
+            drAux.Close()
             If vMostrarPagos = True Then
                 Dim vEsFactura As Boolean = True
                 ' The Boolean is concatenated into the SQL text, so EsFactura is compared with
@@ -398,7 +401,7 @@ Partial Public Class GenerarListado
             Else
                 ' Any nonzero stored total is reported as pending when no payments were
                 ' listed.
-                If vListado(0).Numerico11 <> 0 Then
+                If vListado.Count > 0 AndAlso vListado(0).Numerico11 <> 0 Then
                     Dim vAviso As New DatosListados
                     vAviso.Texto1 = IIf(esPresupuesto, "Presupuesto", "Factura") & " pendiente de pago"
                     listaObservaciones.Add(vAviso)
