@@ -401,6 +401,7 @@ Partial Public Class GenerarListado
                     bHayPago = True
                 End If
             End If
+            DR.Close()
 
             If bAplicado Then
                 Dim bUsarPresupuesto As Boolean = True
@@ -415,6 +416,7 @@ Partial Public Class GenerarListado
                 cSQl = StrReplicate("x", 29) & NumeroVentaImprimir & StrReplicate("x", 80) & bUsarPresupuesto & StrReplicate("x", 8)
                 cSQl = cSQl & StrReplicate("x", 51)
                 DR = oConexion.ConsultaBD(cSQl)
+                DR.Close()
 
                 Dim dtCambios = oConexion.ConsultaBD_DataTable(cSQl)
 
