@@ -78,7 +78,7 @@ Partial Public Class GenerarListado
                 If IsDBNull(DR("IDCliente")) = False Then
                     ListadoDeudas.Texto30 = "Cód. " & DR("CodigoCliente")
                     If IsDBNull(DR("CIF")) = False Then
-                        ListadoDeudas.Texto30 = ListadoDeudas.Texto30 & " - " & DR("NIF")
+                        ListadoDeudas.Texto30 = ListadoDeudas.Texto30 & " - " & DR("CIF")
                     End If
                 End If
                 If IsDBNull(DR("Delegacion")) = False Then
@@ -288,6 +288,7 @@ Partial Public Class GenerarListado
                 End If
             Next
         End If
+        DR.Close()
 
         Dim ResultadoSubInforme As New List(Of DatosListados)
         If EsComprobante = False Then
@@ -310,6 +311,7 @@ Partial Public Class GenerarListado
             LineaDetalle.Numerico30 = Decimales
             ResultadoSubInforme.Add(LineaDetalle)
         Loop
+        DR.Close()
 
         CrearSubInformeDetallePasarACentimos()
         CrearSubInformeTotalesPasarACentimos()
@@ -317,9 +319,8 @@ Partial Public Class GenerarListado
         DatosPresupuestos = ""
         TienePlazos = False
         If esPresupuesto = False Then
-            ' Needs at least one detail row. With none, indexing the list throws
-            ' ArgumentOutOfRangeException.
-            Dim ImporteVencPronto As Double = ResultadoListadoFac(0).Numerico11
+            ' Taken from the first detail row. With no detail rows the starting amount is zero.
+            Dim ImporteVencPronto As Double = If(ResultadoListadoFac.Count > 0, ResultadoListadoFac(0).Numerico11, 0.0)
             Dim ActivadoImporte As Boolean = False
             consulta = "SELECT * FROM FormasPagoFactura WHERE IDFactura=" & NumeroVentaImprimir
             DR = CL.ConsultaBD(consulta)
@@ -333,6 +334,7 @@ Partial Public Class GenerarListado
                     TienePlazos = True
                 End If
             End If
+            DR.Close()
             If ActivadoImporte = True Then
                 Dim EsPlazoPresupuesto As Boolean = True
                 ' This block runs only for invoices, so Tablas is always FacturaClientes here and
@@ -345,6 +347,7 @@ Partial Public Class GenerarListado
                 consulta = "SELECT * FROM PlazosClientes WHERE IDFactura=" & NumeroVentaImprimir & " AND EsPresupuesto=" & EsPlazoPresupuesto & " AND Importe<>0"
                 consulta &= " ORDER BY IDPlazo"
                 DR = CL.ConsultaBD(consulta)
+                DR.Close()
                 Dim TablaPlazos As DataTable = CL.ConsultaBD_DataTable(consulta)
                 If TablaPlazos.Rows.Count > 0 Then
                     TienePlazos = True
