@@ -35,7 +35,7 @@ Partial Public Class GenerarListado
         If texto.Length > 0 Then
             If Len(texto) > 0 Then
                 If Len(texto) Mod lenEtiqueta <> 0 Then
-                    totEt = (Val(Len(texto) / lenEtiqueta + 1))
+                    totEt = (Val(Len(texto) \ lenEtiqueta + 1))
                 Else
                     totEt = (Val(Len(texto) / lenEtiqueta))
                 End If
@@ -89,7 +89,7 @@ Partial Public Class GenerarListado
         If texto.Length > 0 Then
             If Len(texto) > 0 Then
                 If Len(texto) Mod lenEtiqueta <> 0 Then
-                    totEt = (Val(Len(texto) / lenEtiqueta + 1))
+                    totEt = (Val(Len(texto) \ lenEtiqueta + 1))
                 Else
                     totEt = (Val(Len(texto) / lenEtiqueta))
                 End If
@@ -132,7 +132,7 @@ Partial Public Class GenerarListado
         If texto.Length > 0 Then
             If Len(texto) > 0 Then
                 If Len(texto) Mod lenEtiqueta <> 0 Then
-                    totEt = (Val(Len(texto) / lenEtiqueta + 1))
+                    totEt = (Val(Len(texto) \ lenEtiqueta + 1))
                 Else
                     totEt = (Val(Len(texto) / lenEtiqueta))
                 End If
@@ -161,8 +161,9 @@ Partial Public Class GenerarListado
 
         Dim reader2 As OleDb.OleDbDataReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD(s2)
         If reader2.Read() Then
-            texto = reader2(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(36212))
+            texto = reader2(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(36212)).ToString()
         End If
+        reader2.Close()
 
         Dim lenEtiqueta = 255
         Dim etiqueta = ""
@@ -171,7 +172,7 @@ Partial Public Class GenerarListado
         If texto.Length > 0 Then
             If Len(texto) > 0 Then
                 If Len(texto) Mod lenEtiqueta <> 0 Then
-                    totEt = (Val(Len(texto) / lenEtiqueta + 1))
+                    totEt = (Val(Len(texto) \ lenEtiqueta + 1))
                 Else
                     totEt = (Val(Len(texto) / lenEtiqueta))
                 End If
