@@ -300,6 +300,7 @@ Partial Public Class GenerarListado
                 End If
             Next
         End If
+        reader.Close()
         ' Llenamos el subinforme de Observaciones
         Dim datosListadoCuentas As List(Of DatosListados) = New List(Of DatosListados)
         ' The subreport query is chosen by mostrarPVP. Both variants share the same detail table,
@@ -329,9 +330,9 @@ Partial Public Class GenerarListado
 
         If esPresupuesto = False Then
 
-            ' This needs at least one detail line. With none, indexing item 0 throws. Numerico11
+            ' With no detail line the balance starts at zero. Numerico11
             ' here is the header value copied onto every line above.
-            Dim totalPagos As Double = datosListado(0).Numerico11
+            Dim totalPagos As Double = If(datosListado.Count > 0, datosListado(0).Numerico11, 0)
             Dim pagadoTotalmente As Boolean = False
 
             instruccionSQL = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(24535) & NumeroVentaImprimir
@@ -345,6 +346,7 @@ Partial Public Class GenerarListado
                     PosdatosDeConsultaLibre = True
                 End If
             End If
+            reader.Close()
             If pagadoTotalmente = True Then
                 Dim SumarDeclaracion As Boolean = True
                 ' In this branch esPresupuesto is False, so tablaCabecera still holds the value
@@ -357,7 +359,6 @@ Partial Public Class GenerarListado
                 ' The Boolean is concatenated into the SQL as VB's string form, "True" or "False".
                 instruccionSQL = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(24780) & NumeroVentaImprimir & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25392) & SumarDeclaracion & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(3418)
                 instruccionSQL += A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25558)
-                reader = conexionBD.ConsultaBD(instruccionSQL)
                 Dim tablaPagos As DataTable = conexionBD.ConsultaBD_DataTable(instruccionSQL)
                 If tablaPagos.Rows.Count > 0 Then
                     PosdatosDeConsultaLibre = True
