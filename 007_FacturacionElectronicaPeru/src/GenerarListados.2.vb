@@ -244,6 +244,7 @@ Partial Public Class GenerarListado
 
             Next
         End If
+        cConsulta3.Close()
 
         'Para hacer las cabeceras por cada albaran
         Dim listaDeAlbaranes As New List(Of DatosListados)
@@ -270,13 +271,14 @@ Partial Public Class GenerarListado
             DatosLineas.Numerico30 = NumeroDecimales
             listaDeAlbaranes.Add(DatosLineas)
         End While
+        cConsulta3.Close()
 
         CargaListadoAuxiliar()
 
         Dim salir = False
-        ' This needs at least one sale line; with none, reading the first element throws. The
-        ' starting value is column 8776 of the header row, or 0 if that row was not read.
-        Dim CabeceraOk = listaLineas(0).Numerico11
+        ' With no sale lines the starting value is 0. Otherwise it is column 8776 of the header
+        ' row, or 0 if that row was not read.
+        Dim CabeceraOk = If(listaLineas.Count > 0, listaLineas(0).Numerico11, 0)
 
         Dim linCabOk = False
         'Si hay alguna línea
@@ -293,6 +295,7 @@ Partial Public Class GenerarListado
                 salir = True
             End If
         End If
+        cConsulta3.Close()
 
         If linCabOk Then
             'tiene líneas
