@@ -51,7 +51,7 @@ Partial Public Class GenerarListado
                 If Len(observaciones) Mod ln <> 0 Then
                     ' A partial block adds one line: 600 characters give three lines, covering
                     ' characters 1-255, 256-510 and 511-600.
-                    n = Val(Len(observaciones) / ln + 1)
+                    n = Len(observaciones) \ ln + 1
                 Else
                     n = Val(Len(observaciones) / ln)
                 End If
@@ -98,7 +98,7 @@ Partial Public Class GenerarListado
         If observaciones.Length > 0 Then
             If Len(observaciones) > 0 Then
                 If Len(observaciones) Mod ln <> 0 Then
-                    n = Val(Len(observaciones) / ln + 1)
+                    n = Len(observaciones) \ ln + 1
                 Else
                     n = Val(Len(observaciones) / ln)
                 End If
@@ -128,7 +128,7 @@ Partial Public Class GenerarListado
                 rutalogoSobreCliente = Application.StartupPath + "\Logotipos\" + rutaLogo
             End If
         End If
-        Dim sql As String = "Select ReportSocial,ContAgente,ContBuen from Clientes WHERE CodigoCliente =" & codCliente
+        Dim sql As String = "Select ReportSocial,ContAgente,ContBuen,Campo4,Campo5,Campo6,Campo7,Campo8 from Clientes WHERE CodigoCliente =" & codCliente
         Dim rsCLI As OleDbDataReader = conexion.ConsultaBD(sql)
         ' Only the first customer row is used; with no match, listaResultado is left empty.
         If rsCLI.Read Then
@@ -144,6 +144,7 @@ Partial Public Class GenerarListado
             objListado.Texto35 = rutalogoSobreCliente
             lista.Add(objListado)
         End If
+        rsCLI.Close()
         listaResultado = lista
     End Sub
 
