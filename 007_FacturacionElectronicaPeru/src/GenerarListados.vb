@@ -208,6 +208,7 @@ Partial Public Class GenerarListado
 
 
         End If
+        dr_Abono.Close()
 
         ' The tax summary query depends on the rectificativo flag, and the same suffix is appended
         ' in both cases.
@@ -253,6 +254,7 @@ Partial Public Class GenerarListado
             listaImpuestos.Add(regPesta)
 
         End While
+        dr_Abono.Close()
 
         'Recupero al Empresa y Teléfono de la CCAA del Cliente y la descripcion del Registro
         RecuperarDatosEmpresaPieCCAACliente()
@@ -309,10 +311,11 @@ Partial Public Class GenerarListado
                     ' If encoding or saving fails, Texto33 is not set and the report is printed
                     ' without the QR image.
                     Try
-                        Dim img As Bitmap = codificador.Encode(datos, Encoding.UTF8)
-                        tamanoPixeles = img.Height
-                        'Grabamos el QR
-                        img.Save(Application.StartupPath + Multi_Idioma.Traductor.Traducir(31221), Drawing.Imaging.ImageFormat.Png)
+                        Using img As Bitmap = codificador.Encode(datos, Encoding.UTF8)
+                            tamanoPixeles = img.Height
+                            'Grabamos el QR
+                            img.Save(Application.StartupPath + Multi_Idioma.Traductor.Traducir(31221), Drawing.Imaging.ImageFormat.Png)
+                        End Using
 
                         'Almacenamos el fichero de la imagen del QR para imprimirlo
                         For Each rg In listaDatos
