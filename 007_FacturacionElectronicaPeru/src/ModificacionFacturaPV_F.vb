@@ -246,9 +246,9 @@ Public Class ModificacionFacturaPV_F
         consulta += ", "
         consulta += "numAbono='" + CStr(numAbonoRectificativoFinal) + "'"
         consulta += ", FechaEnvio='" + Date.Now.ToString("MM-dd-yyyy") + "'"
-        consulta += ", HoraEnvio='" + Date.Now.ToString("hh:mm") + "'"
+        consulta += ", HoraEnvio='" + Date.Now.ToString("HH:mm") + "'"
         consulta += ", Descripcion='" + descFacturaVisible + "'"
-        condicion = "serieAbono=" + numeroAbono + " AND esBoleta=" & IIf(esBoleta = False, 1, 2)
+        condicion = "serieAbono=" + numeroAbono + " AND esBoleta=" & IIf(esBoleta = False, 3, 4)
 
         Dim result As Integer = bd.Update_BD_Local("ventas_Modificaciones_F", consulta, "", False, condicion, False, "", "", "", -1)
     End Sub
@@ -304,6 +304,7 @@ Public Class ModificacionFacturaPV_F
             TicketElectronica.GenerarDocumento()
         Catch eC As Exception
             Dim mensajeEx As MsgBoxResult = MsgBox(eC.Message)
+            Throw
         End Try
     End Sub
 
@@ -628,8 +629,10 @@ Public Class ModificacionFacturaPV_F
         Dim _base As DataColumn = timp.Columns.Add("Base")
         Dim _cuota As DataColumn = timp.Columns.Add("Cuota")
         For Each filaFactura As DataRow In desgloseFactura.Tables("Desglose").Rows
+            Dim encontrada As Boolean = False
             For Each filaAbono As DataRow In desgloseAbono.Tables("Desglose").Rows
                 If filaFactura("Porcentaje") = filaAbono("Porcentaje") Then
+                    encontrada = True
                     Dim fila As DataRow = timp.NewRow()
                     fila("Porcentaje") = filaFactura("Porcentaje")
                     Dim diferencia As Double = filaFactura("Base") - filaAbono("Base")
@@ -637,7 +640,7 @@ Public Class ModificacionFacturaPV_F
                     fila("Cuota") = FormatNumber(cuota, 2)
                     fila("Base") = FormatNumber(diferencia - cuota, 2)
                     timp.Rows.Add(fila)
-                Else
+                ElseIf Not encontrada AndAlso filaAbono Is desgloseAbono.Tables("Desglose").Rows(desgloseAbono.Tables("Desglose").Rows.Count - 1) Then
                     Dim fila As DataRow = timp.NewRow()
                     fila("Porcentaje") = filaFactura("Porcentaje")
                     Dim baseFactura As Double = filaFactura("Base")
@@ -732,7 +735,7 @@ Public Class ModificacionFacturaPV_F
                 fila("ValorVenta") = FormatNumber(reader("PrecioAbono") * reader("Cantidad") - reader("ImporteDescuento"), 2)
             Else
                 fila("PrecioUnitario") = FormatNumber(reader("PrecioAbono"), 2)
-                fila("ValorVenta") = FormatNumber(reader("PrecioAbono") * reader("Cantidad") - reader("ImporteDescuento") + reader("TipoImpuesto"), 2)
+                fila("ValorVenta") = FormatNumber(reader("PrecioAbono") * reader("Cantidad") - reader("ImporteDescuento") + reader("TotalImpuesto"), 2)
             End If
             fila("DescuentoSinImpuesto") = FormatNumber(reader("ImporteDescuento") - impuestoDescuento, 2)
             fila("TipoPrecio") = "PRECIO"
@@ -796,7 +799,7 @@ Public Class ModificacionFacturaPV_F
     Private Function ImpuestosMensajeAbono() As DataSet
         Dim tablaLineas As String = "ventas_lineas_abono"
         Dim tablaVentas As String = "ventas_abono"
-        Dim campo As String = "Serie_F"
+        Dim campo As String = "NumAbono"
         If esBoleta = True Then
             tablaLineas = "ventas_boletas_lineas_abono"
             tablaVentas = "ventas_boletas_abono"
