@@ -417,6 +417,7 @@ Public Class ModificacionFacturaPV_R
             factura.GenerarDocumento()
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
 
     End Sub
@@ -847,6 +848,7 @@ Public Class ModificacionFacturaPV_R
         Dim impuesto As DataColumn = t.Columns.Add(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7299))
 
         For Each row As DataRow In impuestos.Tables(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7122)).Rows
+            Dim encontrado As Boolean = False
             For Each fila As DataRow In impuestosAbono.Tables(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7122)).Rows
 
                 If row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245)) = fila(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245)) Then
@@ -862,24 +864,27 @@ Public Class ModificacionFacturaPV_R
                     row2(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187)) = FormatNumber(base4 - impuesto4, 2)
 
                     t.Rows.Add(row2)
-
-                Else
-
-                    Dim row3 As DataRow = t.NewRow()
-                    row3(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245)) = row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245))
-
-                    Dim base3 As Double = row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187))
-
-                    Dim impuesto3 As Double = ObtenerValorImpuesto(ImpuestoIncluido, row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187)), row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245)))
-
-                    row3(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7299)) = FormatNumber(impuesto3, 2)
-                    row3(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187)) = FormatNumber(base3 - impuesto3, 2)
-
-                    t.Rows.Add(row3)
+                    encontrado = True
 
                 End If
 
             Next fila
+
+            If Not encontrado Then
+
+                Dim row3 As DataRow = t.NewRow()
+                row3(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245)) = row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245))
+
+                Dim base3 As Double = row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187))
+
+                Dim impuesto3 As Double = ObtenerValorImpuesto(ImpuestoIncluido, row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187)), row(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7245)))
+
+                row3(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7299)) = FormatNumber(impuesto3, 2)
+                row3(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(7187)) = FormatNumber(base3 - impuesto3, 2)
+
+                t.Rows.Add(row3)
+
+            End If
         Next row
 
         Return ds
