@@ -1,5 +1,6 @@
 Imports ComprobacionQR
 Imports System.IO
+Imports System.Globalization
 ''' <summary>
 ''' Holds the totals and references of one credit or debit note. GenerarDocumento writes the note as
 ''' pipe-separated text files in cCarpeta.
@@ -95,16 +96,16 @@ Public Class NotaElectronicaPeru
         cabecera.desMotivo = cDesMotivo
         cabecera.numDocAfectado = cAfectado
         cabecera.tipDocAfectado = cTipoAfectado
-        ' Assumes the current culture writes Decimal with a comma as decimal separator. Dots are
-        ' dropped and the comma becomes a dot, so "12,50" is written as "12.50".
-        cabecera.sumTotTributos = cTotImpuestos.ToString().Replace(".", "").Replace(",", ".")
-        cabecera.sumTotValVenta = cTotVenta.ToString().Replace(".", "").Replace(",", ".")
-        cabecera.sumPrecioVenta = cTotComprobante.ToString().Replace(".", "").Replace(",", ".")
-        cabecera.sumDescTotal = cTotDescuentos.ToString().Replace(".", "").Replace(",", ".")
+        ' Amounts are written with the invariant culture, so a dot is the decimal separator
+        ' whatever the current culture, and 12.50 is written as "12.50".
+        cabecera.sumTotTributos = cTotImpuestos.ToString(CultureInfo.InvariantCulture)
+        cabecera.sumTotValVenta = cTotVenta.ToString(CultureInfo.InvariantCulture)
+        cabecera.sumPrecioVenta = cTotComprobante.ToString(CultureInfo.InvariantCulture)
+        cabecera.sumDescTotal = cTotDescuentos.ToString(CultureInfo.InvariantCulture)
         cabecera.sumOtrosCargos = ""
         cabecera.sumTotalAnticipos = ""
         ' Carries the same amount as sumPrecioVenta, the document total.
-        cabecera.sumImpVenta = cTotComprobante.ToString().Replace(".", "").Replace(",", ".")
+        cabecera.sumImpVenta = cTotComprobante.ToString(CultureInfo.InvariantCulture)
         cabecera.ublVersionId = "2.1"
         cabecera.customizationId = "2.0"
 
@@ -190,8 +191,8 @@ Public Class NotaElectronicaPeru
         tributo.nomTributo = pFunciones.ObtenerNombreTributo("IGV")
         tributo.codTipTributo = pFunciones.ObtenerTipoTributo("IGV")
         ' The taxable base is the sale total, while the tax amount is the full tax total.
-        tributo.mtoBaseImponible = cTotVenta.ToString().Replace(".", "").Replace(",", ".")
-        tributo.mtoTributo = cTotImpuestos.ToString().Replace(".", "").Replace(",", ".")
+        tributo.mtoBaseImponible = cTotVenta.ToString(CultureInfo.InvariantCulture)
+        tributo.mtoTributo = cTotImpuestos.ToString(CultureInfo.InvariantCulture)
         nota.tributos.Add(tributo)
 
         archivoTributos = ""
@@ -244,9 +245,9 @@ Public Class NotaElectronicaPeru
 
     Public Sub crearArchivoTexto(nomArchivo As String, texto As String)
         Dim sfile As System.IO.StreamWriter
-        ' Opens in append mode. Running this again for the same document adds lines to the
-        ' existing files instead of replacing them.
-        sfile = My.Computer.FileSystem.OpenTextFileWriter(cCarpeta & "\" & nomArchivo, True)
+        ' Opens in overwrite mode. Running this again for the same document replaces the
+        ' existing files instead of adding lines to them.
+        sfile = My.Computer.FileSystem.OpenTextFileWriter(cCarpeta & "\" & nomArchivo, False)
         sfile.WriteLine(texto)
         sfile.Close()
     End Sub

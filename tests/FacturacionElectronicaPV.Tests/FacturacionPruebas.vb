@@ -46,6 +46,24 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
+    Public Sub J2_LaNotaRepetidaEnPeruEscribeUnaVezSusImportesConPunto()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-PE")
+        Try
+            Dim ds As New DataSet
+            ds.Tables.Add("Table")
+            Dim nota As New NotaElectronicaPeru("07", "3", "FC01", emisor, New ReceptorPV("Cliente", "1", "12345678", "51", "", "", "", ""), ds, "PEN", 0, 0, 50, 0, 50, 0, 59, 0, 50, 9, 59, "2026-12-18", "10:00:00", "01", "DEVOLUCION", "F001-1", "01", carpeta)
+            nota.GenerarDocumento()
+            nota.GenerarDocumento()
+            Dim lineas = File.ReadAllLines(Path.Combine(carpeta, "20123456789-07-FC01-3.NOT"))
+            Assert.Single(lineas)
+            Assert.Contains("|9.00|59.00|59.00|0.00|", lineas(0))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J3_LaBajaDeSunatEscribeUnaLineaPorComprobante()
         Dim baja As New BajaElectronicaPeru("2026-12-17", "2026-12-18", "01", "F001-1", "ERROR EN EL RUC", emisor, carpeta)
         baja.GenerarDocumento()
