@@ -270,11 +270,12 @@ Partial Public Class ImprimirFacturaVF_T
                     ' The same file in the startup folder is overwritten for every ticket, so that
                     ' folder must be writable. Every row points at this one path.
                     imaQR.Save(Application.StartupPath + "\qrcodeFactura.png", System.Drawing.Imaging.ImageFormat.Png)
+                    imaQR.Dispose()
                     For Each caratula As DatosListados In listaCaratulas
                         caratula.Texto26 = Application.StartupPath + "\qrcodeFactura.png"
                     Next
                 Catch exc As Exception
-
+                    MsgBox("No se pudo generar el código QR de la factura: " + exc.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
         End If
