@@ -37,7 +37,7 @@ Partial Public Class ImprimirFacturaVF_T
         " From dbempresa INNER JOIN dbseries ON dbseries.empresa = dbempresa.id" &
         " INNER JOIN dbEmpreSucur As emp ON emp.codigoempre = dbempresa.codigo" &
         " INNER JOIN dbfactura ON(dbfactura.serie = dbseries.nombre And dbfactura.sucursal = emp.codigosucur) " &
-        " WHERE dbfactura.codigo=factura._pyc_global"
+        " WHERE dbfactura.codigo=" & numero
 
         Registro = con.ConsultaBD_DataTableReader(vSql)
         ' Keeps the last non-null razonsocial. With no rows, or only nulls, the " - " placeholder
@@ -66,7 +66,9 @@ Partial Public Class ImprimirFacturaVF_T
         " (SELECT MAX(descripcion) FROM dbvales WHERE codigo=dbfactura.codsifacturaproc) AS descripcion, dbclientes.direccion, dbSerie As Texto35," &
         " dbspro_facturascabecera.nombre AS fpago, dbemisores.nombre AS emisor" &
         " FROM dbfactura INNER JOIN dbclientes ON dbclientes.codigo = dbfactura.cliente" &
-        " INNER JOIN dbfactura ON dbfactura.codsifacturaproc=dbspro_facturascabecera.codigo" &
+        " INNER JOIN dbspro_facturascabecera ON dbfactura.codsifacturaproc=dbspro_facturascabecera.codigo" &
+        " INNER JOIN dbseries ON dbfactura.serie = dbseries.nombre" &
+        " INNER JOIN dbempresa ON dbseries.empresa = dbempresa.id" &
         " INNER JOIN dbemisores ON dbemisores.codigo = dbfactura.codemisor" &
         " WHERE dbfactura.codigo=" & numero
 
@@ -143,7 +145,7 @@ Partial Public Class ImprimirFacturaVF_T
 
             datos.Texto1 = vAgente
 
-            datos.Texto2 = IIf(vNombreCliente <> "", vNombreCliente & " (" & vCodigoCliente, vCodigoCliente)
+            datos.Texto2 = IIf(vNombreCliente <> "", vNombreCliente & " (" & vCodigoCliente & ")", vCodigoCliente)
             datos.Texto20 = IIf(vNombreCliente <> "", vNombreCliente & " (", "")
 
             datos.Texto3 = vModoPago
@@ -273,12 +275,13 @@ Partial Public Class ImprimirFacturaVF_T
 
                 Try
                     ' Byte mode encodes the text as UTF-8 bytes.
-                    Dim imagenQr As Image = QRC.Encode(value, System.Text.Encoding.UTF8)
+                    Using imagenQr As Image = QRC.Encode(value, System.Text.Encoding.UTF8)
                     Escala = imagenQr.Height
                     ' Written to one fixed file in the startup folder and overwritten on every
                     ' call. The rows hold only the path, so the file must still exist when the
                     ' report renders.
                     imagenQr.Save(Application.StartupPath & "\imgqr.png", System.Drawing.Imaging.ImageFormat.Png)
+                    End Using
 
                     For Each dato As DatosListados In lista
                         ' Replaces the branch name set earlier with the image path on every row.
