@@ -284,8 +284,8 @@ Partial Public Class ImprimirFacturaVF_T
                 oQR.QRCodeBackgroundColor = System.Drawing.Color.FromArgb(QRcolorF)
                 oQR.QRCodeForegroundColor = System.Drawing.Color.FromArgb(QRcolorC)
 
-                ' If encoding or saving throws, Texto26 stays unset and printing continues without
-                ' the image.
+                ' If encoding or saving throws, the error is shown, Texto26 stays unset and
+                ' printing continues without the image.
                 Try
 
                     Dim imageQR As System.Drawing.Image = oQR.Encode(textoQR, System.Text.Encoding.UTF8)
@@ -298,6 +298,7 @@ Partial Public Class ImprimirFacturaVF_T
                         d.Texto26 = Application.StartupPath & ObtenerValorCaracteres(281479)
                     Next
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 End Try
             End If
         End If
