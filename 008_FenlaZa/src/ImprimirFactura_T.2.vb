@@ -75,7 +75,7 @@ Partial Public Class ImprimirFactura_T
         ' and the text fields stay empty.
         If dtDatosEmpresa.Read() Then
 
-            nombreTipoIva = ObtenerTipoIva(CLng(dtDatosEmpresa("TotalVenta")), "T")
+            nombreTipoIva = ObtenerTipoIva(numero, "T")
 
             txtFecha = dtDatosEmpresa("Fecha")
 
@@ -186,8 +186,8 @@ Partial Public Class ImprimirFactura_T
                 Datos_Linea_Fila.Texto35 = rutaLogo
             Else
 
-                If File.Exists(Application.StartupPath & "..\LogoTicketBai") Then
-                    rutaLogoDefecto = Application.StartupPath & "..\LogoTicketBai"
+                If File.Exists(Path.Combine(Application.StartupPath, "..\LogoTicketBai")) Then
+                    rutaLogoDefecto = Path.Combine(Application.StartupPath, "..\LogoTicketBai")
                     Datos_Linea_Fila.Texto35 = rutaLogoDefecto
                 End If
             End If
