@@ -80,7 +80,7 @@ Partial Public Class ImprimirFactura_T
                 ' The QR block queries Facturas again for that reason.
                 reader = conex.ConsultaBD_DataTableReader(SQL)
                 If reader.Read Then
-                    nombre_Cliente = reader("Nombre_Comercial") & " (" & reader("Nombre")
+                    nombre_Cliente = reader("Nombre_Comercial") & " (" & reader("Nombre") & ")"
                     NIF_Cliente = IIf(IsDBNull(reader("NIF")), "", reader("NIF"))
                     dirCliente = IIf(IsDBNull(reader("Dir")), "", reader("Dir"))
                     locCliente = IIf(IsDBNull(reader("Loc")), "", reader("Loc"))
@@ -190,7 +190,7 @@ Partial Public Class ImprimirFactura_T
         If dicbases.Count > 0 Then
             Dim textomemo3 As String = ""
             For Each elem As KeyValuePair(Of Double, Double) In dicbases
-                textomemo3 = textomemo3 + "Base: " & elem.Key & "€,  I.V.A.:" & elem.Value & "€" & vbNewLine
+                textomemo3 = textomemo3 + "I.V.A. " & elem.Key & "%:  " & elem.Value & "€" & vbNewLine
             Next
             For Each itemListado In listaVistaPrevia
                 itemListado.Memo3 = textomemo3
@@ -233,11 +233,12 @@ Partial Public Class ImprimirFactura_T
                 ' Any encoding or save failure is swallowed. Texto26 then stays unset and the
                 ' report shows no QR image.
                 Try
-                    Dim imagenQR As System.Drawing.Image = qrEncoder.Encode(ImagenPagare, Encoding.UTF8)
-                    tamañoImagenPagare = imagenQR.Height
-                    ' Every invoice writes to the same fixed file in the startup folder and
-                    ' overwrites the previous image.
-                    imagenQR.Save(Windows.Forms.Application.StartupPath & "\PosQR.png", ImageFormat.Png)
+                    Using imagenQR As System.Drawing.Image = qrEncoder.Encode(ImagenPagare, Encoding.UTF8)
+                        tamañoImagenPagare = imagenQR.Height
+                        ' Every invoice writes to the same fixed file in the startup folder and
+                        ' overwrites the previous image.
+                        imagenQR.Save(Windows.Forms.Application.StartupPath & "\PosQR.png", ImageFormat.Png)
+                    End Using
                     For Each itemListado In listaVistaPrevia
                         itemListado.Texto26 = Windows.Forms.Application.StartupPath & "\PosQR.png"
                     Next
