@@ -16,7 +16,7 @@ Partial Public Class ImprimirFactura_T
         DRDatos = conexionBD.ConsultaBD_DataTableReader(Sentencia)
 
         If DRDatos.Read = True Then
-            retorno = True
+            retorno = Not IsDBNull(DRDatos("mostrar_texto_proteccion_datos")) AndAlso CBool(DRDatos("mostrar_texto_proteccion_datos"))
         End If
 
         ' devolver valores
