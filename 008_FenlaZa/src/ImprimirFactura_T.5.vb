@@ -28,9 +28,9 @@ Partial Public Class ImprimirFactura_T
         Dim total_ticket As Double
         Dim comentario As String = ""
         Dim vendedor As String = " "
-        sql = "SELECT [NOMBRE_VENDEDOR] FROM [TMP_TICKETS_CAB]"
+        sql = "SELECT [NOMBRE_VENDEDOR] FROM [TMP_TICKETS_CAB] WHERE [NUMERO] = " + numero.ToString
         dr = conexion.ConsultaBD_DataTableReader(sql)
-        ' This reads every row of TMP_TICKETS_CAB with no filter, so the last non-null seller name
+        ' This reads the rows of TMP_TICKETS_CAB for this ticket, so the last non-null seller name
         ' wins; with no rows or only nulls, vendedor stays a single space.
         While dr.Read
             If Not IsDBNull(dr("NOMBRE_VENDEDOR")) Then
@@ -89,11 +89,11 @@ Partial Public Class ImprimirFactura_T
                     pais_cliente = IIf(IsDBNull(dr("PAIS")), "", dr("PAIS"))
                     ' The mobile number falls back to the second phone when it is empty.
                     If movil_cliente.Length = 0 Then movil_cliente = telefono2_cliente
-                    ' Postal code, province and country are each appended on a new line (LF then
-                    ' CR) only when non-empty, in that order.
-                    If codigo_postal_cliente.Length > 0 Then direccion_cliente = direccion_cliente + Chr(10) + Chr(13) + codigo_postal_cliente
-                    If provincia_cliente.Length > 0 Then direccion_cliente = direccion_cliente + Chr(10) + Chr(13) + provincia_cliente
-                    If pais_cliente.Length > 0 Then direccion_cliente = direccion_cliente + Chr(10) + Chr(13) + pais_cliente
+                    ' Postal code, province and country are each appended on a new line (CR then
+                    ' LF) only when non-empty, in that order.
+                    If codigo_postal_cliente.Length > 0 Then direccion_cliente = direccion_cliente + Chr(13) + Chr(10) + codigo_postal_cliente
+                    If provincia_cliente.Length > 0 Then direccion_cliente = direccion_cliente + Chr(13) + Chr(10) + provincia_cliente
+                    If pais_cliente.Length > 0 Then direccion_cliente = direccion_cliente + Chr(13) + Chr(10) + pais_cliente
                 End If
             End If
         End If
@@ -186,7 +186,7 @@ Partial Public Class ImprimirFactura_T
                 ' If encoding or saving fails, Texto26 stays unset and printing goes on.
                 Try
                     ' Genera el código QR y devuelve una imagen con el URL de verificación codificado
-                    Dim qrImage As System.Drawing.Image = qrCodeEncoder.Encode(codigo_qr_url_acortada, System.Text.Encoding.UTF8)
+                    Using qrImage As System.Drawing.Image = qrCodeEncoder.Encode(codigo_qr_url_acortada, System.Text.Encoding.UTF8)
                     tamanio = qrImage.Height
                     ' The image always goes to the same file beside the executable and is
                     ' overwritten on every print; Texto26 passes that path to the layout.
@@ -194,6 +194,7 @@ Partial Public Class ImprimirFactura_T
                     For Each item As DatosListados In lista_resultado
                         item.Texto26 = Application.StartupPath & "\codigo_qr.png"
                     Next
+                    End Using
                 Catch ex As Exception
                 End Try
             End If
