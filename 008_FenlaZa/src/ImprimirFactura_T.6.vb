@@ -57,7 +57,7 @@ Partial Public Class ImprimirFactura_T
             ' address field stays empty.
             If dr("IDENTIDADCLIENTE") > 0 Then
 
-                query = "select  rtrim(cast (B.NUMEROCAMPO AS CHAR VARYING ) ) ||' ' || B.NOMBRECAMPO as DIRECCION ,B.* from GEN_ENTIDADESDIRECCIONES as B where B.TIPO='1' and B.IDENTIDAD=" & dr("IDCLIENTE")
+                query = "select  rtrim(cast (B.NUMEROCAMPO AS CHAR VARYING ) ) ||' ' || B.NOMBRECAMPO as DIRECCION ,B.* from GEN_ENTIDADESDIRECCIONES as B where B.TIPO='1' and B.IDENTIDAD=" & dr("IDENTIDADCLIENTE")
                 ' This reuses dr, so the header reader is dropped here. fecha and importeTotalFila
                 ' must already have been read from it.
                 dr = conexion.ConsultaBD_DataTableReader(query)
@@ -186,7 +186,7 @@ Partial Public Class ImprimirFactura_T
         Select Case tipoDocumento
 
             Case "FRAC_PRESUPUESTO"
-                tabla = " VEN_LINEASPEDIDOCLI "
+                tabla = " VEN_LINEASPRESUPUESTOCLI "
 
             Case "FRAC_ALBARAN", "FRAC_DEVOLUCION", "FRAC_NOCONFORME", "ALBARAN", "DEVOLUCION"
                 tabla = " FRA_LINEASALBARANCLI "
