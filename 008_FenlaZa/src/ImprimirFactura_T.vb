@@ -239,12 +239,12 @@ Partial Public Class ImprimirFactura_T
                 ' Any failure to encode or save is dropped. Texto26 is set only after the file is
                 ' written, so on failure the rows carry no image path and printing goes on.
                 Try
-                    Dim img As Image
-                    img = MiQR.Encode(tempDIR, System.Text.Encoding.UTF8)
+                    Using img As Image = MiQR.Encode(tempDIR, System.Text.Encoding.UTF8)
                     anchoFin = img.Height
                     ' The file name in the application folder is the same on every call, so each
                     ' print overwrites the previous image.
                     img.Save(Application.StartupPath & [Global].TextoIniciativa(34245), System.Drawing.Imaging.ImageFormat.Png)
+                    End Using
                     For Each Datos As DatosListados In listaDatos
                         Datos.Texto26 = Application.StartupPath & [Global].TextoIniciativa(34245)
                     Next
