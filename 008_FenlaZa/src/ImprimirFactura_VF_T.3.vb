@@ -254,13 +254,14 @@ Partial Public Class ImprimirFactura_VF_T
                 Try
                     ' If encoding or saving throws, no row gets an image path and the report is
                     ' still opened.
-                    Dim imagen As Image = qrCodeEncoder.Encode(url, System.Text.Encoding.UTF8)
+                    Using imagen As Image = qrCodeEncoder.Encode(url, System.Text.Encoding.UTF8)
                     tamQRCode = imagen.Height
 
 
                     ' A fixed file in the startup folder is overwritten on each call. Rows hold
                     ' only its path, so the file must still exist when the report renders.
                     imagen.Save(Application.StartupPath + "\codigoQR.png", System.Drawing.Imaging.ImageFormat.Png)
+                    End Using
 
                     For Each dato As DatosListados In listaResultado
                         dato.Texto26 = Application.StartupPath + "\codigoQR.png"
