@@ -53,7 +53,7 @@ Partial Public Class ImprimirFactura_VF_T
         Dim provinciaTienda As String = ""
         Dim direccionTienda As String = ""
 
-        sql = "select f.fechafac, f.totalfac, f.refnumero, c.razonsoc, c.cfiscal, c.direccion1, c.direccion2 from facturas f join clientes c on f.idcliente=c.id where idcomprobante=" + numero.ToString()
+        sql = "select f.fechafac, f.totalfac, f.refnumero, f.iddelegacion, f.idempresa, c.razonsoc, c.cfiscal, c.direccion1, c.direccion2 from facturas f join clientes c on f.idcliente=c.id where idcomprobante=" + numero.ToString()
         Dim dr As DataTableReader
         dr = con.ConsultaBD_DataTableReader(sql)
 
@@ -72,7 +72,7 @@ Partial Public Class ImprimirFactura_VF_T
 
                 ' Space-tab pairs are replaced before lone tabs. If the order were reversed, each
                 ' pair would end up as a space followed by "-".
-                refNumero = Replace(refNumero, Chr(32) + Chr(9), vbEmpty)
+                refNumero = Replace(refNumero, Chr(32) + Chr(9), "")
                 ' Any tab left over becomes a dash, so "A<tab>B" becomes "A-B".
                 refNumero = Replace(refNumero, Chr(9), "-")
             End If
@@ -142,7 +142,7 @@ Partial Public Class ImprimirFactura_VF_T
             datos.Texto9 = dr("facncodigo")
 
             datos.Numerico4 = dr("facntotal")
-            datos.Numerico5 = dr("totalfac")
+            datos.Numerico5 = totalFactura
 
             datos.Numerico20 = dr("facnporcdes")
             datos.Numerico21 = totalFactura
@@ -188,7 +188,7 @@ Partial Public Class ImprimirFactura_VF_T
         dr.Close()
 
         Dim imporidioma As String = ""
-        imporidioma = NumeroALetra(numero, "EUROS")
+        imporidioma = NumeroALetra(totalFactura, "EUROS")
 
         ' Memo5 is only filled when the amount in words is not empty. Otherwise the report gets no
         ' "Son:" text.

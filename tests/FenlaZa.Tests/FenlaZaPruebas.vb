@@ -153,4 +153,21 @@ Public Class FenlaZaPruebas
         Assert.Equal("", filas(12).Cells("clave").Value)
         Assert.Contains("NIF", CStr(filas(12).Cells("Mensaje").Value))
     End Sub
+    <Fact>
+    Public Sub FacturaA5LeeSuCabeceraYDaElTotalEnLetras()
+        Sql("ALTER TABLE facturas ADD idcomprobante integer, ADD fechafac date, ADD totalfac numeric, ADD refnumero text, ADD iddelegacion integer, ADD idempresa integer, ADD idcliente integer;" &
+            "CREATE TABLE legal (id integer, lefte text); CREATE TABLE clientes (id integer, razonsoc text, cfiscal text, direccion1 text, direccion2 text);" &
+            "CREATE TABLE articulos (id integer, codigo text, dirimagen text, idcategoria integer, cuentacontable text);" &
+            "CREATE TABLE facturas_lineas (idcomprobante integer, facnlinea integer, facnempresa integer, facncodigo text, facndescweb text, facncant numeric, facnimpunit numeric, facntotalsiniva numeric," &
+            " facntotaliva numeric, facntotal numeric, facnporcdes numeric, facntotsindes numeric, compra numeric, facnumprecio numeric, facnprecio2 numeric, facnpvpunitario numeric, facnombre text);" &
+            "INSERT INTO clientes (id, razonsoc) VALUES (1, 'Ana'); INSERT INTO articulos (id, codigo) VALUES (1, 'A1');" &
+            "INSERT INTO facturas (idcomprobante, fechafac, totalfac, iddelegacion, idempresa, idcliente) VALUES (7, CURRENT_DATE, 121, 0, 1, 1);" &
+            "INSERT INTO facturas_lineas (idcomprobante, facnempresa, facncodigo, facntotaliva, facntotal, facnporcdes, facnumprecio) VALUES (7, 1, 'A1', 21, 121, 21, 100)")
+        Dim impresion As New ImprimirFactura_VF_T(pg, pg, Point.Empty, New Size(300, 40), New CodigoBarras_PG.Colorear(pg, "", "", "prueba"), Principal.tam, "esp")
+        impresion.CrearFacturaA5(7)
+
+        Dim fila = impresion.listaResultado.Single()
+        Assert.Equal(121.0, fila.Numerico5)
+        Assert.Equal("Son: ciento veintiuno EUROS", fila.Memo5)
+    End Sub
 End Class
