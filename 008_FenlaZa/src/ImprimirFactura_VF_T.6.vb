@@ -256,7 +256,7 @@ Partial Public Class ImprimirFactura_VF_T
         For Each Datos In lista
             Datos.Texto27 = traducirTexto(cn, "Nombre")
             Datos.Texto28 = traducirTexto(cn, "Referencia")
-            Datos.Texto29 = traducirTexto(cn, "IVA")
+            If ValorAsoc = False Then Datos.Texto29 = traducirTexto(cn, "IVA")
             Datos.Texto30 = traducirTexto(cn, "Prom")
             Datos.Texto31 = traducirTexto(cn, "Cant")
             Datos.Texto32 = traducirTexto(cn, "Valor")
