@@ -62,7 +62,7 @@ Partial Public Class ImprimirFactura_VF_T
 
         ' The inner joins mean a row is produced only for lines with a matching vehicle (same
         ' serie and numero) and client. With no match the list is empty.
-        consulta = "SELECT  FACTURAST.numero, FACTURAST.idCliente,  FACTURAST.serie, FACTURAST.unidadesGasto, FACTURAST.importeEuros, facturast.porcentajeProporcionDelCliente, " _
+        consulta = "SELECT  FACTURAST.numero, FACTURAST.idCliente,  FACTURAST.serie, FACTURAST.unidadesGasto, FACTURAST.importeEuros, facturast.porcentajeProporcionDelCliente, FACTURAST.tipoOperacion, " _
                   & "FacturasT.baseImponible21, FCLITEM, FCLDES, IVA_P, (FacturasT.IVA21_E + FacturasT.RecargoEquivalencia21_E) as IVA21_E,V.SERIE, V.EXPEDIENTE_NUMERO, V.VEHICULO_MATRICULA,V.VEHICULO_MODELO,C.COMENTARIO," _
                   & "V.MATRICULA_AUX, V.NUMERO as numVehiculo, V.ACRISTALAMIENTO, v.FECHA_FACTURA as fechaFacturaVehiculo, PermitirImprimirOrdenAjeno " _
                   & "FROM FACTURASV_T AS FACTURAST INNER JOIN VEHICULOS_T AS V ON (FACTURAST.SERIE=V.FCLSERIE and facturast.numero=V.FCLNUM) " _
@@ -93,7 +93,7 @@ Partial Public Class ImprimirFactura_VF_T
             datosLis.Numerico1 = numero
             datosLis.Texto9 = dr.Item("tipoOperacion")
             datosLis.Numerico4 = dr.Item("unidadesGasto")
-            datosLis.Numerico5 = dr("gastos_transporte")
+            datosLis.Numerico5 = transporteFactura
             datosLis.Numerico20 = dr.Item("numero")
             datosLis.Numerico21 = transporteFactura
 
