@@ -131,6 +131,7 @@ Partial Public Class ImprimirFactura_VF_T
             ' Nothing.
             logoAT = IIf(IsDBNull(dtrLogos(C_Select.c_logoMarcaWeb)), "NO.BMP", dtrLogos(C_Select.c_logoMarcaWeb))
         End If
+        dtrLogos.Close()
 
         logoPie = ""
         Dim dtrLogoPie As DataTableReader = genFunciones.ConsultaBD_DataTableReader(C_Select.t_CARGA_LOGO_PIE)
@@ -176,6 +177,7 @@ Partial Public Class ImprimirFactura_VF_T
 
         ' ShowDialog blocks until the wait form closes, so the report is built only after that.
         Dim dr As DialogResult = frm.ShowDialog()
+        frm.Dispose()
         Dim frmGrafico As New frmGrafico
 
         ' listaResultado is public and must be filled by the caller before this runs.
