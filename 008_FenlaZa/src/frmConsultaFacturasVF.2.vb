@@ -112,9 +112,9 @@ Partial Public Class frmConsultaFacturasVF
         ' held before.
         Me.xmlRespuesta = comunicacion.ConsultaDatosWR(Application.StartupPath & Idioma.T(10601) & DirTrabajo, CertificadoRef, rpc, blnModoPruebas, strCodProvinciaEmisor)
 
-        Dim nodoLista As XmlElement = Me.xmlRespuesta.DocumentElement
-
         If (Not IsNothing(Me.xmlRespuesta)) Then
+            Dim nodoLista As XmlElement = Me.xmlRespuesta.DocumentElement
+
             Dim estado As String = ""
 
             ' The status element is read only when the response text contains this marker.
