@@ -74,7 +74,7 @@ Partial Public Class frmConsultaFacturasVF
             grid_Facturas.Rows(irow).Cells("NUM_FAC").Value = IIf(IsDBNull(rd.Item("NUM_FAC")), "", rd.Item("NUM_FAC"))
 
             If tipo_programa.ToLower.Contains("bonanza") Or tipo_programa.ToLower.Contains("spv") Or tipo_programa.ToLower.Contains("compac") Then
-                grid_Facturas.Rows(irow).Cells("GRANDTOTAL").Value = IIf(IsDBNull(rd.Item("GRANDTOTAL")), 0, rd.Item("GRANDTOTAL")) - iGran
+                grid_Facturas.Rows(irow).Cells("GRANDTOTAL").Value = iGran
             Else
                 grid_Facturas.Rows(irow).Cells("GRANDTOTAL").Value = IIf(IsDBNull(rd.Item("GRANDTOTAL")), 0, rd.Item("GRANDTOTAL"))
             End If
@@ -187,7 +187,7 @@ Partial Public Class frmConsultaFacturasVF
             grid_Facturas.Rows(irow).Cells("NUM_FAC").Value = IIf(IsDBNull(rd.Item("NUM_FAC")), "", rd.Item("NUM_FAC"))
 
             If tipo_programa.ToLower.Contains("bonanza") Or tipo_programa.ToLower.Contains("spv") Or tipo_programa.ToLower.Contains("compac") Then
-                grid_Facturas.Rows(irow).Cells("GRANDTOTAL").Value = IIf(IsDBNull(rd.Item("GRANDTOTAL")), 0, rd.Item("GRANDTOTAL")) - iGran
+                grid_Facturas.Rows(irow).Cells("GRANDTOTAL").Value = iGran
             Else
                 grid_Facturas.Rows(irow).Cells("GRANDTOTAL").Value = IIf(IsDBNull(rd.Item("GRANDTOTAL")), 0, rd.Item("GRANDTOTAL"))
             End If
