@@ -42,7 +42,14 @@ Partial Public Class frmConsultaFacturasVF
                     + ", '-' as email " _
                     + ", fv_numero_factura as numero_factura_modificada " _
                     + ", 0.00 as total_ret " _
-                    + ", array as estado_sri " _
+                    + ", fv_estado_sri as estado_sri " _
+                    + ", fv_estado_sri " _
+                    + ", fv_estado_correo " _
+                    + ", fv_clave_acceso " _
+                    + ", fv_motivo_modificacion " _
+                    + ", NULL as fc_fecha_hora_envio_ws " _
+                    + ", NULL as fc_estado_ws " _
+                    + ", NULL as fc_autorizacion_ws " _
                     + ", c_direccion_sucursal " _
                     + ", fv_id_factura " _
                     + " FROM facturas_venta_cab" _
@@ -166,7 +173,14 @@ Partial Public Class frmConsultaFacturasVF
                     + ", '-' as email " _
                     + ", fv_numero_factura as numero_factura_modificada " _
                     + ", 0.00 as total_ret " _
-                    + ", array as estado_sri " _
+                    + ", fv_estado_sri as estado_sri " _
+                    + ", fv_estado_sri " _
+                    + ", fv_estado_correo " _
+                    + ", fv_clave_acceso " _
+                    + ", fv_motivo_modificacion " _
+                    + ", fc_fecha_hora_envio_ws " _
+                    + ", fc_estado_ws " _
+                    + ", fc_autorizacion_ws " _
                     + ", c_direccion_sucursal " _
                     + ", fv_id_factura " _
                     + " FROM facturas_venta_cab" _
@@ -190,6 +204,7 @@ Partial Public Class frmConsultaFacturasVF
             grid_Facturas.Rows.Item(row).Cells("fv_numero_factura").Value = dr("fv_numero_factura")
             ' The contingency column holds the same invoice number that the join matched on.
             grid_Facturas.Rows.Item(row).Cells("CONTINGENCIA").Value = dr("fv_numero_factura")
+            grid_Facturas.Rows.Item(row).Cells("NumeroFacturaModificada").Value = dr("numero_factura_modificada")
 
             grid_Facturas.Rows.Item(row).Cells("fc_fecha_hora_envio_ws").Value = IIf(IsDBNull(dr("fc_fecha_hora_envio_ws")) = True, "", dr("fc_fecha_hora_envio_ws"))
             grid_Facturas.Rows.Item(row).Cells("fc_estado_ws").Value = IIf(IsDBNull(dr("fc_estado_ws")) = True, "", dr("fc_estado_ws"))
