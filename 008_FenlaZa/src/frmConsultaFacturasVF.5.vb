@@ -17,7 +17,7 @@ Partial Public Class frmConsultaFacturasVF
     Private Sub CargarDatos()
         sql = "select f.idventasfactura, " _
         & "(case when f.tipo_factura ='" & gTipoFacturaRectificativa & "' then f.idventasfactura_origen else null end) as idventasfactura_origen, " _
-        & "f.numserie, f.fecha, f.cifcliente, f.nombrecliente, f.nifprov, f.nomprov, " _
+        & "f.numserie, f.fecha, f.cifcliente, f.nombrecliente, f.nifprov, f.nomprov, f.cuenta_cliente, f.dir, " _
         & "f.baseimpo, f.totaliva, f.carg_equiv, " _
         & "f.idventasfactura_rectificativa, f.numserie_rectificativa, f.fecha_rectificativa  " _
         & " from ventas_factura f" _
