@@ -40,6 +40,7 @@ Partial Public Class frmConsultaFacturasVF
                 ' tema TICKETBAI
                 Listado.CrearListadoVentasTicketBai(frmFechas.Desde, frmFechas.Hasta, frmFechas.Cliente_desde, frmFechas.Cliente_hasta, tipoComprobante, codigoFactura)
             End If
+            frmFechas.Dispose()
 
         Else
 
@@ -238,7 +239,7 @@ ByVal DataGridView As DataGridView) As Integer
         Try
             Dim strfiltro As String = String.Empty
             If texto.Length > 0 Then
-                strfiltro = String.Format(" {0} LIKE '%{1}%' ", campo, texto)
+                strfiltro = String.Format(" {0} LIKE '%{1}%' ", campo, texto.Replace("'", "''"))
             End If
             BS.Filter = strfiltro
             DataGridView.DataSource = BS.DataSource
