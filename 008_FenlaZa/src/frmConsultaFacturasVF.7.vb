@@ -58,7 +58,7 @@ Partial Public Class frmConsultaFacturasVF
             Principal.bd.Update_BD_Local("facturas", update, "", False, whereupdate, False, "", "", "", -1)
             '--------- FIN ENVIO AUTOMATICO DE FACTURAS ------------
             '--------- ENVIO AUTOMATICO DE FACTURAS ------------
-            select_1 = "SELECT * FROM facturas WHERE numero=" & numero & " LIMIT 1"
+            select_1 = "SELECT * FROM facturas WHERE numero=" & numero & " AND tipofac=2" & " LIMIT 1"
             dtr = Principal.bd.ConsultaBD_DataTableReader(select_1)
             Do While dtr.Read
                 If IsDBNull(dtr(DatosFactura.Identificador)) = False Then
@@ -108,7 +108,7 @@ Partial Public Class frmConsultaFacturasVF
             Dim whereupdate As String = "numero=" & numero & " AND tipofac=" & 4 & ""
             Principal.bd.Update_BD_Local("facturas", update, "", False, whereupdate, False, "", "", "", -1)
             'Nuevos datos de factura rectificativa
-            select_1 = "SELECT * FROM rectificativas WHERE numero=" & numero & "  AND tipofac=3" & " LIMIT 1"
+            select_1 = "SELECT * FROM rectificativas WHERE numero=" & numero & "  AND tipofac=4" & " LIMIT 1"
             dtr = Principal.bd.ConsultaBD_DataTableReader(select_1)
             Do While dtr.Read
                 If IsDBNull(dtr(DatosFactura.rect_Serie)) = False And IsDBNull(dtr(DatosFactura.rect_numero)) = False Then
@@ -282,9 +282,9 @@ Partial Public Class frmConsultaFacturasVF
         'Datos de la factura rectificada
         '---------------------------------------------------------------------------------------------
         '---------------------------------------------------------------------------------------------
-        select_1 = "SELECT * FROM " & tablas.facturas_ & " WHERE numero=" & numRet
+        select_1 = "SELECT * FROM " & tablas.facturas_ & " WHERE numero=" & numRet & " AND tipofac=1"
         If esBoleta = True Then
-            select_1 = "SELECT * FROM " & tablas.facturas_ & " WHERE numero=" & numRet
+            select_1 = "SELECT * FROM " & tablas.facturas_ & " WHERE numero=" & numRet & " AND tipofac=2"
         End If
         dtr = Principal.bd.ConsultaBD_DataTableReader(select_1)
         ' Only the first row returned is examined. Further rows with the same numero are ignored.

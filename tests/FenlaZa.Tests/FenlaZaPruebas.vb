@@ -154,6 +154,14 @@ Public Class FenlaZaPruebas
         Assert.Contains("NIF", CStr(filas(12).Cells("Mensaje").Value))
     End Sub
     <Fact>
+    Public Sub EsAbonoMiraLaFacturaOElTicketDeEseNumeroSegunSeaBoleta()
+        ' La factura 8 se rectificó con abono; el ticket 8, no.
+        Sql("INSERT INTO facturas (numero, tipofac, rect_tipo) VALUES (8, 1, 'A'), (8, 2, NULL)")
+        Dim consulta As New frmConsultaFacturasVF(New CodigoBarras_PG.ConexionBD(pg))
+        Assert.True(consulta.esAbono(8, False))
+        Assert.False(consulta.esAbono(8, True))
+    End Sub
+    <Fact>
     Public Sub FacturaA5LeeSuCabeceraYDaElTotalEnLetras()
         Sql("ALTER TABLE facturas ADD idcomprobante integer, ADD fechafac date, ADD totalfac numeric, ADD refnumero text, ADD iddelegacion integer, ADD idempresa integer, ADD idcliente integer;" &
             "CREATE TABLE legal (id integer, lefte text); CREATE TABLE clientes (id integer, razonsoc text, cfiscal text, direccion1 text, direccion2 text);" &
