@@ -44,7 +44,7 @@ Partial Public Class frmMovimientos
         Dim dt As DataTableReader = _database.ConsultaBD_DataTableReader(consulta)
         ' With no row returned, cantidad stays 0 and none of the reset below runs.
         If dt.Read Then
-            cantidad = dt.Item("Cantidad")
+            cantidad = dt.Item(0)
         End If
         dt.Close()
 

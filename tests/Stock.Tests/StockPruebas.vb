@@ -57,6 +57,15 @@ Public Class StockPruebas
     End Sub
 
     <Fact>
+    Public Sub BuscarPorNombreEnLosMovimientosMuestraLaVentaEncontrada()
+        Ejecutar(conexion, "INSERT INTO sales_mobile (cod_sale_mobile, order_status_ref, first_name) VALUES (7, 'Finalizado', 'Ana')")
+        Dim movimientos = frmMovimientos.Instance(True, "Consumo interno")
+        movimientos.Show()
+        Control(Of TextBox)(movimientos, "SearchTextBox2").Text = "Ana"
+        Assert.Equal("7", Control(Of Label)(movimientos, "InfoLabel").Text)
+    End Sub
+
+    <Fact>
     Public Sub InformeMuestraLasFilasDeInformes()
         Ejecutar(conexion, "INSERT INTO Informes (Descripcion, Valor) VALUES ('Entradas', 12)")
         Dim informe As New frmGrafico()
