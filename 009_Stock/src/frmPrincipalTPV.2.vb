@@ -87,8 +87,8 @@ Partial Public Class frmPrincipalTPV
     End Sub
 
     Private Sub ShowVersion(sender As Object, e As EventArgs) Handles ButtonVersion.Click
-        ' Shows the assembly's name.
-        LabelVersion.Text = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+        ' Shows the assembly's version.
+        LabelVersion.Text = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString()
         LabelVersion.Visible = Numbers.GetInt32(9468) <> 0
     End Sub
 End Class
