@@ -62,9 +62,9 @@ Partial Public Class frmBuscarCliente
     Private Shared _instance As frmBuscarCliente
     Public Shared ReadOnly Property Instance(ByVal conexion As OleDb.OleDbConnection, disco As String, proc As String, idiomaTrad As String) As frmBuscarCliente
         Get
-            ' Only the first call builds the form, so the arguments of later calls are ignored and
-            ' the existing window is just brought forward.
-            If _instance Is Nothing Then
+            ' Only the first call, or the first after the form is closed, builds the form; the
+            ' arguments of later calls are ignored and the open window is just brought forward.
+            If _instance Is Nothing OrElse _instance.IsDisposed Then
                 _instance = New frmBuscarCliente(conexion, disco, proc, idiomaTrad)
             Else
                 _instance.Activate()
@@ -135,6 +135,8 @@ Partial Public Class frmBuscarCliente
 
                     Catch ex As Exception
 
+                        MessageBox.Show(StringTable.ReadString(620) & ex.Message)
+
                     End Try
 
                 End If
@@ -170,15 +172,18 @@ Partial Public Class frmBuscarCliente
         Dim conexionBuenaLocal = StringTable.ReadString(186)
         conexionLocal = New OleDb.OleDbConnection(conexionBuenaLocal)
         conexionLocal.Open()
-        conecLocal = New ConexionNet(conexionLocal)
-        Dim reader As DataTableReader = conecLocal.ConsultaBD_DataTableReader(StringTable.ReadString(730))
-        If reader.Read() Then
+        Try
+            conecLocal = New ConexionNet(conexionLocal)
+            Dim reader As DataTableReader = conecLocal.ConsultaBD_DataTableReader(StringTable.ReadString(730))
+            If reader.Read() Then
 
-            disco = reader.Item(StringTable.ReadString(791))
-            procesador = reader.Item(StringTable.ReadString(802))
+                disco = reader.Item(StringTable.ReadString(791))
+                procesador = reader.Item(StringTable.ReadString(802))
 
-        End If
-        conexionLocal.Close()
+            End If
+        Finally
+            conexionLocal.Close()
+        End Try
 
     End Sub
 
