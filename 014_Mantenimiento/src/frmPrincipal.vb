@@ -61,6 +61,8 @@ Public Class frmPrincipal
         mRedimensionar = New Redimensionar.Redimensionar
         mRedimensionar.CambiarTamaño(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
+        MyRecursos = New Utilidades.Colorear(bd.conexion, ut.disco_num, ut.proc, Me.Name)
+
         inicializa_Pantalla_Completamente()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
