@@ -246,7 +246,7 @@ Partial Public Class frmCajaTpv
         'configuramos las propiedades del control
         ficheroAb.Title = "Abrir Fichero"
         ficheroAb.InitialDirectory = "C:\directorio"
-        ficheroAb.Filter = "Access (*.mdb)|*.txt"
+        ficheroAb.Filter = "Access (*.mdb)|*.mdb"
         ficheroAb.FilterIndex = 2
         ficheroAb.RestoreDirectory = True
 
@@ -260,12 +260,14 @@ Partial Public Class frmCajaTpv
 
                     Dim Path_Fich As String = "Provider=Microsoft.Jet.OLEDB.4.0;Persist Security Info=False;Data Source=" & direc
                     ' Replaces the shared connection used by the rest of the form.
-                    g_conexion = New OleDbConnection(Path_Fich)
+                    Dim nuevaConexion As New OleDbConnection(Path_Fich)
 
                     Try
-                        g_conexion.Open()
+                        nuevaConexion.Open()
+                        g_conexion = nuevaConexion
                     Catch ex As Exception
-
+                        nuevaConexion.Dispose()
+                        Throw
                     End Try
 
 
@@ -317,16 +319,19 @@ Partial Public Class frmCajaTpv
         ' Not inside a Try, so a missing or locked Datos.mdb raises to the caller and stops
         ' construction.
         conex.Open()
-        Dim conexionLocal1 As New ConexionNet(conex)
-        Dim lector As DataTableReader = conexionLocal1.ConsultaBD_DataTableReader("SELECT * FROM Configuracion WHERE Motor='CAJA'")
-        ' Only the first matching row is used.
-        If lector.Read Then
+        Try
+            Dim conexionLocal1 As New ConexionNet(conex)
+            Dim lector As DataTableReader = conexionLocal1.ConsultaBD_DataTableReader("SELECT * FROM Configuracion WHERE Motor='CAJA'")
+            ' Only the first matching row is used.
+            If lector.Read Then
 
-            disco = lector("Disco")
-            procesador = lector("Procesador")
+                disco = lector("Disco")
+                procesador = lector("Procesador")
 
-        End If
-        conex.Close()
+            End If
+        Finally
+            conex.Close()
+        End Try
     End Sub
 
 
