@@ -240,7 +240,7 @@ Partial Public Class frmCobrar_Estetica
     End Sub
 
     Private Sub txtEntrega_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtEntrega.KeyPress, txtMixtoEfectivo.KeyPress, txtMixtoTarjeta.KeyPress
-        If sender.Name = "txtObsVenta" And e.KeyChar = Convert.ToChar(Keys.Enter) Then
+        If sender.Name = "txtEntrega" And e.KeyChar = Convert.ToChar(Keys.Enter) Then
             If cmdTerminarVenta.Visible Then
                 Ejecutar_ClickBoton(cmdTerminarVenta, Nothing)
 

@@ -74,6 +74,25 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
+    Public Sub J12_IntroEnLaEntregaCobraElTotalEnEfectivo()
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Corte")
+        Dim intro = AlAbrirse(
+            Sub(cobro)
+                Dim entrega = Control(Of TextBox)(cobro, "txtEntrega")
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(entrega, {New KeyPressEventArgs(ChrW(Keys.Enter))})
+                ' Si Intro no cobró, el cobro se cierra sin cobrar.
+                If Not cobro.IsDisposed Then cobro.Close()
+            End Sub, NameOf(frmCobrar_Estetica))
+        Pulsar(caja, "cmdTerminarVenta_Click")
+        intro.Dispose()
+        For Each ultima In Application.OpenForms.OfType(Of Caja_Textil.frmUltimaVenta)().ToList()
+            ultima.Close()
+        Next
+        Assert.Equal("EFECTIVO", UCase(CStr(Valor(conexion, "SELECT Cab_FormaPago FROM facturas_cabecera"))))
+    End Sub
+
+    <Fact>
     Public Sub J15_LaLupaMuestraLaLineaPulsadaYCerrarLaCierra()
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
