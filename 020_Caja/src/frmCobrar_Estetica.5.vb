@@ -22,7 +22,9 @@ Partial Public Class frmCobrar_Estetica
             Dim empFactAplicada As String = ""
             Dim fcaducidad As Date = New Date(1900, 1, 1)
 
-            If ExisteNumValeEnLista(txtnumVale.Text) = False Then
+            Dim numValeLista As Long = 0
+            Long.TryParse(txtnumVale.Text, numValeLista)
+            If ExisteNumValeEnLista(numValeLista) = False Then
                 ' Returns False when the voucher is missing, expired or spent. The ByRef outputs
                 ' are filled only for a spent voucher.
                 If AplicaVale(txtnumVale.Text, numFacturaAplicada, fechaFacturaAplicada, empFactAplicada, fcaducidad) = True Then
@@ -55,11 +57,11 @@ Partial Public Class frmCobrar_Estetica
 
                     End If
 
-                    ' Empty means no row or a null date, which is reported as a missing voucher.
-                    ' Any date found is reported as expired.
+                    ' Empty means no row or a null date. A spent voucher is reported as used, an
+                    ' unspent one with a past date as expired, and any other as missing.
                     Dim cadfecha As String = ObtenerCaducidadVale(txtnumVale.Text)
 
-                    If cadfecha.Length > 0 Then
+                    If cadfecha.Length > 0 AndAlso numFacturaAplicada = 0 AndAlso cadfecha <> "1900-01-01" AndAlso String.CompareOrdinal(cadfecha, Date.Today.ToString("yyyy-MM-dd")) < 0 Then
                         Dim mensaje(4) As String
                         mensaje(0) = "El vale ha CADUCADO."
                         mensaje(1) = txtnumVale.Text
@@ -68,6 +70,8 @@ Partial Public Class frmCobrar_Estetica
                         mensaje(4) = "No es posible utilizarlo."
 
                         MsgBox(String.Concat(mensaje), MsgBoxStyle.OkOnly, Application.ProductName)
+                    ElseIf numFacturaAplicada > 0 Then
+                        MsgBox("El vale ya fue utilizado y no es posible utilizarlo.", MsgBoxStyle.OkOnly, Application.ProductName)
                     Else
                         MsgBox("El vale que desea utilizar no existe.", MsgBoxStyle.OkOnly, Application.ProductName)
 
@@ -125,13 +129,13 @@ Partial Public Class frmCobrar_Estetica
 
 
         ' tpagar is a String holding the CDbl result, so under a comma-decimal culture it reads
-        ' like "12,5". It is turned into "12.5" for the SQL.
+        ' like "12,5". It is read back with CDbl below.
         Dim tpagar As String = CDbl(IIf(txtTotal.Text.Length > 0, txtTotal.Text, "0"))
         Dim idVale As Long = 0
         Long.TryParse(numvale, idVale)
-        ' Only a voucher whose balance is strictly greater than the amount due returns a row.
+        ' Any voucher with this number returns a row.
         ' Otherwise there is no row and the function returns False.
-        Dim sql As String = "Select * From vales where num_id = " & CStr(idVale) & " And importe > " & tpagar.Replace(",", ".")
+        Dim sql As String = "Select * From vales where num_id = " & CStr(idVale)
         Dim rs As DataTableReader = usarMySQLLocal.ConsultaBD_DataTableReader(sql)
 
         Dim _impeVale As Double = 0
@@ -139,10 +143,10 @@ Partial Public Class frmCobrar_Estetica
 
         If rs.Read Then
             If IsDBNull(rs("importe")) = False Then
-                fcaducidad = CDate(rs("fecha_caducidad"))
+                If IsDBNull(rs("fecha_caducidad")) Then fcaducidad = New Date(1900, 1, 1) Else fcaducidad = CDate(rs("fecha_caducidad"))
                 If rs("importe") > 0 Then
                     'si la fecha de caducidad es menor a hoy, el vale ya no tiene validez
-                    If fcaducidad = New Date(1900, 1, 1) Or fcaducidad >= Date.Now Then
+                    If fcaducidad = New Date(1900, 1, 1) Or fcaducidad >= Date.Today Then
                         VsiEliminado = True
                         _impeVale = 0
                         'aplicar el vale

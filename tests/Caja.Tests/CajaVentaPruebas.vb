@@ -116,6 +116,29 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
+    Public Sub J12_UnValeMenorQueElTotalSeDescuentaElDiaQueCaduca()
+        Ejecutar(conexion, "CREATE TABLE vales (num_id INTEGER, importe DOUBLE, fecha_caducidad DATETIME, num_factura INTEGER)")
+        Ejecutar(conexion, "INSERT INTO vales VALUES (7, 20, ?, 0)", Date.Today)
+        Pulsar(caja, "cmdServicios_Click")
+        PulsarArticulo("Tinte")
+        Dim queda As String = ""
+        Dim vale = AlAbrirse(
+            Sub(cobro)
+                ' Un aviso (vale rechazado) se cierra; el cobro se cierra sin cobrar.
+                Dim avisos = AlAbrirse(Sub(aviso) aviso.Close(), "MessageBoxForm")
+                Pulsar(cobro, "cmdapliVale_Click")
+                Control(Of TextBox)(cobro, "txtnumVale").Text = "00000000000000000007"
+                Pulsar(cobro, "aplicarVale")
+                avisos.Dispose()
+                queda = Control(Of TextBox)(cobro, "txtTotal").Text
+                cobro.Close()
+            End Sub, NameOf(frmCobrar_Estetica))
+        Pulsar(caja, "cmdTerminarVenta_Click")
+        vale.Dispose()
+        Assert.Equal(FormatNumber(10, 2), queda)
+    End Sub
+
+    <Fact>
     Public Sub J12_LaVentaADeberSeGrabaConLaFormaDePagoDeuda()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
         Control(Of TextBox)(caja, "txtnomCliente").Text = "Ana"
