@@ -25,7 +25,10 @@ Partial Public Class frmCobrar_Estetica
             If IsDBNull(dr(g_tCampo_Vales_ImporteRestante)) = g_Falso Then impRes = CDbl(dr(g_tCampo_Vales_ImporteRestante))
             ' With partial vouchers on, the remaining amount is added to the voucher amount, for
             ' example 10 plus 5 remaining gives 15. A null amount counts as zero.
-            If g_ValesParciales = g_Verdadero Then impTotal += impRes
+            If g_ValesParciales = g_Verdadero Then
+                impTotal += impRes
+                impRes = g_double0
+            End If
             Dim Campos As String = ""
             Campos = g_tCampo_Vales_ImporteVale & " = '" & impTotal & "', "
             Campos += g_tCampo_Vales_ImporteRestante & " = '" & impRes & "', "
