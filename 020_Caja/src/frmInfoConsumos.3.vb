@@ -115,7 +115,7 @@ Partial Public Class frmInfoConsumos
                     For Each add As Adicional In addFaltan
                         ' Each entry is the code, a line feed, then at most 30 characters of the
                         ' description in parentheses.
-                        obsProc = obsProc & add.Codigo & vbLf & "(" & Mid(add.Descripcion, 1, 30) & ")"
+                        obsProc = obsProc & add.Codigo & vbLf & "(" & Mid(add.Descripcion, 1, 30) & ")" & ","
                     Next
                     obsProc = Mid(obsProc, 1, obsProc.Length - 1)
                     row.Cells("ItemNom").Value = "Facturado"
@@ -162,7 +162,7 @@ Partial Public Class frmInfoConsumos
         For Each gvRow As DataGridViewRow In gridPack.Rows
             ' A row is saved only when it shows "Facturado" and its Facturado flag is set.
             If gvRow.Cells("ItemNom").Value = "Facturado" And gvRow.Cells("Facturado").Value = True Then
-                Dim itemConsumo As Item = CType(Consultas.ObtenerItemXCodigo(db, CStr(gvRow.Cells("Cantidad").Value), ""), Item)
+                Dim itemConsumo As Item = CType(Consultas.ObtenerItemXCodigo(db, CodigoDeItem(gvRow.Cells("ItemId").Value), ""), Item)
                 GuardarItemConsumo(itemConsumo, CType(gvRow.Cells("Adicionales").Value, List(Of Object)), CLng(gvRow.Cells("ItemId").Value), CLng(gvRow.Cells("ID").Value), CInt(gvRow.Cells("Orden").Value))
                 guardado = True
             End If
@@ -175,4 +175,12 @@ Partial Public Class frmInfoConsumos
             Me.Close()
         End If
     End Sub
+
+    Private Function CodigoDeItem(itemId As Object) As String
+        For Each r As DataGridViewRow In gridPack.Rows
+            Dim cod As String = If(r.Cells("ItemCod").Value Is Nothing, "", r.Cells("ItemCod").Value.ToString())
+            If cod <> "" AndAlso Object.Equals(r.Cells("ItemId").Value, itemId) Then Return cod
+        Next
+        Return ""
+    End Function
 End Class
