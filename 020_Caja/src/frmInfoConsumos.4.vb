@@ -30,6 +30,7 @@ Partial Public Class frmInfoConsumos
 		If resultado = System.Windows.Forms.DialogResult.OK Then
 			Profesional = frmBuscar.Valor
 		End If
+		frmBuscar.Dispose()
 		' Returns an empty list if the dialog is not confirmed with OK.
 		Return Profesional
 	End Function
