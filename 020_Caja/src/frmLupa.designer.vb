@@ -608,8 +608,8 @@ Partial Class frmLupa
         Me.Button29.Name = "Button29"
         Me.Button29.Size = New System.Drawing.Size(60, 60)
         Me.Button29.TabIndex = 300
-        Me.Button29.Tag = "G"
-        Me.Button29.Text = "G"
+        Me.Button29.Tag = "E"
+        Me.Button29.Text = "E"
         Me.Button29.UseVisualStyleBackColor = True
         '
         'Button30
