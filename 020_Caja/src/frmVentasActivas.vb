@@ -127,7 +127,7 @@ Public Class frmVentasActivas
                 ' taken.
                 If Terminal <> gblTerminal Then
                     cerrarVentana = False
-                    MsgBox("Operación cancelada. La venta está en el terminal:", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "")
+                    MsgBox("Operación cancelada. La venta está en el terminal: " & Terminal, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "")
                 End If
             End If
 
