@@ -88,9 +88,10 @@ Partial Public Class frm_Caja
     Private Sub frm_Caja_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If frModificandoCerrada.Visible Then
             MsgBox(ObtenerCadena(72759), CType(ObtenerConfiguracionRegistro(39852), MsgBoxStyle), ObtenerCadena(72957))
-            ' The rest of this handler still runs when the close is cancelled, including
-            ' LiberarRecursos and clearing instancia.
+            ' The rest of this handler is skipped when the close is cancelled, so
+            ' LiberarRecursos does not run and instancia is kept.
             e.Cancel = CBool(ObtenerConfiguracionRegistro(39856))
+            If e.Cancel Then Return
         End If
         If UsaVisor Then
             Dim mostrado As Boolean = objVisor.MostrarTexto(PuertoVisor, ObtenerCadena(73462))
