@@ -64,16 +64,17 @@ Partial Public Class FrmPrincipalTpv
         If r.Read Then
             _idioma = IIf(IsDBNull(r(ELEMENTO_TRADUCCION)), MULTIDIOMA_NO_DEFINIDO, r(ELEMENTO_TRADUCCION))
         End If
+        r.Close()
         lanzarPrincipal()
     End Sub
 
     ''' <summary>
-    ''' Every call returns the same shared form. Later calls only activate it and ignore their
-    ''' arguments.
+    ''' Every call returns the same shared form until it is closed. Later calls only activate it
+    ''' and ignore their arguments.
     ''' </summary>
     Public Shared ReadOnly Property Instance(conexion As OleDb.OleDbConnection, disco As String, proc As String, idiomaTrad As String) As FrmPrincipalTpv
         Get
-            If _Instance Is Nothing Then
+            If _Instance Is Nothing OrElse _Instance.IsDisposed Then
                 _Instance = New FrmPrincipalTpv(conexion, disco, proc, idiomaTrad)
             Else
                 _Instance.Activate()
@@ -129,12 +130,15 @@ Partial Public Class FrmPrincipalTpv
                 Dim sFname As String = newFileOperation.FileName
                 If sFname.Length > 0 Then
                     Dim cns_tmp As String = MDB_PROV & sFname
+                    Dim anterior As OleDb.OleDbConnection = _conexion
                     _conexion = New OleDb.OleDbConnection(cns_tmp)
 
                     Try
                         _conexion.Open()
                     Catch ex As Exception
-
+                        _conexion.Dispose()
+                        _conexion = anterior
+                        MessageBox.Show(ERROR_LEER_FICHERO & ex.Message)
                     End Try
 
                 End If
@@ -164,13 +168,17 @@ Partial Public Class FrmPrincipalTpv
         Dim stringConexion As String = Cadena_Conexion_informes
         Dim conn As OleDb.OleDbConnection = New OleDb.OleDbConnection(stringConexion)
         conn.Open()
-        Dim cons As New ConexionNet(conn)
-        Dim r As OleDb.OleDbDataReader = cons.ConsultaBD(ODBC_MENUS_CONSULTAR_DATOS_USUARIO)
-        If r.Read Then
-            disco = r(ODBC_DATOS_USUARIO_PROCESO_MENU)
-            procesador = r(ODBC_DATOS_USUARIO_PROCESO_PROCESADOR)
-        End If
-        conn.Close()
+        Try
+            Dim cons As New ConexionNet(conn)
+            Dim r As OleDb.OleDbDataReader = cons.ConsultaBD(ODBC_MENUS_CONSULTAR_DATOS_USUARIO)
+            If r.Read Then
+                disco = r(ODBC_DATOS_USUARIO_PROCESO_MENU)
+                procesador = r(ODBC_DATOS_USUARIO_PROCESO_PROCESADOR)
+            End If
+            r.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
     Private Sub FrmPrincipalTpv_ResizeBegin(sender As Object, e As EventArgs) Handles Me.ResizeBegin
