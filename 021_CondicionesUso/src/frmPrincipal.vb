@@ -146,6 +146,7 @@ Public Class frmPrincipal
                     Try
                         cn.Open()
                     Catch ex As Exception
+                        MessageBox.Show("Error, el archivo no puede ser abierto. Error: " + ex.Message)
                     End Try
                 End If
             Catch auxEx As Exception
@@ -222,13 +223,16 @@ Public Class frmPrincipal
         Dim cnstr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + directorio + "\datosApp\INFORMES.MDB"
         cn = New OleDbConnection(cnstr)
         cn.Open()
-        _conBD = New ConexionBD(cn)
-        rs = _conBD.ConsultaBD_DataTableReader("Select * from [TBLEQUIPO]")
-        If rs.Read Then
-            disco = rs("DISCO")
-            procesador = rs("PROCESADOR")
-        End If
-        cn.Close()
+        Try
+            _conBD = New ConexionBD(cn)
+            rs = _conBD.ConsultaBD_DataTableReader("Select * from [TBLEQUIPO]")
+            If rs.Read Then
+                disco = rs("DISCO")
+                procesador = rs("PROCESADOR")
+            End If
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
 
