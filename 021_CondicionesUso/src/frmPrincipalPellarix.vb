@@ -77,6 +77,7 @@ Public Class frmPrincipalPellarix
             ' A null language column falls back to the default language.
             _idiomaTrad = IIf(IsDBNull(rd.Item(My.Resources.BDEmpresa.EstablecerIdioma)), My.Resources.Ficherodecadenasingles.PorDefecto, rd.Item(My.Resources.BDEmpresa.EstablecerIdioma))
         End If
+        rd.Close()
 
         lanzarPrincipal()
 
@@ -84,12 +85,12 @@ Public Class frmPrincipalPellarix
     End Sub
 
     ''' <summary>
-    ''' Only the first call's arguments are used. Later calls ignore them, bring the stored shared
-    ''' instance forward and return it.
+    ''' Only the first call's arguments are used until the form is closed. Later calls ignore
+    ''' them, bring the stored shared instance forward and return it.
     ''' </summary>
     Public Shared ReadOnly Property Instance(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String) As FrmPrincipalTpv
         Get
-            If cModule Is Nothing Then
+            If cModule Is Nothing OrElse cModule.IsDisposed Then
                 cModule = New FrmPrincipalTpv(conexion, disco, proc, idiomaTrad)
             Else
                 cModule.Activate()
