@@ -53,16 +53,18 @@ Partial Public Class frmPrincipalTPV
         Dim rutaMaestra As String = "Provider=Microsoft.ACE.OLEDB.12.0;Persist Security Info=False;Data Source=" & System.IO.Directory.GetCurrentDirectory() & "\Datos.accdb"
         Dim cnMaestra As New OleDb.OleDbConnection(rutaMaestra)
         cnMaestra.Open()
+        Try
+            Dim conexBD As New Utilidades.ConexionBD(cnMaestra)
+            Dim rs As DataTableReader = conexBD.ConsultaBD_DataTableReader("SELECT * FROM Config where Empresa = 'CondicionesUso'")
 
-        Dim conexBD As New Utilidades.ConexionBD(cnMaestra)
-        Dim rs As DataTableReader = conexBD.ConsultaBD_DataTableReader("SELECT * FROM Config where Empresa = 'CondicionesUso'")
-
-        ' With no Config row for this company, both outputs stay empty.
-        If rs.Read Then
-            disco = rs("Disco")
-            procesador = rs("Procesador")
-        End If
-        cnMaestra.Close()
+            ' With no Config row for this company, both outputs stay empty.
+            If rs.Read Then
+                disco = rs("Disco")
+                procesador = rs("Procesador")
+            End If
+        Finally
+            cnMaestra.Close()
+        End Try
     End Sub
 
     Public Sub lanzarPrincipalTPV()
@@ -119,11 +121,13 @@ Partial Public Class frmPrincipalTPV
                 Dim Archivo As String = OpenFileDialog.FileName
                 If Archivo.Length > 4 Then
                     Dim cadena As String = "Provider=Microsoft.ACE.OLEDB.12.0;Persist Security Info=False;Data Source=" + Archivo
-                    cn = New System.Data.OleDb.OleDbConnection(cadena)
+                    Dim nuevaCn As New System.Data.OleDb.OleDbConnection(cadena)
                     Try
-                        cn.Open()
+                        nuevaCn.Open()
+                        cn = nuevaCn
                     Catch ex As Exception
-                        'nada
+                        nuevaCn.Dispose()
+                        MessageBox.Show("error: " & ex.Message)
                     End Try
                 End If
             Catch ex As Exception
