@@ -138,12 +138,14 @@ Partial Public Class frmNuevoSalon
                     ' Cadena1 is put in front of the chosen path to form the connection string.
                     Dim strConfiguracion As String = My.Resources.Inicio.Cadena1 & cadenaBD
 
-                    cnConfiguracion = New Data.OleDb.OleDbConnection(strConfiguracion)
+                    Dim cnNueva As New Data.OleDb.OleDbConnection(strConfiguracion)
                     Try
 
-                        cnConfiguracion.Open()
+                        cnNueva.Open()
+                        cnConfiguracion = cnNueva
                     Catch ex As Exception
-
+                        cnNueva.Dispose()
+                        Throw
                     End Try
                 End If
             Catch ex As Exception
