@@ -1101,8 +1101,8 @@ Partial Class frmNuevoSalon
         Me.Button31.Name = "Button31"
         Me.Button31.Size = New System.Drawing.Size(60, 60)
         Me.Button31.TabIndex = 298
-        Me.Button31.Tag = "E"
-        Me.Button31.Text = "E"
+        Me.Button31.Tag = "Y"
+        Me.Button31.Text = "Y"
         Me.Button31.UseVisualStyleBackColor = True
         '
         'Button12
@@ -1149,8 +1149,8 @@ Partial Class frmNuevoSalon
         Me.Button6.Name = "Button6"
         Me.Button6.Size = New System.Drawing.Size(60, 60)
         Me.Button6.TabIndex = 279
-        Me.Button6.Tag = "-"
-        Me.Button6.Text = "-"
+        Me.Button6.Tag = "M"
+        Me.Button6.Text = "M"
         Me.Button6.UseVisualStyleBackColor = True
         '
         'Button18
@@ -1161,8 +1161,8 @@ Partial Class frmNuevoSalon
         Me.Button18.Name = "Button18"
         Me.Button18.Size = New System.Drawing.Size(60, 60)
         Me.Button18.TabIndex = 289
-        Me.Button18.Tag = "D"
-        Me.Button18.Text = "D"
+        Me.Button18.Tag = "O"
+        Me.Button18.Text = "O"
         Me.Button18.UseVisualStyleBackColor = True
         '
         'Button19
@@ -1173,8 +1173,8 @@ Partial Class frmNuevoSalon
         Me.Button19.Name = "Button19"
         Me.Button19.Size = New System.Drawing.Size(60, 60)
         Me.Button19.TabIndex = 288
-        Me.Button19.Tag = "F"
-        Me.Button19.Text = "F"
+        Me.Button19.Tag = "P"
+        Me.Button19.Text = "P"
         Me.Button19.UseVisualStyleBackColor = True
         '
         'Button20
@@ -1185,8 +1185,8 @@ Partial Class frmNuevoSalon
         Me.Button20.Name = "Button20"
         Me.Button20.Size = New System.Drawing.Size(60, 60)
         Me.Button20.TabIndex = 287
-        Me.Button20.Tag = "G"
-        Me.Button20.Text = "G"
+        Me.Button20.Tag = "J"
+        Me.Button20.Text = "J"
         Me.Button20.UseVisualStyleBackColor = True
         '
         'Label9
