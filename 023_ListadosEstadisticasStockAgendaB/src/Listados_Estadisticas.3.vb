@@ -464,7 +464,7 @@ Partial Public Class Listados_Estadisticas
                         End If
                     Else
                         returnRow(Strings2.Lookup(36028)) = -linesReader(Strings2.Lookup(38615))
-                        returnRow(Strings2.Lookup(38647)) = linesReader(Strings2.Lookup(51652)) + IIf(IsDBNull(linesReader(Strings2.Lookup(51669))), 0, linesReader(Strings2.Lookup(51669)))
+                        returnRow(Strings2.Lookup(38647)) = -linesReader(Strings2.Lookup(51652)) - IIf(IsDBNull(linesReader(Strings2.Lookup(51669))), 0, linesReader(Strings2.Lookup(51669)))
                     End If
                 End If
 
