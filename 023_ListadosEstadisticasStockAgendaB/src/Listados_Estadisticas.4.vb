@@ -23,7 +23,7 @@ Partial Public Class Listados_Estadisticas
         End If
         If _idArticuloHasta > -1 Then sSql = sSql & Strings2.GetString(62080) & CStr(_idArticuloHasta)
         If Not SearchFilter = "" Then
-            sSql = sSql & Strings2.GetString(41052) & SearchFilter & Strings2.GetString(46865) & SearchFilter & Strings2.GetString(62131) & SearchFilter & Strings2.GetString(62192) & SearchFilter & Strings2.GetString(31543)
+            sSql = sSql & Strings2.GetString(41052) & SearchFilter.Replace("'", "''") & Strings2.GetString(46865) & SearchFilter.Replace("'", "''") & Strings2.GetString(62131) & SearchFilter.Replace("'", "''") & Strings2.GetString(62192) & SearchFilter.Replace("'", "''") & Strings2.GetString(31543)
         End If
         readerTemp4 = QueryDatabase.ConsultaBD_DataTableReader(sSql)
         While readerTemp4.Read
@@ -44,7 +44,7 @@ Partial Public Class Listados_Estadisticas
             filaDestino(Strings2.GetString(38524)) = readerTemp4(Strings2.GetString(62415))
             If (ExtraFilter.Contains(Strings2.GetString(50529)) Or ExtraFilter.Contains(Strings2.GetString(50550))) Then
                 Dim dep As Double = 0
-                Dim Cadena As String = ConnectionCheck.Calcula_DEP_REF(QueryDatabase, CLng(readerTemp4(Strings2.GetString(62415))), CStr(readerTemp4(Strings2.GetString(51707))), dep)
+                Dim Cadena As String = ConnectionCheck.Calcula_DEP_REF(QueryDatabase, CLng(readerTemp4(Strings2.GetString(62415))), readerTemp4(Strings2.GetString(51707)).ToString, dep)
                 filaDestino(Strings2.GetString(51554)) = readerTemp4(Strings2.GetString(62301)) & Strings2.GetString(35919) & Cadena
                 If Not IsDBNull(readerTemp4(Strings2.GetString(51707))) Then
                     If readerTemp4(Strings2.GetString(51707)).ToString.Length > 0 And readerTemp4(Strings2.GetString(51707)) <> Strings2.GetString(51742) Then
@@ -63,7 +63,7 @@ Partial Public Class Listados_Estadisticas
         End If
         If _idArticuloHasta > -1 Then sSql = sSql & Strings2.GetString(62080) & CStr(_idArticuloHasta)
         If Not SearchFilter = "" Then
-            sSql = sSql & Strings2.GetString(41676) & SearchFilter & Strings2.GetString(65118) & SearchFilter & Strings2.GetString(62131) & SearchFilter & Strings2.GetString(62192) & SearchFilter & Strings2.GetString(31543)
+            sSql = sSql & Strings2.GetString(41676) & SearchFilter.Replace("'", "''") & Strings2.GetString(65118) & SearchFilter.Replace("'", "''") & Strings2.GetString(62131) & SearchFilter.Replace("'", "''") & Strings2.GetString(62192) & SearchFilter.Replace("'", "''") & Strings2.GetString(31543)
         End If
         readerTemp4 = QueryDatabase.ConsultaBD_DataTableReader(sSql)
         While readerTemp4.Read
@@ -84,7 +84,7 @@ Partial Public Class Listados_Estadisticas
             filaDestino(Strings2.GetString(38524)) = readerTemp4(Strings2.GetString(62415))
             If (ExtraFilter.Contains(Strings2.GetString(50529)) Or ExtraFilter.Contains(Strings2.GetString(50550))) Then
                 Dim dep As Double = 0
-                Dim Cadena As String = ConnectionCheck.Calcula_DEP_REF(QueryDatabase, CLng(readerTemp4(Strings2.GetString(62415))), CStr(readerTemp4(Strings2.GetString(51707))), dep)
+                Dim Cadena As String = ConnectionCheck.Calcula_DEP_REF(QueryDatabase, CLng(readerTemp4(Strings2.GetString(62415))), readerTemp4(Strings2.GetString(51707)).ToString, dep)
                 filaDestino(Strings2.GetString(51554)) = readerTemp4(Strings2.GetString(62301)) & Strings2.GetString(35919) & Cadena
                 If Not IsDBNull(readerTemp4(Strings2.GetString(51707))) Then
                     If readerTemp4(Strings2.GetString(51707)).ToString.Length > 0 And readerTemp4(Strings2.GetString(51707)) <> Strings2.GetString(51742) Then
@@ -103,7 +103,7 @@ Partial Public Class Listados_Estadisticas
         End If
         If _idArticuloHasta > -1 Then sSql = sSql & Strings2.GetString(62080) & CStr(_idArticuloHasta)
         If Not SearchFilter = "" Then
-            sSql = sSql & Strings2.GetString(42081) & SearchFilter & Strings2.GetString(67723) & SearchFilter & Strings2.GetString(62131) & SearchFilter & Strings2.GetString(62192) & SearchFilter & Strings2.GetString(31543)
+            sSql = sSql & Strings2.GetString(42081) & SearchFilter.Replace("'", "''") & Strings2.GetString(67723) & SearchFilter.Replace("'", "''") & Strings2.GetString(62131) & SearchFilter.Replace("'", "''") & Strings2.GetString(62192) & SearchFilter.Replace("'", "''") & Strings2.GetString(31543)
         End If
         readerTemp4 = QueryDatabase.ConsultaBD_DataTableReader(sSql)
         While readerTemp4.Read
