@@ -23,11 +23,11 @@ Partial Public Class Listados_Estadisticas
         Dim filas As Integer = da.Fill(dtDatos)
 
         Dim consulta As String = ""
-        consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha, ID as IDDesglose, Responsable, Suma(GastosIngresos.Cantidad) AS Cantidad, UsuariaDesglose" _
+        consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha, ID as IDDesglose, Responsable, GastosIngresos.Cantidad, IdUsuaria, UsuariaDesglose" _
                                                 & " FROM GastosIngresos" _
                                                 & " WHERE (PagadoConTarjeta=False) AND Ingresar_En_Caja AND (Grupo = 0) AND (fecha >= #" & Format(_startDate, _dateFormat) & "# AND fecha <= #" & Format(_endDate, _dateFormat) & "#)"
         If ExtraFilter.Contains("'INTERNET'") Or ExtraFilter.Contains("'TAQUILLA_WEB'") Then
-            consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha , ID as IDDesglose, Responsable, Suma(GastosIngresos.Cantidad) AS Cantidad, UsuariaDesglose" _
+            consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha , ID as IDDesglose, Responsable, GastosIngresos.Cantidad, IdUsuaria, UsuariaDesglose" _
                                                 & " FROM GastosIngresos" _
                                                 & " WHERE (PagadoConTarjeta=False) AND (fecha >= #" & Format(_startDate, _dateFormat) & "# AND fecha <= #" & Format(_endDate, _dateFormat) & "#)"
         End If
@@ -37,7 +37,7 @@ Partial Public Class Listados_Estadisticas
         End If
 
         If SearchFilter <> "" Then
-            consulta = consulta & Strings2.Texto(41052) & SearchFilter & Strings2.Texto(46865) & SearchFilter & Strings2.Texto(62131) & SearchFilter & Strings2.Texto(71325) & SearchFilter & ")"
+            consulta = consulta & Strings2.Texto(41052) & Replace(SearchFilter, "'", "''") & Strings2.Texto(46865) & Replace(SearchFilter, "'", "''") & Strings2.Texto(62131) & Replace(SearchFilter, "'", "''") & Strings2.Texto(71325) & Replace(SearchFilter, "'", "''") & ")"
         End If
 
         Dim dtrLista As DataTableReader
@@ -71,7 +71,7 @@ Partial Public Class Listados_Estadisticas
                 Dim CantidadGasto As Double = 0
                 Dim simbolodivisa As String = ""
 
-                simbolodivisa = ConnectionCheck.MostrarSimboloDivisasVenta(QueryDatabase, CLng(dtrLista("IdUsuaria")), CStr(dtrLista(Strings2.Texto(51707))), CantidadGasto)
+                simbolodivisa = ConnectionCheck.MostrarSimboloDivisasVenta(QueryDatabase, CLng(dtrLista("IdUsuaria")), dtrLista(Strings2.Texto(51707)).ToString, CantidadGasto)
                 dr("Concepto") = dtrLista("IngresosEnEfectivo") & Strings2.Texto(35919) & simbolodivisa
                 If Not IsDBNull(dtrLista(Strings2.Texto(51707))) Then
                     If dtrLista(Strings2.Texto(51707)).ToString.Length > 0 And dtrLista(Strings2.Texto(51707)) <> Strings2.Texto(51742) Then
@@ -84,11 +84,11 @@ Partial Public Class Listados_Estadisticas
             dtDatos.Rows.Add(dr)
         End While
 
-        consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha,ID as IDDesglose, Responsable, Suma(GastosIngresos.Cantidad) AS Cantidad, UsuariaDesglose" _
+        consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha,ID as IDDesglose, Responsable, GastosIngresos.Cantidad, IdUsuaria, UsuariaDesglose" _
                                             & " FROM GastosIngresos" _
                                             & " WHERE (PagadoConTarjeta=False) AND Ingresar_En_Caja AND (Grupo = 1) AND (fecha >= #" & Format(_startDate, _dateFormat) & "# AND fecha <= #" & Format(_endDate, _dateFormat) & "#)"
         If ExtraFilter.Contains("'INTERNET'") Or ExtraFilter.Contains("'TAQUILLA_WEB'") Then
-            consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha, ID as IDDesglose, Responsable, Suma(GastosIngresos.Cantidad) AS Cantidad, UsuariaDesglose" _
+            consulta = "SELECT IngresosEnEfectivo, Nombre_Y_Fecha, ID as IDDesglose, Responsable, GastosIngresos.Cantidad, IdUsuaria, UsuariaDesglose" _
                                             & " FROM GastosIngresos" _
                                             & " WHERE (PagadoConTarjeta=False) AND (fecha >= #" & Format(_startDate, _dateFormat) & "# AND fecha <= #" & Format(_endDate, _dateFormat) & "#)"
         End If
@@ -96,7 +96,7 @@ Partial Public Class Listados_Estadisticas
             consulta = consulta & " AND (IdUsuaria = " & _idArticuloDesde & " OR UsuariaDesglose = " & _idArticuloDesde & ")"
         End If
         If SearchFilter <> "" Then
-            consulta = consulta & Strings2.Texto(41676) & SearchFilter & Strings2.Texto(65118) & SearchFilter & Strings2.Texto(62131) & SearchFilter & Strings2.Texto(71325) & SearchFilter & ")"
+            consulta = consulta & Strings2.Texto(41676) & Replace(SearchFilter, "'", "''") & Strings2.Texto(65118) & Replace(SearchFilter, "'", "''") & Strings2.Texto(62131) & Replace(SearchFilter, "'", "''") & Strings2.Texto(71325) & Replace(SearchFilter, "'", "''") & ")"
         End If
         dtrLista = QueryDatabase.ConsultaBD_DataTableReader(consulta)
 
@@ -125,7 +125,7 @@ Partial Public Class Listados_Estadisticas
                 Dim CantidadGasto As Double = 0
                 Dim simbolodivisa As String = ""
 
-                simbolodivisa = ConnectionCheck.MostrarSimboloDivisasVenta(QueryDatabase, CLng(dtrLista("IdUsuaria")), CStr(dtrLista(Strings2.Texto(51707))), CantidadGasto)
+                simbolodivisa = ConnectionCheck.MostrarSimboloDivisasVenta(QueryDatabase, CLng(dtrLista("IdUsuaria")), dtrLista(Strings2.Texto(51707)).ToString, CantidadGasto)
                 dr("Concepto") = dtrLista("IngresosEnEfectivo") & Strings2.Texto(35919) & simbolodivisa
                 If Not IsDBNull(dtrLista(Strings2.Texto(51707))) Then
                     If dtrLista(Strings2.Texto(51707)).ToString.Length > 0 And dtrLista(Strings2.Texto(51707)) <> Strings2.Texto(51742) Then
@@ -150,7 +150,7 @@ Partial Public Class Listados_Estadisticas
             consulta = consulta & " AND (IdUsuaria = " & _idArticuloDesde & " OR UsuariaDesglose = " & _idArticuloDesde & ")"
         End If
         If SearchFilter <> "" Then
-            consulta = consulta & Strings2.Texto(42081) & SearchFilter & Strings2.Texto(67723) & SearchFilter & Strings2.Texto(62131) & SearchFilter & Strings2.Texto(71325) & SearchFilter & ")"
+            consulta = consulta & Strings2.Texto(42081) & Replace(SearchFilter, "'", "''") & Strings2.Texto(67723) & Replace(SearchFilter, "'", "''") & Strings2.Texto(62131) & Replace(SearchFilter, "'", "''") & Strings2.Texto(71325) & Replace(SearchFilter, "'", "''") & ")"
         End If
 
         dtrLista = QueryDatabase.ConsultaBD_DataTableReader(consulta)
