@@ -23,7 +23,7 @@ Partial Public Class Listados_Estadisticas
         consulta = cb12915521fa73a8e06a79dd9cbd913ee(77143) & Format(_startDate, _dateFormat) & cb12915521fa73a8e06a79dd9cbd913ee(31466) & Format(_endDate, _dateFormat) & cb12915521fa73a8e06a79dd9cbd913ee(78389)
 
         If SearchFilter <> "" Then
-            consulta = consulta & cb12915521fa73a8e06a79dd9cbd913ee(41052) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(46865) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(78430) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(62192) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(31543)
+            consulta = consulta & cb12915521fa73a8e06a79dd9cbd913ee(41052) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(46865) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(78430) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(62192) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(31543)
         End If
 
         Dim tabla_pcp As DataTableReader
@@ -53,7 +53,7 @@ Partial Public Class Listados_Estadisticas
         consulta = cb12915521fa73a8e06a79dd9cbd913ee(78577) & Format(_startDate, _dateFormat) & cb12915521fa73a8e06a79dd9cbd913ee(31466) & Format(_endDate, _dateFormat) & cb12915521fa73a8e06a79dd9cbd913ee(78389)
 
         If SearchFilter <> "" Then
-            consulta = consulta & cb12915521fa73a8e06a79dd9cbd913ee(41676) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(65118) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(78430) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(62192) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(31543)
+            consulta = consulta & cb12915521fa73a8e06a79dd9cbd913ee(41676) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(65118) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(78430) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(62192) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(31543)
         End If
 
         tabla_pcp = QueryDatabase.ConsultaBD_DataTableReader(consulta)
@@ -86,7 +86,7 @@ Partial Public Class Listados_Estadisticas
         consulta = cb12915521fa73a8e06a79dd9cbd913ee(79859) & Format(_startDate, _dateFormat) & cb12915521fa73a8e06a79dd9cbd913ee(31466) & Format(_endDate, _dateFormat) & cb12915521fa73a8e06a79dd9cbd913ee(78389)
 
         If SearchFilter <> "" Then
-            consulta = consulta & cb12915521fa73a8e06a79dd9cbd913ee(42081) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(67723) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(78430) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(62192) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(31543)
+            consulta = consulta & cb12915521fa73a8e06a79dd9cbd913ee(42081) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(67723) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(78430) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(62192) & SearchFilter.Replace("'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(31543)
         End If
 
         tabla_pcp = QueryDatabase.ConsultaBD_DataTableReader(consulta)
@@ -132,7 +132,7 @@ Partial Public Class Listados_Estadisticas
         WriteDatabase.GrabacionBD(cb12915521fa73a8e06a79dd9cbd913ee(67792) & ReportTitle & cb12915521fa73a8e06a79dd9cbd913ee(67851) & espacio & cb12915521fa73a8e06a79dd9cbd913ee(31543))
 
         If IncludeDetails Then
-            WriteDatabase.GrabacionBD(cb12915521fa73a8e06a79dd9cbd913ee(67876) & SearchFilter & cb12915521fa73a8e06a79dd9cbd913ee(31543))
+            WriteDatabase.GrabacionBD(cb12915521fa73a8e06a79dd9cbd913ee(67876) & Microsoft.VisualBasic.Strings.Replace(SearchFilter, "'", "''") & cb12915521fa73a8e06a79dd9cbd913ee(31543))
         End If
 
         WriteDatabase.GrabacionBD(cb12915521fa73a8e06a79dd9cbd913ee(81151) & _startDate.ToShortDateString & cb12915521fa73a8e06a79dd9cbd913ee(40004) & _endDate.ToShortDateString & cb12915521fa73a8e06a79dd9cbd913ee(40069))
