@@ -32,7 +32,7 @@ Partial Public Class Listados_Estadisticas
         End If
 
         If SearchFilter <> "" Then
-            strConsulta2 = strConsulta2 & Strings2.GetString(41052) & SearchFilter & Strings2.GetString(46865) & SearchFilter & Strings2.GetString(62131) & SearchFilter & Strings2.GetString(83873) & SearchFilter & Strings2.GetString(31543)
+            strConsulta2 = strConsulta2 & Strings2.GetString(41052) & EscaparTexto(SearchFilter) & Strings2.GetString(46865) & EscaparTexto(SearchFilter) & Strings2.GetString(62131) & EscaparTexto(SearchFilter) & Strings2.GetString(83873) & EscaparTexto(SearchFilter) & Strings2.GetString(31543)
         End If
 
         Dim Lector2 As DataTableReader = QueryDatabase.ConsultaBD_DataTableReader(strConsulta2)
@@ -65,7 +65,7 @@ Partial Public Class Listados_Estadisticas
             If ExtraFilter.Contains(Strings2.GetString(50529)) Or ExtraFilter.Contains(Strings2.GetString(50550)) Then
 
                 Dim encon As Double = 0
-                Dim encarrec As String = ConnectionCheck.BuscaPrecio(QueryDatabase, CLng(Lector2(Strings2.GetString(62415))), CStr(Lector2(Strings2.GetString(51707))), encon)
+                Dim encarrec As String = ConnectionCheck.BuscaPrecio(QueryDatabase, CLng(Lector2(Strings2.GetString(62415))), Lector2(Strings2.GetString(51707)).ToString(), encon)
                 FilaNueva(Strings2.GetString(51554)) = Lector2(Strings2.GetString(62301)) & Strings2.GetString(35919) & encarrec
 
                 If Not IsDBNull(Lector2(Strings2.GetString(51707))) Then
@@ -93,7 +93,7 @@ Partial Public Class Listados_Estadisticas
         End If
 
         If SearchFilter <> "" Then
-            strConsulta2 = strConsulta2 & Strings2.GetString(41676) & SearchFilter & Strings2.GetString(65118) & SearchFilter & Strings2.GetString(62131) & SearchFilter & Strings2.GetString(83873) & SearchFilter & Strings2.GetString(31543)
+            strConsulta2 = strConsulta2 & Strings2.GetString(41676) & EscaparTexto(SearchFilter) & Strings2.GetString(65118) & EscaparTexto(SearchFilter) & Strings2.GetString(62131) & EscaparTexto(SearchFilter) & Strings2.GetString(83873) & EscaparTexto(SearchFilter) & Strings2.GetString(31543)
         End If
 
         Lector2 = QueryDatabase.ConsultaBD_DataTableReader(strConsulta2)
@@ -126,7 +126,7 @@ Partial Public Class Listados_Estadisticas
             If ExtraFilter.Contains(Strings2.GetString(50529)) Or ExtraFilter.Contains(Strings2.GetString(50550)) Then
 
                 Dim encon As Double = 0
-                Dim encarrec As String = ConnectionCheck.BuscaPrecio(QueryDatabase, CLng(Lector2(Strings2.GetString(62415))), CStr(Lector2(Strings2.GetString(51707))), encon)
+                Dim encarrec As String = ConnectionCheck.BuscaPrecio(QueryDatabase, CLng(Lector2(Strings2.GetString(62415))), Lector2(Strings2.GetString(51707)).ToString(), encon)
                 FilaNueva(Strings2.GetString(51554)) = Lector2(Strings2.GetString(62301)) & Strings2.GetString(35919) & encarrec
 
                 If Not IsDBNull(Lector2(Strings2.GetString(51707))) Then
@@ -155,7 +155,7 @@ Partial Public Class Listados_Estadisticas
         End If
 
         If SearchFilter <> "" Then
-            strConsulta2 = strConsulta2 & Strings2.GetString(42081) & SearchFilter & Strings2.GetString(67723) & SearchFilter & Strings2.GetString(62131) & SearchFilter & Strings2.GetString(83873) & SearchFilter & Strings2.GetString(31543)
+            strConsulta2 = strConsulta2 & Strings2.GetString(42081) & EscaparTexto(SearchFilter) & Strings2.GetString(67723) & EscaparTexto(SearchFilter) & Strings2.GetString(62131) & EscaparTexto(SearchFilter) & Strings2.GetString(83873) & EscaparTexto(SearchFilter) & Strings2.GetString(31543)
         End If
 
         Lector2 = QueryDatabase.ConsultaBD_DataTableReader(strConsulta2)
@@ -188,7 +188,7 @@ Partial Public Class Listados_Estadisticas
             If ExtraFilter.Contains(Strings2.GetString(50529)) Or ExtraFilter.Contains(Strings2.GetString(50550)) Then
 
                 Dim encon As Double = 0
-                Dim encarrec As String = ConnectionCheck.BuscaPrecio(QueryDatabase, CLng(Lector2(Strings2.GetString(62415))), CStr(Lector2(Strings2.GetString(51707))), encon)
+                Dim encarrec As String = ConnectionCheck.BuscaPrecio(QueryDatabase, CLng(Lector2(Strings2.GetString(62415))), Lector2(Strings2.GetString(51707)).ToString(), encon)
                 FilaNueva(Strings2.GetString(51554)) = Lector2(Strings2.GetString(62301)) & Strings2.GetString(35919) & encarrec
 
                 If Not IsDBNull(Lector2(Strings2.GetString(51707))) Then
@@ -210,11 +210,16 @@ Partial Public Class Listados_Estadisticas
         Dim numRegB2 As Integer = WriteDatabase.GrabacionBD(Strings2.GetString(67792) & ReportTitle & Strings2.GetString(67851) & espacio & Strings2.GetString(31543))
 
         If IncludeDetails Then
-            WriteDatabase.GrabacionBD(Strings2.GetString(67876) & SearchFilter & Strings2.GetString(31543))
+            WriteDatabase.GrabacionBD(Strings2.GetString(67876) & EscaparTexto(SearchFilter) & Strings2.GetString(31543))
         End If
 
         WriteDatabase.GrabacionBD(Strings2.GetString(81151) & _startDate.ToShortDateString() & Strings2.GetString(40004) & _endDate.ToShortDateString() & Strings2.GetString(40069))
 
     End Sub
+
+    Private Shared Function EscaparTexto(ByVal texto As String) As String
+        If texto Is Nothing Then Return texto
+        Return texto.Replace("'", "''")
+    End Function
 
 End Class
