@@ -134,7 +134,7 @@ Partial Public Class Listados_Estadisticas
 
     Private Function LoadReportAssembly() As System.Reflection.Assembly
         Try
-            ' An already loaded copy is reused first. Then the three paths are tried in order,
+            ' An already loaded copy is reused first. Then the two paths are tried in order,
             ' then load by name. Any failure returns Nothing.
             For Each ensamblado As System.Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies()
                 If String.Equals(ensamblado.GetName().Name, "Reflexion", StringComparison.OrdinalIgnoreCase) Then
@@ -143,8 +143,7 @@ Partial Public Class Listados_Estadisticas
             Next
             Dim rutas As String() = New String() {
                 System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reflexion.dll"),
-                System.IO.Path.Combine(Application.StartupPath, "Reflexion.dll"),
-                System.IO.Path.Combine(Environment.CurrentDirectory, "Reflexion.dll")}
+                System.IO.Path.Combine(Application.StartupPath, "Reflexion.dll")}
             For Each ruta As String In rutas
                 If System.IO.File.Exists(ruta) Then
                     Return System.Reflection.Assembly.LoadFrom(ruta)
