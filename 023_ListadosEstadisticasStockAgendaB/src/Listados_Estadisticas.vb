@@ -267,8 +267,10 @@ Partial Public Class Listados_Estadisticas
             lector = QueryDatabase.ConsultaBD_DataTableReader(consulta)
 
             Fila = TablaAgenda_Estadisticas.NewRow
+            FilaGrabada = False
 
             If lector.Read() Then
+                FilaGrabada = True
                 maxFecha = lector.Item(Strings2.Lookup(38371))
 
                 Fila.Item(Strings2.Lookup(38358)) = lector.Item(Strings2.Lookup(38371))
@@ -292,7 +294,9 @@ Partial Public Class Listados_Estadisticas
                 End If
             End While
 
-            TablaAgenda_Estadisticas.Rows.Add(Fila)
+            If FilaGrabada Then
+                TablaAgenda_Estadisticas.Rows.Add(Fila)
+            End If
         End If
 
         Dim filasActualizadas As Integer = selectorC.Update(TablaAgenda_Estadisticas)
