@@ -55,7 +55,7 @@ Partial Class frmGrafico
         'Viewer
         '
         Me.Viewer.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Viewer.LocalReport.ReportEmbeddedResource = "Listados_Caja_Ventas_Tpv.Grafico.rdlc"
+        Me.Viewer.LocalReport.ReportEmbeddedResource = "Listados_Estadisticas_Stock_Agenda_Bonos.Grafico.rdlc"
         Me.Viewer.Location = New System.Drawing.Point(0, 0)
         Me.Viewer.Name = "ReportViewer1"
         Me.Viewer.Size = New System.Drawing.Size(1036, 761)
