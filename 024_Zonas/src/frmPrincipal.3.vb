@@ -103,10 +103,13 @@ Partial Public Class frmPrincipal
                 Dim path As String = fileDialog.FileName
                 If (path.Length > 0) Then
                     Dim connectionString As String = "Provider=vfpoledb;Data Source=" & path
-                    _databaseConnection = New OleDbConnection(connectionString)
+                    Dim nuevaConexion As OleDbConnection = New OleDbConnection(connectionString)
                     Try
-                        _databaseConnection.Open()
+                        nuevaConexion.Open()
+                        _databaseConnection = nuevaConexion
                     Catch ex As System.Exception
+                        nuevaConexion.Dispose()
+                        MessageBox.Show("No se puede abrir la base de datos  " & ex.Message)
                     End Try
                 End If
             Catch ex As System.Exception
@@ -141,18 +144,23 @@ Partial Public Class frmPrincipal
         myConnectionString = "Provider=vfpoledb;Data Source=..\datos\configusu.dbf;"
         ' y creamos el primer objects objConnection
         Dim objConnection As OleDbConnection = New OleDbConnection(myConnectionString)
-        'abrimos la conexion
-        objConnection.Open()
-        ' miramos el dsco y procesador defectos
-        Dim conex As ConexionNet = New ConexionNet(objConnection)
-        Dim dtrConfUsu As DataTableReader = conex.ConsultaBD_DataTableReader("SELECT * FROM configusu")
-        ' Only the first row of configusu is read. If the table is empty, disco and procesador
-        ' stay "".
-        If dtrConfUsu.Read Then
-            disco = CStr(dtrConfUsu.Item("DISCOSELEC"))
-            procesador = CStr(dtrConfUsu.Item("PROCESO"))
-        End If
-        objConnection.Close()
+        Dim dtrConfUsu As DataTableReader = Nothing
+        Try
+            'abrimos la conexion
+            objConnection.Open()
+            ' miramos el dsco y procesador defectos
+            Dim conex As ConexionNet = New ConexionNet(objConnection)
+            dtrConfUsu = conex.ConsultaBD_DataTableReader("SELECT * FROM configusu")
+            ' Only the first row of configusu is read. If the table is empty, disco and procesador
+            ' stay "".
+            If dtrConfUsu.Read Then
+                disco = CStr(dtrConfUsu.Item("DISCOSELEC"))
+                procesador = CStr(dtrConfUsu.Item("PROCESO"))
+            End If
+        Finally
+            If dtrConfUsu IsNot Nothing Then dtrConfUsu.Dispose()
+            objConnection.Close()
+        End Try
     End Sub
 
     Private Sub SaveFormSize(sender As Object, e As EventArgs) Handles Me.ResizeBegin
