@@ -14,7 +14,7 @@ Public Class Form1
         Dim RUTA_COPIAS As String = Application.StartupPath & "\Copias"
         For Each file As String In My.Computer.FileSystem.GetFiles(RUTA_COPIAS, FileIO.SearchOption.SearchTopLevelOnly, "*.bak")
             ' Names containing "pin" in any letter case are left out.
-            If Not file.ToLower.Contains("pin") Then listado.Add(file)
+            If Not IO.Path.GetFileName(file).ToLower.Contains("pin") Then listado.Add(file)
         Next
 
         For Each archivo As String In listado
@@ -24,7 +24,7 @@ Public Class Form1
             grid.Rows(NuevaFila).Cells("Nombre").Value = IO.Path.GetFileName(archivo)
             grid.Rows(NuevaFila).Cells("Ruta").Value = archivo
             grid.Rows(NuevaFila).Cells("Dia").Value = Format(Info_archivo.LastWriteTime, "MM/dd/yyyy")
-            grid.Rows(NuevaFila).Cells("Hora").Value = Format(Info_archivo.LastWriteTime, "hh:mm:ss")
+            grid.Rows(NuevaFila).Cells("Hora").Value = Format(Info_archivo.LastWriteTime, "HH:mm:ss")
 
         Next
     End Sub

@@ -28,4 +28,22 @@ Public Class RecuperarBaseDatosPruebas
             IO.File.Delete(apartada)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LaHoraDeUnaCopiaDeLaTardeSeMuestraEn24Horas()
+        Dim copias = Instalar("Copias")
+        Dim copia = IO.Path.Combine(copias, "Tarde026.bak")
+        IO.File.WriteAllText(copia, "copia")
+        IO.File.SetLastWriteTime(copia, New Date(2024, 3, 5, 15, 30, 0))
+        Try
+            Using formulario As New RecuperarBaseDatos.Form1
+                formulario.Show()
+                Dim grid = CType(formulario.Controls.Find("grid", True)(0), DataGridView)
+                Dim fila = grid.Rows.Cast(Of DataGridViewRow).First(Function(f) CStr(f.Cells("Nombre").Value) = "Tarde026.bak")
+                Assert.Equal("15:30:00", fila.Cells("Hora").Value)
+            End Using
+        Finally
+            IO.Directory.Delete(copias, True)
+        End Try
+    End Sub
 End Class
