@@ -147,14 +147,17 @@ Public Class frm_Principal
         Dim cadenaConex As String = StringTable.GetString(915)
         Dim conn As OleDbConnection = New OleDbConnection(cadenaConex)
         conn.Open()
-        Dim bdMaquina As New ConexionBD(conn)
-        Dim datosMaquina As DataTableReader
-        datosMaquina = bdMaquina.ConsultaBD_DataTableReader("SELECT * from MAQUINA")
-        If datosMaquina.Read Then
-            disco = datosMaquina("eldisco")
-            procesador = datosMaquina("procesador")
-        End If
-        conn.Close()
+        Try
+            Dim bdMaquina As New ConexionBD(conn)
+            Dim datosMaquina As DataTableReader
+            datosMaquina = bdMaquina.ConsultaBD_DataTableReader("SELECT * from MAQUINA")
+            If datosMaquina.Read Then
+                disco = datosMaquina("eldisco")
+                procesador = datosMaquina("procesador")
+            End If
+        Finally
+            conn.Close()
+        End Try
 
 
     End Sub
