@@ -293,6 +293,7 @@ Public Class frm_Registro
            New Point(margenH, margenV + tamañoreal_alto), _
            Color1, Color2)
         e.Graphics.FillRectangle(LgBr, margenH, margenV, tamañoReal_ancho, tamañoreal_alto)
+        LgBr.Dispose()
 
 
         margenV = margenV + (tamañoreal_alto + 10)
