@@ -137,10 +137,10 @@ Partial Public Class frm_Principal
         sender.BackColor = Me.colorear.ObtenercolorTextBox
     End Sub
 
-    Private Sub txtCoste_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtStockMinimo.TextChanged, txtSegundoImpuesto.TextChanged, txtmargen.TextChanged, txtImpuesto.TextChanged, txtPrecio.TextChanged, txtnombre.TextChanged, txtcodigo.TextChanged, txtPrecioXMedida.TextChanged
+    Private Sub txtCoste_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtStockMinimo.TextChanged, txtSegundoImpuesto.TextChanged, txtmargen.TextChanged, txtImpuesto.TextChanged, txtPrecio.TextChanged, txtnombre.TextChanged, txtcodigo.TextChanged, txtPrecioXMedida.TextChanged, txtCoste.TextChanged
         ' The margin is price minus cost, for example 12.50 - 8.00 gives 4.50. CDbl parses using
         ' the current culture.
-        If Me.txtCoste.Text <> "" And Me.txtPrecio.Text <> "" Then
+        If IsNumeric(Me.txtCoste.Text) And IsNumeric(Me.txtPrecio.Text) Then
             Me.txtmargen.Text = FormatNumber((CDbl(Me.txtPrecio.Text) - CDbl(Me.txtCoste.Text)), 2)
         End If
         ' The change buttons appear only while editing and when huboCambiosDB is set.

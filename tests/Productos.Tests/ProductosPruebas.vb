@@ -124,6 +124,15 @@ Public Class ProductosPruebas
         Assert.Equal(2L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod")))
     End Sub
 
+    <Fact>
+    Public Sub J4_CambiarSoloElCosteRecalculaElMargenYLoGraba()
+        Abrir()
+        Escribir("txtCoste", "0,5")
+        Assert.Equal(0.3, CDbl(Texto("txtmargen")), 2)
+        Pulsar(frm, "cmdAceptar_Click")
+        Assert.Equal(0.5, CDbl(Valor(conexion, "SELECT Coste FROM prod WHERE codigo = 7")))
+    End Sub
+
     ''' <summary>cmdEliminar mira antes el tipo de licencia (012 ObtenerTipoLic, SQL oculto): la prueba empieza detrás, en
     ''' lo que hace después (ModoCambios y la acción Eliminar).</summary>
     <Fact>
