@@ -11,7 +11,7 @@ Partial Public Class frm_Principal
         Dim sql As String
         ' -1 is the numeric value of True in Visual Basic and in Access-style Boolean columns, so
         ' this statement sets Borrado to True.
-        sql = "update productos set Borrado = " & -1 & ";"
+        sql = "update productos set Borrado = " & -1 & " where idProductos = " & id & ";"
         ' The row is marked deleted before the delete call. That call selects on Borrado = True
         ' for the same product id, so it relies on this update having run first.
         BD.Update_BD_Local("productos", sql, tablasHEPickeadas, servidorPickeado, "Borrado = True as p where p.idProductos = " & id,

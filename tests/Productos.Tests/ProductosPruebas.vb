@@ -146,6 +146,17 @@ Public Class ProductosPruebas
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
     End Sub
 
+    <Fact>
+    Public Sub J5_LaBajaMarcaComoBorradoSoloElProductoMostrado()
+        Ejecutar(conexion, "INSERT INTO Productos (idProductos, Borrado) VALUES (7, 0), (9, 0)")
+        Abrir()
+        Llamar("ModoCambios")
+        Poner("QueEstaHaciendo", "Eliminar")
+        Pulsar(frm, "cmdAceptar_Click")
+        Assert.Equal(-1L, CLng(Valor(conexion, "SELECT Borrado FROM Productos WHERE idProductos = 7")))
+        Assert.Equal(0L, CLng(Valor(conexion, "SELECT Borrado FROM Productos WHERE idProductos = 9")))
+    End Sub
+
     ''' <summary>Con la rejilla filtrada por la sección del primero, Buscar lista los productos de la ficha y el elegido
     ''' (el segundo) se muestra: "nulo" quita el filtro. Recuperar se detiene en su comprobación de licencia.</summary>
     <Fact>
