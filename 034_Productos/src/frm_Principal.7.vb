@@ -28,10 +28,13 @@ Partial Public Class frm_Principal
         AnchoAnterior = Me.Width
         AltoAnterior = Me.Height
     End Sub
+    Private EstadoAnterior As FormWindowState = FormWindowState.Normal
     Private Sub Principal_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' Maximizing raises no ResizeBegin or ResizeEnd, so the same steps run here, scaling from
-        ' the size left by the last completed resize.
-        If Me.WindowState = FormWindowState.Maximized Then
+        ' Maximizing and restoring raise no ResizeBegin or ResizeEnd, so the same steps run here,
+        ' scaling from the size left by the last completed resize.
+        Dim estadoPrevio As FormWindowState = EstadoAnterior
+        If Me.WindowState <> FormWindowState.Minimized Then EstadoAnterior = Me.WindowState
+        If Me.WindowState = FormWindowState.Maximized OrElse (Me.WindowState = FormWindowState.Normal AndAlso estadoPrevio = FormWindowState.Maximized) Then
             Dim anchoOriginal As Double = Me.Width
             Dim altoOriginal As Double = Me.Height
             Me.Width = CInt(AnchoAnterior)
