@@ -338,7 +338,7 @@ Partial Public Class frm_ProdElaborado
     End Sub
 
     Private Sub cdmIntroducirColor(sender As Object, e As EventArgs)
-        Dim CodigoDeColor As New ColorDialog
+        Using CodigoDeColor As New ColorDialog
         Dim CodigoHexadecimal As String
 
 
@@ -350,7 +350,7 @@ Partial Public Class frm_ProdElaborado
             If CodigoHexadecimal.Length > 0 Then
                 picImagen.Tag = CodigoHexadecimal
                 sender.Tag = CodigoHexadecimal
-                sender.Image = CodigoDeColor.Color
+                sender.BackColor = CodigoDeColor.Color
                 Me.lblEjemploColor.BackColor = CodigoDeColor.Color
                 If cambios = True Then
                     If restringirModif = True Then
@@ -361,6 +361,7 @@ Partial Public Class frm_ProdElaborado
                 End If
             End If
         End If
+        End Using
     End Sub
 
     Private Sub cmbUnidad_SelectedIndexChanged(sender As Object, e As EventArgs)
