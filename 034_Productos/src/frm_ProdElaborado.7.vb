@@ -193,7 +193,7 @@ Partial Public Class frm_ProdElaborado
           "(ARCID, ARCIDINGREDIENTE, CANTIDAD)" & " values (" & cp & ",?," &
           CDbl(Me.gridIngredientes.Rows(i).Cells("Cantidad").Value).ToString(CultureInfo.InvariantCulture) & ")"
         Using cmd As New OleDbCommand(sSQL, c_dbConn)
-          cmd.Parameters.AddWithValue("@ARCIDINGREDIENTE", Convert.ToString(Me.gridIngredientes.Rows(i).Cells("Coste").Value))
+          cmd.Parameters.AddWithValue("@ARCIDINGREDIENTE", Convert.ToString(Me.gridIngredientes.Rows(i).Cells("ARCIDINGREDIENTE").Value))
           nueva = cmd.ExecuteNonQuery()
         End Using
       Next i
