@@ -47,8 +47,8 @@ Partial Public Class frm_ProductoLibro
 
             ' Cost is shown with two decimals in the current culture, for example 12.5 becomes
             ' "12,50".
-            txtCoste.Text = FormatNumber(IIf(IsDBNull(fila.Cells("Precio Costo").Value), "", fila.Cells("Precio Costo").Value), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-            txtmargen.Text = FormatNumber(IIf(IsDBNull(fila.Cells("Margen").Value), "", fila.Cells("Margen").Value), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            txtCoste.Text = If(IsDBNull(fila.Cells("Precio Costo").Value), "", FormatNumber(fila.Cells("Precio Costo").Value, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault))
+            txtmargen.Text = If(IsDBNull(fila.Cells("Margen").Value), "", FormatNumber(fila.Cells("Margen").Value, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault))
 
             txtEntrada.Text = IIf(IsDBNull(fila.Cells("Entrada").Value), "", fila.Cells("Entrada").Value)
             txtSalida.Text = IIf(IsDBNull(fila.Cells("Salida").Value), "", fila.Cells("Salida").Value)
@@ -62,7 +62,7 @@ Partial Public Class frm_ProductoLibro
             chMostrarEnCaja.Checked = fila.Cells("Mostrar En Caja").Value
             txtCodProveedor.Text = IIf(IsDBNull(fila.Cells("Código del proveedor").Value), "", fila.Cells("Código del proveedor").Value)
 
-            Dim Tipo As Integer = IIf(IsDBNull(fila.Cells("Tipo").Value), "", fila.Cells("Tipo").Value)
+            Dim Tipo As Integer = IIf(IsDBNull(fila.Cells("Tipo").Value), 0, fila.Cells("Tipo").Value)
 
             ' Colour and image are reset before the row is read, so a previous product's colour or
             ' picture never remains on screen.
@@ -72,8 +72,8 @@ Partial Public Class frm_ProductoLibro
 
             picColor.Tag = ""
 
-            If Not IsDBNull(fila.Cells("Color 2").Value) Then
-                If fila.Cells("Color 2").Value.ToString.Length > 0 Then
+            If Not IsDBNull(fila.Cells("Color").Value) Then
+                If fila.Cells("Color").Value.ToString.Length > 0 Then
                     ' The stored integer is forced to alpha 255, so a saved value with a zero
                     ' alpha byte still paints as an opaque colour.
                     picColor.BackColor = Color.FromArgb(255, Color.FromArgb(fila.Cells("Color").Value))
@@ -85,7 +85,7 @@ Partial Public Class frm_ProductoLibro
             picImagen.Tag = ""
 
             If Not IsDBNull(fila.Cells("Nombre de imagen").Value) Then
-                If fila.Cells("Nombre de imagen").ToString.Length > 0 Then
+                If fila.Cells("Nombre de imagen").Value.ToString.Length > 0 Then
                     ' A missing or unreadable image file leaves the picture empty instead of
                     ' stopping the method. The Tag still receives the path.
                     On Error Resume Next
