@@ -29,7 +29,7 @@ Partial Public Class frm_ProductoLibro
         Dim rs As DataTableReader
         ' Only rows with refp = 1 are sections; ordering by name fixes the button order on the
         ' touch panel.
-        rs = conf.ConsultaBD_DataTableReader("Select codigo, nombre, valor1, valor2,valor3, refp FROM tbCaracteristicas WHERE refp=1 ORDER BY nombre")
+        rs = conf.ConsultaBD_DataTableReader("Select codigo, nombre, valor1, valor2,valor3, refp, color FROM tbCaracteristicas WHERE refp=1 ORDER BY nombre")
         Dim bcolor As Color
         'GRABO UNA EY PARA LA GEN
         CrearObjetoPanel(objpanel_Secc, ColorCbGenero(0), "COMUN", "", Nothing)
