@@ -218,17 +218,19 @@ Partial Public Class frm_ProductoLibro
                 sentSql = sentSql & "MostrarEnCaja = " & (0) & ", "
             End If
 
-            sentSql = sentSql & "color = " & picColor.Tag & ", "
+            If CStr(picColor.Tag) <> "" Then
+                sentSql = sentSql & "color = " & picColor.Tag & ", "
+            End If
 
             sentSql = sentSql & "imagen = '" & archivoNom.Replace("'", "''") & "', "
             sentSql = sentSql & "sinopsis = '" & txtSinopsis.Text.Replace("'", "''") & "', "
             If accion = propAgregar Then
                 ' The date is set only when adding, in the culture's short date format.
-                sentSql = sentSql & "fecha = #" & Date.Now.ToShortDateString & ", "
+                sentSql = sentSql & "fecha = #" & Date.Now.ToShortDateString & "#, "
                 baseDatos.Insert_BD_Local("productos", sentSql, codigoLic, enServidor, "")
             ElseIf accion = propModificar Then
                 baseDatos.Update_BD_Local("productos", sentSql, codigoLic, enServidor,
-                                          "WHERE autonum = " & autonumProd & IIf(enServidor, " AND codigoLic = " & codLicServidor & ")", ""),
+                                          "WHERE autonum = " & autonumProd & IIf(enServidor, " AND codigoLic = " & codLicServidor, ""),
                                   True, 3, "Precio", "", idLocal)
             End If
 
