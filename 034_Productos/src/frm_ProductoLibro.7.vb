@@ -287,18 +287,17 @@ Partial Public Class frm_ProductoLibro
         While reader.Read
             'Rellenamos la clase con los datos obtenidos en la BD local.
             cb = New CodigoBarrasProducto
-            ' Null text columns become "" and null numeric columns become 0. nombre and
-            ' descripcion are read without a null check.
+            ' Null text columns become "" and null numeric columns become 0.
             cb.codigoBarras = IIf(IsDBNull(reader("codigoBarras")), "", reader("codigoBarras"))
             cb.tipoCodigo = IIf(IsDBNull(reader("tipoCodigo")), "", reader("tipoCodigo"))
             cb.idProducto = idProducto
-            cb.nombre = reader("nombre")
+            cb.nombre = IIf(IsDBNull(reader("nombre")), "", reader("nombre"))
             cb.precio = IIf(IsDBNull(reader("precio")), 0, reader("precio"))
             cb.coste = IIf(IsDBNull(reader("coste")), 0, reader("coste"))
             cb.impuesto = IIf(IsDBNull(reader("impuesto")), 0, reader("impuesto"))
             cb.margen = IIf(IsDBNull(reader("margen")), 0, reader("margen"))
             cb.unidades = IIf(IsDBNull(reader("unidades")), 0, reader("unidades"))
-            cb.descripcion = reader("descripcion")
+            cb.descripcion = IIf(IsDBNull(reader("descripcion")), "", reader("descripcion"))
             Me.listaCodBarras_BD.Add(cb)
         End While
 
@@ -376,12 +375,12 @@ Partial Public Class frm_ProductoLibro
     End Sub
 
     Private Sub cmdQuitarImagen_Click(sender As Object, e As EventArgs) Handles cmdQuitarImagen.Click
+        Me.picImagen.Image = Nothing
+        Me.picImagen.Tag = ""
         If Me.activarControlCambios = True Then
             If Me.cambioRealizado = True Then
-                ' The image is removed only while change tracking is on and a change has already
+                ' ModoCambios is called only while change tracking is on and a change has already
                 ' been flagged.
-                Me.picImagen.Image = Nothing
-                Me.picImagen.Tag = ""
                 Me.ModoCambios()
             End If
         End If
