@@ -248,6 +248,9 @@ Partial Public Class frm_ProductoTexGenerico
 
     Private Sub grid_Productos_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Dim celda As Long
+        If grid_Productos.Rows.Count = 0 Then
+            Exit Sub
+        End If
         celda = e.RowIndex
         ' A double-click on the header row gives RowIndex -1. That index, or any out of range,
         ' falls back to the first row.
