@@ -44,7 +44,7 @@ Partial Public Class frm_ProductoTexGenerico
     Private Sub ActualizarProductoYVuelveAFicha()
 
         ' -1 is the Boolean True value used throughout these tables.
-        Dim txtsql As String = "UPDATE ProductosGenericos SET activo='" & -1 & "'"
+        Dim txtsql As String = "activo='" & -1 & "'"
         Me.cConexion.Update_BD_Local("ProductosEnTransito", txtsql, Referencia, FiltroTienda, "CodigoEmpresa=" & CodEmpresa, True, "", "", "", cuentaOsql)
         ' The generic row is deleted after the in-transit row is updated, so the product leaves
         ' the generic list.
