@@ -101,7 +101,7 @@ Partial Public Class frm_ProductoTexGenerico
             Actual.PVP2 = IIf(IsDBNull(Lector.Item("PVP2")) = True, 0, Lector.Item("PVP2"))
             Actual.PVP1 = IIf(IsDBNull(Lector.Item("PVP1")) = True, 0, Lector.Item("PVP1"))
             Actual.UNIDADES_POR_PACK = IIf(IsDBNull(Lector.Item("UNIDADES_POR_PACK")) = True, 0, Lector.Item("UNIDADES_POR_PACK"))
-            Actual.Observac = Lector.Item("Observac")
+            Actual.Observac = IIf(IsDBNull(Lector.Item("Observac")) = True, "", Lector.Item("Observac"))
             Lista_Datos_Productos.Add(Actual)
         Loop
 
