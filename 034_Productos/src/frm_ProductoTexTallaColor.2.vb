@@ -159,8 +159,8 @@ Partial Public Class frm_ProductoTexTallaColor
             ' Cargamos la imagen correspondiente a este producto  
             picImagen.Image = Nothing
             picImagen.Tag = ""
-            If Not IsDBNull(Linea.Cells("ImagenProducto")) Then
-                If (Linea.Cells("ImagenProducto").ToString.Length > 0) Then
+            If Not IsDBNull(Linea.Cells("ImagenProducto").Value) Then
+                If (Linea.Cells("ImagenProducto").Value.ToString.Length > 0) Then
                 ' Errors while loading the image are ignored, so a missing file does not stop the
                 ' product from being shown. The Tag line still runs.
                 On Error Resume Next
