@@ -269,7 +269,7 @@ Partial Public Class frm_ProductoTexTallaColor
 
             If Not encontrado Then
                 CrearBotonPanelTactil(objpanel_ColorAsignado, "", objP.TextoBoton, "", objP.Valor)
-                objpanel_ColorAsignado.ColorBoton = objP.ColorMarcoBoton
+                objpanel_ColorAsignado.ColorBoton = objP.ColorBoton
                 AddHandler objpanel_ColorAsignado.ClickBoton, AddressOf objpanel_XColorAsignado_ClickBoton
                 buffColoresAsignados.Add(objpanel_ColorAsignado)
 
