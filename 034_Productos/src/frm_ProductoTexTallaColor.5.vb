@@ -30,9 +30,9 @@ Partial Public Class frm_ProductoTexTallaColor
             'Deletrear los datos del formulario a insertar en la tabla
             sql = sql & comillas & CStr(nProductoTC) + comillas & sep
 
-            sql = sql & comillas & txtcodigo.Text & (comillas & sep)
+            sql = sql & comillas & txtcodigo.Text.Replace(comillas, comillas & comillas) & (comillas & sep)
 
-            sql = sql & comillas & txtnombre.Text & comillas & sep
+            sql = sql & comillas & txtnombre.Text.Replace(comillas, comillas & comillas) & comillas & sep
 
             sql = sql & comillas & lblNomSeccion.Tag & comillas & sep
             sql = sql & comillas & lblNomProveedor.Tag & comillas & sep
@@ -41,12 +41,14 @@ Partial Public Class frm_ProductoTexTallaColor
                 sql = sql & comillas & IIf(IsNothing(cbMarca.SelectedValue), "", cbMarca.SelectedValue) & (comillas & sep)
                 If (Not IsNothing(cbTemporada.SelectedValue)) Then
                     sql = sql & comillas & IIf(IsNothing(cbTemporada.SelectedValue), "", cbTemporada.SelectedValue) & (comillas & sep)
+                Else
+                    sql = sql & comillas & "" & (comillas & sep)
                 End If
 
             End If
 
 
-            sql = sql & comillas & txtCodProveedor.Text & (comillas & sep)
+            sql = sql & comillas & txtCodProveedor.Text.Replace(comillas, comillas & comillas) & (comillas & sep)
 
             sql = sql + "''" + sep + campoVacio + sep + campoVacio + sep + campoVacio + sep + campoVacio + sep + campoVacio + sep
 
