@@ -22,6 +22,7 @@ Partial Public Class frm_ProductoTexTallaColor
         frColores.Visible = False
         frPrecios.Visible = False
         ' Builds the grid in price mode before showing the panel where Panel1 was.
+        mostrarPrecios = True
         MuestraGridListaTallasColores(True)
         frPrecios.Location = Panel1.Location
         frPrecios.Visible = True
@@ -156,7 +157,8 @@ Partial Public Class frm_ProductoTexTallaColor
     Private Sub gridPrecios_CellClick(sender As Object, e As DataGridViewCellEventArgs)
         ' The row index goes in as sender and the column index as columnname, so the second
         ' overload treats sender as a row number and columnname as a column number.
-        gridPrecios_CellClick(gridPrecios.CurrentCell.RowIndex, gridPrecios.CurrentCell.ColumnIndex)
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
+        gridPrecios_CellClick(e.RowIndex, e.ColumnIndex)
     End Sub
 
     Private Sub gridPrecios_CellClick(ByVal sender As Object, ByVal columnname As String)
