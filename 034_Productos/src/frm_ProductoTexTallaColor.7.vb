@@ -232,7 +232,7 @@ Partial Public Class frm_ProductoTexTallaColor
                 existe = True
             Else
 
-                dr = conexionBD.ConsultaBD_DataTableReader("SELECT Producto_t_c.pt_c_codbarras	from Producto_t_c WHERE Producto_t_c.pt_c_codbarras='" & Replace(codigo, "'", "''") & "'")
+                dr = conexionBD.ConsultaBD_DataTableReader("SELECT Producto_t_c.p_Nombre,Producto_t_c.pt_c_codbarras	from Producto_t_c WHERE Producto_t_c.pt_c_codbarras='" & Replace(codigo, "'", "''") & "'")
                 If dr.Read Then
                     nombre = dr.Item("p_Nombre")
                     talla = ""
@@ -244,11 +244,11 @@ Partial Public Class frm_ProductoTexTallaColor
                     ' caller's own talla and colour are not reported as duplicates.
                     dr = conexionBD.ConsultaBD_DataTableReader("SELECT Producto_t_c.t_c_Nombre,Producto_t_c.t_c_Talla,Producto_t_c.t_c_Color " &
                                                                  "from Producto_t_c WHERE (Producto_t_c.t_c_CodBarra='" & Replace(codigo, "'", "''") &
-                                                                  "' AND Producto_t_c.t_c_Talla<>'" & Replace(talla, "'", "''") &
-                                                                 "' AND Producto_t_c.t_c_Color<>'" & Replace(color, "'", "''") & "')")
+                                                                  "' AND (Producto_t_c.t_c_Talla<>'" & Replace(talla, "'", "''") &
+                                                                 "' OR Producto_t_c.t_c_Color<>'" & Replace(color, "'", "''") & "'))")
 
                     If dr.Read Then
-                        nombre = dr.Item("p_Nombre")
+                        nombre = dr.Item("t_c_Nombre")
                         talla = dr.Item("t_c_Talla")
                         color = dr.Item("t_c_Color")
                         existe = True
