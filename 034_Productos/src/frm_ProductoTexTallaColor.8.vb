@@ -30,7 +30,9 @@ Partial Public Class frm_ProductoTexTallaColor
         ' The Y offset subtracts the same 330 used as the dialog height, so its bottom edge lands
         ' at the form height minus 24; change both together. X starts 10 pixels right of the
         ' button. CInt throws OverflowException if CveLP is outside Integer range.
-        Dim a = (New CodigoBarras.frmImprimirProductos(cn, NumCia, NumAlm, Form, Usuario, New System.Drawing.Point(cmdImprimirEtiqueta.Left + cmdImprimirEtiqueta.Width + 10, Me.Height - 24 - 330), New System.Drawing.Size(350, 330), CInt(CveLP), True).ShowDialog)
+        Using dlgImprimir As New CodigoBarras.frmImprimirProductos(cn, NumCia, NumAlm, Form, Usuario, New System.Drawing.Point(cmdImprimirEtiqueta.Left + cmdImprimirEtiqueta.Width + 10, Me.Height - 24 - 330), New System.Drawing.Size(350, 330), CInt(CveLP), True)
+            Dim a = dlgImprimir.ShowDialog
+        End Using
     End Sub
 #End Region
 
