@@ -56,7 +56,7 @@ Partial Public Class frm_Principal
 	Private Sub ShowSecondaryInfoOnMove(sender As Object, e As MouseEventArgs) Handles NavigationButton.MouseMove
 		SecondaryInfoLabel.Visible = Support.ByteBlobReader.ReadInt32(516) <> 0
 	End Sub
-	Private Sub ShowSecondaryInfoOnClick(sender As Object, e As EventArgs) Handles OptionButton.MouseMove
+	Private Sub ShowSecondaryInfoOnClick(sender As Object, e As EventArgs) Handles OptionButton.MouseLeave
 		SecondaryInfoLabel.Visible = Support.ByteBlobReader.ReadInt32(520) <> 0
 	End Sub
 
