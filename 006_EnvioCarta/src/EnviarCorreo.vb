@@ -211,9 +211,6 @@ Public Class EnviarCorreo
 
                 'GuardamosInformacion de los contactos y eventos.
                 GuardarRegistroCorreos(NomRemitente, Destinatarios, Asunto, Mensaje, Estado, rCliente.gratis) 'Guardamos el correo
-                ' Disposing the attachments releases the file handles opened for them.
-                sms.Attachments.Dispose()
-                sms.Dispose()
             Else
                 Dim resp As MsgBoxResult = MsgBox("Existe Conexión, pero No hay suficientes créditos para enviar esta campaña", vbInformation, "Información")
             End If
@@ -228,6 +225,10 @@ Public Class EnviarCorreo
         Catch ex As Exception
             Dim resp As MsgBoxResult = MsgBox("No tiene conexión con Internet y no ha podido enviar los correos", vbInformation, "Información")
             anularTimpoActivo = False
+        Finally
+            ' Disposing the attachments releases the file handles opened for them.
+            sms.Attachments.Dispose()
+            sms.Dispose()
         End Try
 
         Return anularTimpoActivo
@@ -335,6 +336,9 @@ Public Class EnviarCorreo
                     Catch ex As Exception
                         error_Send = True
                         Estado = 400
+                    Finally
+                        sms.Attachments.Dispose()
+                        sms.Dispose()
                     End Try
                 Else
                     error_Send = True
@@ -388,6 +392,9 @@ Public Class EnviarCorreo
             smc.Send(sms)
 
         Catch
+        Finally
+            sms.Attachments.Dispose()
+            sms.Dispose()
         End Try
 
     End Sub
@@ -465,6 +472,9 @@ Public Class EnviarCorreo
                     Catch ex As Exception
                         error_Send = True
                         Estado = 400
+                    Finally
+                        sms.Attachments.Dispose()
+                        sms.Dispose()
                     End Try
                 Else
                     error_Send = True
