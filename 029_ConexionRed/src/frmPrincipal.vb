@@ -347,7 +347,7 @@ Public Class frmPrincipal
     Sub AbroConexionInformes()
 
         ' The connection is only created here; it is not opened.
-        Dim Connect As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Application.StartupPath + "BaseDe"
+        Dim Connect As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + IO.Path.Combine(Application.StartupPath, "BaseDe")
         con_informes = New OleDbConnection(Connect)      'Conexión con la BD
 
     End Sub
