@@ -293,7 +293,7 @@ Public Class AnulacionFacturaPV_T
                     sqlEstado = "FEC_RUTAXML='\xml_enviados\'"
                     sqlEstado += ""
                     sqlEstado = sqlEstado + ",FEC_XMLFECHAMODIFICACION='" + DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + "'"
-                    Dim complementoEstado As String = "FECCodigo=" & _clie_numero
+                    Dim complementoEstado As String = "FECCodigo=" & _clie_numero & " and FEC_TIPO=" & IIf(Not esBoleta, 1, 2)
                     Dim result As Integer = bd.Update_BD_Local(TABLA_FACTURA_ELECTRONICA, sqlEstado, "", False, complementoEstado, False, "", "", "", -1)
             End Select
         End If
