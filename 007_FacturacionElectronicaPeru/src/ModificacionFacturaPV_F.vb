@@ -357,7 +357,7 @@ Public Class ModificacionFacturaPV_F
         consulta = consulta + ", Descripcion='" + descFacturaVisible + "'"
         consulta += ", FechaEnvio='" + Date.Now.ToString("MM-dd-yyyy") + "'"
         consulta = consulta + ", hashFirma='" + Left(XmlDigesrValue, 100) + "'"
-        consulta += ", HoraEnvio='" + Date.Now.ToString("hh:mm") + "'"
+        consulta += ", HoraEnvio='" + Date.Now.ToString("HH:mm") + "'"
         Dim condicion As String = "serieAbono=" + numeroAbono + " AND esBoleta=3"
         If esBoleta = True Then
             condicion = "serieAbono=" + numeroAbono + " AND esBoleta=4"
