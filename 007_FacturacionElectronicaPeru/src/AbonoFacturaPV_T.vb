@@ -378,6 +378,7 @@ Public Class AbonoFacturaPV_T
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
 
     End Sub
