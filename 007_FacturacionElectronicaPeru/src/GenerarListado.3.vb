@@ -347,9 +347,9 @@ from " + TextoTablaLineas + " "
         CerrarConexion()
         Dim tieneNoPermitidoFacturaAnteriores = False
         If Not esPresupuesto Then
-            ' listaVentaProductos(0) throws when the sale has no lines, so this block relies on at
-            ' least one line being read.
-            Dim TotalBaseImponible = listaVentaProductos(0).Numerico7
+            ' The balance starts from the first line's total, or from zero when the sale has no
+            ' lines.
+            Dim TotalBaseImponible = If(listaVentaProductos.Count > 0, listaVentaProductos(0).Numerico7, 0)
             Dim hayasiento = False
             ' A count of zero means no row blocks the listing, so payments are shown. Any nonzero
             ' count sets the flag that suppresses the observations below.
@@ -410,7 +410,7 @@ from " + TextoTablaLineas + " "
             Else
                 ' The pending notice depends on the Numerico11 of the first line. That value comes
                 ' from the header Numerico5 copied into every line.
-                If Not listaVentaProductos(0).Numerico11 = 0 Then
+                If listaVentaProductos.Count > 0 AndAlso Not listaVentaProductos(0).Numerico11 = 0 Then
                     Dim lineaObservacion As New DatosListados
                     lineaObservacion.Texto1 = IIf(esPresupuesto, "NumeroSerie", "N/Ref Linea") & " con importe pendiente"
                     listaObservaciones.Add(lineaObservacion)

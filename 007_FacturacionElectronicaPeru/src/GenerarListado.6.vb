@@ -386,9 +386,9 @@ Partial Public Class GenerarListado
         CrearLineasObservaciones()
         Dim bHayPago As Boolean = False
         If esPresupuesto = False Then
-            ' The running amount starts from the first line's Numerico11, which every line shares.
-            ' An empty listaDatos throws here.
-            Dim dDescuento As Double = listaDatos(0).Numerico11
+            ' The running amount starts from the first line's Numerico11, which every line shares,
+            ' or from zero when listaDatos is empty.
+            Dim dDescuento As Double = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
             Dim bAplicado As Boolean = False
             cSQl = StrReplicate("x", 18) & NumeroVentaImprimir
             DR = oConexion.ConsultaBD(cSQl)
