@@ -348,6 +348,7 @@ Partial Public Class GenerarListado
                 consulta += I18("25558")
 
                 miReader = Conexion.ConsultaBD(consulta)
+                miReader.Close()
 
                 dtablahija = Conexion.ConsultaBD_DataTable(consulta)
                 If dtablahija.Rows.Count > 0 Then

@@ -375,6 +375,7 @@ from " + TextoTablaLineas + " "
                 sql = "SELECT texto18,ImportePago,FormaPago FROM PagosVenta WHERE NumeroVenta=" & NumeroVentaImprimir & " AND Marca='" & mostrarMarca & "'"
                 sql = sql + " order by texto18"
                 tablaResultado = Conexion.ConsultaBD(sql)
+                tablaResultado.Close()
                 Dim tablaPagos = Conexion.ConsultaBD_DataTable(sql)
                 ' Once any payment is listed, the invoice and pending-amount observations further
                 ' down are skipped.

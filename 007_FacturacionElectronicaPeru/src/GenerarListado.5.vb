@@ -365,6 +365,7 @@ Partial Public Class GenerarListado
                 mSQL = "SELECT Fecha AS FECHA, Importe, FormaPago FROM PagosVenta WHERE IdFactura = " & NumeroVentaImprimir & " AND EsFactura = '" & vEsFactura & "'"
                 mSQL = mSQL & " ORDER BY Fecha"
                 drAux = cConexion.ConsultaBD(mSQL)
+                drAux.Close()
                 Dim vTablaPagos As DataTable = cConexion.ConsultaBD_DataTable(mSQL)
                 If vTablaPagos.Rows.Count > 0 Then
                     vPagosMostrados = True
