@@ -173,7 +173,7 @@ Partial Public Class GenerarListado
             ' A null insurer id is passed as -1.
             Dim aseg As String = obtnerNombreAseguradora(IIf(IsDBNull(reader(usarTablaTemporal(30334))), -1, reader(usarTablaTemporal(30334))))
 
-            Dim pagoAcuentaAseg As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30357))), "", reader(usarTablaTemporal(30357)))
+            Dim pagoAcuentaAseg As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30357))), False, reader(usarTablaTemporal(30357)))
             Dim pagoAcuentaClien As String
             If pagoAcuentaAseg = usarTablaTemporal(30366) Then
                 pagoAcuentaClien = usarTablaTemporal(468)
@@ -182,7 +182,7 @@ Partial Public Class GenerarListado
 
             End If
 
-            Dim FPAseg As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30375))), "", reader(usarTablaTemporal(30375)))
+            Dim FPAseg As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30375))), False, reader(usarTablaTemporal(30375)))
             Dim FPAsegu As String
             If FPAseg Then
                 FPAsegu = usarTablaTemporal(468)
@@ -190,7 +190,7 @@ Partial Public Class GenerarListado
                 FPAsegu = usarTablaTemporal(13294)
 
             End If
-            Dim Pagado As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30410))), "", reader(usarTablaTemporal(30410)))
+            Dim Pagado As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30410))), False, reader(usarTablaTemporal(30410)))
             Dim PagadoAse As String
             If Pagado Then
                 PagadoAse = usarTablaTemporal(468)
@@ -199,7 +199,7 @@ Partial Public Class GenerarListado
 
             End If
 
-            Dim pagoAdelantado As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30410))), "", reader(usarTablaTemporal(30410)))
+            Dim pagoAdelantado As Boolean = IIf(IsDBNull(reader(usarTablaTemporal(30410))), False, reader(usarTablaTemporal(30410)))
             Dim PagadoAse2 As String
             If pagoAdelantado Then
                 PagadoAse2 = usarTablaTemporal(468)
