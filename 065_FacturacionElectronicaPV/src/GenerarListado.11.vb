@@ -270,9 +270,8 @@ Partial Public Class GenerarListado
         Call QuitarTablaTrabaja()
         Dim PrimeraFilaDatosLista As Boolean = False
 
-        ' Requires at least one tax line. If the first query returned no rows, index 0 throws
-        ' ArgumentOutOfRangeException.
-        Dim PrimerBadges As Double = listaDatosResultado(0).Numerico11
+        ' Taken from the first tax line; when the first query returned no rows it is 0.
+        Dim PrimerBadges As Double = If(listaDatosResultado.Count > 0, listaDatosResultado(0).Numerico11, 0.0)
         Dim HayDatos As Boolean = False
         For Each nueItemLista In listaDatosResultado
             nueItemLista.Texto48 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34744))

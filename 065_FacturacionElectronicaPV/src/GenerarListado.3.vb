@@ -373,9 +373,8 @@ Partial Public Class GenerarListado
 
         Dim recorreLineas As Boolean = False
         If esPresupuesto = False Then
-            ' This assumes the first query returned at least one row. An empty listaDatos throws
-            ' here.
-            Dim BaseLineas As Double = listaDatos(0).Numerico11
+            ' Taken from the first row of the first query; with no rows it starts at 0.
+            Dim BaseLineas As Double = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
             Dim PrimerEuro As Boolean = False
             sqlListado = "SELECT * FROM VentasPagosVarios WHERE NumVenta = " & NumeroVentaImprimir
             dreListados = conexionBD.ConsultaBD_DataTableReader(sqlListado)
@@ -432,7 +431,7 @@ Partial Public Class GenerarListado
                 listaObservaciones.Add(datosObs)
             Else
                 ' A non-zero total with no recorded payments produces the pending-payment note.
-                If listaDatos(0).Numerico11 <> 0 Then
+                If listaDatos.Count > 0 AndAlso listaDatos(0).Numerico11 <> 0 Then
                     Dim datosPendiente As New DatosListados
                     datosPendiente.Texto1 = IIf(esPresupuesto, "** PRESUPUESTO. VÁLIDO HASTA: ", "BELONGS TO ACTION ") & " PENDIENTE DE PAGO"
                     listaObservaciones.Add(datosPendiente)

@@ -352,9 +352,9 @@ Partial Public Class GenerarListado
 
         If esPresupuesto = False Then
 
-            ' This requires at least one product line, otherwise indexing listaResultado(0)
-            ' throws. Numerico11 holds VOUCHER only if the header row was found.
-            Dim primer_item = listaResultado(0).Numerico11
+            ' Taken from the first product line, or 0 when there is none. Numerico11 holds
+            ' VOUCHER only if the header row was found.
+            Dim primer_item = If(listaResultado.Count > 0, listaResultado(0).Numerico11, 0.0)
             Dim estaCobradoCorrectamente As Boolean = False
 
             sql = "SELECT estado FROM bd_entorno.t_tickets where asiento=" & NumeroVentaImprimir
@@ -416,7 +416,7 @@ Partial Public Class GenerarListado
                 obj.Texto1 = "Ultimos vales vendidos: " & cadUltimosvalesVendidos
                 listaObservaciones.Add(obj)
             Else
-                Dim primer_item = listaResultado(0).Numerico11
+                Dim primer_item = If(listaResultado.Count > 0, listaResultado(0).Numerico11, 0.0)
 
                 ' A voucher amount on a sale with no payment method produces a warning note
                 ' instead of the thank-you lines.

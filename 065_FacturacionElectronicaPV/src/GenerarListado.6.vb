@@ -368,9 +368,8 @@ Partial Public Class GenerarListado
         Else
             Dim Validar As Boolean = False
             If Not esPresupuesto Then
-                ' At least one sale line is needed here; an empty list makes listaDatos(0) throw.
-                ' The starting balance is the first row's PreUniConIva.
-                Dim DtosT As DatosListados = listaDatos(0)
+                ' The starting balance is the first row's PreUniConIva, or 0 with no sale line.
+                Dim DtosT As DatosListados = If(listaDatos.Count > 0, listaDatos(0), New DatosListados)
                 Dim areaNeumaticos As Double = DtosT.Numerico11
                 Dim Validar_Si_Se_Deja_En_Blanco_81 As Boolean = False
                 consultaSQL = "select * from " & strNombreTablaMTO & " where NroVenta= " & NumeroVentaImprimir

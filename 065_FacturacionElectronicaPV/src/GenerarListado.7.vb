@@ -418,7 +418,7 @@ Partial Public Class GenerarListado
 
         If Not esPresupuesto Then
 
-            Dim importePendiente As Double = ListaElementos(0).Numerico11
+            Dim importePendiente As Double = If(ListaElementos.Count > 0, ListaElementos(0).Numerico11, 0.0)
             Dim facturaPendiente As Boolean = False
 
             Dim consultaCobros As String = "SELECT Numerico15 FROM Factura_Cabecera WHERE Numerico11=" & NumeroVentaImprimir

@@ -267,9 +267,9 @@ Partial Public Class GenerarListado
         CrearCodigoQR()
 
         Dim VisualErrorDatosPago As Boolean = False
-        ' The pending amount starts from Numerico11 of the first line record. At least one sale
-        ' line must have been read, and the summary loop must have filled that field.
-        Dim importePendiente As Double = listaDatos(0).Numerico11
+        ' The pending amount starts from Numerico11 of the first line record, as the summary loop
+        ' filled it, or from 0 when no sale line was read.
+        Dim importePendiente As Double = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
         Dim buscarVencimientos As Boolean = False
 
         SQLMP = "CADENA_41243" & NumeroVentaImprimir

@@ -253,9 +253,8 @@ Partial Public Class GenerarListado
 
         Dim muestraSubInforme As Boolean = False
         If esPresupuesto = False Then
-            ' This assumes the line query returned at least one row. With no lines, this index
-            ' throws before any coupon data is read.
-            Dim importePendiente As Double = listaDatos(0).Numerico11
+            ' Taken from the first line, or 0 when the line query returned no row.
+            Dim importePendiente As Double = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
             Dim muestraCupon As Boolean = False
             consultaSQL = Cadenas.Obtener(27504) & NumeroVentaImprimir
             consultaDatos = conn.ConsultaBD_DataTableReader(consultaSQL)

@@ -274,9 +274,8 @@ Partial Public Class GenerarListadoVF
         End While
         CerrarConexion()
         Dim TieneImportesNegativo As Boolean = False
-        ' This needs at least one sale line. If the first query returned no rows,
-        ' listadoImprimir(0) throws ArgumentOutOfRangeException.
-        Dim TipoIRPF As Double = listadoImprimir(0).Numerico11
+        ' Taken from the first sale line; when the first query returned no rows it is 0.
+        Dim TipoIRPF As Double = If(listadoImprimir.Count > 0, listadoImprimir(0).Numerico11, 0.0)
         Dim PrimeraLinea As Boolean = False
         ' The labels are translated again for every row, so each row costs one traducirTexto call
         ' per label.

@@ -265,8 +265,8 @@ Partial Public Class GenerarListadoVF
         InicializarObservaciones()
         esProvisional = False
         If esPresupuesto = False Then
-            ' Needs at least one row from the line query. If none were read, Item(0) throws.
-            Dim primerDatoListado As DatosListados = listaDatos.Item(0)
+            ' The first row from the line query, or an empty one (total 0) if none were read.
+            Dim primerDatoListado As DatosListados = If(listaDatos.Count > 0, listaDatos.Item(0), New DatosListados)
             Dim totalPresupuesto As Double = primerDatoListado.Numerico11
             Dim esPresupuestoValido As Boolean = False
 

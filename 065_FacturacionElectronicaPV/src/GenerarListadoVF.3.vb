@@ -346,8 +346,8 @@ Partial Public Class GenerarListadoVF
         imprimiendo = False
         If esPresupuesto = False Then
             ' Every row carries the same header Numerico11 by now, so the first row gives the
-            ' starting pending amount. This needs at least one row in ListadoDatos.
-            Dim pendiente As Double = ListadoDatos(0).Numerico11
+            ' starting pending amount. With no row in ListadoDatos it starts at 0.
+            Dim pendiente As Double = If(ListadoDatos.Count > 0, ListadoDatos(0).Numerico11, 0.0)
             Dim primerregistro As Boolean = False
             p = "select tw.primero as Primero from textosAlbaran as tw where tw.orden_code = " & NumeroVentaImprimir
             Reader = Conexion.ConsultaBD_DataTableReader(p)

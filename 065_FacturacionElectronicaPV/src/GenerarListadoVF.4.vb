@@ -444,9 +444,8 @@ Partial Public Class GenerarListadoVF
 
         If esPresupuesto = False Then
 
-            ' Assumes the first query returned at least one row. With none, listaDatos(0)
-            ' throws.
-            Dim ProductosMostar = listaDatos(0).Numerico11
+            ' Taken from the first row of the first query, or 0 when it returned none.
+            Dim ProductosMostar = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
             Dim Existe = False
 
             sql = "SELECT * FROM PresupuestosLn where Venta=" & NumeroVentaImprimir
@@ -525,7 +524,7 @@ Partial Public Class GenerarListadoVF
                 RegistroObservacion.Texto1 = "Datos: " & strCodigoCliente
                 listaObservaciones.Add(RegistroObservacion)
             Else
-                If listaDatos(0).Numerico11 <> 0 Then
+                If listaDatos.Count > 0 AndAlso listaDatos(0).Numerico11 <> 0 Then
                     Dim RegistroObservacion As New DatosListados
                     RegistroObservacion.Texto1 = IIf(esPresupuesto, "Referencia Presupuesto: ", "Factura") & " sin pagos registrados"
                     listaObservaciones.Add(RegistroObservacion)

@@ -328,9 +328,8 @@ Partial Public Class GenerarListadoVF
         Dim PagoDevuelto As Boolean = False
 
         If Not esPresupuesto Then
-            ' This requires the sale to have at least one line. Indexing element 0 of an empty
-            ' list throws.
-            Dim totalPendiente As Double = ListaDatosTotal(0).Numerico11
+            ' Taken from the first line of the sale, or 0 when it has none.
+            Dim totalPendiente As Double = If(ListaDatosTotal.Count > 0, ListaDatosTotal(0).Numerico11, 0.0)
             Dim pagoCompleto As Boolean = False
 
             ConsultaBandeja = Cadenas.Obtener(27504) & NumeroVentaImprimir
@@ -394,7 +393,7 @@ Partial Public Class GenerarListadoVF
             Else
                 ' Numerico11 comes from the header row and is the same on every item, so reading
                 ' item 0 is enough.
-                If ListaDatosTotal(0).Numerico11 <> 0 Then
+                If ListaDatosTotal.Count > 0 AndAlso ListaDatosTotal(0).Numerico11 <> 0 Then
                     Dim observacion As New DatosListados
                     observacion.Texto1 = IIf(esPresupuesto, Cadenas.Obtener(34206), Cadenas.Obtener(8246)) & Cadenas.Obtener(34528)
                     listaObservaciones.Add(observacion)

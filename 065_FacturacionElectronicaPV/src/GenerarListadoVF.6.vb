@@ -423,9 +423,8 @@ Partial Public Class GenerarListadoVF
             Dim esDirecta As Boolean = False
 
             If esPresupuesto = False Then
-                ' Invoices must have at least one line here; an empty list makes this index
-                ' throw.
-                Dim pendiente As Double = lineasFactura(0).Numerico11
+                ' Taken from the first invoice line, or 0 when there is none.
+                Dim pendiente As Double = If(lineasFactura.Count > 0, lineasFactura(0).Numerico11, 0.0)
                 Dim esDirectaEspecial As Boolean = False
                 consultaSQL = "" & NumeroVentaImprimir
                 tablaDatos = conexionBD.ConsultaBD_DataTableReader(consultaSQL)

@@ -334,9 +334,8 @@ Partial Public Class GenerarListadoVF
         Dim textoPie As String = ""
         Dim hayPie As Boolean = False
         If esPresupuesto = False Then
-            ' Reading item 0 requires at least one line from the first query. A sale with no lines
-            ' fails here when it is not a quote.
-            Dim importePendiente As Double = listaDatos(0).Numerico11
+            ' Taken from the first line of the first query, or 0 for a sale with no lines.
+            Dim importePendiente As Double = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
             Dim hayCobro As Boolean = False
             sentencia = "SELECT Pendiente FROM Cobros WHERE Numero=" & NumeroVentaImprimir
             rsLector = Conexion.ConsultaBD_DataTableReader(sentencia)

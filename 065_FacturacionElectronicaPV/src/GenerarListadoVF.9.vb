@@ -291,9 +291,9 @@ Partial Public Class GenerarListadoVF
 
         QuedanPagos = False
 
-        ' The header total of the first line row is the starting amount. A sale with no lines
-        ' makes this index throw.
-        importeBase = listaDatos(0).Numerico11
+        ' The header total of the first line row is the starting amount, or 0 for a sale with no
+        ' lines.
+        importeBase = If(listaDatos.Count > 0, listaDatos(0).Numerico11, 0.0)
 
         AlbaranEsGratuito = False
 
