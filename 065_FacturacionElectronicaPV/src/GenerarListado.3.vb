@@ -481,6 +481,7 @@ Partial Public Class GenerarListado
                             ' The image is written to the same fixed file on every call, so each
                             ' print overwrites the previous QR.
                             imagenQR.Save(Application.StartupPath & "\QRTicketBai.png", ImageFormat.Png)
+                            imagenQR.Dispose()
                             For Each datosQR As DatosListados In listaDatos
                                 datosQR.Texto33 = Application.StartupPath & "\QRTicketBai.png"
                             Next

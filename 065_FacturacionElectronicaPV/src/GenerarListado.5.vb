@@ -481,6 +481,7 @@ Partial Public Class GenerarListado
                             ' The same file path is reused and overwritten on every print, so
                             ' every row points at the latest image.
                             Imagenqr.Save(String.Concat(Application.StartupPath, "\fichero.png"), System.Drawing.Imaging.ImageFormat.Png)
+                            Imagenqr.Dispose()
 
                             For Each lineas In listaResultado
                                 lineas.Texto33 = String.Concat(Application.StartupPath, "\fichero.png")

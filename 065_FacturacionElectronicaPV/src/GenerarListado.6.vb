@@ -487,6 +487,7 @@ Partial Public Class GenerarListado
                         ' failure is swallowed, leaving Texto33 unset so the report prints without
                         ' the QR image.
                         imagenQR_TKBAI.Save(Application.StartupPath & "\imagenes\QRTKBAI.png", Drawing.Imaging.ImageFormat.Png)
+                        imagenQR_TKBAI.Dispose()
 
                         For Each objeto As DatosListados In listaDatos
 

@@ -278,6 +278,7 @@ Partial Public Class GenerarListado
                         ' The same file path is overwritten on every print. Every line item points
                         ' at that shared file.
                         imagenQR.Save(System.Windows.Forms.Application.StartupPath() & "\qr_ticketbai.png", System.Drawing.Imaging.ImageFormat.Png)
+                        imagenQR.Dispose()
                         For Each registro As DatosListados In listaFact
                             registro.Texto33 = System.Windows.Forms.Application.StartupPath() & "\qr_ticketbai.png"
 

@@ -590,6 +590,7 @@ Partial Public Class GenerarListadoVF
                             ' is rendered.
                             QrImagen.Save(Application.StartupPath & "\qr.png",
                             System.Drawing.Imaging.ImageFormat.Png)
+                            QrImagen.Dispose()
 
                             For Each row As DatosListados In listaDatos
                                 row.Texto33 = Application.StartupPath & "\qr.png"

@@ -444,6 +444,7 @@ Partial Public Class GenerarListadoVF
                             ' The same file under the startup folder is overwritten on every
                             ' print.
                             imagenQR.Save(Application.StartupPath & Cadenas.Obtener(322161), System.Drawing.Imaging.ImageFormat.Png)
+                            imagenQR.Dispose()
                             For Each item As DatosListados In ListaDatosTotal
                                 item.Texto33 = Application.StartupPath & Cadenas.Obtener(322161)
                             Next

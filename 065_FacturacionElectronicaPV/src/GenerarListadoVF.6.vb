@@ -541,6 +541,7 @@ Partial Public Class GenerarListadoVF
                             Dim imagenQR As Image = codificadorQR.Encode(textoQR, Encoding.UTF8)
                             altoQR = imagenQR.Height
                             imagenQR.Save(System.Windows.Forms.Application.StartupPath & "", ImageFormat.Png)
+                            imagenQR.Dispose()
 
                             For Each lineaQR As DatosListados In lineasFactura
                                 lineaQR.Texto33 = System.Windows.Forms.Application.StartupPath & ""

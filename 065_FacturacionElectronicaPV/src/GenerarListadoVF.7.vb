@@ -426,6 +426,7 @@ Partial Public Class GenerarListadoVF
                             ' The image is always written to the same file in the startup folder,
                             ' so each print overwrites the previous QR.
                             imagenQR.Save(System.Windows.Forms.Application.StartupPath + "\Imagen_QR.png", System.Drawing.Imaging.ImageFormat.Png)
+                            imagenQR.Dispose()
                             For Each obj In listaDatos
                                 obj.Texto33 = Application.StartupPath + "\Imagen_QR.png"
                             Next

@@ -303,6 +303,7 @@ Partial Public Class GenerarListadoVF
 
                         ' The file name is fixed, so each print overwrites the previous QR image.
                         imagen.Save(Application.StartupPath & "\Imagenes ticket\QrCode.png", System.Drawing.Imaging.ImageFormat.Png)
+                        imagen.Dispose()
                         For Each ticketVentafactura As DatosListados In listaDatosListadoVenta
                             ticketVentafactura.Texto33 = Application.StartupPath & "\Imagenes ticket\QrCode.png"
                         Next
