@@ -452,6 +452,7 @@ Partial Public Class GenerarListado
                             Dim vImagen As Image = vCodificador.Encode(vTextoQR, Encoding.UTF8)
                             vAltoQR = vImagen.Height
                             vImagen.Save(System.Windows.Forms.Application.StartupPath & "\QRTicketbai.png", ImageFormat.Png)
+                            vImagen.Dispose()
                             For Each vDato As DatosListados In vListado
                                 vDato.Texto33 = System.Windows.Forms.Application.StartupPath & "\QRTicketbai.png"
                             Next

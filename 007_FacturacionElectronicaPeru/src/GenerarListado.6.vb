@@ -504,6 +504,7 @@ Partial Public Class GenerarListado
                             ' The image is always written to the same file path, so each call
                             ' overwrites the previous QR.
                             imagenQR.Save(Application.StartupPath & Configuration.ImagenQRTBAI, System.Drawing.Imaging.ImageFormat.Png)
+                            imagenQR.Dispose()
                             For Each DL As DatosListados In listaDatos
                                 ' If encoding or saving throws, the exception is swallowed and
                                 ' Texto33 stays unset, so the report prints without the QR path.
