@@ -78,9 +78,7 @@ Partial Public Class frm_Caja
                 ' The exit continues after this warning.
                 Dim respuestaVentas As MsgBoxResult = MsgBox(ObtenerCadena(73022), CType(ObtenerConfiguracionRegistro(39848), MsgBoxStyle))
             End If
-            ' Close raises FormClosing, which calls LiberarRecursos again, so it must tolerate a
-            ' second call.
-            LiberarRecursos()
+            ' Close raises FormClosing, which calls LiberarRecursos unless the close is cancelled.
             Close()
         End If
     End Sub
