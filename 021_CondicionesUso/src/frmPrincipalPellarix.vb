@@ -194,16 +194,17 @@ Public Class frmPrincipalPellarix
         Dim strCon As String = My.Resources.BDEmpresa.cadena_conexion
         Dim conn As New OleDb.OleDbConnection(strCon)
         conn.Open()
-        Dim con As New UtilidadesNet.ConexionNet(conn)
-        Dim rd As OleDb.OleDbDataReader = con.ConsultaBD(My.Resources.BDEmpresa.PrimerCliente)
-        'Aqui obtengo el disco y procesador
-        If rd.Read Then
-            disco = rd.Item(My.Resources.Ficherodecadenasingles.Disco)
-            procesador = rd.Item(My.Resources.BDEmpresa.Procesador)
-        End If
-
-
-        conn.Close()
+        Try
+            Dim con As New UtilidadesNet.ConexionNet(conn)
+            Dim rd As OleDb.OleDbDataReader = con.ConsultaBD(My.Resources.BDEmpresa.PrimerCliente)
+            'Aqui obtengo el disco y procesador
+            If rd.Read Then
+                disco = rd.Item(My.Resources.Ficherodecadenasingles.Disco)
+                procesador = rd.Item(My.Resources.BDEmpresa.Procesador)
+            End If
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
 
