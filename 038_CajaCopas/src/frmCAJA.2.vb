@@ -162,12 +162,13 @@ Partial Public Class frmCaja
 
                     Dim cadenaConexion As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & fichero
 
-                    CashDeskHelpers.Connection = New OleDb.OleDbConnection(cadenaConexion)
+                    Dim conexionNueva As New OleDb.OleDbConnection(cadenaConexion)
                     Try
-                        ' If Open fails, the error is swallowed and Connection keeps the new,
-                        ' unopened connection.
-                        CashDeskHelpers.Connection.Open()
+                        conexionNueva.Open()
+                        CashDeskHelpers.Connection = conexionNueva
                     Catch ex As Exception
+                        conexionNueva.Dispose()
+                        Throw
                     End Try
                 End If
 
