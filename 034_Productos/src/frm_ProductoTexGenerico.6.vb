@@ -120,7 +120,9 @@ Partial Public Class frm_ProductoTexGenerico
             End If
             ' The tag holds the ARGB integer as text, set by SeleccionarColor. For example, opaque
             ' red is -65536.
-            Sql = Sql & ",[Color] = " & picColor.Tag & ""
+            If CStr(picColor.Tag) <> "" Then
+                Sql = Sql & ",[Color] = " & picColor.Tag & ""
+            End If
             Sql = Sql & ",[NombreImagen] = '" & txtImagenFinal & "'"
             Sql = Sql & ",[UsuarioCrea] = " & CodUsuario & ""
 
