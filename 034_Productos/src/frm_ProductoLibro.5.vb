@@ -360,6 +360,9 @@ Partial Public Class frm_ProductoLibro
 
     Private Sub grid_Productos_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Dim fila As Long
+        If grid_Productos.Rows.Count = 0 Then
+            Exit Sub
+        End If
         fila = e.RowIndex
         ' A double-click on the header gives RowIndex -1, which falls back to the first row.
         If fila < 0 Or fila >= grid_Productos.Rows.Count Then
