@@ -28,6 +28,9 @@ Partial Public Class frm_Principal
     '---------------------------------------------------
     Private Sub grid_Productos_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Productos.CellClick
         Dim fila As Long
+        If grid_Productos.Rows.Count = 0 Then
+            Exit Sub
+        End If
         fila = e.RowIndex
         ' A header click gives a RowIndex of -1, so any index outside the rows falls back to the
         ' first row.
