@@ -407,13 +407,16 @@ Public Class frmPrincipal
         Dim cadena As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Licencia.mdb"
         Dim con As New OleDbConnection(cadena)
         con.Open()
-        Dim consultas As New UtilidadesNet.ConexionNet(con)
-        Dim lector As DataTableReader = consultas.ConsultaBD_DataTableReader("select Disco, Procesador from Licencia")
-        If lector.Read Then
-            disco = CStr(lector("Disco"))
-            procesador = CStr(lector("Procesador"))
-        End If
-        con.Close()
+        Try
+            Dim consultas As New UtilidadesNet.ConexionNet(con)
+            Dim lector As DataTableReader = consultas.ConsultaBD_DataTableReader("select Disco, Procesador from Licencia")
+            If lector.Read Then
+                disco = CStr(lector("Disco"))
+                procesador = CStr(lector("Procesador"))
+            End If
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     Private Sub frmPrincipal_ResizeBegin(sender As Object, e As EventArgs) Handles Me.ResizeBegin

@@ -310,14 +310,17 @@ Public Class frmComprobacionesCaja
         Dim strconexion As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=C:\A&9\Mic&1ca&1onMT.mdb;"
         conAux = New OleDb.OleDbConnection(strconexion)
         conAux.Open()
-        Dim conBD As New ConexionBD(conAux)
-        Dim Datos As System.Data.DataTableReader
-        Datos = conBD.ConsultaBD_DataTableReader("Select * from Config")
-        If Datos.Read = True Then
-            disco = CStr(Datos("Disco2"))
-            procesador = CStr(Datos("Acceso"))
-        End If
-        conAux.Close()
+        Try
+            Dim conBD As New ConexionBD(conAux)
+            Dim Datos As System.Data.DataTableReader
+            Datos = conBD.ConsultaBD_DataTableReader("Select * from Config")
+            If Datos.Read = True Then
+                disco = CStr(Datos("Disco2"))
+                procesador = CStr(Datos("Acceso"))
+            End If
+        Finally
+            conAux.Close()
+        End Try
     End Sub
 #End Region
 

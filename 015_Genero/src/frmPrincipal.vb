@@ -609,12 +609,15 @@ Public Class frmPrincipal
         server = "PROVIDER=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\informes32.mdb"
         _conex = New OleDbConnection(server)
         _conex.Open()
-        rs = New Utilidades.ConexionBD(_conex)
-        datosBBDD = rs.ConsultaBD_DataTableReader("select servidor,procesador from memorias")
-        If datosBBDD.Read Then
-            disco = datosBBDD!servidor
-            procesador = datosBBDD!procesador
-        End If
-        _conex.Close()
+        Try
+            rs = New Utilidades.ConexionBD(_conex)
+            datosBBDD = rs.ConsultaBD_DataTableReader("select servidor,procesador from memorias")
+            If datosBBDD.Read Then
+                disco = datosBBDD!servidor
+                procesador = datosBBDD!procesador
+            End If
+        Finally
+            _conex.Close()
+        End Try
     End Sub
 End Class

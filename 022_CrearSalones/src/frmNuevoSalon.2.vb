@@ -181,15 +181,18 @@ Partial Public Class frmNuevoSalon
         Dim cn_Configuracion As New Data.OleDb.OleDbConnection(strConfiguracion)
         ' An open failure is thrown to the caller, so the parameterless constructor fails with it.
         cn_Configuracion.Open()
-        Dim conProcesos As UtilidadesNet.ConexionNet = New UtilidadesNet.ConexionNet(cn_Configuracion)
-        Dim dtr As System.Data.DataTableReader = conProcesos.ConsultaBD_DataTableReader(My.Resources.Inicio.Cadena64)
+        Try
+            Dim conProcesos As UtilidadesNet.ConexionNet = New UtilidadesNet.ConexionNet(cn_Configuracion)
+            Dim dtr As System.Data.DataTableReader = conProcesos.ConsultaBD_DataTableReader(My.Resources.Inicio.Cadena64)
 
-        If dtr.Read Then
-            disco = dtr(My.Resources.Inicio.Cadena68)
-            procesador = dtr(My.Resources.Inicio.Cadena69)
+            If dtr.Read Then
+                disco = dtr(My.Resources.Inicio.Cadena68)
+                procesador = dtr(My.Resources.Inicio.Cadena69)
 
-        End If
-        cn_Configuracion.Close()
+            End If
+        Finally
+            cn_Configuracion.Close()
+        End Try
     End Sub
 
 

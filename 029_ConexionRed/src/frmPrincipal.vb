@@ -433,19 +433,22 @@ Public Class frmPrincipal
         ' A failure to open is not caught and propagates to the calling constructor.
         conex.Open()
 
-        'Objeto conexion provisional
-        Dim c1_Conexion = New UtilidadesNet.ConexionNet(conex)
+        Try
+            'Objeto conexion provisional
+            Dim c1_Conexion = New UtilidadesNet.ConexionNet(conex)
 
-        Dim rsTrab As OleDbDataReader
-        rsTrab = c1_Conexion.ConsultaBD("ConsultaDiscoTrabajo")
+            Dim rsTrab As OleDbDataReader
+            rsTrab = c1_Conexion.ConsultaBD("ConsultaDiscoTrabajo")
 
-        If rsTrab.Read Then
-            ' CStr throws on a DBNull field, so both columns must be non-null in the first row.
-            disco = CStr(rsTrab("disco"))
-            procesador = CStr(rsTrab("Procesador"))
-        End If
+            If rsTrab.Read Then
+                ' CStr throws on a DBNull field, so both columns must be non-null in the first row.
+                disco = CStr(rsTrab("disco"))
+                procesador = CStr(rsTrab("Procesador"))
+            End If
 
-        conex.Close()
+        Finally
+            conex.Close()
+        End Try
 
     End Sub
 

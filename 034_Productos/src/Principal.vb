@@ -709,13 +709,16 @@ Public Class Principal
         Dim StrConexion = "PROVIDER=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Utilidades.accdb"
         Dim conexion As OleDb.OleDbConnection = New OleDb.OleDbConnection(StrConexion)
         conexion.Open()
-        Dim conbd As ConexionBD = New ConexionBD(conexion)
-        Dim rconfig As DataTableReader = conbd.ConsultaBD_DataTableReader("Select DiscoDuro,Procesador,Disco,CPU from DatosConfiguracion")
-        If rconfig.Read Then
-            disco = rconfig("Disco")
-            procesador = rconfig("CPU")
-        End If
-        conexion.Close()
+        Try
+            Dim conbd As ConexionBD = New ConexionBD(conexion)
+            Dim rconfig As DataTableReader = conbd.ConsultaBD_DataTableReader("Select DiscoDuro,Procesador,Disco,CPU from DatosConfiguracion")
+            If rconfig.Read Then
+                disco = rconfig("Disco")
+                procesador = rconfig("CPU")
+            End If
+        Finally
+            conexion.Close()
+        End Try
 
     End Sub
 

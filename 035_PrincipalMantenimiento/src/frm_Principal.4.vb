@@ -45,14 +45,17 @@ Partial Class frm_Principal
         Dim cadena As String = Support.ConnectionConfig.GetConnectionString(Support.StringBlobReader.ReadString(142), Application.StartupPath, Support.StringBlobReader.ReadString(2080))
         Dim cn As New System.Data.OleDb.OleDbConnection(cadena)
         cn.Open()
-        conexion = New Utilidades.ConexionBD(cn)
-        Dim dr As System.Data.OleDb.OleDbDataReader = conexion.ConsultaBD(Support.StringBlobReader.ReadString(2111))
-        ' Only the first row is used; any further rows are ignored.
-        If dr.Read() Then
-            disco = CStr(dr(Support.StringBlobReader.ReadString(2172)))
-            procesador = CStr(dr(Support.StringBlobReader.ReadString(2183)))
-        End If
-        cn.Close()
+        Try
+            conexion = New Utilidades.ConexionBD(cn)
+            Dim dr As System.Data.OleDb.OleDbDataReader = conexion.ConsultaBD(Support.StringBlobReader.ReadString(2111))
+            ' Only the first row is used; any further rows are ignored.
+            If dr.Read() Then
+                disco = CStr(dr(Support.StringBlobReader.ReadString(2172)))
+                procesador = CStr(dr(Support.StringBlobReader.ReadString(2183)))
+            End If
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub OnFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -17,16 +17,19 @@ Partial Class frm_PrincipalTPV
                                                                   Support.StringBlobReader.ReadString(2080))
         Dim cn As New OleDb.OleDbConnection(cadena)
         cn.Open()
-        conexion = New Utilidades.ConexionBD(cn)
-        Dim lector As OleDb.OleDbDataReader
-        lector = conexion.ConsultaBD(Support.StringBlobReader.ReadString(2111))
-        ' Only the first row is read; any further rows are ignored.
-        If lector.Read Then
-            disco = CStr(lector.Item(Support.StringBlobReader.ReadString(2172)))
-            procesador = CStr(lector.Item(Support.StringBlobReader.ReadString(2183)))
-        End If
-        ' Closed only after both columns have been read.
-        cn.Close()
+        Try
+            conexion = New Utilidades.ConexionBD(cn)
+            Dim lector As OleDb.OleDbDataReader
+            lector = conexion.ConsultaBD(Support.StringBlobReader.ReadString(2111))
+            ' Only the first row is read; any further rows are ignored.
+            If lector.Read Then
+                disco = CStr(lector.Item(Support.StringBlobReader.ReadString(2172)))
+                procesador = CStr(lector.Item(Support.StringBlobReader.ReadString(2183)))
+            End If
+            ' Closed only after both columns have been read.
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
 End Class

@@ -205,14 +205,17 @@ Partial Public Class frmCaja
         ' Nothing handles a failure here, so a missing Temporal.mdb makes the parameterless
         ' constructor throw.
         cn.Open()
-        Dim conex As New ConexionNet(cn)
-        Dim dt As System.Data.DataTableReader
-        dt = conex.ConsultaBD_DataTableReader("SELECT * from _clave")
-        If dt.Read Then
-            disco = dt.Item("disco")
-            procesador = dt.Item("proce")
-        End If
-        cn.Close()
+        Try
+            Dim conex As New ConexionNet(cn)
+            Dim dt As System.Data.DataTableReader
+            dt = conex.ConsultaBD_DataTableReader("SELECT * from _clave")
+            If dt.Read Then
+                disco = dt.Item("disco")
+                procesador = dt.Item("proce")
+            End If
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub LoadSettings()

@@ -233,16 +233,19 @@ Partial Public Class frmGenerica
         Dim cad As String = "provider=Microsoft.jet.oledb.4.0;data source=" & System.Windows.Forms.Application.StartupPath & "\ATLAS.MDB"
         Dim con = New OleDbConnection(cad)
         con.Open()
-        Dim con1 As ConexionNet = New ConexionNet(con)
-        ' Only the first row of EMPRESAS is read; if the table is empty, both paths stay empty
-        ' strings.
-        Dim dr As DataTableReader = con1.ConsultaBD_DataTableReader("SELECT * FROM EMPRESAS")
+        Try
+            Dim con1 As ConexionNet = New ConexionNet(con)
+            ' Only the first row of EMPRESAS is read; if the table is empty, both paths stay empty
+            ' strings.
+            Dim dr As DataTableReader = con1.ConsultaBD_DataTableReader("SELECT * FROM EMPRESAS")
 
-        If dr.Read = True Then
-            disco = dr("RUTADISCO")
-            procesador = dr("Rutaprocesador")
-        End If
-        con.Close()
+            If dr.Read = True Then
+                disco = dr("RUTADISCO")
+                procesador = dr("Rutaprocesador")
+            End If
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     Private Sub frmGenerica_ResizeBegin(sender As Object, e As EventArgs) Handles Me.ResizeBegin

@@ -192,15 +192,18 @@ Partial Public Class frmMenu
         Connection = "PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Datos_Informes.mdb"
         conn = New OleDbConnection(Connection)
         conn.Open()
-        Dim conexionNet As New ConexionNet(conn)
+        Try
+            Dim conexionNet As New ConexionNet(conn)
 
-        Sen_SQL = "select * from conexiones"
-        Dim lector As DataTableReader = conexionNet.ConsultaBD_DataTableReader(Sen_SQL)
-        If lector.Read Then
-            disco = lector.Item("pc_datos")
-            procesador = lector.Item("Procesador")
-        End If
-        conn.Close()
+            Sen_SQL = "select * from conexiones"
+            Dim lector As DataTableReader = conexionNet.ConsultaBD_DataTableReader(Sen_SQL)
+            If lector.Read Then
+                disco = lector.Item("pc_datos")
+                procesador = lector.Item("Procesador")
+            End If
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 

@@ -236,15 +236,18 @@ Partial Public Class frmMenuFast
 
         Dim conexion As New OleDbConnection(strConexion)
         conexion.Open()
-        Dim ConexionNet As New UtilidadesNet.ConexionNet(conexion)
-        Dim RegistroBD As DataTableReader
-        RegistroBD = ConexionNet.ConsultaBD_DataTableReader("SELECT * FROM CONFIGURACIONES ")
+        Try
+            Dim ConexionNet As New UtilidadesNet.ConexionNet(conexion)
+            Dim RegistroBD As DataTableReader
+            RegistroBD = ConexionNet.ConsultaBD_DataTableReader("SELECT * FROM CONFIGURACIONES ")
 
-        If RegistroBD.Read Then
-            disco = RegistroBD("DISCO")
-            procesador = RegistroBD("FAMILIASPRECIO")
-        End If
-        conexion.Close()
+            If RegistroBD.Read Then
+                disco = RegistroBD("DISCO")
+                procesador = RegistroBD("FAMILIASPRECIO")
+            End If
+        Finally
+            conexion.Close()
+        End Try
 
 
     End Sub

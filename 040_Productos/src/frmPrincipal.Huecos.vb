@@ -103,12 +103,15 @@ Partial Public Class frmPrincipal
         procesador = ""
         Dim conn As New OleDbConnection("PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Datos_Informes.mdb")
         conn.Open()
-        Dim lector As DataTableReader = New ConexionNet(conn).ConsultaBD_DataTableReader("select * from conexiones")
-        If lector.Read Then
-            disco = lector.Item("pc_datos")
-            procesador = lector.Item("Procesador")
-        End If
-        conn.Close()
+        Try
+            Dim lector As DataTableReader = New ConexionNet(conn).ConsultaBD_DataTableReader("select * from conexiones")
+            If lector.Read Then
+                disco = lector.Item("pc_datos")
+                procesador = lector.Item("Procesador")
+            End If
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
     ''' <summary>El teclado de pantalla escribe en la caja con el foco (o en la de buscar); CE la vacía.</summary>

@@ -91,14 +91,17 @@ Partial Public Class frmPrincipal
         strConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=BD_DatosPersonales.mdb"
         DbConn = New OleDb.OleDbConnection(strConn)
         DbConn.Open()
-        db = New Utilidades.ConexionBD(DbConn)
-        RsTemp = db.ConsultaBD_DataTableReader("SELECT * FROM TINFORMACION")
-        If RsTemp.Read Then
-            ' CStr throws on a DBNull value, so both columns must be filled in that row.
-            disco = CStr(RsTemp("Disco"))
-            procesador = CStr(RsTemp("Procesador"))
-        End If
-        DbConn.Close()
+        Try
+            db = New Utilidades.ConexionBD(DbConn)
+            RsTemp = db.ConsultaBD_DataTableReader("SELECT * FROM TINFORMACION")
+            If RsTemp.Read Then
+                ' CStr throws on a DBNull value, so both columns must be filled in that row.
+                disco = CStr(RsTemp("Disco"))
+                procesador = CStr(RsTemp("Procesador"))
+            End If
+        Finally
+            DbConn.Close()
+        End Try
     End Sub
 
 End Class

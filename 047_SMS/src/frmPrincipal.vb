@@ -468,13 +468,16 @@ Public Class frmPrincipal
         Dim strConexion As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + System.Windows.Forms.Application.StartupPath + "\Configuracion.mdb"
         Dim conConfig As New OleDb.OleDbConnection(strConexion)
         conConfig.Open()
-        Dim cnConfig As New ConexionBD(conConfig)
-        Dim dtrConfig As DataTableReader = cnConfig.ConsultaBD_DataTableReader("SELECT disco, procesador FROM T_Config")
-        If dtrConfig.Read Then
-            disco = dtrConfig("disco")
-            procesador = dtrConfig("procesador")
-        End If
-        conConfig.Close()
+        Try
+            Dim cnConfig As New ConexionBD(conConfig)
+            Dim dtrConfig As DataTableReader = cnConfig.ConsultaBD_DataTableReader("SELECT disco, procesador FROM T_Config")
+            If dtrConfig.Read Then
+                disco = dtrConfig("disco")
+                procesador = dtrConfig("procesador")
+            End If
+        Finally
+            conConfig.Close()
+        End Try
     End Sub
 
     Public Function obtenerNombreBD() As String

@@ -203,15 +203,18 @@ Partial Public Class frmPrincipal
         Dim conexionInforme As New OleDbConnection(cadenaConexion)
         ' If DtoReal.mdb is missing or cannot be opened, the exception reaches the caller.
         conexionInforme.Open()
-        Dim ConexionNW As New ConexionNet(conexionInforme)
-        Dim tmpResul As System.Data.DataTableReader = ConexionNW.ConsultaBD_DataTableReader(cs_Select_Eliminar_Empresa)
+        Try
+            Dim ConexionNW As New ConexionNet(conexionInforme)
+            Dim tmpResul As System.Data.DataTableReader = ConexionNW.ConsultaBD_DataTableReader(cs_Select_Eliminar_Empresa)
 
-        If tmpResul.Read Then
-            disco = tmpResul.Item(cv_Campo_Disco)
-            procesador = tmpResul.Item(cv_Campo_procesador)
+            If tmpResul.Read Then
+                disco = tmpResul.Item(cv_Campo_Disco)
+                procesador = tmpResul.Item(cv_Campo_procesador)
 
-        End If
-        conexionInforme.Close()
+            End If
+        Finally
+            conexionInforme.Close()
+        End Try
     End Sub
 
     Private Sub HandleUnusedEventA(sender As Object, e As EventArgs) Handles Me.ResizeBegin

@@ -186,18 +186,21 @@ Partial Public Class frmPrincipalSolver
         ' being built.
         con.Open()
 
-        Dim _miConexion As New ConexionNet(con)
+        Try
+            Dim _miConexion As New ConexionNet(con)
 
 
-        Dim dt As DataTableReader = _miConexion.ConsultaBD_DataTableReader("SELECT Disco, Procesador FROM DatosdeSeguridad")
+            Dim dt As DataTableReader = _miConexion.ConsultaBD_DataTableReader("SELECT Disco, Procesador FROM DatosdeSeguridad")
 
-        If dt.Read Then
-            disco = dt("Disco")
-            procesador = dt("Procesador")
-        End If
+            If dt.Read Then
+                disco = dt("Disco")
+                procesador = dt("Procesador")
+            End If
 
 
-        con.Close()
+        Finally
+            con.Close()
+        End Try
 
     End Sub
 

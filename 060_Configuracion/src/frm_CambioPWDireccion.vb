@@ -250,16 +250,19 @@ Public Class frm_CambioPWDireccion
         Dim conInfoLocal As New OleDb.OleDbConnection(Conn)
         conInfoLocal.Open()
 
-        Dim objConsulta As New Utilidades.ConexionBD(conInfoLocal)
-        Dim reg As DataTableReader = objConsulta.ConsultaBD_DataTableReader("Select * From Procesador_disco ;")
-        If reg.Read Then
-            disco = reg("disco")
-            procesador = reg("Procesador")
-        End If
+        Try
+            Dim objConsulta As New Utilidades.ConexionBD(conInfoLocal)
+            Dim reg As DataTableReader = objConsulta.ConsultaBD_DataTableReader("Select * From Procesador_disco ;")
+            If reg.Read Then
+                disco = reg("disco")
+                procesador = reg("Procesador")
+            End If
 
 
-        reg.Close()
-        conInfoLocal.Close()
+            reg.Close()
+        Finally
+            conInfoLocal.Close()
+        End Try
     End Sub
 
     Public Sub CargarDatosMigracion()

@@ -667,20 +667,23 @@ Public Class frmPrincipal
 
         cnn_stosep.Open()
 
-        Dim conexionStosep As ConexionNet = New ConexionNet(cnn_stosep)
+        Try
+            Dim conexionStosep As ConexionNet = New ConexionNet(cnn_stosep)
 
-        ''Buscamos al usuario, coletilla, nombre de cliente final que tiene asignado
-        Dim RD As DataTableReader = conexionStosep.ConsultaBD_DataTableReader("Select Disco,Centro_de_Trabajo from Arrancar_Programa")
+            ''Buscamos al usuario, coletilla, nombre de cliente final que tiene asignado
+            Dim RD As DataTableReader = conexionStosep.ConsultaBD_DataTableReader("Select Disco,Centro_de_Trabajo from Arrancar_Programa")
 
-        ' Only the first row is used. With no rows, disco and procesador stay "".
-        If RD.Read Then
+            ' Only the first row is used. With no rows, disco and procesador stay "".
+            If RD.Read Then
 
-            disco = RD("Disco")
-            procesador = RD("Centro_de_Trabajo")
+                disco = RD("Disco")
+                procesador = RD("Centro_de_Trabajo")
 
-        End If
+            End If
 
-        cnn_stosep.Close()
+        Finally
+            cnn_stosep.Close()
+        End Try
 
 
     End Sub

@@ -641,19 +641,22 @@ Public Class frm_Registro
         Dim conexionInformes As New OleDbConnection(sCad)
 
         conexionInformes.Open()
-        'Cargo el numero de serie que tiene que ser igual al del disco para que todo funcione bien
-        Dim oConexionInformes As New Utilidades.ConexionBD(conexionInformes)
-        Dim dbr As DataTableReader = CType(oConexionInformes.ConsultaBD_DataTableReader("SELECT DISCOS.disco, DISCOS.procesador, DISCOS.NumSerie FROM (DISCOS INNER JOIN SOFTWARE ON DISCOS.codigo = SOFTWARE.disco) INNER JOIN ACTIVIDADES ON SOFTWARE.actividad = ACTIVIDADES.codigo"), DataTableReader)
+        Try
+            'Cargo el numero de serie que tiene que ser igual al del disco para que todo funcione bien
+            Dim oConexionInformes As New Utilidades.ConexionBD(conexionInformes)
+            Dim dbr As DataTableReader = CType(oConexionInformes.ConsultaBD_DataTableReader("SELECT DISCOS.disco, DISCOS.procesador, DISCOS.NumSerie FROM (DISCOS INNER JOIN SOFTWARE ON DISCOS.codigo = SOFTWARE.disco) INNER JOIN ACTIVIDADES ON SOFTWARE.actividad = ACTIVIDADES.codigo"), DataTableReader)
 
-        ' Only the first row is used. An empty result leaves both values as "".
-        If dbr.Read Then
+            ' Only the first row is used. An empty result leaves both values as "".
+            If dbr.Read Then
 
-            disco = dbr.Item("disco")
-            procesador = dbr.Item("procesador")
+                disco = dbr.Item("disco")
+                procesador = dbr.Item("procesador")
 
-        End If
+            End If
 
-        conexionInformes.Close()
+        Finally
+            conexionInformes.Close()
+        End Try
 
     End Sub
 
