@@ -89,7 +89,7 @@ Partial Public Class frm_Principal
 
     Private Sub SetTransparentBackground(sender As Object, e As PaintEventArgs)
 
-        sender.DoubleBuffered = Color.Transparent
+        DirectCast(sender, Control).BackColor = Color.Transparent
     End Sub
 
     Private Sub OpenSeasons(sender As Object, e As EventArgs) Handles MenuButton8.Click
