@@ -73,7 +73,9 @@ Partial Public Class frm_Principal
         ' Must run before obtenerNombreBD and the Redimensionar below, because both read
         ' _connection, which is set here.
         SelectDatabaseFile()
-        _allowedModules = obtenerNombreBD()
+        If _connection IsNot Nothing Then
+            _allowedModules = obtenerNombreBD()
+        End If
         _resizer = New Utilidades.Redimensionar(_connection, _userName, _processor)
         lanzarPrincipal()
 
@@ -140,13 +142,12 @@ Partial Public Class frm_Principal
                     ' fails.
                     _connection = New OleDbConnection(lo_connection)
 
-                    ' An Open failure is caught here and shows no message; only errors from the
-                    ' surrounding block reach the message box.
+                    ' An Open failure is caught here and reported with its own message box.
                     Try
                         _connection.Open()
 
                     Catch lo_ex As Exception
-
+                        MessageBox.Show(Support.KeyGenerator.Combine(Support.StringBlobReader.ReadString(235), lo_ex.Message))
                     End Try
 
                 End If
