@@ -33,6 +33,7 @@ Partial Public Class frm_PrincipalTPV
         Try
             _dbConnection.Open()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Function obtenerNombreBD() As String
