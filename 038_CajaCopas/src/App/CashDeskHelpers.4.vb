@@ -67,6 +67,7 @@ Partial Module CashDeskHelpers
                 InvoicesControlledByDate = IIf(DRI_Datos(StringTable.GetText(9413)) = StringTable.GetText(60799), True, False)
             End If
         End If
+        DRI_Datos.Close()
 
         DRI_Datos = dbConnection.ConsultaBD_DataTableReader(StringTable.GetText(95216) & BranchCode & LicenseSerial & StringTable.GetText(13245))
         If DRI_Datos.Read Then
@@ -76,6 +77,7 @@ Partial Module CashDeskHelpers
                 ControlOption2 = IIf(DRI_Datos(StringTable.GetText(9413)) = StringTable.GetText(60799), True, False)
             End If
         End If
+        DRI_Datos.Close()
 
         DRI_Datos = dbConnection.ConsultaBD_DataTableReader(StringTable.GetText(95370) & BranchCode & LicenseSerial & StringTable.GetText(13245))
         If DRI_Datos.Read Then
@@ -85,6 +87,7 @@ Partial Module CashDeskHelpers
                 ControlOption3 = IIf(DRI_Datos(StringTable.GetText(9413)) = StringTable.GetText(60799), True, False)
             End If
         End If
+        DRI_Datos.Close()
 
         DRI_Datos = dbConnection.ConsultaBD_DataTableReader(StringTable.GetText(95528))
         If DRI_Datos.Read Then
@@ -152,12 +155,13 @@ Partial Module CashDeskHelpers
             PendingSalesFound = True
             SalesRefreshNeeded = True
         End If
+        DRI_Datos.Close()
 
         ContactFound5 = LoadContactDetails(dbConnection, 5, ContactName5, ContactNumber5)
         ContactFound4 = LoadContactDetails(dbConnection, 4, ContactName4, ContactNumber4)
         ContactFound3 = LoadContactDetails(dbConnection, 3, ContactName3, ContactNumber3)
         ContactFound1 = LoadContactDetails(dbConnection, 1, ContactName1, ContactNumber1)
-        ContactFound2 = LoadContactDetails(dbConnection, 2, ContactName3, ContactNumber2)
+        ContactFound2 = LoadContactDetails(dbConnection, 2, ContactName2, ContactNumber2)
 
         '************************************
         'Cogemos las series de las facturas
@@ -315,6 +319,7 @@ Partial Module CashDeskHelpers
             End If
 
         End If
+        DRI_Datos.Close()
 
         'Cogemos si hay pendiente de sacar los datos que faltan de los clientes de dic2013
         PendingClientDataFix = False
