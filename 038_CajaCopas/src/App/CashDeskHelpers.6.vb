@@ -257,7 +257,7 @@ Partial Module CashDeskHelpers
         Dim flag As Boolean = False
         Dim reader As DataTableReader = connection.ConsultaBD_DataTableReader("SELECT * FROM Salones WHERE ID=" & id)
         If (reader.Read = True) Then
-            Dim isEmpty As Boolean = IIf(reader("Radio") = "", True, False)
+            Dim isEmpty As Boolean = IIf(reader("Radio").ToString = "", True, False)
             flag = isEmpty
         End If
         reader.Close()
@@ -265,7 +265,7 @@ Partial Module CashDeskHelpers
     End Function
     Public Function GetNextIdByCode(ByVal name As String) As Long
         Dim id As Long = 1
-        Dim reader As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT * FROM Ordenes WHERE Nombre='" & name)
+        Dim reader As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT * FROM Ordenes WHERE Nombre='" & name.Replace("'", "''") & "'")
         If (reader.Read = True) Then
             If (Not IsDBNull(reader("ID"))) Then
                 id = reader("ID") + 1
