@@ -17,7 +17,7 @@ Partial Module CashDeskHelpers
         Dim Dr As DataTableReader
         Orden = "SELECT Fecha FROM PeriodosCajeros WHERE Cajero=""" & Replace(Cajero, """", """""") & """ AND Fecha=#" & Format(Date.Now, Fmt) & "# ORDER BY id desc"
         Dr = Connection2.ConsultaBD_DataTableReader(Orden)
-        If Dr.Read() Then
+        If Dr.HasRows Then
             While Dr.Read
                 If Dr("Fecha") >= d And Dr("Fecha") < h Then
                     Todas = True
@@ -210,6 +210,7 @@ Partial Module CashDeskHelpers
                 Resultado = Dr(StringTable.GetText(9413))
             End If
         End If
+        Dr.Close()
         Return Resultado
     End Function
 
