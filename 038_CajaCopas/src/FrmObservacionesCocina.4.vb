@@ -19,6 +19,12 @@ Partial Public Class FrmObservacionesCocina
             'SI TRAE PRECIO
             If Obs.Score > 0 Then
                 Dim filaSelect As Integer = Me.grid_Detalles.CurrentRow.Index
+                For Each filaDet As DataGridViewRow In Me.grid_Detalles.Rows
+                    If Object.Equals(filaDet.Cells("regnumFactDetallado").Value, gridObs.Rows(indice).Cells("fila_obs").Value) Then
+                        filaSelect = filaDet.Index
+                        Exit For
+                    End If
+                Next
                 If filaSelect > -1 Then
                     If (Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value = 1) Then
                         Dim totalLinea As Double = Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value
@@ -128,7 +134,7 @@ Partial Public Class FrmObservacionesCocina
         Dim r As DataTableReader = App.CashDeskHelpers.Connection2.ConsultaBD_DataTableReader(App.StringTable.GetText(79097) & numventa)
 
         If r.Read = True Then
-            Dim afected As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(79200) & Trim(textoObs) & App.StringTable.GetText(13071))
+            Dim afected As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(79200) & Trim(textoObs).Replace("'", "''") & App.StringTable.GetText(13071))
 
         End If
 
