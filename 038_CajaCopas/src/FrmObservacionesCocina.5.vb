@@ -57,7 +57,7 @@ Partial Public Class FrmObservacionesCocina
         If drmax.Read Then
             Dim codmaximo As Long = IIf(IsDBNull(drmax.Item("CODMAX")), 0, drmax.Item("CODMAX"))
             If codmaximo > 0 Then
-                cod = IIf(IsDBNull(drmax.Item("CODOBS")), 1, drmax.Item("CODOBS") + 1)
+                cod = codmaximo + 1
             End If
         End If
         drmax.Close()
