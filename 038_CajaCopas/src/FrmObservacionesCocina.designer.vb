@@ -463,7 +463,7 @@ Partial Class FrmObservacionesCocina
         Me.bt_5.Name = "bt_5"
         Me.bt_5.Size = New System.Drawing.Size(60, 60)
         Me.bt_5.TabIndex = 266
-        Me.bt_5.Tag = "15"
+        Me.bt_5.Tag = "B;24;1"
         Me.bt_5.UseVisualStyleBackColor = True
         '
         'Button27
