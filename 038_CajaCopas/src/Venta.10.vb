@@ -146,6 +146,7 @@ Partial Public Class Venta
                                                      StringTable.GetText(66525) & numVenta & StringTable.GetText(63099) & dr3(StringTable.GetText(171)), False, "", "", "", -1L)
             i += 1
         Loop
+        dr3.Close()
     End Sub
     Public Sub ModificarFilaVenta(bd As UtilidadesNet.ConexionNet, numventa As Long, filaGrid As DataGridViewRow, listaEmpleadosVenta As List(Of Object), cajaTotal As TextBox)
         GrabarDetalleFacturaTemp(bd, filaGrid, False)
@@ -172,6 +173,7 @@ Partial Public Class Venta
             VentaconDeudaXNumFactura = True
 
         End If
+        dr.Close()
 
 
     End Function
