@@ -52,12 +52,12 @@ Partial Public Class Venta
         If readre.Read Then
             obtenerFechaVenta = readre("FechaVenta")
         End If
+        readre.Close()
     End Function
     Private Sub CopySaleLines(ByVal bd As UtilidadesNet.ConexionNet, ByVal numVenta As Long, ByVal numVentaNueva As Long, Optional ByVal esBoleta As Boolean = False)
         Dim valores As String
         Dim idUltimoPago As Long = GetSaleId(bd, numVenta)
         Dim contador As Integer = 1
-        On Error Resume Next
         Dim consulta As String = "SELECT * FROM PagosCopy WHERE NumVenta=" & numVenta
         If esBoleta = True Then consulta = "SELECT * FROM PagosBoletasCopy WHERE NumBoleta=" & numVenta
         ' Admin users copy the payments of the latest modification from Pagos when one exists
@@ -90,9 +90,10 @@ Partial Public Class Venta
             valores &= ",'" & TextoSql(readre("TipoEmpresa")) & "'"
             valores &= ",'" & TextoSql(readre("Restaurante")) & "'"
             valores &= ",'" & TextoSql(IIf(IsDBNull(readre("EsPropinaEfectivo")), False, readre("EsPropinaEfectivo"))) & "'"
-            bd.Insert_BD_Local("INSERT INTO PagosClientesCopy (NumVenta,PagaCon,Acumulado,Importe,Contabilidad,IdUsuario,Fecha,Division,Literal,PuestoTrabajo,EsBoleta,EsPropina,EsDevolucion,NumFacturaTactil,TipoEmpresa,Restaurante,EsPropinaEfectivo) ", valores, Me._operatorCode, Me._flag, "")
+            bd.GrabacionBD("INSERT INTO PagosClientesCopy (NumVenta,PagaCon,Acumulado,Importe,Contabilidad,IdUsuario,Fecha,Division,Literal,PuestoTrabajo,EsBoleta,EsPropina,EsDevolucion,NumFacturaTactil,TipoEmpresa,Restaurante,EsPropinaEfectivo) " & valores)
             contador += 1
         End While
+        readre.Close()
     End Sub
     ''' <summary>
     ''' Concatenating with "" turns DBNull or Nothing into an empty string. Doubling quotes keeps
@@ -108,6 +109,7 @@ Partial Public Class Venta
         If readre.Read Then
             GetSaleId = IIf(IsDBNull(readre("IdUltimoPAgos")), 0, readre("IdUltimoPAgos"))
         End If
+        readre.Close()
     End Function
     Private Sub InsertSaleHistoryRecord(ByVal bd As UtilidadesNet.ConexionNet, ByVal numVentaProvisional As Long, ByVal numVenta As Long)
         Dim respon As Integer = bd.GrabacionBD("UPDATE VentasCopy SET VentasCopy.NumVentaProvisional=" & numVentaProvisional & ", VentasCopy.FechaVenta='" & obtenerFechaVenta(bd, numVenta) & App.StringTable.GetText(28002))
