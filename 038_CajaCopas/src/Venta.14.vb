@@ -31,7 +31,7 @@ Partial Public Class Venta
             datos = datos & "fcobro=" & VentaConsulta("fcobro") & ", "
             datos = datos & "esTicketRegalo=false, "
             datos = datos & "NumAnulado=0, "
-            datos = datos & "entregaATarjeta=0, "
+            datos = datos & "entregaATarjeta=" & EntregaTarjeta & ", "
             datos = datos & "aCuenta=0, "
 
             bd.Insert_BD_Local("hist_cabecera", datos, _operatorCode, _flag)
@@ -69,13 +69,13 @@ Partial Public Class Venta
         Dim cabecera = CashDeskHelpers.Connection2.ConsultaBD_DataTableReader("select * from cabecera where numventa=" & numVentaAnterior)
         If cabecera.Read Then
             importeCabecera = IIf(IsDBNull(cabecera("imporefectivo")), 0, cabecera("imporefectivo"))
-            imporFormaPago = IIf(IsDBNull(cabecera("formapago")), 0, cabecera("formapago"))
+            imporFormaPago = IIf(IsDBNull(cabecera("imporTarjeta")), 0, cabecera("imporTarjeta"))
             ivaT = IIf(IsDBNull(cabecera("ivaT")), 0, cabecera("ivaT"))
             ivaS = IIf(IsDBNull(cabecera("ivaS")), 0, cabecera("ivaS"))
         End If
-        Dim datos As String = "IvaS=" & importeCabecera & ", "
-        datos = datos & "IvaT=" & ivaS & ", "
-        datos = datos & "ImporEfectivo=" & ivaT & ", "
+        Dim datos As String = "IvaS=" & ivaS & ", "
+        datos = datos & "IvaT=" & ivaT & ", "
+        datos = datos & "ImporEfectivo=" & importeCabecera & ", "
         datos = datos & "imporTarjeta=" & imporFormaPago & ", "
         CashDeskHelpers.Connection2.Update_BD_Local("cabecera", datos, "", False, "numventa=" & NumVenta)
     End Sub
@@ -97,8 +97,9 @@ Partial Public Class Venta
             formatoFecha = "dd/M/yyyy"
         End If
 
+        Dim delimFecha As String = If(esMicrosoftAccess, "#", "'")
         Dim sentencia As String = "select count (*) as cuantas from caja_local where esTarjeta=false and (fechaborrado > " &
-            Format(Date.Now, formatoFecha) & " or (fechatraspaso > " & Format(Date.Now, formatoFecha) & " and descripcionTraspaso='CAJA LOCAL'))" &
+            delimFecha & Format(Date.Now, formatoFecha) & delimFecha & " or (fechatraspaso > " & delimFecha & Format(Date.Now, formatoFecha) & delimFecha & " and descripcionTraspaso='CAJA LOCAL'))" &
             Replace(CStr(ultimaActualizCajaLocal), "|", """")
 
         Dim cajaLocal = CashDeskHelpers.Connection2.ConsultaBD_DataTableReader(sentencia)
