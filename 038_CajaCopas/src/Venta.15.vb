@@ -65,7 +65,7 @@ Partial Public Class Venta
                 ventaConsultaUpdate = "porc_descuento = 100"
                 ' Runs once for every matching promotion row read, setting porc_descuento to 100
                 ' for this product and promotion.
-                bd.Update_BD_Local("Promociones_Detalle", ventaConsultaUpdate, "", False, "cod_prod = " & intCodProducto & " and cod_promo = " & CashDeskHelpers.CopyNumber, False, "", "", "", -1L)
+                bd.Update_BD_Local("Promociones_Detalle", ventaConsultaUpdate, "", False, "cod_prod = " & intCodProducto & " and cod_promo = " & dataReader.Item("cod_promo"), False, "", "", "", -1L)
 
             End If
 
