@@ -19,16 +19,16 @@ Partial Public Class Venta
                     "(Cab_NumFac ,Cab_FecFac ,Cab_NumVen ,Cab_TotalIgic ,Cab_BaseImponible ,Cab_TotalIgic1 ,Cab_BaseImponible1 ," &
                     "Cab_TotalFactura ,Cab_TotalDtoLineas ,Cab_HoraFac ,Cab_CodCliente ,Cab_TotalIgic2 ,Cab_BaseImponible2 ," &
                     "Cab_Propina ,Cab_Litros98 ,Cab_Precio98 ,Cab_Litros95 ,Cab_Precio95 ,Cab_EnLocal ,Cab_CodEmpleado ," &
-                    "Cab_Tienda ,Cab_Mecanico ,Cab_Serie ) values(" & dt.Item("Cab_NumFac") & ""
+                    "Cab_Tienda ,Cab_Mecanico ,Cab_Serie ) values(" & NumFactura & ""
             ' Stores the cancellation date and time, not the original invoice date. Both are
             ' formatted with the current culture.
             strSQL = strSQL & ",'" & Date.Now.ToShortDateString() & ""
-            strSQL = strSQL & "'," & dt.Item("Cab_NumVen") & ""
+            strSQL = strSQL & "'," & dt.Item("Cab_NumVenta") & ""
             ' IIf evaluates both branches. Null totals become 0 here, while the other columns are
             ' concatenated as read.
             strSQL = strSQL & "," & IIf(IsDBNull(dt.Item("Cab_TotalIgic")), 0, dt.Item("Cab_TotalIgic")) & ""
             strSQL = strSQL & "," & IIf(IsDBNull(dt.Item("Cab_BaseImponible")), 0, dt.Item("Cab_BaseImponible")) & ""
-            strSQL = strSQL & "," & dt.Item("Cab_TotalIgic1") & ""
+            strSQL = strSQL & "," & IIf(IsDBNull(dt.Item("Cab_TotalIgic1")), 0, dt.Item("Cab_TotalIgic1")) & ""
             strSQL = strSQL & "," & IIf(IsDBNull(dt.Item("Cab_BaseImponible1")), 0, dt.Item("Cab_BaseImponible1")) & ""
             strSQL = strSQL & "," & IIf(IsDBNull(dt.Item("Cab_TotalFactura")), 0, dt.Item("Cab_TotalFactura")) & ""
             strSQL = strSQL & "," & IIf(IsDBNull(dt.Item("Cab_TotalDtoLineas")), 0, dt.Item("Cab_TotalDtoLineas")) & ""
@@ -120,7 +120,7 @@ Partial Public Class Venta
             queryDelete &= " and Det_CodArticulo=" & codigo & " and Det_CodEmpleado=" & codEmp & " and Det_Linea=" & linea
         End If
         Dim r As Integer = bd.GrabacionBD(queryDelete)
-        queryDelete = "Delete From Facturas_Detalle_Temp where Det_NumVenta= " & numVenta & " and Con_ComTarjeta =" & codigo & " and Con_lineaOriginal=" & linea
+        queryDelete = "Delete From Consumos_Temp where Con_NumVenta= " & numVenta & " and Con_ComTarjeta =" & codigo & " and Con_lineaOriginal=" & linea
         r = bd.GrabacionBD(queryDelete)
     End Sub
 
