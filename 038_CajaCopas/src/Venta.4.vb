@@ -110,7 +110,7 @@ Partial Public Class Venta
             totalCabecera = IIf(IsDBNull(dts("TOTAL")), 0, dts("TOTAL")) - IIf(IsDBNull(dts("Propina")), 0, dts("Propina"))
             ' A null Hora falls back to the current time.
             hora = IIf(IsDBNull(dts("Hora")), System.DateTime.Now.ToShortTimeString, dts("Hora"))
-            obtenerNombreYNumeroMesa_x_codigo(bd, dts("idMesa"), numeromesa, nombremesa)
+            obtenerNombreYNumeroMesa_x_codigo(bd, dts("idMesa").ToString(), numeromesa, nombremesa)
 
             ' A null table or room is returned as "-1".
             codMesa = IIf(IsDBNull(dts("idMesa")), -1, dts("idMesa"))
@@ -158,6 +158,7 @@ Partial Public Class Venta
             ' ToString turns null columns into empty strings.
             emp = New App.CashDeskHelpers.ItemDetails(dts("Codigo").ToString(), dts("Nombre").ToString(), dts("Apellido1").ToString(), dts("Apellido2").ToString(), dts("dni").ToString(), dts("Multi_Idioma").ToString())
         End If
+        dts.Close()
         ' Returns Nothing when no employee has this code.
         Return emp
     End Function
