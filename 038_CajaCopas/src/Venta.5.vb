@@ -122,6 +122,7 @@ Partial Public Class Venta
         Dim strSQL As String = App.StringTable.GetText(111436)
         Dim reader As DataTableReader = bd.ConsultaBD_DataTableReader(strSQL)
         If reader.Read = True Then Resultado = reader(App.StringTable.GetText(31618))
+        reader.Close()
         Return Resultado
     End Function
 
