@@ -54,7 +54,7 @@ Partial Public Class Venta
         For Each linea As CashDeskHelpers.ItemDetails In ListaEmpleadosVenta
             CamarerosLineas = CamarerosLineas & linea.Name & "(" & Mid(linea.Category, 1, 1) & ")" & ", "
         Next
-        CamarerosLineas = Mid(CamarerosLineas, 1, CamarerosLineas.Length - 3) 'QUITAMOS LA ULTIMA COMA Y EL ESPACIO del final 
+        CamarerosLineas = Mid(CamarerosLineas, 1, Max(CamarerosLineas.Length - 2, 0)) 'QUITAMOS LA ULTIMA COMA Y EL ESPACIO del final 
         If ListaEmpleadosVenta.Count = 1 Then
             ID_Empleado = CLng(CType(ListaEmpleadosVenta(0), CashDeskHelpers.ItemDetails).Code)
         End If
