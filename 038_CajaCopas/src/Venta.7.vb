@@ -151,7 +151,7 @@ Partial Public Class Venta
 
             ' An empty box counts as 0. Text that cannot be read as a number makes CType throw.
             ' Text and Tag always receive the same formatted value.
-            Dim cantidadAcumulada As Double = IIf(cajaTotal.Text.Length = 0, 0, CType(cajaTotal.Text, Double))
+            Dim cantidadAcumulada As Double = If(cajaTotal.Text.Length = 0, 0, CType(cajaTotal.Text, Double))
             cajaTotal.Text = FormatNumber(App.CashDeskHelpers.RoundToThousandth(cantidadAcumulada + (precioMenu * cantidad)), App.CashDeskHelpers.RoundingDigits)
             cajaTotal.Tag = FormatNumber(App.CashDeskHelpers.RoundToThousandth(cantidadAcumulada + (precioMenu * cantidad)), App.CashDeskHelpers.RoundingDigits)
         End If
@@ -330,7 +330,7 @@ Partial Public Class Venta
                 PintarFila(grid_detalles, indice)
             End If
 
-            Dim cantidadAcumulada As Double = IIf(cajaTotal.Text.Length = 0, 0, CType(cajaTotal.Text, Double))
+            Dim cantidadAcumulada As Double = If(cajaTotal.Text.Length = 0, 0, CType(cajaTotal.Text, Double))
             cajaTotal.Text = FormatNumber(App.CashDeskHelpers.RoundToThousandth(cantidadAcumulada + (precioVenta * unidadesVenta)), App.CashDeskHelpers.RoundingDigits)
             cajaTotal.Tag = FormatNumber(App.CashDeskHelpers.RoundToThousandth(cantidadAcumulada + (precioVenta * unidadesVenta)), App.CashDeskHelpers.RoundingDigits)
 
