@@ -6,7 +6,7 @@ Partial Public Class Venta
                                      porcentajeDescuento As Double, importeRecargo As Double, porcentajeRecargo As Double)
         App.CashDeskHelpers.WaitUntilAvailable(App.StringTable.GetText(93792))
         App.CashDeskHelpers.MarkLocalUpdated(App.StringTable.GetText(93792))
-        On Error Resume Next
+        Try
         Dim sql As String
         Dim sql2 As String
         Dim PrecioFinal As Double
@@ -80,7 +80,9 @@ Partial Public Class Venta
         End While
         dr55.Close()
 
-        App.CashDeskHelpers.MarkLocalDeleted(App.StringTable.GetText(93792))
+        Finally
+            App.CashDeskHelpers.MarkLocalDeleted(App.StringTable.GetText(93792))
+        End Try
     End Sub
 
     Private Function HasRecord(codPedido As String) As Boolean
