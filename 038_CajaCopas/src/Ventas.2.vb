@@ -53,9 +53,9 @@ Partial Public Class Venta
     Public Sub AumentarTotalesCabeceraFactura(ByVal bd As ConexionNet, ByVal total As Double, ByVal impuesto As Double, ByVal impuesto2 As Double, ByVal descuento As Double)
         Dim sql As String
         sql = ""
-        sql = "Total=Total + " & total & ", "
-        sql = sql & "Impuesto= Impuesto + " & impuesto & ", "
-        sql = sql & "descuentosGlobal= descuentosGlobal + " & descuento & ", "
+        sql = "Total=Total + " & total.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sql = sql & "Impuesto= Impuesto + " & impuesto.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
+        sql = sql & "descuentosGlobal= descuentosGlobal + " & descuento.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
 
         bd.Update_BD_Local(tabla_Ventas, sql, "", False, "WHERE NumVenta=" & CopyNumber, False, "", "", "", -1)
     End Sub
@@ -73,7 +73,7 @@ Partial Public Class Venta
             Dim conExisiteEnStock As Boolean = False
 
             Dim precio As Double = dt("Precio") ' TipoProducto:0-Producto, Tipo:1-producto,
-            Dim codCarta As String = IIf(IsDBNull(dt(cabCodCarta).ToString), 0, dt(cabCodCarta).ToString)
+            Dim codCarta As String = IIf(IsDBNull(dt(cabCodCarta)), 0, dt(cabCodCarta).ToString)
 
             If (promo = Promociones.Descuento_Invitacion Or promo = Promociones.Descuento_Precio_1 Or promo = Promociones.Agrupada_Descuento) Then
 
@@ -181,7 +181,7 @@ Partial Public Class Venta
             SqlInsert = SqlInsert & "porcentajeComision=" & porcentajeComision & ", "
             SqlInsert = SqlInsert & "tipo_Item='" & Replace(tipo_Item, "'", "''") & "', "
 
-            SqlInsert = SqlInsert & "Importe='" & FormatNumber(importe, 2) & "', "
+            SqlInsert = SqlInsert & "Importe='" & FormatNumber(importe, 2, , , TriState.False) & "', "
             bd.Insert_BD_Local(tabla_Cabecera_Ventas_Comision_Dividida_Temp, SqlInsert, _operatorCode, False, "")
             'se inserta
         End If
