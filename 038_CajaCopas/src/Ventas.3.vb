@@ -22,7 +22,7 @@ Partial Public Class Venta
 
             campos = ""
             campos = campos & App.StringTable.GetText(116135) & (reader(App.StringTable.GetText(33338)) - cantidad) & App.StringTable.GetText(4143)
-            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, CStr(_flag), _flag, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
+            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _operatorCode, _flag, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
 
 
             campos = ""
