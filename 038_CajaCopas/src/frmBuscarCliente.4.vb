@@ -16,6 +16,7 @@ Partial Public Class frmBuscarCliente
                 App.CashDeskHelpers.AssignedTerminalId)
 
             Dim dlgRes As DialogResult = frmMantCliente.ShowDialog()
+            frmMantCliente.Dispose()
 
             ' Refreshes whatever result the dialog returned.
             ObtenerDatosBusquedaClientesModificacion()
