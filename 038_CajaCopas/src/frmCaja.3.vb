@@ -62,7 +62,7 @@ Partial Public Class frmCaja
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Sub EnvioVisorCocina(ByVal numventa As Long, ByVal codzona As Long, ByVal nomzona As String)
@@ -85,7 +85,7 @@ Partial Public Class frmCaja
         Dim totalpendientes As Long
         Dim sql3 As String
         While dtr.Read
-            totalpendientes = dtr("pendientes") - dtr("uds")
+            totalpendientes = dtr("pendientes")
             Dim codart As String = dtr("ida")
             Dim ivavenf As Long = IIf(IsDBNull(dtr("idtipoiva")), 1, dtr("idtipoiva"))
 
