@@ -42,6 +42,7 @@ Partial Public Class frmCaja
             UsoMesa(mesita)
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -276,6 +277,7 @@ Partial Public Class frmCaja
 
             Dim frdir As New frmDirector(npos, tamano, lbl_Empleado.Tag, 587, 59)
             Dim resp = frdir.ShowDialog()
+            frdir.Dispose()
 
             If resp = Windows.Forms.DialogResult.OK Then
                 ' Any error raised while opening the drawer is skipped, and the handler carries
