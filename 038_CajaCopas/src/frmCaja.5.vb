@@ -121,6 +121,7 @@ Partial Public Class frmCaja
                     End If
 
                 End If
+                newReserva.Dispose()
 
 
             End If
