@@ -135,7 +135,8 @@ Partial Public Class frmCaja
 
         Try
             _eventStream = Await _firebaseClient.OnAsync(String.Format("imprimir/{0}/{1}", context.FirebasePath, context.UserKey), AddressOf context.OnValueAdded, Nothing, Nothing, Nothing)
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
