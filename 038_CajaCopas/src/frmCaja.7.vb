@@ -44,6 +44,8 @@ Partial Public Class frmCaja
                     End If
                 End If
 
+            Catch ex As Exception
+                System.Diagnostics.Debug.WriteLine(ex.ToString())
             Finally
                 ' Reset in Finally so an exception cannot leave every later event skipped.
                 Threading.Interlocked.Exchange(Form._counter, 0)
