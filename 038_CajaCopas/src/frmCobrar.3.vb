@@ -241,7 +241,7 @@ Partial Public Class frmCobrar
 
     Private Sub ApplyTextBoxColor(sender As Object, e As EventArgs) Handles txtMixtoTarjeta.LostFocus,
         txtEntrega.LostFocus,
-            txtDescuento.GotFocus,
+            txtDescuento.LostFocus,
         txtMixtoEfectivo.LostFocus
         sender.BackColor = _colorizer.ObtenercolorTextBox
     End Sub
