@@ -187,9 +187,9 @@ Partial Public Class frmCobrar
                         'CLICK EN EFECTIVO. 
                         PayExactAmount()
                     Else
-                        If CDbl(txtEntrega.Text) > CDbl(txtTotalVenta.Text) Then
+                        If CDbl(txtEntrega.Text) >= CDbl(txtTotalVenta.Text) Then
 
-                            SeleccionFPago(1, "EFECTIVO", False)
+                            SeleccionFPago(3, "EFECTIVO", False)
                             OnTerminarVentaClick(cmdTerminarVenta, Nothing)
                         End If
                     End If
@@ -202,7 +202,7 @@ Partial Public Class frmCobrar
         Else
             ' With the whole text selected, the new key starts a fresh amount instead of being
             ' appended.
-            If txtEntrega.SelectionLength = Len(txtEntrega.Text) Then
+            If sender Is txtEntrega AndAlso txtEntrega.SelectionLength = Len(txtEntrega.Text) Then
                 'Seleccionado todo
                 txtEntrega.Text = ""
             End If
@@ -231,7 +231,7 @@ Partial Public Class frmCobrar
         lblNomFPago.Tag = codigo
 
         If InStr(nombre, "Cliente") Then
-            nombre = Mid(nombre, InStr(nombre, "Cliente") + 1)
+            nombre = Mid(nombre, InStr(nombre, "Cliente") + Len("Cliente"))
         End If
         lblNomFPago.Text = nombre
 
