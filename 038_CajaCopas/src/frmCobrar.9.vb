@@ -101,6 +101,8 @@ Partial Public Class frmCobrar
             txtTotalVenta.Text = FormatNumber(CDbl(txtTotalVenta.Tag) / App.CashDeskHelpers.cambioDolar, App.CashDeskHelpers.RoundingDigits)
             ' The tendered amount is reset to the converted total.
             txtEntrega.Text = txtTotalVenta.Text
+            ' Keeps the rate now in use for later steps.
+            App.CashDeskHelpers.cambioActual = App.CashDeskHelpers.cambioDolar
             App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(45112))
             App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(44991))
             Dim todoOK = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(45229))
