@@ -153,8 +153,8 @@ Partial Public Class frmCobroParcial
 
         Dim pasadas As Integer = gridOrigen.Rows.Count - 1
 
-        ' Matching indices are collected first, in grid order, and are not changed by this method
-        ' until the removal loop.
+        ' Matching indices are collected first, in grid order, and are then walked from last to
+        ' first.
         For i = 0 To gridOrigen.Rows.Count - 1
             If gridOrigen.Rows(i).Cells("productodemenu").Value = True And gridOrigen.Rows(i).Cells("IndiceMenu").Value = indiceMenu Then
                 lista_menu.Add(i)
@@ -164,16 +164,20 @@ Partial Public Class frmCobroParcial
         ' If no row matches, nothing is moved or removed.
         If lista_menu.Count > 0 Then
 
+            lista_menu.Reverse()
             For Each fila_menu In lista_menu
                 pasarFila(gridOrigen, gridDestino, fila_menu)
             Next
 
-            ' Rows are removed from last to first, so RemoveAt does not shift rows that are still
-            ' to be checked.
+            ' Remaining units are moved from last row to first, so removed rows do not shift rows
+            ' that are still to be checked. A pack row, which pasarFila keeps, is then removed.
             For i = gridOrigen.Rows.Count - 1 To 0 Step -1
 
                 ' The removal loop tests the same condition again rather than reusing lista_menu.
-                If gridOrigen.Rows(i).Cells("productodemenu").Value = True And gridOrigen.Rows(i).Cells("IndiceMenu").Value = indiceMenu Then
+                Do While i < gridOrigen.Rows.Count AndAlso gridOrigen.Rows(i).Cells(clmLinEsPack.Name).Value = False AndAlso (gridOrigen.Rows(i).Cells("productodemenu").Value = True And gridOrigen.Rows(i).Cells("IndiceMenu").Value = indiceMenu)
+                    pasarFila(gridOrigen, gridDestino, i)
+                Loop
+                If i < gridOrigen.Rows.Count AndAlso (gridOrigen.Rows(i).Cells("productodemenu").Value = True And gridOrigen.Rows(i).Cells("IndiceMenu").Value = indiceMenu) Then
                     gridOrigen.Rows.RemoveAt(i)
                 End If
             Next
