@@ -37,7 +37,7 @@ Partial Public Class frmCobroParcial
         Else
             ' On a merge, the total and tax below are recomputed on the combined quantity. For
             ' example, 2 already there plus 1 moved gives 3.
-            cantidad += gridDestino.Rows(filaDestinoExistente).Cells(clmLinCantidad_grid.Name).Value
+            cantidad += gridDestino.Rows(filaDestinoExistente).Cells(clmLinCantidad.Name + sufijoGrid).Value
         End If
         ' Tax is computed on the full line amount, rounded to 3 decimals, and stored in the
         ' tax-percentage column.
@@ -84,7 +84,7 @@ Partial Public Class frmCobroParcial
         cantidad = gridOrigen.Rows(filaOrigen).Cells(clmLinCantidad.Name).Value - 1
         ' Pack rows stay in the source grid unchanged, even at zero quantity. RemoveAt shifts the
         ' index of every later row down by one.
-        If cantidad <= 0 Or gridOrigen.Rows(filaOrigen).Cells(clmLinPendiente.Name).Value > 0 Then
+        If cantidad <= 0 Or gridOrigen.Rows(filaOrigen).Cells(clmLinCantidad.Name).Value Mod 1 <> 0 Or gridOrigen.Rows(filaOrigen).Cells(clmLinPendiente.Name).Value > 0 Then
             If gridOrigen.Rows(filaOrigen).Cells(clmLinEsPack.Name).Value = False Then
                 gridOrigen.Rows.RemoveAt(filaOrigen)
             End If
