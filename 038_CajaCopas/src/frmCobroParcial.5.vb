@@ -98,7 +98,7 @@ Partial Public Class frmCobroParcial
             ' Example: price 2.50 and quantity 3 leave 2 units, so the amount becomes 5.00.
             gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(4235)).Value = Math.Round(precio * cantidadTraspasar, CashDeskHelpers.RoundingDigits)
 
-            gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(2189)).Value = Math.Round(precio * cantidadTraspasar - gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(741) & sufijo).Value, CashDeskHelpers.RoundingDigits)
+            gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(2189)).Value = Math.Round(precio * cantidadTraspasar, CashDeskHelpers.RoundingDigits)
 
         End If
     End Sub
