@@ -10,9 +10,9 @@ Partial Public Class frmCobroParcial
         Dim pos As New System.Drawing.Point(0, 0)
         Dim Tama As New System.Drawing.Size(Me.Width, Me.Height)
 
-        ' Collection runs only when the first grid has rows. Otherwise the form closes with Cancel
+        ' Collection runs only when either grid has rows. Otherwise the form closes with Cancel
         ' and nothing is written.
-        If grid_Detalles.Rows.Count > 0 Then
+        If grid_Detalles.Rows.Count > 0 OrElse grid_Detalles_2.Rows.Count > 0 Then
 
             ' Clears this terminal's rows from the temporary tax summary before the loops below
             ' add taxes to the invoice totals again.
