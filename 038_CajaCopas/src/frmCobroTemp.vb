@@ -221,6 +221,7 @@ Public Class frmCobroTemp
 
 
         result = ModificarPrecio.ShowDialog()
+        ModificarPrecio.Dispose()
 
         ' Closes whatever the tip dialog returns.
         Me.Close()
