@@ -110,11 +110,12 @@ Public Class frmCobroTempSalones
         Dim t As Size
         t.Width = 350
         t.Height = 350
-        ' With Width 1024 the dialog's X is 674. Y puts it just below the strip.
-        p.X = Me.Width - 350
+        ' With Left 0 and Width 1024 the dialog's X is 674. Y puts it just below the strip.
+        p.X = Me.Left + Me.Width - 350
         p.Y = Me.Top + Me.Height
         Dim f = New frmPropina(p, t, _idEmpleado, _nombreEmpleado, _numFactura)
         f.ShowDialog()
+        f.Dispose()
         ' Runs whatever the dialog returns.
         Me.Close()
     End Sub
