@@ -317,7 +317,7 @@ Public Class frmCombinarMesa
 
         If dt.Read Then
             total = IIf(IsDBNull(dt("total")), 0, dt("total"))
-            numFac = dt("numFactura")
+            numFac = If(IsDBNull(dt("numFactura")), "", dt("numFactura").ToString)
         End If
 
         dt.Close()
@@ -363,6 +363,7 @@ Public Class frmCombinarMesa
         If estadoCuenta = 2 Then
 
             Call MsgBox("Esta Mesa puede estar siendo cobrada por otro empleado o esta siendo trabajada desde otro dispositivo." & vbNewLine & "No podrá unir su mesa a esta.")
+            Exit Sub
 
         ElseIf (estadoCuenta = 0) Then
 
@@ -501,16 +502,16 @@ Public Class frmCombinarMesa
             ' updated or deleted.
             If (dt_destino.Read) Then
                 'Extraemos todo cabecera
-                lineaCabecera = "Update Cabecera_Ventas set base=" & IIf(IsDBNull(dt_origen("base")), 0, dt_origen("base") + dt_destino("base")) & ","
-                lineaCabecera += "baseI=" & IIf(IsDBNull(dt_origen("BaseI")), 0, dt_origen("BaseI") + dt_destino("BaseI")) & ","
-                lineaCabecera += "iva=" & IIf(IsDBNull(dt_origen("iva")), 0, dt_origen("iva") + dt_destino("iva")) & ","
-                lineaCabecera += "ivaI=" & IIf(IsDBNull(dt_origen("ivaI")), 0, dt_origen("ivaI") + dt_destino("ivaI")) & ","
+                lineaCabecera = "Update Cabecera_Ventas set base=" & (If(IsDBNull(dt_origen("base")), 0, dt_origen("base")) + If(IsDBNull(dt_destino("base")), 0, dt_destino("base"))) & ","
+                lineaCabecera += "baseI=" & (If(IsDBNull(dt_origen("BaseI")), 0, dt_origen("BaseI")) + If(IsDBNull(dt_destino("BaseI")), 0, dt_destino("BaseI"))) & ","
+                lineaCabecera += "iva=" & (If(IsDBNull(dt_origen("iva")), 0, dt_origen("iva")) + If(IsDBNull(dt_destino("iva")), 0, dt_destino("iva"))) & ","
+                lineaCabecera += "ivaI=" & (If(IsDBNull(dt_origen("ivaI")), 0, dt_origen("ivaI")) + If(IsDBNull(dt_destino("ivaI")), 0, dt_destino("ivaI"))) & ","
                 Call Connection2.Update_BD_Local("Cabecera_Ventas", lineaCabecera, "", False, "NumFactura=" & cuenta_destino, False, "", "", "", -1)
                 Call Connection2.Delete_BD_Local("Cabecera_Ventas", "", False, "NumFactura=" & cuenta_origen)
             End If
-            dt_destino.Close()
         End If
 
+        dt_destino.Close()
         dt_origen.Close()
 
     End Sub
@@ -532,6 +533,7 @@ Public Class frmCombinarMesa
 
             posicion += 1
         End While
+        dt_origen.Close()
 
         'Procesamos la copia de las distintas posiciones en la Tabla Temporal_Ventas --para la mesa de destino
         Dim dtOrigen As DataTableReader = Connection2.ConsultaBD_DataTableReader("Select * from Temporal_Ventas where NumFactura=" & cuenta_Origen & " Order By ID Desc")
@@ -596,7 +598,7 @@ Public Class frmCombinarMesa
     End Sub
 
     Public Function obtenerZonaXcodigo(cod As String) As Integer
-        Dim sql As String = "Select * from Articulos where referencia=" & cod
+        Dim sql As String = "Select * from Articulos where referencia='" & cod.Replace("'", "''") & "'"
         Dim zona As Integer
 
         Dim dt = Connection2.ConsultaBD_DataTableReader(sql)

@@ -178,6 +178,22 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
+    Public Sub J18_JuntarMesasConUnaMesaSinVentaMuestraElTotalDeLaCuenta()
+        ' La Mesa 1 tiene su venta abierta; la Mesa 2 no tiene ninguna (la suma sale sin número de venta).
+        Ejecutar(conexion, "INSERT INTO Ventas (numfactura, base, iva, sesion_abierta, numerodemesa) VALUES (7, 10, 2, True, 7)")
+        UsarMesa("Terraza", "Mesa 2")
+        Dim mesa2 = Control(Of Label)(caja, "lbl_mesa").Tag
+        UsarMesa("Terraza", "Mesa 1")
+        Using combinar As New frmCombinarMesa(New Point(0, 0), caja.Size, Control(Of Label)(caja, "lbl_Empleado").Tag, Control(Of Label)(caja, "lbl_mesa").Tag, "Terraza")
+            ' La carga se detiene antes de listar los salones (J18) y la lista de mesas lee Vales, que la base no trae:
+            ' se pulsa la Mesa 2 con un mosaico que lleva su mesa, como los de la lista.
+            combinar.objPanel_mesas_Click(Nothing, New PanelTactil2017.ObjetoPanel With {.Valor = mesa2})
+            Assert.Equal(12.0, CDbl(Control(Of TextBox)(combinar, "txtTotal").Text))
+            Assert.Equal(8L, CLng(Control(Of Button)(combinar, "btnMesaDestino").Tag))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J19_ElNombreDeUnaMesaSeSugiereYSeGuarda()
         Ejecutar(conexion, "INSERT INTO Nombres_Mesas (NOMBRE) VALUES ('Terraza Sol')")
         UsarMesa("Terraza", "Mesa 2")
