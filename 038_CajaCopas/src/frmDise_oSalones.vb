@@ -85,8 +85,8 @@ Public Class frmDiseñoSalones
                             ' If the image cannot be loaded, the button keeps its default size and
                             ' has no image.
                             On Error Resume Next
-                            .Size = Image.FromFile(Table(App.StringTable.GetText(68341))).Size
                             .BackgroundImage = Image.FromFile(Table(App.StringTable.GetText(68341)))
+                            .Size = .BackgroundImage.Size
                             .BackgroundImageLayout = ImageLayout.Tile
                             On Error GoTo 0
                         End If
