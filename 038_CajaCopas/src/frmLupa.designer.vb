@@ -269,8 +269,8 @@ Partial Class frmLupa
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(60, 60)
         Me.Button3.TabIndex = 282
-        Me.Button3.Tag = "T"
-        Me.Button3.Text = "T"
+        Me.Button3.Tag = "I"
+        Me.Button3.Text = "I"
         Me.Button3.UseVisualStyleBackColor = True
         '
         'Button4
@@ -317,8 +317,8 @@ Partial Class frmLupa
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(60, 60)
         Me.Button7.TabIndex = 278
-        Me.Button7.Tag = "S"
-        Me.Button7.Text = "S"
+        Me.Button7.Tag = "H"
+        Me.Button7.Text = "H"
         Me.Button7.UseVisualStyleBackColor = True
         '
         'Button8
@@ -521,8 +521,8 @@ Partial Class frmLupa
         Me.Button24.Name = "Button24"
         Me.Button24.Size = New System.Drawing.Size(60, 60)
         Me.Button24.TabIndex = 305
-        Me.Button24.Tag = "A"
-        Me.Button24.Text = "A"
+        Me.Button24.Tag = "J"
+        Me.Button24.Text = "J"
         Me.Button24.UseVisualStyleBackColor = True
         '
         'Button25

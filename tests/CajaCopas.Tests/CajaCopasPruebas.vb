@@ -119,6 +119,34 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
+    Public Sub J12_ElTecladoDeLaLupaEscribeLasLetrasDelTexto()
+        UsarMesa("Terraza", "Mesa 1")
+        Using lupa As New frmLupa(New Point(0, 0), caja.Size, Control(Of DataGridView)(caja, "grid_Detalles").Rows(0), Control(Of TextBox)(caja, "txt_totalventa"))
+            Dim texto = Control(Of TextBox)(lupa, "txtNomProducto")
+            GetType(frmLupa).GetMethod("CajaConFoco", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lupa, {texto, EventArgs.Empty})
+            ' Se pulsan las teclas rotuladas H, I y J del teclado de letras (Button1 a Button33).
+            For Each letra In "HIJ"
+                Dim tecla = Enumerable.Range(1, 33).Select(Function(n) Control(Of Button)(lupa, "Button" & n)).First(Function(b) b.Text = letra)
+                GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tecla, {EventArgs.Empty})
+            Next
+            Assert.Equal("HIJ", texto.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J25_ElTecladoDeLaPropinaEscribeElImporte()
+        ' El cobro la abriría (frmCobroTempSalones); se abre como la abre él.
+        Using propina As New frmPropina(New Point(0, 0), New Size(350, 350), 3, "Luis", 7)
+            propina.Show()
+            Dim importe = Control(Of TextBox)(propina, "txtPropina")
+            GetType(frmPropina).GetMethod("tbTecladoTactil_Focus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(propina, {importe, EventArgs.Empty})
+            Control(Of Button)(propina, "bt_5").PerformClick()
+            Control(Of Button)(propina, "bt_0").PerformClick()
+            Assert.Equal("50", importe.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J7_AbreLasReservasDesdeLaCaja()
         Pulsar(caja, "OpenMainReservations")
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Reservas.frmPrincipal)
