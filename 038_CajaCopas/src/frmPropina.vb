@@ -98,7 +98,7 @@ Public Class frmPropina
         Dim caracter As Char
 
         bt = tecla
-        If bt.Tag > 1 Then
+        If Len(CStr(bt.Tag)) > 1 OrElse CStr(bt.Tag) = "C" Then
             If bt.Tag = "C" Then
                 Tecl = 8
             End If
