@@ -311,9 +311,9 @@ Public Class frmSeleccionVentasCerradas
             stringExplicativo = App.StringTable.GetText(39926)
         End If
 
-        ' Centres the 224-pixel band on the form's height. A 566-high form puts its top at 283 -
+        ' Centres the 224-pixel band on the form's height. A 566-high form at Top 0 puts its top at 283 -
         ' 112 = 171.
-        Dim location As New Point(Me.Left, (Me.Height / 2) - 112)
+        Dim location As New Point(Me.Left, Me.Top + (Me.Height / 2) - 112)
         Dim tamano As New Size(Me.Width, 224)
         Dim modificacion As New frmModificar(CashDeskHelpers.Connection, CashDeskHelpers.BranchCode, CashDeskHelpers.LicenseSerial, CashDeskHelpers.Resizer, location, tamano, stringExplicativo, numTicketAModificar)
 
@@ -323,6 +323,7 @@ Public Class frmSeleccionVentasCerradas
                 salir = True
             End If
         End If
+        modificacion.Dispose()
 
         Return salir
 
@@ -402,6 +403,7 @@ Public Class frmSeleccionVentasCerradas
                             End If
                         End If
                         datareader.Close()
+                        conexion.Dispose()
                     End If
                 End If
             End If
