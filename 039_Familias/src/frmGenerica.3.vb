@@ -264,7 +264,7 @@ Partial Public Class frmGenerica
             existe = True
             MsgBox(idiomas.DevuelveTexto(9127))
         End If
-        rs.Read()
+        rs.Close()
 
 
         Return (existe)
@@ -289,7 +289,7 @@ Partial Public Class frmGenerica
             resultado = MsgBox(idiomas.DevuelveTexto(9378) & DescripcionFamilia & idiomas.DevuelveTexto(9451), MsgBoxStyle.OkCancel)
             If resultado = vbOK Then
                 Dim respuesta As MsgBoxResult = MsgBox(idiomas.DevuelveTexto(9480) & DescripcionFamilia & idiomas.DevuelveTexto(9593))
-                BD.Delete_BD_Local(idiomas.DevuelveTexto(7932), "", False, idiomas.DevuelveTexto(9821) & CStr(painelminicategorias) & "")
+                BD.Delete_BD_Local(idiomas.DevuelveTexto(7932), "", False, idiomas.DevuelveTexto(9821) & CStr(CLng(lblCodFamilia.Tag)) & "")
             End If
         End If
 
