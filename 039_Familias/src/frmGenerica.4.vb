@@ -99,6 +99,7 @@ Partial Public Class frmGenerica
                         ' The preview copy is scaled to the new-family button's current size, so
                         ' the button shows the image as it will look on screen.
                         Dim imgRedimensionada As Drawing.Bitmap = New Drawing.Bitmap(imgOriginal, Me.btnNuevaFamilia.Width, Me.btnNuevaFamilia.Height)
+                        imgOriginal.Dispose()
                         btnNuevaFamilia.Image = (imgRedimensionada)
                     Else
                         MsgBox(gCxmlLBPfichmayor50KB, MsgBoxStyle.Information, gCxmlLBPAtencion)
@@ -233,7 +234,7 @@ Partial Public Class frmGenerica
             colorcajatexto()
             txt_descripcionnumerica.BackColor = color_foco
         End If
-        If XmlType = gCxmlnumero Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = True : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
+        If XmlType = gCxmlnumero Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = False : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
     End Sub
     Private Sub txt_nombrefamilia_GotFocus(sender As Object, e As EventArgs)
         txt_nombrefamilia.Focus()
@@ -246,7 +247,7 @@ Partial Public Class frmGenerica
             colorcajatexto()
             txt_posicionpantalla.BackColor = color_foco
         End If
-        If XmlType = gCxmlnumero Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = True : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
+        If XmlType = gCxmlnumero Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = False : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
         ' In new or modify mode only digits and control keys such as Backspace reach the box.
         ' XmlType holds one value, so at most one of these two filters applies.
         If XmlType = gCxmlnuevo Or XmlType = gCxmlmodificar Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = False : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
