@@ -44,6 +44,7 @@ Partial Public Class frmMenu
                         Dim bmp As New Bitmap(imagen)
                         Dim Img As New Bitmap(bmp, btnNuevaFamilia.Width, btnNuevaFamilia.Height)
                         btnNuevaFamilia.Image = Img
+                        bmp.Dispose()
                     Else
 
                         Dim msg As MsgBoxResult = MsgBox("La imagen supera el maximo permitido: 50kb" & vbNewLine & vbNewLine & "Le sugerimos redimensionar la imagen en un tamaño de  2cm de alto x 2cm de ancho", MsgBoxStyle.Information, "Atención!")
