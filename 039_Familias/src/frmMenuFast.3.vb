@@ -289,6 +289,7 @@ Partial Public Class frmMenuFast
         ' opens the first-course selection.
         If ComprobarGuardo() = False Then  '////Sino hemos guardado 
             btnAñadir_Click(bt_aceptar, Nothing) '////guardamos
+            If bt_aceptar.Visible Then Exit Sub '////no se ha guardado, seguimos en modo cambios
             AñadirProductos()   '//////nos pasamos a la seleccion de productos
             bt_anadir_primero_Click(bt_anadir_primero, Nothing)
         End If
