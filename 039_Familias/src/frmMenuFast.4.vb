@@ -113,7 +113,7 @@ Partial Public Class frmMenuFast
 
         Dim Sql As String
 
-        Sql = "select * From TbFamiliasMenuItems where CodFamilia = " & codFamilia & " and codproducto = " & codProducto & " and NivelFamilia = " & nivel
+        Sql = "select * From TbFamiliasMenuItems where Botonera = " & codFamilia & " and codproducto = " & codProducto & " and NivelFamilia = " & nivel
 
         Dim dr As DataTableReader
         dr = Datos.ConsultaBD_DataTableReader(Sql)
@@ -124,7 +124,7 @@ Partial Public Class frmMenuFast
                         "Ya no lo agregaremos para no duplicar el producto",
                          MsgBoxStyle.OkOnly)
         End If
-        dr.Read()
+        dr.Close()
 
     End Function
 
@@ -298,6 +298,7 @@ Partial Public Class frmMenuFast
                         Dim f As Bitmap = New Bitmap(nombre_archivo)
                         ' Scaled copy sized to the new-family button so the image fills it.
                         Dim f2 As Bitmap = New Bitmap(CType(f, Image), btnNuevaFamilia.Width, Me.btnNuevaFamilia.Height)
+                        f.Dispose()
                         Me.btnNuevaFamilia.Image = CType(f2, Image)
                     Else
                         Dim res As MsgBoxResult

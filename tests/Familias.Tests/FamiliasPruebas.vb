@@ -164,6 +164,21 @@ Public Class FamiliasFastPruebas
         Pulsar(formulario, "btnAñadir_Click")
         Assert.Equal(8.5, CDbl(Valor(conexion, "SELECT PVP FROM TbFamiliasMenu WHERE NumBotonera = 1")))
     End Sub
+
+    <Fact>
+    Public Sub J8_ElMismoProductoNoSeAñadeDosVecesAlMismoPlato()
+        Invocar("objPanel_Familias_Click", formulario, New PanelTactil2017.ObjetoPanel With {.Valor = 1L, .TextoLabel = "Menú fast"})
+        Pulsar(formulario, "bt_anadir_postre_Click")
+        Dim lista = Control(Of DataGridView)(formulario, "grid_productos")
+        lista.CreateControl()
+        Invocar("cargarlistaproductos")
+        ' El segundo doble clic avisa de que el producto ya está en el postre y no lo vuelve a grabar.
+        Dim aviso = CerrarModales()
+        Invocar("grid_productos_CellDoubleClick", formulario, New DataGridViewCellEventArgs(1, 0))
+        Invocar("grid_productos_CellDoubleClick", formulario, New DataGridViewCellEventArgs(1, 0))
+        aviso.Stop()
+        Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM TbFamiliasMenuItems WHERE Botonera = 1 AND CodProducto = 5 AND NivelFamilia = 3")))
+    End Sub
 End Class
 
 ''' <summary>039_Familias.frmGenerica (familias de nivel 0): su tabla, sus columnas y sus textos están ocultos.</summary>
