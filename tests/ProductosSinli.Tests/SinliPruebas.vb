@@ -124,5 +124,19 @@ Public Class SinliPruebas
         Pulsar(lector, "btnAplicar_Click")
         Assert.Equal("AJUSTE APLICADO", CStr(filas(0).Cells(0).Value))
         Assert.Equal(12.5, CDbl(Valor(conexion, "SELECT [Precio sin Iva] FROM productos WHERE codigo = 7 AND iva = 4 AND modificado <> 0")))
+
+        ' Un ISBN de 13 cifras encuentra su producto, y no el del ISBN siguiente de la misma editorial.
+        Ejecutar(conexion, "INSERT INTO productos (codigo, nombre, isbn, [Precio sin Iva]) VALUES (8, 'Novela', '9788420412146', 10), (9, 'Otra', '9788420412153', 10)")
+        IO.File.WriteAllLines(fichero, {"coCAMPRE03".PadRight(50), "ipDIS20180110EUR".PadRight(50), detalle("9788420412146", "1575")})
+        Pulsar(lector, "btnLeer_Click")
+        Assert.Equal({"PRECIO AJUSTADO", "8"}, {CStr(filas(0).Cells(0).Value), CStr(filas(0).Cells("colCodigo").Value)})
+        Pulsar(lector, "btnAplicar_Click")
+        Assert.Equal(15.75, CDbl(Valor(conexion, "SELECT [Precio sin Iva] FROM productos WHERE codigo = 8")))
+
+        ' En pesos chilenos el importe, con sus dos decimales implícitos, se redondea al peso: 1234,56 da 1235.
+        IO.File.WriteAllLines(fichero, {"coCAMPRE03".PadRight(50), "ipDIS20180110CLP".PadRight(50), detalle("8420412147", "123456")})
+        Pulsar(lector, "btnLeer_Click")
+        Pulsar(lector, "btnAplicar_Click")
+        Assert.Equal(1235.0, CDbl(Valor(conexion, "SELECT [Precio sin Iva] FROM productos WHERE codigo = 7")))
     End Sub
 End Class

@@ -83,11 +83,11 @@ Namespace Sinli
                 If cambio.Isbn.Length = 0 AndAlso cambio.Ean.Length = 0 AndAlso cambio.Referencia.Length = 0 Then Throw New InvalidDataException("Línea " & (i + 1).ToString() & ": no hay identificador de producto (ISBN/EAN/REF).")
 
                 If moneda = "CLP" Then
-                    ' CLP amounts are divided by 100 a second time, after ParseImporteSinli, and
-                    ' rounded to whole pesos with banker's rounding. Example: "000000000123456"
-                    ' gives 1234.56, then 12.3456, then 12.
-                    cambio.PrecioSinIva = Decimal.Round(cambio.PrecioSinIva / 100D, 0)
-                    cambio.PrecioConIva = Decimal.Round(cambio.PrecioConIva / 100D, 0)
+                    ' CLP amounts, already scaled by ParseImporteSinli, are rounded to whole
+                    ' pesos with banker's rounding. Example: "000000000123456"
+                    ' gives 1234.56, then 1235.
+                    cambio.PrecioSinIva = Decimal.Round(cambio.PrecioSinIva, 0)
+                    cambio.PrecioConIva = Decimal.Round(cambio.PrecioConIva, 0)
                 End If
 
                 cambios.Add(cambio)
