@@ -32,6 +32,16 @@ Public Class SinliPruebas
         Dim filas = Control(Of DataGridView)(lector, "dgvAvisos").Rows
         Assert.Equal({"Cancelación", "9788420412146", "10/01/2018", "L7", "El Quijote"}, filas(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray())
         Assert.Equal("Nuevo sin código ni posibles", CStr(filas(1).Cells(0).Value))
+
+        ' Un aviso con fecha de 2020 en adelante en la cabecera también se lee.
+        IO.File.WriteAllLines(fichero, {
+            "LMP".PadRight(49) & "20240115",
+            ("LIH1" & New String(" "c, 8) & "Distribuidora".PadRight(30) & "20240101" & "20240115"),
+            ("LMPL" & "20240110" & "9788420412146").PadRight(117)})
+        Using CerrarModales()
+            Pulsar(lector, "ReadButton_Click")
+        End Using
+        Assert.Equal({"Cancelación", "9788420412146", "10/01/2024"}, filas(0).Cells.Cast(Of DataGridViewCell).Take(3).Select(Function(c) CStr(c.Value)).ToArray())
     End Sub
 
     ''' <summary>Un albarán ENVIO v08 se lee (su línea con un libro de Articulos queda pendiente) y se registra en Envios:

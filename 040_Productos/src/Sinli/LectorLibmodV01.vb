@@ -29,7 +29,7 @@ Public Class LectorLibmodV01
         Dim precabecera As String = lineas(0)
         ' Length is checked first so Substring cannot run past the end; the date part is matched
         ' by pattern only, not parsed.
-        If precabecera.Length <> TamanyoCabecera OrElse precabecera.Substring(0, 3) <> "LMP" OrElse Not precabecera.Substring(49, 8) Like "201[5-9][0-1][0-9][0-3][0-9]" Then
+        If precabecera.Length <> TamanyoCabecera OrElse precabecera.Substring(0, 3) <> "LMP" OrElse Not precabecera.Substring(49, 8) Like "20[0-9][0-9][0-1][0-9][0-3][0-9]" Then
             Throw New IO.InvalidDataException("La primera línea del fichero no es una cabecera válida.")
         End If
 
