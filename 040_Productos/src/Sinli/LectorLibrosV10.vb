@@ -14,8 +14,8 @@ Namespace Sinli
 
             Dim lineas As List(Of String) = New List(Of String)
 
-            ' A byte order mark, if present, overrides the ASCII encoding.
-            Using sr As StreamReader = New StreamReader(ruta, System.Text.Encoding.GetEncoding("ASCII"), True)
+            ' A byte order mark, if present, overrides the ISO-8859-1 encoding.
+            Using sr As StreamReader = New StreamReader(ruta, System.Text.Encoding.GetEncoding("ISO-8859-1"), True)
 
                 While (Not sr.EndOfStream)
                     lineas.Add(sr.ReadLine)
