@@ -202,7 +202,7 @@ Partial Class frmImportarCampre
         Me.SummaryLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!)
         Me.SummaryLabel.Location = New System.Drawing.Point(805, 647)
         Me.SummaryLabel.Name = "lblResumen"
-        Me.SummaryLabel.Size = New System.Drawing.Size(460, 56)
+        Me.SummaryLabel.Size = New System.Drawing.Size(280, 56)
         Me.SummaryLabel.TabIndex = 9
         Me.SummaryLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '

@@ -2,7 +2,7 @@ Partial Class frmImportarCampre
 
     ''' <summary>
     ''' Lo que el diseñador deja sin sitio: Aplicar (45×36, arriba a la izquierda) va junto a Cerrar, con su tamaño; el
-    ''' resumen, que tapaba Cerrar y solo tenía alto para tres de sus siete líneas, va bajo la rejilla, que se acorta.
+    ''' resumen, que solo tenía alto para tres de sus siete líneas, va bajo la rejilla, que se acorta.
     ''' </summary>
     Private Sub ColocarControles()
         ChangesGrid.Height -= 150
