@@ -321,11 +321,6 @@ Public Class frmImportarCampre
         Next caracter
 
         digitos = acumulado.ToString()
-        ' A 13-digit code loses its last digit here, and a new check digit is built from the first
-        ' 11 digits after a leading zero.
-        If digitos.Length = 13 Then
-            digitos = digitos.Substring(0, 12)
-        End If
 
         If digitos.Length = 12 Then
 
@@ -341,9 +336,9 @@ Public Class frmImportarCampre
             digitos = codigoBase & ((10 - (suma Mod 10)) Mod 10).ToString(CultureInfo.InvariantCulture)
         End If
 
-        ' Only sequences of exactly 8 or 10 digits produce a key. An 8-digit value is kept whole;
+        ' Only sequences of exactly 8, 10 or 13 digits produce a key. An 8- or 13-digit value is kept whole;
         ' a 10-digit one keeps its last six digits, so "1234567890" gives "567890".
-        If digitos.Length = 8 OrElse digitos.Length = 10 Then
+        If digitos.Length = 8 OrElse digitos.Length = 10 OrElse digitos.Length = 13 Then
             alternativa = If(digitos.Length = 10, digitos.Substring(4, 6), digitos)
             If result.Contains(alternativa) = False Then
                 result.Add(alternativa)
