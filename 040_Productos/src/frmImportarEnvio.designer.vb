@@ -60,7 +60,7 @@ Partial Class frmImportarEnvio
         Me.MainPanel.Controls.Add(Me.ImportButton)
         Me.MainPanel.Controls.Add(Me.CloseButton)
         Me.MainPanel.Controls.Add(Me.FooterPanel)
-        Me.MainPanel.Location = New System.Drawing.Point(569, 366)
+        Me.MainPanel.Location = New System.Drawing.Point(0, 0)
         Me.MainPanel.Name = "pnlFondo"
         Me.MainPanel.Size = New System.Drawing.Size(968, 381)
         Me.MainPanel.TabIndex = 6
