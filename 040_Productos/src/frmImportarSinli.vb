@@ -151,7 +151,7 @@ Public Class frmImportarSinli
                     idLibro = EncontrarCodigoBarra(codigos, existentes)
 
                     ' Valoramos el estado del libro (error, actualizar o nuevo)
-                    If idLibro = -1 Then
+                    If idLibro < 0 Then
                         detalles = "Error: el código de barras está duplicado en la base de datos"
                     ElseIf idLibro > 0 Then
                         detalles = "Encontrado: será actualizado"
@@ -301,7 +301,7 @@ Public Class frmImportarSinli
                 Dim libro As Sinli.LibroSinli = libros(idx)
 
                 ' Buscamos el ISBN en el ISBN y, si no, en el EAN
-                Dim isbn As String = CodigoBarraLibro(libro.Isbn)
+                Dim isbn As String = CodigoBarraIsbn10(libro.Isbn)
                 If isbn.Length <> 10 Then
                     isbn = CodigoBarraIsbn10(libro.Ean)
                 End If

@@ -108,6 +108,15 @@ Public Class SinliPruebas
         Assert.Equal(20.8, CDbl(Valor(conexion, "SELECT Pvp FROM Libros WHERE Codigo = 4")))
         Assert.Equal("Nuevo libro", Valor(conexion, "SELECT Titulo FROM Libros WHERE Codigo = 5 AND Isbn10 = '0306406157' AND Pvp = 19.95 AND Iva = 4 AND Seccion = 2 AND Proveedor = 3"))
         Assert.Equal("Cervantes/Alfaguara", Valor(conexion, "SELECT a.Apellidos & '/' & e.Nombre FROM (Libros l INNER JOIN Autores a ON a.Codigo = l.Autor) INNER JOIN Editoriales e ON e.Codigo = l.Editorial WHERE l.Codigo = 5"))
+
+        ' Un libro con ISBN y sin EAN, con eñe y tilde en el título (el catálogo va en ISO-8859-1), también se da de alta.
+        Dim sinEan = libro("9788437604947", "Año de España", "", "", "00001000").Remove(2, 13).Insert(2, New String(" "c, 13))
+        IO.File.WriteAllLines(fichero, {New String(" "c, 16) & "1100", (New String(" "c, 16) & "3000 DIST").PadRight(180), sinEan, "", ""}, Text.Encoding.GetEncoding(28591))
+        Using CerrarModales()
+            Pulsar(lector, "LeerButton_Click")
+            Pulsar(lector, "ImportarButton_Click")
+        End Using
+        Assert.Equal("Año de España", Valor(conexion, "SELECT Titulo FROM Libros WHERE Codigo = 6 AND Isbn10 = '8437604947'"))
     End Sub
 
     ''' <summary>Un fichero CAMPRE v03 con el cambio de precio de un producto (por su ISBN) y de otro que no está: solo el
