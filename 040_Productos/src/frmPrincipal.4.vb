@@ -131,9 +131,9 @@ Partial Public Class frmPrincipal
                 ''preguntar si esta de acuerdo. aparecera un aviso que pondra a cero el campo de stock total pare que quede reflejado en la bd.
                 Me.ca23ed19e2adf7c4a0e7d8e0a4fb98075 = True
 
-                ' The field list goes to Update_BD_Local as text, here "Stock_total=-1," including
+                ' The field list goes to Update_BD_Local as text, here "Stock_total=0," including
                 ' the trailing comma.
-                campos = campos & "Stock_total=" & -1 & ","
+                campos = campos & "Stock_total=" & 0 & ","
 
                 Dim msg As String = "¿Confirmar establecer el Stock_total a cero en el producto " & txt_nombre.Text & " ?"
 
