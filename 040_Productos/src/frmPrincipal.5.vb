@@ -50,8 +50,9 @@ Partial Public Class frmPrincipal
 
 
     Private Sub rd_venta_CheckedChanged(sender As Object, e As EventArgs)
-        ' Each of these three handlers sets all three options, so exactly one of venta,
-        ' ingredientes and ambos stays checked.
+        ' When its own option becomes checked, each of these three handlers sets all three
+        ' options, so exactly one of venta, ingredientes and ambos stays checked.
+        If Not rd_venta.Checked Then Exit Sub
         rd_venta.Checked = True
         rd_ingredientes.Checked = False
         rd_ambos.Checked = False
@@ -59,12 +60,14 @@ Partial Public Class frmPrincipal
 
 
     Private Sub rd_ingredientes_CheckedChanged(sender As Object, e As EventArgs)
+        If Not rd_ingredientes.Checked Then Exit Sub
         rd_venta.Checked = False
         rd_ingredientes.Checked = True
         rd_ambos.Checked = False
     End Sub
 
     Private Sub rd_ambos_CheckedChanged(sender As Object, e As EventArgs)
+        If Not rd_ambos.Checked Then Exit Sub
         rd_venta.Checked = False
         rd_ingredientes.Checked = False
         rd_ambos.Checked = True
