@@ -49,7 +49,7 @@ Public Class frmProveedoresProducto
 
         Dim reader As DataTableReader
         Dim existeRegistro As Boolean
-        reader = _conexionBD.ConsultaBD_DataTableReader(String.Format("SELECT 1 FROM productosproveedores " & _
+        reader = _conexionBD.ConsultaBD_DataTableReader(String.Format("SELECT COUNT(*) AS Resultado FROM productosproveedores " & _
                                                                       "WHERE PR_Codigo = {0} AND PP_CodigoProveedor = {1}", _codigoProducto, codigoProveedor))
         If reader.Read Then
             existeRegistro = CLng(reader("Resultado")) > 0
@@ -165,11 +165,11 @@ Public Class frmProveedoresProducto
     End Sub
     Private Sub ReasignaOrden()
 
-        Dim reader As DataTableReader = _conexionBD.ConsultaBD_DataTableReader(String.Format("SELECT PV_Codigo FROM productosproveedores " & _
-                                                                                            "WHERE PR_Codigo = {0} ORDER BY PP_Codigo", _codigoProducto))
+        Dim reader As DataTableReader = _conexionBD.ConsultaBD_DataTableReader(String.Format("SELECT PP_CodigoProveedor FROM productosproveedores " & _
+                                                                                            "WHERE PR_Codigo = {0} ORDER BY PP_Orden", _codigoProducto))
         Dim codigosProveedores As New List(Of Long)
         Do While reader.Read
-            codigosProveedores.Add(CLng(reader("PV_Codigo")))
+            codigosProveedores.Add(CLng(reader("PP_CodigoProveedor")))
         Loop
         reader.Close()
 
