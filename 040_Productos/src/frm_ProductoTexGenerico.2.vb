@@ -45,18 +45,25 @@ Partial Public Class frm_ProductoTexGenerico
         _secondTaxRate = Me.Height
     End Sub
 
+    Private _lastWindowState As FormWindowState = FormWindowState.Normal
+
     ''' <summary>
-    ''' Resize fires for every size change, so only a maximized state is acted on here; normal drags
-    ''' are handled at ResizeEnd.
+    ''' Resize fires for every size change, so only a maximized state, or a return from maximized to
+    ''' normal, is acted on here; normal drags are handled at ResizeEnd.
     ''' </summary>
     Private Sub ApplyMaximizedScaling(sender As Object, e As EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Maximized Then
+        Dim estadoAnterior As FormWindowState = _lastWindowState
+        If Me.WindowState <> FormWindowState.Minimized Then
+            _lastWindowState = Me.WindowState
+        End If
+        If Me.WindowState = FormWindowState.Maximized OrElse
+            (Me.WindowState = FormWindowState.Normal AndAlso estadoAnterior = FormWindowState.Maximized) Then
             Dim anchoDespues As Double = Me.Width
             Dim altoDespues As Double = Me.Height
             ' The baseline is whatever the last ResizeBegin or scaling stored.
             Me.Width = _taxRate
             Me.Height = _secondTaxRate
-            _resizer.CambiarTamaño(Me, _taxRate, _secondTaxRate, anchoDespues, altoDespues, True)
+            _resizer.CambiarTamaño(Me, _taxRate, _secondTaxRate, anchoDespues, altoDespues, Me.WindowState = FormWindowState.Maximized)
             _taxRate = Me.Width
             _secondTaxRate = Me.Height
         End If
