@@ -53,7 +53,7 @@ Partial Class frmGrafico
         'ReportViewer1
         '
         Me.ReportViewer1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ReportViewer1.LocalReport.ReportEmbeddedResource = "Grafico/ReportInforme.rdlc"
+        Me.ReportViewer1.LocalReport.ReportEmbeddedResource = "HistorialClinico.ReportInforme.rdlc"
         Me.ReportViewer1.Location = New System.Drawing.Point(0, 0)
         Me.ReportViewer1.Name = "ReportViewer1"
         Me.ReportViewer1.Size = New System.Drawing.Size(1036, 761)
