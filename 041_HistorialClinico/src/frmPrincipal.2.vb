@@ -140,10 +140,13 @@ Partial Public Class frmPrincipal
         Dim consulta As String
         consulta = "SELECT NacimientoCliente FROM Cliente WHERE codigo=" & _patientId
         dtr = _dbConnection.ConsultaBD_DataTableReader(consulta)
-        If (dtr.Read) Then
-            ' DateDiff by year counts year boundaries crossed, not birthdays passed: someone born
-            ' on the last day of a year shows 1 the next day.
-            edad = DateDiff(DateInterval.Year, CDate(dtr("NacimientoCliente")), Date.Now).ToString
+        If (dtr.Read) AndAlso Not IsDBNull(dtr("NacimientoCliente")) Then
+            ' DateDiff by year counts year boundaries crossed, so one is taken off while this
+            ' year's birthday has not yet come.
+            Dim nacimiento As Date = CDate(dtr("NacimientoCliente"))
+            Dim anios As Long = DateDiff(DateInterval.Year, nacimiento, Date.Now)
+            If nacimiento.AddYears(CInt(anios)).Date > Date.Today Then anios -= 1
+            edad = anios.ToString
         End If
         Return edad
     End Function
@@ -255,7 +258,7 @@ Partial Public Class frmPrincipal
         dtr = _dbConnection.ConsultaBD_DataTableReader(consulta)
         Do While (dtr.Read())
             ' Author is shown as name, surname initial and a dash, e.g. "Ana R -".
-            Dim objTexto As New HistorialTexto(dtr(ATRIBUTO), dtr("Fecha"), dtr("ID"), dtr("Nombre") & " " & dtr("apellidos").ToString.Substring(0, 1) & " -")
+            Dim objTexto As New HistorialTexto(dtr(ATRIBUTO), dtr("Fecha"), dtr("ID"), dtr("Nombre") & " " & Microsoft.VisualBasic.Left(dtr("apellidos").ToString, 1) & " -")
             listaTextos.Add(objTexto)
         Loop
 
