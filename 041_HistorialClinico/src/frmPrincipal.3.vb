@@ -124,7 +124,7 @@ Partial Public Class frmPrincipal
 
             ' The image is loaded only when the path exists, so a missing file raises no error
             ' here.
-            If File.Exists(_fotosList(i).foto) Then picFoto.Load(_fotosList(i).foto)
+            If File.Exists(_fotosList(i).foto) Then picFoto.Load(_fotosList(i).foto) Else picFoto.Image = Nothing
 
             lblNumFoto.Tag = i
             lblFechaFoto.Text = _fotosList(i).fecha.ToString("dd/MM/yy HH:mm")
@@ -344,7 +344,7 @@ Partial Public Class frmPrincipal
         lblNumFoto.Text = (_fotosList.Count + 1) & "/" & (_fotosList.Count + 1)
 
         'Dialogo para elegir foto
-        Dim ofdCopy As New OpenFileDialog()
+        Using ofdCopy As New OpenFileDialog()
 
         With ofdCopy
             .Title = "Elija una foto"
@@ -372,6 +372,7 @@ Partial Public Class frmPrincipal
         Else
 
         End If
+        End Using
     End Sub
 
 #End Region
