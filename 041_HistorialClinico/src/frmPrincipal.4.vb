@@ -120,10 +120,11 @@ Partial Public Class frmPrincipal
         Dim tamano As New Size(Me.Width - ubicacion.X - 5, Me.Height - ubicacion.Y - 10)
         ' The dialog receives this form's open connections, paths and ids. This method neither
         ' opens nor closes those connections.
-        Dim frm As New frmListaEntradas(_accessConnection, _connectionString, _databasePath, _conexionInformes, lista, _patientId, lblNomPaciente.Text, _historyId, clave, titulo, ubicacion, tamano, _imageResizer, _currentFilePath)
-        ' Callers reload their section only when the result is OK. Any other result leaves the
-        ' cached list as it was.
-        Return frm.ShowDialog()
+        Using frm As New frmListaEntradas(_accessConnection, _connectionString, _databasePath, _conexionInformes, lista, _patientId, lblNomPaciente.Text, _historyId, clave, titulo, ubicacion, tamano, _imageResizer, _currentFilePath)
+            ' Callers reload their section only when the result is OK. Any other result leaves the
+            ' cached list as it was.
+            Return frm.ShowDialog()
+        End Using
     End Function
 
     Private Sub ShowAntecedentsEditor(ByVal sender As Object, ByVal e As EventArgs) Handles txtAntecedentes.TextChanged
@@ -279,10 +280,11 @@ Partial Public Class frmPrincipal
     ''' through the same path as the Next button.
     ''' </summary>
     Private Sub AddDetermination(ByVal sender As Object, ByVal e As EventArgs) Handles txtSubes.Click, txtArea.Click, txtCuadri.Click, txtSuprai.Click, txtTri.Click, txtBi.Click, txtGrasa.Click, txtIMC.Click, txtPeso.Click, txtTalla.Click
-        Dim frm As New frmNuevaDeterminacion(_colorHelper)
-        ' Only DialogResult.Yes proceeds, passing the Next button as sender and Nothing as event
-        ' args. Any other result leaves the boxes untouched.
-        If frm.ShowDialog() = DialogResult.Yes Then DeterminacionesNextClick(cmdDeterminacionesSig, Nothing)
+        Using frm As New frmNuevaDeterminacion(_colorHelper)
+            ' Only DialogResult.Yes proceeds, passing the Next button as sender and Nothing as event
+            ' args. Any other result leaves the boxes untouched.
+            If frm.ShowDialog() = DialogResult.Yes Then DeterminacionesNextClick(cmdDeterminacionesSig, Nothing)
+        End Using
     End Sub
 
     Private Sub ShowPanelIfNotSet(ByVal sender As Object, ByVal e As EventArgs) Handles txtTalla.TextChanged
