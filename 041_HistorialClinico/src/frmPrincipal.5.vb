@@ -108,7 +108,7 @@ Partial Public Class frmPrincipal
         ' literal. The #...# form is the Access date-literal syntax. Every row is tied to both the
         ' current history entry and the patient.
         iNumRegs = _dbConnection.GrabacionBD("INSERT INTO " + sTabla + " (lblTexto, lblFecha, IdExptEntrada, idCliente) VALUES ('" +
-                      Replace(sTexto, "'", "''") + "', #" + CStr(Date.Now) + "#, " + CStr(_historyId) + ", " + CStr(_patientId) + ")")
+                      Replace(sTexto, "'", "''") + "', #" + Date.Now.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "#, " + CStr(_historyId) + ", " + CStr(_patientId) + ")")
 
     End Sub
 
@@ -131,7 +131,7 @@ Partial Public Class frmPrincipal
             ' current year minus the typed age. For example, a stored 14/3/1980 with age 40 typed
             ' in 2024 gives 14/3/1984. An empty age gives Val = 0, which sets the year to the
             ' current year.
-            dtLectura = CDate(CStr(dtLectura.Day) + "/" + CStr(dtLectura.Month) + "/" + CStr(System.DateTime.Now.Year - Val(txtEdad.Text)))
+            dtLectura = dtLectura.Date.AddYears(CInt(System.DateTime.Now.Year - Val(txtEdad.Text)) - dtLectura.Year)
             Dim DataTOInsert As String = "#" + CStr(dtLectura) + "#"
             Dim strCondicion As String = "WHERE IdCliente = " + CStr(_patientId)
             _dbConnection.Update_BD_Local("tbClientes", DataTOInsert, "", False, strCondicion, False, "", "", "", -1)
@@ -174,7 +174,11 @@ Partial Public Class frmPrincipal
     End Function
     Private Sub OpenHelpLink(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim ejecutar As Process
-        ejecutar = Process.Start("C:\Archivos de programa\Windows NT\Disk Defragmenter\awin")
+        Try
+            ejecutar = Process.Start("C:\Archivos de programa\Windows NT\Disk Defragmenter\awin")
+        Catch ex As System.ComponentModel.Win32Exception
+            MessageBox.Show(ex.Message)
+        End Try
 
     End Sub
     Private Sub OpenHistorialForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdObservaciones.Click
@@ -183,6 +187,7 @@ Partial Public Class frmPrincipal
         ' history ids. ShowDialog blocks this form until it closes.
         formularioHistorial = New Clientes.frmHistorial(_accessConnection, _connectionString, _databasePath, _imageResizer, _currentFilePath, _currentPatientId, _isLoading, _historyId, _patientId)
         Dim dr = formularioHistorial.ShowDialog()
+        formularioHistorial.Dispose()
 
     End Sub
     Private Sub OpenPrincipalForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
