@@ -68,6 +68,7 @@ Partial Public Class frmPrincipal
         ' ShowDialog blocks until the wait form closes, so the report window appears only
         ' afterwards.
         espera.ShowDialog()
+        espera.Dispose()
         Dim grafico As New frmGrafico
         grafico.ReportViewer1.LocalReport.ReportEmbeddedResource = informe
         grafico.Show()
