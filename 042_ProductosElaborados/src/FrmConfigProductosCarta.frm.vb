@@ -24,12 +24,17 @@ Partial Public Class frmPrincipal
                 If ExisteCodigo() = False Then
                     If pic_imagen.Tag <> "" Then
                         If pic_imagen.Tag <> "" Then
-                            ' Any error in reading the path or copying the file is ignored, and
-                            ' the save goes on with the name taken from the path.
+                            ' A failed copy stops the save with a message, before anything is
+                            ' written, unless the image is already in Imagenes (chosen from there).
                             On Error Resume Next
                             rutaimagen = pic_imagen.Tag
                             NombreImagen = Path.GetFileName(rutaimagen)
                             FileCopy(rutaimagen, Application.StartupPath + "\Imagenes\" + NombreImagen)
+                            If Err.Number <> 0 AndAlso Not File.Exists(Application.StartupPath + "\Imagenes\" + NombreImagen) Then
+                                MsgBox("No se pudo copiar la imagen: " & Err.Description)
+                                On Error GoTo 0
+                                Exit Sub
+                            End If
                             On Error GoTo 0
                         End If
                     Else
@@ -190,7 +195,8 @@ Partial Public Class frmPrincipal
                 cmdBuscar.Visible = True
             End If
         End If
-        ' This runs on every path, including the missing-ingredient message and a repeated code.
+        ' This runs on every path except a failed image copy on insertion, including the
+        ' missing-ingredient message and a repeated code.
         grid_ingredientes_incluidos.Enabled = False
     End Sub
 
