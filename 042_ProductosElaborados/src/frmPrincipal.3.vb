@@ -35,7 +35,7 @@ Partial Public Class frmPrincipal
 
             End If
 
-            tipoproducto_elaborado = CInt(IIf(IsDBNull(reader2("tipo_producto")), "Sin Tipo", reader2("tipo_producto")))
+            tipoproducto_elaborado = CInt(IIf(IsDBNull(reader2("tipo_producto")), "-1", reader2("tipo_producto")))
             If tipoproducto_elaborado = 1 Then
 
             Else
@@ -54,7 +54,7 @@ Partial Public Class frmPrincipal
             txt_posicionpantalla.Text = IIf(IsDBNull(reader2("posicion_pantalla")), vbNullString, reader2("posicion_pantalla"))
 
             id_zona = CInt(IIf(IsDBNull(reader2("id_zona")), "-1", reader2("id_zona")))
-            i = CInt(reader2("tipo_producto")) 'Tipo de producto seran ingredientes o platos
+            i = tipoproducto_elaborado 'Tipo de producto seran ingredientes o platos
 
             If i = 0 Then '0 para ingrediente
 
@@ -104,8 +104,8 @@ Partial Public Class frmPrincipal
                 On Error GoTo 0
             End If
 
-            ' The familias lookup is keyed by the tipo_producto value read above.
-            Dim sql = "select * from familias where codigofamilia= " & tipoproducto_elaborado
+            ' The familias lookup is keyed by the product's codigofamilia value.
+            Dim sql = "select * from familias where codigofamilia= " & CInt(IIf(IsDBNull(reader2("codigofamilia")), "-1", reader2("codigofamilia")))
             Dim lectura As DataTableReader
             lectura = ConsultaBD_DataTableReader(sql)
 
@@ -407,9 +407,9 @@ Partial Public Class frmPrincipal
                 e.Handled = False
             ElseIf Char.IsControl(e.KeyChar) Then
                 e.Handled = False
-            ElseIf e.KeyChar = "," And Not txt_precioventa.Text.IndexOf(",") Then
+            ElseIf e.KeyChar = "," And txt_coste.Text.IndexOf(",") >= 0 Then
                 e.Handled = True
-            ElseIf e.KeyChar = "." And Not txt_precioventa.Text.IndexOf(",") Then
+            ElseIf e.KeyChar = "." And txt_coste.Text.IndexOf(",") >= 0 Then
 
                 e.Handled = True
             ElseIf e.KeyChar = "," Or e.KeyChar = "." Then

@@ -49,10 +49,18 @@ Public Class ProductosElaboradosPruebas
 
     <Fact>
     Public Sub J2_ElegirUnProductoCargaSusDatos()
+        ' Su familia es la de su código de familia (2), no la de su tipo de producto (1).
+        Ejecutar(conexion, "INSERT INTO familias VALUES (1, 'Bebidas'), (2, 'Postres')")
         Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
         Assert.Equal("Tarta de queso", Control(Of TextBox)(formulario, "txt_nombre").Text)
         Assert.Equal("Barra", Control(Of ComboBox)(formulario, "List_zonas").Text)
         Assert.Equal(1, Rejilla("grid_ingredientes_incluidos").Rows.Count)
+        Assert.Equal("Postres", Control(Of Label)(formulario, "lb_nombrefamilias").Text)
+
+        ' Un producto sin tipo también se carga.
+        Ejecutar(conexion, "UPDATE productos_elaborados SET tipo_producto = NULL, nombreproducto = 'Tarta sin tipo'")
+        Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("Tarta sin tipo", Control(Of TextBox)(formulario, "txt_nombre").Text)
     End Sub
 
     <Fact>
