@@ -229,6 +229,9 @@ Partial Public Class frmPlantillas
             Label3.Visible = True 'CABECERA
             Label4.Visible = True 'CUERPO
             Label5.Visible = True 'IMG
+            If Label6.Top = Label4.Top Then
+                Label6.Top = Label4.Top + Label4.Height + 1
+            End If
             Label6.Visible = True 'PIE
 
 
@@ -380,7 +383,7 @@ Partial Public Class frmPlantillas
         Dim consultaSQL As String = ""
 
         If rbPlantilla1.Checked Then
-            consultaSQL = EditorTituloP1.BodyHtml & "<img src='' />" & Me.editorCuerpoP1.BodyHtml & "<img src=''" & Me.EditorPieP1.BodyHtml
+            consultaSQL = EditorTituloP1.BodyHtml & "<img src='' />" & Me.editorCuerpoP1.BodyHtml & "<img src='' />" & Me.EditorPieP1.BodyHtml
         ElseIf rbPlantilla2.Checked Then
 
             consultaSQL = editorTituloP2.BodyHtml & "<img src='' />" & Me.editorCuerpoP2.BodyHtml & "<img src='" & Me.picImgPlantilla2.Tag & "' />" & "<img src='' />" & Me.editorPieP2.BodyHtml
@@ -389,7 +392,7 @@ Partial Public Class frmPlantillas
 
             ' Tag is Nothing until an image is chosen or loaded. Nothing concatenates as an empty
             ' string, so src is then empty.
-            consultaSQL = "<img src='" & Me.picImagenUnica.Tag & "'"
+            consultaSQL = "<img src='" & Me.picImagenUnica.Tag & "' />"
         End If
 
         ' File.Create overwrites the previous prevision.html, so only the latest preview is kept.
