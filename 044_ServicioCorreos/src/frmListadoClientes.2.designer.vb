@@ -315,7 +315,7 @@ Partial Class frmListadoClientes
         Me.botones.Controls.Add(Me.cmd_Ayuda)
         Me.botones.Controls.Add(Me.cmd_Salir)
         Me.botones.Controls.Add(Me.cmdAyudaHtml)
-        Me.botones.Location = New System.Drawing.Point(11, 7710)
+        Me.botones.Location = New System.Drawing.Point(11, 785)
         Me.botones.Name = "botones"
         Me.botones.Size = New System.Drawing.Size(835, 79)
         Me.botones.TabIndex = 13
@@ -451,7 +451,7 @@ Partial Class frmListadoClientes
         Me.frHijo.Controls.Add(Me.txtCantidad)
         Me.frHijo.Controls.Add(Me.Label1)
         Me.frHijo.Controls.Add(Me.grid_Clientes)
-        Me.frHijo.Location = New System.Drawing.Point(10, 6260)
+        Me.frHijo.Location = New System.Drawing.Point(10, 66)
         Me.frHijo.Name = "frHijo"
         Me.frHijo.Size = New System.Drawing.Size(1114, 713)
         Me.frHijo.TabIndex = 16
