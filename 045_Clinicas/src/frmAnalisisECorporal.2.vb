@@ -72,6 +72,11 @@ Partial Public Class frmAnalisisECorporal
         cmdArterial.BackColor = usoColores.ObtenercolorFondoBoton
         cmdIMC.BackColor = usoColores.ObtenercolorFondoBoton
         cmdCaderaCintura.BackColor = usoColores.ObtenercolorFondoBoton
+        cmdGrasa.ResetForeColor()
+        cmdCintura.ResetForeColor()
+        cmdArterial.ResetForeColor()
+        cmdIMC.ResetForeColor()
+        cmdCaderaCintura.ResetForeColor()
 
     End Sub
 
