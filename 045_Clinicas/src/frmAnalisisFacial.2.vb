@@ -96,7 +96,7 @@ Partial Public Class frmAnalisisFacial
         ' The client number is used as the table name, so each client's analyses live in their own
         ' table. Sorting by FECHA DESC puts the newest analysis at row 0, and the page index
         ' counts from there.
-        strQuery = "SELECT * FROM " & gLngNumId & " ORDER BY FECHA DESC;"
+        strQuery = "SELECT * FROM [" & gLngNumId & "] ORDER BY FECHA DESC;"
         dapcstDTPLect = New OleDbDataAdapter(strQuery, gobjCnfDB)
 
         ' Clear out current datatable

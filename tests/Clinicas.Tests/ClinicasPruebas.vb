@@ -179,6 +179,18 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
+    Public Sub J4_ElAnalisisFacialLeeLosAnalisisDeLaTablaDelCliente()
+        ' Cada cliente guarda sus análisis en una tabla con su número por nombre.
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (8, 'Sara', 'Vidal')")
+        Ejecutar(conexion, "CREATE TABLE [8] (FECHA DATETIME)")
+        A.codcliente = 8
+        Using facial = Crear(Of frmAnalisisFacial)()
+            facial.Show()
+            Assert.Equal("No Existen resultados anteriores.", Control(Of Label)(facial, "AnalisisFacialAnterior").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J7_LasObservacionesDelClienteSeAbrenConElContextoDelMenu()
         Ejecutar(conexion, "INSERT INTO Vet_Atributo (idVet_Atributo, Nombre) VALUES (1, 'Observaciones')")
         Ejecutar(conexion, "INSERT INTO Vet_AtributoTexto (idVet_Clientes, idVet_Atributo, Fecha_Texto, Texto) VALUES (9, 1, '2026-02-02', 'Piel sensible')")
