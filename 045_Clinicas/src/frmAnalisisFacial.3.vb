@@ -86,6 +86,7 @@ Partial Public Class frmAnalisisFacial
         Else
             Me.Close()
         End If
+        fNext.Dispose()
 
     End Sub
 
@@ -109,6 +110,7 @@ Partial Public Class frmAnalisisFacial
         Dim dr As DialogResult = fDiagnosisNext.ShowDialog()
         ' This screen comes back whatever result the diagnosis screen closes with.
         Me.Show()
+        fDiagnosisNext.Dispose()
 
     End Sub
 
