@@ -76,8 +76,9 @@ Partial Public Class frmAnalisisFacial2
 
     Private Sub ClientesToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClientesToolStripButton.Click
 
-        Dim frmClientes As New Clientes.frm_Principal(mclsVariables.BaseDeDato, mclsVariables.PASS_ADMINISTRADOR, mclsVariables.FechaIngreso, mclsVariables.Recetas, mclsVariables.Usuario)
-        If frmClientes.ShowDialog <> Windows.Forms.DialogResult.None Then Exit Sub
+        Using frmClientes As New Clientes.frm_Principal(mclsVariables.BaseDeDato, mclsVariables.PASS_ADMINISTRADOR, mclsVariables.FechaIngreso, mclsVariables.Recetas, mclsVariables.Usuario)
+            If frmClientes.ShowDialog <> Windows.Forms.DialogResult.None Then Exit Sub
+        End Using
 
     End Sub
 
