@@ -175,6 +175,8 @@ Partial Public Class frmAnalisisFacial2
         Label5.Text = CStr(zRegistroActual + 1)
 
         lblContadorHistorias.Visible = True
+        Label5.Visible = True
+        bt2Derechaaa.Visible = True
         zEsPrimeraVez = False
     End Sub
     ''' <summary>
