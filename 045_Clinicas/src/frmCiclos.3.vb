@@ -47,6 +47,7 @@ Partial Public Class frmCiclos
         Dim Cliente As New Clientes.frm_Principal(CurrentConnection, CedulaUsuario, AliasUsuario, NombreCompletoUsuario, StaffClinica)
         If Cliente.ShowDialog <> Windows.Forms.DialogResult.None Then
         End If
+        Cliente.Dispose()
     End Sub
 
 
@@ -130,6 +131,7 @@ Partial Public Class frmCiclos
             lblNumeroDeCiclosRegistrados.Text = "Sin Ciclos Registrados"
             btnGuardar.Visible = False
             lblTOTALLISTACiclo.Text = "Nuevo Registro"
+            pnBotonesNavegacion.Visible = False
             EsNuevo = True
         End If
 
@@ -193,13 +195,14 @@ Partial Public Class frmCiclos
         chk_ESTUDIOECOGRAFIC.Checked = CBool(row.Item("lEstudioEcografico"))
         lblNumeroDeCiclosRegistrados.Text = "Ciclos " & row.Item("nConsecutCicloHC")
 
-        ' The navigation panel is only made visible here, never hidden.
+        ' The navigation panel is shown only when there are several cycles.
         If dtCiclos.Rows.Count > 1 Then
             pnBotonesNavegacion.Visible = True
             ' For example, FilaActual 0 with 3 rows shows "1 de 3".
             lblTOTALLISTACiclo.Text = (FilaActual + 1) & " de " & dtCiclos.Rows.Count
         Else
             lblTOTALLISTACiclo.Text = "Unico"
+            pnBotonesNavegacion.Visible = False
         End If
         lblLIDlistaCiclo.Text = CStr(FilaActual + 1)
         lblTOTALLISTACiclo.Visible = True
