@@ -22,10 +22,14 @@ Partial Class frmCiclos
         Comunes.Globales.AltoForm = Me.Height
     End Sub
 
+    Private estadoAnterior As FormWindowState = FormWindowState.Normal
+
     Private Sub frmCiclos_SizeChanged(sender As Object, e As EventArgs)
-        ' Maximizing raises no ResizeBegin/ResizeEnd, so the rescale is done here instead. The
+        ' Maximizing and restoring raise no ResizeBegin/ResizeEnd, so the rescale is done here instead. The
         ' globals still hold the size kept by the last resize step.
-        If WindowState = FormWindowState.Maximized Then
+        Dim restaurado As Boolean = (estadoAnterior = FormWindowState.Maximized AndAlso WindowState = FormWindowState.Normal)
+        estadoAnterior = WindowState
+        If WindowState = FormWindowState.Maximized OrElse restaurado Then
             Dim altoAnterior As Double
             Dim anchoAnterior As Double = Me.Width
             altoAnterior = Me.Height
