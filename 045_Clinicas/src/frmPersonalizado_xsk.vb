@@ -89,8 +89,8 @@ Partial Public Class frmPersonalizado
         ' The reader is closed before the panels change; from here on only the fields are used.
         TablaDatos.Close()
         ' Only five of the flags set panel visibility here.
-        PnPacientes.Visible = Columnas_Citas
-        PnCitas.Visible = Columnas_Pac
+        PnPacientes.Visible = Columnas_Pac
+        PnCitas.Visible = Columnas_Citas
         PnGestionClinica.Visible = Columnas_Num_CV
         PnGestionSistema.Visible = Columnas_Cups_Diag
         PnUsuarios.Visible = Columnas_FinHistoria
