@@ -115,15 +115,8 @@ Partial Public Class frmSeguimientoFotografico
         ' an empty segment.
         If DatosCliente.Read Then
 
-            ' When Observaciones holds SepCriterios, only the text before the first separator is
-            ' kept; otherwise the whole value is used.
-            If InStr(DatosCliente("Observaciones"), SepCriterios) <> 0 Then
-                aux = Split(DatosCliente("Observaciones"), SepCriterios)(0)
-            Else
-                aux = DatosCliente("Observaciones")
-            End If
-            ' The three parts are joined with line breaks, so the result spans three lines.
-            RDev = DatosCliente("Servicio") & vbCrLf & aux & vbCrLf & DatosCliente("idfoto")
+            ' The client's idfichaseg is used as the folder segment.
+            RDev = Convert.ToString(DatosCliente("idfichaseg"))
         End If
 
         Return RDev
