@@ -79,9 +79,9 @@ Partial Public Class frmSeguimientoFotografico
                     'LA CREA
                     FileIO.FileSystem.CreateDirectory(Ruta_Fotos)
 
-                    ' CopyFile without the overwrite flag throws if a file with the same name is
+                    ' CopyFile with the overwrite flag replaces a file with the same name that is
                     ' already in the folder.
-                    FileIO.FileSystem.CopyFile(PictureBox1.Tag, Ruta_Fotos & NombreArchivo)
+                    FileIO.FileSystem.CopyFile(PictureBox1.Tag, Ruta_Fotos & NombreArchivo, True)
 
                 End If
             Else
@@ -94,7 +94,7 @@ Partial Public Class frmSeguimientoFotografico
                     'LA CREA
                     FileIO.FileSystem.CreateDirectory(Ruta_Fotos)
 
-                    FileIO.FileSystem.CopyFile(PictureBox1.Tag, Ruta_Fotos & NombreArchivo)
+                    FileIO.FileSystem.CopyFile(PictureBox1.Tag, Ruta_Fotos & NombreArchivo, True)
 
                     ' Keeping the same id_foto means the next save updates this record instead of
                     ' inserting another.
@@ -145,7 +145,7 @@ Partial Public Class frmSeguimientoFotografico
 
         txt_AntPersPatol.Text = Row_INI.Cells("titulo_foto").Value
         txt_InputUser.Text = Row_INI.Cells("path_foto").Value
-        txt_PuntEye.Text = Row_INI.Cells("comentarios_foto").Value
+        txt_PuntEye.Text = Row_INI.Cells("comentarios_foto").Value.ToString
 
         Panel5.Visible = True
         Panel4.Visible = False

@@ -106,6 +106,41 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
+    Public Sub J5_ElTratamientoSinNombreSeAbreYAlCancelarNoRepiteSusLineas()
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (4, 'Ana', 'Ruiz')")
+        Ejecutar(conexion, "INSERT INTO TratamientosCabecera (titClinica, titCodPaciente, titID) VALUES (1, 4, 1)")
+        Ejecutar(conexion, "INSERT INTO TratamientosLineas (titClinica, titCodPaciente, titNumero, titLinea, titID, titNumHistoria, titFac, titDescuento, titFecha, titFecha2, titppto, titPrecio) " &
+                           "VALUES (1, 4, 1, 1, 1, 'H4', 0, 10, '2026-02-01', '2026-08-01', 'Sesión', 60)")
+        A.codcliente = 4
+        Using tratamiento = Crear(Of frmTratamiento)("Facial", "Tratamiento facial")
+            tratamiento.Show()
+            Pulsar(tratamiento, "A_cGrid_Lista_Presupuestos_CellClick", New DataGridViewCellEventArgs(0, 0))
+            Assert.Equal("", Control(Of TextBox)(tratamiento, "tTexto6").Text)
+            Pulsar(tratamiento, "A_cCancelarT_Click")
+            Dim lineas = Control(Of DataGridView)(tratamiento, "cGrid_Lineas_Presupuesto")
+            Assert.Equal(1, lineas.Rows.Count)
+            Assert.Equal("Sesión", lineas.Rows(0).Cells(0).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J9_ElClienteBuscadoSeEligeYUnaFotoSinComentariosSeVe()
+        Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (3, 'Eva', 'Gil')")
+        Ejecutar(conexion, "INSERT INTO Clientes (IdCliente, idfichaseg) VALUES (3, 30)")
+        Ejecutar(conexion, "INSERT INTO Fotos (id_paciente, fec_foto, titulo_foto, path_foto) VALUES (3, '2026-01-10', 'Antes', 'fotos\3\antes.jpg')")
+        ' Sin cliente en el menú, la ventana abre primero la búsqueda.
+        A.codcliente = -1
+        Using seguimiento = Crear(Of frmSeguimientoFotografico)(), eleccion = AlAbrirse(Sub(b) b.AcceptButton.PerformClick(), "Clientes")
+            seguimiento.Show()
+            Assert.Equal("Eva Gil", Control(Of Label)(seguimiento, "lblPaciente").Text)
+            Pulsar(seguimiento, "DataGridView1_CellClick", New DataGridViewCellEventArgs(0, 0))
+            Control(Of Button)(seguimiento, "btn_View").PerformClick()
+            Assert.Equal("Antes", Control(Of TextBox)(seguimiento, "txt_AntPersPatol").Text)
+            Assert.Equal("", Control(Of TextBox)(seguimiento, "txt_PuntEye").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J9_ElSeguimientoMuestraLasFotosDelPacienteYGrabaUnaNueva()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (3, 'Eva', 'Gil')")
         Ejecutar(conexion, "INSERT INTO clientes_fotos (idfoto, idcliente, NombreFoto, Descripcion, fecha) VALUES (1, 3, '', 'Antes', '2026-01-10')")
