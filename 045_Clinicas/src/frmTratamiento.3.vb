@@ -72,8 +72,8 @@ Partial Public Class frmTratamiento
             End If
             cFechaT1.Value = fDatos.Rows(0)("titFecha")
             cFechaT2.Value = fDatos.Rows(0)("titFecha2")
-            tTexto6.Text = fDatos.Rows(0)("titNombre")
-            tTextoMult1.Text = fDatos.Rows(0)("titDescrip")
+            tTexto6.Text = fDatos.Rows(0)("titNombre").ToString
+            tTextoMult1.Text = fDatos.Rows(0)("titDescrip").ToString
             cTagT126.Checked = fDatos.Rows(0)("titFac_IVA")
             cTagT4.Checked = fDatos.Rows(0)("titFac_Reg")
             cTagT3.Checked = fDatos.Rows(0)("titEmitida")
@@ -138,6 +138,7 @@ Partial Public Class frmTratamiento
     Private Sub A_cCancelarT_Click(sender As Object, e As EventArgs)
         Me.tPanelModificaciones.Visible = False
         Me.tPanelSwitchNuevoPpto.Visible = False
+        cCargaDefectoNuevoPtoTto()
         CargarDatos()
         cCargaPaciente()
         cPanelPagosPacientes.Visible = True
@@ -146,11 +147,11 @@ Partial Public Class frmTratamiento
 
     Sub guardardatos()
         Dim gresultado As Boolean = False
-        ' An existing treatment is saved by deleting all its lines and inserting them again. If
-        ' the delete removes no rows, nothing is written.
+        ' An existing treatment is saved by deleting all its lines and inserting them again, even
+        ' when it had no stored lines.
         If bNuevoTratamiento = False Then
             Dim fSql As String = "DELETE FROM TratamientosLineas WHERE titClinica= " & sClinica & " AND titCodPaciente =" & NCodPaciente & " AND titNumero =" & NTratamiento
-            If fClinica.GrabacionBD(fSql) > 0 Then gresultado = True
+            If fClinica.GrabacionBD(fSql) >= 0 Then gresultado = True
         Else
             gresultado = True
         End If
@@ -165,6 +166,7 @@ Partial Public Class frmTratamiento
             Dim fNewRow As DataRow
             For Each row As DataGridViewRow In cGrid_Lineas_Presupuesto.Rows
                 fNewRow = fTratamiento.NewRow
+                fNewRow("titClinica") = sClinica
                 fNewRow("titCodPaciente") = NCodPaciente
                 fNewRow("titNumero") = NTratamiento
                 fNewRow("titNumHistoria") = tTexto3.Text
@@ -182,6 +184,8 @@ Partial Public Class frmTratamiento
                 fNewRow("titEmitida") = cTagT3.Checked
                 fNewRow("titPagada") = cTagT21.Checked
                 fNewRow("titID") = row.Cells("titID").Value
+                fNewRow("titppto") = row.Cells(0).Value
+                fNewRow("titPrecio") = row.Cells(1).Value
                 ' Line numbers follow grid order and start at 1.
                 fNewRow("titLinea") = row.Index + 1
                 fTratamiento.Rows.Add(fNewRow)
