@@ -214,7 +214,7 @@ Partial Public Class frmTratamiento
             End If
             If Grabado = True Then
 
-                DgvTratamientos.Rows(iFila).Cells("SubTratamiento").Value = txtNuevoTratamiento.Text
+                DgvTratamientos.Rows(iFila).Cells("Tratamiento").Value = txtNuevoTratamiento.Text
 
             End If
 
@@ -327,10 +327,10 @@ Partial Public Class frmTratamiento
     '/******************************************************************************************/
     '/* Ctrl Del KeyPress Solo Numeros                                                         */
     '/******************************************************************************************/
-    Private Sub frmTratamiento_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTratamiento.KeyPress, txtDiente.KeyPress
+    Private Sub frmTratamiento_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUds.KeyPress, txtDiente.KeyPress
 
         Dim mis_utilidades As New Comprobaciones
-        ' Each typed character in the text and tooth boxes is replaced by the value
+        ' Each typed character in the units and tooth boxes is replaced by the value
         ' textoSoloNumeros returns.
         e.KeyChar = mis_utilidades.textoSoloNumeros(e.KeyChar)
 
