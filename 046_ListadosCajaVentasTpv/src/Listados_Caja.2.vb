@@ -553,6 +553,7 @@ Partial Public Class Listados_Caja
 
         Dim filasGuardadas As Integer = ObjTbl1.Update(tb_cola_movimientoscajas)
         Totalefectivo = Totalefectivo + TotPagosEfectivoRealizados + TotPagosTarjetasRealizados
+        TotalPagosRealizados = TotPagosEfectivoRealizados + TotPagosTarjetasRealizados
 
         _localDatabase.GrabacionBD(StringResources.GetString(21725) & Replace(Totalefectivo, StringResources.GetString(21792), StringResources.GetString(4528)))
         _localDatabase.GrabacionBD(StringResources.GetString(21795) & Replace(TotIngresos, StringResources.GetString(21792), StringResources.GetString(4528)))
@@ -604,6 +605,7 @@ Partial Public Class Listados_Caja
                 End If
                 Dim textoCliente As String = oDatos2(StringResources.GetString(4282)) & StringResources.GetString(4295) & oDatos2(StringResources.GetString(4298))
                 If Trim(textoCliente) = "" Then textoCliente = StringResources.GetString(24486)
+                textoCliente = Replace(textoCliente, "'", "''")
                 Dim filasDetalle As Integer = _localDatabase.GrabacionBD(StringResources.GetString(27139) & oDatos2(StringResources.GetString(24761)) & StringResources.GetString(27359) &
                     oDatos2(StringResources.GetString(18604)) & StringResources.GetString(27359) & textoCliente & StringResources.GetString(24803) &
                     oDatos2(StringResources.GetString(18604)) & StringResources.GetString(24840) & oDatos2(StringResources.GetString(15390)) & StringResources.GetString(24840) &
@@ -618,6 +620,7 @@ Partial Public Class Listados_Caja
                 If Not IsDBNull(oDatos2(StringResources.GetString(24348))) Then textoSerie = StringResources.GetString(24430) & oDatos2(StringResources.GetString(24348))
                 Dim textoCliente As String = oDatos2(StringResources.GetString(4282)) & StringResources.GetString(4295) & oDatos2(StringResources.GetString(4298))
                 If Trim(textoCliente) = "" Then textoCliente = StringResources.GetString(24486)
+                textoCliente = Replace(textoCliente, "'", "''")
                 _localDatabase.GrabacionBD(StringResources.GetString(27139) & oDatos2(StringResources.GetString(24761)) & StringResources.GetString(27359) &
                     oDatos2(StringResources.GetString(18604)) & StringResources.GetString(27359) & textoCliente & StringResources.GetString(27368) &
                     oDatos2(StringResources.GetString(18604)) & StringResources.GetString(24840) & oDatos2(StringResources.GetString(15390)) & StringResources.GetString(24840) &
