@@ -92,7 +92,7 @@ Partial Public Class Listados_Caja
                     Dim basev As Double
 
                     If impuestoincluido Then
-                        basev = dtrocupa.Item("impuestos")
+                        basev = dtrocupa.Item("baseimpo")
                     Else
                         basev = dtrocupa.Item("impuestos")
                     End If
@@ -102,7 +102,7 @@ Partial Public Class Listados_Caja
                     Try
                         ' Advances and retentions come off the base before it is stored. For
                         ' example, impuestos 100, TotalAnticipo 20 and Retencion 5 give basev 75.
-                        If dtrocupa.Item("TotalAnticipo") > 0 Then
+                        If Not IsDBNull(dtrocupa.Item("TotalAnticipo")) AndAlso dtrocupa.Item("TotalAnticipo") > 0 Then
                             basev -= dtrocupa.Item("TotalAnticipo")
                         End If
                         Dim retencion As Double = 0
