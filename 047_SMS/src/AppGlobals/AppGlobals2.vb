@@ -117,19 +117,23 @@ Module AppGlobals2
         Dim parts() As String = StringArrayFactory.Create(IntTable.GetInt(21332))
         parts(IntTable.GetInt(21336)) = StringTable.GetString(32728) : parts(IntTable.GetInt(21340)) = CStr(sendId)
         parts(IntTable.GetInt(21344)) = StringTable.GetString(7616) : parts(IntTable.GetInt(21348)) = CStr(itemId)
-        parts(IntTable.GetInt(21352)) = StringTable.GetString(17285) : parts(IntTable.GetInt(21356)) = field1
-        parts(IntTable.GetInt(21360)) = StringTable.GetString(17300) : parts(IntTable.GetInt(21364)) = field2
+        parts(IntTable.GetInt(21352)) = StringTable.GetString(17285) : parts(IntTable.GetInt(21356)) = EscapeSqlText(field1)
+        parts(IntTable.GetInt(21360)) = StringTable.GetString(17300) : parts(IntTable.GetInt(21364)) = EscapeSqlText(field2)
         parts(IntTable.GetInt(21368)) = StringTable.GetString(17300) : parts(IntTable.GetInt(21372)) = Date.Now.ToShortDateString()
         parts(IntTable.GetInt(21376)) = StringTable.GetString(17300) : parts(IntTable.GetInt(21380)) = Date.Now.ToShortTimeString()
-        parts(IntTable.GetInt(21384)) = StringTable.GetString(33490) : parts(IntTable.GetInt(21388)) = field3
-        parts(IntTable.GetInt(21392)) = StringTable.GetString(17285) : parts(IntTable.GetInt(21396)) = field4
-        parts(IntTable.GetInt(21400)) = StringTable.GetString(33490) : parts(IntTable.GetInt(21404)) = field5
+        parts(IntTable.GetInt(21384)) = StringTable.GetString(33490) : parts(IntTable.GetInt(21388)) = EscapeSqlText(field3)
+        parts(IntTable.GetInt(21392)) = StringTable.GetString(17285) : parts(IntTable.GetInt(21396)) = EscapeSqlText(field4)
+        parts(IntTable.GetInt(21400)) = StringTable.GetString(33490) : parts(IntTable.GetInt(21404)) = EscapeSqlText(field5)
         parts(IntTable.GetInt(21408)) = StringTable.GetString(17285) : parts(IntTable.GetInt(21412)) = field6.Replace(StringTable.GetString(17292), StringTable.GetString(17295))
-        parts(IntTable.GetInt(21416)) = StringTable.GetString(33490) : parts(IntTable.GetInt(21420)) = field7
+        parts(IntTable.GetInt(21416)) = StringTable.GetString(33490) : parts(IntTable.GetInt(21420)) = EscapeSqlText(field7)
         parts(IntTable.GetInt(21424)) = StringTable.GetString(7616)
         Dim query As String = String.Concat(parts) & IIf(flag, IntTable.GetInt(21428), IntTable.GetInt(21432)) & StringTable.GetString(33497)
         Dim affectedRows As Integer = conn.GrabacionBD(query)
     End Sub
+    Private Function EscapeSqlText(ByVal text As String) As String
+        If text Is Nothing Then Return text
+        Return text.Replace(StringTable.GetString(17292), StringTable.GetString(17295))
+    End Function
     Friend Sub InsertLogEntries(ByVal conn As Object, ByVal itemIds As List(Of Long), ByVal values As List(Of String), ByVal field3 As String, ByVal field4 As String, ByVal field5 As String, ByVal field6 As String, ByVal field7 As String, ByVal flag As Boolean)
         Dim index As Long = IntTable.GetInt(21436)
         For index = IntTable.GetInt(21444) To itemIds.Count - IntTable.GetInt(21440) Step IntTable.GetInt(21448)
