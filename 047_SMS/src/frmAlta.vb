@@ -171,11 +171,11 @@ Public Class frmAlta
         configuracionPanelPais()
     End Sub
     Private Sub cargarConfiguraciones()
-        Dim reader As System.Data.DataTableReader = conn.ConsultaBD_DataTableReader("SELECT PAIS_NOMBRE FROM SMS_DATOSDINAMICOS WHERE clave='empresaRemitente'")
+        Dim reader As System.Data.DataTableReader = conn.ConsultaBD_DataTableReader("SELECT valor FROM SMS_DATOSDINAMICOS WHERE clave='empresaRemitente'")
         ' Only the first row is used. DBNull becomes an empty text, and with no row the field
         ' stays empty.
         If reader.Read Then
-            txtEmpresa.Text = IIf(IsDBNull(reader("PAIS_NOMBRE")), "", reader("PAIS_NOMBRE"))
+            txtEmpresa.Text = IIf(IsDBNull(reader("valor")), "", reader("valor"))
         End If
         lblPrefijo.Text = ""
     End Sub
@@ -213,7 +213,7 @@ Public Class frmAlta
                                 comprobaciones = True
                             Else
                                 Dim msg As MsgBoxResult = MsgBox("Introduzca el prefijo del país", 48, "Usuario")
-                                txtEmail.Focus()
+                                txtPrefijo.Focus()
                             End If
                         End If
                     Else
@@ -279,7 +279,7 @@ Public Class frmAlta
                     lblInfoError.Text = "El usuario ya estaba dado de alta"
             End Select
         Else
-            Dim msgError As MsgBoxResult = MsgBox("Problemas de conexión con el servidor", 48, DBNull.Value)
+            Dim msgError As MsgBoxResult = MsgBox("Problemas de conexión con el servidor", 48, Nothing)
         End If
         If cRegistroOk Then
             ' Reset so that only an "OK" from ActivarCanal lets the data be saved.
@@ -296,7 +296,7 @@ Public Class frmAlta
                 vectorTexto = Split(minfoalta, "{|||}")
                 If vectorTexto(0) = "OK" Then cRegistroOk = True
             Else
-                Dim msgCanal As MsgBoxResult = MsgBox("Error de conexión con el canal de envío", 48, DBNull.Value)
+                Dim msgCanal As MsgBoxResult = MsgBox("Error de conexión con el canal de envío", 48, Nothing)
             End If
             If cRegistroOk Then
                 'Guardo los datos del registro en la configuración local

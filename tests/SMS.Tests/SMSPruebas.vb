@@ -86,6 +86,18 @@ Public Class SMSPruebas
         End Try
     End Sub
 
+    ''' <summary>El alta del remitente muestra la empresa guardada (la clave empresaRemitente de SMS_DATOSDINAMICOS).</summary>
+    <Fact>
+    Public Sub ElAltaMuestraLaEmpresaGuardada()
+        Menu()
+        Ejecutar("DELETE FROM SMS_DATOSDINAMICOS")
+        Ejecutar("INSERT INTO SMS_DATOSDINAMICOS (clave, valor) VALUES ('claveEnvio', 'x'), ('empresaRemitente', 'Peluquería Ana')")
+        Using alta As New SMS.frmAlta(New Point(0, 0), New Size(800, 600))
+            alta.Show()
+            Assert.Equal("Peluquería Ana", Dialogos.Control(Of TextBox)(alta, "txtEmpresa").Text)
+        End Using
+    End Sub
+
     ''' <summary>J3: el nuevo remitente y su teléfono se graban en Remitente (Lon, la longitud del teléfono).</summary>
     <Fact>
     Public Sub J3_CambiarElRemitenteLoGraba()
