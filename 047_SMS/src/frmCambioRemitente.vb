@@ -96,8 +96,8 @@ Public Class frmCambioRemitente
         ' Only the first row is shown; DBNull becomes an empty string, and an empty table leaves
         ' the boxes blank.
         If dr.Read Then
-            Me.txtRemitente.Text = IIf(IsDBNull(dr.Item("Address")), "", dr.Item("Address"))
-            Me.txtTelefono.Text = IIf(IsDBNull(dr.Item("Nombre")), "", dr.Item("Nombre"))
+            Me.txtRemitente.Text = IIf(IsDBNull(dr.Item("Nombre")), "", dr.Item("Nombre"))
+            Me.txtTelefono.Text = IIf(IsDBNull(dr.Item("Address")), "", dr.Item("Address"))
         End If
     End Sub
 

@@ -112,6 +112,20 @@ Public Class SMSPruebas
         Assert.Equal("O'Neil|9|612345678", BaseDatosPrueba.Valor(conexion, "SELECT Display || '|' || Lon || '|' || Address FROM Remitente"))
     End Sub
 
+    ''' <summary>J3: el cambio muestra en su cuadro el teléfono guardado (Address); aceptar sin tocarlo lo deja igual.</summary>
+    <Fact>
+    Public Sub J3_AceptarSinTocarElTeléfonoLoConserva()
+        Menu()
+        Dim conexion = SMSPruebas.Conexion()
+        BaseDatosPrueba.Ejecutar(conexion, "DELETE FROM Remitente")
+        BaseDatosPrueba.Ejecutar(conexion, "INSERT INTO Remitente (Display, Address, Nombre) VALUES ('Viejo', '600000000', 'Tienda')")
+        Dim cambio = SMS.frmCambioRemitente.Instance(New Point(0, 0), New Size(600, 400))
+        cambio.Show()
+        Dialogos.Control(Of TextBox)(cambio, "txtNuevoRemitente").Text = "Nuevo"
+        Dialogos.Pulsar(cambio, "cmdAceptar_Click")
+        Assert.Equal("Nuevo|9|600000000", BaseDatosPrueba.Valor(conexion, "SELECT Display || '|' || Lon || '|' || Address FROM Remitente"))
+    End Sub
+
     ''' <summary>J4: Buscar lista los clientes de 047 y el elegido vuelve a la ventana del envío; Cancelar la deja sin cliente.</summary>
     <Fact>
     Public Sub J4_BuscarDevuelveElClienteElegido()
