@@ -58,11 +58,13 @@ Partial Public Class frmCitas
 
             End Select
 
-            ' The log entry and the sent mark below are written for every returned status,
-            ' failures such as INVALID_NUMBER included.
+            ' The log entry below is written for every returned status, failures such as
+            ' INVALID_NUMBER included; the sent mark only when the message was queued.
             AppGlobals2.InsertLogEntry(_database, creditosEnviar, "", telefono, statusText, status, "", mensaje, "", False)
 
-            _database.Update_BD_Local("citas", "", "", True, "IdCita=" & CStr(idgridCita), True, "", "", "", 1)
+            If statusText = "Message queued" Then
+                _database.Update_BD_Local("citas", "", "", True, "IdCita=" & CStr(idgridCita), True, "", "", "", 1)
+            End If
         End If
 
     End Sub
@@ -115,9 +117,9 @@ Partial Public Class frmCitas
         gridCitas.ClearSelection()
         gridCitas.CurrentCell = Nothing
         For Each row As DataGridViewRow In gridCitas.Rows
-            row.Visible = False
+            row.Visible = True
         Next
-        cmdSoloValidos.Visible = False
+        cmdSoloValidos.Visible = True
         cmdMostrarTodos.Visible = False
     End Sub
 #End Region
@@ -144,15 +146,16 @@ Partial Public Class frmCitas
 #Region "confirmacion del envio"
 
     Private Sub ShowConfirmDialog()
-        Dim dialogFrmConfirmarEnvio As New frmConfirmarEnvio(New Point(Me.Left + 2, Me.Top + frLista.Top + 20), New Size(Me.Width - 3, Me.Height - frLista.Top - 3), txtEnviar.Text)
-        If dialogFrmConfirmarEnvio.ShowDialog() = DialogResult.OK Then
-            SendSelected()
-            ' The status is refreshed before reloading so the grid reflects the rows just sent.
-            AppGlobals2.UpdateSendStatus(_database)
-            LoadCitas()
-        Else
-            cmdEnviar.Visible = True
-        End If
+        Using dialogFrmConfirmarEnvio As New frmConfirmarEnvio(New Point(Me.Left + 2, Me.Top + frLista.Top + 20), New Size(Me.Width - 3, Me.Height - frLista.Top - 3), txtEnviar.Text)
+            If dialogFrmConfirmarEnvio.ShowDialog() = DialogResult.OK Then
+                SendSelected()
+                ' The status is refreshed before reloading so the grid reflects the rows just sent.
+                AppGlobals2.UpdateSendStatus(_database)
+                LoadCitas()
+            Else
+                cmdEnviar.Visible = True
+            End If
+        End Using
     End Sub
 
 #End Region
@@ -212,12 +215,12 @@ Partial Public Class frmCitas
         vector(4) = horacita.ToShortTimeString
         vector(5) = " SON"
         Dim mAux As String = String.Concat(vector)
-        If (mAux.Length + tipoCita.Length) > 160 Then
-            ' For example, if mAux is 150 characters and tipoCita is 20, diferencia is 13 and
-            ' tipoCita becomes its first 7 characters plus "...". If diferencia exceeds
-            ' tipoCita.Length, Remove throws.
-            Dim diferencia As Integer = (mAux.Length + tipoCita.Length + 3) - 160
-            tipoCita = tipoCita.Remove(tipoCita.Length - diferencia) + "..."
+        If (mAux.Length + 3 + tipoCita.Length) > 160 Then
+            ' For example, if mAux is 150 characters and tipoCita is 20, diferencia is 16 (the
+            ' " EL" part counted) and tipoCita becomes its first 4 characters plus "...". If
+            ' diferencia exceeds tipoCita.Length, only "..." remains.
+            Dim diferencia As Integer = (mAux.Length + 3 + tipoCita.Length + 3) - 160
+            tipoCita = tipoCita.Remove(Math.Max(0, tipoCita.Length - diferencia)) + "..."
         End If
 
 
