@@ -219,7 +219,7 @@ Partial Class frmEnvioIndividual
         Me.txtMensaje.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtMensaje.Font = New System.Drawing.Font("Verdana", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtMensaje.Location = New System.Drawing.Point(149, 96)
-        Me.txtMensaje.MaxLength = 159
+        Me.txtMensaje.MaxLength = 639
         Me.txtMensaje.Multiline = True
         Me.txtMensaje.Name = "txtMensaje"
         Me.txtMensaje.Size = New System.Drawing.Size(480, 120)
