@@ -12,8 +12,8 @@ Public Class frmEnvioIndividual
 
         bd = New Utilidades.ConexionBD(AppGlobals2.Connection)
         idcliente = _codcliente
-        ' _cliente holds the message passed in. It is copied into txtMensaje only after a customer
-        ' is picked with Buscar.
+        ' _cliente holds the message passed in. It is copied into txtMensaje once a customer is
+        ' loaded, at load or with Buscar.
         _cliente = _mensaje
         lanzarPrincipal(posicion, tamaño)
     End Sub
@@ -24,7 +24,7 @@ Public Class frmEnvioIndividual
     ''' </summary>
     Public Shared ReadOnly Property Instance(ByVal posicion As Drawing.Point, ByVal tamaño As Size, Optional ByVal _codcliente As Long = -1, Optional ByVal _mensaje As String = "") As frmEnvioIndividual
         Get
-            If ventana Is Nothing Then
+            If ventana Is Nothing OrElse ventana.IsDisposed Then
                 ventana = New frmEnvioIndividual(posicion, tamaño, _codcliente, _mensaje)
             Else
                 ventana.Activate()
@@ -164,6 +164,10 @@ Public Class frmEnvioIndividual
                 lblNomCliente.Top = lblNomCliente.Top + 40
                 lblNomCliente.Visible = True
                 cmdBuscarCliente.Visible = False
+
+                If _cliente.Length > 0 Then
+                    txtMensaje.Text = _cliente
+                End If
             End If
         End If
     End Sub
@@ -319,9 +323,9 @@ Public Class frmEnvioIndividual
 
     Private Sub txtMensaje_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMensaje.KeyPress
 
-        ' Enter, Tab, Backspace and other control keys are swapped for the null char, keeping the
+        ' Enter, Tab and other control keys are swapped for the null char, keeping the
         ' message to one line.
-        If (CStr(e.KeyChar) = vbCrLf) = True Or (CStr(e.KeyChar) = vbCr) = True Or (CStr(e.KeyChar) = vbLf) = True Or (CStr(e.KeyChar) = vbTab) = True Or (CStr(e.KeyChar) = vbFormFeed) = True Or (CStr(e.KeyChar) = vbVerticalTab) = True Or (CStr(e.KeyChar) = vbBack) = True Or (CStr(e.KeyChar) = vbNullChar) = True Then e.KeyChar = Chr(0)
+        If (CStr(e.KeyChar) = vbCrLf) = True Or (CStr(e.KeyChar) = vbCr) = True Or (CStr(e.KeyChar) = vbLf) = True Or (CStr(e.KeyChar) = vbTab) = True Or (CStr(e.KeyChar) = vbFormFeed) = True Or (CStr(e.KeyChar) = vbVerticalTab) = True Or (CStr(e.KeyChar) = vbNullChar) = True Then e.KeyChar = Chr(0)
 
     End Sub
 End Class

@@ -142,6 +142,22 @@ Public Class SMSPruebas
         End Using
     End Sub
 
+    ''' <summary>J4: el envío abierto para un cliente con un mensaje trae su teléfono y el mensaje; en el mensaje, la tecla
+    ''' de borrar borra.</summary>
+    <Fact>
+    Public Sub J4_ElEnvioParaUnClienteTraeSuMensaje()
+        Menu()
+        Sembrar()
+        Using envio As New SMS.frmEnvioIndividual(New Point(0, 0), New Size(800, 600), 2, "Su cita es mañana")
+            envio.Show()
+            Assert.Equal("600333444", Dialogos.Control(Of TextBox)(envio, "txtTelefono").Text)
+            Assert.Equal("Su cita es mañana", Dialogos.Control(Of TextBox)(envio, "txtMensaje").Text)
+            Dim borrar As New KeyPressEventArgs(ChrW(Keys.Back))
+            Dialogos.Pulsar(envio, "txtMensaje_KeyPress", borrar)
+            Assert.Equal(ChrW(Keys.Back), borrar.KeyChar)
+        End Using
+    End Sub
+
     ''' <summary>Las filas (id, destinatario, estado) del listado que abre ese botón de Informes, del 1 al 19/12/2026.</summary>
     Private Shared Function Listado(boton As String) As String()
         Using informes As New SMS.frmInformes(New Point(0, 0), New Size(800, 600))
