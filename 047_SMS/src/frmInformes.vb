@@ -90,7 +90,7 @@ Public Class frmInformes
                 Dim sqlEmp As String = "nmsgEx=" & extra & ","
                 sqlEmp &= "creditosTotal=" & total & ","
                 conexion.Update_BD_Local("tbempresas", sqlEmp, "", True, "", True, "", "", "", 0)
-                txtDisponibles.Text = extra
+                txtDisponibles.Text = total
             Else
                 ' The error panel is moved onto the credits bar's position.
                 Me.Panel3.Visible = True
