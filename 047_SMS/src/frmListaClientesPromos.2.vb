@@ -178,7 +178,7 @@ Partial Public Class frmListaClientesPromos
         Dim creditos As Long = CLng(Me.txtEnviar.Text)
         ' Each marked recipient counts as one credit. For example, 120 credits with 130 marked
         ' shows the error panel.
-        If CDbl(Me.txtCreditos.Text) >= creditos Then
+        If IsNumeric(Me.txtCreditos.Text) AndAlso CDbl(Me.txtCreditos.Text) >= creditos Then
             Me.ShowConfirmSendDialog()
         Else
             Me.frErrorCreditos.BackColor = AppGlobals2.Colorizer.ObtenerColor_Foco
@@ -211,7 +211,7 @@ Partial Public Class frmListaClientesPromos
     End Sub
 
     Private Sub OnHelpClick(sender As Object, e As EventArgs) Handles cmd_Ayuda.Click
-        If AppGlobals2.IsInternetAvailable() Then
+        If System.IO.File.Exists("C:\Pedidos\ExpSSD_2.0\logMensaje.log") Then
             Process.Start("C:\Pedidos\ExpSSD_2.0\logMensaje.log")
         Else
             Dim result As MsgBoxResult = MsgBox("no existe el fichero de erroes porque" + vbCrLf + "la ejecución ha sido correcta", MsgBoxStyle.MsgBoxSetForeground, "Mensaje Informativo")
