@@ -9,6 +9,7 @@ Partial Public Class frmListaClientesPromos
 
     Dim _savedWidth As Double
     Dim _savedHeight As Double
+    Dim _lastWindowState As FormWindowState = FormWindowState.Normal
     Dim _clientsData As DataSet
     Private _helpName As String
 
@@ -179,8 +180,10 @@ Partial Public Class frmListaClientesPromos
     End Sub
 
     Private Sub OnFormResize(sender As Object, e As EventArgs) Handles Me.Resize
-        ' Only maximizing is rescaled here. Ordinary drags are handled in OnResizeEnd.
-        If Me.WindowState = FormWindowState.Maximized Then
+        ' Maximizing, and restoring from maximized, are rescaled here. Ordinary drags are handled in OnResizeEnd.
+        Dim wasMaximized As Boolean = (_lastWindowState = FormWindowState.Maximized)
+        If Me.WindowState <> FormWindowState.Minimized Then _lastWindowState = Me.WindowState
+        If Me.WindowState = FormWindowState.Maximized OrElse (Me.WindowState = FormWindowState.Normal AndAlso wasMaximized) Then
             Dim wNew As Double
             Dim hNew As Double
             wNew = Me.Width
