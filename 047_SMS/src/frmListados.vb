@@ -159,13 +159,13 @@ Public Class frmListados
 
     Private Sub MostrarResultadoFechas()
 
-        ' Both bounds are strict, so rows dated on either selected day are left out. The dates are
+        ' Both bounds are inclusive, so rows dated on either selected day are kept. The dates are
         ' written as Access #…# literals in the cadenaFechas format. estado is aliased to
         ' cod_estado so it binds to the hidden column, and the visible estado column is filled in
         ' below.
         Dim varSql As String = "SELECT id, fecha, hora, destinatario,telefono,mensaje,estado as cod_estado FROM mensajes
-            Where (fecha>#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
-            "# And fecha<#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#)  ORDER BY ID;"
+            Where (fecha>=#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
+            "# And fecha<=#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#)  ORDER BY ID;"
 
         Dim da As New OleDb.OleDbDataAdapter(varSql, AppGlobals2.Connection)
         Dim ds As New DataSet
@@ -185,7 +185,7 @@ Public Class frmListados
     End Sub
 
     Private Sub MostrarResultadoOcupados()
-        ' Same range as MostrarResultadoFechas, but also drops recipients matching Simbolos.ALL.
+        ' Same columns as MostrarResultadoFechas with strict date bounds, and also drops recipients matching Simbolos.ALL.
         Dim varSql As String = "SELECT id, fecha, hora, destinatario,telefono,mensaje,estado as cod_estado FROM mensajes
             Where (fecha>#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
             "# And fecha<#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#) " &
