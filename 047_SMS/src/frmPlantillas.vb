@@ -226,12 +226,11 @@ Public Class frmPlantillas
             If numEliminar = 0 Then
                 Dim num As Long = obtenerNumPlantilla()
                 sql = StringTable.GetString(17166)
-                ' Single quotes are doubled so the text stays inside its literal. In the message
-                ' text, % becomes [%].
-                sql = sql & num & StringTable.GetString(17285) & txtTexto.Text.Replace("%", "[%]").Replace("'", "''") & "', '" & menDiasVisita.Replace("'", "''") & "', '" & txtNombre.Text.Replace("'", "''") & "' )"
+                ' Single quotes are doubled so the text stays inside its literal.
+                sql = sql & num & StringTable.GetString(17285) & txtTexto.Text.Replace("'", "''") & "', '" & menDiasVisita.Replace("'", "''") & "', '" & txtNombre.Text.Replace("'", "''") & "' )"
                 Dim res As Integer = conn.GrabacionBD(sql)
             Else
-                sql = StringTable.GetString(17309) & txtTexto.Text.Replace("%", "[%]").Replace("'", "''") & "'"
+                sql = StringTable.GetString(17309) & txtTexto.Text.Replace("'", "''") & "'"
                 sql = sql & StringTable.GetString(17322) & txtNombre.Text.Replace("'", "''") & "'"
                 Dim where As String = StringTable.GetString(17337) & numEliminar
                 conn.Update_BD_Local(StringTable.GetString(17144), sql, "", True, where, True, "", "", "", IntTable.GetInt32(13944))
@@ -251,16 +250,16 @@ Public Class frmPlantillas
     End Sub
 
     ''' <summary>
-    ''' Returns one more than the num value the query gives. It returns 0 when the query gives NULL
+    ''' Returns one more than the num value the query gives. It returns 1 when the query gives NULL
     ''' or no row.
     ''' </summary>
     Public Function obtenerNumPlantilla() As Long
         Dim rs As DataTableReader
-        obtenerNumPlantilla = 0
+        obtenerNumPlantilla = 1
         rs = conn.ConsultaBD_DataTableReader(StringTable.GetString(17356))
         If rs.Read Then
             If IsDBNull(rs("num")) Then
-                obtenerNumPlantilla = 0
+                obtenerNumPlantilla = 1
             Else
                 obtenerNumPlantilla = rs("num") + 1
             End If
