@@ -26,7 +26,7 @@ Public Class frmPromociones
     ''' </summary>
     Public Shared ReadOnly Property Instance() As frmPromociones
         Get
-            If _Instance Is Nothing Then
+            If _Instance Is Nothing OrElse _Instance.IsDisposed Then
                 _Instance = New frmPromociones
             Else
                 _Instance.Activate()
@@ -159,6 +159,7 @@ Public Class frmPromociones
         ' is used both as the title and as the promotion id.
         Dim vscvfrmClientesCumpleaños = New frmListaClientesPromos(texto, dbTabla, idpromo, False)
         Dim result = vscvfrmClientesCumpleaños.ShowDialog()
+        vscvfrmClientesCumpleaños.Dispose()
     End Sub
 
     Private Sub btnOKCodPostal_Click(sender As Object, e As EventArgs) Handles btnOKCodPostal.Click
@@ -183,9 +184,9 @@ Public Class frmPromociones
 
     End Sub
     Private Sub btnOKConsumo_Click(sender As Object, e As EventArgs) Handles btnOKConsumo.Click
-        ' Only the case where both boxes are empty is stopped here. The query below converts each
+        ' The case where either box is empty is stopped here. The query below converts each
         ' box with CDbl.
-        If txtConsumoDesde.Text.Length = 0 And txtConsumoHasta.Text.Length = 0 Then
+        If txtConsumoDesde.Text.Length = 0 Or txtConsumoHasta.Text.Length = 0 Then
             Dim result As MsgBoxResult = MsgBox("Escriba el rango del historial de consumo.", MsgBoxStyle.OkOnly, "Sólo puede escribir números")
             txtConsumoDesde.Focus()
 
@@ -228,12 +229,13 @@ Public Class frmPromociones
 
     Private Sub btnOKVisitas_Click(sender As Object, e As EventArgs) Handles btnOKVisitas.Click
         If txtVisitas.Text.Length > 0 Then
-            ' The cutoff is AddMonths(13 - n). For example, typing 3 gives a date 10 months after
-            ' today, and typing 13 gives today.
-            Dim sql As String = "SELECT * FROM Seguimiento_Clientes WHERE clientID in (SELECT clientId FROM Seguimiento_Actividades WHERE [fecha]>#" & Format(DateTime.Now.AddMonths(13 - CInt(txtVisitas.Text)), formatos_fecha) & "# group by clientID)"
+            ' The window is the last month from now. For example, typing 3 keeps clients with at
+            ' least 3 activities in that month.
+            Dim sql As String = "SELECT * FROM Seguimiento_Clientes WHERE clientID in (SELECT clientId FROM Seguimiento_Actividades WHERE [fecha]>#" & Format(DateTime.Now.AddMonths(-1), formatos_fecha) & "# group by clientID having count(*) >= ?)"
 
 
             Dim adapTabla As OleDbDataAdapter = New OleDbDataAdapter(sql, AppGlobals2.Connection)
+            adapTabla.SelectCommand.Parameters.AddWithValue("@Visitas", CInt(txtVisitas.Text))
             Dim dbTabla As New DataSet
             Dim filasObtenidas As Integer = adapTabla.Fill(dbTabla, "TablaDatos")
             ListaClientesPromos(lblVisitas.Text & ": " & txtVisitas.Text & " o más veces al mes", dbTabla, lblVisitas.Text)
@@ -252,7 +254,7 @@ Public Class frmPromociones
     Private Sub btnOKCompras_Click(sender As Object, e As EventArgs) Handles btnOKCompras.Click
         If txtCompras.Text.Length > 0 Then
             'comprobar si está asociada la promoción
-            Dim sql As String = "SELECT * FROM Seguimiento_Clientes where clientId in( select clientId from Albaranes where FechaAlbaran>#" & Format(DateTime.Now.AddMonths(-6), formatos_fecha) & "# group by clientId having sum(totalPedido) >= " & CDbl(txtCompras.Text) & ")"
+            Dim sql As String = "SELECT * FROM Seguimiento_Clientes where clientId in( select clientId from Albaranes where FechaAlbaran>#" & Format(DateTime.Now.AddMonths(-6), formatos_fecha) & "# group by clientId having sum(totalPedido) >= " & CDbl(txtCompras.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
             Dim adapTabla As OleDbDataAdapter = New OleDbDataAdapter(sql, AppGlobals2.Connection)
             Dim dbTabla As New DataSet
             Dim filasObtenidas As Integer = adapTabla.Fill(dbTabla, "TablaDatos")

@@ -276,6 +276,24 @@ Public Class SMSPruebas
         End Using
     End Sub
 
+    ''' <summary>J6: Visitas lista los clientes con ese número de visitas o más en el último mes; los importes se
+    ''' escriben con coma decimal.</summary>
+    <Fact>
+    Public Sub J6_VisitasEImportesConDecimalesListanSusClientes()
+        Menu()
+        Sembrar()
+        Ejecutar("DELETE FROM Seguimiento_Actividades")
+        Ejecutar("INSERT INTO Seguimiento_Actividades (clientId, fecha) VALUES (1, ?), (1, ?), (1, ?), (2, ?), (2, ?), (2, ?)", Date.Today.AddDays(-3), Date.Today.AddDays(-5), Date.Today.AddDays(-9), Date.Today.AddDays(-3), Date.Today.AddMonths(-2), Date.Today.AddMonths(-3))
+        Ejecutar("INSERT INTO Albaranes (clientId, FechaAlbaran, totalPedido) VALUES (1, ?, 120.5), (2, ?, 120.4)", Date.Today.AddMonths(-2), Date.Today.AddMonths(-2))
+        Using promociones As New SMS.frmPromociones()
+            promociones.Show()
+            Dialogos.Control(Of TextBox)(promociones, "txtVisitas").Text = "3"
+            Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKVisitas_Click", "nombre"))
+            Dialogos.Control(Of TextBox)(promociones, "txtCompras").Text = "120,5"
+            Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKCompras_Click", "nombre"))
+        End Using
+    End Sub
+
     ''' <summary>J9: Citas se crea y cambia de tamaño (su cambio de tamaño ya no se llama a sí mismo sin fin); al cargarse
     ''' lee sus créditos con SQL oculto y no pasa de ahí.</summary>
     <Fact>
