@@ -28,9 +28,14 @@ Public Class frmSelAño
     End Sub
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        ' The list is editable, so Text may hold typed input; it is converted implicitly, and text
-        ' that is not a whole number raises an exception here.
-        anyo = ComboBox1.Text
+        ' The list is editable, so Text may hold typed input; text that is not a whole number
+        ' leaves the dialog open.
+        Dim valor As Integer
+        If Not Integer.TryParse(ComboBox1.Text, valor) Then
+            ComboBox1.Focus()
+            Exit Sub
+        End If
+        anyo = valor
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
