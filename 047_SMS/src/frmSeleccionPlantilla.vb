@@ -110,18 +110,20 @@ Public Class frmSeleccionPlantilla
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
-        Dim formAñadirTexto As New frmPlantillas(True)
+        Using formAñadirTexto As New frmPlantillas(True)
 
-        ' If the new template is cancelled, this picker stays open.
-        If formAñadirTexto.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ' If the new template is cancelled, this picker stays open.
+            If formAñadirTexto.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-            'Recuperamos el texto de la plantilla
-            Me._selectedText = formAñadirTexto._resultText
+                'Recuperamos el texto de la plantilla
+                Me._selectedText = formAñadirTexto._resultText
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-            Me.Close()
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Me.Close()
 
-        End If
+            End If
+
+        End Using
 
 
     End Sub
