@@ -59,8 +59,9 @@ Public Class frmPresentacionNube
         Dim Widy As Integer = CInt(sender.Width)
         Dim Heighty As Integer = CInt(sender.Height)
         ' Fills the panel top to bottom, from Panel1's colour down to white.
-        Dim myBrush As New Drawing2D.LinearGradientBrush(New Point(startX, startY), New Point(startX, startY + Heighty), Panel1.BackColor, Color.White)
-        e.Graphics.FillRectangle(myBrush, startX, startY, Widy, Heighty)
+        Using myBrush As New Drawing2D.LinearGradientBrush(New Point(startX, startY), New Point(startX, startY + Heighty), Panel1.BackColor, Color.White)
+            e.Graphics.FillRectangle(myBrush, startX, startY, Widy, Heighty)
+        End Using
         startY += Heighty + 10
     End Sub
     Private Sub Label3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Label2.Paint, Label10.Paint, Label12.Paint, PictureBox1.Paint, Label14.Paint, GroupBox1.Paint, GroupBox3.Paint, GroupBox2.Paint, Label8.Paint, Label31.Paint
@@ -73,8 +74,9 @@ Public Class frmPresentacionNube
         Dim startX As Integer = 0
         Dim Widy As Integer = CInt(sender.Width)
         Dim Heighty As Integer = CInt(sender.Height)
-        Dim myBrush As New Drawing2D.LinearGradientBrush(New Point(startX, startY), New Point(startX, startY + Heighty), Color.White, frPanel0.BackColor)
-        e.Graphics.FillRectangle(myBrush, startX, startY, Widy, Heighty)
+        Using myBrush As New Drawing2D.LinearGradientBrush(New Point(startX, startY), New Point(startX, startY + Heighty), Color.White, frPanel0.BackColor)
+            e.Graphics.FillRectangle(myBrush, startX, startY, Widy, Heighty)
+        End Using
         startY += Heighty + 10
     End Sub
 
@@ -197,8 +199,8 @@ Public Class frmPresentacionNube
                 ' The database password is the program name given to the constructor, and the user
                 ' ID and password are the typed e-mail and password, joined into the string as
                 ' typed.
-                conexion = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & MyPath & ";Jet OLEDB: Database Password=" & sNombrePrograma & ";Jet OLEDB:System Database=System.mdw;User ID=" & sEMail & ";Password=" & sPassword & ";"
-                Dim cn As New OleDbConnection(conexion)
+                conexion = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & MyPath & ";Jet OLEDB:Database Password=" & sNombrePrograma & ";Jet OLEDB:System Database=System.mdw;User ID=" & sEMail & ";Password=" & sPassword & ";"
+                Using cn As New OleDbConnection(conexion)
                 cn.Open()
                 If cn.State = ConnectionState.Open Then
                     ConexionNubeCrear = True
@@ -208,7 +210,7 @@ Public Class frmPresentacionNube
                     ' as any other failure.
                     Throw New Exception
                 End If
-                cn.Dispose()
+                End Using
             Else
                 frPanel0.Visible = False
                 frError.Visible = True
