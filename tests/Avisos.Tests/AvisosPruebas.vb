@@ -91,6 +91,16 @@ Public Class AvisosPruebas
         End Using
     End Sub
     <Fact>
+    Public Sub LaInformacionDeSqlServerDejaVerSuBotonCerrarBajoElAviso()
+        Dim conexion = BaseConColores()
+        Using f As New frmAvisoInfoSqlServer(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "es")
+            f.Show()
+            Dim cerrar = f.Controls.Find("Button1", True)(0)
+            Assert.Same(cerrar, f.GetChildAtPoint(New Point(cerrar.Left + cerrar.Width \ 2, cerrar.Top + cerrar.Height \ 2)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AvisoCaducidadMuestraLaFechaSeDespliegaYSeRecoge()
         Dim conexion = NuevaBase()
         Dim fecha = #5/31/2030#
