@@ -48,7 +48,7 @@ Partial Public Class Imprimir
                 End If
                 ' Truncation keeps two places whatever decimales says, and it cuts toward zero:
                 ' 3.459 becomes 3.45 and -1.239 becomes -1.23.
-                Pvp = System.Math.Truncate(100 * Pvp) / 100
+                Pvp = CDbl(System.Math.Truncate(100D * CDec(Pvp)) / 100D)
                 precio2 = CDbl(oDR(ResourceStrings.DecodeString(6042)))
                 If oDR(ResourceStrings.DecodeString(51328)) = True Then
                     precio2 = CDbl(oDR(ResourceStrings.DecodeString(6042)) - oDR(ResourceStrings.DecodeString(34777)))
@@ -169,7 +169,7 @@ Partial Public Class Imprimir
                 ' When the sale total is higher, the remaining sum is worked out here. Otherwise
                 ' the caller's importeCambio is printed as given.
                 If totalCobrar > CDbl(importeEntregado) Then
-                    lineaCambio = CStr(totalCobrar - CDbl(importeEntregado))
+                    lineaCambio = FormatNumber(totalCobrar - CDbl(importeEntregado), decimales)
                     While lineaCambio.Length < anchoTotal / 2 - ResourceStrings.DecodeString(51670).Length
                         lineaCambio = ResourceStrings.DecodeString(28706) + lineaCambio
                     End While
