@@ -33,7 +33,7 @@ Partial Public Class Imprimir
                 ' Truncates to two decimals toward zero rather than rounding: 12.349 gives 12.34
                 ' and -1.239 gives -1.23. The printed price can therefore fall short of the stored
                 ' one.
-                imporPRod = Truncate(imporPRod * 100) / 100
+                imporPRod = Truncate(CDec(imporPRod) * 100) / 100
                 diferencia = vtr.Item(ResourceStrings.DecodeString(6042)) - imporPRod
                 diferencia = Truncate(diferencia * 100) / 100
                 resprod = resprod & ProductoTicket(TextoTicketSangria() & ResourceStrings.DecodeString(28706) & vtr.Item(ResourceStrings.DecodeString(34856)) & ResourceStrings.DecodeString(51361), "", FormatNumber(imporPRod, decFormateo, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault), maxCaracteres) & ResourceStrings.DecodeString(23585)
