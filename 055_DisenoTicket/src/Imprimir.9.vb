@@ -28,7 +28,7 @@ Partial Public Class Imprimir
 
             ' Truncates toward zero to two decimals rather than rounding: 12.349 becomes 12.34 and
             ' -1.239 becomes -1.23. FormatNumber then pads or cuts the result to decimalPlaces.
-            importe = Math.Truncate(100.0 * importe) / 100.0
+            importe = CDbl(Math.Truncate(100D * CDec(importe)) / 100D)
             diferencia = lector(ResourceStrings.DecodeString(6042)) - importe
             diferencia = Math.Truncate(100.0 * diferencia) / 100.0
 
