@@ -45,9 +45,9 @@ Public Class frmAvisoImpresora
     Private Shared _instance As frmAvisoImpresora
     Public Shared ReadOnly Property Instance(conexion As OleDbConnection, disco As String, proc As String, tamaño As UtilidadesNet.RedimensionarNet, idiomaTrad As String) As frmAvisoImpresora
         Get
-            ' Only the first call builds the form; later calls ignore every argument and just
-            ' bring the existing window to the front.
-            If _instance Is Nothing Then
+            ' Only the first call, or the first after the window is disposed, builds the form; later
+            ' calls ignore every argument and just bring the existing window to the front.
+            If _instance Is Nothing OrElse _instance.IsDisposed Then
                 _instance = New frmAvisoImpresora(conexion, disco, proc, tamaño, idiomaTrad)
             Else
                 _instance.Activate()
