@@ -106,7 +106,7 @@ Partial Public Class frmPrincipal
         Else
             MsgBox("El texto de Concepto en configuración de propinas se encuentra vacio.", MsgBoxStyle.Information, "Aviso")
         End If
-        _conexionNet.Update_BD_Local("PROPINAS" & _copyCount, "UPDATE PROPINAS" & _selectedIndex & " set ACTIVADO=False")
+        _conexionNet.Update_BD_Local("PROPINAS" & _copyCount, "UPDATE PROPINAS" & _copyCount & " set ACTIVADO=False")
 
         ' The QR option is kept as the presence of an '2_42' row. The row is always deleted first,
         ' so enabling it leaves exactly one such row.
@@ -164,7 +164,7 @@ Partial Public Class frmPrincipal
             _consulta = "UPDATE CONFIGURACION SET PARAMETROS='" & IIf(BtnOnOffPropinaPreticket.Valor, "1", "0") & "' WHERE OPCION='2_43'"
 
 
-            _consulta = _consulta & ";insert into configuracion (Opcion,Parametros) values ('2_43','1')"
+            _consulta = _consulta & ";insert into configuracion (Opcion,Parametros) values ('2_43','" & IIf(BtnOnOffPropinaPreticket.Valor, "1", "0") & "')"
             _conexionNet.Insert_BD_Local("CONFIGURACION", _consulta)
         End If
         _dr.Close()

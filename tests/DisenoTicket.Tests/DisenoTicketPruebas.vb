@@ -50,6 +50,16 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
+    Public Sub J4_LaPropinaEnElPreticketApagadaSeGrabaApagada()
+        Dim diseno = frmPrincipal.Instance(conexion, "C", "P", "Español")
+        diseno.Show()
+        Control(Of TextBox)(diseno, "txtConcepto").Text = "Servicio"
+        Control(Of VisorCocina.btnOnOff)(diseno, "BtnOnOffPropinaPreticket").Valor = False
+        Control(Of Button)(diseno, "cmdGuardarDiseño").PerformClick()
+        Assert.Equal("0", Valor(conexion, "SELECT PARAMETROS FROM CONFIGURACION WHERE OPCION='2_43'"))
+    End Sub
+
+    <Fact>
     Public Sub J5_ModificarProductosCierraConOKYLoPide()
         Dim tamaño As New UtilidadesNet.RedimensionarNet(conexion, "C", "P")
         Dim ventana As New frmModificar(conexion, "C", "P", tamaño, New Point(0, 0), New Size(548, 224), "V", 7)
