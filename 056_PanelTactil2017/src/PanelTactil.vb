@@ -297,6 +297,10 @@ Public Class PanelTactil
         ' had hidden it.
         Me.Visible = False
 
+        tmrMovDerecha.Enabled = False
+        tmrMovIzquierda.Enabled = False
+        IniciarPanels()
+
         Dim cantidadObjetivo As Long = lista.Count
         Dim indice As Long = 0
 

@@ -53,6 +53,26 @@ Public Class PanelTactilPruebas
         End Using
     End Sub
 
+    ' El anfitrión vuelve a dar la lista (el seguimiento fotográfico de 045 tras grabar o borrar una foto) con otra página a la vista.
+    <Fact>
+    Public Sub UnaListaNuevaSeMuestraDesdeSuPrimeraPagina()
+        Using formulario As New Form With {.Size = New Drawing.Size(700, 320)}
+            Dim panel As New PanelTactil2017.PanelTactil With {.Size = New Drawing.Size(300, 200)}
+            formulario.Controls.Add(panel)
+            formulario.Show()
+            Dim lista As New List(Of Object)
+            For i = 0 To 13
+                lista.Add(New PanelTactil2017.ObjetoPanel With {.Valor = i, .TextoBoton = "Mosaico " & i})
+            Next
+            panel.MostrarLista(lista)
+            Pulsar(panel, "cmd_Der")
+            panel.MostrarLista(lista.Select(Function(o) CObj(New PanelTactil2017.ObjetoPanel With {.Valor = 20 + CInt(CType(o, PanelTactil2017.ObjetoPanel).Valor)})).ToList())
+            Assert.Equal("20,21,22,23", PaginaVisible(panel))
+            Pulsar(panel, "cmd_Der")
+            Assert.Equal("24,25,26,27", PaginaVisible(panel))
+        End Using
+    End Sub
+
     ' El nombre antiguo (PanelTactil.*) es la misma compilación: el mosaico pulsado llega a un manejador que lo declara con ese nombre.
     <Fact>
     Public Sub ConElNombreAntiguoElMosaicoPulsadoLlegaASuManejador()
