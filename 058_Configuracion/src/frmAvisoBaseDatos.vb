@@ -58,10 +58,10 @@ Public Class frmAvisoBaseDatos
     Public Function obtenerNombreBD() As String
         Dim resp As String = ""
         ' Takes the file name up to its first dot and upper-cases it, so a DataSource of
-        ' C:\Pos\Ventas.mdb gives VENTAS. For server-style connection strings, the Database name
-        ' is used instead.
+        ' C:\Pos\Ventas.mdb gives VENTAS. For server-style connection strings, which name no .mdb
+        ' or .accdb file, the Database name is used instead.
         resp = Split(IO.Path.GetFileName(_conexion.DataSource), ".")(0)
-        If LCase(_conexion.ConnectionString).Contains("data source") Or LCase(_conexion.ConnectionString).Contains("server") Then
+        If (LCase(_conexion.ConnectionString).Contains("data source") Or LCase(_conexion.ConnectionString).Contains("server")) AndAlso Not (LCase(_conexion.ConnectionString).Contains(".mdb") Or LCase(_conexion.ConnectionString).Contains(".accdb")) Then
             resp = _conexion.Database
         End If
         Return UCase(resp)
