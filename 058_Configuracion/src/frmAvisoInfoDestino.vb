@@ -7,7 +7,7 @@ Public Class frmAvisoInfoDestino
         Label1.Text = Label1.Text.Replace("[[numerotabla]]", registros)
 
     End Sub
-    Private Sub cmdSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSalir.Click
+    Private Sub cmdSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Yes means delete the data and No means keep it. Setting DialogResult closes the modal
         ' form.
         If optEliminar.Checked Then
@@ -20,7 +20,7 @@ Public Class frmAvisoInfoDestino
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSalir.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 End Class

@@ -97,6 +97,22 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
+    Public Sub J5_ElAvisoDeDatosEnDestinoSoloPideBorrarConContinuar()
+        Dim respuestas As New List(Of DialogResult)
+        For Each boton In {"cmdSalir", "Button1"}
+            Dim pulsar = Sub(ventana As Form)
+                             Control(Of RadioButton)(ventana, "optEliminar").Checked = True
+                             Control(Of Button)(ventana, boton).PerformClick()
+                         End Sub
+            Using aviso As New frmAvisoInfoDestino("prod", "30"), temporizador = AlAbrirse(pulsar, "frmAvisoInfoDestino")
+                respuestas.Add(aviso.ShowDialog())
+            End Using
+        Next
+        ' Con "Eliminar" marcado, Cancelar no borra (Cancel) y Continuar pide borrar los datos del destino (Yes).
+        Assert.Equal({DialogResult.Cancel, DialogResult.Yes}, respuestas.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub J6_AceptarDejaEnElTerminalLosEmpleadosDeLaLista()
         Ejecutar(conexion, "CREATE TABLE CPTerminales (Codigo INTEGER); INSERT INTO CPTerminales VALUES (7)")
         Ejecutar(conexion, "INSERT INTO empleados (Codigo, Nombre, Apellidos, CodigoCliente) VALUES (1, 'Ana', 'Gil', 7), (2, 'Luis', 'Mora', 0), (3, 'Eva', 'Sanz', 0)")
