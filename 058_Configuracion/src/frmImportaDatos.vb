@@ -82,15 +82,16 @@ Public Class frmImportaDatos
                         ' The button text is passed as the import type, e.g. cmdClientes gives "
                         ' &CLIENTES" with its spaces and ampersand, so changing a caption changes
                         ' what frmImportacion receives.
-                        Dim ventana As New frmImportacion(conn, selArchivo.FileName, UCase(cmd.Text), ColorProvider, TamaNet)
+                        Using ventana As New frmImportacion(conn, selArchivo.FileName, UCase(cmd.Text), ColorProvider, TamaNet)
 
-                        Dim res = ventana.ShowDialog
+                            Dim res = ventana.ShowDialog
+                        End Using
 
                 End Select
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
