@@ -121,6 +121,8 @@ Partial Public Class frmImportacion
             ' showing an empty mapping list.
             MsgBox("Se ha producido un error: " & ex.Message, MsgBoxStyle.Information)
             Me.Close()
+        Finally
+            ConOrigen.Dispose()
         End Try
 
     End Sub
@@ -148,6 +150,8 @@ Partial Public Class frmImportacion
             End If
 
         Catch ex As Exception
+        Finally
+            ConOrigen.Dispose()
         End Try
         Return Tablas
 
