@@ -120,7 +120,7 @@ Partial Public Class frmImportacion
         ' DestinationTable names that table. The function returns 0 when the reader gives no row.
         Dim cmdPto As New OleDb.OleDbCommand("Select Max(ixProductos.ixPos) from " & DestinationTable, _dbConnection)
         Dim misDatosPto As OleDb.OleDbDataReader = cmdPto.ExecuteReader()
-        If misDatosPto.Read() Then Ret = misDatosPto(0)
+        If misDatosPto.Read() AndAlso Not IsDBNull(misDatosPto(0)) Then Ret = misDatosPto(0)
         misDatosPto.Close()
         cmdPto.Dispose()
 
@@ -134,7 +134,7 @@ Partial Public Class frmImportacion
         ' for the query to run.
         Dim cmdPto As New OleDb.OleDbCommand("Select Max(ixClientes.ixPos) from " & DestinationTable, _dbConnection)
         Dim misDatosPto As OleDb.OleDbDataReader = cmdPto.ExecuteReader()
-        If misDatosPto.Read() Then Ret = misDatosPto(0)
+        If misDatosPto.Read() AndAlso Not IsDBNull(misDatosPto(0)) Then Ret = misDatosPto(0)
         misDatosPto.Close()
         cmdPto.Dispose()
 
@@ -148,7 +148,7 @@ Partial Public Class frmImportacion
         ' for the query to run.
         Dim cmdPto As New OleDb.OleDbCommand("Select Max(ixServicios.ixPos) from " & DestinationTable, _dbConnection)
         Dim misDatosPto As OleDb.OleDbDataReader = cmdPto.ExecuteReader()
-        If misDatosPto.Read() Then Ret = misDatosPto(0)
+        If misDatosPto.Read() AndAlso Not IsDBNull(misDatosPto(0)) Then Ret = misDatosPto(0)
         misDatosPto.Close()
         cmdPto.Dispose()
 
