@@ -137,6 +137,8 @@ Partial Public Class frmImportacion
             End If
         Catch ex As Exception
             Dim result As MsgBoxResult = MsgBox("Se ha producido un error durante la importacion de los datos.", MsgBoxStyle.Information)
+        Finally
+            conSqLite.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -246,6 +248,8 @@ Partial Public Class frmImportacion
             End If
         Catch ex As Exception
             Dim result As MsgBoxResult = MsgBox("Se ha producido un error durante la importacion de los datos.", MsgBoxStyle.Information)
+        Finally
+            conSqLite.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -333,6 +337,8 @@ Partial Public Class frmImportacion
             End If
         Catch ex As Exception
             Dim result As MsgBoxResult = MsgBox("Se ha producido un error durante la importacion de los datos.", MsgBoxStyle.Information)
+        Finally
+            conSqLite.Dispose()
         End Try
     End Sub
     ''' <summary>
