@@ -32,6 +32,7 @@ Partial Public Class frmPrincipalSolver
         If _isAccessDatabase = False Then
             Dim CopiasSeguridad = New CopiaSeguridad.frmPrincipal(_dbConnection, _diskName, _procedureName, _translationLanguage)
             Dim dr As DialogResult = CopiasSeguridad.ShowDialog()
+            CopiasSeguridad.Dispose()
 
             ' An OK result from the backup window closes this menu with OK too, so the caller sees
             ' that a backup action took place.
@@ -75,15 +76,15 @@ Partial Public Class frmPrincipalSolver
 
 
     Private Sub CopyConfigFileClick(sender As System.Object, e As System.EventArgs)
-        If File.Exists(_backupFilePath) Then
-            File.Copy(_backupFilePath & StringTable.Leer(15542), Application.StartupPath, True)
+        If File.Exists(_backupFilePath & StringTable.Leer(15542)) Then
+            File.Copy(_backupFilePath & StringTable.Leer(15542), Path.Combine(Application.StartupPath, Path.GetFileName(_backupFilePath & StringTable.Leer(15542))), True)
         End If
     End Sub
 
 
     Private Sub CopyBackupFileClick(sender As System.Object, e As System.EventArgs) Handles btnImagenesServidor.Click, lblImagenesServidor.Click
-        If File.Exists(_backupFilePath) Then
-            File.Copy(_backupFilePath & StringTable.Leer(15542), Application.StartupPath, True)
+        If File.Exists(_backupFilePath & StringTable.Leer(15542)) Then
+            File.Copy(_backupFilePath & StringTable.Leer(15542), Path.Combine(Application.StartupPath, Path.GetFileName(_backupFilePath & StringTable.Leer(15542))), True)
         End If
     End Sub
 
@@ -93,11 +94,13 @@ Partial Public Class frmPrincipalSolver
         ' _dbConnection.
         Dim ImportarForm = New frmImportaDatos(_connectionManager._conexion, _colorizer, _resizer)
         Dim dr As DialogResult = ImportarForm.ShowDialog()
+        ImportarForm.Dispose()
     End Sub
 
     Private Sub ShowDatabaseWarningClick(sender As System.Object, e As System.EventArgs) Handles btnSqlServer.Click, lblSqlServer.Click
         Dim SQLServer = New frmAvisoBaseDatos(_dbConnection, _diskName, _procedureName, _resizer, _translationLanguage)
         Dim dr As DialogResult = SQLServer.ShowDialog()
+        SQLServer.Dispose()
     End Sub
 
     Private Sub OpenLanguageSwitchClick(sender As System.Object, e As System.EventArgs) Handles btnIdioma.Click, lblIdioma.Click
@@ -126,6 +129,7 @@ Partial Public Class frmPrincipalSolver
     Private Sub SelectEmployeesClick(sender As System.Object, e As System.EventArgs) Handles btnEmpleadosTerminal.Click, lblEmpleadosTerminal.Click
         Dim Empleados As New frmSelEmpleados(_dbConnection, _diskName, _procedureName, _translationLanguage)
         Dim dr As DialogResult = Empleados.ShowDialog()
+        Empleados.Dispose()
     End Sub
     Private Sub SaveKitchenFontSize()
 
