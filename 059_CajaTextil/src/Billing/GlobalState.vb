@@ -214,7 +214,7 @@ Partial Module GlobalState
         cUsuario = ""
         DocumentNumber = ""
         Dim cConDB_config As String = StringTable.GetString(76382) & Application.StartupPath & StringTable.GetString(76475)
-        Dim cCon_config As New OleDbConnection(cConDB_config)
+        Using cCon_config As New OleDbConnection(cConDB_config)
         cCon_config.Open()
         Dim cConexion_config As New ConexionBD(cCon_config)
         Dim cSql As String = StringTable.GetString(84075)
@@ -225,6 +225,7 @@ Partial Module GlobalState
         End If
         cDR.Close()
         cCon_config.Close()
+        End Using
 
     End Sub
 
