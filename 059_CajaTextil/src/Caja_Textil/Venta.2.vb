@@ -48,7 +48,7 @@ Partial Public Class Venta
 
             If VentaYaCerrada(bd, NumFactura, codFormaPago) Then
                 bd.GenerarIncidencia(IncidenciasDC.TIPO_ELIMINAR_FACTURA, SeccionDatComple_Incidencia.COD_EMPLEADO_ELIMINADO & codEmpleadoElimina, operacion:=SeccionDatComple_Incidencia.ID_FACTURA &
-                                     Me.NumTicketFactura & SeccionDatComple_Incidencia.SALTO_LINEA &
+                                     codFormaPago & SeccionDatComple_Incidencia.SALTO_LINEA &
                              CAJERO_DC & usandoReader(2),
                              codEmpleado:=codEmpleadoElimina)
             Else
