@@ -86,7 +86,7 @@ Partial Public Class Venta
             Dim TecladoText As String = ""
             ' Quotes in IDProducto are doubled for the literal. A NULL Devuelto counts as not
             ' returned.
-            Dim sqlComentario As String = "SELECT TecladoText FROM ComentariosPendienteRecoger WHERE NumVenta = " & NumVenta & " AND IDProducto = '" & Replace(dtreadStockDet("IDProducto").ToString(), "'", "''") & "' AND (Devuelto <> 'True' OR Devuelto Is NULL)"
+            Dim sqlComentario As String = "SELECT TecladoText, Fecha FROM ComentariosPendienteRecoger WHERE NumVenta = " & NumVenta & " AND IDProducto = '" & Replace(dtreadStockDet("IDProducto").ToString(), "'", "''") & "' AND (Devuelto <> 'True' OR Devuelto Is NULL)"
             Dim dtreadComentario As DataTableReader
             dtreadComentario = bd.ConsultaBD_DataTableReader(sqlComentario)
             While dtreadComentario.Read
