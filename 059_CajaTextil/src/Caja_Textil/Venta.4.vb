@@ -12,10 +12,10 @@ Partial Public Class Venta
 
         cadena = "UPDATE Pedidos_tmp SET "
 
-        cadena += "Precio_Costo = " & linea.Cells("Precio_Costo").Value
-        cadena += ", Porc_Desc = " & linea.Cells("Porc_Desc").Value
-        cadena += ", Desc_Unid = " & linea.Cells("Desc_Unid").Value
-        cadena += ", Importe = " & linea.Cells("Importe").Value
+        cadena += "Precio_Costo = " & Convert.ToString(linea.Cells("Precio_Costo").Value, System.Globalization.CultureInfo.InvariantCulture)
+        cadena += ", Porc_Desc = " & Convert.ToString(linea.Cells("Porc_Desc").Value, System.Globalization.CultureInfo.InvariantCulture)
+        cadena += ", Desc_Unid = " & Convert.ToString(linea.Cells("Desc_Unid").Value, System.Globalization.CultureInfo.InvariantCulture)
+        cadena += ", Importe = " & Convert.ToString(linea.Cells("Importe").Value, System.Globalization.CultureInfo.InvariantCulture)
         cadena += ", Id_Producto = " & linea.Cells("Id_producto").Value
 
         If linea.Cells(12).Value = True Then
