@@ -76,16 +76,16 @@ Partial Public Class Venta
                 Dim cantidad As Double = fila.Cells(StringTable.GetString(786)).Value
                 Dim imp_pvp_sin_iva As Double = fila.Cells(StringTable.GetString(3103)).Value
 
-                Dim descuento_fila As Double = cantidad * (descuento / NumberTable.GetDouble(56420)) 'porcentaje de descuento a fila
-                Dim imp_pvp_sin_iva_neto As Double = cantidad - descuento_fila
+                Dim descuento_fila As Double = imp_pvp_sin_iva * (descuento / NumberTable.GetDouble(56420)) 'porcentaje de descuento a fila
+                Dim imp_pvp_sin_iva_neto As Double = imp_pvp_sin_iva - descuento_fila
 
-                Dim impPvpSinIvaConDto As Double = cantidad - descuento_fila
+                Dim impPvpSinIvaConDto As Double = imp_pvp_sin_iva - descuento_fila
                 ' Tax and surcharge are both recomputed from the discounted net, not from the
                 ' original price.
                 Dim impPvpIvaConDto As Double = ObtenerValorImpuesto(GlobalState.IsDemoMode, impPvpSinIvaConDto, fila.Cells(StringTable.GetString(3373)).Value)
                 Dim impRecargoConDto As Double = ObtenerValorImpuesto(GlobalState.IsDemoMode, impPvpSinIvaConDto, fila.Cells(StringTable.GetString(3534)).Value)
 
-                fila.Cells(StringTable.GetString(786)).Value = Math.Round(imp_pvp_sin_iva_neto, NumberTable.GetInt32(56428))
+                fila.Cells(StringTable.GetString(3103)).Value = Math.Round(imp_pvp_sin_iva_neto, NumberTable.GetInt32(56428))
                 ' The row discount is added to what the cell already holds, so applying a discount
                 ' twice accumulates both amounts.
                 fila.Cells(StringTable.GetString(3136)).Value += Math.Round(descuento_fila, NumberTable.GetInt32(56432))
