@@ -91,7 +91,7 @@ Partial Public Class Venta
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValuesFin_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorConsecutivo, nroMaxConsecutivoAODeta)
             bd.Update_BD_Local(sql, frmMenuAdmin.Version_de_Windows, frmMenuAdmin.ConTest)
 
-            '========================= descuenta cantidades. 
+            '========================= devuelve las cantidades al stock. 
             If esBoleta Then
                 sql = "update invent_boletas set Stock=Stock+" &
                     dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CantVendida) &
@@ -104,7 +104,7 @@ Partial Public Class Venta
             Else
                 tr = bd.ConsultaBD_DataTableReader(F2326_Invdet_SQLSELECT(bd, numFacturaReal, CStr(dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo))), CStr(dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo)))
                 If tr.Read Then
-                    sql = "   update invent set Stock=Stock-" & dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CantVendida)
+                    sql = "   update invent set Stock=Stock+" & dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CantVendida)
                     sql = sql & " where Codart='" & dr.Item(VariablesGlobales.sqlBDLocal_nombreCampo_CodigoArticulo) & "' and flag='S' and tipoBD='L' "
                     bd.Update_BD_Local(sql, frmMenuAdmin.Version_de_Windows, frmMenuAdmin.ConTest)
                 End If
