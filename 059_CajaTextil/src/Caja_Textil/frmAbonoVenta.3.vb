@@ -104,6 +104,7 @@ Partial Public Class frmAbonoVenta
                 While LECTOR_DEV.Read
                     fechas = fechas & LECTOR_DEV("UNIDADES") & " - " & Mid(CStr(LECTOR_DEV("FECHA")), 1, 10) & ", "
                 End While
+                LECTOR_DEV.Close()
                 ' Drops the trailing ", ". With no matching returns the cell ends up empty,
                 ' replacing the date read from the sale line.
                 If fechas.Length > 0 Then
