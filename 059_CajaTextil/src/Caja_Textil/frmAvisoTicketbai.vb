@@ -25,6 +25,8 @@ Public Class frmAvisoTicketbai
         Call InitializeComponent()
         Apariencia.ColorearFormulario(Me)
         GlobalState.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, tamaño.Width, tamaño.Height, True)
+        Me.Top = posicion.Y
+        Me.Left = posicion.X
     End Sub
 
     Private Sub cmd_Salir_Click(sender As System.Object, e As System.EventArgs) Handles cmd_Salir.Click
