@@ -131,6 +131,17 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
+    Public Sub J8_ElCobroConArreglosSeAbreConLaCajaSinCerrarYMarcaLaRecogidaConGuion()
+        AbrirCaja()
+        Ejecutar(conexion, "INSERT INTO Cajas (codigo_caja, fecha_cierre_caja) VALUES (?, NULL)", GlobalState.CashRegisterId)
+        ' La recogida no está entre los controles que se muestran: se lee su casilla.
+        Dim recogida = Function(cobro As frmCobrar) CType(GetType(frmCobrar).GetProperty("chk_Recogida", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(cobro), CheckBox).Checked
+        Assert.False(recogida(New frmCobrar(Point.Empty, New Size(800, 520), 15.5, ValueHolder.Value, False, Date.Today, True, Nothing)))
+        Ejecutar(conexion, "UPDATE Cajas SET fecha_cierre_caja = '-'")
+        Assert.True(recogida(New frmCobrar(Point.Empty, New Size(800, 520), 15.5, ValueHolder.Value, False, Date.Today, True, Nothing)))
+    End Sub
+
+    <Fact>
     Public Sub J10_LaTablaDeTallasYColoresMuestraPreciosYEligeLaCelda()
         Ejecutar(conexion, "INSERT INTO T_Tallas_color (Cod_Producto, Codigo, Talla, Color, FABRICANDO, entregado_Almacen, Stock, PVU) VALUES (10, 'C38R', 38, 1, 3, 2, 2, 14), (10, 'C40R', 40, 1, 6, 5, 5, 15)")
         Ejecutar(conexion, "INSERT INTO T_colores (COD_Color, Color, Color_ole, activo, cod_producto) VALUES (1, 'Rojo', '255', 1, 10)")

@@ -103,8 +103,9 @@ Partial Public Class frmCobrar
 
         With GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT fecha_cierre_caja FROM Cajas WHERE codigo_caja = " & codigoCaja)
 
+            Try
             If .Read() Then
-                If IsDBNull(.Item("fecha_cierre_caja")) = True Then
+                If IsDBNull(.Item("fecha_cierre_caja")) = False Then
                     If .Item("fecha_cierre_caja") = "-" Then
 
                         intRet = 1
@@ -114,7 +115,9 @@ Partial Public Class frmCobrar
                 End If
             End If
 
+            Finally
             .Close()
+            End Try
         End With
 
         Return intRet
