@@ -160,6 +160,31 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
+    Public Sub J10_LaCeldaDeUnProductoConUnPedidoSinFechaDeLlegadaLoElige()
+        Ejecutar(conexion, "INSERT INTO T_Tallas_color (Cod_Producto, Codigo, Talla, Color, FABRICANDO, entregado_Almacen, Stock, PVU) VALUES (10, 'C38R', 38, 1, 3, 2, 2, 14)")
+        Ejecutar(conexion, "INSERT INTO T_colores (COD_Color, Color, Color_ole, activo, cod_producto) VALUES (1, 'Rojo', '255', 1, 10)")
+        Ejecutar(conexion, "INSERT INTO arc_gestion_compras (par_cod_empresa, par_f_prev_llegada, PAR_NUm_bultos) VALUES (10, NULL, 8)")
+        AbrirCaja()
+        Dim tallas As New frmTallaColor(Point.Empty, New Size(800, 600), New GlobalState.QuoteDetail("10", "Camisa", "8410001", "", "", 12.5, 4, 0, 21, False, "", "", "", 12.5, 4))
+        tallas.Show()
+        Dim rejilla = Control(Of DataGridView)(tallas, "gridTCInfo")
+        rejilla.CurrentCell = rejilla.Item(0, 0)
+        Pulsar(tallas, "gridTCInfo_CellClick", New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal("C38R", tallas._selectedEntry.Source)
+        Assert.Equal("0", Control(Of TextBox)(tallas, "txt_unidadesPed").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J10_SinColoresPulsarLaCabeceraDeUnaTallaNoEligeNada()
+        Ejecutar(conexion, "INSERT INTO T_Tallas_color (Cod_Producto, Codigo, Talla, Color, FABRICANDO, entregado_Almacen, Stock, PVU) VALUES (10, 'C38R', 38, 1, 3, 2, 2, 14)")
+        AbrirCaja()
+        Dim tallas As New frmTallaColor(Point.Empty, New Size(800, 600), New GlobalState.QuoteDetail("10", "Camisa", "8410001", "", "", 12.5, 4, 0, 21, False, "", "", "", 12.5, 4))
+        tallas.Show()
+        Pulsar(tallas, "gridTCInfo_CellClick", New DataGridViewCellEventArgs(0, -1))
+        Assert.Null(tallas._selectedEntry)
+    End Sub
+
+    <Fact>
     Public Sub J11_ElTicketRegaloDeLaUltimaVentaSeImprimeSinPrecios()
         Dim archivo = IO.Path.Combine(Carpeta(), "impresora.txt")
         Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", archivo)

@@ -189,6 +189,7 @@ Namespace Caja_Textil
         End Sub
 
         Private Sub gridTCInfo_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridTCInfo.CellClick
+            If gridTCInfo.CurrentCell Is Nothing Then Exit Sub
             Call MostrarProducto(gridTCInfo.CurrentCell.RowIndex, gridTCInfo.CurrentCell.ColumnIndex)
         End Sub
         Private Sub MostrarProducto(ByVal fila As Integer, ByVal columna As Integer)
@@ -223,7 +224,7 @@ Namespace Caja_Textil
             rs = GlobalState.Connection2.ConsultaBD_DataTableReader(sql)
             If rs.Read Then
                 ' Only the first row returned is examined.
-                If rs("par_f_prev_llegada") >= Date.Now Then
+                If Not IsDBNull(rs("par_f_prev_llegada")) AndAlso rs("par_f_prev_llegada") >= Date.Now Then
                     ObtenerStocksProducto = rs("PAR_NUm_bultos")
                     fcc = rs("PAR_F_prev_llegada")
                 End If
