@@ -94,6 +94,7 @@ Public Class frmUltimaVenta
         Dim FormTR As New frmTicketRegalo(GlobalState.Connection, GlobalState.DocumentSeries, GlobalState.DocumentNumber,
                                           Me._tamTRegalo, Me._posTRegalo, GlobalState.ReceiptType, Me._numFactura, True, False)
         FormTR.ShowDialog()
+        FormTR.Dispose()
         'el ticket de regalo te puede mandar al deactivate
         cerrarPorDeactivate = True
     End Sub
