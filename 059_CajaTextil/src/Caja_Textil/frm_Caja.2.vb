@@ -146,6 +146,7 @@ Partial Public Class frm_Caja
                     Dim frmAviso As New frmAvisoClienteIncompleto(GlobalState.Connection, GlobalState.DocumentSeries, GlobalState.DocumentNumber, GlobalState.ReceiptType, Posicion, Tama, NumCliente)
                     Dim resf As DialogResult
                     resf = frmAviso.ShowDialog()
+                    frmAviso.Dispose()
                     ' Only this dialog result marks the customer as complete. Any other result
                     ' leaves the sale without the selected customer.
                     If resf = NumberTable.GetNumber(44212) Then ClienteOK = NumberTable.GetNumber(44216)
@@ -186,6 +187,7 @@ Partial Public Class frm_Caja
                     Dim frmAviso As New frmAvisoClienteIncompleto(GlobalState.Connection, GlobalState.DocumentSeries, GlobalState.DocumentNumber, GlobalState.ReceiptType, Posicion, Tama, NumCliente)
                     Dim resf As DialogResult
                     resf = frmAviso.ShowDialog()
+                    frmAviso.Dispose()
                     If resf = NumberTable.GetNumber(44296) Then ClienteOK = NumberTable.GetNumber(44300)
                 End If
 
