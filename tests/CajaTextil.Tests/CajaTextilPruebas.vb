@@ -88,6 +88,16 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
+    Public Sub J5_ConLaCantidadVaciaElIntroNoVendeNiFalla()
+        Dim caja = AbrirCaja()
+        Dim cantidad = Control(Of TextBox)(caja, "txtCantidad")
+        Control(Of Label)(caja, "lblNomProd").Tag = New GlobalState.QuoteDetail("10", "Camisa", "8410001", "", "", 12.5, 4, 0, 21, False, "", "", "", 12.5, 4)
+        cantidad.Text = ""
+        Teclear(cantidad, "OnQuantityKeyPress", caja)
+        Assert.Equal(0L, Valor(conexion, "SELECT COUNT(*) FROM Factura_Temp"))
+    End Sub
+
+    <Fact>
     Public Sub J7_ElUsuarioTecleadoPoneSuClienteEnLaVenta()
         Ejecutar(conexion, "INSERT INTO Empleados (Usuario, Nombre, Apellidos, ID) VALUES ('ana', 'Ana', 'Gil', 7)")
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, Apellidos, cif) VALUES (7, 'Lucía', 'Mar', '123X')")

@@ -37,7 +37,7 @@ Partial Public Class frm_Caja
 
     Private Sub OnQuantityKeyPress(sender As Object, e As KeyPressEventArgs)
         If e.KeyChar = ChrW(Keys.Enter) Then
-            If lblNomProd.Tag IsNot Nothing Then
+            If lblNomProd.Tag IsNot Nothing AndAlso IsNumeric(txtCantidad.Text) Then
                 ' The sale uses the item stored in the tag; when the tag is Nothing, Enter sells
                 ' nothing.
                 Call Venta(lblNomProd.Tag, CDbl(txtCantidad.Text), txtCod.Text, "BotonProd", False)
@@ -130,6 +130,7 @@ Partial Public Class frm_Caja
                         Dim os As PanelItem = CType(lbl_Empleado.Tag, PanelItem)
                         Dim UformularioAviso As New FacturacionElectronicaPV.frmAvisoClienteIncompleto(Connection, DocumentSeries, DocumentNumber, ReceiptType, UubicacionVentana, UsizeVentana, idcli)
                         Dim UresultadoAviso As DialogResult = UformularioAviso.ShowDialog
+                        UformularioAviso.Dispose()
                         ' Any result other than OK leaves the current customer unchanged.
                         If UresultadoAviso = Windows.Forms.DialogResult.OK Then
                             entro = True
@@ -168,6 +169,7 @@ Partial Public Class frm_Caja
                         Dim os As PanelItem = CType(lbl_Empleado.Tag, PanelItem)
                         Dim UformularioAviso As New FacturacionElectronicaPV.frmAvisoClienteIncompleto(Connection, DocumentSeries, DocumentNumber, ReceiptType, UubicacionVentana, UsizeVentana, idcli)
                         Dim UresultadoAviso As DialogResult = UformularioAviso.ShowDialog
+                        UformularioAviso.Dispose()
                         If UresultadoAviso = Windows.Forms.DialogResult.OK Then
                             entro = True
                             MantenemosCliente(idcli)
