@@ -9,7 +9,9 @@ Partial Public Class frmImportacion
         Try
             Dim aSQL As String = Resources.StringTable.DecodeString(11137)
             Dim aOleDbCommand As New System.Data.OleDb.OleDbCommand(aSQL, _connection)
-            Dim aOleDbDataReader As System.Data.OleDb.OleDbDataReader = aOleDbCommand.ExecuteReader
+            Dim aOleDbDataReader As System.Data.OleDb.OleDbDataReader = Nothing
+            Try
+                aOleDbDataReader = aOleDbCommand.ExecuteReader
             If aOleDbDataReader.Read Then
                 If aOleDbDataReader(Resources.StringTable.DecodeString(10934)) = Resources.IntLiterals.GetValue(6400) Then
                     aOleDbCommand.Dispose()
@@ -18,8 +20,10 @@ Partial Public Class frmImportacion
                     aOleDbCommand.Dispose()
                 End If
             End If
-            aOleDbDataReader.Close()
-            aOleDbCommand.Dispose()
+            Finally
+                If aOleDbDataReader IsNot Nothing Then aOleDbDataReader.Close()
+                aOleDbCommand.Dispose()
+            End Try
         Catch ex As System.Exception
 
         End Try
