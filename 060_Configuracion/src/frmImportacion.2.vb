@@ -116,6 +116,8 @@ Partial Public Class frmImportacion
 
             Exit Sub
 
+        Finally
+            myConnection.Dispose()
         End Try
 
     End Sub
@@ -147,6 +149,8 @@ Partial Public Class frmImportacion
             End If
         Catch myException As Exception
 
+        Finally
+            conexion.Dispose()
         End Try
         Return tablas
     End Function
