@@ -29,11 +29,14 @@ Partial Public Class frmImportacion
 
         ' Only the first row's first column is read and converted with CLng. If no row matches,
         ' the default value from the constants is returned.
-        If reader.Read() Then
-            GetRecordCount = CLng(reader.Item(0))
-        End If
-        reader.Close()
-        Comando.Dispose()
+        Try
+            If reader.Read() Then
+                GetRecordCount = CLng(reader.Item(0))
+            End If
+        Finally
+            reader.Close()
+            Comando.Dispose()
+        End Try
     End Function
 
     Private Function GetRowTotal() As Long
@@ -48,11 +51,14 @@ Partial Public Class frmImportacion
         reader = Comando.ExecuteReader()
 
         ' Only the first row's first column is read. The default value stays when nothing matches.
-        If reader.Read() Then
-            GetRowTotal = CLng(reader.Item(0))
-        End If
-        reader.Close()
-        Comando.Dispose()
+        Try
+            If reader.Read() Then
+                GetRowTotal = CLng(reader.Item(0))
+            End If
+        Finally
+            reader.Close()
+            Comando.Dispose()
+        End Try
     End Function
 #End Region
 
