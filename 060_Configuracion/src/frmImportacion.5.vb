@@ -164,9 +164,10 @@ Partial Public Class frmImportacion
             End Select
 
         Catch ex As Exception
-            ' Any exception from opening, reading or inserting ends here with the same date-format
-            ' message.
-            Dim response As MsgBoxResult = MsgBox("No se ha realizado ninguna modificación, revise el formato de fecha" & vbNewLine & "DD/MM/AAAA", 0, "Imposible realizar la copia")
+            ' Any exception from opening, reading or inserting ends here and its detail is shown.
+            Dim response As MsgBoxResult = MsgBox("Se ha producido un error durante la importación; es posible que algunos registros ya se hayan insertado." & vbNewLine & ex.Message, 0, "Imposible realizar la copia")
+        Finally
+            conn.Dispose()
         End Try
 
     End Sub
