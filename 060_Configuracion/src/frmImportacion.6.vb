@@ -23,6 +23,7 @@ Partial Public Class frmImportacion
             Dim frm As New frmAvisoInfoDestino(DestinationKey, CStr(num))
             Dim resp As System.Windows.Forms.DialogResult
             resp = frm.ShowDialog()
+            frm.Dispose()
             If resp = Windows.Forms.DialogResult.Yes Then
                 'Borrar articulos y luego hacer la importación
                 Dim Borrararticulos As New OleDbCommand(mBD.CadSQL_DeleteFila & DestinationKey, _connection)
@@ -50,7 +51,7 @@ Partial Public Class frmImportacion
             If conn.State = ConnectionState.Open Then
                 frProgreso.Visible = True            'Mostramos el mensaje al usuario que espere
                 ' Hiding the button keeps the import from being started a second time while it
-                ' runs. Nothing shown here makes it visible again.
+                ' runs. Only a failed import makes it visible again.
                 cmdImportar.Visible = False
 
                 ' Each Tag holds the source column name the user assigned to that button.
@@ -140,7 +141,11 @@ Partial Public Class frmImportacion
         Catch ex As Exception
             ' Any failure, from opening the source to a single insert, shows the same
             ' database-access message.
+            frProgreso.Visible = False
+            cmdImportar.Visible = True
             Dim values As MsgBoxResult = MsgBox(My.Resources.strErrAccesoBBDD, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Resources.strErrTitulo)
+        Finally
+            conn.Dispose()
         End Try
 
     End Sub
@@ -162,6 +167,7 @@ Partial Public Class frmImportacion
             Dim frm As New frmAvisoInfoDestino(DestinationKey, CStr(num))
             Dim resp As System.Windows.Forms.DialogResult
             resp = frm.ShowDialog()
+            frm.Dispose()
             If resp = Windows.Forms.DialogResult.Yes Then
                 'Borrar articulos y luego hacer la importación
                 Dim Borrararticulos As New OleDbCommand(mBD.CadSQL_DeleteFila & DestinationKey, _connection)
@@ -241,7 +247,11 @@ Partial Public Class frmImportacion
                 lblImportacionFinalizada.Visible = True
             End If
         Catch ex As Exception
+            frProgreso.Visible = False
+            cmdImportar.Visible = True
             Dim values As MsgBoxResult = MsgBox(My.Resources.strErrAccesoBBDD, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Resources.strErrTitulo)
+        Finally
+            conn.Dispose()
         End Try
 
     End Sub
@@ -261,6 +271,7 @@ Partial Public Class frmImportacion
             If r.Read() Then
                 Select Case r.Item(mBDServicios.CampoCodigo)
                     Case mBDServicios.CodigoSG
+                        r.Close()
                         com.Dispose()
                         com = New OleDbCommand(mBDServicios.CadSQL_InsertServGeneral, _connection)
                         Dim p As Integer = com.ExecuteNonQuery()
