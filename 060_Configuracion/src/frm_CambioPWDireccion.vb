@@ -20,6 +20,7 @@ Public Class frm_CambioPWDireccion
     Dim nombreRazonSocial As String = ""
 
     Sub New(conexion As OleDb.OleDbConnection, disco As String, proc As String, tamaño As Utilidades.Redimensionar, idiomaTrad As String)
+        ficheroTraduccion = idiomaTrad
         Me.conexion = conexion
         Me.disco = disco
         Me.proc = proc
@@ -40,6 +41,7 @@ Public Class frm_CambioPWDireccion
     End Sub
 
     Sub New(conexion As OleDb.OleDbConnection, disco As String, proc As String, tamaño As Utilidades.Redimensionar, idiomaTrad As String, _recordando As Boolean)
+        ficheroTraduccion = idiomaTrad
         recordando = _recordando
         Me.conexion = conexion
         Me.disco = disco
@@ -452,7 +454,7 @@ Public Class frm_CambioPWDireccion
 
         If reg.Read Then
 
-            Dim sOrden As String = "update changePW set (fechaNacimiento =" & ChrW(34) & fechaNacimiento & ChrW(34)
+            Dim sOrden As String = "update changePW set fechaNacimiento =" & ChrW(34) & fechaNacimiento & ChrW(34)
             sOrden = sOrden & ", apellidoMadre=" & ChrW(34) & apellidoSQL & ChrW(34)
 
             Dim condicion As String = ""
