@@ -37,6 +37,7 @@ Public Class frm_ContratoConfi
         Procedencia = proc
         Path_Global = UnidadDisco & Procedencia
         ScreenResizer = tamaño
+        Idioma = idiomaTrad
         oConn = conexion
         ' oConn must be set before these calls, because obtenerNombreBD and the colouring in
         ' lanzarPrincipal both read it.
@@ -135,7 +136,7 @@ Public Class frm_ContratoConfi
         ' depend on case.
         db = Split(System.IO.Path.GetFileName(oConn.DataSource), ".")(0)
 
-        If LCase(oConn.ConnectionString).Contains(".accdb") Or LCase(oConn.ConnectionString).Contains(".mdb") Then
+        If Not (LCase(oConn.ConnectionString).Contains(".accdb") Or LCase(oConn.ConnectionString).Contains(".mdb")) Then
             db = oConn.Database
         End If
         Return UCase(db)
