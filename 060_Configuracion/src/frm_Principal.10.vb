@@ -24,12 +24,15 @@ Partial Public Class frm_Principal
         DiscountAmount = Me.Height
     End Sub
 
+    Private _wasMaximized As Boolean
+
     ''' <summary>
-    ''' Resize also fires during drags and restores; only maximizing is handled here, since drags
-    ''' are handled at ResizeEnd.
+    ''' Resize also fires during drags and restores; only maximizing and restoring from maximized
+    ''' are handled here, since drags are handled at ResizeEnd.
     ''' </summary>
     Private Sub ApplyZoomOnMaximize(sender As Object, e As EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _wasMaximized) Then
+            _wasMaximized = (Me.WindowState = FormWindowState.Maximized)
             Dim newWidth As Double = Me.Width
             Dim newHeight As Double = Me.Height
             Me.Width = CInt(TotalAmount)
