@@ -30,7 +30,7 @@ Partial Public Class frm_Principal
             cmdFacturas.Visible = False
 
         Else
-            If ShouldShowFacturas() Then
+            If Not ShouldShowFacturas() Then
                 lblTapaFacturas.Top = cmdFacturas.Top + 140
                 lblTapaFacturas.Left = cmdFacturas.Left - 20                       'Avisos/Incidencias/Recordatorios
                 lblTapaFacturas.Visible = False
@@ -155,14 +155,16 @@ Partial Public Class frm_Principal
 
         readerGen = _database.ConsultaBD_DataTableReader("select dobleNumeracionBoleta from configuracion")
 
-        ' Any row in configuracion checks the option and shows the boleta fields, whatever
-        ' dobleNumeracionBoleta holds. An empty table hides the checkbox.
+        ' A row whose dobleNumeracionBoleta is "1" or "true", in any case, checks the option and
+        ' shows the boleta fields. An empty table hides the checkbox.
         If readerGen.Read = True Then
-            chkDobleNumeracion.Checked = True
-            Label23.Visible = True
-            Label26.Visible = True
-            txtUltBoleta.Visible = True
-            txtBoletaInicial.Visible = True
+            If Not IsDBNull(readerGen("dobleNumeracionBoleta")) AndAlso (LCase(readerGen("dobleNumeracionBoleta")) = "1" Or LCase(readerGen("dobleNumeracionBoleta")) = "true") Then
+                chkDobleNumeracion.Checked = True
+                Label23.Visible = True
+                Label26.Visible = True
+                txtUltBoleta.Visible = True
+                txtBoletaInicial.Visible = True
+            End If
 
         Else
             chkDobleNumeracion.Visible = False

@@ -68,6 +68,18 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
+    Public Sub J2_LaDobleNumeracionSoloSeMarcaCuandoEstaActivada()
+        Ejecutar(conexion, "INSERT INTO Configuracion (nombre, valor) VALUES ('PWDIR', 'clave')")
+        Dim ventana = Cargada()
+        Dim doble = Control(Of CheckBox)(ventana, "chkDobleNumeracion")
+        ventana.CargarCheckDobleNumeracion()
+        Assert.False(doble.Checked)
+        Ejecutar(conexion, "UPDATE Configuracion SET dobleNumeracionBoleta = '1'")
+        ventana.CargarCheckDobleNumeracion()
+        Assert.True(doble.Checked)
+    End Sub
+
+    <Fact>
     Public Sub J3_AceptarGrabaLosDatosDeLaEmpresa()
         Dim ventana = Cargada()
         Control(Of TextBox)(ventana, "txtnombre").Text = "Tienda Luz"
