@@ -324,8 +324,8 @@ Partial Public Class frmCobrar
                                 ProgressBar1.PerformStep()
                                 ' Mixed payment reports cash plus card as the amount handed over.
                                 ' For example, 12.5 + 7.5 gives "20.00", with the decimal
-                                ' separator of the current culture. CDbl fails on an empty box.
-                                Dim envioFactura As New FacturacionElectronicaPV.EnviarFacturaPV_R(Conex, PathCertificadoFile, PathCertificadoFichero, NumFactura, FormatNumber(CDbl(txtMixtoEfectivo.Text) + CDbl(txtMixtoTarjeta.Text), 2), txtMixtoCambio.Text, egfp, eMix, NumberFormat, paisFactura, EsFacturaNormal, NumCopiasTicket, ImprimirTicketActivo)
+                                ' separator of the current culture. An empty box counts as 0.
+                                Dim envioFactura As New FacturacionElectronicaPV.EnviarFacturaPV_R(Conex, PathCertificadoFile, PathCertificadoFichero, NumFactura, FormatNumber(If(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0.0) + If(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0.0), 2), txtMixtoCambio.Text, egfp, eMix, NumberFormat, paisFactura, EsFacturaNormal, NumCopiasTicket, ImprimirTicketActivo)
                                 ProgressBar1.PerformStep()
                                 envioFactura.Enviar()
                                 ProgressBar1.PerformStep()
@@ -397,7 +397,7 @@ Partial Public Class frmCobrar
                                 ProgressBar1.PerformStep()
                                 If frPagoMixto.Visible Then
                                     ProgressBar1.PerformStep()
-                                    Dim envioFactura As New FacturacionElectronicaPV.EnviarFacturaVF_R(Conex, PathCertificadoFile, PathCertificadoFichero, NumFactura, FormatNumber(CDbl(txtMixtoEfectivo.Text) + CDbl(txtMixtoTarjeta.Text), 2), txtMixtoCambio.Text, egfp, eMix, NumberFormat, paisFactura, EsFacturaNormal, NumCopiasTicket, ImprimirTicketActivo)
+                                    Dim envioFactura As New FacturacionElectronicaPV.EnviarFacturaVF_R(Conex, PathCertificadoFile, PathCertificadoFichero, NumFactura, FormatNumber(If(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0.0) + If(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0.0), 2), txtMixtoCambio.Text, egfp, eMix, NumberFormat, paisFactura, EsFacturaNormal, NumCopiasTicket, ImprimirTicketActivo)
                                     ProgressBar1.PerformStep()
                                     envioFactura.Enviar()
                                     ProgressBar1.PerformStep()
