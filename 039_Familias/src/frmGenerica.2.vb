@@ -195,12 +195,11 @@ Partial Public Class frmGenerica
                 Dim filename As String = ofd.FileName
                 If filename.Length > 0 Then
                     Dim cad As String = "provider=Microsoft.jet.oledb.4.0;data source=" & filename
-                    ' The chosen file replaces the form's main connection.
-                    c16ddb025bab8dd7bed06e7bc6ff5b905 = New OleDbConnection(cad)
-                    Try
-                        c16ddb025bab8dd7bed06e7bc6ff5b905.Open()
-                    Catch ex As Exception
-                    End Try
+                    ' The chosen file replaces the form's main connection once it opens; an open
+                    ' error goes to the message below and the connection stays as it was.
+                    Dim nueva As New OleDbConnection(cad)
+                    nueva.Open()
+                    c16ddb025bab8dd7bed06e7bc6ff5b905 = nueva
 
                 End If
 
@@ -218,10 +217,6 @@ Partial Public Class frmGenerica
 
         'Parcheo si fuera una base acces
         nom = Split(IO.Path.GetFileName(c16ddb025bab8dd7bed06e7bc6ff5b905.DataSource), ".")(0)
-        ' For Jet connection strings the Database property is used in place of the file name.
-        If LCase(c16ddb025bab8dd7bed06e7bc6ff5b905.ConnectionString).Contains("jet") Or LCase(c16ddb025bab8dd7bed06e7bc6ff5b905.ConnectionString).Contains("microsoft.jet") Then
-            nom = c16ddb025bab8dd7bed06e7bc6ff5b905.Database
-        End If
         ' Upper case, so "gestion" is returned as "GESTION".
         Return UCase(nom)
     End Function
