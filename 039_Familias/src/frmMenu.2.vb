@@ -143,13 +143,12 @@ Partial Public Class frmMenu
 
                             'Seleccionamos solo el Fichero
                             Dim connString As String = "PROVIDER=Microsoft.Jet.OLEDB.4.0;Data Source=" & FilePath
-                            ' This only replaces the field. cl, redi and conexionNet were built
-                            ' with the earlier connection object.
-                            conexion = New OleDbConnection(connString)
-                            Try
-                                conexion.Open()
-                            Catch ex As Exception
-                            End Try
+                            ' This only replaces the field, once the file opens; an open error goes to
+                            ' the message below. cl, redi and conexionNet were built with the earlier
+                            ' connection object.
+                            Dim nueva As New OleDbConnection(connString)
+                            nueva.Open()
+                            conexion = nueva
 
                     End Select
 
