@@ -185,13 +185,11 @@ Partial Public Class frmMenuFast
                 If archivo.Length > 0 Then
                     Dim strConex As String
                     strConex = "PROVIDER=Microsoft.ACE.OLEDB.12.0;DATA SOURCE=" & archivo
-                    conn = New OleDbConnection(strConex)
-                    ' Open errors are swallowed here, so the outer message only covers failures
-                    ' before this point.
-                    Try
-                        conn.Open()
-                    Catch ex As Exception
-                    End Try
+                    ' conn is replaced only once the file opens; an open error goes to the message
+                    ' below.
+                    Dim nueva As New OleDbConnection(strConex)
+                    nueva.Open()
+                    conn = nueva
                 End If
 
 
