@@ -35,12 +35,15 @@ Partial Public Class frmPrincipal
 
     End Sub
 
+    Private _estabaMaximizado As Boolean
+
     Private Sub ScaleFormWhenMaximized(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim altura, anchura As Double
 
-        ' Only maximising is handled here; other Resize events, including those during a drag, are
-        ' left to ResizeEnd.
-        If Me.WindowState = FormWindowState.Maximized Then
+        ' Only maximising and restoring from maximised are handled here; other Resize events,
+        ' including those during a drag, are left to ResizeEnd.
+        If Me.WindowState = FormWindowState.Maximized OrElse (Me.WindowState = FormWindowState.Normal AndAlso _estabaMaximizado) Then
+            _estabaMaximizado = (Me.WindowState = FormWindowState.Maximized)
             anchura = Me.Width
             altura = Me.Height
 
