@@ -117,7 +117,7 @@ Partial Public Class frmPrincipal
         ' All measurements are stored as quoted text exactly as typed, with no numeric parsing.
         iNumRegs = _dbConnection.GrabacionBD("INSERT INTO Determinaciones (Talla, Peso, IMC, Grasa, Bi, Tri, Cuadri, Subes, Suprai, Area, Fecha, IdExptEntrada, IdCliente" +
                   ") VALUES  ('" + Replace(txtTalla.Text, "'", "''") + "', '" + Replace(txtPeso.Text, "'", "''") + "', '" + Replace(txtIMC.Text, "'", "''") + "', '" + Replace(txtGrasa.Text, "'", "''") + "', '" + Replace(txtBi.Text, "'", "''") + "', '" + Replace(txtTri.Text, "'", "''") +
-                      "', '" + Replace(txtCuadri.Text, "'", "''") + "', '" + Replace(txtSubes.Text, "'", "''") + "', '" + Replace(txtSuprai.Text, "'", "''") + "', '" + Replace(txtArea.Text, "'", "''") + "', #" + CStr(Date.Now) + "#, " + CStr(_historyId) +
+                      "', '" + Replace(txtCuadri.Text, "'", "''") + "', '" + Replace(txtSubes.Text, "'", "''") + "', '" + Replace(txtSuprai.Text, "'", "''") + "', '" + Replace(txtArea.Text, "'", "''") + "', #" + Date.Now.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "#, " + CStr(_historyId) +
                       ", " + CStr(_patientId) + ")")
     End Sub
     Private Sub UpdateBirthDateLocal()
@@ -132,7 +132,7 @@ Partial Public Class frmPrincipal
             ' in 2024 gives 14/3/1984. An empty age gives Val = 0, which sets the year to the
             ' current year.
             dtLectura = dtLectura.Date.AddYears(CInt(System.DateTime.Now.Year - Val(txtEdad.Text)) - dtLectura.Year)
-            Dim DataTOInsert As String = "#" + CStr(dtLectura) + "#"
+            Dim DataTOInsert As String = "#" + dtLectura.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "#"
             Dim strCondicion As String = "WHERE IdCliente = " + CStr(_patientId)
             _dbConnection.Update_BD_Local("tbClientes", DataTOInsert, "", False, strCondicion, False, "", "", "", -1)
         End If
