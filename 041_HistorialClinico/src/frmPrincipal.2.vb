@@ -200,7 +200,7 @@ Partial Public Class frmPrincipal
             _historyId = frmSelEmp.emp.codigo ' Almacenamos el profesional 
             ' Swaps the placeholder in the button text for the name and surname initial, e.g. "Ana
             ' R"; the button handler below prepends the placeholder instead.
-            cmdProfesional.Text = cmdProfesional.Text.Replace(RESERVA_SELECCIONARPROFESIONAL, frmSelEmp.emp.nombre & " " & frmSelEmp.emp.apellidos.Substring(0, 1))
+            cmdProfesional.Text = cmdProfesional.Text.Replace(RESERVA_SELECCIONARPROFESIONAL, frmSelEmp.emp.nombre & " " & Microsoft.VisualBasic.Left(frmSelEmp.emp.apellidos, 1))
             ' No hay cliente 
             If _patientId = -1 Then
                 ' lanzamos buscar 
@@ -221,7 +221,7 @@ Partial Public Class frmPrincipal
         Dim frmSelEmp As New frmSeleccionEmpleados(_accessConnection, _connectionString, _databasePath, _imageResizer, _currentFilePath)
         If frmSelEmp.ShowDialog = DialogResult.OK Then
             _historyId = frmSelEmp.emp.codigo ' Almacenamos el profesional 
-            cmdProfesional.Text = RESERVA_SELECCIONARPROFESIONAL & frmSelEmp.emp.nombre & " " & frmSelEmp.emp.apellidos.Substring(0, 1)
+            cmdProfesional.Text = RESERVA_SELECCIONARPROFESIONAL & frmSelEmp.emp.nombre & " " & Microsoft.VisualBasic.Left(frmSelEmp.emp.apellidos, 1)
         End If
     End Sub
     ''' <summary>

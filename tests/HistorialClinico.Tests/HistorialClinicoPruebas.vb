@@ -51,6 +51,15 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
+    Public Sub J1_UnProfesionalSinApellidosSeElige()
+        Ejecutar(conexion, "INSERT INTO Empleado VALUES (2, 'Aitor', '')")
+        Using AlAbrir(Of frmSeleccionEmpleados)(AddressOf Aceptar)
+            Pulsar(formulario, "OnSelectProfessional")
+        End Using
+        Assert.Equal("Profesional: Aitor ", Control(Of Button)(formulario, "cmdProfesional").Text)
+    End Sub
+
+    <Fact>
     Public Sub J8_ElInformeMuestraLasFilasDeLaBaseDeInformes()
         Using informes As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & IO.Path.Combine(Carpeta(), "ConfRegional.mdb"))
             informes.Open()
