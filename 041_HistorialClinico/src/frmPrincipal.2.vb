@@ -216,6 +216,7 @@ Partial Public Class frmPrincipal
             _instance = Nothing
             Me.Close()
         End If
+        frmSelEmp.Dispose()
     End Sub
     Private Sub OnSelectProfessional(sender As Object, e As EventArgs) Handles cmdProfesional.Click
         Dim frmSelEmp As New frmSeleccionEmpleados(_accessConnection, _connectionString, _databasePath, _imageResizer, _currentFilePath)
@@ -223,6 +224,7 @@ Partial Public Class frmPrincipal
             _historyId = frmSelEmp.emp.codigo ' Almacenamos el profesional 
             cmdProfesional.Text = RESERVA_SELECCIONARPROFESIONAL & frmSelEmp.emp.nombre & " " & Microsoft.VisualBasic.Left(frmSelEmp.emp.apellidos, 1)
         End If
+        frmSelEmp.Dispose()
     End Sub
     ''' <summary>
     ''' Returns an empty string when no cliente row matches the code.

@@ -195,6 +195,7 @@ Partial Public Class frmPrincipal
         ' The client list receives the connection and paths but no patient or history ids.
         formulario = New Clientes.frm_Principal(_accessConnection, _connectionString, _databasePath, _imageResizer, _currentFilePath)
         Dim dr = formulario.ShowDialog()
+        formulario.Dispose()
 
     End Sub
 
