@@ -258,7 +258,7 @@ Partial Public Class frmGenerica
         txt_descripcionnumerica.BackColor = color_foco
     End Sub
     Private Sub txt_posicionpantalla_GotFocus(sender As Object, e As KeyPressEventArgs)
-        If XmlType = gCxmlnumero Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = True : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
+        If XmlType = gCxmlnumero Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = False : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
         If XmlType = gCxmlnuevo Or XmlType = gCxmlmodificar Then : If Char.IsDigit(e.KeyChar) Then : e.Handled = False : ElseIf Char.IsControl(e.KeyChar) Then : e.Handled = False : Else : e.Handled = True : End If : End If
     End Sub
     Sub colorescajatexto()
