@@ -26,9 +26,7 @@ Partial Public Class Venta
         For Each citem In ListaEmpleadosVenta
             empleadosVenta = empleadosVenta & citem.Name & " - " & Mid(citem.Category, 1, 1) & "; "
         Next
-        ' ListaEmpleadosVenta must not be empty: the length would be -3, and Mid rejects a
-        ' negative length.
-        empleadosVenta = Mid(empleadosVenta, 1, empleadosVenta.Length - 3)
+        empleadosVenta = Mid(empleadosVenta, 1, Math.Max(empleadosVenta.Length - 2, 0))
 
         ' A staff code is stored only when exactly one person served; otherwise the row keeps -1.
         If ListaEmpleadosVenta.Count = 1 Then
@@ -195,7 +193,7 @@ Partial Public Class Venta
         For Each citem In ListaEmpleadosVenta
             empleadosVenta = empleadosVenta & citem.Name & " - " & Mid(citem.Category, 1, 1) & "; "
         Next
-        empleadosVenta = Mid(empleadosVenta, 1, empleadosVenta.Length - 3)
+        empleadosVenta = Mid(empleadosVenta, 1, Math.Max(empleadosVenta.Length - 2, 0))
 
         If ListaEmpleadosVenta.Count = 1 Then
             empleadoNumeroFicha = CType(ListaEmpleadosVenta(0), App.CashDeskHelpers.ItemDetails).Code
