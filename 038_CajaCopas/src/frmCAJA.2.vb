@@ -219,9 +219,9 @@ Partial Public Class frmCaja
     End Sub
 
     Private Sub LoadSettings()
-        ' Any error in this block skips the failing step. The role flags are only ever set to True
+        ' Any error in this block skips the rest of it. The role flags are only ever set to True
         ' here, never cleared.
-        On Error Resume Next
+        On Error GoTo FinConfiguracion
         Dim consulta As String = StringTable.GetText(15159)
         Dim lector As DataTableReader = CashDeskHelpers.Connection2.ConsultaBD_DataTableReader(consulta)
         If lector.Read Then
@@ -238,6 +238,7 @@ Partial Public Class frmCaja
                 End If
             End If
         End If
+FinConfiguracion:
         On Error GoTo 0
     End Sub
 
