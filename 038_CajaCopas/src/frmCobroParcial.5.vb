@@ -82,11 +82,11 @@ Partial Public Class frmCobroParcial
             gridDestino.Columns(StringTable.GetText(849)).Visible = True
         End If
 
-        ' The remainder assumes one unit left the source. For a weighed line, 0.75 - 1 = -0.25, so
-        ' the row is removed below instead of being kept.
+        ' The remainder assumes one unit left the source. A weighed line moved whole, so its row is
+        ' removed below instead of being kept.
         cantidadTraspasar = gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(1980)).Value - 1
 
-        If cantidadTraspasar <= 0 Or gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(2102)).Value > 0 Then
+        If cantidadTraspasar <= 0 Or gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(1980)).Value Mod 1 <> 0 Or gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(2102)).Value > 0 Then
             ' Rows with column 1071 set are never removed here, even when nothing remains.
             If gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(1071) & sufijo).Value = False Then
 
