@@ -142,13 +142,19 @@ Partial Public Class frmCobroParcial
         Next
 
         If listadoIndices.Count > 0 Then
+            listadoIndices.Reverse()
             For Each porDevolver As Integer In listadoIndices
                 devolverFila(gridOrigen, gridDestino, porDevolver)
             Next
 
-            ' Going backwards keeps the remaining indices valid while rows are removed.
+            ' Going backwards keeps the remaining indices valid while the remaining units move and
+            ' rows are removed. A row with column 1071 set, which devolverFila keeps, is removed.
+            Dim sufijo As String = IIf(gridOrigen.Name = StringTable.GetText(62432), StringTable.GetText(62973), "")
             For i = gridOrigen.Rows.Count - 1 To 0 Step -1
-                If gridOrigen.Rows(i).Cells(StringTable.GetText(62978)).Value = True And gridOrigen.Rows(i).Cells(StringTable.GetText(275)).Value = indiceMenu Then
+                Do While i < gridOrigen.Rows.Count AndAlso gridOrigen.Rows(i).Cells(StringTable.GetText(1071) & sufijo).Value = False AndAlso (gridOrigen.Rows(i).Cells(StringTable.GetText(62978)).Value = True And gridOrigen.Rows(i).Cells(StringTable.GetText(275)).Value = indiceMenu)
+                    devolverFila(gridOrigen, gridDestino, i)
+                Loop
+                If i < gridOrigen.Rows.Count AndAlso (gridOrigen.Rows(i).Cells(StringTable.GetText(62978)).Value = True And gridOrigen.Rows(i).Cells(StringTable.GetText(275)).Value = indiceMenu) Then
                     gridOrigen.Rows.RemoveAt(i)
                 End If
             Next
