@@ -70,6 +70,7 @@ Partial Public Class frmCaja
 
             End If
         End If
+        newReserva.Dispose()
 
     End Sub
 
