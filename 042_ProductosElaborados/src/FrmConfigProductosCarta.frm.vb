@@ -136,6 +136,11 @@ Partial Public Class frmPrincipal
                         rutaimagen = pic_imagen.Tag
                         NombreImagen = Path.GetFileName(rutaimagen)
                         FileCopy(rutaimagen, Application.StartupPath + "\Imagenes\" + NombreImagen)
+                        If Err.Number <> 0 AndAlso Not File.Exists(Application.StartupPath + "\Imagenes\" + NombreImagen) Then
+                            MsgBox("No se pudo copiar la imagen: " & Err.Description)
+                            On Error GoTo 0
+                            Exit Sub
+                        End If
                         On Error GoTo 0
                     End If
                 Else
@@ -195,7 +200,7 @@ Partial Public Class frmPrincipal
                 cmdBuscar.Visible = True
             End If
         End If
-        ' This runs on every path except a failed image copy on insertion, including the
+        ' This runs on every path except a failed image copy, including the
         ' missing-ingredient message and a repeated code.
         grid_ingredientes_incluidos.Enabled = False
     End Sub
