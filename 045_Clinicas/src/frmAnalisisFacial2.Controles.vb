@@ -57,6 +57,7 @@ Partial Class frmAnalisisFacial2
         Dim fDiagnosisNext As New frmDiagnosticoPiel
         fDiagnosisNext.ShowDialog()
         Me.Show()
+        fDiagnosisNext.Dispose()
     End Sub
 
     ''' <summary>Como el mismo botón del análisis facial (Abrir_Click): lanza un programa cuya ruta no está en el código.</summary>

@@ -75,8 +75,9 @@ Partial Public Class frmSeguimientoFotografico
     End Sub
 
     Private Sub cmdClientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClientes.Click
-        Dim Frm As New Clientes.frm_Principal(Apli.StrConex, Apli.IdUsuario, Apli.NombreUsuario, Apli.IdEmpresa, Apli.Idioma)
-        If Frm.ShowDialog() <> DialogResult.None Then Exit Sub
+        Using Frm As New Clientes.frm_Principal(Apli.StrConex, Apli.IdUsuario, Apli.NombreUsuario, Apli.IdEmpresa, Apli.Idioma)
+            If Frm.ShowDialog() <> DialogResult.None Then Exit Sub
+        End Using
 
     End Sub
 

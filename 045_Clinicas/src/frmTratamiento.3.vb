@@ -13,6 +13,7 @@ Partial Public Class frmTratamiento
         Dim NClientes As New Clientes.frm_Principal(NCn, NCodEmpresa, gEmpresa, gUsuario, gPassword)
         If NClientes.ShowDialog <> Windows.Forms.DialogResult.None Then
         End If
+        NClientes.Dispose()
     End Sub
 
     Private Sub cBuscaPacientes_Click(sender As Object, e As EventArgs)
