@@ -78,10 +78,10 @@ Public Class frmPrincipal
 
     Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click
 
-        ' While the purchase panel is shown, the exit button hides it and returns without closing
-        ' the form.
+        ' While the purchase panel is shown, the exit button hides it and shows the menu again
+        ' without closing the form.
         If frCompra.Visible = True Then
-            fr_menu.Visible = False
+            fr_menu.Visible = True
             frCompra.Visible = False
             Exit Sub
         End If
@@ -116,7 +116,7 @@ Public Class frmPrincipal
         If btn_compra Then
             cmdCambioRemitente.Location = cmdAlta.Location
             cmdCambioRemitente.Visible = True
-            cmdAlta.Visible = True
+            cmdAlta.Visible = False
             txtUser.Text = AppGlobals2.LastHistoryText
             cmdComprar.Enabled = True
             cmdInformes.Enabled = True
@@ -170,8 +170,8 @@ Public Class frmPrincipal
 
         End If
         AppGlobals2.ShowPanelIfEnabled(Me.Frame4)
-        If AppGlobals2.PanelFilter = "tesempre.mdb" Or AppGlobals2.PanelFilter = "Alzira.mdb" Or AppGlobals2.PanelFilter = "Carcaixent.mdb" Or AppGlobals2.PanelFilter = "Xeraco.mdb" _
-      Or AppGlobals2.PanelFilter = "Cullera.mdb" Or AppGlobals2.PanelFilter = "Enguera.mdb" Or AppGlobals2.PanelFilter = "Ayora.mdb" Or AppGlobals2.PanelFilter = "Villarreal.mdb" Or AppGlobals2.PanelFilter = "Burjassot.mdb" Then
+        If AppGlobals2.PanelFilter = "TESEMPRE" Or AppGlobals2.PanelFilter = "ALZIRA" Or AppGlobals2.PanelFilter = "CARCAIXENT" Or AppGlobals2.PanelFilter = "XERACO" _
+      Or AppGlobals2.PanelFilter = "CULLERA" Or AppGlobals2.PanelFilter = "ENGUERA" Or AppGlobals2.PanelFilter = "AYORA" Or AppGlobals2.PanelFilter = "VILLARREAL" Or AppGlobals2.PanelFilter = "BURJASSOT" Then
             cmdCitas.Visible = True
             cmdCadBonos.Visible = True
         End If
@@ -181,11 +181,11 @@ Public Class frmPrincipal
         ' visible.
         picTpv.Location = picSolver.Location
         picPellarix.Location = picSolver.Location
-        If AppGlobals2.PanelFilter.Contains("tpv") Then
+        If AppGlobals2.PanelFilter.Contains("TPV") Then
             miTexto = My.Resources.txt_sms_tpv
             picTpv.Visible = True
 
-        ElseIf AppGlobals2.PanelFilter.Contains("gratis") Then
+        ElseIf AppGlobals2.PanelFilter.Contains("GRATIS") Then
             miTexto = My.Resources.txt_sms_gratis
             picPellarix.Visible = True
         Else
@@ -231,7 +231,7 @@ Public Class frmPrincipal
             txtUser.Text = AppGlobals2.LastHistoryText
             cmdCambioRemitente.Location = cmdAlta.Location
             cmdCambioRemitente.Visible = True
-            cmdAlta.Visible = True
+            cmdAlta.Visible = False
             btn_compra = True
             PantallaInicial()
         End If
@@ -358,9 +358,9 @@ Public Class frmPrincipal
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim url As String = "https://sms.example/comprar"
-        If AppGlobals2.PanelFilter.Contains("tpv") Then
+        If AppGlobals2.PanelFilter.Contains("TPV") Then
             url = "https://sms.example/comprar-tpv"
-        ElseIf AppGlobals2.PanelFilter.Contains("gratis") Then
+        ElseIf AppGlobals2.PanelFilter.Contains("GRATIS") Then
             url = "https://sms.example/comprar-gratis"
         End If
         Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start(url)
