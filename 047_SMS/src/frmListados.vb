@@ -185,10 +185,10 @@ Public Class frmListados
     End Sub
 
     Private Sub MostrarResultadoOcupados()
-        ' Same columns as MostrarResultadoFechas with strict date bounds, and also drops recipients matching Simbolos.ALL.
+        ' Same range as MostrarResultadoFechas, but also drops recipients matching Simbolos.ALL.
         Dim varSql As String = "SELECT id, fecha, hora, destinatario,telefono,mensaje,estado as cod_estado FROM mensajes
-            Where (fecha>#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
-            "# And fecha<#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#) " &
+            Where (fecha>=#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
+            "# And fecha<=#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#) " &
             " AND (destinatario NOT LIKE '" & Ad.Constantes.Simbolos.ALL & "') ORDER BY ID;"
 
         Dim da As New OleDb.OleDbDataAdapter(varSql, AppGlobals2.Connection)
@@ -211,8 +211,8 @@ Public Class frmListados
         ' Also filtered by contrato = ultimoId, which is set by the client search in the Shown
         ' handler.
         Dim varSql As String = "SELECT id, fecha, hora, destinatario,telefono,mensaje,estado as cod_estado FROM mensajes
-            Where (fecha>#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
-            "# And fecha<#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#) " &
+            Where (fecha>=#" & Format(mcDesde.SelectionEnd, cadenaFechas) &
+            "# And fecha<=#" & Format(mcHasta.SelectionEnd, cadenaFechas) & "#) " &
             " AND (destinatario NOT LIKE '" & Ad.Constantes.Simbolos.ALL & "') " &
             " AND contrato=" & ultimoId & " ORDER BY ID;"
 

@@ -192,6 +192,9 @@ Public Class SMSPruebas
         Sembrar()
         Ejecutar("INSERT INTO Mensajes (id, Fecha, Hora, Destinatario, telefono, Mensaje, Estado, contrato) VALUES (5, ?, '8:00', 'Luis', '6003', 'e', '2', 2), (6, ?, '20:00', 'Luis', '6003', 'f', '5', 2)", New Date(2026, 12, 1), New Date(2026, 12, 19))
         Assert.Equal({"1 Ana Enviado", "2 Desconocido No_enviado", "3 Ana Recibido", "5 Luis Enviado", "6 Luis Recibido"}, Listado("cmdHistEnvios_Click"))
+        Assert.Equal({"1 Ana Enviado", "2 Desconocido No_enviado", "3 Ana Recibido", "5 Luis Enviado", "6 Luis Recibido"}, Listado("cmdFallidos_Click"))
+        ElegirCliente("López")
+        Assert.Equal({"2 Desconocido No_enviado", "5 Luis Enviado", "6 Luis Recibido"}, Listado("cmdEnviosXCliente_Click"))
     End Sub
 
     ''' <summary>J10: la gráfica de envíos, para el año elegido, muestra una fila por mes con los envíos de ese año.</summary>
