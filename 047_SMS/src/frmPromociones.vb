@@ -192,7 +192,7 @@ Public Class frmPromociones
 
         Else
             'comprobar si está asociada la promoción
-            Dim sql As String = "SELECT * FROM Seguimiento_Clientes where clientId in( select clientId from Albaranes where FechaAlbaran>#" & Format(DateTime.Now.AddYears(-1), formatos_fecha) & "# group by clientId having sum(totalPedido) >= " & CDbl(txtConsumoDesde.Text) & " and sum(totalPedido) <= " & CDbl(txtConsumoHasta.Text) & ")"
+            Dim sql As String = "SELECT * FROM Seguimiento_Clientes where clientId in( select clientId from Albaranes where FechaAlbaran>#" & Format(DateTime.Now.AddYears(-1), formatos_fecha) & "# group by clientId having sum(totalPedido) >= " & CDbl(txtConsumoDesde.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " and sum(totalPedido) <= " & CDbl(txtConsumoHasta.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
 
             ' The window is the last year from now, and both bounds are inclusive. With 100 and

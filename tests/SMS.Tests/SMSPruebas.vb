@@ -294,6 +294,9 @@ Public Class SMSPruebas
             Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKVisitas_Click", "nombre"))
             Dialogos.Control(Of TextBox)(promociones, "txtCompras").Text = "120,5"
             Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKCompras_Click", "nombre"))
+            Dialogos.Control(Of TextBox)(promociones, "txtConsumoDesde").Text = "120,5"
+            Dialogos.Control(Of TextBox)(promociones, "txtConsumoHasta").Text = "200"
+            Assert.Equal({"Ana"}, ListaClientes(promociones, "btnOKConsumo_Click", "nombre"))
         End Using
     End Sub
 
