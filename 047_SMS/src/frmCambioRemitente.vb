@@ -17,7 +17,7 @@ Public Class frmCambioRemitente
     ''' </summary>
     Public Shared ReadOnly Property Instance(ByVal posicion As Drawing.Point, ByVal tamaño As Drawing.Size) As frmCambioRemitente
         Get
-            If frmInstance Is Nothing Then
+            If frmInstance Is Nothing OrElse frmInstance.IsDisposed Then
                 frmInstance = New frmCambioRemitente(posicion, tamaño)
             Else
                 frmInstance.Activate()

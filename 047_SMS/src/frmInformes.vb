@@ -24,7 +24,7 @@ Public Class frmInformes
     ''' </summary>
     Public Shared ReadOnly Property Instance(posicion As Point, tamaño As Size) As frmInformes
         Get
-            If instancia Is Nothing Then
+            If instancia Is Nothing OrElse instancia.IsDisposed Then
                 instancia = New frmInformes(posicion, tamaño)
             Else
                 instancia.Activate()

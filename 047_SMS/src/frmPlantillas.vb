@@ -17,7 +17,7 @@ Public Class frmPlantillas
     ''' </summary>
     Public Shared ReadOnly Property Instance(ByVal desdeSeleccion As Boolean) As frmPlantillas
         Get
-            If defInstance Is Nothing Then
+            If defInstance Is Nothing OrElse defInstance.IsDisposed Then
                 defInstance = New frmPlantillas(desdeSeleccion)
             Else : defInstance.Activate()
             End If
