@@ -159,13 +159,16 @@ Partial Public Class frmPrincipal
                 Dim Database As String = FiltroBasedatos.FileName()
                 If Database.Length > 0 Then 'Si se ha seleccionado una Base de Datos
                     Dim NuevaConexionCadena As String = cs_conex_access & Database
-                    ' The new connection replaces the previous one even when Open fails, because
-                    ' that failure is swallowed.
-                    _dataConnection = New OleDb.OleDbConnection(NuevaConexionCadena)
+                    ' The new connection replaces the previous one only once it has opened; a
+                    ' failure is reported and the previous connection is kept.
+                    Dim nuevaConexion As New OleDb.OleDbConnection(NuevaConexionCadena)
 
                     Try
-                        _dataConnection.Open()
+                        nuevaConexion.Open()
+                        _dataConnection = nuevaConexion
                     Catch ex As Exception
+                        nuevaConexion.Dispose()
+                        MessageBox.Show(cs_Error_carga_Configuracion_bd & ex.Message)
                     End Try
                 End If
 
