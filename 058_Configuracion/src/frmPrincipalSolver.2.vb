@@ -138,11 +138,13 @@ Partial Public Class frmPrincipalSolver
 
                 If localFile.Length > 0 Then
                     Dim miConexion As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & localFile
-                    Me._dbConnection = New OleDbConnection(miConexion)
+                    Dim nuevaConexion As New OleDbConnection(miConexion)
                     Try
-                        Me._dbConnection.Open()
+                        nuevaConexion.Open()
+                        Me._dbConnection = nuevaConexion
                     Catch ex As Exception
-
+                        nuevaConexion.Dispose()
+                        MessageBox.Show("Error al abrir la base de datos " & ex.Message)
                     End Try
                 End If
             Catch ex As Exception
