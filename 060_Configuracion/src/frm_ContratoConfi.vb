@@ -165,8 +165,11 @@ Public Class frm_ContratoConfi
 
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     Private Sub frm_ContratoConfi_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (Me.WindowState = FormWindowState.Maximized)
             Dim AltoViejo As Double
             Dim AnchoViejo As Double
             AnchoViejo = Me.Width
@@ -174,7 +177,7 @@ Public Class frm_ContratoConfi
 
             Me.Width = Formulario_Largo
             Me.Height = Formulario_Alto
-            ' The last argument is True only on this maximise path.
+            ' The last argument is True only on this maximise and restore path.
             ScreenResizer.CambiarTamaño(Me, Formulario_Largo, Formulario_Alto, AnchoViejo, AltoViejo, True)
             Formulario_Largo = Me.Width
             Formulario_Alto = Me.Height
