@@ -98,10 +98,13 @@ Public Class frm_ContratoConfi
                 If fnombre.Length > 0 Then
                     ' crear la conexión a la BD
                     Dim StrSQL As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & fnombre
-                    oConn = New System.Data.OleDb.OleDbConnection(StrSQL)
+                    Dim nuevaConexion As New System.Data.OleDb.OleDbConnection(StrSQL)
                     Try
-                        oConn.Open()
+                        nuevaConexion.Open()
+                        oConn = nuevaConexion
                     Catch ex As Exception
+                        nuevaConexion.Dispose()
+                        MessageBox.Show("Ocurrió error: " & ex.Message)
                     End Try
                 End If
             Catch ex As Exception
