@@ -96,11 +96,14 @@ Public Class frm_CambioPWDireccion
 
                 If fichero.Length > MVariables.longitudAcces Then
                     Conn = MVariables.ProveedorAccess & fichero
-                    conexion = New OleDb.OleDbConnection(Conn)
+                    Dim nuevaConexion As New OleDb.OleDbConnection(Conn)
                     Try
                         'Abre la conexión al fichero
-                        conexion.Open()
+                        nuevaConexion.Open()
+                        conexion = nuevaConexion
                     Catch ex As Exception
+                        nuevaConexion.Dispose()
+                        Dim rslt As DialogResult = MessageBox.Show(My.Resources.recursosGenerales.errorAbrirDocumento & ex.Message)
                     End Try
                 End If
 
