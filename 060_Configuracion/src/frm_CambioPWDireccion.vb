@@ -139,7 +139,7 @@ Public Class frm_CambioPWDireccion
         Dim nombreBD As String = ""
 
         nombreBD = Split(System.IO.Path.GetFileName(conexion.DataSource), ".")(0)
-        If LCase(conexion.ConnectionString).Contains("data source") = True Or LCase(conexion.ConnectionString).Contains("userid") = True Then
+        If (LCase(conexion.ConnectionString).Contains("data source") = True Or LCase(conexion.ConnectionString).Contains("userid") = True) And Not (LCase(conexion.ConnectionString).Contains(".mdb") Or LCase(conexion.ConnectionString).Contains(".accdb")) Then
             nombreBD = conexion.Database
         End If
 
