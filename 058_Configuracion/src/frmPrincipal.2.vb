@@ -265,6 +265,7 @@ Partial Public Class frmPrincipal
 
             Dim FrmCopiaSeguridad As New CopiaSeguridad.frmPrincipal(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
             Dim frmResult = FrmCopiaSeguridad.ShowDialog()
+            FrmCopiaSeguridad.Dispose()
 
             ' An OK from the backup dialog also closes this form with OK, passing the result on to
             ' whoever opened it.
@@ -342,11 +343,13 @@ Partial Public Class frmPrincipal
     Private Sub OpenDataImport(ByVal sender As Object, ByVal e As EventArgs) Handles btnImportarDatos.Click, lblImportarDatos.Click
         Dim frmMigrar As New frmImportaDatos(_connectionHelper._conexion, _colorHelper, _resizeHelper)
         Dim frmResult = frmMigrar.ShowDialog
+        frmMigrar.Dispose()
     End Sub
 
     Private Sub ShowDatabaseWarning(ByVal sender As Object, ByVal e As EventArgs) Handles btnSqlServer.Click, lblSqlServer.Click
         Dim AvisoBD2 As New frmAvisoBaseDatos(_dataConnection, _diskName, _previousLanguage, _resizeHelper, _bufferedTitle)
         AvisoBD2.ShowDialog()
+        AvisoBD2.Dispose()
     End Sub
 
     Private Sub OpenLanguageChange(ByVal sender As Object, ByVal e As EventArgs) Handles btnIdioma.Click, lblIdioma.Click
@@ -373,6 +376,7 @@ Partial Public Class frmPrincipal
     Private Sub OpenEmployeeSelector(ByVal sender As Object, ByVal e As EventArgs) Handles lblEmpleadosTerminal.Click, btnEmpleadosTerminal.Click
         Dim FrmEmpleadosSalon As New frmSelEmpleados(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
         Dim frmResult = FrmEmpleadosSalon.ShowDialog
+        FrmEmpleadosSalon.Dispose()
     End Sub
 
     Private Sub UpdateKitchenFontLabel(ByVal sender As Object, ByVal e As EventArgs) Handles SelectorTamCocina.ValueChanged
