@@ -21,6 +21,7 @@ Partial Public Class frmImportacion
             Dim avisoventana As frmAvisoInfoDestino = New frmAvisoInfoDestino(DestinationTable, registrosDestino)
             Dim resultado As Windows.Forms.DialogResult
             resultado = avisoventana.ShowDialog()
+            avisoventana.Dispose()
             ' With Yes the counters stay at 1, so the ids start again from 1 once the table is
             ' empty.
             If resultado = Windows.Forms.DialogResult.Yes Then
@@ -158,6 +159,7 @@ Partial Public Class frmImportacion
             Dim avisoventana As frmAvisoInfoDestino = New frmAvisoInfoDestino(DestinationTable, registrosDestino)
             Dim resultado As Windows.Forms.DialogResult
             resultado = avisoventana.ShowDialog()
+            avisoventana.Dispose()
             If resultado = Windows.Forms.DialogResult.Yes Then
                 ' si marca yes ejecutamos un borrar todos los registros
                 comOleDb = New OleDbCommand("delete * from " & DestinationTable, _dbConnection)
@@ -269,6 +271,7 @@ Partial Public Class frmImportacion
             Dim avisoventana As frmAvisoInfoDestino = New frmAvisoInfoDestino(DestinationTable, registrosDestino)
             Dim resultado As Windows.Forms.DialogResult
             resultado = avisoventana.ShowDialog()
+            avisoventana.Dispose()
             If resultado = Windows.Forms.DialogResult.Yes Then
                 ' si marca yes ejecutamos un borrar todos los registros
                 comOleDb = New OleDbCommand("delete * from " & DestinationTable, _dbConnection)
