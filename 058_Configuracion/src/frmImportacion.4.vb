@@ -137,6 +137,8 @@ Partial Public Class frmImportacion
                 lblImportacionFinalizada.Visible = True
             End If
         Catch ex As Exception
+            frProgreso.Visible = False
+            cmdImportar.Visible = True
             Dim result As MsgBoxResult = MsgBox("Se ha producido un error durante la importacion de los datos.", MsgBoxStyle.Information)
         Finally
             conSqLite.Dispose()
@@ -249,6 +251,8 @@ Partial Public Class frmImportacion
                 lblImportacionFinalizada.Visible = True
             End If
         Catch ex As Exception
+            frProgreso.Visible = False
+            cmdImportar.Visible = True
             Dim result As MsgBoxResult = MsgBox("Se ha producido un error durante la importacion de los datos.", MsgBoxStyle.Information)
         Finally
             conSqLite.Dispose()
@@ -339,6 +343,8 @@ Partial Public Class frmImportacion
                 lblImportacionFinalizada.Visible = True
             End If
         Catch ex As Exception
+            frProgreso.Visible = False
+            cmdImportar.Visible = True
             Dim result As MsgBoxResult = MsgBox("Se ha producido un error durante la importacion de los datos.", MsgBoxStyle.Information)
         Finally
             conSqLite.Dispose()
