@@ -365,6 +365,7 @@ Partial Public Class frmImportacion
                 ' is left as it is.
                 If rsModelos("numero") = 0 Then
                     ' la tabla esta vacia, creamos una entrada
+                    rsModelos.Close()
                     comandoTC.Dispose()
                     comandoTC = New OleDbCommand("insert into tc values(0)", _dbConnection)
                     Dim regitros As Integer = comandoTC.ExecuteNonQuery
@@ -388,6 +389,7 @@ Partial Public Class frmImportacion
             If rsModelos.Read() Then
                 If rsModelos("numero") = 0 Then
                     ' la tabla esta vacia, creamos una entrada
+                    rsModelos.Close()
                     comandoTR.Dispose()
                     comandoTR = New OleDbCommand("insert into tr values(0)", _dbConnection)
                     Dim regitros As Integer = comandoTR.ExecuteNonQuery
