@@ -33,7 +33,9 @@ Partial Public Class frmImportacion
             ' The dialog appears only above 25 destination rows. With 25 or fewer, the rows are
             ' kept and numbering starts from the initial value.
             Dim msg As New frmAvisoInfoDestino(DestinationKey, total_programas_destino)
-            Select Case msg.ShowDialog()
+            Dim respuesta As DialogResult = msg.ShowDialog()
+            msg.Dispose()
+            Select Case respuesta
                 Case DialogResult.OK                'SI borrar
                     '-------------- * ** *** **** Borrado de registros **** *** ** * --------------
                     cmd = New OleDbCommand(P01_Sql.Delete_From_Programador & DestinationKey, _connection)
