@@ -167,6 +167,8 @@ Partial Public Class frmImportacion
 
         Catch ex As Exception
             ' Any exception from opening, reading or inserting ends here and its detail is shown.
+            frProgreso.Visible = False
+            cmdImportar.Visible = True
             Dim response As MsgBoxResult = MsgBox("Se ha producido un error durante la importación; es posible que algunos registros ya se hayan insertado." & vbNewLine & ex.Message, 0, "Imposible realizar la copia")
         Finally
             conn.Dispose()
