@@ -14,6 +14,7 @@ Partial Public Class frmImportacion
                 aOleDbDataReader = aOleDbCommand.ExecuteReader
             If aOleDbDataReader.Read Then
                 If aOleDbDataReader(Resources.StringTable.DecodeString(10934)) = Resources.IntLiterals.GetValue(6400) Then
+                    aOleDbDataReader.Close()
                     aOleDbCommand.Dispose()
                     aOleDbCommand = New System.Data.OleDb.OleDbCommand(Resources.StringTable.DecodeString(11275), _connection)
                     Dim aResult As Integer = aOleDbCommand.ExecuteNonQuery
