@@ -478,10 +478,8 @@ Partial Public Class frmCobrar
 
                                 ' In mixed payment, the amount handed over is cash plus card with
                                 ' 2 decimals in the current culture. For example, 20 and 15.5 give
-                                ' 35.50, with the culture's decimal separator. Both boxes must
-                                ' hold numbers here, because empty text is not turned into 0 on
-                                ' this line.
-                                Dim modiFact_R As New FacturacionElectronicaPV.EnviarFacturaPV_R(con2, NomEmpleado, Semana, num, FormatNumber(CDbl(Me.txtMixtoEfectivo.Text) + CDbl(Me.txtMixtoTarjeta.Text), 2), Me.txtMixtoCambio.Text, Moneda, Cmp_Nit, conDispensador_M, CodEmpleado, Pres, NumImpTickets, enviar_ticket_conBin)
+                                ' 35.50, with the culture's decimal separator. An empty box counts as 0.
+                                Dim modiFact_R As New FacturacionElectronicaPV.EnviarFacturaPV_R(con2, NomEmpleado, Semana, num, FormatNumber(If(Me.txtMixtoEfectivo.Text.Length > 0, CDbl(Me.txtMixtoEfectivo.Text), 0.0) + If(Me.txtMixtoTarjeta.Text.Length > 0, CDbl(Me.txtMixtoTarjeta.Text), 0.0), 2), Me.txtMixtoCambio.Text, Moneda, Cmp_Nit, conDispensador_M, CodEmpleado, Pres, NumImpTickets, enviar_ticket_conBin)
                                 ProgressBar1.PerformStep()
                                 modiFact_R.Enviar()
 
@@ -587,7 +585,7 @@ Partial Public Class frmCobrar
                                 If Me.frPagoMixto.Visible = True Then
                                     ProgressBar1.PerformStep()
 
-                                    Dim modiFact_R As New FacturacionElectronicaPV.EnviarFacturaVF_R(con2, NomEmpleado, Semana, num, FormatNumber(CDbl(Me.txtMixtoEfectivo.Text) + CDbl(Me.txtMixtoTarjeta.Text), 2), txtMixtoCambio.Text, Moneda, Cmp_Nit, conDispensador_M, CodEmpleado, Pres, NumImpTickets, enviar_ticket_conBin)
+                                    Dim modiFact_R As New FacturacionElectronicaPV.EnviarFacturaVF_R(con2, NomEmpleado, Semana, num, FormatNumber(If(Me.txtMixtoEfectivo.Text.Length > 0, CDbl(Me.txtMixtoEfectivo.Text), 0.0) + If(Me.txtMixtoTarjeta.Text.Length > 0, CDbl(Me.txtMixtoTarjeta.Text), 0.0), 2), txtMixtoCambio.Text, Moneda, Cmp_Nit, conDispensador_M, CodEmpleado, Pres, NumImpTickets, enviar_ticket_conBin)
 
                                     ProgressBar1.PerformStep()
                                     modiFact_R.Enviar()

@@ -303,7 +303,7 @@ Partial Public Class frmCobrar
                                 ' For a mixed payment, the amount handed over is cash plus card to
                                 ' two decimals. For example, 12.5 and 7.5 give 20.00, with the
                                 ' decimal separator of the current culture.
-                                Dim dV As New EnviarFacturaPV_R(Con_Eltevel, CashDeskHelpers.VersionFacturacionElectronica, CashDeskHelpers.AnchoPapelFacElec, NumFactura, FormatNumber(CDbl(txtMixtoEfectivo.Text) + CDbl(txtMixtoTarjeta.Text), 2), txtMixtoCambio.Text, CashDeskHelpers.Phone, _
+                                Dim dV As New EnviarFacturaPV_R(Con_Eltevel, CashDeskHelpers.VersionFacturacionElectronica, CashDeskHelpers.AnchoPapelFacElec, NumFactura, FormatNumber(If(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0.0) + If(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0.0), 2), txtMixtoCambio.Text, CashDeskHelpers.Phone, _
                                 CashDeskHelpers.ContactInfo, CashDeskHelpers.RoundingDigits, CashDeskHelpers.CodTienda, TipoVentaModificar, CashDeskHelpers.NumEjemplares, CashDeskHelpers.GuardarListado)
                                 ProgressBar1.PerformStep()
                                 dV.Enviar()
@@ -376,7 +376,7 @@ Partial Public Class frmCobrar
                                 ProgressBar1.PerformStep()
                                 If frPagoMixto.Visible = True Then
                                     ProgressBar1.PerformStep()
-                                    Dim dV As New EnviarFacturaVF_R(Con_Eltevel, CashDeskHelpers.VersionFacturacionElectronica, CashDeskHelpers.AnchoPapelFacElec, NumFactura, FormatNumber(CDbl(txtMixtoEfectivo.Text) + CDbl(txtMixtoTarjeta.Text), 2), txtMixtoCambio.Text, CashDeskHelpers.Phone, _
+                                    Dim dV As New EnviarFacturaVF_R(Con_Eltevel, CashDeskHelpers.VersionFacturacionElectronica, CashDeskHelpers.AnchoPapelFacElec, NumFactura, FormatNumber(If(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0.0) + If(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0.0), 2), txtMixtoCambio.Text, CashDeskHelpers.Phone, _
                                     CashDeskHelpers.ContactInfo, CashDeskHelpers.RoundingDigits, CashDeskHelpers.CodTienda, TipoVentaModificar, CashDeskHelpers.NumEjemplares, CashDeskHelpers.GuardarListado)
                                     ProgressBar1.PerformStep()
                                     dV.Enviar()
