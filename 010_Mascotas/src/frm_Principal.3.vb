@@ -25,9 +25,12 @@ Partial Class frm_Principal
         _scaleY = Me.Height
     End Sub
 
+    Private _wasMaximized As Boolean
+
     Private Sub ScaleFormWhenMaximized(sender As Object, e As EventArgs) Handles Me.Resize
-        ' In any other window state nothing changes, so the stored size stays as it was.
-        If WindowState = FormWindowState.Maximized Then
+        ' Besides maximizing, only a restore from maximized rescales; otherwise the stored size stays.
+        If WindowState = FormWindowState.Maximized Or (WindowState = FormWindowState.Normal And _wasMaximized) Then
+            _wasMaximized = (WindowState = FormWindowState.Maximized)
             Dim currentWidth As Double = Me.Width
             Dim currentHeight As Double = Me.Height
             Me.Width = CInt(_scaleX)

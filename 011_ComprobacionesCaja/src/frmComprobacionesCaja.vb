@@ -357,6 +357,8 @@ Public Class frmComprobacionesCaja
 
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     Private Sub frmComprobacionesCaja_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Aquí se ejecuta el código correspondiente para redimensionar y/o
         ' reubicar los controles que tenga el formulario.
@@ -364,7 +366,8 @@ Public Class frmComprobacionesCaja
         ' el evento Resize se realizará mientras se produce el redimensionado.
         ' Siendo por tanto  la forma mas adecuada trabajar de forma conjunta, realizando las mismas tareas en ambos eventos
         ' Solo realizar las tareas de Pintado de controles en ResizeEnd y todas las demas tareas de Resize en ambos eventos
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (Me.WindowState = FormWindowState.Maximized)
             Dim Ancho As Double
             Dim Alto As Double
             Ancho = Me.Width

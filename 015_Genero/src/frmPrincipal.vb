@@ -513,12 +513,15 @@ Public Class frmPrincipal
     End Sub
 
 
+    Private _estabaMaximizada As Boolean
+
     Private Sub frmPrincipal_SizeChanged(sender As Object, e As EventArgs) Handles Me.Resize
         Dim anchura As Double
         Dim altura As Double
 
-        ' Only maximizing is handled here. Drag resizes go through ResizeBegin and ResizeEnd.
-        If Me.WindowState = FormWindowState.Maximized Then
+        ' Only maximizing and restoring from it are handled here. Drag resizes go through ResizeBegin and ResizeEnd.
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (Me.WindowState = FormWindowState.Maximized)
             anchura = Me.Width
             altura = Me.Height
 

@@ -39,12 +39,15 @@ Partial Public Class frm_Caja
         pintAnchoInicial = Me.Height
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     ''' <summary>
-    ''' Resize fires many times during a drag. Only the maximized state is handled here, and
-    ''' restoring from maximized takes no action.
+    ''' Resize fires many times during a drag. Only the maximized state, and the restore from it,
+    ''' are handled here.
     ''' </summary>
     Private Sub Form_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (Me.WindowState = FormWindowState.Maximized)
             Dim intAltoActual As Double
             Dim intAnchoActual As Double
             intAltoActual = Me.Width

@@ -195,10 +195,13 @@ Public Class frmPrincipal
 
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     Private Sub frmPrincipal_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' Maximising raises no ResizeBegin/ResizeEnd, so the same rescaling runs here from the
         ' last stored size.
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (Me.WindowState = FormWindowState.Maximized)
             Dim oldAlto As Double = Me.Width
             Dim oldAncho As Double = Me.Height
             Me.Width = Alto

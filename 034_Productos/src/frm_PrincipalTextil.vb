@@ -127,9 +127,12 @@ Public Class frm_PrincipalTextil
         Y = Height
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     Private Sub frm_PrincipalTextil_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
-        ' Only maximizing is handled here; dragged resizes go through ResizeEnd.
-        If WindowState = FormWindowState.Maximized Then
+        ' Only maximizing and restoring from it are handled here; dragged resizes go through ResizeEnd.
+        If WindowState = FormWindowState.Maximized Or (WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (WindowState = FormWindowState.Maximized)
             Dim AltAnterior As Double = Width
             Dim AnchAnterior As Double = Height
             'establecemos el tamaño a maximizar

@@ -37,12 +37,15 @@ Partial Public Class frm_ProductoTexGenerico
         _AltoAnterior = Me.Height
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     ''' <summary>
     ''' Maximizing does not raise ResizeBegin or ResizeEnd, so this handler repeats the ResizeEnd
-    ''' steps only for the Maximized state.
+    ''' steps only for the Maximized state and the restore from it.
     ''' </summary>
     Private Sub frm_ProductoTexGenerico_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        If WindowState = FormWindowState.Maximized Then
+        If WindowState = FormWindowState.Maximized Or (WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (WindowState = FormWindowState.Maximized)
             Dim anchoActual As Double = Me.Width
             Dim altoActual As Double = Me.Height
             Me.Width = CInt(_AnchoAnterior)

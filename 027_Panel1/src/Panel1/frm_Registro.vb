@@ -687,9 +687,12 @@ Public Class frm_Registro
 
     End Sub
 
+    Private _estabaMaximizada As Boolean
+
     Private Sub frmPadreRedimensionar_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized Or (Me.WindowState = FormWindowState.Normal And _estabaMaximizada) Then
+            _estabaMaximizada = (Me.WindowState = FormWindowState.Maximized)
 
             Dim ancho_Act As Double
             Dim alto_Act As Double
