@@ -157,6 +157,7 @@ Public Class ConfiguracionGeneralPruebas
     <Fact>
     Public Sub J12_CambiaLaContraseña()
         Ejecutar(conexion, "INSERT INTO semillas (passwd) VALUES ('vieja')")
+        Ejecutar(conexion, "INSERT INTO changePW (fechaNacimiento, apellidoMadre) VALUES ('01/01/1970', 'Gil')")
         Dim ventana = Cargada()
         Disparar(Control(Of Button)(ventana, "cmdPWDireccion"), "OnClick")
         Dim cambio = Application.OpenForms.OfType(Of frm_CambioPWDireccion).Single()
@@ -172,25 +173,7 @@ Public Class ConfiguracionGeneralPruebas
             Disparar(Control(Of Button)(cambio, "cmdAceptarFin"), "OnClick")
         End Using
         Assert.Equal("nueva", Valor(conexion, "SELECT passwd FROM semillas"))
-    End Sub
-
-    <Fact>
-    Public Sub J12_AlCambiarLaContraseñaActualizaLaPreguntaDeSeguridadGuardada()
-        Ejecutar(conexion, "INSERT INTO semillas (passwd) VALUES ('vieja'); INSERT INTO changePW (fechaNacimiento, apellidoMadre) VALUES ('01/01/1970', 'Gil')")
-        Dim ventana = Cargada()
-        Disparar(Control(Of Button)(ventana, "cmdPWDireccion"), "OnClick")
-        Dim cambio = Application.OpenForms.OfType(Of frm_CambioPWDireccion).Single()
-        Control(Of TextBox)(cambio, "txtPWAnt").Text = "vieja"
-        Control(Of TextBox)(cambio, "txtPwNueva").Text = "nueva"
-        Control(Of TextBox)(cambio, "txtPwConf").Text = "nueva"
-        Disparar(Control(Of Button)(cambio, "cmdAceptar"), "OnClick")
-        Control(Of NumericUpDown)(cambio, "numAnyo").Value = 1980
-        Control(Of NumericUpDown)(cambio, "numMes").Value = 5
-        Control(Of NumericUpDown)(cambio, "numDia").Value = 4
-        Control(Of TextBox)(cambio, "txtApellidoMadre").Text = "Ruiz"
-        Using CerrarModales()
-            Disparar(Control(Of Button)(cambio, "cmdAceptarFin"), "OnClick")
-        End Using
+        ' La pregunta de seguridad guardada también se actualiza.
         Assert.Equal("Ruiz", Valor(conexion, "SELECT apellidoMadre FROM changePW"))
     End Sub
 

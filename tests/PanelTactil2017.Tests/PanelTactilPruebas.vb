@@ -50,21 +50,7 @@ Public Class PanelTactilPruebas
             Assert.Equal("0,1,2,3", PaginaVisible(panel))
             Pulsar(panel, "cmd_Izq")
             Assert.Equal("12,13", PaginaVisible(panel))
-        End Using
-    End Sub
-
-    ' El anfitrión vuelve a dar la lista (el seguimiento fotográfico de 045 tras grabar o borrar una foto) con otra página a la vista.
-    <Fact>
-    Public Sub UnaListaNuevaSeMuestraDesdeSuPrimeraPagina()
-        Using formulario As New Form With {.Size = New Drawing.Size(700, 320)}
-            Dim panel As New PanelTactil2017.PanelTactil With {.Size = New Drawing.Size(300, 200)}
-            formulario.Controls.Add(panel)
-            formulario.Show()
-            Dim lista As New List(Of Object)
-            For i = 0 To 13
-                lista.Add(New PanelTactil2017.ObjetoPanel With {.Valor = i, .TextoBoton = "Mosaico " & i})
-            Next
-            panel.MostrarLista(lista)
+            ' El anfitrión vuelve a dar la lista (el seguimiento fotográfico de 045 tras grabar o borrar una foto) con otra página a la vista: se ve desde su primera página.
             Pulsar(panel, "cmd_Der")
             panel.MostrarLista(lista.Select(Function(o) CObj(New PanelTactil2017.ObjetoPanel With {.Valor = 20 + CInt(CType(o, PanelTactil2017.ObjetoPanel).Valor)})).ToList())
             Assert.Equal("20,21,22,23", PaginaVisible(panel))
