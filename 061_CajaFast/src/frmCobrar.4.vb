@@ -62,7 +62,7 @@ Partial Public Class frmCobrar
             Dim totalBruto As Double = LookupQueries.TotalCalculator.ObtenerTotalSinDescuentos(LookupQueries.Connection, LookupQueries.PeriodId)
             ' Amount to percentage of the gross total before discounts. For example, 15 off a
             ' gross of 300 gives 5, shown as 5.0000.
-            Dim importePorcentaje As Double = CDbl(txtDescuentoValor.Text) / totalBruto * 100
+            Dim importePorcentaje As Double = descuento / totalBruto * 100
             ' Both discount fields end up holding the same four-decimal percentage.
             txtDescuentoTotal.Text = FormatNumber(importePorcentaje, 4)
             txtDescuento.Text = txtDescuentoTotal.Text
@@ -70,7 +70,7 @@ Partial Public Class frmCobrar
             recalcularDescuento(importePorcentaje)
             'Ocultamos etiqueta guardar descuento
             lblGuardarDescuento.Visible = False
-            txtDescuentoTotal.ReadOnly = True
+            txtDescuentoValor.ReadOnly = True
         Else
             txtDescuentoValor.Text = StringTable.GetString(6099)
             txtDescuentoValor.Focus()
@@ -183,6 +183,7 @@ Partial Public Class frmCobrar
 
         Dim historial As New Clientes.frmHistorial(LookupQueries.Connection2, LookupQueries.Session, LookupQueries.ColorScheme, LookupQueries.FormResizer, posicion, tmHistoria, Panel4.Left, _saleId, Cliente)
         historial.ShowDialog()
+        historial.Dispose()
     End Sub
 
 
@@ -208,6 +209,7 @@ Partial Public Class frmCobrar
             nTotalVenta -= _bonoDendaAmount
             txtTotalVenta.Text = FormatNumber(nTotalVenta, LookupQueries.NumberFormat)
         End If
+        bonoDenda.Dispose()
 
     End Sub
 

@@ -57,6 +57,15 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
+    Public Sub J2_ElDescuentoVacioSeGuardaSinCambiarElTotalYSeCierraSuEdicion()
+        Pulsar(cobro, "EnableDiscountEditing")
+        Caja("txtDescuentoValor").Text = ""
+        Pulsar(cobro, "ApplyDiscount")
+        Assert.Equal(100.0, CDbl(Caja("txtTotalVenta").Text))
+        Assert.True(Caja("txtDescuentoValor").ReadOnly)
+    End Sub
+
+    <Fact>
     Public Sub J2_ElDescuentoEnPorcentajeSaleDelTotal()
         Pulsar(cobro, "btnDescuento_Click")
         Caja("txtDescuento").Text = "15"
