@@ -155,6 +155,7 @@ Public Class frmCobroTemp
 
         Dim frm As New frmPropina(posicion, tamaño, empleado, nombreEmpleado, NumFacTemp)
         Dim resultado As DialogResult = frm.ShowDialog()
+        frm.Dispose()
         ' This form closes whatever the tip dialog returns.
         Me.Close()
     End Sub
