@@ -107,54 +107,53 @@ Partial Public Class frmPrincipal
                         ' Dec 2023 to Nov 2024, and a record dated Jan 2025 matches none of them
                         ' and is not shown.
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6729)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6729)).Tag)) = intAnio Then
-                            ' If several records for one concept fall in the same month, each one
-                            ' overwrites the cell, so the last record read is shown. Amounts are
-                            ' not added together.
-                            fila.Cells.Item(MessageCatalog.GetString(6729)).Value = dblImporte
+                            ' If several records for one concept fall in the same month, their
+                            ' amounts are added together in the cell.
+                            fila.Cells.Item(MessageCatalog.GetString(6729)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6729)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6744)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6744)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6744)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6744)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6744)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6744)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6759)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6759)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6759)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6759)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6759)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6759)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6774)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6774)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6774)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6774)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6774)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6774)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6789)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6789)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6789)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6789)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6789)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6789)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6804)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6804)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6804)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6804)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6804)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6804)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6819)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6819)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6819)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6819)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6819)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6819)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6834)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6834)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6834)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6834)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6834)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6834)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6849)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6849)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6849)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6849)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6849)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6849)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6864)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6864)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6864)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6864)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6864)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6864)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6881)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6881)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6881)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6881)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6881)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6881)).Value) + dblImporte
                         End If
                     ElseIf Me.ControlPago.Columns.Item(MessageCatalog.GetString(6898)).Index = intColumna Then
                         If Month(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6898)).Tag)) = intMes And Year(CDate(Me.ControlPago.Columns.Item(MessageCatalog.GetString(6898)).Tag)) = intAnio Then
-                            fila.Cells.Item(MessageCatalog.GetString(6898)).Value = dblImporte
+                            fila.Cells.Item(MessageCatalog.GetString(6898)).Value = CDbl(fila.Cells.Item(MessageCatalog.GetString(6898)).Value) + dblImporte
                         End If
                     End If
                 Next
