@@ -110,6 +110,7 @@ Partial Public Class frmPrincipal
             ' working area, which leaves out the taskbar.
             tam.Redimensionar(Me, Me.Width, Me.Height, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height, True)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -127,6 +128,7 @@ Partial Public Class frmPrincipal
         ' The picker is set before cargarDatos is called, so anything cargarDatos reads from it
         ' sees the current date and time.
         Me.dtpFecha.Value = Now()
+        If _connection Is Nothing Then Exit Sub
         Me.cargarDatos()
     End Sub
 
