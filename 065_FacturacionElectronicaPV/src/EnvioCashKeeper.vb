@@ -19,11 +19,11 @@ Public Class EnvioCashKeeper
             If host.Length = 0 Or port.Length = 0 Then
                 Return False
             End If
-            If s.Connected = False Then connect(host, port)
+            If s.Connected = False OrElse (s.Poll(0, SelectMode.SelectRead) AndAlso s.Available = 0) Then connect(host, port)
             ' A total of 12.5 is sent as "1250" cents, giving "GSV|104|A1|4|3|1250" for ticket A1.
-            Dim valor As String = total * 100
+            Dim valor As String = CLng(Math.Round(total * 100)).ToString(System.Globalization.CultureInfo.InvariantCulture)
             Dim resultado As String() 'Declaro un arreglo de tipo cadena donde almacenaré la respuesta del servidor
-            Dim datos As String = "GSV|104|" & nroTicket & "|4|3|" & total * 100 'genear formato venta
+            Dim datos As String = "GSV|104|" & nroTicket & "|4|3|" & valor 'genear formato venta
             Dim buffer_env As Byte() = Encoding.ASCII.GetBytes(datos)
             Dim bytesenv As Integer = s.Send(buffer_env) 'enviar venta al cashkeeper
             'Recibir
@@ -69,10 +69,12 @@ Public Class EnvioCashKeeper
                 Dim texto_rec As New String(arr_char)
                 resultado = texto_rec.Split("|") 'resultado obtenido del servidor
                 ' A reply without a "|" makes resultado(1) throw, and the Catch then shows
-                ' nothing.
+                ' the error message.
                 MessageBox.Show("Número de comprobante " & resultado(1), "Reimprimir", MessageBoxButtons.OK)
+                retorno = True
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Reimprimir", MessageBoxButtons.OK)
         End Try
         Return retorno
     End Function
@@ -82,6 +84,10 @@ Public Class EnvioCashKeeper
             Dim ip As IPAddress = IPAddress.Parse(host) 'Definiendo variable tipo IP y estableciendo el valor
             Dim ep As New IPEndPoint(ip, Convert.ToInt32(port)) 'Definiendo variable tipo IPendpoint y estableciendo el puerto y la ip
             Try
+                If s.Connected = False OrElse (s.Poll(0, SelectMode.SelectRead) AndAlso s.Available = 0) Then
+                    s.Close()
+                    s = New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+                End If
                 s.Connect(ep) 'Conectamos el socket al server
             Catch ex As Exception
             End Try

@@ -108,6 +108,40 @@ Public Class FacturacionPruebas
         Assert.Equal("GSV|104|A1|4|3|1250", recibido)
     End Sub
 
+    ''' <summary>La máquina cierra la conexión tras cada venta: la siguiente llega igual, en céntimos enteros también con la coma
+    ''' decimal de la cultura española (12,3456 -> 1235).</summary>
+    <Fact>
+    Public Sub J13_TrasCerrarLaMaquinaLaConexionLaSiguienteVentaTambienLlega()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Dim escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        escucha.Start()
+        Dim puerto = CType(escucha.LocalEndpoint, Net.IPEndPoint).Port
+        Dim recibidos As New Concurrent.ConcurrentQueue(Of String)
+        Dim servidor = Threading.Tasks.Task.Run(
+            Sub()
+                For i = 1 To 2
+                    Using cliente = escucha.AcceptTcpClient()
+                        Dim buffer(1023) As Byte
+                        Dim n = cliente.GetStream().Read(buffer, 0, buffer.Length)
+                        recibidos.Enqueue(Text.Encoding.ASCII.GetString(buffer, 0, n))
+                        Dim respuesta = Text.Encoding.ASCII.GetBytes("GSV|0|OK")
+                        cliente.GetStream().Write(respuesta, 0, respuesta.Length)
+                    End Using
+                Next
+            End Sub)
+        Try
+            Assert.True(New EnvioCashKeeper().EnviarVenta("A1", 12.3456, "127.0.0.1", puerto.ToString))
+            Threading.Thread.Sleep(200)
+            Assert.True(New EnvioCashKeeper().EnviarVenta("A2", 12.3456, "127.0.0.1", puerto.ToString))
+            servidor.Wait(5000)
+        Finally
+            escucha.Stop()
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal({"GSV|104|A1|4|3|1235", "GSV|104|A2|4|3|1235"}, recibidos.ToArray())
+    End Sub
+
     <Fact>
     Public Sub J2_LaLeyendaDeLaNotaDaElImporteEnLetras()
         Assert.Equal("CIENTO VEINTICINCO CON 05/100 SOLES", FacturacionElectronicaPeru.Conversion.Enletras(125.05D))
