@@ -110,7 +110,7 @@ Public Class EsquemaLROE
                 writer.WriteStartElement("NIF")
                 ' The issuer's tax id comes from each ticket row, not from the taxpayer written in
                 ' the header.
-                writer.WriteElementString("NIF", drTicket("tbh_cpr_company_taxpayer_id"))
+                writer.WriteString(drTicket("tbh_cpr_company_taxpayer_id"))
                 writer.WriteEndElement()
                 writer.WriteEndElement() 'cerramos IDEmisorFactura
                 writer.WriteEndElement() 'cerramos LRFacturasEmitidas
@@ -255,7 +255,7 @@ Public Class EsquemaModificacionLROE
                 writer.WriteElementString("IDFactura", drTicket("tbh_invoice"))
                 writer.WriteStartElement("IDEmisorFactura")
                 writer.WriteStartElement("NIF")
-                writer.WriteElementString("NIF", drTicket("tbh_cpr_company_taxpayer_id"))
+                writer.WriteString(drTicket("tbh_cpr_company_taxpayer_id"))
                 writer.WriteEndElement()
                 writer.WriteEndElement() 'cerramos IDEmisorFactura
                 writer.WriteEndElement() 'cerramos LRFacturasEmitidas

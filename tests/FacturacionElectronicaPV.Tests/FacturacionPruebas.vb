@@ -83,7 +83,7 @@ Public Class FacturacionPruebas
         ns.AddNamespace("l", xml.DocumentElement.NamespaceURI)
         Assert.Equal("240", xml.SelectSingleNode("//l:Cabecera/l:ModeloFactura", ns).InnerText)
         Assert.Equal("TB-1", xml.SelectSingleNode("//l:LRFacturasEmitidas/l:IDFactura", ns).InnerText)
-        Assert.Equal("B12345674", xml.SelectSingleNode("//l:IDEmisorFactura/l:NIF/l:NIF", ns).InnerText)
+        Assert.Equal("B12345674", xml.SelectSingleNode("//l:IDEmisorFactura/l:NIF", ns).InnerXml)
     End Sub
 
     <Fact>
