@@ -240,7 +240,7 @@ Partial Public Class GenerarListado
                             c.Texto13 = If(IsDBNull(pDataReader("POBLENVIO")), "", pDataReader("POBLENVIO"))
                             c.Texto14 = If(IsDBNull(pDataReader("TELEFONO2")), "", pDataReader("TELEFONO2"))
                             c.Texto15 = If(IsDBNull(pDataReader("PAISENVIO")), "", pDataReader("PAISENVIO"))
-                            c.Texto40 = If(IsDBNull(pDataReader("NOMENVIO")), "", pDataReader("NOMBREENVIO"))
+                            c.Texto40 = If(IsDBNull(pDataReader("NOMBREENVIO")), "", pDataReader("NOMBREENVIO"))
                             c.Texto41 = If(IsDBNull(pDataReader("HORARIOENVIO")), "", pDataReader("HORARIOENVIO"))
                             c.Texto42 = If(IsDBNull(pDataReader("OBSENVIO")), "", pDataReader("OBSENVIO"))
                             Dim direccionEnvio As String = If(IsDBNull(pDataReader("DIRECCIONENVIO")), "", pDataReader("DIRECCIONENVIO"))
@@ -257,7 +257,7 @@ Partial Public Class GenerarListado
                             c.Texto13 = If(IsDBNull(pDataReader("POB")), "", pDataReader("POB"))
                             c.Texto14 = If(IsDBNull(pDataReader("FAX")), "", pDataReader("FAX"))
                             c.Texto15 = If(IsDBNull(pDataReader("PAIS")), "", pDataReader("PAIS"))
-                            c.Texto40 = If(IsDBNull(pDataReader("NOMCONTACTO")), "", pDataReader("NOMBRECONTACTO"))
+                            c.Texto40 = If(IsDBNull(pDataReader("NOMBRECONTACTO")), "", pDataReader("NOMBRECONTACTO"))
                             c.Texto41 = If(IsDBNull(pDataReader("HORARIO")), "", pDataReader("HORARIO"))
                             c.Texto42 = If(IsDBNull(pDataReader("OBSENTREGA")), "", pDataReader("OBSENTREGA"))
                         End If
