@@ -179,7 +179,7 @@ Partial Public Class GenerarListado
                         nueItemLista.Texto13 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(34139))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(34139)))
                         nueItemLista.Texto14 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(34152))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(34152)))
                         nueItemLista.Texto15 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(34179))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(34179)))
-                        nueItemLista.Texto40 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43406))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43433)))
+                        nueItemLista.Texto40 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43406))) OrElse IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43433))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43433)))
                         nueItemLista.Texto41 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43460))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43460)))
                         nueItemLista.Texto42 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43477))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43477)))
 
