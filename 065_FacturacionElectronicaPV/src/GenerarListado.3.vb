@@ -33,7 +33,7 @@ Partial Public Class GenerarListado
         Dim tablaVentas = "Ventas"
         Dim campoID = "SerieNumero"
         ' For invoices campoID becomes "IDHistorico". The first query uses campoID both as the
-        ' column prefix and as the table name in FROM.
+        ' column prefix and as the table alias in FROM.
         If esPresupuesto = False Then
             tablaVentas = "VentasH"
             campoID = "IDHistorico"
@@ -63,9 +63,9 @@ Partial Public Class GenerarListado
         End If
 
         If resICD > 0 Then
-            sqlListado &= " FROM " & campoID & " WHERE " & campoID & ".IdICD = " & resICD
+            sqlListado &= " FROM " & tablaVentas & " AS " & campoID & " WHERE " & campoID & ".IdICD = " & resICD
         Else
-            sqlListado &= " FROM " & campoID & " WHERE " & campoID & ".NumVenta = " & NumeroVentaImprimir
+            sqlListado &= " FROM " & tablaVentas & " AS " & campoID & " WHERE " & campoID & ".NumVenta = " & NumeroVentaImprimir
         End If
 
         Dim dreListados As DataTableReader = conexionBD.ConsultaBD_DataTableReader(sqlListado)
@@ -225,8 +225,8 @@ Partial Public Class GenerarListado
                             NumTiqueNeg = IIf(IsDBNull(dreNeg("NumTiqueNeg")), "", dreNeg("NumTiqueNeg"))
                             FechaNeg = IIf(IsDBNull(dreNeg("FechaNeg")), "", dreNeg("FechaNeg"))
                             NumFacturaSimpl = IIf(IsDBNull(dreNeg("NumFacturaSimpl")), "", dreNeg("NumFacturaSimpl"))
-                            NIFNeg = IIf(IsDBNull(dreNeg("Telefono2CC")), "", dreNeg("Telefono2CC"))
-                            SelloNeg = IIf(IsDBNull(dreNeg("CCC")), "", dreNeg("CCC"))
+                            NIFNeg = IIf(IsDBNull(dreNeg("NIFNeg")), "", dreNeg("NIFNeg"))
+                            SelloNeg = IIf(IsDBNull(dreNeg("SelloNeg")), "", dreNeg("SelloNeg"))
                             DatosNegExtraidos = True
                         End If
                         dreNeg.Close()
@@ -473,8 +473,8 @@ Partial Public Class GenerarListado
                         encoderQR.QRCodeVersion = 0
                         encoderQR.QRCodeBackgroundColor = Color.FromArgb(colorFondo)
                         encoderQR.QRCodeForegroundColor = Color.FromArgb(colorFrente)
-                        ' An encoding or save failure is ignored. Texto33 then stays unset and the
-                        ' document prints without the QR image.
+                        ' An encoding or save failure is shown to the user. Texto33 then stays
+                        ' unset and the document prints without the QR image.
                         Try
                             Dim imagenQR As Image = encoderQR.Encode(textoQR, Encoding.UTF8)
                             alturaQR = imagenQR.Height
@@ -486,6 +486,7 @@ Partial Public Class GenerarListado
                                 datosQR.Texto33 = Application.StartupPath & "\QRTicketBai.png"
                             Next
                         Catch ex As Exception
+                            MessageBox.Show(ex.Message)
                         End Try
                     End If
                 End If
