@@ -126,7 +126,7 @@ Partial Public Class GenerarListado
               "IVA.CUOTA2," &
               "IVA.CUOTA3," &
               "IVA.IDIVA" &
-              " FROM " & TablaCabecera & " INNER JOIN IVA ON IVA.NUMEROVENTA=" & TablaCabecera & ".NUMEROVENTA" & ", SECCIONES where " & TablaCabecera & ".CODIGOTERMINAL=SECCIONES.CODIGO AND NUMEROVENTA=" & NumeroVentaImprimir
+              " FROM " & TablaCabecera & " INNER JOIN IVA ON IVA.NUMEROVENTA=" & TablaCabecera & ".NUMEROVENTA" & ", SECCIONES where " & TablaCabecera & ".CODIGOTERMINAL=SECCIONES.CODIGO AND " & TablaCabecera & ".NUMEROVENTA=" & NumeroVentaImprimir
 
         DatosTabla = conexionEntorno.ConsultaBD_DataTableReader(sql)
         ' Only the first joined row is read. Because IVA is an inner join, a sale with no IVA row
@@ -324,11 +324,11 @@ Partial Public Class GenerarListado
 
         listaSubDevoluciones = New List(Of DatosListados)
         If facturarPorEnvasados = False Then
-            ' The source table follows the bottle mode. The join also requires the sale to have at
+            ' The source table follows the bottle mode. The query also requires the sale to have at
             ' least one line in TablaLineas.
-            sql = "SELECT d.* FROM Datosdevoluciones as d INNER JOIN " & TablaLineas & " as l ON l.NUMERODEFACTURA=d.NumeroTicket WHERE d.NumeroTicket=" & NumeroVentaImprimir
+            sql = "SELECT d.* FROM Datosdevoluciones as d WHERE d.NumeroTicket=" & NumeroVentaImprimir & " AND EXISTS (SELECT 1 FROM " & TablaLineas & " as l WHERE l.NUMERODEFACTURA=d.NumeroTicket)"
         Else
-            sql = "SELECT d.* FROM Datosdevolucionesenvases as d INNER JOIN " & TablaLineas & " as l ON l.NUMERODEFACTURA=d.NumeroTicket WHERE d.NumeroTicket=" & NumeroVentaImprimir
+            sql = "SELECT d.* FROM Datosdevolucionesenvases as d WHERE d.NumeroTicket=" & NumeroVentaImprimir & " AND EXISTS (SELECT 1 FROM " & TablaLineas & " as l WHERE l.NUMERODEFACTURA=d.NumeroTicket)"
         End If
         sql &= " ORDER BY d.NUMERO"
 
@@ -472,7 +472,7 @@ Partial Public Class GenerarListado
                         codificadorQr.QRCodeBackgroundColor = System.Drawing.Color.FromArgb(bgrR)
                         codificadorQr.QRCodeForegroundColor = System.Drawing.Color.FromArgb(fgrR)
 
-                        ' If encoding or saving throws, the error is ignored and no row gets
+                        ' If encoding or saving throws, the error is shown and no row gets
                         ' Texto33.
                         Try
                             Dim Imagenqr As System.Drawing.Image = codificadorQr.Encode(texto_con_longitud, System.Text.Encoding.UTF8)
@@ -487,7 +487,7 @@ Partial Public Class GenerarListado
                                 lineas.Texto33 = String.Concat(Application.StartupPath, "\fichero.png")
                             Next
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message)
                         End Try
                     End If
 
