@@ -76,7 +76,7 @@ Partial Public Class GenerarListadoVF
         Do While dtr.Read()
             datoslistado = New DatosListados
             datoslistado.Numerico1 = NumeroVentaImprimir
-            datoslistado.Texto18 = dtr("DescrTipoVenta")
+            datoslistado.Texto18 = IIf(IsDBNull(dtr("DescrTipoVenta")), "", dtr("DescrTipoVenta"))
             datoslistado.Texto19 = dtr("CdFormaPago")
 
             ' These flags only ever switch from False to True. "Crédito" is matched
@@ -232,7 +232,7 @@ Partial Public Class GenerarListadoVF
 
                 ' A positive CdDireccion selects a printed address. Otherwise the row shows
                 ' "CLIENTE CONTADO" with the address fields blanked.
-                If dtr("CdDireccion") > 0 Then
+                If Not IsDBNull(dtr("CdDireccion")) AndAlso dtr("CdDireccion") > 0 Then
                     NombreDireccion = ""
                     DireccDireccion = ""
                     TelfDireccion = ""
