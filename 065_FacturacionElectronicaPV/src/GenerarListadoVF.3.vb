@@ -316,10 +316,10 @@ Partial Public Class GenerarListadoVF
 
         Listasubinforme = New List(Of DatosListados)
         If esVenta = False Then
-            p = "SELECT Numerico1, Presupuestos.Numerico1 as Pres, Numerico2, Numerico3, Textito4 FROM Presupuestos, " & ParaTablas & " where Numerico1 = " & NumeroVentaImprimir
+            p = "SELECT " & ParaTablas & ".Numerico1, Presupuestos.Numerico1 as Pres, " & ParaTablas & ".Numerico2, " & ParaTablas & ".Numerico3, " & ParaTablas & ".Numerico4, " & ParaTablas & ".Textito4 FROM Presupuestos, " & ParaTablas & " where " & ParaTablas & ".Numerico1 = " & NumeroVentaImprimir & " and Presupuestos.Numerico1 = " & ParaTablas & ".Numerico1"
         Else
             ' LAS VENTAS las proceso asi
-            p = "SELECT Numerico1,  0 as  Pres, Textito4, Numerico2, Numerico3 FROM " & ParaTablas & " where Numerico1 = " & NumeroVentaImprimir
+            p = "SELECT Numerico1,  0 as  Pres, Textito4, Numerico2, Numerico3, Numerico4 FROM " & ParaTablas & " where Numerico1 = " & NumeroVentaImprimir
         End If
         ' This sorts on the second column. For sales that column is the constant 0, so the rows
         ' get no defined order.
