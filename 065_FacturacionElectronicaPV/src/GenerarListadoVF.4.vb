@@ -117,9 +117,7 @@ Partial Public Class GenerarListadoVF
                     If Not IsDBNull(dtCopia.Item("Fax")) Then
                         RegistroListados.Texto30 = RegistroListados.Texto30 & " - " & dtCopia.Item("Fax")
                     End If
-                End If
-
-                If Not IsDBNull(dtCopia.Item("Fax")) Then
+                ElseIf Not IsDBNull(dtCopia.Item("Fax")) Then
                     RegistroListados.Texto30 = "Fax: " & dtCopia.Item("Fax")
                     If Not IsDBNull(dtCopia.Item("Telefono")) Then
                         RegistroListados.Texto30 = RegistroListados.Texto30 & " - " & dtCopia.Item("Telefono")
