@@ -436,7 +436,7 @@ Partial Public Class GenerarListadoVF
                         codificadorQR.QRCodeVersion = 0
                         codificadorQR.QRCodeBackgroundColor = Color.FromArgb(colorFondo)
                         codificadorQR.QRCodeForegroundColor = Color.FromArgb(colorTexto)
-                        ' Any failure while encoding or saving is swallowed. Texto33 then stays
+                        ' Any failure while encoding or saving is reported. Texto33 then stays
                         ' unset and the report shows no QR image.
                         Try
                             Dim imagenQR As Image = codificadorQR.Encode(datosQR, System.Text.Encoding.UTF8)
@@ -449,6 +449,7 @@ Partial Public Class GenerarListadoVF
                                 item.Texto33 = Application.StartupPath & Cadenas.Obtener(322161)
                             Next
                         Catch ex As Exception
+                            System.Windows.Forms.MessageBox.Show(ex.Message)
                         End Try
                     End If
                 End If
