@@ -125,7 +125,7 @@ Partial Public Class GenerarListadoVF
                 End If
 
                 If Not IsDBNull(tablaDatos("observaCorrec1")) Then
-                    lineaAlbaran.Texto30 = "/" & tablaDatos("observaCorrec1")
+                    lineaAlbaran.Texto30 = lineaAlbaran.Texto30 & "/" & tablaDatos("observaCorrec1")
                     If Not IsDBNull(tablaDatos("observaCorrec2")) Then
                         lineaAlbaran.Texto30 = lineaAlbaran.Texto30 & "/" & tablaDatos("observaCorrec2")
                     End If
