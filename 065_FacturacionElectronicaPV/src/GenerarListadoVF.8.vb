@@ -17,6 +17,8 @@ Partial Public Class GenerarListadoVF
         Dim DatosSociedad As String = "Sociedad."
         Dim fechaavbol As String = ""
         Dim IdFactura As Long = -1
+        Dim lImpNegativoCab As Object = 0
+        Dim nIVATotalCab As Object = 0
         Dim letraFactura = "F."
         Dim tabla = "Facturas"
         Dim TablaSINF = "FAC"
@@ -74,6 +76,14 @@ Partial Public Class GenerarListadoVF
             baseImp21 += readerDatosListado2("nRecfinanciero")
             baseImp10 += readerDatosListado2("nRecfinanciero") + readerDatosListado2("nIVATotal")
             baseImp4 += readerDatosListado2("nIVATotal")
+            lImpNegativoCab = readerDatosListado2("lImpNegativo")
+            nIVATotalCab = readerDatosListado2("nIVATotal")
+            ListadoVenta.Texto9 = IIf(IsDBNull(readerDatosListado2("Texto5")), "", readerDatosListado2("Texto5"))
+            ListadoVenta.Texto10 = IIf(IsDBNull(readerDatosListado2("TextoADD1")), "", readerDatosListado2("TextoADD1"))
+            ListadoVenta.Texto11 = IIf(IsDBNull(readerDatosListado2("TextoADD2")), "", readerDatosListado2("TextoADD2"))
+            ListadoVenta.Texto12 = IIf(IsDBNull(readerDatosListado2("TextoADD3")), "", readerDatosListado2("TextoADD3"))
+            ListadoVenta.Texto13 = IIf(IsDBNull(readerDatosListado2("TextoADD4")), "", readerDatosListado2("TextoADD4"))
+            ListadoVenta.Texto14 = IIf(IsDBNull(readerDatosListado2("TextoADD5")), "", readerDatosListado2("TextoADD5"))
             listaDatosListadoVenta.Add(ListadoVenta)
         End While
         readerDatosListado2.Close()
@@ -116,8 +126,8 @@ Partial Public Class GenerarListadoVF
             ' This is applied once to the totals, not per row. The per-row Numerico6 adjustment
             ' above only happens in the opposite case, when CambioDevuelto is False.
             If CambioDevuelto Then
-                baseImp10 = baseImp10 - readerDatosListado2("lImpNegativo")
-                baseImp21 = baseImp21 - readerDatosListado2("lImpNegativo")
+                baseImp10 = baseImp10 - lImpNegativoCab
+                baseImp21 = baseImp21 - lImpNegativoCab
             End If
             ' When nDecimalesGlobal is null, IdFactura stays -1, and that value is what appears in
             ' the "Su factura original" text.
@@ -129,28 +139,22 @@ Partial Public Class GenerarListadoVF
                     ListadoVenta.Numerico7 = baseImp10
                     ListadoVenta.Numerico8 = baseImp4
                     ListadoVenta.Numerico9 = baseImp21
-                    ListadoVenta.Numerico10 = readerDatosListado2("lImpNegativo")
-                    ListadoVenta.Numerico11 = readerDatosListado2("nIVATotal")
+                    ListadoVenta.Numerico10 = lImpNegativoCab
+                    ListadoVenta.Numerico11 = nIVATotalCab
                     ListadoVenta.Texto21 = FormaPago
                     ListadoVenta.Numerico20 = baseImpISP
                 Else
                     ListadoVenta.Numerico7 = -baseImp10
                     ListadoVenta.Numerico8 = -baseImp4
                     ListadoVenta.Numerico9 = -baseImp21
-                    ListadoVenta.Numerico10 = -readerDatosListado2("lImpNegativo")
-                    ListadoVenta.Numerico11 = -readerDatosListado2("nIVATotal")
+                    ListadoVenta.Numerico10 = -lImpNegativoCab
+                    ListadoVenta.Numerico11 = -nIVATotalCab
                     ListadoVenta.Texto21 = FormaPago
                     ListadoVenta.Numerico20 = -baseImpISP
                 End If
                 ListadoVenta.Fecha1 = readerDatosListado2("iFechaFactura")
                 ListadoVenta.Texto20 = serieTAC
                 ListadoVenta.Texto8 = IIf(IsDBNull(readerDatosListado2("cFormaPago")), "", readerDatosListado2("cFormaPago"))
-                ListadoVenta.Texto9 = IIf(IsDBNull(readerDatosListado2("Texto5")), "", readerDatosListado2("Texto5"))
-                ListadoVenta.Texto10 = IIf(IsDBNull(readerDatosListado2("TextoADD1")), "", readerDatosListado2("TextoADD1"))
-                ListadoVenta.Texto11 = IIf(IsDBNull(readerDatosListado2("TextoADD2")), "", readerDatosListado2("TextoADD2"))
-                ListadoVenta.Texto12 = IIf(IsDBNull(readerDatosListado2("TextoADD3")), "", readerDatosListado2("TextoADD3"))
-                ListadoVenta.Texto13 = IIf(IsDBNull(readerDatosListado2("TextoADD4")), "", readerDatosListado2("TextoADD4"))
-                ListadoVenta.Texto14 = IIf(IsDBNull(readerDatosListado2("TextoADD5")), "", readerDatosListado2("TextoADD5"))
                 ListadoVenta.Texto15 = IIf(IsDBNull(readerDatosListado2("cTextoExentoIVAPie")), "", readerDatosListado2("cTextoExentoIVAPie"))
                 ListadoVenta.Texto50 = ""
                 ' An empty configured text falls back to a fixed Spanish label. Texto4 falls back
@@ -277,9 +281,9 @@ Partial Public Class GenerarListadoVF
 
                 'Crea el código QR para validar la factura
                 Dim alturaQR As Single = 30
-                ' The QR encodes TextoAdicionalFactura. When it is empty, no image is made and
+                ' The QR encodes datoCodigoQR. When it is empty, no image is made and
                 ' Texto33 is left unset.
-                Dim textoQR As String = SaltoDeLinea
+                Dim textoQR As String = mensajeQR
 
                 If textoQR.Length > 0 Then
                     Dim iBackColor As Integer = Color.FromArgb(255, 255, 255, 255).ToArgb
@@ -295,7 +299,7 @@ Partial Public Class GenerarListadoVF
                     qrencoder.QRCodeVersion = 0 'autoscaling from scale
                     qrencoder.QRCodeBackgroundColor = Color.FromArgb(iBackColor)
                     qrencoder.QRCodeForegroundColor = Color.FromArgb(iForeColor)
-                    ' Any encode or save failure is swallowed. The listing is still produced, just
+                    ' Any encode or save failure is shown to the user. The listing is still produced, just
                     ' without the QR path.
                     Try
                         Dim imagen As Image = qrencoder.Encode(textoQR, System.Text.Encoding.UTF8)
@@ -308,7 +312,7 @@ Partial Public Class GenerarListadoVF
                             ticketVentafactura.Texto33 = Application.StartupPath & "\Imagenes ticket\QrCode.png"
                         Next
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If
