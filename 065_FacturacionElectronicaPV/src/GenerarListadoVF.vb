@@ -126,8 +126,8 @@ Partial Public Class GenerarListadoVF
             Dim importeIF As Double = dataR_R.Item("importeTotal")
             ' Writes importeTotal minus the Numerico4 amount into campo08_numA, so 400 − 310 gives
             ' 90.
-            Dim resultado As Integer = conexion.Update_BD_Local("LC_LISTADO_SELECCION_10", "", False, "campo08_numA=" & importeIF - dataR_R.Item("PrecioSinIva") * porcentajeIva & ", ",
-                                                                 "campo17_texto1=" & dataR_R.Item("nombre"), False, "", "", "", -1)
+            Dim resultado As Integer = conexion.Update_BD_Local("LC_LISTADO_SELECCION_10", "", False, "campo08_numA=" & Convert.ToString(importeIF - dataR_R.Item("PrecioSinIva") * porcentajeIva, System.Globalization.CultureInfo.InvariantCulture) & ", ",
+                                                                 "campo17_texto1='" & Replace(Convert.ToString(dataR_R.Item("nombre")), "'", "''") & "'", False, "", "", "", -1)
 
             listaResultadoF.Add(dato)
         End While
