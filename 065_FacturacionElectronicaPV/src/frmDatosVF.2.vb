@@ -12,11 +12,11 @@ Partial Public Class frmDatosVF
 
         Try
 
-            Dim conn As New OleDb.OleDbConnection(cadena_conexion)
+            Using conn As New OleDb.OleDbConnection(cadena_conexion)
             conn.Open()
 
             Dim db As New ConexionNet(conn)
-            Dim tabla = db.ConsultaBD_DataTableReader(
+            Using tabla = db.ConsultaBD_DataTableReader(
                 Constantes.Soporte_Tecnico_spa_cnfg_systeminfo)
 
             ' Only the first row is used.
@@ -26,8 +26,10 @@ Partial Public Class frmDatosVF
                 procesador = CStr(tabla.Item(Constantes.sistema_identificador))
 
             End If
+            End Using
 
             conn.Close()
+            End Using
 
         Catch ex As Exception
             ' Any failure opening or reading the database launches the support tool, and both
