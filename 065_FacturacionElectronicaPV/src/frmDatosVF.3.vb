@@ -112,13 +112,13 @@ Partial Public Class frmDatosVF
 
     Public Sub CargarCombo()
         ' The list is not cleared first, so a second call adds another 99 entries. Series 1 to 9
-        ' get the sU prefix and 10 to 99 get Chr(34), for example 5 becomes sU & 5 and 42 becomes
-        ' Chr(34) & 42.
+        ' get the sU prefix and 10 to 99 are added as they are, for example 5 becomes sU & 5 and
+        ' 42 becomes 42.
         For nSerie = 1 To 99
             If nSerie < 10 Then
                 cmbSerie.Items.Add(sU & nSerie)
             Else
-                cmbSerie.Items.Add(Chr(34) & nSerie)
+                cmbSerie.Items.Add(CStr(nSerie))
             End If
         Next
     End Sub
