@@ -223,7 +223,7 @@ Partial Public Class frmDatosVF
                     ' Fixed 24-hour pattern. The incidence below reads Date.Now again, so its time
                     ' can be a second later than this one.
                     sql = "Update FacturasGeneradas set Verifactu_Consentimiento = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'"
-                    sql += " where Terminal= " & Numero_TPV & "'"
+                    sql += " where Terminal= " & Numero_TPV
                     bd.Update_BD_Local("FacturasGeneradas", sql, "", False, "", False, "", "", "", -1)
 
 
@@ -317,7 +317,9 @@ Partial Public Class frmDatosVF
                 ' The name is set before the copy, so if the copy throws, the text box already
                 ' shows the new name.
                 txtNomCertificado.Text = System.IO.Path.GetFileName(selec.FileName)
-                FileIO.FileSystem.CopyFile(selec.FileName, Application.StartupPath & "\DATOS_VeriFactu\" & System.IO.Path.GetFileName(selec.FileName), True)
+                If Not String.Equals(System.IO.Path.GetFullPath(selec.FileName), System.IO.Path.GetFullPath(Application.StartupPath & "\DATOS_VeriFactu\" & System.IO.Path.GetFileName(selec.FileName)), StringComparison.OrdinalIgnoreCase) Then
+                    FileIO.FileSystem.CopyFile(selec.FileName, Application.StartupPath & "\DATOS_VeriFactu\" & System.IO.Path.GetFileName(selec.FileName), True)
+                End If
             End If
         End If
 

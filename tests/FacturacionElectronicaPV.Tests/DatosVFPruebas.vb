@@ -36,4 +36,34 @@ Public Class DatosVFPruebas
         ventana.resultadoComprobacionImpuestos()
         Assert.Equal("Hay impuestos que se deben activar.", Control(Of Label)(ventana, "lblComprobacion").Text)
     End Sub
+
+    ''' <summary>Buscar el certificado abre su carpeta DATOS_VeriFactu: elegir uno que ya está allí lo deja como estaba.</summary>
+    <Fact>
+    Public Sub J4_ElCertificadoQueYaEstaEnSuCarpetaSeEligeSinPerderse()
+        Dim carpeta = Directory.CreateDirectory(Path.Combine(Application.StartupPath, "DATOS_VeriFactu")).FullName
+        Dim certificado = Path.Combine(carpeta, "c" & Guid.NewGuid().ToString("N") & ".pfx")
+        File.WriteAllText(certificado, "certificado")
+        ' El diálogo de Mono recuerda su última carpeta (MWFConfig, escrita al salir): se deja como estaba, para que otro
+        ' diálogo no se abra luego en esta carpeta cuando ya no esté.
+        Dim configuracion = GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig")
+        Dim carpetaAnterior = configuracion.GetMethod("GetValue").Invoke(Nothing, {"FileDialog", "LastFolder"})
+        Try
+            Dim elegir = AlAbrirse(
+                Sub(dialogo)
+                    dialogo.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = certificado
+                    dialogo.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                End Sub)
+            Pulsar(ventana, "cmdBuscarCertificado_Click")
+            elegir.Dispose()
+            Assert.Equal(Path.GetFileName(certificado), Control(Of TextBox)(ventana, "txtNomCertificado").Text)
+            Assert.Equal("certificado", File.ReadAllText(certificado))
+        Finally
+            File.Delete(certificado)
+            If carpetaAnterior Is Nothing Then
+                configuracion.GetMethod("RemoveClassValue").Invoke(Nothing, {"FileDialog", "LastFolder"})
+            Else
+                configuracion.GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", carpetaAnterior})
+            End If
+        End Try
+    End Sub
 End Class
