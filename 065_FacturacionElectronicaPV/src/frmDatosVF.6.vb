@@ -63,6 +63,7 @@ Partial Public Class frmDatosVF
         ' values.
         Dim tb As New frmDatosCertificado(Principal.con, Principal.disco_num, Principal.procesador, "", puntoo, tamaño, NombreCertificado, txtClaveCert.Text, False)
         Dim resultado As DialogResult = tb.ShowDialog()
+        tb.Dispose()
     End Sub
 
     Private Sub Button5_Click_1(ComisionPos As Object, e As EventArgs) Handles Button5.Click
@@ -106,6 +107,7 @@ Partial Public Class frmDatosVF
                 Dim tb As New frmComprobarVF(Principal.con, Principal.disco_num, Principal.procesador, "", puntoo, tamaño, txtNombre.Text, txtNumeroId.Text, CStr(IIf(rbAutonomo.Checked, "Autonomo", "Empresa")),
                                              txtNomCertificado.Text, txtClaveCert.Text, CStr(IIf(rbOffLine.Checked, "Verifactu", "Verifatu")), modoPrueba)
                 Dim result = tb.ShowDialog()
+                tb.Dispose()
                 ' Only OK counts as success, so cancelling or closing the window makes the whole
                 ' check return False.
                 If result = DialogResult.OK Then
@@ -174,6 +176,7 @@ Partial Public Class frmDatosVF
         ' The region flags are passed as Canarias then Melilla, with a True between them.
         Dim vp As New frmActivarVF(Principal.bd._conexion, Principal.disco_num, Principal.procesador, "", puntoo, tamaño, rbCanarias.Checked, True, rbMelilla.Checked)
         Dim _result As DialogResult = vp.ShowDialog
+        vp.Dispose()
 
         ' The label is recomputed from the database whatever the activation dialog returned, so it
         ' reflects any taxes activated there.
