@@ -122,8 +122,9 @@ Partial Public Class frmPrincipal
                 If permisos.ListaRestricciones.Contains(permiso) Then
                     Dim esAdministrador As Boolean = False
                     If conexion_comun.conexion.ConnectionString.Contains("") Or conexion_comun.conexion.ConnectionString.Contains("") Then esAdministrador = True
-                    Dim aviso As New Avisos.frmPermisoDenegado(esAdministrador)
-                    aviso.ShowDialog()
+                    Using aviso As New Avisos.frmPermisoDenegado(esAdministrador)
+                        aviso.ShowDialog()
+                    End Using
                     permitido = False
                 End If
             End If
