@@ -27,9 +27,9 @@ Partial Public Class frmPrincipal
             Dim filtro As String = String.Empty
 
             If texto.Length > 0 Then
-                ' Quotes are doubled so the text stays inside the literal. The trailing % makes
+                ' Quotes are doubled and [ ] * % bracketed so the text stays a literal. The trailing % makes
                 ' this a prefix match. Empty text leaves the filter empty, which shows all rows.
-                filtro = campo & " like '" & Replace(texto, "'", "''") & "%'"
+                filtro = campo & " like '" & System.Text.RegularExpressions.Regex.Replace(Replace(texto, "'", "''"), "[\[\]*%]", "[$0]") & "%'"
             End If
 
             bs.Filter = filtro
@@ -149,7 +149,7 @@ Partial Public Class frmPrincipal
         cbSeccionBusca.DataSource = dataT2
         cbSeccionBusca.DisplayMember = "SECCION"
         cbSeccionBusca.ValueMember = "CODIGO"
-        cbSeccionBusca.SelectedIndex = 0
+        cbSeccionBusca.SelectedIndex = dataT2.Rows.IndexOf(blankRow)
 
     End Sub
 
@@ -225,11 +225,12 @@ Partial Public Class frmPrincipal
     Private Sub cbSeccion_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSeccion.SelectedIndexChanged
         If Not bpulsado Then Return
 
+        ' Subsections belong to a section, so they are reloaded before the change is acted on.
+        CargarSubSecciones(cbSeccion.SelectedValue)
+
         If bRestriccionModificar Then
 
 
-            ' Subsections belong to a section, so they are reloaded before the change is acted on.
-            CargarSubSecciones(cbSeccion.SelectedValue)
             Guardar(False)
         End If
 
@@ -257,7 +258,7 @@ Partial Public Class frmPrincipal
         Dim valor = cbSubSeccion.SelectedValue
         ' Actualizamos la seccion y subseccion
 
-        If IsNothing(cbSeccion.SelectedValue) = 1 Then ' No ha seleccionado niguna seccion. Hay que cogerla para recargar las subsecciones 
+        If Not IsNothing(cbSeccion.SelectedValue) Then ' Hay una seccion seleccionada. Hay que cogerla para recargar las subsecciones 
             CargarSubSecciones(cbSeccion.SelectedValue)
         End If
 

@@ -53,6 +53,17 @@ Public Class ServiciosPruebas
         Assert.Equal(0, Control(Of DataGridView)(frm, "gridServicios").Rows.Count)
     End Sub
 
+    ''' <summary>Al volver de la ventana de secciones (el botón junto a Sección) la búsqueda queda en TODOS.</summary>
+    <Fact>
+    Public Sub AlVolverDeLasSeccionesLaBusquedaQuedaEnTodos()
+        Abrir()
+        Using CerrarModales()
+            Pulsar(frm, "PictureBox3_Click")
+        End Using
+        Global.Secciones.frmPrincipal.Instance(bd, ut).Dispose()
+        Assert.Equal("TODOS", Control(Of ComboBox)(frm, "cbSeccionBusca").Text)
+    End Sub
+
     <Fact>
     Public Sub SolaPideLaBaseYLaAbre()
         IO.File.Copy(IO.Path.Combine(Carpeta(), "suite.mdb"), IO.Path.Combine(Carpeta(), "Tpv Windows.mde"))
