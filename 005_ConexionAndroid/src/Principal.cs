@@ -75,13 +75,20 @@ namespace ConexionAndroid
 
 
 					commandoConsulta = new OleDbCommand(consult, conexion);
-					// True only when at least one row changed; a statement that succeeds but
-					// touches no rows, such as a SELECT, also gives false.
-					if (commandoConsulta.ExecuteNonQuery() > 0)
+					try
 					{
-						resultado = true;
+						// True only when at least one row changed; a statement that succeeds but
+						// touches no rows, such as a SELECT, also gives false.
+						if (commandoConsulta.ExecuteNonQuery() > 0)
+						{
+							resultado = true;
+						}
 					}
-					commandoConsulta.Dispose();
+					finally
+					{
+						commandoConsulta.Dispose();
+						conexion.Close();
+					}
 				}
 				// Every call opens and closes its own connection, so no connection is shared
 				// between calls.
@@ -110,11 +117,18 @@ namespace ConexionAndroid
 
 
 					commandoConsulta = new OleDbCommand(consult, conexion);
-					if (commandoConsulta.ExecuteNonQuery() > 0)
+					try
 					{
-						resultado = true;
+						if (commandoConsulta.ExecuteNonQuery() > 0)
+						{
+							resultado = true;
+						}
 					}
-					commandoConsulta.Dispose();
+					finally
+					{
+						commandoConsulta.Dispose();
+						conexion.Close();
+					}
 				}
 				conexion.Close();
 			}
@@ -158,11 +172,18 @@ namespace ConexionAndroid
 
 
 					commandoConsulta = new OleDbCommand(consult, conexion);
-					if (commandoConsulta.ExecuteNonQuery() > 0)
+					try
 					{
-						resultado = true;
+						if (commandoConsulta.ExecuteNonQuery() > 0)
+						{
+							resultado = true;
+						}
 					}
-					commandoConsulta.Dispose();
+					finally
+					{
+						commandoConsulta.Dispose();
+						conexion.Close();
+					}
 				}
 				conexion.Close();
 			}
