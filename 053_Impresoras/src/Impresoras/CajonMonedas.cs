@@ -40,8 +40,14 @@ namespace Impresoras
         FileSystem.FileOpen(1, "prueba.txt", OpenMode.Output);
         // Each field is read with Val and rounded, so "27.6" becomes 28; a value outside Chr's
         // range throws.
-        FileSystem.PrintLine(1, (object) (Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str5)))))));
-        FileSystem.FileClose(1);
+        try
+        {
+          FileSystem.PrintLine(1, (object) (Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str5)))))));
+        }
+        finally
+        {
+          FileSystem.FileClose(1);
+        }
         // Ports containing shell metacharacters stop here, after the file is written, so nothing
         // reaches the command line.
         if (puerto != null && puerto.IndexOfAny(new char[] { '&', '|', '<', '>', '^', '"', '%' }) >= 0)
