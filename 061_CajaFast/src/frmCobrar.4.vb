@@ -91,7 +91,7 @@ Partial Public Class frmCobrar
             'formate el porcentaje
             Dim totalBruto As Double = LookupQueries.TotalCalculator.ObtenerTotalSinDescuentos(LookupQueries.Connection, LookupQueries.PeriodId)
             ' Same conversion as for the discount: 30 on a gross of 600 gives 5.0000.
-            Dim importePorcentaje As Double = CDbl(txtRecargoValor.Text) / totalBruto * 100
+            Dim importePorcentaje As Double = recargo / totalBruto * 100
             txtRecargo.Text = FormatNumber(importePorcentaje, 4)
 
             ' The surcharge is recalculated differently depending on whether prices include tax.
@@ -139,7 +139,7 @@ Partial Public Class frmCobrar
                 baseImponible = LookupQueries.TotalCalculator.ObtenerTotalSinDescuentos(LookupQueries.Connection, LookupQueries.PeriodId)
             End If
 
-            Dim importePorcentaje As Double = CDbl(txtPropina.Text) / baseImponible * 100
+            Dim importePorcentaje As Double = propina / baseImponible * 100
             txtPorcentajePropina.Text = FormatNumber(importePorcentaje, 4)
 
             recalcularPropina()

@@ -85,6 +85,15 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
+    Public Sub J3_ElRecargoVacioSeGuardaSinCambiarElTotal()
+        Pulsar(cobro, "EnableSurchargeEditing")
+        Caja("txtRecargoValor").Text = ""
+        Pulsar(cobro, "ApplySurcharge")
+        Assert.Equal(100.0, CDbl(Caja("txtTotalVenta").Text))
+        Assert.True(Caja("txtRecargoValor").ReadOnly)
+    End Sub
+
+    <Fact>
     Public Sub J4_LaPropinaDaSuPorcentajeYSeCobra()
         Pulsar(cobro, "EnableTipEditing")
         Caja("txtPropina").Text = "10"
