@@ -258,8 +258,9 @@ Public Class frmPrincipal
 
                 If empAcceso.ListaRestricciones.Contains(prm) = True Then
 
-                    Dim frm As New Avisos.frmPermisoDenegado(False)
-                    frm.ShowDialog()
+                    Using frm As New Avisos.frmPermisoDenegado(False)
+                        frm.ShowDialog()
+                    End Using
                     permisosAcceso = False
                 End If
             End If
