@@ -120,7 +120,7 @@ Partial Public Class frmDatosVF
         Dim sTerm As String = "0"
 
 
-        Dim sqlBuscar = "select * from Z_Licencia_Terminales where DiscoDuro=" & Replace(disco_num & procesador, "'", "''") & "'"
+        Dim sqlBuscar = "select * from Z_Licencia_Terminales where DiscoDuro='" & Replace(disco_num & procesador, "'", "''") & "'"
 
         Dim lector1 = bd.ConsultaBD_DataTableReader(sqlBuscar)
         If lector1.Read = True Then
