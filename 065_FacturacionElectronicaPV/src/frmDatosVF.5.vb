@@ -407,6 +407,7 @@ Partial Public Class frmDatosVF
     Private Sub cmdInfoIva_Click(sender As Object, e As EventArgs)
         Dim frm = New frmInfoIva(bd, rbCanarias.Checked)
         Dim res = frm.ShowDialog
+        frm.Dispose()
     End Sub
 
     Private Sub lblComprobacion_Click_1(sender As Object, e As EventArgs)
