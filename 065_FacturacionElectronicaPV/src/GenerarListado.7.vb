@@ -49,10 +49,10 @@ Partial Public Class GenerarListado
                                                     Comillas & "Numerico8" & Comillas & "," & Comillas & "Fecha1" & Comillas & "," & Comillas & "Texto18" & Comillas & "," &
                                                     Comillas & "Numerico10" & Comillas & "," + Comillas & "Numerico20" & Comillas & "," + Comillas & "Texto8" & Comillas & "," + Comillas & "Numerico11" & Comillas & "," +
                                                     Comillas & "Numerico13" & Comillas & "," + Comillas & "Numerico3" & Comillas & "," + Comillas & "Numerico4" & Comillas & "," + Comillas & "Numerico6" & Comillas & "," &
-                                                    Comillas & "Fecha2" & Comillas & "," + Comillas & "Texto22" & Comillas
-        ' Numerico18 is selected only for invoices.
+                                                    Comillas & "Fecha2" & Comillas & "," + Comillas & "Texto22" & Comillas & "," & Comillas & "Numerico18" & Comillas
+        ' Numerico19, Numerico25 and Numerico26 are selected only for invoices.
         If Not esPresupuesto Then
-            selectLineasFAC += "," & Comillas & "Numerico18" & Comillas
+            selectLineasFAC += "," & Comillas & "Numerico19" & Comillas & "," & Comillas & "Numerico25" & Comillas & "," & Comillas & "Numerico26" & Comillas
         End If
 
         selectLineasFAC += " FROM " + Comillas & tabla & Comillas + " WHERE " & Comillas & "Numerico11" & Comillas & "=" + NumeroVentaImprimir.ToString
@@ -127,6 +127,7 @@ Partial Public Class GenerarListado
                                       Comillas & "Texto10" & Comillas + "," + Comillas & "Texto11" & Comillas & "," + Comillas & "Texto12" & Comillas & "," + Comillas & "Texto13" & Comillas & "," + Comillas & "Texto14" & Comillas & "," + Comillas & "Texto15" & Comillas + "," + Comillas & "Texto16" & Comillas + "," + Comillas & "Texto17" & Comillas + "," + Comillas & "Texto18" & Comillas + "," + Comillas & "Texto19" & Comillas + "," +
                                       Comillas & "Texto20" & Comillas + "," + Comillas & "Texto21" & Comillas + "," + Comillas & "Texto22" & Comillas + "," + Comillas & "Texto23" & Comillas + "," + Comillas & "Texto24" & Comillas + "," + Comillas & "Texto25" & Comillas + "," + Comillas & "Texto26" & Comillas + "," + Comillas & "Texto27" & Comillas + "," +
                                       Comillas & "Texto30" & Comillas + "," + Comillas & "Texto28" & Comillas + "," + Comillas & "Texto31" & Comillas + "," +
+                                      Comillas & "Numerico18" & Comillas + "," + Comillas & "Texto29" & Comillas + "," + Comillas & "Fecha1" & Comillas + "," +
                                       "CAST(" & Comillas & "Fecha1" & Comillas & " AS DATE) AS " & Comillas & "FechaFactura" & Comillas + "," +
                                       Comillas & "Texto34" & Comillas + "," + Comillas & "Numerico30" & Comillas + "," + Comillas & "Texto14" & Comillas & "," + Comillas & "Texto45" & Comillas + " From " & Comillas & tabla & Comillas + " WHERE " & Comillas & "Numerico11" & Comillas & "=" + NumeroVentaImprimir.ToString
 
@@ -166,6 +167,9 @@ Partial Public Class GenerarListado
                              "P." & Comillas & "Texto30" & Comillas & " AS Texto30," &
                              "P." & Comillas & "Texto28" & Comillas & " AS Texto28," &
                              "P." & Comillas & "Texto31" & Comillas & " AS Texto31," &
+                             "P." & Comillas & "Numerico18" & Comillas & " AS Numerico18," &
+                             "P." & Comillas & "Texto29" & Comillas & " AS Texto29," &
+                             "P." & Comillas & "Fecha1" & Comillas & " AS Fecha1," &
                              "CAST(P." & Comillas & "Fecha1" & Comillas & " AS DATE) AS " & Comillas & "FechaFactura" & Comillas + "," +
                              "P." & Comillas & "Texto34" & Comillas & " AS Texto34," &
                              "P." & Comillas & "Numerico30" & Comillas & " AS Numerico30," &
@@ -380,17 +384,17 @@ Partial Public Class GenerarListado
         ' group. With it, plain Texto14 and Texto15 are read per line.
         If Not existeAnulable Then
 
-            SelectResumenFactura = "SELECT " & Comillas & "Numerico20" & Comillas & ", " & "Texto8, " & Comillas & "Texto9" & Comillas & ", " &
+            SelectResumenFactura = "SELECT " & "Texto14, " & "Texto15, " & Comillas & "Numerico20" & Comillas & ", " & "Texto8, " & Comillas & "Texto9" & Comillas & ", " &
                                     Comillas & "Numerico10" & Comillas & ", " & "Texto12, " & Comillas & "Numerico13" & Comillas & ", " &
                                     Comillas & "Numerico23" & Comillas & ", " & "Texto11, " & Comillas & "Numerico11" & Comillas & ", " &
                                     Comillas & "Numerico22" & Comillas & ", " & "Texto28, " & Comillas & "Numerico21" & Comillas & ", " &
                                     Comillas & "Numerico26" & Comillas & ", " & "count(*) As rowcount FROM " & Comillas & tabla & Comillas & " WHERE " & Comillas & "Numerico11" & Comillas & "=" + NumeroVentaImprimir.ToString + " GROUP BY " & Comillas & "Numerico20" & Comillas & ", " & Comillas & "Numerico22" & Comillas & ", " & Comillas & "Numerico23" & Comillas & ", " &
                                                 Comillas & "Numerico13" & Comillas & ", " & "Texto8, " & Comillas & "Texto9" & Comillas & ", " &
                                                 Comillas & "Numerico10" & Comillas & ", " & "Texto12, " & Comillas & "Numerico11" & Comillas & ", " &
-                                                Comillas & "Texto28" & Comillas & ", " & Comillas & "Numerico21" & Comillas & ", " & Comillas & "Numerico26" & Comillas & ", " & "Texto11, " & "Texto14"
+                                                Comillas & "Texto28" & Comillas & ", " & Comillas & "Numerico21" & Comillas & ", " & Comillas & "Numerico26" & Comillas & ", " & "Texto11, " & "Texto14, " & "Texto15"
         Else
 
-            SelectResumenFactura = "SELECT " & Comillas & "Texto14" & Comillas & ", " & "Texto15 FROM " & Comillas & tabla & Comillas + " WHERE " & Comillas & "Numerico11" & Comillas & "=" + NumeroVentaImprimir.ToString
+            SelectResumenFactura = "SELECT " & Comillas & "Texto14" & Comillas & ", " & "Texto15, " & Comillas & "Numerico21" & Comillas & ", " & Comillas & "Numerico22" & Comillas & " FROM " & Comillas & tabla & Comillas + " WHERE " & Comillas & "Numerico11" & Comillas & "=" + NumeroVentaImprimir.ToString
 
         End If
 
