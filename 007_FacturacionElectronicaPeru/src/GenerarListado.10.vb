@@ -274,7 +274,7 @@ Partial Public Class GenerarListado
                             ElementoLinea.Texto15 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(30728))), "", MiConsultaCabecera.Item(CampoNombre(30728)))
 
 
-                            ElementoLinea.Texto40 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41739))), "", MiConsultaCabecera.Item(CampoNombre(41766)))
+                            ElementoLinea.Texto40 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41739))) OrElse IsDBNull(MiConsultaCabecera.Item(CampoNombre(41766))), "", MiConsultaCabecera.Item(CampoNombre(41766)))
                             ElementoLinea.Texto41 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41793))), "", MiConsultaCabecera.Item(CampoNombre(41793)))
                             ElementoLinea.Texto42 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41810))), "", MiConsultaCabecera.Item(CampoNombre(41810)))
 
@@ -295,7 +295,7 @@ Partial Public Class GenerarListado
                             ElementoLinea.Texto15 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(23169))), "", MiConsultaCabecera.Item(CampoNombre(23169)))
 
 
-                            ElementoLinea.Texto40 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41881))), "", MiConsultaCabecera.Item(CampoNombre(41910)))
+                            ElementoLinea.Texto40 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41881))) OrElse IsDBNull(MiConsultaCabecera.Item(CampoNombre(41910))), "", MiConsultaCabecera.Item(CampoNombre(41910)))
                             ElementoLinea.Texto41 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41939))), "", MiConsultaCabecera.Item(CampoNombre(41939)))
                             ElementoLinea.Texto42 = IIf(IsDBNull(MiConsultaCabecera.Item(CampoNombre(41958))), "", MiConsultaCabecera.Item(CampoNombre(41958)))
 

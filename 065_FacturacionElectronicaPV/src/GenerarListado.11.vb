@@ -198,7 +198,7 @@ Partial Public Class GenerarListado
                         nueItemLista.Texto13 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(26091))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(26091)))
                         nueItemLista.Texto14 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(26106))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(26106)))
                         nueItemLista.Texto15 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(26135))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(26135)))
-                        nueItemLista.Texto40 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43548))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43577)))
+                        nueItemLista.Texto40 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43548))) OrElse IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43577))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43577)))
                         nueItemLista.Texto41 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43606))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43606)))
                         nueItemLista.Texto42 = IIf(IsDBNull(TienDatosRe658.Item(CadenasCifradas.Obtener(43625))) = True, "", TienDatosRe658.Item(CadenasCifradas.Obtener(43625)))
                     End If

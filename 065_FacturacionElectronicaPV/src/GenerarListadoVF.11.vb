@@ -182,7 +182,7 @@ Partial Public Class GenerarListadoVF
                         datoUltimo.Texto13 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(34139))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(34139)))
                         datoUltimo.Texto14 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(34152))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(34152)))
                         datoUltimo.Texto15 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(34179))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(34179)))
-                        datoUltimo.Texto40 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43406))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43433)))
+                        datoUltimo.Texto40 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43406))) OrElse IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43433))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43433)))
                         datoUltimo.Texto41 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43460))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43460)))
                         datoUltimo.Texto42 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43477))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43477)))
                         Dim CPL As String = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43498))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43498)))
@@ -200,7 +200,7 @@ Partial Public Class GenerarListadoVF
                         datoUltimo.Texto13 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(26091))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(26091)))
                         datoUltimo.Texto14 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(26106))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(26106)))
                         datoUltimo.Texto15 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(26135))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(26135)))
-                        datoUltimo.Texto40 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43548))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43577)))
+                        datoUltimo.Texto40 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43548))) OrElse IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43577))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43577)))
                         datoUltimo.Texto41 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43606))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43606)))
                         datoUltimo.Texto42 = IIf(IsDBNull(DtVentas(Funciones.devuelveStringIniciales(43625))) = True, Funciones.devuelveStringIniciales(2243), DtVentas(Funciones.devuelveStringIniciales(43625)))
                     End If
