@@ -453,8 +453,8 @@ from " + TextoTablaLineas + " "
                         codificadorQR.QRCodeVersion = 0
                         codificadorQR.QRCodeBackgroundColor = Color.FromArgb(colorFondo)
                         codificadorQR.QRCodeForegroundColor = Color.FromArgb(colorFrente)
-                        ' Any encoding or save error is swallowed. Texto33 then stays unset, and
-                        ' the document prints without the QR image.
+                        ' Any encoding or save error is shown to the user. Texto33 then stays unset,
+                        ' and the document prints without the QR image.
                         Try
                             Using imagenQR As Image = codificadorQR.Encode(TextoQR, Encoding.UTF8)
                                 AltoQR = imagenQR.Height
@@ -466,6 +466,7 @@ from " + TextoTablaLineas + " "
                                 lineaVenta.Texto33 = Application.StartupPath + "\QRTicketbai.png"
                             Next
                         Catch ex As Exception
+                            MessageBox.Show(ex.Message)
                         End Try
                     End If
                 End If

@@ -445,8 +445,8 @@ Partial Public Class GenerarListado
                         vCodificador.QRCodeVersion = 0
                         vCodificador.QRCodeBackgroundColor = Color.FromArgb(vColorFondo)
                         vCodificador.QRCodeForegroundColor = Color.FromArgb(vColorTexto)
-                        ' If encoding or saving fails, Texto33 stays unset and the report
-                        ' prints without the QR image. The file at this fixed path is
+                        ' If encoding or saving fails, the error is shown, Texto33 stays unset and
+                        ' the report prints without the QR image. The file at this fixed path is
                         ' overwritten on every print.
                         Try
                             Dim vImagen As Image = vCodificador.Encode(vTextoQR, Encoding.UTF8)
@@ -457,6 +457,7 @@ Partial Public Class GenerarListado
                                 vDato.Texto33 = System.Windows.Forms.Application.StartupPath & "\QRTicketbai.png"
                             Next
                         Catch ex As Exception
+                            System.Windows.Forms.MessageBox.Show(ex.Message)
                         End Try
                     End If
                 End If

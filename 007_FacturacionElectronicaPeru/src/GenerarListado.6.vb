@@ -506,11 +506,12 @@ Partial Public Class GenerarListado
                             imagenQR.Save(Application.StartupPath & Configuration.ImagenQRTBAI, System.Drawing.Imaging.ImageFormat.Png)
                             imagenQR.Dispose()
                             For Each DL As DatosListados In listaDatos
-                                ' If encoding or saving throws, the exception is swallowed and
+                                ' If encoding or saving throws, the exception is shown and
                                 ' Texto33 stays unset, so the report prints without the QR path.
                                 DL.Texto33 = Application.StartupPath & Configuration.ImagenQRTBAI
                             Next
                         Catch ex As Exception
+                            MessageBox.Show(ex.Message)
                         End Try
                     End If
                 End If

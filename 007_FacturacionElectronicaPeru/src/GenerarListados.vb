@@ -308,8 +308,8 @@ Partial Public Class GenerarListado
                     codificador.QRCodeVersion = 0
                     codificador.QRCodeBackgroundColor = Drawing.Color.FromArgb(colorInicial)
                     codificador.QRCodeForegroundColor = Drawing.Color.FromArgb(colorFinal)
-                    ' If encoding or saving fails, Texto33 is not set and the report is printed
-                    ' without the QR image.
+                    ' If encoding or saving fails, the error is shown, Texto33 is not set and the
+                    ' report is printed without the QR image.
                     Try
                         Using img As Bitmap = codificador.Encode(datos, Encoding.UTF8)
                             tamanoPixeles = img.Height
@@ -324,7 +324,7 @@ Partial Public Class GenerarListado
                         Next
 
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If

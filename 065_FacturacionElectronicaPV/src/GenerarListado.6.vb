@@ -484,8 +484,8 @@ Partial Public Class GenerarListado
 
                         heightTxt = imagenQR_TKBAI.Height
                         ' A fixed file name is overwritten on every print. Any encoding or save
-                        ' failure is swallowed, leaving Texto33 unset so the report prints without
-                        ' the QR image.
+                        ' failure is shown to the user, leaving Texto33 unset so the report prints
+                        ' without the QR image.
                         imagenQR_TKBAI.Save(Application.StartupPath & "\imagenes\QRTKBAI.png", Drawing.Imaging.ImageFormat.Png)
                         imagenQR_TKBAI.Dispose()
 
@@ -494,7 +494,7 @@ Partial Public Class GenerarListado
                             objeto.Texto33 = Application.StartupPath & "\imagenes\QRTKBAI.png"
                         Next
                     Catch ex As Exception
-
+                        MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If

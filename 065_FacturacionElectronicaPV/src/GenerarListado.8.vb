@@ -269,8 +269,8 @@ Partial Public Class GenerarListado
                     codificadorQR.QRCodeVersion = 0
                     codificadorQR.QRCodeBackgroundColor = System.Drawing.Color.FromArgb(colorFondo)
                     codificadorQR.QRCodeForegroundColor = System.Drawing.Color.FromArgb(colorFrente)
-                    ' Any failure while encoding or saving is swallowed. Texto33 then stays unset
-                    ' and the listing is still produced.
+                    ' Any failure while encoding or saving is shown to the user. Texto33 then stays
+                    ' unset and the listing is still produced.
                     Try
 
                         Dim imagenQR As System.Drawing.Image = codificadorQR.Encode(calidadQr, System.Text.Encoding.UTF8)
@@ -285,7 +285,7 @@ Partial Public Class GenerarListado
                         Next
 
                     Catch ex As Exception
-
+                        System.Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
                 End If
             End If
