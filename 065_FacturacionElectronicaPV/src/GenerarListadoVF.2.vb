@@ -242,7 +242,7 @@ Partial Public Class GenerarListadoVF
         listaSub = New List(Of DatosListados)
 
         If ivaIncluido = False Then
-            querybases = "SELECT * FROM " & tablaVentaLinea & " Where numero =" & NumeroVentaImprimir
+            querybases = "SELECT numero AS numerico1,ID AS numerico2,codigo1 AS numerico3,codigo2 AS numerico4 FROM " & tablaVentaLinea & " Where numero =" & NumeroVentaImprimir
         Else
             querybases = "SELECT numero AS numerico1,ID AS numerico2,codigo1 AS numerico3,codigo2 AS numerico4 FROM " & tablaVentaLinea & " Where numero =" & NumeroVentaImprimir
         End If
