@@ -307,7 +307,7 @@ Partial Public Class GenerarListadoVF
         Else
             ' With IRPF, the sub-report reads aggregated base, tax and price columns instead of
             ' every stored column.
-            sentencia = "SELECT Numero, Linea, LulalTarifa, DtoTexto, DtoNumerico, max(PrecioIva) as PrecioIva, sum(base) as base, sum(iva) as iva, max(precio) as precios FROM " & PicImportes & "LIN where Numero=" & NumeroVentaImprimir
+            sentencia = "SELECT Numero, Linea, LulalTarifa, DtoTexto, DtoNumerico, max(PrecioIva) as PrecioIva, sum(base) as base, sum(iva) as iva, max(precio) as precios FROM " & PicImportes & "LIN where Numero=" & NumeroVentaImprimir & " group by Numero, Linea, LulalTarifa, DtoTexto, DtoNumerico"
         End If
         sentencia = sentencia & " order By Linea"
         rsLector = Conexion.ConsultaBD_DataTableReader(sentencia)
@@ -431,7 +431,7 @@ Partial Public Class GenerarListadoVF
                                 obj.Texto33 = Application.StartupPath + "\Imagen_QR.png"
                             Next
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message)
                         End Try
 
                     End If
