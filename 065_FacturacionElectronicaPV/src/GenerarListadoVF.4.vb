@@ -595,7 +595,7 @@ Partial Public Class GenerarListadoVF
                             Next
 
                         Catch ex As Exception
-
+                            MessageBox.Show(ex.Message)
                         End Try
 
                     End If

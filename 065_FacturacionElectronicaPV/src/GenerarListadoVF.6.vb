@@ -535,7 +535,7 @@ Partial Public Class GenerarListadoVF
                         codificadorQR.QRCodeBackgroundColor = Color.FromArgb(colorFondo)
                         codificadorQR.QRCodeForegroundColor = Color.FromArgb(colorQR)
 
-                        ' Any failure in encoding or saving is swallowed. Texto33 is set only
+                        ' Any failure in encoding or saving is shown. Texto33 is set only
                         ' after the image was saved, so on failure the lines keep no QR path.
                         Try
                             Dim imagenQR As Image = codificadorQR.Encode(textoQR, Encoding.UTF8)
@@ -547,6 +547,7 @@ Partial Public Class GenerarListadoVF
                                 lineaQR.Texto33 = System.Windows.Forms.Application.StartupPath & ""
                             Next
                         Catch ex As Exception
+                            MessageBox.Show(ex.Message)
                         End Try
                     End If
                 End If
