@@ -19,7 +19,7 @@ Public Class EnvioCashKeeper
             If host.Length = 0 Or port.Length = 0 Then
                 Return False
             End If
-            If s.Connected = False OrElse (s.Poll(0, SelectMode.SelectRead) AndAlso s.Available = 0) Then connect(host, port)
+            If ConexionCerrada() Then connect(host, port)
             ' A total of 12.5 is sent as "1250" cents, giving "GSV|104|A1|4|3|1250" for ticket A1.
             Dim valor As String = CLng(Math.Round(total * 100)).ToString(System.Globalization.CultureInfo.InvariantCulture)
             Dim resultado As String() 'Declaro un arreglo de tipo cadena donde almacenaré la respuesta del servidor
@@ -84,7 +84,7 @@ Public Class EnvioCashKeeper
             Dim ip As IPAddress = IPAddress.Parse(host) 'Definiendo variable tipo IP y estableciendo el valor
             Dim ep As New IPEndPoint(ip, Convert.ToInt32(port)) 'Definiendo variable tipo IPendpoint y estableciendo el puerto y la ip
             Try
-                If s.Connected = False OrElse (s.Poll(0, SelectMode.SelectRead) AndAlso s.Available = 0) Then
+                If ConexionCerrada() Then
                     s.Close()
                     s = New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
                 End If
@@ -94,6 +94,11 @@ Public Class EnvioCashKeeper
         Else
         End If
         Return s.Connected
+    End Function
+    ''' <summary>True when the socket was never connected or the device has closed it: Connected stays True after the
+    ''' peer closes, and the socket then reads as ready with nothing to read.</summary>
+    Private Shared Function ConexionCerrada() As Boolean
+        Return s.Connected = False OrElse (s.Poll(0, SelectMode.SelectRead) AndAlso s.Available = 0)
     End Function
     Private Shared Function IsNumeric(Port As String) As Boolean
         Dim number As Integer

@@ -317,8 +317,9 @@ Partial Public Class frmDatosVF
                 ' The name is set before the copy, so if the copy throws, the text box already
                 ' shows the new name.
                 txtNomCertificado.Text = System.IO.Path.GetFileName(selec.FileName)
-                If Not String.Equals(System.IO.Path.GetFullPath(selec.FileName), System.IO.Path.GetFullPath(Application.StartupPath & "\DATOS_VeriFactu\" & System.IO.Path.GetFileName(selec.FileName)), StringComparison.OrdinalIgnoreCase) Then
-                    FileIO.FileSystem.CopyFile(selec.FileName, Application.StartupPath & "\DATOS_VeriFactu\" & System.IO.Path.GetFileName(selec.FileName), True)
+                Dim destino As String = Application.StartupPath & "\DATOS_VeriFactu\" & System.IO.Path.GetFileName(selec.FileName)
+                If Not String.Equals(System.IO.Path.GetFullPath(selec.FileName), System.IO.Path.GetFullPath(destino), StringComparison.OrdinalIgnoreCase) Then
+                    FileIO.FileSystem.CopyFile(selec.FileName, destino, True)
                 End If
             End If
         End If
