@@ -2,8 +2,8 @@ Imports UtilidadesNet
 Imports PanelTactil2017
 
 ' Los trabajos de la ventana, que la primera versión solo declaraba en sus campos. Los países salen de la
-' tabla Paises; lo elegido se guarda en la fila única de ConfiguracionRegional, y los decimales también en
-' datosconfiguracion.numerodedecimales, que leen 034 y 066.
+' Tabla Paises; lo elegido se guarda en la fila única de ConfiguracionRegional, y los decimales también en
+' Datosconfiguracion.numerodedecimales, que leen 034 y 066.
 Partial Public Class frmPrincipal
 
     ' Como la abren 011 y 058.
@@ -54,7 +54,7 @@ Partial Public Class frmPrincipal
         Next
     End Sub
 
-    ' J1: un botón por país en el panel táctil; la moneda de cada país también queda en la lista de monedas.
+    ' Un botón por país en el panel táctil; la moneda de cada país también queda en la lista de monedas.
     Private Sub CargarPaises()
         Dim lista As New List(Of Object)
         For Each fila As DataRow In _conexionNet.ConsultaBD_DataTable("SELECT * FROM Paises ORDER BY Pais").Rows
@@ -96,7 +96,7 @@ Partial Public Class frmPrincipal
         datos.Close()
     End Sub
 
-    ' J6: guarda la configuración y cierra.
+    ' Guarda la configuración y cierra.
     Private Sub bt_aceptar_Click(sender As Object, e As EventArgs) Handles bt_aceptar.Click
         Guardar({"Pais", "Moneda", "Simbolo", "Decimales", "FormatoHora", "IdentificacionFiscal", "Impuesto", "CotDolar", "CotEuro",
                  "CotBitcoin", "CotOtro", "NomMonedaOtro", "SimboloOtro", "FormatoNumFactura", "ActivarFormatoFactura"},
@@ -110,7 +110,7 @@ Partial Public Class frmPrincipal
         bt_salir_Click(sender, e)
     End Sub
 
-    ' J3: el concepto y el porcentaje de la propina se guardan aparte.
+    ' El concepto y el porcentaje de la propina se guardan aparte.
     Private Sub cmdGuardarConcepto_Click(sender As Object, e As EventArgs) Handles cmdGuardarConcepto.Click
         Guardar({"ConceptoPropina", "PorcentajePropina", "ConceptoPropinaActivo", "LineaPropina"},
                 {txtConcepto.Text, Numero(txtPorcentajeRecargo), chkConceptoPropina.Checked, chkActivarLineaPropina.Checked})
@@ -129,7 +129,7 @@ Partial Public Class frmPrincipal
         End Using
     End Sub
 
-    ' J5: los parámetros de la República Dominicana (el formato del número de factura, J4).
+    ' Los parámetros de la República Dominicana (el formato del número de factura).
     Private Sub cmdParametrosRepDom_Click(sender As Object, e As EventArgs) Handles cmdParametrosRepDom.Click
         Panel_activacionfactura.Visible = True
         Panel_activacionfactura.BringToFront()

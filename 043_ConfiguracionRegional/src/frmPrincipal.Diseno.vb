@@ -1,5 +1,5 @@
 ' Distribución de los controles que declaran frmPrincipal.vb y frmPrincipal.Designer.vb (la primera versión
-' no traía InitializeComponent): solo los que usan los trabajos de la ventana.
+' No traía InitializeComponent): solo los que usan los trabajos de la ventana.
 Partial Public Class frmPrincipal
 
     Private Sub InitializeComponent()
@@ -9,7 +9,7 @@ Partial Public Class frmPrincipal
         Label1 = Poner(New Label, PanelFondo, "Configuración regional", 20, 10, 400, 30)
         Label1.Font = New Font(Label1.Font.FontFamily, 16, FontStyle.Bold)
 
-        ' País (J1): el panel táctil de países y lo que rellena al elegir uno.
+        ' País: el panel táctil de países y lo que rellena al elegir uno.
         Panel_Tactil_pais = Poner(New PanelTactil2017.PanelTactil, PanelFondo, "", 20, 50, 400, 300)
         lb_nombrepais = Poner(New Label, PanelFondo, "", 20, 355, 400, 25)
         Lb_moneda = Poner(New Label, PanelFondo, "Moneda", 440, 50, 130, 22)
@@ -26,7 +26,7 @@ Partial Public Class frmPrincipal
         lb_impu = Poner(New Label, PanelFondo, "Impuesto (%)", 440, 200, 130, 22)
         txt_impuesto = Poner(New TextBox, PanelFondo, "", 580, 200, 130, 22)
 
-        ' Cotizaciones (J2).
+        ' Cotizaciones.
         Panel1 = Poner(New Panel, PanelFondo, "", 440, 235, 280, 180)
         Label3 = Poner(New Label, Panel1, "Cotizaciones", 0, 0, 270, 22)
         Label5 = Poner(New Label, Panel1, "Dólar", 0, 25, 130, 22)
@@ -42,7 +42,7 @@ Partial Public Class frmPrincipal
         Label11 = Poner(New Label, Panel1, "Cotización", 0, 150, 130, 22)
         txtCotOtro = Poner(New TextBox, Panel1, "", 140, 150, 130, 22)
 
-        ' Línea de propina (J3).
+        ' Línea de propina.
         frConcepto = Poner(New Panel, PanelFondo, "", 740, 50, 240, 190)
         Label15 = Poner(New Label, frConcepto, "Propina", 0, 0, 230, 22)
         chkConceptoPropina = Poner(New CheckBox, frConcepto, "Concepto de propina", 0, 25, 230, 22)
@@ -53,7 +53,7 @@ Partial Public Class frmPrincipal
         chkActivarLineaPropina = Poner(New CheckBox, frConcepto, "Activar línea de propina", 0, 100, 230, 22)
         cmdGuardarConcepto = Poner(New Button, frConcepto, "Guardar concepto", 0, 130, 230, 40)
 
-        ' Parámetros de la República Dominicana (J5) y formato del número de factura (J4).
+        ' Parámetros de la República Dominicana y formato del número de factura.
         cmdParametrosRepDom = Poner(New Button, PanelFondo, "Parámetros Rep. Dominicana", 740, 250, 240, 40)
         Panel_activacionfactura = Poner(New Panel, PanelFondo, "", 740, 300, 240, 130)
         Panel_activacionfactura.Visible = False

@@ -1,5 +1,5 @@
 ' Lo que la ventana de listas de precios necesita y no estaba: el constructor e Instance, las listas (ListasPrecios)
-' y sus productos con el precio nuevo (ListasPreciosProductos; los productos y su precio de venta salen de prod).
+' Y sus productos con el precio nuevo (ListasPreciosProductos; los productos y su precio de venta salen de prod).
 Partial Public Class frmPrincipal
 
     ''' <summary>El terminal de este equipo (disco y procesador), al que pertenecen las listas que se crean aquí.</summary>
@@ -38,7 +38,7 @@ Partial Public Class frmPrincipal
         End Get
     End Property
 
-    ''' <summary>J1: todas las listas en la rejilla, por código.</summary>
+    ''' <summary>Todas las listas en la rejilla, por código.</summary>
     Private Sub CargarListas()
         grid_lista_precios.Rows.Clear()
         Dim lector = conexion.ConsultaBD_DataTableReader("SELECT Id_lista, NombreLista, TerminalLista, Fecha_alta, Desde, Hasta, HorarioDesde, HorarioHasta FROM ListasPrecios ORDER BY Id_lista")
@@ -53,7 +53,7 @@ Partial Public Class frmPrincipal
         panel_listaprecios.Visible = True
     End Sub
 
-    ''' <summary>J2/J3: muestra la lista (nueva si no existe) con sus productos, y los productos que se pueden añadir.</summary>
+    ''' <summary>Muestra la lista (nueva si no existe) con sus productos, y los productos que se pueden añadir.</summary>
     Private Sub AbrirLista(ByVal idLista As Long)
         lb_codigolista.Text = idLista
         Txt_nombrelista.Text = ""
@@ -149,7 +149,7 @@ Partial Public Class frmPrincipal
         CargarListas()
     End Sub
 
-    ''' <summary>J4: el teclado escribe en el precio nuevo.</summary>
+    ''' <summary>El teclado escribe en el precio nuevo.</summary>
     Private Sub Teclado_Click(sender As Object, e As EventArgs) Handles bt_0.Click, bt_1.Click, bt_2.Click, bt_3.Click, bt_4.Click, bt_5.Click, bt_6.Click, bt_7.Click, bt_8.Click, bt_9.Click, bt_ce.Click
         If sender Is bt_ce Then
             cajaent.Text = ""

@@ -22,20 +22,20 @@ Public Class AcercaDePruebas
     End Sub
 
     <Fact>
-    Public Sub J1_ReducirEncogeLaVentanaUnoPorCiento()
+    Public Sub ReducirEncogeLaVentanaUnoPorCiento()
         Assert.Equal(New Size(800, 500), formulario.Size)
         Control(Of Button)(formulario, "fr_Zoom1").PerformClick()
         Assert.Equal(New Size(792, 495), formulario.Size)
     End Sub
 
     <Fact>
-    Public Sub J2_ColorSiguienteGuardaElEsquemaSiguiente()
+    Public Sub ColorSiguienteGuardaElEsquemaSiguiente()
         Control(Of Button)(formulario, "fr_Zoom2").PerformClick()
         Assert.Equal(2L, CLng(Valor(conexion, "SELECT id_config FROM Tconfig WHERE Programa = 'C1'")))
     End Sub
 
     <Fact>
-    Public Sub J4_AlTerminarDeArrastrarEscalaLosControlesAlTamañoNuevo()
+    Public Sub AlTerminarDeArrastrarEscalaLosControlesAlTamañoNuevo()
         Dim salir = Control(Of Button)(formulario, "cmd_Salir")
         Dim izquierda = salir.Left
         Evento("OnResizeBegin", EventArgs.Empty)
@@ -50,7 +50,7 @@ Public Class AcercaDePruebas
     ''' el error va al manejador, como en el arranque): la ventana se cierra y no queda registrado.
     ''' </summary>
     <Fact>
-    Public Sub J5_RegistroAbreElRegistroDeLaLicencia()
+    Public Sub RegistroAbreElRegistroDeLaLicencia()
         Dim errorDeCarga As Exception = Nothing
         Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception
         AddHandler Application.ThreadException, manejador

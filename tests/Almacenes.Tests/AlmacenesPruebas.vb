@@ -1,7 +1,7 @@
 Public Class AlmacenesPruebas
 
     <Fact>
-    Public Sub J1_LaVentanaDeAlmacenAbreConSuTituloYSuTamaño()
+    Public Sub LaVentanaDeAlmacenAbreConSuTituloYSuTamaño()
         Using conexion = NuevaBase()
             Almacenes.cn = conexion : Almacenes.colorCabecera = "" : Almacenes.colorPestañas = ""
             Almacenes.gs = New UtilidadesNet.RedimensionarNet(conexion, "", "")

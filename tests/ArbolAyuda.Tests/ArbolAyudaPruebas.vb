@@ -45,7 +45,7 @@ Public Class ArbolAyudaPruebas
     End Function
 
     <Fact>
-    Public Sub J1_ElNombreDeLaBaseEligeElArbolDeParametros()
+    Public Sub ElNombreDeLaBaseEligeElArbolDeParametros()
         Mostrar(Base("C:\Contabilidad\ADDUCAN.mdb"))
         Dim raiz = Arbol().Nodes.Cast(Of TreeNode).Single()
         Assert.Equal("Balances", raiz.Text)
@@ -54,13 +54,13 @@ Public Class ArbolAyudaPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_OtroNombreMuestraElArbolDeInventarios()
+    Public Sub OtroNombreMuestraElArbolDeInventarios()
         Mostrar(prueba)
         Assert.Equal("Inventario", Arbol().Nodes.Cast(Of TreeNode).Single().Text)
     End Sub
 
     <Fact>
-    Public Sub J1_UnaCategoriaSinRespuestaTambienSeMuestra()
+    Public Sub UnaCategoriaSinRespuestaTambienSeMuestra()
         Ejecutar(abiertas(0), "INSERT INTO ArbolInventarios (IdCategoria, IdCategoriaPadre, Descripcion, Posicion) VALUES (2, 0, 'Contacto', 2)")
         Mostrar(prueba)
         Dim nodo = Arbol().Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Contacto")
@@ -68,7 +68,7 @@ Public Class ArbolAyudaPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_PliegaAlIconoYVuelveAAbrirse()
+    Public Sub PliegaAlIconoYVuelveAAbrirse()
         Mostrar(prueba)
         Dim alto = formulario.Height
         Dim icono = formulario.Controls.Find("picDer", True)(0)
@@ -82,7 +82,7 @@ Public Class ArbolAyudaPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_SoloLeeDiscoYProcesadorDeDatosYPideLaBase()
+    Public Sub SoloLeeDiscoYProcesadorDeDatosYPideLaBase()
         Ejecutar(Base("..\datos.mdb"), "INSERT INTO Configuracion (disco, procesador) VALUES ('D', '7')")
         Base("adducan", "INSERT INTO Pantallas (disco) VALUES ('D7')")
         ' ConexionNet.AbrirConexion pide el nombre de la base con un InputBox: se contesta desde un temporizador.
@@ -103,7 +103,7 @@ Public Class ArbolAyudaPruebas
     ' Colorear de 012 pinta la ventana con la fila de colores que trae una base nueva (db/filas_iniciales.sql); el árbol,
     ' con el color de los cuadros de texto (no negro: su texto es negro).
     <Fact>
-    Public Sub J4_LaVentanaTomaLosColoresDeLaBaseNueva()
+    Public Sub LaVentanaTomaLosColoresDeLaBaseNueva()
         Ejecutar(prueba, FilasIniciales())
         Mostrar(prueba)
         Dim ColorDe = Function(rgb As Object)

@@ -2,7 +2,7 @@
 Public Class ArreglosPruebas
 
     <Fact>
-    Public Sub J1_AbreLaVentanaConElTamañoGuardadoYLaMismaSiYaEstaAbierta()
+    Public Sub AbreLaVentanaConElTamañoGuardadoYLaMismaSiYaEstaAbierta()
         Using conexion = NuevaBase()
             Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 900, 600)")
             Dim ventana = Arreglos.frm_Principal.Instance(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "ENG")

@@ -9,7 +9,7 @@ Public Class BonosPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_LaEsperaSeCierraSolaEnSuSitio()
+    Public Sub LaEsperaSeCierraSolaEnSuSitio()
         Dim espera As New Bonos.frmEspera(conexion, New Point(40, 30), New Size(220, 136), New Utilidades.Redimensionar(conexion, "C", "1"), "ESP")
         espera.Show()
         Assert.Equal(New Point(40, 30), espera.Location)
@@ -23,14 +23,14 @@ Public Class BonosPruebas
     ''' <summary>La consulta del detalle de la factura y la tabla de destino están en la tabla oculta (""): sin consulta
     ''' no hay lector, y la copia se detiene sin escribir nada.</summary>
     <Fact>
-    Public Sub J2_SinLaConsultaOcultaNoCopiaNada()
+    Public Sub SinLaConsultaOcultaNoCopiaNada()
         Using devolucion As New Bonos.frm_DevolucionBono()
             Assert.Throws(Of NullReferenceException)(Sub() devolucion.GrabarDetalle_Rectificativa(New Utilidades.ConexionBD(conexion), 7, 5))
         End Using
     End Sub
 
     <Fact>
-    Public Sub J3_LosAjustesAbrenLaBaseDeInformes()
+    Public Sub LosAjustesAbrenLaBaseDeInformes()
         Dim ajustes = Type.GetType("Bonos.My.MySettings, Bonos").GetProperty("Default").GetValue(Nothing)
         Dim cadena = CStr(ajustes.GetType().GetProperty("InformesConnectionString").GetValue(ajustes))
         Using informes As New OleDbConnection(cadena)

@@ -16,7 +16,7 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_VentasActivasBorraLasNoCobradasYDejaLasCerradas()
+    Public Sub VentasActivasBorraLasNoCobradasYDejaLasCerradas()
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (1, 'Mesa 1', 'Ana', 10, 1)")
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 1)")
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (3, 'Mesa 3', 'Eva', 30, 2)")
@@ -32,7 +32,7 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J15_ConsumoBonoMuestraLasSesionesQueQuedanYAceptaConSi()
+    Public Sub ConsumoBonoMuestraLasSesionesQueQuedanYAceptaConSi()
         Using ventana As New FrmConsumoBono(Point.Empty, New Size(400, 300), "Ana", "Masaje", 10, 3)
             Assert.Equal("7", Control(Of Label)(ventana, "lblDisponibles").Text)
             ventana.Show()
@@ -42,7 +42,7 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J15_ConfirmacionEliminacionMuestraLaVentaYDevuelveOK()
+    Public Sub ConfirmacionEliminacionMuestraLaVentaYDevuelveOK()
         Using ventana As New frmConfirmacionEliminacion(Point.Empty, New Size(400, 300), "12", "01/01/2026", "10,00")
             Assert.Equal("12", Control(Of Label)(ventana, "lblNumVenta").Text)
             ventana.Show()
@@ -52,7 +52,7 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J14_InfoConsumosDeBonosMuestraElClienteYSusBonos()
+    Public Sub InfoConsumosDeBonosMuestraElClienteYSusBonos()
         Using ventana As New frmInfoConsumos(Point.Empty, New Size(800, 600), "Bonos", 5, "Ana", "BONOS", New DataGridView, New TextBox)
             ventana.Show()
             Assert.Equal("Ana", Control(Of Label)(ventana, "lblnomCliente").Text)
@@ -61,7 +61,7 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_CajaRestauranteLeeElCajonDeSusPreferencias()
+    Public Sub CajaRestauranteLeeElCajonDeSusPreferencias()
         Ejecutar(conexion, "INSERT INTO PREFERENCIAS (FOTO_FONDO, ABRIR_CAJON_TICKET) VALUES ('', 'si')")
         Using ventana = frmCajaTpv.Instance(conexion, "C", "1", "SPANISH")
             ventana.Show()
@@ -70,7 +70,7 @@ Public Class CajaPruebas
         End Using
     End Sub
     <Fact>
-    Public Sub J15_ObservacionesDeCocinaNuevaPredefinidaYAceptada()
+    Public Sub ObservacionesDeCocinaNuevaPredefinidaYAceptada()
         Using ventana As New FrmObservacionesCocina(Point.Empty, New Size(1000, 700), "4", "Terraza", "12", "Eva", New TextBox)
             ventana.Show()
             ' Una observación predefinida nueva, escrita con el teclado de la ventana.
@@ -88,7 +88,7 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J11_ElDescuentoDelCobroDeRestauranteSaleDelTotal()
+    Public Sub ElDescuentoDelCobroDeRestauranteSaleDelTotal()
         ' Los decimales de los importes, que pone la caja al abrirse.
         VariablesCaja.decimalesMostrar = 2
         Using cobro As New frmCobrar()

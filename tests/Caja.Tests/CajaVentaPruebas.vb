@@ -30,7 +30,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J17_LosServiciosPulsadosSonLineasDeLaVenta()
+    Public Sub LosServiciosPulsadosSonLineasDeLaVenta()
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
         PulsarArticulo("Tinte")
@@ -40,7 +40,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_ElCobroDeEsteticaCobraLaVentaYLaCajaLaGraba()
+    Public Sub ElCobroDeEsteticaCobraLaVentaYLaCajaLaGraba()
         Ejecutar(conexion, "INSERT INTO FormasDePago (codigo_forma_pago, nombre_forma_pago, activo) VALUES (1, 'Efectivo', 1)")
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
@@ -74,7 +74,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_IntroEnLaEntregaCobraElTotalEnEfectivo()
+    Public Sub IntroEnLaEntregaCobraElTotalEnEfectivo()
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
         Dim intro = AlAbrirse(
@@ -93,7 +93,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J15_LaLupaMuestraLaLineaPulsadaYCerrarLaCierra()
+    Public Sub LaLupaMuestraLaLineaPulsadaYCerrarLaCierra()
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
         Dim vista As String = "", seguiaAbierta As Boolean
@@ -116,7 +116,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_UnValeMenorQueElTotalSeDescuentaElDiaQueCaduca()
+    Public Sub UnValeMenorQueElTotalSeDescuentaElDiaQueCaduca()
         Ejecutar(conexion, "CREATE TABLE vales (num_id INTEGER, importe DOUBLE, fecha_caducidad DATETIME, num_factura INTEGER)")
         Ejecutar(conexion, "INSERT INTO vales VALUES (7, 20, ?, 0)", Date.Today)
         Pulsar(caja, "cmdServicios_Click")
@@ -139,7 +139,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_LaVentaADeberSeGrabaConLaFormaDePagoDeuda()
+    Public Sub LaVentaADeberSeGrabaConLaFormaDePagoDeuda()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
         Control(Of TextBox)(caja, "txtnomCliente").Text = "Ana"
         Pulsar(caja, "txtnomCliente_KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
@@ -156,7 +156,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_CadaVentaGrabadaLlevaElNumeroSiguiente()
+    Public Sub CadaVentaGrabadaLlevaElNumeroSiguiente()
         For Each servicio In {"Corte", "Tinte"}
             Pulsar(caja, "cmdServicios_Click")
             PulsarArticulo(servicio)
@@ -166,7 +166,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_LasOpcionesDeLaCajaSeAbrenConSuConexion()
+    Public Sub LasOpcionesDeLaCajaSeAbrenConSuConexion()
         Dim abierta As String = ""
         Dim mirar As New Timer With {.Interval = 300}
         AddHandler mirar.Tick,
@@ -203,7 +203,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J18_BorrarQuitaLasLineasMarcadas()
+    Public Sub BorrarQuitaLasLineasMarcadas()
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
         PulsarArticulo("Tinte")
@@ -216,7 +216,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J19_ElTopDeServiciosCuentaLoVendido()
+    Public Sub ElTopDeServiciosCuentaLoVendido()
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Tinte")
         PulsarArticulo("Corte")
@@ -229,7 +229,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J20_ElClienteConDeudaSeAvisaAlPonerloEnElTicket()
+    Public Sub ElClienteConDeudaSeAvisaAlPonerloEnElTicket()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
         Ejecutar(conexion, "INSERT INTO Deudas (CodCliente, Importe, Pagado) VALUES (7, 50, 20)")
         Dim nombre = Control(Of TextBox)(caja, "txtnomCliente")
@@ -241,7 +241,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J21_ElDepositoACuentaSeCobraYQuedaPagado()
+    Public Sub ElDepositoACuentaSeCobraYQuedaPagado()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (7, 'Ana López')")
         Dim nombre = Control(Of TextBox)(caja, "txtnomCliente")
         nombre.Text = "Ana"
@@ -268,7 +268,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J23_LaVentaSeVeSinDesplazarDentroDeLaVentanaYSigueEnSuSitioTrasCobrar()
+    Public Sub LaVentaSeVeSinDesplazarDentroDeLaVentanaYSigueEnSuSitioTrasCobrar()
         Pulsar(caja, "cmdFamilias_Click")
         Pulsar(caja, "cmdServicios_Click")
         PulsarArticulo("Corte")
@@ -284,7 +284,7 @@ Public Class CajaVentaPruebas
     End Sub
 
     <Fact>
-    Public Sub J22_CambioDeEmpleadoPoneElEmpleadoEnLaVenta()
+    Public Sub CambioDeEmpleadoPoneElEmpleadoEnLaVenta()
         Ejecutar(conexion, "INSERT INTO empleados (ID, Nombre, Apellidos, Usuario) VALUES (3, 'Eva', 'Ruiz', 'eva')")
         Dim escribir As New Timer With {.Interval = 300}
         AddHandler escribir.Tick,

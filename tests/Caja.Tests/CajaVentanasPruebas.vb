@@ -12,7 +12,7 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_AbrirCajaEsteticaCuentaLasVentasAbiertas()
+    Public Sub AbrirCajaEsteticaCuentaLasVentasAbiertas()
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Nombre) VALUES (1, 'Ana')")
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Nombre) VALUES (2, 'Luis')")
         Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
@@ -24,7 +24,7 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_CerrarLaCajaLaCierra()
+    Public Sub CerrarLaCajaLaCierra()
         Dim ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
         ventana.Show()
         ventana.Close()
@@ -32,7 +32,7 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_LaBanderaAbreLaConfiguracionRegional()
+    Public Sub LaBanderaAbreLaConfiguracionRegional()
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()
             ' La bandera se ve para pulsarla; una imagen sin manejador sigue oculta.
@@ -45,7 +45,7 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_ElRelojPoneLaHora()
+    Public Sub ElRelojPoneLaHora()
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()
             Pulsar(ventana, "tmrHora_Tick")
@@ -54,7 +54,7 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_LaCajaMuestraSusVentasActivasYTraeLaElegida()
+    Public Sub LaCajaMuestraSusVentasActivasYTraeLaElegida()
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (4, 'Mesa 1', 'Ana', 10, 0)")
         Ejecutar(conexion, "INSERT INTO MovimAbiertos (NumVenta, Intro, Nombre, baseImp, codAlmacen) VALUES (2, 'Mesa 2', 'Luis', 20, 5)")
         Ejecutar(conexion, "INSERT INTO ConfiguracionRegional (Decimales) VALUES (2)")
@@ -86,7 +86,7 @@ Public Class CajaVentanasPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_BuscarClienteConSusDatosCompletosLoPoneEnElTicket()
+    Public Sub BuscarClienteConSusDatosCompletosLoPoneEnElTicket()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, email, razon, dni, cp, direccion) VALUES (7, 'Ana', 'ana@correo.es', 'Ana SL', '12345678Z', '28001', 'Sol 3')")
         Using ventana As New frm_Caja(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "SPANISH")
             ventana.Show()

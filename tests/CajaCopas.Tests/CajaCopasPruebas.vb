@@ -51,7 +51,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_LaCajaMuestraLosSalonesSusMesasYLaCuentaDeLaMesa()
+    Public Sub LaCajaMuestraLosSalonesSusMesasYLaCuentaDeLaMesa()
         Assert.Equal({"Terraza"}, Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).Select(Function(o) o.TextoLabel))
         Dim terraza = Mosaicos(Control(Of Control)(caja, "Panel_tactil_salones")).First()
         Pulsar(terraza, "cmdBoton_Click")
@@ -65,7 +65,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LaConfiguracionDeLaCajaSeDetieneEnSuConsultaOculta()
+    Public Sub LaConfiguracionDeLaCajaSeDetieneEnSuConsultaOculta()
         ' LoadConfiguration, que la caja lanza al mostrarse, lee los datos del negocio, las series y la licencia con
         ' SQL de los textos ocultos: se detiene y el error llega al manejador del programa (el arranque lo muestra).
         Assert.IsType(Of NullReferenceException)(errorDeCarga)
@@ -73,7 +73,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElReenvioACocinaListaLosEnviosDeLaCuentaYDejaElElegidoSinImprimir()
+    Public Sub ElReenvioACocinaListaLosEnviosDeLaCuentaYDejaElElegidoSinImprimir()
         Ejecutar(conexion, "INSERT INTO envios_cocina (id, idventa, impreso) VALUES (1, 7, 1), (2, 7, 1), (3, 8, 1)")
         UsarMesa("Terraza", "Mesa 1")
         Dim reenvio As New FrmReenvioCocina(Point.Empty, New Size(400, 300), Nothing, "Terraza")
@@ -86,7 +86,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J11_LaCajaEscuchaElPedidoDeLaNubeLoProcesaYLoBorra()
+    Public Sub LaCajaEscuchaElPedidoDeLaNubeLoProcesaYLoBorra()
         ' Nada en la parte crea el cliente de Firebase ni abre la escucha (su configuración no está): se hace como la
         ' caja. La clave del usuario en la ruta es un texto oculto (""), así que los trabajos van bajo imprimir/Local1.
         Dim miembros = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
@@ -106,7 +106,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_ElTecladoDeLaLupaEscribeLaCantidad()
+    Public Sub ElTecladoDeLaLupaEscribeLaCantidad()
         UsarMesa("Terraza", "Mesa 1")
         ' La lupa se cierra al cargarse (su SQL oculto): se crea como la crea la caja, sin mostrarla.
         Using lupa As New frmLupa(New Point(0, 0), caja.Size, Control(Of DataGridView)(caja, "grid_Detalles").Rows(0), Control(Of TextBox)(caja, "txt_totalventa"))
@@ -119,7 +119,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_ElTecladoDeLaLupaEscribeLasLetrasDelTexto()
+    Public Sub ElTecladoDeLaLupaEscribeLasLetrasDelTexto()
         UsarMesa("Terraza", "Mesa 1")
         Using lupa As New frmLupa(New Point(0, 0), caja.Size, Control(Of DataGridView)(caja, "grid_Detalles").Rows(0), Control(Of TextBox)(caja, "txt_totalventa"))
             Dim texto = Control(Of TextBox)(lupa, "txtNomProducto")
@@ -134,7 +134,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J25_ElTecladoDeLaPropinaEscribeElImporte()
+    Public Sub ElTecladoDeLaPropinaEscribeElImporte()
         ' El cobro la abriría (frmCobroTempSalones); se abre como la abre él.
         Using propina As New frmPropina(New Point(0, 0), New Size(350, 350), 3, "Luis", 7)
             propina.Show()
@@ -147,13 +147,13 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_AbreLasReservasDesdeLaCaja()
+    Public Sub AbreLasReservasDesdeLaCaja()
         Pulsar(caja, "OpenMainReservations")
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is Reservas.frmPrincipal)
     End Sub
 
     <Fact>
-    Public Sub J8_AbreElCajonConLosCodigosDeSuConfiguracion()
+    Public Sub AbreElCajonConLosCodigosDeSuConfiguracion()
         Dim archivo = IO.Path.Combine(Carpeta(), "impresora.txt")
         Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", archivo)
         Ejecutar(conexion, "INSERT INTO configTicket (equipo, confcajon, puertocajon) VALUES ('', '27;112;48;56;121', 'CAJON')")
@@ -162,7 +162,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_BuscaProductosPorSuNombreYElElegidoPasaALaCuentaDeLaMesa()
+    Public Sub BuscaProductosPorSuNombreYElElegidoPasaALaCuentaDeLaMesa()
         Ejecutar(conexion, "INSERT INTO ARTICULOS (Codigo, nombre, pvp_iva) VALUES ('84001', 'Cerveza caña', 2.5), ('84002', 'Cerveza tostada', 3), ('2', 'Té', 1)")
         Ejecutar(conexion, "INSERT INTO Productos (CodBarras, Nomart, Precio, CodCarta, TipoProducto, Tipo) VALUES ('84001', 'Cerveza caña', 2.5, '1', 0, 1)")
         UsarMesa("Terraza", "Mesa 1")
@@ -189,7 +189,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J18_JuntarMesasLlevaElEmpleadoDeLaCajaYSeDetieneEnLaDireccionOculta()
+    Public Sub JuntarMesasLlevaElEmpleadoDeLaCajaYSeDetieneEnLaDireccionOculta()
         ' Al cargarse la caja toma el empleado de código menor; EMPLEADOS los muestra y el pulsado pasa a ser el suyo.
         Assert.Equal("Luis", Control(Of Label)(caja, "lbl_Empleado").Text)
         Pulsar(caja, "btnVerEmpleados_Click")
@@ -206,14 +206,14 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J18_JuntarMesasConUnaMesaSinVentaMuestraElTotalDeLaCuenta()
+    Public Sub JuntarMesasConUnaMesaSinVentaMuestraElTotalDeLaCuenta()
         ' La Mesa 1 tiene su venta abierta; la Mesa 2 no tiene ninguna (la suma sale sin número de venta).
         Ejecutar(conexion, "INSERT INTO Ventas (numfactura, base, iva, sesion_abierta, numerodemesa) VALUES (7, 10, 2, True, 7)")
         UsarMesa("Terraza", "Mesa 2")
         Dim mesa2 = Control(Of Label)(caja, "lbl_mesa").Tag
         UsarMesa("Terraza", "Mesa 1")
         Using combinar As New frmCombinarMesa(New Point(0, 0), caja.Size, Control(Of Label)(caja, "lbl_Empleado").Tag, Control(Of Label)(caja, "lbl_mesa").Tag, "Terraza")
-            ' La carga se detiene antes de listar los salones (J18) y la lista de mesas lee Vales, que la base no trae:
+            ' La carga se detiene antes de listar los salones y la lista de mesas lee Vales, que la base no trae:
             ' se pulsa la Mesa 2 con un mosaico que lleva su mesa, como los de la lista.
             combinar.objPanel_mesas_Click(Nothing, New PanelTactil2017.ObjetoPanel With {.Valor = mesa2})
             Assert.Equal(12.0, CDbl(Control(Of TextBox)(combinar, "txtTotal").Text))
@@ -222,7 +222,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J19_ElNombreDeUnaMesaSeSugiereYSeGuarda()
+    Public Sub ElNombreDeUnaMesaSeSugiereYSeGuarda()
         Ejecutar(conexion, "INSERT INTO Nombres_Mesas (NOMBRE) VALUES ('Terraza Sol')")
         UsarMesa("Terraza", "Mesa 2")
         Dim nombre As New frmNombreMesa(New Point(0, 0), New Size(800, 600), Nothing, Control(Of Label)(caja, "lbl_mesa").Tag)
@@ -236,7 +236,7 @@ Public Class CajaCopasPruebas
     End Sub
 
     <Fact>
-    Public Sub J24_BuscaClientesActivosPorNombre()
+    Public Sub BuscaClientesActivosPorNombre()
         Ejecutar(conexion, "INSERT INTO Clientes (cliente_codigo, nombre, Apellidos, telefono, estado) VALUES (5, 'Ana', 'Gil', '600', 1)")
         Ejecutar(conexion, "INSERT INTO Clientes (cliente_codigo, nombre, Apellidos, telefono, estado) VALUES (6, 'Anabel', 'Ruiz', '601', 0)")
         Dim busqueda As New frmBuscarCliente(New Point(0, 0), New Size(1000, 600))

@@ -31,7 +31,7 @@ Public Class CajaFastPruebas
     End Function
 
     <Fact>
-    Public Sub J1_ConFormaDePagoYEntregaSuficienteSePuedeCobrar()
+    Public Sub ConFormaDePagoYEntregaSuficienteSePuedeCobrar()
         Ejecutar(conexion, "INSERT INTO FORMAS_PAGO (VALOR, NOMBRE, DESCRIPCION, ESTADO, ESTARJETA, clave, NUMERO_ORDEN) VALUES (3, 'Efectivo', 'Efectivo', 1, False, 'FPAGO', 1)")
         Ejecutar(conexion, "INSERT INTO FORMAS_PAGO (VALOR, NOMBRE, DESCRIPCION, ESTADO, ESTARJETA, clave, NUMERO_ORDEN) VALUES (9, 'Baja', 'Baja', 0, False, 'FPAGO', 2)")
         cobro.Show()
@@ -48,7 +48,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElDescuentoEnImporteSeRestaDelTotal()
+    Public Sub ElDescuentoEnImporteSeRestaDelTotal()
         Pulsar(cobro, "EnableDiscountEditing")
         Caja("txtDescuentoValor").Text = "10"
         Pulsar(cobro, "ApplyDiscount")
@@ -57,7 +57,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElDescuentoVacioSeGuardaSinCambiarElTotalYSeCierraSuEdicion()
+    Public Sub ElDescuentoVacioSeGuardaSinCambiarElTotalYSeCierraSuEdicion()
         Pulsar(cobro, "EnableDiscountEditing")
         Caja("txtDescuentoValor").Text = ""
         Pulsar(cobro, "ApplyDiscount")
@@ -66,7 +66,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElDescuentoEnPorcentajeSaleDelTotal()
+    Public Sub ElDescuentoEnPorcentajeSaleDelTotal()
         Pulsar(cobro, "btnDescuento_Click")
         Caja("txtDescuento").Text = "15"
         Pulsar(cobro, "btnGuardarDescuento_Click")
@@ -75,7 +75,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElRecargoSeSumaAlTotalYQuitarloLoResta()
+    Public Sub ElRecargoSeSumaAlTotalYQuitarloLoResta()
         Pulsar(cobro, "EnableSurchargeEditing")
         Caja("txtRecargoValor").Text = "5"
         Pulsar(cobro, "ApplySurcharge")
@@ -85,7 +85,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElRecargoVacioSeGuardaSinCambiarElTotal()
+    Public Sub ElRecargoVacioSeGuardaSinCambiarElTotal()
         Pulsar(cobro, "EnableSurchargeEditing")
         Caja("txtRecargoValor").Text = ""
         Pulsar(cobro, "ApplySurcharge")
@@ -94,7 +94,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_LaPropinaDaSuPorcentajeYSeCobra()
+    Public Sub LaPropinaDaSuPorcentajeYSeCobra()
         Pulsar(cobro, "EnableTipEditing")
         Caja("txtPropina").Text = "10"
         Pulsar(cobro, "ApplyTip")
@@ -103,7 +103,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_UnaPropinaNegativaNoSeAplica()
+    Public Sub UnaPropinaNegativaNoSeAplica()
         Pulsar(cobro, "EnableTipEditing")
         Caja("txtPropina").Text = "-3"
         Pulsar(cobro, "ApplyTip")
@@ -112,7 +112,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElHistorialMuestraLasVentasDelClienteElegido()
+    Public Sub ElHistorialMuestraLasVentasDelClienteElegido()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre) VALUES (12, 'Luis')")
         Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, codigoCliente) VALUES (5, 12)")
         Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, codigoCliente) VALUES (6, 40)")
@@ -135,7 +135,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_ElCambioSeMuestraYSeCierraConElRaton()
+    Public Sub ElCambioSeMuestraYSeCierraConElRaton()
         Dim cambio = frmCobroTemp.Instance(New Point(0, 0), New Size(252, 287), empleado, 7, 100, 120, 20)
         cambio.Show()
         Assert.Equal(20.0, CDbl(Control(Of TextBox)(cambio, "txtCambio").Text))
@@ -146,7 +146,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_LaLupaMuestraLaLineaElegida()
+    Public Sub LaLupaMuestraLaLineaElegida()
         Dim rejilla As New DataGridView
         rejilla.Columns.Add("nombre_item", "") : rejilla.Columns.Add("unidades_item", "")
         rejilla.Columns.Add("descuento_item", "") : rejilla.Columns.Add("precio", "")
@@ -159,7 +159,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_ElTecladoEscribeLaEntrega()
+    Public Sub ElTecladoEscribeLaEntrega()
         cobro.Show()
         Caja("txtEntrega").SelectAll()
         For Each tecla In {"bt_1", "bt_2", "bt_0"}
@@ -170,7 +170,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_LaVistaDelTicketSeMuestraConSuPanelDentroDeLaVentana()
+    Public Sub LaVistaDelTicketSeMuestraConSuPanelDentroDeLaVentana()
         cobro.Show()
         Dim panel = Control(Of Panel)(cobro, "Panel3")
         Dim visto As Boolean, total As String = Nothing
@@ -188,7 +188,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_LaLupaCambiaLaCantidadDeLaLinea()
+    Public Sub LaLupaCambiaLaCantidadDeLaLinea()
         Dim rejilla As New DataGridView
         rejilla.Columns.Add("nombre_item", "") : rejilla.Columns.Add("unidades_item", "")
         rejilla.Columns.Add("descuento_item", "") : rejilla.Columns.Add("precio", "")
@@ -206,7 +206,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_LaObservacionTecleadaVaALaLineaElegida()
+    Public Sub LaObservacionTecleadaVaALaLineaElegida()
         Using observaciones As New FrmObservacionesCocina(New Point(0, 0), New Size(1008, 768), "3", "Sala", "7", "Ana", New TextBox)
             Dim errorCarga As Exception = Nothing
             Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorCarga = e.Exception
@@ -230,7 +230,7 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J11_ElCobroParcialCobraLasLineasPasadas()
+    Public Sub ElCobroParcialCobraLasLineasPasadas()
         Using parcial As New frmCobroParcial(New Point(0, 0), New Size(1008, 768), "Sala", "7", "Ana", empleado)
             ' Los nombres de sus controles son textos ocultos: se toman por sus campos.
             Dim pasadas = CType(Campo(parcial, "grid_Detalles_2"), DataGridView)

@@ -53,7 +53,7 @@ Public Class CajaTextilPruebas
     End Function
 
     <Fact>
-    Public Sub J1_AbrirLaCajaTomaLaConexionYElNombreDeLaBase()
+    Public Sub AbrirLaCajaTomaLaConexionYElNombreDeLaBase()
         Dim caja = AbrirCaja()
         Assert.Same(conexion, GlobalState.Connection)
         Assert.Equal("SUITE", GlobalState.ClientCode)
@@ -62,7 +62,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElCodigoDeBarrasLeidoVendeElProducto()
+    Public Sub ElCodigoDeBarrasLeidoVendeElProducto()
         Dim caja = AbrirCaja()
         Dim lector = Control(Of TextBox)(caja, "txtCodBarras")
         lector.Text = "8410001"
@@ -77,7 +77,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_LaCantidadTecleadaVendeEsasUnidades()
+    Public Sub LaCantidadTecleadaVendeEsasUnidades()
         Dim caja = AbrirCaja()
         Dim cantidad = Control(Of TextBox)(caja, "txtCantidad")
         Control(Of Label)(caja, "lblNomProd").Tag = New GlobalState.QuoteDetail("10", "Camisa", "8410001", "", "", 12.5, 4, 0, 21, False, "", "", "", 12.5, 4)
@@ -88,7 +88,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ConLaCantidadVaciaElIntroNoVendeNiFalla()
+    Public Sub ConLaCantidadVaciaElIntroNoVendeNiFalla()
         Dim caja = AbrirCaja()
         Dim cantidad = Control(Of TextBox)(caja, "txtCantidad")
         Control(Of Label)(caja, "lblNomProd").Tag = New GlobalState.QuoteDetail("10", "Camisa", "8410001", "", "", 12.5, 4, 0, 21, False, "", "", "", 12.5, 4)
@@ -98,7 +98,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_ElUsuarioTecleadoPoneSuClienteEnLaVenta()
+    Public Sub ElUsuarioTecleadoPoneSuClienteEnLaVenta()
         Ejecutar(conexion, "INSERT INTO Empleados (Usuario, Nombre, Apellidos, ID) VALUES ('ana', 'Ana', 'Gil', 7)")
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, Apellidos, cif) VALUES (7, 'Lucía', 'Mar', '123X')")
         Dim caja = AbrirCaja()
@@ -110,7 +110,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_ElCobroConLaFormaDePagoF1DevuelveElCambioYCierraLaVenta()
+    Public Sub ElCobroConLaFormaDePagoF1DevuelveElCambioYCierraLaVenta()
         Ejecutar(conexion, "INSERT INTO FormasDePago (codigo_forma_pago, nombre_forma_pago, descripcion, activo) VALUES (2, 'Efectivo', '', 1), (3, 'Tarjeta', '', 1)")
         AbrirCaja()
         GlobalState.MaxRecords = 5
@@ -126,7 +126,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_SinEntregaSuficienteNoSeCobra()
+    Public Sub SinEntregaSuficienteNoSeCobra()
         Ejecutar(conexion, "INSERT INTO FormasDePago (codigo_forma_pago, nombre_forma_pago, descripcion, activo) VALUES (2, 'Efectivo', '', 1)")
         AbrirCaja()
         Dim cobro As New frmCobrar(Point.Empty, New Size(800, 520), 15.5, ValueHolder.Value, False, Date.Today, False, Nothing)
@@ -141,7 +141,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_ElCobroConArreglosSeAbreConLaCajaSinCerrarYMarcaLaRecogidaConGuion()
+    Public Sub ElCobroConArreglosSeAbreConLaCajaSinCerrarYMarcaLaRecogidaConGuion()
         AbrirCaja()
         Ejecutar(conexion, "INSERT INTO Cajas (codigo_caja, fecha_cierre_caja) VALUES (?, NULL)", GlobalState.CashRegisterId)
         ' La recogida no está entre los controles que se muestran: se lee su casilla.
@@ -152,7 +152,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_LaTablaDeTallasYColoresMuestraPreciosYEligeLaCelda()
+    Public Sub LaTablaDeTallasYColoresMuestraPreciosYEligeLaCelda()
         Ejecutar(conexion, "INSERT INTO T_Tallas_color (Cod_Producto, Codigo, Talla, Color, FABRICANDO, entregado_Almacen, Stock, PVU) VALUES (10, 'C38R', 38, 1, 3, 2, 2, 14), (10, 'C40R', 40, 1, 6, 5, 5, 15)")
         Ejecutar(conexion, "INSERT INTO T_colores (COD_Color, Color, Color_ole, activo, cod_producto) VALUES (1, 'Rojo', '255', 1, 10)")
         AbrirCaja()
@@ -170,7 +170,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_LaCeldaDeUnProductoConUnPedidoSinFechaDeLlegadaLoElige()
+    Public Sub LaCeldaDeUnProductoConUnPedidoSinFechaDeLlegadaLoElige()
         Ejecutar(conexion, "INSERT INTO T_Tallas_color (Cod_Producto, Codigo, Talla, Color, FABRICANDO, entregado_Almacen, Stock, PVU) VALUES (10, 'C38R', 38, 1, 3, 2, 2, 14)")
         Ejecutar(conexion, "INSERT INTO T_colores (COD_Color, Color, Color_ole, activo, cod_producto) VALUES (1, 'Rojo', '255', 1, 10)")
         Ejecutar(conexion, "INSERT INTO arc_gestion_compras (par_cod_empresa, par_f_prev_llegada, PAR_NUm_bultos) VALUES (10, NULL, 8)")
@@ -185,7 +185,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_SinColoresPulsarLaCabeceraDeUnaTallaNoEligeNada()
+    Public Sub SinColoresPulsarLaCabeceraDeUnaTallaNoEligeNada()
         Ejecutar(conexion, "INSERT INTO T_Tallas_color (Cod_Producto, Codigo, Talla, Color, FABRICANDO, entregado_Almacen, Stock, PVU) VALUES (10, 'C38R', 38, 1, 3, 2, 2, 14)")
         AbrirCaja()
         Dim tallas As New frmTallaColor(Point.Empty, New Size(800, 600), New GlobalState.QuoteDetail("10", "Camisa", "8410001", "", "", 12.5, 4, 0, 21, False, "", "", "", 12.5, 4))
@@ -195,7 +195,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J11_ElTicketRegaloDeLaUltimaVentaSeImprimeSinPrecios()
+    Public Sub ElTicketRegaloDeLaUltimaVentaSeImprimeSinPrecios()
         Dim archivo = IO.Path.Combine(Carpeta(), "impresora.txt")
         Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", archivo)
         Dim caja = AbrirCaja()
@@ -212,7 +212,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_ElClienteConDeudaLaAvisa()
+    Public Sub ElClienteConDeudaLaAvisa()
         Ejecutar(conexion, "INSERT INTO Empleados (Usuario, Nombre, Apellidos, ID) VALUES ('ana', 'Ana', 'Gil', 7)")
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, Apellidos, cif) VALUES (7, 'Lucía', 'Mar', '123X')")
         Ejecutar(conexion, "INSERT INTO Deudas (CodCliente, Importe, Pagado) VALUES (7, 50, 20), (7, 10, 0)")
@@ -230,7 +230,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_DevolucionEnElMenuDeOpcionesAbreElAbono()
+    Public Sub DevolucionEnElMenuDeOpcionesAbreElAbono()
         Dim caja = AbrirCaja()
         Dim abono As frmAbonoVenta = Nothing
         Using AlAparecer(Of frmOpcionesCaja)(Sub(o) o.cmdDevolucion.PerformClick())
@@ -246,7 +246,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_ElAbonoSeVeEnteroYDevuelveLasUnidadesTecleadas()
+    Public Sub ElAbonoSeVeEnteroYDevuelveLasUnidadesTecleadas()
         Dim caja = AbrirCaja()
         Dim dentro As Boolean, panelUnidades As Boolean, abonadas As Object = Nothing, quedan As Object = Nothing
         Using AlAparecer(Of frmOpcionesCaja)(Sub(o) o.cmdDevolucion.PerformClick())
@@ -276,7 +276,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J14_BorrarEnLasOpcionesAnulaLaVentaEnCurso()
+    Public Sub BorrarEnLasOpcionesAnulaLaVentaEnCurso()
         Dim caja = AbrirCaja()
         Control(Of TextBox)(caja, "txtCodBarras").Text = "8410001"
         Teclear(Control(Of TextBox)(caja, "txtCodBarras"), "OnBarcodeKeyPress", caja)
@@ -288,7 +288,7 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElCodigoTecleadoConEnterVendeElProducto()
+    Public Sub ElCodigoTecleadoConEnterVendeElProducto()
         Dim caja = AbrirCaja()
         Dim codigo = Control(Of TextBox)(caja, "txtCod")
         codigo.Text = "10"
@@ -297,14 +297,14 @@ Public Class CajaTextilPruebas
     End Sub
 
     <Fact>
-    Public Sub J17_CuentaLasVentasActivasDelUsuario()
+    Public Sub CuentaLasVentasActivasDelUsuario()
         Ejecutar(conexion, "INSERT INTO venta (Cerrado, Devuelto, Abono, primerEstado, Pagado, usuarioID, Desarrollo) VALUES (NULL, 'False', 'False', 'FINALIZAR', 0, '', ''), (NULL, 'False', 'False', 'FINALIZAR', 1, '', ''), ('S', 'False', 'False', 'FINALIZAR', 0, '', '')")
         AbrirCaja()
         Assert.Equal(1, GlobalState.CurrentSale.ObtenerCantidadVentasActivas(GlobalState.Connection2))
     End Sub
 
     <Fact>
-    Public Sub J20_LaBanderaAbreLaConfiguracionRegional()
+    Public Sub LaBanderaAbreLaConfiguracionRegional()
         Dim caja = AbrirCaja()
         Control(Of PictureBox)(caja, "Bandera").GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control(Of PictureBox)(caja, "Bandera"), {EventArgs.Empty})
         Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal))

@@ -25,7 +25,7 @@ Public Class ClientesPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_AltaModificacionYBusqueda()
+    Public Sub AltaModificacionYBusqueda()
         Pulsar("cmdnuevo_Click")
         Control(Of TextBox)(frm, "txt_nombre").Text = "Marta"
         Control(Of TextBox)(frm, "txt_apellidos").Text = "Gil"
@@ -61,7 +61,7 @@ Public Class ClientesPruebas
     ''' <summary>El historial de compras (frmHistorial, como lo abren los cobros de 038 y 061): las ventas del cliente, la
     ''' más reciente primero, sin las de otro cliente; Volver lo cierra.</summary>
     <Fact>
-    Public Sub J2_ElHistorialMuestraLasVentasDelClienteDeLaMasReciente()
+    Public Sub ElHistorialMuestraLasVentasDelClienteDeLaMasReciente()
         Ejecutar(conexion, "INSERT INTO Ventas (codigoVenta, codigoCliente, fechaVenta) VALUES (5, 1, '2024-01-10 00:00:00');
             INSERT INTO Ventas (codigoVenta, codigoCliente, fechaVenta) VALUES (6, 1, '2024-03-02 00:00:00');
             INSERT INTO Ventas (codigoVenta, codigoCliente, fechaVenta) VALUES (9, 2, '2024-04-01 00:00:00')")

@@ -32,7 +32,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_AlCargarLeeLaEmpresaYMuestraElRotuloSegunElUsuario()
+    Public Sub AlCargarLeeLaEmpresaYMuestraElRotuloSegunElUsuario()
         Assert.Equal("Clínica Sol", A.empresa)
         Assert.Equal(Environment.UserName.Contains("a"), Control(Of Panel)(menu, "PanelPellarix").Visible)
         Pulsar(menu, "ConfiguracionLocal_Click")
@@ -50,13 +50,13 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_LaBanderaAbreLaConfiguracionRegional()
+    Public Sub LaBanderaAbreLaConfiguracionRegional()
         Pulsar(menu, "Bandera_Click")
         Assert.Single(Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal)())
     End Sub
 
     <Fact>
-    Public Sub J10_LaPlantillaGrabaLasOpcionesMarcadas()
+    Public Sub LaPlantillaGrabaLasOpcionesMarcadas()
         Dim plantillas = Crear(Of frmPlantillasTPV)()
         plantillas.Show()
         Control(Of CheckBox)(plantillas, "chkCiclos").Checked = True
@@ -66,7 +66,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_LaFichaDeEmpleadosEsLaVentanaDeEmpleados()
+    Public Sub LaFichaDeEmpleadosEsLaVentanaDeEmpleados()
         Using ficha As New frmEmpleados(True)
             ficha.Show()
             Assert.IsAssignableFrom(Of Empleados.frmPrincipal)(ficha)
@@ -74,7 +74,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LosCiclosDelPacienteSeCarganEnOrdenDeFecha()
+    Public Sub LosCiclosDelPacienteSeCarganEnOrdenDeFecha()
         Ejecutar(conexion, "INSERT INTO ClientesHC_ClinicaCiclos (NroRegCliente, cNumCita) VALUES (7, 'C-12')")
         Ejecutar(conexion, "INSERT INTO ClientesCICLOS_ClinicaCiclos (NroRegCliente, dFechaCiclo, cTratPlanificado, nConsecutCicloHC) VALUES (7, '2026-03-01', 'FIV', 2)")
         Ejecutar(conexion, "INSERT INTO ClientesCICLOS_ClinicaCiclos (NroRegCliente, dFechaCiclo, cTratPlanificado, nConsecutCicloHC) VALUES (7, '2026-01-01', 'Inseminación', 1)")
@@ -88,7 +88,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElTratamientoMuestraLosPresupuestosDelPacienteYSusLineas()
+    Public Sub ElTratamientoMuestraLosPresupuestosDelPacienteYSusLineas()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (4, 'Ana', 'Ruiz')")
         Ejecutar(conexion, "INSERT INTO TratamientosCabecera (titClinica, titCodPaciente, titID, titNombre) VALUES (1, 4, 1, 'Peeling')")
         Ejecutar(conexion, "INSERT INTO TratamientosLineas (titClinica, titCodPaciente, titNumero, titLinea, titID, titNumHistoria, titFac, titDescuento, titFecha, titFecha2, titNombre, titDescrip, titppto, titPrecio) " &
@@ -106,7 +106,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElTratamientoSinNombreSeAbreYAlCancelarNoRepiteSusLineas()
+    Public Sub ElTratamientoSinNombreSeAbreYAlCancelarNoRepiteSusLineas()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (4, 'Ana', 'Ruiz')")
         Ejecutar(conexion, "INSERT INTO TratamientosCabecera (titClinica, titCodPaciente, titID) VALUES (1, 4, 1)")
         Ejecutar(conexion, "INSERT INTO TratamientosLineas (titClinica, titCodPaciente, titNumero, titLinea, titID, titNumHistoria, titFac, titDescuento, titFecha, titFecha2, titppto, titPrecio) " &
@@ -124,7 +124,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_ElClienteBuscadoSeEligeYUnaFotoSinComentariosSeVe()
+    Public Sub ElClienteBuscadoSeEligeYUnaFotoSinComentariosSeVe()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (3, 'Eva', 'Gil')")
         Ejecutar(conexion, "INSERT INTO Clientes (IdCliente, idfichaseg) VALUES (3, 30)")
         Ejecutar(conexion, "INSERT INTO Fotos (id_paciente, fec_foto, titulo_foto, path_foto) VALUES (3, '2026-01-10', 'Antes', 'fotos\3\antes.jpg')")
@@ -141,7 +141,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_ElSeguimientoMuestraLasFotosDelPacienteYGrabaUnaNueva()
+    Public Sub ElSeguimientoMuestraLasFotosDelPacienteYGrabaUnaNueva()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (3, 'Eva', 'Gil')")
         Ejecutar(conexion, "INSERT INTO clientes_fotos (idfoto, idcliente, NombreFoto, Descripcion, fecha) VALUES (1, 3, '', 'Antes', '2026-01-10')")
         A.codcliente = 3
@@ -159,7 +159,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElAnalisisCorporalSeGrabaParaElClienteYSeVuelveAVer()
+    Public Sub ElAnalisisCorporalSeGrabaParaElClienteYSeVuelveAVer()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (5, 'Luis', 'Mora')")
         A.codcliente = 5
         Using analisis = Crear(Of frmAnalisisECorporal)()
@@ -177,7 +177,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_LosDiagnosticosDelClienteSeRecorren()
+    Public Sub LosDiagnosticosDelClienteSeRecorren()
         Ejecutar(conexion, "INSERT INTO Diagnosticos (idcliente, Fecha, Campo1, Campo19) VALUES (6, '2026-01-05', 'Piel seca', 'Revisión')")
         Ejecutar(conexion, "INSERT INTO Diagnosticos (idcliente, Fecha, Campo1) VALUES (6, '2026-02-05', 'Mejoría')")
         A.codcliente = 6
@@ -194,7 +194,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElAnalisisFacialMuestraLaTablaDeProtocoloMasReciente()
+    Public Sub ElAnalisisFacialMuestraLaTablaDeProtocoloMasReciente()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (8, 'Sara', 'Vidal')")
         Ejecutar(conexion, "INSERT INTO TBL_TABLAPROTOCOLOFACIAL (ID_Cliente, FechaTablaProtocolo, FRostro1, Jnnariz5) VALUES (8, '2026-01-01', 0, 0)")
         Ejecutar(conexion, "INSERT INTO TBL_TABLAPROTOCOLOFACIAL (ID_Cliente, FechaTablaProtocolo, FRostro1, Jnnariz5) VALUES (8, '2026-03-01', 7, 1)")
@@ -214,7 +214,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElAnalisisFacialLeeLosAnalisisDeLaTablaDelCliente()
+    Public Sub ElAnalisisFacialLeeLosAnalisisDeLaTablaDelCliente()
         ' Cada cliente guarda sus análisis en una tabla con su número por nombre.
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (8, 'Sara', 'Vidal')")
         Ejecutar(conexion, "CREATE TABLE [8] (FECHA DATETIME)")
@@ -226,7 +226,7 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_LasObservacionesDelClienteSeAbrenConElContextoDelMenu()
+    Public Sub LasObservacionesDelClienteSeAbrenConElContextoDelMenu()
         Ejecutar(conexion, "INSERT INTO Vet_Atributo (idVet_Atributo, Nombre) VALUES (1, 'Observaciones')")
         Ejecutar(conexion, "INSERT INTO Vet_AtributoTexto (idVet_Clientes, idVet_Atributo, Fecha_Texto, Texto) VALUES (9, 1, '2026-02-02', 'Piel sensible')")
         A.codcliente = 9

@@ -18,7 +18,7 @@ Public Class PruebasComprobacionesCaja
         Pulsar(f, "cmd_Salir_Click")
     End Sub
 
-    ' J1 y J2: sin servicios la comprobación abre el lanzador con el par de Servicios, y sólo ése.
+    ' sin servicios la comprobación abre el lanzador con el par de Servicios, y sólo ése.
     <Fact>
     Public Sub ComprobarAbreElLanzadorConLasTablasVacias()
         Dim bd = NuevaBase()
@@ -35,7 +35,7 @@ Public Class PruebasComprobacionesCaja
         End Try
     End Sub
 
-    ' J1: con todo lleno no hay nada que hacer; las fichas cuentan sólo las de caja con ID distinto de 0.
+    ' con todo lleno no hay nada que hacer; las fichas cuentan sólo las de caja con ID distinto de 0.
     <Fact>
     Public Sub LasFichasCuentanSoloLasDeCajaConID()
         Dim bd = NuevaBase()
@@ -49,7 +49,7 @@ Public Class PruebasComprobacionesCaja
         Assert.False(Comprobar(bd))
     End Sub
 
-    ' J2: el botón de Empleados abre el mantenimiento de empleados y cierra el lanzador.
+    ' el botón de Empleados abre el mantenimiento de empleados y cierra el lanzador.
     <Fact>
     Public Sub ElBotonDeEmpleadosAbreSuMantenimiento()
         Dim bd = NuevaBase()
@@ -74,7 +74,7 @@ Public Class PruebasComprobacionesCaja
         Cerrar(f)
     End Sub
 
-    ' J3: el icono del título abre <inicio>\<título>.pdf (aquí un guion que deja constancia de que se abrió).
+    ' el icono del título abre <inicio>\<título>.pdf (aquí un guion que deja constancia de que se abrió).
     <Fact>
     Public Sub ElIconoDelTituloAbreLaAyudaPdf()
         Dim bd = NuevaBase()
@@ -98,7 +98,7 @@ Public Class PruebasComprobacionesCaja
         End Try
     End Sub
 
-    ' J4: arranque propio: disco y procesador de la base local fija, la base elegida en el diálogo y su idioma.
+    ' arranque propio: disco y procesador de la base local fija, la base elegida en el diálogo y su idioma.
     <Fact>
     Public Sub ElArranquePropioAbreLaBaseElegida()
         Dim bd = NuevaBase()

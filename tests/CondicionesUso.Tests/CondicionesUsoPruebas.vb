@@ -22,7 +22,7 @@ Public Class CondicionesUsoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_CondicionesTpvComoLasAbre027()
+    Public Sub CondicionesTpvComoLasAbre027()
         Dim f As New frmPrincipalTPV(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "ES")
         f.Show()
         Assert.Equal(640, f.Width)
@@ -33,7 +33,7 @@ Public Class CondicionesUsoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_CondicionesGenericasComoLasAbre027()
+    Public Sub CondicionesGenericasComoLasAbre027()
         Dim f As New frmPrincipal(conexion, "D", "P", New Utilidades.Redimensionar(conexion, "D", "P"), "ES")
         f.Show()
         Assert.Equal(480, f.Height)
@@ -41,7 +41,7 @@ Public Class CondicionesUsoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_CondicionesTpvNet_TraduceYEsUnaSola()
+    Public Sub CondicionesTpvNet_TraduceYEsUnaSola()
         Dim f = FrmPrincipalTpv.Instance(conexion, "D", "P", "ENG")
         f.Show()
         Assert.Equal("MAINTENANCE TERMS", Control(Of Control)(f, "Label32").Text)
@@ -51,7 +51,7 @@ Public Class CondicionesUsoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_CondicionesClub_EnEspañolNoSeTraducen()
+    Public Sub CondicionesClub_EnEspañolNoSeTraducen()
         Dim f As New frmPrincipalPellarix(conexion, "D", "P", "ES")
         f.Show()
         Assert.Equal("CONDICIONES DE USO", Control(Of Control)(f, "Label32").Text)
@@ -61,7 +61,7 @@ Public Class CondicionesUsoPruebas
     ''' <summary>Sin argumentos: el equipo sale de TBLEQUIPO en datosApp\INFORMES.MDB, la base se elige en el diálogo de
     ''' ficheros, y de esa base se leen el idioma (CFGDatosGestion) y el tamaño del equipo (Pantallas).</summary>
     <Fact>
-    Public Sub J2_ArranqueSolo_TomaElEquipoYLaBaseElegida()
+    Public Sub ArranqueSolo_TomaElEquipoYLaBaseElegida()
         Using informes As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\Programa\datosApp\INFORMES.MDB")
             informes.Open()
             Ejecutar(informes, "CREATE TABLE TBLEQUIPO (DISCO TEXT, PROCESADOR TEXT); INSERT INTO TBLEQUIPO VALUES ('D2', 'P2')")

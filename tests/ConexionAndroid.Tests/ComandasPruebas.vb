@@ -9,7 +9,7 @@ Public Class ComandasPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_SinImpresoraYConVisorLaComandaVaAlVisorDeCocina()
+    Public Sub SinImpresoraYConVisorLaComandaVaAlVisorDeCocina()
         Ejecutar(conexion, "INSERT INTO terminales (disco, Caracteres, Codigo, Impresora) VALUES ('DP', '42', 'T1', NULL)")
         Ejecutar(conexion, "INSERT INTO OPCIONES_VISOR (terminal) VALUES ('T1')")
         Ejecutar(conexion, "INSERT INTO pedidos (numpedido, codzona, codarticulo, cantidad, cantenviada, enviada) VALUES (7, 5, 'CAFE', 2, 0, NULL), (7, 5, 'TOSTADA', 1, 1, 1), (8, 5, 'ZUMO', 1, 0, NULL)")

@@ -20,7 +20,7 @@ Public Class ConfiguracionCajetinPruebas
     End Function
 
     <Fact>
-    Public Sub J1_MuestraElPuertoGuardadoDeEsteEquipo()
+    Public Sub MuestraElPuertoGuardadoDeEsteEquipo()
         Ejecutar(conexion, "INSERT INTO configTicket (equipo, puertocajon) VALUES ('C1', 'LPT2'), ('D2', 'COM3')")
         Abrir()
         Assert.True(Control(Of RadioButton)(formulario, "opt_LPT2").Checked)
@@ -28,7 +28,7 @@ Public Class ConfiguracionCajetinPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElegirPuertoLoGuardaEnLaFilaDelEquipo()
+    Public Sub ElegirPuertoLoGuardaEnLaFilaDelEquipo()
         Abrir()
         Control(Of RadioButton)(formulario, "opt_Com2").Checked = True
         Control(Of RadioButton)(formulario, "opt_Com4").Checked = True
@@ -37,14 +37,14 @@ Public Class ConfiguracionCajetinPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_SinImpresorasLoDice()
+    Public Sub SinImpresorasLoDice()
         Abrir()
         Dim lista = Control(Of ComboBox)(formulario, "txtImpresora")
         Assert.Equal(lista.Items.Count = 0, Control(Of Panel)(formulario, "frSinImpresoras").Visible)
     End Sub
 
     <Fact>
-    Public Sub J4_J5_J7_LosCodigosTecleadosDeUnaMarcaSeGuardanComoSecuencia()
+    Public Sub LosCodigosTecleadosDeUnaMarcaSeGuardanComoSecuencia()
         Abrir()
         Dim primero = Control(Of TextBox)(formulario, "TextBox6")
         primero.Focus()

@@ -43,7 +43,7 @@ Public Class ConfiguracionGeneralPruebas
     End Function
 
     <Fact>
-    Public Sub J1_AlAbrirLaLicenciaNoPasaYLaVentanaSeCierraSinCargarDatos()
+    Public Sub AlAbrirLaLicenciaNoPasaYLaVentanaSeCierraSinCargarDatos()
         Dim ventana As New frm_Principal(conexion, "C", "P", New Utilidades.Redimensionar(conexion, "C", "P"), "Español")
         ' La consulta del tipo de licencia (Utilidades1.ObtenerTipoLic) es una cadena oculta: la comprobación no
         ' responde, la carga se detiene y Mono cierra la ventana.
@@ -52,7 +52,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_CargaLosDatosDeLaEmpresaYLasClavesHastaElUltimoNumeroDeFacturaOculto()
+    Public Sub CargaLosDatosDeLaEmpresaYLasClavesHastaElUltimoNumeroDeFacturaOculto()
         Dim ventana = Cargada()
         Ejecutar(conexion, "UPDATE ConfiguracionEmpresa SET DiNom = 'Bar Sol', DiCif = 'B123', CaNume = 3, CaFNor = 1")
         Ejecutar(conexion, "INSERT INTO ConfiguracionClaves (Clave, ValBool, ValEnt) VALUES ('C', 1, 2)")
@@ -68,7 +68,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LaDobleNumeracionSoloSeMarcaCuandoEstaActivada()
+    Public Sub LaDobleNumeracionSoloSeMarcaCuandoEstaActivada()
         Ejecutar(conexion, "INSERT INTO Configuracion (nombre, valor) VALUES ('PWDIR', 'clave')")
         Dim ventana = Cargada()
         Dim doble = Control(Of CheckBox)(ventana, "chkDobleNumeracion")
@@ -80,7 +80,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_AceptarGrabaLosDatosDeLaEmpresa()
+    Public Sub AceptarGrabaLosDatosDeLaEmpresa()
         Dim ventana = Cargada()
         Control(Of TextBox)(ventana, "txtnombre").Text = "Tienda Luz"
         Control(Of TextBox)(ventana, "txtNumCopias").Text = "2"
@@ -93,7 +93,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ActivarTicketBaiQuitaVeriFactuYPideLaActivacion_J14_QuitarloAvisa()
+    Public Sub ActivarTicketBaiQuitaVeriFactuYPideLaActivacion_QuitarloAvisa()
         Dim ventana = Cargada(mostrada:=True)
         Dim vistas As New List(Of String)
         Using VerModales(vistas)
@@ -106,7 +106,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_ElCierreCiegoSeCargaDeLaTienda()
+    Public Sub ElCierreCiegoSeCargaDeLaTienda()
         Ejecutar(conexion, "INSERT INTO tiendas (idtienda, ConteoCajas) VALUES (1, 'S')")
         Dim ventana = Cargada()
         ventana.CargarCheckConteoCierreCiego()
@@ -114,7 +114,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_ElNuevoEan13QuitaElEan13YSeGraba()
+    Public Sub ElNuevoEan13QuitaElEan13YSeGraba()
         Dim ventana = Cargada()
         Control(Of CheckBox)(ventana, "check_ean13").Checked = True
         Control(Of CheckBox)(ventana, "chk_ean13_nuevo").Checked = True
@@ -123,7 +123,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_LosBotonesAbrenCajetinRegionalYCopiaDeSeguridad()
+    Public Sub LosBotonesAbrenCajetinRegionalYCopiaDeSeguridad()
         Dim ventana = Cargada()
         Dim vistas As New List(Of String)
         Disparar(Control(Of Button)(ventana, "cmdConfCajetin"), "OnClick")
@@ -139,7 +139,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J11_ElContratoSeCargaYSeGraba()
+    Public Sub ElContratoSeCargaYSeGraba()
         Ejecutar(conexion, "INSERT INTO ImprimirContrato (imprimirContra, Contrato_Confidencialidad) VALUES ('0', 'Texto viejo')")
         Dim ventana = Cargada()
         Disparar(Control(Of Button)(ventana, "cmdContratro"), "OnClick")
@@ -155,7 +155,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J12_CambiaLaContraseña()
+    Public Sub CambiaLaContraseña()
         Ejecutar(conexion, "INSERT INTO semillas (passwd) VALUES ('vieja')")
         Ejecutar(conexion, "INSERT INTO changePW (fechaNacimiento, apellidoMadre) VALUES ('01/01/1970', 'Gil')")
         Dim ventana = Cargada()
@@ -178,7 +178,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_AlTerminarDeArrastrarElTamañoLosControlesSeReescalan()
+    Public Sub AlTerminarDeArrastrarElTamañoLosControlesSeReescalan()
         Dim ventana = Cargada()
         ' Sin el diseño del .resx los controles no traen tamaño: se le da uno al botón.
         Dim boton = Control(Of Button)(ventana, "cmdAceptar")
@@ -191,7 +191,7 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
-    Public Sub J15_LeeLasCredencialesDeTicketBaiDeLaBaseDeDatos()
+    Public Sub LeeLasCredencialesDeTicketBaiDeLaBaseDeDatos()
         Using datos As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(Carpeta(), "DB_Datos.mdb"))
             datos.Open()
             Ejecutar(datos, "CREATE TABLE empresa (factura_tbai TEXT, factura_tbaific TEXT); INSERT INTO empresa VALUES ('usuario', 'clave')")

@@ -25,7 +25,7 @@ Public Class ConfiguracionRegionalPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_ElegirPaisRellenaMonedaSimboloDecimalesEImpuesto()
+    Public Sub ElegirPaisRellenaMonedaSimboloDecimalesEImpuesto()
         Abrir()
         Dim mosaico = Todos(Control(Of PanelTactil2017.PanelTactil)(formulario, "Panel_Tactil_pais")).OfType(Of PanelTactil2017.ObjetoPanel).First(Function(o) o.TextoBoton = "República Dominicana")
         Todos(mosaico).OfType(Of Button).First().PerformClick()
@@ -42,7 +42,7 @@ Public Class ConfiguracionRegionalPruebas
     End Function
 
     <Fact>
-    Public Sub J2_CotizacionEscritaConElTecladoSeGuarda()
+    Public Sub CotizacionEscritaConElTecladoSeGuarda()
         Abrir()
         Control(Of TextBox)(formulario, "txtCotDolar").Focus()
         For Each tecla In {"bt_5", "bt_8", "bt_ce", "bt_9"}   ' 5 8 ← 9
@@ -53,7 +53,7 @@ Public Class ConfiguracionRegionalPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_LaPropinaSeGuardaAparteYAceptarLaConserva()
+    Public Sub LaPropinaSeGuardaAparteYAceptarLaConserva()
         Abrir()
         Control(Of TextBox)(formulario, "txtConcepto").Text = "Servicio"
         Control(Of TextBox)(formulario, "txtPorcentajeRecargo").Text = "10"
@@ -66,7 +66,7 @@ Public Class ConfiguracionRegionalPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_J5_ParametrosRepDomMuestranElFormatoDeFacturaQueSeGuarda()
+    Public Sub ParametrosRepDomMuestranElFormatoDeFacturaQueSeGuarda()
         Abrir()
         Dim panel = Control(Of Panel)(formulario, "Panel_activacionfactura")
         Assert.False(panel.Visible)
@@ -81,7 +81,7 @@ Public Class ConfiguracionRegionalPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_AceptarGuardaCierraYLaVentanaVuelveConLoGuardado()
+    Public Sub AceptarGuardaCierraYLaVentanaVuelveConLoGuardado()
         Abrir()
         Control(Of TextBox)(formulario, "txt_decimales").Text = "0"
         Control(Of RadioButton)(formulario, "rd_12").Checked = True

@@ -29,7 +29,7 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_ElMenuMuestraLaEmpresaYLaLetraDeCocinaGuardada()
+    Public Sub ElMenuMuestraLaEmpresaYLaLetraDeCocinaGuardada()
         Ejecutar(conexion, "INSERT INTO Usuarios (idUsuario, letracocina) VALUES (0, 3)")
         Dim menu = Mostrar(frmPrincipal.Instance(conexion, "C", "P", "Español"))
         Assert.Equal("SUITE.MDB", Control(Of Label)(menu, "Label1").Text)
@@ -38,14 +38,14 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElBotonAbreLaConfiguracionRegional()
+    Public Sub ElBotonAbreLaConfiguracionRegional()
         Dim menu = Mostrar(New frmPrincipal(conexion, "C", "P", "Español"))
         Control(Of Button)(menu, "btnConfRegional").PerformClick()
         Assert.Single(Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal))
     End Sub
 
     <Fact>
-    Public Sub J3_AceptarGuardaUnaSolaFilaDeLetraDeCocinaQueElMenuVuelveALeer()
+    Public Sub AceptarGuardaUnaSolaFilaDeLetraDeCocinaQueElMenuVuelveALeer()
         Dim menu = Mostrar(New frmPrincipal(conexion, "C", "P", "Español"))
         Control(Of Button)(menu, "btnLetraCocina").PerformClick()
         Control(Of TrackBar)(menu, "SelectorTamCocina").Value = 120
@@ -66,7 +66,7 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_CambiaLaContraseñaYLaRecuperaConLaPreguntaDeSeguridad()
+    Public Sub CambiaLaContraseñaYLaRecuperaConLaPreguntaDeSeguridad()
         Ejecutar(conexion, "INSERT INTO Configuracion (nombre, valor) VALUES ('PWDIR', 'vieja')")
         Using CerrarModales()
             Dim cambio = Mostrar(New frm_CambioPWDireccion(conexion, 1024, 768, "C", "P"))
@@ -87,7 +87,7 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElTecladoEscribeEnLaCasillaConFoco()
+    Public Sub ElTecladoEscribeEnLaCasillaConFoco()
         Dim cambio = Mostrar(New frm_CambioPWDireccion(conexion, 1024, 768, "C", "P"))
         Control(Of TextBox)(cambio, "txtPwNueva").Focus()
         For Each tecla In {"bt_8", "bt_4", "bt_ce", "Button24"}
@@ -97,7 +97,7 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElAvisoDeDatosEnDestinoSoloPideBorrarConContinuar()
+    Public Sub ElAvisoDeDatosEnDestinoSoloPideBorrarConContinuar()
         Dim respuestas As New List(Of DialogResult)
         For Each boton In {"cmdSalir", "Button1"}
             Dim pulsar = Sub(ventana As Form)
@@ -113,7 +113,7 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_AceptarDejaEnElTerminalLosEmpleadosDeLaLista()
+    Public Sub AceptarDejaEnElTerminalLosEmpleadosDeLaLista()
         Ejecutar(conexion, "CREATE TABLE CPTerminales (Codigo INTEGER); INSERT INTO CPTerminales VALUES (7)")
         Ejecutar(conexion, "INSERT INTO empleados (Codigo, Nombre, Apellidos, CodigoCliente) VALUES (1, 'Ana', 'Gil', 7), (2, 'Luis', 'Mora', 0), (3, 'Eva', 'Sanz', 0)")
         Dim seleccion = Mostrar(New frmSelEmpleados(conexion, "C", "P", "Español"))
@@ -133,7 +133,7 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_ElAvisoDeSqlServerEscribeLaCadenaYQuitarLaMarcaLaBorra()
+    Public Sub ElAvisoDeSqlServerEscribeLaCadenaYQuitarLaMarcaLaBorra()
         Dim aviso = Mostrar(New frmAvisoBaseDatos(conexion, "C", "P", New UtilidadesNet.RedimensionarNet(conexion, "C", "P"), "Español"))
         Dim cadena = IO.Path.Combine(Application.StartupPath, "sqlserverString.txt")
         Control(Of CheckBox)(aviso, "chkSqlServer").Checked = True

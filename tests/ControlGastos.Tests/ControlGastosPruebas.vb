@@ -1,7 +1,7 @@
 ''' <summary>
 ''' 062_ControlGastos.frmPrincipal como lo abre el arranque (Inicio.exe ControlGastos): sin argumentos, sobre su propia
 ''' base GastosCasa.mdb junto al programa (en la carpeta de datos), creada desde el esquema. La carga de la rejilla
-''' (J2, J3) y la elección de credenciales (J5) leen cadenas ocultas de MessageCatalog y no se prueban.
+''' y la elección de credenciales leen cadenas ocultas de MessageCatalog y no se prueban.
 ''' </summary>
 Public Class ControlGastosPruebas
     Implements IDisposable
@@ -26,7 +26,7 @@ Public Class ControlGastosPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_AbreSuBaseYPoneLosMesesDesdeElAnterior()
+    Public Sub AbreSuBaseYPoneLosMesesDesdeElAnterior()
         Assert.Equal(ConnectionState.Open, formulario.con.State)
         Assert.EndsWith("GastosCasa.mdb", formulario.con.DataSource)
         Dim columna = Function(nombre As String) CType(GetType(frmPrincipal).GetProperty(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(formulario), DataGridViewColumn)
@@ -36,7 +36,7 @@ Public Class ControlGastosPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_DescripcionEImporteDeUnaCategoria()
+    Public Sub DescripcionEImporteDeUnaCategoria()
         Dim mes As Integer = 0
         Assert.Equal("Luz", formulario.ObtenerDescripcion(3))
         Assert.Equal(45.5, formulario.ObtenerImporte(3, mes))

@@ -35,13 +35,13 @@ Public Class CrearSalonesPruebas
     End Function
 
     <Fact>
-    Public Sub J1_MuestraLosSalonesPorOrdenSinLasBarrasYElPrimero()
+    Public Sub MuestraLosSalonesPorOrdenSinLasBarrasYElPrimero()
         Assert.Equal({"Comedor", "Terraza"}, Mosaicos().Select(Function(o) o.TextoLabel).OrderBy(Function(t) t))
         Assert.Equal("Comedor", Control(Of TextBox)(formulario, "txt_nombre").Text)
     End Sub
 
     <Fact>
-    Public Sub J2_AlPulsarUnSalonMuestraSusDatos()
+    Public Sub AlPulsarUnSalonMuestraSusDatos()
         Dim terraza = Mosaicos().First(Function(o) o.TextoLabel = "Terraza")
         Control(Of Button)(terraza, "cmdBoton").PerformClick()
         Assert.Equal("Terraza", Control(Of TextBox)(formulario, "txt_nombre").Text)
@@ -50,7 +50,7 @@ Public Class CrearSalonesPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_UnSalonNuevoSeGrabaConSusMesas()
+    Public Sub UnSalonNuevoSeGrabaConSusMesas()
         Control(Of Button)(formulario, "bt_nuevo").PerformClick()
         Assert.True(Control(Of TextBox)(formulario, "txt_nombre").Enabled)
         Control(Of TextBox)(formulario, "txt_nombre").Text = "Patio"
@@ -62,7 +62,7 @@ Public Class CrearSalonesPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_AlModificarConMenosMesasQuitaLasDeMas()
+    Public Sub AlModificarConMenosMesasQuitaLasDeMas()
         Control(Of Button)(Mosaicos().First(Function(o) o.TextoLabel = "Terraza"), "cmdBoton").PerformClick()
         Control(Of Button)(formulario, "bt_modificar").PerformClick()
         Control(Of NumericUpDown)(formulario, "selNroMesas").Value = 1
@@ -72,7 +72,7 @@ Public Class CrearSalonesPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_SinNombreNoSeGraba()
+    Public Sub SinNombreNoSeGraba()
         Control(Of Button)(formulario, "bt_nuevo").PerformClick()
         Using CerrarModales()
             Control(Of Button)(formulario, "bt_aceptar").PerformClick()
@@ -81,7 +81,7 @@ Public Class CrearSalonesPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_EliminarQuitaElSalonYSusMesas()
+    Public Sub EliminarQuitaElSalonYSusMesas()
         Control(Of Button)(Mosaicos().First(Function(o) o.TextoLabel = "Terraza"), "cmdBoton").PerformClick()
         Using AceptarModales()
             Control(Of Button)(formulario, "bt_eliminar").PerformClick()
@@ -92,7 +92,7 @@ Public Class CrearSalonesPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElColorElegidoSeGuarda()
+    Public Sub ElColorElegidoSeGuarda()
         Control(Of Button)(formulario, "bt_modificar").PerformClick()
         Using AceptarModales()
             Control(Of Button)(formulario, "btnColor").PerformClick()
@@ -102,7 +102,7 @@ Public Class CrearSalonesPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElTecladoEscribeEnLaCajaConElFoco()
+    Public Sub ElTecladoEscribeEnLaCajaConElFoco()
         Control(Of Button)(formulario, "bt_nuevo").PerformClick()
         Dim nombre = Control(Of TextBox)(formulario, "txt_nombre")
         formulario.GetType().GetMethod("TextBox_GotFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, {nombre, EventArgs.Empty})

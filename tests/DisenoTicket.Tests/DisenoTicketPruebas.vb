@@ -17,7 +17,7 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElMenuDeConfiguracionAbreElDisenoYGuardarloGrabaTicketPropinaYQR()
+    Public Sub ElMenuDeConfiguracionAbreElDisenoYGuardarloGrabaTicketPropinaYQR()
         Ejecutar(conexion, "CREATE TABLE CP (IdProyParametros INTEGER PRIMARY KEY, NomParametro TEXT, ValParametro TEXT)")
         Ejecutar(conexion, "INSERT INTO CP (NomParametro, ValParametro) VALUES ('ValorLetraCocina', '95')")
         Dim menu = New Configuracion.frmPrincipal(conexion, "C", "P", "Español")
@@ -38,7 +38,7 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_SinConceptoDePropinaAvisaYNoTocaElGuardado()
+    Public Sub SinConceptoDePropinaAvisaYNoTocaElGuardado()
         Dim diseno = frmPrincipal.Instance(conexion, "C", "P", "Español")
         diseno.Show()
         Ejecutar(conexion, "UPDATE PROPINAS0 SET CONCEPTO='Anterior'")
@@ -50,7 +50,7 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_LaPropinaEnElPreticketApagadaSeGrabaApagada()
+    Public Sub LaPropinaEnElPreticketApagadaSeGrabaApagada()
         Dim diseno = frmPrincipal.Instance(conexion, "C", "P", "Español")
         diseno.Show()
         Control(Of TextBox)(diseno, "txtConcepto").Text = "Servicio"
@@ -60,7 +60,7 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ModificarProductosCierraConOKYLoPide()
+    Public Sub ModificarProductosCierraConOKYLoPide()
         Dim tamaño As New UtilidadesNet.RedimensionarNet(conexion, "C", "P")
         Dim ventana As New frmModificar(conexion, "C", "P", tamaño, New Point(0, 0), New Size(548, 224), "V", 7)
         ventana.Show()
@@ -70,7 +70,7 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_ElAvisoDeImpresoraSeCierraYDejaCrearOtro()
+    Public Sub ElAvisoDeImpresoraSeCierraYDejaCrearOtro()
         Dim tamaño As New UtilidadesNet.RedimensionarNet(conexion, "C", "P")
         Dim aviso = frmAvisoImpresora.Instance(conexion, "C", "P", tamaño, "Español")
         aviso.Show()
@@ -80,7 +80,7 @@ Public Class DisenoTicketPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_LaEsperaSeCierraSola()
+    Public Sub LaEsperaSeCierraSola()
         Dim colores As New UtilidadesNet.ColorearNet(conexion, "C", "P", "DisenoTicket.frmEspera")
         Dim espera As New frmEspera(conexion, New Point(0, 0), New Size(300, 100), colores, New UtilidadesNet.RedimensionarNet(conexion, "C", "P"), "Castellano")
         espera.Show()
@@ -91,7 +91,7 @@ Public Class DisenoTicketPruebas
         Assert.True(espera.IsDisposed)
     End Sub
     <Fact>
-    Public Sub J1_ElEscritorDelTicketMandaLineasYGavetaALaImpresora()
+    Public Sub ElEscritorDelTicketMandaLineasYGavetaALaImpresora()
         Dim archivo = IO.Path.GetTempFileName()
         Environment.SetEnvironmentVariable("ARCHIVO_IMPRESORA", archivo)
         Try
@@ -115,7 +115,7 @@ Public Class DisenoTicketPruebas
     End Sub
     ''' <summary>El informe de la factura (frmGrafico) muestra las filas de Informes con el DataSet del informe de 009.</summary>
     <Fact>
-    Public Sub J8_ElInformeDeLaFacturaMuestraLasFilasDeInformes()
+    Public Sub ElInformeDeLaFacturaMuestraLasFilasDeInformes()
         Ejecutar(conexion, "INSERT INTO Informes (Descripcion, Valor) VALUES ('Factura 12', 30)")
         StockApp.Support.AppState.Connection = conexion
         Using informe As New frmGrafico With {.nomArchivo = ""}

@@ -35,7 +35,7 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_J2_ListaLosEmpleadosYMuestraElPulsado()
+    Public Sub ListaLosEmpleadosYMuestraElPulsado()
         Abrir()
         Assert.NotNull(Ficha("Ana"))
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
@@ -45,7 +45,7 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_J4_ModificarYAceptarGuardaLaFicha()
+    Public Sub ModificarYAceptarGuardaLaFicha()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
         Control(Of Button)(formulario, "cmdmodificar").PerformClick()
@@ -61,7 +61,7 @@ Public Class EmpleadosPruebas
     ' cmdnuevo y cmdeliminar pasan antes por la licencia (Utilidades1.ComprobarLimiteItems y ObtenerTipoLic), que
     ' lee cadenas ocultas: las pruebas empiezan detrás de esa comprobación.
     <Fact>
-    Public Sub J3_NuevoEmpleadoTomaElCodigoSiguiente()
+    Public Sub NuevoEmpleadoTomaElCodigoSiguiente()
         Abrir()
         formulario.limpiarcajas()
         formulario.habilitardatos()
@@ -72,7 +72,7 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_SinNombreNoSeGuarda()
+    Public Sub SinNombreNoSeGuarda()
         Abrir()
         formulario.limpiarcajas()
         Pulsar(formulario, "Bt_lic_Aceptar_dato_cliente_Click")
@@ -80,7 +80,7 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_LaBajaConfirmadaMarcaAlEmpleado()
+    Public Sub LaBajaConfirmadaMarcaAlEmpleado()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
         Using AceptarModales()
@@ -102,7 +102,7 @@ Public Class EmpleadosPruebas
     End Function
 
     <Fact>
-    Public Sub J7_ElColorElegidoSeGuarda()
+    Public Sub ElColorElegidoSeGuarda()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
         Control(Of Button)(formulario, "cmdmodificar").PerformClick()
@@ -115,7 +115,7 @@ Public Class EmpleadosPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_CancelarDescartaLosCambios()
+    Public Sub CancelarDescartaLosCambios()
         Abrir()
         formulario.objPanel_empleado_Click(Nothing, Ficha("Luis"))
         Control(Of Button)(formulario, "cmdmodificar").PerformClick()
@@ -129,7 +129,7 @@ Public Class EmpleadosPruebas
     ' Con 20 empleados, en una pantalla guardada mayor que la ventana, el panel táctil pasa páginas de 2x2: cada
     ' página se ve con sus cuatro fichas enteras y la flecha derecha, a la vista, trae la siguiente.
     <Fact>
-    Public Sub J1_ConVeinteEmpleadosLasFlechasPasanPaginasEnteras()
+    Public Sub ConVeinteEmpleadosLasFlechasPasanPaginasEnteras()
         For i = 3 To 20
             Ejecutar(conexion, "INSERT INTO empleados (cod_empleado, nombre_empleado, repartidor, control_horario, acceso_total, datadeleted) VALUES (" & i & ", 'E" & i.ToString("00") & "', 0, 0, 1, 0)")
         Next

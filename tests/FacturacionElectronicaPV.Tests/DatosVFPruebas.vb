@@ -18,7 +18,7 @@ Public Class DatosVFPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_LaVentanaTomaLaBaseYOfreceLasSeries()
+    Public Sub LaVentanaTomaLaBaseYOfreceLasSeries()
         Assert.Equal("SUITE", FacturacionElectronica.Principal.tipo_programa)
         Assert.Same(conexion, FacturacionElectronica.Principal.con)
         ventana.CargarCombo()
@@ -26,7 +26,7 @@ Public Class DatosVFPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_LaComprobacionDeImpuestosMiraLosTiposDelTerritorio()
+    Public Sub LaComprobacionDeImpuestosMiraLosTiposDelTerritorio()
         For Each tipo In {21, 10, 4}
             Ejecutar(conexion, "INSERT INTO Impuestos (Nombre, Impuesto) VALUES ('IVA', " & tipo & ")")
         Next
@@ -39,7 +39,7 @@ Public Class DatosVFPruebas
 
     ''' <summary>Buscar el certificado abre su carpeta DATOS_VeriFactu: elegir uno que ya está allí lo deja como estaba.</summary>
     <Fact>
-    Public Sub J4_ElCertificadoQueYaEstaEnSuCarpetaSeEligeSinPerderse()
+    Public Sub ElCertificadoQueYaEstaEnSuCarpetaSeEligeSinPerderse()
         Dim carpeta = Directory.CreateDirectory(Path.Combine(Application.StartupPath, "DATOS_VeriFactu")).FullName
         Dim certificado = Path.Combine(carpeta, "c" & Guid.NewGuid().ToString("N") & ".pfx")
         File.WriteAllText(certificado, "certificado")

@@ -11,7 +11,7 @@ Public Class FacturacionPruebas
     ''' <summary>El separador del nombre y la tabla y columnas del detalle son de la tabla oculta de DatosMaestro (""):
     ''' se escribe la cabecera y la factura se detiene al buscar la tabla del detalle.</summary>
     <Fact>
-    Public Sub J1_LaFacturaDeSunatEscribeLaCabeceraYSeDetieneEnElDetalleOculto()
+    Public Sub LaFacturaDeSunatEscribeLaCabeceraYSeDetieneEnElDetalleOculto()
         Dim receptor As New ReceptorPV("Cliente", "1", "12345678", "51", "", "", "", "")
         Dim ds As New DataSet
         Dim detalle = ds.Tables.Add("Detalle")
@@ -28,7 +28,7 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LaNotaDeCreditoDeSunatEscribeSusFicheros()
+    Public Sub LaNotaDeCreditoDeSunatEscribeSusFicheros()
         Dim receptor As New ReceptorPV("Cliente", "1", "12345678", "51", "", "", "", "")
         Dim ds As New DataSet
         Dim lineas = ds.Tables.Add("Table")
@@ -46,7 +46,7 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LaNotaRepetidaEnPeruEscribeUnaVezSusImportesConPunto()
+    Public Sub LaNotaRepetidaEnPeruEscribeUnaVezSusImportesConPunto()
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-PE")
         Try
@@ -64,7 +64,7 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_LaBajaDeSunatEscribeUnaLineaPorComprobante()
+    Public Sub LaBajaDeSunatEscribeUnaLineaPorComprobante()
         Dim baja As New BajaElectronicaPeru("2026-12-17", "2026-12-18", "01", "F001-1", "ERROR EN EL RUC", emisor, carpeta)
         baja.GenerarDocumento()
         Dim fichero = Path.Combine(carpeta, "20123456789-" & Date.Now.ToString("yyyyMMdd") & "-F001-1.txt")
@@ -72,7 +72,7 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElLroeListaLasFacturasConSuEmisor()
+    Public Sub ElLroeListaLasFacturasConSuEmisor()
         Dim ds As New DataSet
         Dim tabla = ds.Tables.Add("tBaiHeader")
         tabla.Columns.Add("tbh_invoice")
@@ -87,7 +87,7 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J13_LaVentaLlegaAlCashKeeperEnCentimos()
+    Public Sub LaVentaLlegaAlCashKeeperEnCentimos()
         Dim escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         escucha.Start()
         Dim puerto = CType(escucha.LocalEndpoint, Net.IPEndPoint).Port
@@ -111,7 +111,7 @@ Public Class FacturacionPruebas
     ''' <summary>La máquina cierra la conexión tras cada venta: la siguiente llega igual, en céntimos enteros también con la coma
     ''' decimal de la cultura española (12,3456 -> 1235).</summary>
     <Fact>
-    Public Sub J13_TrasCerrarLaMaquinaLaConexionLaSiguienteVentaTambienLlega()
+    Public Sub TrasCerrarLaMaquinaLaConexionLaSiguienteVentaTambienLlega()
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Dim escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -143,13 +143,13 @@ Public Class FacturacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LaLeyendaDeLaNotaDaElImporteEnLetras()
+    Public Sub LaLeyendaDeLaNotaDaElImporteEnLetras()
         Assert.Equal("CIENTO VEINTICINCO CON 05/100 SOLES", FacturacionElectronicaPeru.Conversion.Enletras(125.05D))
         Assert.Equal("DOS MILLONES UNO CON 00/100 SOLES", FacturacionElectronicaPeru.Conversion.Enletras(2000001D))
     End Sub
 
     <Fact>
-    Public Sub J8_ElEnlaceQrDeTicketBaiDependeDeLaProvinciaYLlevaSuControl()
+    Public Sub ElEnlaceQrDeTicketBaiDependeDeLaProvinciaYLlevaSuControl()
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Try

@@ -13,14 +13,14 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_LaRectificativaCopiaLasLineasDeLaFactura()
+    Public Sub LaRectificativaCopiaLasLineasDeLaFactura()
         Ejecutar(conexion, "INSERT INTO DETFACTURAS (NUMFACTURA, TIPOUNIDAD, TIPOPRODUCTO, TIPOPVP, CANTIDAD, PRODUCTO, CODIGO, PRECIO, NOSUMARALAVENTA, BONO, ABONO, TIPOIVA, TIPORE, FAMILIA, SUBFAMILIA) VALUES (12, 1, 1, 1, 2, 7, 7, 3.5, 0, 0, 0, 21, 0, 1, 1)")
         FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(bd, 40, 12, 1012, False)
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM DETFACTURAS_RECT WHERE NUMFACTURA = 40 AND NUMFACTURAREAL = 1012 AND CODIGO = 7 AND IMPUESTOS = 21")))
     End Sub
 
     <Fact>
-    Public Sub J8_ElClienteDeTicketBaiSoloSeDaConUnNifValido()
+    Public Sub ElClienteDeTicketBaiSoloSeDaConUnNifValido()
         Ejecutar(conexion, "INSERT INTO clientes (codigo, razon, nombre, dni, cp, direccion) VALUES (1, 'Bar Pepe', 'Pepe', '12345678Z', '01001', 'Calle 1')")
         Ejecutar(conexion, "INSERT INTO clientes (codigo, razon, nombre, dni, cp, direccion) VALUES (2, 'Bar Ana', 'Ana', '12345678A', '01002', 'Calle 2')")
         Dim apellidos = "", dni = "", cp = "", direccion = ""
@@ -30,7 +30,7 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_TicketBaiActivadoCargaElCertificadoYVeLosEnviosPendientes()
+    Public Sub TicketBaiActivadoCargaElCertificadoYVeLosEnviosPendientes()
         Ejecutar(conexion, "INSERT INTO empresa (TicketBai, CertificadoTicketbai, ClaveTicketbai, razon, cif, FACTURA_ELECTRONICA) VALUES ('S', 'emisor.pfx', '1234', 'Bar Pepe', 'B12345674', 'EN')")
         Assert.True(FuncionesComunes.TieneActivadoTicketbai(bd))
         FuncionesComunes.CargarDatosTicketBai(bd)
@@ -42,7 +42,7 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_TicketBaiSinValorNoEstaActivadoYAlActivarseCreaSuTabla()
+    Public Sub TicketBaiSinValorNoEstaActivadoYAlActivarseCreaSuTabla()
         Ejecutar(conexion, "INSERT INTO empresa (razon) VALUES ('Bar Pepe')")
         Assert.False(FuncionesComunes.TieneActivadoTicketbai(bd))
         Ejecutar(conexion, "UPDATE empresa SET TicketBai = 'S'")
@@ -51,20 +51,20 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_ElCifDeUnaSociedadPasaLaComprobacion()
+    Public Sub ElCifDeUnaSociedadPasaLaComprobacion()
         Assert.True(FuncionesComunes.Verificar_CIF("S1234567D"))
         Assert.True(FuncionesComunes.Verificar_CIF("S2800004J"))
     End Sub
 
     <Fact>
-    Public Sub J9_ElNumeroDeRectificativaSigueAlMayorYaGrabado()
+    Public Sub ElNumeroDeRectificativaSigueAlMayorYaGrabado()
         Assert.Equal(1L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
         Ejecutar(conexion, "INSERT INTO CABFACTURAS_RECT (NUMERO) VALUES (5)")
         Assert.Equal(6L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
     End Sub
 
     <Fact>
-    Public Sub J6_SinLicenciaVigenteDelTerminalNoHayTicketBaiNiVeriFactu()
+    Public Sub SinLicenciaVigenteDelTerminalNoHayTicketBaiNiVeriFactu()
         Assert.False(FuncionesComunes.TieneLicenciaActiva(bd, "C1", False))
         Ejecutar(conexion, "INSERT INTO licencias_dominios (dominio, fecha_caducidad) VALUES ('C1', '" & Hex(New Date(2020, 1, 1).Ticks) & "P30')")
         Assert.False(FuncionesComunes.TieneLicenciaActivaVeriFactu(bd, "C1", False))

@@ -31,14 +31,14 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_ElMenuElegidoMuestraSusDatos()
+    Public Sub ElMenuElegidoMuestraSusDatos()
         Elegir(1)
         Assert.Equal("Menú del día", Control(Of TextBox)(formulario, "txt_nombre_menu").Text)
         Assert.Equal("12", Control(Of TextBox)(formulario, "txt_pvp").Text)
     End Sub
 
     <Fact>
-    Public Sub J2_ModificarGraba()
+    Public Sub ModificarGraba()
         Elegir(1)
         Pulsar(formulario, "cmdmodificar_Click")
         Control(Of TextBox)(formulario, "txt_nombre_menu").Text = "Menú de noche"
@@ -53,7 +53,7 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_DobleClicEnLaListaAñadeElProductoAlSegundoPlato()
+    Public Sub DobleClicEnLaListaAñadeElProductoAlSegundoPlato()
         Elegir(1)
         Pulsar(formulario, "bt_anadir_segundo_Click")
         Dim lista = Control(Of DataGridView)(formulario, "grid_productos")
@@ -67,7 +67,7 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ElColorElegidoSeGuardaConElMenu()
+    Public Sub ElColorElegidoSeGuardaConElMenu()
         Elegir(1)
         Pulsar(formulario, "cmdmodificar_Click")
         Dim aviso = AceptarModales()
@@ -78,7 +78,7 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ImagenDeMasDe50KBNoSeAcepta()
+    Public Sub ImagenDeMasDe50KBNoSeAcepta()
         Dim grande As String = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(grande, New Byte(60 * 1024) {})
         Assert.False(CBool(Invocar("ComprobarTamañoImagenMaxAceptado50KB", grande)))
@@ -87,7 +87,7 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_ImpuestoQueNoExisteNoSeGraba()
+    Public Sub ImpuestoQueNoExisteNoSeGraba()
         Dim aviso = CerrarModales()
         Control(Of TextBox)(formulario, "txt_impuesto").Text = "99"
         Assert.True(CBool(Invocar("FaltanDatos")))
@@ -95,20 +95,20 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_EliminarEmpiezaPorLaLicenciaQueNoPasa()
+    Public Sub EliminarEmpiezaPorLaLicenciaQueNoPasa()
         Ejecutar(conexion, "INSERT INTO tbfamilia (id_familia) VALUES (1)")
         Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "EliminarFamilia"))
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM tbfamilia")))
     End Sub
 
     <Fact>
-    Public Sub J9_LaLicenciaNoPasaAlMostrarse()
+    Public Sub LaLicenciaNoPasaAlMostrarse()
         ' El tipo de licencia se lee con SQL oculto de 012: la comprobación no pasa (falla) y no se llega a la ventana.
         Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "Caja_n_caja_Shown"))
     End Sub
 
     <Fact>
-    Public Sub J9_DesdeElArranqueElFalloDeLaLicenciaSeMuestraYLaVentanaSigue()
+    Public Sub DesdeElArranqueElFalloDeLaLicenciaSeMuestraYLaVentanaSigue()
         ' Inicio.exe Familias: el fallo de la licencia al mostrarse va al diálogo de error del arranque; antes terminaba el programa.
         Dim inicio = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(FamiliasPruebas).Assembly.CodeBase).LocalPath), "..", "..", "..", "..", "Inicio", "bin", "Debug", "Inicio.exe")
         Using programa = Process.Start(New ProcessStartInfo("mono", """" & inicio & """ Familias") With {.UseShellExecute = False})
@@ -144,7 +144,7 @@ Public Class FamiliasFastPruebas
     End Function
 
     <Fact>
-    Public Sub J8_AñadeUnProductoAlPostreYGuardaLosNiveles()
+    Public Sub AñadeUnProductoAlPostreYGuardaLosNiveles()
         Invocar("objPanel_Familias_Click", formulario, New PanelTactil2017.ObjetoPanel With {.Valor = 1L, .TextoLabel = "Menú fast"})
         Assert.Equal("Menú fast", Control(Of TextBox)(formulario, "txt_nombre_menu").Text)
         Pulsar(formulario, "bt_anadir_postre_Click")
@@ -166,7 +166,7 @@ Public Class FamiliasFastPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_ElMismoProductoNoSeAñadeDosVecesAlMismoPlato()
+    Public Sub ElMismoProductoNoSeAñadeDosVecesAlMismoPlato()
         Invocar("objPanel_Familias_Click", formulario, New PanelTactil2017.ObjetoPanel With {.Valor = 1L, .TextoLabel = "Menú fast"})
         Pulsar(formulario, "bt_anadir_postre_Click")
         Dim lista = Control(Of DataGridView)(formulario, "grid_productos")
@@ -200,7 +200,7 @@ Public Class FamiliasGenericaPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_ModificarSeEscribeEnLaVistaPeroLaTablaOcultaNoSeGraba()
+    Public Sub ModificarSeEscribeEnLaVistaPeroLaTablaOcultaNoSeGraba()
         Dim aviso = CerrarModales()
         Pulsar(formulario, "cmdnuevo_Click_1")
         Control(Of TextBox)(formulario, "txt_nombrefamilia").Text = "Bebidas"

@@ -33,7 +33,7 @@ Public Class GeneroPruebas
     End Function
 
     <Fact>
-    Public Sub J1_ListaLosGenerosPorNombre()
+    Public Sub ListaLosGenerosPorNombre()
         Ejecutar(conexion, "INSERT INTO generos (Codigo, Nombre, datadeleted) VALUES (1, 'Poesía', 0), (2, 'Ensayo', 0)")
         Abrir()
         Assert.Equal(2, Control(Of DataGridView)(formulario, "grid_Generos").Rows.Count)
@@ -41,7 +41,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_NuevoGeneroTomaElCodigoSiguiente()
+    Public Sub NuevoGeneroTomaElCodigoSiguiente()
         Ejecutar(conexion, "INSERT INTO generos (Codigo, Nombre, datadeleted) VALUES (12, 'Poesía', 0)")
         Abrir()
         Control(Of Button)(formulario, "cmdNuevo").PerformClick()
@@ -52,7 +52,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_SinNombreNoSeGuarda()
+    Public Sub SinNombreNoSeGuarda()
         Abrir()
         Control(Of Button)(formulario, "cmdNuevo").PerformClick()
         Using CerrarModales()
@@ -63,7 +63,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_EditarCambiaElNombreDelElegido()
+    Public Sub EditarCambiaElNombreDelElegido()
         Ejecutar(conexion, "INSERT INTO generos (Codigo, Nombre, datadeleted) VALUES (1, 'Ensayo', 0), (2, 'Poesia', 0)")
         Abrir()
         Pulsar(formulario, "grid_Generos_CellClick", New DataGridViewCellEventArgs(0, 1))
@@ -74,7 +74,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_EliminarMarcaElGeneroComoBorrado()
+    Public Sub EliminarMarcaElGeneroComoBorrado()
         Ejecutar(conexion, "INSERT INTO generos (Codigo, Nombre, datadeleted) VALUES (1, 'Ensayo', 0), (2, 'Poesía', 0)")
         Abrir()
         Pulsar(formulario, "grid_Generos_CellClick", New DataGridViewCellEventArgs(0, 1))
@@ -85,7 +85,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_BuscarMuestraElGeneroElegido()
+    Public Sub BuscarMuestraElGeneroElegido()
         Ejecutar(conexion, "INSERT INTO generos (Codigo, Nombre, datadeleted) VALUES (1, 'Ensayo', 0), (2, 'Novela negra', 0), (3, 'Poesía', -1)")
         Abrir()
         Using ElegirEnDialogo("negra")
@@ -95,7 +95,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_RecuperarQuitaLaMarcaDeBorrado()
+    Public Sub RecuperarQuitaLaMarcaDeBorrado()
         Ejecutar(conexion, "INSERT INTO generos (Codigo, Nombre, datadeleted) VALUES (1, 'Ensayo', 0), (2, 'Poesía', -1)")
         Abrir()
         Using ElegirEnDialogo("")
@@ -106,7 +106,7 @@ Public Class GeneroPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_EnMigracionElNuevoGeneroLlevaLaTiendaDestino()
+    Public Sub EnMigracionElNuevoGeneroLlevaLaTiendaDestino()
         Ejecutar(conexion, "INSERT INTO MigracionBD (opcion, destino) VALUES ('" & con_nuevo & "', 'T1')")
         Abrir()
         Control(Of Button)(formulario, "cmdNuevo").PerformClick()

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Los trabajos de 041_HistorialClinico sobre la base de prueba. Al cargarse, frmPrincipal lee primero una SQL oculta
 ''' (LeerPrimerValor, StringDecoder 7435) que aquí no se suministra, y la carga se detiene: las secciones, medidas,
-''' fotos y edad (J2-J7) no se prueban. Lo que no pasa por la carga se prueba en la ventana construida como la abre 045.
+''' fotos y edad no se prueban. Lo que no pasa por la carga se prueba en la ventana construida como la abre 045.
 ''' </summary>
 Public Class HistorialClinicoPruebas
     Implements IDisposable
@@ -39,7 +39,7 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_EligeProfesionalYBuscaElPaciente()
+    Public Sub EligeProfesionalYBuscaElPaciente()
         Using AlAbrir(Of frmSeleccionEmpleados)(AddressOf Aceptar)
             Pulsar(formulario, "OnSelectProfessional")
         End Using
@@ -51,7 +51,7 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_UnProfesionalSinApellidosSeElige()
+    Public Sub UnProfesionalSinApellidosSeElige()
         Ejecutar(conexion, "INSERT INTO Empleado VALUES (2, 'Aitor', '')")
         Using AlAbrir(Of frmSeleccionEmpleados)(AddressOf Aceptar)
             Pulsar(formulario, "OnSelectProfessional")
@@ -60,7 +60,7 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_ElInformeMuestraLasFilasDeLaBaseDeInformes()
+    Public Sub ElInformeMuestraLasFilasDeLaBaseDeInformes()
         Using informes As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & IO.Path.Combine(Carpeta(), "ConfRegional.mdb"))
             informes.Open()
             Ejecutar(informes, "CREATE TABLE Informes (Texto1 TEXT); CREATE TABLE SubInformes (Texto1 TEXT); INSERT INTO Informes VALUES ('Luis Pérez')")
@@ -73,7 +73,7 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
-    Public Sub J9_NuevoClienteSeGrabaEnLaFichaDeClientes()
+    Public Sub NuevoClienteSeGrabaEnLaFichaDeClientes()
         ' Los manejadores son de Clientes.frmPrincipal (030), la clase base de la ficha que abre cmdNuevo.
         Dim ficha As Action(Of Form, String) = Sub(d, m) GetType(Clientes.frmPrincipal).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, {d, EventArgs.Empty})
         Using AlAbrir(Of Clientes.frm_Principal)(Sub(d)
@@ -89,13 +89,13 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_LaBanderaAbreLaConfiguracionRegional()
+    Public Sub LaBanderaAbreLaConfiguracionRegional()
         Pulsar(formulario, "OnConfigClick")
         Application.OpenForms.OfType(Of ConfiguracionRegional.frmPrincipal).Single().Close()
     End Sub
 
     <Fact>
-    Public Sub J11_SinFicheroDeAyudaLoAvisa()
+    Public Sub SinFicheroDeAyudaLoAvisa()
         Dim aviso As String = Nothing
         Using temporizador As New Timer With {.Interval = 200}
             AddHandler temporizador.Tick,

@@ -18,13 +18,13 @@ Public Class CajonMonedasPruebas
     End Function
 
     <Fact>
-    Public Sub J1_SecuenciaPorUsbRellenaConCeros()
+    Public Sub SecuenciaPorUsbRellenaConCeros()
         Call New Impresoras.CajonMonedas().Abrir("Caja", "27|112|0", "usb001")
         Assert.Equal({27, 112, 0, 0, 0}, Enviado())
     End Sub
 
     <Fact>
-    Public Sub J2_CincoCodigosRedondeados()
+    Public Sub CincoCodigosRedondeados()
         Call New Impresoras.CajonMonedas().Abrir("Caja", "LPT1", "27", "112", "48", "55.6", "121")
         Assert.Equal({27, 112, 48, 56, 121}, Enviado())
     End Sub

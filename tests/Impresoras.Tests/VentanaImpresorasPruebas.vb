@@ -1,4 +1,4 @@
-''' <summary>J3 de 053: la impresora que se acepta en la ventana de impresoras (como la abre 058) es la que leen las
+''' <summary>053: la impresora que se acepta en la ventana de impresoras (como la abre 058) es la que leen las
 ''' comandas de este equipo (005, ProcesarComanda.obtenerImpresora).</summary>
 Public Class VentanaImpresorasPruebas
     Implements IDisposable
@@ -19,7 +19,7 @@ Public Class VentanaImpresorasPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_LaImpresoraAceptadaEsLaDeLasComandasDelEquipo()
+    Public Sub LaImpresoraAceptadaEsLaDeLasComandasDelEquipo()
         Ejecutar(conexion, "INSERT INTO terminales (disco, Caracteres, Codigo, Impresora) VALUES ('DP', '40', 'T2', 'Barra')")
         Aceptar("Cocina", 32)
         Dim reabierta = Impresoras.frmPrincipal.Instance(conexion, "C", "P", "Español", False)

@@ -20,7 +20,7 @@ Public Class ListaPreciosPruebas
     End Function
 
     <Fact>
-    Public Sub J1_ListaLasListasPorCodigo()
+    Public Sub ListaLasListasPorCodigo()
         Ejecutar(conexion, "INSERT INTO ListasPrecios (Id_lista, NombreLista, TerminalLista, Desde, Hasta, HorarioDesde, HorarioHasta, Activa) VALUES (2, 'Verano', 'C1', '2026-06-01', '2026-09-01', '00:00', '23:59', 1), (1, 'Happy hour', 'C1', '2026-01-01', '2026-12-31', '18:00', '20:00', 1)")
         Abrir()
         Assert.Equal(2, Rejilla("grid_lista_precios").Rows.Count)
@@ -28,7 +28,7 @@ Public Class ListaPreciosPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_J3_J4_NuevaListaConDosProductosYSuPrecioTecleado()
+    Public Sub NuevaListaConDosProductosYSuPrecioTecleado()
         Ejecutar(conexion, "INSERT INTO prod (codigo, nombre, pvp) VALUES (10, 'Caña', 2.5), (11, 'Vermut', 3)")
         Abrir()
         Control(Of Button)(formulario, "cmdnuevo").PerformClick()
@@ -52,7 +52,7 @@ Public Class ListaPreciosPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ModificarCambiaLaListaElegida()
+    Public Sub ModificarCambiaLaListaElegida()
         Ejecutar(conexion, "INSERT INTO ListasPrecios (Id_lista, NombreLista, TerminalLista, Desde, Hasta, HorarioDesde, HorarioHasta, Activa) VALUES (1, 'Verano', 'C1', '2026-06-01', '2026-09-01', '00:00', '23:59', 1)")
         Abrir()
         Dim listas = Rejilla("grid_lista_precios")

@@ -18,22 +18,22 @@ Public Class ListadosCajaPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_CajaDiariaTotalizadaPorClientesSeDetieneEnSuSqlOculto()
+    Public Sub CajaDiariaTotalizadaPorClientesSeDetieneEnSuSqlOculto()
         Assert.ThrowsAny(Of Exception)(Sub() listado.CrearListadoCajaDiariaGeneralTotalizadoClientes())
     End Sub
 
     <Fact>
-    Public Sub J2_CajaDiariaGeneralSeDetieneEnSuSqlOculto()
+    Public Sub CajaDiariaGeneralSeDetieneEnSuSqlOculto()
         Assert.ThrowsAny(Of Exception)(Sub() listado.CrearListadoCajaDiariaGeneral())
     End Sub
 
     <Fact>
-    Public Sub J3_VentasTotalizadasSeDetieneEnSuSqlOculto()
+    Public Sub VentasTotalizadasSeDetieneEnSuSqlOculto()
         Assert.ThrowsAny(Of Exception)(Sub() listado.ObtenerVentasTotalizado())
     End Sub
 
     <Fact>
-    Public Sub J4_TotalesDeImpuestosPidenElProcedimientoDeSqlServer()
+    Public Sub TotalesDeImpuestosPidenElProcedimientoDeSqlServer()
         Assert.ThrowsAny(Of Exception)(Sub() listado.Obtenertotalesimpuestos())
     End Sub
 End Class

@@ -3,7 +3,7 @@ Imports Listados_Estadisticas_Stock_Agenda_Bonos
 Public Class ListadosEstadisticasPruebas
 
     <Fact>
-    Public Sub J9_ElInformeMuestraLasFilasDeLaTablaDeInformes()
+    Public Sub ElInformeMuestraLasFilasDeLaTablaDeInformes()
         NuevaBase().Close()
         ' La cadena de los ajustes de la parte: Informes.accdb en |DataDirectory|, aquí la carpeta de datos.
         AppDomain.CurrentDomain.SetData("DataDirectory", Carpeta())

@@ -11,7 +11,7 @@ Public Class AltaTarifaPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_LaVentanaMuestraLosProductosDeSuTarifa()
+    Public Sub LaVentanaMuestraLosProductosDeSuTarifa()
         Ejecutar(conexion, "INSERT INTO ListasPreciosProductos (Id_lista, CodigoProducto, Producto, PrecioOriginal, NuevoPrecio) VALUES (3, 10, 'Café', 1.2, 1.0), (4, 11, 'Té', 1.5, 1.1)")
         A.ModTratVentana.connection = conexion
         A.ModTratVentana.dbs = "C"

@@ -37,7 +37,7 @@ Public Class MantenimientoPruebas
     End Function
 
     <Fact>
-    Public Sub J1_ProductosEligeElTipoYAbreLaVentanaDeProductos()
+    Public Sub ProductosEligeElTipoYAbreLaVentanaDeProductos()
         Abrir()
         PulsarBoton("cmdPaises_Click", "cmdProductos")
         Assert.True(Control(Of Panel)(frm, "frTipoProducto").Visible)
@@ -53,7 +53,7 @@ Public Class MantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ServiciosSeDetieneAlCargarse()
+    Public Sub ServiciosSeDetieneAlCargarse()
         Abrir()
         ' La ventana de servicios lee su configuración con SQL quitado en el primer commit (""): se abre y su carga se
         ' detiene ahí (el error va al manejador, como en el arranque).
@@ -67,21 +67,21 @@ Public Class MantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_Proveedores()
+    Public Sub Proveedores()
         Abrir()
         PulsarBoton("cmdProveedores_Click", "cmdProveedores")
         Assert.True(Abierta(Of Proveedores.frmPrincipal)().Visible)
     End Sub
 
     <Fact>
-    Public Sub J4_Empleados()
+    Public Sub Empleados()
         Abrir()
         PulsarBoton("cmdEmpleados_Click", "cmdEmpleados")
         Assert.True(Abierta(Of Empleados.frmPrincipal)().Visible)
     End Sub
 
     <Fact>
-    Public Sub J5_SeccionesYSubsecciones()
+    Public Sub SeccionesYSubsecciones()
         Abrir()
         PulsarBoton("cmdSecciones_Click", "cmdSecciones")
         PulsarBoton("cmdSubSecciones_Click", "cmdSubSecciones")
@@ -90,7 +90,7 @@ Public Class MantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_Clientes()
+    Public Sub Clientes()
         Ejecutar(conexion, "INSERT INTO Clientes (CODIGO, nombre, apellidos) VALUES (1, 'Ana', 'Ruiz')")
         Abrir()
         PulsarBoton("cmdClientes_Click", "cmdClientes")
@@ -98,7 +98,7 @@ Public Class MantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_TarifasYCambioDePreciosPasanPorLaLicencia()
+    Public Sub TarifasYCambioDePreciosPasanPorLaLicencia()
         Abrir()
         ' El tipo de licencia se lee con SQL oculto de 012: la comprobación no pasa y no se abre nada.
         Assert.ThrowsAny(Of Exception)(Sub() PulsarBoton("cmdTarifas_Click", "cmdTarifas"))

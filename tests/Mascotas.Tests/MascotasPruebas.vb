@@ -28,7 +28,7 @@ Public Class MascotasPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_AceptarUnaNuevaLaDaDeAltaYUnCodigoUsadoNo()
+    Public Sub AceptarUnaNuevaLaDaDeAltaYUnCodigoUsadoNo()
         NuevaMascota("7", "Tobi")
         Assert.Equal("Tobi", Valor(conexion, "SELECT obnenor_nombreAnimal FROM Mascotas WHERE obnenor_animal_id = 7"))
         Assert.False(Control(Of Panel)(formulario, "fm_boton").Visible)
@@ -37,7 +37,7 @@ Public Class MascotasPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_SinRazaNoSeGraba()
+    Public Sub SinRazaNoSeGraba()
         Control(Of Button)(formulario, "cmdNuevo").PerformClick()
         Control(Of TextBox)(formulario, "txtcodigo").Text = "8"
         Control(Of TextBox)(formulario, "txtnombre").Text = "Luna"
@@ -50,7 +50,7 @@ Public Class MascotasPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_AlTerminarDeArrastrarEscalaLosControles()
+    Public Sub AlTerminarDeArrastrarEscalaLosControles()
         Dim salir = Control(Of Button)(formulario, "cmd_Salir")
         Dim izquierda = salir.Left
         Dim evento = Function(nombre As String) GetType(Form).GetMethod(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, {EventArgs.Empty})
@@ -63,7 +63,7 @@ Public Class MascotasPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_NuevoVaciaLaFichaEntera()
+    Public Sub NuevoVaciaLaFichaEntera()
         NuevaMascota("7", "Tobi")
         Control(Of ComboBox)(formulario, "cbSexo").Text = "Macho"
         Control(Of DateTimePicker)(formulario, "dpNacimiento").Value = New Date(2020, 5, 1)
@@ -76,7 +76,7 @@ Public Class MascotasPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_HistoricoAbreLaHistoriaClinicaDeLaMascota()
+    Public Sub HistoricoAbreLaHistoriaClinicaDeLaMascota()
         NuevaMascota("7", "Tobi")
         Control(Of Button)(formulario, "cmdHistorico").PerformClick()
         Dim historia = Application.OpenForms.OfType(Of HistorialClinico.frmPrincipal).Single()

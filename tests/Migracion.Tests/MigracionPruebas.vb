@@ -7,7 +7,7 @@ Public Class MigracionPruebas
     ''' diseño (sin carga, grabación ni teclado), así que su trabajo es abrirse con los diez datos a la vista.
     ''' </summary>
     <Fact>
-    Public Sub J1_LaVentanaDeDatosDeLaEmpresaAbreConSusDatosALaVista()
+    Public Sub LaVentanaDeDatosDeLaEmpresaAbreConSusDatosALaVista()
         Using f As New frmDatos()
             f.Show()
             For Each dato In {"nombre", "nif", "direccion", "poblacion", "provincia", "cp", "pais", "telefono", "mail", "web"}

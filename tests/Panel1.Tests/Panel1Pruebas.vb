@@ -33,7 +33,7 @@ Public Class Panel1Pruebas
     End Function
 
     <Fact>
-    Public Sub J7_BotonesDelRegistro_AbrenCondicionesSolicitarYRecuperar()
+    Public Sub BotonesDelRegistro_AbrenCondicionesSolicitarYRecuperar()
         Dim f As New Panel1.frm_Registro(conexion, "D", "P", "", tamaño, "esp")
         Assert.Equal(800, f.Width)
         Assert.Equal(3, Control(Of TextBox)(f, "txt5").MaxLength)
@@ -44,7 +44,7 @@ Public Class Panel1Pruebas
 
     ''' <summary>La clave de licencia se escribe en cuatro bloques de cifras y un sufijo en mayúsculas (ENT, COD, TRI).</summary>
     <Fact>
-    Public Sub J5_LaClaveSoloAdmiteCifrasYElSufijoVaEnMayusculas()
+    Public Sub LaClaveSoloAdmiteCifrasYElSufijoVaEnMayusculas()
         Dim f As New Panel1.frm_Registro(conexion, "D", "P", "", tamaño, "esp")
         Dim tecla As New KeyPressEventArgs("a"c)
         Pulsar(f, "soloNumeros", tecla)
@@ -59,7 +59,7 @@ Public Class Panel1Pruebas
     ''' <summary>El registro (frm_RegistroAZ, al que pasa frm_Registro) y la recuperación preguntan al servidor de
     ''' licencias, que aquí siempre rechaza: la ventana sigue abierta sin resultado; Salir cancela.</summary>
     <Fact>
-    Public Sub J6_J7_ElServidorDeLicenciasRechazaRegistroYRecuperacion()
+    Public Sub ElServidorDeLicenciasRechazaRegistroYRecuperacion()
         Dim registro As New msCounter.frm_RegistroAZ(conexion, "D", "P", "", tamaño, "esp", True)
         Dim recuperar As New Panel1.frmRecuperar(conexion, "D", "P", tamaño, "esp")
         Dim modales = CerrarModales()

@@ -19,7 +19,7 @@ Public Class PermisosPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_ElMenuAbreLosPermisosConSusInterruptores()
+    Public Sub ElMenuAbreLosPermisosConSusInterruptores()
         Dim menu As New Configuracion.frmPrincipal(conexion, "C", "P", "Español")
         menu.Show()
         Control(Of Button)(menu, "btnPermisosPrograma").PerformClick()

@@ -37,7 +37,7 @@ Public Class PrincipalMantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_CadaBotonAbreSuMantenimiento()
+    Public Sub CadaBotonAbreSuMantenimiento()
         Dim f = Menu()
         ' Servicios se abre y su carga se detiene en su SQL quitado del primer commit (el error va al manejador, como en el
         ' arranque).
@@ -59,7 +59,7 @@ Public Class PrincipalMantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElMenuSinliAbreLaImportacionDelDocumentoElegido()
+    Public Sub ElMenuSinliAbreLaImportacionDelDocumentoElegido()
         Dim f = Menu()
         Dim vistas As New List(Of String)
         Dim cancelarCabe As Boolean
@@ -82,13 +82,13 @@ Public Class PrincipalMantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElTipoDeNegocioEsElNombreDeLaBaseEnMayusculas()
+    Public Sub ElTipoDeNegocioEsElNombreDeLaBaseEnMayusculas()
         ' Las marcas de base de servidor están ocultas (vacías): el nombre sale de Database.
         Assert.Equal(UCase(conexion.Database), Menu().obtenerNombreBD())
     End Sub
 
     <Fact>
-    Public Sub J4_ElegirUnaConsultaPreguntaYRecogeLaLista()
+    Public Sub ElegirUnaConsultaPreguntaYRecogeLaLista()
         Dim f = Menu()
         Dim lista = Campo(Of ListBox)(f, "ItemListBox")
         Using CerrarModales()
@@ -98,7 +98,7 @@ Public Class PrincipalMantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_ReiniciarLanzaCambioBD()
+    Public Sub ReiniciarLanzaCambioBD()
         Dim programa = Path.Combine(Application.StartupPath, "CambioBD.exe")
         Dim anotado = programa & ".lanzado"
         File.WriteAllText(programa, "#!/bin/sh" & vbLf & "touch '" & anotado & "'" & vbLf)
@@ -117,7 +117,7 @@ Public Class PrincipalMantenimientoPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_J9_ElTPVTitulaConElModoYAyudaAbreTallas()
+    Public Sub ElTPVTitulaConElModoYAyudaAbreTallas()
         Dim f = frm_PrincipalTPV.Instance(conexion, "D", "P", tamaño, "Spanish")
         f.Show()
         Assert.Equal("SUITE", Campo(Of Label)(f, "LabelUser").Text)
@@ -129,7 +129,7 @@ Public Class PrincipalMantenimientoPruebas
     ''' secciones, marcas (Fabricantes) y la rejilla textil (CONCAT y chr; sin talla, el nombre y tres espacios). Mostrar el
     ''' primero lee columnas que esa rejilla no trae (id_prod) y al mostrarse se detiene en la licencia.</summary>
     <Fact>
-    Public Sub J1_ProductosTallaColor_CargaSeccionesMarcasYProductosYSeDetieneEnLaLicencia()
+    Public Sub ProductosTallaColor_CargaSeccionesMarcasYProductosYSeDetieneEnLaLicencia()
         Ejecutar(conexion, "INSERT INTO Secciones (codigo, Nombre) VALUES (1, 'Camisas'); INSERT INTO Fabricantes (codigo, Nombre) VALUES (5, 'Lino');
             INSERT INTO prod (codigo, nombre, secciones, Talla) VALUES (7, 'Camisa', 1, 'M'); INSERT INTO prod (codigo, nombre, secciones) VALUES (8, 'Pañuelo', 1)")
         Dim errorDeCarga As Exception = Nothing

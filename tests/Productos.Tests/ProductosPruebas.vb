@@ -53,7 +53,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_AbrirLaFichaMuestraElPrimerProducto()
+    Public Sub AbrirLaFichaMuestraElPrimerProducto()
         Abrir()
         Assert.Equal("Agua 1L", Texto("txtnombre"))
         Assert.Equal("7", Texto("txtcodigo"))
@@ -64,7 +64,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_PulsarUnaFilaYElSiguienteMuestranSuProducto()
+    Public Sub PulsarUnaFilaYElSiguienteMuestranSuProducto()
         Abrir()
         Pulsar(frm, "cmdSiguiente_Click")
         Assert.Equal("Pan integral", Texto("txtnombre"))
@@ -77,7 +77,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ElCodigoNuevoSigueAlMayorYEmpiezaEnUno()
+    Public Sub ElCodigoNuevoSigueAlMayorYEmpiezaEnUno()
         Dim principal As New Productos.Principal
         Dim bd As New Utilidades.ConexionBD(conexion)
         Dim codigo As Long, caja As New TextBox
@@ -93,7 +93,7 @@ Public Class ProductosPruebas
     ''' <summary>cmdNuevo pasa antes por ComprobarLimiteItems de 012, que descansa en textos de licencia ocultos: la
     ''' prueba empieza detrás, en lo que hace después (Limpiar, darcodigo y la acción Nuevo).</summary>
     <Fact>
-    Public Sub J4_GrabaElProductoNuevoEnLasColumnasDeSuSQLYNoLoPuedeMostrar()
+    Public Sub GrabaElProductoNuevoEnLasColumnasDeSuSQLYNoLoPuedeMostrar()
         Abrir()
         Llamar("Limpiar")
         Llamar("GenerarCodigo")
@@ -113,7 +113,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_GrabaElCambioDelProductoMostrado()
+    Public Sub GrabaElCambioDelProductoMostrado()
         Abrir()
         Escribir("txtPrecio", "3")
         Assert.Equal("Modificar", GetType(Productos.frm_Principal).GetField("QueEstaHaciendo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm))
@@ -125,7 +125,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_CambiarSoloElCosteRecalculaElMargenYLoGraba()
+    Public Sub CambiarSoloElCosteRecalculaElMargenYLoGraba()
         Abrir()
         Escribir("txtCoste", "0,5")
         Assert.Equal(0.3, CDbl(Texto("txtmargen")), 2)
@@ -136,7 +136,7 @@ Public Class ProductosPruebas
     ''' <summary>cmdEliminar mira antes el tipo de licencia (012 ObtenerTipoLic, SQL oculto): la prueba empieza detrás, en
     ''' lo que hace después (ModoCambios y la acción Eliminar).</summary>
     <Fact>
-    Public Sub J5_LaBajaDelProductoMostradoNoLoBorra()
+    Public Sub LaBajaDelProductoMostradoNoLoBorra()
         Abrir()
         Llamar("ModoCambios")
         Poner("QueEstaHaciendo", "Eliminar")
@@ -147,7 +147,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_LaBajaMarcaComoBorradoSoloElProductoMostrado()
+    Public Sub LaBajaMarcaComoBorradoSoloElProductoMostrado()
         Ejecutar(conexion, "INSERT INTO Productos (idProductos, Borrado) VALUES (7, 0), (9, 0)")
         Abrir()
         Llamar("ModoCambios")
@@ -160,7 +160,7 @@ Public Class ProductosPruebas
     ''' <summary>Con la rejilla filtrada por la sección del primero, Buscar lista los productos de la ficha y el elegido
     ''' (el segundo) se muestra: "nulo" quita el filtro. Recuperar se detiene en su comprobación de licencia.</summary>
     <Fact>
-    Public Sub J6_BuscarMuestraElProductoElegidoYRecuperarPideLaLicencia()
+    Public Sub BuscarMuestraElProductoElegidoYRecuperarPideLaLicencia()
         Abrir()
         DirectCast(GetType(Productos.frm_Principal).GetProperty("miConfiguracion", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), BindingSource).Filter = "secciones = 1"
         Dim lista As Integer
@@ -180,7 +180,7 @@ Public Class ProductosPruebas
     End Sub
 
     <Fact>
-    Public Sub J8_ElCodigoDeBarrasNuevoNoQuedaConSuProducto()
+    Public Sub ElCodigoDeBarrasNuevoNoQuedaConSuProducto()
         Abrir()
         Pulsar(frm, "cmdNuevoCodigo_Click")
         ' La lista de campos del primer commit (campos;codarticulo=...;fechamodificacion#...;codigo;...;) no es una forma

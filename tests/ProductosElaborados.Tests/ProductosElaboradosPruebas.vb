@@ -40,7 +40,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_AbrirMuestraLaListaYLosIngredientes()
+    Public Sub AbrirMuestraLaListaYLosIngredientes()
         Assert.Equal(1, Rejilla("grid_productoselaborados").Rows.Count)
         Dim ingredientes = Rejilla("grid_ingredientes_incluidos")
         Assert.Equal("Harina", ingredientes.Rows(0).Cells(1).Value)
@@ -48,7 +48,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_ElegirUnProductoCargaSusDatos()
+    Public Sub ElegirUnProductoCargaSusDatos()
         ' Su familia es la de su código de familia (2), no la de su tipo de producto (1).
         Ejecutar(conexion, "INSERT INTO familias VALUES (1, 'Bebidas'), (2, 'Postres')")
         Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
@@ -64,7 +64,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_NuevoVaciaYHabilitaLosDatos()
+    Public Sub NuevoVaciaYHabilitaLosDatos()
         Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
         Pulsar(formulario, "ImageButton1_Click")
         Assert.Equal("", Control(Of TextBox)(formulario, "txt_nombre").Text)
@@ -72,7 +72,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_IngredienteConCantidadSumaSuCoste()
+    Public Sub IngredienteConCantidadSumaSuCoste()
         NuevoConIngrediente()
         Dim fila = Rejilla("grid_ingredientes_incluidos").Rows(0)
         Assert.Equal(5L, CLng(fila.Cells(0).Value))
@@ -80,7 +80,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_AceptarGrabaElArticuloYSusIngredientes()
+    Public Sub AceptarGrabaElArticuloYSusIngredientes()
         NuevoConIngrediente()
         Control(Of TextBox)(formulario, "txt_nombre").Text = "Tarta nueva"
         Control(Of TextBox)(formulario, "txt_coste").Text = "2,5"
@@ -98,7 +98,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_ElColorElegidoQuedaEnElBoton()
+    Public Sub ElColorElegidoQuedaEnElBoton()
         Pulsar(formulario, "ImageButton1_Click")
         Dim boton = Control(Of Button)(formulario, "Bt_color")
         Using temporizador = AceptarModales()
@@ -108,7 +108,7 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_CancelarDescartaLoEscritoYVuelveAlProducto()
+    Public Sub CancelarDescartaLoEscritoYVuelveAlProducto()
         Pulsar(formulario, "grid_productoselaborados_CellClick", New DataGridViewCellEventArgs(1, 0))
         Pulsar(formulario, "ImageButton1_Click")
         Control(Of TextBox)(formulario, "txt_nombre").Text = "Otra"

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J7 de 040_Productos: la ficha de productos de restaurante (frmPrincipal), abierta desde el botón Productos del menú de
+''' 040_Productos: la ficha de productos de restaurante (frmPrincipal), abierta desde el botón Productos del menú de
 ''' mantenimiento (014), como lo abre el arranque.
 ''' </summary>
 Public Class FichaRestaurantePruebas
@@ -16,7 +16,7 @@ Public Class FichaRestaurantePruebas
     End Sub
 
     <Fact>
-    Public Sub J7_AbrirDesdeMantenimientoRecorrerLosProductosYEmpezarUnoNuevo()
+    Public Sub AbrirDesdeMantenimientoRecorrerLosProductosYEmpezarUnoNuevo()
         ' La tabla de configuración del equipo (disco y procesador) con el empleado asociado.
         Ejecutar(conexion, "CREATE TABLE table_configuraciones_DISCOPROC (IdFichaUsuario_asociado INTEGER, registro INTEGER)")
         Ejecutar(conexion, "INSERT INTO table_configuraciones_DISCOPROC VALUES (7, 1)")

@@ -16,7 +16,7 @@ Public Class SinliPruebas
 
     ''' <summary>Un aviso LIBMOD cuyo ISBN tiene un producto es una cancelación con su código; otro, nuevo sin código.</summary>
     <Fact>
-    Public Sub J3_LeerLibmodCruzaCadaIsbnConLosProductos()
+    Public Sub LeerLibmodCruzaCadaIsbnConLosProductos()
         Ejecutar(conexion, "INSERT INTO productos (scli, snombr, isbn) VALUES ('L7', 'El Quijote', '9788420412146')")
         Dim fichero = IO.Path.Combine(Carpeta(), "libmod.txt")
         IO.File.WriteAllLines(fichero, {
@@ -47,7 +47,7 @@ Public Class SinliPruebas
     ''' <summary>Un albarán ENVIO v08 se lee (su línea con un libro de Articulos queda pendiente) y se registra en Envios:
     ''' el Stock suma las unidades y el precio con su descuento (8 - 10 %) queda como número en Envios y en Articulos.</summary>
     <Fact>
-    Public Sub J5_LeerYRegistrarUnEnvioDeUnLibroConocido()
+    Public Sub LeerYRegistrarUnEnvioDeUnLibroConocido()
         Ejecutar(conexion, "INSERT INTO Articulos (Codigo, Isbn, Tipo, Stock, Pres_siva) VALUES ('7', '9788420412146', 1, 2, 10)")
         Dim linea = ("LI" & New String(" "c, 8) & "9788420412146".PadRight(15) & New String(" "c, 13 + 15) & "El Quijote".PadRight(35) &
                      "00003" & "00000000800" & "00000000832" & "1000" & "0400" & "V" & "NET").PadRight(325)
@@ -78,7 +78,7 @@ Public Class SinliPruebas
     ''' <summary>Un catálogo LIBROS v10 con un libro que ya está en Libros y otro nuevo: el primero se actualiza y el
     ''' segundo se da de alta con el código siguiente, su autor y su editorial.</summary>
     <Fact>
-    Public Sub J2_ImportarUnCatalogoLibrosActualizaYAñade()
+    Public Sub ImportarUnCatalogoLibrosActualizaYAñade()
         Ejecutar(conexion, "INSERT INTO Proveedores (codigo, NombreComercial, ComboBox) VALUES (3, 'Distribuidora', 'Distribuidora');
             INSERT INTO Secciones (codigo, Seccion, ComboBox) VALUES (2, 'Narrativa', 'Narrativa');
             INSERT INTO Libros (Codigo, Isbn13, Titulo, Pvp, Eliminado) VALUES (4, '9788420412146', 'El Quijote', 10, 0);
@@ -122,7 +122,7 @@ Public Class SinliPruebas
     ''' <summary>Un fichero CAMPRE v03 con el cambio de precio de un producto (por su ISBN) y de otro que no está: solo el
     ''' primero se ajusta, y al aplicar su precio sin IVA y su IVA quedan en Productos.</summary>
     <Fact>
-    Public Sub J4_AplicarUnCambioDePrecioCampre()
+    Public Sub AplicarUnCambioDePrecioCampre()
         Ejecutar(conexion, "INSERT INTO productos (codigo, nombre, isbn, [Precio sin Iva]) VALUES (7, 'El Quijote', '8420412147', 10); INSERT INTO Pantallas (disco) VALUES ('C1')")
         Dim detalle = Function(isbn As String, precio As String) ("d" & isbn.PadRight(13) & New String(" "c, 13 + 25) & precio.PadLeft(15, "0"c) &
                           New String("0"c, 15) & "0000400" & "Libro".PadRight(25) & "FCE").PadRight(127)

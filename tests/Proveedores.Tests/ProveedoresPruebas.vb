@@ -35,7 +35,7 @@ Public Class ProveedoresPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_J2_ListaLosNoBorradosYMuestraFichaYProductos()
+    Public Sub ListaLosNoBorradosYMuestraFichaYProductos()
         Assert.NotNull(Ficha("Acme"))
         Assert.Null(Ficha("Viejo"))
         Assert.Equal("Acme", Control(Of TextBox)(formulario, "txt_nombre").Text)
@@ -47,7 +47,7 @@ Public Class ProveedoresPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_NuevoGrabaConElCodigoSiguienteYSinNombreNoGraba()
+    Public Sub NuevoGrabaConElCodigoSiguienteYSinNombreNoGraba()
         Pulsa("cmdnuevo")
         Pulsa("bt_aceptar")
         Assert.Equal(3L, Valor(conexion, "SELECT count(*) FROM Proveedores"))
@@ -59,7 +59,7 @@ Public Class ProveedoresPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_ModificarActualizaYEliminarMarcaBorrado()
+    Public Sub ModificarActualizaYEliminarMarcaBorrado()
         formulario.objPanel_proveedor_Click(Nothing, Ficha("Beta"))
         Pulsa("cmdmodificar")
         Control(Of TextBox)(formulario, "txt_telefono").Text = "933"
@@ -74,7 +74,7 @@ Public Class ProveedoresPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_BuscarFiltraLaListaYCancelarLaDevuelve()
+    Public Sub BuscarFiltraLaListaYCancelarLaDevuelve()
         Pulsa("cmdBuscar")
         Control(Of TextBox)(formulario, "txt_nombre").Text = "et"
         Pulsa("bt_aceptar")
@@ -86,7 +86,7 @@ Public Class ProveedoresPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_ElTecladoEscribeEnLaCajaActivaYCEBorra()
+    Public Sub ElTecladoEscribeEnLaCajaActivaYCEBorra()
         Pulsa("cmdnuevo")
         Pulsa("bt_4")
         Pulsa("Button24")
@@ -97,7 +97,7 @@ Public Class ProveedoresPruebas
 
     ' Al editar, aceptar y cancelar quedan dentro de su barra, donde se ven y se pueden pulsar.
     <Fact>
-    Public Sub J3_AceptarYCancelarQuedanDentroDeLaBarra()
+    Public Sub AceptarYCancelarQuedanDentroDeLaBarra()
         Pulsa("cmdnuevo")
         For Each nombre In {"bt_aceptar", "bt_cancelar"}
             Dim boton = Control(Of Button)(formulario, nombre)
@@ -105,9 +105,9 @@ Public Class ProveedoresPruebas
         Next
     End Sub
 
-    ' J7: la ayuda se abre con xdg-open (Navegador.PaginaAbierta apunta la página que recibe).
+    ' la ayuda se abre con xdg-open (Navegador.PaginaAbierta apunta la página que recibe).
     <Fact>
-    Public Sub J7_LaAyudaAbreLaPaginaDeProveedores()
+    Public Sub LaAyudaAbreLaPaginaDeProveedores()
         Assert.Equal("https://ayuda.example/proveedores", PaginaAbierta(Sub() Pulsa("BotonAyuda1")))
     End Sub
 End Class

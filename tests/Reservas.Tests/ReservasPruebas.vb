@@ -2,7 +2,7 @@
 Public Class ReservasPruebas
 
     <Fact>
-    Public Sub J1_ElCuadroAbreEnElDiaDeHoyConElTamañoGuardadoYSalirLoCierra()
+    Public Sub ElCuadroAbreEnElDiaDeHoyConElTamañoGuardadoYSalirLoCierra()
         Using conexion = NuevaBase()
             Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 900, 650)")
             Dim cuadro = Reservas.frmPrincipal.Instance(conexion, "C", "1", "ENG")
@@ -18,7 +18,7 @@ Public Class ReservasPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_LaBusquedaDeClientesAbreDoscientosMayorQueElTamañoGuardado()
+    Public Sub LaBusquedaDeClientesAbreDoscientosMayorQueElTamañoGuardado()
         Using conexion = NuevaBase()
             Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 600, 400)")
             Dim busqueda = Reservas.frmBuscarCliente.Instance(conexion, "C", "1", "ENG")

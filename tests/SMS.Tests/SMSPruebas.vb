@@ -98,9 +98,9 @@ Public Class SMSPruebas
         End Using
     End Sub
 
-    ''' <summary>J3: el nuevo remitente y su teléfono se graban en Remitente (Lon, la longitud del teléfono).</summary>
+    ''' <summary>el nuevo remitente y su teléfono se graban en Remitente (Lon, la longitud del teléfono).</summary>
     <Fact>
-    Public Sub J3_CambiarElRemitenteLoGraba()
+    Public Sub CambiarElRemitenteLoGraba()
         Menu()
         Dim conexion = SMSPruebas.Conexion()
         BaseDatosPrueba.Ejecutar(conexion, "DELETE FROM Remitente")
@@ -112,9 +112,9 @@ Public Class SMSPruebas
         Assert.Equal("O'Neil|9|612345678", BaseDatosPrueba.Valor(conexion, "SELECT Display || '|' || Lon || '|' || Address FROM Remitente"))
     End Sub
 
-    ''' <summary>J3: el cambio muestra en su cuadro el teléfono guardado (Address); aceptar sin tocarlo lo deja igual.</summary>
+    ''' <summary>el cambio muestra en su cuadro el teléfono guardado (Address); aceptar sin tocarlo lo deja igual.</summary>
     <Fact>
-    Public Sub J3_AceptarSinTocarElTeléfonoLoConserva()
+    Public Sub AceptarSinTocarElTeléfonoLoConserva()
         Menu()
         Dim conexion = SMSPruebas.Conexion()
         BaseDatosPrueba.Ejecutar(conexion, "DELETE FROM Remitente")
@@ -126,9 +126,9 @@ Public Class SMSPruebas
         Assert.Equal("Nuevo|9|600000000", BaseDatosPrueba.Valor(conexion, "SELECT Display || '|' || Lon || '|' || Address FROM Remitente"))
     End Sub
 
-    ''' <summary>J4: Buscar lista los clientes de 047 y el elegido vuelve a la ventana del envío; Cancelar la deja sin cliente.</summary>
+    ''' <summary>Buscar lista los clientes de 047 y el elegido vuelve a la ventana del envío; Cancelar la deja sin cliente.</summary>
     <Fact>
-    Public Sub J4_BuscarDevuelveElClienteElegido()
+    Public Sub BuscarDevuelveElClienteElegido()
         Menu()
         Sembrar()
         Using envio As New SMS.frmEnvioIndividual(New Point(0, 0), New Size(800, 600))
@@ -142,10 +142,10 @@ Public Class SMSPruebas
         End Using
     End Sub
 
-    ''' <summary>J4: el envío abierto para un cliente con un mensaje trae su teléfono y el mensaje; en el mensaje, la tecla
+    ''' <summary>el envío abierto para un cliente con un mensaje trae su teléfono y el mensaje; en el mensaje, la tecla
     ''' de borrar borra.</summary>
     <Fact>
-    Public Sub J4_ElEnvioParaUnClienteTraeSuMensaje()
+    Public Sub ElEnvioParaUnClienteTraeSuMensaje()
         Menu()
         Sembrar()
         Using envio As New SMS.frmEnvioIndividual(New Point(0, 0), New Size(800, 600), 2, "Su cita es mañana")
@@ -174,10 +174,10 @@ Public Class SMSPruebas
         End Try
     End Function
 
-    ''' <summary>J10: el histórico muestra los mensajes entre las fechas, con el texto del estado y "Desconocido" sin
+    ''' <summary>el histórico muestra los mensajes entre las fechas, con el texto del estado y "Desconocido" sin
     ''' destinatario; los envíos por cliente, los del cliente elegido en la búsqueda.</summary>
     <Fact>
-    Public Sub J10_LosListadosMuestranSusMensajes()
+    Public Sub LosListadosMuestranSusMensajes()
         Menu()
         Sembrar()
         Assert.Equal({"1 Ana Enviado", "2 Desconocido No_enviado", "3 Ana Recibido"}, Listado("cmdHistEnvios_Click"))
@@ -185,9 +185,9 @@ Public Class SMSPruebas
         Assert.Equal({"1 Ana Enviado", "3 Ana Recibido"}, Listado("cmdEnviosXCliente_Click"))
     End Sub
 
-    ''' <summary>J10: los listados incluyen los mensajes de los dos días elegidos.</summary>
+    ''' <summary>los listados incluyen los mensajes de los dos días elegidos.</summary>
     <Fact>
-    Public Sub J10_LosListadosIncluyenLosDíasElegidos()
+    Public Sub LosListadosIncluyenLosDíasElegidos()
         Menu()
         Sembrar()
         Ejecutar("INSERT INTO Mensajes (id, Fecha, Hora, Destinatario, telefono, Mensaje, Estado, contrato) VALUES (5, ?, '8:00', 'Luis', '6003', 'e', '2', 2), (6, ?, '20:00', 'Luis', '6003', 'f', '5', 2)", New Date(2026, 12, 1), New Date(2026, 12, 19))
@@ -197,9 +197,9 @@ Public Class SMSPruebas
         Assert.Equal({"2 Desconocido No_enviado", "5 Luis Enviado", "6 Luis Recibido"}, Listado("cmdEnviosXCliente_Click"))
     End Sub
 
-    ''' <summary>J10: la gráfica de envíos, para el año elegido, muestra una fila por mes con los envíos de ese año.</summary>
+    ''' <summary>la gráfica de envíos, para el año elegido, muestra una fila por mes con los envíos de ese año.</summary>
     <Fact>
-    Public Sub J10_LaGraficaCuentaLosEnviosDelAño()
+    Public Sub LaGraficaCuentaLosEnviosDelAño()
         Menu()
         Using configuracion As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Configuracion.mdb")
             configuracion.Open()
@@ -240,9 +240,9 @@ Public Class SMSPruebas
         Return filas
     End Function
 
-    ''' <summary>J7: Deudas, Genéricos y Bonos que caducan abren la lista de clientes con los suyos.</summary>
+    ''' <summary>Deudas, Genéricos y Bonos que caducan abren la lista de clientes con los suyos.</summary>
     <Fact>
-    Public Sub J7_LasListasDelMenuMuestranSusClientes()
+    Public Sub LasListasDelMenuMuestranSusClientes()
         Dim principal = Menu()
         Sembrar()
         Ejecutar("INSERT INTO F_WEB_Bonos (clnt_codi, FECH_CADU, Activo) VALUES (1, ?, True), (2, ?, True), (2, ?, True)", Date.Today.AddDays(-10), Date.Today.AddDays(-10), Date.Today.AddDays(200))
@@ -252,10 +252,10 @@ Public Class SMSPruebas
         Assert.Equal({"Ana García"}, ListaClientes(principal, "cmdCadBonos_Click", "CLNT_NOMB"))
     End Sub
 
-    ''' <summary>J6: las búsquedas de Promociones (todos, código postal, importe del último año) listan sus clientes; un
+    ''' <summary>las búsquedas de Promociones (todos, código postal, importe del último año) listan sus clientes; un
     ''' código postal de menos de 5 dígitos no se busca.</summary>
     <Fact>
-    Public Sub J6_LasPromocionesListanSusClientes()
+    Public Sub LasPromocionesListanSusClientes()
         Menu()
         Sembrar()
         Ejecutar("INSERT INTO Albaranes (clientId, FechaAlbaran, totalPedido) VALUES (1, ?, 150), (2, ?, 40)", Date.Today.AddMonths(-2), Date.Today.AddMonths(-2))
@@ -279,10 +279,10 @@ Public Class SMSPruebas
         End Using
     End Sub
 
-    ''' <summary>J6: Visitas lista los clientes con ese número de visitas o más en el último mes; los importes se
+    ''' <summary>Visitas lista los clientes con ese número de visitas o más en el último mes; los importes se
     ''' escriben con coma decimal.</summary>
     <Fact>
-    Public Sub J6_VisitasEImportesConDecimalesListanSusClientes()
+    Public Sub VisitasEImportesConDecimalesListanSusClientes()
         Menu()
         Sembrar()
         Ejecutar("DELETE FROM Seguimiento_Actividades")
@@ -300,10 +300,10 @@ Public Class SMSPruebas
         End Using
     End Sub
 
-    ''' <summary>J9: Citas se crea y cambia de tamaño (su cambio de tamaño ya no se llama a sí mismo sin fin); al cargarse
+    ''' <summary>Citas se crea y cambia de tamaño (su cambio de tamaño ya no se llama a sí mismo sin fin); al cargarse
     ''' lee sus créditos con SQL oculto y no pasa de ahí.</summary>
     <Fact>
-    Public Sub J9_CitasCambiaDeTamaño()
+    Public Sub CitasCambiaDeTamaño()
         Menu()
         Using citas As New SMS.frmCitas()
             citas.Size = New Size(900, 600)

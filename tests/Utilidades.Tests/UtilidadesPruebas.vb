@@ -10,7 +10,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_GrabaYConsultaPorConexionBD()
+    Public Sub GrabaYConsultaPorConexionBD()
         Assert.Equal(2, bd.GrabacionBD("INSERT INTO Idiomas (Español, Valor) VALUES ('Sí', 'Yes'), ('No', 'No')"))
         Dim lector = bd.ConsultaBD_DataTableReader("SELECT Valor FROM Idiomas WHERE Español='Sí'")
         Assert.True(lector.Read())
@@ -22,7 +22,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J2_InsertaActualizaYBorraConLasFormasDeLosLlamadores()
+    Public Sub InsertaActualizaYBorraConLasFormasDeLosLlamadores()
         bd.Insert_BD_Local("generos", "Codigo='1@#Nombre='Poesía d'Annunzio@#datadeleted='0@#", "", False)
         bd.Insert_BD_Local("generos", "Codigo=2, Nombre='Ensayo', datadeleted=False", "T1", False)
         Assert.Equal("Poesía d'Annunzio", Valor(conexion, "SELECT Nombre FROM generos WHERE Codigo=1"))
@@ -40,7 +40,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J3_GuardaLaIncidencia()
+    Public Sub GuardaLaIncidencia()
         bd.GenerarIncidencia("generos", "Codigo=1", "", "", "123", 7, "copia")
         Assert.Equal("copia", Valor(conexion, "SELECT TEXTO_LIBRE FROM ADN_incidencias_sin_tratar WHERE TIPO_INCIDENCIA='123' AND COD_EMPLEADO=7"))
     End Sub
@@ -54,7 +54,7 @@ Public Class UtilidadesPruebas
     End Function
 
     <Fact>
-    Public Sub J4_ColoreaElFormularioYAnotaSusTextos()
+    Public Sub ColoreaElFormularioYAnotaSusTextos()
         Valor(conexion, "INSERT INTO Tconfig (id_config, Color_Padre, Color_Hijo, Color_Textbox, Color_Letra, Color_FondoBoton, Color_Letra_Boton) VALUES (1, '10_20_30', '40_50_60', '70_80_90', '1_2_3', '4_5_6', '7_8_9')")
         Dim texto As New TextBox With {.Name = "txtNombre"}
         Dim boton As New Button With {.Name = "cmdAceptar", .Text = "Aceptar"}
@@ -71,7 +71,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J4_ElBotonNoEditableQuedaDesactivado()
+    Public Sub ElBotonNoEditableQuedaDesactivado()
         Valor(conexion, "INSERT INTO TConfig_colores (Formulario, Componente, Programa) VALUES ('frmPrueba', 'frmPrueba', 'C1')")
         Dim boton As New Button With {.Name = "frmPrueba"}
         Dim colores As New Global.Utilidades.Colorear(conexion, "C", "1", "frmPrueba")
@@ -81,7 +81,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_RedimensionaYRecuerdaElTamaño()
+    Public Sub RedimensionaYRecuerdaElTamaño()
         Valor(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('C1', 800, 600)")
         Dim texto As New TextBox With {.Left = 100, .Width = 200}
         Dim f = Formulario(texto)
@@ -97,7 +97,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_TraduceElFormularioDesdeIdiomas()
+    Public Sub TraduceElFormularioDesdeIdiomas()
         Valor(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('Aceptar', 'Accept'), ('Nombre', 'Name')")
         Dim boton As New Button With {.Name = "cmdAceptar", .Text = "Aceptar"}
         Dim fijo As New Label With {.Name = "Label8", .Text = "Nombre"}
@@ -111,7 +111,7 @@ Public Class UtilidadesPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_FiltraLasTeclas()
+    Public Sub FiltraLasTeclas()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Dim c As New Global.Utilidades.Comprobaciones
         Assert.Equal("5"c, c.textoSoloNumeros("5"c))

@@ -17,7 +17,7 @@ Public Class VisorCocinaPruebas
     End Sub
 
     <Fact>
-    Public Sub J1_LosSalonesSonLosQueMuestraLaCaja()
+    Public Sub LosSalonesSonLosQueMuestraLaCaja()
         ' Un salón como lo guarda y lo muestra la caja (038): sólo ID, valor, descripcion, color...
         Ejecutar(conexion, "INSERT INTO Salones (ID, valor, tipoCta, color, descripcion, disponible, Visible, orden) VALUES (4, 'T', 0, '', 'Terraza', 1, True, 1)")
         Dim privado = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
@@ -28,7 +28,7 @@ Public Class VisorCocinaPruebas
     End Sub
 
     <Fact>
-    Public Sub J5_LasLlamadasDeHoyYLaMediaDe30Dias()
+    Public Sub LasLlamadasDeHoyYLaMediaDe30Dias()
         Dim hoy = Date.Now.ToString("dd/MM/yy HH:mm:ss")
         Ejecutar(conexion, "INSERT INTO llamar_comenta (ContadorLlamadas, falsi, Fecha_grabacion) VALUES (10, 5, '" & hoy & "'), (20, 40, '" & hoy & "'), " &
                            "(50, 5, '" & Date.Now.AddDays(-3).ToString("dd/MM/yy HH:mm:ss") & "'), (99, 5, '" & Date.Now.AddDays(-40).ToString("dd/MM/yy HH:mm:ss") & "')")
@@ -41,7 +41,7 @@ Public Class VisorCocinaPruebas
     ''' <summary>Las unidades pendientes se listan; al pulsar una, su alta en ServidosSc lleva la lista de valores del
     ''' primer commit ("You(...)"), que Insert_BD_Local no lee: se detiene ahí sin grabarla.</summary>
     <Fact>
-    Public Sub J2_J3_PulsarUnaUnidadPendienteSeDetieneEnSuAltaIlegible()
+    Public Sub PulsarUnaUnidadPendienteSeDetieneEnSuAltaIlegible()
         Ejecutar(conexion, "INSERT INTO Productos (IdProducto, Producto, nombre) VALUES (7, 7, 'Paella')")
         Ejecutar(conexion, "INSERT INTO PedidosTemp (idProducto, Cantidad, numpedido, idEnvio, Observaciones) VALUES (7, 2, 15, 1, 'sin sal')")
         formulario.Valor = 15
@@ -61,7 +61,7 @@ Public Class VisorCocinaPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_ElVisorTomaElTamañoDeSuPantallaYSeTraduceFueraDelEspañol()
+    Public Sub ElVisorTomaElTamañoDeSuPantallaYSeTraduceFueraDelEspañol()
         Ejecutar(conexion, "INSERT INTO Pantallas (disco, ancho, alto) VALUES ('DP', 800, 600)")
         Ejecutar(conexion, "INSERT INTO Idiomas (Español, Valor) VALUES ('Salir', 'Exit')")
         Using ingles As New frmPrincipal(conexion, "D", "P", "EN")
@@ -72,7 +72,7 @@ Public Class VisorCocinaPruebas
     End Sub
 
     <Fact>
-    Public Sub J6_AjustesDelTerminalOLosDeSerieHastaElSQLOculto()
+    Public Sub AjustesDelTerminalOLosDeSerieHastaElSQLOculto()
         Dim cargar As Action = Sub() GetType(frmPrincipal).GetMethod("LoadTerminalSettings", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, Nothing)
         ' Sin ajustes para el terminal se graban los de serie (zona 5); la consulta siguiente está oculta y falla.
         Dim fallo = Assert.Throws(Of Reflection.TargetInvocationException)(cargar)
@@ -89,9 +89,9 @@ Public Class VisorCocinaPruebas
     End Sub
 
     <Fact>
-    Public Sub J10_SalirCierraElVisorQueAbreLaCaja()
+    Public Sub SalirCierraElVisorQueAbreLaCaja()
         ' Como lo abre la caja de copas (038, PEDIDOS TPV): Instance y Show. Su carga se detiene en el SQL oculto de los
-        ' ajustes del terminal (J6) y el error va al manejador del programa; la ventana queda abierta.
+        ' ajustes del terminal y el error va al manejador del programa; la ventana queda abierta.
         Dim visor = frmPrincipal.Instance(conexion, "D", "P", "ES")
         Dim errorDeCarga As Exception = Nothing
         Dim manejador As Threading.ThreadExceptionEventHandler = Sub(s, e) errorDeCarga = e.Exception

@@ -1,6 +1,6 @@
 ''' <summary>
-''' 024_Zonas.frmPrincipal sobre la base de prueba, abierto como lo abre 014_Mantenimiento. Solo J7 (tamaño, colores e
-''' idioma al construir la ventana) no depende de las cadenas ocultas de Lookup.StringPool; J1-J6 sí (ver el informe).
+''' 024_Zonas.frmPrincipal sobre la base de prueba, abierto como lo abre 014_Mantenimiento. Solo el tamaño, los colores
+''' y el idioma al construir la ventana no dependen de las cadenas ocultas de Lookup.StringPool; lo demás sí.
 ''' </summary>
 Public Class ZonasPruebas
     Implements IDisposable
@@ -19,7 +19,7 @@ Public Class ZonasPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_DesdeMantenimientoTomaTamañoColoresEIdiomaDelEquipo()
+    Public Sub DesdeMantenimientoTomaTamañoColoresEIdiomaDelEquipo()
         Ejecutar(conexion, "INSERT INTO Tconfig (id_config, Color_Resalto, Color_FondoBoton) VALUES (1, '10_20_30', '40_50_60')")
         Dim bd As New Utilidades.ConexionBD.ConexionBD(conexion)
         formulario = frmPrincipal.Instance(bd, New Utilidades.Utilidades1(bd, "C", "1", "", ""))
@@ -30,7 +30,7 @@ Public Class ZonasPruebas
     End Sub
 
     <Fact>
-    Public Sub J7_EnCastellanoNoTraduce()
+    Public Sub EnCastellanoNoTraduce()
         formulario = frmPrincipal.Instance(conexion, "C", "1", "CAS")
         Assert.Equal("Nombre", Control(Of Label)(formulario, "lb_nombre").Text)
     End Sub

@@ -1,14 +1,14 @@
 Public Class msCounterPruebas
 
     <Fact>
-    Public Sub J1_UnCodigoQueNoCorrespondeALaInstalacionSeRechaza()
+    Public Sub UnCodigoQueNoCorrespondeALaInstalacionSeRechaza()
         Dim instalacion = New String("1"c, 60)
         Dim activacion = "123456789012345678901234567890123456789012345678901234" & "0000000000000042"
         Assert.False(New Global.msCounter.msDisplayOne().Comprobacion(activacion, instalacion))
     End Sub
 
     <Fact>
-    Public Sub J4_ElNombreDeLaBaseEnMayusculas()
+    Public Sub ElNombreDeLaBaseEnMayusculas()
         Using conexion = NuevaBase()
             ' AppHelpers es un módulo Friend de msCounter.dll: se llama por su nombre.
             Dim ayudantes = GetType(Global.msCounter.msCounter).Assembly.GetType("App.Core.AppHelpers")
