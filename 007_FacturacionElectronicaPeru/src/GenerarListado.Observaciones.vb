@@ -16,12 +16,12 @@ Partial Public Class GenerarListado
     ''' Builds the printed note lines for the credit note in NumeroAbonoImprimir.
     ''' NumeroAbonoImprimir must be set before this runs.
     ''' </summary>
-    Private Sub c154d5b43f1647afcce33af74a8970543()
+    Private Sub CrearObservacionesAbono()
         Dim lista As New List(Of DatosListados)
         Dim texto As String = ""
         Dim s2 As String = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35814) & NumeroAbonoImprimir & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35911)
         s2 = s2 + A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35946)
-        Dim reader2 As OleDb.OleDbDataReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD(s2)
+        Dim reader2 As OleDb.OleDbDataReader = cConexion.ConsultaBD(s2)
         Do While reader2.Read()
             texto = texto & reader2(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35987))
         Loop
@@ -51,7 +51,7 @@ Partial Public Class GenerarListado
                 Next
             End If
         End If
-        struct2.Texto2 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35998))
+        struct2.Texto2 = traducirTexto(cConexion, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35998))
         lista.Add(struct2)
         listaObservaciones = lista
     End Sub
@@ -60,7 +60,7 @@ Partial Public Class GenerarListado
     ''' Later flags override earlier ones: esRecogida wins over esOrdenTrabajo, and either replaces
     ''' the query chosen by esPresupuesto.
     ''' </summary>
-    Private Sub cf66d4008b40cdfa41e5670154a7bed26()
+    Private Sub CrearObservacionesVenta()
         Dim lista As New List(Of DatosListados)
         Dim texto As String = ""
         Dim s2 As String = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35814) & NumeroVentaImprimir & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(36027) & IIf(esPresupuesto, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(21193), A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9633)) & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(333)
@@ -73,7 +73,7 @@ Partial Public Class GenerarListado
         ' The same suffix is appended to whichever query variant was chosen above, so it must stay
         ' after the flag checks.
         s2 = s2 + A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35946)
-        Dim reader2 As OleDb.OleDbDataReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD(s2)
+        Dim reader2 As OleDb.OleDbDataReader = cConexion.ConsultaBD(s2)
         ' All note rows are joined with no separator before splitting, so a row boundary can fall
         ' inside one printed line.
         Do While reader2.Read()
@@ -104,7 +104,7 @@ Partial Public Class GenerarListado
         End If
         ' The translated closing line is added after the note lines so it prints last. It is added
         ' even when there is no note text, so the list always has at least one entry.
-        struct2.Texto2 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35998))
+        struct2.Texto2 = traducirTexto(cConexion, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35998))
         lista.Add(struct2)
         ' Replaces any list left by an earlier call rather than appending to it.
         listaObservaciones = lista
@@ -118,7 +118,7 @@ Partial Public Class GenerarListado
         Dim texto As String = ""
         Dim s2 As String = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35814) & NumeroVentaImprimir & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(36128)
         s2 = s2 + A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35946)
-        Dim reader2 As OleDb.OleDbDataReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD(s2)
+        Dim reader2 As OleDb.OleDbDataReader = cConexion.ConsultaBD(s2)
         Do While reader2.Read()
             texto = texto & reader2(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35987))
         Loop
@@ -145,7 +145,7 @@ Partial Public Class GenerarListado
                 Next
             End If
         End If
-        struct2.Texto2 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35998))
+        struct2.Texto2 = traducirTexto(cConexion, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(35998))
         lista.Add(struct2)
         listaObservaciones = lista
     End Sub
@@ -159,7 +159,7 @@ Partial Public Class GenerarListado
         Dim texto As String = ""
         Dim s2 As String = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(36163)
 
-        Dim reader2 As OleDb.OleDbDataReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD(s2)
+        Dim reader2 As OleDb.OleDbDataReader = cConexion.ConsultaBD(s2)
         If reader2.Read() Then
             texto = reader2(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(36212)).ToString()
         End If

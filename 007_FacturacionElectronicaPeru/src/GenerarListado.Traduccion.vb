@@ -1,6 +1,6 @@
 Imports FacturacionElectronicaPeru.BaseDeDatos
 Partial Public Class GenerarListado
-    Private c8c325b12392febcfa2a4701dd2b933cf As ConexionNet
+    Private cConexion As ConexionNet
 #Region "SINCRONIZACION TRADUCCION"
     ''' <summary>
     ''' Returns the stored translation, or the original text when no usable one exists. A missing

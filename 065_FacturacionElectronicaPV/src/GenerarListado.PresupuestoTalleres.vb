@@ -42,13 +42,13 @@ Partial Public Class GenerarListado
         ' The flag set here decides three things. It picks whether recargo is added to each line's
         ' cuota or subtracted from the totals, and which payments table is read.
         c0e775aa3227c53b1d386302ba5618491 = c585d45ac9b0da3ad5e6d3d4a1b23cd54(strNombreTablaMTO, NumeroVentaImprimir)
-        Dim strDependeciaTaller As String = ObtenerRegTaller(c8c325b12392febcfa2a4701dd2b933cf)
+        Dim strDependeciaTaller As String = ObtenerRegTaller(conexionBD)
         Dim intTipoFactura As Integer = 0
         Dim strDatosClientes As String = ""
         If Not esPresupuesto Then
             ' intTipoFactura stays 0 for quotes, so quotes always take the Else branch of the
             ' footer logic.
-            intTipoFactura = ObtenertipoFacturaTaller(c8c325b12392febcfa2a4701dd2b933cf, strNombreTablaMTO, NumeroVentaImprimir)
+            intTipoFactura = ObtenertipoFacturaTaller(conexionBD, strNombreTablaMTO, NumeroVentaImprimir)
         End If
 
         Dim consultaSQL As String = "SELECT " & strNombreTablaMTO & ".NroVenta, " & strNombreTablaMTO & ".CodArticulo, " & strNombreTablaMTO & ".CantConsum, " & strNombreTablaMTO & ".PreUniConIva, " & strNombreTablaMTO & ".MtoBaseImp, " & strNombreTablaMTO & ".PorcIva, " & strNombreTablaMTO & ".CuotaIva, " & strNombreTablaMTO & ".MtoOpcItem, " & strNombreTablaMTO & ".MtoDto1, " & strNombreTablaMTO & ".MtoDto2, " & strNombreTablaMTO & ".Porc_Dto1, " & strNombreTablaMTO & ".Porc_Dto2, " & strNombreTablaMTO & ".ItemMO, " & strNombreTablaMTO & ".MtoTotal, " & strNombreTablaRef & ".desArticulo, " & strNombreTablaMTO & ".MtoBaseImp, " & strNombreTablaMTO & ".PorcRecargoEq, " & strNombreTablaMTO & ".CuotaRecargoEq, " & strNombreTablaMTO & ".PreUniSinIva," & strNombreTablaMTO & ".PorcDtoComer" & vbCrLf & " FROM " & strNombreTablaMTO & " LEFT JOIN " & strNombreTablaRef & " ON " & strNombreTablaMTO & ".CodArticulo = " & strNombreTablaRef & ".CodArticulo " & " WHERE " & strNombreTablaMTO & ".NroVenta = " & NumeroVentaImprimir
@@ -59,7 +59,7 @@ Partial Public Class GenerarListado
             consultaSQL &= strOrdenadorTicket
         End If
 
-        Dim dtrDato As Data.DataTableReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(consultaSQL)
+        Dim dtrDato As Data.DataTableReader = conexionBD.ConsultaBD_DataTableReader(consultaSQL)
         ' Running totals across all lines. Two lines with base 100 / cuota 21 and base 50 / cuota
         ' 10.5 give dbImporteSinIva 150, dbcuotaIva 31.5 and dbImporteFinal 181.5. Recargo never
         ' enters these sums, even when it is added to a line's Numerico6.
@@ -131,7 +131,7 @@ Partial Public Class GenerarListado
         consultaSQL &= " From " & strNombreTablaMTO & " LEFT JOIN " & strNombreTablaRef & " ON " & strNombreTablaMTO & ".CodArticulo = " & strNombreTablaRef & ".CodArticulo" & vbCrLf
         consultaSQL &= "  WHERE " & strNombreTablaMTO & ".NroVenta = " & NumeroVentaImprimir
 
-        dtrDato = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(consultaSQL)
+        dtrDato = conexionBD.ConsultaBD_DataTableReader(consultaSQL)
         If dtrDato.Read() Then
 
             If Not IsDBNull(dtrDato("Kilometros")) Then
@@ -193,7 +193,7 @@ Partial Public Class GenerarListado
                     If cff963fbe0dfda06ce4d91812d03d3891 Then
 
                         Dim strSQL As String = "select codarticulo, AritComprador, AritReceptor, AritResponsablePiezas, AritJefeEquipo, AritJefeTaller, SeccionComprador, SeccionReceptor, SeccionResponsablePiezas, SeccionJefeEquipo, SeccionJefeTaller from ficha_registro where NumeroLinea = " & NumeroVentaImprimir & ";"
-                        Dim dtrFichaRegistro As Data.DataTableReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(strSQL)
+                        Dim dtrFichaRegistro As Data.DataTableReader = conexionBD.ConsultaBD_DataTableReader(strSQL)
 
                         If dtrFichaRegistro.Read Then
 
@@ -346,7 +346,7 @@ Partial Public Class GenerarListado
         End If
         consultaSQL &= " group by TipoFinanciacion order by TipoFinanciacion desc;"
 
-        dtrDato = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(consultaSQL)
+        dtrDato = conexionBD.ConsultaBD_DataTableReader(consultaSQL)
         While dtrDato.Read()
             Dim datos As New DatosListados()
             datos.Numerico1 = dtrDato("TipoFinanciacion")
@@ -358,7 +358,7 @@ Partial Public Class GenerarListado
             listaSubDatos.Add(datos)
         End While
         dtrDato.Close()
-        cf66d4008b40cdfa41e5670154a7bed26()
+        CrearObservacionesVenta()
         ' A positive invoice type replaces every other footer with a single note holding the
         ' customer data.
         If intTipoFactura > 0 Then
@@ -373,7 +373,7 @@ Partial Public Class GenerarListado
                 Dim areaNeumaticos As Double = DtosT.Numerico11
                 Dim Validar_Si_Se_Deja_En_Blanco_81 As Boolean = False
                 consultaSQL = "select * from " & strNombreTablaMTO & " where NroVenta= " & NumeroVentaImprimir
-                dtrDato = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(consultaSQL)
+                dtrDato = conexionBD.ConsultaBD_DataTableReader(consultaSQL)
                 If dtrDato.Read() Then
                     ' A nonzero FormatoTicket sets Validar, which suppresses the default footer
                     ' further down.
@@ -393,8 +393,8 @@ Partial Public Class GenerarListado
                         Observa_81 = True
                     End If
                     consultaSQL = "select codresp1 from tmp_mto_ventacarac_num where nroventa = " & NumeroVentaImprimir & CStr(Observa_81) & " ';"
-                    dtrDato = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(consultaSQL)
-                    Dim numrw As DataTable = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTable(consultaSQL)
+                    dtrDato = conexionBD.ConsultaBD_DataTableReader(consultaSQL)
+                    Dim numrw As DataTable = conexionBD.ConsultaBD_DataTable(consultaSQL)
                     ' Each row is subtracted from the running balance, and the note shows the
                     ' balance after that row. Starting at 100 with rows of 30 and 25.5, the notes
                     ' show 70 and then 44.5. Any row also sets Validar.
@@ -445,7 +445,7 @@ Partial Public Class GenerarListado
                 Dim strNumeroQR As String = ""
                 Dim strTextoQR As String = ""
                 If TicketbaiActivado Then
-                    Dim dtrDatosFacturaTKBAI As Data.DataTableReader = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader("select * from Facturas_TicketBai where Nroventa=" & NumeroVentaImprimir)
+                    Dim dtrDatosFacturaTKBAI As Data.DataTableReader = conexionBD.ConsultaBD_DataTableReader("select * from Facturas_TicketBai where Nroventa=" & NumeroVentaImprimir)
                     If dtrDatosFacturaTKBAI.Read() Then
                         strNumeroQR = IIf(IsDBNull(dtrDatosFacturaTKBAI.Item("QR")), "", dtrDatosFacturaTKBAI.Item("QR"))
                         strTextoQR = IIf(IsDBNull(dtrDatosFacturaTKBAI.Item("TextoQR")), "", dtrDatosFacturaTKBAI.Item("TextoQR"))
@@ -503,31 +503,31 @@ Partial Public Class GenerarListado
 
         ' The labels are translated again for every line, and each line receives the same values.
         For Each objeto As DatosListados In listaDatos
-            objeto.Texto58 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c1ce9c40d959f7d65f1ab0656078ca7c7)
-            objeto.Texto51 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c197602777b25b77fd90e40fed784b7a8)
-            objeto.Texto59 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, TRADUCCION_RESTO)
-            objeto.Texto60 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, cb9c68666a0d5ef97c4d98a2091bc3105)
-            objeto.Texto52 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c482033e722b0e3ca4bab480c1d9c3d1e)
-            objeto.Texto53 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c62eb098c13297cd0eb751931b0a2757a)
-            objeto.Texto54 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c95fa1044278a755e2432902d03c8b239)
-            objeto.Texto55 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c7afc4e8f8e42e9d2daf61161f7c1474c)
-            objeto.Texto56 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, TRADUCCION_NETO)
-            objeto.Texto57 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c45ceafdab4430e7c91264ac4be5c5353)
-            objeto.Texto37 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, SUBTOTAL_TRADUCCION)
-            objeto.Texto38 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c98b756ad3976e451eecddf88b48a1eae)
-            objeto.Texto39 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, ca97bcbad7aeed7c6fc91497bb59e5ce5)
-            objeto.Texto40 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, cf046f4ff43479aefe791f2a63804b5be)
-            objeto.Texto63 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, TRADUCCION_PAGOS)
-            objeto.Texto61 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, ccd91afa8855eaf27103b21f6012d99b9)
-            objeto.Texto62 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, TRADUCCION_FECHA_PAGOS)
-            objeto.Texto50 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c30e6be1355d80781665ea12040d44364)
-            objeto.Texto64 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c7d1cc90a4941bfd0c3192e010ffeeed6)
-            objeto.Texto66 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, c6fcd6fdedbb9d2cacf50417e1400e0de)
-            objeto.Texto67 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, "h.percent.de.descuento")
+            objeto.Texto58 = traducirTexto(conexionBD, c1ce9c40d959f7d65f1ab0656078ca7c7)
+            objeto.Texto51 = traducirTexto(conexionBD, c197602777b25b77fd90e40fed784b7a8)
+            objeto.Texto59 = traducirTexto(conexionBD, TRADUCCION_RESTO)
+            objeto.Texto60 = traducirTexto(conexionBD, cb9c68666a0d5ef97c4d98a2091bc3105)
+            objeto.Texto52 = traducirTexto(conexionBD, c482033e722b0e3ca4bab480c1d9c3d1e)
+            objeto.Texto53 = traducirTexto(conexionBD, c62eb098c13297cd0eb751931b0a2757a)
+            objeto.Texto54 = traducirTexto(conexionBD, c95fa1044278a755e2432902d03c8b239)
+            objeto.Texto55 = traducirTexto(conexionBD, c7afc4e8f8e42e9d2daf61161f7c1474c)
+            objeto.Texto56 = traducirTexto(conexionBD, TRADUCCION_NETO)
+            objeto.Texto57 = traducirTexto(conexionBD, c45ceafdab4430e7c91264ac4be5c5353)
+            objeto.Texto37 = traducirTexto(conexionBD, SUBTOTAL_TRADUCCION)
+            objeto.Texto38 = traducirTexto(conexionBD, c98b756ad3976e451eecddf88b48a1eae)
+            objeto.Texto39 = traducirTexto(conexionBD, ca97bcbad7aeed7c6fc91497bb59e5ce5)
+            objeto.Texto40 = traducirTexto(conexionBD, cf046f4ff43479aefe791f2a63804b5be)
+            objeto.Texto63 = traducirTexto(conexionBD, TRADUCCION_PAGOS)
+            objeto.Texto61 = traducirTexto(conexionBD, ccd91afa8855eaf27103b21f6012d99b9)
+            objeto.Texto62 = traducirTexto(conexionBD, TRADUCCION_FECHA_PAGOS)
+            objeto.Texto50 = traducirTexto(conexionBD, c30e6be1355d80781665ea12040d44364)
+            objeto.Texto64 = traducirTexto(conexionBD, c7d1cc90a4941bfd0c3192e010ffeeed6)
+            objeto.Texto66 = traducirTexto(conexionBD, c6fcd6fdedbb9d2cacf50417e1400e0de)
+            objeto.Texto67 = traducirTexto(conexionBD, "h.percent.de.descuento")
 
-            objeto.Texto68 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, TRADUCCION_TEXTO_68)
+            objeto.Texto68 = traducirTexto(conexionBD, TRADUCCION_TEXTO_68)
 
-            objeto.Texto65 = traducirTexto(c8c325b12392febcfa2a4701dd2b933cf, TRADUCCION_TEXTO_65)
+            objeto.Texto65 = traducirTexto(conexionBD, TRADUCCION_TEXTO_65)
         Next
         listaResultado = listaDatos
         listaSubInforme = listaSubDatos

@@ -1,6 +1,6 @@
 Partial Public Class GenerarListado
 
-    Dim c8c325b12392febcfa2a4701dd2b933cf As ConexionNet
+    Dim conexionBD As ConexionNet
 
 #Region "FACTURUPV-404"
     Public Function traducirTexto(bd As ConexionNet, origen As String) As String
