@@ -10,7 +10,7 @@ Partial Public Class GenerarListado
     ''' are copied onto every line, so the report can read them from any row.
     ''' </summary>
     Public Sub CrearListadoPresupuestoTalleres()
-        Dim strCC As String = cce03dd519c0c6a34e8cebb09dd754e20
+        Dim strCC As String = ccTaller
         Dim blnClientePrincipal As Boolean = False
         Dim listaDatos As New List(Of DatosListados)
         Dim strDatosVehiculo As String = ""
@@ -112,10 +112,10 @@ Partial Public Class GenerarListado
         ' The default template is used unless the configured file name points to an existing file.
         ' Windows paths ignore case, so "imagenes" and "Imagenes" are the same folder.
         Dim strRutaLogo As String = Application.StartupPath & "\imagenes\plantillaFactura.png"
-        If Not IsDBNull(cc8623afff7ee05bfb29a4d2fb7e29489) OrElse cc8623afff7ee05bfb29a4d2fb7e29489.Length > 0 Then
-            Dim strRutaLogo2 As String = System.Windows.Forms.Application.StartupPath & "\Imagenes\" & cc8623afff7ee05bfb29a4d2fb7e29489
+        If Not IsDBNull(rutaLogotipoTaller) OrElse rutaLogotipoTaller.Length > 0 Then
+            Dim strRutaLogo2 As String = System.Windows.Forms.Application.StartupPath & "\Imagenes\" & rutaLogotipoTaller
             If File.Exists(strRutaLogo2) Then
-                strRutaLogo = System.Windows.Forms.Application.StartupPath & "\Imagenes\" & cc8623afff7ee05bfb29a4d2fb7e29489
+                strRutaLogo = System.Windows.Forms.Application.StartupPath & "\Imagenes\" & rutaLogotipoTaller
             End If
         End If
         ' Only the first row of this query is read. It supplies the header values shared by every
@@ -149,11 +149,11 @@ Partial Public Class GenerarListado
                 End If
             End If
             ' Only the first row's recargo is taken off the totals. dbcuotaIva is rounded to
-            ' cb39252f2497bc30b14612f877c3e1765 decimals with midpoints away from zero: at two
+            ' numeroDecimales decimals with midpoints away from zero: at two
             ' decimals, 0.125 becomes 0.13. dbImporteFinal is not rounded.
             If c0e775aa3227c53b1d386302ba5618491 Then
                 dbImporteFinal -= dtrDato("cuotarecargoeq")
-                dbcuotaIva = Math.Round(dbcuotaIva - dtrDato("cuotarecargoeq"), cb39252f2497bc30b14612f877c3e1765, MidpointRounding.AwayFromZero)
+                dbcuotaIva = Math.Round(dbcuotaIva - dtrDato("cuotarecargoeq"), numeroDecimales, MidpointRounding.AwayFromZero)
             End If
 
             ' A null insurer id is passed as -1.
@@ -161,7 +161,7 @@ Partial Public Class GenerarListado
 
             For Each objeto As DatosListados In listaDatos
                 objeto.Texto31 = IIf(c0e775aa3227c53b1d386302ba5618491, DEFAULT_IVA, dbcuotaIva)
-                objeto.Numerico30 = cb39252f2497bc30b14612f877c3e1765
+                objeto.Numerico30 = numeroDecimales
                 objeto.Numerico7 = dbImporteFinal
                 objeto.Numerico8 = dbImporteSinIva
                 objeto.Numerico9 = dbcuotaIva
@@ -260,12 +260,12 @@ Partial Public Class GenerarListado
                 ' An empty setting falls back to its DEFAULT_* constant. Texto4, Texto25, Texto26
                 ' and Texto27 stay empty instead.
                 objeto.Texto1 = IIf(strCC.Length = 0, DEFAULT_CC_TALLER, strCC)
-                objeto.Texto2 = IIf(c571126abd39065ac7ba333c10a54c0e4.Length = 0, DEFAULT_RAZON_TALLER, c571126abd39065ac7ba333c10a54c0e4)
-                objeto.Texto7 = IIf(c1b20fcf8a65c859fdf6498b7335e42c2.Length = 0, DEFAULT_CIF_TALLER, c1b20fcf8a65c859fdf6498b7335e42c2)
-                objeto.Texto3 = IIf(c76f73eb684c5a364ce40bd1f1561fb3b.Length = 0, DEFAULT_DIRECCION_TALLER, c76f73eb684c5a364ce40bd1f1561fb3b)
-                objeto.Texto6 = IIf(c8f3cd550522463ba67a4ad8de92df192.Length = 0, DEFAULT_POBLACION_TALLER, c8f3cd550522463ba67a4ad8de92df192)
+                objeto.Texto2 = IIf(razonSocialTaller.Length = 0, DEFAULT_RAZON_TALLER, razonSocialTaller)
+                objeto.Texto7 = IIf(cifTaller.Length = 0, DEFAULT_CIF_TALLER, cifTaller)
+                objeto.Texto3 = IIf(direccionTaller.Length = 0, DEFAULT_DIRECCION_TALLER, direccionTaller)
+                objeto.Texto6 = IIf(poblacionTaller.Length = 0, DEFAULT_POBLACION_TALLER, poblacionTaller)
                 objeto.Texto4 = IIf(cdc2b07a1a36983be7d35e8ab02320aca.Length = 0, "", cdc2b07a1a36983be7d35e8ab02320aca)
-                objeto.Texto5 = IIf(cabf008a18ec534a6768ee71487b147c7.Length = 0, DEFAULT_PROVINCIA_TALLER, cabf008a18ec534a6768ee71487b147c7)
+                objeto.Texto5 = IIf(provinciaTaller.Length = 0, DEFAULT_PROVINCIA_TALLER, provinciaTaller)
                 objeto.Texto70 = DEFAULT_DESC_DEP & IIf(strDependeciaTaller.Length = 0, "", strDependeciaTaller)
                 objeto.Texto25 = IIf(cf710def0ba9bcba031946de8b827e50b.Length = 0, "", cf710def0ba9bcba031946de8b827e50b)
                 objeto.Texto26 = IIf(cd794c4740fe7f8a3463dbbdafd1072ff.Length = 0, "", cd794c4740fe7f8a3463dbbdafd1072ff)
@@ -297,9 +297,9 @@ Partial Public Class GenerarListado
                     If dtrDato("Kilometros") > 0 Then
                         CargarDatosVehiculo(dtrDato("Kilometros"))
                         strDatosClientes = obtnerDatosClienteXVehiculo(dtrDato("Kilometros"))
-                        objeto.Texto48 = IIf(c37b90a3ddd60d09c86e9cc9b2a275ae9.Length = 0, DEFAULT_NOMBRE_CLIENTE, c37b90a3ddd60d09c86e9cc9b2a275ae9)
-                        objeto.Texto43 = IIf(cfbc92b96c2c5b2c1563a69ee86f1e8c4.Length = 0, DEFAULT_TELEFONO, cfbc92b96c2c5b2c1563a69ee86f1e8c4)
-                        objeto.Texto44 = IIf(cf30e77fbe054791e022f825a63b10346.Length = 0, DEFAULT_DIRECCION_CLIENTE, cf30e77fbe054791e022f825a63b10346)
+                        objeto.Texto48 = IIf(nombreCliente.Length = 0, DEFAULT_NOMBRE_CLIENTE, nombreCliente)
+                        objeto.Texto43 = IIf(telefonoCliente.Length = 0, DEFAULT_TELEFONO, telefonoCliente)
+                        objeto.Texto44 = IIf(direccionCliente.Length = 0, DEFAULT_DIRECCION_CLIENTE, direccionCliente)
                         objeto.Texto47 = IIf(c480992aaac6bfc4ce381199b7589b72a.Length = 0, "", c480992aaac6bfc4ce381199b7589b72a)
                         objeto.Texto46 = IIf(cb9fda8c1b4600d70834c493b71d9154f.Length = 0, "", cb9fda8c1b4600d70834c493b71d9154f)
 
@@ -354,7 +354,7 @@ Partial Public Class GenerarListado
             datos.Numerico3 = dtrDato("ImportePagos")
             datos.Numerico4 = dtrDato("FechaPagos")
             datos.Texto34 = c6ad05be2d20c716040996740d9aa2b9e
-            datos.Numerico30 = cb39252f2497bc30b14612f877c3e1765
+            datos.Numerico30 = numeroDecimales
             listaSubDatos.Add(datos)
         End While
         dtrDato.Close()
@@ -401,7 +401,7 @@ Partial Public Class GenerarListado
                     If numrw.Rows.Count > 0 Then
                         Validar = True
                         For Each row As DataRow In numrw.Rows
-                            areaNeumaticos = Math.Round(areaNeumaticos - row("codresp1"), cb39252f2497bc30b14612f877c3e1765, MidpointRounding.AwayFromZero)
+                            areaNeumaticos = Math.Round(areaNeumaticos - row("codresp1"), numeroDecimales, MidpointRounding.AwayFromZero)
                             Dim objeto As New DatosListados
                             objeto.Texto1 = row("FechaUltimaVenta") & ": " & row("codresp1") & " " & row("desperfecto") & " " & areaNeumaticos
                             listaObservaciones.Add(objeto)
