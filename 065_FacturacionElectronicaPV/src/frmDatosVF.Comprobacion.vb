@@ -14,40 +14,40 @@ Partial Public Class frmDatosVF
     ''' All the change handlers follow the same rule: they enable the form's changes only when
     ''' _permitircambio is True.
     ''' </summary>
-    Private Sub Cambio_Datos1(ComisionPos As Object, e As EventArgs)
+    Private Sub Cambio_Datos1(sender As Object, e As EventArgs)
         If _permitircambio Then
             Habilitado(True)
         End If
     End Sub
 
-    Private Sub Cambio_Datos2(ComisionPos As Object, e As EventArgs)
+    Private Sub Cambio_Datos2(sender As Object, e As EventArgs)
         If _permitircambio Then
             Habilitado(True)
         End If
     End Sub
 
-    Private Sub Cambio_Datos3(ComisionPos As Object, e As EventArgs)
+    Private Sub Cambio_Datos3(sender As Object, e As EventArgs)
         If _permitircambio Then
             Habilitado(True)
         End If
     End Sub
 
-    Private Sub Cambio_Datos4(ComisionPos As Object, e As EventArgs)
+    Private Sub Cambio_Datos4(sender As Object, e As EventArgs)
         If _permitircambio Then
             Habilitado(True)
         End If
     End Sub
 
-    Private Sub Control_Evento(ComisionPos As Object, e As EventArgs)
+    Private Sub Control_Evento(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub Chk_cambiar_CheckedChanged(ComisionPos As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+    Private Sub Chk_cambiar_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         If _permitircambio Then
             Habilitado(True)
         End If
     End Sub
 
-    Private Sub rbMelilla_CheckedChanged(ComisionPos As Object, e As EventArgs) Handles rbMelilla.CheckedChanged
+    Private Sub rbMelilla_CheckedChanged(sender As Object, e As EventArgs) Handles rbMelilla.CheckedChanged
         If _permitircambio Then
             Habilitado(True)
         End If
@@ -55,7 +55,7 @@ Partial Public Class frmDatosVF
 #End Region
 
 #Region "Datos Certificado"
-    Private Sub Cmd_DatosCertificado_Click(ComisionPos As Object, e As EventArgs) Handles cmdDatosCertificado.Click
+    Private Sub Cmd_DatosCertificado_Click(sender As Object, e As EventArgs) Handles cmdDatosCertificado.Click
         Dim NombreCertificado As String = txtNomCertificado.Text
         Dim puntoo As New Point(0, 0)
         Dim tamaño As New Size(584, 400)
@@ -66,7 +66,7 @@ Partial Public Class frmDatosVF
         tb.Dispose()
     End Sub
 
-    Private Sub Button5_Click_1(ComisionPos As Object, e As EventArgs) Handles Button5.Click
+    Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
         ' Shows the entered certificate password in a message box. An empty password shows
         ' nothing.
         If txtClaveCert.Text.Length > 0 Then
@@ -124,53 +124,53 @@ Partial Public Class frmDatosVF
 
 #Region "Ayuda"
 
-    Private Sub Button4_Click(ComisionPos As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs)
         Dim mensaje As String = ""
         MsgBox(mensaje, MsgBoxStyle.Information, "Ayuda")
 
     End Sub
-    Private Sub Button5_click(ComisionPos As Object, e As EventArgs)
+    Private Sub Button5_click(sender As Object, e As EventArgs)
         Dim mensaje As String = ""
         MsgBox(mensaje, MsgBoxStyle.Information, "Ayuda")
     End Sub
 
-    Private Sub Button6_Click(ComisionPos As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs)
         Dim mensaje As String = ""
         MsgBox(mensaje, MsgBoxStyle.Information, "Ayuda")
     End Sub
 
-    Private Sub cmdInformacion_Click(ComisionPos As Object, e As EventArgs)
+    Private Sub cmdInformacion_Click(sender As Object, e As EventArgs)
         Dim mensaje As String = ""
         Dim result As MsgBoxResult = MsgBox(mensaje, MsgBoxStyle.Information, "Ayuda")
     End Sub
 
-    Private Sub AbrirAyudaWeb_Click(ComisionPos As Object, e As EventArgs)
+    Private Sub AbrirAyudaWeb_Click(sender As Object, e As EventArgs)
         Dim proceso As Process = Process.Start("")
     End Sub
 
-    Private Sub AbrirAyudaWeb2_Click(ComisionPos As Object, e As EventArgs)
+    Private Sub AbrirAyudaWeb2_Click(sender As Object, e As EventArgs)
         Dim proceso As Process = Process.Start("")
     End Sub
 
-    Private Sub Button4_Click_1(ComisionPos As Object, e As EventArgs) Handles Button4.Click
+    Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
         MsgBox("", MsgBoxStyle.Information, "Ayuda")
     End Sub
 
 #End Region
 
-    Private Sub CmdUbicacion_Click(ComisionPos As Object, e As EventArgs) Handles cmdUbicacion.Click
+    Private Sub CmdUbicacion_Click(sender As Object, e As EventArgs) Handles cmdUbicacion.Click
         Dim mensaje As String = ""
         Dim result As MsgBoxResult = MsgBox(mensaje, MsgBoxStyle.Information, "Ayuda")
     End Sub
 
-    Private Sub cmdModoUso_Click(ComisionPos As Object, e As EventArgs) Handles cmdModoUso.Click
+    Private Sub cmdModoUso_Click(sender As Object, e As EventArgs) Handles cmdModoUso.Click
         Dim mensaje As String = ""
         Dim result As MsgBoxResult = MsgBox(mensaje, MsgBoxStyle.Information, "Ayuda")
     End Sub
 
 #Region "Comprobaciones impuestos"
 
-    Private Sub cmdComprobar_Click(ComisionPos As Object, e As EventArgs) Handles cmdComprobar.Click
+    Private Sub cmdComprobar_Click(sender As Object, e As EventArgs) Handles cmdComprobar.Click
         Dim puntoo As New Point(0, 0)
         Dim tamaño As New Size(750, 550)
         ' The region flags are passed as Canarias then Melilla, with a True between them.
@@ -217,20 +217,20 @@ Partial Public Class frmDatosVF
     End Sub
 
 
-    Private Sub cmdEmpresa_Click(ComisionPos As Object, e As EventArgs) Handles cmdEmpresa.Click
+    Private Sub cmdEmpresa_Click(sender As Object, e As EventArgs) Handles cmdEmpresa.Click
         Dim result As MsgBoxResult = MsgBox("Si le has estado vendiendo a personas fisicas no Autónomos, Administraciones, Locales, etc, sin derecho a deduccion", MsgBoxStyle.Information, "Ayuda")
     End Sub
 
-    Private Sub cmdAutonomo_Click(ComisionPos As Object, e As EventArgs) Handles cmdAutonomo.Click
+    Private Sub cmdAutonomo_Click(sender As Object, e As EventArgs) Handles cmdAutonomo.Click
         Dim result As MsgBoxResult = MsgBox("Si le has estado vendiendo a clientes con derecho deduccion, a Autónomos, con NIF o NIE", MsgBoxStyle.Information, "Ayuda")
     End Sub
 
-    Private Sub cmdComprobarImpuestos_Click(ComisionPos As Object, e As EventArgs) Handles cmdComprobarImpuestos.Click
+    Private Sub cmdComprobarImpuestos_Click(sender As Object, e As EventArgs) Handles cmdComprobarImpuestos.Click
         Dim result As MsgBoxResult = MsgBox("", MsgBoxStyle.Information, "Ayuda")
     End Sub
 #End Region
 
-    Private Sub CmdAyudaConfigurar_Click(ComisionPos As Object, e As EventArgs) Handles cmdAyudaConfigurar.Click
+    Private Sub CmdAyudaConfigurar_Click(sender As Object, e As EventArgs) Handles cmdAyudaConfigurar.Click
         If Principal.tipo_programa.ToUpper.Contains("") Or Principal.tipo_programa.ToUpper.Contains("") Or Principal.tipo_programa.ToUpper.Contains("") Then
             Dim url As String = ""
             Process.Start(url)
