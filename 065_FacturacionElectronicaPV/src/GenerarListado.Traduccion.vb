@@ -2,7 +2,7 @@ Partial Public Class GenerarListado
 
     Dim conexionBD As ConexionNet
 
-#Region "FACTURUPV-404"
+#Region "TRADUCCION"
     Public Function traducirTexto(bd As ConexionNet, origen As String) As String
         ' Falls back to the original text when no row exists or its id is null or empty, so the
         ' call that registers a new text still returns that text.

@@ -205,7 +205,7 @@ Partial Public Class frmDatosVF
                 Exit Sub
             End If
 
-            'VFN-4226: Incluimos consentimiento de veriFactu.
+            'Incluimos consentimiento de veriFactu.
             Dim bHacerComprobacion As Boolean = HacerComprobacion(False)
             If bHacerComprobacion = True Then
                 ' Consent is stored only when the box is ticked and none is stored yet, so an
@@ -227,7 +227,7 @@ Partial Public Class frmDatosVF
                     bd.Update_BD_Local("FacturasGeneradas", sql, "", False, "", False, "", "", "", -1)
 
 
-                    'VFN-4242: Ponemos la incidencia del consentimiento
+                    'Ponemos la incidencia del consentimiento
                     'registrando fecha y hora
                     bd.GenerarIncidencia("FacturasGeneradas", "", "", "", 122, Numero_TPV, "Cambiado el consentimiento para firmar digitalmente " & Date.Now.ToString("yyyy-MM-dd HH:mm:ss"))
 
@@ -368,7 +368,7 @@ Partial Public Class frmDatosVF
         Dim mensaje As String = Mensajes.Mensaje(1500)
 
 
-        'VFN-4235: Mostramos info consentimiento comprobaciones
+        'Mostramos info consentimiento comprobaciones
         Dim resp5 As MsgBoxResult = MsgBox(mensaje, MsgBoxStyle.Information, Mensajes.Mensaje(1509))
 
 
@@ -415,7 +415,7 @@ Partial Public Class frmDatosVF
         Dim mensaje As String = Mensajes.Mensaje(1500)
 
 
-        'VFN-4235: Mostramos info consentimiento comprobaciones
+        'Mostramos info consentimiento comprobaciones
         Dim resp5 As MsgBoxResult = MsgBox(mensaje, MsgBoxStyle.Information, Mensajes.Mensaje(1509))
     End Sub
 
