@@ -22,8 +22,7 @@ Public Class Conversion
             res_decimal = "CON 00/100 SOLES"
         End If
 
-        Dim res As String = Letras(v_num_temporal) & " " & res_decimal
-        Return res
+        Return Letras(v_num_temporal) & " " & res_decimal
     End Function
 
     ''' <summary>

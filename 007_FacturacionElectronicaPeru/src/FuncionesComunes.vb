@@ -995,8 +995,7 @@ Public Module FuncionesComunes
     ''**************************************************** Codigo QR*******************************************
     Public Function GetURLEncodedString(inputString As String) As String
         ' Spaces become %20. Null input throws ArgumentNullException.
-        Dim encodedString As String = System.Uri.EscapeDataString(inputString)
-        Return encodedString
+        Return System.Uri.EscapeDataString(inputString)
 
     End Function
 

@@ -213,8 +213,7 @@ Partial Public Class frmDatosVF
 
     Function ConfiguracionCambiada(entroOnline As Boolean, rbOnline As RadioButton, rbOffline As RadioButton) As Boolean
         Dim enviarOnline As Boolean = rbOnline.Checked
-        Dim cambioOnline As Boolean = Not (enviarOnline = entroOnline)
-        Return cambioOnline
+        Return Not (enviarOnline = entroOnline)
     End Function
 
 End Class
