@@ -113,29 +113,29 @@ Public Class Conversion
 
             ' 1000 to 1999 start with bare "MIL", never "UNO MIL".
             res = "MIL " & Letras(num Mod 1000)
-        ElseIf num < 1000000 Then
+        ElseIf num < MILLON Then
             res = Letras(System.Math.Truncate(num / 1000)) & " MIL"
             If (num Mod 1000) > 0 Then
                 res = res & " " & Letras(num Mod 1000)
             End If
-        ElseIf num = 1000000 Then
+        ElseIf num = MILLON Then
             res = "UN MILLON"
         ElseIf num < 2000000 Then
-            res = "UN MILLON " & Letras(num Mod 1000000)
-        ElseIf num < 1000000000000 Then
-            res = Letras(System.Math.Truncate(num / 1000000)) & " MILLONES"
-            If (num - System.Math.Truncate(num / 1000000) * 1000000) > 0 Then
-                res = res & " " & Letras(num - System.Math.Truncate(num / 1000000) * 1000000)
+            res = "UN MILLON " & Letras(num Mod MILLON)
+        ElseIf num < BILLON Then
+            res = Letras(System.Math.Truncate(num / MILLON)) & " MILLONES"
+            If (num - System.Math.Truncate(num / MILLON) * MILLON) > 0 Then
+                res = res & " " & Letras(num - System.Math.Truncate(num / MILLON) * MILLON)
             End If
-        ElseIf num = 1000000000000 Then
+        ElseIf num = BILLON Then
             res = "UN BILLON"
         ElseIf num < 2000000000000 Then
             ' A billon here is 10^12, one million millions.
-            res = "UN BILLON " & Letras(num - System.Math.Truncate(num / 1000000000000) * 1000000000000)
+            res = "UN BILLON " & Letras(num - System.Math.Truncate(num / BILLON) * BILLON)
         Else
-            res = Letras(System.Math.Truncate(num / 1000000000000)) & " BILLONES"
-            If (num - System.Math.Truncate(num / 1000000000000) * 1000000000000) > 0 Then
-                res = res & " " & Letras(num - System.Math.Truncate(num / 1000000000000) * 1000000000000)
+            res = Letras(System.Math.Truncate(num / BILLON)) & " BILLONES"
+            If (num - System.Math.Truncate(num / BILLON) * BILLON) > 0 Then
+                res = res & " " & Letras(num - System.Math.Truncate(num / BILLON) * BILLON)
             End If
         End If
         Return res
