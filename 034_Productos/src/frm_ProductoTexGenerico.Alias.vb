@@ -9,17 +9,17 @@ Partial Public Class frm_ProductoTexGenerico
 #Region "Otros nombres de los mismos objetos"
     Private ReadOnly Property _Principal As Principal
         Get
-            Return c99c45498711932bb5c7c17dc8ff863ae
+            Return miPrincipal
         End Get
     End Property
     Private ReadOnly Property oPrincipal As Principal
         Get
-            Return c99c45498711932bb5c7c17dc8ff863ae
+            Return miPrincipal
         End Get
     End Property
     Private ReadOnly Property cPrincipal As Principal
         Get
-            Return c99c45498711932bb5c7c17dc8ff863ae
+            Return miPrincipal
         End Get
     End Property
     Private ReadOnly Property _ConGeneral As OleDbConnection
@@ -49,12 +49,12 @@ Partial Public Class frm_ProductoTexGenerico
     End Property
     Private ReadOnly Property _PassGeneral As String
         Get
-            Return c43eaf6be8e833062c6cc0ac74d442551
+            Return nombreBD
         End Get
     End Property
     Private ReadOnly Property nombreTabla As String
         Get
-            Return c43eaf6be8e833062c6cc0ac74d442551
+            Return nombreBD
         End Get
     End Property
     Private ReadOnly Property _AlmacenPorFamilias As String
@@ -74,33 +74,33 @@ Partial Public Class frm_ProductoTexGenerico
     End Property
     Private Property _AnchoAnterior As Double
         Get
-            Return c33a8c433d046ab22a25aa443f4f16d31
+            Return anchoAnterior
         End Get
         Set(value As Double)
-            c33a8c433d046ab22a25aa443f4f16d31 = value
+            anchoAnterior = value
         End Set
     End Property
     Private Property _AltoAnterior As Double
         Get
-            Return c50e2dff3001f4176618c83ff9f5cab25
+            Return altoAnterior
         End Get
         Set(value As Double)
-            c50e2dff3001f4176618c83ff9f5cab25 = value
+            altoAnterior = value
         End Set
     End Property
     Private ReadOnly Property _DBGridProveedores As BindingSource
         Get
-            Return ce90ad0f70b12ffa56399db3a0f94afa1
+            Return bsGridProductos
         End Get
     End Property
     Private ReadOnly Property grid_Albaranes As BindingSource
         Get
-            Return ce90ad0f70b12ffa56399db3a0f94afa1
+            Return bsGridProductos
         End Get
     End Property
     Private ReadOnly Property contadorFilasFiltradas As BindingSource
         Get
-            Return ce90ad0f70b12ffa56399db3a0f94afa1
+            Return bsGridProductos
         End Get
     End Property
     Private ReadOnly Property cConexion As ConexionBD
@@ -165,10 +165,10 @@ Partial Public Class frm_ProductoTexGenerico
     End Property
     Private Shared Property _Producto As frm_ProductoTexGenerico
         Get
-            Return c4c920c32a0a4236fcca610ec869a74c3
+            Return instancia
         End Get
         Set(value As frm_ProductoTexGenerico)
-            c4c920c32a0a4236fcca610ec869a74c3 = value
+            instancia = value
         End Set
     End Property
 #End Region
@@ -198,7 +198,7 @@ Partial Public Class frm_ProductoTexGenerico
 
     ''' <summary>Los campos de los otros fragmentos que nombran los mismos objetos (declarados y nunca asignados).</summary>
     Private Sub UnirNombres()
-        objPrincipal = c99c45498711932bb5c7c17dc8ff863ae
+        objPrincipal = miPrincipal
         Conexion = c16ddb025bab8dd7bed06e7bc6ff5b905 : cn = c16ddb025bab8dd7bed06e7bc6ff5b905
         objRedimensionar = c010df4054a3440f976116b4e82a67aac : Redimensionar = c010df4054a3440f976116b4e82a67aac
         ObjColorear = cd2965f9587991264464a2c52eaa7cb7d : Colores = cd2965f9587991264464a2c52eaa7cb7d
@@ -207,7 +207,7 @@ Partial Public Class frm_ProductoTexGenerico
         Utiles = _Utilidades2 : DatosProductos1 = _ConBase
     End Sub
 
-    Private Sub c98ace8eb0e838e49a68d3f51af55b426()
+    Private Sub InicializarControles()
         InitializeComponent()
     End Sub
 

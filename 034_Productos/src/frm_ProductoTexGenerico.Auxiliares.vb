@@ -128,7 +128,7 @@ Partial Public Class frm_ProductoTexGenerico
             resultado = ff.ShowDialog()
             ' Clearing the shared instance before closing lets a later request open a new window
             ' instead of reusing this closed one.
-            c4c920c32a0a4236fcca610ec869a74c3 = Nothing
+            instancia = Nothing
             Me.Close()
         End If
 
@@ -180,7 +180,7 @@ Partial Public Class frm_ProductoTexGenerico
 #End Region
 
     Private Sub frm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        c4c920c32a0a4236fcca610ec869a74c3 = Nothing
+        instancia = Nothing
     End Sub
 
 #Region "Funciones Foto"

@@ -40,7 +40,7 @@ Partial Public Class frm_ProductoTexGenerico
             lblFiltro.Text = Seccion.nombre
         End If
         Dim posicion As Integer
-        posicion = c99c45498711932bb5c7c17dc8ff863ae.Filtrar_DataGridView(codSeccion, "%", ce90ad0f70b12ffa56399db3a0f94afa1, grid_Productos)
+        posicion = miPrincipal.Filtrar_DataGridView(codSeccion, "%", bsGridProductos, grid_Productos)
 
     End Sub
 
@@ -223,18 +223,18 @@ Partial Public Class frm_ProductoTexGenerico
         ' The barcode is checked only when Enter (character 13) is pressed.
         If Asc(e.KeyChar) = 13 Then
             Dim posicion As Long
-            posicion = c99c45498711932bb5c7c17dc8ff863ae.ExisteCodigo(c8c325b12392febcfa2a4701dd2b933cf, txtNuevoCodigo.Text, c1ad6a945ab087d7e3a180fe59931fc36)
+            posicion = miPrincipal.ExisteCodigo(c8c325b12392febcfa2a4701dd2b933cf, txtNuevoCodigo.Text, c1ad6a945ab087d7e3a180fe59931fc36)
             ' -1 means the barcode is free. Any other value identifies the product that already
             ' has it.
             If posicion = -1 Then
-                c99c45498711932bb5c7c17dc8ff863ae.AñadirCodigoBarras(c8c325b12392febcfa2a4701dd2b933cf, c16ddb025bab8dd7bed06e7bc6ff5b905, txtNuevoCodigo.Text, c1ad6a945ab087d7e3a180fe59931fc36, grid_Codigos, cc594f769789dd1d6768374f8429d0b1c, ce8187fdbbcd2c81ce3e06648ac7c43a1)
+                miPrincipal.AñadirCodigoBarras(c8c325b12392febcfa2a4701dd2b933cf, c16ddb025bab8dd7bed06e7bc6ff5b905, txtNuevoCodigo.Text, c1ad6a945ab087d7e3a180fe59931fc36, grid_Codigos, cc594f769789dd1d6768374f8429d0b1c, ce8187fdbbcd2c81ce3e06648ac7c43a1)
                 ' The box is cleared only on success, so a duplicate stays visible to be
                 ' corrected.
                 txtNuevoCodigo.Text = ""
             Else
                 Dim resp As MsgBoxResult
 
-                resp = MsgBox("Ese codigo ya esta asignado a: " & vbCrLf & c99c45498711932bb5c7c17dc8ff863ae.obtenernomProdXCodigo(c8c325b12392febcfa2a4701dd2b933cf, Str(posicion)), MsgBoxStyle.Information, "Informacion")
+                resp = MsgBox("Ese codigo ya esta asignado a: " & vbCrLf & miPrincipal.obtenernomProdXCodigo(c8c325b12392febcfa2a4701dd2b933cf, Str(posicion)), MsgBoxStyle.Information, "Informacion")
             End If
         End If
     End Sub
@@ -280,14 +280,14 @@ Partial Public Class frm_ProductoTexGenerico
             ' index (1) below throws.
             If listaProductos <> "%" Then
                 ' The grid is reloaded before the search so the recovered product is in it.
-                c99c45498711932bb5c7c17dc8ff863ae.cargarGridProductos(c16ddb025bab8dd7bed06e7bc6ff5b905, grid_Productos, ce90ad0f70b12ffa56399db3a0f94afa1, True, True, False, False, False)
+                miPrincipal.cargarGridProductos(c16ddb025bab8dd7bed06e7bc6ff5b905, grid_Productos, bsGridProductos, True, True, False, False, False)
                 Dim codigo As String
                 Dim posicion As String
 
                 codigo = Split(listaProductos, "|")(0)
                 posicion = Split(listaProductos, "|")(1)
                 Dim resultado As Boolean
-                resultado = c99c45498711932bb5c7c17dc8ff863ae.BuscarEnGrid(codigo, posicion, "cod_producto", "True", grid_Productos)
+                resultado = miPrincipal.BuscarEnGrid(codigo, posicion, "cod_producto", "True", grid_Productos)
                 MostrarProducto()
             End If
         End If
@@ -302,7 +302,7 @@ Partial Public Class frm_ProductoTexGenerico
             ' LimpiarCampos sets txtcodigo to "0", so it must run before darcodigo fills in the
             ' new code.
             LimpiarCampos()
-            c99c45498711932bb5c7c17dc8ff863ae.darcodigo(c8c325b12392febcfa2a4701dd2b933cf, c1ad6a945ab087d7e3a180fe59931fc36, txtcodigo)
+            miPrincipal.darcodigo(c8c325b12392febcfa2a4701dd2b933cf, c1ad6a945ab087d7e3a180fe59931fc36, txtcodigo)
 
 
             ' The stock field is made editable for the new product.
@@ -343,9 +343,9 @@ Partial Public Class frm_ProductoTexGenerico
         txtnombre.Text = ""
 
         cbSeccion.SelectedIndex = -1
-        ' The season combo is cleared only when c43eaf6be8e833062c6cc0ac74d442551 contains TEXTIL,
+        ' The season combo is cleared only when nombreBD contains TEXTIL,
         ' DECOR, HOGAR or BAZAR in any letter case.
-        If c43eaf6be8e833062c6cc0ac74d442551.ToUpper.Contains("TEXTIL") Or c43eaf6be8e833062c6cc0ac74d442551.ToUpper.Contains("DECOR") Or c43eaf6be8e833062c6cc0ac74d442551.ToUpper.Contains("HOGAR") Or c43eaf6be8e833062c6cc0ac74d442551.ToUpper.Contains("BAZAR") Then
+        If nombreBD.ToUpper.Contains("TEXTIL") Or nombreBD.ToUpper.Contains("DECOR") Or nombreBD.ToUpper.Contains("HOGAR") Or nombreBD.ToUpper.Contains("BAZAR") Then
             cbTemporada.SelectedIndex = -1
         End If
 
@@ -387,7 +387,7 @@ Partial Public Class frm_ProductoTexGenerico
             Dim posicionsec As Integer
             ' The section filter is lifted before locating the result, so a product from another
             ' section can still be selected.
-            posicionsec = c99c45498711932bb5c7c17dc8ff863ae.Filtrar_DataGridView("%", "%", ce90ad0f70b12ffa56399db3a0f94afa1, grid_Productos)
+            posicionsec = miPrincipal.Filtrar_DataGridView("%", "%", bsGridProductos, grid_Productos)
 
             Dim codigo As String
             Dim posicion As String
@@ -397,7 +397,7 @@ Partial Public Class frm_ProductoTexGenerico
             posicion = Split(resultado, "|")(1)
 
             Dim resultado1 As Boolean
-            resultado1 = c99c45498711932bb5c7c17dc8ff863ae.BuscarEnGrid(codigo, posicion, "cod_producto", "True", grid_Productos)
+            resultado1 = miPrincipal.BuscarEnGrid(codigo, posicion, "cod_producto", "True", grid_Productos)
             MostrarProducto()
         End If
     End Sub

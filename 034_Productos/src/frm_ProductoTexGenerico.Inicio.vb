@@ -7,21 +7,21 @@ Partial Public Class frm_ProductoTexGenerico
     ''' Every instance creates its own Principal, which opens the reports connection in both
     ''' constructors.
     ''' </summary>
-    Dim c99c45498711932bb5c7c17dc8ff863ae As New Principal
-    Shared c4c920c32a0a4236fcca610ec869a74c3 As frm_ProductoTexGenerico
+    Dim miPrincipal As New Principal
+    Shared instancia As frm_ProductoTexGenerico
 
 #Region "PRIVATE PROPERTIES"
     Private c16ddb025bab8dd7bed06e7bc6ff5b905 As OleDb.OleDbConnection
-    Private c7c674758be26e93c39151a671e758909 As OleDb.OleDbConnection
-    Private c43eaf6be8e833062c6cc0ac74d442551 As String
-    Private c6c18eb4ed9f9fd842a667463ed4d3d1a As Utilidades.Idiomas
+    Private conexionInformes As OleDb.OleDbConnection
+    Private nombreBD As String
+    Private traductor As Utilidades.Idiomas
     Private c010df4054a3440f976116b4e82a67aac As Redimensionar
     Private cd2965f9587991264464a2c52eaa7cb7d As Utilidades.Colorear
     Private c58d2b07892fed036f78fd1831ce8dd42 As New Utilidades.VariablesIniciales
     Private c15b4880dfa85a9a37665ac210beea30f As String
     Private c11f2a664e08cfb0fc71385b86c2bdddf As String
-    Private c33a8c433d046ab22a25aa443f4f16d31 As Double
-    Private c50e2dff3001f4176618c83ff9f5cab25 As Double
+    Private anchoAnterior As Double
+    Private altoAnterior As Double
     Private cfd2c65622062bdc3fe60a316b92fd346 As String
     Private c1f0f05b2cad43004687908cb6a642499 As String
     Private c90c9111b9432d84dfeecaec381e0accb As System.ComponentModel.IContainer
@@ -45,7 +45,7 @@ Partial Public Class frm_ProductoTexGenerico
     Dim c2ac3e94c3a9082d0bfc84ce123309199 As String = ""
     Dim cf5cc08b24fcc734b55a3b6eed25b3eeb As String = ""
     Dim c0478ff9b4d2b468be3cb50249c48456f As Long = -1
-    Dim ce90ad0f70b12ffa56399db3a0f94afa1 As New BindingSource
+    Dim bsGridProductos As New BindingSource
     Dim c95b7dd8f4e6fc3bcd06544817115608a As New List(Of Object)
     Dim cb3298fcc02eb800b0793c371046b98aa As New List(Of Object)
     Dim cf9a68c8338bd2276acf7cdad3cd440dc As Boolean = True
@@ -58,7 +58,7 @@ Partial Public Class frm_ProductoTexGenerico
     Public Sub New()
         MyBase.New()
 
-        Me.c99c45498711932bb5c7c17dc8ff863ae.ObtenerDisco_Procesador(c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf)
+        Me.miPrincipal.ObtenerDisco_Procesador(c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf)
 
         cfd2c65622062bdc3fe60a316b92fd346 = c15b4880dfa85a9a37665ac210beea30f & c11f2a664e08cfb0fc71385b86c2bdddf
 
@@ -66,15 +66,15 @@ Partial Public Class frm_ProductoTexGenerico
         ' Abrimos conexión con la base de datos de Informes
         '---------------------------------------------------------
 
-        Me.c7c674758be26e93c39151a671e758909 = c99c45498711932bb5c7c17dc8ff863ae.AbroConexionInformes()
+        Me.conexionInformes = miPrincipal.AbroConexionInformes()
 
 
         'hacemos instancia de la conexion con la base de datos
-        Me.c16ddb025bab8dd7bed06e7bc6ff5b905 = Me.c99c45498711932bb5c7c17dc8ff863ae.ObtenerConexionManual
+        Me.c16ddb025bab8dd7bed06e7bc6ff5b905 = Me.miPrincipal.ObtenerConexionManual
 
         'Obtenemos el nombre de la base de datos que esta abierta
         ' para posteriormentela utilizacion en el titulo del form
-        Me.c43eaf6be8e833062c6cc0ac74d442551 = c99c45498711932bb5c7c17dc8ff863ae.obtenerNombreBD(Me.c16ddb025bab8dd7bed06e7bc6ff5b905)
+        Me.nombreBD = miPrincipal.obtenerNombreBD(Me.c16ddb025bab8dd7bed06e7bc6ff5b905)
 
         'Fijando las dimensiones del formulario
         Me.c010df4054a3440f976116b4e82a67aac = New Utilidades.Redimensionar(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me.c15b4880dfa85a9a37665ac210beea30f, Me.c11f2a664e08cfb0fc71385b86c2bdddf)
@@ -113,11 +113,11 @@ Partial Public Class frm_ProductoTexGenerico
 
         cfd2c65622062bdc3fe60a316b92fd346 = Me.c15b4880dfa85a9a37665ac210beea30f & Me.c11f2a664e08cfb0fc71385b86c2bdddf
 
-        Me.c7c674758be26e93c39151a671e758909 = c99c45498711932bb5c7c17dc8ff863ae.AbroConexionInformes()
+        Me.conexionInformes = miPrincipal.AbroConexionInformes()
 
         'Obtenemos el nombre de la base de datos que esta abierta
         ' para posteriormentela utilizacion en el titulo del form
-        Me.c43eaf6be8e833062c6cc0ac74d442551 = c99c45498711932bb5c7c17dc8ff863ae.obtenerNombreBD(Me.c16ddb025bab8dd7bed06e7bc6ff5b905)
+        Me.nombreBD = miPrincipal.obtenerNombreBD(Me.c16ddb025bab8dd7bed06e7bc6ff5b905)
 
         lanzarPrincipal()
         CargarIdiomaSeleccionado()
@@ -131,7 +131,7 @@ Partial Public Class frm_ProductoTexGenerico
         ' Translation does the same.
         c5f22581ed1d2284c4df9683d766fce69 = False
 
-        Me.c98ace8eb0e838e49a68d3f51af55b426()
+        Me.InicializarControles()
 
         c5f22581ed1d2284c4df9683d766fce69 = True
 
@@ -145,12 +145,12 @@ Partial Public Class frm_ProductoTexGenerico
 
         ' ObtenerDimensiones gets the two stored dimensions, which CambiarTamaño then uses
         ' together with the current Width and Height.
-        Me.c010df4054a3440f976116b4e82a67aac.ObtenerDimensiones(Me.c33a8c433d046ab22a25aa443f4f16d31, Me.c50e2dff3001f4176618c83ff9f5cab25)
-        Me.c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, Me.Width, Me.Height, Me.c33a8c433d046ab22a25aa443f4f16d31, Me.c50e2dff3001f4176618c83ff9f5cab25, True)
+        Me.c010df4054a3440f976116b4e82a67aac.ObtenerDimensiones(Me.anchoAnterior, Me.altoAnterior)
+        Me.c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, Me.Width, Me.Height, Me.anchoAnterior, Me.altoAnterior, True)
 
         ' After resizing, the two stored dimensions are overwritten with the form's actual size.
-        Me.c33a8c433d046ab22a25aa443f4f16d31 = Me.Width
-        Me.c50e2dff3001f4176618c83ff9f5cab25 = Me.Height
+        Me.anchoAnterior = Me.Width
+        Me.altoAnterior = Me.Height
 
     End Sub
 
@@ -178,13 +178,13 @@ Partial Public Class frm_ProductoTexGenerico
         Get
             ' Only the first call's arguments are used. Later calls ignore them and just bring the
             ' existing form to the front with Activate.
-            If (c4c920c32a0a4236fcca610ec869a74c3 Is Nothing) Then
-                c4c920c32a0a4236fcca610ec869a74c3 = New frm_ProductoTexGenerico(conexion, disco, proc, tamaño, idiomaTrad)
+            If (instancia Is Nothing) Then
+                instancia = New frm_ProductoTexGenerico(conexion, disco, proc, tamaño, idiomaTrad)
             Else
-                c4c920c32a0a4236fcca610ec869a74c3.Activate()
+                instancia.Activate()
             End If
 
-            Return c4c920c32a0a4236fcca610ec869a74c3
+            Return instancia
         End Get
     End Property
 
@@ -198,8 +198,8 @@ Partial Public Class frm_ProductoTexGenerico
         ' to "", so forms built that way always go through translation.
         If c1f0f05b2cad43004687908cb6a642499 <> "IDIOMA_ESPAÑOL" Then
             c5f22581ed1d2284c4df9683d766fce69 = False
-            Me.c6c18eb4ed9f9fd842a667463ed4d3d1a = New Utilidades.Idiomas
-            Me.c6c18eb4ed9f9fd842a667463ed4d3d1a.TraducirFormulario(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me)
+            Me.traductor = New Utilidades.Idiomas
+            Me.traductor.TraducirFormulario(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me)
             c5f22581ed1d2284c4df9683d766fce69 = True
         End If
     End Sub
