@@ -92,8 +92,8 @@ Partial Public Class frmGenerica
         _PermisoUsuarioLogado = c1f0f05b2cad43004687908cb6a642499
         UtilidadesBD = New Utilidades1Net(c8c325b12392febcfa2a4701dd2b933cf, ValorSerieLicencia, EmpresaLicencia, XX, Application.StartupPath)
         ' El tamaño del diseño, si el equipo no tiene otro guardado en Pantallas.
-        c33a8c433d046ab22a25aa443f4f16d31 = Width
-        c50e2dff3001f4176618c83ff9f5cab25 = Height
+        anchoAnterior = Width
+        altoAnterior = Height
     End Sub
 
     ''' <summary>Las familias de la tabla de familias en el panel táctil.</summary>

@@ -8,7 +8,7 @@ Partial Public Class frmGenerica
 
 
     Dim c16ddb025bab8dd7bed06e7bc6ff5b905 As OleDbConnection
-    Dim c7c674758be26e93c39151a671e758909 As OleDbConnection
+    Dim conexionInformes As OleDbConnection
     Dim c010df4054a3440f976116b4e82a67aac As RedimensionarNet
     Dim cd2965f9587991264464a2c52eaa7cb7d As ColorearNet
 
@@ -16,23 +16,23 @@ Partial Public Class frmGenerica
     Dim c15b4880dfa85a9a37665ac210beea30f As String
     Dim c11f2a664e08cfb0fc71385b86c2bdddf As String
 
-    Dim c33a8c433d046ab22a25aa443f4f16d31 As Double
-    Dim c50e2dff3001f4176618c83ff9f5cab25 As Double
+    Dim anchoAnterior As Double
+    Dim altoAnterior As Double
 
     Dim c1f0f05b2cad43004687908cb6a642499 As String
     Dim cb0bd2ff60802cf34b86b1f16b6823ac1 As String
-    Dim c43eaf6be8e833062c6cc0ac74d442551 As String
+    Dim nombreBD As String
 
-    Dim c6c18eb4ed9f9fd842a667463ed4d3d1a As IdiomasNet
+    Dim traductor As IdiomasNet
 
-    Dim c167dc4e3e1d6d130e2321c60034af443 As System.Drawing.Color
+    Dim colorLetra As System.Drawing.Color
 
     '   Propiedades para los datos del padre
 
 #End Region
 
 #Region "Singleton"
-    Private Shared c4c920c32a0a4236fcca610ec869a74c3 As frmGenerica
+    Private Shared unicaInstancia As frmGenerica
 #End Region
 
 #Region "WindowsFormsDesigner "
@@ -89,7 +89,7 @@ Partial Public Class frmGenerica
 
         AbroConexionInformes()
         ' Must run after the main connection is assigned, since the name is read from it.
-        c43eaf6be8e833062c6cc0ac74d442551 = obtenerNombreBD()
+        nombreBD = obtenerNombreBD()
 
         lanzarPrincipal()
     End Sub
@@ -109,7 +109,7 @@ Partial Public Class frmGenerica
         cb0bd2ff60802cf34b86b1f16b6823ac1 = c15b4880dfa85a9a37665ac210beea30f & c11f2a664e08cfb0fc71385b86c2bdddf
 
         AbroConexionInformes()
-        c43eaf6be8e833062c6cc0ac74d442551 = obtenerNombreBD()
+        nombreBD = obtenerNombreBD()
 
         lanzarPrincipal()
 
@@ -123,12 +123,12 @@ Partial Public Class frmGenerica
         Get
             ' The first call builds the form with these arguments; later calls ignore them and
             ' only bring the existing instance to the front.
-            If c4c920c32a0a4236fcca610ec869a74c3 Is Nothing Then
-                c4c920c32a0a4236fcca610ec869a74c3 = New frmGenerica(conexion, disco, proc, idiomaTrad)
+            If unicaInstancia Is Nothing Then
+                unicaInstancia = New frmGenerica(conexion, disco, proc, idiomaTrad)
             Else
-                c4c920c32a0a4236fcca610ec869a74c3.Activate()
+                unicaInstancia.Activate()
             End If
-            Return c4c920c32a0a4236fcca610ec869a74c3
+            Return unicaInstancia
         End Get
     End Property
     '**********************************
@@ -139,15 +139,15 @@ Partial Public Class frmGenerica
         ' has been scaled.
         Call InicializaVariables()
         Call cd2965f9587991264464a2c52eaa7cb7d.ColorearFormulario(Me)
-        Call c010df4054a3440f976116b4e82a67aac.ObtenerDimensiones(c33a8c433d046ab22a25aa443f4f16d31, c50e2dff3001f4176618c83ff9f5cab25)
+        Call c010df4054a3440f976116b4e82a67aac.ObtenerDimensiones(anchoAnterior, altoAnterior)
         ' Scales from the current size to the saved dimensions; the fields are then overwritten
         ' with the real size so the next resize starts from it.
-        Call c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, Me.Width, Me.Height, c33a8c433d046ab22a25aa443f4f16d31, c50e2dff3001f4176618c83ff9f5cab25, True)
-        c33a8c433d046ab22a25aa443f4f16d31 = Me.Width
-        c50e2dff3001f4176618c83ff9f5cab25 = Me.Height
+        Call c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, Me.Width, Me.Height, anchoAnterior, altoAnterior, True)
+        anchoAnterior = Me.Width
+        altoAnterior = Me.Height
         Call Traduccion()
 
-        c167dc4e3e1d6d130e2321c60034af443 = cd2965f9587991264464a2c52eaa7cb7d.Obtenercolorletra
+        colorLetra = cd2965f9587991264464a2c52eaa7cb7d.Obtenercolorletra
         color_padre = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorHijo
         color_resalto = cd2965f9587991264464a2c52eaa7cb7d.ObtenerColor_Resalto
         color_boton = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorFondoBoton
@@ -165,8 +165,8 @@ Partial Public Class frmGenerica
         ' never sets it, and Nothing compares as an empty string in Visual Basic, so that form is
         ' translated.
         If c1f0f05b2cad43004687908cb6a642499 <> "SinTraduccion" Then
-            c6c18eb4ed9f9fd842a667463ed4d3d1a = New IdiomasNet
-            Call c6c18eb4ed9f9fd842a667463ed4d3d1a.TraducirFormulario(c16ddb025bab8dd7bed06e7bc6ff5b905, Me)
+            traductor = New IdiomasNet
+            Call traductor.TraducirFormulario(c16ddb025bab8dd7bed06e7bc6ff5b905, Me)
 
         End If
 
@@ -177,7 +177,7 @@ Partial Public Class frmGenerica
 
         Dim cad As String = "provider=Microsoft.jet.oledb.4.0;data source=" & System.Windows.Forms.Application.StartupPath & "\ATLAS.MDB"
         ' The connection is only created here, not opened.
-        c7c674758be26e93c39151a671e758909 = New OleDbConnection(cad)
+        conexionInformes = New OleDbConnection(cad)
     End Sub
 
     Private Sub AbrirFuente()
@@ -244,8 +244,8 @@ Partial Public Class frmGenerica
     End Sub
 
     Private Sub frmGenerica_ResizeBegin(sender As Object, e As EventArgs) Handles Me.ResizeBegin
-        c33a8c433d046ab22a25aa443f4f16d31 = Me.Width
-        c50e2dff3001f4176618c83ff9f5cab25 = Me.Height
+        anchoAnterior = Me.Width
+        altoAnterior = Me.Height
     End Sub
 
     Private Sub frmGenerica_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
@@ -253,15 +253,15 @@ Partial Public Class frmGenerica
         Dim alto As Double = Me.Height
         ' The form is put back to the size it had at ResizeBegin, so the scaling below goes from
         ' that size to the size the user dragged to.
-        Me.Width = CInt(c33a8c433d046ab22a25aa443f4f16d31)
-        Me.Height = CInt(c50e2dff3001f4176618c83ff9f5cab25)
+        Me.Width = CInt(anchoAnterior)
+        Me.Height = CInt(altoAnterior)
         ' The argument order is (from width, from height, to width, to height), the same pattern
         ' used in lanzarPrincipal.
-        c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, c33a8c433d046ab22a25aa443f4f16d31, c50e2dff3001f4176618c83ff9f5cab25, ancho, alto, True)
+        c010df4054a3440f976116b4e82a67aac.CambiarTamaño(Me, anchoAnterior, altoAnterior, ancho, alto, True)
         ' The new size is stored so the next drag scales from here and not from the original
         ' layout.
-        c33a8c433d046ab22a25aa443f4f16d31 = Me.Width
-        c50e2dff3001f4176618c83ff9f5cab25 = Me.Height
+        anchoAnterior = Me.Width
+        altoAnterior = Me.Height
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
