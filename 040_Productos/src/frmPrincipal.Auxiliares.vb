@@ -4,12 +4,12 @@ Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
 
-    Private c8c325b12392febcfa2a4701dd2b933cf As ConexionNet
+    Private conexionDatos As ConexionNet
     Private cc8c8fe2b5c35619ebf858c34c22de56b As Utilidades1Net
     Private c18c0cb159742bf9cc91af470e06d2d03 As Integer
     Private ca23ed19e2adf7c4a0e7d8e0a4fb98075 As String
-    Private c7955b070bf696331422e3f1af30e0abc As String
-    Private c0478ff9b4d2b468be3cb50249c48456f As Long
+    Private colorElegido As String
+    Private codEmpleado As Long
     Private c16ddb025bab8dd7bed06e7bc6ff5b905 As System.Data.OleDb.OleDbConnection
     Private c010df4054a3440f976116b4e82a67aac As RedimensionarNet
     Private c15b4880dfa85a9a37665ac210beea30f As String
@@ -96,13 +96,13 @@ Partial Public Class frmPrincipal
 
             ' This reads Bt_color.Tag while the new value was written to sender.Tag, so the two
             ' match only when Bt_color raised the event.
-            c7955b070bf696331422e3f1af30e0abc = Me.Bt_color.Tag
+            colorElegido = Me.Bt_color.Tag
 
 
         End If
         ' This also runs on Cancel, so the button shows the last stored colour again. Alpha is
         ' forced to 255, so the stored ARGB value always paints opaque.
-        Bt_color.BackColor = Color.FromArgb(255, Color.FromArgb(CInt(c7955b070bf696331422e3f1af30e0abc)))
+        Bt_color.BackColor = Color.FromArgb(255, Color.FromArgb(CInt(colorElegido)))
 
     End Sub
 
@@ -143,10 +143,10 @@ Partial Public Class frmPrincipal
                 ' skips both.
                 If answer = 1 Then
                     ''B.D. Local
-                    Me.c8c325b12392febcfa2a4701dd2b933cf.Update_BD_Local("TProductos_Servicios", campos, "", False, "ID=" & c18c0cb159742bf9cc91af470e06d2d03, False, "", "", "", -1)
+                    Me.conexionDatos.Update_BD_Local("TProductos_Servicios", campos, "", False, "ID=" & c18c0cb159742bf9cc91af470e06d2d03, False, "", "", "", -1)
                     ' The incident is written only after Update_BD_Local returns, and it includes
                     ' the product name.
-                    Me.c8c325b12392febcfa2a4701dd2b933cf.GenerarIncidencia("TProductos_Servicios", "", "", "", "Products_actualiza_nombre", c0478ff9b4d2b468be3cb50249c48456f, "Stock_total a cero en el producto " & txt_nombre.Text)
+                    Me.conexionDatos.GenerarIncidencia("TProductos_Servicios", "", "", "", "Products_actualiza_nombre", codEmpleado, "Stock_total a cero en el producto " & txt_nombre.Text)
                 End If
 
 
@@ -176,7 +176,7 @@ Partial Public Class frmPrincipal
     Function ExisteConsentimientoVeriFactu() As Boolean
         Dim result As Boolean = False
         ' Any returned row counts as consent. The reader is closed before the result is returned.
-        Dim consulta = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9209))
+        Dim consulta = conexionDatos.ConsultaBD_DataTableReader(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9209))
 
         If consulta.Read Then
             result = True
@@ -191,7 +191,7 @@ Partial Public Class frmPrincipal
 
         ''en la tabla empresa
         Dim res As Boolean
-        Dim consulta = c8c325b12392febcfa2a4701dd2b933cf.ConsultaBD_DataTableReader(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9359))
+        Dim consulta = conexionDatos.ConsultaBD_DataTableReader(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9359))
 
         If consulta.Read Then
             If consulta(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9495)) = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9506) Then
@@ -204,7 +204,7 @@ Partial Public Class frmPrincipal
             res = False
             ' When no row is found, the result is False and GrabacionBD is called with a fixed
             ' statement.
-            c8c325b12392febcfa2a4701dd2b933cf.GrabacionBD(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9511))
+            conexionDatos.GrabacionBD(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(9511))
         End If
 
         consulta.Close()
@@ -229,7 +229,7 @@ Partial Public Class frmPrincipal
             If Me.TieneActivadoVeriFactu Then
                 If Me.ExisteConsentimientoVeriFactu Then
 
-                    Dim ConP As New FacturacionElectronicaPV.ConexionNet(Me.c8c325b12392febcfa2a4701dd2b933cf._conexion)
+                    Dim ConP As New FacturacionElectronicaPV.ConexionNet(Me.conexionDatos._conexion)
                     ' An invalid tax returns True at once, skipping the required-field checks and
                     ' the highlight colour.
                     If FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(ConP, txt_impuesto.Text, False) = False Then
