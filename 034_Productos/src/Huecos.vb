@@ -1,4 +1,4 @@
-' Piezas que los ficheros de la parte usan y que el primer commit no trae (ver el informe de la parte).
+' Piezas que los ficheros de la parte usan y que no se declaran en otro sitio.
 
 Namespace A
     ''' <summary>
@@ -85,7 +85,7 @@ Public Module Constantes
     Public Const Modificar As String = "Modificar"
 End Module
 
-''' <summary>Tablas del producto por talla y color (Producto y Producto_t_c, las que lee frm_ProductoTexTallaColor.7).</summary>
+''' <summary>Tablas del producto por talla y color (Producto y Producto_t_c, las que lee frm_ProductoTexTallaColor.Auxiliares).</summary>
 Public Class Tablas
     Public Const TextilTallaColores As String = "Producto_t_c"
 End Class

@@ -1,7 +1,7 @@
 Imports Utilidades
 
-' Lo que los fragmentos de frm_Principal leen y no declaran: cada nombre se une al objeto que sí se crea
-' (un mismo colaborador aparece con varios nombres en los fragmentos) y los métodos que llaman y no están.
+' Lo que las partes de frm_Principal leen y no declaran: cada nombre se une al objeto que sí se crea
+' (un mismo colaborador aparece con varios nombres en las partes) y los métodos que llaman y no están.
 Partial Public Class frm_Principal
 
 #Region "Otros nombres de los mismos objetos"
@@ -158,7 +158,7 @@ Partial Public Class frm_Principal
     End Property
 #End Region
 
-    ''' <summary>Los campos de frm_Principal.4 que nombran los mismos objetos (declarados allí y nunca asignados).</summary>
+    ''' <summary>Los campos de frm_Principal.Edicion que nombran los mismos objetos (declarados allí y nunca asignados).</summary>
     Private Sub UnirNombres()
         ConectorP = conexion
         miconex = objConexionBD

@@ -1,6 +1,6 @@
 Imports Utilidades
 
-' Lo que los fragmentos de frm_ProdElaborado leen y no declaran: cada nombre se une al objeto que sí se
+' Lo que las partes de frm_ProdElaborado leen y no declaran: cada nombre se une al objeto que sí se
 ' crea (conn, VI, RecursosRed, refresColores, la ConexionBD de Load) y los campos que nadie declaró.
 Partial Public Class frm_ProdElaborado
 
@@ -130,7 +130,7 @@ Partial Public Class frm_ProdElaborado
     Private esNuevo As Boolean
     Private Const valor_defecto_autonumerico As String = "0"
 
-    ''' <summary>Los campos de los otros fragmentos que nombran los mismos objetos (declarados y nunca asignados).</summary>
+    ''' <summary>Los campos de las otras partes que nombran los mismos objetos (declarados y nunca asignados).</summary>
     Private Sub UnirNombres()
         formPrincipal = VI : ClsProducto = VI : _Principal = VI
         _conexion = conn : c_dbConn = conn

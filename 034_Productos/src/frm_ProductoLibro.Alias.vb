@@ -1,6 +1,6 @@
 Imports Utilidades
 
-' Lo que los fragmentos de frm_ProductoLibro leen y no declaran: cada nombre se une al objeto que sí se
+' Lo que las partes de frm_ProductoLibro leen y no declaran: cada nombre se une al objeto que sí se
 ' crea (ConexionManual, MiPrincipal, redimensionar, Colores, la ConexionBD de Load) y los campos que nadie declaró.
 Partial Public Class frm_ProductoLibro
 
@@ -103,7 +103,7 @@ Partial Public Class frm_ProductoLibro
             Return idProductoActual
         End Get
     End Property
-    ''' <summary>Tienda y migración con que se graba (los de frm_ProductoLibro.7).</summary>
+    ''' <summary>Tienda y migración con que se graba (los de frm_ProductoLibro.Auxiliares).</summary>
     Private ReadOnly Property codigoLic As String
         Get
             Return codEmpresa
@@ -151,7 +151,7 @@ Partial Public Class frm_ProductoLibro
     Private Const propAgregar As String = "Nuevo"
     Private Const propModificar As String = "Modificando"
 
-    ''' <summary>Los campos de los otros fragmentos que nombran los mismos objetos (declarados y nunca asignados).</summary>
+    ''' <summary>Los campos de las otras partes que nombran los mismos objetos (declarados y nunca asignados).</summary>
     Private Sub UnirNombres()
         frmPrincipal = MiPrincipal : _Principal = MiPrincipal : objPrincipal = MiPrincipal
         conexion = ConexionManual : cn = ConexionManual : conn = ConexionManual

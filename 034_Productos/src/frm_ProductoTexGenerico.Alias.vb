@@ -1,7 +1,7 @@
 Imports Utilidades
 
-' Lo que los fragmentos de frm_ProductoTexGenerico leen y no declaran. Los campos de frm_ProductoTexGenerico.2
-' llevan los nombres del ofuscador (c<hex>); aquí cada nombre legible se une al campo que sí se asigna:
+' Lo que las partes de frm_ProductoTexGenerico leen y no declaran. Aquí cada nombre legible se une al campo de
+' frm_ProductoTexGenerico.Inicio que sí se asigna:
 ' la conexión, disco, procesador, idioma, Principal, Redimensionar, Colorear, el nombre de la base y la
 ' BindingSource de la rejilla.
 Partial Public Class frm_ProductoTexGenerico
@@ -196,7 +196,7 @@ Partial Public Class frm_ProductoTexGenerico
     ''' <summary>Cadenas ocultas de este formulario (GetOculto): los datos están ocultos y no se suministran.</summary>
     Private ReadOnly _Encript As New CadenasOcultas
 
-    ''' <summary>Los campos de los otros fragmentos que nombran los mismos objetos (declarados y nunca asignados).</summary>
+    ''' <summary>Los campos de las otras partes que nombran los mismos objetos (declarados y nunca asignados).</summary>
     Private Sub UnirNombres()
         objPrincipal = miPrincipal
         Conexion = c16ddb025bab8dd7bed06e7bc6ff5b905 : cn = c16ddb025bab8dd7bed06e7bc6ff5b905

@@ -1,6 +1,6 @@
 Imports Utilidades
 
-' Lo que los fragmentos de frm_ProductoTexTallaColor leen y no declaran: cada nombre se une al objeto que
+' Lo que las partes de frm_ProductoTexTallaColor leen y no declaran: cada nombre se une al objeto que
 ' sí se crea (conexion, disco, proc, VariablesGlobales, gRedimensionar, gColorear, la ConexionBD de Load,
 ' las listas de colores y tallas asignados) y los campos que nadie declaró. Las consultas de tallas y
 ' colores están ocultas (ConsultabaseProducto): esos trabajos no funcionan sin ellas.
@@ -264,7 +264,7 @@ Partial Public Class frm_ProductoTexTallaColor
     ''' <summary>Condición de las grabaciones de la tabla de tallas y colores.</summary>
     Private Const obtenerWhere As String = "p_Codigo = "
 
-    ''' <summary>Los campos de los otros fragmentos que nombran los mismos objetos (declarados y nunca asignados).</summary>
+    ''' <summary>Los campos de las otras partes que nombran los mismos objetos (declarados y nunca asignados).</summary>
     Private Sub UnirNombres()
         cn = conexion
         cl_princ = VariablesGlobales : objPrincipal = VariablesGlobales

@@ -1,4 +1,4 @@
-' Lo que los trozos de frmGenerica usan y no declaran: los nombres con que cada trozo llama a la conexión, la licencia y
+' Lo que las partes de frmGenerica usan y no declaran: los nombres con que cada parte llama a la conexión, la licencia y
 ' los colores (se unen aquí a los que crea el constructor), los textos ocultos (idiomas.DevuelveTexto) y las constantes
 ' gC* de su fichero de textos, que no está en el repositorio (valen ""): la tabla de familias, su columna de código y
 ' los mensajes. Las familias, sus datos y sus productos se leen de esa tabla, así que no llegan a cargarse.
@@ -77,7 +77,7 @@ Partial Public Class frmGenerica
         End Get
     End Property
 
-    ''' <summary>Lo primero de lanzarPrincipal: une los nombres que leen los trozos con lo que crea el constructor.</summary>
+    ''' <summary>Lo primero de lanzarPrincipal: une los nombres que leen las partes con lo que crea el constructor.</summary>
     Private Sub InicializaVariables()
         connectionString = c16ddb025bab8dd7bed06e7bc6ff5b905
         cn = c16ddb025bab8dd7bed06e7bc6ff5b905

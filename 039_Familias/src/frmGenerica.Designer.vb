@@ -1,4 +1,4 @@
-' Diseño de frmGenerica: el primer commit no trae su diseñador ni su .resx; disposición sencilla.
+' Diseño de frmGenerica, sin .resx; disposición sencilla.
 Partial Public Class frmGenerica
 
     <System.Diagnostics.DebuggerStepThrough()>

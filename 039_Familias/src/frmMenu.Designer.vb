@@ -1,4 +1,4 @@
-' Diseño de frmMenu: el primer commit no trae su diseñador ni su .resx; disposición sencilla.
+' Diseño de frmMenu, sin .resx; disposición sencilla.
 Partial Public Class frmMenu
 
     <System.Diagnostics.DebuggerStepThrough()>

@@ -1,4 +1,4 @@
-' Lo que los trozos de frmMenu usan y no declaran: los nombres con que cada trozo llama a la conexión, los colores y
+' Lo que las partes de frmMenu usan y no declaran: los nombres con que cada parte llama a la conexión, los colores y
 ' las utilidades (se unen aquí a los que asigna el constructor), la lista de menús, sus datos, sus platos y su grabación.
 Imports UtilidadesNet
 
@@ -24,7 +24,7 @@ Partial Public Class frmMenu
     ' Mensajes de los avisos: sus textos no están en el repositorio.
     Private msgAñadir_lbproductospostre, msgCodNumNoMostrado, msgNoDescripcion, msgNoImp, msgNoName, msgNoPosicion, msgProductoAñadido, msgSinPvp, titulo_msg As String
 
-    ''' <summary>La conexión del formulario con los nombres que usan Load y los trozos .3 y .4.</summary>
+    ''' <summary>La conexión del formulario con los nombres que usan Load, frmMenu.Carga y frmMenu.Edicion.</summary>
     Private Property _conex As ConexionNet
         Get
             Return conexionNet
@@ -78,7 +78,7 @@ Partial Public Class frmMenu
         Return TextosOcultos.Texto(n)
     End Function
 
-    ''' <summary>Une los nombres que cada trozo lee con los objetos que crea el constructor.</summary>
+    ''' <summary>Une los nombres que cada parte lee con los objetos que crea el constructor.</summary>
     Private Sub Inicializar_Parametros()
         ' El tamaño del diseño, si el equipo no tiene otro guardado en Pantallas.
         ancho = Width

@@ -1,4 +1,4 @@
-' Diseño de frmMenuFast: el primer commit no trae su diseñador ni su .resx; disposición sencilla.
+' Diseño de frmMenuFast, sin .resx; disposición sencilla.
 Partial Public Class frmMenuFast
 
     <System.Diagnostics.DebuggerStepThrough()>

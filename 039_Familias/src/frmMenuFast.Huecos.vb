@@ -1,4 +1,4 @@
-' Lo que los trozos de frmMenuFast usan y no declaran: los nombres con que cada trozo llama a la conexión (Datos,
+' Lo que las partes de frmMenuFast usan y no declaran: los nombres con que cada parte llama a la conexión (Datos,
 ' conServ), los colores (General) y la licencia (Licencias), que se unen aquí a los que crea el constructor; la lista de
 ' menús (TbFamiliasMenu), sus datos, sus platos (TbFamiliasMenuItems) y su grabación.
 Imports UtilidadesNet
@@ -55,7 +55,7 @@ Partial Public Class frmMenuFast
         End Get
     End Property
 
-    ''' <summary>Lo primero de lanzarPrincipal: une los nombres que leen los trozos con lo que crea el constructor.</summary>
+    ''' <summary>Lo primero de lanzarPrincipal: une los nombres que leen las partes con lo que crea el constructor.</summary>
     Private Sub MenuGeneradorFast()
         colorear = ColorearNet
         redimensionar = RedimisionarNet

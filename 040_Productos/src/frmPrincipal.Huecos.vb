@@ -1,6 +1,7 @@
-' Lo que los trozos de frmPrincipal (la ficha de productos de restaurante) usan y no declaran: los campos del
-' constructor (.2), los nombres con que .3 y .5 llaman a la conexión y a las utilidades (se unen aquí a los que crea el
-' constructor), VariablesGlobales, el límite de productos y Instance, con la que la abre 014_Mantenimiento.
+' Lo que las partes de frmPrincipal (la ficha de productos de restaurante) usan y no declaran: los campos del
+' constructor (frmPrincipal.Inicio), los nombres con que frmPrincipal.Ficha y frmPrincipal.Campos llaman a la
+' conexión y a las utilidades (se unen aquí a los que crea el constructor), VariablesGlobales, el límite de
+' productos y Instance, con la que la abre 014_Mantenimiento.
 Imports UtilidadesNet
 
 Partial Public Class frmPrincipal
@@ -41,7 +42,7 @@ Partial Public Class frmPrincipal
         End Get
     End Property
 
-    ''' <summary>La conexión con el nombre con que la llaman .3 y .5.</summary>
+    ''' <summary>La conexión con el nombre con que la llaman frmPrincipal.Ficha y frmPrincipal.Campos.</summary>
     Private ReadOnly Property Fachada As ConexionNet
         Get
             Return _cnn
@@ -67,7 +68,7 @@ Partial Public Class frmPrincipal
         Return "SELECT MAX(ID) AS ID FROM " & tabla
     End Function
 
-    ''' <summary>Crea los controles, toma los colores del programa y une los nombres de cada trozo.</summary>
+    ''' <summary>Crea los controles, toma los colores del programa y une los nombres de cada parte.</summary>
     Public Sub lanzarPrincipal()
         InitializeComponent()
         _cfg.ColorearFormulario(Me)
