@@ -69,7 +69,7 @@ Partial Public Class frm_ProductoTexGenerico
     End Property
     Private ReadOnly Property _Colorear As Colorear
         Get
-            Return cd2965f9587991264464a2c52eaa7cb7d
+            Return temaColores
         End Get
     End Property
     Private Property _AnchoAnterior As Double
@@ -136,7 +136,7 @@ Partial Public Class frm_ProductoTexGenerico
     End Property
     Private ReadOnly Property oRestricciones As Colorear
         Get
-            Return cd2965f9587991264464a2c52eaa7cb7d
+            Return temaColores
         End Get
     End Property
     Private Property idProducto As Long
@@ -201,7 +201,7 @@ Partial Public Class frm_ProductoTexGenerico
         objPrincipal = miPrincipal
         Conexion = c16ddb025bab8dd7bed06e7bc6ff5b905 : cn = c16ddb025bab8dd7bed06e7bc6ff5b905
         objRedimensionar = c010df4054a3440f976116b4e82a67aac : Redimensionar = c010df4054a3440f976116b4e82a67aac
-        ObjColorear = cd2965f9587991264464a2c52eaa7cb7d : Colores = cd2965f9587991264464a2c52eaa7cb7d
+        ObjColorear = temaColores : Colores = temaColores
         ObjVariablesIniciales = c58d2b07892fed036f78fd1831ce8dd42
         ListadoConfiguracion = c15b4880dfa85a9a37665ac210beea30f : Vista = c11f2a664e08cfb0fc71385b86c2bdddf : CadenaConfRegional = c1f0f05b2cad43004687908cb6a642499
         Utiles = _Utilidades2 : DatosProductos1 = _ConBase

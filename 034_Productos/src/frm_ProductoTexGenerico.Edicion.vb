@@ -12,13 +12,13 @@ Partial Public Class frm_ProductoTexGenerico
     '************************************ Todo referente al nuevo codigo ***************************
     '*****************************************************************************************************
 
-    Dim c8c325b12392febcfa2a4701dd2b933cf As Utilidades.ConexionBD
-    Dim c1ad6a945ab087d7e3a180fe59931fc36 As Long
+    Dim baseDatos As Utilidades.ConexionBD
+    Dim codigoProducto As Long
 
     ''' <summary>
     ''' Holds "", "Alta", "Modificando" or "Eliminando". ModoCambios treats "" as no mode pending.
     ''' </summary>
-    Dim c0feeb96218b304e252176780741e82aa As String         'Contendra si la ende alta, baja o modificar
+    Dim QueEstaHaciendo As String         'Contendra si la ende alta, baja o modificar
 
 
     ''' <summary>
@@ -118,22 +118,22 @@ Partial Public Class frm_ProductoTexGenerico
     End Sub
 
     Private Sub Campo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodProveedor.GotFocus, cbTemporada.GotFocus
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenerColor_Foco
+        sender.BackColor = temaColores.ObtenerColor_Foco
 
     End Sub
 
     Private Sub Campo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodProveedor.LostFocus, cbTemporada.LostFocus
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorTextBox
+        sender.BackColor = temaColores.ObtenercolorTextBox
 
 
     End Sub
 
     Private Sub txtCodProveedor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodProveedor.TextChanged
 
-        ' Edits switch the form into change mode only when both c5f22581ed1d2284c4df9683d766fce69
+        ' Edits switch the form into change mode only when both eventosActivos
         ' and ca7b8cba6c91d3edb9999d9623a5fcba3 are True.
         If ca7b8cba6c91d3edb9999d9623a5fcba3 Then
-            If c5f22581ed1d2284c4df9683d766fce69 Then
+            If eventosActivos Then
                 ModoCambios()
             End If
         End If
@@ -148,8 +148,8 @@ Partial Public Class frm_ProductoTexGenerico
         lblMensajeEliminar.Visible = False
         ' The mode is set only when none is pending, so an "Alta" or "Eliminando" already in
         ' progress is not overwritten by "Modificando".
-        If c0feeb96218b304e252176780741e82aa = "" Then
-            c0feeb96218b304e252176780741e82aa = "Modificando"
+        If QueEstaHaciendo = "" Then
+            QueEstaHaciendo = "Modificando"
             MostrarInfoModo("Modificando")
         End If
 
@@ -159,7 +159,7 @@ Partial Public Class frm_ProductoTexGenerico
         SalirModoCambios()
         ' AltaProducto forces ca7b8cba6c91d3edb9999d9623a5fcba3 to True, so cancelling reloads it
         ' for this form's Name.
-        ca7b8cba6c91d3edb9999d9623a5fcba3 = cd2965f9587991264464a2c52eaa7cb7d.ObtenerRestriccionModificar(Name)
+        ca7b8cba6c91d3edb9999d9623a5fcba3 = temaColores.ObtenerRestriccionModificar(Name)
 
     End Sub
 
@@ -191,16 +191,16 @@ Partial Public Class frm_ProductoTexGenerico
     End Sub
 
     Private Sub cbMarca_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbMarca.GotFocus
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenerColor_Foco
+        sender.BackColor = temaColores.ObtenerColor_Foco
     End Sub
 
     Private Sub cbMarca_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbMarca.LostFocus
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorTextBox
+        sender.BackColor = temaColores.ObtenercolorTextBox
     End Sub
 
     Private Sub Combo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbMarca.SelectedIndexChanged, cbTemporada.SelectedIndexChanged
         If ca7b8cba6c91d3edb9999d9623a5fcba3 Then
-            If c5f22581ed1d2284c4df9683d766fce69 Then
+            If eventosActivos Then
                 ModoCambios()
             End If
         End If
@@ -215,7 +215,7 @@ Partial Public Class frm_ProductoTexGenerico
     End Sub
 
     Private Sub txtNuevoCodigo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenerColor_Foco
+        sender.BackColor = temaColores.ObtenerColor_Foco
     End Sub
 
     Private Sub txtNuevoCodigo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -223,24 +223,24 @@ Partial Public Class frm_ProductoTexGenerico
         ' The barcode is checked only when Enter (character 13) is pressed.
         If Asc(e.KeyChar) = 13 Then
             Dim posicion As Long
-            posicion = miPrincipal.ExisteCodigo(c8c325b12392febcfa2a4701dd2b933cf, txtNuevoCodigo.Text, c1ad6a945ab087d7e3a180fe59931fc36)
+            posicion = miPrincipal.ExisteCodigo(baseDatos, txtNuevoCodigo.Text, codigoProducto)
             ' -1 means the barcode is free. Any other value identifies the product that already
             ' has it.
             If posicion = -1 Then
-                miPrincipal.AñadirCodigoBarras(c8c325b12392febcfa2a4701dd2b933cf, c16ddb025bab8dd7bed06e7bc6ff5b905, txtNuevoCodigo.Text, c1ad6a945ab087d7e3a180fe59931fc36, grid_Codigos, cc594f769789dd1d6768374f8429d0b1c, ce8187fdbbcd2c81ce3e06648ac7c43a1)
+                miPrincipal.AñadirCodigoBarras(baseDatos, c16ddb025bab8dd7bed06e7bc6ff5b905, txtNuevoCodigo.Text, codigoProducto, grid_Codigos, nomTienda, migracion)
                 ' The box is cleared only on success, so a duplicate stays visible to be
                 ' corrected.
                 txtNuevoCodigo.Text = ""
             Else
                 Dim resp As MsgBoxResult
 
-                resp = MsgBox("Ese codigo ya esta asignado a: " & vbCrLf & miPrincipal.obtenernomProdXCodigo(c8c325b12392febcfa2a4701dd2b933cf, Str(posicion)), MsgBoxStyle.Information, "Informacion")
+                resp = MsgBox("Ese codigo ya esta asignado a: " & vbCrLf & miPrincipal.obtenernomProdXCodigo(baseDatos, Str(posicion)), MsgBoxStyle.Information, "Informacion")
             End If
         End If
     End Sub
 
     Private Sub txtNuevoCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        sender.BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorTextBox
+        sender.BackColor = temaColores.ObtenercolorTextBox
     End Sub
 
     Private Sub EliminarCodigo(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -302,15 +302,15 @@ Partial Public Class frm_ProductoTexGenerico
             ' LimpiarCampos sets txtcodigo to "0", so it must run before darcodigo fills in the
             ' new code.
             LimpiarCampos()
-            miPrincipal.darcodigo(c8c325b12392febcfa2a4701dd2b933cf, c1ad6a945ab087d7e3a180fe59931fc36, txtcodigo)
+            miPrincipal.darcodigo(baseDatos, codigoProducto, txtcodigo)
 
 
             ' The stock field is made editable for the new product.
             txtStock.ReadOnly = False
 
             txtnombre.Focus()
-            c0feeb96218b304e252176780741e82aa = "Alta"
-            MostrarInfoModo(c0feeb96218b304e252176780741e82aa)
+            QueEstaHaciendo = "Alta"
+            MostrarInfoModo(QueEstaHaciendo)
         Else
             Dim frmLi As New Avisos.frmAvisoLimite(c16ddb025bab8dd7bed06e7bc6ff5b905, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c010df4054a3440f976116b4e82a67aac, c1f0f05b2cad43004687908cb6a642499, "productos")
 
@@ -415,7 +415,7 @@ Partial Public Class frm_ProductoTexGenerico
             ' ModoCambios hides lblMensajeEliminar and may set "Modificando", so the delete mode
             ' and its message are set after it.
             ModoCambios()
-            c0feeb96218b304e252176780741e82aa = "Eliminando"
+            QueEstaHaciendo = "Eliminando"
             MostrarInfoModo("Eliminando")
             lblMensajeEliminar.Visible = True
         End If

@@ -16,7 +16,7 @@ Partial Public Class frm_ProductoTexGenerico
     Private nombreBD As String
     Private traductor As Utilidades.Idiomas
     Private c010df4054a3440f976116b4e82a67aac As Redimensionar
-    Private cd2965f9587991264464a2c52eaa7cb7d As Utilidades.Colorear
+    Private temaColores As Utilidades.Colorear
     Private c58d2b07892fed036f78fd1831ce8dd42 As New Utilidades.VariablesIniciales
     Private c15b4880dfa85a9a37665ac210beea30f As String
     Private c11f2a664e08cfb0fc71385b86c2bdddf As String
@@ -32,10 +32,10 @@ Partial Public Class frm_ProductoTexGenerico
 
 #Region "LOCAL PROPERTIES"
 
-    Dim c5f22581ed1d2284c4df9683d766fce69 As Boolean = True
+    Dim eventosActivos As Boolean = True
     Dim ca7b8cba6c91d3edb9999d9623a5fcba3 As Boolean = True
-    Dim ce8187fdbbcd2c81ce3e06648ac7c43a1 As Boolean = False
-    Private cc594f769789dd1d6768374f8429d0b1c As String = ""
+    Dim migracion As Boolean = False
+    Private nomTienda As String = ""
     Dim ce1d0cbd4785a8585240227742e9656f1 As Integer = 2
     ''' <summary>
     ''' With the integer -1 assigned to a String, these fields start as the text "-1", not a number.
@@ -129,19 +129,19 @@ Partial Public Class frm_ProductoTexGenerico
 
         ' This flag is held False while the call below runs and set back to True afterwards.
         ' Translation does the same.
-        c5f22581ed1d2284c4df9683d766fce69 = False
+        eventosActivos = False
 
         Me.InicializarControles()
 
-        c5f22581ed1d2284c4df9683d766fce69 = True
+        eventosActivos = True
 
         '---------------------------
         ' LLamada a la clase colorear
         '---------------------------
-        Me.cd2965f9587991264464a2c52eaa7cb7d = New Utilidades.Colorear(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me.c15b4880dfa85a9a37665ac210beea30f, Me.c11f2a664e08cfb0fc71385b86c2bdddf, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & ".Formularios." & Me.GetType.ToString)
+        Me.temaColores = New Utilidades.Colorear(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me.c15b4880dfa85a9a37665ac210beea30f, Me.c11f2a664e08cfb0fc71385b86c2bdddf, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & ".Formularios." & Me.GetType.ToString)
         ' Colours are looked up with the key built just above: the assembly name, ".Formularios."
         ' and this form's full type name.
-        Me.cd2965f9587991264464a2c52eaa7cb7d.ColorearFormulario(Me)
+        Me.temaColores.ColorearFormulario(Me)
 
         ' ObtenerDimensiones gets the two stored dimensions, which CambiarTamaño then uses
         ' together with the current Width and Height.
@@ -197,10 +197,10 @@ Partial Public Class frm_ProductoTexGenerico
         ' The parameterless constructor never sets the language, and in VB Nothing compares equal
         ' to "", so forms built that way always go through translation.
         If c1f0f05b2cad43004687908cb6a642499 <> "IDIOMA_ESPAÑOL" Then
-            c5f22581ed1d2284c4df9683d766fce69 = False
+            eventosActivos = False
             Me.traductor = New Utilidades.Idiomas
             Me.traductor.TraducirFormulario(Me.c16ddb025bab8dd7bed06e7bc6ff5b905, Me)
-            c5f22581ed1d2284c4df9683d766fce69 = True
+            eventosActivos = True
         End If
     End Sub
 
