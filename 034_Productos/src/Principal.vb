@@ -560,7 +560,7 @@ Public Class Principal
                 ' Reloads so the grid shows the row just inserted, in CBArtProd order.
                 CargarCodigosBarras(con, grid, codigo)
             Else
-                Dim resp = MsgBox("Ese codigo ya está como código principal en su producto " & obtenernomProdXCodigo(bd, Str(existe)), MsgBoxStyle.Information, "Prideza")
+                MsgBox("Ese codigo ya está como código principal en su producto " & obtenernomProdXCodigo(bd, Str(existe)), MsgBoxStyle.Information, "Prideza")
             End If
         End If
     End Sub

@@ -195,7 +195,7 @@ Partial Public Class frm_ProdElaborado
             End If
         Else
             Dim res As MsgBoxResult = MsgBox("Tiene que especificar el código", MsgBoxStyle.Information, "Aviso")
-            Dim s = txtcodigo.Focus()
+            txtcodigo.Focus()
             Return False
         End If
 

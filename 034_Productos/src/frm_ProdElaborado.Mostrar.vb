@@ -140,7 +140,7 @@ Partial Public Class frm_ProdElaborado
             filasFiltradas = dataListadoIngredientes.Count
         Catch ex As Exception
             'Cualquier error informamos de él.
-            Dim Resp As MsgBoxResult = MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
         End Try
         'Retornamos el número de filas filtradas por la función
         'si no se han filtrado filas la función retornará 0 o bien si hay un error en la ejecución de la función

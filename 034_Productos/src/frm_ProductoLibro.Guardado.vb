@@ -112,7 +112,7 @@ Partial Public Class frm_ProductoLibro
                         desbloquearPorCodigoLic()
                     End If
                 Else
-                    Dim resp As MsgBoxResult = MsgBox("Codigo de prod ya exist: " & Principal.obtenernomProdXCodigo(baseDatos, Str(id)), MsgBoxStyle.Information, "Aviso")
+                    MsgBox("Codigo de prod ya exist: " & Principal.obtenernomProdXCodigo(baseDatos, Str(id)), MsgBoxStyle.Information, "Aviso")
                 End If
             ' Deleting ignores the code and barcode check above.
             Case "Eliminar"

@@ -80,7 +80,7 @@ Partial Public Class frmGenerica
                 Else
                     Dim resultado As MsgBoxResult = MsgBox(idiomas.DevuelveTexto(7211), MsgBoxStyle.Information, idiomas.DevuelveTexto(7284))
                     salir = True
-                    Dim enfocado As Boolean = txt_posicionpantalla.Focus()
+                    txt_posicionpantalla.Focus()
                 End If
             Else
                 Check_mostrarcaja_si.Checked = True
@@ -211,7 +211,7 @@ Partial Public Class frmGenerica
             Catch ex As Exception
                 ' Any error while building or applying the filter is shown and reported as zero
                 ' matches.
-                Dim respuesta As MsgBoxResult = MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
+                MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
                 Return 0
             End Try
         End If

@@ -47,7 +47,7 @@ Partial Public Class frmMenu
                         bmp.Dispose()
                     Else
 
-                        Dim msg As MsgBoxResult = MsgBox("La imagen supera el maximo permitido: 50kb" & vbNewLine & vbNewLine & "Le sugerimos redimensionar la imagen en un tamaño de  2cm de alto x 2cm de ancho", MsgBoxStyle.Information, "Atención!")
+                        MsgBox("La imagen supera el maximo permitido: 50kb" & vbNewLine & vbNewLine & "Le sugerimos redimensionar la imagen en un tamaño de  2cm de alto x 2cm de ancho", MsgBoxStyle.Information, "Atención!")
 
 
                     End If

@@ -235,7 +235,7 @@ Partial Public Class frmMenu
         If accionmenu = addnewFamilia Then
             If txt_descripcionnumerica_menu.Text.Length > 0 Then
                 If dupDescripcion() Then
-                    Dim resp As MsgBoxResult = MsgBox(msgCodNumNoMostrado, MsgBoxStyle.Information, titulo_msg)
+                    MsgBox(msgCodNumNoMostrado, MsgBoxStyle.Information, titulo_msg)
                 End If
             End If
         End If
@@ -278,7 +278,7 @@ Partial Public Class frmMenu
                 Dim MsgRes As Boolean = FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(conex, CDbl(txt_impuesto.Text), False)
                 If MsgRes = False Then
                     Dim resp As MsgBoxResult = MsgBox("No se ha encontrado el valor de impuesto " & txt_impuesto.Text & "." & vbCrLf & "Cree un producto nuevo con el valor de impuesto para poder asignarlo a la familia.", MsgBoxStyle.Information, "Aviso")
-                    Dim ok4 As Boolean = txt_impuesto.Focus()
+                    txt_impuesto.Focus()
                     Return True
                 End If
             End If
@@ -352,7 +352,7 @@ Partial Public Class frmMenu
 
         If dr.Read Then
             existe = True
-            Dim resp As MsgBoxResult = MsgBox(msgProductoAñadido, MsgBoxStyle.OkOnly)
+            MsgBox(msgProductoAñadido, MsgBoxStyle.OkOnly)
         End If
         dr.Read()
         Return existe

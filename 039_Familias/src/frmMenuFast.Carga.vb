@@ -394,7 +394,7 @@ Partial Public Class frmMenuFast
                 Return bs_productos.Count
 
             Catch ex As Exception
-                Dim res = MsgBox(ex.Message.ToString(), vbCritical)
+                MsgBox(ex.Message.ToString(), vbCritical)
             End Try
             Return 0
         End If
@@ -422,7 +422,7 @@ Partial Public Class frmMenuFast
             If txt_descripcionnumerica_menu.Text.Length > 0 Then
                 If comprobarcorto() = True Then
                     ' This warning only informs. The save below goes ahead whatever the answer.
-                    Dim respuesta As MsgBoxResult = MsgBox("Si guardas estos cambios modificaras la posicion", MsgBoxStyle.Information, "AVISO")
+                    MsgBox("Si guardas estos cambios modificaras la posicion", MsgBoxStyle.Information, "AVISO")
                 End If
             End If
         End If

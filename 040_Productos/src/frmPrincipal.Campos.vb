@@ -76,7 +76,7 @@ Partial Public Class frmPrincipal
     Private Sub txt_codigo_barras_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
             Call colorcajatexto()
-            Dim fococodbarra As Boolean = txt_codigobarras.Focus
+            txt_codigobarras.Focus()
         End If
     End Sub
 
@@ -101,7 +101,7 @@ Partial Public Class frmPrincipal
 
     Private Sub cb_unidadesdemedia_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cb_unidadesdemedia.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim fococodbarra As Boolean = cb_unidadesdemedia.Focus
+            cb_unidadesdemedia.Focus()
             Call colorcajatexto()
             cb_unidadesdemedia.BackColor = color_foco
         End If
@@ -109,7 +109,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_coste_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_coste.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim fococodbarra As Boolean = txt_coste.Focus
+            txt_coste.Focus()
             Call colorcajatexto()
             txt_coste.BackColor = color_foco
         End If
@@ -117,7 +117,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_precioventa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_precioventa.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim fococodbarra As Boolean = txt_precioventa.Focus
+            txt_precioventa.Focus()
             Call colorcajatexto()
             txt_precioventa.BackColor = color_foco
         End If
@@ -128,7 +128,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_impuesto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_impuesto.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim focusimpuesto As Boolean = txt_impuesto.Focus
+            txt_impuesto.Focus()
             Call colorcajatexto()
             txt_impuesto.BackColor = color_foco
         End If
@@ -137,7 +137,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_stockminimo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_stockminimo.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim focostockminimo As Boolean = txt_stockminimo.Focus
+            txt_stockminimo.Focus()
             Call colorcajatexto()
             txt_stockminimo.BackColor = color_foco
         End If
@@ -177,7 +177,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_descripcion_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_descripcion.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim focodescripcion As Boolean = txt_descripcion.Focus
+            txt_descripcion.Focus()
             Call colorcajatexto()
             txt_descripcion.BackColor = color_foco
         End If
@@ -203,7 +203,7 @@ Partial Public Class frmPrincipal
 
     Private Sub txt_posicionpantalla_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_posicionpantalla.KeyPress
         If Asc(e.KeyChar) = 13 Or Asc(e.KeyChar) = 9 Then
-            Dim focoposicionpan As Boolean = txt_posicionpantalla.Focus
+            txt_posicionpantalla.Focus()
             Call colorcajatexto()
             txt_posicionpantalla.BackColor = color_foco
         End If
