@@ -135,7 +135,7 @@ Partial Public Class frm_ProdElaborado
         formPrincipal = VI : ClsProducto = VI : _Principal = VI
         _conexion = conn : c_dbConn = conn
         objRedimensionar = RecursosRed : [redim] = RecursosRed : _Redimensionar = RecursosRed
-        objColorear = refresColores : ClsColorear = refresColores : cbucardo = refresColores
+        objColorear = refresColores : ClsColorear = refresColores : temaColores = refresColores
         objVariablesIniciales = VariablesIniciales
         ClaseLocal = conect : cBD = conect
         ClasUtilidades = util : UtilidadesVarias = util

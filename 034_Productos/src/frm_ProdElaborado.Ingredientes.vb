@@ -6,7 +6,7 @@ Partial Public Class frm_ProdElaborado
   Dim _Principal As Productos.Principal
   Dim c_dbConn As OleDbConnection
   Dim _Redimensionar As Utilidades.Redimensionar
-  Dim cbucardo As Colorear
+  Dim temaColores As Colorear
   Dim _tpvAviso As String
   Dim _superficiesAviso As String
   Dim _vista As String
@@ -18,7 +18,7 @@ Partial Public Class frm_ProdElaborado
   Dim grandesSuperficies As Boolean
   Dim tpv As String
   Dim _lev As Integer
-  Dim cp As Long
+  Dim codigoProducto As Long
   Dim ds As BindingSource
   Private Sub bt_NuevoGrupo_Click(sender As Object, e As EventArgs)
     Dim tipoLic As String = CStr(UtilidadesVarias.ObtenerTipoLic())
@@ -67,7 +67,7 @@ Partial Public Class frm_ProdElaborado
     MostrarProducto()
   End Sub
   Private Sub txtNuevoCodigo_TBEnter(sender As Object, e As EventArgs)
-    sender.BackColor = cbucardo.ObtenerColor_Foco
+    sender.BackColor = temaColores.ObtenerColor_Foco
   End Sub
   Private Sub txtNuevoCodigo_TBKeyPress(sender As Object, e As KeyPressEventArgs)
     Dim pos As Long
@@ -75,17 +75,17 @@ Partial Public Class frm_ProdElaborado
     ' product, which is reported by name and not added. The box is cleared only after a successful
     ' add.
     If Asc(e.KeyChar) = 13 Then
-      pos = _Principal.ExisteCodigo(cBD, Me.txtNuevoCodigo.Text, cp)
+      pos = _Principal.ExisteCodigo(cBD, Me.txtNuevoCodigo.Text, codigoProducto)
       If pos > -1 Then
         MsgBox("Ya existe el producto: " & _Principal.obtenernomProdXCodigo(cBD, Str(pos)), MsgBoxStyle.Information, "AVISO")
       Else
-        _Principal.AñadirCodigoBarras(cBD, c_dbConn, Me.txtNuevoCodigo.Text, cp, Me.grid_Codigos, tpv, grandesSuperficies)
+        _Principal.AñadirCodigoBarras(cBD, c_dbConn, Me.txtNuevoCodigo.Text, codigoProducto, Me.grid_Codigos, tpv, grandesSuperficies)
         Me.txtNuevoCodigo.Text = ""
       End If
     End If
   End Sub
   Private Sub txtNuevoCodigo_TBLeave(sender As Object, e As EventArgs)
-    sender.BackColor = cbucardo.ObtenercolorTextBox
+    sender.BackColor = temaColores.ObtenercolorTextBox
   End Sub
   Private Sub txtCoste_TBTextChanged(sender As Object, e As EventArgs)
     If txtCoste.Text <> "" And txtPrecio.Text <> "" Then
@@ -170,14 +170,14 @@ Partial Public Class frm_ProdElaborado
     End If
   End Sub
   ''' <summary>
-  ''' Replaces the whole ingredient list of product cp. The old rows are deleted first, then one row
+  ''' Replaces the whole ingredient list of product codigoProducto. The old rows are deleted first, then one row
   ''' is inserted per grid row, so saving an empty grid leaves the product with no ingredients.
   ''' </summary>
   Public Sub GuardarIngredientes()
     Dim sSQL As String
     Dim nueva As Integer
     Dim i As Integer
-    sSQL = "DELETE * from ArtIngredientes WHERE ARCID=" & cp
+    sSQL = "DELETE * from ArtIngredientes WHERE ARCID=" & codigoProducto
     nueva = cBD.GrabacionBD(sSQL)
     ' The connection is opened only if it was closed, and the Finally block closes it only in that
     ' case. A caller that already holds it open keeps it open, even when an insert throws.
@@ -190,7 +190,7 @@ Partial Public Class frm_ProdElaborado
         ' The quantity is parsed with the current culture and written with the invariant culture,
         ' so a typed 2,5 reaches the SQL as 2.5.
         sSQL = "insert into ArtIngredientes " &
-          "(ARCID, ARCIDINGREDIENTE, CANTIDAD)" & " values (" & cp & ",?," &
+          "(ARCID, ARCIDINGREDIENTE, CANTIDAD)" & " values (" & codigoProducto & ",?," &
           CDbl(Me.gridIngredientes.Rows(i).Cells("Cantidad").Value).ToString(CultureInfo.InvariantCulture) & ")"
         Using cmd As New OleDbCommand(sSQL, c_dbConn)
           cmd.Parameters.AddWithValue("@ARCIDINGREDIENTE", Convert.ToString(Me.gridIngredientes.Rows(i).Cells("ARCIDINGREDIENTE").Value))
@@ -250,9 +250,9 @@ Partial Public Class frm_ProdElaborado
       size = Me.fr_NuevoCodigo_2.Size()
       ' The confirmation dialog gets the barcode panel's position and size, and the code is
       ' removed only on OK.
-      Dim v As New frmEliminarCBarras(c_dbConn, pos, size, _Redimensionar, cbucardo, CStr(Me.grid_Codigos.CurrentRow.Cells("codigobarras").Value))
+      Dim v As New frmEliminarCBarras(c_dbConn, pos, size, _Redimensionar, temaColores, CStr(Me.grid_Codigos.CurrentRow.Cells("codigobarras").Value))
       If v.ShowDialog() = Windows.Forms.DialogResult.OK Then
-        _Principal.EliminarCodigoBarras(cBD, c_dbConn, CStr(Me.grid_Codigos.CurrentRow.Cells("codigobarras").Value), cp, Me.grid_Codigos, tpv, grandesSuperficies)
+        _Principal.EliminarCodigoBarras(cBD, c_dbConn, CStr(Me.grid_Codigos.CurrentRow.Cells("codigobarras").Value), codigoProducto, Me.grid_Codigos, tpv, grandesSuperficies)
       End If
     End If
   End Sub
