@@ -105,7 +105,7 @@ Public Class ProductosPruebas
         Escribir("txtImpuesto", "4")
         Control(Of ComboBox)(frm, "cbSeccion").SelectedValue = 1L
         Control(Of ComboBox)(frm, "cbProveedor").SelectedValue = 3L
-        ' El alta del primer commit escribe Cod_inte, Cod_seccion, Proveedor, Precio, Coste e Impuesto; la rejilla y la
+        ' El alta de la ficha escribe Cod_inte, Cod_seccion, Proveedor, Precio, Coste e Impuesto; la rejilla y la
         ' ficha leen codarticulo, secciones, proveedores, pvp, ultpcoste e iva: al mostrarlo se detiene en el código vacío.
         Dim fallo = Assert.Throws(Of TargetInvocationException)(Sub() Pulsar(frm, "cmdAceptar_Click"))
         Assert.IsType(Of InvalidCastException)(fallo.InnerException)
@@ -118,7 +118,7 @@ Public Class ProductosPruebas
         Escribir("txtPrecio", "3")
         Assert.Equal("Modificar", GetType(Productos.frm_Principal).GetField("QueEstaHaciendo", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm))
         Pulsar(frm, "cmdAceptar_Click")
-        ' El cambio va a Precio, como escribe el SQL del primer commit; la rejilla sigue leyendo pvp.
+        ' El cambio va a Precio, como escribe el SQL de la ficha; la rejilla sigue leyendo pvp.
         Assert.Equal(3.0, CDbl(Valor(conexion, "SELECT Precio FROM prod WHERE codigo = 7")))
         Assert.Equal(0.8, CDbl(Valor(conexion, "SELECT pvp FROM prod WHERE codigo = 7")))
         Assert.Equal(2L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod")))
@@ -140,7 +140,7 @@ Public Class ProductosPruebas
         Abrir()
         Llamar("ModoCambios")
         Poner("QueEstaHaciendo", "Eliminar")
-        ' La baja del primer commit (Borrar_BD_Local) marca y borra con una condición "... as p where p.idProductos" y
+        ' La baja de la ficha (Borrar_BD_Local) marca y borra con una condición "... as p where p.idProductos" y
         ' una tabla "Borrado = True" que ninguna base lee: el producto sigue en la lista.
         Pulsar(frm, "cmdAceptar_Click")
         Assert.Equal(1L, CLng(Valor(conexion, "SELECT COUNT(*) FROM prod WHERE codigo = 7")))
@@ -183,7 +183,7 @@ Public Class ProductosPruebas
     Public Sub ElCodigoDeBarrasNuevoNoQuedaConSuProducto()
         Abrir()
         Pulsar(frm, "cmdNuevoCodigo_Click")
-        ' La lista de campos del primer commit (campos;codarticulo=...;fechamodificacion#...;codigo;...;) no es una forma
+        ' La lista de campos de la ficha (campos;codarticulo=...;fechamodificacion#...;codigo;...;) no es una forma
         ' que Insert_BD_Local lea: el código no se graba con su producto y la lista de códigos queda vacía.
         For Each codigo In {"2000000000077", "2000000000084"}
             Escribir("txtNuevoCodigo", codigo)
