@@ -1,6 +1,6 @@
 ' Ventanas de la caja que su código abre y que no están en el repositorio (ni su código ni su diseño): la reserva
 ' nueva, la vista previa del ticket al cobrar y el reenvío de una comanda a cocina. Escritas con lo que leen sus
-' llamadores (frmCaja.5, frmCobrar.9, frmCaja.3), en la disposición más sencilla.
+' llamadores (frmCaja.Reservas, frmCobrar.Opciones, frmCaja.EnvioCocina), en la disposición más sencilla.
 Imports App.CashDeskHelpers
 
 ''' <summary>Datos de una reserva nueva: cliente, fecha, hora y observaciones (frmCaja la convierte en mesa).</summary>
