@@ -103,10 +103,10 @@ Partial Public Class Venta
     ''' <summary>
     ''' This returns False when the query finds no row or the field is null.
     ''' </summary>
-    Private Function IsSaleSettled(ByVal Database2 As ConexionNet, ByVal IdDetalle As Integer) As Boolean
+    Private Function IsSaleSettled(ByVal bd As ConexionNet, ByVal IdDetalle As Integer) As Boolean
         Dim Resultado As Boolean = False
         Dim strSQL As String = App.StringTable.GetText(111314) & IdDetalle & App.StringTable.GetText(111405)
-        Dim reader As DataTableReader = Database2.ConsultaBD_DataTableReader(strSQL)
+        Dim reader As DataTableReader = bd.ConsultaBD_DataTableReader(strSQL)
         If reader.Read Then
             Resultado = IIf(IsDBNull(reader(App.StringTable.GetText(30588))), False, reader(App.StringTable.GetText(30588)))
         End If

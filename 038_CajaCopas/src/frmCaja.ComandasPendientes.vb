@@ -101,7 +101,7 @@ Partial Public Class frmCaja
     End Function
 
 
-    Private Async Sub OnAsyncine(branchId As String)
+    Private Async Sub PonerEscuchadorFireBase(branchId As String)
 
         Dim context As New ListenerContext
         context.Form = Me

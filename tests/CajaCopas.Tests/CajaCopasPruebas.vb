@@ -92,7 +92,7 @@ Public Class CajaCopasPruebas
         Dim miembros = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim nube As New FireSharp.FirebaseClient(New FireSharp.Config.FirebaseConfig())
         GetType(frmCaja).GetField("_firebaseClient", miembros).SetValue(caja, nube)
-        GetType(frmCaja).GetMethod("OnAsyncine", miembros).Invoke(caja, {"Local1"})
+        GetType(frmCaja).GetMethod("PonerEscuchadorFireBase", miembros).Invoke(caja, {"Local1"})
 
         ConexionAndroid.FuncionesFirebase.GuardarDatos("imprimir\Local1\-N1", New With {.datos = "Mesa 1: 2 cañas", .ts = 1}).Wait()
         Dim limite = Date.Now.AddSeconds(10)

@@ -214,12 +214,12 @@ Partial Module CashDeskHelpers
         Return Resultado
     End Function
 
-    Public Sub AppendNextRecord(ByVal Inpacol2 As String)
+    Public Sub AppendNextRecord(ByVal NumFactura As String)
         Dim Dr As DataTableReader
         Dim CodigoClienteAlbaran As String
         Dim NumAlbaranCliente As Long
         Dim Orden As String
-        If Inpacol2 <> "" Then
+        If NumFactura <> "" Then
             Dr = Connection2.ConsultaBD_DataTableReader(StringTable.GetText(105302) & CurrentRecordId)
             If Dr.Read Then
                 CodigoClienteAlbaran = IIf(IsDBNull(Dr(StringTable.GetText(105385))), "", Dr(StringTable.GetText(105385)))
@@ -228,7 +228,7 @@ Partial Module CashDeskHelpers
             Dr.Close()
             If CodigoClienteAlbaran <> "" And NumAlbaranCliente > 0 Then
                 Orden = StringTable.GetText(105431)
-                Orden = Orden & StringTable.GetText(105563) & Inpacol2 & StringTable.GetText(25646) & CodigoClienteAlbaran & Format(NumAlbaranCliente, StringTable.GetText(105582)) & StringTable.GetText(26454) & NumAlbaranCliente & StringTable.GetText(48104) & CurrentRecordId & StringTable.GetText(11494)
+                Orden = Orden & StringTable.GetText(105563) & NumFactura & StringTable.GetText(25646) & CodigoClienteAlbaran & Format(NumAlbaranCliente, StringTable.GetText(105582)) & StringTable.GetText(26454) & NumAlbaranCliente & StringTable.GetText(48104) & CurrentRecordId & StringTable.GetText(11494)
                 Connection2.GrabacionBD(Orden)
                 LastRecordKey = CodigoClienteAlbaran & Format(NumAlbaranCliente, StringTable.GetText(105582))
                 NumAlbaranCliente = NumAlbaranCliente + 1
