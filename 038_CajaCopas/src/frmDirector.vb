@@ -115,8 +115,8 @@ Public Class frmDirector
 #End Region
 
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
-        DirectCast(Me, Windows.Forms.Form).DialogResult = Windows.Forms.DialogResult.Cancel
-        DirectCast(Me, Windows.Forms.Form).Close()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
 
     End Sub
     ''' <summary>
