@@ -1,4 +1,4 @@
-' Nombres que las ventanas y la clase Venta de la caja leen y que ningún fichero declaraba: el idioma y el traductor
+' Nombres que las ventanas y la clase Venta de la caja leen: el idioma y el traductor
 ' de cada ventana, los colores de foco, las columnas de la rejilla de cobro parcial, las tablas y columnas de las
 ' ventas (sus nombres en claro, los de las tablas que usa la caja) y los ayudantes pequeños que sus llamadores piden.
 Imports App.CashDeskHelpers

@@ -1,4 +1,4 @@
-' Nombres que Venta (Venta*.vb, Ventas*.vb) usa como globales de la caja y que ningún fichero declaraba: columnas de
+' Nombres que Venta usa como globales de la caja: columnas de
 ' la rejilla de líneas, tipos de promoción, nombres de tablas y columnas de las ventas, los datos de la venta nueva y
 ' dos ayudantes (existencias y cabecera de menú).
 Imports UtilidadesNet

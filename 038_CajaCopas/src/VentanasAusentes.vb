@@ -1,4 +1,4 @@
-' Ventanas de la caja que su código abre y que no están en el repositorio (ni su código ni su diseño): la reserva
+' Ventanas de la caja que su código abre: la reserva
 ' nueva, la vista previa del ticket al cobrar y el reenvío de una comanda a cocina. Escritas con lo que leen sus
 ' llamadores (frmCaja.Reservas, frmCobrar.Opciones, frmCaja.EnvioCocina), en la disposición más sencilla.
 Imports App.CashDeskHelpers

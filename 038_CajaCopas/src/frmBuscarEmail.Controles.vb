@@ -1,4 +1,4 @@
-' Controles que InitializeComponent (frmBuscarEmail.designer.vb) crea y que ningún fichero declaraba.
+' Controles que InitializeComponent (frmBuscarEmail.designer.vb) crea.
 Partial Class frmBuscarEmail
     Friend WithEvents Button1 As Button
     Friend WithEvents Button3 As Button

@@ -1,4 +1,4 @@
-' Los manejadores de la lupa de una línea que ningún fichero tenía (la lista de eventos sin manejar del propietario):
+' Los manejadores de la lupa de una línea:
 ' el teclado táctil escribe en la caja activa, cada botón Cambiar muestra su panel, las cajas marcan el foco, filtran
 ' las teclas numéricas y rehacen el total de la línea; Salir cierra. Como los teclados de frmBuscarCliente y frmPropina.
 Partial Public Class frmLupa

@@ -1,4 +1,4 @@
-' Lo que el módulo compartido de la caja lee o asigna y ningún fichero declaraba (campos de estado de la caja, del
+' Lo que el módulo compartido de la caja lee o asigna (campos de estado de la caja, del
 ' cliente telefónico, de la moneda, de la facturación electrónica, del arranque) y los pocos ayudantes que sus
 ' llamadores usan. Los valores de arranque los pone LoadConfiguration / frmCaja; los no leídos quedan a su valor vacío.
 Imports System.Data.OleDb
