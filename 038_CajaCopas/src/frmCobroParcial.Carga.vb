@@ -108,7 +108,7 @@ Partial Public Class frmCobroParcial
         Me.Close()
     End Sub
 
-    Private Sub HandleDetailCellClick2(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Detalles.CellClick
+    Private Sub PasarLineaPulsada(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Detalles.CellClick
         If e.RowIndex < 0 Then
             Exit Sub
         End If

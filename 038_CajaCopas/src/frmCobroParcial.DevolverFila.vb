@@ -103,7 +103,7 @@ Partial Public Class frmCobroParcial
         End If
     End Sub
 
-    Private Sub HandleDetailCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Detalles_2.CellClick
+    Private Sub DevolverLineaPulsada(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Detalles_2.CellClick
         If e.RowIndex < 0 Then Return
 
         ' Both grids stay disabled until the transfer and the total refresh finish, so clicks
