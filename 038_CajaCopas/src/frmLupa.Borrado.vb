@@ -4,7 +4,7 @@ Imports App.CashDeskHelpers
 Partial Public Class frmLupa
     Inherits Form
 
-    Private Sub OnAcceptClick(sender As Object, e As EventArgs) Handles btnBorrar.Click, imgborrar.Click
+    Private Sub BorrarLinea(sender As Object, e As EventArgs) Handles btnBorrar.Click, imgborrar.Click
 
         ' Nothing is changed and the form stays open when permission is refused.
         If PedirClave_Permiso() = False Then Exit Sub
