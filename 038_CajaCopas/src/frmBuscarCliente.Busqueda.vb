@@ -282,7 +282,7 @@ Partial Public Class frmBuscarCliente
     ''' <summary>
     ''' Runs on Load, so every opening starts with empty fields and the latest customers.
     ''' </summary>
-    Private Sub OnReiniciarClick(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ReiniciarAlCargar(sender As Object, e As EventArgs) Handles MyBase.Load
         ClearBusquedaFields()
         ClearDetalleFields()
         Cargar20Clientes()

@@ -150,7 +150,7 @@ Partial Public Class frmCobrar
 
     End Sub
 
-    Private Sub ApplyTip(sender As Object, e As EventArgs) Handles cmdQuitarPropina.Click
+    Private Sub QuitarPropina(sender As Object, e As EventArgs) Handles cmdQuitarPropina.Click
         Dim mensaje As String = App.StringTable.GetText(59453)
         Dim PCambio As Double
         Dim sTecla As String = App.StringTable.GetText(59470)

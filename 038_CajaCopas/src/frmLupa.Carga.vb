@@ -47,7 +47,7 @@ Partial Public Class frmLupa
         txtCantPrecio.BackColor = App.CashDeskHelpers.InputFocusBackColor
     End Sub
 
-    Private Sub ResetDiscountColor(sender As Object, e As EventArgs) Handles txtCantPrecio.LostFocus
+    Private Sub ApplyPriceTextBoxColor(sender As Object, e As EventArgs) Handles txtCantPrecio.LostFocus
         txtCantPrecio.BackColor = _colorizer.ObtenercolorTextBox
     End Sub
 
