@@ -35,31 +35,31 @@ Partial Public Class FrmObservacionesCocina
                         End If
 
                         'REALZAMOS CALCULO DE LA FILA DETALLE
-                        Dim IvaT As Double = App.CashDeskHelpers.SaleForm.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value - Me.grid_Detalles.Rows(filaSelect).Cells("PVPPROD").Value, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
+                        Dim IvaT As Double = App.CashDeskHelpers.gFactura.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value - Me.grid_Detalles.Rows(filaSelect).Cells("PVPPROD").Value, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
                         Me.grid_Detalles.Rows(filaSelect).Cells("ivacalc").Value = IvaT
 
-                        App.CashDeskHelpers.SaleForm.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
+                        App.CashDeskHelpers.gFactura.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
 
                         _changesMade = True
                     Else
                         Dim total As Double = (CDbl(Me.grid_Detalles.Rows(filaSelect).Cells("TotalEtiqueta").Value) + Obs.Score)
-                        Dim IvaIntr As Double = App.CashDeskHelpers.SaleForm.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, total, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
+                        Dim IvaIntr As Double = App.CashDeskHelpers.gFactura.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, total, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
                         InsertDetailLog(total, total, 1, IvaIntr)
-                        App.CashDeskHelpers.SaleForm.ModificarTotalesCabeceraFactura(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, _cashTotalsBox)
+                        App.CashDeskHelpers.gFactura.ModificarTotalesCabeceraFactura(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, _cashTotalsBox)
 
                         Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value = CDbl(Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value) - 1
                         Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value = Me.grid_Detalles.Rows(filaSelect).Cells("TotalEtiqueta").Value * CDbl(Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value)
 
                         'REALZAMOS CALCULO DE LA FILA DETALLE
-                        IvaIntr = App.CashDeskHelpers.SaleForm.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value - Me.grid_Detalles.Rows(filaSelect).Cells("PVPPROD").Value, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
+                        IvaIntr = App.CashDeskHelpers.gFactura.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value - Me.grid_Detalles.Rows(filaSelect).Cells("PVPPROD").Value, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
                         Me.grid_Detalles.Rows(filaSelect).Cells("ivacalc").Value = IvaIntr
 
-                        App.CashDeskHelpers.SaleForm.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
+                        App.CashDeskHelpers.gFactura.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
 
                         While Me.grid_Detalles.Rows.Count > 0
                             Me.grid_Detalles.Rows.RemoveAt(0)
                         End While
-                        App.CashDeskHelpers.SaleForm.ObtenerDatosDetalle(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles)
+                        App.CashDeskHelpers.gFactura.ObtenerDatosDetalle(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles)
                         If Not IsNothing(Me.lblNomProducto.Tag) Then
                             Dim indice11 As Integer = CInt(Me.lblNomProducto.Tag)
                             Me.gridObs.Rows(indice11).Cells("fila_obs").Value = Me.grid_Detalles.Rows(Me.grid_Detalles.Rows.Count - 1).Cells("regnumFactDetallado").Value
@@ -110,7 +110,7 @@ Partial Public Class FrmObservacionesCocina
         App.CashDeskHelpers.Connection2.Insert_BD_Local("reg_vent", sqlUpdate, "", False, "")
 
 
-        App.CashDeskHelpers.SaleForm.RestaurarIndices(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber)
+        App.CashDeskHelpers.gFactura.RestaurarIndices(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber)
     End Sub
 
     Public Sub eliminarObsPred(ByVal codigo As Integer)

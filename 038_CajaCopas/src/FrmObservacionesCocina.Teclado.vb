@@ -79,7 +79,7 @@ Partial Public Class FrmObservacionesCocina
         While grid_Detalles.Rows.Count > 0
             grid_Detalles.Rows.RemoveAt(0)
         End While
-        CashDeskHelpers.SaleForm.ObtenerDatosDetalle(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, grid_Detalles)
+        CashDeskHelpers.gFactura.ObtenerDatosDetalle(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, grid_Detalles)
         While gridObs.Rows.Count > 0
             gridObs.Rows.RemoveAt(0)
         End While

@@ -283,12 +283,12 @@ Partial Public Class frmCaja
                 ' Any error raised while opening the drawer is skipped, and the handler carries
                 ' on.
                 On Error Resume Next
-                CashDeskHelpers.SaleForm.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
+                CashDeskHelpers.gFactura.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
                 On Error GoTo 0
             End If
         Else
             On Error Resume Next
-            CashDeskHelpers.SaleForm.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
+            CashDeskHelpers.gFactura.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
             On Error GoTo 0
         End If
     End Sub

@@ -199,7 +199,7 @@ Partial Class frmCaja
 
 
     Private Sub CargarCaja(sender As Object, e As EventArgs) Handles Me.Load
-        SaleForm = New Venta(Connection2)
+        gFactura = New Venta(Connection2)
         LimpiarPantalla()
         ColocarPaneles()
         cargarsalones(False)
@@ -295,7 +295,7 @@ Partial Class frmCaja
     ''' los que la caja da a sus ventanas; después vuelven los salones.
     ''' </summary>
     Private Sub ElegirEmpleado(ByVal codigo As Long)
-        Dim empleado As ItemDetails = SaleForm.ObtenerEmpleadoXCodigo(Connection2, codigo)
+        Dim empleado As ItemDetails = gFactura.ObtenerEmpleadoXCodigo(Connection2, codigo)
         lb_codigoempleado.Text = empleado.Code
         lbl_Empleado.Text = empleado.Name
         lbl_Empleado.Tag = empleado

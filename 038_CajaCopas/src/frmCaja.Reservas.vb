@@ -201,7 +201,7 @@ Partial Public Class frmCaja
         Dim res As DialogResult = newBuscarProd.ShowDialog
 
         If res = DialogResult.OK Then
-            MostrarResultado(App.CashDeskHelpers.SaleForm.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, CStr(newBuscarProd.Valor), -1, 0))
+            MostrarResultado(App.CashDeskHelpers.gFactura.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, CStr(newBuscarProd.Valor), -1, 0))
         End If
 
     End Sub
@@ -214,14 +214,14 @@ Partial Public Class frmCaja
             ' 28746 result gets a second try, with leading characters removed. The other sentinel
             ' has already shown its own message.
             If Not cod = App.StringTable.GetText(28746) And Not cod = App.StringTable.GetText(47079) Then
-                MostrarResultado(App.CashDeskHelpers.SaleForm.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
+                MostrarResultado(App.CashDeskHelpers.gFactura.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
                 txt_codigobarras.Text = ""
             Else
                 If cod = App.StringTable.GetText(28746) Then
                     Dim datoLimpio As String = QuitarCerosDelante(txt_codigobarras.Text)
                     cod = iBuscarCodInternoItem(App.CashDeskHelpers.Connection, datoLimpio)
                     If Not cod = App.StringTable.GetText(28746) Then
-                        MostrarResultado(App.CashDeskHelpers.SaleForm.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
+                        MostrarResultado(App.CashDeskHelpers.gFactura.ObtenerItemXCodigo(App.CashDeskHelpers.Connection2, cod, -1, 0))
                         txt_codigobarras.Text = ""
                     Else
                         lblNomProd.Text = App.StringTable.GetText(47088)

@@ -251,7 +251,7 @@ Partial Public Class frmCobrar
 
             'Buscamos el Totalsin incluir los descuentos excepto el que va aplicar con este nuevo descuento y con ello recalculamos todo 
             'Solo los que toquen, el recargo del salon y los impuestos
-            Total_Sin_ImpuestosdesBd = App.CashDeskHelpers.SaleForm.ObtenerTotalSinDescuentos(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber)
+            Total_Sin_ImpuestosdesBd = App.CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber)
 
 
             ' The percentage is applied to the total without earlier discounts, not to the shown

@@ -68,9 +68,9 @@ Partial Public Class frmCobrar
         ' method.
         If CashDeskHelpers.PendingSaleId = -1 Then
             If CashDeskHelpers.IsRegistered Then
-                NumFactura = CLng(CashDeskHelpers.SaleForm.obtenerNumFacturaModificacion(CashDeskHelpers.Connection2, CStr(CashDeskHelpers.CopyNumber)))
+                NumFactura = CLng(CashDeskHelpers.gFactura.obtenerNumFacturaModificacion(CashDeskHelpers.Connection2, CStr(CashDeskHelpers.CopyNumber)))
             Else
-                NumFactura = CashDeskHelpers.SaleForm.ObtenerNumFacReal(CashDeskHelpers.Connection2, TipoVentaModificar)
+                NumFactura = CashDeskHelpers.gFactura.ObtenerNumFacReal(CashDeskHelpers.Connection2, TipoVentaModificar)
             End If
             _transactionId = NumFactura
             ' This test and the next are complements, so exactly one of them runs. An admin
@@ -78,10 +78,10 @@ Partial Public Class frmCobrar
             ' invoice with its temporary copy.
             If CashDeskHelpers.IsRegistered = False Or CashDeskHelpers.IsAdmin = False Then
                 'GUARDAMOS POR EL LOCAL
-                CashDeskHelpers.SaleForm.GrabarDetalle_Factura(CashDeskHelpers.Connection2, NumFactura, CashDeskHelpers.CopyNumber, _isCashPayment, _customerId, TipoVentaModificar, Descuento, PorRecargo, Recargo)
+                CashDeskHelpers.gFactura.GrabarDetalle_Factura(CashDeskHelpers.Connection2, NumFactura, CashDeskHelpers.CopyNumber, _isCashPayment, _customerId, TipoVentaModificar, Descuento, PorRecargo, Recargo)
                 ' Resp_Imprimir is always False at this point, because it is set only further
                 ' down.
-                CashDeskHelpers.SaleForm.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
+                CashDeskHelpers.gFactura.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
             End If
             If CashDeskHelpers.IsRegistered = True And CashDeskHelpers.IsAdmin = True Then
                 Dim con_eltevel As New ConexionNet(CashDeskHelpers.Connection2._conexion)
@@ -102,7 +102,7 @@ Partial Public Class frmCobrar
                 If HayDiferencia = True Then
                     Dim Identificador As Long = -1
                     CashDeskHelpers.FindNameAndId(CashDeskHelpers.CopyNumber, Identificador)
-                    CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.SaleForm.ObtenerNumAbono(CashDeskHelpers.Connection2)
+                    CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.gFactura.ObtenerNumAbono(CashDeskHelpers.Connection2)
                     CashDeskHelpers.NumAbonoModificacion = CashDeskHelpers.UltimoNumAbono
                     FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _database.Name, _database.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
                     FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(con_eltevel, CashDeskHelpers.CopyNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
@@ -115,15 +115,15 @@ Partial Public Class frmCobrar
                 End If
             End If
             ' Temporary rows are removed only after the final rows have been written from them.
-            CashDeskHelpers.SaleForm.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, True)
-            CashDeskHelpers.SaleForm.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, True)
+            CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
             ' With SkipKitchenCleanup set, the kitchen sends for this copy are kept.
             If CashDeskHelpers.SkipKitchenCleanup = False Then
-                CashDeskHelpers.SaleForm.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+                CashDeskHelpers.gFactura.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
             End If
             ' The table is freed only on the invoice branch; the credit-note branch leaves table
             ' state alone.
-            CashDeskHelpers.SaleForm.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)
+            CashDeskHelpers.gFactura.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)
             If CashDeskHelpers.Imprimir_Cocina Then
                 CashDeskHelpers.AppendNextRecord(NumFactura)
             End If
@@ -131,14 +131,14 @@ Partial Public Class frmCobrar
             ' invoices as well as new ones. Resp_Imprimir becomes True only on this path, and for
             ' the rest of the method it marks the sale as a modification.
             If CashDeskHelpers.IsRegistered Then
-                CashDeskHelpers.SaleForm.EliminarReferencia_Modificacion(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+                CashDeskHelpers.gFactura.EliminarReferencia_Modificacion(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
                 CashDeskHelpers.IsRegistered = False
                 Resp_Imprimir = True
             End If
         Else
-            NumAbono = CashDeskHelpers.SaleForm.ObtenerNumAbono(CashDeskHelpers.Connection2)
-            CashDeskHelpers.SaleForm.GrabarDetalle_Abono(CashDeskHelpers.Connection2, NumAbono, CashDeskHelpers.CopyNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
-            CashDeskHelpers.SaleForm.GrabarCabecera_Abono(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumAbono, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
+            NumAbono = CashDeskHelpers.gFactura.ObtenerNumAbono(CashDeskHelpers.Connection2)
+            CashDeskHelpers.gFactura.GrabarDetalle_Abono(CashDeskHelpers.Connection2, NumAbono, CashDeskHelpers.CopyNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
+            CashDeskHelpers.gFactura.GrabarCabecera_Abono(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumAbono, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
             If CashDeskHelpers.AcceptsCard Or CashDeskHelpers.AcceptsCash Then
                 Dim Con_Eltevel4 As New ConexionNet(CashDeskHelpers.Connection2._conexion)
                 ' The rectification and its detail are saved under the same number as the credit
@@ -149,8 +149,8 @@ Partial Public Class frmCobrar
                 Dim codigo_Fpago As String = "Efectivo"
                 CashDeskHelpers.Connection2.Update_BD_Local(Tabla_NumFacAbonoTemp, "NumFacAboR = " & CashDeskHelpers.NumAbonoModificacion + 1 & ",", "", False, "CodFPago = " & codigo_Fpago & "", False, "", "", "", -1)
             End If
-            CashDeskHelpers.SaleForm.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, False)
-            CashDeskHelpers.SaleForm.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, False)
+            CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
         End If
         ' A tip of zero or less is not recorded. A non-numeric tip makes CDbl throw.
         If Len(txtPropina.Text) > 0 Then
@@ -447,7 +447,7 @@ Partial Public Class frmCobrar
             End If
         End If
         If chk_cajetin.Checked Then
-            CashDeskHelpers.SaleForm.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
+            CashDeskHelpers.gFactura.AbrirCajetin(CashDeskHelpers.Connection2, CashDeskHelpers.Connection)
         End If
         ' The printer class follows the electronic system: ImprimirFactura_R with AcceptsCard,
         ' ImprimirFacturaVF_R with AcceptsCash, and DisenoTicket otherwise. An admin modification

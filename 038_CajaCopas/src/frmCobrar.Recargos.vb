@@ -69,7 +69,7 @@ Partial Public Class frmCobrar
         ' stay as they are.
         If desc1 > 0 Then
             'calcula el subtotal
-            tot_Desc1 = (CashDeskHelpers.SaleForm.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber) -
+            tot_Desc1 = (CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber) -
                     Math.Abs(CDbl(txtDescuentoValor.Text))) * (desc1 / 100)
 
             ' Tax on the surcharge is added only when there is no overall discount.
@@ -111,7 +111,7 @@ Partial Public Class frmCobrar
         desc1 = CashDeskHelpers.GetAmountById(CLng(codSalon))
 
         If desc1 > 0 Then
-            tot_Desc1 = (CashDeskHelpers.SaleForm.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber) -
+            tot_Desc1 = (CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber) -
                          Math.Abs(CDbl(txtDescuentoValor.Text))) * (desc1 / 100)
 
             txtRecargo.Text = desc1
@@ -133,7 +133,7 @@ Partial Public Class frmCobrar
     End Sub
 
     Public Sub TerminarPrecioCero()
-        CashDeskHelpers.SaleForm.TerminarVentaSinPrecio(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+        CashDeskHelpers.gFactura.TerminarVentaSinPrecio(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
         If chkImprimirTicket.Checked Then
             Dim Ticket1 As New Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.codImpresoraPredeterminada, CashDeskHelpers.RoundingDigits, -1, 1, False)
             ' Prints cantidadImpresionRecibo copies. A value below 1 prints none.
@@ -145,14 +145,14 @@ Partial Public Class frmCobrar
         End If
         ' The temporary detail is deleted before its header, and only after the ticket has been
         ' printed.
-        CashDeskHelpers.SaleForm.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1L, -1L, -1, True)
-        CashDeskHelpers.SaleForm.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+        CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1L, -1L, -1, True)
+        CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
         ' Kitchen sends are kept when SkipKitchenCleanup is set.
         If Not CashDeskHelpers.SkipKitchenCleanup Then
-            CashDeskHelpers.SaleForm.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.gFactura.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
         End If
         ' codMesaCobrar must be set before this runs, since it selects the table to free.
-        CashDeskHelpers.SaleForm.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)
+        CashDeskHelpers.gFactura.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)
     End Sub
 
     Private Sub OnTerminarVentaClick(sender As System.Object, e As System.EventArgs) Handles cmdTerminarVenta.Click

@@ -24,11 +24,11 @@ Partial Public Class frmCobroParcial
                 GrabarDetalleFacturaTemp(row, True)
                 ' Tax is rounded to 3 decimals on the base PRECIO2 × UNDS. For example, 2.5 × 3
                 ' gives a base of 7.5.
-                Dim importe As Double = Math.Round(CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.cTChiva, row.Cells("PRECIO2").Value * row.Cells("UNDS").Value, row.Cells("IMPORTE").Value), 3)
-                CashDeskHelpers.SaleForm.AumentarTotalesCabeceraFactura(CashDeskHelpers.Connection2, Math.Round(row.Cells("PRECIO2").Value * row.Cells("UNDS").Value, CashDeskHelpers.RoundingDigits), importe, 0, row.Cells("COMPLEMENTO").Value)
+                Dim importe As Double = Math.Round(CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.cTChiva, row.Cells("PRECIO2").Value * row.Cells("UNDS").Value, row.Cells("IMPORTE").Value), 3)
+                CashDeskHelpers.gFactura.AumentarTotalesCabeceraFactura(CashDeskHelpers.Connection2, Math.Round(row.Cells("PRECIO2").Value * row.Cells("UNDS").Value, CashDeskHelpers.RoundingDigits), importe, 0, row.Cells("COMPLEMENTO").Value)
             Next
 
-            CashDeskHelpers.SaleForm.NuevaVenta(CashDeskHelpers.Connection2, CLng(CashDeskHelpers.PerfilUsuario), lbl_Empleado.Text, CStr(_cobroOrderIndex), _cobroIndex, CLng(lbl_salon.Tag))
+            CashDeskHelpers.gFactura.NuevaVenta(CashDeskHelpers.Connection2, CLng(CashDeskHelpers.PerfilUsuario), lbl_Empleado.Text, CStr(_cobroOrderIndex), _cobroIndex, CLng(lbl_salon.Tag))
 
             ' _currentText must not be Nothing. It is put straight into the IN list, so it must
             ' hold comma-separated ids, e.g. "4,7".
@@ -40,8 +40,8 @@ Partial Public Class frmCobroParcial
 
             For Each row As DataGridViewRow In grid_Detalles_2.Rows
                 GrabarDetalleFacturaTemp2(row, True)
-                Dim importe As Double = Math.Round(CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.cTChiva, row.Cells("PRECIO2_2").Value * row.Cells("UNDS_2").Value, row.Cells("IMPORTE_2").Value), 3)
-                CashDeskHelpers.SaleForm.AumentarTotalesCabeceraFactura(CashDeskHelpers.Connection2, Math.Round(row.Cells("PRECIO2_2").Value * row.Cells("UNDS_2").Value, CashDeskHelpers.RoundingDigits), importe, 0, row.Cells("COMPLEMENTO_2").Value)
+                Dim importe As Double = Math.Round(CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.cTChiva, row.Cells("PRECIO2_2").Value * row.Cells("UNDS_2").Value, row.Cells("IMPORTE_2").Value), 3)
+                CashDeskHelpers.gFactura.AumentarTotalesCabeceraFactura(CashDeskHelpers.Connection2, Math.Round(row.Cells("PRECIO2_2").Value * row.Cells("UNDS_2").Value, CashDeskHelpers.RoundingDigits), importe, 0, row.Cells("COMPLEMENTO_2").Value)
             Next
 
             ' Reads back the text written by CalculoTotal. FormatNumber(1234.5, 2) gives

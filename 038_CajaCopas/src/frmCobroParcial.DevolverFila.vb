@@ -37,7 +37,7 @@ Partial Public Class frmCobroParcial
 
         ' Tax is calculated on price times the full destination quantity, using the tax column of
         ' the source row, and rounded to 3 decimals.
-        Dim importe As Double = Math.Round(CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.Impuesto, precio * cantidadTraspasar, gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(1357) & sufijo).Value), 3)
+        Dim importe As Double = Math.Round(CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.Impuesto, precio * cantidadTraspasar, gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(1357) & sufijo).Value), 3)
 
         gridDestino.Rows(producto_Existe).Cells(StringTable.GetText(576)).Value = gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(576) & sufijo).Value
         gridDestino.Rows(producto_Existe).Cells(StringTable.GetText(616)).Value = gridOrigen.Rows(filaOrigen).Cells(StringTable.GetText(616) & sufijo).Value

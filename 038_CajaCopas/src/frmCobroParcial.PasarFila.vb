@@ -41,7 +41,7 @@ Partial Public Class frmCobroParcial
         End If
         ' Tax is computed on the full line amount, rounded to 3 decimals, and stored in the
         ' tax-percentage column.
-        Dim impuesto As Double = Math.Round(CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.idImpuesto, precio * cantidad, gridOrigen.Rows(filaOrigen).Cells(clmLinOtrosImpuestos.Name).Value), 3)
+        Dim impuesto As Double = Math.Round(CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.idImpuesto, precio * cantidad, gridOrigen.Rows(filaOrigen).Cells(clmLinOtrosImpuestos.Name).Value), 3)
         gridDestino.Rows(filaDestinoExistente).Cells(clmLinNombreBd.Name + sufijoGrid).Value = gridOrigen.Rows(filaOrigen).Cells(clmLinNombreBd.Name).Value
         gridDestino.Rows(filaDestinoExistente).Cells(clmLinIdRef.Name + sufijoGrid).Value = gridOrigen.Rows(filaOrigen).Cells(clmLinIdRef.Name).Value
         gridDestino.Rows(filaDestinoExistente).Cells(clmLinPrecio.Name + sufijoGrid).Value = gridOrigen.Rows(filaOrigen).Cells(clmLinPrecio.Name).Value

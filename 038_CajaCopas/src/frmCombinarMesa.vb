@@ -369,7 +369,7 @@ Public Class frmCombinarMesa
 
             ' State 0 means the destination has no open sale, so one is created and its number is
             ' read back from CopyNumber.
-            Call SaleForm.NuevaVenta(Connection2, 0, nom_empleado, numEmpleado, mesaDestinoName, salon)
+            Call gFactura.NuevaVenta(Connection2, 0, nom_empleado, numEmpleado, mesaDestinoName, salon)
 
             NumVentaAbierta_Destino = CopyNumber
 

@@ -101,8 +101,8 @@ Partial Public Class frmLupa
                                     Dim iNPrecioTotal As Double = SelectedRow.Cells(App.StringTable.GetText(680)).Value * iNCantidad
                                     ' The whole line discount is subtracted from the cancelled
                                     ' amount.
-                                    Dim dImpuestoAnular As Double = CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, iNPrecioTotal - SelectedRow.Cells(App.StringTable.GetText(741)).Value, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
-                                    CashDeskHelpers.SaleForm.AnularDetalle_Preticket_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow.Cells(App.StringTable.GetText(576)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1440)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, iNPrecioTotal, dImpuestoAnular, iNCantidad)
+                                    Dim dImpuestoAnular As Double = CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, iNPrecioTotal - SelectedRow.Cells(App.StringTable.GetText(741)).Value, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
+                                    CashDeskHelpers.gFactura.AnularDetalle_Preticket_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow.Cells(App.StringTable.GetText(576)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1440)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, iNPrecioTotal, dImpuestoAnular, iNCantidad)
                                     If iBebidaAntigua > 1 Then
                                         Dim sCadena As String = ""
                                         ' The new quantity is stored before the kitchen tickets
@@ -131,10 +131,10 @@ Partial Public Class frmLupa
                             ' Example: 2.5 × 4 = 10, and tax is taken on 10 minus the discount
                             ' cell.
                             SelectedRow.Cells.Item(App.StringTable.GetText(849)).Value = SelectedRow.Cells.Item(App.StringTable.GetText(680)).Value * CDbl(txtCantidad.Text)
-                            Dim dImpuestoModificado As Double = CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, SelectedRow.Cells(App.StringTable.GetText(849)).Value - SelectedRow.Cells(App.StringTable.GetText(741)).Value, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
+                            Dim dImpuestoModificado As Double = CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, SelectedRow.Cells(App.StringTable.GetText(849)).Value - SelectedRow.Cells(App.StringTable.GetText(741)).Value, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
                             SelectedRow.Cells(App.StringTable.GetText(1242)).Value = dImpuestoModificado
 
-                            CashDeskHelpers.SaleForm.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow, _items, SearchTextBox)
+                            CashDeskHelpers.gFactura.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow, _items, SearchTextBox)
                         Else
                             Dim frase As String = App.StringTable.GetText(74182) & SelectedRow.Cells.Item(App.StringTable.GetText(616)).Value
                             ' This is a per-unit discount: label price minus entered price. The
@@ -163,12 +163,12 @@ Partial Public Class frmLupa
                             End If
                             ' The stored line total is not recomputed in this branch. Tax is taken
                             ' on it minus the new discount.
-                            Dim nImpuesto As Double = CashDeskHelpers.SaleForm.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, SelectedRow.Cells(App.StringTable.GetText(849)).Value - precioTotal, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
+                            Dim nImpuesto As Double = CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, SelectedRow.Cells(App.StringTable.GetText(849)).Value - precioTotal, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
 
                             SelectedRow.Cells(App.StringTable.GetText(1242)).Value = nImpuesto
                             SelectedRow.Cells(App.StringTable.GetText(741)).Value = precioTotal
                             SelectedRow.Cells(App.StringTable.GetText(616)).Value = txtNomProducto.Text
-                            CashDeskHelpers.SaleForm.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow, _items, SearchTextBox)
+                            CashDeskHelpers.gFactura.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow, _items, SearchTextBox)
                         End If
 
                         ' Tier 1 rows get their taxes recalculated after either save path.

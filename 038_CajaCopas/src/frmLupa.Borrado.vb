@@ -12,7 +12,7 @@ Partial Public Class frmLupa
         ' Exactly one of the three branches runs, picked from flags on the selected row.
         If SelectedRow.Cells(StringTable.GetText(1118)).Value = True Then
 
-            SaleForm.EliminarMenu(Connection2, CopyNumber, SelectedRow, SearchTextBox)
+            gFactura.EliminarMenu(Connection2, CopyNumber, SelectedRow, SearchTextBox)
 
         ElseIf SelectedRow.Cells(StringTable.GetText(35577)).Value = True And SelectedRow.Cells(StringTable.GetText(1577)).Value = 1 Then
 
@@ -42,7 +42,7 @@ Partial Public Class frmLupa
                     Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(126), OperatorId, StringTable.GetText(73264) & CopyNumber & StringTable.GetText(73382) & SelectedRow.Cells(StringTable.GetText(616)).Value)
                 End If
 
-                SaleForm.EliminarFilaVenta(Connection2, CopyNumber, SelectedRow, SearchTextBox)
+                gFactura.EliminarFilaVenta(Connection2, CopyNumber, SelectedRow, SearchTextBox)
 
                 ' Read again after the deletion, so the recalculation uses the value as it stands
                 ' once the row is gone, not the one read above.
@@ -91,7 +91,7 @@ Partial Public Class frmLupa
 
             ' The filters above read cells of SelectedRow, so they run before the row is passed to
             ' EliminarFilaVenta.
-            SaleForm.EliminarFilaVenta(Connection2, CopyNumber, SelectedRow, SearchTextBox)
+            gFactura.EliminarFilaVenta(Connection2, CopyNumber, SelectedRow, SearchTextBox)
 
         End If
 
@@ -192,7 +192,7 @@ Partial Public Class frmLupa
             Dim cantidad As Double = unidades
             ' Tax is taken on price times quantity; a price of 2.5 and quantity 3 give an amount
             ' of 7.5 and tax on 7.5.
-            Dim impuesto As Double = SaleForm.ObtenerValorImpuesto(TaxRegime, precio * cantidad, porcentajeImpuesto)
+            Dim impuesto As Double = gFactura.ObtenerValorImpuesto(TaxRegime, precio * cantidad, porcentajeImpuesto)
 
             Dim consultaSet As String = StringTable.GetText(67031) & cantidad & StringTable.GetText(4143)
             consultaSet = consultaSet & StringTable.GetText(74095) & (cantidad * precio) & StringTable.GetText(4143)
@@ -201,7 +201,7 @@ Partial Public Class frmLupa
             Dim numRegistros As Integer = Connection2.Update_BD_Local(StringTable.GetText(4666), consultaSet, "", False, StringTable.GetText(74110) & indiceEnvio & StringTable.GetText(73870) & numeroPedido & StringTable.GetText(74157) & numLinea, False, "", "", "", -1)
 
             ' Header totals are recalculated only after the line itself has been rewritten.
-            SaleForm.ModificarTotalesCabeceraFactura(Connection2, numeroPedido, SearchTextBox)
+            gFactura.ModificarTotalesCabeceraFactura(Connection2, numeroPedido, SearchTextBox)
 
         End If
 

@@ -188,7 +188,7 @@ Public Class frmOpcionesCaja
                         FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conex, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
                         FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conex, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
                     End If
-                    CashDeskHelpers.SaleForm.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
+                    CashDeskHelpers.gFactura.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
                     Accion = StringTable.GetText(39954)
                     ' The caller receives whatever DevolverVenta leaves in numventa. If it is not
                     ' set there, the value stays -1.
@@ -215,7 +215,7 @@ Public Class frmOpcionesCaja
                     FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(cx, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
                     FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(cx, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
                 End If
-                CashDeskHelpers.SaleForm.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
+                CashDeskHelpers.gFactura.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
 
                 Accion = StringTable.GetText(39954)
                 VentaModificar = numventa

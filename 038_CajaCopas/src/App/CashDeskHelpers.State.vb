@@ -233,7 +233,7 @@ Partial Module CashDeskHelpers
     ''' <summary>Al cerrar la caja: se cierra la conexión de informes y se suelta la venta.</summary>
     Public Sub finalizarcuenta()
         If ReportsConnection IsNot Nothing Then ReportsConnection.Close()
-        SaleForm = Nothing
+        gFactura = Nothing
     End Sub
 End Module
 End Namespace

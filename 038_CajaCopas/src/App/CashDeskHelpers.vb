@@ -11,7 +11,7 @@ Partial Module CashDeskHelpers
     ''' </summary>
     Public Connection As OleDb.OleDbConnection
     Public Connection2 As ConexionNet
-    Public SaleForm As Caja_Copas.Venta
+    Public gFactura As Caja_Copas.Venta
     Public Resizer As RedimensionarNet
     Public BranchCode As String
     Public LicenseSerial As String
