@@ -38,14 +38,14 @@ Partial Public Class FrmObservacionesCocina
                         Dim IvaT As Double = App.CashDeskHelpers.gFactura.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value - Me.grid_Detalles.Rows(filaSelect).Cells("PVPPROD").Value, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
                         Me.grid_Detalles.Rows(filaSelect).Cells("ivacalc").Value = IvaT
 
-                        App.CashDeskHelpers.gFactura.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
+                        App.CashDeskHelpers.gFactura.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CurrentSaleNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
 
                         _changesMade = True
                     Else
                         Dim total As Double = (CDbl(Me.grid_Detalles.Rows(filaSelect).Cells("TotalEtiqueta").Value) + Obs.Score)
                         Dim IvaIntr As Double = App.CashDeskHelpers.gFactura.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, total, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
                         InsertDetailLog(total, total, 1, IvaIntr)
-                        App.CashDeskHelpers.gFactura.ModificarTotalesCabeceraFactura(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, _cashTotalsBox)
+                        App.CashDeskHelpers.gFactura.ModificarTotalesCabeceraFactura(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CurrentSaleNumber, _cashTotalsBox)
 
                         Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value = CDbl(Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value) - 1
                         Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value = Me.grid_Detalles.Rows(filaSelect).Cells("TotalEtiqueta").Value * CDbl(Me.grid_Detalles.Rows(filaSelect).Cells("UNIDADES").Value)
@@ -54,12 +54,12 @@ Partial Public Class FrmObservacionesCocina
                         IvaIntr = App.CashDeskHelpers.gFactura.ObtenerValorImpuesto(App.CashDeskHelpers.cfg_impuesProd, Me.grid_Detalles.Rows(filaSelect).Cells("TOTAL").Value - Me.grid_Detalles.Rows(filaSelect).Cells("PVPPROD").Value, Me.grid_Detalles.Rows(filaSelect).Cells("IVAPROD").Value)
                         Me.grid_Detalles.Rows(filaSelect).Cells("ivacalc").Value = IvaIntr
 
-                        App.CashDeskHelpers.gFactura.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
+                        App.CashDeskHelpers.gFactura.ModificarFilaVenta(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CurrentSaleNumber, Me.grid_Detalles.Rows(filaSelect), _detailRows, _cashTotalsBox)
 
                         While Me.grid_Detalles.Rows.Count > 0
                             Me.grid_Detalles.Rows.RemoveAt(0)
                         End While
-                        App.CashDeskHelpers.gFactura.ObtenerDatosDetalle(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber, Me.grid_Detalles)
+                        App.CashDeskHelpers.gFactura.ObtenerDatosDetalle(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CurrentSaleNumber, Me.grid_Detalles)
                         If Not IsNothing(Me.lblNomProducto.Tag) Then
                             Dim indice11 As Integer = CInt(Me.lblNomProducto.Tag)
                             Me.gridObs.Rows(indice11).Cells("fila_obs").Value = Me.grid_Detalles.Rows(Me.grid_Detalles.Rows.Count - 1).Cells("regnumFactDetallado").Value
@@ -85,7 +85,7 @@ Partial Public Class FrmObservacionesCocina
     Private Sub InsertDetailLog(TOTAL2 As Double, TOTAL As Double, UNIDADES As Double, IVA As Double)
 
         Dim sqlUpdate As String = ""
-        sqlUpdate = App.StringTable.GetText(4118) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(4143)
+        sqlUpdate = App.StringTable.GetText(4118) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(4143)
         sqlUpdate = sqlUpdate & App.StringTable.GetText(4146) & grid_Detalles.CurrentRow.Cells("idFamTpv").Value & App.StringTable.GetText(4143)
         sqlUpdate = sqlUpdate & App.StringTable.GetText(4161) & grid_Detalles.CurrentRow.Cells("PRODUCTO").Value & App.StringTable.GetText(4143)
         sqlUpdate = sqlUpdate & App.StringTable.GetText(52988) & UNIDADES & App.StringTable.GetText(4143)
@@ -110,7 +110,7 @@ Partial Public Class FrmObservacionesCocina
         App.CashDeskHelpers.Connection2.Insert_BD_Local("reg_vent", sqlUpdate, "", False, "")
 
 
-        App.CashDeskHelpers.gFactura.RestaurarIndices(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber)
+        App.CashDeskHelpers.gFactura.RestaurarIndices(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CurrentSaleNumber)
     End Sub
 
     Public Sub eliminarObsPred(ByVal codigo As Integer)
@@ -123,7 +123,7 @@ Partial Public Class FrmObservacionesCocina
 
     Private Sub ConfirmButton_Click(sender As Object, e As EventArgs) Handles bt_salir_obs.Click
 
-        Me.SaveObservationsToDatabase(App.CashDeskHelpers.CopyNumber)
+        Me.SaveObservationsToDatabase(App.CashDeskHelpers.CurrentSaleNumber)
         If _changesMade Then Me.DialogResult = System.Windows.Forms.DialogResult.OK Else Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub

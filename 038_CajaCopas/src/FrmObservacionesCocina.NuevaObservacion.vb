@@ -138,7 +138,7 @@ Partial Public Class FrmObservacionesCocina
     Private Sub OnObservationsGridCellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridObs.CellClick
         If e.RowIndex > -1 Then
             If e.ColumnIndex = gridObs.Columns("INFOROW").Index Then
-                App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(80133) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(80230) & gridObs.Rows(e.RowIndex).Cells(App.StringTable.GetText(51791)).Value)
+                App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(80133) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(80230) & gridObs.Rows(e.RowIndex).Cells(App.StringTable.GetText(51791)).Value)
                 gridObs.Rows.RemoveAt(e.RowIndex)
                 PanelobsPred.Visible = False
                 lblNomProducto.Tag = 0

@@ -79,11 +79,11 @@ Partial Public Class FrmObservacionesCocina
         While grid_Detalles.Rows.Count > 0
             grid_Detalles.Rows.RemoveAt(0)
         End While
-        CashDeskHelpers.gFactura.ObtenerDatosDetalle(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, grid_Detalles)
+        CashDeskHelpers.gFactura.ObtenerDatosDetalle(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, grid_Detalles)
         While gridObs.Rows.Count > 0
             gridObs.Rows.RemoveAt(0)
         End While
-        CargarObservacionesNumVenta(CashDeskHelpers.CopyNumber)
+        CargarObservacionesNumVenta(CashDeskHelpers.CurrentSaleNumber)
         cargarObsPredefinidas()
     End Sub
 

@@ -123,7 +123,7 @@ Partial Class frmLupa
 
     ''' <summary>Solo se cambian líneas con una venta en curso.</summary>
     Private Function Caja_Abierta() As Boolean
-        Return CopyNumber > 0
+        Return CurrentSaleNumber > 0
     End Function
 
     ''' <summary>Vuelve a sumar el total de la venta en la caja de totales.</summary>

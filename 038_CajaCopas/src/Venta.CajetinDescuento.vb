@@ -60,7 +60,7 @@ Partial Public Class Venta
 
         End Select
 
-        ApplyDiscountToRows(bd, CashDeskHelpers.CopyNumber, impDescCalculado, grid, cajaTotal)
+        ApplyDiscountToRows(bd, CashDeskHelpers.CurrentSaleNumber, impDescCalculado, grid, cajaTotal)
 
     End Sub
 
@@ -105,7 +105,7 @@ Partial Public Class Venta
             ' Only rows with id -1 have their shared-seller split rebuilt.
             If lineaid = -1 Then
 
-                Dim addc As List(Of Long) = GetSharedSellerCodes(bd, CashDeskHelpers.CopyNumber, CLng(fila.Cells("articuloId").Value), fila.Cells("tipoitem").Value)
+                Dim addc As List(Of Long) = GetSharedSellerCodes(bd, CashDeskHelpers.CurrentSaleNumber, CLng(fila.Cells("articuloId").Value), fila.Cells("tipoitem").Value)
 
                 ' The line amount is split evenly among the sellers. 18 shared by 3 sellers gives
                 ' 6 each.

@@ -6,7 +6,7 @@ Partial Public Class Venta
 
     Public Sub GrabarDetalleFacturaTemp(bd As ConexionNet, filaGrid As DataGridViewRow, nuevo As Boolean)
         Dim sql_update As String = ""
-        sql_update = App.StringTable.GetText(4118) & CashDeskHelpers.CopyNumber & App.StringTable.GetText(4143)
+        sql_update = App.StringTable.GetText(4118) & CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(4143)
         sql_update = sql_update & App.StringTable.GetText(4146) & filaGrid.Cells("artId").Value & App.StringTable.GetText(4143)
         sql_update = sql_update & App.StringTable.GetText(4161) & filaGrid.Cells("artdescripcion").Value & App.StringTable.GetText(4143)
         sql_update = sql_update & App.StringTable.GetText(52988) & filaGrid.Cells("antcantidad").Value & App.StringTable.GetText(4143)
@@ -34,7 +34,7 @@ Partial Public Class Venta
             bd.Insert_BD_Local("albdetallebase64", sql_update, _operatorCode, _flag, "")
             Dim ID_ALBDETALLE As Long = -1
         Else
-            Dim gv As Integer = bd.Update_BD_Local("albdetallebase64", sql_update, _operatorCode, _flag, App.StringTable.GetText(43962) & CashDeskHelpers.CopyNumber & App.StringTable.GetText(43991) & filaGrid.Cells("artId").Value & App.StringTable.GetText(13245) & App.StringTable.GetText(63099) & filaGrid.Cells("linecomindicecomensal").Value, False, "", "", "", -1)
+            Dim gv As Integer = bd.Update_BD_Local("albdetallebase64", sql_update, _operatorCode, _flag, App.StringTable.GetText(43962) & CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(43991) & filaGrid.Cells("artId").Value & App.StringTable.GetText(13245) & App.StringTable.GetText(63099) & filaGrid.Cells("linecomindicecomensal").Value, False, "", "", "", -1)
             Dim ID_ALBDETALLE As Long = -1
         End If
 

@@ -57,7 +57,7 @@ Partial Public Class Venta
         sql = sql & "Impuesto= Impuesto + " & impuesto.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
         sql = sql & "descuentosGlobal= descuentosGlobal + " & descuento.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
 
-        bd.Update_BD_Local(tabla_Ventas, sql, "", False, "WHERE NumVenta=" & CopyNumber, False, "", "", "", -1)
+        bd.Update_BD_Local(tabla_Ventas, sql, "", False, "WHERE NumVenta=" & CurrentSaleNumber, False, "", "", "", -1)
     End Sub
     Public Sub AsignarClienteCabeceraFactura(ByVal bd As ConexionNet, ByVal NumVentaParametro As Int64, ByVal codCliente As Long)
         Dim resul As Integer = bd.Update_BD_Local(tabla_Ventas, "CodCliente=" & codCliente & ", ", "", False, "WHERE NumVenta=" & NumVentaParametro, False, "", "", "", -1)
@@ -117,13 +117,13 @@ Partial Public Class Venta
         Dim sql As String = ""
         Dim fechaVenta As Date
         Dim horaVenta As Date
-        CopyNumber = ObtenerNumVenta(bd)
+        CurrentSaleNumber = ObtenerNumVenta(bd)
         fechaVenta = System.DateTime.Now.ToShortDateString
         horaVenta = System.DateTime.Now.ToShortTimeString
 
         codEmpleadoActivo = CLng(codEmpleado)
 
-        sql = sql & "'" & CopyNumber & "', "
+        sql = sql & "'" & CurrentSaleNumber & "', "
         sql = sql & "'" & System.DateTime.Now.ToShortDateString & "', "
         sql = sql & "'" & codCliente & "', "
         sql = sql & "'" & Replace(empleado, "'", "''") & "', "

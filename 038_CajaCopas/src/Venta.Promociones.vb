@@ -17,7 +17,7 @@ Partial Public Class Venta
                               & "From Promociones " _
                               & "INNER JOIN Promociones_Detalle ON Promociones_Detalle.cod_promo = Promociones.codigo " _
                               & "WHERE Promociones.activo = 'true' " _
-                              & "and Promociones.tipo_promo = " & CashDeskHelpers.CopyNumber _
+                              & "and Promociones.tipo_promo = " & CashDeskHelpers.CurrentSaleNumber _
                               & "and Promociones_Detalle.cod_prod = " & intCodProducto & ""
 
         Dim dataReader As DataTableReader = bd.ConsultaBD_DataTableReader(consulta)
@@ -49,7 +49,7 @@ Partial Public Class Venta
                     filaGrid.Cells(29).Value = ValorImpuesto
 
                     '***************** modificar la fila de venta
-                    ModificarFilaVenta(bd, CashDeskHelpers.CopyNumber, filaGrid, ListaEmpleadosVenta, cajaTotal)
+                    ModificarFilaVenta(bd, CashDeskHelpers.CurrentSaleNumber, filaGrid, ListaEmpleadosVenta, cajaTotal)
 
                     'ver columna descuento
                     grid_detalles.Columns(20).Visible = True
@@ -120,7 +120,7 @@ Partial Public Class Venta
                               & "From Promociones " _
                               & "INNER JOIN Promociones_Detalle ON Promociones_Detalle.cod_promo = Promociones.codigo " _
                               & "WHERE Promociones.activo = 'true' " _
-                              & "and Promociones.tipo_promo = " & CashDeskHelpers.CopyNumber _
+                              & "and Promociones.tipo_promo = " & CashDeskHelpers.CurrentSaleNumber _
                               & "and Promociones_Detalle.cod_prod = " & intCodProducto & ""
 
         Dim dataReader As DataTableReader = bd.ConsultaBD_DataTableReader(consulta)
@@ -156,7 +156,7 @@ Partial Public Class Venta
                                 Dim ValorImpuesto As Double = ObtenerValorImpuesto(CashDeskHelpers.Impuesto, (fila.Cells(28).Value - fila.Cells(20).Value), fila.Cells(46).Value)
                                 fila.Cells(29).Value = ValorImpuesto
                                 '***************** modificar la fila de venta
-                                ModificarFilaVenta(bd, CashDeskHelpers.CopyNumber, fila, ListaEmpleadosVenta, cajaTotal)
+                                ModificarFilaVenta(bd, CashDeskHelpers.CurrentSaleNumber, fila, ListaEmpleadosVenta, cajaTotal)
                                 'ver columna descuento
                                 grid_detalles.Columns(20).Visible = True
                                 fila.Cells(20).Style.BackColor = Color.IndianRed
@@ -173,7 +173,7 @@ Partial Public Class Venta
                         Dim ValorImpuesto As Double = ObtenerValorImpuesto(CashDeskHelpers.Impuesto, (filaGrid.Cells(28).Value - filaGrid.Cells(20).Value), filaGrid.Cells(46).Value)
                         filaGrid.Cells(29).Value = ValorImpuesto
                         '***************** modificar la fila de venta
-                        ModificarFilaVenta(bd, CashDeskHelpers.CopyNumber, filaGrid, ListaEmpleadosVenta, cajaTotal)
+                        ModificarFilaVenta(bd, CashDeskHelpers.CurrentSaleNumber, filaGrid, ListaEmpleadosVenta, cajaTotal)
                         'ver columna descuento
                         grid_detalles.Columns(20).Visible = True
                         filaGrid.Cells(20).Style.BackColor = Color.IndianRed
@@ -189,7 +189,7 @@ Partial Public Class Venta
                         Dim ValorImpuesto As Double = ObtenerValorImpuesto(CashDeskHelpers.Impuesto, (filaGrid.Cells(28).Value - filaGrid.Cells(20).Value), filaGrid.Cells(46).Value)
                         filaGrid.Cells(29).Value = ValorImpuesto
                         '***************** modificar la fila de venta
-                        ModificarFilaVenta(bd, CashDeskHelpers.CopyNumber, filaGrid, ListaEmpleadosVenta, cajaTotal)
+                        ModificarFilaVenta(bd, CashDeskHelpers.CurrentSaleNumber, filaGrid, ListaEmpleadosVenta, cajaTotal)
                         'ver columna descuento
                         grid_detalles.Columns(20).Visible = True
                         filaGrid.Cells(20).Style.BackColor = Color.IndianRed

@@ -291,9 +291,9 @@ Partial Public Class Venta
             grid_detalles.Rows(indice).Cells(App.StringTable.GetText(667)).Value = Math.Round(App.CashDeskHelpers.RoundToThousandth(precioVenta * unidades), App.CashDeskHelpers.RoundingDigits) '-- importe
             grid_detalles.Rows(indice).Cells(App.StringTable.GetText(816)).Value = empleadosVenta
             grid_detalles.Rows(indice).Cells(App.StringTable.GetText(536)).Value = unidades
-            ' Unlike menu lines, dish lines take the invoice number from CopyNumber and not from
+            ' Unlike menu lines, dish lines take the invoice number from CurrentSaleNumber and not from
             ' an argument.
-            grid_detalles.Rows(indice).Cells(App.StringTable.GetText(908)).Value = App.CashDeskHelpers.CopyNumber
+            grid_detalles.Rows(indice).Cells(App.StringTable.GetText(908)).Value = App.CashDeskHelpers.CurrentSaleNumber
             grid_detalles.Rows(indice).Cells(App.StringTable.GetText(741)).Value = Math.Round(TotalPVP * unidades, 4)
             grid_detalles.Rows(indice).Cells(App.StringTable.GetText(984)).Value = 0
             grid_detalles.Rows(indice).Cells(App.StringTable.GetText(1071)).Value = esModificada

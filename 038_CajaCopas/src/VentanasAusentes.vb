@@ -83,7 +83,7 @@ Public Class FrmReenvioCocina
         Location = posicion
         Size = tamaño
         Text = salon
-        Dim lector As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT id FROM envios_cocina WHERE idventa = ? ORDER BY id", CopyNumber)
+        Dim lector As DataTableReader = Connection2.ConsultaBD_DataTableReader("SELECT id FROM envios_cocina WHERE idventa = ? ORDER BY id", CurrentSaleNumber)
         If lector IsNot Nothing Then
             While lector.Read
                 _envios.Items.Add(lector("id"))
@@ -102,7 +102,7 @@ Public Class FrmReenvioCocina
     Private Sub Reenviar_Click(sender As Object, e As EventArgs)
         If _envios.SelectedItem Is Nothing Then Exit Sub
         Using orden As New OleDb.OleDbCommand("UPDATE envios_cocina SET impreso = 0 WHERE idventa = ? AND id = ?", Connection)
-            orden.Parameters.AddWithValue("@venta", CopyNumber)
+            orden.Parameters.AddWithValue("@venta", CurrentSaleNumber)
             orden.Parameters.AddWithValue("@envio", _envios.SelectedItem)
             orden.ExecuteNonQuery()
         End Using

@@ -8,7 +8,7 @@ Partial Public Class frmCaja
 
     Private Sub SendKitchenOrders(sender As Object, e As EventArgs) Handles bt_enviarcocina.Click
         Try
-            If grid_Detalles.RowCount > 0 And CashDeskHelpers.CopyNumber > 0 Then
+            If grid_Detalles.RowCount > 0 And CashDeskHelpers.CurrentSaleNumber > 0 Then
                 CashDeskHelpers.LoadClientAddress()
 
                 'Marcamos para enviar a Cocina
@@ -16,8 +16,8 @@ Partial Public Class frmCaja
                 If CashDeskHelpers.mobil_ImportadoTablet And Not CashDeskHelpers.mobil_EnvioImpresora Then
 
                     'IMPORTADO EN LA TABLET, LO ENVIAMOS AL MISMO CAMARERO DESDE EL CUAL SE HA IMPORTADO
-                    EnvioVisorCocina(CashDeskHelpers.CopyNumber, 5, CashDeskHelpers.GetDescriptionById(5))
-                    MostrarEnvios(CStr(CashDeskHelpers.CopyNumber))
+                    EnvioVisorCocina(CashDeskHelpers.CurrentSaleNumber, 5, CashDeskHelpers.GetDescriptionById(5))
+                    MostrarEnvios(CStr(CashDeskHelpers.CurrentSaleNumber))
                     enviadocorrectamente = True
                 Else
 
@@ -30,8 +30,8 @@ Partial Public Class frmCaja
                         If IsDBNull(miltabreadaer.Item("idzona")) = False And IsDBNull(miltabreadaer.Item("codmesa")) = False Then
                             Dim mesaencurso As CashDeskHelpers.LinkRecord = lbl_mesa.Tag
                             Dim impresora As New DisenoTicket.Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, -1, 1, False)
-                            Dim resultadoImpresion As String = impresora.imprimirEnvioCocina(CashDeskHelpers.NumZona, CashDeskHelpers.CopyNumber, CashDeskHelpers.RoundingDigits, CStr(miltabreadaer.Item("idzona")), CLng(miltabreadaer.Item("codmesa")), CStr(miltabreadaer.Item("nomzona")), CLng(mesaencurso.Code), lbl_mesa.Text, lbl_salon.Text, lbl_Empleado.Text, False, -1, -1)
-                            MostrarEnvios(CStr(CashDeskHelpers.CopyNumber))
+                            Dim resultadoImpresion As String = impresora.imprimirEnvioCocina(CashDeskHelpers.NumZona, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.RoundingDigits, CStr(miltabreadaer.Item("idzona")), CLng(miltabreadaer.Item("codmesa")), CStr(miltabreadaer.Item("nomzona")), CLng(mesaencurso.Code), lbl_mesa.Text, lbl_salon.Text, lbl_Empleado.Text, False, -1, -1)
+                            MostrarEnvios(CStr(CashDeskHelpers.CurrentSaleNumber))
                             enviadocorrectamente = True
                         End If
                     End While
@@ -39,9 +39,9 @@ Partial Public Class frmCaja
 
                 End If
 
-                CashDeskHelpers.ActualizamosCantPendiente(CStr(CashDeskHelpers.CopyNumber))
+                CashDeskHelpers.ActualizamosCantPendiente(CStr(CashDeskHelpers.CurrentSaleNumber))
 
-                Me.MarcarDetalleEnviado(CashDeskHelpers.CopyNumber)
+                Me.MarcarDetalleEnviado(CashDeskHelpers.CurrentSaleNumber)
 
                 'exportamos pedidos
                 If CashDeskHelpers.Connection.ConnectionString.Contains("sitio_tactil") = False Or System.IO.File.Exists(Application.StartupPath & "\local.bdconf") = False Then

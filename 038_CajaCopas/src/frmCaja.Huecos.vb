@@ -57,7 +57,7 @@ Partial Class frmCaja
         lbl_mesa.Tag = Nothing
         txt_totalventa.Tag = 0
         lblCliTelefonico.Visible = False
-        CopyNumber = -1
+        CurrentSaleNumber = -1
     End Sub
 
     ''' <summary>Salones visibles en su panel táctil (misma consulta que frmCombinarMesa).</summary>
@@ -138,7 +138,7 @@ Partial Class frmCaja
             End While
             dt.Close()
         End If
-        CopyNumber = CLng(Val(numVenta))
+        CurrentSaleNumber = CLng(Val(numVenta))
         txt_totalventa.Tag = total
         txt_totalventa.Text = FormatNumber(total, RoundingDigits)
     End Sub
@@ -238,7 +238,7 @@ Partial Class frmCaja
     End Sub
 
     Private Sub bt_obspedido_Click(sender As Object, e As EventArgs) Handles bt_obspedido.Click
-        Dim observaciones As New FrmObservacionesCocina(New Point(Left, Top), New Size(Width, Height), lbl_mesa.Text, lbl_salon.Text, CStr(CopyNumber), lbl_Empleado.Text, txt_totalventa)
+        Dim observaciones As New FrmObservacionesCocina(New Point(Left, Top), New Size(Width, Height), lbl_mesa.Text, lbl_salon.Text, CStr(CurrentSaleNumber), lbl_Empleado.Text, txt_totalventa)
         observaciones.ShowDialog()
     End Sub
 

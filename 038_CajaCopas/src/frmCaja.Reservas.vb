@@ -66,7 +66,7 @@ Partial Public Class frmCaja
                 observs = App.StringTable.GetText(43744) & newReserva.fecha.ToShortDateString & App.StringTable.GetText(4143)
                 observs = observs & App.StringTable.GetText(46989) & newReserva.observaciones & App.StringTable.GetText(4143)
                 observs = observs & App.StringTable.GetText(43714) & newReserva.hora & App.StringTable.GetText(4143)
-                App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), observs, "", False, App.StringTable.GetText(47018) & App.CashDeskHelpers.CopyNumber, False, "", "", "", -1)
+                App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), observs, "", False, App.StringTable.GetText(47018) & App.CashDeskHelpers.CurrentSaleNumber, False, "", "", "", -1)
 
             End If
         End If
@@ -327,9 +327,9 @@ Partial Public Class frmCaja
         If _utilitiesObject.ComprobarLimiteItems(App.StringTable.GetText(42339), Date.Now) = False Then
             Dim resIns As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(40253))
             Dim idUltRec As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(40387))
-            Dim codID_Detalles As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(48137) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(13071))
+            Dim codID_Detalles As Integer = App.CashDeskHelpers.Connection2.GrabacionBD(App.StringTable.GetText(48137) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(13071))
             Dim Empleado As App.CashDeskHelpers.ItemDetails = CType(lbl_Empleado.Tag, App.CashDeskHelpers.ItemDetails)
-            Dim newCobroParc As New frmCobroParcial(New Point(Me.Left, Me.Top), New Size(Me.Width, Me.Height), lblNomSalon.Text, App.CashDeskHelpers.CopyNumber, Empleado.Name, Empleado, lbl_salon.Tag)
+            Dim newCobroParc As New frmCobroParcial(New Point(Me.Left, Me.Top), New Size(Me.Width, Me.Height), lblNomSalon.Text, App.CashDeskHelpers.CurrentSaleNumber, Empleado.Name, Empleado, lbl_salon.Tag)
             Dim resdialogo As DialogResult = newCobroParc.ShowDialog()
             If resdialogo = DialogResult.OK Then
                 Dim infoMesa As App.CashDeskHelpers.LinkRecord = lbl_mesa.Tag

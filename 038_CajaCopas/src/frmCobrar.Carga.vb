@@ -33,7 +33,7 @@ Partial Public Class frmCobrar
         Me.txtDescuentoTotal.Text = FormatNumber(0, CashDeskHelpers.RoundingDigits)
         ' The Tag keeps the numeric discount apart from the formatted text; it starts at zero.
         Me.txtDescuentoTotal.Tag = 0
-        Me.txtDescuentoValor.Text = FormatNumber(CashDeskHelpers.SumColumnTotal(CashDeskHelpers.CopyNumber), CashDeskHelpers.RoundingDigits)
+        Me.txtDescuentoValor.Text = FormatNumber(CashDeskHelpers.SumColumnTotal(CashDeskHelpers.CurrentSaleNumber), CashDeskHelpers.RoundingDigits)
         Me.txtRecargo.Text = FormatNumber(0, CashDeskHelpers.RoundingDigits)
         Me.txtRecargoValor.Text = FormatNumber(0, CashDeskHelpers.RoundingDigits)
 
@@ -67,7 +67,7 @@ Partial Public Class frmCobrar
         ' Stays -1 unless FindNameAndId fills in the salon id, and the surcharge step then uses
         ' that id.
         Dim lngIdSalon As Long = -1
-        CashDeskHelpers.FindNameAndId(CashDeskHelpers.CopyNumber, lngIdSalon)
+        CashDeskHelpers.FindNameAndId(CashDeskHelpers.CurrentSaleNumber, lngIdSalon)
         'OBTENER CALCULO RECARGO COMO EN PANEL TACTIL
         If Not CashDeskHelpers.SalonIvaIncluido Then
             AplicarRecargoxSalonIvaNoIncluido(lngIdSalon)
@@ -105,7 +105,7 @@ Partial Public Class frmCobrar
             Dim _total_venta As Double = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerDatosFactura(_conexion, CashDeskHelpers.OwnerEmail, _sumaIvaSalon, _total_venta, False)
             Dim _propina_temp As Double = 0
             Dim _recargo_temp As Double = 0
-            Dim _total_venta_temp As Double = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(_conexion, CashDeskHelpers.CopyNumber, _propina_temp, _total_venta_temp, _recargo_temp)
+            Dim _total_venta_temp As Double = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(_conexion, CashDeskHelpers.CurrentSaleNumber, _propina_temp, _total_venta_temp, _recargo_temp)
             ' When the invoiced figures and the temporary ones differ, the screen shows only the
             ' difference. For example, 50 invoiced and 65 temporary gives 15.
             If _total_venta <> _total_venta_temp Or _sumaIvaSalon <> _propina_temp Then

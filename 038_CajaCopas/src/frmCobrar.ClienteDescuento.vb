@@ -51,7 +51,7 @@ Partial Public Class frmCobrar
 
                     ' The customer is stored against the current copy number before the label is
                     ' built, so the name and points below are read for the customer just chosen.
-                    App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CopyNumber, False, "", "", "", -1L)
+                    App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CurrentSaleNumber, False, "", "", "", -1L)
                     Dim Nombre_Cliente As String = App.CashDeskHelpers.GetPanelLabel(App.CashDeskHelpers.Connection2, _customerId)
 
                     Dim Puntos As Double = App.CashDeskHelpers.GetAmountById(App.CashDeskHelpers.Connection2, _customerId)
@@ -80,7 +80,7 @@ Partial Public Class frmCobrar
 
                         _customerId = clientFrame.Valor
 
-                        Dim Regs As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CopyNumber, False, "", "", "", -1L)
+                        Dim Regs As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CurrentSaleNumber, False, "", "", "", -1L)
 
                         Dim Nombre_Cliente As String = App.CashDeskHelpers.GetPanelLabel(App.CashDeskHelpers.Connection2, _customerId)
 
@@ -125,7 +125,7 @@ Partial Public Class frmCobrar
 
                     _customerId = clientFrame.Valor
 
-                    App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CopyNumber, False, "", "", "", -1L)
+                    App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CurrentSaleNumber, False, "", "", "", -1L)
 
                     Dim Nombre_Cliente As String = App.CashDeskHelpers.GetPanelLabel(App.CashDeskHelpers.Connection2, _customerId)
 
@@ -151,7 +151,7 @@ Partial Public Class frmCobrar
 
                         _customerId = clientFrame.Valor
 
-                        Dim Regs As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CopyNumber, False, "", "", "", -1L)
+                        Dim Regs As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60710) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CurrentSaleNumber, False, "", "", "", -1L)
 
                         Dim Nombre_Cliente As String = App.CashDeskHelpers.GetPanelLabel(App.CashDeskHelpers.Connection2, _customerId)
 
@@ -173,7 +173,7 @@ Partial Public Class frmCobrar
                 ' With neither card nor cash enabled, no data check is made. The text uses a
                 ' different string entry and the label colour is not changed.
                 _customerId = clientFrame.Valor
-                Dim Regs As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60778) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CopyNumber, False, "", "", "", -1L)
+                Dim Regs As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4769), App.StringTable.GetText(60778) & _customerId & App.StringTable.GetText(4143), "", False, App.StringTable.GetText(4812) & App.CashDeskHelpers.CurrentSaleNumber, False, "", "", "", -1L)
 
                 Dim Nombre_Cliente As String = App.CashDeskHelpers.GetPanelLabel(App.CashDeskHelpers.Connection2, _customerId)
 
@@ -251,7 +251,7 @@ Partial Public Class frmCobrar
 
             'Buscamos el Totalsin incluir los descuentos excepto el que va aplicar con este nuevo descuento y con ello recalculamos todo 
             'Solo los que toquen, el recargo del salon y los impuestos
-            Total_Sin_ImpuestosdesBd = App.CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CopyNumber)
+            Total_Sin_ImpuestosdesBd = App.CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(App.CashDeskHelpers.Connection2, App.CashDeskHelpers.CurrentSaleNumber)
 
 
             ' The percentage is applied to the total without earlier discounts, not to the shown
@@ -313,7 +313,7 @@ Partial Public Class frmCobrar
 
             ' idDescuento is filled through the call and stays -1 when nothing is found; the
             ' surcharge step receives it as text.
-            Dim Descuentos As String = App.CashDeskHelpers.FindNameAndId(App.CashDeskHelpers.CopyNumber, idDescuento)
+            Dim Descuentos As String = App.CashDeskHelpers.FindNameAndId(App.CashDeskHelpers.CurrentSaleNumber, idDescuento)
 
             'Recalculamos los recargos, si hubiera
 

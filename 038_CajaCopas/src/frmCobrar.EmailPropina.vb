@@ -105,15 +105,15 @@ Partial Public Class frmCobrar
 
                 Else
                     Dim lineaComandaAnterior As Long = -1
-                    Dim comandaAnterior As String = CashDeskHelpers.FindDescriptionAndId(CashDeskHelpers.CopyNumber, lineaComandaAnterior)
+                    Dim comandaAnterior As String = CashDeskHelpers.FindDescriptionAndId(CashDeskHelpers.CurrentSaleNumber, lineaComandaAnterior)
 
-                    Dim linea As Long = CashDeskHelpers.CopyNumber
+                    Dim linea As Long = CashDeskHelpers.CurrentSaleNumber
                     Dim lineaComandaActual As Long = -1
 
                     Dim comandaActual As String = CashDeskHelpers.FindNameAndId(linea, lineaComandaActual)
 
                     Dim ticketCocina As Imprimir = New Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, -1, 1, False)
-                    Dim tolo As String = ticketCocina.imprimirEnvioCocina(CashDeskHelpers.TextoElegido, CashDeskHelpers.CopyNumber, CashDeskHelpers.RoundingDigits, tablaCocina("IdMesa"),
+                    Dim tolo As String = ticketCocina.imprimirEnvioCocina(CashDeskHelpers.TextoElegido, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.RoundingDigits, tablaCocina("IdMesa"),
                                                                           tablaCocina("IdComanda"), tablaCocina("Comentario"), lineaComandaAnterior, comandaAnterior, comandaActual, _database.Name,
                                                                           False, -1, -1)
 
@@ -121,7 +121,7 @@ Partial Public Class frmCobrar
             End If
         End While
         ' The connection is closed after every row has been handled, and the reader after that.
-        CashDeskHelpers.Cerrar_Conexion(CashDeskHelpers.CopyNumber)
+        CashDeskHelpers.Cerrar_Conexion(CashDeskHelpers.CurrentSaleNumber)
         tablaCocina.Close()
 
     End Sub

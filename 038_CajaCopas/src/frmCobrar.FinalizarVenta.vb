@@ -68,7 +68,7 @@ Partial Public Class frmCobrar
         ' method.
         If CashDeskHelpers.PendingSaleId = -1 Then
             If CashDeskHelpers.IsRegistered Then
-                NumFactura = CLng(CashDeskHelpers.gFactura.obtenerNumFacturaModificacion(CashDeskHelpers.Connection2, CStr(CashDeskHelpers.CopyNumber)))
+                NumFactura = CLng(CashDeskHelpers.gFactura.obtenerNumFacturaModificacion(CashDeskHelpers.Connection2, CStr(CashDeskHelpers.CurrentSaleNumber)))
             Else
                 NumFactura = CashDeskHelpers.gFactura.ObtenerNumFacReal(CashDeskHelpers.Connection2, TipoVentaModificar)
             End If
@@ -78,10 +78,10 @@ Partial Public Class frmCobrar
             ' invoice with its temporary copy.
             If CashDeskHelpers.IsRegistered = False Or CashDeskHelpers.IsAdmin = False Then
                 'GUARDAMOS POR EL LOCAL
-                CashDeskHelpers.gFactura.GrabarDetalle_Factura(CashDeskHelpers.Connection2, NumFactura, CashDeskHelpers.CopyNumber, _isCashPayment, _customerId, TipoVentaModificar, Descuento, PorRecargo, Recargo)
+                CashDeskHelpers.gFactura.GrabarDetalle_Factura(CashDeskHelpers.Connection2, NumFactura, CashDeskHelpers.CurrentSaleNumber, _isCashPayment, _customerId, TipoVentaModificar, Descuento, PorRecargo, Recargo)
                 ' Resp_Imprimir is always False at this point, because it is set only further
                 ' down.
-                CashDeskHelpers.gFactura.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
+                CashDeskHelpers.gFactura.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CurrentSaleNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
             End If
             If CashDeskHelpers.IsRegistered = True And CashDeskHelpers.IsAdmin = True Then
                 Dim con_eltevel As New ConexionNet(CashDeskHelpers.Connection2._conexion)
@@ -89,7 +89,7 @@ Partial Public Class frmCobrar
                 Dim total_fact_mod_net As Double = FuncionesModificacionFacturas.ObtenerDatosFactura(con_eltevel, NumFactura, total_fact_mod, total_fact_mod_net, TipoVentaModificar)
                 Dim totalfacTemp As Double = 0
                 Dim totalfacTempNeto As Double = 0
-                Dim d_total As Double = FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(con_eltevel, CashDeskHelpers.CopyNumber, totalfacTemp, d_total, totalfacTempNeto)
+                Dim d_total As Double = FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(con_eltevel, CashDeskHelpers.CurrentSaleNumber, totalfacTemp, d_total, totalfacTempNeto)
                 If total_fact_mod_net <> d_total Or total_fact_mod <> totalfacTemp Then
                     HayDiferencia = True
                 End If
@@ -101,25 +101,25 @@ Partial Public Class frmCobrar
                 ' and electronic steps later.
                 If HayDiferencia = True Then
                     Dim Identificador As Long = -1
-                    CashDeskHelpers.FindNameAndId(CashDeskHelpers.CopyNumber, Identificador)
+                    CashDeskHelpers.FindNameAndId(CashDeskHelpers.CurrentSaleNumber, Identificador)
                     CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.gFactura.ObtenerNumAbono(CashDeskHelpers.Connection2)
                     CashDeskHelpers.NumAbonoModificacion = CashDeskHelpers.UltimoNumAbono
                     FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _database.Name, _database.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
-                    FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(con_eltevel, CashDeskHelpers.CopyNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
+                    FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(con_eltevel, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
                     ' Field lists for Update_BD_Local and Insert_BD_Local end in a comma; keep
                     ' that form when adding fields.
                     CashDeskHelpers.Connection2.Update_BD_Local(Tabla_NumFacAbonoTemp, "NumFacAboR = " & lblNomFPago.Tag & ",", "", False, "NumFac = " & CashDeskHelpers.UltimoNumAbono, False, "", "", "", -1)
                     FuncionesHistorialModificacioes.ModificarTotalesCabeceraAbono(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.TipoVentaAbono)
-                    FuncionesHistorialModificacioes.GrabarCabecera_Modificacion(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CopyNumber, -1, 0, NumFactura, TipoVentaModificar, True)
-                    FuncionesHistorialModificacioes.GrabarDetalle_Modificacion(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CopyNumber, NumFactura, TipoVentaModificar, CashDeskHelpers.UltimoNumAbono, True)
+                    FuncionesHistorialModificacioes.GrabarCabecera_Modificacion(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CurrentSaleNumber, -1, 0, NumFactura, TipoVentaModificar, True)
+                    FuncionesHistorialModificacioes.GrabarDetalle_Modificacion(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CurrentSaleNumber, NumFactura, TipoVentaModificar, CashDeskHelpers.UltimoNumAbono, True)
                 End If
             End If
             ' Temporary rows are removed only after the final rows have been written from them.
-            CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, True)
-            CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, -1, -1, -1, True)
+            CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
             ' With SkipKitchenCleanup set, the kitchen sends for this copy are kept.
             If CashDeskHelpers.SkipKitchenCleanup = False Then
-                CashDeskHelpers.gFactura.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+                CashDeskHelpers.gFactura.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
             End If
             ' The table is freed only on the invoice branch; the credit-note branch leaves table
             ' state alone.
@@ -131,26 +131,26 @@ Partial Public Class frmCobrar
             ' invoices as well as new ones. Resp_Imprimir becomes True only on this path, and for
             ' the rest of the method it marks the sale as a modification.
             If CashDeskHelpers.IsRegistered Then
-                CashDeskHelpers.gFactura.EliminarReferencia_Modificacion(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+                CashDeskHelpers.gFactura.EliminarReferencia_Modificacion(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
                 CashDeskHelpers.IsRegistered = False
                 Resp_Imprimir = True
             End If
         Else
             NumAbono = CashDeskHelpers.gFactura.ObtenerNumAbono(CashDeskHelpers.Connection2)
-            CashDeskHelpers.gFactura.GrabarDetalle_Abono(CashDeskHelpers.Connection2, NumAbono, CashDeskHelpers.CopyNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
-            CashDeskHelpers.gFactura.GrabarCabecera_Abono(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumAbono, CashDeskHelpers.CopyNumber, lblNomFPago.Tag, TotalMixtoTarjeta, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
+            CashDeskHelpers.gFactura.GrabarDetalle_Abono(CashDeskHelpers.Connection2, NumAbono, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
+            CashDeskHelpers.gFactura.GrabarCabecera_Abono(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumAbono, CashDeskHelpers.CurrentSaleNumber, lblNomFPago.Tag, TotalMixtoTarjeta, CashDeskHelpers.PendingSaleId, TipoVentaModificar)
             If CashDeskHelpers.AcceptsCard Or CashDeskHelpers.AcceptsCash Then
                 Dim Con_Eltevel4 As New ConexionNet(CashDeskHelpers.Connection2._conexion)
                 ' The rectification and its detail are saved under the same number as the credit
                 ' note. The later electronic record reads that number from NumAbonoModificacion.
                 CashDeskHelpers.NumAbonoModificacion = NumAbono
-                FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(Con_Eltevel4, NumAbono, CashDeskHelpers.NumAbonoModificacion, CashDeskHelpers.CopyNumber, -1, 0, CashDeskHelpers.PendingSaleId, TipoVentaModificar, True)
-                FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(Con_Eltevel4, CashDeskHelpers.NumAbonoModificacion, CashDeskHelpers.CopyNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar, NumAbono, True)
+                FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(Con_Eltevel4, NumAbono, CashDeskHelpers.NumAbonoModificacion, CashDeskHelpers.CurrentSaleNumber, -1, 0, CashDeskHelpers.PendingSaleId, TipoVentaModificar, True)
+                FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(Con_Eltevel4, CashDeskHelpers.NumAbonoModificacion, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.PendingSaleId, TipoVentaModificar, NumAbono, True)
                 Dim codigo_Fpago As String = "Efectivo"
                 CashDeskHelpers.Connection2.Update_BD_Local(Tabla_NumFacAbonoTemp, "NumFacAboR = " & CashDeskHelpers.NumAbonoModificacion + 1 & ",", "", False, "CodFPago = " & codigo_Fpago & "", False, "", "", "", -1)
             End If
-            CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1, -1, -1, False)
-            CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, -1, -1, -1, False)
+            CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
         End If
         ' A tip of zero or less is not recorded. A non-numeric tip makes CDbl throw.
         If Len(txtPropina.Text) > 0 Then
@@ -178,7 +178,7 @@ Partial Public Class frmCobrar
             If TipoVentaModificar Then
                 ConsultaModificarLocal = UPDATE_LOCAL_FAC_N
             End If
-            CashDeskHelpers.Connection2.Update_BD_Local(ConsultaModificarLocal, "Importado = " & CashDeskHelpers.CopyNumber & ",", "", False, "NumFac = " & NumFactura, False, "", "", "", -1)
+            CashDeskHelpers.Connection2.Update_BD_Local(ConsultaModificarLocal, "Importado = " & CashDeskHelpers.CurrentSaleNumber & ",", "", False, "NumFac = " & NumFactura, False, "", "", "", -1)
         End If
         Dim NumRectificativaComprob As Boolean = False
         Dim numNuevoVeriFactu As Long = 0
@@ -422,11 +422,11 @@ Partial Public Class frmCobrar
                     ' note prints once, with copy number -1.
                     If CashDeskHelpers.GuardarListado Then
                         If Resp_Imprimir And CashDeskHelpers.IsAdmin And HayDiferencia Then
-                            Dim ImpFac As New DisenoTicket.Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, CashDeskHelpers.CopyNumber, 1, False)
+                            Dim ImpFac As New DisenoTicket.Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, CashDeskHelpers.CurrentSaleNumber, 1, False)
                             ImpFac.ImprimirTicket(CashDeskHelpers.VersionFacturacionElectronica, CashDeskHelpers.AnchoPapelFacElec, CashDeskHelpers.UltimoNumAbono, "", "", CashDeskHelpers.Phone, CashDeskHelpers.ContactInfo, False, True, False)
                         Else
                             If NumAbono = -1 Then
-                                Dim ImpFac As New DisenoTicket.Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, CashDeskHelpers.CopyNumber, 1, False)
+                                Dim ImpFac As New DisenoTicket.Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, CashDeskHelpers.CurrentSaleNumber, 1, False)
                                 ' With NumEjemplares at zero or below, nothing prints.
                                 For i As Integer = 1 To CashDeskHelpers.NumEjemplares
                                     ' When TipoVentaModificar is False a ticket prints; when True,

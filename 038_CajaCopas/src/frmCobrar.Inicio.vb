@@ -39,7 +39,7 @@ Partial Public Class frmCobrar
         Call ApplyTranslation()
         txtTotalVenta.Text = FormatNumber(total, RoundingDigits)
         txtTotalVenta.Tag = FormatNumber(total, RoundingDigits)
-        Dim Impuesto As Double = GetBalanceById(CopyNumber)
+        Dim Impuesto As Double = GetBalanceById(CurrentSaleNumber)
 
         txtImpuesto.Text = FormatNumber(Impuesto, RoundingDigits)
 

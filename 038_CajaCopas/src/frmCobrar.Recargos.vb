@@ -69,7 +69,7 @@ Partial Public Class frmCobrar
         ' stay as they are.
         If desc1 > 0 Then
             'calcula el subtotal
-            tot_Desc1 = (CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber) -
+            tot_Desc1 = (CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber) -
                     Math.Abs(CDbl(txtDescuentoValor.Text))) * (desc1 / 100)
 
             ' Tax on the surcharge is added only when there is no overall discount.
@@ -111,7 +111,7 @@ Partial Public Class frmCobrar
         desc1 = CashDeskHelpers.GetAmountById(CLng(codSalon))
 
         If desc1 > 0 Then
-            tot_Desc1 = (CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber) -
+            tot_Desc1 = (CashDeskHelpers.gFactura.ObtenerTotalSinDescuentos(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber) -
                          Math.Abs(CDbl(txtDescuentoValor.Text))) * (desc1 / 100)
 
             txtRecargo.Text = desc1
@@ -133,23 +133,23 @@ Partial Public Class frmCobrar
     End Sub
 
     Public Sub TerminarPrecioCero()
-        CashDeskHelpers.gFactura.TerminarVentaSinPrecio(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+        CashDeskHelpers.gFactura.TerminarVentaSinPrecio(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
         If chkImprimirTicket.Checked Then
             Dim Ticket1 As New Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.codImpresoraPredeterminada, CashDeskHelpers.RoundingDigits, -1, 1, False)
             ' Prints cantidadImpresionRecibo copies. A value below 1 prints none.
             For i As Integer = 1 To CashDeskHelpers.cantidadImpresionRecibo
-                Ticket1.ImprimirTicket(CashDeskHelpers.Cod_Zona, CashDeskHelpers.Cod_Mesa, CashDeskHelpers.CopyNumber,
+                Ticket1.ImprimirTicket(CashDeskHelpers.Cod_Zona, CashDeskHelpers.Cod_Mesa, CashDeskHelpers.CurrentSaleNumber,
                                        App.StringTable.GetText(6601), App.StringTable.GetText(40110),
                                        CashDeskHelpers.Phone, CashDeskHelpers.ContactInfo, True, False, False)
             Next
         End If
         ' The temporary detail is deleted before its header, and only after the ticket has been
         ' printed.
-        CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, -1L, -1L, -1, True)
-        CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+        CashDeskHelpers.gFactura.BorrarDetalle_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, -1L, -1L, -1, True)
+        CashDeskHelpers.gFactura.BorrarCabecera_Factura_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
         ' Kitchen sends are kept when SkipKitchenCleanup is set.
         If Not CashDeskHelpers.SkipKitchenCleanup Then
-            CashDeskHelpers.gFactura.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber)
+            CashDeskHelpers.gFactura.BorrarEnviosAcocina(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber)
         End If
         ' codMesaCobrar must be set before this runs, since it selects the table to free.
         CashDeskHelpers.gFactura.LiberarMesa(CashDeskHelpers.Connection2, codMesaCobrar)

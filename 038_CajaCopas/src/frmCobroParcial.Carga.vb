@@ -13,7 +13,7 @@ Partial Public Class frmCobroParcial
             grid_Detalles.Rows.RemoveAt(0)
         Loop
 
-        ObtenerDatosDetalle(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, grid_Detalles)
+        ObtenerDatosDetalle(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, grid_Detalles)
 
         CalculoTotal(grid_Detalles, txt_totalventa_origen)
 
@@ -22,7 +22,7 @@ Partial Public Class frmCobroParcial
     End Sub
 
     Private Sub ReadSaleReference()
-        Dim hay_datos As DataTableReader = CashDeskHelpers.Connection2.ConsultaBD_DataTableReader("select arrastrar_propina,impuesto_unico,modocopas,cambio,propina_cobrado,TipoTicket,DatosAdiciona,CodCliente,DatosFactura,tiempo from Venta where numventa=" & CashDeskHelpers.CopyNumber)
+        Dim hay_datos As DataTableReader = CashDeskHelpers.Connection2.ConsultaBD_DataTableReader("select arrastrar_propina,impuesto_unico,modocopas,cambio,propina_cobrado,TipoTicket,DatosAdiciona,CodCliente,DatosFactura,tiempo from Venta where numventa=" & CashDeskHelpers.CurrentSaleNumber)
 
         If hay_datos.Read Then
             ' A null DatosAdiciona becomes an empty string. If the sale has no Venta row,

@@ -16,9 +16,9 @@ Partial Public Class frmCobroParcial
 
             ' Clears this terminal's rows from the temporary tax summary before the loops below
             ' add taxes to the invoice totals again.
-            Dim z As Integer = CashDeskHelpers.Connection2.GrabacionBD("DELETE FROM IMPUESTOS_RESUMEN_VENTAS_TEMP WHERE TERMINAL = '" & CStr(CashDeskHelpers.CopyNumber) & "'")
+            Dim z As Integer = CashDeskHelpers.Connection2.GrabacionBD("DELETE FROM IMPUESTOS_RESUMEN_VENTAS_TEMP WHERE TERMINAL = '" & CStr(CashDeskHelpers.CurrentSaleNumber) & "'")
 
-            Dim result As Integer = CashDeskHelpers.Connection2.Update_BD_Local("MESAS", "COBRADA", "", False, "codigo=" & CStr(CashDeskHelpers.CopyNumber), False, "", "", "", -1L)
+            Dim result As Integer = CashDeskHelpers.Connection2.Update_BD_Local("MESAS", "COBRADA", "", False, "codigo=" & CStr(CashDeskHelpers.CurrentSaleNumber), False, "", "", "", -1L)
 
             For Each row As DataGridViewRow In grid_Detalles.Rows
                 GrabarDetalleFacturaTemp(row, True)
@@ -34,7 +34,7 @@ Partial Public Class frmCobroParcial
             ' hold comma-separated ids, e.g. "4,7".
             If _currentText.Length > 0 Then
 
-                result = CashDeskHelpers.Connection2.Update_BD_Local("MESAS", "Mesas_Id IN (" & _currentText & ")", "", False, "codigo=" & CStr(CashDeskHelpers.CopyNumber), False, "", "", "", -1L)
+                result = CashDeskHelpers.Connection2.Update_BD_Local("MESAS", "Mesas_Id IN (" & _currentText & ")", "", False, "codigo=" & CStr(CashDeskHelpers.CurrentSaleNumber), False, "", "", "", -1L)
 
             End If
 

@@ -8,7 +8,7 @@ Partial Public Class frmCobroParcial
     Public Sub GrabarDetalleFacturaTemp(ByVal filaGrid As DataGridViewRow, ByVal nuevo As Boolean)
         Dim sql As String = ""
 
-        sql = App.StringTable.GetText(4118) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(4143)
+        sql = App.StringTable.GetText(4118) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(4143)
         sql = sql & App.StringTable.GetText(4146) & filaGrid.Cells(App.StringTable.GetText(576)).Value & App.StringTable.GetText(4143)
         sql = sql & App.StringTable.GetText(4161) & filaGrid.Cells(App.StringTable.GetText(616)).Value & App.StringTable.GetText(4143)
         sql = sql & App.StringTable.GetText(52988) & filaGrid.Cells(App.StringTable.GetText(536)).Value & App.StringTable.GetText(4143)
@@ -36,7 +36,7 @@ Partial Public Class frmCobroParcial
             App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(4666), sql, "", False, "")
 
         Else
-            Dim actualizar As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sql, "", False, App.StringTable.GetText(43962) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(63099) & filaGrid.Cells(App.StringTable.GetText(1554)).Value, False, "", "", "", -1)
+            Dim actualizar As Integer = App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sql, "", False, App.StringTable.GetText(43962) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(63099) & filaGrid.Cells(App.StringTable.GetText(1554)).Value, False, "", "", "", -1)
         End If
 
     End Sub
@@ -44,7 +44,7 @@ Partial Public Class frmCobroParcial
     Public Sub GrabarDetalleFacturaTemp2(ByVal filaGrid As DataGridViewRow, ByVal nuevo As Boolean)
         Dim sql As String = ""
 
-        sql = App.StringTable.GetText(4118) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(4143)
+        sql = App.StringTable.GetText(4118) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(4143)
         sql = sql & App.StringTable.GetText(4146) & filaGrid.Cells(App.StringTable.GetText(2011)).Value & App.StringTable.GetText(4143)
         sql = sql & App.StringTable.GetText(4161) & filaGrid.Cells(App.StringTable.GetText(2038)).Value & App.StringTable.GetText(4143)
         sql = sql & App.StringTable.GetText(52988) & filaGrid.Cells(App.StringTable.GetText(1980)).Value & App.StringTable.GetText(4143)
@@ -72,7 +72,7 @@ Partial Public Class frmCobroParcial
             App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(4666), sql, "", False, "")
 
         Else
-            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sql, "", False, App.StringTable.GetText(43962) & App.CashDeskHelpers.CopyNumber & App.StringTable.GetText(63099) & filaGrid.Cells(App.StringTable.GetText(1554)).Value, False, "", "", "", -1)
+            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sql, "", False, App.StringTable.GetText(43962) & App.CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(63099) & filaGrid.Cells(App.StringTable.GetText(1554)).Value, False, "", "", "", -1)
         End If
 
     End Sub

@@ -368,10 +368,10 @@ Public Class frmCombinarMesa
         ElseIf (estadoCuenta = 0) Then
 
             ' State 0 means the destination has no open sale, so one is created and its number is
-            ' read back from CopyNumber.
+            ' read back from CurrentSaleNumber.
             Call gFactura.NuevaVenta(Connection2, 0, nom_empleado, numEmpleado, mesaDestinoName, salon)
 
-            NumVentaAbierta_Destino = CopyNumber
+            NumVentaAbierta_Destino = CurrentSaleNumber
 
         ElseIf (estadoCuenta = 1) Then
 
@@ -381,7 +381,7 @@ Public Class frmCombinarMesa
             ObtenerTotalVenta_x_codMesa(mesaDestinoName, numventa_hasta)
 
             NumVentaAbierta_Destino = numventa_hasta
-            CopyNumber = numventa_hasta
+            CurrentSaleNumber = numventa_hasta
 
         End If
 

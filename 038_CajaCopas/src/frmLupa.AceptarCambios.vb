@@ -24,9 +24,9 @@ Partial Public Class frmLupa
                     'Comprobar que al sumar o restar copas la cantidad sigue estando en el mismo intervalo
                     Dim precio As Integer = SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value
                     Dim cantB As Integer = SelectedRow.Cells.Item(App.StringTable.GetText(26477)).Value
-                    Dim precio1 As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                    Dim precio2 As Integer = GetSequenceValue(2, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                    Dim precio3 As Integer = GetSequenceValue(3, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
+                    Dim precio1 As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                    Dim precio2 As Integer = GetSequenceValue(2, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                    Dim precio3 As Integer = GetSequenceValue(3, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
 
 
                     ' Assigning these Doubles to the Integer precio1 rounds them. Example: precio1
@@ -45,9 +45,9 @@ Partial Public Class frmLupa
 
                     Dim precio As Integer = SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value
                     Dim cantB As Integer = SelectedRow.Cells.Item(App.StringTable.GetText(26477)).Value
-                    Dim precio1 As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                    Dim precio2 As Integer = GetSequenceValue(2, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                    Dim precio3 As Integer = GetSequenceValue(3, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
+                    Dim precio1 As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                    Dim precio2 As Integer = GetSequenceValue(2, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                    Dim precio3 As Integer = GetSequenceValue(3, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
 
 
                     ' The tier's new count may not pass tier 1. Example: precio1 10, precio2 6,
@@ -63,9 +63,9 @@ Partial Public Class frmLupa
                 ElseIf SelectedRow.Cells.Item(App.StringTable.GetText(35577)).Value = True And SelectedRow.Cells.Item(App.StringTable.GetText(1577)).Value = 3 Then
                     Dim precio As Integer = SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value
                     Dim cantB As Integer = SelectedRow.Cells.Item(App.StringTable.GetText(26477)).Value
-                    Dim precio1 As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                    Dim precio2 As Integer = GetSequenceValue(2, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                    Dim precio3 As Integer = GetSequenceValue(3, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
+                    Dim precio1 As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                    Dim precio2 As Integer = GetSequenceValue(2, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                    Dim precio3 As Integer = GetSequenceValue(3, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
 
 
                     If CDbl(txtCantidad.Text) > _discountTotal Then
@@ -87,7 +87,7 @@ Partial Public Class frmLupa
                         ' reaches _limitAmount. Otherwise only name, discount and tax are
                         ' rewritten below.
                         If _discountTotal <> CDbl(txtCantidad.Text) Or nValor >= _limitAmount Then
-                            Dim iBebidaAntigua As Long = obtenerIndiceEnvioCocina(CashDeskHelpers.CopyNumber)
+                            Dim iBebidaAntigua As Long = obtenerIndiceEnvioCocina(CashDeskHelpers.CurrentSaleNumber)
 
                             ' And binds before Or, so iBebidaAntigua > 1 alone is enough.
                             If Not CashDeskHelpers.IsRegistered And CashDeskHelpers.boHosteleria Or iBebidaAntigua > 1 Then
@@ -102,13 +102,13 @@ Partial Public Class frmLupa
                                     ' The whole line discount is subtracted from the cancelled
                                     ' amount.
                                     Dim dImpuestoAnular As Double = CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, iNPrecioTotal - SelectedRow.Cells(App.StringTable.GetText(741)).Value, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
-                                    CashDeskHelpers.gFactura.AnularDetalle_Preticket_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow.Cells(App.StringTable.GetText(576)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1440)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, iNPrecioTotal, dImpuestoAnular, iNCantidad)
+                                    CashDeskHelpers.gFactura.AnularDetalle_Preticket_Temp(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, SelectedRow.Cells(App.StringTable.GetText(576)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1440)).Value, SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, iNPrecioTotal, dImpuestoAnular, iNCantidad)
                                     If iBebidaAntigua > 1 Then
                                         Dim sCadena As String = ""
                                         ' The new quantity is stored before the kitchen tickets
                                         ' print.
                                         sCadena &= App.StringTable.GetText(67031) & CDbl(txtCantidad.Text) & App.StringTable.GetText(4143)
-                                        CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sCadena, "", False, App.StringTable.GetText(73430) & CashDeskHelpers.CopyNumber & App.StringTable.GetText(43991) & SelectedRow.Cells.Item(App.StringTable.GetText(576)).Value & App.StringTable.GetText(73455) & SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, False, "", "", "", -1L)
+                                        CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sCadena, "", False, App.StringTable.GetText(73430) & CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(43991) & SelectedRow.Cells.Item(App.StringTable.GetText(576)).Value & App.StringTable.GetText(73455) & SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, False, "", "", "", -1L)
                                         PrintKitchenTickets()
 
                                         Dim sCadena2 As String = ""
@@ -116,7 +116,7 @@ Partial Public Class frmLupa
                                         ' edit, because it is overwritten only further down. That
                                         ' value is stored again after printing.
                                         sCadena2 &= App.StringTable.GetText(67031) & SelectedRow.Cells.Item(App.StringTable.GetText(536)).Value & App.StringTable.GetText(4143)
-                                        CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sCadena2, "", False, App.StringTable.GetText(73430) & CashDeskHelpers.CopyNumber & App.StringTable.GetText(43991) & SelectedRow.Cells.Item(App.StringTable.GetText(576)).Value & App.StringTable.GetText(73455) & SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, False, "", "", "", -1L)
+                                        CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(4666), sCadena2, "", False, App.StringTable.GetText(73430) & CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(43991) & SelectedRow.Cells.Item(App.StringTable.GetText(576)).Value & App.StringTable.GetText(73455) & SelectedRow.Cells.Item(App.StringTable.GetText(1554)).Value, False, "", "", "", -1L)
                                     End If
                                 End If
                             End If
@@ -134,7 +134,7 @@ Partial Public Class frmLupa
                             Dim dImpuestoModificado As Double = CashDeskHelpers.gFactura.ObtenerValorImpuesto(CashDeskHelpers.tipoLinea, SelectedRow.Cells(App.StringTable.GetText(849)).Value - SelectedRow.Cells(App.StringTable.GetText(741)).Value, SelectedRow.Cells(App.StringTable.GetText(1357)).Value)
                             SelectedRow.Cells(App.StringTable.GetText(1242)).Value = dImpuestoModificado
 
-                            CashDeskHelpers.gFactura.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow, _items, SearchTextBox)
+                            CashDeskHelpers.gFactura.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, SelectedRow, _items, SearchTextBox)
                         Else
                             Dim frase As String = App.StringTable.GetText(74182) & SelectedRow.Cells.Item(App.StringTable.GetText(616)).Value
                             ' This is a per-unit discount: label price minus entered price. The
@@ -168,13 +168,13 @@ Partial Public Class frmLupa
                             SelectedRow.Cells(App.StringTable.GetText(1242)).Value = nImpuesto
                             SelectedRow.Cells(App.StringTable.GetText(741)).Value = precioTotal
                             SelectedRow.Cells(App.StringTable.GetText(616)).Value = txtNomProducto.Text
-                            CashDeskHelpers.gFactura.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CopyNumber, SelectedRow, _items, SearchTextBox)
+                            CashDeskHelpers.gFactura.ModificarFilaVenta(CashDeskHelpers.Connection2, CashDeskHelpers.CurrentSaleNumber, SelectedRow, _items, SearchTextBox)
                         End If
 
                         ' Tier 1 rows get their taxes recalculated after either save path.
                         If SelectedRow.Cells.Item(App.StringTable.GetText(35577)).Value = True And SelectedRow.Cells.Item(App.StringTable.GetText(1577)).Value = 1 Then
-                            Dim cantBase As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber)
-                            RecalculateLineTaxes(SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CopyNumber, SelectedRow.Cells.Item(App.StringTable.GetText(26477)).Value, cantBase)
+                            Dim cantBase As Integer = GetSequenceValue(1, SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber)
+                            RecalculateLineTaxes(SelectedRow.Cells.Item(App.StringTable.GetText(73150)).Value, CashDeskHelpers.CurrentSaleNumber, SelectedRow.Cells.Item(App.StringTable.GetText(26477)).Value, cantBase)
                         End If
                         ' The dialog only closes, with OK, after a save.
                         DialogResult = Windows.Forms.DialogResult.OK

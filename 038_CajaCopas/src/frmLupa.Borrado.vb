@@ -12,7 +12,7 @@ Partial Public Class frmLupa
         ' Exactly one of the three branches runs, picked from flags on the selected row.
         If SelectedRow.Cells(StringTable.GetText(1118)).Value = True Then
 
-            gFactura.EliminarMenu(Connection2, CopyNumber, SelectedRow, SearchTextBox)
+            gFactura.EliminarMenu(Connection2, CurrentSaleNumber, SelectedRow, SearchTextBox)
 
         ElseIf SelectedRow.Cells(StringTable.GetText(35577)).Value = True And SelectedRow.Cells(StringTable.GetText(1577)).Value = 1 Then
 
@@ -22,9 +22,9 @@ Partial Public Class frmLupa
             indiceEnvio = CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value)
             numUnidades = CInt(SelectedRow.Cells(StringTable.GetText(26477)).Value)
 
-            indiceActual = GetSequenceValue(1, CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value), CopyNumber)
-            IDLineaModificada = GetSequenceValue(2, CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value), CopyNumber)
-            Dim IDLineaFinal As Integer = GetSequenceValue(3, CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value), CopyNumber)
+            indiceActual = GetSequenceValue(1, CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value), CurrentSaleNumber)
+            IDLineaModificada = GetSequenceValue(2, CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value), CurrentSaleNumber)
+            Dim IDLineaFinal As Integer = GetSequenceValue(3, CInt(SelectedRow.Cells(StringTable.GetText(73150)).Value), CurrentSaleNumber)
 
             ' The line is only removed when the current sequence value is above both the modified
             ' and the final values; otherwise a message is shown and nothing is deleted, though
@@ -37,20 +37,20 @@ Partial Public Class frmLupa
                 ' Incident code 125 is logged when this cell is positive, 126 when it is zero or
                 ' negative.
                 If SelectedRow.Cells(StringTable.GetText(1269)).Value > 0 Then
-                    Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(125), OperatorId, StringTable.GetText(73264) & CopyNumber & StringTable.GetText(73321) & SelectedRow.Cells(StringTable.GetText(616)).Value)
+                    Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(125), OperatorId, StringTable.GetText(73264) & CurrentSaleNumber & StringTable.GetText(73321) & SelectedRow.Cells(StringTable.GetText(616)).Value)
                 Else
-                    Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(126), OperatorId, StringTable.GetText(73264) & CopyNumber & StringTable.GetText(73382) & SelectedRow.Cells(StringTable.GetText(616)).Value)
+                    Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(126), OperatorId, StringTable.GetText(73264) & CurrentSaleNumber & StringTable.GetText(73382) & SelectedRow.Cells(StringTable.GetText(616)).Value)
                 End If
 
-                gFactura.EliminarFilaVenta(Connection2, CopyNumber, SelectedRow, SearchTextBox)
+                gFactura.EliminarFilaVenta(Connection2, CurrentSaleNumber, SelectedRow, SearchTextBox)
 
                 ' Read again after the deletion, so the recalculation uses the value as it stands
                 ' once the row is gone, not the one read above.
-                indiceActual = GetSequenceValue(1, indiceEnvio, CopyNumber)
+                indiceActual = GetSequenceValue(1, indiceEnvio, CurrentSaleNumber)
 
                 ' The refreshed sequence value is passed as the quantity written to the line;
                 ' numUnidades only filters which line is read.
-                RecalculateLineTaxes(indiceEnvio, CopyNumber, numUnidades, indiceActual)
+                RecalculateLineTaxes(indiceEnvio, CurrentSaleNumber, numUnidades, indiceActual)
 
             End If
 
@@ -58,7 +58,7 @@ Partial Public Class frmLupa
 
             ' 1 means no earlier kitchen send was found for this order, so only higher values
             ' trigger the update and reprint.
-            Dim indiceActual As Long = obtenerIndiceEnvioCocina(CopyNumber)
+            Dim indiceActual As Long = obtenerIndiceEnvioCocina(CurrentSaleNumber)
             Dim consultaLineas As String
 
             If indiceActual > 1 Then
@@ -67,31 +67,31 @@ Partial Public Class frmLupa
                 consultaCadena = consultaCadena & StringTable.GetText(73407)
 
                 ' Kept in this order: update the rows, print the tickets, then record the send.
-                Dim numRegistrosActualizados As Integer = Connection2.Update_BD_Local(StringTable.GetText(4666), consultaCadena, "", False, StringTable.GetText(73430) & CopyNumber & StringTable.GetText(43991) & SelectedRow.Cells(StringTable.GetText(576)).Value & StringTable.GetText(73455) & SelectedRow.Cells(StringTable.GetText(1554)).Value, False, "", "", "", -1)
+                Dim numRegistrosActualizados As Integer = Connection2.Update_BD_Local(StringTable.GetText(4666), consultaCadena, "", False, StringTable.GetText(73430) & CurrentSaleNumber & StringTable.GetText(43991) & SelectedRow.Cells(StringTable.GetText(576)).Value & StringTable.GetText(73455) & SelectedRow.Cells(StringTable.GetText(1554)).Value, False, "", "", "", -1)
 
                 PrintKitchenTickets()
 
-                Dim numGrabados As Integer = Connection2.GrabacionBD(StringTable.GetText(73482) & CopyNumber & StringTable.GetText(73616) & SelectedRow.Cells(StringTable.GetText(576)).Value)
+                Dim numGrabados As Integer = Connection2.GrabacionBD(StringTable.GetText(73482) & CurrentSaleNumber & StringTable.GetText(73616) & SelectedRow.Cells(StringTable.GetText(576)).Value)
 
             End If
 
             ' Runs whether or not a kitchen send was found.
-            Connection2.Update_BD_Local(StringTable.GetText(4666), StringTable.GetText(43945) & SelectedRow.Cells(StringTable.GetText(1269)).Value & StringTable.GetText(4143), "", False, StringTable.GetText(73430) & CopyNumber & StringTable.GetText(43991) & SelectedRow.Cells(StringTable.GetText(576)).Value & StringTable.GetText(73455) & SelectedRow.Cells(StringTable.GetText(1554)).Value, False, "", "", "", -1)
+            Connection2.Update_BD_Local(StringTable.GetText(4666), StringTable.GetText(43945) & SelectedRow.Cells(StringTable.GetText(1269)).Value & StringTable.GetText(4143), "", False, StringTable.GetText(73430) & CurrentSaleNumber & StringTable.GetText(43991) & SelectedRow.Cells(StringTable.GetText(576)).Value & StringTable.GetText(73455) & SelectedRow.Cells(StringTable.GetText(1554)).Value, False, "", "", "", -1)
 
             If SelectedRow.Cells(StringTable.GetText(1269)).Value > 0 Then
-                Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(125), OperatorId, StringTable.GetText(73264) & CopyNumber & StringTable.GetText(73321) & SelectedRow.Cells(StringTable.GetText(616)).Value)
+                Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(125), OperatorId, StringTable.GetText(73264) & CurrentSaleNumber & StringTable.GetText(73321) & SelectedRow.Cells(StringTable.GetText(616)).Value)
             Else
-                Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(126), OperatorId, StringTable.GetText(73264) & CopyNumber & StringTable.GetText(73382) & SelectedRow.Cells(StringTable.GetText(616)).Value)
+                Connection2.GenerarIncidencia(StringTable.GetText(4666), "", "", "", CStr(126), OperatorId, StringTable.GetText(73264) & CurrentSaleNumber & StringTable.GetText(73382) & SelectedRow.Cells(StringTable.GetText(616)).Value)
             End If
 
             consultaLineas = ""
             consultaLineas = consultaLineas & StringTable.GetText(67031) & SelectedRow.Cells(StringTable.GetText(536)).Value & StringTable.GetText(4143)
 
-            Dim numLineasActualizadas As Integer = Connection2.Update_BD_Local(StringTable.GetText(4666), consultaLineas, "", False, StringTable.GetText(73430) & CopyNumber & StringTable.GetText(43991) & SelectedRow.Cells(StringTable.GetText(576)).Value & StringTable.GetText(73455) & SelectedRow.Cells(StringTable.GetText(1554)).Value, False, "", "", "", -1)
+            Dim numLineasActualizadas As Integer = Connection2.Update_BD_Local(StringTable.GetText(4666), consultaLineas, "", False, StringTable.GetText(73430) & CurrentSaleNumber & StringTable.GetText(43991) & SelectedRow.Cells(StringTable.GetText(576)).Value & StringTable.GetText(73455) & SelectedRow.Cells(StringTable.GetText(1554)).Value, False, "", "", "", -1)
 
             ' The filters above read cells of SelectedRow, so they run before the row is passed to
             ' EliminarFilaVenta.
-            gFactura.EliminarFilaVenta(Connection2, CopyNumber, SelectedRow, SearchTextBox)
+            gFactura.EliminarFilaVenta(Connection2, CurrentSaleNumber, SelectedRow, SearchTextBox)
 
         End If
 
@@ -136,21 +136,21 @@ Partial Public Class frmLupa
             If Not IsDBNull(dt.Item(StringTable.GetText(43130))) And Not IsDBNull(dt.Item(StringTable.GetText(43149))) Then
 
                 Dim idDescripcion As Long = -1
-                Dim descripcion As String = FindDescriptionAndId(CopyNumber, idDescripcion)
-                Dim numeroCopia As Long = CopyNumber
+                Dim descripcion As String = FindDescriptionAndId(CurrentSaleNumber, idDescripcion)
+                Dim numeroCopia As Long = CurrentSaleNumber
                 Dim nombre As String
                 Dim impresion As DisenoTicket.Imprimir
                 Dim idNombre As Long = -1
                 nombre = FindNameAndId(numeroCopia, idNombre)
                 impresion = New DisenoTicket.Imprimir(Connection2, BranchCode & LicenseSerial, RoundingDigits, -1, 1, False)
 
-                Dim resultado As String = impresion.imprimirEnvioCocina(KitchenPrinter, CopyNumber, RoundingDigits, CStr(dt.Item(StringTable.GetText(43130))), CLng(dt.Item(StringTable.GetText(43149))), CStr(dt.Item(StringTable.GetText(43164))), idDescripcion, descripcion, nombre, CStr(SelectedRow.Cells(StringTable.GetText(816)).Value), False, -1, -1)
+                Dim resultado As String = impresion.imprimirEnvioCocina(KitchenPrinter, CurrentSaleNumber, RoundingDigits, CStr(dt.Item(StringTable.GetText(43130))), CLng(dt.Item(StringTable.GetText(43149))), CStr(dt.Item(StringTable.GetText(43164))), idDescripcion, descripcion, nombre, CStr(SelectedRow.Cells(StringTable.GetText(816)).Value), False, -1, -1)
 
             End If
         End While
 
         ' Called even when no ticket was printed.
-        UpdateKitchenOrder(CStr(CopyNumber))
+        UpdateKitchenOrder(CStr(CurrentSaleNumber))
         dt.Close()
 
     End Sub

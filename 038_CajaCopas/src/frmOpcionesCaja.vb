@@ -116,12 +116,12 @@ Public Class frmOpcionesCaja
     Private Sub btnCobroParcial_Click(sender As Object, e As EventArgs) Handles btnCobroParcial.Click
         Dim HostName As Integer = CashDeskHelpers.Connection2.GrabacionBD(StringTable.GetText(40253))
         Dim CodFamPago As Integer = CashDeskHelpers.Connection2.GrabacionBD(StringTable.GetText(40387))
-        Dim Nkpositivo As Integer = CashDeskHelpers.Connection2.GrabacionBD(StringTable.GetText(48137) & (CopyNumber) & StringTable.GetText(13071))
+        Dim Nkpositivo As Integer = CashDeskHelpers.Connection2.GrabacionBD(StringTable.GetText(48137) & (CurrentSaleNumber) & StringTable.GetText(13071))
         Dim loc As New Point(Me.Left, Me.Top)
         Dim tam As New Size(Me.Width, Me.Height)
 
 
-        Dim frm As New frmCobroParcial(loc, tam, nomsalon, CStr(CopyNumber), miconexion.Name, miconexion, codsalon)
+        Dim frm As New frmCobroParcial(loc, tam, nomsalon, CStr(CurrentSaleNumber), miconexion.Name, miconexion, codsalon)
         Dim res As DialogResult = frm.ShowDialog()
         If res = Windows.Forms.DialogResult.OK Then
             Accion = StringTable.GetText(40242)

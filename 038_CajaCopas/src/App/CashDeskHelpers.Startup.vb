@@ -34,11 +34,11 @@ Partial Module CashDeskHelpers
 
         Dim tienePermisos As Boolean = grantPermission
         'comprobar permisos si no setea permisos por parametro
-        If CopyNumber > 0 Then
+        If CurrentSaleNumber > 0 Then
             If IsRegisterOpen Then
                 reader =
                   Connection2.ConsultaBD_DataTableReader(
-                    StringTable.GetText(44586) & CopyNumber)
+                    StringTable.GetText(44586) & CurrentSaleNumber)
                 If reader.Read AndAlso Not IsDBNull(reader(StringTable.GetText(8975))) Then
                     tienePermisos = True
                 End If
@@ -47,7 +47,7 @@ Partial Module CashDeskHelpers
             If HasPendingRecord Then
                 reader =
                   Connection2.ConsultaBD_DataTableReader(
-                    StringTable.GetText(94089) & CopyNumber)
+                    StringTable.GetText(94089) & CurrentSaleNumber)
                 If reader.Read AndAlso Not IsDBNull(reader(StringTable.GetText(94225))) Then
                     If CBool(reader(StringTable.GetText(94225))) Then tienePermisos = True
                 End If

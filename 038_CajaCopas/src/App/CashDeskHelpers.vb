@@ -182,7 +182,7 @@ Partial Module CashDeskHelpers
     Public Flag44 As Boolean
     Public Flag45 As Boolean
 
-    Public CopyNumber As Long = -1
+    Public CurrentSaleNumber As Long = -1
     Public Flag46 As Boolean = False
     Public Flag47 As Boolean = False
     Public Flag48 As Boolean = False
