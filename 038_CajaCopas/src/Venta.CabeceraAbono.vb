@@ -34,7 +34,7 @@ Partial Public Class Venta
             datos = datos & "entregaATarjeta=" & EntregaTarjeta & ", "
             datos = datos & "aCuenta=0, "
 
-            bd.Insert_BD_Local("hist_cabecera", datos, _operatorCode, _flag)
+            bd.Insert_BD_Local("hist_cabecera", datos, _tienda, _migracion)
         End If
     End Sub
 
@@ -48,7 +48,7 @@ Partial Public Class Venta
             End If
 
             Dim datosUpdateCliente As String = "dindeposito=" & nuevodeposito & ", "
-            bd.Update_BD_Local("clientes", datosUpdateCliente, _operatorCode, _flag, "Codigo=" & codigoCliente)
+            bd.Update_BD_Local("clientes", datosUpdateCliente, _tienda, _migracion, "Codigo=" & codigoCliente)
 
         End If
     End Sub
@@ -82,7 +82,7 @@ Partial Public Class Venta
 
 
     Public Sub VentaConDinDeposito(bd As ConexionNet, numFactura As Long, ValorConsumoDinDeposito As Double)
-        Dim result = bd.Update_BD_Local("cabecera", "importedintrans=" & ValorConsumoDinDeposito & ", ", _operatorCode, _flag, "numfactura=" & numFactura)
+        Dim result = bd.Update_BD_Local("cabecera", "importedintrans=" & ValorConsumoDinDeposito & ", ", _tienda, _migracion, "numfactura=" & numFactura)
 
     End Sub
 

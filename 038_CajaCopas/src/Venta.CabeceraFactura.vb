@@ -84,9 +84,9 @@ Partial Public Class Venta
             End If
 
             If esBoleta = False Then
-                bd.Insert_BD_Local(StringTable.GetText(82226), cadsql, _operatorCode, _flag, "")
+                bd.Insert_BD_Local(StringTable.GetText(82226), cadsql, _tienda, _migracion, "")
             Else
-                bd.Insert_BD_Local(StringTable.GetText(82259), cadsql, _operatorCode, _flag, "") 'BOLETAS
+                bd.Insert_BD_Local(StringTable.GetText(82259), cadsql, _tienda, _migracion, "") 'BOLETAS
             End If
 
             If CashDeskHelpers.IsRegistered = True Then

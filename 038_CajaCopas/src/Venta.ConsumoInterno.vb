@@ -22,7 +22,7 @@ Partial Public Class Venta
 
             campos = ""
             campos = campos & App.StringTable.GetText(116135) & (reader(App.StringTable.GetText(33338)) - cantidad) & App.StringTable.GetText(4143)
-            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _operatorCode, _flag, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
+            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _tienda, _migracion, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
 
 
             campos = ""
@@ -35,7 +35,7 @@ Partial Public Class Venta
             campos = campos & App.StringTable.GetText(116159) & Precio & App.StringTable.GetText(4143)
 
 
-            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(115814), campos, _operatorCode, _flag, "")
+            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(115814), campos, _tienda, _migracion, "")
 
             campos = ""
             campos = campos & App.StringTable.GetText(116172) & cod & App.StringTable.GetText(4143)
@@ -45,7 +45,7 @@ Partial Public Class Venta
             campos = campos & App.StringTable.GetText(115773) & numticket & App.StringTable.GetText(4143)
             campos = campos & App.StringTable.GetText(116271) & codProdElaborado & App.StringTable.GetText(4143)
 
-            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(116316), campos, _operatorCode, _flag, "")
+            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(116316), campos, _tienda, _migracion, "")
         End If
         reader.Close()
 
@@ -85,7 +85,7 @@ Partial Public Class Venta
             End If
 
 
-            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _operatorCode, _flag, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
+            App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _tienda, _migracion, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
 
 
             campos = ""
@@ -98,7 +98,7 @@ Partial Public Class Venta
             campos = campos & App.StringTable.GetText(116159) & Precio & App.StringTable.GetText(4143)
 
 
-            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(115814), campos, _operatorCode, _flag, "")
+            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(115814), campos, _tienda, _migracion, "")
 
 
             campos = ""
@@ -109,7 +109,7 @@ Partial Public Class Venta
             campos = campos & App.StringTable.GetText(115773) & numticket & App.StringTable.GetText(4143)
             campos = campos & App.StringTable.GetText(116271) & codProdElaborado & App.StringTable.GetText(4143)
 
-            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(116316), campos, _operatorCode, _flag, "")
+            App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(116316), campos, _tienda, _migracion, "")
 
 
         End If
@@ -231,7 +231,7 @@ Partial Public Class Venta
         Dim campos As String = App.StringTable.GetText(117536) & numBono & App.StringTable.GetText(4143)
         campos = campos & App.StringTable.GetText(117555) & Date.Now.ToShortDateString & App.StringTable.GetText(4143)
         campos = campos & App.StringTable.GetText(43725) & codReferencia & App.StringTable.GetText(4143)
-        bd.Insert_BD_Local(App.StringTable.GetText(117584), campos, _operatorCode, _flag, "")
+        bd.Insert_BD_Local(App.StringTable.GetText(117584), campos, _tienda, _migracion, "")
         DesactivarBono(bd, numBono)
     End Sub
 
@@ -243,7 +243,7 @@ Partial Public Class Venta
         If Reader.Read Then
             If Reader.Item(App.StringTable.GetText(117736)) = GetBonoStatus(bd, NumBono) Then
                 campos = App.StringTable.GetText(117761)
-                bd.Update_BD_Local(App.StringTable.GetText(117782), campos, App.StringTable.GetText(117811), _flag, App.StringTable.GetText(117824) & NumBono, False, "", "", "", -1)
+                bd.Update_BD_Local(App.StringTable.GetText(117782), campos, App.StringTable.GetText(117811), _migracion, App.StringTable.GetText(117824) & NumBono, False, "", "", "", -1)
             End If
         End If
     End Sub

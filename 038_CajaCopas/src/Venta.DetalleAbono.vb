@@ -38,7 +38,7 @@ Partial Public Class Venta
                 instruccion_subTabla = ""
                 instruccion_subTabla = instruccion_subTabla & Global.App.StringTable.GetText(116122) & (GetQuantityByCode(bd, CStr(fila.Item(Global.App.StringTable.GetText(3582)))) + -fila.Item(Global.App.StringTable.GetText(82333))) & Global.App.StringTable.GetText(4143)
 
-                bd.Update_BD_Local(Global.App.StringTable.GetText(14037), instruccion_subTabla, _operatorCode, _flag, Global.App.StringTable.GetText(65981) & ValorSQL(fila.Item(Global.App.StringTable.GetText(3582))), False, "", "", "", -1)
+                bd.Update_BD_Local(Global.App.StringTable.GetText(14037), instruccion_subTabla, _tienda, _migracion, Global.App.StringTable.GetText(65981) & ValorSQL(fila.Item(Global.App.StringTable.GetText(3582))), False, "", "", "", -1)
 
                 instruccion_actual = ""
                 instruccion_actual = instruccion_actual & Global.App.StringTable.GetText(66972) & ValorSQL(fila.Item(Global.App.StringTable.GetText(3582))) & Global.App.StringTable.GetText(4143)
@@ -47,10 +47,10 @@ Partial Public Class Venta
                 instruccion_actual = instruccion_actual & Global.App.StringTable.GetText(43744) & DateTime.Now.ToShortDateString() & Global.App.StringTable.GetText(4143)
                 instruccion_actual = instruccion_actual & Global.App.StringTable.GetText(115773) & numFacturaReal & Global.App.StringTable.GetText(4143)
                 instruccion_actual &= Global.App.StringTable.GetText(121358)
-                bd.Insert_BD_Local(Global.App.StringTable.GetText(115814), instruccion_actual, _operatorCode, _flag, "")
+                bd.Insert_BD_Local(Global.App.StringTable.GetText(115814), instruccion_actual, _tienda, _migracion, "")
 
             End If
-            bd.Insert_BD_Local(Global.App.StringTable.GetText(121373), instruccion_principal, _operatorCode, _flag, "")
+            bd.Insert_BD_Local(Global.App.StringTable.GetText(121373), instruccion_principal, _tienda, _migracion, "")
 
         End While
 

@@ -72,9 +72,9 @@ Partial Public Class Venta
             ProcessProductOutput(dr55.Item(App.StringTable.GetText(3582)), dr55.Item(App.StringTable.GetText(508)), numFacReal, indice)
 
             If Not esBoleta Then
-                bd.Insert_BD_Local(App.StringTable.GetText(82455), sql, _operatorCode, _flag, "")
+                bd.Insert_BD_Local(App.StringTable.GetText(82455), sql, _tienda, _migracion, "")
             Else
-                bd.Insert_BD_Local(App.StringTable.GetText(82486), sql, _operatorCode, _flag, "")
+                bd.Insert_BD_Local(App.StringTable.GetText(82486), sql, _tienda, _migracion, "")
             End If
 
         End While
@@ -106,7 +106,7 @@ Partial Public Class Venta
         Else
             extra_fields &= App.StringTable.GetText(115803) & tipo & App.StringTable.GetText(4143)
         End If
-        App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(115814), extra_fields, _operatorCode, _flag, "")
+        App.CashDeskHelpers.Connection2.Insert_BD_Local(App.StringTable.GetText(115814), extra_fields, _tienda, _migracion, "")
 
     End Sub
     Private Sub ProcessProductOutput(cod As String, cantidad As Double, numFactura As String, ByRef indice As Integer, Optional tipo As Integer = 2)
@@ -143,7 +143,7 @@ Partial Public Class Venta
                 campos &= App.StringTable.GetText(116122) & (dr2.Item(App.StringTable.GetText(33338)) - cantidad) & App.StringTable.GetText(4143)
 
 
-                App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _operatorCode, _flag, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
+                App.CashDeskHelpers.Connection2.Update_BD_Local(App.StringTable.GetText(14037), campos, _tienda, _migracion, App.StringTable.GetText(65981) & cod, False, "", "", "", -1)
             End If
 
         End If

@@ -31,10 +31,10 @@ Partial Public Class Venta
             'no uso el campo id
             sql_update &= App.StringTable.GetText(53047)
             sql_update &= App.StringTable.GetText(53068)
-            bd.Insert_BD_Local("albdetallebase64", sql_update, _operatorCode, _flag, "")
+            bd.Insert_BD_Local("albdetallebase64", sql_update, _tienda, _migracion, "")
             Dim ID_ALBDETALLE As Long = -1
         Else
-            Dim gv As Integer = bd.Update_BD_Local("albdetallebase64", sql_update, _operatorCode, _flag, App.StringTable.GetText(43962) & CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(43991) & filaGrid.Cells("artId").Value & App.StringTable.GetText(13245) & App.StringTable.GetText(63099) & filaGrid.Cells("linecomindicecomensal").Value, False, "", "", "", -1)
+            Dim gv As Integer = bd.Update_BD_Local("albdetallebase64", sql_update, _tienda, _migracion, App.StringTable.GetText(43962) & CashDeskHelpers.CurrentSaleNumber & App.StringTable.GetText(43991) & filaGrid.Cells("artId").Value & App.StringTable.GetText(13245) & App.StringTable.GetText(63099) & filaGrid.Cells("linecomindicecomensal").Value, False, "", "", "", -1)
             Dim ID_ALBDETALLE As Long = -1
         End If
 

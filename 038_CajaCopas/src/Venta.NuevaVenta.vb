@@ -154,7 +154,7 @@ Partial Public Class Venta
         sql = sql + "" & cabVariosClientes & ", "
 
 
-        bd.Insert_BD_Local(tabla_Ventas, sql, _operatorCode, False, "")
+        bd.Insert_BD_Local(tabla_Ventas, sql, _tienda, False, "")
     End Sub
 
 #End Region
@@ -182,7 +182,7 @@ Partial Public Class Venta
             SqlInsert = SqlInsert & "tipo_Item='" & Replace(tipo_Item, "'", "''") & "', "
 
             SqlInsert = SqlInsert & "Importe='" & FormatNumber(importe, 2, , , TriState.False) & "', "
-            bd.Insert_BD_Local(tabla_Cabecera_Ventas_Comision_Dividida_Temp, SqlInsert, _operatorCode, False, "")
+            bd.Insert_BD_Local(tabla_Cabecera_Ventas_Comision_Dividida_Temp, SqlInsert, _tienda, False, "")
             'se inserta
         End If
 

@@ -73,7 +73,7 @@ Partial Public Class Venta
 
             ' The insert runs before the current payment values are set, so they change only if
             ' the insert does not throw.
-            bd.Insert_BD_Local(App.StringTable.GetText(120660), SQL, _operatorCode, _flag, "")
+            bd.Insert_BD_Local(App.StringTable.GetText(120660), SQL, _tienda, _migracion, "")
             ' Expects these three columns to be non-null, because CLng, CStr and CDbl throw on
             ' DBNull.
             App.CashDeskHelpers.NumCobro_actual = CLng(dt.Item(App.StringTable.GetText(81926)))
@@ -96,7 +96,7 @@ Partial Public Class Venta
             SQL = SQL & App.StringTable.GetText(120878) & ValorSQL(dt.Item(App.StringTable.GetText(25233))) & App.StringTable.GetText(4143)
             SQL = SQL & App.StringTable.GetText(82059) & ValorSQL(dt.Item(App.StringTable.GetText(84631))) & App.StringTable.GetText(4143)
             SQL = SQL & App.StringTable.GetText(120895) & ValorSQL(dt.Item(App.StringTable.GetText(81957))) & App.StringTable.GetText(4143)
-            bd.Insert_BD_Local(App.StringTable.GetText(120916), SQL, _operatorCode, _flag, "")
+            bd.Insert_BD_Local(App.StringTable.GetText(120916), SQL, _tienda, _migracion, "")
         End If
     End Sub
 

@@ -5,8 +5,8 @@ Public Class Venta
     ''' <summary>
     ''' These are passed to Insert_BD_Local in GenerarDeuda. Nothing in this class changes them.
     ''' </summary>
-    Dim _operatorCode As String = ""
-    Dim _flag As Boolean = False
+    Dim _tienda As String = ""
+    Dim _migracion As Boolean = False
 
     Sub New(bd As UtilidadesNet.ConexionNet)
 
@@ -356,7 +356,7 @@ Public Class Venta
             valoresPC = valoresPC & App.StringTable.GetText(43725) & dr1(App.StringTable.GetText(108500)) & App.StringTable.GetText(4143)
             valoresPC += App.StringTable.GetText(46989) & camposPC & App.StringTable.GetText(4143)
 
-            bd.Insert_BD_Local(App.StringTable.GetText(108531), valoresPC, _operatorCode, _flag, "")
+            bd.Insert_BD_Local(App.StringTable.GetText(108531), valoresPC, _tienda, _migracion, "")
 
         End If
 
