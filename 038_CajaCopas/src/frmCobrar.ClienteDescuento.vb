@@ -243,7 +243,7 @@ Partial Public Class frmCobrar
 
         If txtDescuento.Text <> "" Then
             ' A refused director authorization leaves every field untouched.
-            If App.CashDeskHelpers.ShowDirectorDialog(_database, Me.Size, False) = False Then Exit Sub
+            If App.CashDeskHelpers.ShowDirectorDialog(_employee, Me.Size, False) = False Then Exit Sub
 
             Dim Des As Double
             Dim DesImp As Double

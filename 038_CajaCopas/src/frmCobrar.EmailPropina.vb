@@ -114,7 +114,7 @@ Partial Public Class frmCobrar
 
                     Dim ticketCocina As Imprimir = New Imprimir(CashDeskHelpers.Connection2, CashDeskHelpers.BranchCode & CashDeskHelpers.LicenseSerial, CashDeskHelpers.RoundingDigits, -1, 1, False)
                     Dim tolo As String = ticketCocina.imprimirEnvioCocina(CashDeskHelpers.TextoElegido, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.RoundingDigits, tablaCocina("IdMesa"),
-                                                                          tablaCocina("IdComanda"), tablaCocina("Comentario"), lineaComandaAnterior, comandaAnterior, comandaActual, _database.Name,
+                                                                          tablaCocina("IdComanda"), tablaCocina("Comentario"), lineaComandaAnterior, comandaAnterior, comandaActual, _employee.Name,
                                                                           False, -1, -1)
 
                 End If

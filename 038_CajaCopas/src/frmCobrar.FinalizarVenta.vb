@@ -104,7 +104,7 @@ Partial Public Class frmCobrar
                     CashDeskHelpers.FindNameAndId(CashDeskHelpers.CurrentSaleNumber, Identificador)
                     CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.gFactura.ObtenerNumAbono(CashDeskHelpers.Connection2)
                     CashDeskHelpers.NumAbonoModificacion = CashDeskHelpers.UltimoNumAbono
-                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _database.Name, _database.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
+                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _employee.Name, _employee.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
                     FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(con_eltevel, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
                     ' Field lists for Update_BD_Local and Insert_BD_Local end in a comma; keep
                     ' that form when adding fields.
@@ -162,8 +162,8 @@ Partial Public Class frmCobrar
                 ConsultaInsertar = "NumFac = " & NumFactura & ","
                 ConsultaInsertar = ConsultaInsertar & "CantPropina = " & txtPropina.Text & ","
                 ConsultaInsertar = ConsultaInsertar & "Fecha = " & Date.Now.ToShortDateString & ","
-                ConsultaInsertar = ConsultaInsertar & "HoraBD = " & _database.Code & ","
-                ConsultaInsertar = ConsultaInsertar & "MinBD = " & _database.Name & ","
+                ConsultaInsertar = ConsultaInsertar & "HoraBD = " & _employee.Code & ","
+                ConsultaInsertar = ConsultaInsertar & "MinBD = " & _employee.Name & ","
                 ' Deleting before inserting keeps one pending tip row per invoice number.
                 ' Finishing the same invoice twice replaces its tip instead of adding a second
                 ' row.

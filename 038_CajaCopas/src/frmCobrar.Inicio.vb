@@ -32,7 +32,7 @@ Partial Public Class frmCobrar
     Public Sub New(ByVal posicion As Point, ByVal tamaño As Size, total As Double, _empleado As Object, Optional esCobroParcial As Boolean = False)
         ' Must be created before lanzarPrincipal, which colours the form through it.
         _colorizer = New UtilidadesNet.ColorearNet(Connection, BranchCode, LicenseSerial, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & GetText(5545) & Me.GetType.ToString) 'Colorear
-        _database = _empleado
+        _employee = _empleado
         ' Creates the controls, so it must run before ApplyTranslation and before any text box is
         ' filled below.
         lanzarPrincipal(tamaño, posicion)

@@ -12,7 +12,7 @@ Partial Public Class frmCobrar
     ''' </summary>
     Dim _openedAt As DateTime
     Dim _colorizer As UtilidadesNet.ColorearNet
-    Dim _database As ItemDetails
+    Dim _employee As ItemDetails
     Dim _components As System.ComponentModel.IContainer
 
 #End Region
