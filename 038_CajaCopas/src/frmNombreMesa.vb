@@ -2,7 +2,7 @@ Imports UtilidadesNet
 Imports App.CashDeskHelpers
 
 Public Class frmNombreMesa
-    Dim conexionn2 As ItemDetails
+    Dim empleadoActivo As ItemDetails
     Dim objDiseno As ColorearNet
     Dim comp As New ComprobacionesNet
     Dim txtSender As System.Windows.Forms.TextBox
@@ -23,7 +23,7 @@ Public Class frmNombreMesa
         ' This runs after InitializeComponent, so the controls to translate already exist.
         TraducirControles()
 
-        conexionn2 = emp
+        empleadoActivo = emp
         objmesa = _objMesa
 
     End Sub

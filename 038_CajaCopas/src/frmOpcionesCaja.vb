@@ -8,7 +8,7 @@ Imports UtilidadesNet
 ''' screen.
 ''' </summary>
 Public Class frmOpcionesCaja
-    Dim miconexion As CashDeskHelpers.ItemDetails
+    Dim empleadoActivo As CashDeskHelpers.ItemDetails
     ''' <summary>
     ''' The layout and scaling must come before the translation so the controls already exist when
     ''' they are translated. A call that leaves the optional hall arguments out gets -1 and an empty
@@ -17,7 +17,7 @@ Public Class frmOpcionesCaja
     Public Sub New(ByVal posicion As Point, ByVal tamaño As Size, ByVal emp As Object, Optional ByVal _codSalon As Integer = -1, Optional ByVal _nomSalon As String = "", Optional ByVal _objMesa As Object = Nothing)
         lanzarPrincipal(tamaño, posicion)
         comprobarcntidioma()
-        Me.miconexion = emp
+        Me.empleadoActivo = emp
         Me.objMesa = _objMesa
         Me.codsalon = _codSalon
         Me.nomsalon = _nomSalon
@@ -121,7 +121,7 @@ Public Class frmOpcionesCaja
         Dim tam As New Size(Me.Width, Me.Height)
 
 
-        Dim frm As New frmCobroParcial(loc, tam, nomsalon, CStr(CurrentSaleNumber), miconexion.Name, miconexion, codsalon)
+        Dim frm As New frmCobroParcial(loc, tam, nomsalon, CStr(CurrentSaleNumber), empleadoActivo.Name, empleadoActivo, codsalon)
         Dim res As DialogResult = frm.ShowDialog()
         If res = Windows.Forms.DialogResult.OK Then
             Accion = StringTable.GetText(40242)
@@ -159,10 +159,10 @@ Public Class frmOpcionesCaja
         Dim loc As New Point(8, 28)
         Dim tam As New Size(Me.Width, Me.Height)
         If CashDeskHelpers.IsRegisterOpen Then
-            Dim losteleco As New frmDirector(loc, tam, miconexion, 587, 59)
+            Dim losteleco As New frmDirector(loc, tam, empleadoActivo, 587, 59)
             Dim res2 As DialogResult = losteleco.ShowDialog
             If res2 = Windows.Forms.DialogResult.OK Then
-                Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, bt_modificacionticket.Text)
+                Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, bt_modificacionticket.Text)
                 Dim res As DialogResult = frm.ShowDialog
                 ' IsRegistered is cleared whatever the picker returns and set again only once a
                 ' sale has been chosen.
@@ -198,7 +198,7 @@ Public Class frmOpcionesCaja
                 End If
             End If
         Else
-            Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, bt_modificacionticket.Text)
+            Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, bt_modificacionticket.Text)
             Dim res As DialogResult = frm.ShowDialog
             IsRegistered = False
             If res = Windows.Forms.DialogResult.OK Then
@@ -362,7 +362,7 @@ Public Class frmOpcionesCaja
 
 
 
-        Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, bt_reimpresionticket.Text)
+        Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, bt_reimpresionticket.Text)
         Dim res As DialogResult = frm.ShowDialog
         If res = Windows.Forms.DialogResult.OK Then
             VentaModificar = frm.Valor
@@ -421,10 +421,10 @@ Public Class frmOpcionesCaja
         ' As with modification, an open register requires frmDirector to return OK before the sale
         ' picker is shown.
         If CashDeskHelpers.IsRegisterOpen Then
-            Dim losteleco As New frmDirector(loc, tam, miconexion, 587, 59)
+            Dim losteleco As New frmDirector(loc, tam, empleadoActivo, 587, 59)
             Dim res2 As DialogResult = losteleco.ShowDialog
             If res2 = Windows.Forms.DialogResult.OK Then
-                Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, btnEliminarVenta.Text)
+                Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, btnEliminarVenta.Text)
                 Dim res As DialogResult = frm.ShowDialog
                 If res = Windows.Forms.DialogResult.OK Then
                     Accion = StringTable.GetText(40119)
@@ -435,7 +435,7 @@ Public Class frmOpcionesCaja
                 End If
             End If
         Else
-            Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, btnEliminarVenta.Text)
+            Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, btnEliminarVenta.Text)
             Dim res As DialogResult = frm.ShowDialog
             If res = Windows.Forms.DialogResult.OK Then
                 Accion = StringTable.GetText(40119)
@@ -468,10 +468,10 @@ Public Class frmOpcionesCaja
 
 
             If CashDeskHelpers.IsRegisterOpen Then
-                Dim losteleco As New frmDirector(loc, tam, miconexion, 587, 59)
+                Dim losteleco As New frmDirector(loc, tam, empleadoActivo, 587, 59)
                 Dim res2 As DialogResult = losteleco.ShowDialog
                 If res2 = Windows.Forms.DialogResult.OK Then
-                    Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, btnAbonos.Text)
+                    Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, btnAbonos.Text)
                     Dim res As DialogResult = frm.ShowDialog
                     IsRegistered = False
                     If res = Windows.Forms.DialogResult.OK Then
@@ -492,7 +492,7 @@ Public Class frmOpcionesCaja
                     End If
                 End If
             Else
-                Dim frm As New frmSeleccionVentasCerradas(loc, tam, miconexion, btnAbonos.Text)
+                Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, btnAbonos.Text)
                 Dim res As DialogResult = frm.ShowDialog
                 ' As in the modification flow, IsRegistered is cleared whatever the picker
                 ' returns. Unlike that flow, nothing here sets it back.
