@@ -187,7 +187,7 @@ Public Class frmPropina
 
     End Sub
 
-    Private Sub tbTecladoTactil_LostFong(sender As Object, e As EventArgs) Handles txtPropina.LostFocus
+    Private Sub tbTecladoTactil_LostFocus(sender As Object, e As EventArgs) Handles txtPropina.LostFocus
         txtPropina.BackColor = ColorSettings.ObtenercolorTextBox
     End Sub
 
