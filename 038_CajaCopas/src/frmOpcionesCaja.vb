@@ -159,8 +159,8 @@ Public Class frmOpcionesCaja
         Dim loc As New Point(8, 28)
         Dim tam As New Size(Me.Width, Me.Height)
         If CashDeskHelpers.IsRegisterOpen Then
-            Dim losteleco As New frmDirector(loc, tam, empleadoActivo, 587, 59)
-            Dim res2 As DialogResult = losteleco.ShowDialog
+            Dim director As New frmDirector(loc, tam, empleadoActivo, 587, 59)
+            Dim res2 As DialogResult = director.ShowDialog
             If res2 = Windows.Forms.DialogResult.OK Then
                 Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, bt_modificacionticket.Text)
                 Dim res As DialogResult = frm.ShowDialog
@@ -421,8 +421,8 @@ Public Class frmOpcionesCaja
         ' As with modification, an open register requires frmDirector to return OK before the sale
         ' picker is shown.
         If CashDeskHelpers.IsRegisterOpen Then
-            Dim losteleco As New frmDirector(loc, tam, empleadoActivo, 587, 59)
-            Dim res2 As DialogResult = losteleco.ShowDialog
+            Dim director As New frmDirector(loc, tam, empleadoActivo, 587, 59)
+            Dim res2 As DialogResult = director.ShowDialog
             If res2 = Windows.Forms.DialogResult.OK Then
                 Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, btnEliminarVenta.Text)
                 Dim res As DialogResult = frm.ShowDialog
@@ -468,8 +468,8 @@ Public Class frmOpcionesCaja
 
 
             If CashDeskHelpers.IsRegisterOpen Then
-                Dim losteleco As New frmDirector(loc, tam, empleadoActivo, 587, 59)
-                Dim res2 As DialogResult = losteleco.ShowDialog
+                Dim director As New frmDirector(loc, tam, empleadoActivo, 587, 59)
+                Dim res2 As DialogResult = director.ShowDialog
                 If res2 = Windows.Forms.DialogResult.OK Then
                     Dim frm As New frmSeleccionVentasCerradas(loc, tam, empleadoActivo, btnAbonos.Text)
                     Dim res As DialogResult = frm.ShowDialog
