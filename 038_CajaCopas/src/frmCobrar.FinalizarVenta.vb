@@ -84,12 +84,12 @@ Partial Public Class frmCobrar
                 CashDeskHelpers.gFactura.GrabarCabecera_Factura(CashDeskHelpers.Connection2, CashDeskHelpers.CodTienda, NumFactura, CashDeskHelpers.CurrentSaleNumber, lblNomFPago.Tag, TotalMixtoTarjeta, Resp_Imprimir, _isCashPayment, _openedAt, Descuento, PorRecargo, Recargo, TipoVentaModificar, _bonoDendaAmount)
             End If
             If CashDeskHelpers.IsRegistered = True And CashDeskHelpers.IsAdmin = True Then
-                Dim con_eltevel As New ConexionNet(CashDeskHelpers.Connection2._conexion)
+                Dim bdfacturas As New ConexionNet(CashDeskHelpers.Connection2._conexion)
                 Dim total_fact_mod As Double = 0
-                Dim total_fact_mod_net As Double = FuncionesModificacionFacturas.ObtenerDatosFactura(con_eltevel, NumFactura, total_fact_mod, total_fact_mod_net, TipoVentaModificar)
+                Dim total_fact_mod_net As Double = FuncionesModificacionFacturas.ObtenerDatosFactura(bdfacturas, NumFactura, total_fact_mod, total_fact_mod_net, TipoVentaModificar)
                 Dim totalfacTemp As Double = 0
                 Dim totalfacTempNeto As Double = 0
-                Dim d_total As Double = FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(con_eltevel, CashDeskHelpers.CurrentSaleNumber, totalfacTemp, d_total, totalfacTempNeto)
+                Dim d_total As Double = FuncionesModificacionFacturas.ObtenerDatosFacturaTemp(bdfacturas, CashDeskHelpers.CurrentSaleNumber, totalfacTemp, d_total, totalfacTempNeto)
                 If total_fact_mod_net <> d_total Or total_fact_mod <> totalfacTemp Then
                     HayDiferencia = True
                 End If
@@ -104,14 +104,14 @@ Partial Public Class frmCobrar
                     CashDeskHelpers.FindNameAndId(CashDeskHelpers.CurrentSaleNumber, Identificador)
                     CashDeskHelpers.UltimoNumAbono = CashDeskHelpers.gFactura.ObtenerNumAbono(CashDeskHelpers.Connection2)
                     CashDeskHelpers.NumAbonoModificacion = CashDeskHelpers.UltimoNumAbono
-                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(con_eltevel, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _employee.Name, _employee.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
-                    FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(con_eltevel, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
+                    FuncionesHistorialModificacioes.Guardar_modificacion_cabecera_abono_restaurante(bdfacturas, CashDeskHelpers.UltimoNumAbono, NumFactura, 0, _employee.Name, _employee.Code, CashDeskHelpers.TipoVentaAbono, CashDeskHelpers.ClientAddress, codMesaCobrar, Identificador)
+                    FuncionesHistorialModificacioes.Comprobacion_Guardar_Detalle_Modificacion_restaurante(bdfacturas, CashDeskHelpers.CurrentSaleNumber, CashDeskHelpers.UltimoNumAbono, NumFactura, CashDeskHelpers.TipoVentaAbono, TipoVentaModificar, False)
                     ' Field lists for Update_BD_Local and Insert_BD_Local end in a comma; keep
                     ' that form when adding fields.
                     CashDeskHelpers.Connection2.Update_BD_Local(Tabla_NumFacAbonoTemp, "NumFacAboR = " & lblNomFPago.Tag & ",", "", False, "NumFac = " & CashDeskHelpers.UltimoNumAbono, False, "", "", "", -1)
-                    FuncionesHistorialModificacioes.ModificarTotalesCabeceraAbono(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.TipoVentaAbono)
-                    FuncionesHistorialModificacioes.GrabarCabecera_Modificacion(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CurrentSaleNumber, -1, 0, NumFactura, TipoVentaModificar, True)
-                    FuncionesHistorialModificacioes.GrabarDetalle_Modificacion(con_eltevel, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CurrentSaleNumber, NumFactura, TipoVentaModificar, CashDeskHelpers.UltimoNumAbono, True)
+                    FuncionesHistorialModificacioes.ModificarTotalesCabeceraAbono(bdfacturas, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.TipoVentaAbono)
+                    FuncionesHistorialModificacioes.GrabarCabecera_Modificacion(bdfacturas, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CurrentSaleNumber, -1, 0, NumFactura, TipoVentaModificar, True)
+                    FuncionesHistorialModificacioes.GrabarDetalle_Modificacion(bdfacturas, CashDeskHelpers.UltimoNumAbono, CashDeskHelpers.CurrentSaleNumber, NumFactura, TipoVentaModificar, CashDeskHelpers.UltimoNumAbono, True)
                 End If
             End If
             ' Temporary rows are removed only after the final rows have been written from them.
