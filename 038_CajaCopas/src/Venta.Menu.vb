@@ -142,7 +142,7 @@ Partial Public Class Venta
             GrabarDetalleFacturaTemp(bd, grid_detalles.Rows(indiceLinea), esnuevo)
             AumentarTotalesCabeceraFactura(bd, Round(CashDeskHelpers.RoundToThousandth(precioSiniva * cantidad), CashDeskHelpers.RoundingDigits), totalivalinea, 0, descuentoTotal)
 
-            Dim importeAnterior As Double = CDbl(If(cajaTotal.Text.Length = 0, 0, CDbl(cajaTotal.Text)))
+            Dim importeAnterior As Double = If(cajaTotal.Text.Length = 0, 0, CDbl(cajaTotal.Text))
             'Pon el nuevo total a pagar en la caja de texto
             cajaTotal.Text = FormatNumber(CashDeskHelpers.RoundToThousandth(importeAnterior + (precioSiniva * cantidad)), CashDeskHelpers.RoundingDigits)
             cajaTotal.Tag = FormatNumber(CashDeskHelpers.RoundToThousandth(importeAnterior + (precioSiniva * cantidad)), CashDeskHelpers.RoundingDigits)
