@@ -11,27 +11,27 @@ namespace Impresoras
     [MethodImpl(MethodImplOptions.NoOptimization | MethodImplOptions.NoInlining)]
     public void Abrir(string impresora, string secuencia, string puerto)
     {
-      string str1 = "";
-      string str2 = "";
-      string str3 = "";
-      string str4 = "";
-      string str5 = "";
+      string carac1 = "";
+      string carac2 = "";
+      string carac3 = "";
+      string carac4 = "";
+      string carac5 = "";
       // The sequence is up to five '|'-separated numbers; missing fields stay "" and Val("") gives
       // 0, so "27|112|0" sends three codes plus two zero bytes.
       if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 0)
-        str1 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[0];
+        carac1 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[0];
       if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 1)
-        str2 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[1];
+        carac2 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[1];
       if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 2)
-        str3 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[2];
+        carac3 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[2];
       if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 3)
-        str4 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[3];
+        carac4 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[3];
       if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 4)
-        str5 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[4];
+        carac5 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[4];
       // Only a port name containing "USB" (any case) with a non-empty printer name sends straight
       // to the spooler; anything else writes the file below.
       if (Strings.UCase(puerto).Contains("USB") & impresora.Length > 0)
-        RawPrinterHelper.SendStringToPrinter(impresora, Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str5))))));
+        RawPrinterHelper.SendStringToPrinter(impresora, Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac5))))));
       else
       {
         int intFilenum = FileSystem.FreeFile();
@@ -42,7 +42,7 @@ namespace Impresoras
         // range throws.
         try
         {
-          FileSystem.PrintLine(1, (object) (Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(str5)))))));
+          FileSystem.PrintLine(1, (object) (Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac5)))))));
         }
         finally
         {
@@ -61,8 +61,7 @@ namespace Impresoras
     /// </summary>
     public void Abrir(string impresora, string puerto, string carac1, string carac2, string carac3, string carac4, string carac5)
     {
-      // The return value is stored and never read.
-      object obj = (object) RawPrinterHelper.SendStringToPrinter(impresora, Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac5))))));
+      RawPrinterHelper.SendStringToPrinter(impresora, Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac5))))));
     }
   }
 }

@@ -5,7 +5,7 @@ using System.CodeDom.Compiler;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   internal class AssemblyInfoAttribute : Attribute
   {

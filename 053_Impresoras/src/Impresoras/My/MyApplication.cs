@@ -3,7 +3,7 @@ using System.CodeDom.Compiler;
 using System.ComponentModel;
 using System.Runtime.CompilerServices;
 
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   [EditorBrowsable(EditorBrowsableState.Never)]
   [GeneratedCode("MyTemplate", "11.0.0.0")]

@@ -4,7 +4,7 @@ using System.ComponentModel;
 using System.Diagnostics;
 using System.Runtime.CompilerServices;
 
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   [EditorBrowsable(EditorBrowsableState.Never)]
   [GeneratedCode("MyTemplate", "11.0.0.0")]

@@ -8,17 +8,17 @@ using System.Diagnostics;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   [GeneratedCode("MyTemplate", "11.0.0.0")]
   [HideModuleName]
   [StandardModule]
-  internal sealed class MyServices2
+  internal sealed class MyProject
   {
-    private static readonly MyServices2.ContextInstance<MyComputer> computerInstance = new MyServices2.ContextInstance<MyComputer>();
-    private static readonly MyServices2.ContextInstance<MyApplication> applicationInstance = new MyServices2.ContextInstance<MyApplication>();
-    private static readonly MyServices2.ContextInstance<Microsoft.VisualBasic.ApplicationServices.User> userInstance = new MyServices2.ContextInstance<Microsoft.VisualBasic.ApplicationServices.User>();
-    private static readonly MyServices2.ContextInstance<MyServices2.MyWebServices> webServicesInstance = new MyServices2.ContextInstance<MyServices2.MyWebServices>();
+    private static readonly MyProject.ContextInstance<MyComputer> computerInstance = new MyProject.ContextInstance<MyComputer>();
+    private static readonly MyProject.ContextInstance<MyApplication> applicationInstance = new MyProject.ContextInstance<MyApplication>();
+    private static readonly MyProject.ContextInstance<Microsoft.VisualBasic.ApplicationServices.User> userInstance = new MyProject.ContextInstance<Microsoft.VisualBasic.ApplicationServices.User>();
+    private static readonly MyProject.ContextInstance<MyProject.MyWebServices> webServicesInstance = new MyProject.ContextInstance<MyProject.MyWebServices>();
 
     [HelpKeyword("My.Computer")]
     internal static MyComputer Computer
@@ -26,7 +26,7 @@ namespace Impresoras.Support
       [DebuggerHidden]
       get
       {
-        return MyServices2.computerInstance.Instance;
+        return MyProject.computerInstance.Instance;
       }
     }
 
@@ -36,7 +36,7 @@ namespace Impresoras.Support
       [DebuggerHidden]
       get
       {
-        return MyServices2.applicationInstance.Instance;
+        return MyProject.applicationInstance.Instance;
       }
     }
 
@@ -46,17 +46,17 @@ namespace Impresoras.Support
       [DebuggerHidden]
       get
       {
-        return MyServices2.userInstance.Instance;
+        return MyProject.userInstance.Instance;
       }
     }
 
     [HelpKeyword("My.WebServices")]
-    internal static MyServices2.MyWebServices WebServices
+    internal static MyProject.MyWebServices WebServices
     {
       [DebuggerHidden]
       get
       {
-        return MyServices2.webServicesInstance.Instance;
+        return MyProject.webServicesInstance.Instance;
       }
     }
 
@@ -82,7 +82,7 @@ namespace Impresoras.Support
       [DebuggerHidden]
       internal Type GetWrappedType()
       {
-        return typeof (MyServices2.MyWebServices);
+        return typeof (MyProject.MyWebServices);
       }
 
       [DebuggerHidden]
@@ -127,8 +127,7 @@ namespace Impresoras.Support
           T obj = this.contextValue.Value;
           if ((object) obj == null)
           {
-            T created = new T();
-            obj = created;
+            obj = new T();
             this.contextValue.Value = obj;
           }
           return obj;

@@ -1,5 +1,5 @@
 // Accesor de la tabla de textos oculta de la parte: sólo para que compile; no descodifica nada y devuelve "".
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   internal static class ResourceStrings
   {

@@ -6,13 +6,13 @@ using System.Globalization;
 using System.Reflection;
 using System.Resources;
 
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   [GeneratedCode("System.Resources.Tools.StronglyTypedResourceBuilder", "16.0.0.0")]
   [Microsoft.VisualBasic.CompilerServices.StandardModule]
   [Microsoft.VisualBasic.HideModuleName]
   [DebuggerNonUserCode]
-  internal sealed class Resources2
+  internal sealed class Resources
   {
     private static ResourceManager resourceMan;
     private static CultureInfo resourceCulture;
@@ -22,12 +22,11 @@ namespace Impresoras.Support
     {
       get
       {
-        if (object.ReferenceEquals((object) Resources2.resourceMan, (object) null))
+        if (object.ReferenceEquals((object) Resources.resourceMan, (object) null))
         {
-          ResourceManager resourceManager = new ResourceManager(ResourceStrings.GetString(1), typeof (Resources2).Assembly);
-          Resources2.resourceMan = resourceManager;
+          Resources.resourceMan = new ResourceManager(ResourceStrings.GetString(1), typeof (Resources).Assembly);
         }
-        return Resources2.resourceMan;
+        return Resources.resourceMan;
       }
     }
 
@@ -36,11 +35,11 @@ namespace Impresoras.Support
     {
       get
       {
-        return Resources2.resourceCulture;
+        return Resources.resourceCulture;
       }
       set
       {
-        Resources2.resourceCulture = value;
+        Resources.resourceCulture = value;
       }
     }
 
@@ -48,8 +47,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(42), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(42), Resources.resourceCulture);
       }
     }
 
@@ -57,8 +55,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(59), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(59), Resources.resourceCulture);
       }
     }
 
@@ -66,8 +63,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(76), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(76), Resources.resourceCulture);
       }
     }
 
@@ -75,8 +71,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(117), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(117), Resources.resourceCulture);
       }
     }
 
@@ -84,8 +79,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(138), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(138), Resources.resourceCulture);
       }
     }
 
@@ -93,8 +87,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(157), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(157), Resources.resourceCulture);
       }
     }
 
@@ -102,8 +95,7 @@ namespace Impresoras.Support
     {
       get
       {
-        object obj = Resources2.ResourceManager.GetObject(ResourceStrings.GetString(170), Resources2.resourceCulture);
-        return (Bitmap) obj;
+        return (Bitmap) Resources.ResourceManager.GetObject(ResourceStrings.GetString(170), Resources.resourceCulture);
       }
     }
   }

@@ -5,7 +5,7 @@ using System.ComponentModel.Design;
 using System.Diagnostics;
 using System.Runtime.CompilerServices;
 
-namespace Impresoras.Support
+namespace Impresoras.My
 {
   /// <summary>
   /// Exposes the shared settings instance under the My.Settings help keyword.
