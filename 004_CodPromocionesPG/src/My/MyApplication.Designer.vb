@@ -2,9 +2,8 @@ Option Strict On
 Option Explicit On
 
 
-Namespace AppHost
+Namespace My
 Partial Friend Class MyApplication
-    Inherits Global.Microsoft.VisualBasic.ApplicationServices.ApplicationBase
 
     Public Sub New()
     End Sub

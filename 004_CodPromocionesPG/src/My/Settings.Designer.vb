@@ -19,7 +19,7 @@ Namespace My
     End Class
 End Namespace
 
-Namespace AppHost
+Namespace My
 <Global.Microsoft.VisualBasic.HideModuleName(), _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
 Friend Module MySettingsModule
