@@ -173,7 +173,7 @@ namespace Bonos {
         }
     }
 }
-namespace AppCore {
+namespace Bonos.My {
     using System;
     
     
@@ -181,7 +181,7 @@ namespace AppCore {
     [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
     [Microsoft.VisualBasic.CompilerServices.StandardModuleAttribute()]
     [Microsoft.VisualBasic.HideModuleNameAttribute()]
-    internal sealed class Resources2 {
+    internal sealed class Resources {
         
         private static global::System.Resources.ResourceManager resourceMan;
         
@@ -191,8 +191,7 @@ namespace AppCore {
         internal static global::System.Resources.ResourceManager ResourceManager {
             get {
                 if (object.ReferenceEquals(resourceMan, null)) {
-                    global::System.Resources.ResourceManager temp = new global::System.Resources.ResourceManager("Bonos.Resources", typeof(Resources2).Assembly);
-                    resourceMan = temp;
+                    resourceMan = new global::System.Resources.ResourceManager("Bonos.Resources", typeof(Resources).Assembly);
                 }
                 return resourceMan;
             }
@@ -254,7 +253,7 @@ namespace Bonos.My {
         }
     }
 }
-namespace AppCore {
+namespace Bonos.My {
     
     
     [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
