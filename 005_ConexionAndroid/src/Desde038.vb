@@ -1,4 +1,4 @@
-' Lo que la caja de copas (038) llama de ConexionAndroid y no estaba en ninguna parte: crear ProcesarComanda con el
+' Lo que la caja de copas (038) llama de ConexionAndroid: crear ProcesarComanda con el
 ' trabajo de impresión que llega de la nube, comprobar las comandas de las tabletas y guardar o borrar datos en
 ' Firebase. Firebase y el servidor de comandas (Principal.cs) son equipos externos que aquí no están.
 Imports System.Threading.Tasks

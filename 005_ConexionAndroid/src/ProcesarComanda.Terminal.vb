@@ -1,4 +1,4 @@
-' Lo que ProcesarComanda usa y no estaba en el repositorio: cómo se crea, el terminal que imprime (tabla terminales,
+' Lo que ProcesarComanda usa: cómo se crea, el terminal que imprime (tabla terminales,
 ' la de 001 y 058), su impresora y el envío de la comanda al visor de cocina, como lo hace la caja de copas (038,
 ' frmCaja.EnvioVisorCocina) con las líneas de su pedido: cabecera en envios_cocina, líneas en lineas_envios_cocina.
 Imports UtilidadesNet

@@ -1,4 +1,4 @@
-' Lo que el constructor de frmPermisosAdministracion llama y no estaba escrito (AbroConexionInformes,
+' Lo que el constructor de frmPermisosAdministracion llama (AbroConexionInformes,
 ' obtenerNombreBD, lanzarPrincipal), Instance, con la que lo abre el menú de ajustes (058), y Salir.
 Partial Public Class frmPermisosAdministracion
 

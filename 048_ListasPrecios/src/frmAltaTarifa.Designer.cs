@@ -1,4 +1,4 @@
-// Lo que la ventana de alta de tarifa necesita y no estaba: los paneles, los campos y sus manejadores.
+// Lo que la ventana de alta de tarifa necesita: los paneles, los campos y sus manejadores.
 // La tarifa es una lista de precios de 057_ListaPrecios (tabla ListasPreciosProductos); el panel de productos la muestra.
 using System;
 using System.Data;

@@ -1,4 +1,4 @@
-// La ventana de impresoras que abre la configuración del TPV (058) no estaba en el repositorio. Guarda lo que leen
+// La ventana de impresoras que abre la configuración del TPV (058). Guarda lo que leen
 // las comandas (005, ProcesarComanda: obtenerImpresora) y el visor de cocina (001): la impresora de tickets de este
 // equipo y sus caracteres por línea, en su fila de terminales (disco y procesador). Imprimir prueba manda una línea
 // de ese ancho a la impresora elegida. Sus imágenes (My.Resources) tienen el nombre oculto: los botones van sin ellas.
