@@ -235,7 +235,7 @@ Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub session_desconocida2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPrincipal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         _instance = Nothing
     End Sub
 
