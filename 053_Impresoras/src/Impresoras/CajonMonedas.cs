@@ -18,15 +18,15 @@ namespace Impresoras
       string carac5 = "";
       // The sequence is up to five '|'-separated numbers; missing fields stay "" and Val("") gives
       // 0, so "27|112|0" sends three codes plus two zero bytes.
-      if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 0)
+      if (Microsoft.VisualBasic.Information.UBound(Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 0)
         carac1 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[0];
-      if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 1)
+      if (Microsoft.VisualBasic.Information.UBound(Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 1)
         carac2 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[1];
-      if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 2)
+      if (Microsoft.VisualBasic.Information.UBound(Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 2)
         carac3 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[2];
-      if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 3)
+      if (Microsoft.VisualBasic.Information.UBound(Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 3)
         carac4 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[3];
-      if (Microsoft.VisualBasic.Information.UBound((Array) Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 4)
+      if (Microsoft.VisualBasic.Information.UBound(Strings.Split(secuencia, "|", -1, CompareMethod.Binary), 1) >= 4)
         carac5 = Strings.Split(secuencia, "|", -1, CompareMethod.Binary)[4];
       // Only a port name containing "USB" (any case) with a non-empty printer name sends straight
       // to the spooler; anything else writes the file below.
@@ -42,7 +42,7 @@ namespace Impresoras
         // range throws.
         try
         {
-          FileSystem.PrintLine(1, (object) (Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac5)))))));
+          FileSystem.PrintLine(1, Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac1))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac2))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac3))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac4))))) + Conversions.ToString(Strings.Chr(checked ((int) Math.Round(Conversion.Val(carac5))))));
         }
         finally
         {

@@ -10,7 +10,7 @@ namespace Impresoras.My
   [GeneratedCode("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "16.7.0.0")]
   internal sealed class MySettings : ApplicationSettingsBase
   {
-    private static MySettings defaultInstance = (MySettings) SettingsBase.Synchronized((SettingsBase) new MySettings());
+    private static MySettings defaultInstance = (MySettings) SettingsBase.Synchronized(new MySettings());
 
     public MySettings()
     {

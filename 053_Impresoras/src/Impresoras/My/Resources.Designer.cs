@@ -22,7 +22,7 @@ namespace Impresoras.My
     {
       get
       {
-        if (object.ReferenceEquals((object) Resources.resourceMan, (object) null))
+        if (object.ReferenceEquals(Resources.resourceMan, null))
         {
           Resources.resourceMan = new ResourceManager(ResourceStrings.GetString(1), typeof (Resources).Assembly);
         }
