@@ -12,12 +12,12 @@ Partial Class frmAnalisisECorporal
         Tabla = New DataTable
         dataAdapter.Fill(Tabla)
         Tabla.Columns("idcliente").DefaultValue = IdCliente
-        ce299da6457576f393d6a9bdc6de511cb = Tabla
+        tablaAnalisis = Tabla
         Pos = Tabla.Rows.Count
-        cae550307ecad5e5e327fab9387e2d41d = Pos
+        posicionActual = Pos
         b_Nuevo = True
-        c48020013e014ddd232a2a984177fcf7c.Visible = Pos > 0
-        c44e6800efec987991e5913bbed9b867f.Visible = False
+        btnRetroceder.Visible = Pos > 0
+        btnAvanzar.Visible = False
         Dim r = cn_trans.ConsultaBD_DataTableReader("SELECT MAX(idanalisi) FROM analisi")
         cn_trans.Exploracion = If(r.Read AndAlso Not IsDBNull(r(0)), CLng(r(0)) + 1, 1)
         r.Close()
@@ -61,8 +61,8 @@ Partial Class frmAnalisisECorporal
     Friend b_Nuevo As Boolean
     Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As Button
     ''' <summary>Muestra el análisis de la posición actual: cada columna que guardardatos graba vuelve a su control.</summary>
-    Friend Sub c326652d3e279a040c683d9db4e387217()
-        Pos = cae550307ecad5e5e327fab9387e2d41d
+    Friend Sub MostrarAnalisis()
+        Pos = posicionActual
         b_Nuevo = False
         Dim fila As DataRow = Tabla.Rows(Pos)
         cn_trans.Exploracion = fila("idanalisi")
@@ -83,11 +83,11 @@ Partial Class frmAnalisisECorporal
                 {"e_metabolica", c_emetabolica}, {"m_adiposa", c_msaturada}, {"sarcopenica", c_sarcopenica}, {"m_subcutanea", c_msubcutanea}}
             par.Value.Checked = Not IsDBNull(fila(par.Key)) AndAlso CBool(fila(par.Key))
         Next
-        cd3f784a4a28a3565cfdd9d282043c293.Text = Pos + 1 & " / " & Tabla.Rows.Count
-        cd3f784a4a28a3565cfdd9d282043c293.Visible = True
+        lblPosicion.Text = Pos + 1 & " / " & Tabla.Rows.Count
+        lblPosicion.Visible = True
     End Sub
     ''' <summary>Buscar (o cambiar) cliente: el elegido en la búsqueda ("código·nombre") pasa a ser el de la ficha.</summary>
-    Friend Sub c57583c60e14f939520ad06edd3940582(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click, c185a6382ca55ce1655560d66504d0404.Click
+    Friend Sub BuscarCliente_Click(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click, btnCambiarCliente.Click
         Dim elegido As String = New Buscar.Clientes().Buscar(gc_Conexion)
         If Val(elegido) > 0 Then
             IdCliente = CLng(Val(elegido))

@@ -5,25 +5,25 @@ Partial Public Class frmAnalisisECorporal
     ''' While True, ModoModificacion returns without acting, so a call made while the fields are
     ''' being cleared cannot switch the form into edit mode.
     ''' </summary>
-    Dim c72c0a7b2104e66108003637b14c0827a As Boolean
-    Dim ce299da6457576f393d6a9bdc6de511cb As DataTable
+    Dim limpiando As Boolean
+    Dim tablaAnalisis As DataTable
     ''' <summary>
     ''' Zero-based index of the analysis row on display. It equals the table's row count when the
     ''' form shows the empty new-record state.
     ''' </summary>
-    Dim cae550307ecad5e5e327fab9387e2d41d As Integer
+    Dim posicionActual As Integer
     ''' <summary>
     ''' Set once navigation has stepped past the last saved analysis into the new-record state.
     ''' </summary>
-    Dim c09f63963aa88279a93133f0e4606c23e As Boolean
+    Dim analisisModificado As Boolean
 
-    Friend WithEvents c4156f8203044ecbb1cb4f5e5d7432168 As System.Windows.Forms.Panel
+    Friend WithEvents pnlModificacion As System.Windows.Forms.Panel
     Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As System.Windows.Forms.Label
     Friend WithEvents c70700909b43d66c76eba13f97f76cefb As System.Windows.Forms.Label
     Friend WithEvents ce29cd8034f0c354f725a51b6e3fcbd2a As System.Windows.Forms.Panel
-    Friend WithEvents cd3f784a4a28a3565cfdd9d282043c293 As System.Windows.Forms.Label
-    Friend WithEvents c44e6800efec987991e5913bbed9b867f As System.Windows.Forms.Button
-    Friend WithEvents c48020013e014ddd232a2a984177fcf7c As System.Windows.Forms.Button
+    Friend WithEvents lblPosicion As System.Windows.Forms.Label
+    Friend WithEvents btnAvanzar As System.Windows.Forms.Button
+    Friend WithEvents btnRetroceder As System.Windows.Forms.Button
     Friend WithEvents c2a7037be3d0ec661f8bb2a3619198d97 As System.Windows.Forms.Label
     Friend WithEvents ced307f1738025eaf3b1be6b098238766 As System.Windows.Forms.Button
     Friend WithEvents ca1f06399dc66a66f5ffda3ac668b6a5c As System.Windows.Forms.Button
@@ -79,43 +79,43 @@ Partial Public Class frmAnalisisECorporal
     Friend WithEvents cc851e35ba025908c1c48fd9bd313e4b3 As System.Windows.Forms.TextBox
     Friend WithEvents c2e8a121bccef44bacc63236556881e8c As System.Windows.Forms.TextBox
     Friend WithEvents cb9c8ffd5103913fd1e0a8a91b219e5bd As System.Windows.Forms.TextBox
-    Friend WithEvents c185a6382ca55ce1655560d66504d0404 As System.Windows.Forms.Button
+    Friend WithEvents btnCambiarCliente As System.Windows.Forms.Button
 
     ''' <summary>
     ''' Steps forward one analysis. Stepping past the last row clears the form for a new record
     ''' instead of loading one.
     ''' </summary>
-    Private Sub c3eba7f54b1faef24296631e1e36451ac(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c44e6800efec987991e5913bbed9b867f.Click
+    Private Sub btnAvanzar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAvanzar.Click
 
         ' Any forward step leaves an earlier position to go back to, so the back button is always
         ' shown.
-        c48020013e014ddd232a2a984177fcf7c.Visible = True
+        btnRetroceder.Visible = True
 
-        cae550307ecad5e5e327fab9387e2d41d += 1
+        posicionActual += 1
 
         ' Only indices below Rows.Count name a real row. The index is never loaded once it reaches
         ' the count.
-        If cae550307ecad5e5e327fab9387e2d41d < ce299da6457576f393d6a9bdc6de511cb.Rows.Count Then
-            c326652d3e279a040c683d9db4e387217()
+        If posicionActual < tablaAnalisis.Rows.Count Then
+            MostrarAnalisis()
         Else
             ' The position is shown one-based. With 3 rows the index becomes 3, so the text starts
             ' with 4 and ends with 3.
-            cd3f784a4a28a3565cfdd9d282043c293.Text = cae550307ecad5e5e327fab9387e2d41d + 1 & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(8199) & ce299da6457576f393d6a9bdc6de511cb.Rows.Count
-            cd3f784a4a28a3565cfdd9d282043c293.Visible = False
+            lblPosicion.Text = posicionActual + 1 & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(8199) & tablaAnalisis.Rows.Count
+            lblPosicion.Visible = False
             c70700909b43d66c76eba13f97f76cefb.Visible = False
             c2a7037be3d0ec661f8bb2a3619198d97.Text = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(8209)
 
             ' The flag must wrap the clear on both sides. Leaving it True would block
             ' ModoModificacion for good.
-            c72c0a7b2104e66108003637b14c0827a = True
-            c06c9445452b68f74874245ee4bc34653()
-            c72c0a7b2104e66108003637b14c0827a = False
+            limpiando = True
+            LimpiarCampos()
+            limpiando = False
 
             ced307f1738025eaf3b1be6b098238766.Visible = False
             ' With the forward button hidden, the index cannot rise past Rows.Count.
-            c44e6800efec987991e5913bbed9b867f.Visible = False
+            btnAvanzar.Visible = False
 
-            c09f63963aa88279a93133f0e4606c23e = True
+            analisisModificado = True
 
         End If
 
@@ -125,16 +125,16 @@ Partial Public Class frmAnalisisECorporal
     ''' Steps back one analysis. The button is hidden at index 0, so the index never drops below 0
     ''' here.
     ''' </summary>
-    Private Sub c8b0d3ba0c296d336e1cdc85815a04b2c(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c48020013e014ddd232a2a984177fcf7c.Click
-        c44e6800efec987991e5913bbed9b867f.Visible = True
+    Private Sub btnRetroceder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRetroceder.Click
+        btnAvanzar.Visible = True
 
         ' From the new-record state (index = Rows.Count) this lands on the last saved row.
-        cae550307ecad5e5e327fab9387e2d41d -= 1
-        c326652d3e279a040c683d9db4e387217()
+        posicionActual -= 1
+        MostrarAnalisis()
 
         ' The first row has nothing before it, so the back button is hidden there.
-        If cae550307ecad5e5e327fab9387e2d41d = 0 Then
-            c48020013e014ddd232a2a984177fcf7c.Visible = False
+        If posicionActual = 0 Then
+            btnRetroceder.Visible = False
         End If
     End Sub
 
@@ -142,7 +142,7 @@ Partial Public Class frmAnalisisECorporal
     ''' Blanks every text box and unchecks every check box this form declares. A field added to the
     ''' form must also be reset here, or it keeps the previous analysis's value in a new record.
     ''' </summary>
-    Private Sub c06c9445452b68f74874245ee4bc34653()
+    Private Sub LimpiarCampos()
 
         cbc4d5a3b05cf6fb9c6352fbe423a1218.Text = ""
         c1242ab3f56c10efc08126e09e74ed361.Text = ""
@@ -212,21 +212,21 @@ Partial Public Class frmAnalisisECorporal
     ''' handler.
     ''' </summary>
     Sub ModoModificacion()
-        If c72c0a7b2104e66108003637b14c0827a = False Then
+        If limpiando = False Then
             If A.c50a7d0e2b9c8656cb1a1c2fd59133bac.cd4a6b2e7b300bf4b4e978b931db89bab > -1 Then
                 ' The check keeps repeated calls from moving or re-showing a panel that is already
                 ' visible.
-                If c4156f8203044ecbb1cb4f5e5d7432168.Visible = False Then
+                If pnlModificacion.Visible = False Then
                     c97d7c1a5a5e6e0d2ae2a03d9a2205095.Visible = False
-                    c4156f8203044ecbb1cb4f5e5d7432168.Visible = True
+                    pnlModificacion.Visible = True
                     ' The edit panel takes the position of the other panel, so both sit in the
                     ' same place on screen.
-                    c4156f8203044ecbb1cb4f5e5d7432168.Location = ce29cd8034f0c354f725a51b6e3fcbd2a.Location
+                    pnlModificacion.Location = ce29cd8034f0c354f725a51b6e3fcbd2a.Location
                 End If
             Else
                 ' Runs that button's click handler directly, as if it had been clicked, with that
                 ' button as the sender.
-                Me.c57583c60e14f939520ad06edd3940582(ca1f06399dc66a66f5ffda3ac668b6a5c, Nothing)
+                Me.BuscarCliente_Click(ca1f06399dc66a66f5ffda3ac668b6a5c, Nothing)
             End If
         End If
     End Sub
@@ -235,13 +235,13 @@ Partial Public Class frmAnalisisECorporal
     ''' Leaves edit mode by hiding the edit panel and reloading the data from CargarDatos.
     ''' </summary>
     Private Sub c9416ff912804782e6e8db7b611ed555f(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c0f9b39c4c980d49e7a5745fd8e66316d.Click
-        c4156f8203044ecbb1cb4f5e5d7432168.Visible = False
+        pnlModificacion.Visible = False
 
         CargarDatos()
 
         ' The save control is shown only after CargarDatos returns. If the reload throws, the
         ' control stays hidden.
-        c185a6382ca55ce1655560d66504d0404.Visible = True
+        btnCambiarCliente.Visible = True
 
     End Sub
 

@@ -190,7 +190,7 @@ Partial Public Class frmAnalisisFacial
 
     End Sub
 
-    Private Sub btnSiguiente_Click(sender As System.Object, e As System.EventArgs) Handles btnSiguiente.Click, c44e6800efec987991e5913bbed9b867f.Click
+    Private Sub btnSiguiente_Click(sender As System.Object, e As System.EventArgs) Handles btnSiguiente.Click, btnAvanzar.Click
         btnAnterior.Visible = True
         _intNumFilaActual = _intNumFilaActual + 1
         ' Stepping one past the last saved row switches from reading to the current record in

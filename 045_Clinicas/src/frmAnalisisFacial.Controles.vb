@@ -32,7 +32,7 @@ Partial Class frmAnalisisFacial
     Friend WithEvents btnSiguiente As Button
     Friend WithEvents c0487966b6e65ae555ad08afcd2a2ba78 As CheckBox
     ''' <summary>Vacía las opciones y los textos del análisis para uno nuevo.</summary>
-    Friend Sub c06c9445452b68f74874245ee4bc34653()
+    Friend Sub LimpiarCampos()
         mclsVariables.LimpiarControles(Me)
     End Sub
     Friend WithEvents c0d488eb254816b320de28075d699f24e As CheckBox

@@ -7,27 +7,27 @@ Partial Public Class frmAnalisisFacial
     Inherits System.Windows.Forms.Form
 
 #Region "Cabeceras"
-    Private c72c0a7b2104e66108003637b14c0827a As Boolean
+    Private limpiando As Boolean
 
     ' DataTable en el que se almacenan los resultados de la consulta
-    Private ce299da6457576f393d6a9bdc6de511cb As DataTable
+    Private tablaAnalisis As DataTable
 
     ''' <summary>
     ''' Zero-based position in the results table. It is shown to the user as position + 1.
     ''' </summary>
-    Private cae550307ecad5e5e327fab9387e2d41d As Integer
+    Private posicionActual As Integer
 
     ' ¿Se han modificado los resultados del análisis?
-    Private c09f63963aa88279a93133f0e4606c23e As Boolean
+    Private analisisModificado As Boolean
 
 #End Region
 
     Friend WithEvents c70700909b43d66c76eba13f97f76cefb As System.Windows.Forms.Label
-    Friend WithEvents cd3f784a4a28a3565cfdd9d282043c293 As System.Windows.Forms.Label
-    Friend WithEvents c44e6800efec987991e5913bbed9b867f As System.Windows.Forms.Button
+    Friend WithEvents lblPosicion As System.Windows.Forms.Label
+    Friend WithEvents btnAvanzar As System.Windows.Forms.Button
     Friend WithEvents c2a7037be3d0ec661f8bb2a3619198d97 As System.Windows.Forms.Label
     Friend WithEvents ced307f1738025eaf3b1be6b098238766 As System.Windows.Forms.Button
-    Friend WithEvents c185a6382ca55ce1655560d66504d0404 As System.Windows.Forms.Button
+    Friend WithEvents btnCambiarCliente As System.Windows.Forms.Button
 
 #Region "Eventos de los controles"
 
@@ -114,30 +114,30 @@ Partial Public Class frmAnalisisFacial
 
     End Sub
 
-    Private Sub CambiarCliente_Click(sender As System.Object, e As EventArgs) Handles c185a6382ca55ce1655560d66504d0404.Click
+    Private Sub CambiarCliente_Click(sender As System.Object, e As EventArgs) Handles btnCambiarCliente.Click
 
         'Limpio los datos del cliente antiguo
-        cd3f784a4a28a3565cfdd9d282043c293.Text = cae550307ecad5e5e327fab9387e2d41d + 1 & " de " &
-                             ce299da6457576f393d6a9bdc6de511cb.Rows.Count
+        lblPosicion.Text = posicionActual + 1 & " de " &
+                             tablaAnalisis.Rows.Count
         ' The counter text built above is 1-based, so index 0 of 5 rows reads "1 de 5". The
         ' results table must already be loaded, or building that text throws.
-        cd3f784a4a28a3565cfdd9d282043c293.Visible = False
+        lblPosicion.Visible = False
         c70700909b43d66c76eba13f97f76cefb.Visible = False
         c2a7037be3d0ec661f8bb2a3619198d97.Text = ""
 
-        ' This flag is True only while c06c9445452b68f74874245ee4bc34653 runs and is cleared right
+        ' This flag is True only while LimpiarCampos runs and is cleared right
         ' after it. If that call throws, the flag stays True.
-        c72c0a7b2104e66108003637b14c0827a = True
-        c06c9445452b68f74874245ee4bc34653()
-        c72c0a7b2104e66108003637b14c0827a = False
+        limpiando = True
+        LimpiarCampos()
+        limpiando = False
 
         ced307f1738025eaf3b1be6b098238766.Visible = False
-        c44e6800efec987991e5913bbed9b867f.Visible = False
+        btnAvanzar.Visible = False
 
         ' Marks the results as modified before any option is touched.
-        c09f63963aa88279a93133f0e4606c23e = True
+        analisisModificado = True
 
-        c185a6382ca55ce1655560d66504d0404.Visible = False
+        btnCambiarCliente.Visible = False
 
         'Pongo el modo modificar para que deje seleccionar otro cliente
         ModoModificacion()

@@ -2,7 +2,7 @@ Partial Class frmAnalisisFacial2
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents cca0fe849ea9b0ee26905a85a277d123e As System.Windows.Forms.Panel
-    Friend WithEvents c4156f8203044ecbb1cb4f5e5d7432168 As System.Windows.Forms.Panel
+    Friend WithEvents pnlModificacion As System.Windows.Forms.Panel
     Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As System.Windows.Forms.Label
     Friend WithEvents c76568b49972a26731a2e148c8d09a19f As System.Windows.Forms.Button
     Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As System.Windows.Forms.Button
@@ -36,9 +36,9 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents cc4b7c6ef6c6db91c687d6e012df00afe As System.Windows.Forms.Button
     Friend WithEvents ce29cd8034f0c354f725a51b6e3fcbd2a As System.Windows.Forms.Panel
     Friend WithEvents c3081716428dc1c01fc87ab2638f0a2cd As System.Windows.Forms.Panel
-    Friend WithEvents cd3f784a4a28a3565cfdd9d282043c293 As System.Windows.Forms.Label
-    Friend WithEvents c44e6800efec987991e5913bbed9b867f As System.Windows.Forms.Button
-    Friend WithEvents c48020013e014ddd232a2a984177fcf7c As System.Windows.Forms.Button
+    Friend WithEvents lblPosicion As System.Windows.Forms.Label
+    Friend WithEvents btnAvanzar As System.Windows.Forms.Button
+    Friend WithEvents btnRetroceder As System.Windows.Forms.Button
     Friend WithEvents c2a7037be3d0ec661f8bb2a3619198d97 As System.Windows.Forms.Label
     Friend WithEvents ced307f1738025eaf3b1be6b098238766 As System.Windows.Forms.Button
     Friend WithEvents cf06575074f3a242b5bfd8ab582a84f45 As System.Windows.Forms.Button

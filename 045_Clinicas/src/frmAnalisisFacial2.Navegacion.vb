@@ -182,7 +182,7 @@ Partial Public Class frmAnalisisFacial2
     ''' <summary>
     ''' Past the last row this clears the boxes and opens editing instead of loading a record.
     ''' </summary>
-    Private Sub btSgtef_Click(sender As Object, e As EventArgs) Handles btSgtef.Click, c44e6800efec987991e5913bbed9b867f.Click
+    Private Sub btSgtef_Click(sender As Object, e As EventArgs) Handles btSgtef.Click, btnAvanzar.Click
         btAntef.Visible = True
         zRegistroActual = zRegistroActual + 1
         ' Once the index reaches Rows.Count, no row is read. The index stays there, and the
@@ -211,7 +211,7 @@ Partial Public Class frmAnalisisFacial2
     ''' Has no lower bound check of its own. It depends on btAntef being hidden at index 0, because
     ''' index -1 would make Rows() throw.
     ''' </summary>
-    Private Sub btAntef_Click(sender As Object, e As EventArgs) Handles btAntef.Click, c48020013e014ddd232a2a984177fcf7c.Click
+    Private Sub btAntef_Click(sender As Object, e As EventArgs) Handles btAntef.Click, btnRetroceder.Click
         btSgtef.Visible = True
         zRegistroActual = zRegistroActual - 1
         CargarRadios()

@@ -98,7 +98,7 @@ Partial Class frmDiagnosticos
         ModoModificacion()
     End Sub
     ''' <summary>Un diagnóstico atrás, como el mismo botón del análisis corporal; en el primero no hay anterior.</summary>
-    Private Sub DiagnosticoAnterior_Click(sender As Object, e As EventArgs) Handles c48020013e014ddd232a2a984177fcf7c.Click
+    Private Sub DiagnosticoAnterior_Click(sender As Object, e As EventArgs) Handles btnRetroceder.Click
         If posicion = 0 Then Exit Sub
         posicion -= 1
         cargando = True

@@ -33,7 +33,7 @@ Partial Class frmDiagnosticos
         Dim proceso As Process = Process.Start("")
     End Sub
 
-    Private Sub btnSiguiente_Click(sender As Object, e As System.EventArgs) Handles btnSiguiente.Click, c44e6800efec987991e5913bbed9b867f.Click
+    Private Sub btnSiguiente_Click(sender As Object, e As System.EventArgs) Handles btnSiguiente.Click, btnAvanzar.Click
         btnAnterior.Visible = True
         posicion = posicion + 1
         ' The shown position is one-based: going from the first row makes posicion 1, so the label

@@ -170,7 +170,7 @@ Public Class ClinicasPruebas
             Pulsar(analisis, "cmdAceptar_Click")
             Assert.Equal("71,5", Valor(conexion, "SELECT peso FROM analisi WHERE idcliente = 5 AND idanalisi = 1"))
             Control(Of TextBox)(analisis, "txtPeso").Text = ""
-            Control(Of Button)(analisis, "c48020013e014ddd232a2a984177fcf7c").PerformClick()
+            Control(Of Button)(analisis, "btnRetroceder").PerformClick()
             Assert.Equal("71,5", Control(Of TextBox)(analisis, "txtPeso").Text)
             Assert.True(Control(Of CheckBox)(analisis, "ck_fruta").Checked)
         End Using
@@ -187,8 +187,8 @@ Public Class ClinicasPruebas
             Assert.Equal("Revisión", Control(Of TextBox)(diagnosticos, "txtCampo19").Text)
             Control(Of Button)(diagnosticos, "btnSiguiente").PerformClick()
             Assert.Equal("Mejoría", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
-            ' El botón atrás de nombre cifrado (el mismo del análisis corporal) vuelve al primero.
-            Control(Of Button)(diagnosticos, "c48020013e014ddd232a2a984177fcf7c").PerformClick()
+            ' El botón atrás (btnRetroceder, el mismo del análisis corporal) vuelve al primero.
+            Control(Of Button)(diagnosticos, "btnRetroceder").PerformClick()
             Assert.Equal("Piel seca", Control(Of TextBox)(diagnosticos, "txtCampo1").Text)
         End Using
     End Sub
