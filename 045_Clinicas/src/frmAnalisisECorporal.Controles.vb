@@ -59,7 +59,7 @@ Partial Class frmAnalisisECorporal
     Friend Pos As Integer
     Friend Tabla As DataTable
     Friend b_Nuevo As Boolean
-    Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As Button
+    Friend WithEvents btnCancelarModificacion As Button
     ''' <summary>Muestra el análisis de la posición actual: cada columna que guardardatos graba vuelve a su control.</summary>
     Friend Sub MostrarAnalisis()
         Pos = posicionActual
@@ -87,7 +87,7 @@ Partial Class frmAnalisisECorporal
         lblPosicion.Visible = True
     End Sub
     ''' <summary>Buscar (o cambiar) cliente: el elegido en la búsqueda ("código·nombre") pasa a ser el de la ficha.</summary>
-    Friend Sub BuscarCliente_Click(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click, btnCambiarCliente.Click
+    Friend Sub BuscarCliente_Click(sender As Object, e As EventArgs) Handles btnBuscarCliente.Click, btnCambiarCliente.Click
         Dim elegido As String = New Buscar.Clientes().Buscar(gc_Conexion)
         If Val(elegido) > 0 Then
             IdCliente = CLng(Val(elegido))

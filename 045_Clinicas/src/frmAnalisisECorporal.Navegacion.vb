@@ -26,7 +26,7 @@ Partial Public Class frmAnalisisECorporal
     Friend WithEvents btnRetroceder As System.Windows.Forms.Button
     Friend WithEvents c2a7037be3d0ec661f8bb2a3619198d97 As System.Windows.Forms.Label
     Friend WithEvents ced307f1738025eaf3b1be6b098238766 As System.Windows.Forms.Button
-    Friend WithEvents ca1f06399dc66a66f5ffda3ac668b6a5c As System.Windows.Forms.Button
+    Friend WithEvents btnBuscarCliente As System.Windows.Forms.Button
     Friend WithEvents cbc4d5a3b05cf6fb9c6352fbe423a1218 As System.Windows.Forms.TextBox
     Friend WithEvents c1242ab3f56c10efc08126e09e74ed361 As System.Windows.Forms.TextBox
     Friend WithEvents cd9b089abdd9a1ec5bb65f4d0ce1d0b48 As System.Windows.Forms.CheckBox
@@ -226,7 +226,7 @@ Partial Public Class frmAnalisisECorporal
             Else
                 ' Runs that button's click handler directly, as if it had been clicked, with that
                 ' button as the sender.
-                Me.BuscarCliente_Click(ca1f06399dc66a66f5ffda3ac668b6a5c, Nothing)
+                Me.BuscarCliente_Click(btnBuscarCliente, Nothing)
             End If
         End If
     End Sub
@@ -234,7 +234,7 @@ Partial Public Class frmAnalisisECorporal
     ''' <summary>
     ''' Leaves edit mode by hiding the edit panel and reloading the data from CargarDatos.
     ''' </summary>
-    Private Sub c9416ff912804782e6e8db7b611ed555f(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c0f9b39c4c980d49e7a5745fd8e66316d.Click
+    Private Sub CancelarModificacion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelarModificacion.Click
         pnlModificacion.Visible = False
 
         CargarDatos()

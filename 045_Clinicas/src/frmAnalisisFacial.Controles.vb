@@ -39,19 +39,19 @@ Partial Class frmAnalisisFacial
     Friend WithEvents c12df27f1e0b91bc69981c28affa27103 As CheckBox
     Friend WithEvents c2236ef817c2b11e4ece9eca5a83fc784 As CheckBox
     Friend WithEvents c34290543605538e94f4c4083d395d17a As CheckBox
-    Friend WithEvents c39da03685cbf41bced28dd5684b3adbd As Button
+    Friend WithEvents btnGuardar As Button
     Friend WithEvents c5e7b396099142ac32eabcbf9afb4ec94 As CheckBox
     Friend WithEvents c692796096ae25bb93357da34b8f89925 As CheckBox
     Friend WithEvents c7a1e1812cd7f0b7cac35985652f8a936 As CheckBox
     Friend WithEvents c7a1e3fa38f61a6b44a1dec746e502cce As CheckBox
     Friend WithEvents c7a218da4fb2903332749af22fa6aaa9a As CheckBox
-    Friend WithEvents c7f62e8d36ef7157a0e6fca56f18f3f8b As Button
+    Friend WithEvents btnDiagnostico As Button
     Friend WithEvents c818f0d646f78473e2932b3d65717180f As CheckBox
     Friend WithEvents c8566a1817d0c867fc039501950e22b3b As CheckBox
     Friend WithEvents c971d01833c7f75e74f159ff7fd0025e3 As CheckBox
     Friend WithEvents c9b0b6b9622a53f7a16dbe1565223c245 As CheckBox
     Friend WithEvents ca23399a4c636c58dd42d71b5f7584de5 As CheckBox
-    Friend WithEvents ca2880049adc587df6e8c78378ab196b1 As Button
+    Friend WithEvents btnRepetir As Button
     Friend WithEvents cab623b37df101715a2130c86a460bb2e As CheckBox
     Friend WithEvents cc8048154e890010bece002f18418c6d8 As CheckBox
     Friend WithEvents cca220976b96b2f0d071c515ed88695ca As CheckBox

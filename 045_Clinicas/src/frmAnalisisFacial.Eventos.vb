@@ -72,7 +72,7 @@ Partial Public Class frmAnalisisFacial
 
     ' Botón 'Repetir'
     Private Sub Repetir_Click(sender As System.Object, e As System.EventArgs) Handles _
-        ca2880049adc587df6e8c78378ab196b1.Click
+        btnRepetir.Click
 
         ' Oculta la ventana actual y muestra la del análisis facial
         Me.Hide()
@@ -91,7 +91,7 @@ Partial Public Class frmAnalisisFacial
     End Sub
 
     ' Botón 'Guardar'
-    Private Sub Guardar_Click(sender As System.Object, e As System.EventArgs) Handles c39da03685cbf41bced28dd5684b3adbd.Click
+    Private Sub Guardar_Click(sender As System.Object, e As System.EventArgs) Handles btnGuardar.Click
 
     End Sub
 
@@ -103,7 +103,7 @@ Partial Public Class frmAnalisisFacial
 
     ' Botón 'Diagnostico'
     Private Sub Diagnostico_Click(sender As System.Object, e As System.EventArgs) Handles _
-        c7f62e8d36ef7157a0e6fca56f18f3f8b.Click
+        btnDiagnostico.Click
 
         Me.Hide()
         Dim fDiagnosisNext As New frmDiagnosticoPiel

@@ -23,7 +23,7 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents ClientesToolStripButton As Button
     Friend WithEvents ConfiguracionToolStripButton As Button
     ''' <summary>Sin usuario con que modificar, se busca el cliente (cmd_Buscar).</summary>
-    Friend Sub FiltrarUsuario(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click
+    Friend Sub FiltrarUsuario(sender As Object, e As EventArgs) Handles btnBuscarCliente.Click
         cmd_Buscar_Click(cmd_Buscar, Nothing)
     End Sub
     ''' <summary>Sin diseñador: crea los controles declarados (Diseno), con el icono de la cabecera vacío.</summary>
@@ -52,7 +52,7 @@ Partial Class frmAnalisisFacial2
         ModoModificacion()
     End Sub
     ''' <summary>Diagnóstico: como el mismo botón del análisis facial, abre el diagnóstico de la piel y vuelve aquí.</summary>
-    Private Sub Diagnostico_Click(sender As Object, e As EventArgs) Handles c7f62e8d36ef7157a0e6fca56f18f3f8b.Click
+    Private Sub Diagnostico_Click(sender As Object, e As EventArgs) Handles btnDiagnostico.Click
         Me.Hide()
         Dim fDiagnosisNext As New frmDiagnosticoPiel
         fDiagnosisNext.ShowDialog()
@@ -66,6 +66,6 @@ Partial Class frmAnalisisFacial2
     End Sub
 
     ''' <summary>Como el mismo botón del análisis facial (Guardar_Click), no hace nada.</summary>
-    Private Sub Guardar_Click(sender As Object, e As EventArgs) Handles c39da03685cbf41bced28dd5684b3adbd.Click
+    Private Sub Guardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
     End Sub
 End Class

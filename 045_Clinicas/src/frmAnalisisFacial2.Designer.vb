@@ -5,7 +5,7 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents pnlModificacion As System.Windows.Forms.Panel
     Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As System.Windows.Forms.Label
     Friend WithEvents c76568b49972a26731a2e148c8d09a19f As System.Windows.Forms.Button
-    Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As System.Windows.Forms.Button
+    Friend WithEvents btnCancelarModificacion As System.Windows.Forms.Button
     Friend WithEvents c8eb7b599ed0a59b681e166a9754ebbe4 As System.Windows.Forms.Label
     Friend WithEvents c461a614e13f86eaad457ea9987a94aae As System.Windows.Forms.Label
     Friend WithEvents c7b073e0598920070ee88836ecaa059e4 As System.Windows.Forms.PictureBox
@@ -22,9 +22,9 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents c5e939c7c789662da558dcd882c04ecaf As System.Windows.Forms.Panel
     Friend WithEvents c734fd8eba2a29c2eafe37c0909672855 As System.Windows.Forms.Label
     Friend WithEvents c4d3c0b8965922fc1b07c8d7d47d3fd2e As System.Windows.Forms.Label
-    Friend WithEvents c7f62e8d36ef7157a0e6fca56f18f3f8b As System.Windows.Forms.Button
+    Friend WithEvents btnDiagnostico As System.Windows.Forms.Button
     Friend WithEvents ce21d48f4629f951fe6583bec59951297 As System.Windows.Forms.Button
-    Friend WithEvents c39da03685cbf41bced28dd5684b3adbd As System.Windows.Forms.Button
+    Friend WithEvents btnGuardar As System.Windows.Forms.Button
     Friend WithEvents cb3117bd28d0a42c82a1c1edad1ade231 As System.Windows.Forms.Panel
     Friend WithEvents cdb12eea71735792adb41017fd7273a5a As System.Windows.Forms.Button
     Friend WithEvents c102d4a97c6b5729502b10dc0a4d105e1 As System.Windows.Forms.Panel
@@ -43,7 +43,7 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents ced307f1738025eaf3b1be6b098238766 As System.Windows.Forms.Button
     Friend WithEvents cf06575074f3a242b5bfd8ab582a84f45 As System.Windows.Forms.Button
     Friend WithEvents c29b5df724393d076ee6ef1d812ee6669 As System.Windows.Forms.Button
-    Friend WithEvents ca1f06399dc66a66f5ffda3ac668b6a5c As System.Windows.Forms.Button
+    Friend WithEvents btnBuscarCliente As System.Windows.Forms.Button
     Friend WithEvents c127b38847a45f7a50c8609633c141873 As System.Windows.Forms.Button
     Friend WithEvents c0935b9112cd010c5b638ef1e4ee9f0dd As System.Windows.Forms.Button
     Friend WithEvents c78329b967dbfea759832e04a1eee69c3 As System.Windows.Forms.Button

@@ -296,7 +296,7 @@ Partial Public Class frmAnalisisFacial2
         End If
     End Sub
 
-    Private Sub BuscarUsuarioss_Click(sender As Object, e As EventArgs) Handles BuscarUsuarioss.Click, c0f9b39c4c980d49e7a5745fd8e66316d.Click
+    Private Sub BuscarUsuarioss_Click(sender As Object, e As EventArgs) Handles BuscarUsuarioss.Click, btnCancelarModificacion.Click
         Panel1.Visible = False
         btGuardararMi.Visible = True
         CargarDatos()

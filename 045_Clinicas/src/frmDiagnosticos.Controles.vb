@@ -107,14 +107,14 @@ Partial Class frmDiagnosticos
     End Sub
 
     ''' <summary>Cancelar la modificación, como el mismo botón del análisis corporal: sin Aceptar ni Cancelar y los diagnósticos otra vez.</summary>
-    Private Sub CancelarModificacion_Click(sender As Object, e As EventArgs) Handles c0f9b39c4c980d49e7a5745fd8e66316d.Click
+    Private Sub CancelarModificacion_Click(sender As Object, e As EventArgs) Handles btnCancelarModificacion.Click
         enModificacion = False
         frOKCancel.Visible = False
         frmDiagnosticos_Load(Me, EventArgs.Empty)
     End Sub
 
     ''' <summary>Buscar cliente, como el mismo botón del análisis corporal: el elegido pasa a ser el del menú y se ven sus diagnósticos.</summary>
-    Private Sub BuscarCliente_Click(sender As Object, e As EventArgs) Handles ca1f06399dc66a66f5ffda3ac668b6a5c.Click
+    Private Sub BuscarCliente_Click(sender As Object, e As EventArgs) Handles btnBuscarCliente.Click
         Dim elegido As String = New Buscar.Clientes().Buscar(A.Conexion)
         If Val(elegido) > 0 Then
             A.codcliente = CLng(Val(elegido))

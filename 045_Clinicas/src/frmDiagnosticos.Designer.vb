@@ -5,7 +5,7 @@ Partial Class frmDiagnosticos
     Friend WithEvents pnlModificacion As Panel
     Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As Label
     Friend WithEvents c76568b49972a26731a2e148c8d09a19f As Button
-    Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As Button
+    Friend WithEvents btnCancelarModificacion As Button
     Friend WithEvents c8eb7b599ed0a59b681e166a9754ebbe4 As Label
     Friend WithEvents c461a614e13f86eaad457ea9987a94aae As Label
     Friend WithEvents c7b073e0598920070ee88836ecaa059e4 As PictureBox
@@ -28,7 +28,7 @@ Partial Class frmDiagnosticos
     Friend WithEvents ced307f1738025eaf3b1be6b098238766 As Button
     Friend WithEvents cf06575074f3a242b5bfd8ab582a84f45 As Button
     Friend WithEvents c29b5df724393d076ee6ef1d812ee6669 As Button
-    Friend WithEvents ca1f06399dc66a66f5ffda3ac668b6a5c As Button
+    Friend WithEvents btnBuscarCliente As Button
     Friend WithEvents c127b38847a45f7a50c8609633c141873 As Button
     Friend WithEvents c0935b9112cd010c5b638ef1e4ee9f0dd As Button
     Friend WithEvents c78329b967dbfea759832e04a1eee69c3 As Button

@@ -18,7 +18,7 @@ Partial Class frmPersonalizado
     Friend WithEvents c8eb7b599ed0a59b681e166a9754ebbe4 As Label
     Friend WithEvents c97d7c1a5a5e6e0d2ae2a03d9a2205095 As Label
     Friend WithEvents c76568b49972a26731a2e148c8d09a19f As Button
-    Friend WithEvents c0f9b39c4c980d49e7a5745fd8e66316d As Button
+    Friend WithEvents btnCancelarModificacion As Button
     Friend WithEvents pnlModificacion As Panel
     Friend WithEvents cca0fe849ea9b0ee26905a85a277d123e As Panel
     Friend WithEvents c7b073e0598920070ee88836ecaa059e4 As PictureBox

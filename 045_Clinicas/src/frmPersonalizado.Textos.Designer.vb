@@ -54,7 +54,7 @@ Partial Class frmPersonalizado
     Friend WithEvents ce65402e48f60b305e061fea92b26c0b2 As Button
     Friend WithEvents cfac717886f5e041b31692f31205b24da As Button
     Friend WithEvents ce21d48f4629f951fe6583bec59951297 As Button
-    Friend WithEvents c39da03685cbf41bced28dd5684b3adbd As Button
+    Friend WithEvents btnGuardar As Button
     Friend WithEvents c0524dd8232bab500904b403e7e9f5a68 As Label
     Friend WithEvents c948f14f8cf66ad1187e5a8f457899114 As Label
     Friend WithEvents c40de0d4bb99994814ef670ed9bed8859 As Panel
