@@ -133,7 +133,7 @@ Public Class Colorear
 
             Dim coman As New OleDbDataAdapter(sql, cnConexion)
             Dim ds As New DataTable()
-            Dim rows_Affected = coman.Fill(ds)
+            coman.Fill(ds)
             rsColores = ds.CreateDataReader
             ' Each column below is copied as text. A null column is replaced by 0, which the
             ' properties reject and swap for their fallback.
