@@ -316,7 +316,7 @@ Public Class frm_PrincipalTPV
     End Sub
 
     Private Sub btnManualPDF_Click(sender As Object, e As EventArgs)
-        Dim foo As Process = Process.Start(Application.StartupPath & "\" & "ManuTactil.pdf")
+        Dim proceso As Process = Process.Start(Application.StartupPath & "\" & "ManuTactil.pdf")
     End Sub
 
 
