@@ -60,7 +60,7 @@ Partial Class frmAnalisisFacial
     Friend ccstHist As Object
     Friend WithEvents cd1aacdd6749ddd581931dc98a930ed5a As CheckBox
     Friend WithEvents cd663a8fb1299d27e852a735700d03f2f As CheckBox
-    Friend WithEvents cdb12eea71735792adb41017fd7273a5a As Button
+    Friend WithEvents btnAbrir As Button
     Friend WithEvents cdd7c6409e545d8f90fff2dbd761d1bcc As CheckBox
     Friend WithEvents ce1300083840f0b11855ffbe843ad77c5 As CheckBox
     Friend WithEvents ce608080317c3c25e3af7834cbbb1dcd9 As CheckBox

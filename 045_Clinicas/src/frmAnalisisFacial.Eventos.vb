@@ -95,7 +95,7 @@ Partial Public Class frmAnalisisFacial
 
     End Sub
 
-    Private Sub Abrir_Click(ByVal sender As System.Object, e As System.EventArgs) Handles cdb12eea71735792adb41017fd7273a5a.Click
+    Private Sub Abrir_Click(ByVal sender As System.Object, e As System.EventArgs) Handles btnAbrir.Click
 
         Dim proceso As Process = Process.Start("")
 

@@ -61,7 +61,7 @@ Partial Class frmAnalisisFacial2
     End Sub
 
     ''' <summary>Como el mismo botón del análisis facial (Abrir_Click): lanza un programa cuya ruta no está en el código.</summary>
-    Private Sub Abrir_Click(sender As Object, e As EventArgs) Handles cdb12eea71735792adb41017fd7273a5a.Click
+    Private Sub Abrir_Click(sender As Object, e As EventArgs) Handles btnAbrir.Click
         Dim proceso As Process = Process.Start("")
     End Sub
 

@@ -26,7 +26,7 @@ Partial Class frmAnalisisFacial2
     Friend WithEvents ce21d48f4629f951fe6583bec59951297 As System.Windows.Forms.Button
     Friend WithEvents btnGuardar As System.Windows.Forms.Button
     Friend WithEvents cb3117bd28d0a42c82a1c1edad1ade231 As System.Windows.Forms.Panel
-    Friend WithEvents cdb12eea71735792adb41017fd7273a5a As System.Windows.Forms.Button
+    Friend WithEvents btnAbrir As System.Windows.Forms.Button
     Friend WithEvents c102d4a97c6b5729502b10dc0a4d105e1 As System.Windows.Forms.Panel
     Friend WithEvents ccc1cafa33c175225f7deb7b5ce84e19a As System.Windows.Forms.ListBox
     Friend WithEvents c5950a452801aec93de7ec1e7c56e73b3 As System.Windows.Forms.Button

@@ -11,7 +11,7 @@ Partial Class frmDiagnosticos
     Friend WithEvents c7b073e0598920070ee88836ecaa059e4 As PictureBox
     Friend WithEvents c68d12409d10b40970e12a9403e72a63e As Panel
     Friend WithEvents cb3117bd28d0a42c82a1c1edad1ade231 As Panel
-    Friend WithEvents cdb12eea71735792adb41017fd7273a5a As Button
+    Friend WithEvents btnAbrir As Button
     Friend WithEvents c102d4a97c6b5729502b10dc0a4d105e1 As Panel
     Friend WithEvents ccc1cafa33c175225f7deb7b5ce84e19a As ListBox
     Friend WithEvents c5950a452801aec93de7ec1e7c56e73b3 As Button

@@ -29,7 +29,7 @@ Partial Class frmDiagnosticos
         e.KeyChar = comprobaciones.textoSoloNumeros(e.KeyChar)
     End Sub
 
-    Private Sub btnAyuda_Click(sender As Object, e As System.EventArgs) Handles btnAyuda.Click, cdb12eea71735792adb41017fd7273a5a.Click
+    Private Sub btnAyuda_Click(sender As Object, e As System.EventArgs) Handles btnAyuda.Click, btnAbrir.Click
         Dim proceso As Process = Process.Start("")
     End Sub
 
