@@ -1,4 +1,0 @@
-Partial Class frmLupa
-    Inherits System.Windows.Forms.Form
-
-End Class
