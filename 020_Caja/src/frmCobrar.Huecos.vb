@@ -1,4 +1,4 @@
-' Lo que el cobro de la caja de restaurante (frmCobrar, su FinalizarVenta de frmCobrar.2.vb) usa y el primer commit no
+' Lo que el cobro de la caja de restaurante (frmCobrar, su FinalizarVenta de frmCobrar.FinalizarVenta.vb) usa y el primer commit no
 ' trae: la venta de la caja de copas (038) como conBD_Local, la conexión, el disco y el procesador de la caja
 ' (VariablesCaja) bajo los nombres con que los lee, el estado de la venta que le pone la caja que lo abre (la mesa, la
 ' factura que se abona...) y los ayudantes que llama; y los manejadores de sus botones que nada unía (handlers.md).

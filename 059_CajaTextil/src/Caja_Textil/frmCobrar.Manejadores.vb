@@ -1,7 +1,7 @@
 ' Los manejadores del cobro de la caja textil que la lista de eventos sin manejar del propietario da sin unir, como los
 ' del cobro de la caja de estética (020, frmCobrar_Estetica) que hace lo mismo: el teclado, la entrega, los paneles de
 ' vales, depósito, albarán, comentario, aviso y trabajos, la deuda, el bono Denda, la tarjeta regalo y el correo. El
-' diseño del cobro sólo coloca las formas de pago, los importes y sus botones (frmCobrar.Faltantes.vb); los demás
+' diseño del cobro sólo coloca las formas de pago, los importes y sus botones (frmCobrar.Cobro.vb); los demás
 ' controles se crean sin colocar.
 Imports Billing
 
