@@ -24,7 +24,6 @@ Partial Public Class frm_Caja
     Private panelZoom_ As Panel
     '/********ZOOM FIN**********/*
 
-    ' 08070-Ini
     Friend WithEvents objPanel_Empleado As PanelTactil.ObjetoPanel
     ''' <summary>
     ''' WithEvents ties the Handles clauses to whatever object the field holds at the time.
@@ -33,7 +32,6 @@ Partial Public Class frm_Caja
     ''' </summary>
     Friend WithEvents objpanel_Secc As PanelTactil.ObjetoPanel
     Friend WithEvents objpanel_Item As PanelTactil.ObjetoPanel
-    ' 08070-Fin
 
     Private bindingSource1 As BindingSource
     ''' <summary>

@@ -64,15 +64,10 @@ Partial Public Class Venta
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValues_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorTemporada, dr.Item(VariablesGlobales.sqlVtaDeta_nombreCampo_Temporada))
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValues_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorConsecutivoItemPedido, dr.Item(VariablesGlobales.sqlVtaDeta_nombreCampo_ConsecutivoItemPedido))
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValues_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorNumPedido, dr.Item(VariablesGlobales.sqlVtaDeta_nombreCampo_NumPedido))
-            '-------------------------------- INICIO TR#01 TARJETA # 2
             '-------------------------- Aqui se meten los costos de cada producto en el Orden de Entrada ---------------------------------
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValues_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorCostoOrdenEntrada, IIf(IsDBNull(dr.Item(VariablesGlobales.sqlVtaDeta_nombreCampo_CostoOrdenEntrada)), VariablesGlobales.sqlVtaDeta_valorNulo, dr.Item(VariablesGlobales.sqlVtaDeta_nombreCampo_CostoOrdenEntrada)))
-            '-------------------------------- FIN TR#01 TARJETA # 2
-            '-------------------------------- INICIO TR#02 TARJETA # 6
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValues_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorPorcDcttoMaximoAutorizado, VariablesGlobales.sqlVtaDeta_valorNulo)
-            '-------------------------------- FIN TR#02 TARJETA # 6
 
-            '-------------------------------- Tarjeta 2
             sql = sql & VariablesGlobales.sqlVtaDeta_insertValues_SinCliSinF.Replace(VariablesGlobales.sqlVtaDeta_valorPrecioVentaQuedaFijo, dr.Item(VariablesGlobales.sqlVtaDeta_nombreCampo_PrecioVentaQuedaFijo))
 
             '-------------------- BONOS PALAN2 -----> INICIO
@@ -115,12 +110,10 @@ Partial Public Class Venta
         End While
         dr.Close()
 
-        '------------------------ INICIO TR#01 TARJETA 5
         '------------ SE DEBE BUSCAR EN orden_entrada_vtas, verificar que en vta_cabeza_cerrar=NULL
         '------------------------ SI ES ASI ENTONCES EL AMOUNT DE TOTAL EN orden_entrada_vtas se actualiza con el nuevo valor.
         '--------------------------- FECHA Y REGLA NO SE TOCAN. QUEDAN IGUALES.
         Actualizar_Respons_Desc_Fichas_Vendidas(bd, NumFactura)
-        '------------------------ FIN TR#01 TARJETA 5
 
         Try
             '-------------------- inicio promocion
