@@ -1,4 +1,4 @@
-' Los manejadores de las observaciones de cocina que nada unía (handlers.md), escritos desde su gemela de la caja de
+' Los manejadores de las observaciones de cocina que nada unía, escritos desde su gemela de la caja de
 ' copas (038): las observaciones predefinidas (ObservacionesVenta) en botones, que se añaden a la observación o, con el
 ' panel de eliminar a la vista, se borran; una nueva observación predefinida; el teclado; y cada observación aceptada
 ' pasa a la rejilla gridObs, que lee quien abre la ventana.

@@ -1,4 +1,4 @@
-' Manejadores de ventanas de la caja que nada unía (handlers.md): el teclado y la carga de la búsqueda de clientes, la
+' Manejadores de ventanas de la caja que nada unía: el teclado y la carga de la búsqueda de clientes, la
 ' carga de la lupa, la carga del consumo de internación y la carga de la caja de restaurante.
 
 Partial Public Class frmBuscarCliente

@@ -1,4 +1,4 @@
-' Los manejadores de frm_Caja que nada unía (handlers.md), escritos desde lo que ya hace la ventana y su gemela de 059
+' Los manejadores de frm_Caja que nada unía, escritos desde lo que ya hace la ventana y su gemela de 059
 ' (pulsadoBTNnuevaVenta, pulsadoBTNcambioEmp, cmd_Cajetin_Click, OnCustomerNameKeyPress): la venta (productos, servicios
 ' y familias en botones táctiles; cada pulsación es una línea de grid_Detalles), el cobro (frmCobrar_Estetica), que
 ' graba la venta cerrada (facturas_cabecera y sus líneas en DETFACTURAS), el empleado, el cliente, los tops, la deuda, el

@@ -1,4 +1,4 @@
-' Los métodos del cobro que el primer commit llama y no trae, y los manejadores de sus botones (el de terminar la
+' Los métodos del cobro que sus ficheros llaman y no traen, y los manejadores de sus botones (el de terminar la
 ' venta une FinalizarVenta y la ventana del cambio, frmCobroTemp).
 Imports App
 Imports UtilidadesNet

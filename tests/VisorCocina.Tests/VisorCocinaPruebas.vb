@@ -38,8 +38,8 @@ Public Class VisorCocinaPruebas
         Assert.Equal(FormatNumber(60 / 30, 2), fila.Cells("colCierre").Value)
     End Sub
 
-    ''' <summary>Las unidades pendientes se listan; al pulsar una, su alta en ServidosSc lleva la lista de valores del
-    ''' primer commit ("You(...)"), que Insert_BD_Local no lee: se detiene ahí sin grabarla.</summary>
+    ''' <summary>Las unidades pendientes se listan; al pulsar una, su alta en ServidosSc lleva una lista de valores
+    ''' ilegible ("You(...)"), que Insert_BD_Local no lee: se detiene ahí sin grabarla.</summary>
     <Fact>
     Public Sub PulsarUnaUnidadPendienteSeDetieneEnSuAltaIlegible()
         Ejecutar(conexion, "INSERT INTO Productos (IdProducto, Producto, nombre) VALUES (7, 7, 'Paella')")

@@ -1,4 +1,4 @@
-' El estado de la caja que leen los formularios de la parte y que nada del primer commit declara: lo pone quien abre
+' El estado de la caja que leen los formularios de la parte y que nada de sus ficheros declara: lo pone quien abre
 ' el cobro (el arranque, Inicio: conexión, disco y procesador, idioma, decimales, redimensionado) y lo cambian el
 ' cobro y las ventanas de caja. La venta (TotalCalculator) es la Venta de 038 (Caja_Copas.Venta).
 Imports System.Data.OleDb
