@@ -60,7 +60,7 @@ Namespace Billing
         ''' Every value except Note is fixed once the constructor runs. A quote with new prices
         ''' needs a new instance.
         ''' </summary>
-        Public Class QuoteDetail
+        Public Class Product
             Private _id As String
             Private _note As String
             Private _symbol As String
@@ -490,7 +490,7 @@ Namespace Billing
         ''' IsActive is set only at construction. Changing a listing's state means building a new
         ''' instance.
         ''' </summary>
-        Public Class Listing
+        Public Class PaymentMethod
             Private _id As String
             Private _note As String
             Private _symbol As String

@@ -67,7 +67,7 @@ Partial Public Class frmCobrar
     End Sub
 
     Private Sub botonBoton_Click(sender As Object, contenedor As PanelTactil.ObjetoPanel)
-        With CType(contenedor.Valor, Billing.GlobalState.Listing)
+        With CType(contenedor.Valor, Billing.GlobalState.PaymentMethod)
             SeleccionFPago(.Id, .Note)
         End With
     End Sub

@@ -2,11 +2,11 @@ Imports Billing
 
 Namespace Caja_Textil
     Public Class frmTallaColor
-        Dim cBD As GlobalState.QuoteDetail
+        Dim cBD As GlobalState.Product
         Dim MiColores As Utilidades.Colorear
-        Dim Lista_TC_Extendida As New List(Of GlobalState.QuoteDetail)
+        Dim Lista_TC_Extendida As New List(Of GlobalState.Product)
         Dim verStock As Boolean = (0 <> 0)
-        Friend _selectedEntry As GlobalState.QuoteDetail = Nothing
+        Friend _selectedEntry As GlobalState.Product = Nothing
         Public Sub New(posicion As Point, tamaño As Size, _producto As Object)
             ' MiColores must be built before lanzarPrincipal, because lanzarPrincipal colours the
             ' form through it right after InitializeComponent.
@@ -53,7 +53,7 @@ Namespace Caja_Textil
                 sql = "SELECT * FROM ARC_Tallas_Color WHERE Cod_Producto=" & cBD.Id & " "
             End If
             rs = GlobalState.Connection2.ConsultaBD_DataTableReader(sql)
-            Dim obj As GlobalState.QuoteDetail
+            Dim obj As GlobalState.Product
             Dim Fabricando As Double
             Dim VU As Double
             Dim Stock As Double
@@ -70,7 +70,7 @@ Namespace Caja_Textil
                 End If
                 Stock = IIf(IsDBNull(rs("Stock")) = True, 0, rs("Stock"))
                 VU = IIf(IsDBNull(rs("PVU")) = True, 0, rs("PVU"))
-                obj = New GlobalState.QuoteDetail(cBD.Id, IIf(IsDBNull(rs("Talla")), "", rs("Talla")), IIf(IsDBNull(rs("Color")), "", rs("Color")), "", IIf(IsDBNull(rs("Datos_Extendidos")), "", rs("Datos_Extendidos")), Fabricando, IIf(IsDBNull(rs("entregado_Almacen")), 0, rs("entregado_Almacen")), IIf(IsDBNull(rs("V_Unidades")), 0, rs("v_unidades")), 0, False, rs("talla"), rs("Color"), rs("Codigo"), VU, Stock)
+                obj = New GlobalState.Product(cBD.Id, IIf(IsDBNull(rs("Talla")), "", rs("Talla")), IIf(IsDBNull(rs("Color")), "", rs("Color")), "", IIf(IsDBNull(rs("Datos_Extendidos")), "", rs("Datos_Extendidos")), Fabricando, IIf(IsDBNull(rs("entregado_Almacen")), 0, rs("entregado_Almacen")), IIf(IsDBNull(rs("V_Unidades")), 0, rs("v_unidades")), 0, False, rs("talla"), rs("Color"), rs("Codigo"), VU, Stock)
                 Lista_TC_Extendida.Add(obj)
             End While
             rs.Close()
@@ -91,7 +91,7 @@ Namespace Caja_Textil
             ' Only active colours get a row. Entries whose colour has no row are never placed in
             ' the grid.
             rs = GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT * FROM T_colores where activo=1 and cod_producto=" & cBD.Id & " ")
-            Dim newtc As GlobalState.QuoteDetail
+            Dim newtc As GlobalState.Product
             While rs.Read
                 Dim newrow As Integer = gridTCInfo.Rows.Add()
                 gridTCInfo.Rows.Item(gridTCInfo.Rows.Count - 1).HeaderCell.Value = rs("Color")
@@ -193,7 +193,7 @@ Namespace Caja_Textil
             Call MostrarProducto(gridTCInfo.CurrentCell.RowIndex, gridTCInfo.CurrentCell.ColumnIndex)
         End Sub
         Private Sub MostrarProducto(ByVal fila As Integer, ByVal columna As Integer)
-            Dim tc As GlobalState.QuoteDetail = gridTCInfo.Item(columna, fila).Tag
+            Dim tc As GlobalState.Product = gridTCInfo.Item(columna, fila).Tag
             ' Cells without an entry have no Tag, so clicking them leaves the detail panel
             ' unchanged.
             If tc Is Nothing Then Exit Sub

@@ -88,7 +88,7 @@ Partial Public Class frm_Caja
     Private Sub cmdTarjetaRegalo_Click(sender As Object, e As EventArgs) Handles cmdTarjetaRegalo.Click
         Dim importe As Double = Val(Replace(InputBox(cmdTarjetaRegalo.Text, agencia), ",", "."))
         If importe <= 0 Then Exit Sub
-        Venta(New Billing.GlobalState.QuoteDetail("0", cmdTarjetaRegalo.Text, "", "", "", importe, 0, 0, 0, False, "", "", "", importe, 0), 1, "", "TarjetaRegalo", False)
+        Venta(New Billing.GlobalState.Product("0", cmdTarjetaRegalo.Text, "", "", "", importe, 0, 0, 0, False, "", "", "", importe, 0), 1, "", "TarjetaRegalo", False)
     End Sub
 
     ''' <summary>La venta en curso queda como presupuesto (sus líneas de Factura_Temp) y la caja empieza otra.</summary>

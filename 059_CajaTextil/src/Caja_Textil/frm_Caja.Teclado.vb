@@ -12,7 +12,7 @@ Partial Public Class frm_Caja
     Private Sub OnBarcodeKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCodBarras.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             If sender.Text.Length > 0 Then
-                Dim prod As QuoteDetail = DatosProductos(Connection, CStr(sender.Text))
+                Dim prod As Product = DatosProductos(Connection, CStr(sender.Text))
                 If prod Is Nothing Then
                     ' The alternative code is tried only when the scanned code finds no product.
                     Dim otro As String = BuscoCodigoAlternativo(CStr(sender.Text))
@@ -51,7 +51,7 @@ Partial Public Class frm_Caja
     End Sub
 
     Public Sub ActivaCantidad(item As Object)
-        Dim prod As QuoteDetail = CType(item, QuoteDetail)
+        Dim prod As Product = CType(item, Product)
         ' The quantity box appears only with two series and PrintPreview set; otherwise every item
         ' is sold straight away with quantity 1.
         If SeriesCounter = 2 And PrintPreview Then

@@ -66,11 +66,11 @@ Partial Public Class frm_Caja
     End Sub
 
     ''' <summary>El producto del código de barras (prod): código, nombre, precio, stock, talla y color.</summary>
-    Private Function DatosProductos(ByVal con As OleDbConnection, ByVal codigo As String) As Billing.GlobalState.QuoteDetail
-        Dim prod As Billing.GlobalState.QuoteDetail = Nothing
+    Private Function DatosProductos(ByVal con As OleDbConnection, ByVal codigo As String) As Billing.GlobalState.Product
+        Dim prod As Billing.GlobalState.Product = Nothing
         Dim dr As DataTableReader = Billing.GlobalState.Connection2.ConsultaBD_DataTableReader("SELECT codigo, nombre, codbarras, pvp, stock, iva, Talla, Color FROM prod WHERE codbarras = ? AND (Borrado IS NULL OR Borrado = 0)", codigo)
         If dr.Read Then
-            prod = New Billing.GlobalState.QuoteDetail(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
+            prod = New Billing.GlobalState.Product(dr("codigo").ToString, dr("nombre") & "", dr("codbarras") & "", "", "",
                                                Numero(dr("pvp")), Numero(dr("stock")), 0, Numero(dr("iva")), False,
                                                dr("Talla") & "", dr("Color") & "", dr("codbarras") & "", Numero(dr("pvp")), Numero(dr("stock")))
         End If
@@ -93,7 +93,7 @@ Partial Public Class frm_Caja
     End Function
 
     ''' <summary>Muestra el producto encontrado y lo vende (pide la cantidad si la caja lo pide).</summary>
-    Private Sub MostrarResultado(ByVal prod As Billing.GlobalState.QuoteDetail)
+    Private Sub MostrarResultado(ByVal prod As Billing.GlobalState.Product)
         lblNomProd.Text = prod.Note
         lblNomProd.Tag = prod
         lblStock.Text = prod.High
@@ -106,11 +106,11 @@ Partial Public Class frm_Caja
     ''' color elegidos en la tabla de tallas y colores cuando el producto la tiene.
     ''' </summary>
     Public Sub Venta(ByVal item As Object, ByVal cantidad As Double, ByVal codigo As String, ByVal origen As String, ByVal elegirTalla As Boolean)
-        Dim prod As Billing.GlobalState.QuoteDetail = CType(item, Billing.GlobalState.QuoteDetail)
+        Dim prod As Billing.GlobalState.Product = CType(item, Billing.GlobalState.Product)
         If elegirTalla AndAlso TieneTallas(prod.Id) Then
             Using frm As New frmTallaColor(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, prod)
                 If frm.ShowDialog() <> DialogResult.OK OrElse frm._selectedEntry Is Nothing Then Exit Sub
-                prod = New Billing.GlobalState.QuoteDetail(prod.Id, prod.Note, prod.Symbol, "", "", frm._selectedEntry.Bid, frm._selectedEntry.Ask, 0, prod.Close, False,
+                prod = New Billing.GlobalState.Product(prod.Id, prod.Note, prod.Symbol, "", "", frm._selectedEntry.Bid, frm._selectedEntry.Ask, 0, prod.Close, False,
                                                    frm._selectedEntry.Tag, frm._selectedEntry.Category, frm._selectedEntry.Source, frm._selectedEntry.Bid, frm._selectedEntry.Ask)
             End Using
         End If
@@ -211,7 +211,7 @@ Partial Public Class frm_Caja
     ''' <summary>Busca el producto por el código tecleado (o su código de barras) y lo vende.</summary>
     Private Sub pulsadoBTNbuscarProducto(sender As Object, e As EventArgs) Handles cmdBuscarProducto.Click
         If txtCod.Text.Length = 0 Then Exit Sub
-        Dim prod As Billing.GlobalState.QuoteDetail = DatosProductos(Billing.GlobalState.Connection, BuscoCodigoAlternativo(txtCod.Text))
+        Dim prod As Billing.GlobalState.Product = DatosProductos(Billing.GlobalState.Connection, BuscoCodigoAlternativo(txtCod.Text))
         If prod Is Nothing Then prod = DatosProductos(Billing.GlobalState.Connection, txtCod.Text)
         If prod Is Nothing Then
             lblNomProd.Text = aviso
