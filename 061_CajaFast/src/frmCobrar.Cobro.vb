@@ -24,7 +24,7 @@ Partial Public Class frmCobrar
         While formas.Read
             Dim esTarjeta As Boolean = Not IsDBNull(formas("ESTARJETA")) AndAlso CBool(formas("ESTARJETA"))
             objFPago = New PanelTactil2017.ObjetoPanel With {.VisibleLabel = False, .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Bottom Or AnchorStyles.Right}
-            objFPago.Valor = New LookupQueries.NotificationInfo(formas("VALOR").ToString, formas("DESCRIPCION").ToString, formas("NOMBRE").ToString, formas("NOMBRE").ToString, formas("DESCRIPCION").ToString, esTarjeta)
+            objFPago.Valor = New LookupQueries.PaymentMethod(formas("VALOR").ToString, formas("DESCRIPCION").ToString, formas("NOMBRE").ToString, formas("NOMBRE").ToString, formas("DESCRIPCION").ToString, esTarjeta)
             objFPago.TextoBoton = formas("NOMBRE").ToString
             objFPago.ColorBoton = If(formas("COLOR").ToString.Length > 0, Color.FromArgb(255, Color.FromArgb(CInt(formas("COLOR")))), _colorizer.ObtenercolorFondoBoton)
             objFPago.ColorMarcoBoton = _colorizer.ObtenerColor_MarcoBoton
@@ -37,7 +37,7 @@ Partial Public Class frmCobrar
 
     ''' <summary>La forma de pago elegida: 1 es el pago mixto (efectivo y tarjeta), 2 el ticket regalo; una tarjeta cobra el total justo.</summary>
     Private Sub SeleccionarFormaPago(ByVal sender As Object, ByVal boton As PanelTactil2017.ObjetoPanel)
-        Dim forma As LookupQueries.NotificationInfo = boton.Valor
+        Dim forma As LookupQueries.PaymentMethod = boton.Valor
         frPagoMixto.Visible = False
         lblNomFPago.Tag = forma.Id
         lblNomFPago.Text = forma.Code

@@ -340,7 +340,7 @@ Partial Module LookupQueries
     ''' <summary>
     ''' Read-only notification data; IsActive is fixed at construction.
     ''' </summary>
-    Public Class NotificationInfo
+    Public Class PaymentMethod
         Sub New(ByVal pId As String, ByVal pTitle As String, ByVal pCode As String, ByVal pDescription As String, ByVal pSummary As String, ByVal pIsActive As Boolean)
             _id = pId
             _title = pTitle
