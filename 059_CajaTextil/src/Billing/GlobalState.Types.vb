@@ -453,7 +453,7 @@ Namespace Billing
         ''' <summary>
         ''' Label and Size are fixed once the constructor runs.
         ''' </summary>
-        Public Class Attachment
+        Public Class PriceList
             Private _label As String
             ''' <summary>
             ''' Long rather than Integer lets sizes go past Integer.MaxValue (2,147,483,647, just

@@ -71,7 +71,7 @@ Partial Module GlobalState
 
     Public CashierName As String = ""
     Public TerminalId As String = ""
-    Public ActiveSession As Attachment = Nothing
+    Public ActivePriceList As PriceList = Nothing
     Public SessionId As Long = NumberTable.GetInteger(54168)
     Public AppTitle As String = StringTable.GetString(12147)
     Public Const SaleCode As String = "S"

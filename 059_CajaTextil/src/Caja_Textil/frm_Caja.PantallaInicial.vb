@@ -36,7 +36,7 @@ Partial Public Class frm_Caja
         ' The tariff placeholder in the label is replaced only when the session id exceeds the
         ' threshold.
         If GlobalState.SessionId > NumberTable.GetNumber(44080) Then
-            lblInfoTarifa.Text = lblInfoTarifa.Text.Replace(StringTable.GetText(24099), GlobalState.ActiveSession.NombreT)
+            lblInfoTarifa.Text = lblInfoTarifa.Text.Replace(StringTable.GetText(24099), GlobalState.ActivePriceList.NombreT)
             lblInfoTarifa.Visible = NumberTable.GetNumber(44084)
         End If
 
