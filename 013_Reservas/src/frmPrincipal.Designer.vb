@@ -1,7 +1,7 @@
 ' El diseño del cuadro de reservas (su diseñador y su .resx no están en el repositorio; las imágenes quedan vacías):
 ' cabecera; a la izquierda el calendario, los servicios y la lista; en medio los salones y sus mesas; a la derecha la
 ' reserva elegida; y la lista de reservas del día, oculta hasta pedirla. Usa el juego de nombres en inglés de los
-' campos (frmPrincipal.vb); los del otro juego (frmPrincipal.2.vb) quedan sin control.
+' campos (frmPrincipal.vb); los del otro juego (frmPrincipal.Salon.vb) quedan sin control.
 Partial Public Class frmPrincipal
 
     <System.Diagnostics.DebuggerStepThrough()>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Lo que frmPrincipal.vb y FrmPrincipalTpv.2.vb leen por su nombre y ningún fichero define: la carpeta del programa
+''' Lo que frmPrincipal.vb y FrmPrincipalTpv.Arranque.vb leen por su nombre: la carpeta del programa
 ''' y las cadenas del arranque sin parámetros de FrmPrincipalTpv, las mismas que frmPrincipal escribe en su sitio.
 ''' </summary>
 Friend Module Globales

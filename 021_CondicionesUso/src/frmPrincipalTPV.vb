@@ -157,7 +157,7 @@ Partial Public Class frmPrincipalTPV
     End Sub
 
     Private Sub frmPrincipalTPV_LoadTPV(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Los constructores de FrmPrincipalTpv.2.vb no usan cn.
+        ' Los constructores de FrmPrincipalTpv.Arranque.vb no usan cn.
         If cn Is Nothing Then Exit Sub
         ' The wrapper is rebuilt on Load around whatever connection cn holds by then.
         conexBDInformes = New Utilidades.ConexionBD(cn)

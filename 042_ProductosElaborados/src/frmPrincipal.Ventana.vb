@@ -1,4 +1,4 @@
-' Lo que las demás partes de frmPrincipal llaman y no estaba en los archivos: el diseño de la ventana,
+' El diseño de la ventana de frmPrincipal,
 ' el arranque (lanzarPrincipal, Instance) y el estado que comparten la carga, el alta y la grabación.
 Partial Public Class frmPrincipal
 

@@ -1,5 +1,5 @@
-' El estado de Listados_Caja, que ningún trozo asigna: un constructor con lo que leen los listados, y los nombres con
-' que Listados_Caja.vb y Listados_Caja.2.vb llaman a la misma base de informes, título y tipo de instalación.
+' El estado de Listados_Caja: un constructor con lo que leen los listados, y los nombres con
+' que Listados_Caja.vb y Listados_Caja.CajaDiaria.vb llaman a la misma base de informes, título y tipo de instalación.
 Imports Utilidades
 
 Partial Public Class Listados_Caja

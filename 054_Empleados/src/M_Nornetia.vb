@@ -1,5 +1,5 @@
 ''' <summary>
-''' Los nombres que usa la versión de frmPrincipal.4.vb: la tabla de empleados, su clave, el contador del
+''' Los nombres que usa la versión de frmPrincipal.Edicion.vb: la tabla de empleados, su clave, el contador del
 ''' código siguiente, el campo de la baja lógica (Update_BD_Local lo recibe como "campo='valor@#") y los modos
 ''' de edición en que las cajas numéricas sólo admiten cifras.
 ''' </summary>

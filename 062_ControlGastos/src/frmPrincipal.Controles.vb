@@ -1,4 +1,4 @@
-' Lo que frmPrincipal usa y no estaba escrito: los controles que crea su diseñador, la rejilla que CargarGrid lee
+' Los controles que crea el diseñador de frmPrincipal, la rejilla que CargarGrid lee
 ' como ControlPago, y los métodos que llama New y Load.
 Partial Public Class frmPrincipal
 
