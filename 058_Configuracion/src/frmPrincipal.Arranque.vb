@@ -52,7 +52,7 @@ Partial Public Class frmPrincipal
     Private Sub ApplyTranslation()
         ' When the language is cv_Castellano the form keeps its designer text. Any other language
         ' translates the form from _dataConnection, so that connection must already be set.
-        If _bufferedTitle <> cv_Castellano Then
+        If _idioma <> cv_Castellano Then
             _languageHelper = New IdiomasNet
 
             _languageHelper.TraducirFormulario(_dataConnection, Me)
@@ -83,12 +83,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub ShowDeleteDataDialog(sender As Object, e As EventArgs) Handles lbleliminardatosprueba.Click, btneliminardatosprueba.Click
-        Dim frmEliminar As New DatosdelaEmpresa.FrmEliminarDatos(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim frmEliminar As New DatosdelaEmpresa.FrmEliminarDatos(_dataConnection, _diskName, _proc, _idioma)
         Dim resultado As DialogResult = frmEliminar.ShowDialog()
     End Sub
 
     Private Sub ShowPermissionsForm(sender As Object, e As EventArgs) Handles lblCash.Click, btnCash.Click
-        Dim frmPermisos As Permisos.frmPermisosAutocobro = Permisos.frmPermisosAutocobro.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim frmPermisos As Permisos.frmPermisosAutocobro = Permisos.frmPermisosAutocobro.Instance(_dataConnection, _diskName, _proc, _idioma)
         frmPermisos.Show()
     End Sub
 

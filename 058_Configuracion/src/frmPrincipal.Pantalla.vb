@@ -15,21 +15,21 @@ Partial Public Class frmPrincipal
         _connectionHelper = New ConexionNet(_dataConnection)
         ' Set before the helpers below, which receive these values.
         Me._diskName = disco
-        Me._previousLanguage = proc
+        Me._proc = proc
 
-        _colorHelper = New UtilidadesNet.ColorearNet(_dataConnection, _diskName, _previousLanguage, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType.ToString)
-        _resizeHelper = New UtilidadesNet.RedimensionarNet(_dataConnection, _diskName, _previousLanguage)
-        Me._bufferedTitle = idiomaTrad
+        _colorHelper = New UtilidadesNet.ColorearNet(_dataConnection, _diskName, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType.ToString)
+        _resizeHelper = New UtilidadesNet.RedimensionarNet(_dataConnection, _diskName, _proc)
+        Me._idioma = idiomaTrad
 
         ' Parameter table name built by joining the disk and processor strings.
         ' SaveKitchenFontSize builds the same name inline, so both must stay in step or the saved
         ' size is never read back.
-        _pendingMessage = _diskName & _previousLanguage
+        _bd = _diskName & _proc
 
         AbroConexionInformes()
 
         ' PantallaInicial, run on Load, reads this name to pick the panel and the commercial name.
-        _tempFilePath = obtenerNombreBD()
+        _nombreBD = obtenerNombreBD()
 
         lanzarPrincipal()
 
@@ -37,28 +37,28 @@ Partial Public Class frmPrincipal
 
     Public Sub New()
 
-        ' Everything below uses _diskName and _previousLanguage, so this call must come first.
-        ObtenerDisco_Procesador(_diskName, _previousLanguage)
+        ' Everything below uses _diskName and _proc, so this call must come first.
+        ObtenerDisco_Procesador(_diskName, _proc)
 
         _connectionHelper = ConexionNet.AbrirConexion
         _dataConnection = _connectionHelper._conexion
 
-        _resizeHelper = New UtilidadesNet.RedimensionarNet(_dataConnection, _diskName, _previousLanguage)
+        _resizeHelper = New UtilidadesNet.RedimensionarNet(_dataConnection, _diskName, _proc)
 
-        _colorHelper = New UtilidadesNet.ColorearNet(_dataConnection, _diskName, _previousLanguage, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType.ToString)
-        _pendingMessage = _diskName & _previousLanguage
+        _colorHelper = New UtilidadesNet.ColorearNet(_dataConnection, _diskName, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType.ToString)
+        _bd = _diskName & _proc
 
         AbroConexionInformes()
 
-        _tempFilePath = obtenerNombreBD()
+        _nombreBD = obtenerNombreBD()
 
         ' This default is kept when no TipoIdiomas row matches the product name or when its
         ' FicheroTrad is null.
-        _bufferedTitle = "Español"
+        _idioma = "Español"
         Dim xdr As DataTableReader
         xdr = _connectionHelper.ConsultaBD_DataTableReader("SELECT * FROM TipoIdiomas Where NomIdioma = '" & Application.ProductName & "'")
         If xdr.Read Then
-            Me._bufferedTitle = IIf(IsDBNull(xdr.Item("FicheroTrad")), "Español", xdr.Item("FicheroTrad"))
+            Me._idioma = IIf(IsDBNull(xdr.Item("FicheroTrad")), "Español", xdr.Item("FicheroTrad"))
         End If
 
 
@@ -87,7 +87,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Function GetKitchenFontSize() As String
         Dim dato As String = "999"
-        Dim SqlParam As String = "SELECT * FROM " & _pendingMessage & " WHERE NomParametro='ValorLetraCocina'  ORDER BY IdProyParametros"
+        Dim SqlParam As String = "SELECT * FROM " & _bd & " WHERE NomParametro='ValorLetraCocina'  ORDER BY IdProyParametros"
         Dim xDtr As DataTableReader = _connectionHelper.ConsultaBD_DataTableReader(SqlParam)
         If xDtr.Read Then
             If Not IsDBNull(xDtr("ValParametro")) Then dato = xDtr("ValParametro")
@@ -100,7 +100,7 @@ Partial Public Class frmPrincipal
 
         ' A database name containing "MelsaRex" moves the MelsaRex panel into the TPV panel's place
         ' and hides the TPV panel.
-        If _tempFilePath.Contains("MelsaRex") Then
+        If _nombreBD.Contains("MelsaRex") Then
             PanelMelsaRex.Location = PanelTPV.Location
             PanelTPV.Visible = False
             PanelMelsaRex.Visible = True
@@ -148,7 +148,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Friend Function GetCommercialName() As String
 
-        Dim retorno As String = _tempFilePath
+        Dim retorno As String = _nombreBD
         Select Case retorno
 
             Case "Pruebas_ClienteA"
@@ -188,7 +188,7 @@ Partial Public Class frmPrincipal
                 lblImagenesServidor.Visible = True
                 ' A null path becomes "", which Directory.Exists rejects, so the server images
                 ' button then copies nothing.
-                _savedValue = IIf(IsDBNull(xdr.Item("ImagenesServidor")), "", xdr.Item("ImagenesServidor"))
+                _imagenesServidor = IIf(IsDBNull(xdr.Item("ImagenesServidor")), "", xdr.Item("ImagenesServidor"))
             End If
             xdr.Close()
 
@@ -216,7 +216,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenEmployees(ByVal sender As Object, ByVal e As EventArgs)
-        Dim FrmEmpleados As Empleados.frmPrincipal = Empleados.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmEmpleados As Empleados.frmPrincipal = Empleados.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmEmpleados.Show()
     End Sub
 
@@ -241,12 +241,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenPrinters(ByVal sender As Object, ByVal e As EventArgs) Handles btnImpresoras.Click, lblImpresoras.Click
-        Dim frmIMP As Impresoras.frmPrincipal = Impresoras.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle, False)
+        Dim frmIMP As Impresoras.frmPrincipal = Impresoras.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma, False)
         frmIMP.Show()
     End Sub
 
     Private Sub OpenSchedule(ByVal sender As Object, ByVal e As EventArgs) Handles btnHorario.Click, lblHorario.Click
-        Dim FrmHorario As Horario.frmPrincipal = Horario.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmHorario As Horario.frmPrincipal = Horario.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmHorario.Show()
     End Sub
 
@@ -255,7 +255,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenPriceIncrease(ByVal sender As Object, ByVal e As EventArgs) Handles btnAumentoPrecio.Click, lblAumentoPrecio.Click
-        Dim FrmAumento As AumentoPrecio.frmPrincipal = AumentoPrecio.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmAumento As AumentoPrecio.frmPrincipal = AumentoPrecio.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmAumento.Show()
     End Sub
 
@@ -263,7 +263,7 @@ Partial Public Class frmPrincipal
 
         If Not _databaseIsAccess Then
 
-            Dim FrmCopiaSeguridad As New CopiaSeguridad.frmPrincipal(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+            Dim FrmCopiaSeguridad As New CopiaSeguridad.frmPrincipal(_dataConnection, _diskName, _proc, _idioma)
             Dim frmResult = FrmCopiaSeguridad.ShowDialog()
             FrmCopiaSeguridad.Dispose()
 
@@ -282,27 +282,27 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenCreateRooms(ByVal sender As Object, ByVal e As EventArgs) Handles btnSalones.Click, lblSalones.Click
-        Dim FrmCreaSalones As CrearSalones.frmNuevoSalon = CrearSalones.frmNuevoSalon.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle, False)
+        Dim FrmCreaSalones As CrearSalones.frmNuevoSalon = CrearSalones.frmNuevoSalon.Instance(_dataConnection, _diskName, _proc, _idioma, False)
         FrmCreaSalones.Show()
     End Sub
 
     Private Sub OpenCompanyData(ByVal sender As Object, ByVal e As EventArgs) Handles btnDatosEmpresa.Click, lblDatosEmpresa.Click
-        Dim FrmDatosEmpresas As DatosdelaEmpresa.frmPrincipal = DatosdelaEmpresa.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmDatosEmpresas As DatosdelaEmpresa.frmPrincipal = DatosdelaEmpresa.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmDatosEmpresas.Show()
     End Sub
 
     Private Sub OpenRegionalSettings(ByVal sender As Object, ByVal e As EventArgs) Handles btnConfRegional.Click, lblConfRegional.Click
-        Dim FrmConfRegional As ConfiguracionRegional.frmPrincipal = ConfiguracionRegional.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmConfRegional As ConfiguracionRegional.frmPrincipal = ConfiguracionRegional.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmConfRegional.Show()
     End Sub
 
     Private Sub OpenChangePassword(ByVal sender As Object, ByVal e As EventArgs) Handles lblPwdDirector.Click, btnPwdDirector.Click
-        Dim FrmPasswordDir As New frm_CambioPWDireccion(_dataConnection, _formWidthBase, _formHeightBase, _diskName, _previousLanguage)
+        Dim FrmPasswordDir As New frm_CambioPWDireccion(_dataConnection, _formWidthBase, _formHeightBase, _diskName, _proc)
         FrmPasswordDir.Show()
     End Sub
 
     Private Sub OpenTicketDesign(ByVal sender As Object, ByVal e As EventArgs) Handles btnDisenoTicket.Click, lblDisenoTicket.Click
-        Dim FrmDisenoTicket As DisenoTicket.frmPrincipal = DisenoTicket.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmDisenoTicket As DisenoTicket.frmPrincipal = DisenoTicket.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmDisenoTicket.Show()
     End Sub
 
@@ -314,14 +314,14 @@ Partial Public Class frmPrincipal
     ''' bt_envioinforme shares this handler, so it also opens the cash drawer settings.
     ''' </summary>
     Private Sub OpenCashDrawerSettings(ByVal sender As Object, ByVal e As EventArgs) Handles btnCajetin.Click, bt_envioinforme.Click, lblCajetin.Click
-        Dim FrmCajetines As ConfiguracionCajetin.frmPrincipal = ConfiguracionCajetin.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmCajetines As ConfiguracionCajetin.frmPrincipal = ConfiguracionCajetin.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmCajetines.Show()
     End Sub
 
     Private Sub CopyDatabaseFile(ByVal sender As Object, ByVal e As EventArgs)
 
-        If Directory.Exists(_savedValue) Then
-            For Each fichero As String In Directory.GetFiles(_savedValue, "*.*")
+        If Directory.Exists(_imagenesServidor) Then
+            For Each fichero As String In Directory.GetFiles(_imagenesServidor, "*.*")
                 File.Copy(fichero, Path.Combine(Application.StartupPath, Path.GetFileName(fichero)), True)
             Next
         End If
@@ -332,8 +332,8 @@ Partial Public Class frmPrincipal
 
         ' Copies only the top-level files of the stored folder into the startup folder,
         ' overwriting files with the same name. A missing or empty path copies nothing.
-        If Directory.Exists(_savedValue) Then
-            For Each fichero As String In Directory.GetFiles(_savedValue, "*.*")
+        If Directory.Exists(_imagenesServidor) Then
+            For Each fichero As String In Directory.GetFiles(_imagenesServidor, "*.*")
                 File.Copy(fichero, Path.Combine(Application.StartupPath, Path.GetFileName(fichero)), True)
             Next
         End If
@@ -347,13 +347,13 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub ShowDatabaseWarning(ByVal sender As Object, ByVal e As EventArgs) Handles btnSqlServer.Click, lblSqlServer.Click
-        Dim AvisoBD2 As New frmAvisoBaseDatos(_dataConnection, _diskName, _previousLanguage, _resizeHelper, _bufferedTitle)
+        Dim AvisoBD2 As New frmAvisoBaseDatos(_dataConnection, _diskName, _proc, _resizeHelper, _idioma)
         AvisoBD2.ShowDialog()
         AvisoBD2.Dispose()
     End Sub
 
     Private Sub OpenLanguageChange(ByVal sender As Object, ByVal e As EventArgs) Handles btnIdioma.Click, lblIdioma.Click
-        Dim FrmPermisosIdiomas As CambioIdiomas.frm_Idiomas = CambioIdiomas.frm_Idiomas.Instance(_dataConnection, _diskName, _previousLanguage, _resizeHelper, _bufferedTitle)
+        Dim FrmPermisosIdiomas As CambioIdiomas.frm_Idiomas = CambioIdiomas.frm_Idiomas.Instance(_dataConnection, _diskName, _proc, _resizeHelper, _idioma)
         FrmPermisosIdiomas.Show()
     End Sub
 
@@ -362,19 +362,19 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenUserPermissions(ByVal sender As Object, ByVal e As EventArgs) Handles lblPermisosUsuario.Click, btnPermisosUsuario.Click
-        Dim FrmPermisosUsuarios As PermisosUsuarios.frmPrincipal = PermisosUsuarios.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _resizeHelper, _bufferedTitle)
+        Dim FrmPermisosUsuarios As PermisosUsuarios.frmPrincipal = PermisosUsuarios.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _resizeHelper, _idioma)
         FrmPermisosUsuarios.Show()
     End Sub
 
     Private Sub OpenPermissionOptions(ByVal sender As Object, ByVal e As EventArgs) Handles lblPermisosPrograma.Click, btnPermisosPrograma.Click
 
-        Dim FrmPermisosProgr As Permisos.frmPermisosAdministracion = Permisos.frmPermisosAdministracion.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmPermisosProgr As Permisos.frmPermisosAdministracion = Permisos.frmPermisosAdministracion.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmPermisosProgr.Show()
 
     End Sub
 
     Private Sub OpenEmployeeSelector(ByVal sender As Object, ByVal e As EventArgs) Handles lblEmpleadosTerminal.Click, btnEmpleadosTerminal.Click
-        Dim FrmEmpleadosSalon As New frmSelEmpleados(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmEmpleadosSalon As New frmSelEmpleados(_dataConnection, _diskName, _proc, _idioma)
         Dim frmResult = FrmEmpleadosSalon.ShowDialog
         FrmEmpleadosSalon.Dispose()
     End Sub
@@ -389,8 +389,8 @@ Partial Public Class frmPrincipal
 
         ' Delete then insert keeps a single ValorLetraCocina row. The two writes are separate, so
         ' if the insert fails no row remains and GetKitchenFontSize falls back to "999".
-        _connectionHelper.GrabacionBD("DELETE FROM " & _diskName & _previousLanguage & " WHERE NomParametro='ValorLetraCocina'")
-        Dim Ok As Integer = _connectionHelper.GrabacionBD("INSERT INTO " & _diskName & _previousLanguage & " (NomParametro,ValParametro) VALUES ('ValorLetraCocina'," & SelectorTamCocina.Value & ")")
+        _connectionHelper.GrabacionBD("DELETE FROM " & _diskName & _proc & " WHERE NomParametro='ValorLetraCocina'")
+        Dim Ok As Integer = _connectionHelper.GrabacionBD("INSERT INTO " & _diskName & _proc & " (NomParametro,ValParametro) VALUES ('ValorLetraCocina'," & SelectorTamCocina.Value & ")")
 
     End Sub
 
@@ -406,7 +406,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub OpenQrCode(ByVal sender As Object, ByVal e As EventArgs) Handles lblCodigoQR.Click, btnCodigoQR.Click
-        Dim FrmCodigoQR As CodigoQR.frmPrincipal = CodigoQR.frmPrincipal.Instance(_dataConnection, _diskName, _previousLanguage, _bufferedTitle)
+        Dim FrmCodigoQR As CodigoQR.frmPrincipal = CodigoQR.frmPrincipal.Instance(_dataConnection, _diskName, _proc, _idioma)
         FrmCodigoQR.Show()
     End Sub
 

@@ -10,22 +10,22 @@ Partial Public Class frmPrincipal
     ''' Dim at class level makes these fields Private to the form.
     ''' </summary>
     Dim _connectionHelper As ConexionNet
-    Dim _savedValue As String
+    Dim _imagenesServidor As String
     Dim _dataConnection As OleDbConnection
     Dim _reportsConnection As System.Data.OleDb.OleDbConnection
     Dim _resizeHelper As RedimensionarNet
     Dim _colorHelper As ColorearNet
     Dim _diskName As String
-    Dim _previousLanguage As String
+    Dim _proc As String
     ''' <summary>
     ''' Both default to 0 until assigned, so dividing by them first gives Infinity or NaN rather
     ''' than an exception.
     ''' </summary>
     Dim _formWidthBase As Double
     Dim _formHeightBase As Double
-    Dim _bufferedTitle As String
-    Dim _pendingMessage As String
-    Dim _tempFilePath As String
+    Dim _idioma As String
+    Dim _bd As String
+    Dim _nombreBD As String
     Dim _languageHelper As IdiomasNet
 
     ''' <summary>
