@@ -117,7 +117,7 @@ Partial Public Class frm_Principal
 
     Private Sub OpenRegionalSettings(sender As Object, e As EventArgs) Handles logoPictureBox2.Click
         ' Show is modeless, so this menu stays usable while the opened window is on screen.
-        Dim frm_MantConfReg = ConfRegional.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantConfReg = ConfRegional.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantConfReg.Show()
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class frm_Principal
     End Sub
 
     Private Sub OpenClients(sender As Object, e As EventArgs) Handles CustomersButton.Click
-        Dim frm_MantClien = Clientes.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantClien = Clientes.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantClien.Show()
     End Sub
 
@@ -137,34 +137,34 @@ Partial Public Class frm_Principal
         ' is enough. The textile test runs first and wins over the exact match below.
         If _allowedModules.Contains(StringBlobReader.ReadString(2413)) Or _allowedModules.Contains(StringBlobReader.ReadString(2394)) Or _allowedModules.Contains(StringBlobReader.ReadString(2201)) Or _allowedModules.Contains(StringBlobReader.ReadString(2434)) Then
             'Textil
-            Dim frm_MantProdTex As Productos.frm_PrincipalTextil = Productos.frm_PrincipalTextil.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+            Dim frm_MantProdTex As Productos.frm_PrincipalTextil = Productos.frm_PrincipalTextil.Instance(_connection, _disco, _processor, _resizer, _idioma)
             frm_MantProdTex.Show()
 
         ElseIf _allowedModules = StringBlobReader.ReadString(2358) Then
             'Panaderia
-            Dim frm_MantProdPan As Productos.frm_PrincipalPanaderia = Productos.frm_PrincipalPanaderia.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+            Dim frm_MantProdPan As Productos.frm_PrincipalPanaderia = Productos.frm_PrincipalPanaderia.Instance(_connection, _disco, _processor, _resizer, _idioma)
             frm_MantProdPan.Show()
         Else
 
             ' Any module string not matched above gets the general product window.
-            Dim frm_MantProd = Productos.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+            Dim frm_MantProd = Productos.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             frm_MantProd.Show()
 
         End If
     End Sub
 
     Private Sub OpenServices(sender As Object, e As EventArgs) Handles MenuButton10.Click
-        Dim frm_MantServi As Servicios.frm_Principal = Servicios.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantServi As Servicios.frm_Principal = Servicios.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantServi.Show()
     End Sub
 
     Private Sub OpenEmployees(sender As Object, e As EventArgs) Handles EmployeesButton.Click
-        Dim frm_MantEmple As Empleados.frm_Principal = Empleados.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantEmple As Empleados.frm_Principal = Empleados.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantEmple.Show()
     End Sub
 
     Private Sub OpenSuppliers(sender As Object, e As EventArgs) Handles CloseButton.Click
-        Dim frm_MantProv As Proveedores.frm_Principal = Proveedores.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantProv As Proveedores.frm_Principal = Proveedores.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantProv.Show()
     End Sub
 
@@ -172,22 +172,22 @@ Partial Public Class frm_Principal
     ''' Clicking ExitButton2 opens the service pack window. It does not close anything.
     ''' </summary>
     Private Sub OpenServicePacks(sender As Object, e As EventArgs) Handles ExitButton2.Click
-        Dim frm_MantPackSer As PackServicios.frm_Principal = PackServicios.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantPackSer As PackServicios.frm_Principal = PackServicios.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantPackSer.Show()
     End Sub
 
     Private Sub OpenSpaPacks(sender As Object, e As EventArgs) Handles MenuButton2.Click
-        Dim frm_MantPackSession As PackSPA.frm_Principal = PackSPA.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantPackSession As PackSPA.frm_Principal = PackSPA.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantPackSession.Show()
     End Sub
 
     Private Sub OpenBrands(sender As Object, e As EventArgs) Handles BrandsButton.Click
-        Dim frm_MantMarcas As Marcas.frm_Principal = Marcas.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantMarcas As Marcas.frm_Principal = Marcas.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantMarcas.Show()
     End Sub
 
     Private Sub OpenWorkshops(sender As Object, e As EventArgs) Handles MenuButton5.Click
-        Dim frm_MantTallercitos As Talleres.frm_Principal = Talleres.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        Dim frm_MantTallercitos As Talleres.frm_Principal = Talleres.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         frm_MantTallercitos.Show()
     End Sub
 

@@ -60,7 +60,7 @@ Partial Class frm_Principal
 
     Private Sub OnFormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' On closing, the shared field is set back to the session's default instance.
-        _currentUser = Support.SessionState.DefaultInstance
+        _instancia = Support.SessionState.DefaultInstance
     End Sub
 
     Private Sub OnFormLoad(sender As Object, e As System.EventArgs) Handles MyBase.Load

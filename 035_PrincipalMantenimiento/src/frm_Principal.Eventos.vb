@@ -48,21 +48,21 @@ Partial Public Class frm_Principal
 #Region "Eventos"
     Private Sub OpenSizes(sender As Object, e As EventArgs) Handles MenuButton4.Click
 
-        With Tallas.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Tallas.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
     End Sub
 
     Private Sub OpenColors(sender As Object, e As EventArgs) Handles ColorsButton.Click
-        With Colores.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Colores.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
     End Sub
 
     Private Sub OpenArrangements(sender As Object, e As EventArgs) Handles ArrangementsButton.Click
-        With Arreglos.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Arreglos.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -71,14 +71,14 @@ Partial Public Class frm_Principal
     Private Sub OpenSections(sender As Object, e As EventArgs) Handles BooksButton.Click
 
         Dim monSec As Secciones.frm_Principal
-        monSec = Secciones.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        monSec = Secciones.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
         monSec.Show()
 
     End Sub
 
     Private Sub OpenPaymentMethods(sender As Object, e As EventArgs) Handles TemplatesButton.Click
 
-        With FormasPago.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With FormasPago.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -94,7 +94,7 @@ Partial Public Class frm_Principal
 
     Private Sub OpenSeasons(sender As Object, e As EventArgs) Handles MenuButton8.Click
 
-        With Temporadas.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Temporadas.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -102,7 +102,7 @@ Partial Public Class frm_Principal
 
     Private Sub OpenGender(sender As Object, e As EventArgs) Handles GenresButton.Click
 
-        With Genero.frmPrincipal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Genero.frmPrincipal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -111,7 +111,7 @@ Partial Public Class frm_Principal
 
     Private Sub OpenAuthors(sender As Object, e As EventArgs) Handles AuthorsButton.Click
 
-        With Autor.frmPrincipal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Autor.frmPrincipal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -119,7 +119,7 @@ Partial Public Class frm_Principal
 
     Private Sub OpenPublishers(sender As Object, e As EventArgs) Handles OptionButtonD.Click
 
-        With Editorial.frmPrincipal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Editorial.frmPrincipal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -128,7 +128,7 @@ Partial Public Class frm_Principal
     Private Sub OpenLanguages(sender As Object, e As EventArgs) Handles LanguagesButton.Click
 
 
-        With Lengua.frmPrincipal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Lengua.frmPrincipal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 
@@ -136,7 +136,7 @@ Partial Public Class frm_Principal
 
     Private Sub OpenBreeds(sender As Object, e As EventArgs) Handles BreedsButton.Click
 
-        With Razas.frm_Principal.Instance(_connection, _userName, _processor, _resizer, _databaseName)
+        With Razas.frm_Principal.Instance(_connection, _disco, _processor, _resizer, _idioma)
             .Show()
         End With
 

@@ -104,7 +104,7 @@ Partial Public Class frm_Principal
 	Private Sub TranslateFormIfNeeded()
 		' Translation is skipped only for the one database name compared here. Otherwise a new
 		' Idiomas is created on each call.
-		If _databaseName <> Support.StringBlobReader.ReadString(2059) Then
+		If _idioma <> Support.StringBlobReader.ReadString(2059) Then
 			_languages = New Utilidades.Idiomas
 			_languages.TraducirFormulario(_connection, Me)
 		End If

@@ -30,17 +30,17 @@ Partial Public Class frm_Principal
     Dim _resizer As Redimensionar
     Dim _colorer As Colorear
     Dim _initialVariables As New VariablesIniciales
-    Dim _userName As String
+    Dim _disco As String
     Dim _processor As String
     Dim _originalWidth As Double
     Dim _originalHeight As Double
-    Dim _databaseName As String
+    Dim _idioma As String
     Dim _allowedModules As String = ""
     Dim _languages As Idiomas
 
-    Dim _resolvedConnectionString As String
+    Dim _bd As String
 
-    Private Shared _currentUser As frm_Principal
+    Private Shared _instancia As frm_Principal
     Private _components As System.ComponentModel.IContainer
 
     ''' <summary>
@@ -50,13 +50,13 @@ Partial Public Class frm_Principal
     Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Redimensionar, ByVal idiomaTrad As String)
 
         _connection = conexion
-        _userName = disco
+        _disco = disco
         _processor = proc
         _resizer = tamaño
-        _databaseName = idiomaTrad
-        ' Built only after _userName and _processor are assigned, since it combines those two
+        _idioma = idiomaTrad
+        ' Built only after _disco and _processor are assigned, since it combines those two
         ' fields.
-        _resolvedConnectionString = Support.KeyGenerator.Combine(_userName, _processor)
+        _bd = Support.KeyGenerator.Combine(_disco, _processor)
         _allowedModules = obtenerNombreBD()
         lanzarPrincipal()
         ' Runs after lanzarPrincipal, which calls InitializeComponent, so the controls already
@@ -66,17 +66,17 @@ Partial Public Class frm_Principal
 
     Public Sub New()
 
-        ' The next line combines _userName and _processor, so it must follow this call.
-        ObtenerDisco_Procesador(_userName, _processor)
+        ' The next line combines _disco and _processor, so it must follow this call.
+        ObtenerDisco_Procesador(_disco, _processor)
 
-        _resolvedConnectionString = Support.KeyGenerator.Combine(_userName, _processor)
+        _bd = Support.KeyGenerator.Combine(_disco, _processor)
         ' Must run before obtenerNombreBD and the Redimensionar below, because both read
         ' _connection, which is set here.
         SelectDatabaseFile()
         If _connection IsNot Nothing Then
             _allowedModules = obtenerNombreBD()
         End If
-        _resizer = New Utilidades.Redimensionar(_connection, _userName, _processor)
+        _resizer = New Utilidades.Redimensionar(_connection, _disco, _processor)
         lanzarPrincipal()
 
         TranslateFormIfNeeded()
@@ -89,12 +89,12 @@ Partial Public Class frm_Principal
     ''' </summary>
     Public Shared ReadOnly Property Instance(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Redimensionar, ByVal idiomaTrad As String) As frm_Principal
         Get
-            If _currentUser Is Nothing Then
-                _currentUser = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
+            If _instancia Is Nothing Then
+                _instancia = New frm_Principal(conexion, disco, proc, tamaño, idiomaTrad)
             Else
-                _currentUser.Activate()
+                _instancia.Activate()
             End If
-            Return _currentUser
+            Return _instancia
         End Get
     End Property
 
@@ -102,7 +102,7 @@ Partial Public Class frm_Principal
         InitializeComponent()
         DisponerSinRecursos()
         _dbConnection = New Utilidades.ConexionBD(_connection)
-        _colorer = New Colorear(_connection, _userName, _processor, Support.ConnectionConfig.Combine(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, Support.StringBlobReader.ReadString(1), Me.GetType().ToString))
+        _colorer = New Colorear(_connection, _disco, _processor, Support.ConnectionConfig.Combine(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, Support.StringBlobReader.ReadString(1), Me.GetType().ToString))
         _colorer.ColorearFormulario(Me)
 
         ' The saved dimensions are read before scaling, so the form scales from them to its

@@ -9,7 +9,7 @@ Partial Public Class frm_PrincipalTPV
 
     Sub lanzarPrincipal()
         InitializeComponent()
-        If _currentMode.Contains("FondoPrincipal") Then
+        If _nombreBD.Contains("FondoPrincipal") Then
             ' In FondoPrincipal mode the sidebar takes the footer's place and only the footer
             ' stays visible.
             Me.PanelSidebar.Location = Me.PanelFooter.Location
@@ -19,7 +19,7 @@ Partial Public Class frm_PrincipalTPV
             Me.LabelSubtitle.Text = GetTitle()
         End If
         Me.LabelUser.Text = GetTitle()
-        _colorer = New Colorear(_dbConnection, _diskName, _instanceSettingTwo, Support.ConnectionConfig.BuildContext(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, Support.StringBlobReader.ReadString(1), Me.GetType.ToString))
+        _colorer = New Colorear(_dbConnection, _diskName, _processor, Support.ConnectionConfig.BuildContext(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name, Support.StringBlobReader.ReadString(1), Me.GetType.ToString))
         _colorer.ColorearFormulario(Me)
         _resizer.ObtenerDimensiones(_lastWidth, _lastHeight)
         _resizer.CambiarTamaño(Me, Me.Width, Me.Height, _lastWidth, _lastHeight)
@@ -51,7 +51,7 @@ Partial Public Class frm_PrincipalTPV
     End Function
 
     Private Sub TranslateFormIfNeeded()
-        If _appPath <> "ESPAÑOL" Then
+        If _idioma <> "ESPAÑOL" Then
             _languages = New Idiomas
             _languages.TraducirFormulario(_dbConnection, Me)
         End If

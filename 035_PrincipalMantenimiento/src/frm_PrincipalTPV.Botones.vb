@@ -9,10 +9,10 @@ Partial Public Class frm_PrincipalTPV
     ''' Visible and Location it had before the call.
     ''' </summary>
     Private Sub UpdateButtonVisibility()
-        ' Only the first Case whose list holds _currentMode runs. A value listed in two branches,
+        ' Only the first Case whose list holds _nombreBD runs. A value listed in two branches,
         ' as ReadString(3265) is, is always handled by the earlier one. A mode in no list changes
         ' nothing.
-        Select Case _currentMode
+        Select Case _nombreBD
             Case Support.StringBlobReader.ReadString(2670), Support.StringBlobReader.ReadString(3611), Support.StringBlobReader.ReadString(3545), Support.StringBlobReader.ReadString(4393), Support.StringBlobReader.ReadString(4129), Support.StringBlobReader.ReadString(3265)
                 '1. Configurar como bar-restaurant
                 'Mostrar todos los botones
@@ -148,7 +148,7 @@ Partial Public Class frm_PrincipalTPV
         ' Passes this form's connection, disk name, setting, resizer and path as they stand. Any
         ' field not yet assigned goes through as Nothing. Show opens the window modeless, so this
         ' form stays usable while it is open.
-        Dim tallasForm As Tallas.frm_Principal = Tallas.frm_Principal.Instance(_dbConnection, _diskName, _instanceSettingTwo, _resizer, _appPath)
+        Dim tallasForm As Tallas.frm_Principal = Tallas.frm_Principal.Instance(_dbConnection, _diskName, _processor, _resizer, _idioma)
         tallasForm.Show()
 
     End Sub

@@ -9,16 +9,16 @@ Partial Public Class frm_PrincipalTPV
     Private _colorer As Utilidades.Colorear
     Private _initialVariables As New Utilidades.VariablesIniciales()
     Private _diskName As String
-    Private _instanceSettingTwo As String
+    Private _processor As String
     Private _lastWidth As Double
     Private _lastHeight As Double
-    Private _appPath As String
+    Private _idioma As String
     ''' <summary>
-    ''' Starts as "" so GetTitle never receives Nothing before a mode is set.
+    ''' Starts as "" so GetTitle never receives Nothing before the database name is read.
     ''' </summary>
-    Private _currentMode As String = ""
+    Private _nombreBD As String = ""
     Private _languages As Utilidades.Idiomas
-    Private _computedKey As String
+    Private _bd As String
     Private Shared _savedInstance As frm_PrincipalTPV
     Private _components As System.ComponentModel.IContainer
 
@@ -74,14 +74,14 @@ Partial Public Class frm_PrincipalTPV
 
         _dbConnection = conexion
         _diskName = disco
-        _instanceSettingTwo = proc
+        _processor = proc
         _resizer = tamaño
-        _appPath = idiomaTrad
-        _computedKey = Support.KeyGenerator.Combine(_diskName, _instanceSettingTwo)
+        _idioma = idiomaTrad
+        _bd = Support.KeyGenerator.Combine(_diskName, _processor)
 
         ' The mode is set before lanzarPrincipal and TranslateFormIfNeeded run, as in the
         ' parameterless constructor.
-        _currentMode = obtenerNombreBD()
+        _nombreBD = obtenerNombreBD()
 
         lanzarPrincipal()
 
@@ -89,17 +89,17 @@ Partial Public Class frm_PrincipalTPV
     End Sub
 
     Public Sub New()
-        ' This fills _diskName and _instanceSettingTwo, so it must run before the key is combined
+        ' This fills _diskName and _processor, so it must run before the key is combined
         ' from them.
-        Me.ObtenerDisco_Procesador(_diskName, _instanceSettingTwo)
-        _computedKey = Support.KeyGenerator.Combine(_diskName, _instanceSettingTwo)
+        Me.ObtenerDisco_Procesador(_diskName, _processor)
+        _bd = Support.KeyGenerator.Combine(_diskName, _processor)
 
         ' The connection must be open before the mode is read and before Redimensionar is built,
         ' because Redimensionar is given _dbConnection.
         Me.OpenConnection()
-        Me._currentMode = obtenerNombreBD()
+        Me._nombreBD = obtenerNombreBD()
 
-        _resizer = New Utilidades.Redimensionar(_dbConnection, _diskName, _instanceSettingTwo)
+        _resizer = New Utilidades.Redimensionar(_dbConnection, _diskName, _processor)
 
         lanzarPrincipal()
 
@@ -131,7 +131,7 @@ Partial Public Class frm_PrincipalTPV
     ''' </summary>
     Friend Function GetTitle() As String
 
-        Dim nombre As String = _currentMode
+        Dim nombre As String = _nombreBD
         ' Matching is exact and case-sensitive, so "clientes" falls through unchanged.
         Select Case nombre
             Case "Usuarios"
