@@ -60,7 +60,7 @@ Partial Public Class frm_Principal
     End Function
 
     ''' <summary>Graba la mascota con su código: la da de alta si es nueva, si no la modifica.</summary>
-    Private Sub Task_Final_Cod()
+    Private Sub GrabarMascota()
         Dim valores() As Object = {Val(txtcodigo.Text), txtnombre.Text, txtIdentificacion.Text, dpNacimiento.Value.Date, cbEspecie.Text, cbRaza.Text, txtPeso.Text, txtAlzada.Text,
             txtColor.Text, cbSexo.Text, txtTipoPelo.Text, dpFechaAlta.Value.Date, txtAlergias.Text, txtEnfermedades.Text, txtNotas.Text}
         Dim columnas = "obnenor_animal_id, obnenor_nombreAnimal, obnenor_identificacion, obnenor_fechaNacimiento, obnenor_especie, obnenor_raza, obnenor_peso, obnenor_alzada, " &

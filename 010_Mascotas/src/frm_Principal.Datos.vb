@@ -127,27 +127,27 @@ Partial Public Class frm_Principal
 	Private Sub OnActionButtonClick(sender As Object, e As EventArgs) Handles cmdAceptar.Click
 		' -1 means no other animal uses this code. Any other value is the id of the holder, which
 		' is named in the warning.
-		Dim idRegVerStrg As Long = PetQueries.BuscarAnimal(_connectionHelper, txtcodigo.Text, _petId)
+		Dim idAnimalConCodigo As Long = PetQueries.BuscarAnimal(_connectionHelper, txtcodigo.Text, _petId)
 		Select Case _pendingAction
 
 			' _pendingAction is matched against localized resource text, so it must be set from
 			' these same ReadString values.
 			Case ResourceStrings.ReadString(835)
-				If idRegVerStrg = -1 Then
+				If idAnimalConCodigo = -1 Then
 					If ConfirmarOperacion() Then
-						Task_Final_Cod()
+						GrabarMascota()
 						' The modify permission is read again only after this action.
 						_canModify = _accessRules.ObtenerRestriccionModificar(Me.Name)
 					End If
 				Else
-					MsgBox(ResourceStrings.ReadString(1366) & PetQueries.EtiquetaAnimal(_connectionHelper, idRegVerStrg), MsgBoxStyle.Information, ResourceStrings.ReadString(1475))
+					MsgBox(ResourceStrings.ReadString(1366) & PetQueries.EtiquetaAnimal(_connectionHelper, idAnimalConCodigo), MsgBoxStyle.Information, ResourceStrings.ReadString(1475))
 				End If
 
 			Case ResourceStrings.ReadString(885)
-				If idRegVerStrg = -1 Then
-					If ConfirmarOperacion() Then Task_Final_Cod()
+				If idAnimalConCodigo = -1 Then
+					If ConfirmarOperacion() Then GrabarMascota()
 				Else
-					MsgBox(ResourceStrings.ReadString(1366) & PetQueries.EtiquetaAnimal(_connectionHelper, idRegVerStrg), MsgBoxStyle.Information, ResourceStrings.ReadString(1475))
+					MsgBox(ResourceStrings.ReadString(1366) & PetQueries.EtiquetaAnimal(_connectionHelper, idAnimalConCodigo), MsgBoxStyle.Information, ResourceStrings.ReadString(1475))
 				End If
 
 			' The record is reloaded after saving so the form shows the stored values and
