@@ -10,7 +10,7 @@ Partial Class frmListadoClientes
     Friend Colorizer As Utilidades.Colorear
     Friend InitialVariables As New Utilidades.VariablesIniciales
     Friend Disk As String
-    Friend Procedure As String
+    Friend Processor As String
     Friend BaseWidth As Double
     Friend BaseHeight As Double
     Friend TranslationLanguage As String
@@ -90,11 +90,11 @@ Partial Class frmListadoClientes
         MainConnection = conexion
         _databaseHelper = New Utilidades.ConexionBD(MainConnection)
         Disk = disco
-        Procedure = proc
+        Processor = proc
         TranslationLanguage = idiomaTrad
-        Colorizer = New Utilidades.Colorear(MainConnection, Disk, Procedure, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & StringLiterals.GetValue(505) & Me.GetType().ToString())
+        Colorizer = New Utilidades.Colorear(MainConnection, Disk, Processor, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & StringLiterals.GetValue(505) & Me.GetType().ToString())
         Colorizer.ColorearFormulario(Me)
-        Resizer = New Utilidades.Redimensionar(MainConnection, Disk, Procedure)
+        Resizer = New Utilidades.Redimensionar(MainConnection, Disk, Processor)
         Resizer.ObtenerDimensiones(BaseWidth, BaseHeight)
         Resizer.CambiarTamaño(Me, Me.Width, Me.Height, BaseWidth, BaseHeight, IntResources.GetValue(13876) <> 0)
         BaseWidth = Me.Width
