@@ -19,7 +19,7 @@ Public Class frmPrincipal
     Private _proc As String
     Private Alto As Double
     Private Ancho As Double
-    Private _searchCriteria As String
+    Private _equipo As String
     Private idiomaTraduccion As String
     Private bd As String
     Private _idioma As Idiomas
@@ -45,7 +45,7 @@ Public Class frmPrincipal
         Me.miColorear = New Colorear(cn, _disco, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
         [ReDim] = tamaño
         idiomaTraduccion = idiomaTrad
-        _searchCriteria = _disco & _proc
+        _equipo = _disco & _proc
         AbroConexionInformes()
         bd = obtenerNombreBD()
 
@@ -58,7 +58,7 @@ Public Class frmPrincipal
         _conBD = New ConexionBD(cn)
         [ReDim] = New Redimensionar(cn, _disco, _proc)
         miColorear = New Colorear(cn, _disco, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
-        _searchCriteria = _disco & _proc
+        _equipo = _disco & _proc
         AbroConexionInformes()
         bd = obtenerNombreBD()
 

@@ -20,7 +20,7 @@ Public Class frmPrincipalPellarix
     Dim _conexion As UtilidadesNet.ConexionNet
     Private _Redimensionar As UtilidadesNet.RedimensionarNet
     Private _Colores As UtilidadesNet.ColorearNet
-    Private CadenaBarras As String
+    Private _equipo As String
     ''' <summary>
     ''' Uses the caller's resize settings instead of reading them from the connection.
     ''' </summary>
@@ -34,7 +34,7 @@ Public Class frmPrincipalPellarix
         _Colores = New UtilidadesNet.ColorearNet(_conLinea, _disco, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
         _Redimensionar = tamaño
         _idiomaTrad = idiomaTrad
-        CadenaBarras = disco & proc
+        _equipo = disco & proc
         AbroConexionInformes()
         ' Needs _conLinea assigned first, since the name comes from its DataSource.
         _nombreEmpresa = obtenerNombreBD()
@@ -50,7 +50,7 @@ Public Class frmPrincipalPellarix
         _Colores = New UtilidadesNet.ColorearNet(_conLinea, _disco, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
         _Redimensionar = New UtilidadesNet.RedimensionarNet(_conLinea, _disco, _proc)
         _idiomaTrad = idiomaTrad
-        CadenaBarras = disco & proc
+        _equipo = disco & proc
         AbroConexionInformes()
         _nombreEmpresa = obtenerNombreBD()
         lanzarPrincipal()
@@ -67,7 +67,7 @@ Public Class frmPrincipalPellarix
         _conLinea = _conexion._conexion
         _Redimensionar = New UtilidadesNet.RedimensionarNet(_conLinea, _disco, _proc)
         _Colores = New UtilidadesNet.ColorearNet(_conLinea, _disco, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
-        CadenaBarras = _disco & _proc
+        _equipo = _disco & _proc
         AbroConexionInformes()
         _nombreEmpresa = obtenerNombreBD()
 
