@@ -23,7 +23,7 @@ Partial Public Class FrmAlmacenBase
         ' Assigned after lanzarPrincipal, so the translation pass has already run and does not
         ' touch this title.
         lblTitulo.Text = titulo
-        _activeLanguageIndex = Tipo
+        _tipoVentana = Tipo
         Select Case Tipo
             Case TiposVentana.Pedidos
             Case TiposVentana.Salidas

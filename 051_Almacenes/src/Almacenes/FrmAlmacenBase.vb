@@ -14,7 +14,7 @@ Partial Public Class FrmAlmacenBase
     ''' <summary>
     ''' The % suffix makes this an Integer, so it starts at 0 until it is assigned.
     ''' </summary>
-    Private _activeLanguageIndex%
+    Private _tipoVentana%
 
     'Requerido por el Diseñador de Windows Forms
     Private _components As System.ComponentModel.IContainer
