@@ -113,10 +113,10 @@ Partial Public Class frmPrincipal
     Public Sub objPanel_zona_Click(sender As Object, contenedor As ObjetoPanel) Handles objPanel_zona.ClickBoton
         ' Valor holds the zone code used in queries. The label text is kept only for the delete
         ' confirmation message.
-        _zoneName = CStr(contenedor.Valor)
-        _zoneCode = contenedor.TextoLabel
+        _zoneId = CStr(contenedor.Valor)
+        _zoneLabel = contenedor.TextoLabel
 
-        Dim sql = StringPool.ReadString(475) & _zoneName
+        Dim sql = StringPool.ReadString(475) & _zoneId
         Dim datos As Data.DataTableReader = _connectionHelper.ConsultaBD_DataTableReader(sql)
         While datos.Read
             ' A null column is replaced by a fallback before the kitchen/bar test, so the
@@ -142,9 +142,9 @@ Partial Public Class frmPrincipal
 
 
         ' With nothing selected yet, zone 1 is loaded, so the first screen always shows a zone.
-        If _zoneName = "" Then : _zoneName = 1 : End If
+        If _zoneId = "" Then : _zoneId = 1 : End If
 
-        Dim sql As String = StringPool.ReadString(559) & _zoneName & ""
+        Dim sql As String = StringPool.ReadString(559) & _zoneId & ""
 
         Dim datos As Data.DataTableReader = _connectionHelper.ConsultaBD_DataTableReader(sql)
         While datos.Read
@@ -181,7 +181,7 @@ Partial Public Class frmPrincipal
         bt_cancelar.Top = cmdeliminar.Top
         bt_cancelar.Left = cmdeliminar.Left
         bt_aceptar.Left = bt_salir.Left
-        _searchText = StringPool.ReadString(628)
+        _pendingAction = StringPool.ReadString(628)
         colorcajatexto()
         txt_nombre.Focus()
         txt_nombre.BackColor = color_foco
@@ -190,7 +190,7 @@ Partial Public Class frmPrincipal
     Private Sub BeginEditZone(sender As Object, e As EventArgs) Handles cmdmodificar.Click
         ' Zones numbered 5 or below are the built-in defaults and cannot be edited; they only get
         ' a message, and the form stays in browse mode.
-        If _zoneName > 5 Then    'sin k modifique los criterios
+        If _zoneId > 5 Then    'sin k modifique los criterios
             habilitardatos()
             bt_aceptar.Visible = True : bt_cancelar.Visible = True
             cmdnuevo.Visible = False : cmdeliminar.Visible = False : cmdmodificar.Visible = False
@@ -198,7 +198,7 @@ Partial Public Class frmPrincipal
             bt_cancelar.Top = cmdeliminar.Top
             bt_cancelar.Left = cmdeliminar.Left
             bt_aceptar.Left = bt_salir.Left
-            _searchText = StringPool.ReadString(639)
+            _pendingAction = StringPool.ReadString(639)
             colorcajatexto()
             txt_nombre.Focus()
             txt_nombre.BackColor = color_resalto
@@ -214,17 +214,17 @@ Partial Public Class frmPrincipal
         Dim Mensaje As String = ""
         ' Zone 1 and every other zone numbered 5 or below are refused with the same message. Only
         ' zones above 5 can be removed.
-        If (_zoneName <> 1) Then
-            If (_zoneName > 5) Then  'sin k elimine los criterios
+        If (_zoneId <> 1) Then
+            If (_zoneId > 5) Then  'sin k elimine los criterios
                 _selectedItem = True
                 Sql = Sql & StringPool.ReadString(721) & 1 & StringPool.ReadString(736)
 
-                respuesta = MsgBox(StringPool.ReadString(739) & _zoneCode & StringPool.ReadString(806), MsgBoxStyle.OkCancel)
+                respuesta = MsgBox(StringPool.ReadString(739) & _zoneLabel & StringPool.ReadString(806), MsgBoxStyle.OkCancel)
 
                 ' MsgBox returns 1 (OK) only when the user confirms. Cancel skips the update but
                 ' still refreshes the screen.
                 If respuesta = 1 Then
-                    Dim result2 As Integer = _connectionHelper.Update_BD_Local(StringPool.ReadString(49), Sql, "", False, StringPool.ReadString(79) & _zoneName, False, "", "", "", -1)
+                    Dim result2 As Integer = _connectionHelper.Update_BD_Local(StringPool.ReadString(49), Sql, "", False, StringPool.ReadString(79) & _zoneId, False, "", "", "", -1)
                 End If
 
                 PantallaInicial()
@@ -241,7 +241,7 @@ Partial Public Class frmPrincipal
 
         ' After any delete attempt, the selection goes back to zone 1, so the form never keeps
         ' pointing at a zone that may have gone.
-        _zoneName = 1
+        _zoneId = 1
         PantallaInicial()
     End Sub
 
@@ -264,7 +264,7 @@ Partial Public Class frmPrincipal
 
         ' The mode marker set by BeginNewZone or BeginEditZone decides between insert and update.
         ' With neither marker set, nothing is saved.
-        If _searchText = StringPool.ReadString(628) Then
+        If _pendingAction = StringPool.ReadString(628) Then
 
             If ValidateName() = False Then
 
@@ -293,7 +293,7 @@ Partial Public Class frmPrincipal
 
                 Dim result As MsgBoxResult = MsgBox(StringPool.ReadString(976), vbOKOnly)
                 ' Selecting the new code makes PantallaInicial show the zone just inserted.
-                _zoneName = maxValue
+                _zoneId = maxValue
 
                 PantallaInicial() : bt_aceptar.Visible = False : bt_cancelar.Visible = False
                 cmdnuevo.Visible = True : cmdeliminar.Visible = True : cmdmodificar.Visible = True
@@ -301,9 +301,9 @@ Partial Public Class frmPrincipal
 
         End If
 
-        If _searchText = StringPool.ReadString(639) Then
-            If (_zoneName <> 1) Then
-                If (_zoneName > 5) Then    'sin k modifique los criterios
+        If _pendingAction = StringPool.ReadString(639) Then
+            If (_zoneId <> 1) Then
+                If (_zoneId > 5) Then    'sin k modifique los criterios
                     If (CheckBox_barra.Checked = True) Then
                         _displayColumns = 2
                     Else
@@ -315,7 +315,7 @@ Partial Public Class frmPrincipal
                     Sql = StringPool.ReadString(920) & txt_nombre.Text.Replace("'", "''") & StringPool.ReadString(736)
                     Sql = Sql & StringPool.ReadString(935) & CStr(_displayColumns) & StringPool.ReadString(736)
 
-                    Dim result As Integer = _connectionHelper.Update_BD_Local(StringPool.ReadString(49), Sql, "", False, StringPool.ReadString(79) & _zoneName & StringPool.ReadString(556), False, "", "", "", -1)
+                    Dim result As Integer = _connectionHelper.Update_BD_Local(StringPool.ReadString(49), Sql, "", False, StringPool.ReadString(79) & _zoneId & StringPool.ReadString(556), False, "", "", "", -1)
 
                     Dim result3 As MsgBoxResult = MsgBox(StringPool.ReadString(1047), vbOKOnly)
                     bt_aceptar.Visible = False : bt_cancelar.Visible = False

@@ -11,10 +11,10 @@ Partial Public Class frmPrincipal
 
     Dim _connectionHelper As ConexionNet
     Friend WithEvents objPanel_zona As PanelTactil2017.ObjetoPanel
-    Dim _zoneName As String
-    Dim _zoneCode As String
+    Dim _zoneId As String
+    Dim _zoneLabel As String
     Dim _displayColumns As Integer = 2
-    Dim _searchText As String = ""
+    Dim _pendingAction As String = ""
     Dim _selectedItem As String
     Dim _focusedTextBox As TextBox
     Dim _databaseConnection As OleDb.OleDbConnection
