@@ -1,4 +1,4 @@
-' Desde 008 (FenlaZa): la consulta de facturas VeriFactu de 008 pasa su conexión de PostgreSQL
+' La consulta de facturas VeriFactu de 008 (FenlaZa) pasa su conexión de PostgreSQL
 ' (CodigoBarras_PG.ConexionBD, con los mismos miembros que la de 012), que llega aquí como Object.
 Partial Public Module FuncionesComunes
     Public Function ServidorPruebas(bd As Object) As Boolean

@@ -1,5 +1,5 @@
-' Lo que la caja de copas (038) llama del historial de modificaciones de una venta (FuncionesHistorialModificacioes)
-' y no estaba en ninguna parte: el de una venta de hostelería.
+' Lo que la caja de copas (038) llama del historial de modificaciones de una venta (FuncionesHistorialModificacioes):
+' el de una venta de hostelería.
 
 ''' <summary>El historial de las modificaciones de una venta cerrada de hostelería (HISTORIALMODIFICACIONES).</summary>
 Partial Public Module FuncionesHistorialModificacioes

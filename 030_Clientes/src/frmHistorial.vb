@@ -1,7 +1,7 @@
 ' El historial de un cliente. Los cobros de las cajas (061 frmCobrar.ShowClientHistory, 038 frmCobrar.ShowPurchaseHistory)
 ' lo abren con sus ventas (tabla Ventas), a la derecha del panel del cobro y de su mismo tamaño; la historia clínica (041)
 ' y las clínicas (045) con el Redimensionar y el paciente, y ven todos sus textos (Vet_AtributoTexto) por fecha.
-' El primer commit no la trae; su diseño es el más sencillo: la rejilla y un botón para volver.
+' Su diseño es el más sencillo: la rejilla y un botón para volver.
 Imports System.Data.OleDb
 
 Namespace Clientes

@@ -1,7 +1,7 @@
-' Lo que la caja de copas (038) llama de FacturacionElectronicaPV y no estaba en ninguna parte: los envíos a TicketBAI
+' Lo que la caja de copas (038) llama de FacturacionElectronicaPV: los envíos a TicketBAI
 ' de una venta y de su abono (la forma de ModificacionFacturaPV_R, sin número de abono o con él), sus pares de
 ' VeriFactu y la impresión de la factura electrónica (el historial de modificaciones de una venta de hostelería está en
-' 007_FacturacionElectronicaPeru/src/Desde038.vb). Los envíos van por la misma vía que ModificacionFacturaPV_R (sus
+' 007_FacturacionElectronicaPeru/src/FuncionesHistorialModificacioes.Restaurante.vb). Los envíos van por la misma vía que ModificacionFacturaPV_R (sus
 ' consultas y textos están ocultos y las haciendas son el sustituto de stubs/Hacienda).
 Imports System.Data.OleDb
 
