@@ -1257,7 +1257,7 @@ Partial Class frmPrincipal
         Me.lb_proveedores.TabIndex = 195
         Me.lb_proveedores.Text = "Siente a gusto persona"
         'PictureBox2
-        Me.PictureBox2.Image = Global.App.Resources2.Delivery_50
+        Me.PictureBox2.Image = Global.My.Resources.Resources.Delivery_50
         Me.PictureBox2.Location = New System.Drawing.Point(5, 3)
         Me.PictureBox2.Margin = New System.Windows.Forms.Padding(0)
         Me.PictureBox2.Name = "PictureBox2"
