@@ -22,7 +22,7 @@ End Namespace
 Namespace My
 <Global.Microsoft.VisualBasic.HideModuleName(), _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-Friend Module MySettingsModule
+Friend Module MySettingsProperty
 
     <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
     Friend ReadOnly Property Settings() As Global.My.MySettings

@@ -50,7 +50,7 @@ Namespace My
 <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
-Friend Module SettingsModule
+Friend Module MySettingsProperty
     <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
     Friend ReadOnly Property Settings() As My.MySettings
         Get

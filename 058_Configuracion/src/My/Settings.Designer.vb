@@ -25,7 +25,7 @@ Namespace Global.Host
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
-    Friend Module SettingsAccessor
+    Friend Module MySettingsProperty
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
         Friend ReadOnly Property Settings() As Global.Configuracion.My.MySettings
             Get
