@@ -1,4 +1,0 @@
-Partial Class frmConsultaFacturasVF
-    Inherits System.Windows.Forms.Form
-
-End Class
