@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class frmNuevoSalon
     Inherits System.Windows.Forms.Form
     Dim cd2965f9587991264464a2c52eaa7cb7d As ColorearNet
-    Dim cd8af86adbe100c4782705471d0a09d29 As TextBox
+    Dim ultimaCajaFoco As TextBox
 
 #Region "Mouse Cualquier Componente"
 
@@ -53,7 +53,7 @@ Partial Public Class frmNuevoSalon
     ''' Holds the chosen colour as ARGB decimal text, such as "-65536". It keeps its previous value
     ''' when the colour dialog is cancelled.
     ''' </summary>
-    Dim caedd911af497ab7ef57644c8d3c0ad08 As String
+    Dim colorElegido As String
     Private Sub btnColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColor.Click
         Dim dialogD As New ColorDialog
 
@@ -69,7 +69,7 @@ Partial Public Class frmNuevoSalon
 
             ' The value is read from btnColor.Tag, not from sender, so it reflects whatever
             ' btnColor currently holds.
-            caedd911af497ab7ef57644c8d3c0ad08 = btnColor.Tag
+            colorElegido = btnColor.Tag
 
         End If
     End Sub
@@ -165,7 +165,7 @@ Partial Public Class frmNuevoSalon
     End Sub
     Private Sub TextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_nombre.GotFocus, txtNombreRecargo.GotFocus
         ' Remembers the TextBox that last received focus, replacing any earlier one.
-        cd8af86adbe100c4782705471d0a09d29 = CType(sender, TextBox)
+        ultimaCajaFoco = CType(sender, TextBox)
         sender.BackColor = ColorNet.ObtenerColor_Foco
 
     End Sub

@@ -1,6 +1,6 @@
 Imports UtilidadesNet
 
-' Lo que frmNuevoSalon usa y no estaba escrito: los campos que leen sus métodos, cargarCombo, el teclado táctil y
+' Lo que frmNuevoSalon usa: los campos que leen sus métodos, cargarCombo, el teclado táctil y
 ' la grabación del botón Aceptar (con los ayudantes ObtenerNumeroMaximo*, eliminarMesas y RevisionDatos).
 Partial Public Class frmNuevoSalon
 
@@ -24,7 +24,7 @@ Partial Public Class frmNuevoSalon
 
     ''' <summary>Escribe en la última caja de texto con el foco el carácter del Tag de la tecla pulsada.</summary>
     Sub EscribirTeclado(tecla As Object)
-        Dim caja As TextBox = cd8af86adbe100c4782705471d0a09d29
+        Dim caja As TextBox = ultimaCajaFoco
         If caja Is Nothing OrElse caja.ReadOnly Then Exit Sub
         If caja.SelectionLength = caja.Text.Length Then caja.Text = ""
         caja.Text &= CType(tecla, Button).Tag
@@ -48,8 +48,8 @@ Partial Public Class frmNuevoSalon
             con.GrabacionBD("UPDATE sala SET descripcion = ?, recargo = ?, nombre_recargo = ?, orden = ?, nromesas = ?, activo = ?, tipoSalon = ?, ruta_foto = ?, ruta_foto_mesa = ? WHERE codigo = ?", valores.Concat({pk_salon}).ToArray)
             If fotoMesa.Length > 0 Then con.GrabacionBD("UPDATE mesa SET ruta_foto = ? WHERE idSalon = ?", fotoMesa, pk_salon)
         End If
-        If caedd911af497ab7ef57644c8d3c0ad08 <> "" Then con.GrabacionBD("UPDATE sala SET color = ? WHERE codigo = ?", CInt(caedd911af497ab7ef57644c8d3c0ad08), pk_salon)
-        caedd911af497ab7ef57644c8d3c0ad08 = ""
+        If colorElegido <> "" Then con.GrabacionBD("UPDATE sala SET color = ? WHERE codigo = ?", CInt(colorElegido), pk_salon)
+        colorElegido = ""
         For i As Integer = cant_mesas + 1 To nroMesas
             con.GrabacionBD("INSERT INTO mesa (codigo, numero, idSalon, ruta_foto) VALUES (?, ?, ?, ?)", ObtenerNumeroMaximoMesa(), ObtenerNumMaximoMesa(), pk_salon, fotoMesa)
         Next
