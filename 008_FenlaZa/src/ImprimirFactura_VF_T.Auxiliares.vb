@@ -4,7 +4,7 @@ Partial Public Class ImprimirFactura_VF_T
 
     ''' <summary>Todas las partes de la clase leen la conexión que abre el constructor (genFunciones).</summary>
     Private Sub CompartirConexion()
-        c2efa21e59b24e3fc8bb2740fce896b34 = genFunciones
+        oConexionNet = genFunciones
         cnn = genFunciones
         miConexionBD = genFunciones
         con = genFunciones

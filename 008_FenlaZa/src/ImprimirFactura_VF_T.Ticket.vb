@@ -17,27 +17,27 @@ Imports System.Windows.Forms
 Partial Public Class ImprimirFactura_VF_T
 
 
-    Dim c2efa21e59b24e3fc8bb2740fce896b34 As ConexionNet
+    Dim oConexionNet As ConexionNet
 
-    Dim c76d87531c1e37aac45b005604f009f18 As String
-    Dim cd80fbdfd88ad9f2476e574f7f1932f1c As String
-    Dim c7e03b07b3644c0c625a0c858f9339100 As String
-    Dim c65adfc5775879afa4344142e5a14272c As String
-    Dim ca62a9c6f349d7b6d48f3aaa0d602317c As String
-    Dim cd01c8cbe9427dce4f784a9f16d2d8556 As String
-    Dim c7d8d3e924983b59dda3193c49740c5cb As String
-    Dim cfc38f07835df01ff05cb9d5c8d5f0f6d As String
-    Dim c6f26717bfbe822d251d5f5f66325eb7e As String
-    Dim ca029757de6403b5c77be17fb3d85114b As String
-    Dim c860d96931e612f546f142f4c1a42a209 As Boolean
-    Dim c00388ec66d7c40856e75b7cc85e7cf41 As String
+    Dim rutaLogoDefecto As String
+    Dim rutaLogo As String
+    Dim tituloFactura As String
+    Dim nombreEmpresa As String
+    Dim calleEmpresa As String
+    Dim provinciaEmpresa As String
+    Dim ciudadCliente As String
+    Dim caEmpresa As String
+    Dim direccionTicket As String
+    Dim numeroPais As String
+    Dim precioConIva As Boolean
+    Dim caCliente As String
 
     Public Sub CrearTicket(numero As Long)
 
         Dim Lista As New List(Of DatosListados)
 
         Dim ComprobanteFiscal As String
-        ComprobanteFiscal = Principal.ObtenerComprobanteFiscal(c2efa21e59b24e3fc8bb2740fce896b34)
+        ComprobanteFiscal = Principal.ObtenerComprobanteFiscal(oConexionNet)
 
         Dim SQL As String = ""
         Dim dtr, dtrX As DataTableReader
@@ -50,7 +50,7 @@ Partial Public Class ImprimirFactura_VF_T
         ' This default stays when the query returns no rows or only null values.
         Dim Norma As String = My.Resources.fe363e5baf8387558cf443d17c81535e2
         SQL = My.Resources.f93e15c550dfd5244345abc5e569ac93b
-        dtr = c2efa21e59b24e3fc8bb2740fce896b34.ConsultaBD_DataTableReader(SQL)
+        dtr = oConexionNet.ConsultaBD_DataTableReader(SQL)
         ' When several rows come back, the last non-null value wins.
         While dtr.Read
             Dim datos As DatosListados = New DatosListados
@@ -73,7 +73,7 @@ Partial Public Class ImprimirFactura_VF_T
 
         'Datos Comprobante
         SQL = My.Resources.f6b33f45d683458119b6e5a506b36f101 & numero
-        dtr = c2efa21e59b24e3fc8bb2740fce896b34.ConsultaBD_DataTableReader(SQL)
+        dtr = oConexionNet.ConsultaBD_DataTableReader(SQL)
         ' Only the first header row is read. With no row, Fecha keeps the Date default, Descuento
         ' stays 0 and every customer field stays empty.
         If dtr.Read Then
@@ -94,7 +94,7 @@ Partial Public Class ImprimirFactura_VF_T
             ' fields print empty.
             If dtr(My.Resources.f08d14b1cf8a0d86336ef9b7b95f08d1c) > 0 Then
                 SQL = My.Resources.f7aeab6f2afbbd2003dfb23e347e9e25d & dtr(My.Resources.f6f35df76677ff40ac34640e5cc06ac8a)
-                dtrX = c2efa21e59b24e3fc8bb2740fce896b34.ConsultaBD_DataTableReader(SQL)
+                dtrX = oConexionNet.ConsultaBD_DataTableReader(SQL)
                 If dtrX.Read Then
                     NumeroCliente = dtrX(My.Resources.fca9d0d0e454b1cc1a8fd4cefa5ca89df) & My.Resources.fe363e5baf8387558cf443d17c81535e2 & dtrX(My.Resources.f4c53496edce26678926dfb5737cb4ff4)
                     ' Null customer columns become empty strings, so the ticket never receives
@@ -113,24 +113,24 @@ Partial Public Class ImprimirFactura_VF_T
         ' One DatosListados is built per detail row, and the header and customer values are copied
         ' into every row. This way each row can be printed without the others.
         SQL = My.Resources.f8de8cd201b41839105e77a143ea828eb & numero
-        dtr = c2efa21e59b24e3fc8bb2740fce896b34.ConsultaBD_DataTableReader(SQL)
+        dtr = oConexionNet.ConsultaBD_DataTableReader(SQL)
         While dtr.Read
             Dim datos As DatosListados = New DatosListados
-            datos.Texto1 = c7e03b07b3644c0c625a0c858f9339100
-            datos.Texto2 = c65adfc5775879afa4344142e5a14272c
+            datos.Texto1 = tituloFactura
+            datos.Texto2 = nombreEmpresa
 
-            ' When ca029757de6403b5c77be17fb3d85114b is empty, a fixed resource text is used
+            ' When numeroPais is empty, a fixed resource text is used
             ' instead of the suffixed value.
-            datos.Texto20 = IIf(Not ca029757de6403b5c77be17fb3d85114b = "", ca029757de6403b5c77be17fb3d85114b & My.Resources.f0beccf7b4f49321d42f75cec308a8e2e, My.Resources.ff5808bf4b5c895683e4b80792f75e8ef)
-            datos.Texto3 = ca62a9c6f349d7b6d48f3aaa0d602317c
-            datos.Texto4 = cfc38f07835df01ff05cb9d5c8d5f0f6d
+            datos.Texto20 = IIf(Not numeroPais = "", numeroPais & My.Resources.f0beccf7b4f49321d42f75cec308a8e2e, My.Resources.ff5808bf4b5c895683e4b80792f75e8ef)
+            datos.Texto3 = calleEmpresa
+            datos.Texto4 = caEmpresa
 
-            datos.Texto5 = cd01c8cbe9427dce4f784a9f16d2d8556 & My.Resources.fe363e5baf8387558cf443d17c81535e2 & cfc38f07835df01ff05cb9d5c8d5f0f6d
+            datos.Texto5 = provinciaEmpresa & My.Resources.fe363e5baf8387558cf443d17c81535e2 & caEmpresa
             datos.Texto6 = NumeroCliente
-            datos.Texto11 = My.Resources.fe8310e9b131138a077ac7953c6f841f5 & c6f26717bfbe822d251d5f5f66325eb7e & My.Resources.fe363e5baf8387558cf443d17c81535e2 & c7d8d3e924983b59dda3193c49740c5cb
+            datos.Texto11 = My.Resources.fe8310e9b131138a077ac7953c6f841f5 & direccionTicket & My.Resources.fe363e5baf8387558cf443d17c81535e2 & ciudadCliente
 
             datos.Texto12 = CodigoCliente
-            datos.Texto13 = c00388ec66d7c40856e75b7cc85e7cf41
+            datos.Texto13 = caCliente
             datos.Texto14 = Nombre1Cliente
             datos.Texto15 = Email1Cliente
             datos.Texto16 = Nombre2Cliente
@@ -147,32 +147,32 @@ Partial Public Class ImprimirFactura_VF_T
             datos.Numerico21 = Descuento ' t-monto-descuento
 
             datos.Numerico2 = dtr(My.Resources.f89b0460f230fbde39066d4a721cc50ef) 'Precio unitario con impuestos incluidos 
-            ' When c860d96931e612f546f142f4c1a42a209 is False, the tax column is added to the
+            ' When precioConIva is False, the tax column is added to the
             ' price column. For example, 100 + 13 shows 113.
-            If Not c860d96931e612f546f142f4c1a42a209 Then 'para ver el precio sin impuestos y el precio con impuestos
+            If Not precioConIva Then 'para ver el precio sin impuestos y el precio con impuestos
                 datos.Numerico2 = dtr(My.Resources.f89b0460f230fbde39066d4a721cc50ef) + dtr(My.Resources.ff67f98811e18e9e11b5f99253e9d5b04)
             End If
             datos.Numerico3 = dtr(My.Resources.ff67f98811e18e9e11b5f99253e9d5b04) 'Impuestos sin el descuento
             ' Texto29 must follow the same flag as Numerico2, so the label matches the price that
             ' is printed.
-            If c860d96931e612f546f142f4c1a42a209 Then       'para ver el precio sin impuestos
+            If precioConIva Then       'para ver el precio sin impuestos
                 datos.Texto29 = My.Resources.ff786006e5fe3c5ce1e95040bcb9f05e2
             Else        'para ver el precio con impuestos
                 datos.Texto29 = My.Resources.f1749b844f8c02b1da24f135528294174
             End If
             datos.Numerico6 = dtr(My.Resources.f7618da4601b6cad65bc9daef7341c2d4)  'importe total
 
-            ' Logo order: the path in cd80fbdfd88ad9f2476e574f7f1932f1c first, then the file under
+            ' Logo order: the path in rutaLogo first, then the file under
             ' the startup folder. If neither exists, Texto35 stays unset and the ticket has no
             ' logo.
-            If IO.File.Exists(cd80fbdfd88ad9f2476e574f7f1932f1c) Then
-                datos.Texto35 = cd80fbdfd88ad9f2476e574f7f1932f1c
+            If IO.File.Exists(rutaLogo) Then
+                datos.Texto35 = rutaLogo
             Else
                 If IO.File.Exists(Application.StartupPath & My.Resources.fd048eac87397612b54eb833feaec5f85) Then
-                    ' The fallback path is kept in c76d87531c1e37aac45b005604f009f18 as well as on
+                    ' The fallback path is kept in rutaLogoDefecto as well as on
                     ' the row.
-                    c76d87531c1e37aac45b005604f009f18 = Application.StartupPath & My.Resources.fd048eac87397612b54eb833feaec5f85
-                    datos.Texto35 = c76d87531c1e37aac45b005604f009f18
+                    rutaLogoDefecto = Application.StartupPath & My.Resources.fd048eac87397612b54eb833feaec5f85
+                    datos.Texto35 = rutaLogoDefecto
                 End If
             End If
 
@@ -208,7 +208,7 @@ Partial Public Class ImprimirFactura_VF_T
         ' Descripcion is spliced into the SQL text three times. Only the id is appended after it.
         SQL = My.Resources.f6c199b915fbb952bcafd301a235445f0 & Descripcion & My.Resources.f05427f4ea060e81d255410efe84c2854 & Descripcion & My.Resources.fb3dcffc2a3c50c0f9d28dfca90efaae2 & Descripcion & My.Resources.f95dd62e1bdcf3e4cddfcd01a464866e8 & id
 
-        Dim dtr As DataTableReader = c2efa21e59b24e3fc8bb2740fce896b34.ConsultaBD_DataTableReader(SQL)
+        Dim dtr As DataTableReader = oConexionNet.ConsultaBD_DataTableReader(SQL)
 
         If dtr.Read Then
 
