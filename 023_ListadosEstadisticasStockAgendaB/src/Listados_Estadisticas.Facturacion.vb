@@ -284,7 +284,7 @@ Partial Public Class Listados_Estadisticas
         If informe IsNot Nothing Then
             CloseReportInstance(informe)
         ElseIf ventanaEspera IsNot Nothing Then
-            ventanaEspera.c207405bce0d6d2a6825a4483c10627a8()
+            ventanaEspera.CerrarVentana()
         End If
         'Se liberan recursos
         Application.DoEvents()

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Lo que llaman además en esta ventana de espera las partes que colorean y miden con otras clases: 023, 041 y 047 con
 ''' Utilidades.Colorear y Utilidades.Redimensionar, 008 con el Colorear y el Redimensionar de PostgreSQL (003); 023 y
-''' 047 con un séptimo argumento. Y el cierre con el nombre de cada una (el oculto de 023, Cerrar de 008, CerrarEspera
+''' 047 con un séptimo argumento. Y el cierre con el nombre de cada una (CerrarVentana de 023, Cerrar de 008, CerrarEspera
 ''' de 047).
 ''' </summary>
 Partial Public Class frmEspera
@@ -16,7 +16,7 @@ Partial Public Class frmEspera
     End Sub
 
     ''' <summary>Cierra la espera (el nombre es el del código que la llama).</summary>
-    Public Sub c207405bce0d6d2a6825a4483c10627a8()
+    Public Sub CerrarVentana()
         Me.Close()
     End Sub
 
