@@ -1,4 +1,4 @@
-' Lo que usa la impresión de facturas (ImprimirFactura_VF_T) y no estaba: los nombres con que sus ficheros muestran el
+' Lo que usa la impresión de facturas (ImprimirFactura_VF_T): los nombres con que sus ficheros muestran el
 ' informe (es iniciarInforme), la conexión que leen con otros nombres y los textos de importes e impuestos.
 Partial Public Class ImprimirFactura_VF_T
 

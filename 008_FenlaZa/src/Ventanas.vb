@@ -1,4 +1,4 @@
-' Las ventanas que 008 abre y que no están en sus ficheros: las fechas del listado de ventas, la lista de errores de
+' Las ventanas que 008 abre: las fechas del listado de ventas, la lista de errores de
 ' envío, el reenvío de un ticket, el visor del listado (sobre el sustituto de stubs/VisorInformes) y el aviso de que no
 ' hay datos. Disposición sencilla en código. La espera es la de 055 (frmEspera, importada en el .vbproj).
 

@@ -1,6 +1,6 @@
 Imports Npgsql
 
-' Los métodos que llaman los ficheros de frmConsultaFacturasVF y no estaban: la carga de series, filtros y estado del
+' Los métodos que llaman los ficheros de frmConsultaFacturasVF: la carga de series, filtros y estado del
 ' código QR, los cargadores de la rejilla por estado del envío (tablas facturas, facturas_anuladas y
 ' z_factura_emitida_xml), el formato de la rejilla y la factura en PDF.
 Partial Public Class frmConsultaFacturasVF

@@ -1,5 +1,5 @@
-' Constantes, textos y ajustes que usa la parte SMS y que no están en el primer commit (ni en otra parte con otro
-' nombre). Los valores salen de quien los usa: los nombres de columna son los de las rejillas de los diseñadores, los
+' Constantes, textos y ajustes que usa la parte SMS.
+' Los valores salen de quien los usa: los nombres de columna son los de las rejillas de los diseñadores, los
 ' tipos de listado los que pasa frmInformes a frmListados, el idioma de serie el del programa ("esp").
 Namespace Global.AppGlobals
     Module ConstantesSMS

@@ -1,4 +1,4 @@
-' Ventanas que la parte SMS abre y que no están en el primer commit: la búsqueda de clientes (Buscar.Clientes) y el
+' Ventanas que la parte SMS abre: la búsqueda de clientes (Buscar.Clientes) y el
 ' gráfico de envíos (frmGrafico). La búsqueda de 041 (en Controles) es otra clase del mismo nombre, con otra tabla y
 ' otra respuesta: los llamadores de 047 ven ésta, la de su ensamblado. La espera es la de 055 (frmEspera, importada en
 ' el .vbproj); el nombre antiguo de la configuración regional (ConfRegional.frm_Principal) está en 043 (OtrosNombres.vb).

@@ -1,5 +1,5 @@
-' Diseño de frmCitas: el primer commit trae sus controles (frmCitas.vb) pero no su InitializeComponent; aquí se
-' crean en la disposición más sencilla y se unen los eventos a los métodos de frmCitas.2 y frmCitas.3.
+' Diseño de frmCitas: sus controles están en frmCitas.vb; aquí se
+' crean en la disposición más sencilla y se unen los eventos a los métodos de frmCitas.Rejilla y frmCitas.Envio.
 Partial Public Class frmCitas
 
     Private Sub InitializeComponent()

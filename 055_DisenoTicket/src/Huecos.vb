@@ -1,4 +1,4 @@
-' Lo que las clases de 055 usan y no estaba en el repositorio: la creación de frmPrincipal (New e Instance, que llama
+' Lo que las clases de 055 usan: la creación de frmPrincipal (New e Instance, que llama
 ' 058) y sus botones, ConfPropinas, los ayudantes de frmAvisoImpresora y de Imprimir, y frmSelFormaPago.
 
 Namespace Global.Resources
@@ -88,7 +88,7 @@ Partial Public Class Imprimir
 End Class
 
 ''' <summary>
-''' La elección de la forma de pago de una venta cerrada (frmModificar, cmdFormaPago) no estaba en el repositorio:
+''' La elección de la forma de pago de una venta cerrada (frmModificar, cmdFormaPago):
 ''' ventana sencilla que se cierra sin cambiar la venta (HaModificado queda False).
 ''' </summary>
 Public Class frmSelFormaPago

@@ -1,4 +1,4 @@
-' Lo que las partes de Imprimir usan y no estaba en el repositorio (sus otros ficheros parciales): el estado del
+' Lo que las partes de Imprimir usan (sus otros ficheros parciales): el estado del
 ' trabajo de impresión, las líneas de texto del ticket (anchos, columnas, separadores, centrado) y las consultas de la
 ' venta. Las tablas y columnas del motor están entre sus textos ocultos (ResourceStrings): las consultas de aquí no
 ' tienen SQL que enviar y responden como sin datos ("", 0, False); las opciones de diseño quedan en su valor de serie.

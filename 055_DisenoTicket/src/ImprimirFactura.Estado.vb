@@ -1,4 +1,4 @@
-' Lo que ImprimirFactura usa y no estaba en el repositorio: su constructor, su estado y las variantes de la factura
+' Lo que ImprimirFactura usa: su constructor, su estado y las variantes de la factura
 ' que llaman las cajas (A5, "10", ticket resumen y abono). Las filas de la factura las graba CrearFactura; el informe
 ' que las muestra (frmGrafico, con su DataSet tipado) queda fuera de la compilación (README).
 Imports System.Data.OleDb

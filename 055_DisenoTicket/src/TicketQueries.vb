@@ -1,4 +1,4 @@
-' Las consultas del motor de impresión sobre la venta (TicketQueries) no estaban en el repositorio. Sus tablas y
+' Las consultas del motor de impresión sobre la venta (TicketQueries). Sus tablas y
 ' columnas son las del SQL oculto del motor (ResourceStrings): no hay consulta que enviar, y cada una responde como
 ' sin datos ("", 0, False).
 Imports UtilidadesNet

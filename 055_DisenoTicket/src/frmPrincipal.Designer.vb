@@ -1,4 +1,4 @@
-' Diseñador de frmPrincipal: no estaba en el repositorio. Disposición sencilla: los botones arriba, en dos filas, y
+' Diseñador de frmPrincipal. Disposición sencilla: los botones arriba, en dos filas, y
 ' cada control del diseño en una rejilla con su nombre al lado, todo en el ancho de la pantalla; los paneles de sección,
 ' imágenes y etiquetas numeradas se crean sin mostrarse (sus textos e imágenes estaban en el .resx que falta).
 Partial Public Class frmPrincipal
