@@ -15,10 +15,8 @@ Partial Public Class Imprimir
                 Dim strImp As String = ResourceStrings.DecodeString(32009)
                 strImpresHosteleria = ObtenerFuenteTicket()
                 fuenteimpresHost = 16
-                fuenteimpresHost = System.Convert.ToSingle(fuenteimpresHost)
                 tamfuenteimpresHost = System.Convert.ToSingle(ObtenerTamanoLetraTicket())
                 tamfuenteimpresHost /= 10
-                tamfuenteimpresHost = System.Convert.ToSingle(tamfuenteimpresHost)
                 Dim Fuente As Font = New Font(strImpresHosteleria, fuenteimpresHost)
                 Dim FuenteNEg As Font = New Font(strImpresHosteleria, tamfuenteimpresHost)
                 Dim FuenteNegB As Font = New Font(strImpresHosteleria, fuenteimpresHost, FontStyle.Bold)

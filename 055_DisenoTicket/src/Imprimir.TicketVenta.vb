@@ -25,10 +25,8 @@ Partial Public Class Imprimir
         pwFuente = ObtenerNombreFuente()
         QueTamFuente = Convert.ToSingle(fuente_tamano_GrupoProducto())
         QueTamFuente /= 10
-        QueTamFuente = Convert.ToSingle(QueTamFuente)
         TamFuenteDetalle = Convert.ToSingle(fuente_tamano_Detalle())
         TamFuenteDetalle /= 10
-        TamFuenteDetalle = Convert.ToSingle(TamFuenteDetalle)
 
         ' Every later truncation, padding and alignment uses this reduced width. For example, a
         ' width of 42 becomes 41 for the matching font and 39 for any other font.

@@ -52,11 +52,9 @@ Partial Public Class Imprimir
         ' follows the same rule.
         tamanyoFuentePrincipal = Convert.ToSingle(obtenerTamanyoTextoCocina())
         tamanyoFuentePrincipal = tamanyoFuentePrincipal / 10
-        tamanyoFuentePrincipal = Convert.ToSingle(tamanyoFuentePrincipal)
 
         tamanyoFuentePrincipalPeq = Convert.ToSingle(obtenerTamanyoTextoCocinaPeq())
         tamanyoFuentePrincipalPeq = tamanyoFuentePrincipalPeq / 10
-        tamanyoFuentePrincipalPeq = Convert.ToSingle(tamanyoFuentePrincipalPeq)
 
         Dim RegularFont As New System.Drawing.Font(fuentePrincipal, tamanyoFuentePrincipal)
         Dim RegularFontPeq As New System.Drawing.Font(fuentePrincipal, tamanyoFuentePrincipalPeq)

@@ -1,4 +1,3 @@
-Imports another = UtilidadesNet
 Imports System.Data.OleDb
 
 Partial Public Class frmPrincipal
