@@ -304,7 +304,7 @@ Partial Public Class Imprimir
                     ' The prefix and its joiner are added only when the prefix is non-empty;
                     ' otherwise the bare description prints.
                     If imprimirPrefijo Then
-                        Dim prefijo As String = ReadValueById(CLng(dr(ResourceStrings.DecodeString(26500))))
+                        Dim prefijo As String = ObtenerNombreArticulo(CLng(dr(ResourceStrings.DecodeString(26500))))
                         descripcion = IIf(prefijo.Length > 0, prefijo & ResourceStrings.DecodeString(33953), "") & descripcion
                     End If
                     ' Zero-amount lines get the filler string in both price columns instead of

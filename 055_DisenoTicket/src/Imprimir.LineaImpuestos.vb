@@ -31,7 +31,7 @@ Partial Public Class Imprimir
     ''' <summary>
     ''' Returns an empty string when no row matches or DESCRIPCION is NULL.
     ''' </summary>
-    Private Function ReadValueById(ByVal codigo As Long) As String
+    Private Function ObtenerNombreArticulo(ByVal codigo As Long) As String
         Dim nombre_art As String = ""
         Dim sql = "SELECT DESCRIPCION FROM ARTICULOS WHERE CODIGO_ARTICULO=" & CStr(codigo)
         Dim dtb As DataTableReader = _connection.ConsultaBD_DataTableReader(sql)

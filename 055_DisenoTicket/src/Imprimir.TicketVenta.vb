@@ -439,7 +439,7 @@ Partial Public Class Imprimir
                 Dim precio As Double = ds(ResourceStrings.DecodeString(33924))
                 Dim descripcion As String = ds(ResourceStrings.DecodeString(6000))
                 If ConPrefijo Then
-                    Dim prefijo As String = ReadValueById(CLng(ds(ResourceStrings.DecodeString(26500))))
+                    Dim prefijo As String = ObtenerNombreArticulo(CLng(ds(ResourceStrings.DecodeString(26500))))
                     ' The separator is added only when a prefix exists.
                     descripcion = IIf(prefijo.Length > 0, prefijo & ResourceStrings.DecodeString(33953), "") & descripcion
                 End If

@@ -483,7 +483,7 @@ Partial Public Class Imprimir
                     Dim dPrecio As Double = CDbl(varDataReader1.Item(DecodeString(33924)))
                     Dim sDescripcion As String = CStr(varDataReader1.Item(DecodeString(6000)))
                     If bMostrarCodigo Then
-                        Dim sCodigo As String = ReadValueById(CLng(varDataReader1.Item(DecodeString(26500))))
+                        Dim sCodigo As String = ObtenerNombreArticulo(CLng(varDataReader1.Item(DecodeString(26500))))
                         sDescripcion = IIf(sCodigo.Length > 0, sCodigo & DecodeString(33953), "") & sDescripcion
                     End If
                     ' A zero amount prints blank price and amount columns.
