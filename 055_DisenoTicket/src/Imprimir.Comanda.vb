@@ -7,9 +7,9 @@ Partial Public Class Imprimir
 
         Dim ComandoSqlEmpresa As String = ResourceStrings.DecodeString(40435) & _Ventas & ResourceStrings.DecodeString(40635) & _IdImpresoraCocina
 
-        Dim Dr_777 As DataTableReader = _connection.ConsultaBD_DataTableReader(ComandoSqlEmpresa)
-        If Dr_777.Read Then
-            Dim ImpresionTickets As Long = IIf(IsDBNull(Dr_777(ResourceStrings.DecodeString(40678))), -1, Dr_777(ResourceStrings.DecodeString(40678)))
+        Dim LectorEmpresa As DataTableReader = _connection.ConsultaBD_DataTableReader(ComandoSqlEmpresa)
+        If LectorEmpresa.Read Then
+            Dim ImpresionTickets As Long = IIf(IsDBNull(LectorEmpresa(ResourceStrings.DecodeString(40678))), -1, LectorEmpresa(ResourceStrings.DecodeString(40678)))
             If ImpresionTickets > 0 Then
 
                 Dim Indicador As String = ResourceStrings.DecodeString(32009)
@@ -274,7 +274,7 @@ Partial Public Class Imprimir
                 Next
             End If
         End If
-        Dr_777.Close()
+        LectorEmpresa.Close()
 
         Return Resultado
     End Function
