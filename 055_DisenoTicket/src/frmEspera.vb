@@ -3,7 +3,7 @@
 ''' one second or longer.
 ''' </summary>
 Public Class frmEspera
-    ' Los que llaman colorean y miden con clases de otros nombres (frmEspera.Desde023.vb): se llaman por su nombre.
+    ' Los que llaman colorean y miden con clases de otros nombres (frmEspera.OtrosNombres.vb): se llaman por su nombre.
     Private _colorear As Object
     Private _redim As Object
     Private _idioma As String
