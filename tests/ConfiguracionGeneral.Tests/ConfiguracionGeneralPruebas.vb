@@ -12,6 +12,8 @@ Public Class ConfiguracionGeneralPruebas
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each ventana In Application.OpenForms.Cast(Of Form).ToList() : ventana.Close() : ventana.Dispose() : Next
+        ' Lo que dejan en la cola las ventanas cerradas (la de la licencia se cierra sola) terminaría el próximo ShowDialog.
+        Application.DoEvents()
         conexion.Close()
     End Sub
 
