@@ -487,12 +487,12 @@ Namespace Billing
         End Class
 
         ''' <summary>
-        ''' IsActive is set only at construction. Changing a listing's state means building a new
+        ''' IsActive is set only at construction. Changing a payment method's state means building a new
         ''' instance.
         ''' </summary>
         Public Class PaymentMethod
             Private _id As String
-            Private _note As String
+            Private _nombre As String
             Private _symbol As String
             Private _exchange As String
             Private _currency As String
@@ -502,9 +502,9 @@ Namespace Billing
             ''' activeValue is the last argument, after the five strings. The strings are not
             ''' checked, just as in the other holders.
             ''' </summary>
-            Public Sub New(ByVal idValue As String, ByVal noteValue As String, ByVal symbolValue As String, ByVal exchangeValue As String, ByVal currencyValue As String, ByVal activeValue As Boolean)
+            Public Sub New(ByVal idValue As String, ByVal nombreValue As String, ByVal symbolValue As String, ByVal exchangeValue As String, ByVal currencyValue As String, ByVal activeValue As Boolean)
                 _id = idValue
-                _note = noteValue
+                _nombre = nombreValue
                 _symbol = symbolValue
                 _exchange = exchangeValue
                 _currency = currencyValue
@@ -517,9 +517,9 @@ Namespace Billing
                 End Get
             End Property
 
-            Public ReadOnly Property Note As String
+            Public ReadOnly Property Nombre As String
                 Get
-                    Return _note
+                    Return _nombre
                 End Get
             End Property
 

@@ -68,7 +68,7 @@ Partial Public Class frmCobrar
 
     Private Sub botonBoton_Click(sender As Object, contenedor As PanelTactil.ObjetoPanel)
         With CType(contenedor.Valor, Billing.GlobalState.PaymentMethod)
-            SeleccionFPago(.Id, .Note)
+            SeleccionFPago(.Id, .Nombre)
         End With
     End Sub
 

@@ -21,67 +21,67 @@ Partial Public Class frmCobrar
                 If _paymentItems.Count > 0 Then
                     ' The list holds Object, so .Valor is resolved by late binding at run time.
                     With CType(_paymentItems(0).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F2
                 If _paymentItems.Count >= 2 Then
                     With CType(_paymentItems(1).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F3
                 If _paymentItems.Count >= 3 Then
                     With CType(_paymentItems(2).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F4
                 If _paymentItems.Count >= 4 Then
                     With CType(_paymentItems(3).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F5
                 If _paymentItems.Count >= 5 Then
                     With CType(_paymentItems(4).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F6
                 If _paymentItems.Count >= 6 Then
                     With CType(_paymentItems(5).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F7
                 If _paymentItems.Count >= 7 Then
                     With CType(_paymentItems(6).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F8
                 If _paymentItems.Count >= 8 Then
                     With CType(_paymentItems(7).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F9
                 If _paymentItems.Count >= 9 Then
                     With CType(_paymentItems(8).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F10
                 If _paymentItems.Count >= 10 Then
                     With CType(_paymentItems(9).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
             Case Keys.F11
                 If _paymentItems.Count >= 11 Then
                     With CType(_paymentItems(10).Valor, GlobalState.PaymentMethod)
-                        SeleccionFPago(.Id, .Note)
+                        SeleccionFPago(.Id, .Nombre)
                     End With
                 End If
 
@@ -145,7 +145,7 @@ Partial Public Class frmCobrar
             While .Read
 
                 ' The PaymentMethod is kept as the panel object's Objeto, and the F-key handler reads
-                ' its Id and Note back from there.
+                ' its Id and Nombre back from there.
                 Dim fPago As New GlobalState.PaymentMethod(.Item("codigo_forma_pago").ToString, .Item("nombre_forma_pago").ToString, .Item("descripcion").ToString, .Item("PathImagen").ToString, .Item("fuente").ToString, True)
 
                 Dim colorBack As Color
@@ -162,7 +162,7 @@ Partial Public Class frmCobrar
                 End If
 
                 ' intCont starts at 1, so the first row is captioned "F1 : " plus its Note.
-                objFPago = GlobalState.CreatePanelObject(fPago, "F" & intCont & " : " & fPago.Note, CStr(IIf(IsDBNull(.Item("descripcion")), "", .Item("descripcion"))), GlobalState.BorderColor, GlobalState.SuccessColor, colorBack, "", True)
+                objFPago = GlobalState.CreatePanelObject(fPago, "F" & intCont & " : " & fPago.Nombre, CStr(IIf(IsDBNull(.Item("descripcion")), "", .Item("descripcion"))), GlobalState.BorderColor, GlobalState.SuccessColor, colorBack, "", True)
                 objFPago.MostrarImagen = (GlobalState.HasPendingCredit)
 
                 intCont += 1
