@@ -165,7 +165,7 @@ Public Class CajaTextilPruebas
         Assert.Equal(6.0, CDbl(rejilla.Item(1, 0).Value))
         rejilla.CurrentCell = rejilla.Item(1, 0)
         Pulsar(tallas, "gridTCInfo_CellClick", New DataGridViewCellEventArgs(1, 0))
-        Assert.Equal("40", tallas._selectedEntry.Tag)
+        Assert.Equal("40", tallas._selectedEntry.Talla)
         Assert.Equal("C40R", tallas._selectedEntry.Source)
     End Sub
 

@@ -57,83 +57,79 @@ Namespace Billing
         End Class
 
         ''' <summary>
-        ''' Every value except Note is fixed once the constructor runs. A quote with new prices
+        ''' Every value except Nombre is fixed once the constructor runs. A product with new prices
         ''' needs a new instance.
         ''' </summary>
         Public Class Product
             Private _id As String
-            Private _note As String
+            Private _nombre As String
             Private _symbol As String
             Private _exchange As String
             Private _currency As String
             ''' <summary>
             ''' Prices are Double, which is binary floating point, so sums of decimal amounts can be
-            ''' slightly off; 0.1 + 0.2 does not equal 0.3 exactly. No check keeps Low at or below
-            ''' Open, Close and High.
+            ''' slightly off; 0.1 + 0.2 does not equal 0.3 exactly.
             ''' </summary>
-            Private _open As Double
-            Private _high As Double
+            Private _precio As Double
+            Private _stock As Double
             Private _low As Double
-            Private _close As Double
+            Private _iva As Double
             ''' <summary>
             ''' Set only through the constructor and read-only afterward.
             ''' </summary>
             Private _isFinal As Boolean
-            Private _tag As String
-            Private _category As String
+            Private _talla As String
+            Private _color As String
             Private _source As String
-            ''' <summary>
-            ''' No rule ties Bid to Ask. A Bid above Ask, zero or a negative value is stored as
-            ''' given.
-            ''' </summary>
-            Private _bid As Double
-            Private _ask As Double
+            Private _precioTalla As Double
+            Private _stockTalla As Double
 
             ''' <summary>
-            ''' Shorter overload for quotes with no tag, category or source. The overloads differ in
+            ''' Shorter overload for products with no talla, color or source. The overloads differ in
             ''' argument count (12 against 15), so calls resolve by count alone.
             ''' </summary>
-            Public Sub New(ByVal idValue As String, ByVal noteValue As String, ByVal symbolValue As String, ByVal exchangeValue As String, ByVal currencyValue As String, ByVal openValue As Double, ByVal highValue As Double, ByVal lowValue As Double, ByVal closeValue As Double, ByVal finalValue As Boolean, ByVal bidValue As Double, ByVal askValue As Double)
+            Public Sub New(ByVal idValue As String, ByVal nombreValue As String, ByVal symbolValue As String, ByVal exchangeValue As String, ByVal currencyValue As String, ByVal precioValue As Double, ByVal stockValue As Double, ByVal lowValue As Double, ByVal ivaValue As Double, ByVal finalValue As Boolean, ByVal precioTallaValue As Double, ByVal stockTallaValue As Double)
                 _id = idValue
-                _note = noteValue
+                _nombre = nombreValue
                 _symbol = symbolValue
                 _exchange = exchangeValue
                 _currency = currencyValue
-                _open = openValue
-                _high = highValue
+                _precio = precioValue
+                _stock = stockValue
                 _low = lowValue
-                _close = closeValue
+                _iva = ivaValue
                 _isFinal = finalValue
-                ' This overload always stores the fixed string "999" in Tag, Category and Source,
+                ' This overload always stores the fixed string "999" in Talla, Color and Source,
                 ' so objects built here never return Nothing for those three properties. Code that
                 ' needs real values must use the fifteen-argument overload.
-                _tag = "999"
-                _category = "999"
+                _talla = "999"
+                _color = "999"
                 _source = "999"
-                _bid = bidValue
-                _ask = askValue
+                _precioTalla = precioTallaValue
+                _stockTalla = stockTallaValue
             End Sub
 
             ''' <summary>
-            ''' Bid and Ask come after Tag, Category and Source here but straight after finalValue
-            ''' in the other overload. Keep that order in mind when moving a call between the two.
+            ''' PrecioTalla and StockTalla come after Talla, Color and Source here but straight after
+            ''' finalValue in the other overload. Keep that order in mind when moving a call between
+            ''' the two.
             ''' </summary>
-            Public Sub New(ByVal idValue As String, ByVal noteValue As String, ByVal symbolValue As String, ByVal exchangeValue As String, ByVal currencyValue As String, ByVal openValue As Double, ByVal highValue As Double, ByVal lowValue As Double, ByVal closeValue As Double, ByVal finalValue As Boolean, ByVal tagValue As String, ByVal categoryValue As String, ByVal sourceValue As String, ByVal bidValue As Double, ByVal askValue As Double)
+            Public Sub New(ByVal idValue As String, ByVal nombreValue As String, ByVal symbolValue As String, ByVal exchangeValue As String, ByVal currencyValue As String, ByVal precioValue As Double, ByVal stockValue As Double, ByVal lowValue As Double, ByVal ivaValue As Double, ByVal finalValue As Boolean, ByVal tallaValue As String, ByVal colorValue As String, ByVal sourceValue As String, ByVal precioTallaValue As Double, ByVal stockTallaValue As Double)
                 _id = idValue
-                _note = noteValue
+                _nombre = nombreValue
                 _symbol = symbolValue
                 _exchange = exchangeValue
                 _currency = currencyValue
-                _open = openValue
-                _high = highValue
+                _precio = precioValue
+                _stock = stockValue
                 _low = lowValue
-                _close = closeValue
+                _iva = ivaValue
                 _isFinal = finalValue
-                _tag = tagValue
-                _category = categoryValue
+                _talla = tallaValue
+                _color = colorValue
                 _source = sourceValue
-                _bid = bidValue
-                _ask = askValue
+                _precioTalla = precioTallaValue
+                _stockTalla = stockTallaValue
             End Sub
 
             Public ReadOnly Property Id As String
@@ -143,15 +139,15 @@ Namespace Billing
             End Property
 
             ''' <summary>
-            ''' Note is the only settable member, so it is the only part of an existing quote that
+            ''' Nombre is the only settable member, so it is the only part of an existing product that
             ''' can change after construction.
             ''' </summary>
-            Public Property Note As String
+            Public Property Nombre As String
                 Get
-                    Return _note
+                    Return _nombre
                 End Get
                 Set(ByVal value As String)
-                    _note = value
+                    _nombre = value
                 End Set
             End Property
 
@@ -173,15 +169,15 @@ Namespace Billing
                 End Get
             End Property
 
-            Public ReadOnly Property Open As Double
+            Public ReadOnly Property Precio As Double
                 Get
-                    Return _open
+                    Return _precio
                 End Get
             End Property
 
-            Public ReadOnly Property High As Double
+            Public ReadOnly Property Stock As Double
                 Get
-                    Return _high
+                    Return _stock
                 End Get
             End Property
 
@@ -191,9 +187,9 @@ Namespace Billing
                 End Get
             End Property
 
-            Public ReadOnly Property Close As Double
+            Public ReadOnly Property Iva As Double
                 Get
-                    Return _close
+                    Return _iva
                 End Get
             End Property
 
@@ -203,15 +199,15 @@ Namespace Billing
                 End Get
             End Property
 
-            Public ReadOnly Property Tag As String
+            Public ReadOnly Property Talla As String
                 Get
-                    Return _tag
+                    Return _talla
                 End Get
             End Property
 
-            Public ReadOnly Property Category As String
+            Public ReadOnly Property Color As String
                 Get
-                    Return _category
+                    Return _color
                 End Get
             End Property
 
@@ -221,15 +217,15 @@ Namespace Billing
                 End Get
             End Property
 
-            Public ReadOnly Property Bid As Double
+            Public ReadOnly Property PrecioTalla As Double
                 Get
-                    Return _bid
+                    Return _precioTalla
                 End Get
             End Property
 
-            Public ReadOnly Property Ask As Double
+            Public ReadOnly Property StockTalla As Double
                 Get
-                    Return _ask
+                    Return _stockTalla
                 End Get
             End Property
 

@@ -17,7 +17,7 @@ Namespace Caja_Textil
             Call lanzarPrincipal(tamaño, posicion)
             cargarfichadesdeBBDD()
             Me.Text = "A"
-            lblNomProd.Text = cBD.Note
+            lblNomProd.Text = cBD.Nombre
             lblNomProd.ForeColor = Color.DarkRed
         End Sub
         Private Sub cargarfichadesdeBBDD()
@@ -37,7 +37,7 @@ Namespace Caja_Textil
 
         Private Sub frmTallaColor_Load(sender As Object, e As EventArgs) Handles Me.Load
             ComprobarBBDD()
-            ' The form opens showing stock (False selects High), which matches the focus colour
+            ' The form opens showing stock (False selects Stock), which matches the focus colour
             ' given to btMuestraStock.
             MuestraGridListaTallasColores(False)
             btMuestraStock.BackColor = MiColores.ObtenerColor_Foco
@@ -96,7 +96,7 @@ Namespace Caja_Textil
                 Dim newrow As Integer = gridTCInfo.Rows.Add()
                 gridTCInfo.Rows.Item(gridTCInfo.Rows.Count - 1).HeaderCell.Value = rs("Color")
                 ' COD_Color is kept in the header Tag. UbicarCelda compares it with each entry's
-                ' Category.
+                ' Color.
                 gridTCInfo.Rows.Item(gridTCInfo.Rows.Count - 1).HeaderCell.Tag = rs("COD_Color")
                 Dim colorFondo As New Color
                 colorFondo = Color.White
@@ -119,14 +119,14 @@ Namespace Caja_Textil
             For Each newtc In Lista_TC_Extendida
                 ' UbicarCelda always sets both values, so fila and col never carry over from the
                 ' previous entry.
-                UbicarCelda(fila, col, newtc.Tag, newtc.Category)
+                UbicarCelda(fila, col, newtc.Talla, newtc.Color)
                 If fila > -1 And col > -1 Then
-                    ' Open is the value shown for prices and High the value shown for stock.
+                    ' Precio is the value shown for prices and Stock the value shown for stock.
                     ' MostrarProducto reads them the same way.
                     If Precio = True Then
-                        gridTCInfo.Item(col, fila).Value = newtc.Open
+                        gridTCInfo.Item(col, fila).Value = newtc.Precio
                     Else
-                        gridTCInfo.Item(col, fila).Value = newtc.High
+                        gridTCInfo.Item(col, fila).Value = newtc.Stock
                     End If
                     gridTCInfo.Item(col, fila).Tag = newtc
                 End If
@@ -200,8 +200,8 @@ Namespace Caja_Textil
             frProducto.Visible = (0 = 0)
             txtTalla.Text = gridTCInfo.Columns(columna).HeaderText
             txtColor.Text = gridTCInfo.Rows(fila).HeaderCell.Value
-            txtStock.Text = tc.High
-            txtPrecio.Text = (tc.Open)
+            txtStock.Text = tc.Stock
+            txtPrecio.Text = (tc.Precio)
             lblNomProducto.Text = lblNomProd.Text
             Dim F_ENTRADACONTENIDOC As String = ""
             ' Returns 0 and leaves the date empty unless the first purchase row has an arrival

@@ -59,10 +59,10 @@ Partial Public Class frm_Caja
             txtCantidad.Visible = True
             txtCantidad.Text = "1"
 
-            ' Option Compare Text makes these comparisons case-insensitive. Only items whose Tag
-            ' or Category is "Venta" wait for a typed quantity; the rest are sold at once with
+            ' Option Compare Text makes these comparisons case-insensitive. Only items whose Talla
+            ' or Color is "Venta" wait for a typed quantity; the rest are sold at once with
             ' quantity 1.
-            If (prod.Tag <> "Venta" And prod.Category <> "Venta") Then
+            If (prod.Talla <> "Venta" And prod.Color <> "Venta") Then
                 Venta(item, CDbl(txtCantidad.Text), txtCod.Text, "BotonProd", True)
                 ' Clearing the tag stops a later Enter in the quantity box from selling the same
                 ' item again.

@@ -94,9 +94,9 @@ Partial Public Class frm_Caja
 
     ''' <summary>Muestra el producto encontrado y lo vende (pide la cantidad si la caja lo pide).</summary>
     Private Sub MostrarResultado(ByVal prod As Billing.GlobalState.Product)
-        lblNomProd.Text = prod.Note
+        lblNomProd.Text = prod.Nombre
         lblNomProd.Tag = prod
-        lblStock.Text = prod.High
+        lblStock.Text = prod.Stock
         txtCod.Text = prod.Id
         ActivaCantidad(prod)
     End Sub
@@ -110,31 +110,31 @@ Partial Public Class frm_Caja
         If elegirTalla AndAlso TieneTallas(prod.Id) Then
             Using frm As New frmTallaColor(New Point(fr_Hijo.Left, fr_Hijo.Top), fr_Hijo.Size, prod)
                 If frm.ShowDialog() <> DialogResult.OK OrElse frm._selectedEntry Is Nothing Then Exit Sub
-                prod = New Billing.GlobalState.Product(prod.Id, prod.Note, prod.Symbol, "", "", frm._selectedEntry.Bid, frm._selectedEntry.Ask, 0, prod.Close, False,
-                                                   frm._selectedEntry.Tag, frm._selectedEntry.Category, frm._selectedEntry.Source, frm._selectedEntry.Bid, frm._selectedEntry.Ask)
+                prod = New Billing.GlobalState.Product(prod.Id, prod.Nombre, prod.Symbol, "", "", frm._selectedEntry.PrecioTalla, frm._selectedEntry.StockTalla, 0, prod.Iva, False,
+                                                   frm._selectedEntry.Talla, frm._selectedEntry.Color, frm._selectedEntry.Source, frm._selectedEntry.PrecioTalla, frm._selectedEntry.StockTalla)
             End Using
         End If
         Dim empleado As Billing.GlobalState.PanelItem = TryCast(lbl_Empleado.Tag, Billing.GlobalState.PanelItem)
         Dim codEmpleado As String = If(empleado Is Nothing, "0", empleado.Id)
         _lineaVenta += 1
-        Dim importe As Double = Math.Round(prod.Open * cantidad, 2)
+        Dim importe As Double = Math.Round(prod.Precio * cantidad, 2)
         Billing.GlobalState.Connection2.GrabacionBD("INSERT INTO Factura_Temp (TIPO_DOC, SERIE_DOC, FACTURA, LINEA, CODIGO_EMPLEADO, TIPO_ITEM, CODIGO, TALLA, CANTIDAD_VENDIDA, PVP_UNIDAD, PRECIO_FINAL, PORCENTAJE_IVA, TOTAL_CON_IVA, CUENTA) VALUES ('TICKET', ?, ?, ?, ?, 'ARTICULO', ?, ?, ?, ?, ?, ?, ?, ?)",
-                                            Billing.GlobalState.DocumentSeries, Billing.GlobalState.MaxRecords, _lineaVenta, codEmpleado, prod.Id, prod.Tag, cantidad, prod.Open, importe, prod.Close, importe, prod.Category)
+                                            Billing.GlobalState.DocumentSeries, Billing.GlobalState.MaxRecords, _lineaVenta, codEmpleado, prod.Id, prod.Talla, cantidad, prod.Precio, importe, prod.Iva, importe, prod.Color)
         Dim fila As Integer = grid_Detalles.Rows.Add()
         With grid_Detalles.Rows(fila)
             .Cells(codigo_item.Index).Value = prod.Id
-            .Cells(nombre_item.Index).Value = prod.Note
-            .Cells(precio_unit_item.Index).Value = prod.Open
+            .Cells(nombre_item.Index).Value = prod.Nombre
+            .Cells(precio_unit_item.Index).Value = prod.Precio
             .Cells(unidades_item.Index).Value = cantidad
             .Cells(Precio.Index).Value = importe
             .Cells(codempleado_item.Index).Value = codEmpleado
             .Cells(nomempleado_item.Index).Value = lbl_Empleado.Text
             .Cells(tipo_venta_item.Index).Value = "ARTICULO"
             .Cells(indice_item.Index).Value = _lineaVenta
-            .Cells(impuesto_item.Index).Value = prod.Close
-            .Cells(CodTalla.Index).Value = prod.Tag
-            .Cells(CodColor.Index).Value = prod.Category
-            .Cells(tallaColor.Index).Value = Trim(prod.Tag & " " & prod.Category)
+            .Cells(impuesto_item.Index).Value = prod.Iva
+            .Cells(CodTalla.Index).Value = prod.Talla
+            .Cells(CodColor.Index).Value = prod.Color
+            .Cells(tallaColor.Index).Value = Trim(prod.Talla & " " & prod.Color)
         End With
         ActualizarTotal()
     End Sub
