@@ -450,28 +450,28 @@ Namespace Billing
         ''' Label and Size are fixed once the constructor runs.
         ''' </summary>
         Public Class PriceList
-            Private _label As String
+            Private _nombre As String
             ''' <summary>
             ''' Long rather than Integer lets sizes go past Integer.MaxValue (2,147,483,647, just
             ''' under 2 GiB) without overflow.
             ''' </summary>
             Private _size As Long
 
-            Public Sub New(ByVal labelValue As String, ByVal sizeValue As Long)
-                _label = labelValue
+            Public Sub New(ByVal nombreValue As String, ByVal sizeValue As Long)
+                _nombre = nombreValue
                 _size = sizeValue
             End Sub
 
             Public ReadOnly Property Label As String
                 Get
-                    Return _label
+                    Return _nombre
                 End Get
             End Property
 
             ''' <summary>El nombre de la tarifa que muestra la caja.</summary>
             Public ReadOnly Property NombreT As String
                 Get
-                    Return _label
+                    Return _nombre
                 End Get
             End Property
 
