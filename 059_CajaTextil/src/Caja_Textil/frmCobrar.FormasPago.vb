@@ -161,7 +161,7 @@ Partial Public Class frmCobrar
                     colorBack = GlobalState.GetPanelColor(intIndice)
                 End If
 
-                ' intCont starts at 1, so the first row is captioned "F1 : " plus its Note.
+                ' intCont starts at 1, so the first row is captioned "F1 : " plus its Nombre.
                 objFPago = GlobalState.CreatePanelObject(fPago, "F" & intCont & " : " & fPago.Nombre, CStr(IIf(IsDBNull(.Item("descripcion")), "", .Item("descripcion"))), GlobalState.BorderColor, GlobalState.SuccessColor, colorBack, "", True)
                 objFPago.MostrarImagen = (GlobalState.HasPendingCredit)
 
