@@ -1,4 +1,4 @@
-' Piezas que los ficheros de la parte usan y que el primer commit no trae.
+' Piezas que los ficheros de la parte usan.
 Imports System.Data.OleDb
 
 Namespace Global.Host

@@ -1,4 +1,4 @@
-' Piezas que los ficheros de 060 usan y que el primer commit no trae.
+' Piezas que los ficheros de 060 usan.
 
 Partial Public Class frm_Principal
     ' Controles que el diseño crea con estos nombres y que no se declaran en ningún fichero.
@@ -77,7 +77,7 @@ Partial Public Class frm_Principal
 End Class
 
 ' Las consultas y nombres de la configuración general que los Imports sitúan en ModCargarConfiguracion,
-' ModVariables y ClasesParametros, módulos que el primer commit no trae.
+' ModVariables y ClasesParametros.
 Public Module ModCargarConfiguracion
     ' Datos de la empresa y del modo de facturación (una fila).
     Public Const C_CargaConfiguracion As String = "SELECT * FROM ConfiguracionEmpresa"

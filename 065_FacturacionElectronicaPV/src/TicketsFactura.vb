@@ -1,7 +1,6 @@
-' Lo que el cobro de la caja de estética (020, frmCobrar_Estetica) llama de FacturacionElectronicaPV y no estaba en
-' ninguna parte: el ticket de una venta en PDF, para mandarlo por correo (la factura de la venta de ImprimirFactura_R y
-' ImprimirFacturaVF_R, en forma de ticket), y los tipos de sus campos de familia, componente y línea de pedido, que el
-' cobro declara y no usa.
+' Lo que el cobro de la caja de estética (020, frmCobrar_Estetica) llama de FacturacionElectronicaPV: el ticket de una
+' venta en PDF, para mandarlo por correo (la factura de la venta de ImprimirFactura_R y ImprimirFacturaVF_R, en forma de
+' ticket), y los tipos de sus campos de familia, componente y línea de pedido, que el cobro declara y no usa.
 
 ''' <summary>El ticket en PDF de una venta con los datos de TicketBAI.</summary>
 Public Class ImprimirFactura_T

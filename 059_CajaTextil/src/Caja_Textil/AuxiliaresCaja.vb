@@ -1,4 +1,4 @@
-' Clases y valores que la caja textil usa y no estaban en ninguna carpeta: el cajón de monedas del tique, el ticket
+' Clases y valores que la caja textil usa: el cajón de monedas del tique, el ticket
 ' regalo, los textos de los avisos, los formatos de fecha e importe, la versión de Windows del menú de administración,
 ' las formas de llamar a ConexionBD que sus ficheros usan y el sonido de código no encontrado. El buscador de clientes
 ' (Buscar.Clientes) es el de 041 (compilado en Controles).
