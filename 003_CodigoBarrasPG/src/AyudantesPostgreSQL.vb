@@ -1,7 +1,7 @@
 Imports Npgsql
 
 ''' <summary>
-''' Lo que 003 (y 004, que la usa) pide a la ConexionBD de PostgreSQL y no estaba: el constructor de tres argumentos y
+''' Lo que 003 (y 004, que la usa) pide a la ConexionBD de PostgreSQL: el constructor de tres argumentos y
 ''' Update_BD_Local de tres, que devuelve los registros cambiados. Campos_Valores es ya la lista SET (004 la empieza a
 ''' veces con una coma).
 ''' </summary>

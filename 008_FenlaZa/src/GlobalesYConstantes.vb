@@ -1,6 +1,6 @@
 Imports Npgsql
 
-' Lo que los ficheros de 008 usan y no traían: los globales del programa que carga la parte (Principal), las constantes
+' Lo que los ficheros de 008 usan: los globales del programa que carga la parte (Principal), las constantes
 ' con nombre de la facturación VeriFactu, las tablas y columnas de las facturas y la carpeta de ficheros auxiliares.
 
 ''' <summary>Los globales que 008 toma del programa que lo carga: la conexión de PostgreSQL y sus ayudantes.</summary>

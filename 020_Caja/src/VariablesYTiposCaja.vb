@@ -1,4 +1,4 @@
-' Piezas que los ficheros de 020 usan y no traen. Cada ventana de la caja lee la conexión, el
+' Piezas que los ficheros de 020 usan. Cada ventana de la caja lee la conexión, el
 ' disco, el procesador, el idioma y el redimensionador que le pasa el programa que la abre bajo un nombre propio
 ' (g_conexion, p01_ConexionPrincipal, A.Variables.conexionPrincipal, AccesoExt.conAccess, cn...): aquí están esos
 ' nombres, y VariablesCaja.Iniciar los llena todos con los mismos valores.

@@ -1,7 +1,7 @@
-' Lo que el cobro de la caja de restaurante (frmCobrar, su FinalizarVenta de frmCobrar.FinalizarVenta.vb) usa y no estaba en sus
-' ficheros: la venta de la caja de copas (038) como conBD_Local, la conexión, el disco y el procesador de la caja
+' Lo que el cobro de la caja de restaurante (frmCobrar, su FinalizarVenta de frmCobrar.FinalizarVenta.vb) usa: la venta de
+' la caja de copas (038) como conBD_Local, la conexión, el disco y el procesador de la caja
 ' (VariablesCaja) bajo los nombres con que los lee, el estado de la venta que le pone la caja que lo abre (la mesa, la
-' factura que se abona...) y los ayudantes que llama; y los manejadores de sus botones que nada unía.
+' factura que se abona...) y los ayudantes que llama; y los manejadores de sus botones.
 ' Los ajustes del ticket y de la facturación electrónica de la caja de restaurante (impresora, caracteres, envíos a
 ' TicketBAI o VeriFactu...) están en sus ajustes ocultos: valen lo de su tipo. Nada de 020 abre este cobro: la caja de
 ' restaurante (frmCajaTpv) sólo trae sus campos.

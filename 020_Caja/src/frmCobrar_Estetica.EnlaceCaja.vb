@@ -1,6 +1,6 @@
-' Lo que el cobro de estética usa y no estaba en sus ficheros: su diseño (Disposicion, con los marcos que se muestran
+' Lo que el cobro de estética usa: su diseño (Disposicion, con los marcos que se muestran
 ' juntos y el teclado), lo que le da la caja que lo abre (RecibeObjeto_AB_Ini, y su conexión, disco, procesador, idioma y
-' redimensionador bajo los nombres con que los lee), los ayudantes que llama y los manejadores que nada unía.
+' redimensionador bajo los nombres con que los lee), los ayudantes que llama y los manejadores.
 ' La caja graba la venta cuando el cobro termina (frm_Caja.GrabarVenta); el cobro deja la forma de pago, la entrega y el
 ' cambio. Sus ajustes (impresoras, facturación por red) y las tablas de vales y tarjetas regalo de sus ayudantes
 ' (g_Tabla_*, g_tCampo_*) están en los ajustes ocultos del programa: valen lo de su tipo ("" y False).

@@ -1,4 +1,4 @@
-' Lo que frmInfoConsumos usa y no estaba en sus ficheros. La ventana es de la caja de la clínica veterinaria: su
+' Lo que frmInfoConsumos usa. La ventana es de la caja de la clínica veterinaria: su
 ' programa (glb, la venta de los consumos, la ficha de empleados) no está en el repositorio; aquí hay un sustituto
 ' sencillo que deja correr el código de la ventana (consumos de internación sobre Items, ItemsPresupuesto y
 ' CargosConsumosInternados) sin hacer la venta.

@@ -1,4 +1,4 @@
-' Lo que los trozos de frm_Caja usan y no estaba en sus ficheros: su diseño (Disposicion), el estado que le da el
+' Lo que los trozos de frm_Caja usan: su diseño (Disposicion), el estado que le da el
 ' constructor, las opciones del programa que la abre y los métodos que llama. Las cadenas y números de
 ' ObtenerCadena y ObtenerConfiguracionRegistro están ocultos y no se suministran ("" y 0).
 Imports UtilidadesNet

@@ -1,6 +1,6 @@
 ' Lo que el código de la caja llama de su propio formulario: cargar salones y mesas en
 ' sus paneles táctiles, usar una mesa, mostrar la venta de una mesa, añadir un producto encontrado, limpiar la
-' pantalla, los pedidos remotos y la tableta. Escrito con las consultas y la forma de frmCombinarMesa (salones y
+' pantalla, los pedidos remotos y la tableta. Con las consultas y la forma de frmCombinarMesa (salones y
 ' mesas) y de CashDeskHelpers (paneles); lo que lee textos ocultos sigue leyéndolos.
 Imports PanelTactil2017
 Imports App.CashDeskHelpers

@@ -1,4 +1,4 @@
-' Lo que las partes de frmMenu usan y no declaran: los nombres con que cada parte llama a la conexión, los colores y
+' Lo que las partes de frmMenu usan: los nombres con que cada parte llama a la conexión, los colores y
 ' las utilidades (se unen aquí a los que asigna el constructor), la lista de menús, sus datos, sus platos y su grabación.
 Imports UtilidadesNet
 

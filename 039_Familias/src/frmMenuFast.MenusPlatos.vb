@@ -1,4 +1,4 @@
-' Lo que las partes de frmMenuFast usan y no declaran: los nombres con que cada parte llama a la conexión (Datos,
+' Lo que las partes de frmMenuFast usan: los nombres con que cada parte llama a la conexión (Datos,
 ' conServ), los colores (General) y la licencia (Licencias), que se unen aquí a los que crea el constructor; la lista de
 ' menús (TbFamiliasMenu), sus datos, sus platos (TbFamiliasMenuItems) y su grabación.
 Imports UtilidadesNet

@@ -1,4 +1,4 @@
-' Lo que las partes de frmPrincipal (la ficha de productos de restaurante) usan y no declaran: los campos del
+' Lo que las partes de frmPrincipal (la ficha de productos de restaurante) usan: los campos del
 ' constructor (frmPrincipal.Inicio), los nombres con que frmPrincipal.Ficha y frmPrincipal.Campos llaman a la
 ' conexión y a las utilidades (se unen aquí a los que crea el constructor), VariablesGlobales, el límite de
 ' productos y Instance, con la que la abre 014_Mantenimiento.
