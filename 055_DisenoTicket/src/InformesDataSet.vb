@@ -1,4 +1,4 @@
-' El informe de la factura (frmGrafico) usa el DataSet del mismo informe de Stock (009_Stock/src/Huecos.vb): estas
+' El informe de la factura (frmGrafico) usa el DataSet del mismo informe de Stock (009_Stock/src/EstadoEInformes.vb): estas
 ' clases son aquél con los nombres con que las crea el diseñador de frmGrafico.
 Public Class InformesDataSet
     Inherits Stock.InformesDataSet
