@@ -1,7 +1,7 @@
 Imports Npgsql
 
 ''' <summary>
-''' Lo que el primer commit de frmArbol llama y no trae: el diseño (InitializeComponent), la carga del árbol del
+''' Lo que frmArbol llama: el diseño (InitializeComponent), la carga del árbol del
 ''' manual (tablas categorias y textos), la búsqueda, la lectura en voz alta y el teclado en pantalla.
 ''' </summary>
 Partial Public Class frmArbol

@@ -1,4 +1,4 @@
-' Constantes de la facturación electrónica que usan las clases de 007 y no estaban en ninguna carpeta: nombres de
+' Constantes de la facturación electrónica que usan las clases de 007: nombres de
 ' tablas y columnas (las de los DataSet que ellas mismas crean), carpetas de los comprobantes, extensiones y las
 ' etiquetas de las respuestas de TicketBAI. Los valores salen de sus nombres y de cómo se usan.
 

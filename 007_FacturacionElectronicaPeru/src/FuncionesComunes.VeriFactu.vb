@@ -1,5 +1,5 @@
 ' Miembros de FuncionesComunes y FuncionesModificacionFacturas (007) que llaman las cajas, los mantenimientos y
-' frmDatosVF y no estaban en sus ficheros: los de VeriFactu, hechos como sus pares de TicketBAI.
+' frmDatosVF: los de VeriFactu, hechos como sus pares de TicketBAI.
 Partial Public Module FuncionesComunes
     Public claveCertificadoVeriFactu As String = ""
     Public NombrecertificadoVeriFactu As String = ""

@@ -1,4 +1,4 @@
-' Lo que la ficha de mascota llama y no estaba: el constructor e Instance, las constantes, los pasos de la aceptación
+' Lo que la ficha de mascota llama: el constructor e Instance, las constantes, los pasos de la aceptación
 ' y los botones.
 Partial Public Class frm_Principal
 

@@ -1,4 +1,4 @@
-' Lo que el cuadro de reservas llama y no estaba: el constructor, Instance (como lo abre 038) y salir.
+' Lo que el cuadro de reservas llama: el constructor, Instance (como lo abre 038) y salir.
 Partial Public Class frmPrincipal
 
     Public Sub New(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String)

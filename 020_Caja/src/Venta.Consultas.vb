@@ -1,4 +1,4 @@
-' La parte de Venta que no estaba en los ficheros de 020 (solo estaba GrabarDetalle_Abono): lo que llaman frm_Caja y
+' La parte de Venta que llaman frm_Caja y
 ' frmVentasActivas sobre las ventas abiertas (MovimAbiertos) y las cerradas (facturas_cabecera, como en 038).
 Imports UtilidadesNet
 

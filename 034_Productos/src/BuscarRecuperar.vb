@@ -1,5 +1,5 @@
-' Buscar.Productos y Recuperar.Productos: los diálogos que abren los botones Buscar y Recuperar de la ficha
-' (no están en ninguna carpeta). Leen los productos de la rejilla de la ficha (prod) y devuelven "código;nombre" del
+' Buscar.Productos y Recuperar.Productos: los diálogos que abren los botones Buscar y Recuperar de la ficha.
+' Leen los productos de la rejilla de la ficha (prod) y devuelven "código;nombre" del
 ' elegido, o "nulo".
 
 Namespace Buscar

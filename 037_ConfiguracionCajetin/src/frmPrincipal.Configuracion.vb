@@ -1,4 +1,4 @@
-' Lo que la configuración del cajetín necesita y no estaba: el constructor e Instance (como la abre 058), y la fila
+' Lo que la configuración del cajetín necesita: el constructor e Instance (como la abre 058), y la fila
 ' de configTicket de este equipo, que lee la caja (038): puertocajon (COM1..COM4, LPT1, LPT2, o con USB la
 ' impresora) y confcajon (los códigos de apertura separados por ";").
 Partial Public Class frmPrincipal

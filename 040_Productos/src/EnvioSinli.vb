@@ -1,4 +1,4 @@
-' Piezas de la importación SINLI que usan sus ventanas y lectores y que no están en ninguna carpeta.
+' Piezas de la importación SINLI que usan sus ventanas y lectores.
 
 Namespace Sinli
 ''' <summary>

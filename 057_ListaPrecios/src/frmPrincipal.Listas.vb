@@ -1,4 +1,4 @@
-' Lo que la ventana de listas de precios necesita y no estaba: el constructor e Instance, las listas (ListasPrecios)
+' Lo que la ventana de listas de precios necesita: el constructor e Instance, las listas (ListasPrecios)
 ' Y sus productos con el precio nuevo (ListasPreciosProductos; los productos y su precio de venta salen de prod).
 Partial Public Class frmPrincipal
 

@@ -1,4 +1,4 @@
-' El método de frmLupa que su constructor llama y que no estaba en sus ficheros, su botón de salir y los manejadores que
+' El método de frmLupa que su constructor llama, su botón de salir y los manejadores que
 ' la lista de eventos sin manejar del propietario da sin unir, como los de la lupa de la caja de copas (038): el
 ' teclado, los paneles de cambio, la carga, aceptar los cambios en la línea y borrarla.
 Partial Public Class frmLupa

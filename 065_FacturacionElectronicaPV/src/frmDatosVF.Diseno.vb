@@ -1,6 +1,6 @@
 ' Diseño de frmDatosVF: el diseñador no estaba en el repositorio. Crea cada control declarado en frmDatosVF.vb en una
 ' disposición sencilla (datos del emisor, tipo, ubicación, modo, impuestos, consentimiento, Guardar/Cancelar/Salir) y une
-' los manejadores que no tenían Handles. También los miembros que el formulario llama y no estaban.
+' los manejadores que no tenían Handles. También los miembros que el formulario llama.
 Partial Public Class frmDatosVF
     ''' <summary>Prefijo de las series 1 a 9 y de los nombres del esquema de la tabla emp (ninguno en OleDb).</summary>
     Private Const sU As String = ""

@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 
 ''' <summary>
-''' Lo que las otras partes de frmPrincipal llaman y no estaba escrito: constantes, la carga del
+''' Lo que las otras partes de frmPrincipal llaman: constantes, la carga del
 ''' formulario, los combos, el vaciado del panel y la grabación del servicio.
 ''' </summary>
 Partial Public Class frmPrincipal

@@ -1,4 +1,4 @@
-' Lo que el módulo compartido de la caja textil usa y no estaba en sus ficheros.
+' Lo que el módulo compartido de la caja textil usa.
 
 Namespace Billing
     Partial Module GlobalState

@@ -1,4 +1,4 @@
-' Nombres y piezas de SQL de la venta textil que el código usa y no estaban en sus ficheros: las columnas de la rejilla
+' Nombres y piezas de SQL de la venta textil que el código usa: las columnas de la rejilla
 ' de la venta (frm_Caja.grid_Detalles) que identifican una línea, las columnas de Factura_Temp y de
 ' DatosComplementarios_Incidencias, la tabla de ventas cerradas (Ventas_Cerradas) y los textos de las incidencias.
 Namespace Caja_Textil

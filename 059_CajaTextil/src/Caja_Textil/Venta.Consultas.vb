@@ -1,4 +1,4 @@
-' Lo que la venta textil usa y no estaba en sus ficheros: el constructor con la base, los números de factura y de venta,
+' Lo que la venta textil usa: el constructor con la base, los números de factura y de venta,
 ' la deuda del cliente, las modificaciones y el recargo de una venta cerrada, el impuesto, las comisiones compartidas
 ' entre empleados y los pasos del abono (consecutivo del detalle, stock, promoción).
 

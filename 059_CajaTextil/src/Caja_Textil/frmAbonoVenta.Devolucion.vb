@@ -1,4 +1,4 @@
-' Lo que la ventana de abono de la caja textil usa y no estaba en sus ficheros: los códigos de fila y de salida, las
+' Lo que la ventana de abono de la caja textil usa: los códigos de fila y de salida, las
 ' etiquetas del recargo de equivalencia, el paso de una línea de la venta a la rejilla del abono y los manejadores de
 ' la lista del propietario (carga, unidades a devolver, devolver una línea, aceptar).
 Namespace Caja_Textil

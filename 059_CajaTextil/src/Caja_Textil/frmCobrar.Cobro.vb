@@ -1,4 +1,4 @@
-' Lo que la ventana de cobro de la caja textil usa y no estaba en sus ficheros: su disposición (el diseñador no
+' Lo que la ventana de cobro de la caja textil usa: su disposición (el diseñador no
 ' estaba: se crean todos sus controles y se muestran los del cobro en una disposición sencilla), elegir la forma de
 ' pago, terminar la venta, los trabajos de arreglo y la caja del terminal.
 

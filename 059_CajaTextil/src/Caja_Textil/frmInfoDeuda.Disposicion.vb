@@ -1,4 +1,4 @@
-' Lo que el aviso de deuda de la caja textil usa y no estaba en sus ficheros.
+' Lo que el aviso de deuda de la caja textil usa.
 Namespace Caja_Textil
 Partial Public Class frmInfoDeuda
 

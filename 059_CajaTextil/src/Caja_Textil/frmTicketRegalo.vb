@@ -1,4 +1,4 @@
-' El ticket regalo de una venta (no estaba en ninguna carpeta): muestra sus líneas (Factura_Temp) sin precios e
+' El ticket regalo de una venta: muestra sus líneas (Factura_Temp) sin precios e
 ' Imprimir las manda a la impresora de tickets (la de la caja, o "Ticket").
 
 Namespace Caja_Textil

@@ -1,4 +1,4 @@
-' Lo que la ventana de la caja textil usa y no estaba en sus ficheros: el arranque de la ventana, la conexión de
+' Lo que la ventana de la caja textil usa: el arranque de la ventana, la conexión de
 ' informes, el nombre de la base, la venta de un producto por su código de barras o su código, el cliente, el empleado,
 ' la hora, los botones de la venta (nueva, empleado, ventas activas, buscar producto, terminar, opciones, cajetín) y
 ' los manejadores que nada unía.
