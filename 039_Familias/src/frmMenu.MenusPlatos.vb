@@ -68,7 +68,7 @@ Partial Public Class frmMenu
         End Get
     End Property
 
-    ''' <summary>El límite de la versión, con el nombre con que lo llama .4.</summary>
+    ''' <summary>El límite de la versión, con el nombre con que lo llama frmMenu.Edicion.vb.</summary>
     Private Function ComprobarLimiteItems(ByVal tabla As String) As Boolean
         Return util.ComprobarLimiteItems(tabla)
     End Function

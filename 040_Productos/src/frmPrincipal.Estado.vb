@@ -49,7 +49,7 @@ Partial Public Class frmPrincipal
         End Get
     End Property
 
-    ''' <summary>El límite de la versión (Utilidades1.ComprobarLimiteItems), con el nombre con que lo llama .3.</summary>
+    ''' <summary>El límite de la versión (Utilidades1.ComprobarLimiteItems), con el nombre con que lo llama frmPrincipal.Ficha.vb.</summary>
     Private ReadOnly Property ControlLimite As Utilidades1Net
         Get
             Return _util
