@@ -1,6 +1,6 @@
 Imports UtilidadesNet
 Imports PanelTactil2017
-Imports MyRuntimeSupport
+Imports My.Resources
 
 Namespace Almacenes
 Partial Public Class FrmAlmacenBase
