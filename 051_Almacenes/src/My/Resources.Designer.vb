@@ -24,8 +24,7 @@ Namespace My.Resources
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("Almacenes.Resources", GetType(Resources).Assembly)
-                    resourceMan = temp
+                    resourceMan = New Global.System.Resources.ResourceManager("Almacenes.Resources", GetType(Resources).Assembly)
                 End If
                 Return resourceMan
             End Get
