@@ -18,6 +18,10 @@ raiz = ET.parse(sys.argv[1]).getroot()
 total = sum(int(a.get('total', 0)) for a in raiz.iter('assembly'))
 fallos = sum(int(a.get('failed', 0)) + int(a.get('errors', 0)) for a in raiz.iter('assembly'))
 saltadas = sum(int(a.get('skipped', 0)) for a in raiz.iter('assembly'))
+for prueba in raiz.iter('test'):
+    if prueba.get('result') == 'Fail':
+        print('FALLO', prueba.get('name'), prueba.get('time'), (prueba.findtext('failure/message') or '').strip()[:500])
+        print('\n'.join((prueba.findtext('failure/stack-trace') or '').strip().splitlines()[:6]))
 print(f"{total - fallos - saltadas} passed, {fallos} failed" + (f", {saltadas} skipped" if saltadas else ""))
 sys.exit(1 if fallos or total == 0 else 0)
 PY
