@@ -8,7 +8,7 @@ Public Module Navegador
         Dim carpeta = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(carpeta)
         Dim abierto = Path.Combine(carpeta, "abierto.txt")
-        File.WriteAllText(Path.Combine(carpeta, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & abierto & vbLf)
+        File.WriteAllText(Path.Combine(carpeta, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & abierto & ".tmp && mv " & abierto & ".tmp " & abierto & vbLf)
         Process.Start("chmod", "+x " & Path.Combine(carpeta, "xdg-open")).WaitForExit()
         Dim rutas = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", carpeta & ":" & rutas)
