@@ -29,6 +29,9 @@ Public Class ServicioCreditos
     Public Shared Function Alojar(direccion As String) As ServiceHost
         Dim anfitrion As New ServiceHost(GetType(ServicioCreditos), New Uri(direccion))
         anfitrion.AddServiceEndpoint(GetType(IService1), New BasicHttpBinding(), "")
+        ' Sin la página de ayuda: en Mono es un segundo receptor en la misma dirección, que a veces se queda la petición
+        ' del programa y la deja sin respuesta hasta que vence su plazo (un minuto).
+        anfitrion.Description.Behaviors.Find(Of Description.ServiceDebugBehavior)().HttpHelpPageEnabled = False
         ' Mono deja un TransactionScope en el hilo que abre el ServiceHost (y las conexiones que se abran después en él
         ' fallan): se abre en un hilo propio.
         Dim fallo As Exception = Nothing
