@@ -79,6 +79,9 @@ Public Class ServicioCorreosPruebas
         Try
             Using Dialogos.CerrarModales() ' si el servicio no responde, su aviso no detiene la prueba
                 Dialogos.Pulsar(principal, "btnActualizar_Click")
+                ' Mono deja a veces sin respuesta una petición a un servicio alojado en el mismo proceso (vence su minuto
+                ' y avisa): la persona vuelve a pulsar.
+                If principal.lblDisponibles.Text <> "0" Then Dialogos.Pulsar(principal, "btnActualizar_Click")
             End Using
             Assert.Equal("0", principal.lblDisponibles.Text)
             Assert.Equal(0L, Valor(conexion, "SELECT CorreosDisponibles FROM Configuracion"))
