@@ -410,7 +410,7 @@ Public Class AbonoFacturaPV_T
 
         'obtenemos los valores de las etiquetas para cargar datos del qr
         Dim nROdOCUMENTO As String = xml_facturaFirmada.GetElementsByTagName(ConstantesModulos.NUM_DOCUMENTO_TBAI)(0).InnerText
-        Dim cadenaQR As String = direccionEmisor & ConstantesModulos.SEPARADOR_VALORES_QR_TBAI & DateTime.Now.ToString() & ConstantesModulos.SEPARADOR_VALORES_QR_TBAI & nROdOCUMENTO.Substring(0, 13) & ConstantesModulos.SEPARADOR_VALORES_QR_TBAI
+        Dim cadenaQR As String = direccionEmisor & ConstantesModulos.SEPARADOR_VALORES_QR_TBAI & DateTime.Now.ToString() & ConstantesModulos.SEPARADOR_VALORES_QR_TBAI & Left(nROdOCUMENTO, 13) & ConstantesModulos.SEPARADOR_VALORES_QR_TBAI
 
         Dim urlQR As String = FuncionesComunes.ObtenerWebQr(cadenaQR, tipoDocumento, numero_facturaRectificada, totalBruto, qr_TBAI, erroresValidacionServidorPruebasTicketBai)
 
@@ -431,13 +431,13 @@ Public Class AbonoFacturaPV_T
         cadenaQR += fact_caracter
 
         Dim n As Integer
-        n = Principal.bd.GrabacionBD("update abonos_tbai set url_qr = " & urlQR & " where idtbai = " & numAbono)
+        n = Principal.bd.GrabacionBD("update abonos_tbai set url_qr = ? where idtbai = " & numAbono, urlQR)
 
         Dim sql As String = ""
         sql = "update abonos_tbai set hash_TBAI=@" & cadenaQR & ";"
         sql = sql & " set TipoFac=" & tipoDocumento & ";"
         sql = sql & " set fecha_envio=#" & DateTime.Now.ToString("MM/dd/yyyy hh:mm:ss") & ";"
-        sql = sql & "@, TicketBai_num= @" & nROdOCUMENTO.Substring(0, 100) & ";"
+        sql = sql & "@, TicketBai_num= @" & Left(nROdOCUMENTO, 100) & ";"
         sql = sql & " set hora=#" & DateTime.Now.ToString("MM/dd/yyyy hh:mm:ss") & ";"
         Dim sqlWhere As String = "N_abono=" & numAbono
         n = Principal.bd.Update_BD_Local(ConstantesModulos.tabla_facturaselectronicas, sql, "", False, sqlWhere, False, "", "", "", -1)
