@@ -78,62 +78,64 @@ Partial Public Class frmAnalisisECorporal
             Dim Recs As Integer = Me.dataAdapter.Update(Me.Tabla)
         Else
             sNew = Me.Tabla.Rows(Me.Pos)
+            Dim valores As New List(Of Object)
 
             SqlOrden = ""
-            SqlOrden = SqlOrden & " peso='" & txtPeso.Text & "',"
-            SqlOrden = SqlOrden & " talla='" & txttalla.Text & "',"
-            SqlOrden = SqlOrden & " IMC='" & txt_imc.Text & "',"
-            SqlOrden = SqlOrden & " PG='" & txt_pgrasa.Text & "',"
-            SqlOrden = SqlOrden & " GV='" & txtgv.Text & "',"
-            SqlOrden = SqlOrden & " PAMD='" & txtpamd.Text & "',"
-            SqlOrden = SqlOrden & " pams='" & txtpams.Text & "',"
-            SqlOrden = SqlOrden & " PASI='" & txtpasi.Text & "',"
-            SqlOrden = SqlOrden & " PASD='" & txtpasd.Text & "',"
-            SqlOrden = SqlOrden & " gd='" & txt_gd.Text & "',"
-            SqlOrden = SqlOrden & " gi='" & txt_gi.Text & "',"
-            SqlOrden = SqlOrden & " bd='" & txt_bd.Text & "',"
-            SqlOrden = SqlOrden & " bi='" & txt_bi.Text & "',"
-            SqlOrden = SqlOrden & " ppantorrilla='" & txt_ppantorrilla.Text & "',"
-            SqlOrden = SqlOrden & " cc='" & txt_cc.Text & "',"
-            SqlOrden = SqlOrden & " cex='" & txt_cex.Text & "',"
-            SqlOrden = SqlOrden & " cp='" & txt_cp.Text & "',"
-            SqlOrden = SqlOrden & " ci='" & txt_ci.Text & "',"
-            SqlOrden = SqlOrden & " global='" & txt_global.Text & "',"
-            SqlOrden = SqlOrden & " TBP='" & txt_tbasal.Text & "',"
-            SqlOrden = SqlOrden & " vfat='" & txt_vfat.Text & "',"
-            SqlOrden = SqlOrden & " ph='" & txt_ph.Text & "',"
-            SqlOrden = SqlOrden & " ppierna='" & txt_ppierna.Text & "',"
-            SqlOrden = SqlOrden & " valc='" & txt_valc.Text & "',"
-            SqlOrden = SqlOrden & " pmuscular='" & txt_pmuscular.Text & "',"
-            SqlOrden = SqlOrden & " altura_silla='" & txt_altura_silla.Text & "',"
-            SqlOrden = SqlOrden & " t_mes='" & txt_tmes.Text & "',"
-            SqlOrden = SqlOrden & " t_M_agua='" & txt_t_mes_agua.Text & "',"
-            SqlOrden = SqlOrden & " t_M_proteinas='" & txt_t_mes_pro.Text & "',"
-            SqlOrden = SqlOrden & " t_M_minerales='" & txt_t_mes_min.Text & "',"
-            SqlOrden = SqlOrden & " edad_metabolica_exacta='" & txt_edad_metabolica_exacta.Text & "',"
-            SqlOrden = SqlOrden & " grasa_visceral='" & txt_grasa_visceral.Text & "',"
-            SqlOrden = SqlOrden & " dieta_equilibrada='" & c_dieta_equilibrada.Checked & "',"
-            SqlOrden = SqlOrden & " explicado_uso='" & c_explicadouso.Checked & "',"
-            SqlOrden = SqlOrden & " ck_platoh='" & ck_platoh.Checked & "',"
-            SqlOrden = SqlOrden & " ck_platosf='" & ck_platosf.Checked & "',"
-            SqlOrden = SqlOrden & " ck_platoproteina='" & ck_platoproteina.Checked & "',"
-            SqlOrden = SqlOrden & " ck_fruta='" & ck_fruta.Checked & "',"
-            SqlOrden = SqlOrden & " ck_picar='" & ck_picar.Checked & "',"
-            SqlOrden = SqlOrden & " ck_bocadillo='" & ck_bocadillo.Checked & "',"
-            SqlOrden = SqlOrden & " ck_aceite='" & ck_aceite.Checked & "',"
-            SqlOrden = SqlOrden & " ck_pfecha='" & c_pfecha.Checked & "',"
-            SqlOrden = SqlOrden & " ck_pgramos='" & c_pgramos.Checked & "',"
-            SqlOrden = SqlOrden & " fa_proteinas='" & c_fap.Checked & "',"
-            SqlOrden = SqlOrden & " fa_cabohidratos='" & c_faC.Checked & "',"
-            SqlOrden = SqlOrden & " fecha_visita='" & c_fechaviista.Text & "',"
-            SqlOrden = SqlOrden & " e_metabolica='" & c_emetabolica.Checked & "',"
-            SqlOrden = SqlOrden & " m_adiposa='" & c_msaturada.Checked & "',"
-            SqlOrden = SqlOrden & " sarcopenica='" & c_sarcopenica.Checked & "',"
-            SqlOrden = SqlOrden & " m_subcutanea='" & c_msubcutanea.Checked & "',"
-            SqlOrden = SqlOrden & " t_corta='" & c_tcortas.Text & "',"
-            SqlOrden = SqlOrden & " t_larga='" & c_tlargas.Text & "',"
+            SqlOrden = SqlOrden & " peso=?," : valores.Add(txtPeso.Text)
+            SqlOrden = SqlOrden & " talla=?," : valores.Add(txttalla.Text)
+            SqlOrden = SqlOrden & " IMC=?," : valores.Add(txt_imc.Text)
+            SqlOrden = SqlOrden & " PG=?," : valores.Add(txt_pgrasa.Text)
+            SqlOrden = SqlOrden & " GV=?," : valores.Add(txtgv.Text)
+            SqlOrden = SqlOrden & " PAMD=?," : valores.Add(txtpamd.Text)
+            SqlOrden = SqlOrden & " pams=?," : valores.Add(txtpams.Text)
+            SqlOrden = SqlOrden & " PASI=?," : valores.Add(txtpasi.Text)
+            SqlOrden = SqlOrden & " PASD=?," : valores.Add(txtpasd.Text)
+            SqlOrden = SqlOrden & " gd=?," : valores.Add(txt_gd.Text)
+            SqlOrden = SqlOrden & " gi=?," : valores.Add(txt_gi.Text)
+            SqlOrden = SqlOrden & " bd=?," : valores.Add(txt_bd.Text)
+            SqlOrden = SqlOrden & " bi=?," : valores.Add(txt_bi.Text)
+            SqlOrden = SqlOrden & " ppantorrilla=?," : valores.Add(txt_ppantorrilla.Text)
+            SqlOrden = SqlOrden & " cc=?," : valores.Add(txt_cc.Text)
+            SqlOrden = SqlOrden & " cex=?," : valores.Add(txt_cex.Text)
+            SqlOrden = SqlOrden & " cp=?," : valores.Add(txt_cp.Text)
+            SqlOrden = SqlOrden & " ci=?," : valores.Add(txt_ci.Text)
+            SqlOrden = SqlOrden & " global=?," : valores.Add(txt_global.Text)
+            SqlOrden = SqlOrden & " TBP=?," : valores.Add(txt_tbasal.Text)
+            SqlOrden = SqlOrden & " vfat=?," : valores.Add(txt_vfat.Text)
+            SqlOrden = SqlOrden & " ph=?," : valores.Add(txt_ph.Text)
+            SqlOrden = SqlOrden & " ppierna=?," : valores.Add(txt_ppierna.Text)
+            SqlOrden = SqlOrden & " valc=?," : valores.Add(txt_valc.Text)
+            SqlOrden = SqlOrden & " pmuscular=?," : valores.Add(txt_pmuscular.Text)
+            SqlOrden = SqlOrden & " altura_silla=?," : valores.Add(txt_altura_silla.Text)
+            SqlOrden = SqlOrden & " t_mes=?," : valores.Add(txt_tmes.Text)
+            SqlOrden = SqlOrden & " t_M_agua=?," : valores.Add(txt_t_mes_agua.Text)
+            SqlOrden = SqlOrden & " t_M_proteinas=?," : valores.Add(txt_t_mes_pro.Text)
+            SqlOrden = SqlOrden & " t_M_minerales=?," : valores.Add(txt_t_mes_min.Text)
+            SqlOrden = SqlOrden & " edad_metabolica_exacta=?," : valores.Add(txt_edad_metabolica_exacta.Text)
+            SqlOrden = SqlOrden & " grasa_visceral=?," : valores.Add(txt_grasa_visceral.Text)
+            SqlOrden = SqlOrden & " dieta_equilibrada=?," : valores.Add(c_dieta_equilibrada.Checked)
+            SqlOrden = SqlOrden & " explicado_uso=?," : valores.Add(c_explicadouso.Checked)
+            SqlOrden = SqlOrden & " ck_platoh=?," : valores.Add(ck_platoh.Checked)
+            SqlOrden = SqlOrden & " ck_platosf=?," : valores.Add(ck_platosf.Checked)
+            SqlOrden = SqlOrden & " ck_platoproteina=?," : valores.Add(ck_platoproteina.Checked)
+            SqlOrden = SqlOrden & " ck_fruta=?," : valores.Add(ck_fruta.Checked)
+            SqlOrden = SqlOrden & " ck_picar=?," : valores.Add(ck_picar.Checked)
+            SqlOrden = SqlOrden & " ck_bocadillo=?," : valores.Add(ck_bocadillo.Checked)
+            SqlOrden = SqlOrden & " ck_aceite=?," : valores.Add(ck_aceite.Checked)
+            SqlOrden = SqlOrden & " ck_pfecha=?," : valores.Add(c_pfecha.Checked)
+            SqlOrden = SqlOrden & " ck_pgramos=?," : valores.Add(c_pgramos.Checked)
+            SqlOrden = SqlOrden & " fa_proteinas=?," : valores.Add(c_fap.Checked)
+            SqlOrden = SqlOrden & " fa_cabohidratos=?," : valores.Add(c_faC.Checked)
+            SqlOrden = SqlOrden & " fecha_visita=?," : valores.Add(c_fechaviista.Text)
+            SqlOrden = SqlOrden & " e_metabolica=?," : valores.Add(c_emetabolica.Checked)
+            SqlOrden = SqlOrden & " m_adiposa=?," : valores.Add(c_msaturada.Checked)
+            SqlOrden = SqlOrden & " sarcopenica=?," : valores.Add(c_sarcopenica.Checked)
+            SqlOrden = SqlOrden & " m_subcutanea=?," : valores.Add(c_msubcutanea.Checked)
+            SqlOrden = SqlOrden & " t_corta=?," : valores.Add(c_tcortas.Text)
+            SqlOrden = SqlOrden & " t_larga=?" : valores.Add(c_tlargas.Text)
 
-            cn_trans.Update_BD_Local("analisi", SqlOrden, "", False, "UPDATE analisi SET " & sNew("TMB") & " WHERE idanalisi=" & cn_trans.Exploracion & ";", False, "", "", "", -1)
+            valores.Add(cn_trans.Exploracion)
+            cn_trans.GrabacionBD("UPDATE analisi SET" & SqlOrden & " WHERE idanalisi=?;", valores.ToArray())
 
         End If
 

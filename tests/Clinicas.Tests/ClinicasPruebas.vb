@@ -173,6 +173,14 @@ Public Class ClinicasPruebas
             Control(Of Button)(analisis, "btnRetroceder").PerformClick()
             Assert.Equal("71,5", Control(Of TextBox)(analisis, "txtPeso").Text)
             Assert.True(Control(Of CheckBox)(analisis, "ck_fruta").Checked)
+            ' Corregir el análisis que se ve lo graba sobre él, con un apóstrofo en un texto.
+            Control(Of TextBox)(analisis, "txtPeso").Text = "72"
+            Control(Of TextBox)(analisis, "c_tlargas").Text = "O'Brien"
+            Pulsar(analisis, "cmdAceptar_Click")
+            Assert.Equal("72", Valor(conexion, "SELECT peso FROM analisi WHERE idcliente = 5 AND idanalisi = 1"))
+            Assert.Equal("O'Brien", Valor(conexion, "SELECT t_larga FROM analisi WHERE idcliente = 5 AND idanalisi = 1"))
+            Control(Of Button)(analisis, "btnRetroceder").PerformClick()
+            Assert.True(Control(Of CheckBox)(analisis, "ck_fruta").Checked)
         End Using
     End Sub
 
