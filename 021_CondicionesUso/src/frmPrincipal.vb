@@ -4,7 +4,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Terms-of-use window. Each constructor must end in lanzarPrincipal, because that is where the
-''' controls are created.
+''' controls are created; only the parameterless one stops before it when no database is chosen.
 ''' </summary>
 Public Class frmPrincipal
 
@@ -55,6 +55,8 @@ Public Class frmPrincipal
     Sub New()
         ObtenerDisco_Procesador(_disco, _proc)
         AbroConexionBD()
+        ' With the dialog cancelled there is no database to read: the form closes as it loads.
+        If cn Is Nothing Then Return
         _conBD = New ConexionBD(cn)
         [ReDim] = New Redimensionar(cn, _disco, _proc)
         miColorear = New Colorear(cn, _disco, _proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
@@ -81,6 +83,7 @@ Public Class frmPrincipal
     End Sub
 
     Private Sub frmPrincipal_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If cn Is Nothing Then Me.Close() : Return
         _conBD = New ConexionBD(cn)
     End Sub
 

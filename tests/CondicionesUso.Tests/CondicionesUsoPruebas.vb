@@ -75,15 +75,22 @@ Public Class CondicionesUsoPruebas
         Assert.Equal(600, f.Width)
         Assert.Equal(400, f.Height)
         SalirCierra(f, "Salir")
+        ' Con el diálogo cancelado no hay base que leer: la ventana se cierra al abrirse.
+        elegir = ElegirFichero(Nothing)
+        Dim sinBase As New frmPrincipal()
+        elegir.Stop()
+        sinBase.Show()
+        Assert.True(sinBase.IsDisposed)
     End Sub
 
-    ' Escribe la ruta en el diálogo de ficheros modal y pulsa Abrir.
+    ' Escribe la ruta en el diálogo de ficheros modal y pulsa Abrir (sin ruta, pulsa Cancelar).
     Private Shared Function ElegirFichero(ruta As String) As Timer
         Dim temporizador As New Timer With {.Interval = 300}
         AddHandler temporizador.Tick,
             Sub()
                 For Each dialogo In Application.OpenForms.Cast(Of Form)().Where(Function(v) v.Modal).ToList()
                     temporizador.Stop()
+                    If ruta Is Nothing Then CType(dialogo.CancelButton, Button).PerformClick() : Continue For
                     Dim combo = Todos(dialogo).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                     combo.Text = ruta
                     CType(dialogo.AcceptButton, Button).PerformClick()
