@@ -44,6 +44,8 @@ Public Class frmComprobacionesCaja
         ObtenerDisco_Procesador(disc, proc)
 
         ObtenerConexion()
+        ' With the dialog cancelled there is no database to read: the form closes as it loads.
+        If conn_Informes Is Nothing Then Return
         conBD = New ConexionBD(conn_Informes)
         Redimen = New Redimensionar(conn_Informes, disc, proc)
         objColorear = New Colorear(conn_Informes, disc, proc, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name & "." & Me.GetType.ToString)
@@ -72,6 +74,7 @@ Public Class frmComprobacionesCaja
         Me.Close()
     End Sub
     Private Sub frmComprobacionesCaja_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If conn_Informes Is Nothing Then Me.Close() : Return
         conBD = New ConexionBD(conn_Informes)
         PantallaInicial()
 

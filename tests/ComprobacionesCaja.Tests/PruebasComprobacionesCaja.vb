@@ -124,6 +124,11 @@ Public Class PruebasComprobacionesCaja
         Finally
             Cerrar(f)
         End Try
+        ' Con el diálogo cancelado no hay base que leer: la ventana se cierra al abrirse.
+        Dialogos.AlAbrirse(Sub(dialogo) dialogo.Controls.OfType(Of Button).First(Function(x) x.Text = "Cancel").PerformClick())
+        Dim sinBase As New frmComprobacionesCaja()
+        sinBase.Show()
+        Assert.True(sinBase.IsDisposed)
     End Sub
 
 End Class
