@@ -10,6 +10,7 @@ Partial Public Class ImprimirFactura_VF_T
         con = genFunciones
         cn = genFunciones
         conAdoGeneral = genFunciones
+        conexion = genFunciones
     End Sub
 
     Private Sub MostrarFactura(formato As String)

@@ -104,7 +104,7 @@ Partial Public Class ImprimirFactura_VF_T
             Else
                 ' IVA21_E already includes the equivalence surcharge from the query. For example,
                 ' 100 + (21 + 5.2) gives 126.2.
-                datosLis.Numerico2 = dr.Item("ACRISTALAMIENTO") + dr.Item("IVA21_E")
+                datosLis.Numerico2 = dr.Item("baseImponible21") + dr.Item("IVA21_E")
                 datosLis.Texto29 = ""
             End If
 

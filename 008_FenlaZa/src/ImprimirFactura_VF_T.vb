@@ -136,7 +136,7 @@ Partial Public Class ImprimirFactura_VF_T
         logoPie = ""
         Dim dtrLogoPie As DataTableReader = genFunciones.ConsultaBD_DataTableReader(C_Select.t_CARGA_LOGO_PIE)
         If dtrLogoPie.Read Then
-            Dim archivoLogo As String = dtrLogoPie(C_Select.c_opcImpresion)
+            Dim archivoLogo As String = IIf(IsDBNull(dtrLogoPie(C_Select.c_opcImpresion)), "", dtrLogoPie(C_Select.c_opcImpresion))
             ' The footer logo is kept only if its file exists, otherwise logoPie stays "".
             If System.IO.File.Exists(Application.StartupPath + C_Global.d_ImagenesInformes + archivoLogo) Then
                 logoPie = Application.StartupPath + C_Global.d_ImagenesInformes + archivoLogo

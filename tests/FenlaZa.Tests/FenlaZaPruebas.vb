@@ -94,7 +94,9 @@ Public Class FenlaZaPruebas
             "INSERT INTO factura_lin (idfactura, codigomonedafra, baseimponiblelin, porre, poriva, importenetolin, importeivalin, idimpuestolin, numdecimales, codigomoneda) VALUES " &
             "(7, 'EUR', 100, 0, 21, 100, 21, 1, 2, 'EUR'), (7, 'EUR', 50, 0, 21, 50, 10.5, 1, 2, 'EUR'), (7, 'EUR', 10, 0, 10, 10, 1, 2, 2, 'EUR');" &
             "INSERT INTO ordenpagolin VALUES (7, DATE '2027-01-31', 182.5, 0);" &
-            "INSERT INTO idiomas VALUES ('Total Factura', 'Total de la factura')")
+            "INSERT INTO idiomas VALUES ('Total Factura', 'Total de la factura');" &
+            "INSERT INTO copyright (cop_logo) VALUES ('logo.png')")
+        ' Los logotipos de la empresa sin logotipo de pie (logo_pie nulo).
         Dim impresion As New ImprimirFactura_VF_T(pg, pg, Point.Empty, New Size(300, 40), New CodigoBarras_PG.Colorear(pg, "", "", "prueba"), Principal.tam, "esp")
         impresion.CrearFactura(7)
 
@@ -160,6 +162,23 @@ Public Class FenlaZaPruebas
         Dim consulta As New frmConsultaFacturasVF(New CodigoBarras_PG.ConexionBD(pg))
         Assert.True(consulta.esAbono(8, False))
         Assert.False(consulta.esAbono(8, True))
+    End Sub
+    <Fact>
+    Public Sub PresupuestoDaComoTotalLaBaseImponibleMasSuIva()
+        Sql("CREATE TABLE clientes (idcliente integer, comentario text);" &
+            "CREATE TABLE facturav_t (numero integer, idcliente integer, fecha date, gastos_transporte numeric, porcentajeproporciondelcliente numeric);" &
+            "CREATE TABLE facturasv_t (numero integer, idcliente integer, serie text, unidadesgasto numeric, importeeuros numeric, porcentajeproporciondelcliente numeric, tipooperacion text," &
+            " baseimponible21 numeric, fclitem integer, fcldes text, iva_p numeric, iva21_e numeric, recargoequivalencia21_e numeric, permitirimprimirordenajeno boolean);" &
+            "CREATE TABLE vehiculos_t (serie text, expediente_numero text, vehiculo_matricula text, vehiculo_modelo text, matricula_aux text, numero integer, acristalamiento numeric, fecha_factura date, fclserie text, fclnum integer);" &
+            "INSERT INTO clientes VALUES (1, '');" &
+            "INSERT INTO facturav_t VALUES (9, 1, CURRENT_DATE, 0, 0);" &
+            "INSERT INTO facturasv_t VALUES (9, 1, 'P', 1, 100, 0, 'Reparación', 100, 1, 'Luna', 21, 21, 0, false);" &
+            "INSERT INTO vehiculos_t VALUES ('P', '', '0000AAA', '', '', 3, 40, CURRENT_DATE, 'P', 9)")
+        Dim impresion As New ImprimirFactura_VF_T(pg, pg, Point.Empty, New Size(300, 40), New CodigoBarras_PG.Colorear(pg, "", "", "prueba"), Principal.tam, "esp")
+        impresion.CrearPresupuesto(9)
+
+        ' Sin los datos del gestor, el total es la base (100) más su IVA (21), no el acristalamiento (40) más el IVA.
+        Assert.Equal(121.0, impresion.listaResultado.Single().Numerico2)
     End Sub
     <Fact>
     Public Sub FacturaA5LeeSuCabeceraYDaElTotalEnLetras()
