@@ -98,7 +98,7 @@ Partial Public Class ImprimirFactura_T
             If dtDatosEmpresa.Item("IdFormaPago") > 0 Then
 
 
-                datos = "select * from formaspago where Numero = " & dtDatosEmpresa("IdFormaPago")
+                datos = "select siglas from formaspago where Numero = " & dtDatosEmpresa("IdFormaPago")
                 ' Reusing the reader drops the sale row. Nothing reads it again before the lines
                 ' query below opens a new reader.
                 dtDatosEmpresa = oConexionNet.ConsultaBD_DataTableReader(datos)
