@@ -298,8 +298,8 @@ Partial Public Class Listados_Estadisticas
         End While
 
         ' Runs one line query per header row. The status 4 checks below read the header, so they
-        ' apply to every line of that document. Net and tax columns are taken from the header
-        ' amounts, while totals and units use each line's amount.
+        ' apply to every line of that document. Net and tax columns, totals and units all use each
+        ' line's amounts.
         If IncludeAll Then
             sql = Strings2.Lookup(53878) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
             If SearchFilter <> "" Then
@@ -337,11 +337,11 @@ Partial Public Class Listados_Estadisticas
                         detailRow(Strings2.Lookup(36080)) = ConnectionCheck.DocumentTypeName(QueryDatabase, linesReader(Strings2.Lookup(51459)), linesReader(Strings2.Lookup(47097)))
 
                         If impuestoincluido Then
-                            detailRow(Strings2.Lookup(36028)) = reader(Strings2.Lookup(38615)) - (reader(Strings2.Lookup(51652)) + reader(Strings2.Lookup(51669)))
-                            detailRow(Strings2.Lookup(38647)) = reader(Strings2.Lookup(51652)) + reader(Strings2.Lookup(51669))
+                            detailRow(Strings2.Lookup(36028)) = linesReader(Strings2.Lookup(38615)) - (linesReader(Strings2.Lookup(51652)) + linesReader(Strings2.Lookup(51669)))
+                            detailRow(Strings2.Lookup(38647)) = linesReader(Strings2.Lookup(51652)) + linesReader(Strings2.Lookup(51669))
                         Else
-                            detailRow(Strings2.Lookup(36028)) = reader(Strings2.Lookup(38615))
-                            detailRow(Strings2.Lookup(38647)) = reader(Strings2.Lookup(51652)) + reader(Strings2.Lookup(51669))
+                            detailRow(Strings2.Lookup(36028)) = linesReader(Strings2.Lookup(38615))
+                            detailRow(Strings2.Lookup(38647)) = linesReader(Strings2.Lookup(51652)) + linesReader(Strings2.Lookup(51669))
                         End If
 
                         Select Case linesReader(Strings2.Lookup(47097))

@@ -90,7 +90,7 @@ Public Class Colorear
         ' column, because CInt throws on it.
         Try
             ' esto es para seleccionar el indice de color en base al disco
-            Consulta = "select indcol from " + Me._disco + Me._proceso + "'"
+            Consulta = "select indcol from " + Me._disco + Me._proceso
             cmd = New NpgsqlCommand(Consulta, Me._conexion)
             dr = cmd.ExecuteReader()
             If dr.Read Then
