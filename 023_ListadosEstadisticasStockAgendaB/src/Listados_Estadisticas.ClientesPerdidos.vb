@@ -46,8 +46,8 @@ Partial Public Class Listados_Estadisticas
         consulta_lineas_ventas = Strings2.GetString(44073)
 
         If SearchFilter <> "" Then
-            consulta_lineas_ventas = consulta_lineas_ventas & Strings2.GetString(44605) & SearchFilter &
-                                     Strings2.GetString(44682) & SearchFilter & Strings2.GetString(31543)
+            consulta_lineas_ventas = consulta_lineas_ventas & Strings2.GetString(44605) & SearchFilter.Replace("'", "''") &
+                                     Strings2.GetString(44682) & SearchFilter.Replace("'", "''") & Strings2.GetString(31543)
         End If
 
         consulta_lineas_ventas = consulta_lineas_ventas & Strings2.GetString(44745)
@@ -66,7 +66,7 @@ Partial Public Class Listados_Estadisticas
 
                     consulta_lineas_ventas = Strings2.GetString(44930) & dr5(Strings2.GetString(45064))
                     If SearchFilter <> "" Then
-                        consulta_lineas_ventas = consulta_lineas_ventas & Strings2.GetString(45077) & SearchFilter & Strings2.GetString(31543)
+                        consulta_lineas_ventas = consulta_lineas_ventas & Strings2.GetString(45077) & SearchFilter.Replace("'", "''") & Strings2.GetString(31543)
                     End If
                     consulta_lineas_ventas = consulta_lineas_ventas & Strings2.GetString(45148)
                     Dim dr4 As DataTableReader = QueryDatabase.ConsultaBD_DataTableReader(consulta_lineas_ventas)

@@ -139,7 +139,7 @@ Partial Public Class Listados_Estadisticas
         AdaptadorTemporal.Update(tablaTemp4)
         WriteDatabase.GrabacionBD(Strings2.GetString(67792) & ReportTitle & Strings2.GetString(67851) & espacio & Strings2.GetString(31543))
         If IncludeDetails Then
-            WriteDatabase.GrabacionBD(Strings2.GetString(67876) & SearchFilter & Strings2.GetString(31543))
+            WriteDatabase.GrabacionBD(Strings2.GetString(67876) & Replace(SearchFilter, "'", "''") & Strings2.GetString(31543))
         End If
         WriteDatabase.GrabacionBD(Strings2.GetString(67953) & _startDate.ToShortDateString & Strings2.GetString(68026) & _endDate.ToShortDateString & Strings2.GetString(31543))
 

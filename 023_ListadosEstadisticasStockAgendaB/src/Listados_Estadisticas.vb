@@ -40,7 +40,7 @@ Partial Public Class Listados_Estadisticas
 
         Dim consulta As String = Strings2.Lookup(40756) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
         If SearchFilter <> "" Then
-            consulta &= Strings2.Lookup(41052) & SearchFilter & Strings2.Lookup(31543)
+            consulta &= Strings2.Lookup(41052) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543)
         End If
         If _idClienteHasta > 0 Then
             consulta &= Strings2.Lookup(41125) & _idClienteHasta
@@ -91,7 +91,7 @@ Partial Public Class Listados_Estadisticas
 
         consulta = Strings2.Lookup(41376) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
         If SearchFilter <> "" Then
-            consulta &= Strings2.Lookup(41676) & SearchFilter & Strings2.Lookup(31543)
+            consulta &= Strings2.Lookup(41676) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543)
         End If
         If _idClienteHasta > 0 Then
             consulta &= Strings2.Lookup(41125) & _idClienteHasta
@@ -141,7 +141,7 @@ Partial Public Class Listados_Estadisticas
 
         consulta = Strings2.Lookup(41753) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
         If SearchFilter <> "" Then
-            consulta &= Strings2.Lookup(42081) & SearchFilter & Strings2.Lookup(31543)
+            consulta &= Strings2.Lookup(42081) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543)
         End If
         If _idClienteHasta > 0 Then
             consulta &= Strings2.Lookup(41125) & _idClienteHasta
@@ -175,7 +175,7 @@ Partial Public Class Listados_Estadisticas
 
         consulta = Strings2.Lookup(41753) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
         If SearchFilter <> "" Then
-            consulta &= Strings2.Lookup(42081) & SearchFilter & Strings2.Lookup(31543)
+            consulta &= Strings2.Lookup(42081) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543)
         End If
         If _idClienteHasta > 0 Then
             consulta &= Strings2.Lookup(41125) & _idClienteHasta
@@ -210,7 +210,7 @@ Partial Public Class Listados_Estadisticas
         If ExtraFilter.Contains(Strings2.Lookup(42590)) Or ExtraFilter.Contains(Strings2.Lookup(42607)) Or ExtraFilter.Contains(Strings2.Lookup(42628)) Or ExtraFilter.Contains(Strings2.Lookup(42635)) Or ExtraFilter.Contains(Strings2.Lookup(42652)) Then
             consulta = Strings2.Lookup(42669) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
             If SearchFilter <> "" Then
-                consulta &= Strings2.Lookup(42975) & SearchFilter & Strings2.Lookup(31543)
+                consulta &= Strings2.Lookup(42975) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543)
             End If
             If _idClienteHasta > 0 Then
                 consulta &= Strings2.Lookup(41125) & _idClienteHasta
@@ -257,7 +257,7 @@ Partial Public Class Listados_Estadisticas
         If IncludeAll Then
             consulta = Strings2.Lookup(43058) & Format(_startDate, _dateFormat) & Strings2.Lookup(31466) & Format(_endDate, _dateFormat) & Strings2.Lookup(40069)
             If SearchFilter <> "" Then
-                consulta &= Strings2.Lookup(39565) & SearchFilter & Strings2.Lookup(31543)
+                consulta &= Strings2.Lookup(39565) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543)
             End If
             If _idClienteHasta > 0 Then
                 consulta &= Strings2.Lookup(41125) & _idClienteHasta
@@ -338,7 +338,7 @@ Partial Public Class Listados_Estadisticas
                                     Strings2.Lookup(43881) & _endDate.ToString(Strings2.Lookup(32808)) & Strings2.Lookup(31543))
 
         If IncludeDetails Then
-            Dim graba_detalle As Integer = WriteDatabase.GrabacionBD(Strings2.Lookup(32846) & SearchFilter & Strings2.Lookup(31543))
+            Dim graba_detalle As Integer = WriteDatabase.GrabacionBD(Strings2.Lookup(32846) & Replace(SearchFilter, "'", "''") & Strings2.Lookup(31543))
         End If
 
     End Sub
