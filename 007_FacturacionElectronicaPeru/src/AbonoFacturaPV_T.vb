@@ -431,7 +431,7 @@ Public Class AbonoFacturaPV_T
         cadenaQR += fact_caracter
 
         Dim n As Integer
-        n = Principal.bd.GrabacionBD("update abonos_tbai set url_qr = ? where idtbai = " & numAbono, urlQR)
+        n = Principal.bd.GrabacionBD("update abonos_tbai set url_qr = ? where idtbai = ?", urlQR, numAbono)
 
         Dim sql As String = ""
         sql = "update abonos_tbai set hash_TBAI=@" & cadenaQR & ";"
