@@ -77,7 +77,6 @@ Partial Public Class frmAnalisisECorporal
             Me.Tabla.Rows.Add(sNew)
             Dim Recs As Integer = Me.dataAdapter.Update(Me.Tabla)
         Else
-            sNew = Me.Tabla.Rows(Me.Pos)
             Dim valores As New List(Of Object)
 
             SqlOrden = ""
