@@ -75,10 +75,10 @@ Partial Public Class frmDatosVF
 
         If VeriFactuModoOnline(Principal.bd) = False Then
             rbOffLine.Checked = True
-            entroOnline = True
+            entroOnline = False
         Else
             rbOnline.Checked = True
-            entroOnline = False
+            entroOnline = True
         End If
 
         Dim fechaAceptacion As String = ObtenerFConsentimiento(Principal.bd)
