@@ -97,7 +97,7 @@ Partial Public Class GenerarListadoVF
         strSqlDatosListado = "SELECT [iFechaFactura], [iFechaVencimiento], [cFormaPago], [nIdFactura], [cSerie], [nNumeroFactura], cCodCliente, cNombreCliente, [nBaseIRPF], 
         [cNombre], [idFormaPago], [cTexto1Pie], [cTexto2Pie], cTextoExentoIVAPie, CambioDevuelto, 
         convert(float,ISNULL(cta.[nImporteEfectivoEntregado],0)) as nImporteEfectivoEntregado, 
-        convert(float,ISNULL(FAC.[nImporteEfectivoEntregado],0)) as nImporteEfectivoEntregadoFactura, cif.cTextoCIF   
+        convert(float,ISNULL(FAC.[nImporteEfectivoEntregado],0)) as nImporteEfectivoEntregadoFactura, cif.cTextoCIF, nDecimalesGlobal, lImagenLogoSN   
         From [" & tabla & "] f
         left join " & tabla & "FormaPagoDefecto on cFormaPago=cNombre 
         left join " & tabla & "ClienteAlbaranes cta on idCliente = cta.cIdTercero and f.nNumeroVenta = cta.idListaVenta

@@ -101,7 +101,7 @@ Partial Public Class GenerarListadoVF
         dataR_R.Close()
 
         ' Each header linked to the print job gives one report row.
-        Consulta = "select id_T_Cabecera_Venta from centroImpresion_T_Cabecera_Venta where impresion_punto_venta= " & idImpresionPuntoVenta
+        Consulta = "select id_T_Cabecera_Venta, imputacion_Cliente, numDoc, PrecioSinIva, matricula_cliente, desc_marca, desc_modelo, importeTotal, nombre from centroImpresion_T_Cabecera_Venta where impresion_punto_venta= " & idImpresionPuntoVenta
         dataR_R = conexion.ConsultaBD_DataTableReader(Consulta)
         While dataR_R.Read
             Dim dato As New DatosListados
