@@ -114,6 +114,35 @@ Partial Public Class GenerarListado
 
         pDataReader.Close()
 
+        ' The translations must be loaded before the first traducirTexto call.
+        CargarTraducciones()
+
+        ' This loop runs before the header values are copied, so the copy or original mark (Texto31)
+        ' and the shipping and contact fields (Texto40 to Texto42, Texto45) keep their data over
+        ' these labels.
+        For Each pData As DatosListados In ListaDatosListados
+            pData.Texto48 = traducirTexto(cConexionNet, "ORDER")
+            pData.Texto51 = traducirTexto(cConexionNet, "INVOICE")
+            pData.Texto29 = traducirTexto(cConexionNet, "DOCUMENT")
+
+            pData.Texto31 = traducirTexto(cConexionNet, "CLIENT")
+            pData.Texto52 = traducirTexto(cConexionNet, "ORDERS")
+            pData.Texto53 = traducirTexto(cConexionNet, "INVOICES")
+            pData.Texto45 = traducirTexto(cConexionNet, "ARTICLE")
+            pData.Texto44 = traducirTexto(cConexionNet, "DESCRIPTION")
+            pData.Texto47 = traducirTexto(cConexionNet, "INVOICEN")
+            pData.Texto46 = traducirTexto(cConexionNet, "DATE")
+
+            pData.Texto37 = traducirTexto(cConexionNet, "BASE")
+            pData.Texto38 = traducirTexto(cConexionNet, "VAT")
+            pData.Texto39 = traducirTexto(cConexionNet, "TOTAL")
+            pData.Texto40 = traducirTexto(cConexionNet, "TAX")
+            pData.Texto43 = traducirTexto(cConexionNet, "CODE")
+            pData.Texto41 = traducirTexto(cConexionNet, "TAXBASE")
+            pData.Texto42 = traducirTexto(cConexionNet, "PERCENT")
+            pData.Texto50 = traducirTexto(cConexionNet, "CUSTOMER")
+        Next
+
         ' This defaults to the standard signature image and is replaced only when the file named
         ' by firmaNotaEntrega exists in the same Firmas folder.
         Dim fecha = Application.StartupPath & "\VistasRTF\notaentrega\Firmas\firmaNotaEntrega.jpg"
@@ -362,35 +391,7 @@ Partial Public Class GenerarListado
             listasubrerporte.Add(c)
         Loop
 
-        ' The translations must be loaded before the first traducirTexto call.
-        CargarTraducciones()
-
         Dim hayNotaManipuladoLicencia As Boolean = False
-
-        ' This loop runs after the rows are filled, so its labels replace anything set above in
-        ' the same fields, including Texto31 and Texto40 to Texto45.
-        For Each pData As DatosListados In ListaDatosListados
-            pData.Texto48 = traducirTexto(cConexionNet, "ORDER")
-            pData.Texto51 = traducirTexto(cConexionNet, "INVOICE")
-            pData.Texto29 = traducirTexto(cConexionNet, "DOCUMENT")
-
-            pData.Texto31 = traducirTexto(cConexionNet, "CLIENT")
-            pData.Texto52 = traducirTexto(cConexionNet, "ORDERS")
-            pData.Texto53 = traducirTexto(cConexionNet, "INVOICES")
-            pData.Texto45 = traducirTexto(cConexionNet, "ARTICLE")
-            pData.Texto44 = traducirTexto(cConexionNet, "DESCRIPTION")
-            pData.Texto47 = traducirTexto(cConexionNet, "INVOICEN")
-            pData.Texto46 = traducirTexto(cConexionNet, "DATE")
-
-            pData.Texto37 = traducirTexto(cConexionNet, "BASE")
-            pData.Texto38 = traducirTexto(cConexionNet, "VAT")
-            pData.Texto39 = traducirTexto(cConexionNet, "TOTAL")
-            pData.Texto40 = traducirTexto(cConexionNet, "TAX")
-            pData.Texto43 = traducirTexto(cConexionNet, "CODE")
-            pData.Texto41 = traducirTexto(cConexionNet, "TAXBASE")
-            pData.Texto42 = traducirTexto(cConexionNet, "PERCENT")
-            pData.Texto50 = traducirTexto(cConexionNet, "CUSTOMER")
-        Next
 
         listaResultado = ListaDatosListados
         listaSubInforme = listasubrerporte

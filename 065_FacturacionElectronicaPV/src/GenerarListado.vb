@@ -113,6 +113,31 @@ Partial Public Class GenerarListado
         End While
         consultaDatos.Close()
 
+        ' These label lookups run before the header row is read, so the customer title, plate,
+        ' device name, address, CIF, vehicle flag and customer field copied there (Texto20 to
+        ' Texto22, Texto32 to Texto34, Texto36, Texto45) keep their data over the labels.
+        For Each elemento As DatosListados In listaDatos
+            elemento.Texto20 = traducirTexto(conn, Cadenas.Obtener(28708))
+            elemento.Texto21 = traducirTexto(conn, Cadenas.Obtener(28747))
+            elemento.Texto22 = traducirTexto(conn, Cadenas.Obtener(28776))
+            elemento.Texto23 = traducirTexto(conn, Cadenas.Obtener(28789))
+            elemento.Texto24 = traducirTexto(conn, Cadenas.Obtener(28802))
+            elemento.Texto28 = traducirTexto(conn, Cadenas.Obtener(28817))
+            elemento.Texto29 = traducirTexto(conn, Cadenas.Obtener(28830))
+            elemento.Texto44 = traducirTexto(conn, Cadenas.Obtener(28855))
+            elemento.Texto32 = traducirTexto(conn, Cadenas.Obtener(28880))
+            elemento.Texto33 = traducirTexto(conn, Cadenas.Obtener(28897))
+            elemento.Texto34 = traducirTexto(conn, Cadenas.Obtener(28918))
+            elemento.Texto45 = traducirTexto(conn, Cadenas.Obtener(28937))
+            elemento.Texto36 = traducirTexto(conn, Cadenas.Obtener(28948))
+            elemento.Texto37 = traducirTexto(conn, Cadenas.Obtener(12834))
+            elemento.Texto38 = traducirTexto(conn, Cadenas.Obtener(28983))
+            elemento.Texto39 = traducirTexto(conn, Cadenas.Obtener(12733))
+            elemento.Texto41 = traducirTexto(conn, Cadenas.Obtener(28998))
+            elemento.Texto42 = traducirTexto(conn, Cadenas.Obtener(29009))
+            elemento.Texto43 = traducirTexto(conn, Cadenas.Obtener(29026))
+        Next
+
 
         consultaSQL = Cadenas.Obtener(21121) & tabla & Cadenas.Obtener(24683) & tabla & Cadenas.Obtener(22053) & tabla & Cadenas.Obtener(24716) & tabla & Cadenas.Obtener(24755) & tabla & Cadenas.Obtener(24784) & tabla & Cadenas.Obtener(24845) & tabla & Cadenas.Obtener(24896) & tabla & Cadenas.Obtener(21388) & tabla & Cadenas.Obtener(24927) & IIf(esPresupuesto = True, tabla & Cadenas.Obtener(24950), "") & IIf(esPresupuesto = False, Cadenas.Obtener(24985), "") & Cadenas.Obtener(25056) & tabla & Cadenas.Obtener(25071) & Cadenas.Obtener(25120) & Cadenas.Obtener(25169) & Cadenas.Obtener(25212) & Cadenas.Obtener(25277) & Cadenas.Obtener(25330) & Cadenas.Obtener(25385) & Cadenas.Obtener(25432) & Cadenas.Obtener(25483) & Cadenas.Obtener(25548) & Cadenas.Obtener(25613) & Cadenas.Obtener(25682) & Cadenas.Obtener(25751) & Cadenas.Obtener(25820) & Cadenas.Obtener(21829) & tabla & Cadenas.Obtener(25879) & tabla & Cadenas.Obtener(25926) & Cadenas.Obtener(21844) & tabla & Cadenas.Obtener(22456) & NumeroVentaImprimir
         consultaDatos = conn.ConsultaBD_DataTableReader(consultaSQL)
@@ -295,32 +320,6 @@ Partial Public Class GenerarListado
             End If
         End If
 
-
-        ' These label lookups overwrite Texto20, Texto21, Texto22, Texto32, Texto33, Texto34,
-        ' Texto36 and Texto45, which were filled with data earlier (customer title, plate, device
-        ' name, address, CIF, vehicle flag and customer field). The report therefore receives the
-        ' translated labels in those fields, not the data.
-        For Each elemento As DatosListados In listaDatos
-            elemento.Texto20 = traducirTexto(conn, Cadenas.Obtener(28708))
-            elemento.Texto21 = traducirTexto(conn, Cadenas.Obtener(28747))
-            elemento.Texto22 = traducirTexto(conn, Cadenas.Obtener(28776))
-            elemento.Texto23 = traducirTexto(conn, Cadenas.Obtener(28789))
-            elemento.Texto24 = traducirTexto(conn, Cadenas.Obtener(28802))
-            elemento.Texto28 = traducirTexto(conn, Cadenas.Obtener(28817))
-            elemento.Texto29 = traducirTexto(conn, Cadenas.Obtener(28830))
-            elemento.Texto44 = traducirTexto(conn, Cadenas.Obtener(28855))
-            elemento.Texto32 = traducirTexto(conn, Cadenas.Obtener(28880))
-            elemento.Texto33 = traducirTexto(conn, Cadenas.Obtener(28897))
-            elemento.Texto34 = traducirTexto(conn, Cadenas.Obtener(28918))
-            elemento.Texto45 = traducirTexto(conn, Cadenas.Obtener(28937))
-            elemento.Texto36 = traducirTexto(conn, Cadenas.Obtener(28948))
-            elemento.Texto37 = traducirTexto(conn, Cadenas.Obtener(12834))
-            elemento.Texto38 = traducirTexto(conn, Cadenas.Obtener(28983))
-            elemento.Texto39 = traducirTexto(conn, Cadenas.Obtener(12733))
-            elemento.Texto41 = traducirTexto(conn, Cadenas.Obtener(28998))
-            elemento.Texto42 = traducirTexto(conn, Cadenas.Obtener(29009))
-            elemento.Texto43 = traducirTexto(conn, Cadenas.Obtener(29026))
-        Next
 
         ' Results are published only at the end, so a failure partway leaves the previous lists in
         ' place.

@@ -82,6 +82,30 @@ Partial Public Class GenerarListadoVF
         ' The reader is closed before DtVentas is reassigned to the next query.
         DtVentas.Close()
 
+        ' The labels are translated again for every row, so each row costs one traducirTexto call
+        ' per label. They are set before the header row is read, so the document type (Texto31) and
+        ' the addresses (Texto40 to Texto42) copied there keep their data over these labels.
+        For Each dato As DatosListados In listadoImprimir
+            dato.Texto48 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34744))
+            dato.Texto51 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34757))
+            dato.Texto29 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28998))
+            dato.Texto31 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34780))
+            dato.Texto52 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34795))
+            dato.Texto53 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34806))
+            dato.Texto45 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(8800))
+            dato.Texto44 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34817))
+            dato.Texto47 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28937))
+            dato.Texto46 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34840))
+            dato.Texto37 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28880))
+            dato.Texto38 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28897))
+            dato.Texto39 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28918))
+            dato.Texto40 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34867))
+            dato.Texto43 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34874))
+            dato.Texto41 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34885))
+            dato.Texto42 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34906))
+            dato.Texto50 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(35727))
+        Next
+
         Dim strSerieAlmacen As String
         ' This is the default path. It is replaced by the logo path only when that file exists
         ' under the startup folder.
@@ -277,28 +301,6 @@ Partial Public Class GenerarListadoVF
         ' Taken from the first sale line; when the first query returned no rows it is 0.
         Dim TipoIRPF As Double = If(listadoImprimir.Count > 0, listadoImprimir(0).Numerico11, 0.0)
         Dim PrimeraLinea As Boolean = False
-        ' The labels are translated again for every row, so each row costs one traducirTexto call
-        ' per label.
-        For Each dato As DatosListados In listadoImprimir
-            dato.Texto48 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34744))
-            dato.Texto51 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34757))
-            dato.Texto29 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28998))
-            dato.Texto31 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34780))
-            dato.Texto52 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34795))
-            dato.Texto53 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34806))
-            dato.Texto45 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(8800))
-            dato.Texto44 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34817))
-            dato.Texto47 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28937))
-            dato.Texto46 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34840))
-            dato.Texto37 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28880))
-            dato.Texto38 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28897))
-            dato.Texto39 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(28918))
-            dato.Texto40 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34867))
-            dato.Texto43 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34874))
-            dato.Texto41 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34885))
-            dato.Texto42 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(34906))
-            dato.Texto50 = traducirTexto(ConexionBD, Funciones.devuelveStringIniciales(35727))
-        Next
 
         listaResultado = listadoImprimir
         listaSubInforme = listadoSubInforme
