@@ -71,6 +71,29 @@ Partial Public Class GenerarListado
         ' Closed before the variable is reused for the header query.
         TienDatosRe658.Close()
 
+        ' The labels are set before the header row is read, so the document type (Texto31) and the
+        ' addresses (Texto40 to Texto42) copied there keep their data over them.
+        For Each nueItemLista In listaDatosResultado
+            nueItemLista.Texto48 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34744))
+            nueItemLista.Texto51 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34757))
+            nueItemLista.Texto29 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28998))
+            nueItemLista.Texto31 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34780))
+            nueItemLista.Texto52 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34795))
+            nueItemLista.Texto53 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34806))
+            nueItemLista.Texto45 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(8800))
+            nueItemLista.Texto44 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34817))
+            nueItemLista.Texto47 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28937))
+            nueItemLista.Texto46 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34840))
+            nueItemLista.Texto37 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28880))
+            nueItemLista.Texto38 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28897))
+            nueItemLista.Texto39 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28918))
+            nueItemLista.Texto40 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34867))
+            nueItemLista.Texto43 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34874))
+            nueItemLista.Texto41 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34885))
+            nueItemLista.Texto42 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34906))
+            nueItemLista.Texto50 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(35727))
+        Next
+
         ' The default logo path is kept unless the named logo file exists under the application
         ' folder.
         Dim logoEmpre As String = (Application.StartupPath & CadenasCifradas.Obtener(33201))
@@ -273,26 +296,6 @@ Partial Public Class GenerarListado
         ' Taken from the first tax line; when the first query returned no rows it is 0.
         Dim PrimerBadges As Double = If(listaDatosResultado.Count > 0, listaDatosResultado(0).Numerico11, 0.0)
         Dim HayDatos As Boolean = False
-        For Each nueItemLista In listaDatosResultado
-            nueItemLista.Texto48 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34744))
-            nueItemLista.Texto51 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34757))
-            nueItemLista.Texto29 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28998))
-            nueItemLista.Texto31 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34780))
-            nueItemLista.Texto52 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34795))
-            nueItemLista.Texto53 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34806))
-            nueItemLista.Texto45 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(8800))
-            nueItemLista.Texto44 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34817))
-            nueItemLista.Texto47 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28937))
-            nueItemLista.Texto46 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34840))
-            nueItemLista.Texto37 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28880))
-            nueItemLista.Texto38 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28897))
-            nueItemLista.Texto39 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(28918))
-            nueItemLista.Texto40 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34867))
-            nueItemLista.Texto43 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34874))
-            nueItemLista.Texto41 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34885))
-            nueItemLista.Texto42 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(34906))
-            nueItemLista.Texto50 = Me.traducirTexto(conSub, CadenasCifradas.Obtener(35727))
-        Next
 
         ' Results are published only here, so an exception earlier leaves listaResultado and
         ' listaSubInforme as they were before the call.
