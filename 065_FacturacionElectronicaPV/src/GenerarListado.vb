@@ -138,7 +138,6 @@ Partial Public Class GenerarListado
             elemento.Texto43 = traducirTexto(conn, Cadenas.Obtener(29026))
         Next
 
-
         consultaSQL = Cadenas.Obtener(21121) & tabla & Cadenas.Obtener(24683) & tabla & Cadenas.Obtener(22053) & tabla & Cadenas.Obtener(24716) & tabla & Cadenas.Obtener(24755) & tabla & Cadenas.Obtener(24784) & tabla & Cadenas.Obtener(24845) & tabla & Cadenas.Obtener(24896) & tabla & Cadenas.Obtener(21388) & tabla & Cadenas.Obtener(24927) & IIf(esPresupuesto = True, tabla & Cadenas.Obtener(24950), "") & IIf(esPresupuesto = False, Cadenas.Obtener(24985), "") & Cadenas.Obtener(25056) & tabla & Cadenas.Obtener(25071) & Cadenas.Obtener(25120) & Cadenas.Obtener(25169) & Cadenas.Obtener(25212) & Cadenas.Obtener(25277) & Cadenas.Obtener(25330) & Cadenas.Obtener(25385) & Cadenas.Obtener(25432) & Cadenas.Obtener(25483) & Cadenas.Obtener(25548) & Cadenas.Obtener(25613) & Cadenas.Obtener(25682) & Cadenas.Obtener(25751) & Cadenas.Obtener(25820) & Cadenas.Obtener(21829) & tabla & Cadenas.Obtener(25879) & tabla & Cadenas.Obtener(25926) & Cadenas.Obtener(21844) & tabla & Cadenas.Obtener(22456) & NumeroVentaImprimir
         consultaDatos = conn.ConsultaBD_DataTableReader(consultaSQL)
         If consultaDatos.Read Then

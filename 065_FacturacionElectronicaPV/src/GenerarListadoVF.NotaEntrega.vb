@@ -138,6 +138,33 @@ Partial Public Class GenerarListadoVF
 
         dtr.Close()
 
+        ' Translations must be prepared before traducirTexto is called below.
+        PrepararTraducciones()
+        Traducido = False
+
+        ' These labels are written before the header row is read, so Texto31 (the document title),
+        ' Texto40 to Texto42 (name, town, postal code) and Texto45 (fax) keep the values set there.
+        For Each datoslistado In listaInforme
+            datoslistado.Texto48 = traducirTexto(ConexionBD, "Nota de entrega")
+            datoslistado.Texto51 = traducirTexto(ConexionBD, "Cliente")
+            datoslistado.Texto29 = traducirTexto(ConexionBD, "Fecha")
+            datoslistado.Texto31 = traducirTexto(ConexionBD, "Número")
+            datoslistado.Texto52 = traducirTexto(ConexionBD, "Dirección")
+            datoslistado.Texto53 = traducirTexto(ConexionBD, "Población")
+            datoslistado.Texto45 = traducirTexto(ConexionBD, "Fax")
+            datoslistado.Texto44 = traducirTexto(ConexionBD, "Teléfono")
+            datoslistado.Texto47 = traducirTexto(ConexionBD, "Código postal")
+            datoslistado.Texto46 = traducirTexto(ConexionBD, "Provincia")
+            datoslistado.Texto37 = traducirTexto(ConexionBD, "Código")
+            datoslistado.Texto38 = traducirTexto(ConexionBD, "Descripción")
+            datoslistado.Texto39 = traducirTexto(ConexionBD, "Cantidad")
+            datoslistado.Texto40 = traducirTexto(ConexionBD, "Precio")
+            datoslistado.Texto43 = traducirTexto(ConexionBD, "Importe")
+            datoslistado.Texto41 = traducirTexto(ConexionBD, "Descuento")
+            datoslistado.Texto42 = traducirTexto(ConexionBD, "Total")
+            datoslistado.Texto50 = traducirTexto(ConexionBD, "Observaciones")
+        Next
+
         ' fact.dll in the startup folder stays the report path unless the named device file exists
         ' under Dispositivos.
         Ruta = System.Windows.Forms.Application.StartupPath + "\fact.dll"
@@ -417,33 +444,6 @@ Partial Public Class GenerarListadoVF
             linea.Numerico30 = NumeroDecimales
             listaInformeFinal.Add(linea)
         Loop
-
-        ' Translations must be prepared before traducirTexto is called below.
-        PrepararTraducciones()
-        Traducido = False
-
-        ' These labels are written last, so they replace the earlier values in Texto31 (the
-        ' document title), Texto40 to Texto42 (name, town, postal code) and Texto45 (fax).
-        For Each datoslistado In listaInforme
-            datoslistado.Texto48 = traducirTexto(ConexionBD, "Nota de entrega")
-            datoslistado.Texto51 = traducirTexto(ConexionBD, "Cliente")
-            datoslistado.Texto29 = traducirTexto(ConexionBD, "Fecha")
-            datoslistado.Texto31 = traducirTexto(ConexionBD, "Número")
-            datoslistado.Texto52 = traducirTexto(ConexionBD, "Dirección")
-            datoslistado.Texto53 = traducirTexto(ConexionBD, "Población")
-            datoslistado.Texto45 = traducirTexto(ConexionBD, "Fax")
-            datoslistado.Texto44 = traducirTexto(ConexionBD, "Teléfono")
-            datoslistado.Texto47 = traducirTexto(ConexionBD, "Código postal")
-            datoslistado.Texto46 = traducirTexto(ConexionBD, "Provincia")
-            datoslistado.Texto37 = traducirTexto(ConexionBD, "Código")
-            datoslistado.Texto38 = traducirTexto(ConexionBD, "Descripción")
-            datoslistado.Texto39 = traducirTexto(ConexionBD, "Cantidad")
-            datoslistado.Texto40 = traducirTexto(ConexionBD, "Precio")
-            datoslistado.Texto43 = traducirTexto(ConexionBD, "Importe")
-            datoslistado.Texto41 = traducirTexto(ConexionBD, "Descuento")
-            datoslistado.Texto42 = traducirTexto(ConexionBD, "Total")
-            datoslistado.Texto50 = traducirTexto(ConexionBD, "Observaciones")
-        Next
 
         ' The header rows go to the main report and the per-rate tax rows to the subreport.
         listaResultado = listaInforme
