@@ -139,7 +139,7 @@ Partial Public Class GenerarListado
             ' Every line record gets the same header values, taken from the single summary row.
             ' The bank lookup below therefore repeats the same query once per line.
             For Each RegListAlbaranes As DatosListados In listaDatos
-                ' This value is replaced by the translated label in the final loop.
+                ' This value replaces the translated label set before the header row was read.
                 RegListAlbaranes.Texto31 = IIf(EsVentaConAlbaran, "CADENA_468", "CADENA_13294")
                 RegListAlbaranes.Numerico30 = DecimalesTotales
                 RegListAlbaranes.Numerico7 = totalAnticipado

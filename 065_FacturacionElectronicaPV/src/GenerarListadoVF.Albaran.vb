@@ -165,8 +165,8 @@ Partial Public Class GenerarListadoVF
             ' Every line row carries the same header values, so the report can read totals from
             ' any row.
             For Each elemento As DatosListados In listaDatos
-                ' This label is replaced later by the translated "Descripción" text in the final
-                ' loop.
+                ' This label replaces the translated "Descripción" text set before the header row
+                ' was read.
                 elemento.Texto31 = IIf(GenerarFactura, "FACTURA", "ALBARÁN")
                 elemento.Numerico30 = NumeroDecimales
                 elemento.Numerico7 = Total_AbonadoIRPF

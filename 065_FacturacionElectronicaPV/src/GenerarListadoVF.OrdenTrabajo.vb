@@ -5,7 +5,7 @@ Partial Public Class GenerarListadoVF
     ''' <summary>
     ''' Builds the work-order report data. It fills listaResultado with one row per sale line, each
     ''' carrying the header totals, and listaSubInforme with the coded lines. The translated labels
-    ''' are applied last.
+    ''' are applied before the header values, which win in the fields both fill.
     ''' </summary>
     Public Sub CrearListadoOrdenTrabajo()
         esOrdenTrabajo = True
@@ -103,6 +103,33 @@ Partial Public Class GenerarListadoVF
             listaDatos.Add(datosListadoTraduccionSubInforme)
         End While
         lcBases.Close()
+
+        ' This runs before the header row is read, so the values set there win over these
+        ' translated labels: Texto20–22 keep the extra text, the advance note and the client
+        ' movement, and Texto32–34, Texto36 and Texto45 the company address, document type,
+        ' currency sign and ticket series.
+        For Each datosListado As DatosListados In listaDatos
+            datosListado.Texto20 = traducirTexto(conexion, "la Operación iva no es deducible")
+
+            datosListado.Texto21 = traducirTexto(conexion, "No Coincidente con la factura")
+            datosListado.Texto22 = traducirTexto(conexion, "Obra y addaptación")
+            datosListado.Texto23 = traducirTexto(conexion, "Entrada en el taller")
+            datosListado.Texto24 = traducirTexto(conexion, "Peritación")
+            datosListado.Texto28 = traducirTexto(conexion, "Entegado por el cliente")
+            datosListado.Texto29 = traducirTexto(conexion, "Reparación")
+            datosListado.Texto44 = traducirTexto(conexion, "Seguro")
+            datosListado.Texto32 = traducirTexto(conexion, "Nº Päs")
+            datosListado.Texto33 = traducirTexto(conexion, "Vehículo")
+            datosListado.Texto34 = traducirTexto(conexion, "Factura")
+            datosListado.Texto45 = traducirTexto(conexion, "Ticket")
+            datosListado.Texto36 = traducirTexto(conexion, "Euros")
+            datosListado.Texto37 = traducirTexto(conexion, "Pendiente")
+            datosListado.Texto38 = traducirTexto(conexion, "Código")
+            datosListado.Texto39 = traducirTexto(conexion, "Fecha")
+            datosListado.Texto41 = traducirTexto(conexion, "Observaciones part.del albarán")
+            datosListado.Texto42 = traducirTexto(conexion, "Servicio")
+            datosListado.Texto43 = traducirTexto(conexion, "Importe")
+        Next
 
         querybases = "SELECT " & tablaVentaCabecera & ".ImporteEntregado," & tablaVentaCabecera & ".ANTICIPO," & tablaVentaCabecera & ".cuota1," & _
                      tablaVentaCabecera & ".baseImpo," & tablaVentaCabecera & ".fecha," & tablaVentaCabecera & ".anoventa," & _
@@ -325,32 +352,6 @@ Partial Public Class GenerarListadoVF
         End If
 
 
-        ' This runs last, so these translated labels overwrite values set earlier in the same
-        ' fields. Texto20–22 lose the extra text, the advance note and the client movement.
-        ' Texto32–34, Texto36 and Texto45 lose the company address, document type, currency sign
-        ' and ticket series.
-        For Each datosListado As DatosListados In listaDatos
-            datosListado.Texto20 = traducirTexto(conexion, "la Operación iva no es deducible")
-
-            datosListado.Texto21 = traducirTexto(conexion, "No Coincidente con la factura")
-            datosListado.Texto22 = traducirTexto(conexion, "Obra y addaptación")
-            datosListado.Texto23 = traducirTexto(conexion, "Entrada en el taller")
-            datosListado.Texto24 = traducirTexto(conexion, "Peritación")
-            datosListado.Texto28 = traducirTexto(conexion, "Entegado por el cliente")
-            datosListado.Texto29 = traducirTexto(conexion, "Reparación")
-            datosListado.Texto44 = traducirTexto(conexion, "Seguro")
-            datosListado.Texto32 = traducirTexto(conexion, "Nº Päs")
-            datosListado.Texto33 = traducirTexto(conexion, "Vehículo")
-            datosListado.Texto34 = traducirTexto(conexion, "Factura")
-            datosListado.Texto45 = traducirTexto(conexion, "Ticket")
-            datosListado.Texto36 = traducirTexto(conexion, "Euros")
-            datosListado.Texto37 = traducirTexto(conexion, "Pendiente")
-            datosListado.Texto38 = traducirTexto(conexion, "Código")
-            datosListado.Texto39 = traducirTexto(conexion, "Fecha")
-            datosListado.Texto41 = traducirTexto(conexion, "Observaciones part.del albarán")
-            datosListado.Texto42 = traducirTexto(conexion, "Servicio")
-            datosListado.Texto43 = traducirTexto(conexion, "Importe")
-        Next
         listaResultado = listaDatos
         listaSubInforme = listaSub
     End Sub
