@@ -73,29 +73,6 @@ Partial Public Class GenerarListado
         End While
         consulta.Close()
 
-        ' The labels are translated through BD for every line record, before the header row is
-        ' read, so the Texto31 set there keeps its data.
-        For Each RegListAlbaranes As DatosListados In listaDatos
-            RegListAlbaranes.Texto48 = traducirTexto(BD, "CADENA_34744")
-            RegListAlbaranes.Texto51 = traducirTexto(BD, "CADENA_34757")
-            RegListAlbaranes.Texto29 = traducirTexto(BD, "CADENA_28998")
-            RegListAlbaranes.Texto31 = traducirTexto(BD, "CADENA_34780")
-            RegListAlbaranes.Texto52 = traducirTexto(BD, "CADENA_34795")
-            RegListAlbaranes.Texto53 = traducirTexto(BD, "CADENA_34806")
-            RegListAlbaranes.Texto45 = traducirTexto(BD, "CADENA_8800")
-            RegListAlbaranes.Texto44 = traducirTexto(BD, "CADENA_34817")
-            RegListAlbaranes.Texto47 = traducirTexto(BD, "CADENA_28937")
-            RegListAlbaranes.Texto46 = traducirTexto(BD, "CADENA_34840")
-            RegListAlbaranes.Texto37 = traducirTexto(BD, "CADENA_28880")
-            RegListAlbaranes.Texto38 = traducirTexto(BD, "CADENA_28897")
-            RegListAlbaranes.Texto39 = traducirTexto(BD, "CADENA_28918")
-            RegListAlbaranes.Texto40 = traducirTexto(BD, "CADENA_34867")
-            RegListAlbaranes.Texto43 = traducirTexto(BD, "CADENA_34874")
-            RegListAlbaranes.Texto41 = traducirTexto(BD, "CADENA_34885")
-            RegListAlbaranes.Texto42 = traducirTexto(BD, "CADENA_34906")
-            RegListAlbaranes.Texto50 = traducirTexto(BD, "CADENA_35727")
-        Next
-
         Dim rutaTemp As String = Application.StartupPath & "\Informes\"
         ' rutaTemp stays as the Informes folder unless a format code is set and that file exists
         ' there. In that case it becomes the full file path.
@@ -139,7 +116,7 @@ Partial Public Class GenerarListado
             ' Every line record gets the same header values, taken from the single summary row.
             ' The bank lookup below therefore repeats the same query once per line.
             For Each RegListAlbaranes As DatosListados In listaDatos
-                ' This value replaces the translated label set before the header row was read.
+                ' This value is replaced by the translated label in the final loop.
                 RegListAlbaranes.Texto31 = IIf(EsVentaConAlbaran, "CADENA_468", "CADENA_13294")
                 RegListAlbaranes.Numerico30 = DecimalesTotales
                 RegListAlbaranes.Numerico7 = totalAnticipado
@@ -346,6 +323,29 @@ Partial Public Class GenerarListado
                 listaObservaciones.Add(RegObservacionPago)
             End If
         End If
+
+        ' The labels are translated through BD for every line record. This overwrites Texto31 set
+        ' earlier.
+        For Each RegListAlbaranes As DatosListados In listaDatos
+            RegListAlbaranes.Texto48 = traducirTexto(BD, "CADENA_34744")
+            RegListAlbaranes.Texto51 = traducirTexto(BD, "CADENA_34757")
+            RegListAlbaranes.Texto29 = traducirTexto(BD, "CADENA_28998")
+            RegListAlbaranes.Texto31 = traducirTexto(BD, "CADENA_34780")
+            RegListAlbaranes.Texto52 = traducirTexto(BD, "CADENA_34795")
+            RegListAlbaranes.Texto53 = traducirTexto(BD, "CADENA_34806")
+            RegListAlbaranes.Texto45 = traducirTexto(BD, "CADENA_8800")
+            RegListAlbaranes.Texto44 = traducirTexto(BD, "CADENA_34817")
+            RegListAlbaranes.Texto47 = traducirTexto(BD, "CADENA_28937")
+            RegListAlbaranes.Texto46 = traducirTexto(BD, "CADENA_34840")
+            RegListAlbaranes.Texto37 = traducirTexto(BD, "CADENA_28880")
+            RegListAlbaranes.Texto38 = traducirTexto(BD, "CADENA_28897")
+            RegListAlbaranes.Texto39 = traducirTexto(BD, "CADENA_28918")
+            RegListAlbaranes.Texto40 = traducirTexto(BD, "CADENA_34867")
+            RegListAlbaranes.Texto43 = traducirTexto(BD, "CADENA_34874")
+            RegListAlbaranes.Texto41 = traducirTexto(BD, "CADENA_34885")
+            RegListAlbaranes.Texto42 = traducirTexto(BD, "CADENA_34906")
+            RegListAlbaranes.Texto50 = traducirTexto(BD, "CADENA_35727")
+        Next
 
         ' The report reads its data from these class-level lists.
         listaResultado = listaDatos

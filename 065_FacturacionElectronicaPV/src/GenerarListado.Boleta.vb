@@ -94,29 +94,6 @@ Partial Public Class GenerarListado
         End While
         DatosTabla.Close()
 
-        ' This loop runs before the header row is read, so the Texto31 and Texto45 values set there
-        ' keep their data over these keys.
-        For Each li In listaResultado
-            li.Texto48 = traducirTexto(conexionEntorno, "confidential")
-            li.Texto51 = traducirTexto(conexionEntorno, "center")
-            li.Texto29 = traducirTexto(conexionEntorno, "RecycleTexto")
-            li.Texto31 = traducirTexto(conexionEntorno, "agotadosTexto")
-            li.Texto52 = traducirTexto(conexionEntorno, "sufferedBy")
-            li.Texto53 = traducirTexto(conexionEntorno, "doc_code")
-            li.Texto45 = traducirTexto(conexionEntorno, "operationType")
-            li.Texto44 = traducirTexto(conexionEntorno, "cellar")
-            li.Texto47 = traducirTexto(conexionEntorno, "internalCommunTexto")
-            li.Texto46 = traducirTexto(conexionEntorno, "description")
-            li.Texto37 = traducirTexto(conexionEntorno, "facturaLibroTexto")
-            li.Texto38 = traducirTexto(conexionEntorno, "nombre")
-            li.Texto39 = traducirTexto(conexionEntorno, "Tienda")
-            li.Texto40 = traducirTexto(conexionEntorno, "tlf")
-            li.Texto43 = traducirTexto(conexionEntorno, "email")
-            li.Texto41 = traducirTexto(conexionEntorno, "dni")
-            li.Texto42 = traducirTexto(conexionEntorno, "NumberShop")
-            li.Texto50 = traducirTexto(conexionEntorno, "totalMin")
-        Next
-
         Dim tdc_ficheroPersonalizado As String = String.Concat(Application.StartupPath, "\FICHEROS FIJOS DE ELREVO\TICKETS\pieFacturas.rpt")
         If IsDBNull(pieSeccionFactura) = False OrElse pieSeccionFactura.Length > 0 Then
             ' The section footer file is used only if it exists. Otherwise the default
@@ -517,6 +494,28 @@ Partial Public Class GenerarListado
                 End If
             End If
         End If
+
+        ' This loop runs last, so its keys replace any Texto31 and Texto45 values set earlier.
+        For Each li In listaResultado
+            li.Texto48 = traducirTexto(conexionEntorno, "confidential")
+            li.Texto51 = traducirTexto(conexionEntorno, "center")
+            li.Texto29 = traducirTexto(conexionEntorno, "RecycleTexto")
+            li.Texto31 = traducirTexto(conexionEntorno, "agotadosTexto")
+            li.Texto52 = traducirTexto(conexionEntorno, "sufferedBy")
+            li.Texto53 = traducirTexto(conexionEntorno, "doc_code")
+            li.Texto45 = traducirTexto(conexionEntorno, "operationType")
+            li.Texto44 = traducirTexto(conexionEntorno, "cellar")
+            li.Texto47 = traducirTexto(conexionEntorno, "internalCommunTexto")
+            li.Texto46 = traducirTexto(conexionEntorno, "description")
+            li.Texto37 = traducirTexto(conexionEntorno, "facturaLibroTexto")
+            li.Texto38 = traducirTexto(conexionEntorno, "nombre")
+            li.Texto39 = traducirTexto(conexionEntorno, "Tienda")
+            li.Texto40 = traducirTexto(conexionEntorno, "tlf")
+            li.Texto43 = traducirTexto(conexionEntorno, "email")
+            li.Texto41 = traducirTexto(conexionEntorno, "dni")
+            li.Texto42 = traducirTexto(conexionEntorno, "NumberShop")
+            li.Texto50 = traducirTexto(conexionEntorno, "totalMin")
+        Next
 
         Me.listaResultado = listaResultado
         listaSubInforme = listaSubDevoluciones

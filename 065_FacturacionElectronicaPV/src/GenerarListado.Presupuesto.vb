@@ -126,30 +126,6 @@ Partial Public Class GenerarListado
         ' The reader is closed here because the same variable is reused for the header query.
         dreListados.Close()
 
-        ' Labels are translated through traducirTexto once per row, so every row carries its own
-        ' copy of each label. They are set before the header row is read, so the Texto31 and
-        ' Texto45 set there keep their data.
-        For Each datosTraduccion As DatosListados In listaDatos
-            datosTraduccion.Texto48 = traducirTexto(conexionBD, "Forma de pago")
-            datosTraduccion.Texto51 = traducirTexto(conexionBD, "Observaciones")
-            datosTraduccion.Texto29 = traducirTexto(conexionBD, "Base imponible")
-            datosTraduccion.Texto31 = traducirTexto(conexionBD, "Total")
-            datosTraduccion.Texto52 = traducirTexto(conexionBD, "Cuota")
-            datosTraduccion.Texto53 = traducirTexto(conexionBD, "Descuento")
-            datosTraduccion.Texto45 = traducirTexto(conexionBD, "Cuenta")
-            datosTraduccion.Texto44 = traducirTexto(conexionBD, "Vencimiento")
-            datosTraduccion.Texto47 = traducirTexto(conexionBD, "Importe")
-            datosTraduccion.Texto46 = traducirTexto(conexionBD, "Cantidad")
-            datosTraduccion.Texto37 = traducirTexto(conexionBD, "Código")
-            datosTraduccion.Texto38 = traducirTexto(conexionBD, "Descripción")
-            datosTraduccion.Texto39 = traducirTexto(conexionBD, "Precio")
-            datosTraduccion.Texto40 = traducirTexto(conexionBD, "IVA")
-            datosTraduccion.Texto43 = traducirTexto(conexionBD, "Dto.")
-            datosTraduccion.Texto41 = traducirTexto(conexionBD, "Pedido")
-            datosTraduccion.Texto42 = traducirTexto(conexionBD, "Albarán")
-            datosTraduccion.Texto50 = traducirTexto(conexionBD, "Página")
-        Next
-
         Dim rutalogo As String = Application.StartupPath & "\Logo.jpg"
         If Not IsDBNull(LogoEmpresa) OrElse LogoEmpresa.Length > 0 Then
             ' The configured logo is used only if the file exists in the startup folder. Otherwise
@@ -516,6 +492,29 @@ Partial Public Class GenerarListado
                 End If
             End If
         End If
+
+        ' Labels are translated through traducirTexto once per row, so every row carries its own
+        ' copy of each label.
+        For Each datosTraduccion As DatosListados In listaDatos
+            datosTraduccion.Texto48 = traducirTexto(conexionBD, "Forma de pago")
+            datosTraduccion.Texto51 = traducirTexto(conexionBD, "Observaciones")
+            datosTraduccion.Texto29 = traducirTexto(conexionBD, "Base imponible")
+            datosTraduccion.Texto31 = traducirTexto(conexionBD, "Total")
+            datosTraduccion.Texto52 = traducirTexto(conexionBD, "Cuota")
+            datosTraduccion.Texto53 = traducirTexto(conexionBD, "Descuento")
+            datosTraduccion.Texto45 = traducirTexto(conexionBD, "Cuenta")
+            datosTraduccion.Texto44 = traducirTexto(conexionBD, "Vencimiento")
+            datosTraduccion.Texto47 = traducirTexto(conexionBD, "Importe")
+            datosTraduccion.Texto46 = traducirTexto(conexionBD, "Cantidad")
+            datosTraduccion.Texto37 = traducirTexto(conexionBD, "Código")
+            datosTraduccion.Texto38 = traducirTexto(conexionBD, "Descripción")
+            datosTraduccion.Texto39 = traducirTexto(conexionBD, "Precio")
+            datosTraduccion.Texto40 = traducirTexto(conexionBD, "IVA")
+            datosTraduccion.Texto43 = traducirTexto(conexionBD, "Dto.")
+            datosTraduccion.Texto41 = traducirTexto(conexionBD, "Pedido")
+            datosTraduccion.Texto42 = traducirTexto(conexionBD, "Albarán")
+            datosTraduccion.Texto50 = traducirTexto(conexionBD, "Página")
+        Next
 
         listaResultado = listaDatos
         listaSubInforme = datosSubLineas

@@ -121,45 +121,6 @@ Partial Public Class GenerarListado
         ' Closed before the variable is reused for the header query.
         reader.Close()
 
-        ' This loop runs before the header row is read, so the data set there in Texto22-Texto28,
-        ' Texto36 and Texto45 wins over these translated labels.
-        For Each t As DatosListados In listaDatos
-            t.Texto36 = traducirTexto(conexionBD, usarTablaTemporal(28708))
-            t.Texto37 = traducirTexto(conexionBD, usarTablaTemporal(28747))
-            t.Texto38 = traducirTexto(conexionBD, usarTablaTemporal(28776))
-            t.Texto39 = traducirTexto(conexionBD, usarTablaTemporal(28789))
-            t.Texto40 = traducirTexto(conexionBD, usarTablaTemporal(28802))
-            t.Texto41 = traducirTexto(conexionBD, usarTablaTemporal(28817))
-            t.Texto42 = traducirTexto(conexionBD, usarTablaTemporal(28830))
-            t.Texto43 = traducirTexto(conexionBD, usarTablaTemporal(28880))
-            t.Texto44 = traducirTexto(conexionBD, usarTablaTemporal(28897))
-            t.Texto45 = traducirTexto(conexionBD, usarTablaTemporal(30652))
-            t.Texto46 = traducirTexto(conexionBD, usarTablaTemporal(28918))
-            t.Texto47 = traducirTexto(conexionBD, usarTablaTemporal(30661))
-            t.Texto48 = traducirTexto(conexionBD, usarTablaTemporal(30692))
-            t.Texto49 = traducirTexto(conexionBD, usarTablaTemporal(30735))
-            t.Texto50 = traducirTexto(conexionBD, usarTablaTemporal(28855))
-            t.Texto51 = traducirTexto(conexionBD, usarTablaTemporal(30762))
-            t.Texto52 = traducirTexto(conexionBD, usarTablaTemporal(30777))
-            t.Texto53 = traducirTexto(conexionBD, usarTablaTemporal(30788))
-            t.Texto54 = traducirTexto(conexionBD, usarTablaTemporal(30809))
-            t.Texto55 = traducirTexto(conexionBD, usarTablaTemporal(30858))
-            t.Texto56 = traducirTexto(conexionBD, usarTablaTemporal(30937))
-            t.Memo5 = traducirTexto(conexionBD, usarTablaTemporal(31002))
-            t.Texto57 = traducirTexto(conexionBD, usarTablaTemporal(31546))
-            t.Texto58 = traducirTexto(conexionBD, usarTablaTemporal(31708))
-            t.Texto59 = traducirTexto(conexionBD, usarTablaTemporal(31807))
-
-            t.Texto22 = traducirTexto(conexionBD, usarTablaTemporal(31973))
-            t.Texto23 = traducirTexto(conexionBD, usarTablaTemporal(31992))
-            t.Texto24 = traducirTexto(conexionBD, usarTablaTemporal(31997))
-            t.Texto25 = traducirTexto(conexionBD, usarTablaTemporal(32004))
-            t.Texto26 = traducirTexto(conexionBD, usarTablaTemporal(32023))
-            t.Texto27 = traducirTexto(conexionBD, usarTablaTemporal(32046))
-            t.Texto28 = traducirTexto(conexionBD, usarTablaTemporal(32075))
-
-        Next
-
         consulta =
          usarTablaTemporal(21121) + tabla + usarTablaTemporal(24683) + tabla + usarTablaTemporal(22053) + tabla + usarTablaTemporal(24716) + tabla + usarTablaTemporal(24755) + tabla + usarTablaTemporal(24784) +
          tabla + usarTablaTemporal(24845) + tabla + usarTablaTemporal(24896) + tabla + usarTablaTemporal(21388) + tabla + usarTablaTemporal(29928) + tabla + usarTablaTemporal(29965) + tabla + usarTablaTemporal(30010) +
@@ -457,6 +418,45 @@ Partial Public Class GenerarListado
             t.Memo4 = memo4
         Next
 
+        ' This loop runs last, so these translated labels replace anything set earlier in
+        ' Texto22-Texto28, Texto36 and Texto45. Moving it earlier would let the data values win
+        ' instead.
+        For Each t As DatosListados In listaDatos
+            t.Texto36 = traducirTexto(conexionBD, usarTablaTemporal(28708))
+            t.Texto37 = traducirTexto(conexionBD, usarTablaTemporal(28747))
+            t.Texto38 = traducirTexto(conexionBD, usarTablaTemporal(28776))
+            t.Texto39 = traducirTexto(conexionBD, usarTablaTemporal(28789))
+            t.Texto40 = traducirTexto(conexionBD, usarTablaTemporal(28802))
+            t.Texto41 = traducirTexto(conexionBD, usarTablaTemporal(28817))
+            t.Texto42 = traducirTexto(conexionBD, usarTablaTemporal(28830))
+            t.Texto43 = traducirTexto(conexionBD, usarTablaTemporal(28880))
+            t.Texto44 = traducirTexto(conexionBD, usarTablaTemporal(28897))
+            t.Texto45 = traducirTexto(conexionBD, usarTablaTemporal(30652))
+            t.Texto46 = traducirTexto(conexionBD, usarTablaTemporal(28918))
+            t.Texto47 = traducirTexto(conexionBD, usarTablaTemporal(30661))
+            t.Texto48 = traducirTexto(conexionBD, usarTablaTemporal(30692))
+            t.Texto49 = traducirTexto(conexionBD, usarTablaTemporal(30735))
+            t.Texto50 = traducirTexto(conexionBD, usarTablaTemporal(28855))
+            t.Texto51 = traducirTexto(conexionBD, usarTablaTemporal(30762))
+            t.Texto52 = traducirTexto(conexionBD, usarTablaTemporal(30777))
+            t.Texto53 = traducirTexto(conexionBD, usarTablaTemporal(30788))
+            t.Texto54 = traducirTexto(conexionBD, usarTablaTemporal(30809))
+            t.Texto55 = traducirTexto(conexionBD, usarTablaTemporal(30858))
+            t.Texto56 = traducirTexto(conexionBD, usarTablaTemporal(30937))
+            t.Memo5 = traducirTexto(conexionBD, usarTablaTemporal(31002))
+            t.Texto57 = traducirTexto(conexionBD, usarTablaTemporal(31546))
+            t.Texto58 = traducirTexto(conexionBD, usarTablaTemporal(31708))
+            t.Texto59 = traducirTexto(conexionBD, usarTablaTemporal(31807))
+
+            t.Texto22 = traducirTexto(conexionBD, usarTablaTemporal(31973))
+            t.Texto23 = traducirTexto(conexionBD, usarTablaTemporal(31992))
+            t.Texto24 = traducirTexto(conexionBD, usarTablaTemporal(31997))
+            t.Texto25 = traducirTexto(conexionBD, usarTablaTemporal(32004))
+            t.Texto26 = traducirTexto(conexionBD, usarTablaTemporal(32023))
+            t.Texto27 = traducirTexto(conexionBD, usarTablaTemporal(32046))
+            t.Texto28 = traducirTexto(conexionBD, usarTablaTemporal(32075))
+
+        Next
         ' Results are published only at the end. If a query throws, the previous lists stay in
         ' place.
         listaResultado = listaDatos

@@ -98,28 +98,6 @@ Partial Public Class GenerarListadoVF
 
         MiConsulta.Close()
 
-        ' The labels are set before the header row is read, so the Texto31 set there keeps its data.
-        For Each elemento As DatosListados In listaDatos
-            elemento.Texto48 = traducirTexto(ConexionBD, "Nº Documento")
-            elemento.Texto51 = traducirTexto(ConexionBD, "Fecha Vencimiento")
-            elemento.Texto29 = traducirTexto(ConexionBD, "Cantidad")
-            elemento.Texto31 = traducirTexto(ConexionBD, "Descripción")
-            elemento.Texto52 = traducirTexto(ConexionBD, "Precio")
-            elemento.Texto53 = traducirTexto(ConexionBD, "Importe")
-            elemento.Texto45 = traducirTexto(ConexionBD, "IVA")
-            elemento.Texto44 = traducirTexto(ConexionBD, "Base Imponible")
-            elemento.Texto47 = traducirTexto(ConexionBD, "Total")
-            elemento.Texto46 = traducirTexto(ConexionBD, "Recargo Equivalencia")
-            elemento.Texto37 = traducirTexto(ConexionBD, "Descuento")
-            elemento.Texto38 = traducirTexto(ConexionBD, "Forma de Pago")
-            elemento.Texto39 = traducirTexto(ConexionBD, "Observaciones")
-            elemento.Texto40 = traducirTexto(ConexionBD, "Cliente")
-            elemento.Texto43 = traducirTexto(ConexionBD, "Teléfono")
-            elemento.Texto41 = traducirTexto(ConexionBD, "Dirección de Envío")
-            elemento.Texto42 = traducirTexto(ConexionBD, "Datos Fiscales")
-            elemento.Texto50 = traducirTexto(ConexionBD, "Firma y sello")
-        Next
-
         rutaLogo = Application.StartupPath & "\graficos\logo.jpg"
         ' The default logo.jpg is kept unless the named file exists in the graficos folder.
         If IsDBNull(logoPrincipal) Or logoPrincipal.Length > 0 Then
@@ -165,8 +143,8 @@ Partial Public Class GenerarListadoVF
             ' Every line row carries the same header values, so the report can read totals from
             ' any row.
             For Each elemento As DatosListados In listaDatos
-                ' This label replaces the translated "Descripción" text set before the header row
-                ' was read.
+                ' This label is replaced later by the translated "Descripción" text in the final
+                ' loop.
                 elemento.Texto31 = IIf(GenerarFactura, "FACTURA", "ALBARÁN")
                 elemento.Numerico30 = NumeroDecimales
                 elemento.Numerico7 = Total_AbonadoIRPF
@@ -377,6 +355,27 @@ Partial Public Class GenerarListadoVF
                 listaObservaciones.Add(New DatosListados With {.Texto1 = "No aterăm tratament, doar transport"})
             End If
         End If
+
+        For Each elemento As DatosListados In listaDatos
+            elemento.Texto48 = traducirTexto(ConexionBD, "Nº Documento")
+            elemento.Texto51 = traducirTexto(ConexionBD, "Fecha Vencimiento")
+            elemento.Texto29 = traducirTexto(ConexionBD, "Cantidad")
+            elemento.Texto31 = traducirTexto(ConexionBD, "Descripción")
+            elemento.Texto52 = traducirTexto(ConexionBD, "Precio")
+            elemento.Texto53 = traducirTexto(ConexionBD, "Importe")
+            elemento.Texto45 = traducirTexto(ConexionBD, "IVA")
+            elemento.Texto44 = traducirTexto(ConexionBD, "Base Imponible")
+            elemento.Texto47 = traducirTexto(ConexionBD, "Total")
+            elemento.Texto46 = traducirTexto(ConexionBD, "Recargo Equivalencia")
+            elemento.Texto37 = traducirTexto(ConexionBD, "Descuento")
+            elemento.Texto38 = traducirTexto(ConexionBD, "Forma de Pago")
+            elemento.Texto39 = traducirTexto(ConexionBD, "Observaciones")
+            elemento.Texto40 = traducirTexto(ConexionBD, "Cliente")
+            elemento.Texto43 = traducirTexto(ConexionBD, "Teléfono")
+            elemento.Texto41 = traducirTexto(ConexionBD, "Dirección de Envío")
+            elemento.Texto42 = traducirTexto(ConexionBD, "Datos Fiscales")
+            elemento.Texto50 = traducirTexto(ConexionBD, "Firma y sello")
+        Next
 
         listaResultado = listaDatos
         listaSubInforme = listaSub

@@ -100,29 +100,6 @@ Partial Public Class GenerarListadoVF
 
         DTVF.Close()
 
-        ' These translations run before the header row is read, so the Texto31 and Texto45 set there
-        ' keep their data.
-        For Each item As DatosListados In ListaDatosTotal
-            item.Texto48 = traducirTexto(ConexionBD, Cadenas.Obtener(34744))
-            item.Texto51 = traducirTexto(ConexionBD, Cadenas.Obtener(34757))
-            item.Texto29 = traducirTexto(ConexionBD, Cadenas.Obtener(28998))
-            item.Texto31 = traducirTexto(ConexionBD, Cadenas.Obtener(34780))
-            item.Texto52 = traducirTexto(ConexionBD, Cadenas.Obtener(34795))
-            item.Texto53 = traducirTexto(ConexionBD, Cadenas.Obtener(34806))
-            item.Texto45 = traducirTexto(ConexionBD, Cadenas.Obtener(8800))
-            item.Texto44 = traducirTexto(ConexionBD, Cadenas.Obtener(34817))
-            item.Texto47 = traducirTexto(ConexionBD, Cadenas.Obtener(28937))
-            item.Texto46 = traducirTexto(ConexionBD, Cadenas.Obtener(34840))
-            item.Texto37 = traducirTexto(ConexionBD, Cadenas.Obtener(28880))
-            item.Texto38 = traducirTexto(ConexionBD, Cadenas.Obtener(28897))
-            item.Texto39 = traducirTexto(ConexionBD, Cadenas.Obtener(28918))
-            item.Texto40 = traducirTexto(ConexionBD, Cadenas.Obtener(34867))
-            item.Texto43 = traducirTexto(ConexionBD, Cadenas.Obtener(34874))
-            item.Texto41 = traducirTexto(ConexionBD, Cadenas.Obtener(34885))
-            item.Texto42 = traducirTexto(ConexionBD, Cadenas.Obtener(34906))
-            item.Texto50 = traducirTexto(ConexionBD, Cadenas.Obtener(34927))
-        Next
-
         Dim rutaImg As String = Application.StartupPath & Cadenas.Obtener(33201)
         If IsDBNull(ArchivoLogo) Or ArchivoLogo.Length > 0 Then
             If IO.File.Exists(Application.StartupPath & Cadenas.Obtener(26378) & ArchivoLogo) Then
@@ -478,6 +455,28 @@ Partial Public Class GenerarListadoVF
                 End If
             End If
         End If
+
+        ' These translations run last and replace any earlier value in Texto31 and Texto45.
+        For Each item As DatosListados In ListaDatosTotal
+            item.Texto48 = traducirTexto(ConexionBD, Cadenas.Obtener(34744))
+            item.Texto51 = traducirTexto(ConexionBD, Cadenas.Obtener(34757))
+            item.Texto29 = traducirTexto(ConexionBD, Cadenas.Obtener(28998))
+            item.Texto31 = traducirTexto(ConexionBD, Cadenas.Obtener(34780))
+            item.Texto52 = traducirTexto(ConexionBD, Cadenas.Obtener(34795))
+            item.Texto53 = traducirTexto(ConexionBD, Cadenas.Obtener(34806))
+            item.Texto45 = traducirTexto(ConexionBD, Cadenas.Obtener(8800))
+            item.Texto44 = traducirTexto(ConexionBD, Cadenas.Obtener(34817))
+            item.Texto47 = traducirTexto(ConexionBD, Cadenas.Obtener(28937))
+            item.Texto46 = traducirTexto(ConexionBD, Cadenas.Obtener(34840))
+            item.Texto37 = traducirTexto(ConexionBD, Cadenas.Obtener(28880))
+            item.Texto38 = traducirTexto(ConexionBD, Cadenas.Obtener(28897))
+            item.Texto39 = traducirTexto(ConexionBD, Cadenas.Obtener(28918))
+            item.Texto40 = traducirTexto(ConexionBD, Cadenas.Obtener(34867))
+            item.Texto43 = traducirTexto(ConexionBD, Cadenas.Obtener(34874))
+            item.Texto41 = traducirTexto(ConexionBD, Cadenas.Obtener(34885))
+            item.Texto42 = traducirTexto(ConexionBD, Cadenas.Obtener(34906))
+            item.Texto50 = traducirTexto(ConexionBD, Cadenas.Obtener(34927))
+        Next
 
         ' The results are only published once every field has been filled in.
         listaResultado = ListaDatosTotal

@@ -137,29 +137,6 @@ Partial Public Class GenerarListadoVF
 
         dtCopia.Close()
 
-        ' The labels are set before the header row is read, so the Texto31 and Texto45 set there
-        ' keep their data.
-        For Each row As DatosListados In listaDatos
-            row.Texto48 = traducirTexto(BD, "Titular de la venta")
-            row.Texto51 = traducirTexto(BD, "Dirección de la venta")
-            row.Texto29 = traducirTexto(BD, "Mail")
-            row.Texto31 = traducirTexto(BD, "Teléfono")
-            row.Texto52 = traducirTexto(BD, "Tienda")
-            row.Texto53 = traducirTexto(BD, "Fecha")
-            row.Texto45 = traducirTexto(BD, "Factura")
-            row.Texto44 = traducirTexto(BD, "CIF")
-            row.Texto47 = traducirTexto(BD, "S.A.")
-            row.Texto46 = traducirTexto(BD, "Calle Ejemplo, 1 00000 Ciudad (España)")
-            row.Texto37 = traducirTexto(BD, "Empresa Ejemplo")
-            row.Texto38 = traducirTexto(BD, "creado por alumnos de la UNED que estudian")
-            row.Texto39 = traducirTexto(BD, "por los estudios promovidos")
-            row.Texto40 = traducirTexto(BD, "Siguenos en:")
-            row.Texto43 = traducirTexto(BD, "www.empresa-ejemplo.example")
-            row.Texto41 = traducirTexto(BD, "https://www.instagram.com/empresaejemplo")
-            row.Texto42 = traducirTexto(BD, "https://www.youtube.com/")
-            row.Texto50 = traducirTexto(BD, "https://www.facebook.com/EmpresaEjemplo/")
-        Next
-
         Dim ArchivoLogo = Application.StartupPath & "\logo.jpg"
 
         'añadido
@@ -626,6 +603,27 @@ Partial Public Class GenerarListadoVF
                 End If
             End If
         End If
+
+        For Each row As DatosListados In listaDatos
+            row.Texto48 = traducirTexto(BD, "Titular de la venta")
+            row.Texto51 = traducirTexto(BD, "Dirección de la venta")
+            row.Texto29 = traducirTexto(BD, "Mail")
+            row.Texto31 = traducirTexto(BD, "Teléfono")
+            row.Texto52 = traducirTexto(BD, "Tienda")
+            row.Texto53 = traducirTexto(BD, "Fecha")
+            row.Texto45 = traducirTexto(BD, "Factura")
+            row.Texto44 = traducirTexto(BD, "CIF")
+            row.Texto47 = traducirTexto(BD, "S.A.")
+            row.Texto46 = traducirTexto(BD, "Calle Ejemplo, 1 00000 Ciudad (España)")
+            row.Texto37 = traducirTexto(BD, "Empresa Ejemplo")
+            row.Texto38 = traducirTexto(BD, "creado por alumnos de la UNED que estudian")
+            row.Texto39 = traducirTexto(BD, "por los estudios promovidos")
+            row.Texto40 = traducirTexto(BD, "Siguenos en:")
+            row.Texto43 = traducirTexto(BD, "www.empresa-ejemplo.example")
+            row.Texto41 = traducirTexto(BD, "https://www.instagram.com/empresaejemplo")
+            row.Texto42 = traducirTexto(BD, "https://www.youtube.com/")
+            row.Texto50 = traducirTexto(BD, "https://www.facebook.com/EmpresaEjemplo/")
+        Next
 
         ' The report reads these two lists. Observations are left in listaObservaciones.
         listaResultado = listaDatos

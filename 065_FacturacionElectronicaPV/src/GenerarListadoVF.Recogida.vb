@@ -102,47 +102,6 @@ Partial Public Class GenerarListadoVF
         End While
         Reader.Close()
 
-        ' These assignments run before the header row is read, so Texto22, Texto23, Texto25,
-        ' Texto27, Texto36 and Texto45 set there keep their data over these labels.
-        For Each objdato As DatosListados In ListadoDatos
-            'ultimo bloque
-            objdato.Texto36 = traducirTexto(Conexion, "Texto36")
-            objdato.Texto37 = traducirTexto(Conexion, "Texto37")
-            objdato.Texto38 = traducirTexto(Conexion, "Texto38")
-            objdato.Texto39 = traducirTexto(Conexion, "Texto39")
-            objdato.Texto40 = traducirTexto(Conexion, "Texto40")
-            objdato.Texto41 = traducirTexto(Conexion, "Texto41")
-            objdato.Texto42 = traducirTexto(Conexion, "Texto42")
-            objdato.Texto43 = traducirTexto(Conexion, "Texto43")
-            objdato.Texto44 = traducirTexto(Conexion, "Texto44")
-            objdato.Texto45 = traducirTexto(Conexion, "Texto45")
-            objdato.Texto46 = traducirTexto(Conexion, "Texto46")
-            objdato.Texto47 = traducirTexto(Conexion, "Texto47")
-            objdato.Texto48 = traducirTexto(Conexion, "Texto48")
-            objdato.Texto49 = traducirTexto(Conexion, "Texto49")
-            objdato.Texto50 = traducirTexto(Conexion, "Texto50")
-            objdato.Texto51 = traducirTexto(Conexion, "Texto51")
-            objdato.Texto52 = traducirTexto(Conexion, "Texto52")
-            objdato.Texto53 = traducirTexto(Conexion, "Texto53")
-            objdato.Texto54 = traducirTexto(Conexion, "Texto54")
-            objdato.Texto55 = traducirTexto(Conexion, "Texto55")
-
-            objdato.Texto56 = traducirTexto(Conexion, "Texto56")
-            objdato.Memo5 = traducirTexto(Conexion, "Memo5")
-            objdato.Texto57 = traducirTexto(Conexion, "Texto57")
-            objdato.Texto58 = traducirTexto(Conexion, "Texto58")
-
-            objdato.Texto59 = traducirTexto(Conexion, "Texto59")
-
-            objdato.Texto22 = traducirTexto(Conexion, "Texto22")
-            objdato.Texto23 = traducirTexto(Conexion, "Texto23")
-            objdato.Texto24 = traducirTexto(Conexion, "Texto24")
-            objdato.Texto25 = traducirTexto(Conexion, "Texto25")
-            objdato.Texto26 = traducirTexto(Conexion, "Texto26")
-            objdato.Texto27 = traducirTexto(Conexion, "Texto27")
-            objdato.Texto28 = traducirTexto(Conexion, "Texto28")
-        Next
-
         ' Bloque Aseguradora
         p = "Select " & ficheroSQL & ".ImporteTotalVenta, " & ficheroSQL & ".TotalPresupuesto, " & ficheroSQL & ".Suplidos, " &
             ficheroSQL & ".Numerico11, " & ficheroSQL & ".Fecha1, " & ficheroSQL & ".Aseguradora, " & ficheroSQL & ".NombreTitular2, " &
@@ -438,6 +397,46 @@ Partial Public Class GenerarListadoVF
         clausulaRecepcion = cagrarClausulaRecepcion()
         For Each objdato As DatosListados In ListadoDatos
             objdato.Memo4 = clausulaRecepcion
+        Next
+        ' These assignments run last, so they replace Texto22, Texto23, Texto25, Texto27, Texto36
+        ' and Texto45 set above. Moving them earlier changes what prints.
+        For Each objdato As DatosListados In ListadoDatos
+            'ultimo bloque
+            objdato.Texto36 = traducirTexto(Conexion, "Texto36")
+            objdato.Texto37 = traducirTexto(Conexion, "Texto37")
+            objdato.Texto38 = traducirTexto(Conexion, "Texto38")
+            objdato.Texto39 = traducirTexto(Conexion, "Texto39")
+            objdato.Texto40 = traducirTexto(Conexion, "Texto40")
+            objdato.Texto41 = traducirTexto(Conexion, "Texto41")
+            objdato.Texto42 = traducirTexto(Conexion, "Texto42")
+            objdato.Texto43 = traducirTexto(Conexion, "Texto43")
+            objdato.Texto44 = traducirTexto(Conexion, "Texto44")
+            objdato.Texto45 = traducirTexto(Conexion, "Texto45")
+            objdato.Texto46 = traducirTexto(Conexion, "Texto46")
+            objdato.Texto47 = traducirTexto(Conexion, "Texto47")
+            objdato.Texto48 = traducirTexto(Conexion, "Texto48")
+            objdato.Texto49 = traducirTexto(Conexion, "Texto49")
+            objdato.Texto50 = traducirTexto(Conexion, "Texto50")
+            objdato.Texto51 = traducirTexto(Conexion, "Texto51")
+            objdato.Texto52 = traducirTexto(Conexion, "Texto52")
+            objdato.Texto53 = traducirTexto(Conexion, "Texto53")
+            objdato.Texto54 = traducirTexto(Conexion, "Texto54")
+            objdato.Texto55 = traducirTexto(Conexion, "Texto55")
+
+            objdato.Texto56 = traducirTexto(Conexion, "Texto56")
+            objdato.Memo5 = traducirTexto(Conexion, "Memo5")
+            objdato.Texto57 = traducirTexto(Conexion, "Texto57")
+            objdato.Texto58 = traducirTexto(Conexion, "Texto58")
+
+            objdato.Texto59 = traducirTexto(Conexion, "Texto59")
+
+            objdato.Texto22 = traducirTexto(Conexion, "Texto22")
+            objdato.Texto23 = traducirTexto(Conexion, "Texto23")
+            objdato.Texto24 = traducirTexto(Conexion, "Texto24")
+            objdato.Texto25 = traducirTexto(Conexion, "Texto25")
+            objdato.Texto26 = traducirTexto(Conexion, "Texto26")
+            objdato.Texto27 = traducirTexto(Conexion, "Texto27")
+            objdato.Texto28 = traducirTexto(Conexion, "Texto28")
         Next
 
         listaResultado = ListadoDatos
