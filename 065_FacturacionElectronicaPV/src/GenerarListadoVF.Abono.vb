@@ -87,29 +87,6 @@ Partial Public Class GenerarListadoVF
             listaDatosListadoVenta.Add(ListadoVenta)
         End While
         readerDatosListado2.Close()
-
-        ' The labels are set before the header row is read, so the Texto31 set there keeps its data.
-        For Each listadoV As DatosListados In listaDatosListadoVenta
-            listadoV.Texto48 = traducirTexto(c_bd, "IVA Desglose")
-            listadoV.Texto51 = traducirTexto(c_bd, "Base Imponible")
-            listadoV.Texto29 = traducirTexto(c_bd, "Iva%")
-            listadoV.Texto31 = traducirTexto(c_bd, "Cuota IVA")
-            listadoV.Texto52 = traducirTexto(c_bd, "#")
-            listadoV.Texto53 = traducirTexto(c_bd, "A pagar en efectivo")
-            listadoV.Texto45 = traducirTexto(c_bd, "Fecha Ven")
-            listadoV.Texto44 = traducirTexto(c_bd, "Cent......")
-            listadoV.Texto47 = traducirTexto(c_bd, "Dep.")
-            listadoV.Texto46 = traducirTexto(c_bd, "Descripción")
-            listadoV.Texto37 = traducirTexto(c_bd, "Unds")
-            listadoV.Texto38 = traducirTexto(c_bd, "Precio")
-            listadoV.Texto39 = traducirTexto(c_bd, "Y Prm")
-            listadoV.Texto40 = traducirTexto(c_bd, "% D. Prm")
-            listadoV.Texto43 = traducirTexto(c_bd, "% D. Prog.")
-            listadoV.Texto41 = traducirTexto(c_bd, "Descuento")
-            listadoV.Texto42 = traducirTexto(c_bd, "Importe")
-            listadoV.Texto36 = traducirTexto(c_bd, "Ref.")
-        Next
-
         Dim logoFile As String = Application.StartupPath & "\Imagenes\LogoEmpresa.PNG"
         If IsDBNull(logoEmpresa) Or logoEmpresa.Length > 0 Then
             ' The default logo is kept unless the configured file exists under Imagenes.
@@ -256,6 +233,27 @@ Partial Public Class GenerarListadoVF
             ' Line rows take TextoInfAdic8 as it stands, without the "Empleado" fallback used for
             ' the header rows.
             listadoV.Texto34 = TextoInfAdic8
+        Next
+
+        For Each listadoV As DatosListados In listaDatosListadoVenta
+            listadoV.Texto48 = traducirTexto(c_bd, "IVA Desglose")
+            listadoV.Texto51 = traducirTexto(c_bd, "Base Imponible")
+            listadoV.Texto29 = traducirTexto(c_bd, "Iva%")
+            listadoV.Texto31 = traducirTexto(c_bd, "Cuota IVA")
+            listadoV.Texto52 = traducirTexto(c_bd, "#")
+            listadoV.Texto53 = traducirTexto(c_bd, "A pagar en efectivo")
+            listadoV.Texto45 = traducirTexto(c_bd, "Fecha Ven")
+            listadoV.Texto44 = traducirTexto(c_bd, "Cent......")
+            listadoV.Texto47 = traducirTexto(c_bd, "Dep.")
+            listadoV.Texto46 = traducirTexto(c_bd, "Descripción")
+            listadoV.Texto37 = traducirTexto(c_bd, "Unds")
+            listadoV.Texto38 = traducirTexto(c_bd, "Precio")
+            listadoV.Texto39 = traducirTexto(c_bd, "Y Prm")
+            listadoV.Texto40 = traducirTexto(c_bd, "% D. Prm")
+            listadoV.Texto43 = traducirTexto(c_bd, "% D. Prog.")
+            listadoV.Texto41 = traducirTexto(c_bd, "Descuento")
+            listadoV.Texto42 = traducirTexto(c_bd, "Importe")
+            listadoV.Texto36 = traducirTexto(c_bd, "Ref.")
         Next
 
         If VerifactuActivado Then
