@@ -71,7 +71,7 @@ Partial Public Class frmPrincipal
                 _determinacionesList = LoadDeterminaciones()
                 ShowDeterminaciones(-1)
 
-            Case "Datos Medidas"
+            Case StringDecoder.GetString(6399)
                 UpdateBirthDateLocal()
             Case "Nueva Foto"
                 ' picFoto.Tag holds the full path of the chosen picture; only the file name goes
@@ -132,9 +132,9 @@ Partial Public Class frmPrincipal
             ' in 2024 gives 14/3/1984. An empty age gives Val = 0, which sets the year to the
             ' current year.
             dtLectura = dtLectura.Date.AddYears(CInt(System.DateTime.Now.Year - Val(txtEdad.Text)) - dtLectura.Year)
-            Dim DataTOInsert As String = "#" + dtLectura.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "#"
+            Dim DataTOInsert As String = "FechaNacCliente=#" + dtLectura.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "#"
             Dim strCondicion As String = "WHERE IdCliente = " + CStr(_patientId)
-            _dbConnection.Update_BD_Local("tbClientes", DataTOInsert, "", False, strCondicion, False, "", "", "", -1)
+            _dbConnection.Update_BD_Local("Clientes", DataTOInsert, "", False, strCondicion, False, "", "", "", -1)
         End If
 
     End Sub

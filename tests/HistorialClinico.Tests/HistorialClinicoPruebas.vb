@@ -51,6 +51,17 @@ Public Class HistorialClinicoPruebas
     End Sub
 
     <Fact>
+    Public Sub AceptarLaEdadEscritaCambiaElAñoDeNacimiento()
+        Ejecutar(conexion, "INSERT INTO Clientes (IdCliente, FechaNacCliente) VALUES (7, '1980-03-14')")
+        Using AlAbrir(Of Buscar.Clientes)(AddressOf Aceptar)
+            Pulsar(formulario, "OnSearchClick")
+        End Using
+        Control(Of TextBox)(formulario, "txtEdad").Text = "40"
+        Pulsar(formulario, "OnSaveSectionClick")
+        Assert.Equal(New Date(Date.Now.Year - 40, 3, 14), CDate(Valor(conexion, "SELECT FechaNacCliente FROM Clientes WHERE IdCliente = 7")))
+    End Sub
+
+    <Fact>
     Public Sub UnProfesionalSinApellidosSeElige()
         Ejecutar(conexion, "INSERT INTO Empleado VALUES (2, 'Aitor', '')")
         Using AlAbrir(Of frmSeleccionEmpleados)(AddressOf Aceptar)
