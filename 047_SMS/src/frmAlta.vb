@@ -106,7 +106,7 @@ Public Class frmAlta
         miDatSetPais.Reset()
         adaptadorPais.Fill(miDatSetPais, "SMS_RELACIONPAISES")
         For Each oReg As DataRow In miDatSetPais.Tables("SMS_RELACIONPAISES").Rows
-            claseNumero = New numeroAlta(oReg("PAIS_NOMBRE").ToString(), oReg("SMS_RELACIONPAISES").ToString(), oReg("PAIS_PREFIJOPAIS").ToString())
+            claseNumero = New numeroAlta(oReg("PAIS_NOMBRE").ToString(), oReg("PAIS_CODIGOPAIS").ToString(), oReg("PAIS_PREFIJOPAIS").ToString())
             objpanel_Bandera = New PanelTactil.ObjetoPanel
             objpanel_Bandera = CrearObjetoPanel(claseNumero, 13)
             ' Every country button routes its click to cargardescripcion.

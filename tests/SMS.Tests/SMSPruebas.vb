@@ -98,6 +98,26 @@ Public Class SMSPruebas
         End Using
     End Sub
 
+    ''' <summary>El alta muestra un botón por cada país de SMS_RELACIONPAISES, con su nombre.</summary>
+    <Fact>
+    Public Sub ElAltaMuestraLosPaises()
+        Menu()
+        Ejecutar("DELETE FROM SMS_RELACIONPAISES")
+        Ejecutar("INSERT INTO SMS_RELACIONPAISES (PAIS_CODIGOPAIS, PAIS_NOMBRE, PAIS_PREFIJOPAIS, PAIS_ORDEN) VALUES ('ES', 'España', '34', 1)")
+        Using alta As New SMS.frmAlta(New Point(0, 0), New Size(800, 600))
+            alta.Show()
+            Assert.Contains("España", Textos(Dialogos.Control(Of Control)(alta, "panelPais")))
+        End Using
+    End Sub
+
+    Private Shared Function Textos(control As Control) As List(Of String)
+        Dim lista As New List(Of String) From {control.Text}
+        For Each hijo As Control In control.Controls
+            lista.AddRange(Textos(hijo))
+        Next
+        Return lista
+    End Function
+
     ''' <summary>el nuevo remitente y su teléfono se graban en Remitente (Lon, la longitud del teléfono).</summary>
     <Fact>
     Public Sub CambiarElRemitenteLoGraba()
