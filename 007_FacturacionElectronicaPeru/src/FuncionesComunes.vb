@@ -547,8 +547,8 @@ Public Module FuncionesComunes
 
 
     Public Sub PonerEstadoPendiente(bd As ConexionNet)
-        bd.GrabacionBD("inserInstruc")
-        bd.GrabacionBD("updateInstruc")
+        ' EnviosPendientesTicketBai reads FACTURA_ELECTRONICA='EN' as sends pending.
+        bd.GrabacionBD("UPDATE Empresa SET FACTURA_ELECTRONICA = ?", "EN")
     End Sub
     Public Sub GuardarAnulacionFacturaElectronica(bd As ConexionNet, NumeroFacturaReal As Long)
         Dim updateinstruc As String = ""

@@ -42,6 +42,15 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
+    Public Sub PonerEstadoPendienteDejaVerLosEnviosPendientes()
+        Ejecutar(conexion, "INSERT INTO empresa (TicketBai, razon, FACTURA_ELECTRONICA) VALUES ('S', 'Bar Pepe', 'S')")
+        FuncionesComunes.GuardarFacturaElectronica(bd, False, 3, 103)
+        Assert.False(FuncionesComunes.EnviosPendientesTicketBai(bd))
+        FuncionesComunes.PonerEstadoPendiente(bd)
+        Assert.True(FuncionesComunes.EnviosPendientesTicketBai(bd))
+    End Sub
+
+    <Fact>
     Public Sub TicketBaiSinValorNoEstaActivadoYAlActivarseCreaSuTabla()
         Ejecutar(conexion, "INSERT INTO empresa (razon) VALUES ('Bar Pepe')")
         Assert.False(FuncionesComunes.TieneActivadoTicketbai(bd))
