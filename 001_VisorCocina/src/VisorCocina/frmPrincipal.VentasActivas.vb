@@ -164,7 +164,7 @@ Partial Public Class frmPrincipal
         ' format must produce the start of the condition and its opening #.
         Dim sql As String = "Select posFactura,eliminado,Cod_ordenDetalle,insertado_Env, tipo_factura,namAgrupacion,Cod_Referencia,cod_UnidadGrande,cantidad_ped, Cod_Factura, fechahoraEntrada, fechahoraEntrada_repeticion, descripcion_Art,Cod_Art, nommesa_p, CODVENTA_P, posZona,lote_Fecha,color_fuente,color_fondo,numEnvio,server_devuelto,pos,agrupador,cliente  from VW_FACTURASALON Where     " & Format(Date.Now, _statusText) & "#"
 
-        ' -2 means every salon. Only in that case does each row take its salon's colour.
+        ' -2 means every salon.
         If CodigoSalon <> -2 Then
             sql &= " and Cod_Salon  = " & CodigoSalon
         End If
@@ -189,7 +189,7 @@ Partial Public Class frmPrincipal
                     Dim strColorSalon As String = ObtenerColorSalon(reader(StringResources.ReadString(6654)))
                     If strColorSalon.Length > 0 Then
                         ' Alpha is forced to 255, so the stored colour is always opaque. A salon
-                        ' without a colour leaves the panel transparent.
+                        ' without a colour gives Transparent.
                         _colorNormal = Color.FromArgb(255, Color.FromArgb(strColorSalon))
                     Else
                         _colorNormal = Color.Transparent
@@ -259,7 +259,7 @@ Partial Public Class frmPrincipal
 
                     Dim infoPd As New PanelFactory.DishEntry(reader!cod_UnidadGrande, reader!CODVENTA_P, txtNomMesa, txtSALON)
 
-                    objPanel_Venta = PanelFactory.CreatePanel(infoPd, textMostrar, "", _buttonBorderColor, _colorBarInactive, _colorNormal, colorLetra, txtSALON, True, 10.0F, FontStyle.Regular, False, False)
+                    objPanel_Venta = PanelFactory.CreatePanel(infoPd, textMostrar, "", _buttonBorderColor, _colorBarInactive, colorFondo, colorLetra, txtSALON, True, 10.0F, FontStyle.Regular, False, False)
 
                     AddHandler objPanel_Venta.ClickBoton, AddressOf MostrarPedidoSeleccionado
                     lstVentasListas.Add(objPanel_Venta)
