@@ -39,6 +39,8 @@ Public Class frmCobroTemp
         txtTotal.Text = FormatNumber(total, NumberFormat)
         txtEntrega.Text = FormatNumber(entrega, NumberFormat)
         txtCambio.Text = FormatNumber(devolucion, NumberFormat)
+        ' The keypad writes into the amount handed over, as in frmCobrar.
+        txtCuadro = txtEntrega
         NumFacTemp = numFac
     End Sub
 

@@ -146,6 +146,15 @@ Public Class CajaFastPruebas
     End Sub
 
     <Fact>
+    Public Sub UnaTeclaEnLaVentanaDelCambioNoFallaYDejaSusImportesDeSoloLectura()
+        Dim cambio = frmCobroTemp.Instance(New Point(0, 0), New Size(252, 287), empleado, 7, 100, 120, 20)
+        cambio.Show()
+        cambio.EscribirTeclado(New Button With {.Tag = "5"})
+        Assert.Equal(120.0, CDbl(Control(Of TextBox)(cambio, "txtEntrega").Text))
+        cambio.Close()
+    End Sub
+
+    <Fact>
     Public Sub LaLupaMuestraLaLineaElegida()
         Dim rejilla As New DataGridView
         rejilla.Columns.Add("nombre_item", "") : rejilla.Columns.Add("unidades_item", "")
