@@ -289,7 +289,7 @@ Public Class frm_ContratoConfi
         Dim i As Integer
         Dim consulta As String
         txtContrato.Text = ""
-        consulta = "SELECT imprimirContra,Contrato_Confidencialidad FROM ImprimirContrato"
+        consulta = "SELECT imprimirContra,Contrato_Confidencialidad,empresa,direccion FROM ImprimirContrato"
         rs = DatabaseHelper.ConsultaBD_DataTableReader(consulta)
         ' If the table has no row, the clause stays blank and the checkbox keeps its current
         ' state.

@@ -157,6 +157,16 @@ Public Class ConfiguracionGeneralPruebas
     End Sub
 
     <Fact>
+    Public Sub SinClausulaGuardadaElContratoSeRedactaConLaEmpresaYSuDireccion()
+        Ejecutar(conexion, "INSERT INTO ImprimirContrato (imprimirContra, Contrato_Confidencialidad, empresa, direccion) VALUES ('0', '', 'Bar Sol', 'Calle Mayor 1')")
+        Dim ventana = Cargada()
+        Disparar(Control(Of Button)(ventana, "cmdContratro"), "OnClick")
+        Dim texto = Control(Of TextBox)(Application.OpenForms.OfType(Of frm_ContratoConfi).Single(), "txtContrato").Text
+        Assert.Contains(frm_ContratoConfi.sPROTECCION_DATOS_PARRAFO_1 & "Bar Sol", texto)
+        Assert.Contains(vbCrLf & "Calle Mayor 1" & vbCrLf, texto)
+    End Sub
+
+    <Fact>
     Public Sub CambiaLaContraseña()
         Ejecutar(conexion, "INSERT INTO semillas (passwd) VALUES ('vieja')")
         Ejecutar(conexion, "INSERT INTO changePW (fechaNacimiento, apellidoMadre) VALUES ('01/01/1970', 'Gil')")
