@@ -21,13 +21,13 @@ Public Class frmSelEmpleados
     Dim colorFondoBotones As System.Drawing.Color
     Dim miConexion As ConexionNet
     Dim saltocarro As Boolean = False
-    Private Shared m_Instance As frmPrincipal
-    Public Shared ReadOnly Property Instance(ByVal conexion As System.Data.OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String) As frmPrincipal
+    Private Shared m_Instance As frmSelEmpleados
+    Public Shared ReadOnly Property Instance(ByVal conexion As System.Data.OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal idiomaTrad As String) As frmSelEmpleados
         Get
             ' Only the first call builds the instance. Later calls only activate it and ignore
             ' their arguments.
             If m_Instance Is Nothing Then
-                m_Instance = New frmPrincipal(conexion, disco, proc, idiomaTrad)
+                m_Instance = New frmSelEmpleados(conexion, disco, proc, idiomaTrad)
             Else
                 m_Instance.Activate()
             End If

@@ -133,6 +133,13 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
+    Public Sub LaInstanciaDeLaSeleccionDeEmpleadosEsEsaVentana()
+        Dim seleccion As Object = frmSelEmpleados.Instance(conexion, "C", "P", "Español")
+        abiertas.Add(seleccion)
+        Assert.IsType(Of frmSelEmpleados)(seleccion)
+    End Sub
+
+    <Fact>
     Public Sub ElAvisoDeSqlServerEscribeLaCadenaYQuitarLaMarcaLaBorra()
         Dim aviso = Mostrar(New frmAvisoBaseDatos(conexion, "C", "P", New UtilidadesNet.RedimensionarNet(conexion, "C", "P"), "Español"))
         Dim cadena = IO.Path.Combine(Application.StartupPath, "sqlserverString.txt")
