@@ -50,13 +50,13 @@ Partial Public Class Venta
 
         Select Case tipo
             Case "%"
-                Dim subTotalFactura As Double = CDbl(cajaTotal.Text)
-                ' With importe 5 and a box total of 50 this passes 10, so each line is reduced by
-                ' 10%.
-                impDescCalculado = (importe / subTotalFactura) * 100
+                impDescCalculado = importe
 
             Case "€"
-                impDescCalculado = importe
+                Dim subTotalFactura As Double = CDbl(cajaTotal.Text)
+                ' The amount becomes a percentage of the box total. With importe 5 and a box total
+                ' of 50 this passes 10, so each line is reduced by 10%.
+                impDescCalculado = (importe / subTotalFactura) * 100
 
         End Select
 

@@ -247,4 +247,23 @@ Public Class CajaCopasPruebas
         Assert.Equal(1, filas.Count)
         Assert.Equal(5L, CLng(filas(0).Cells("Codigo").Value))
     End Sub
+
+    <Fact>
+    Public Sub ElDescuentoEnPorcentajeYEnImporteRebajaCadaLineaLoSuyo()
+        ' Nada en la caja lo llama aún. El modo de impuesto lo pondría la configuración (textos ocultos); grabar la línea
+        ' pide columnas que la rejilla de prueba no trae y se detiene ahí, con la línea ya rebajada.
+        GetType(Venta).Assembly.GetType("App.CashDeskHelpers").GetField("gTipoImpuesto").SetValue(Nothing, "False")
+        Dim venta As New Venta(Nothing)
+        ' Un 10 % o 5 € sobre un total de 50 quitan 2 a una línea de 20.
+        For Each descuento In {("%", 10.0), ("€", 5.0)}
+            Dim rejilla As New DataGridView With {.AllowUserToAddRows = False}
+            For Each columna In {"subTotal", "calcComision", "tipoimpuesto", "tipoimpuestoOtro", "cantDescuento", "impuestoValor", "impuestoOtroValor"}
+                rejilla.Columns.Add(columna, columna)
+            Next
+            rejilla.Rows.Add(20.0, 0.0, 10.0, 0.0)
+            Assert.Throws(Of ArgumentException)(Sub() venta.AplicarDescuento(Nothing, descuento.Item1, descuento.Item2, rejilla, New TextBox With {.Text = "50"}))
+            Assert.Equal(2.0, CDbl(rejilla.Rows(0).Cells("cantDescuento").Value))
+            Assert.Equal(18.0, CDbl(rejilla.Rows(0).Cells("subTotal").Value))
+        Next
+    End Sub
 End Class
