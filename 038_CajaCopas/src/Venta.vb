@@ -15,11 +15,12 @@ Public Class Venta
     Function ObtenerNumFacReal(bd As UtilidadesNet.ConexionNet, esBoleta As Boolean) As Long
 
         ' The mark is held from before the read until after the increment, so the number read and
-        ' the next one written are handled as one step. It is released only at the end.
+        ' the next one written are handled as one step. It is released at the end, also on an error.
         App.CashDeskHelpers.WaitUntilAvailable(App.StringTable.GetText(57268))
         App.CashDeskHelpers.MarkLocalUpdated(App.StringTable.GetText(57268))
 
         Dim numFac As Long = 1
+        Try
         Dim sql = App.StringTable.GetText(106109)
 
         Dim campoFac = App.StringTable.GetText(106192)
@@ -41,7 +42,9 @@ Public Class Venta
             bd.GrabacionBD(App.StringTable.GetText(106344) & campoFac & App.StringTable.GetText(106399) & (numFac + 1) & App.StringTable.GetText(11494))
         End If
 
-        App.CashDeskHelpers.MarkLocalDeleted(App.StringTable.GetText(57268))
+        Finally
+            App.CashDeskHelpers.MarkLocalDeleted(App.StringTable.GetText(57268))
+        End Try
 
         Return numFac
 
@@ -81,6 +84,8 @@ Public Class Venta
         App.CashDeskHelpers.WaitUntilAvailable(App.StringTable.GetText(93813))
         App.CashDeskHelpers.MarkLocalUpdated(App.StringTable.GetText(93813))
 
+        Dim numVenta As Long = 1
+        Try
         ' The reset runs before the number is read, so the first sale after a reset gets 1 and 2
         ' is stored as the next number.
         If HayPedidosAbiertos() = False Then
@@ -89,8 +94,6 @@ Public Class Venta
                 LimpiarEnviosAcocina(bd)
             End If
         End If
-
-        Dim numVenta As Long = 1
 
         Dim sql As String = App.StringTable.GetText(106696)
         Dim dr1 As DataTableReader = bd.ConsultaBD_DataTableReader(sql)
@@ -103,7 +106,9 @@ Public Class Venta
 
         dr1.Close()
 
-        App.CashDeskHelpers.MarkLocalDeleted(App.StringTable.GetText(93813))
+        Finally
+            App.CashDeskHelpers.MarkLocalDeleted(App.StringTable.GetText(93813))
+        End Try
 
         Return numVenta
 
