@@ -393,7 +393,7 @@ Public Partial Class frmImportarEnvio
                 error10 = "No ha guardado el envio " & libreXlinea.Code & " desde " & linea.NumeroLinea.ToString()
 
                 Dim nuevaCantidad As Decimal = libreXlinea.Quantity + linea.Cantidad
-                Dim nuevoStock As Decimal = libreXlinea.Stock + linea.Cantidad
+                Dim nuevoStock As Decimal = Decimal.Round(nuevoPresSinIva * (1D + linea.PorcentajeIva / 100D), 2)
                 Dim stock As String = "UPDATE Articulos SET Stock = '" & nuevaCantidad.ToString(CultureInfo.CurrentCulture) & "', Pres_civa = '" & nuevoStock.ToString(CultureInfo.CurrentCulture) & "'"
                 If envio.TipoEnvio <> "Pedido cliente" Then
                     stock = stock & ", Pres_siva = '" & nuevoPresSinIva.ToString(CultureInfo.CurrentCulture) & "'"

@@ -45,7 +45,8 @@ Public Class SinliPruebas
     End Sub
 
     ''' <summary>Un albarán ENVIO v08 se lee (su línea con un libro de Articulos queda pendiente) y se registra en Envios:
-    ''' el Stock suma las unidades y el precio con su descuento (8 - 10 %) queda como número en Envios y en Articulos.</summary>
+    ''' el Stock suma las unidades y el precio con su descuento (8 - 10 %) queda como número en Envios y en Articulos, y con
+    ''' su IVA (4 %) en Pres_civa.</summary>
     <Fact>
     Public Sub LeerYRegistrarUnEnvioDeUnLibroConocido()
         Ejecutar(conexion, "INSERT INTO Articulos (Codigo, Isbn, Tipo, Stock, Pres_siva) VALUES ('7', '9788420412146', 1, 2, 10)")
@@ -73,6 +74,7 @@ Public Class SinliPruebas
         Assert.Equal("Distribuidora#A-1#20180110#3#CARG#V", CStr(Valor(conexion, "SELECT Observaciones FROM Envios WHERE [Envio#] = '7'")).Replace("[NUM ALB PROV]", ""))
         Assert.Equal(5.0, CDbl(Valor(conexion, "SELECT Stock FROM Articulos WHERE Codigo = '7'")))
         Assert.Equal(14.4, CDbl(Valor(conexion, "SELECT a.Pres_siva + e.Pres_siva FROM Articulos a, Envios e")))
+        Assert.Equal(7.49, CDbl(Valor(conexion, "SELECT Pres_civa FROM Articulos WHERE Codigo = '7'")))
     End Sub
 
     ''' <summary>Un catálogo LIBROS v10 con un libro que ya está en Libros y otro nuevo: el primero se actualiza y el
