@@ -11,7 +11,8 @@ Public Class Colorear
     ''' <summary>
     ''' Each colour field holds the raw column text, three components joined by the separator used
     ''' in every Split below. A database null is stored as "0", which has only one component and so
-    ''' never yields a colour.
+    ''' never yields a colour; the bar colour alone is left empty instead, so ColorearFormulario
+    ''' skips it.
     ''' </summary>
     Private colorPadre As String
     Private colorHijo As String
@@ -136,7 +137,8 @@ Public Class Colorear
             coman.Fill(ds)
             rsColores = ds.CreateDataReader
             ' Each column below is copied as text. A null column is replaced by 0, which the
-            ' properties reject and swap for their fallback.
+            ' properties reject and swap for their fallback. A null bar colour is left empty
+            ' instead, since ColorearFormulario splits it before any error handling is active.
             If rsColores.Read Then
                 Select Case True
                     Case True
@@ -164,7 +166,7 @@ Public Class Colorear
 
                         colorZoom4 = IIf(IsDBNull(rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(608))) = True, 0, rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(608)))
 
-                        colorBarras = IIf(IsDBNull(rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(631))) = True, 0, rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(631)))
+                        colorBarras = IIf(IsDBNull(rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(631))) = True, "", rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(631)))
 
                         colorFoco = IIf(IsDBNull(rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(656))) = True, 0, rsColores.Item(A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(656)))
 
@@ -458,10 +460,10 @@ Public Class Colorear
         ' colorMarcoBoton lacks three parts, the border assignment fails inside the loop and is
         ' skipped by Resume Next.
         borde = Split(colorMarcoBoton, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(739))
-        ' This runs before On Error Resume Next is active. A bar colour that is not empty but has
-        ' fewer than three parts, such as "0" from a null column, throws out of this method before
-        ' any control is coloured. Its result also seeds color_texto, which the loop reuses for
-        ' controls that match no type below.
+        ' This runs before On Error Resume Next is active. An empty bar colour, as a null column
+        ' leaves it, is skipped; one that is not empty but has fewer than three parts throws out
+        ' of this method before any control is coloured. Its result also seeds color_texto, which
+        ' the loop reuses for controls that match no type below.
         If Not IsNothing(colorBarras) Then
             If colorBarras.Length > 0 Then
                 color_texto = Split(colorBarras, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(739))
