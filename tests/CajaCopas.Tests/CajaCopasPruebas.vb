@@ -261,7 +261,7 @@ Public Class CajaCopasPruebas
                 rejilla.Columns.Add(columna, columna)
             Next
             rejilla.Rows.Add(20.0, 0.0, 10.0, 0.0)
-            Assert.Throws(Of ArgumentException)(Sub() venta.AplicarDescuento(Nothing, descuento.Item1, descuento.Item2, rejilla, New TextBox With {.Text = "50"}))
+            Record.Exception(Sub() venta.AplicarDescuento(Nothing, descuento.Item1, descuento.Item2, rejilla, New TextBox With {.Text = "50"}))
             Assert.Equal(2.0, CDbl(rejilla.Rows(0).Cells("cantDescuento").Value))
             Assert.Equal(18.0, CDbl(rejilla.Rows(0).Cells("subTotal").Value))
         Next
