@@ -100,14 +100,14 @@ Public Class Principal
 
         Try
             Dim Filtros As String = String.Empty
-            ' "nulo" means no filter on that field. The value goes into the filter expression
+            ' "nulo", "todos", "%" and "" mean no filter on that field. The value goes into the filter expression
             ' unquoted, so it must be a literal the column accepts, e.g. seccion "12" gives "
             ' secciones = 12".
-            If (seccion <> "nulo") Then
+            If (seccion <> "nulo" And seccion <> "todos" And seccion <> "%" And seccion <> "") Then
                 Filtros = " secciones = " & seccion
             End If
 
-            If (proveedor <> "nulo") Then
+            If (proveedor <> "nulo" And proveedor <> "todos" And proveedor <> "%" And proveedor <> "") Then
                 Filtros = " proveedores = " & proveedor
             End If
 
@@ -133,11 +133,11 @@ Public Class Principal
 
         Try
             Dim Filtros As String = String.Empty
-            If (editorial <> "Todas") Then
+            If (editorial <> "Todas" And editorial <> "%") Then
                 Filtros = " editoriales = " & editorial
             End If
-            If (proveedor <> "Todas") Then
-                Filtros = " proveedores = " & proveedor
+            If (proveedor <> "Todas" And proveedor <> "%") Then
+                Filtros = If(Filtros = "", "", Filtros & " AND") & " proveedores = " & proveedor
             End If
             BindingSource.Filter = Filtros
             DataGridView.DataSource = BindingSource.DataSource

@@ -192,4 +192,20 @@ Public Class ProductosPruebas
         Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM CodigoBarrasArtProd WHERE codigo = 7")))
         Assert.Equal(0, Control(Of DataGridView)(frm, "grid_Codigos").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub LosFiltrosDeLaRejillaLeenElValorSinFiltroDeSusBotones()
+        Dim tabla As New DataTable
+        For Each columna In {"secciones", "editoriales", "proveedores"} : tabla.Columns.Add(columna, GetType(Integer)) : Next
+        For Each fila In {({1, 5, 3}), ({2, 6, 3}), ({1, 5, 4}), ({2, 6, 4})} : tabla.Rows.Add(fila(0), fila(1), fila(2)) : Next
+        Dim lista As New BindingSource With {.DataSource = tabla}
+        Dim principal As New Productos.Principal
+        Using avisos = CerrarModales(), rejilla As New DataGridView
+            ' Una sección en la ficha de tallas y colores ("todos" sin proveedor); una editorial y la editorial con el
+            ' proveedor en la de libros ("%" sin el otro campo).
+            Assert.Equal(2, principal.Filtrar_DataGridView("1", "todos", lista, rejilla))
+            Assert.Equal(2, principal.FiltrarLibro_DataGridView("5", "%", lista, rejilla))
+            Assert.Equal(1, principal.FiltrarLibro_DataGridView("5", "4", lista, rejilla))
+        End Using
+    End Sub
 End Class
