@@ -87,7 +87,7 @@ Partial Public Class Venta
     End Sub
 
 
-    Friend Function ExistsTodayWithValue(ultimaActualizCajaLocal As Double) As Boolean
+    Friend Function ExistsTodayWithValue(ultimaActualizCajaLocal As String) As Boolean
         ExistsTodayWithValue = False
 
         Dim formatoFecha = "yyyy-MM-dd"

@@ -147,9 +147,9 @@ Partial Public Class Venta
             newSql &= " importeSinIVA= " & IIf(IsDBNull(dTotales("importeSinIVA")), 0, dTotales("importeSinIVA")) & ";"
             newSql &= " importe= " & IIf(IsDBNull(dTotales("importe")), 0, dTotales("importe")) & ";"
 
-            bd.Update_BD_Local(" UPDATE ventas ", newSql, "", False, " WHERE numVenta=" & numVenta, False, "", "", "", -1L)
+            bd.Update_BD_Local("ventas", newSql, "", False, " WHERE numVenta=" & numVenta, False, "", "", "", -1L)
 
-            Dim ImpPresAntesRedondeoEnPresupuesto As Double = IIf(IsDBNull(dTotales("impuestoValorTotal")), 0, dTotales("impuestoValorTotal")) - IIf(IsDBNull(dTotales("importeSinIVA")), 0, dTotales("importeSinIVA"))
+            Dim ImpPresAntesRedondeoEnPresupuesto As Double = IIf(IsDBNull(dTotales("impuestoValorTotal")), 0, dTotales("impuestoValorTotal")) + IIf(IsDBNull(dTotales("importeSinIVA")), 0, dTotales("importeSinIVA"))
             ImpPresAntesRedondeoEnPresupuesto = CashDeskHelpers.RoundToThousandth(ImpPresAntesRedondeoEnPresupuesto)
             cajatotal.Text = FormatNumber(ImpPresAntesRedondeoEnPresupuesto, CashDeskHelpers.RoundingDigits)
             ' Tag keeps the same formatted value as Text.
@@ -163,7 +163,7 @@ Partial Public Class Venta
             newSql &= " importeSinIVA= " & 0 & ";"
             newSql &= " importe= " & 0 & ";"
 
-            bd.Update_BD_Local(" UPDATE ventas ", newSql, "", False, " WHERE numVenta=" & numVenta, False, "", "", "", -1L)
+            bd.Update_BD_Local("ventas", newSql, "", False, " WHERE numVenta=" & numVenta, False, "", "", "", -1L)
 
             Dim cero As Double = 0
             cajatotal.Text = FormatNumber(cero, CashDeskHelpers.RoundingDigits)

@@ -195,8 +195,8 @@ Partial Public Class frmLupa
             Dim impuesto As Double = gFactura.ObtenerValorImpuesto(TaxRegime, precio * cantidad, porcentajeImpuesto)
 
             Dim consultaSet As String = StringTable.GetText(67031) & cantidad & StringTable.GetText(4143)
-            consultaSet = consultaSet & StringTable.GetText(74095) & (cantidad * precio) & StringTable.GetText(4143)
-            consultaSet = consultaSet & StringTable.GetText(66333) & impuesto & StringTable.GetText(4143)
+            consultaSet = consultaSet & StringTable.GetText(74095) & (cantidad * precio).ToString(System.Globalization.CultureInfo.InvariantCulture) & StringTable.GetText(4143)
+            consultaSet = consultaSet & StringTable.GetText(66333) & impuesto.ToString(System.Globalization.CultureInfo.InvariantCulture) & StringTable.GetText(4143)
 
             Dim numRegistros As Integer = Connection2.Update_BD_Local(StringTable.GetText(4666), consultaSet, "", False, StringTable.GetText(74110) & indiceEnvio & StringTable.GetText(73870) & numeroPedido & StringTable.GetText(74157) & numLinea, False, "", "", "", -1)
 

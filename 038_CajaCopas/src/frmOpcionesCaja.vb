@@ -185,8 +185,8 @@ Public Class frmOpcionesCaja
                         ' This branch numbers with ObtenerNumAbonoHosteleria, whereas the
                         ' closed-register branch uses ObtenerNumFactRetificativa.
                         CashDeskHelpers.RectifyingNumber = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerNumAbonoHosteleria(conex)
-                        FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conex, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
-                        FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conex, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
+                        FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(conex, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, frm.esBoleta, False)
+                        FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(conex, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, frm.esBoleta, 0, False)
                     End If
                     CashDeskHelpers.gFactura.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
                     Accion = StringTable.GetText(39954)
@@ -212,8 +212,8 @@ Public Class frmOpcionesCaja
                 If CashDeskHelpers.AcceptsCard OrElse CashDeskHelpers.AcceptsCash Then
                     Dim cx As New FacturacionElectronicaPV.ConexionNet(CashDeskHelpers.Connection)
                     CashDeskHelpers.RectifyingNumber = FacturacionElectronicaPeru.FuncionesModificacionFacturas.ObtenerNumFactRetificativa(cx, False)
-                    FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(cx, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, esBoleta, False)
-                    FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(cx, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, esBoleta, 0, False)
+                    FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarCabecera_Rectificativa(cx, "", CashDeskHelpers.RectifyingNumber, OwnerEmail, -1, 0, OwnerEmail, frm.esBoleta, False)
+                    FacturacionElectronicaPeru.FuncionesModificacionFacturas.GrabarDetalle_Rectificativa(cx, CashDeskHelpers.RectifyingNumber, OwnerEmail, OwnerEmail, frm.esBoleta, 0, False)
                 End If
                 CashDeskHelpers.gFactura.DevolverVenta(CashDeskHelpers.Connection2, frm.Valor, numventa, frm.esBoleta)
 

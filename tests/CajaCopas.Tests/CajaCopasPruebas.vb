@@ -266,4 +266,14 @@ Public Class CajaCopasPruebas
             Assert.Equal(18.0, CDbl(rejilla.Rows(0).Cells("subTotal").Value))
         Next
     End Sub
+
+    <Fact>
+    Public Sub AlRefrescarLaCabeceraElTotalEsLaBaseMasElImpuesto()
+        ' La base de prueba no trae los totales de la cabecera que lee la venta: se añaden.
+        Ejecutar(conexion, "ALTER TABLE Ventas ADD impuestoValorTotal REAL; ALTER TABLE Ventas ADD impuestoOtroValorTotal REAL; ALTER TABLE Ventas ADD importeSinIVA REAL; ALTER TABLE Ventas ADD importe REAL")
+        Ejecutar(conexion, "INSERT INTO Ventas (numVenta, impuestoValorTotal, impuestoOtroValorTotal, importeSinIVA, importe) VALUES (7, 2, 0, 10, 12)")
+        Dim total As New TextBox
+        Call New Venta(Nothing).ModificarTotalesCabeceraFactura(New UtilidadesNet.ConexionNet(conexion), 7, total)
+        Assert.Equal(12.0, CDbl(total.Text))
+    End Sub
 End Class

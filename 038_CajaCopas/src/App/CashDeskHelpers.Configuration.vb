@@ -37,7 +37,7 @@ Partial Module CashDeskHelpers
             RoundingDigits = IIf(IsDBNull(DRI_Datos(StringTable.GetText(94827))), 0, DRI_Datos(StringTable.GetText(94827)))
 
             If IsDBNull(DRI_Datos(StringTable.GetText(94852))) Then
-                CurrentProfile = DRI_Datos(StringTable.GetText(94852))
+                CurrentProfile = ""
             Else
                 CurrentProfile = DRI_Datos(StringTable.GetText(94852))
             End If
