@@ -269,8 +269,6 @@ Public Class CajaCopasPruebas
 
     <Fact>
     Public Sub AlRefrescarLaCabeceraElTotalEsLaBaseMasElImpuesto()
-        ' La base de prueba no trae los totales de la cabecera que lee la venta: se añaden.
-        Ejecutar(conexion, "ALTER TABLE Ventas ADD impuestoValorTotal REAL; ALTER TABLE Ventas ADD impuestoOtroValorTotal REAL; ALTER TABLE Ventas ADD importeSinIVA REAL; ALTER TABLE Ventas ADD importe REAL")
         Ejecutar(conexion, "INSERT INTO Ventas (numVenta, impuestoValorTotal, impuestoOtroValorTotal, importeSinIVA, importe) VALUES (7, 2, 0, 10, 12)")
         Dim total As New TextBox
         Call New Venta(Nothing).ModificarTotalesCabeceraFactura(New UtilidadesNet.ConexionNet(conexion), 7, total)
