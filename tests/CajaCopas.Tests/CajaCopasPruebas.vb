@@ -266,4 +266,12 @@ Public Class CajaCopasPruebas
             Assert.Equal(18.0, CDbl(rejilla.Rows(0).Cells("subTotal").Value))
         Next
     End Sub
+
+    <Fact>
+    Public Sub AlRefrescarLaCabeceraElTotalEsLaBaseMasElImpuesto()
+        Ejecutar(conexion, "INSERT INTO Ventas (numVenta, impuestoValorTotal, impuestoOtroValorTotal, importeSinIVA, importe) VALUES (7, 2, 0, 10, 12)")
+        Dim total As New TextBox
+        Call New Venta(Nothing).ModificarTotalesCabeceraFactura(New UtilidadesNet.ConexionNet(conexion), 7, total)
+        Assert.Equal(12.0, CDbl(total.Text))
+    End Sub
 End Class
