@@ -153,6 +153,8 @@ Partial Public Class frmTratamiento
         If iFila = -1 Then
 
             Grabado = False
+            ' The new line's ID is one above the highest ID in the grid's first column, so it repeats none left there.
+            Dim nId As Integer = DgvTratamientos.Rows.Cast(Of DataGridViewRow).Select(Function(f) Val(f.Cells(0).Value)).DefaultIfEmpty().Max() + 1
 
             ' When iAccion is True, the database is skipped and only the grid changes.
             If iAccion = False Then
@@ -169,10 +171,10 @@ Partial Public Class frmTratamiento
                 & "', '" & lblNumExp.Text.Replace("'", "''") & "', '" & txtNumExp.Text.Replace("'", "''") _
                 & "', " & chkNumExp.Checked & ", " & chkNombre.Checked & ", " & chkApellido1.Checked _
                 & ", " & chkApellido2.Checked & ", '" & txtNuevoTratamiento.Text.Replace("'", "''") _
-                & "', " & DgvTratamientos.Rows.Count + 1 & ", " & cidUsuario & ", " & lIdPresup & ")"
+                & "', ?, " & cidUsuario & ", " & lIdPresup & ")"
 
                 ' The grid row is added only when at least one database row was written.
-                If oBase.GrabacionBD(sSql) > 0 Then
+                If oBase.GrabacionBD(sSql, nId) > 0 Then
 
                     Grabado = True
 
@@ -184,9 +186,9 @@ Partial Public Class frmTratamiento
             End If
             If Grabado = True Then
 
-                ' The first grid column gets the same number used as ID, keeping grid position and
-                ' ID aligned.
-                DgvTratamientos.Rows.Add(DgvTratamientos.Rows.Count + 1, txtNuevoTratamiento.Text)
+                ' The first grid column gets the same number used as ID; updates and deletes read it
+                ' from there.
+                DgvTratamientos.Rows.Add(nId, txtNuevoTratamiento.Text)
 
             End If
 
@@ -196,13 +198,13 @@ Partial Public Class frmTratamiento
 
             If iAccion = False Then
 
-                ' The database ID is taken as the grid row index plus one, so the third row (index
-                ' 2) updates ID 3.
+                ' The database ID is the one held in the row's first column, which stays with the
+                ' row when rows above it are deleted.
                 sSql = "UPDATE " & sAccion & "Pacientes_Plantaciones_Tratamientos SET " _
                 & "Tratamiento = '" & txtNuevoTratamiento.Text.Replace("'", "''") _
-                & "' WHERE UsuarioIng = " & cidUsuario & " AND IDPresup = " & lIdPresup & " AND ID = " & iFila + 1
+                & "' WHERE UsuarioIng = " & cidUsuario & " AND IDPresup = " & lIdPresup & " AND ID = ?"
 
-                If oBase.GrabacionBD(sSql) > 0 Then
+                If oBase.GrabacionBD(sSql, DgvTratamientos.Rows(iFila).Cells(0).Value) > 0 Then
 
                     Grabado = True
 
@@ -260,11 +262,11 @@ Partial Public Class frmTratamiento
 
                 Dim sSql As String
 
-                ' Uses the same rule as the update: ID equals grid row index plus one.
+                ' Uses the same rule as the update: the ID held in the row's first column.
                 sSql = "DELETE FROM " & sAccion & "Pacientes_Plantaciones_Tratamientos WHERE UsuarioIng = " _
-                & cidUsuario & " AND IDPresup = " & lIdPresup & " AND ID = " & iFila + 1
+                & cidUsuario & " AND IDPresup = " & lIdPresup & " AND ID = ?"
 
-                If oBase.GrabacionBD(sSql) > 0 Then
+                If oBase.GrabacionBD(sSql, DgvTratamientos.Rows(iFila).Cells(0).Value) > 0 Then
 
                     Borrado = True
 

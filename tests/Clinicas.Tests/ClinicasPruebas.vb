@@ -124,6 +124,30 @@ Public Class ClinicasPruebas
     End Sub
 
     <Fact>
+    Public Sub LasActuacionesSeCorrigenYBorranPorSuIdTrasBorrarUnaIntermedia()
+        Using tratamiento = Crear(Of frmTratamiento)("Facial", "Tratamiento facial")
+            ' Las columnas que lee su código (sin diseñador): el ID y el texto.
+            Dim rejilla = Control(Of DataGridView)(tratamiento, "DgvTratamientos")
+            rejilla.Columns.Add("ID", "ID") : rejilla.Columns.Add("Tratamiento", "Tratamiento")
+            For Each texto In {"A", "B", "C"}
+                Pulsar(tratamiento, "btnNewTratClick")
+                Control(Of TextBox)(tratamiento, "txtNuevoTratamiento").Text = texto
+                Pulsar(tratamiento, "btnSaveTratClick")
+            Next
+            Pulsar(tratamiento, "DgvTratamientosCellClick", New DataGridViewCellEventArgs(1, 1))
+            Pulsar(tratamiento, "btnDeleteClick")
+            Pulsar(tratamiento, "DgvTratamientosCellClick", New DataGridViewCellEventArgs(1, 1))
+            Control(Of TextBox)(tratamiento, "txtNuevoTratamiento").Text = "C2"
+            Pulsar(tratamiento, "btnSaveTratClick")
+            Pulsar(tratamiento, "btnNewTratClick")
+            Control(Of TextBox)(tratamiento, "txtNuevoTratamiento").Text = "D"
+            Pulsar(tratamiento, "btnSaveTratClick")
+            Assert.Equal("A,C2,D", Valor(conexion, "SELECT group_concat(Tratamiento) FROM (SELECT Tratamiento FROM Pacientes_Plantaciones_Tratamientos ORDER BY ID)"))
+            Assert.Equal(3L, Valor(conexion, "SELECT COUNT(DISTINCT ID) FROM Pacientes_Plantaciones_Tratamientos"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ElClienteBuscadoSeEligeYUnaFotoSinComentariosSeVe()
         Ejecutar(conexion, "INSERT INTO Cliente (codigo, Nombre, ApellidoPaterno) VALUES (3, 'Eva', 'Gil')")
         Ejecutar(conexion, "INSERT INTO Clientes (IdCliente, idfichaseg) VALUES (3, 30)")
