@@ -87,7 +87,7 @@ Partial Public Class frmTratamiento
     '/******************************************************************************************/
     '/* Selecciona La Fila Del DataGridView                                                    */
     '/******************************************************************************************/
-    Private Sub DgvTratamientosCellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvTratamientosCellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvTratamientos.CellClick
         Dim Cadena As String = ""
 
         ' A click on the header row gives RowIndex -1, so the panel opens empty and saving inserts

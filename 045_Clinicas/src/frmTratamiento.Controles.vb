@@ -29,13 +29,16 @@ Partial Class frmTratamiento
         Return NCodPaciente > -1 AndAlso cGrid_Lineas_Presupuesto.Rows.Count > 0
     End Function
 
-    ''' <summary>Sin diseñador: los controles declarados (Diseno) y las columnas de las líneas del presupuesto.</summary>
+    ''' <summary>Sin diseñador: los controles declarados (Diseno) y las columnas de las líneas del presupuesto y de las actuaciones.</summary>
     Friend Sub InitializeComponent()
         CrearControles(Me)
         cGrid_Lineas_Presupuesto.AllowUserToAddRows = False
         cGrid_Lineas_Presupuesto.Columns.Add("titppto", "titppto")
         cGrid_Lineas_Presupuesto.Columns.Add("titPrecio", "titPrecio")
         cGrid_Lineas_Presupuesto.Columns.Add("titID", "titID")
+        DgvTratamientos.AllowUserToAddRows = False
+        DgvTratamientos.Columns.Add("ID", "ID")
+        DgvTratamientos.Columns.Add("Tratamiento", "Tratamiento")
     End Sub
     Friend NCn As OleDbConnection = A.Conexion
     Friend NCodEmpresa As Object

@@ -126,9 +126,6 @@ Public Class ClinicasPruebas
     <Fact>
     Public Sub LasActuacionesSeCorrigenYBorranPorSuIdTrasBorrarUnaIntermedia()
         Using tratamiento = Crear(Of frmTratamiento)("Facial", "Tratamiento facial")
-            ' Las columnas que lee su código (sin diseñador): el ID y el texto.
-            Dim rejilla = Control(Of DataGridView)(tratamiento, "DgvTratamientos")
-            rejilla.Columns.Add("ID", "ID") : rejilla.Columns.Add("Tratamiento", "Tratamiento")
             For Each texto In {"A", "B", "C"}
                 Pulsar(tratamiento, "btnNewTratClick")
                 Control(Of TextBox)(tratamiento, "txtNuevoTratamiento").Text = texto
