@@ -401,7 +401,7 @@ Public Module FuncionesModificacionFacturas
     End Sub
 
     Public Function SemaforoVerde(ByVal bd As ConexionNet, ByVal Tipo As String) As Boolean
-        Dim sSql As String = "select * from SEMAFOROS WHERE TIPO='" & Replace(Tipo, "'", "''") & "' AND ESTADO<0"
+        Dim sSql As String = "select * from SEMAFOROS WHERE TIPO='" & Replace(Tipo, "'", "''") & "' AND ESTADO>0"
         Dim ReaderSql As OleDbDataReader = bd.ConsultaBD(sSql)
         SemaforoVerde = True
         If ReaderSql.Read Then

@@ -97,6 +97,29 @@ Partial Public Class GenerarListado
         End While
         drAux.Close()
 
+        ' The labels are set before the header row is read, so the document type (Texto31) and the
+        ' customer email (Texto45) copied there keep their data over them.
+        For Each vDato As DatosListados In vListado
+            vDato.Texto48 = traducirTexto(cConexion, "Cliente")
+            vDato.Texto51 = traducirTexto(cConexion, "Descripción")
+            vDato.Texto29 = traducirTexto(cConexion, "Cantidad")
+            vDato.Texto31 = traducirTexto(cConexion, "Precio")
+            vDato.Texto52 = traducirTexto(cConexion, "Importe")
+            vDato.Texto53 = traducirTexto(cConexion, "Total")
+            vDato.Texto45 = traducirTexto(cConexion, "Email")
+            vDato.Texto44 = traducirTexto(cConexion, "Base imponible")
+            vDato.Texto47 = traducirTexto(cConexion, "IGV")
+            vDato.Texto46 = traducirTexto(cConexion, "Recargo")
+            vDato.Texto37 = traducirTexto(cConexion, "Dirección")
+            vDato.Texto38 = traducirTexto(cConexion, "Población")
+            vDato.Texto39 = traducirTexto(cConexion, "Provincia")
+            vDato.Texto40 = traducirTexto(cConexion, "Fecha")
+            vDato.Texto43 = traducirTexto(cConexion, "Número")
+            vDato.Texto41 = traducirTexto(cConexion, "Forma de pago")
+            vDato.Texto42 = traducirTexto(cConexion, "Observaciones")
+            vDato.Texto50 = traducirTexto(cConexion, "Página")
+        Next
+
         '******************
 
         Dim MFicheroLogo1 As String
@@ -463,27 +486,6 @@ Partial Public Class GenerarListado
                 End If
             End If
         End If
-
-        For Each vDato As DatosListados In vListado
-            vDato.Texto48 = traducirTexto(cConexion, "Cliente")
-            vDato.Texto51 = traducirTexto(cConexion, "Descripción")
-            vDato.Texto29 = traducirTexto(cConexion, "Cantidad")
-            vDato.Texto31 = traducirTexto(cConexion, "Precio")
-            vDato.Texto52 = traducirTexto(cConexion, "Importe")
-            vDato.Texto53 = traducirTexto(cConexion, "Total")
-            vDato.Texto45 = traducirTexto(cConexion, "Email")
-            vDato.Texto44 = traducirTexto(cConexion, "Base imponible")
-            vDato.Texto47 = traducirTexto(cConexion, "IGV")
-            vDato.Texto46 = traducirTexto(cConexion, "Recargo")
-            vDato.Texto37 = traducirTexto(cConexion, "Dirección")
-            vDato.Texto38 = traducirTexto(cConexion, "Población")
-            vDato.Texto39 = traducirTexto(cConexion, "Provincia")
-            vDato.Texto40 = traducirTexto(cConexion, "Fecha")
-            vDato.Texto43 = traducirTexto(cConexion, "Número")
-            vDato.Texto41 = traducirTexto(cConexion, "Forma de pago")
-            vDato.Texto42 = traducirTexto(cConexion, "Observaciones")
-            vDato.Texto50 = traducirTexto(cConexion, "Página")
-        Next
 
         listaResultado = vListado
         listaSubInforme = vListadoSubInforme

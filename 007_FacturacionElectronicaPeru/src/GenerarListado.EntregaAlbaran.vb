@@ -89,6 +89,29 @@ Partial Public Class GenerarListado
         ' Closed before the variable is reused for the next query.
         read_datoEnvio.Close()
 
+        ' The captions are set before the header row is read, so the document type (Texto31) and the
+        ' addresses (Texto40 to Texto42) copied there keep their data over them.
+        For Each renglon As DatosListados In lista
+            renglon.Texto48 = traducirTexto(Conexion, "Codigo")
+            renglon.Texto51 = traducirTexto(Conexion, "Descripcion")
+            renglon.Texto29 = traducirTexto(Conexion, "Cantidad")
+            renglon.Texto31 = traducirTexto(Conexion, "Precio")
+            renglon.Texto52 = traducirTexto(Conexion, "Descuento")
+            renglon.Texto53 = traducirTexto(Conexion, "Importe")
+            renglon.Texto45 = traducirTexto(Conexion, "Total")
+            renglon.Texto44 = traducirTexto(Conexion, "Base imp.")
+            renglon.Texto47 = traducirTexto(Conexion, "IVA")
+            renglon.Texto46 = traducirTexto(Conexion, "Totales")
+            renglon.Texto37 = traducirTexto(Conexion, "N/REF")
+            renglon.Texto38 = traducirTexto(Conexion, "Despacho")
+            renglon.Texto39 = traducirTexto(Conexion, "Tasado")
+            renglon.Texto40 = traducirTexto(Conexion, "CMR")
+            renglon.Texto43 = traducirTexto(Conexion, "Portes")
+            renglon.Texto41 = traducirTexto(Conexion, "Peso")
+            renglon.Texto42 = traducirTexto(Conexion, "Volumen")
+            renglon.Texto50 = traducirTexto(Conexion, "Tipo")
+        Next
+
         Dim rutaLogo As String = System.Windows.Forms.Application.StartupPath & "\logo.png"
 
         If IsDBNull(LogoImprimir) Or LogoImprimir.Length > 0 Then
@@ -310,29 +333,6 @@ Partial Public Class GenerarListado
         ' lista(0) is read only when the first query returned rows; an empty sale gives 0.
         Dim totalNota As Double = If(lista.Count > 0, lista(0).Numerico11, 0)
         Dim ListadoFijo As Boolean = False
-
-        For Each renglon As DatosListados In lista
-            renglon.Texto48 = traducirTexto(Conexion, "Codigo")
-            renglon.Texto51 = traducirTexto(Conexion, "Descripcion")
-            renglon.Texto29 = traducirTexto(Conexion, "Cantidad")
-            ' This caption pass runs last, so Texto31 and Texto40 to Texto42 set in the earlier
-            ' loop are replaced by these translated captions.
-            renglon.Texto31 = traducirTexto(Conexion, "Precio")
-            renglon.Texto52 = traducirTexto(Conexion, "Descuento")
-            renglon.Texto53 = traducirTexto(Conexion, "Importe")
-            renglon.Texto45 = traducirTexto(Conexion, "Total")
-            renglon.Texto44 = traducirTexto(Conexion, "Base imp.")
-            renglon.Texto47 = traducirTexto(Conexion, "IVA")
-            renglon.Texto46 = traducirTexto(Conexion, "Totales")
-            renglon.Texto37 = traducirTexto(Conexion, "N/REF")
-            renglon.Texto38 = traducirTexto(Conexion, "Despacho")
-            renglon.Texto39 = traducirTexto(Conexion, "Tasado")
-            renglon.Texto40 = traducirTexto(Conexion, "CMR")
-            renglon.Texto43 = traducirTexto(Conexion, "Portes")
-            renglon.Texto41 = traducirTexto(Conexion, "Peso")
-            renglon.Texto42 = traducirTexto(Conexion, "Volumen")
-            renglon.Texto50 = traducirTexto(Conexion, "Tipo")
-        Next
 
         listaResultado = lista
         listaSubInforme = listaLineas

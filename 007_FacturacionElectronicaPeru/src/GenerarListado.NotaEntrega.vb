@@ -134,6 +134,34 @@ Partial Public Class GenerarListado
         ' The reader must be closed before the variable is reused for the next query.
         MiConsultaCabecera.Close()
 
+        ' The labels are set before the header values are copied below, so the price mode (Texto31),
+        ' the shipping fields (Texto40 to Texto42) and the customer observations (Texto45) keep their
+        ' data over them.
+        For Each ElementoLinea In Lista
+
+            ElementoLinea.Texto48 = traducirTexto(ConexionBD, CampoNombre(31254))
+            ElementoLinea.Texto51 = traducirTexto(ConexionBD, CampoNombre(31267))
+            ElementoLinea.Texto29 = traducirTexto(ConexionBD, CampoNombre(26029))
+            ElementoLinea.Texto31 = traducirTexto(ConexionBD, CampoNombre(31290))
+            ElementoLinea.Texto52 = traducirTexto(ConexionBD, CampoNombre(31305))
+            ElementoLinea.Texto53 = traducirTexto(ConexionBD, CampoNombre(31316))
+            ElementoLinea.Texto45 = traducirTexto(ConexionBD, CampoNombre(6744))
+            ElementoLinea.Texto44 = traducirTexto(ConexionBD, CampoNombre(31327))
+            ElementoLinea.Texto47 = traducirTexto(ConexionBD, CampoNombre(25968))
+            ElementoLinea.Texto46 = traducirTexto(ConexionBD, CampoNombre(31350))
+
+            ElementoLinea.Texto37 = traducirTexto(ConexionBD, CampoNombre(25911))
+            ElementoLinea.Texto38 = traducirTexto(ConexionBD, CampoNombre(25928))
+            ElementoLinea.Texto39 = traducirTexto(ConexionBD, CampoNombre(25949))
+            ElementoLinea.Texto40 = traducirTexto(ConexionBD, CampoNombre(31377))
+            ElementoLinea.Texto43 = traducirTexto(ConexionBD, CampoNombre(31384))
+            ElementoLinea.Texto41 = traducirTexto(ConexionBD, CampoNombre(31395))
+            ElementoLinea.Texto42 = traducirTexto(ConexionBD, CampoNombre(31416))
+
+            ElementoLinea.Texto50 = traducirTexto(ConexionBD, CampoNombre(32171))
+
+        Next
+
         ' This default template is used unless a local template file exists under the startup
         ' path.
         Dim FicheroPlantilla = Application.StartupPath & CampoNombre(29741)
@@ -151,7 +179,7 @@ Partial Public Class GenerarListado
 
         ' Only the first row of this query is used. If it returns no row, the header rows get no
         ' totals, customer, company or template data, but they still get the translated labels
-        ' below.
+        ' above.
         If MiConsultaCabecera.Read Then
 
             If IsDBNull(MiConsultaCabecera.Item(CampoNombre(23004))) = False Then
@@ -452,31 +480,6 @@ Partial Public Class GenerarListado
         CerrarBD()
 
         Dim Imprimir As Boolean = False
-
-        For Each ElementoLinea In Lista
-
-            ElementoLinea.Texto48 = traducirTexto(ConexionBD, CampoNombre(31254))
-            ElementoLinea.Texto51 = traducirTexto(ConexionBD, CampoNombre(31267))
-            ElementoLinea.Texto29 = traducirTexto(ConexionBD, CampoNombre(26029))
-            ElementoLinea.Texto31 = traducirTexto(ConexionBD, CampoNombre(31290))
-            ElementoLinea.Texto52 = traducirTexto(ConexionBD, CampoNombre(31305))
-            ElementoLinea.Texto53 = traducirTexto(ConexionBD, CampoNombre(31316))
-            ElementoLinea.Texto45 = traducirTexto(ConexionBD, CampoNombre(6744))
-            ElementoLinea.Texto44 = traducirTexto(ConexionBD, CampoNombre(31327))
-            ElementoLinea.Texto47 = traducirTexto(ConexionBD, CampoNombre(25968))
-            ElementoLinea.Texto46 = traducirTexto(ConexionBD, CampoNombre(31350))
-
-            ElementoLinea.Texto37 = traducirTexto(ConexionBD, CampoNombre(25911))
-            ElementoLinea.Texto38 = traducirTexto(ConexionBD, CampoNombre(25928))
-            ElementoLinea.Texto39 = traducirTexto(ConexionBD, CampoNombre(25949))
-            ElementoLinea.Texto40 = traducirTexto(ConexionBD, CampoNombre(31377))
-            ElementoLinea.Texto43 = traducirTexto(ConexionBD, CampoNombre(31384))
-            ElementoLinea.Texto41 = traducirTexto(ConexionBD, CampoNombre(31395))
-            ElementoLinea.Texto42 = traducirTexto(ConexionBD, CampoNombre(31416))
-
-            ElementoLinea.Texto50 = traducirTexto(ConexionBD, CampoNombre(32171))
-
-        Next
 
         listaResultado = Lista
         listaSubInforme = Lineas

@@ -138,6 +138,33 @@ Partial Public Class GenerarListado
         ' The reader is closed before the variable is reused for the header query.
         reader.Close()
 
+        ' The labels are set before the header row is read, so the fields copied there (Texto20 to
+        ' Texto22, Texto32 to Texto34, Texto36 and Texto45) keep their data over them. Each call
+        ' queries through conexionBD once per line and per label.
+        For Each datos As DatosListados In datosListado
+
+
+            datos.Texto20 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25739))
+            datos.Texto21 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25778))
+            datos.Texto22 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25807))
+            datos.Texto23 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25820))
+            datos.Texto24 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25833))
+            datos.Texto28 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25848))
+            datos.Texto29 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25861))
+            datos.Texto44 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25886))
+            datos.Texto32 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25911))
+            datos.Texto33 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25928))
+            datos.Texto34 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25949))
+            datos.Texto45 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25968))
+            datos.Texto36 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25979))
+            datos.Texto37 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(10239))
+            datos.Texto38 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26014))
+            datos.Texto39 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(10057))
+            datos.Texto41 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26029))
+            datos.Texto42 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26040))
+            datos.Texto43 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26057))
+        Next datos
+
         instruccionSQL = A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(18146) &
             tablaCabecera & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(21708) &
             tablaCabecera & A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(19078) &
@@ -382,33 +409,6 @@ Partial Public Class GenerarListado
                 End If
             End If
         End If
-
-        ' This loop runs last. For fields assigned both here and above (Texto20 to Texto22,
-        ' Texto32 to Texto34, Texto36 and Texto45), the translated text is what remains. Each call
-        ' queries through conexionBD once per line and per label.
-        For Each datos As DatosListados In datosListado
-
-
-            datos.Texto20 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25739))
-            datos.Texto21 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25778))
-            datos.Texto22 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25807))
-            datos.Texto23 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25820))
-            datos.Texto24 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25833))
-            datos.Texto28 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25848))
-            datos.Texto29 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25861))
-            datos.Texto44 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25886))
-            datos.Texto32 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25911))
-            datos.Texto33 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25928))
-            datos.Texto34 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25949))
-            datos.Texto45 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25968))
-            datos.Texto36 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(25979))
-            datos.Texto37 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(10239))
-            datos.Texto38 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26014))
-            datos.Texto39 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(10057))
-            datos.Texto41 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26029))
-            datos.Texto42 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26040))
-            datos.Texto43 = traducirTexto(conexionBD, A.c8bc10cb5d25b7161c1a6f181b2f5607a.c2116125bdef47f9f4bdc5304693b00c1(26057))
-        Next datos
 
         ' Both results are published together, after all the queries have finished.
         listaResultado = datosListado

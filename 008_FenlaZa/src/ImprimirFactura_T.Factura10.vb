@@ -203,7 +203,7 @@ Partial Public Class ImprimirFactura_T
         For Each item As DatosListados In lista_resultado
             item.Texto27 = traducirTexto(conexion, "Cantidad")
             item.Texto28 = traducirTexto(conexion, "Descripcion")
-            item.Texto29 = traducirTexto(conexion, "Precio")
+            If item.Texto29 = "" Then item.Texto29 = traducirTexto(conexion, "Precio")
             item.Texto30 = traducirTexto(conexion, "Total")
             item.Texto31 = traducirTexto(conexion, "Tienda")
             item.Texto32 = traducirTexto(conexion, "Codigo")

@@ -73,6 +73,15 @@ Public Class RectificacionPruebas
     End Sub
 
     <Fact>
+    Public Sub ElSemaforoDeLaNumeracionSeLeeComoSePone()
+        Ejecutar(conexion, "INSERT INTO SEMAFOROS (TIPO, ESTADO) VALUES ('FACREC', -1)")
+        Assert.Equal(1L, FuncionesModificacionFacturas.ObtenerNumFactRetificativa(bd))
+        Assert.True(FuncionesModificacionFacturas.SemaforoVerde(bd, "FACREC"))
+        FuncionesModificacionFacturas.PonerSemaforoRojo(bd, "FACREC")
+        Assert.False(FuncionesModificacionFacturas.SemaforoVerde(bd, "FACREC"))
+    End Sub
+
+    <Fact>
     Public Sub SinLicenciaVigenteDelTerminalNoHayTicketBaiNiVeriFactu()
         Assert.False(FuncionesComunes.TieneLicenciaActiva(bd, "C1", False))
         Ejecutar(conexion, "INSERT INTO licencias_dominios (dominio, fecha_caducidad) VALUES ('C1', '" & Hex(New Date(2020, 1, 1).Ticks) & "P30')")
