@@ -21,7 +21,7 @@ Partial Public Class frmMovimientos
         ' Tested after the previous client check, so a client name that matches both sets ends up
         ' with this query.
         If AppState.NombreCliente.Contains("Singer") = True Or AppState.NombreCliente.Contains("HARDWARE") = True Or AppState.NombreCliente.Contains("Gartanix") = True Or AppState.NombreCliente.Contains("FENTARIX") = True Then
-            consulta = "select 'Pendiente'"
+            consulta = "select [cod_sale_mobile] from sales_mobile where order_status_ref=('Pendiente')"
         End If
 
         Select Case campo

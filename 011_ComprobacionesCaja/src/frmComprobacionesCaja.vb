@@ -185,7 +185,7 @@ Public Class frmComprobacionesCaja
     ''' </summary>
     Public Shared ReadOnly Property Instance(ByVal conexion As OleDb.OleDbConnection, ByVal disco As String, ByVal proc As String, ByVal tamaño As Utilidades.Redimensionar, ByVal idiomaTrad As String, ByVal lista As List(Of String)) As frmComprobacionesCaja
         Get
-            If _instance Is Nothing Then
+            If _instance Is Nothing OrElse _instance.IsDisposed Then
                 _instance = New frmComprobacionesCaja(conexion, disco, proc, tamaño, idiomaTrad, lista)
             Else
                 _instance.Activate()

@@ -282,7 +282,7 @@ Public Class ConexionBD
         If esConexionTexto Then
             setCampos = GenerarSetTexto(Tabla, campos, valores)
             If tienda.Length > 0 Then
-                setCampos = setCampos & " AND TIENDA='" & Replace(tienda, "'", "''") & "'"
+                condicion = If(condicion = "", "", "(" & condicion & ") AND ") & "TIENDA='" & Replace(tienda, "'", "''") & "'"
             End If
             If condicion = "" Then
                 sql = "UPDATE " & Tabla & " SET " & setCampos
@@ -292,7 +292,7 @@ Public Class ConexionBD
         Else
             setCampos = GenerarSetSql(Tabla, campos, valores)
             If tienda.Length > 0 Then
-                setCampos = setCampos & " AND TIENDA='" & Replace(tienda, "'", "''") & "'"
+                condicion = If(condicion = "", "", "(" & condicion & ") AND ") & "TIENDA='" & Replace(tienda, "'", "''") & "'"
             End If
             If condicion = "" Then
                 Dim tablaConFecha As String = "UPDATE  " & Tabla & " SET TIMESTAMP=GETDATE() "

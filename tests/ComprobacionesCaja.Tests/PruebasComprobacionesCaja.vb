@@ -35,6 +35,19 @@ Public Class PruebasComprobacionesCaja
         End Try
     End Sub
 
+    ' cerrado con la cruz de la ventana (no con Salir), la siguiente comprobación abre un lanzador nuevo.
+    <Fact>
+    Public Sub CerradoConLaCruzLaComprobacionLoVuelveAAbrir()
+        Dim bd = NuevaBase()
+        Assert.True(Comprobar(bd))
+        Dim f = frmComprobacionesCaja.Instance(bd, "D", "P", Nothing, "no", Nothing)
+        f.Close()
+        Assert.True(Comprobar(bd))
+        Dim otro = frmComprobacionesCaja.Instance(bd, "D", "P", Nothing, "no", Nothing)
+        Assert.True(otro.Visible)
+        Cerrar(otro)
+    End Sub
+
     ' con todo lleno no hay nada que hacer; las fichas cuentan sólo las de caja con ID distinto de 0.
     <Fact>
     Public Sub LasFichasCuentanSoloLasDeCajaConID()

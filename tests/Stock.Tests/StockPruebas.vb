@@ -65,6 +65,21 @@ Public Class StockPruebas
         Assert.Equal("7", Control(Of Label)(movimientos, "InfoLabel").Text)
     End Sub
 
+    ' Para los clientes de ventas pendientes la búsqueda por nombre mira las ventas Pendiente.
+    <Fact>
+    Public Sub BuscarPorNombreConLasVentasPendientesMuestraLaEncontrada()
+        Ejecutar(conexion, "INSERT INTO sales_mobile (cod_sale_mobile, order_status_ref, first_name) VALUES (8, 'Pendiente', 'Ana')")
+        AppState.NombreCliente = "Singer"
+        Try
+            Dim movimientos = frmMovimientos.Instance(True, "Consumo interno")
+            movimientos.Show()
+            Control(Of TextBox)(movimientos, "SearchTextBox2").Text = "Ana"
+            Assert.Equal("8", Control(Of Label)(movimientos, "InfoLabel").Text)
+        Finally
+            AppState.NombreCliente = ""
+        End Try
+    End Sub
+
     <Fact>
     Public Sub InformeMuestraLasFilasDeInformes()
         Ejecutar(conexion, "INSERT INTO Informes (Descripcion, Valor) VALUES ('Entradas', 12)")

@@ -39,6 +39,15 @@ Public Class UtilidadesPruebas
         Assert.Equal(0L, Valor(conexion, "SELECT COUNT(*) FROM generos"))
     End Sub
 
+    ' con tienda, la actualización graba el valor en las filas de esa tienda y deja las de las otras.
+    <Fact>
+    Public Sub ActualizaSoloLasFilasDeLaTienda()
+        bd.Insert_BD_Local("generos", "Codigo=2, Nombre='Ensayo', datadeleted=False", "T1", False)
+        bd.Insert_BD_Local("generos", "Codigo=2, Nombre='Ensayo', datadeleted=False", "T2", False)
+        Assert.Equal(1, bd.Update_BD_Local("generos", "Nombre='Novela'", "T1", False, "Codigo=2"))
+        Assert.Equal("Novela|Ensayo", Valor(conexion, "SELECT group_concat(Nombre, '|') FROM (SELECT Nombre FROM generos ORDER BY tienda)"))
+    End Sub
+
     <Fact>
     Public Sub GuardaLaIncidencia()
         bd.GenerarIncidencia("generos", "Codigo=1", "", "", "123", 7, "copia")
