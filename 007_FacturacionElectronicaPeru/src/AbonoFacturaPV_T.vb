@@ -650,8 +650,8 @@ Public Class AbonoFacturaPV_T
             Dim newRow9 As DataRow = tablaAcu.NewRow()
             newRow9(ConstantesModulos.NUM_LINEA_COLUMNA_DB) = i
             newRow9(ConstantesModulos.CODIGO_FE_DB) = ObtenerTipoProducto(cursor("cod_producto"))
-            newRow9(ConstantesModulos.CANTIDAD_DB) = cursor("cod_producto")
-            newRow9(ConstantesModulos.PRECIO_DB) = cursor("cantidad")
+            newRow9(ConstantesModulos.CANTIDAD_DB) = cursor("cantidad")
+            newRow9(ConstantesModulos.PRECIO_DB) = cursor("precio")
             newRow9(ConstantesModulos.DESCRIPCION_DB) = ""
             newRow9(ConstantesModulos.DESCUENTO_DB) = cursor("descuento")
             newRow9(ConstantesModulos.PVP_DB) = FormatNumber((cursor("precio") - dblCuo) * -1, 2)
@@ -862,8 +862,8 @@ Public Class AbonoFacturaPV_T
             Dim newRow9 As DataRow = tablaAcu.NewRow()
             newRow9(ConstantesModulos.NUM_LINEA_COLUMNA_DB) = i
             newRow9(ConstantesModulos.CODIGO_FE_DB) = ObtenerTipoProducto(cursor("cod_producto"))
-            newRow9(ConstantesModulos.CANTIDAD_DB) = cursor("cod_producto")
-            newRow9(ConstantesModulos.PRECIO_DB) = cursor("cantidad")
+            newRow9(ConstantesModulos.CANTIDAD_DB) = cursor("cantidad")
+            newRow9(ConstantesModulos.PRECIO_DB) = cursor("precio")
             newRow9(ConstantesModulos.DESCRIPCION_DB) = ""
             newRow9(ConstantesModulos.DESCUENTO_DB) = cursor("descuento")
 
@@ -911,8 +911,8 @@ Public Class AbonoFacturaPV_T
             Dim newRow As DataRow = tablaAcu.NewRow()
             newRow(ConstantesModulos.NUM_LINEA_COLUMNA_DB) = i
             newRow(ConstantesModulos.CODIGO_FE_DB) = ObtenerTipoProducto(cursor("cod_producto"))
-            newRow(ConstantesModulos.CANTIDAD_DB) = cursor("cod_producto")
-            newRow(ConstantesModulos.PRECIO_DB) = cursor("cantidad")
+            newRow(ConstantesModulos.CANTIDAD_DB) = cursor("cantidad")
+            newRow(ConstantesModulos.PRECIO_DB) = cursor("precio")
             newRow(ConstantesModulos.DESCRIPCION_DB) = ""
             newRow(ConstantesModulos.DESCUENTO_DB) = cursor("descuento")
 

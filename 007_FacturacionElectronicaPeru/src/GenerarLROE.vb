@@ -261,6 +261,7 @@ Public Class GenerarLROE
 
 
             Dim result As Integer = conexionBD.Update_BD_Local("facturae", valoresActualizarBD, "", False, fechaEnvio, False, "", "", "", -1)
+            result = conexionBD.Update_BD_Local("facturas_simplificadas", " estado_registro='P'", "", False, "tipo_operacion='M' and estado_registro=''", False, "", "", "", -1)
             conexionBD.GrabacionBD("Envio de facturas")
         End If
 
@@ -333,6 +334,7 @@ Public Class GenerarLROE
 
 
             Dim result As Integer = conexionBD.Update_BD_Local("facturae", valoresActualizarBD, "", False, fechaEnvio, False, "", "", "", -1)
+            result = conexionBD.Update_BD_Local("facturas_simplificadas", " estado_registro='P'", "", False, "tipo_operacion='B' and estado_registro=''", False, "", "", "", -1)
             result = conexionBD.GrabacionBD("Envio de facturas")
 
         End If

@@ -191,7 +191,7 @@ Partial Public Class GenerarListado
                 registro.Texto23 = TituloAseg
                 registro.Texto18 = totTasaDuplicado
                 registro.Texto19 = tPermisoTitulo
-                registro.Texto21 = HacSociedad
+                registro.Texto29 = HacSociedad
 
                 ' With no value above zero, Texto8 gets a fixed label and the other texts are
                 ' cleared. Texto45 is not touched here; the label step sets it on every row.

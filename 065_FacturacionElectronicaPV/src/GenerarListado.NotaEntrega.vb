@@ -386,6 +386,7 @@ Partial Public Class GenerarListado
             c.Numerico2 = pDataReader("NSERIE")
             c.Numerico3 = pDataReader("CANTIDAD")
             c.Numerico4 = pDataReader("PATH")
+            c.Texto1 = If(IsDBNull(pDataReader("NOTA")), "", pDataReader("NOTA"))
             c.Texto34 = UsuarioVisualizador
             c.Numerico30 = LineasCliente
             listasubrerporte.Add(c)

@@ -231,7 +231,7 @@ Partial Public Class GenerarListado
                 d.Texto23 = pagoAcuentaClien
                 d.Texto18 = FPAsegu
                 d.Texto19 = PagadoAse
-                d.Texto21 = PagadoAse2
+                d.Texto29 = PagadoAse2
                 'Segun el tipo de factura 
                 If reader(usarTablaTemporal(26022)) > 0 Then 'apos de entregar vehiculo de sustitucion 
                     d.Texto8 = IIf(IsDBNull(reader(usarTablaTemporal(12995))), "", reader(usarTablaTemporal(12995)))
