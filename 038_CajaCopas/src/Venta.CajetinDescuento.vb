@@ -208,7 +208,7 @@ Partial Public Class Venta
             If Not HasRecord(dVentas("articuloId")) Then
                 LogError(dVentas("articuloId"), dVentas("Cantidad"), dVentas("Importe"), numventaTemp, False, 2)
             End If
-            ProcessProductOutput(dVentas("articuloId"), dVentas("Importe"), numventaTemp, idconteo, 2)
+            ProcessProductOutput(dVentas("articuloId"), dVentas("Cantidad"), numventaTemp, idconteo, 2)
         End While
         dVentas.Close()
 
