@@ -64,7 +64,9 @@ Partial Public Class ImprimirFacturaVF_T
 
         vSql = "SELECT nit, dbempresa.do, razonsocial, direccion, dbclientes.telefonos, dbfactura.fechafactura, dbclientes.nombre, dbclientes.do," &
         " (SELECT MAX(descripcion) FROM dbvales WHERE codigo=dbfactura.codsifacturaproc) AS descripcion, dbclientes.direccion, dbSerie As Texto35," &
-        " dbspro_facturascabecera.nombre AS fpago, dbemisores.nombre AS emisor" &
+        " dbspro_facturascabecera.nombre AS fpago, dbemisores.nombre AS emisor," &
+        " (SELECT MAX(coddepartamento) FROM dbEmpreSucur WHERE codigoempre=dbempresa.codigo AND codigosucur=dbfactura.sucursal) AS emp_codigodepartamento," &
+        " (SELECT MAX(codlocalidad) FROM dbEmpreSucur WHERE codigoempre=dbempresa.codigo AND codigosucur=dbfactura.sucursal) AS emp_codigolocalidad" &
         " FROM dbfactura INNER JOIN dbclientes ON dbclientes.codigo = dbfactura.cliente" &
         " INNER JOIN dbspro_facturascabecera ON dbfactura.codsifacturaproc=dbspro_facturascabecera.codigo" &
         " INNER JOIN dbseries ON dbfactura.serie = dbseries.nombre" &

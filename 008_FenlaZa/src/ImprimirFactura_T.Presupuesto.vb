@@ -137,12 +137,13 @@ Partial Public Class ImprimirFactura_T
 
         End While
 
-        ' Captions are set only after all rows exist, so every row gets the same translated texts.
+        ' Captions are set only after all rows exist, so every row gets the same translated texts;
+        ' a row's Texto29 keeps the discount text set above.
         For Each registro As DatosListados In listaResultadoAux
 
             registro.Texto27 = Principal.traducirTexto(conexion, "Referencia Artículo")
             registro.Texto28 = Principal.traducirTexto(conexion, "Descripción Producto")
-            registro.Texto29 = Principal.traducirTexto(conexion, "Motivo Piezas")
+            If registro.Texto29 = "" Then registro.Texto29 = Principal.traducirTexto(conexion, "Motivo Piezas")
             registro.Texto30 = Principal.traducirTexto(conexion, "Num Factura")
             registro.Texto31 = Principal.traducirTexto(conexion, "Num Pedido Mig")
             registro.Texto32 = Principal.traducirTexto(conexion, "Num Pedido SAP")

@@ -172,16 +172,16 @@ Partial Public Class frmPrincipal
             Panel_ingredientesincluidos.Visible = False
             Dim fila As Long
             fila = e.RowIndex 'guardo la fila sobre la que estoy posicionado
-            ' Row data comes from grid_productosventa, not the clicked grid. An index beyond its
+            ' Row data comes from the clicked row of grid_ingredientes_incluidos. An index beyond its
             ' rows falls back to row 0.
-            If fila < 0 Or fila >= grid_productosventa.Rows.Count Then
+            If fila < 0 Or fila >= grid_ingredientes_incluidos.Rows.Count Then
                 fila = 0
             End If
             Dim ingre As String
-            ingre = grid_productosventa.Rows(fila).Cells.Item(1).Value.ToString() 'obtengo valor de la columna nombre de la fila sobre la que estoy colocado.
+            ingre = grid_ingredientes_incluidos.Rows(fila).Cells.Item(1).Value.ToString() 'obtengo valor de la columna nombre de la fila sobre la que estoy colocado.
             nombre_ingrediente = ingre
             ' The first cell is converted implicitly to Integer, so it must hold a number.
-            codigo_producto = grid_productosventa.Rows(fila).Cells.Item(0).Value.ToString()
+            codigo_producto = grid_ingredientes_incluidos.Rows(fila).Cells.Item(0).Value.ToString()
             lb_pregunta.Text = "Cantidad del elaborado " + txt_nombre.Text + " necesaria de: " + ingre + " teniendo en cuenta la cantidad para la que esta planteada la receta y el peso asignado al ingrediente.?"
             txt_cantidad_ingrediente.Text = ""
             txt_cantidad_ingrediente.TextAlign = HorizontalAlignment.Center

@@ -378,9 +378,15 @@ Partial Public Class Listados_Caja
                     If oDatos(StringResources.GetString(15211)) = -1 Then fila_datos_2(StringResources.GetString(5868)) = CajaQueries.GetMultiplePaymentText(_database, oDatos2(StringResources.GetString(8320)), oDatos(StringResources.GetString(15234)), oDatos(StringResources.GetString(15247)), False)
                     fila_datos_2(StringResources.GetString(5881)) = oDatos2(StringResources.GetString(7967))
                     fila_datos_2(StringResources.GetString(4456)) = oDatos2(StringResources.GetString(8083))
-                    fila_datos_2(StringResources.GetString(4404)) = oDatos(StringResources.GetString(8138)) - (oDatos(StringResources.GetString(8151)) + oDatos(StringResources.GetString(8168)))
-                    fila_datos_2(StringResources.GetString(5894)) = oDatos(StringResources.GetString(8151)) + oDatos(StringResources.GetString(8168))
-                    fila_datos_2(StringResources.GetString(5913)) = oDatos(StringResources.GetString(8138))
+                    If impuestoincluido Then
+                        fila_datos_2(StringResources.GetString(4404)) = oDatos(StringResources.GetString(8138)) - (oDatos(StringResources.GetString(8151)) + oDatos(StringResources.GetString(8168)))
+                        fila_datos_2(StringResources.GetString(5894)) = oDatos(StringResources.GetString(8151)) + oDatos(StringResources.GetString(8168))
+                        fila_datos_2(StringResources.GetString(5913)) = oDatos(StringResources.GetString(8138))
+                    Else
+                        fila_datos_2(StringResources.GetString(4404)) = oDatos(StringResources.GetString(8138))
+                        fila_datos_2(StringResources.GetString(5894)) = oDatos(StringResources.GetString(8151)) + oDatos(StringResources.GetString(8168))
+                        fila_datos_2(StringResources.GetString(5913)) = oDatos(StringResources.GetString(8138)) + (oDatos(StringResources.GetString(8151)) + oDatos(StringResources.GetString(8168)))
+                    End If
 
                     Select Case oDatos(StringResources.GetString(15247))
                         Case StringResources.GetString(15268), StringResources.GetString(15271), StringResources.GetString(15274)

@@ -80,6 +80,15 @@ Public Class ProductosElaboradosPruebas
     End Sub
 
     <Fact>
+    Public Sub PulsarUnIngredienteIncluidoPideLaCantidadDeEse()
+        Rejilla("grid_productosventa")
+        formulario.GetType().GetMethod("cargarproductos").Invoke(formulario, New Object() {""})
+        Rejilla("grid_ingredientes_incluidos")
+        Pulsar(formulario, "grid_ingredientes_incluidos_CellClick", New DataGridViewCellEventArgs(1, 0))
+        Assert.Contains("necesaria de: Harina ", Control(Of Label)(formulario, "lb_pregunta").Text)
+    End Sub
+
+    <Fact>
     Public Sub AceptarGrabaElArticuloYSusIngredientes()
         NuevoConIngrediente()
         Control(Of TextBox)(formulario, "txt_nombre").Text = "Tarta nueva"
