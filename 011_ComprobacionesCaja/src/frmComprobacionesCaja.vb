@@ -160,12 +160,12 @@ Public Class frmComprobacionesCaja
     End Sub
 
     Private Sub cmdProducto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProducto.Click
-        ' String.Contains is case-sensitive, which is why BDorigen is upper-cased. StrComp follows
-        ' Option Compare Text, so "Informe Panaderia" also matches the upper-case name.
-        If BDorigen.Contains("INFORME CAFETERIA") Or StrComp(BDorigen, "INFORME CELIACO") = 0 Then
+        ' String.Contains is case-sensitive, which is why BDorigen is upper-cased. BDorigen keeps
+        ' the file extension (INFORME PANADERIA.MDB), so the names are looked for inside it.
+        If BDorigen.Contains("INFORME CAFETERIA") Or BDorigen.Contains("INFORME CELIACO") Then
             Dim f As New Productos.frm_PrincipalTextil(conn_Informes, disc, proc, Redimen, idiomaTrad)
             f.Show()
-        ElseIf StrComp(BDorigen, "Informe Panaderia") = 0 Then
+        ElseIf BDorigen.Contains("INFORME PANADERIA") Then
             Dim f As New Productos.frm_PrincipalPanaderia(conn_Informes, disc, proc, Redimen, idiomaTrad)
             f.Show()
         Else

@@ -157,10 +157,9 @@ Public Class frmAvisoBaseDatos
 
             IO.File.WriteAllText(Application.StartupPath & "\sqlserverConnection.txt", txtServidorSqlServer.Text)
 
-            ' The catalog is the local .mdb path built from NombreDB. For server SRV1 and NombreDB
-            ' VENTAS, this gives Server=SRV1;Initial Catalog=<startup path>\VENTAS.mdb followed by
-            ' the login settings.
-            Dim texto = "Server=" & txtServidorSqlServer.Text & ";Initial Catalog=" & Application.StartupPath & "\" & Me.NombreDB & ".mdb;Integrated Security=False;User ID=evdato;Password=1502;"
+            ' The catalog is the database named NombreDB. For server SRV1 and NombreDB VENTAS, this
+            ' gives Server=SRV1;Initial Catalog=VENTAS followed by the login settings.
+            Dim texto = "Server=" & txtServidorSqlServer.Text & ";Initial Catalog=" & Me.NombreDB & ";Integrated Security=False;User ID=evdato;Password=1502;"
 
             IO.File.WriteAllText(Application.StartupPath & "\sqlserverString.txt", texto)
             Me.Close()

@@ -99,4 +99,15 @@ Public Class CodPromocionesPGPruebas
         Assert.Equal(0, Sql("SELECT num_aparicion FROM ACTUALIZACION"))
         Assert.StartsWith("comprueba que esta instalada", TextoDeVentana(Sub() aviso.MostrarActualizcion(Drawing.Point.Empty, New Drawing.Size(502, 212)), "lblLinea1"))
     End Sub
+
+    <Fact>
+    Public Sub ElAvisoNormalDeHoySeMuestraCuentaUnaVezYPasaAMañana()
+        Dim aviso As New ComprobarActualizacion(pg, "d1", "p1")
+        aviso.EsDiaDeActualizacion()
+        Sql("UPDATE ACTUALIZACION SET fecha_apar = to_char(current_date, 'DD/MM/YY')")
+        Assert.True(aviso.EsDiaDeActualizacion())
+        Assert.Equal(1, Sql("SELECT num_aparicion FROM ACTUALIZACION"))
+        Assert.Equal(Date.Now.AddDays(1).ToString("dd/MM/yy"), Sql("SELECT fecha_apar FROM ACTUALIZACION"))
+        Assert.False(aviso.EsDiaDeActualizacion())
+    End Sub
 End Class

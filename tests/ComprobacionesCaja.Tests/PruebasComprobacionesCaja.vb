@@ -76,6 +76,21 @@ Public Class PruebasComprobacionesCaja
         abierto.Close()
     End Sub
 
+    ' con la base de panadería (el nombre del fichero lleva su extensión) el botón de Productos abre la ventana de panadería.
+    <Fact>
+    Public Sub ElBotonDeProductosConLaBaseDePanaderiaAbreSuVentana()
+        NuevaBase()
+        Using bd As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(Carpeta(), "Informe Panaderia.mdb"))
+            bd.Open()
+            Ejecutar(bd, Esquema())
+            Dim f As New frmComprobacionesCaja(bd, "D", "P", New Utilidades.Redimensionar(bd, "D", "P"), "no", New List(Of String))
+            f.Show()
+            Pulsar(f, "cmdProducto_Click")
+            Dim abierto = Application.OpenForms.Cast(Of Form).Single(Function(x) x.GetType().FullName = "Productos.frm_PrincipalPanaderia")
+            abierto.Close()
+        End Using
+    End Sub
+
     ' Sin ancho ni alto guardados el lanzador toma el área de trabajo y se abre en su esquina: entero en la pantalla.
     <Fact>
     Public Sub ElLanzadorDelTamañoDeLaPantallaQuedaDentro()

@@ -147,7 +147,7 @@ Public Class ConfiguracionPruebas
         Control(Of TextBox)(aviso, "txtServidorSqlServer").Text = "servidor1"
         Control(Of Button)(aviso, "cmdAceptarSqlServer").PerformClick()
         ' El catálogo es la base del fichero de la conexión (suite.mdb), no la ruta entera.
-        Assert.StartsWith("Server=servidor1;Initial Catalog=" & Application.StartupPath & "\SUITE.mdb;", IO.File.ReadAllText(cadena))
+        Assert.StartsWith("Server=servidor1;Initial Catalog=SUITE;", IO.File.ReadAllText(cadena))
         Dim otro = Mostrar(New frmAvisoBaseDatos(conexion, "C", "P", New UtilidadesNet.RedimensionarNet(conexion, "C", "P"), "Español"))
         Assert.Equal("servidor1", Control(Of TextBox)(otro, "txtServidorSqlServer").Text)
         Control(Of CheckBox)(otro, "chkSqlServer").Checked = False

@@ -30,8 +30,8 @@ Public Class ComprobarActualizacion
 
     'COMPROBAMOS POR FECHAS SI HOY ES ELDIA QUE TENGAMOS QUE MOSTRAR LA ACTUALIZACION O NO
     Public Function EsDiaDeActualizacion() As Boolean
-        ' Only the importance-90 path with fewer than three appearances sets True. Every other
-        ' path, including seeding, returns False.
+        ' The importance-90 path with fewer than three appearances and any other notice dated
+        ' today set True. Every other path, including seeding, returns False.
         Dim resp As Boolean = False
         ' Dates are stored as dd/MM/yy text and compared as strings, so Fecha_apar must use
         ' exactly this format.
@@ -66,8 +66,9 @@ Public Class ComprobarActualizacion
             Else
                 'si la fecha del mensaje es la de hoy, eso significa que tiene k salir
                 If fecha_muestra = fechahoy1 Then
-                    strUpdate = "num_aparicion = '" & (importe + 1) & "', fecha_apar ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
+                    strUpdate = "num_aparicion = '" & (num_apar + 1) & "', fecha_apar ='" + Date.Now.AddDays(1).ToString("dd/MM/yy") + "'"
                     Dim nRegs_Update As Integer = conBD.Update_BD_Local("ACTUALIZACION", strUpdate, "")
+                    resp = True 'MOSTRAMOS EL FORMULARIO
                 End If
             End If
         Else
