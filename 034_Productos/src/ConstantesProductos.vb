@@ -63,6 +63,7 @@ Public Module Constantes
     Public Const COL_PROD_POS As String = "Pos"
     Public Const COL_PROD_GESTION_C_NAT As String = "GestionCNat"
     Public Const COL_PROD_PRECIO_MEDIDA As String = "PrecioUnidadMedida"
+    Public Const COL_PROD_UNIDAD_MEDIDA As String = "UnidadMedida"
     Public Const CARPETA_IMAGENES_TPV As String = "\ImagenesTPV\"
     Public Const CARPETAAYUDA As String = "\Ayuda\"
     Public Const EXTENSION_AYUDA As String = ".chm"

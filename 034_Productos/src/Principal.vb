@@ -605,6 +605,7 @@ Public Class Principal
             Dim filas = grid.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of Object).[Select](Function(c) CType(c, DataGridViewCell)), Function(r, c) New With {.row = r, .celda = c}).Where(Function(v) v.celda.OwningRow.Equals(v.row) And v.celda.Value = TextoABuscar).[Select](Function(v) v.row)
             If filas.Any() Then
                 grid.Rows(filas.FirstOrDefault.Index).Selected = True
+                resultado = True
             End If
         Else
             Dim data As IEnumerable(Of DataGridViewRow)

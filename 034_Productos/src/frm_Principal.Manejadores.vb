@@ -77,7 +77,7 @@ Partial Public Class frm_Principal
         Dim tabla = TryCast(grid_Productos.DataSource, DataTable)
         If tabla Is Nothing OrElse Not tabla.Columns.Contains(COL_PROD_ID) OrElse tabla.Columns.Contains(COL_PROD_CODIGO) Then Exit Sub
         Dim ficha As New DataTable
-        Using adaptador As New OleDbDataAdapter("SELECT codigo, codarticulo, SegundoImpuesto, Ci, MostrarComoRapido, TipoUnidad, SinDesc, Color, Pos, PrecioUnidadMedida, Entrada, Salida, GestionCNat FROM prod", conexion)
+        Using adaptador As New OleDbDataAdapter("SELECT codigo, codarticulo, SegundoImpuesto, Ci, MostrarComoRapido, TipoUnidad, SinDesc, Color, Pos, UnidadMedida, PrecioUnidadMedida, Entrada, Salida, GestionCNat FROM prod", conexion)
             adaptador.Fill(ficha)
         End Using
         For Each columna As DataColumn In ficha.Columns

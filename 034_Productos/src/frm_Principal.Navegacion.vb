@@ -114,7 +114,7 @@ Partial Public Class frm_Principal
                 sGestioneCNat = IIf(IsDBNull(.Cells(COL_PROD_GESTION_C_NAT).Value), "", .Cells(COL_PROD_GESTION_C_NAT).Value)
 
                 If bUtilizaGestionPorProductoUnidad Then
-                    cmbUnidad.SelectedItem = IIf(IsDBNull(.Cells(COL_PROD_MEDIDA).Value), "Unidad", .Cells(COL_PROD_MEDIDA).Value)
+                    cmbUnidad.SelectedItem = IIf(IsDBNull(.Cells(COL_PROD_UNIDAD_MEDIDA).Value), "Unidad", .Cells(COL_PROD_UNIDAD_MEDIDA).Value)
                     txtPrecioXMedida.Text = FormatNumber(IIf(IsDBNull(.Cells(COL_PROD_PRECIO_MEDIDA).Value), "0", .Cells(COL_PROD_PRECIO_MEDIDA).Value), iNumDecimales)
                     ' Drops the last character of the unit name, so "Kilos" gives "Precio por 1
                     ' Kilo".

@@ -150,8 +150,9 @@ Partial Public Class frm_ProductoTexTallaColor
 
         Dim dtr As DataTableReader = ConsultaBD_DataTableReader("select * from tallasxprod where codprod = " & valor & " order by codigo")
         While dtr.Read
-            ' Sizes pass an empty colour string, so they always use the default button colour.
-            CrearBotonPanelTactil(objpanel_TallaAsignada, "", dtr.Item("Talla"), "", dtr.Item("IdCXP"))
+            ' Sizes pass an empty colour string, so they always use the default button colour. The
+            ' button value is the size code, as on the catalogue buttons and in the grid columns.
+            CrearBotonPanelTactil(objpanel_TallaAsignada, "", dtr.Item("Talla"), "", dtr.Item("codigo"))
             AddHandler objpanel_TallaAsignada.ClickBoton, AddressOf objpanel_XTallaAsignada_ClickBoton
             buffTallasAsignadas.Add(objpanel_TallaAsignada)
         End While

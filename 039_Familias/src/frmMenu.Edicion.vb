@@ -134,6 +134,8 @@ Partial Public Class frmMenu
     Private Sub btnAñadir_Click(sender As Object, e As EventArgs)
         If FaltanDatos() = False Then
             bt_aceptar_Click(bt_aceptar, Nothing)
+            ' A successful save locks the fields, this button too; still enabled, nothing was saved.
+            If btnAñadir.Enabled Then Exit Sub
             AñadirProductos()
             bt_anadir_primero_Click(bt_anadir_primero, Nothing)
         End If
@@ -275,7 +277,7 @@ Partial Public Class frmMenu
         If txt_impuesto.Text.Length > 0 Then
             If ConexionAbierta(conex_bd) AndAlso ImpuestosActivos(conex_bd) Then
                 Dim conex As New FacturacionElectronicaPV.ConexionNet(conex_bd._conexion)
-                Dim MsgRes As Boolean = FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(conex, CDbl(txt_impuesto.Text), False)
+                Dim MsgRes As Boolean = FacturacionElectronicaPeru.FuncionesComunes.ComprobarImpuesto(conex, If(IsNumeric(txt_impuesto.Text), CDbl(txt_impuesto.Text), 0), False)
                 If MsgRes = False Then
                     Dim resp As MsgBoxResult = MsgBox("No se ha encontrado el valor de impuesto " & txt_impuesto.Text & "." & vbCrLf & "Cree un producto nuevo con el valor de impuesto para poder asignarlo a la familia.", MsgBoxStyle.Information, "Aviso")
                     txt_impuesto.Focus()

@@ -39,7 +39,7 @@ Partial Public Class frmMenuFast
                 'compruebo y actualizo los impuestos de articulos
                 If AccesoInternet.TestInternet(Datos) AndAlso AccesoInternet.TestConexion(Datos) Then
                     Dim cnet As New ConexionNet(Datos._conexion)
-                    If FuncionesComunes.ComprobarImpuesto(cnet, CDbl(txt_impuesto.Text), False) = False Then
+                    If FuncionesComunes.ComprobarImpuesto(cnet, If(IsNumeric(txt_impuesto.Text), CDbl(txt_impuesto.Text), 0), False) = False Then
                         Dim res As MsgBoxResult
                         res = MsgBox("No existe ningun impuesto configurado con el valor: " & txt_impuesto.Text &
                                          vbCrLf & "Debe acceder a la configuración de impuestos e insertarlo." &

@@ -95,6 +95,32 @@ Public Class FamiliasPruebas
     End Sub
 
     <Fact>
+    Public Sub ImpuestoNoNumericoSeAvisaSinFallar()
+        Dim aviso = CerrarModales()
+        Control(Of TextBox)(formulario, "txt_impuesto").Text = "10%"
+        Assert.True(CBool(Invocar("FaltanDatos")))
+        aviso.Stop()
+    End Sub
+
+    ''' <summary>El primer menú (lista vacía) con sólo el nombre: la comprobación de Añadir lo deja pasar, la de la grabación
+    ''' pide la posición y no graba; la lista de productos no se abre para un menú sin grabar.</summary>
+    <Fact>
+    Public Sub SiElMenuNuevoNoSeGrabaAñadirNoAbreLaListaDeProductos()
+        Ejecutar(conexion, "DELETE FROM [Familias-Menu]")
+        Invocar("CargarFamilias", True)
+        GetType(frmMenu).GetField("accionmenu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(formulario, 1)
+        Invocar("limpiarcajas")
+        Invocar("habilitardatos")
+        Invocar("ModoCambios")
+        Control(Of TextBox)(formulario, "txt_nombre_menu").Text = "Menú nuevo"
+        Dim aviso = CerrarModales()
+        Pulsar(formulario, "btnAñadir_Click")
+        aviso.Stop()
+        Assert.Equal(0L, CLng(Valor(conexion, "SELECT COUNT(*) FROM [Familias-Menu]")))
+        Assert.Null(Control(Of DataGridView)(formulario, "grid_productos").DataSource)
+    End Sub
+
+    <Fact>
     Public Sub EliminarEmpiezaPorLaLicenciaQueNoPasa()
         Ejecutar(conexion, "INSERT INTO tbfamilia (id_familia) VALUES (1)")
         Assert.ThrowsAny(Of Exception)(Sub() Pulsar(formulario, "EliminarFamilia"))

@@ -193,6 +193,58 @@ Public Class ProductosPruebas
         Assert.Equal(0, Control(Of DataGridView)(frm, "grid_Codigos").Rows.Count)
     End Sub
 
+    ''' <summary>Con la gestión por unidad de medida (GestionarContabilidad, que nada pone), la unidad del producto es la que la
+    ''' ficha graba (UnidadMedida), no la medida 0/1. Los textos de la lista del diseño están vacíos en el resx: la prueba
+    ''' le pone tres.</summary>
+    <Fact>
+    Public Sub ConGestionPorUnidadMuestraLaUnidadGrabada()
+        Ejecutar(conexion, "UPDATE prod SET UnidadMedida = 'Kilos', PrecioUnidadMedida = 2.5 WHERE codigo = 9")
+        Abrir()
+        Poner("GestionarContabilidad", True)
+        Dim unidad = Control(Of ComboBox)(frm, "cmbUnidad")
+        unidad.Items.Clear()
+        unidad.Items.AddRange({"Unidad", "Kilos", "Litros"})
+        Pulsar(frm, "cmdSiguiente_Click")
+        Assert.Equal("Pan integral", Texto("txtnombre"))
+        Assert.Equal("Kilos", unidad.Text)
+    End Sub
+
+    <Fact>
+    Public Sub BuscarSinColumnaSeleccionaLaFilaYDiceQueLaHallo()
+        Using rejilla As New DataGridView With {.AllowUserToAddRows = False}
+            rejilla.Columns.Add("producto", "producto")
+            rejilla.Rows.Add("Agua 1L")
+            rejilla.Rows.Add("Pan integral")
+            Assert.True(New Productos.Principal().BuscarEnGrid("Pan integral", "", "", "", rejilla))
+            Assert.True(rejilla.Rows(1).Selected)
+        End Using
+    End Sub
+
+    ''' <summary>La ficha de tallas y colores con la talla M (código 2) ya asignada al producto en su fila de asignación 1:
+    ''' pulsar M en el catálogo no la asigna otra vez, y S (código 1) se asigna. La conexión y las listas se ponen como al
+    ''' empezar la carga (la carga entera se detiene en id_prod, que la rejilla no trae).</summary>
+    <Fact>
+    Public Sub LaTallaYaAsignadaNoSeAsignaDosVeces()
+        Ejecutar(conexion, "INSERT INTO tallasxprod (IdCXP, codprod, codigo, Talla) VALUES (1, 5, 2, 'M')")
+        Dim tipo = GetType(Productos.frm_ProductoTexTallaColor)
+        Dim banderas = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Using ficha As New Productos.frm_ProductoTexTallaColor(conexion, "C", "1", New Utilidades.Redimensionar(conexion, "C", "1"), "Español")
+            tipo.GetField("bd", banderas).SetValue(ficha, New Utilidades.ConexionBD(conexion))
+            tipo.GetMethod("UnirNombres", banderas).Invoke(ficha, Nothing)
+            tipo.GetField("Id_prod", banderas).SetValue(ficha, 5L)
+            tipo.GetMethod("MostrarTallasAsignadas", banderas).Invoke(ficha, Nothing)
+            Dim asignadas = DirectCast(tipo.GetField("listTallas", banderas).GetValue(ficha), List(Of Object))
+            For Each talla In {({2L, "M"}), ({1L, "S"})}
+                Dim boton As Object = Activator.CreateInstance(tipo.GetProperty("objpanel_Talla", banderas).PropertyType)
+                boton.Valor = talla(0)
+                boton.TextoBoton = talla(1)
+                tipo.GetMethod("objpanel_XTalla_ClickBoton", banderas).Invoke(ficha, {Nothing, boton})
+            Next
+            Assert.Equal(2, asignadas.Count)
+            Assert.Equal({"2", "1"}, Control(Of DataGridView)(ficha, "gridPrecios").Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LosFiltrosDeLaRejillaLeenElValorSinFiltroDeSusBotones()
         Dim tabla As New DataTable
