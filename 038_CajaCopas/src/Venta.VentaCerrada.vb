@@ -104,7 +104,7 @@ Partial Public Class Venta
     ''' Doubles every single quote so the value can sit inside a quoted SQL literal, e.g. it's
     ''' becomes it''s. Concatenating with "" turns Nothing into empty text.
     ''' </summary>
-    Private Shared Function ValorSQL(ByVal valor As Object) As String
+    Friend Shared Function ValorSQL(ByVal valor As Object) As String
         Return Replace("" & valor, "'", "''")
     End Function
 
